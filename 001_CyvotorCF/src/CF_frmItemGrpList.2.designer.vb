@@ -1,0 +1,50 @@
+Partial Class CF_frmItemGrpList
+    Inherits Cyvotor.Libs.JS_Form
+
+    Friend WithEvents JS_Panel1 As Cyvotor.Libs.JS_Panel
+    Friend WithEvents JS_ActionBar1 As Cyvotor.Libs.JS_ActionBar
+    Friend WithEvents JS_Label1 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtItemGrpID As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents txtItemGrpName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label2 As Cyvotor.Libs.JS_Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents dgvList As Cyvotor.Libs.JS_GridX
+    Friend WithEvents JS_Label3 As Cyvotor.Libs.JS_Label
+    Friend WithEvents chkIsBuy As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents SuperTabControl1 As DevComponents.DotNetBar.SuperTabControl
+    Friend WithEvents SuperTabControlPanel1 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents SuperTabItem1 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents SuperTabControlPanel2 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents SuperTabItem2 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents chkIsFGood As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents chkIsSell As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents cmbVolUMID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label5 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbInvUMID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label4 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbOutVATID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label8 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbInVATID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label9 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbInvAcctID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label6 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbStoreID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label7 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_Panel2 As Cyvotor.Libs.JS_Panel
+    Friend WithEvents chkIsSize As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents chkIsLot As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents chkIsColor As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents chkIsSeri As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents cmbInvMetd As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label15 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbMadeInID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label14 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbManuID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label12 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbSeriesID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label13 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbBrandID As Cyvotor.Libs.JS_ComboEx
+End Class

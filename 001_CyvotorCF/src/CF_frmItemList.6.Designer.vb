@@ -1,0 +1,52 @@
+Partial Class CF_frmItemList
+    Inherits Cyvotor.Libs.JS_Form
+
+    Friend WithEvents cmbManuID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label12 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbSeriesID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label13 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbBrandID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label10 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbCateID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label11 As Cyvotor.Libs.JS_Label
+    Friend WithEvents nudExcPer As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label17 As Cyvotor.Libs.JS_Label
+    Friend WithEvents nudImpPer As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label16 As Cyvotor.Libs.JS_Label
+    Friend WithEvents nudiFLevel As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label19 As Cyvotor.Libs.JS_Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents ExpandablePanel1 As DevComponents.DotNetBar.ExpandablePanel
+    Friend WithEvents tvTree As DevComponents.AdvTree.AdvTree
+    Friend WithEvents nodHome As DevComponents.AdvTree.Node
+    Friend WithEvents styleParent As DevComponents.DotNetBar.ElementStyle
+    Friend WithEvents NodeConnector1 As DevComponents.AdvTree.NodeConnector
+    Friend WithEvents styleDetail As DevComponents.DotNetBar.ElementStyle
+    Friend WithEvents txtItemID As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents nudFactor1 As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents txtFactor As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents chkIsLocked As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents txtBarcode As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label22 As Cyvotor.Libs.JS_Label
+    Friend WithEvents btnFactor As Cyvotor.Libs.JS_Button
+    Friend WithEvents chkIsFixedFactor As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents JS_Label21 As Cyvotor.Libs.JS_Label
+    Friend WithEvents nudiFGood As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents btnID As Cyvotor.Libs.JS_Button
+    Friend WithEvents btnIVB As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents cmbStageID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label25 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbJobID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label24 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_Label26 As Cyvotor.Libs.JS_Label
+    Friend WithEvents SuperTabControlPanel3 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents SuperTabItem3 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents cmbACode5ID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label23 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbACode4ID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label27 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbACode3ID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label28 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbACode2ID As Cyvotor.Libs.JS_ComboEx
+End Class

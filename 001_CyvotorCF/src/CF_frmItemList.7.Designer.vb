@@ -1,0 +1,49 @@
+Partial Class CF_frmItemList
+    Inherits Libs.JS_Form
+
+    Friend WithEvents JS_Label29 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbACode1ID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label30 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDescriptions As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents chkIsHRM As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents chkIsERP As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents SuperTabControlPanel4 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents dgvPro As Cyvotor.Libs.JS_Grid
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents JS_Panel3 As Cyvotor.Libs.JS_Panel
+    Friend WithEvents tabPro As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents cmbItemGrpID2 As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label31 As Cyvotor.Libs.JS_Label
+    Friend WithEvents chkIsAutoByGrpID As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents chkIsUseGrpName As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents chkIsUseGrpID As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents nudiLength As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label33 As Cyvotor.Libs.JS_Label
+    Friend WithEvents btnCreate As Cyvotor.Libs.JS_Button
+    Friend WithEvents txtDashText As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label32 As Cyvotor.Libs.JS_Label
+    Friend WithEvents mnuTree As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuRefresh As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnPic As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnTools As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnAT As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents JS_Label34 As Libs.JS_Label
+    Friend WithEvents nudFactor2 As Libs.JS_NumericUpDown
+    Friend WithEvents cmbPkgUMID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label35 As Libs.JS_Label
+    Friend WithEvents txtiFGood As Libs.JS_TextBox
+    Friend WithEvents nudzRatio1 As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label18 As Libs.JS_Label
+    Friend WithEvents txtWeight As Libs.JS_TextBox
+    Friend WithEvents JS_Label38 As Libs.JS_Label
+    Friend WithEvents txtCapacity As Libs.JS_TextBox
+    Friend WithEvents JS_Label37 As Libs.JS_Label
+    Friend WithEvents txtDimension As Libs.JS_TextBox
+    Friend WithEvents JS_Label36 As Libs.JS_Label
+    Friend WithEvents btnInvert As Libs.JS_Button
+    Friend WithEvents btnHaca As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnPro As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnCus As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnProImp1 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnCusImp As DevComponents.DotNetBar.ButtonItem
+End Class

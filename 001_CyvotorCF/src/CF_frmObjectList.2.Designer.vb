@@ -1,0 +1,51 @@
+Partial Class CF_frmObjectList
+    Inherits Cyvotor.Libs.JS_Form
+
+    Friend WithEvents JS_Panel1 As Cyvotor.Libs.JS_Panel
+    Friend WithEvents JS_ActionBar1 As Cyvotor.Libs.JS_ActionBar
+    Friend WithEvents JS_Label1 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtObjectID As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents chkIsLocked As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents txtObjectName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label2 As Cyvotor.Libs.JS_Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents dgvList As Cyvotor.Libs.JS_GridX
+    Friend WithEvents txtAddress As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label3 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtTAXCode As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label4 As Cyvotor.Libs.JS_Label
+    Friend WithEvents chkIsCustomer As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents SuperTabControl1 As DevComponents.DotNetBar.SuperTabControl
+    Friend WithEvents SuperTabControlPanel1 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents SuperTabItem1 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel2 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents SuperTabItem2 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtCodeID As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents chkIsEmployee As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents chkIsVendor As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents txtBankAddress As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label10 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtBankName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label11 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtBankNo As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label12 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtTitle As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label8 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtContact As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label9 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtEmail As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label7 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtFax As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label6 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtTel As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label5 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtMobile As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label13 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbDebtRecAcctID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label15 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_Label14 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbDistrictID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label18 As Cyvotor.Libs.JS_Label
+End Class

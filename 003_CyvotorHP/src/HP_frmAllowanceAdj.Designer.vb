@@ -1,0 +1,762 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class HP_frmAllowanceAdj
+    Inherits Cyvotor.Libs.JS_Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(HP_frmAllowanceAdj))
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.JS_ActionBar1 = New Cyvotor.Libs.JS_ActionBar()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.SuperTabControl1 = New DevComponents.DotNetBar.SuperTabControl()
+        Me.SuperTabControlPanel2 = New DevComponents.DotNetBar.SuperTabControlPanel()
+        Me.SuperTabControl2 = New DevComponents.DotNetBar.SuperTabControl()
+        Me.SuperTabControlPanel3 = New DevComponents.DotNetBar.SuperTabControlPanel()
+        Me.dgvDetail = New Cyvotor.Libs.JS_GridX()
+        Me.SuperTabItem3 = New DevComponents.DotNetBar.SuperTabItem()
+        Me.btnEmp = New DevComponents.DotNetBar.ButtonItem()
+        Me.btnTool = New DevComponents.DotNetBar.ButtonItem()
+        Me.btnExcel = New DevComponents.DotNetBar.ButtonItem()
+        Me.btnChild = New DevComponents.DotNetBar.ButtonItem()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.JS_Panel1 = New Cyvotor.Libs.JS_Panel()
+        Me.cmbAllowanceID = New Cyvotor.Libs.JS_ComboEx()
+        Me.cmbPeriodID = New Cyvotor.Libs.JS_ComboEx()
+        Me.cmbBranchID = New Cyvotor.Libs.JS_ComboEx()
+        Me.chkIsSystem = New Cyvotor.Libs.JS_CheckBox()
+        Me.JS_Label10 = New Cyvotor.Libs.JS_Label()
+        Me.txtAllowanceName = New Cyvotor.Libs.JS_TextBox()
+        Me.JS_Label3 = New Cyvotor.Libs.JS_Label()
+        Me.txtMemo = New Cyvotor.Libs.JS_TextBox()
+        Me.JS_Label2 = New Cyvotor.Libs.JS_Label()
+        Me.cldHRDate2 = New Cyvotor.Libs.JS_Date()
+        Me.cldHRDate1 = New Cyvotor.Libs.JS_Date()
+        Me.JS_Label1 = New Cyvotor.Libs.JS_Label()
+        Me.SuperTabItem2 = New DevComponents.DotNetBar.SuperTabItem()
+        Me.SuperTabControlPanel1 = New DevComponents.DotNetBar.SuperTabControlPanel()
+        Me.dgvList = New Cyvotor.Libs.JS_GridX()
+        Me.SuperTabItem1 = New DevComponents.DotNetBar.SuperTabItem()
+        Me.lblMRowID = New DevComponents.DotNetBar.LabelItem()
+        CType(Me.SuperTabControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuperTabControl1.SuspendLayout()
+        Me.SuperTabControlPanel2.SuspendLayout()
+        CType(Me.SuperTabControl2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuperTabControl2.SuspendLayout()
+        Me.SuperTabControlPanel3.SuspendLayout()
+        CType(Me.dgvDetail, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.JS_Panel1.SuspendLayout()
+        Me.SuperTabControlPanel1.SuspendLayout()
+        CType(Me.dgvList, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'JS_ActionBar1
+        '
+        Me.JS_ActionBar1.AddEnable = True
+        Me.JS_ActionBar1.AddImage = CType(resources.GetObject("JS_ActionBar1.AddImage"), System.Drawing.Image)
+        Me.JS_ActionBar1.AddText = "&Thêm"
+        Me.JS_ActionBar1.AddVisible = True
+        Me.JS_ActionBar1.BackColor = System.Drawing.Color.Transparent
+        Me.JS_ActionBar1.BarVisible = True
+        Me.JS_ActionBar1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_ActionBar1.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_ActionBar1.CanAdd = False
+        Me.JS_ActionBar1.CanAP = False
+        Me.JS_ActionBar1.CanCL = False
+        Me.JS_ActionBar1.CanDel = False
+        Me.JS_ActionBar1.CanEdit = False
+        Me.JS_ActionBar1.CanLK = False
+        Me.JS_ActionBar1.CanOP = False
+        Me.JS_ActionBar1.CanPrt = False
+        Me.JS_ActionBar1.CanRL = False
+        Me.JS_ActionBar1.CanUL = False
+        Me.JS_ActionBar1.CloseEnable = True
+        Me.JS_ActionBar1.CloseText = "Đó&ng"
+        Me.JS_ActionBar1.CloseVisible = True
+        Me.JS_ActionBar1.DelEnable = True
+        Me.JS_ActionBar1.DelText = "&Xóa"
+        Me.JS_ActionBar1.DelVisible = True
+        Me.JS_ActionBar1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.JS_ActionBar1.EditEnable = True
+        Me.JS_ActionBar1.EditText = "&Sửa"
+        Me.JS_ActionBar1.EditVisible = True
+        Me.JS_ActionBar1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.Near
+        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.Far
+        Me.JS_ActionBar1.iPri = CType(0, Byte)
+        Me.JS_ActionBar1.IsLockControl = True
+        Me.JS_ActionBar1.IsPrintBar = False
+        Me.JS_ActionBar1.Location = New System.Drawing.Point(3, 559)
+        Me.JS_ActionBar1.Name = "JS_ActionBar1"
+        Me.JS_ActionBar1.Padding = New System.Windows.Forms.Padding(1)
+        Me.JS_ActionBar1.PrintAutoExpandOnClick = False
+        Me.JS_ActionBar1.PrintEnable = True
+        Me.JS_ActionBar1.PrintText = "Xem/&In"
+        Me.JS_ActionBar1.PrintVisible = True
+        Me.JS_ActionBar1.SaveEnable = True
+        Me.JS_ActionBar1.SaveText = "&Lưu"
+        Me.JS_ActionBar1.SaveVisible = True
+        Me.JS_ActionBar1.Size = New System.Drawing.Size(936, 26)
+        Me.JS_ActionBar1.Status = CType(3, Byte)
+        Me.JS_ActionBar1.TabIndex = 2
+        Me.JS_ActionBar1.UndoEnable = True
+        Me.JS_ActionBar1.UndoText = "&Khôi Phục"
+        Me.JS_ActionBar1.UndoVisible = True
+        Me.JS_ActionBar1.Value = CType(0, Byte)
+        '
+        'Label1
+        '
+        Me.Label1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Label1.Location = New System.Drawing.Point(3, 554)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(936, 5)
+        Me.Label1.TabIndex = 1
+        '
+        'SuperTabControl1
+        '
+        Me.SuperTabControl1.ControlBox.CloseBox.Name = ""
+        '
+        '
+        '
+        Me.SuperTabControl1.ControlBox.MenuBox.Name = ""
+        Me.SuperTabControl1.ControlBox.Name = ""
+        Me.SuperTabControl1.ControlBox.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.SuperTabControl1.ControlBox.MenuBox, Me.SuperTabControl1.ControlBox.CloseBox})
+        Me.SuperTabControl1.Controls.Add(Me.SuperTabControlPanel2)
+        Me.SuperTabControl1.Controls.Add(Me.SuperTabControlPanel1)
+        Me.SuperTabControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SuperTabControl1.ItemPadding.Left = 5
+        Me.SuperTabControl1.Location = New System.Drawing.Point(3, 3)
+        Me.SuperTabControl1.Name = "SuperTabControl1"
+        Me.SuperTabControl1.ReorderTabsEnabled = True
+        Me.SuperTabControl1.SelectedTabFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.SuperTabControl1.SelectedTabIndex = 1
+        Me.SuperTabControl1.Size = New System.Drawing.Size(936, 551)
+        Me.SuperTabControl1.TabFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.SuperTabControl1.TabIndex = 0
+        Me.SuperTabControl1.Tabs.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.SuperTabItem1, Me.SuperTabItem2, Me.lblMRowID})
+        Me.SuperTabControl1.TabStyle = DevComponents.DotNetBar.eSuperTabStyle.OfficeMobile2014
+        Me.SuperTabControl1.Text = "SuperTabControl1"
+        '
+        'SuperTabControlPanel2
+        '
+        Me.SuperTabControlPanel2.Controls.Add(Me.SuperTabControl2)
+        Me.SuperTabControlPanel2.Controls.Add(Me.Label2)
+        Me.SuperTabControlPanel2.Controls.Add(Me.JS_Panel1)
+        Me.SuperTabControlPanel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SuperTabControlPanel2.Location = New System.Drawing.Point(0, 23)
+        Me.SuperTabControlPanel2.Name = "SuperTabControlPanel2"
+        Me.SuperTabControlPanel2.Size = New System.Drawing.Size(936, 528)
+        Me.SuperTabControlPanel2.TabIndex = 0
+        Me.SuperTabControlPanel2.TabItem = Me.SuperTabItem2
+        '
+        'SuperTabControl2
+        '
+        Me.SuperTabControl2.ControlBox.CloseBox.Name = ""
+        '
+        '
+        '
+        Me.SuperTabControl2.ControlBox.MenuBox.Name = ""
+        Me.SuperTabControl2.ControlBox.Name = ""
+        Me.SuperTabControl2.ControlBox.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.SuperTabControl2.ControlBox.MenuBox, Me.SuperTabControl2.ControlBox.CloseBox})
+        Me.SuperTabControl2.Controls.Add(Me.SuperTabControlPanel3)
+        Me.SuperTabControl2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SuperTabControl2.ItemPadding.Left = 5
+        Me.SuperTabControl2.Location = New System.Drawing.Point(0, 90)
+        Me.SuperTabControl2.Name = "SuperTabControl2"
+        Me.SuperTabControl2.ReorderTabsEnabled = True
+        Me.SuperTabControl2.SelectedTabFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.SuperTabControl2.SelectedTabIndex = 0
+        Me.SuperTabControl2.Size = New System.Drawing.Size(936, 438)
+        Me.SuperTabControl2.TabFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.SuperTabControl2.TabIndex = 2
+        Me.SuperTabControl2.Tabs.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.SuperTabItem3, Me.btnEmp, Me.btnTool})
+        Me.SuperTabControl2.TabStyle = DevComponents.DotNetBar.eSuperTabStyle.Office2010BackstageBlue
+        Me.SuperTabControl2.Text = "SuperTabControl2"
+        '
+        'SuperTabControlPanel3
+        '
+        Me.SuperTabControlPanel3.Controls.Add(Me.dgvDetail)
+        Me.SuperTabControlPanel3.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SuperTabControlPanel3.Location = New System.Drawing.Point(0, 24)
+        Me.SuperTabControlPanel3.Name = "SuperTabControlPanel3"
+        Me.SuperTabControlPanel3.Size = New System.Drawing.Size(936, 414)
+        Me.SuperTabControlPanel3.TabIndex = 1
+        Me.SuperTabControlPanel3.TabItem = Me.SuperTabItem3
+        '
+        'dgvDetail
+        '
+        Me.dgvDetail.AllowUserToAddRows = False
+        Me.dgvDetail.AllowUserToDeleteRows = False
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.Linen
+        Me.dgvDetail.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvDetail.AutoColumnsName = True
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvDetail.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
+        Me.dgvDetail.ControlAutoShow = True
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle3.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle3.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle3.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle3.SelectionForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle3
+        Me.dgvDetail.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvDetail.EnabledTop = True
+        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Complete
+        Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
+        Me.dgvDetail.IsFindAuto = True
+        Me.dgvDetail.IsHideZero = False
+        Me.dgvDetail.IsMenu = True
+        Me.dgvDetail.IsSearchBarEnable = True
+        Me.dgvDetail.IsShow = False
+        Me.dgvDetail.IsUseAdvMenu = False
+        Me.dgvDetail.IsUsedID = False
+        Me.dgvDetail.IsUseSearchBar = False
+        Me.dgvDetail.IsUseSummaryBar = True
+        Me.dgvDetail.Location = New System.Drawing.Point(0, 0)
+        Me.dgvDetail.LockedEdit = True
+        Me.dgvDetail.Name = "dgvDetail"
+        Me.dgvDetail.ShowRowNumber = True
+        Me.dgvDetail.Size = New System.Drawing.Size(936, 414)
+        Me.dgvDetail.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.dgvDetail.SQLException = ""
+        Me.dgvDetail.SQLNoRow = ""
+        Me.dgvDetail.SQLOrder = ""
+        Me.dgvDetail.SQLResult = ""
+        Me.dgvDetail.SQLSelect = ""
+        Me.dgvDetail.SQLWhere = ""
+        Me.dgvDetail.TabIndex = 0
+        '
+        'SuperTabItem3
+        '
+        Me.SuperTabItem3.AttachedControl = Me.SuperTabControlPanel3
+        Me.SuperTabItem3.GlobalItem = False
+        Me.SuperTabItem3.Name = "SuperTabItem3"
+        Me.SuperTabItem3.Text = "Nhân viên"
+        '
+        'btnEmp
+        '
+        Me.btnEmp.ButtonStyle = DevComponents.DotNetBar.eButtonStyle.ImageAndText
+        Me.btnEmp.Name = "btnEmp"
+        Me.btnEmp.Symbol = ChrW(&HF019)
+        Me.btnEmp.SymbolSize = 12.0!
+        Me.btnEmp.Text = "3.Chọn Nhân viên"
+        '
+        'btnTool
+        '
+        Me.btnTool.AutoExpandOnClick = True
+        Me.btnTool.BeginGroup = True
+        Me.btnTool.ButtonStyle = DevComponents.DotNetBar.eButtonStyle.ImageAndText
+        Me.btnTool.Image = My.Resources.Resources.Select1
+        Me.btnTool.Name = "btnTool"
+        Me.btnTool.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.btnExcel, Me.btnChild})
+        Me.btnTool.Text = "Tiện ích"
+        '
+        'btnExcel
+        '
+        Me.btnExcel.ButtonStyle = DevComponents.DotNetBar.eButtonStyle.ImageAndText
+        Me.btnExcel.Image = My.Resources.Resources.Excel
+        Me.btnExcel.Name = "btnExcel"
+        Me.btnExcel.Text = "Nhận dữ liệu PC/BL từ Excel"
+        '
+        'btnChild
+        '
+        Me.btnChild.Name = "btnChild"
+        Me.btnChild.Symbol = ChrW(&HF007)
+        Me.btnChild.SymbolColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.btnChild.SymbolSize = 14.0!
+        Me.btnChild.Text = "Tết thiếu nhi, Trung thu"
+        '
+        'Label2
+        '
+        Me.Label2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label2.Location = New System.Drawing.Point(0, 85)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(936, 5)
+        Me.Label2.TabIndex = 1
+        '
+        'JS_Panel1
+        '
+        Me.JS_Panel1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_Panel1.BorderStyle = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_Panel1.Controls.Add(Me.cmbAllowanceID)
+        Me.JS_Panel1.Controls.Add(Me.cmbPeriodID)
+        Me.JS_Panel1.Controls.Add(Me.cmbBranchID)
+        Me.JS_Panel1.Controls.Add(Me.chkIsSystem)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label10)
+        Me.JS_Panel1.Controls.Add(Me.txtAllowanceName)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label3)
+        Me.JS_Panel1.Controls.Add(Me.txtMemo)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label2)
+        Me.JS_Panel1.Controls.Add(Me.cldHRDate2)
+        Me.JS_Panel1.Controls.Add(Me.cldHRDate1)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label1)
+        Me.JS_Panel1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.JS_Panel1.Location = New System.Drawing.Point(0, 0)
+        Me.JS_Panel1.Name = "JS_Panel1"
+        Me.JS_Panel1.Size = New System.Drawing.Size(936, 85)
+        Me.JS_Panel1.TabIndex = 0
+        Me.JS_Panel1.Value = 0
+        '
+        'cmbAllowanceID
+        '
+        Me.cmbAllowanceID.BackColor = System.Drawing.SystemColors.Window
+        '
+        '
+        '
+        Me.cmbAllowanceID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbAllowanceID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cmbAllowanceID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbAllowanceID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbAllowanceID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbAllowanceID.Border.Class = "TextBoxBorder"
+        Me.cmbAllowanceID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbAllowanceID.Cached = Nothing
+        Me.cmbAllowanceID.CacheID = Nothing
+        Me.cmbAllowanceID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbAllowanceID.ColumnHeadersVisible = True
+        Me.cmbAllowanceID.ColumnShow = CType(2, Byte)
+        Me.cmbAllowanceID.FillterVisible = False
+        Me.cmbAllowanceID.FocusHighlightEnabled = True
+        Me.cmbAllowanceID.iAllow = CType(0, Byte)
+        Me.cmbAllowanceID.iOption = CType(0, Byte)
+        Me.cmbAllowanceID.IsASCII = True
+        Me.cmbAllowanceID.IsEmbed = False
+        Me.cmbAllowanceID.IsUseSP = False
+        Me.cmbAllowanceID.Location = New System.Drawing.Point(94, 32)
+        Me.cmbAllowanceID.LockedEdit = True
+        Me.cmbAllowanceID.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbAllowanceID.Name = "cmbAllowanceID"
+        Me.cmbAllowanceID.PreventEnterBeep = True
+        Me.cmbAllowanceID.RowHeadersVisible = True
+        Me.cmbAllowanceID.SelectedIndex = -1
+        Me.cmbAllowanceID.SelectedValue = ""
+        Me.cmbAllowanceID.Size = New System.Drawing.Size(80, 20)
+        Me.cmbAllowanceID.SQLSearchID = Nothing
+        Me.cmbAllowanceID.SQLTableName = Nothing
+        Me.cmbAllowanceID.SQLValueMember = Nothing
+        Me.cmbAllowanceID.TabIndex = 8
+        '
+        'cmbPeriodID
+        '
+        Me.cmbPeriodID.BackColor = System.Drawing.SystemColors.Window
+        '
+        '
+        '
+        Me.cmbPeriodID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbPeriodID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cmbPeriodID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbPeriodID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbPeriodID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbPeriodID.Border.Class = "TextBoxBorder"
+        Me.cmbPeriodID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbPeriodID.Cached = Nothing
+        Me.cmbPeriodID.CacheID = Nothing
+        Me.cmbPeriodID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbPeriodID.ColumnHeadersVisible = True
+        Me.cmbPeriodID.ColumnShow = CType(2, Byte)
+        Me.cmbPeriodID.FillterVisible = False
+        Me.cmbPeriodID.FocusHighlightEnabled = True
+        Me.cmbPeriodID.iAllow = CType(0, Byte)
+        Me.cmbPeriodID.iOption = CType(0, Byte)
+        Me.cmbPeriodID.IsASCII = True
+        Me.cmbPeriodID.IsEmbed = False
+        Me.cmbPeriodID.IsUseSP = False
+        Me.cmbPeriodID.Location = New System.Drawing.Point(94, 10)
+        Me.cmbPeriodID.LockedEdit = True
+        Me.cmbPeriodID.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbPeriodID.Name = "cmbPeriodID"
+        Me.cmbPeriodID.PreventEnterBeep = True
+        Me.cmbPeriodID.RowHeadersVisible = True
+        Me.cmbPeriodID.SelectedIndex = -1
+        Me.cmbPeriodID.SelectedValue = ""
+        Me.cmbPeriodID.Size = New System.Drawing.Size(80, 20)
+        Me.cmbPeriodID.SQLSearchID = Nothing
+        Me.cmbPeriodID.SQLTableName = Nothing
+        Me.cmbPeriodID.SQLValueMember = Nothing
+        Me.cmbPeriodID.TabIndex = 1
+        '
+        'cmbBranchID
+        '
+        Me.cmbBranchID.BackColor = System.Drawing.SystemColors.Window
+        '
+        '
+        '
+        Me.cmbBranchID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbBranchID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cmbBranchID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbBranchID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbBranchID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbBranchID.Border.Class = "TextBoxBorder"
+        Me.cmbBranchID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbBranchID.Cached = Nothing
+        Me.cmbBranchID.CacheID = Nothing
+        Me.cmbBranchID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbBranchID.ColumnHeadersVisible = True
+        Me.cmbBranchID.ColumnShow = CType(2, Byte)
+        Me.cmbBranchID.FillterVisible = False
+        Me.cmbBranchID.FocusHighlightEnabled = True
+        Me.cmbBranchID.iAllow = CType(0, Byte)
+        Me.cmbBranchID.iOption = CType(0, Byte)
+        Me.cmbBranchID.IsASCII = True
+        Me.cmbBranchID.IsEmbed = False
+        Me.cmbBranchID.IsUseSP = False
+        Me.cmbBranchID.Location = New System.Drawing.Point(436, 10)
+        Me.cmbBranchID.LockedEdit = True
+        Me.cmbBranchID.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbBranchID.Name = "cmbBranchID"
+        Me.cmbBranchID.PreventEnterBeep = True
+        Me.cmbBranchID.RowHeadersVisible = True
+        Me.cmbBranchID.SelectedIndex = -1
+        Me.cmbBranchID.SelectedValue = ""
+        Me.cmbBranchID.Size = New System.Drawing.Size(69, 20)
+        Me.cmbBranchID.SQLSearchID = Nothing
+        Me.cmbBranchID.SQLTableName = Nothing
+        Me.cmbBranchID.SQLValueMember = Nothing
+        Me.cmbBranchID.TabIndex = 5
+        '
+        'chkIsSystem
+        '
+        Me.chkIsSystem.AutoSize = True
+        Me.chkIsSystem.Enabled = False
+        Me.chkIsSystem.Location = New System.Drawing.Point(510, 11)
+        Me.chkIsSystem.LockedEdit = False
+        Me.chkIsSystem.Name = "chkIsSystem"
+        Me.chkIsSystem.Size = New System.Drawing.Size(51, 18)
+        Me.chkIsSystem.TabIndex = 6
+        Me.chkIsSystem.TabStop = False
+        Me.chkIsSystem.Text = "Khóa"
+        Me.chkIsSystem.UseVisualStyleBackColor = True
+        '
+        'JS_Label10
+        '
+        Me.JS_Label10.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.JS_Label10.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label10.ForeColor = System.Drawing.Color.White
+        Me.JS_Label10.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label10.GradientRightToLeft = False
+        Me.JS_Label10.Location = New System.Drawing.Point(372, 10)
+        Me.JS_Label10.Name = "JS_Label10"
+        Me.JS_Label10.Size = New System.Drawing.Size(63, 20)
+        Me.JS_Label10.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label10.TabIndex = 4
+        Me.JS_Label10.Text = "Chi nhánh:"
+        Me.JS_Label10.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label10.UseGradient = False
+        '
+        'txtAllowanceName
+        '
+        Me.txtAllowanceName.BackColor = System.Drawing.SystemColors.Window
+        '
+        '
+        '
+        Me.txtAllowanceName.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtAllowanceName.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtAllowanceName.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtAllowanceName.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtAllowanceName.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtAllowanceName.Border.Class = "TextBoxBorder"
+        Me.txtAllowanceName.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtAllowanceName.Enabled = False
+        Me.txtAllowanceName.FocusHighlightEnabled = True
+        Me.txtAllowanceName.IsASCII = False
+        Me.txtAllowanceName.Location = New System.Drawing.Point(180, 32)
+        Me.txtAllowanceName.LockedEdit = False
+        Me.txtAllowanceName.Name = "txtAllowanceName"
+        Me.txtAllowanceName.PreventEnterBeep = True
+        Me.txtAllowanceName.Size = New System.Drawing.Size(381, 20)
+        Me.txtAllowanceName.TabIndex = 9
+        '
+        'JS_Label3
+        '
+        Me.JS_Label3.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.JS_Label3.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label3.ForeColor = System.Drawing.Color.White
+        Me.JS_Label3.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label3.GradientRightToLeft = False
+        Me.JS_Label3.Location = New System.Drawing.Point(12, 32)
+        Me.JS_Label3.Name = "JS_Label3"
+        Me.JS_Label3.Size = New System.Drawing.Size(78, 20)
+        Me.JS_Label3.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label3.TabIndex = 7
+        Me.JS_Label3.Text = "Phụ cấp:"
+        Me.JS_Label3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label3.UseGradient = False
+        '
+        'txtMemo
+        '
+        Me.txtMemo.BackColor = System.Drawing.SystemColors.Window
+        '
+        '
+        '
+        Me.txtMemo.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemo.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtMemo.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemo.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemo.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemo.Border.Class = "TextBoxBorder"
+        Me.txtMemo.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtMemo.FocusHighlightEnabled = True
+        Me.txtMemo.IsASCII = False
+        Me.txtMemo.Location = New System.Drawing.Point(94, 54)
+        Me.txtMemo.LockedEdit = True
+        Me.txtMemo.Name = "txtMemo"
+        Me.txtMemo.PreventEnterBeep = True
+        Me.txtMemo.Size = New System.Drawing.Size(467, 20)
+        Me.txtMemo.TabIndex = 11
+        '
+        'JS_Label2
+        '
+        Me.JS_Label2.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label2.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label2.ForeColor = System.Drawing.Color.White
+        Me.JS_Label2.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label2.GradientRightToLeft = False
+        Me.JS_Label2.Location = New System.Drawing.Point(12, 54)
+        Me.JS_Label2.Name = "JS_Label2"
+        Me.JS_Label2.Size = New System.Drawing.Size(78, 20)
+        Me.JS_Label2.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label2.TabIndex = 10
+        Me.JS_Label2.Text = "Diễn giải:"
+        Me.JS_Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label2.UseGradient = False
+        '
+        'cldHRDate2
+        '
+        '
+        '
+        '
+        Me.cldHRDate2.BackgroundStyle.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cldHRDate2.BackgroundStyle.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cldHRDate2.BackgroundStyle.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cldHRDate2.BackgroundStyle.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cldHRDate2.BackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cldHRDate2.BackgroundStyle.Class = "TextBoxBorder"
+        Me.cldHRDate2.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cldHRDate2.Enabled = False
+        Me.cldHRDate2.FocusHighlightColor = System.Drawing.Color.Yellow
+        Me.cldHRDate2.FocusHighlightEnabled = True
+        Me.cldHRDate2.Format = "Short"
+        Me.cldHRDate2.InsertKeyMode = System.Windows.Forms.InsertKeyMode.Overwrite
+        Me.cldHRDate2.Location = New System.Drawing.Point(276, 10)
+        Me.cldHRDate2.LockedEdit = False
+        Me.cldHRDate2.Mask = "00/00/0000"
+        Me.cldHRDate2.Name = "cldHRDate2"
+        Me.cldHRDate2.Size = New System.Drawing.Size(90, 20)
+        Me.cldHRDate2.TabIndex = 3
+        Me.cldHRDate2.Text = "13022014"
+        Me.cldHRDate2.Value = New Date(2014, 2, 13, 0, 0, 0, 0)
+        '
+        'cldHRDate1
+        '
+        '
+        '
+        '
+        Me.cldHRDate1.BackgroundStyle.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cldHRDate1.BackgroundStyle.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cldHRDate1.BackgroundStyle.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cldHRDate1.BackgroundStyle.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cldHRDate1.BackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cldHRDate1.BackgroundStyle.Class = "TextBoxBorder"
+        Me.cldHRDate1.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cldHRDate1.Enabled = False
+        Me.cldHRDate1.FocusHighlightColor = System.Drawing.Color.Yellow
+        Me.cldHRDate1.FocusHighlightEnabled = True
+        Me.cldHRDate1.Format = "Short"
+        Me.cldHRDate1.InsertKeyMode = System.Windows.Forms.InsertKeyMode.Overwrite
+        Me.cldHRDate1.Location = New System.Drawing.Point(180, 10)
+        Me.cldHRDate1.LockedEdit = False
+        Me.cldHRDate1.Mask = "00/00/0000"
+        Me.cldHRDate1.Name = "cldHRDate1"
+        Me.cldHRDate1.Size = New System.Drawing.Size(90, 20)
+        Me.cldHRDate1.TabIndex = 2
+        Me.cldHRDate1.Text = "13022014"
+        Me.cldHRDate1.Value = New Date(2014, 2, 13, 0, 0, 0, 0)
+        '
+        'JS_Label1
+        '
+        Me.JS_Label1.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.JS_Label1.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label1.ForeColor = System.Drawing.Color.White
+        Me.JS_Label1.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label1.GradientRightToLeft = False
+        Me.JS_Label1.Location = New System.Drawing.Point(12, 10)
+        Me.JS_Label1.Name = "JS_Label1"
+        Me.JS_Label1.Size = New System.Drawing.Size(78, 20)
+        Me.JS_Label1.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label1.TabIndex = 0
+        Me.JS_Label1.Text = "Ký tính lương:"
+        Me.JS_Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label1.UseGradient = False
+        '
+        'SuperTabItem2
+        '
+        Me.SuperTabItem2.AttachedControl = Me.SuperTabControlPanel2
+        Me.SuperTabItem2.GlobalItem = False
+        Me.SuperTabItem2.Name = "SuperTabItem2"
+        Me.SuperTabItem2.Text = "2.Phụ cấp"
+        '
+        'SuperTabControlPanel1
+        '
+        Me.SuperTabControlPanel1.Controls.Add(Me.dgvList)
+        Me.SuperTabControlPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SuperTabControlPanel1.Location = New System.Drawing.Point(0, 23)
+        Me.SuperTabControlPanel1.Name = "SuperTabControlPanel1"
+        Me.SuperTabControlPanel1.Size = New System.Drawing.Size(936, 528)
+        Me.SuperTabControlPanel1.TabIndex = 1
+        Me.SuperTabControlPanel1.TabItem = Me.SuperTabItem1
+        '
+        'dgvList
+        '
+        Me.dgvList.AllowUserToAddRows = False
+        Me.dgvList.AllowUserToDeleteRows = False
+        DataGridViewCellStyle4.BackColor = System.Drawing.Color.Linen
+        Me.dgvList.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle4
+        Me.dgvList.AutoColumnsName = True
+        DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle5.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle5.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle5.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle5.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle5.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle5.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvList.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle5
+        Me.dgvList.ControlAutoShow = True
+        DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle6.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle6.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle6.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle6.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle6.SelectionForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgvList.DefaultCellStyle = DataGridViewCellStyle6
+        Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvList.EnabledTop = True
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.ListCol
+        Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
+        Me.dgvList.IsFindAuto = True
+        Me.dgvList.IsHideZero = False
+        Me.dgvList.IsMenu = True
+        Me.dgvList.IsSearchBarEnable = True
+        Me.dgvList.IsShow = False
+        Me.dgvList.IsUseAdvMenu = False
+        Me.dgvList.IsUsedID = False
+        Me.dgvList.IsUseSearchBar = True
+        Me.dgvList.IsUseSummaryBar = False
+        Me.dgvList.Location = New System.Drawing.Point(0, 0)
+        Me.dgvList.LockedEdit = False
+        Me.dgvList.Name = "dgvList"
+        Me.dgvList.ShowRowNumber = True
+        Me.dgvList.Size = New System.Drawing.Size(936, 528)
+        Me.dgvList.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        Me.dgvList.SQLException = ""
+        Me.dgvList.SQLNoRow = ""
+        Me.dgvList.SQLOrder = ""
+        Me.dgvList.SQLResult = ""
+        Me.dgvList.SQLSelect = ""
+        Me.dgvList.SQLWhere = ""
+        Me.dgvList.TabIndex = 0
+        '
+        'SuperTabItem1
+        '
+        Me.SuperTabItem1.AttachedControl = Me.SuperTabControlPanel1
+        Me.SuperTabItem1.GlobalItem = False
+        Me.SuperTabItem1.Name = "SuperTabItem1"
+        Me.SuperTabItem1.Text = "1.Danh sách"
+        '
+        'lblMRowID
+        '
+        Me.lblMRowID.BackColor = System.Drawing.Color.Transparent
+        Me.lblMRowID.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMRowID.ForeColor = System.Drawing.Color.GhostWhite
+        Me.lblMRowID.Name = "lblMRowID"
+        Me.lblMRowID.Stretch = True
+        Me.lblMRowID.Text = "ABC"
+        '
+        'HP_frmAllowanceAdj
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(942, 588)
+        Me.Controls.Add(Me.SuperTabControl1)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.JS_ActionBar1)
+        Me.KeyPreview = True
+        Me.Name = "HP_frmAllowanceAdj"
+        Me.Text = "Điều chỉnh phụ cấp"
+        CType(Me.SuperTabControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.SuperTabControl1.ResumeLayout(False)
+        Me.SuperTabControlPanel2.ResumeLayout(False)
+        CType(Me.SuperTabControl2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.SuperTabControl2.ResumeLayout(False)
+        Me.SuperTabControlPanel3.ResumeLayout(False)
+        CType(Me.dgvDetail, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.JS_Panel1.ResumeLayout(False)
+        Me.JS_Panel1.PerformLayout()
+        Me.SuperTabControlPanel1.ResumeLayout(False)
+        CType(Me.dgvList, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents JS_ActionBar1 As Cyvotor.Libs.JS_ActionBar
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents SuperTabControl1 As DevComponents.DotNetBar.SuperTabControl
+    Friend WithEvents SuperTabControlPanel2 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents SuperTabItem2 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel1 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents dgvList As Cyvotor.Libs.JS_GridX
+    Friend WithEvents SuperTabItem1 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents lblMRowID As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents SuperTabControl2 As DevComponents.DotNetBar.SuperTabControl
+    Friend WithEvents SuperTabControlPanel3 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents dgvDetail As Cyvotor.Libs.JS_GridX
+    Friend WithEvents SuperTabItem3 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents JS_Panel1 As Cyvotor.Libs.JS_Panel
+    Friend WithEvents cldHRDate2 As Cyvotor.Libs.JS_Date
+    Friend WithEvents cldHRDate1 As Cyvotor.Libs.JS_Date
+    Friend WithEvents JS_Label1 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtMemo As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label2 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtAllowanceName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label3 As Cyvotor.Libs.JS_Label
+    Friend WithEvents btnEmp As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents JS_Label10 As Cyvotor.Libs.JS_Label
+    Friend WithEvents chkIsSystem As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents cmbBranchID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents cmbPeriodID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents cmbAllowanceID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents btnExcel As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnTool As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnChild As DevComponents.DotNetBar.ButtonItem
+End Class

@@ -1,0 +1,467 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class HP_rptSalaryT13
+    Inherits Libs.JS_Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(HP_rptSalaryT13))
+        Me.Panel1 = New System.Windows.Forms.Panel
+        Me.JS_ActionBar1 = New Cyvotor.Libs.JS_ActionBar
+        Me.HR_EmployeeList1 = New Cyvotor.ALL.HR_EmployeeList
+        Me.AP_DepartmentSelect1 = New Cyvotor.ALL.AP_DepartmentSelect
+        Me.AP_BranchSelect1 = New Cyvotor.ALL.AP_BranchSelect
+        Me.grbSalary = New Cyvotor.Libs.JS_GroupBox
+        Me.chkIsOW = New Cyvotor.Libs.JS_CheckBox
+        Me.chkIsON = New Cyvotor.Libs.JS_CheckBox
+        Me.chkIsOT = New Cyvotor.Libs.JS_CheckBox
+        Me.chkIsOH = New Cyvotor.Libs.JS_CheckBox
+        Me.grbRate = New Cyvotor.Libs.JS_GroupBox
+        Me.chkIs12M = New Cyvotor.Libs.JS_CheckBox
+        Me.nudRate = New Cyvotor.Libs.JS_NumericUpDown
+        Me.JS_Label1 = New Cyvotor.Libs.JS_Label
+        Me.JS_Option21 = New Cyvotor.Libs.JS_Option2
+        Me.AP_YearDate1 = New Cyvotor.ALL.AP_YearDate
+        Me.chkIsBH = New Cyvotor.Libs.JS_CheckBox
+        Me.chkIsCD = New Cyvotor.Libs.JS_CheckBox
+        Me.chkIsPC = New Cyvotor.Libs.JS_CheckBox
+        Me.chkIsBL = New Cyvotor.Libs.JS_CheckBox
+        Me.Panel1.SuspendLayout()
+        Me.grbSalary.SuspendLayout()
+        Me.grbRate.SuspendLayout()
+        CType(Me.nudRate, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Panel1
+        '
+        Me.Panel1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom), System.Windows.Forms.AnchorStyles)
+        Me.Panel1.Controls.Add(Me.JS_ActionBar1)
+        Me.Panel1.Controls.Add(Me.HR_EmployeeList1)
+        Me.Panel1.Controls.Add(Me.AP_DepartmentSelect1)
+        Me.Panel1.Controls.Add(Me.AP_BranchSelect1)
+        Me.Panel1.Controls.Add(Me.grbSalary)
+        Me.Panel1.Controls.Add(Me.grbRate)
+        Me.Panel1.Controls.Add(Me.JS_Option21)
+        Me.Panel1.Controls.Add(Me.AP_YearDate1)
+        Me.Panel1.Location = New System.Drawing.Point(59, 10)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(500, 586)
+        Me.Panel1.TabIndex = 1
+        '
+        'JS_ActionBar1
+        '
+        Me.JS_ActionBar1.AddEnable = True
+        Me.JS_ActionBar1.AddImage = CType(resources.GetObject("JS_ActionBar1.AddImage"), System.Drawing.Image)
+        Me.JS_ActionBar1.AddText = "&Thêm"
+        Me.JS_ActionBar1.AddVisible = False
+        Me.JS_ActionBar1.BackColor = System.Drawing.Color.Transparent
+        Me.JS_ActionBar1.BarVisible = False
+        Me.JS_ActionBar1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_ActionBar1.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_ActionBar1.CanAdd = False
+        Me.JS_ActionBar1.CanAP = False
+        Me.JS_ActionBar1.CanCL = False
+        Me.JS_ActionBar1.CanDel = False
+        Me.JS_ActionBar1.CanEdit = False
+        Me.JS_ActionBar1.CanLK = False
+        Me.JS_ActionBar1.CanOP = False
+        Me.JS_ActionBar1.CanPrt = False
+        Me.JS_ActionBar1.CanRL = False
+        Me.JS_ActionBar1.CanUL = False
+        Me.JS_ActionBar1.CloseEnable = True
+        Me.JS_ActionBar1.CloseText = "Đó&ng"
+        Me.JS_ActionBar1.CloseVisible = True
+        Me.JS_ActionBar1.DelEnable = True
+        Me.JS_ActionBar1.DelText = "&Xóa"
+        Me.JS_ActionBar1.DelVisible = False
+        Me.JS_ActionBar1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.JS_ActionBar1.EditEnable = True
+        Me.JS_ActionBar1.EditText = "&Sửa"
+        Me.JS_ActionBar1.EditVisible = False
+        Me.JS_ActionBar1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.Left
+        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.Right
+        Me.JS_ActionBar1.iPri = CType(0, Byte)
+        Me.JS_ActionBar1.IsLockControl = True
+        Me.JS_ActionBar1.IsPrintBar = True
+        Me.JS_ActionBar1.Location = New System.Drawing.Point(0, 441)
+        Me.JS_ActionBar1.Name = "JS_ActionBar1"
+        Me.JS_ActionBar1.Padding = New System.Windows.Forms.Padding(1)
+        Me.JS_ActionBar1.PrintAutoExpandOnClick = False
+        Me.JS_ActionBar1.PrintEnable = True
+        Me.JS_ActionBar1.PrintText = "Xem/&In"
+        Me.JS_ActionBar1.PrintVisible = True
+        Me.JS_ActionBar1.SaveEnable = True
+        Me.JS_ActionBar1.SaveText = "&Lưu"
+        Me.JS_ActionBar1.SaveVisible = False
+        Me.JS_ActionBar1.Size = New System.Drawing.Size(500, 26)
+        Me.JS_ActionBar1.Status = CType(3, Byte)
+        Me.JS_ActionBar1.TabIndex = 7
+        Me.JS_ActionBar1.UndoEnable = True
+        Me.JS_ActionBar1.UndoText = "&Khôi Phục"
+        Me.JS_ActionBar1.UndoVisible = False
+        Me.JS_ActionBar1.Value = CType(0, Byte)
+        '
+        'HR_EmployeeList1
+        '
+        Me.HR_EmployeeList1.BackColor = System.Drawing.Color.Transparent
+        Me.HR_EmployeeList1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.HR_EmployeeList1.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.HR_EmployeeList1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.HR_EmployeeList1.Enable1 = "True"
+        Me.HR_EmployeeList1.Enable2 = "True"
+        Me.HR_EmployeeList1.Enable3 = "True"
+        Me.HR_EmployeeList1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.HR_EmployeeList1.Location = New System.Drawing.Point(0, 366)
+        Me.HR_EmployeeList1.Name = "HR_EmployeeList1"
+        Me.HR_EmployeeList1.Size = New System.Drawing.Size(500, 75)
+        Me.HR_EmployeeList1.TabIndex = 6
+        Me.HR_EmployeeList1.Text1 = "Tất cả nhân viên"
+        Me.HR_EmployeeList1.Text2 = "Mã nhóm ký tự (*):"
+        Me.HR_EmployeeList1.Text3 = "Mã nhân viên:"
+        Me.HR_EmployeeList1.TextTitle = "Nhân viên"
+        Me.HR_EmployeeList1.Value = CType(1, Byte)
+        '
+        'AP_DepartmentSelect1
+        '
+        Me.AP_DepartmentSelect1.BackColor = System.Drawing.Color.Transparent
+        Me.AP_DepartmentSelect1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.AP_DepartmentSelect1.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.AP_DepartmentSelect1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.AP_DepartmentSelect1.Enable1 = "True"
+        Me.AP_DepartmentSelect1.Enable2 = "True"
+        Me.AP_DepartmentSelect1.Enable3 = "True"
+        Me.AP_DepartmentSelect1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AP_DepartmentSelect1.iAllow = CType(1, Byte)
+        Me.AP_DepartmentSelect1.Location = New System.Drawing.Point(0, 291)
+        Me.AP_DepartmentSelect1.Name = "AP_DepartmentSelect1"
+        Me.AP_DepartmentSelect1.SessionID = "7CC30E2F39FD"
+        Me.AP_DepartmentSelect1.Size = New System.Drawing.Size(500, 75)
+        Me.AP_DepartmentSelect1.TabIndex = 5
+        Me.AP_DepartmentSelect1.Text1 = "Tất cả Bộ phận"
+        Me.AP_DepartmentSelect1.Text2 = "Mã nhóm ký tự (*):"
+        Me.AP_DepartmentSelect1.Text3 = "Mã Bộ phận:"
+        Me.AP_DepartmentSelect1.TextTitle = "Bộ phận"
+        Me.AP_DepartmentSelect1.Value = CType(1, Byte)
+        '
+        'AP_BranchSelect1
+        '
+        Me.AP_BranchSelect1.BackColor = System.Drawing.Color.Transparent
+        Me.AP_BranchSelect1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.AP_BranchSelect1.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.AP_BranchSelect1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.AP_BranchSelect1.Enable1 = "True"
+        Me.AP_BranchSelect1.Enable2 = "True"
+        Me.AP_BranchSelect1.Enable3 = "True"
+        Me.AP_BranchSelect1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AP_BranchSelect1.iAllow = CType(1, Byte)
+        Me.AP_BranchSelect1.Location = New System.Drawing.Point(0, 216)
+        Me.AP_BranchSelect1.Name = "AP_BranchSelect1"
+        Me.AP_BranchSelect1.SessionID = Nothing
+        Me.AP_BranchSelect1.Size = New System.Drawing.Size(500, 75)
+        Me.AP_BranchSelect1.TabIndex = 4
+        Me.AP_BranchSelect1.Text1 = "Tất cả chi nhánh"
+        Me.AP_BranchSelect1.Text2 = "Mã nhóm ký tự (*):"
+        Me.AP_BranchSelect1.Text3 = "Mã chi nhánh:"
+        Me.AP_BranchSelect1.TextTitle = "Chi nhánh"
+        Me.AP_BranchSelect1.Value = CType(1, Byte)
+        '
+        'grbSalary
+        '
+        Me.grbSalary.BackColor = System.Drawing.Color.Transparent
+        Me.grbSalary.BackgroundColor = System.Drawing.Color.Transparent
+        Me.grbSalary.BackgroundGradientColor = System.Drawing.SystemColors.Control
+        Me.grbSalary.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.Horizontal
+        Me.grbSalary.BorderColor = System.Drawing.Color.SteelBlue
+        Me.grbSalary.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.StopColor
+        Me.grbSalary.BorderThickness = 1.0!
+        Me.grbSalary.BorderTitle = False
+        Me.grbSalary.Controls.Add(Me.chkIsBL)
+        Me.grbSalary.Controls.Add(Me.chkIsPC)
+        Me.grbSalary.Controls.Add(Me.chkIsCD)
+        Me.grbSalary.Controls.Add(Me.chkIsBH)
+        Me.grbSalary.Controls.Add(Me.chkIsOW)
+        Me.grbSalary.Controls.Add(Me.chkIsON)
+        Me.grbSalary.Controls.Add(Me.chkIsOT)
+        Me.grbSalary.Controls.Add(Me.chkIsOH)
+        Me.grbSalary.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.grbSalary.Dock = System.Windows.Forms.DockStyle.Top
+        Me.grbSalary.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
+        Me.grbSalary.Location = New System.Drawing.Point(0, 137)
+        Me.grbSalary.Name = "grbSalary"
+        Me.grbSalary.PaintGroupBox = True
+        Me.grbSalary.RoundCorners = 3
+        Me.grbSalary.ShadowColor = System.Drawing.Color.DarkGray
+        Me.grbSalary.ShadowControl = False
+        Me.grbSalary.ShadowThickness = 3
+        Me.grbSalary.Size = New System.Drawing.Size(500, 79)
+        Me.grbSalary.TabIndex = 3
+        Me.grbSalary.TabStop = False
+        Me.grbSalary.Text = "Lương"
+        Me.grbSalary.Value = CType(0, Byte)
+        '
+        'chkIsOW
+        '
+        Me.chkIsOW.AutoSize = True
+        Me.chkIsOW.Location = New System.Drawing.Point(400, 20)
+        Me.chkIsOW.LockedEdit = False
+        Me.chkIsOW.Name = "chkIsOW"
+        Me.chkIsOW.Size = New System.Drawing.Size(84, 18)
+        Me.chkIsOW.TabIndex = 3
+        Me.chkIsOW.TabStop = False
+        Me.chkIsOW.Text = "Chủ nhật/Lễ"
+        Me.chkIsOW.UseVisualStyleBackColor = True
+        '
+        'chkIsON
+        '
+        Me.chkIsON.AutoSize = True
+        Me.chkIsON.Location = New System.Drawing.Point(291, 20)
+        Me.chkIsON.LockedEdit = False
+        Me.chkIsON.Name = "chkIsON"
+        Me.chkIsON.Size = New System.Drawing.Size(62, 18)
+        Me.chkIsON.TabIndex = 2
+        Me.chkIsON.TabStop = False
+        Me.chkIsON.Text = "Ca đêm"
+        Me.chkIsON.UseVisualStyleBackColor = True
+        '
+        'chkIsOT
+        '
+        Me.chkIsOT.AutoSize = True
+        Me.chkIsOT.Location = New System.Drawing.Point(146, 20)
+        Me.chkIsOT.LockedEdit = False
+        Me.chkIsOT.Name = "chkIsOT"
+        Me.chkIsOT.Size = New System.Drawing.Size(65, 18)
+        Me.chkIsOT.TabIndex = 1
+        Me.chkIsOT.TabStop = False
+        Me.chkIsOT.Text = "Tăng ca"
+        Me.chkIsOT.UseVisualStyleBackColor = True
+        '
+        'chkIsOH
+        '
+        Me.chkIsOH.AutoSize = True
+        Me.chkIsOH.Checked = True
+        Me.chkIsOH.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.chkIsOH.Location = New System.Drawing.Point(12, 20)
+        Me.chkIsOH.LockedEdit = False
+        Me.chkIsOH.Name = "chkIsOH"
+        Me.chkIsOH.Size = New System.Drawing.Size(58, 18)
+        Me.chkIsOH.TabIndex = 0
+        Me.chkIsOH.TabStop = False
+        Me.chkIsOH.Text = "Giờ ca"
+        Me.chkIsOH.UseVisualStyleBackColor = True
+        '
+        'grbRate
+        '
+        Me.grbRate.BackColor = System.Drawing.Color.Transparent
+        Me.grbRate.BackgroundColor = System.Drawing.Color.Transparent
+        Me.grbRate.BackgroundGradientColor = System.Drawing.SystemColors.Control
+        Me.grbRate.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.Horizontal
+        Me.grbRate.BorderColor = System.Drawing.Color.SteelBlue
+        Me.grbRate.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.StopColor
+        Me.grbRate.BorderThickness = 1.0!
+        Me.grbRate.BorderTitle = False
+        Me.grbRate.Controls.Add(Me.chkIs12M)
+        Me.grbRate.Controls.Add(Me.nudRate)
+        Me.grbRate.Controls.Add(Me.JS_Label1)
+        Me.grbRate.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.grbRate.Dock = System.Windows.Forms.DockStyle.Top
+        Me.grbRate.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
+        Me.grbRate.Location = New System.Drawing.Point(0, 86)
+        Me.grbRate.Name = "grbRate"
+        Me.grbRate.PaintGroupBox = True
+        Me.grbRate.RoundCorners = 3
+        Me.grbRate.ShadowColor = System.Drawing.Color.DarkGray
+        Me.grbRate.ShadowControl = False
+        Me.grbRate.ShadowThickness = 3
+        Me.grbRate.Size = New System.Drawing.Size(500, 51)
+        Me.grbRate.TabIndex = 2
+        Me.grbRate.TabStop = False
+        Me.grbRate.Text = "Hệ số T13"
+        Me.grbRate.Value = CType(0, Byte)
+        '
+        'chkIs12M
+        '
+        Me.chkIs12M.AutoSize = True
+        Me.chkIs12M.Location = New System.Drawing.Point(181, 21)
+        Me.chkIs12M.LockedEdit = False
+        Me.chkIs12M.Name = "chkIs12M"
+        Me.chkIs12M.Size = New System.Drawing.Size(196, 18)
+        Me.chkIs12M.TabIndex = 2
+        Me.chkIs12M.TabStop = False
+        Me.chkIs12M.Text = "Hệ số tính trên tổng 12 tháng lương"
+        Me.chkIs12M.UseVisualStyleBackColor = True
+        '
+        'nudRate
+        '
+        Me.nudRate.BorderColor = System.Drawing.Color.SteelBlue
+        Me.nudRate.BorderStyle = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.nudRate.DecimalPlaces = 2
+        Me.nudRate.FocusColor = System.Drawing.Color.Yellow
+        Me.nudRate.Location = New System.Drawing.Point(115, 20)
+        Me.nudRate.LockedEdit = False
+        Me.nudRate.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudRate.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
+        Me.nudRate.Name = "nudRate"
+        Me.nudRate.Size = New System.Drawing.Size(60, 20)
+        Me.nudRate.TabIndex = 1
+        Me.nudRate.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.nudRate.ThousandsSeparator = True
+        '
+        'JS_Label1
+        '
+        Me.JS_Label1.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label1.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label1.ForeColor = System.Drawing.Color.White
+        Me.JS_Label1.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label1.GradientRightToLeft = False
+        Me.JS_Label1.Location = New System.Drawing.Point(13, 20)
+        Me.JS_Label1.Name = "JS_Label1"
+        Me.JS_Label1.Size = New System.Drawing.Size(100, 20)
+        Me.JS_Label1.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label1.TabIndex = 0
+        Me.JS_Label1.Text = "Hệ số tính T13 (%):"
+        Me.JS_Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label1.UseGradient = False
+        '
+        'JS_Option21
+        '
+        Me.JS_Option21.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Option21.BorderColor = System.Drawing.Color.Teal
+        Me.JS_Option21.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.JS_Option21.Dock = System.Windows.Forms.DockStyle.Top
+        Me.JS_Option21.Enable1 = True
+        Me.JS_Option21.Enable2 = True
+        Me.JS_Option21.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.JS_Option21.Location = New System.Drawing.Point(0, 36)
+        Me.JS_Option21.Name = "JS_Option21"
+        Me.JS_Option21.Size = New System.Drawing.Size(500, 50)
+        Me.JS_Option21.TabIndex = 1
+        Me.JS_Option21.Text1 = "Tất cả nhân viên"
+        Me.JS_Option21.Text2 = "Nhân viên đang làm"
+        Me.JS_Option21.TextTitle = "Tùy chọn in"
+        Me.JS_Option21.Value = CType(1, Byte)
+        '
+        'AP_YearDate1
+        '
+        Me.AP_YearDate1.BackColor = System.Drawing.Color.Transparent
+        Me.AP_YearDate1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.AP_YearDate1.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.AP_YearDate1.Date1 = New Date(2013, 7, 17, 0, 0, 0, 0)
+        Me.AP_YearDate1.Date1Enabled = False
+        Me.AP_YearDate1.Date2 = New Date(2013, 7, 17, 0, 0, 0, 0)
+        Me.AP_YearDate1.Date2Enabled = False
+        Me.AP_YearDate1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.AP_YearDate1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AP_YearDate1.IsHRM = False
+        Me.AP_YearDate1.Location = New System.Drawing.Point(0, 0)
+        Me.AP_YearDate1.Name = "AP_YearDate1"
+        Me.AP_YearDate1.PeriodTitle = "Năm b.cáo:"
+        Me.AP_YearDate1.Size = New System.Drawing.Size(500, 36)
+        Me.AP_YearDate1.TabIndex = 0
+        Me.AP_YearDate1.Value = CType(0, Byte)
+        '
+        'chkIsBH
+        '
+        Me.chkIsBH.AutoSize = True
+        Me.chkIsBH.Location = New System.Drawing.Point(291, 43)
+        Me.chkIsBH.LockedEdit = False
+        Me.chkIsBH.Name = "chkIsBH"
+        Me.chkIsBH.Size = New System.Drawing.Size(61, 18)
+        Me.chkIsBH.TabIndex = 4
+        Me.chkIsBH.TabStop = False
+        Me.chkIsBH.Text = "- BHXH"
+        Me.chkIsBH.UseVisualStyleBackColor = True
+        '
+        'chkIsCD
+        '
+        Me.chkIsCD.AutoSize = True
+        Me.chkIsCD.Location = New System.Drawing.Point(400, 43)
+        Me.chkIsCD.LockedEdit = False
+        Me.chkIsCD.Name = "chkIsCD"
+        Me.chkIsCD.Size = New System.Drawing.Size(61, 18)
+        Me.chkIsCD.TabIndex = 5
+        Me.chkIsCD.TabStop = False
+        Me.chkIsCD.Text = "- KPCĐ"
+        Me.chkIsCD.UseVisualStyleBackColor = True
+        '
+        'chkIsPC
+        '
+        Me.chkIsPC.AutoSize = True
+        Me.chkIsPC.Location = New System.Drawing.Point(12, 43)
+        Me.chkIsPC.LockedEdit = False
+        Me.chkIsPC.Name = "chkIsPC"
+        Me.chkIsPC.Size = New System.Drawing.Size(74, 18)
+        Me.chkIsPC.TabIndex = 6
+        Me.chkIsPC.TabStop = False
+        Me.chkIsPC.Text = "+ Phụ cấp"
+        Me.chkIsPC.UseVisualStyleBackColor = True
+        '
+        'chkIsBL
+        '
+        Me.chkIsBL.AutoSize = True
+        Me.chkIsBL.Location = New System.Drawing.Point(146, 43)
+        Me.chkIsBL.LockedEdit = False
+        Me.chkIsBL.Name = "chkIsBL"
+        Me.chkIsBL.Size = New System.Drawing.Size(71, 18)
+        Me.chkIsBL.TabIndex = 7
+        Me.chkIsBL.TabStop = False
+        Me.chkIsBL.Text = "+/- Biệt lệ"
+        Me.chkIsBL.UseVisualStyleBackColor = True
+        '
+        'HP_rptSalaryT13
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(619, 606)
+        Me.Controls.Add(Me.Panel1)
+        Me.KeyPreview = True
+        Me.Name = "HP_rptSalaryT13"
+        Me.Text = "Tính lương T13"
+        Me.Panel1.ResumeLayout(False)
+        Me.grbSalary.ResumeLayout(False)
+        Me.grbSalary.PerformLayout()
+        Me.grbRate.ResumeLayout(False)
+        Me.grbRate.PerformLayout()
+        CType(Me.nudRate, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents JS_ActionBar1 As Libs.JS_ActionBar
+    Friend WithEvents HR_EmployeeList1 As ALL.HR_EmployeeList
+    Friend WithEvents AP_DepartmentSelect1 As ALL.AP_DepartmentSelect
+    Friend WithEvents AP_BranchSelect1 As ALL.AP_BranchSelect
+    Friend WithEvents JS_Option21 As Libs.JS_Option2
+    Friend WithEvents grbSalary As Libs.JS_GroupBox
+    Friend WithEvents chkIsOW As Libs.JS_CheckBox
+    Friend WithEvents chkIsON As Libs.JS_CheckBox
+    Friend WithEvents chkIsOT As Libs.JS_CheckBox
+    Friend WithEvents chkIsOH As Libs.JS_CheckBox
+    Friend WithEvents grbRate As Libs.JS_GroupBox
+    Friend WithEvents JS_Label1 As Libs.JS_Label
+    Friend WithEvents nudRate As Libs.JS_NumericUpDown
+    Friend WithEvents chkIs12M As Libs.JS_CheckBox
+    Friend WithEvents AP_YearDate1 As ALL.AP_YearDate
+    Friend WithEvents chkIsBL As Libs.JS_CheckBox
+    Friend WithEvents chkIsPC As Libs.JS_CheckBox
+    Friend WithEvents chkIsCD As Libs.JS_CheckBox
+    Friend WithEvents chkIsBH As Libs.JS_CheckBox
+End Class

@@ -1,0 +1,50 @@
+Partial Class IV_frmCombine
+    Inherits Libs.JS_Form
+
+    Friend WithEvents cmbBranchID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label6 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtiDataName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents lblStampID As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents txtiAppName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label12 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtVenObjectName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents txtDevName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label14 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDevShipper As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label18 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDevAddress As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label17 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDevReceiver As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label19 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDevTruck As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label21 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbProfileID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label22 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtProfileName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents btnIR As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents chkIsLocked As Libs.JS_CheckBox
+    Friend WithEvents chkIsFixedCost As Libs.JS_CheckBox
+    Friend WithEvents cmbACode5ID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label40 As Libs.JS_Label
+    Friend WithEvents cmbACode4ID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label41 As Libs.JS_Label
+    Friend WithEvents cmbACode3ID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label42 As Libs.JS_Label
+    Friend WithEvents cmbACode2ID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label43 As Libs.JS_Label
+    Friend WithEvents cmbACode1ID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label44 As Libs.JS_Label
+    Friend WithEvents cmbCostID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label39 As Libs.JS_Label
+    Friend WithEvents cmbJobID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label37 As Libs.JS_Label
+    Friend WithEvents txtDevDriver As Libs.JS_TextBox
+    Friend WithEvents JS_Label34 As Libs.JS_Label
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents dgvI As Libs.JS_GridX
+    Friend WithEvents btnIVB As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnTools As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnCFI As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents nudiApp As Libs.JS_NumericUpDown
+    Friend WithEvents nudiStatus As Libs.JS_NumericUpDown
+End Class

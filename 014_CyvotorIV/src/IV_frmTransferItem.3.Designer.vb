@@ -1,0 +1,51 @@
+Partial Class IV_frmTransferItem
+    Inherits Cyvotor.Libs.JS_Form
+
+    Friend WithEvents JS_Label6 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtiDataName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents lblStampID As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents txtiAppName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label12 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtVenObjectName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents txtDevName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label14 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDevShipper As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label18 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDevAddress As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label17 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDevReceiver As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label19 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDevTruck As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label21 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbProfileID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label22 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtProfileName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents btnIS As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents chkIsLocked As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents chkIsFixedCost As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents cmbACode5ID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label40 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbACode4ID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label41 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbACode3ID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label42 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbACode2ID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label43 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbACode1ID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label44 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbCostID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label39 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbJobID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label37 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDevDriver As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label34 As Cyvotor.Libs.JS_Label
+    Friend WithEvents btnIVB As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnTools As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnIST As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnCFI As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnExcel As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnConfirm As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents nudiApp As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents nudiStatus As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents nudiData As Cyvotor.Libs.JS_NumericUpDown
+End Class

@@ -1,0 +1,207 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class IV_rptIERequiredTruck
+    Inherits Libs.JS_Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(IV_rptIERequiredTruck))
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.JS_ActionBar1 = New Cyvotor.Libs.JS_ActionBar()
+        Me.CF_ObjectList1 = New Cyvotor.ALL.CF_ObjectList()
+        Me.AP_BranchSelect1 = New Cyvotor.ALL.AP_BranchSelect()
+        Me.JS_Option31 = New Cyvotor.Libs.JS_Option3()
+        Me.AP_PeriodDate1 = New Cyvotor.ALL.AP_PeriodDate()
+        Me.Panel1.SuspendLayout
+        Me.SuspendLayout
+        '
+        'Panel1
+        '
+        Me.Panel1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top  _
+            Or System.Windows.Forms.AnchorStyles.Bottom),System.Windows.Forms.AnchorStyles)
+        Me.Panel1.AutoScroll = true
+        Me.Panel1.Controls.Add(Me.JS_ActionBar1)
+        Me.Panel1.Controls.Add(Me.CF_ObjectList1)
+        Me.Panel1.Controls.Add(Me.AP_BranchSelect1)
+        Me.Panel1.Controls.Add(Me.JS_Option31)
+        Me.Panel1.Controls.Add(Me.AP_PeriodDate1)
+        Me.Panel1.Location = New System.Drawing.Point(59, 10)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(500, 713)
+        Me.Panel1.TabIndex = 1
+        '
+        'JS_ActionBar1
+        '
+        Me.JS_ActionBar1.AddEnable = true
+        Me.JS_ActionBar1.AddImage = CType(resources.GetObject("JS_ActionBar1.AddImage"),System.Drawing.Image)
+        Me.JS_ActionBar1.AddText = "&Thêm"
+        Me.JS_ActionBar1.AddVisible = false
+        Me.JS_ActionBar1.BackColor = System.Drawing.Color.Transparent
+        Me.JS_ActionBar1.BarVisible = false
+        Me.JS_ActionBar1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_ActionBar1.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_ActionBar1.CanAdd = false
+        Me.JS_ActionBar1.CanAP = false
+        Me.JS_ActionBar1.CanCL = false
+        Me.JS_ActionBar1.CanDel = false
+        Me.JS_ActionBar1.CanEdit = false
+        Me.JS_ActionBar1.CanLK = false
+        Me.JS_ActionBar1.CanOP = false
+        Me.JS_ActionBar1.CanPrt = false
+        Me.JS_ActionBar1.CanRL = false
+        Me.JS_ActionBar1.CanUL = false
+        Me.JS_ActionBar1.CloseEnable = true
+        Me.JS_ActionBar1.CloseText = "Đó&ng"
+        Me.JS_ActionBar1.CloseVisible = true
+        Me.JS_ActionBar1.DelEnable = true
+        Me.JS_ActionBar1.DelText = "&Xóa"
+        Me.JS_ActionBar1.DelVisible = false
+        Me.JS_ActionBar1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.JS_ActionBar1.EditEnable = true
+        Me.JS_ActionBar1.EditText = "&Sửa"
+        Me.JS_ActionBar1.EditVisible = false
+        Me.JS_ActionBar1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163,Byte))
+        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.Near
+        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.Far
+        Me.JS_ActionBar1.iPri = CType(0,Byte)
+        Me.JS_ActionBar1.IsLockControl = true
+        Me.JS_ActionBar1.IsPrintBar = true
+        Me.JS_ActionBar1.Location = New System.Drawing.Point(0, 236)
+        Me.JS_ActionBar1.Name = "JS_ActionBar1"
+        Me.JS_ActionBar1.Padding = New System.Windows.Forms.Padding(1)
+        Me.JS_ActionBar1.PrintAutoExpandOnClick = false
+        Me.JS_ActionBar1.PrintEnable = true
+        Me.JS_ActionBar1.PrintText = "Xem/&In"
+        Me.JS_ActionBar1.PrintVisible = true
+        Me.JS_ActionBar1.SaveEnable = true
+        Me.JS_ActionBar1.SaveText = "&Lưu"
+        Me.JS_ActionBar1.SaveVisible = false
+        Me.JS_ActionBar1.Size = New System.Drawing.Size(500, 26)
+        Me.JS_ActionBar1.Status = CType(3,Byte)
+        Me.JS_ActionBar1.TabIndex = 5
+        Me.JS_ActionBar1.UndoEnable = true
+        Me.JS_ActionBar1.UndoText = "&Khôi Phục"
+        Me.JS_ActionBar1.UndoVisible = false
+        Me.JS_ActionBar1.Value = CType(0,Byte)
+        '
+        'CF_ObjectList1
+        '
+        Me.CF_ObjectList1.BackColor = System.Drawing.Color.Transparent
+        Me.CF_ObjectList1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.CF_ObjectList1.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.CF_ObjectList1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.CF_ObjectList1.Enable1 = "True"
+        Me.CF_ObjectList1.Enable2 = "True"
+        Me.CF_ObjectList1.Enable3 = "True"
+        Me.CF_ObjectList1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.CF_ObjectList1.Location = New System.Drawing.Point(0, 161)
+        Me.CF_ObjectList1.Name = "CF_ObjectList1"
+        Me.CF_ObjectList1.Size = New System.Drawing.Size(500, 75)
+        Me.CF_ObjectList1.TabIndex = 3
+        Me.CF_ObjectList1.Text1 = "Tất cả Đối tượng"
+        Me.CF_ObjectList1.Text2 = "Mã nhóm ký tự (*):"
+        Me.CF_ObjectList1.Text3 = "Mã Đối tượng:"
+        Me.CF_ObjectList1.TextTitle = "Đối tượng"
+        Me.CF_ObjectList1.Value = CType(1,Byte)
+        '
+        'AP_BranchSelect1
+        '
+        Me.AP_BranchSelect1.BackColor = System.Drawing.Color.Transparent
+        Me.AP_BranchSelect1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.AP_BranchSelect1.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.AP_BranchSelect1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.AP_BranchSelect1.Enable1 = "True"
+        Me.AP_BranchSelect1.Enable2 = "True"
+        Me.AP_BranchSelect1.Enable3 = "True"
+        Me.AP_BranchSelect1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.AP_BranchSelect1.iAllow = CType(1,Byte)
+        Me.AP_BranchSelect1.Location = New System.Drawing.Point(0, 86)
+        Me.AP_BranchSelect1.Name = "AP_BranchSelect1"
+        Me.AP_BranchSelect1.SessionID = "C68EBEF4-3862-49C6-931F-124DA4009882"
+        Me.AP_BranchSelect1.Size = New System.Drawing.Size(500, 75)
+        Me.AP_BranchSelect1.TabIndex = 2
+        Me.AP_BranchSelect1.Text1 = "Tất cả chi nhánh"
+        Me.AP_BranchSelect1.Text2 = "Mã nhóm ký tự (*):"
+        Me.AP_BranchSelect1.Text3 = "Mã chi nhánh:"
+        Me.AP_BranchSelect1.TextTitle = "Chi nhánh"
+        Me.AP_BranchSelect1.Value = CType(1,Byte)
+        '
+        'JS_Option31
+        '
+        Me.JS_Option31.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Option31.BorderColor = System.Drawing.Color.Teal
+        Me.JS_Option31.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.JS_Option31.Dock = System.Windows.Forms.DockStyle.Top
+        Me.JS_Option31.Enable1 = true
+        Me.JS_Option31.Enable2 = true
+        Me.JS_Option31.Enable3 = true
+        Me.JS_Option31.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163,Byte))
+        Me.JS_Option31.Location = New System.Drawing.Point(0, 36)
+        Me.JS_Option31.Name = "JS_Option31"
+        Me.JS_Option31.Size = New System.Drawing.Size(500, 50)
+        Me.JS_Option31.TabIndex = 6
+        Me.JS_Option31.Text1 = "Tất cả"
+        Me.JS_Option31.Text2 = "Xe vào Giao hàng"
+        Me.JS_Option31.Text3 = "Xe vào Nhận hàng"
+        Me.JS_Option31.TextTitle = "Tùy chọn in"
+        Me.JS_Option31.Value = CType(1,Byte)
+        '
+        'AP_PeriodDate1
+        '
+        Me.AP_PeriodDate1.BackColor = System.Drawing.Color.Transparent
+        Me.AP_PeriodDate1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.AP_PeriodDate1.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.AP_PeriodDate1.Date1 = New Date(2012, 12, 6, 0, 0, 0, 0)
+        Me.AP_PeriodDate1.Date1Enabled = true
+        Me.AP_PeriodDate1.Date2 = New Date(2012, 12, 6, 0, 0, 0, 0)
+        Me.AP_PeriodDate1.Date2Enabled = true
+        Me.AP_PeriodDate1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.AP_PeriodDate1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.AP_PeriodDate1.IsHRM = false
+        Me.AP_PeriodDate1.IsRange = false
+        Me.AP_PeriodDate1.Location = New System.Drawing.Point(0, 0)
+        Me.AP_PeriodDate1.Name = "AP_PeriodDate1"
+        Me.AP_PeriodDate1.PeriodEnabled = true
+        Me.AP_PeriodDate1.PeriodTitle = "Kỳ kế toán:"
+        Me.AP_PeriodDate1.Size = New System.Drawing.Size(500, 36)
+        Me.AP_PeriodDate1.TabIndex = 0
+        Me.AP_PeriodDate1.Value = CType(0,Byte)
+        '
+        'IV_rptIERequiredTruck
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6!, 14!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(619, 733)
+        Me.Controls.Add(Me.Panel1)
+        Me.KeyPreview = true
+        Me.Name = "IV_rptIERequiredTruck"
+        Me.Text = "Lịch xe Giao nhận hàng"
+        Me.Panel1.ResumeLayout(false)
+        Me.ResumeLayout(false)
+
+End Sub
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents JS_ActionBar1 As Libs.JS_ActionBar
+    Friend WithEvents AP_PeriodDate1 As ALL.AP_PeriodDate
+    Friend WithEvents AP_BranchSelect1 As ALL.AP_BranchSelect
+    Friend WithEvents CF_ObjectList1 As ALL.CF_ObjectList
+    Friend WithEvents JS_Option31 As Libs.JS_Option3
+End Class

@@ -1,0 +1,53 @@
+Partial Class PI_frmPurchasingItem
+    Inherits Cyvotor.Libs.JS_Form
+
+    Friend WithEvents JS_Label32 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbVATImpAcctID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label33 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cldDebtDate As Cyvotor.Libs.JS_Date
+    Friend WithEvents JS_Label45 As Cyvotor.Libs.JS_Label
+    Friend WithEvents chkIsLocked As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents chkIsImport As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents chkIsHadVP As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents cmbACode5ID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label40 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbACode4ID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label41 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbACode3ID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label42 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbACode2ID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label43 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbACode1ID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label44 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbCostID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label39 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbJobID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label37 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbTAXImpAcctID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label38 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbVATAcctID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label36 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbDebtAcctID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label35 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDevDriver As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label34 As Cyvotor.Libs.JS_Label
+    Friend WithEvents chkIsNoneVAT As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents btnIVB As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnTools As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnCB As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnDebt As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnDelZero As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnDP As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents txtInvCode As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label10 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtInvForm As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label24 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtInvRemarks As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label29 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_Label31 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtInvBuyer As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents txtInvSeri As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label27 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_Label30 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtInvMode As Cyvotor.Libs.JS_TextBox
+End Class

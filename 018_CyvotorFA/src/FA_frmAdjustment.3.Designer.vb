@@ -1,0 +1,4 @@
+Partial Class FA_frmAdjustment
+    Inherits Libs.JS_Form
+
+End Class

@@ -1,0 +1,52 @@
+Partial Class FA_frmNewAsset
+    Inherits Cyvotor.Libs.JS_Form
+
+    Friend WithEvents JS_Panel4 As Cyvotor.Libs.JS_Panel
+    Friend WithEvents cmbiData As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label5 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtiStatusName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label7 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbBranchID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label6 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtiDataName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents nudOrglRate As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label11 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbOrglID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents lblStampID As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents JS_Label13 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbContractID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents txtiAppName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label12 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtVenObjectName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents txtSalemanName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents txtDevName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label14 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDevShipper As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label18 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDevAddress As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label17 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbDevNationID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label20 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDevReceiver As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label19 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDevTruck As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label21 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtPaymentName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents cmbiApp As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents cmbiStatus As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents cmbProfileID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label22 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtProfileName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents txtInvObjectName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents cmbInvObjectID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label23 As Cyvotor.Libs.JS_Label
+    Friend WithEvents SuperTabControlPanel7 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents SuperTabItem7 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents JS_Panel5 As Cyvotor.Libs.JS_Panel
+    Friend WithEvents txtInvRemarks As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label29 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtInvBuyer As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label27 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtInvMode As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label28 As Cyvotor.Libs.JS_Label
+End Class

@@ -1,0 +1,4 @@
+Partial Class CB_frmPaymentRequest
+    Inherits Cyvotor.Libs.JS_Form
+
+End Class

@@ -1,0 +1,55 @@
+Partial Class HR_frmEmployeeList
+    Inherits Cyvotor.Libs.JS_Form
+
+    Friend WithEvents JS_Label34 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_GroupBox1 As Cyvotor.Libs.JS_GroupBox
+    Friend WithEvents JS_GroupBox2 As Cyvotor.Libs.JS_GroupBox
+    Friend WithEvents JS_Label38 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_Label39 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtP_Address2 As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label40 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_Label37 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_Label36 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtP_Address1 As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label35 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_GroupBox3 As Cyvotor.Libs.JS_GroupBox
+    Friend WithEvents cldInsurSocialDate As Cyvotor.Libs.JS_Date
+    Friend WithEvents JS_Label44 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_Label42 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtInsurSocialNo As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label43 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_GroupBox4 As Cyvotor.Libs.JS_GroupBox
+    Friend WithEvents nudP_Weight As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label47 As Cyvotor.Libs.JS_Label
+    Friend WithEvents nudP_Height As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label41 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_Label45 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_Label46 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtHealthRemarks As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_GroupBox5 As Cyvotor.Libs.JS_GroupBox
+    Friend WithEvents txtP_Weakness As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label50 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtP_Strength As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label51 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtP_Hobbies As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label49 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtP_Goal As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label48 As Cyvotor.Libs.JS_Label
+    Friend WithEvents SuperTabControlPanel17 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents tabOther As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents JS_GroupBox6 As Cyvotor.Libs.JS_GroupBox
+    Friend WithEvents JS_Label54 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtBankHolder As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label53 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtBankNo As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label52 As Cyvotor.Libs.JS_Label
+    Friend WithEvents chkIsPaidBank As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents chkIsEmailPayslip As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents JS_Label55 As Cyvotor.Libs.JS_Label
+    Friend WithEvents lblEmployeeName As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents txtEmpRowID As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents mnuPic As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuSavePic As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDelPic As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,49 @@
+Partial Class HR_frmEmployeeList
+    Inherits Cyvotor.Libs.JS_Form
+
+    Friend WithEvents JS_ActionBarEmp As Cyvotor.Libs.JS_ActionBar
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents SuperTabControl1 As DevComponents.DotNetBar.SuperTabControl
+    Friend WithEvents SuperTabControlPanel2 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents tabEmployee As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel1 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents tabList As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControl2 As DevComponents.DotNetBar.SuperTabControl
+    Friend WithEvents SuperTabControlPanel3 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents tabGeneral As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents SuperTabControl3 As DevComponents.DotNetBar.SuperTabControl
+    Friend WithEvents SuperTabControlPanel4 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents tabIncome As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel10 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents tabFamily As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel6 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents tabPIT As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel9 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents tabContract As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel5 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents tabInsur As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel15 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents tabFile As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel14 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents tabExperience As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel13 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents tabJob As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel12 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents tabDegree As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel11 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents tabSalary As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents dgvList As Cyvotor.Libs.JS_GridX
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents picPicture As System.Windows.Forms.PictureBox
+    Friend WithEvents JS_Label1 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_Label10 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtNative As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label9 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtBirthPlace As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label8 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cldBirthDay As Cyvotor.Libs.JS_Date
+    Friend WithEvents JS_Label7 As Cyvotor.Libs.JS_Label
+End Class

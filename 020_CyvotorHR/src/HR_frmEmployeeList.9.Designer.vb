@@ -1,0 +1,57 @@
+Partial Class HR_frmEmployeeList
+    Inherits Cyvotor.Libs.JS_Form
+
+    Friend WithEvents JS_Label6 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtEmployeeName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label5 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtBarCode As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents txtEmployeeID As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label2 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_Panel1 As Cyvotor.Libs.JS_Panel
+    Friend WithEvents cldPassportDue As Cyvotor.Libs.JS_Date
+    Friend WithEvents JS_Label17 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtPassportPlace As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label14 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cldPassportDate As Cyvotor.Libs.JS_Date
+    Friend WithEvents JS_Label15 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtPassportNo As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label16 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtIDPlace As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label13 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cldIDDate As Cyvotor.Libs.JS_Date
+    Friend WithEvents JS_Label12 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtIDNumber As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label11 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_Label21 As Libs.JS_Label
+    Friend WithEvents JS_Label20 As Libs.JS_Label
+    Friend WithEvents JS_Label19 As Libs.JS_Label
+    Friend WithEvents JS_Label18 As Libs.JS_Label
+    Friend WithEvents JS_Label22 As Libs.JS_Label
+    Friend WithEvents JS_Panel2 As Libs.JS_Panel
+    Friend WithEvents txtTAXCode As Libs.JS_TextBox
+    Friend WithEvents JS_Label23 As Libs.JS_Label
+    Friend WithEvents txtP_EmailYahoo As Libs.JS_TextBox
+    Friend WithEvents JS_Label28 As Libs.JS_Label
+    Friend WithEvents txtP_OfficeEmail As Libs.JS_TextBox
+    Friend WithEvents JS_Label27 As Libs.JS_Label
+    Friend WithEvents txtP_HomeTel As Libs.JS_TextBox
+    Friend WithEvents JS_Label26 As Libs.JS_Label
+    Friend WithEvents txtP_OfficeTel As Libs.JS_TextBox
+    Friend WithEvents JS_Label25 As Libs.JS_Label
+    Friend WithEvents txtP_Mobile As Libs.JS_TextBox
+    Friend WithEvents JS_Label24 As Libs.JS_Label
+    Friend WithEvents txtP_EmailGmail As Libs.JS_TextBox
+    Friend WithEvents JS_Label29 As Libs.JS_Label
+    Friend WithEvents txtP_EmailLive As Libs.JS_TextBox
+    Friend WithEvents JS_Label30 As Libs.JS_Label
+    Friend WithEvents txtP_Twitter As Libs.JS_TextBox
+    Friend WithEvents JS_Label33 As Libs.JS_Label
+    Friend WithEvents txtP_Facebook As Libs.JS_TextBox
+    Friend WithEvents JS_Label32 As Libs.JS_Label
+    Friend WithEvents txtP_Skype As Libs.JS_TextBox
+    Friend WithEvents JS_Label31 As Libs.JS_Label
+    Friend WithEvents SuperTabControlPanel16 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents tabInfo As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents txtP_Web As Libs.JS_TextBox
+End Class

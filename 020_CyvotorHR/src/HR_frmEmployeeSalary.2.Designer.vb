@@ -1,0 +1,50 @@
+Partial Class HR_frmEmployeeSalary
+    Inherits Libs.JS_Form
+
+    Friend WithEvents JS_ActionBar1 As Libs.JS_ActionBar
+    Friend WithEvents JS_Panel1 As Libs.JS_Panel
+    Friend WithEvents txtSalaryName As Libs.JS_TextBox
+    Friend WithEvents JS_Label4 As Libs.JS_Label
+    Friend WithEvents cldDecisionDate As Libs.JS_Date
+    Friend WithEvents JS_Label3 As Libs.JS_Label
+    Friend WithEvents btnID As Libs.JS_Button
+    Friend WithEvents txtDecisionNo As Libs.JS_TextBox
+    Friend WithEvents JS_Label2 As Libs.JS_Label
+    Friend WithEvents txtEmployeeName As Libs.JS_TextBox
+    Friend WithEvents JS_Label1 As Libs.JS_Label
+    Friend WithEvents JS_Label10 As Libs.JS_Label
+    Friend WithEvents txtRemarks As Libs.JS_TextBox
+    Friend WithEvents JS_Label8 As Libs.JS_Label
+    Friend WithEvents cldSignerDate As Libs.JS_Date
+    Friend WithEvents JS_Label7 As Libs.JS_Label
+    Friend WithEvents JS_Label6 As Libs.JS_Label
+    Friend WithEvents cldEffectDate As Libs.JS_Date
+    Friend WithEvents JS_Label5 As Libs.JS_Label
+    Friend WithEvents nudInsurSalary As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label15 As Libs.JS_Label
+    Friend WithEvents chkIsLocked As Libs.JS_CheckBox
+    Friend WithEvents nudBasicSalary As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label9 As Libs.JS_Label
+    Friend WithEvents nudSalaryRate As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label17 As Libs.JS_Label
+    Friend WithEvents JS_Label18 As Libs.JS_Label
+    Friend WithEvents nudIncreaseDue As Libs.JS_NumericUpDown
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents nudiPIT As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label23 As Libs.JS_Label
+    Friend WithEvents chkIsJobTrial As Libs.JS_CheckBox
+    Friend WithEvents nudScaleNo1 As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label25 As Libs.JS_Label
+    Friend WithEvents JS_Label24 As Libs.JS_Label
+    Friend WithEvents nudScaleNo2 As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label26 As Libs.JS_Label
+    Friend WithEvents JS_Label27 As Libs.JS_Label
+    Friend WithEvents cmbSalaryID As Libs.JS_ComboEx
+    Friend WithEvents cmbSignerID As Libs.JS_ComboEx
+    Friend WithEvents cmbOrglID As Libs.JS_ComboEx
+    Friend WithEvents cmbSalaryScaleID2 As Libs.JS_ComboEx
+    Friend WithEvents cmbSalaryScaleID1 As Libs.JS_ComboEx
+    Friend WithEvents nudDayStd As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label11 As Libs.JS_Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+End Class

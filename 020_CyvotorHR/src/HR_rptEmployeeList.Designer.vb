@@ -1,0 +1,232 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class HR_rptEmployeeList
+    Inherits Libs.JS_Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(HR_rptEmployeeList))
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.JS_ActionBar1 = New Libs.JS_ActionBar()
+        Me.HR_EmployeeList1 = New Cyvotor.ALL.HR_EmployeeList()
+        Me.HR_JobTitleSelect1 = New Cyvotor.ALL.HR_JobTitleSelect()
+        Me.AP_DepartmentSelect1 = New Cyvotor.ALL.AP_DepartmentSelect()
+        Me.AP_BranchSelect1 = New Cyvotor.ALL.AP_BranchSelect()
+        Me.AP_PeriodDate1 = New Cyvotor.ALL.AP_PeriodDate()
+        Me.Panel1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Panel1
+        '
+        Me.Panel1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom), System.Windows.Forms.AnchorStyles)
+        Me.Panel1.Controls.Add(Me.JS_ActionBar1)
+        Me.Panel1.Controls.Add(Me.HR_EmployeeList1)
+        Me.Panel1.Controls.Add(Me.HR_JobTitleSelect1)
+        Me.Panel1.Controls.Add(Me.AP_DepartmentSelect1)
+        Me.Panel1.Controls.Add(Me.AP_BranchSelect1)
+        Me.Panel1.Controls.Add(Me.AP_PeriodDate1)
+        Me.Panel1.Location = New System.Drawing.Point(29, 6)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(500, 531)
+        Me.Panel1.TabIndex = 0
+        '
+        'JS_ActionBar1
+        '
+        Me.JS_ActionBar1.AddEnable = True
+        Me.JS_ActionBar1.AddImage = CType(resources.GetObject("JS_ActionBar1.AddImage"), System.Drawing.Image)
+        Me.JS_ActionBar1.AddText = "&Thêm"
+        Me.JS_ActionBar1.AddVisible = False
+        Me.JS_ActionBar1.BackColor = System.Drawing.Color.Transparent
+        Me.JS_ActionBar1.BarVisible = False
+        Me.JS_ActionBar1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_ActionBar1.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_ActionBar1.CanAdd = False
+        Me.JS_ActionBar1.CanAP = False
+        Me.JS_ActionBar1.CanCL = False
+        Me.JS_ActionBar1.CanDel = False
+        Me.JS_ActionBar1.CanEdit = False
+        Me.JS_ActionBar1.CanLK = False
+        Me.JS_ActionBar1.CanOP = False
+        Me.JS_ActionBar1.CanPrt = False
+        Me.JS_ActionBar1.CanRL = False
+        Me.JS_ActionBar1.CanUL = False
+        Me.JS_ActionBar1.CloseEnable = True
+        Me.JS_ActionBar1.CloseText = "Đó&ng"
+        Me.JS_ActionBar1.CloseVisible = True
+        Me.JS_ActionBar1.DelEnable = True
+        Me.JS_ActionBar1.DelText = "&Xóa"
+        Me.JS_ActionBar1.DelVisible = False
+        Me.JS_ActionBar1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.JS_ActionBar1.EditEnable = True
+        Me.JS_ActionBar1.EditText = "&Sửa"
+        Me.JS_ActionBar1.EditVisible = False
+        Me.JS_ActionBar1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.JS_ActionBar1.Group1Alignment = Libs.JS_eItemAlignment.Near
+        Me.JS_ActionBar1.Group2Alignment = Libs.JS_eItemAlignment.Far
+        Me.JS_ActionBar1.iPri = CType(0, Byte)
+        Me.JS_ActionBar1.IsLockControl = True
+        Me.JS_ActionBar1.IsPrintBar = True
+        Me.JS_ActionBar1.Location = New System.Drawing.Point(0, 336)
+        Me.JS_ActionBar1.Name = "JS_ActionBar1"
+        Me.JS_ActionBar1.Padding = New System.Windows.Forms.Padding(1)
+        Me.JS_ActionBar1.PrintAutoExpandOnClick = False
+        Me.JS_ActionBar1.PrintEnable = True
+        Me.JS_ActionBar1.PrintText = "Xem/&In"
+        Me.JS_ActionBar1.PrintVisible = True
+        Me.JS_ActionBar1.SaveEnable = True
+        Me.JS_ActionBar1.SaveText = "&Lưu"
+        Me.JS_ActionBar1.SaveVisible = False
+        Me.JS_ActionBar1.Size = New System.Drawing.Size(500, 26)
+        Me.JS_ActionBar1.Status = CType(3, Byte)
+        Me.JS_ActionBar1.TabIndex = 5
+        Me.JS_ActionBar1.UndoEnable = True
+        Me.JS_ActionBar1.UndoText = "&Khôi Phục"
+        Me.JS_ActionBar1.UndoVisible = False
+        Me.JS_ActionBar1.Value = CType(0, Byte)
+        '
+        'HR_EmployeeList1
+        '
+        Me.HR_EmployeeList1.BackColor = System.Drawing.Color.Transparent
+        Me.HR_EmployeeList1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.HR_EmployeeList1.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.HR_EmployeeList1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.HR_EmployeeList1.Enable1 = "True"
+        Me.HR_EmployeeList1.Enable2 = "True"
+        Me.HR_EmployeeList1.Enable3 = "True"
+        Me.HR_EmployeeList1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.HR_EmployeeList1.Location = New System.Drawing.Point(0, 261)
+        Me.HR_EmployeeList1.Name = "HR_EmployeeList1"
+        Me.HR_EmployeeList1.Size = New System.Drawing.Size(500, 75)
+        Me.HR_EmployeeList1.TabIndex = 4
+        Me.HR_EmployeeList1.Text1 = "Tất cả nhân viên"
+        Me.HR_EmployeeList1.Text2 = "Mã nhóm ký tự (*):"
+        Me.HR_EmployeeList1.Text3 = "Mã nhân viên:"
+        Me.HR_EmployeeList1.TextTitle = "Nhân viên"
+        Me.HR_EmployeeList1.Value = CType(1, Byte)
+        '
+        'HR_JobTitleSelect1
+        '
+        Me.HR_JobTitleSelect1.BackColor = System.Drawing.Color.Transparent
+        Me.HR_JobTitleSelect1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.HR_JobTitleSelect1.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.HR_JobTitleSelect1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.HR_JobTitleSelect1.Enable1 = "True"
+        Me.HR_JobTitleSelect1.Enable2 = "True"
+        Me.HR_JobTitleSelect1.Enable3 = "True"
+        Me.HR_JobTitleSelect1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.HR_JobTitleSelect1.iAllow = CType(0, Byte)
+        Me.HR_JobTitleSelect1.Location = New System.Drawing.Point(0, 186)
+        Me.HR_JobTitleSelect1.Name = "HR_JobTitleSelect1"
+        Me.HR_JobTitleSelect1.SessionID = "6D85C0D7-98C8-4FF3-AD41-704817FE71AB"
+        Me.HR_JobTitleSelect1.Size = New System.Drawing.Size(500, 75)
+        Me.HR_JobTitleSelect1.TabIndex = 3
+        Me.HR_JobTitleSelect1.Text1 = "Tất cả Chức vụ"
+        Me.HR_JobTitleSelect1.Text2 = "Mã nhóm ký tự (*):"
+        Me.HR_JobTitleSelect1.Text3 = "Mã Chức vụ:"
+        Me.HR_JobTitleSelect1.TextTitle = "Chức vụ/Công việc"
+        Me.HR_JobTitleSelect1.Value = CType(1, Byte)
+        '
+        'AP_DepartmentSelect1
+        '
+        Me.AP_DepartmentSelect1.BackColor = System.Drawing.Color.Transparent
+        Me.AP_DepartmentSelect1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.AP_DepartmentSelect1.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.AP_DepartmentSelect1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.AP_DepartmentSelect1.Enable1 = "True"
+        Me.AP_DepartmentSelect1.Enable2 = "True"
+        Me.AP_DepartmentSelect1.Enable3 = "True"
+        Me.AP_DepartmentSelect1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AP_DepartmentSelect1.iAllow = CType(1, Byte)
+        Me.AP_DepartmentSelect1.Location = New System.Drawing.Point(0, 111)
+        Me.AP_DepartmentSelect1.Name = "AP_DepartmentSelect1"
+        Me.AP_DepartmentSelect1.SessionID = "6D85C0D7-98C8-4FF3-AD41-704817FE71AB"
+        Me.AP_DepartmentSelect1.Size = New System.Drawing.Size(500, 75)
+        Me.AP_DepartmentSelect1.TabIndex = 2
+        Me.AP_DepartmentSelect1.Text1 = "Tất cả Bộ phận"
+        Me.AP_DepartmentSelect1.Text2 = "Mã nhóm ký tự (*):"
+        Me.AP_DepartmentSelect1.Text3 = "Mã Bộ phận:"
+        Me.AP_DepartmentSelect1.TextTitle = "Bộ phận"
+        Me.AP_DepartmentSelect1.Value = CType(1, Byte)
+        '
+        'AP_BranchSelect1
+        '
+        Me.AP_BranchSelect1.BackColor = System.Drawing.Color.Transparent
+        Me.AP_BranchSelect1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.AP_BranchSelect1.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.AP_BranchSelect1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.AP_BranchSelect1.Enable1 = "True"
+        Me.AP_BranchSelect1.Enable2 = "True"
+        Me.AP_BranchSelect1.Enable3 = "True"
+        Me.AP_BranchSelect1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AP_BranchSelect1.iAllow = CType(1, Byte)
+        Me.AP_BranchSelect1.Location = New System.Drawing.Point(0, 36)
+        Me.AP_BranchSelect1.Name = "AP_BranchSelect1"
+        Me.AP_BranchSelect1.SessionID = "1D76A17D-E563-433B-9721-761CFE829C6A"
+        Me.AP_BranchSelect1.Size = New System.Drawing.Size(500, 75)
+        Me.AP_BranchSelect1.TabIndex = 1
+        Me.AP_BranchSelect1.Text1 = "Tất cả chi nhánh"
+        Me.AP_BranchSelect1.Text2 = "Mã nhóm ký tự (*):"
+        Me.AP_BranchSelect1.Text3 = "Mã chi nhánh:"
+        Me.AP_BranchSelect1.TextTitle = "Chi nhánh"
+        Me.AP_BranchSelect1.Value = CType(1, Byte)
+        '
+        'AP_PeriodDate1
+        '
+        Me.AP_PeriodDate1.BackColor = System.Drawing.Color.Transparent
+        Me.AP_PeriodDate1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.AP_PeriodDate1.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.AP_PeriodDate1.Date1 = New Date(2013, 7, 17, 0, 0, 0, 0)
+        Me.AP_PeriodDate1.Date1Enabled = False
+        Me.AP_PeriodDate1.Date2 = New Date(2013, 7, 17, 0, 0, 0, 0)
+        Me.AP_PeriodDate1.Date2Enabled = True
+        Me.AP_PeriodDate1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.AP_PeriodDate1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AP_PeriodDate1.IsHRM = False
+        Me.AP_PeriodDate1.IsRange = False
+        Me.AP_PeriodDate1.Location = New System.Drawing.Point(0, 0)
+        Me.AP_PeriodDate1.Name = "AP_PeriodDate1"
+        Me.AP_PeriodDate1.PeriodEnabled = True
+        Me.AP_PeriodDate1.PeriodTitle = "Kỳ kế toán:"
+        Me.AP_PeriodDate1.Size = New System.Drawing.Size(500, 36)
+        Me.AP_PeriodDate1.TabIndex = 0
+        Me.AP_PeriodDate1.Value = CType(0, Byte)
+        '
+        'HR_rptEmployeeList
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(567, 543)
+        Me.Controls.Add(Me.Panel1)
+        Me.KeyPreview = True
+        Me.Name = "HR_rptEmployeeList"
+        Me.Text = "Danh sách nhân viên đang làm"
+        Me.Panel1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents HR_EmployeeList1 As Cyvotor.ALL.HR_EmployeeList
+    Friend WithEvents JS_ActionBar1 As Libs.JS_ActionBar
+    Friend WithEvents AP_DepartmentSelect1 As Cyvotor.ALL.AP_DepartmentSelect
+    Friend WithEvents AP_BranchSelect1 As Cyvotor.ALL.AP_BranchSelect
+    Friend WithEvents HR_JobTitleSelect1 As Cyvotor.ALL.HR_JobTitleSelect
+    Friend WithEvents AP_PeriodDate1 As Cyvotor.ALL.AP_PeriodDate
+End Class

@@ -1,0 +1,54 @@
+Partial Class AP_frmSetup
+    Inherits Cyvotor.Libs.JS_Form
+
+    Friend WithEvents Panel1 As Cyvotor.Libs.JS_Panel
+    Friend WithEvents SuperTabControl1 As DevComponents.DotNetBar.SuperTabControl
+    Friend WithEvents SuperTabControlPanel1 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents SuperTabItem1 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents JS_ActionBar1 As Cyvotor.Libs.JS_ActionBar
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents JS_GroupBox1 As Cyvotor.Libs.JS_GroupBox
+    Friend WithEvents JS_GroupBox2 As Cyvotor.Libs.JS_GroupBox
+    Friend WithEvents JS_Label6 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_Label5 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_Label4 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_Label3 As Cyvotor.Libs.JS_Label
+    Friend WithEvents chkIsFixedRate As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents JS_Label2 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_Label1 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_GroupBox3 As Cyvotor.Libs.JS_GroupBox
+    Friend WithEvents nudDecPer As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label12 As Cyvotor.Libs.JS_Label
+    Friend WithEvents nudDecRate As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label11 As Cyvotor.Libs.JS_Label
+    Friend WithEvents nudDecPrice As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label10 As Cyvotor.Libs.JS_Label
+    Friend WithEvents nudDecQty As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label9 As Cyvotor.Libs.JS_Label
+    Friend WithEvents nudDecOrgl As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label8 As Cyvotor.Libs.JS_Label
+    Friend WithEvents nudDecBase As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label7 As Cyvotor.Libs.JS_Label
+    Friend WithEvents SuperTabControlPanel2 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents JS_Panel1 As Cyvotor.Libs.JS_Panel
+    Friend WithEvents SuperTabItem2 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents chkIsPrintDate As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents JS_Label13 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtCZID As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents cmbiBranch As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents cmbBaseID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents cmbPeriodID2 As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents cmbPeriodID1 As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents cmbPeriodID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents cmbPeriodID0 As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents txtDecGroup As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label15 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDecDecimal As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label14 As Cyvotor.Libs.JS_Label
+    Friend WithEvents chkIsVolQty As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents chkIsItemSize As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents chkIsColor As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents chkIsDualLang As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents cmbDepStyle As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label16 As Cyvotor.Libs.JS_Label
+End Class

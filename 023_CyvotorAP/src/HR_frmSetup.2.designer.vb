@@ -1,0 +1,54 @@
+Partial Class HR_frmSetup
+    Inherits Libs.JS_Form
+
+    Friend WithEvents JS_ActionBar1 As Libs.JS_ActionBar
+    Friend WithEvents JS_GroupBox1 As Libs.JS_GroupBox
+    Friend WithEvents JS_Label4 As Libs.JS_Label
+    Friend WithEvents nudDecDay As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label3 As Libs.JS_Label
+    Friend WithEvents nudDecHour As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label2 As Libs.JS_Label
+    Friend WithEvents nudWorkHour As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label1 As Libs.JS_Label
+    Friend WithEvents JS_GroupBox2 As Libs.JS_GroupBox
+    Friend WithEvents nudMinInsurDay As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label15 As Libs.JS_Label
+    Friend WithEvents nudMaxSalarySI As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label14 As Libs.JS_Label
+    Friend WithEvents nudInsurJoblessC As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label12 As Libs.JS_Label
+    Friend WithEvents nudInsurJoblessE As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label13 As Libs.JS_Label
+    Friend WithEvents nudInsurHealthC As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label10 As Libs.JS_Label
+    Friend WithEvents nudInsurHealthE As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label11 As Libs.JS_Label
+    Friend WithEvents nudInsurSocialC As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label8 As Libs.JS_Label
+    Friend WithEvents nudInsurSocialE As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label9 As Libs.JS_Label
+    Friend WithEvents nudAmtUFC As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label17 As Libs.JS_Label
+    Friend WithEvents nudAmtUFE As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label18 As Libs.JS_Label
+    Friend WithEvents nudRatioUFC As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label19 As Libs.JS_Label
+    Friend WithEvents nudRatioUFE As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label20 As Libs.JS_Label
+    Friend WithEvents JS_Label16 As Libs.JS_Label
+    Friend WithEvents nudMaxSalaryUF As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label21 As Libs.JS_Label
+    Friend WithEvents JS_GroupBox3 As Libs.JS_GroupBox
+    Friend WithEvents JS_Label27 As Libs.JS_Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents SuperTabControl1 As DevComponents.DotNetBar.SuperTabControl
+    Friend WithEvents SuperTabControlPanel2 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents SuperTabItem2 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel1 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents SuperTabItem1 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents JS_Panel1 As Libs.JS_Panel
+    Friend WithEvents JS_GroupBox5 As Libs.JS_GroupBox
+    Friend WithEvents JS_Panel2 As Libs.JS_Panel
+    Friend WithEvents chkIsUseScale As Libs.JS_CheckBox
+    Friend WithEvents nudMinSalarySI As Libs.JS_NumericUpDown
+End Class

@@ -1,0 +1,84 @@
+Imports Cyvotor.Libs
+Partial Public Class HR_frmSetup
+    Inherits Cyvotor.Libs.JS_Form
+
+    ''' <summary>
+    ''' Copies a freshly loaded JS_HRSetup into the form controls. Each NumericUpDown Value
+    ''' assignment must fall inside the control's current Minimum and Maximum, or it throws
+    ''' ArgumentOutOfRangeException. The ranges set at the end of this method are not yet in force
+    ''' here.
+    ''' </summary>
+    Private Sub DataLoad()
+        _HR = New JS_HRSetup()
+        With _HR
+            nudWorkHour.Value = .WorkHour
+            ' CInt rounds to the nearest whole number, with halves going to the even one, so 2.5
+            ' becomes 2 and 3.5 becomes 4.
+            nudDecHour.Value = CInt(.DecHour)
+            nudDecDay.Value = CInt(.DecDay)
+            cmbiDayOff.Text = .iDayOff
+            nudMinInsurDay.Value = .MinInsurDay
+            '*************************** BẢO HIỂM XÃ HỘI ***********************************
+            nudMinSalarySI.Value = .MinSalarySI
+            nudMaxSalarySI.Value = .MaxSalarySI
+            nudInsurSocialE.Value = .InsurSocialE
+            nudInsurSocialC.Value = .InsurSocialC
+            nudMaxSalaryHI.Value = .MaxSalaryHI
+            nudInsurHealthE.Value = .InsurHealthE
+            nudInsurHealthC.Value = .InsurHealthC
+            nudMaxSalaryJL.Value = .MaxSalaryJL
+            nudInsurJoblessE.Value = .InsurJoblessE
+            nudInsurJoblessC.Value = .InsurJoblessC
+            '*************************** CÔNG ĐOÀN *************************************
+            cmbiUF.Text = .iUF
+            nudMaxSalaryUF.Value = .MaxSalaryUF
+            nudRatioUFE.Value = .RatioUFE
+            nudRatioUFC.Value = .RatioUFC
+            nudAmtUFE.Value = .AmtUFE
+            nudAmtUFC.Value = .AmtUFC
+            '*************************** TỔNG QUÁT **************************************
+            cmbiPITFree.Text = .iPITFree
+            chkIsUseScale.Checked = .IsUseScale
+            chkIsBonusCalcTG.Checked = .IsBonusCalcTG
+            chkIsSumBonusRate.Checked = .IsSumBonusRate
+            chkIsNullTimeIn.Checked = .IsNullTimeIn
+            chkIsNullTimeOut.Checked = .IsNullTimeOut
+            chkIsSkill2Bonus.Checked = .IsSkill2Bonus
+            ' Any nonzero iBranch value ticks the box, not only 1.
+            chkiBranch.Checked = .iBranch <> 0
+            nudVLYearBal.Value = .VLYearBal
+            nudVLYearSave.Value = CInt(.VLYearSave)
+            nudiVLYearCalc.Value = CInt(.iVLYearCalc)
+            nudiYearSN.Value = .iYearSN
+            cmbSIAcctID.Text = .SIAcctID
+            cmbHIAcctID.Text = .HIAcctID
+            cmbJLAcctID.Text = .JLAcctID
+            cmbUFAcctID.Text = .UFAcctID
+            cmbPITAcctID.Text = .PITAcctID
+        End With
+
+        JS_ActionBar1.Status = 1
+        ' DecimalPlaces only changes how the value is shown and typed, so 1.5 displays as 1.50.
+        nudInsurHealthE.DecimalPlaces = 2
+        nudInsurHealthC.DecimalPlaces = 2
+        nudInsurJoblessE.DecimalPlaces = 2
+        nudInsurJoblessC.DecimalPlaces = 2
+        nudInsurSocialE.DecimalPlaces = 2
+        nudInsurSocialC.DecimalPlaces = 2
+        nudMinInsurDay.DecimalPlaces = 2
+        nudRatioUFE.DecimalPlaces = 2
+        nudRatioUFC.DecimalPlaces = 2
+        nudWorkHour.DecimalPlaces = 2
+        ' Raising Minimum above the current Value pulls Value up to the new Minimum. A stored year
+        ' below 2010 therefore shows as 2010.
+        nudVLYearBal.Minimum = 2010
+        nudVLYearBal.Maximum = 2050
+        ' Without this the year would read 2,030 instead of 2030.
+        nudVLYearBal.ThousandsSeparator = False
+        ' The same clamping applies here: a loaded value above 13 drops to 13.
+        nudVLYearSave.Minimum = 0
+        nudVLYearSave.Maximum = 13
+        nudiYearSN.Minimum = 0
+        nudiYearSN.Maximum = 50
+    End Sub
+End Class

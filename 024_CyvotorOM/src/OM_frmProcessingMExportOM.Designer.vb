@@ -1,0 +1,768 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class OM_frmProcessingMExportOM
+    Inherits Cyvotor.Libs.JS_Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(OM_frmProcessingMExportOM))
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.JS_ActionBar1 = New Cyvotor.Libs.JS_ActionBar()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.JS_Panel1 = New Cyvotor.Libs.JS_Panel()
+        Me.btnM = New Cyvotor.Libs.JS_Button()
+        Me.txtObjectID = New Cyvotor.Libs.JS_TextBox()
+        Me.txtCreatorID = New Cyvotor.Libs.JS_TextBox()
+        Me.JS_Label6 = New Cyvotor.Libs.JS_Label()
+        Me.cmbiStatus = New Cyvotor.Libs.JS_ComboEx()
+        Me.txtiStatusName = New Cyvotor.Libs.JS_TextBox()
+        Me.JS_Label5 = New Cyvotor.Libs.JS_Label()
+        Me.txtMemoVN = New Cyvotor.Libs.JS_TextBox()
+        Me.JS_Label3 = New Cyvotor.Libs.JS_Label()
+        Me.JS_Label4 = New Cyvotor.Libs.JS_Label()
+        Me.cldDocumentDate = New Cyvotor.Libs.JS_Date()
+        Me.JS_Label2 = New Cyvotor.Libs.JS_Label()
+        Me.txtDocumentID = New Cyvotor.Libs.JS_TextBox()
+        Me.JS_Label1 = New Cyvotor.Libs.JS_Label()
+        Me.txtMRowID = New Cyvotor.Libs.JS_TextBox()
+        Me.chkSelectedM = New Cyvotor.Libs.JS_CheckBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.dgvM = New Cyvotor.Libs.JS_Grid()
+        Me.dgvList = New Cyvotor.Libs.JS_GridX()
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.dgvF = New Cyvotor.Libs.JS_Grid()
+        Me.JS_GridBarF = New Cyvotor.Libs.JS_GridBar()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.JS_GridBarM = New Cyvotor.Libs.JS_GridBar()
+        Me.JS_Panel1.SuspendLayout()
+        CType(Me.dgvM, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dgvList, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TableLayoutPanel1.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        CType(Me.dgvF, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel2.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'JS_ActionBar1
+        '
+        Me.JS_ActionBar1.AddEnable = True
+        Me.JS_ActionBar1.AddImage = CType(resources.GetObject("JS_ActionBar1.AddImage"), System.Drawing.Image)
+        Me.JS_ActionBar1.AddText = "&Thêm"
+        Me.JS_ActionBar1.AddVisible = False
+        Me.JS_ActionBar1.BackColor = System.Drawing.Color.Transparent
+        Me.JS_ActionBar1.BarVisible = False
+        Me.JS_ActionBar1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_ActionBar1.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_ActionBar1.CanAdd = False
+        Me.JS_ActionBar1.CanAP = False
+        Me.JS_ActionBar1.CanCL = False
+        Me.JS_ActionBar1.CanDel = False
+        Me.JS_ActionBar1.CanEdit = False
+        Me.JS_ActionBar1.CanLK = False
+        Me.JS_ActionBar1.CanOP = False
+        Me.JS_ActionBar1.CanPrt = False
+        Me.JS_ActionBar1.CanRL = False
+        Me.JS_ActionBar1.CanUL = False
+        Me.JS_ActionBar1.CloseEnable = True
+        Me.JS_ActionBar1.CloseText = "Đó&ng"
+        Me.JS_ActionBar1.CloseVisible = True
+        Me.JS_ActionBar1.DelEnable = True
+        Me.JS_ActionBar1.DelText = "&Xóa"
+        Me.JS_ActionBar1.DelVisible = False
+        Me.JS_ActionBar1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.JS_ActionBar1.EditEnable = True
+        Me.JS_ActionBar1.EditText = "&Chọn"
+        Me.JS_ActionBar1.EditVisible = True
+        Me.JS_ActionBar1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.Near
+        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.Far
+        Me.JS_ActionBar1.iPri = CType(0, Byte)
+        Me.JS_ActionBar1.IsLockControl = True
+        Me.JS_ActionBar1.IsPrintBar = False
+        Me.JS_ActionBar1.Location = New System.Drawing.Point(5, 631)
+        Me.JS_ActionBar1.Name = "JS_ActionBar1"
+        Me.JS_ActionBar1.Padding = New System.Windows.Forms.Padding(1)
+        Me.JS_ActionBar1.PrintAutoExpandOnClick = False
+        Me.JS_ActionBar1.PrintEnable = True
+        Me.JS_ActionBar1.PrintText = "Xem/&In"
+        Me.JS_ActionBar1.PrintVisible = False
+        Me.JS_ActionBar1.SaveEnable = True
+        Me.JS_ActionBar1.SaveText = "&Lưu"
+        Me.JS_ActionBar1.SaveVisible = False
+        Me.JS_ActionBar1.Size = New System.Drawing.Size(998, 26)
+        Me.JS_ActionBar1.Status = CType(3, Byte)
+        Me.JS_ActionBar1.TabIndex = 6
+        Me.JS_ActionBar1.UndoEnable = True
+        Me.JS_ActionBar1.UndoText = "&Khôi Phục"
+        Me.JS_ActionBar1.UndoVisible = False
+        Me.JS_ActionBar1.Value = CType(0, Byte)
+        '
+        'Label1
+        '
+        Me.Label1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Label1.Location = New System.Drawing.Point(5, 626)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(998, 5)
+        Me.Label1.TabIndex = 5
+        '
+        'JS_Panel1
+        '
+        Me.JS_Panel1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_Panel1.BorderStyle = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_Panel1.Controls.Add(Me.btnM)
+        Me.JS_Panel1.Controls.Add(Me.txtObjectID)
+        Me.JS_Panel1.Controls.Add(Me.txtCreatorID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label6)
+        Me.JS_Panel1.Controls.Add(Me.cmbiStatus)
+        Me.JS_Panel1.Controls.Add(Me.txtiStatusName)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label5)
+        Me.JS_Panel1.Controls.Add(Me.txtMemoVN)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label3)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label4)
+        Me.JS_Panel1.Controls.Add(Me.cldDocumentDate)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label2)
+        Me.JS_Panel1.Controls.Add(Me.txtDocumentID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label1)
+        Me.JS_Panel1.Controls.Add(Me.txtMRowID)
+        Me.JS_Panel1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.JS_Panel1.Location = New System.Drawing.Point(5, 5)
+        Me.JS_Panel1.Name = "JS_Panel1"
+        Me.JS_Panel1.Size = New System.Drawing.Size(998, 85)
+        Me.JS_Panel1.TabIndex = 0
+        Me.JS_Panel1.Value = 0
+        '
+        'btnM
+        '
+        Me.btnM.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.btnM.ColorTable = DevComponents.DotNetBar.eButtonColor.Office2007WithBackground
+        Me.btnM.Location = New System.Drawing.Point(703, 54)
+        Me.btnM.LockedEdit = False
+        Me.btnM.Name = "btnM"
+        Me.btnM.Size = New System.Drawing.Size(90, 20)
+        Me.btnM.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2007
+        Me.btnM.Symbol = ChrW(&HF079)
+        Me.btnM.SymbolSize = 12.0!
+        Me.btnM.TabIndex = 15
+        Me.btnM.Tag2 = Nothing
+        Me.btnM.Text = "&Tính NVL"
+        '
+        'txtObjectID
+        '
+        Me.txtObjectID.BackColor = System.Drawing.SystemColors.Window
+        Me.txtObjectID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtObjectID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtObjectID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtObjectID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtObjectID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtObjectID.Border.Class = "TextBoxBorder"
+        Me.txtObjectID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtObjectID.Enabled = False
+        Me.txtObjectID.FocusHighlightEnabled = True
+        Me.txtObjectID.IsASCII = True
+        Me.txtObjectID.Location = New System.Drawing.Point(115, 32)
+        Me.txtObjectID.LockedEdit = False
+        Me.txtObjectID.Name = "txtObjectID"
+        Me.txtObjectID.PreventEnterBeep = True
+        Me.txtObjectID.Size = New System.Drawing.Size(120, 20)
+        Me.txtObjectID.TabIndex = 5
+        '
+        'txtCreatorID
+        '
+        Me.txtCreatorID.BackColor = System.Drawing.SystemColors.Window
+        Me.txtCreatorID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtCreatorID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtCreatorID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtCreatorID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtCreatorID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtCreatorID.Border.Class = "TextBoxBorder"
+        Me.txtCreatorID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtCreatorID.Enabled = False
+        Me.txtCreatorID.FocusHighlightEnabled = True
+        Me.txtCreatorID.IsASCII = True
+        Me.txtCreatorID.Location = New System.Drawing.Point(315, 32)
+        Me.txtCreatorID.LockedEdit = False
+        Me.txtCreatorID.Name = "txtCreatorID"
+        Me.txtCreatorID.PreventEnterBeep = True
+        Me.txtCreatorID.Size = New System.Drawing.Size(80, 20)
+        Me.txtCreatorID.TabIndex = 7
+        '
+        'JS_Label6
+        '
+        Me.JS_Label6.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label6.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label6.ForeColor = System.Drawing.Color.White
+        Me.JS_Label6.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label6.GradientRightToLeft = False
+        Me.JS_Label6.Location = New System.Drawing.Point(243, 32)
+        Me.JS_Label6.Name = "JS_Label6"
+        Me.JS_Label6.Size = New System.Drawing.Size(69, 20)
+        Me.JS_Label6.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label6.TabIndex = 6
+        Me.JS_Label6.Text = "Người lập:"
+        Me.JS_Label6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label6.UseGradient = False
+        '
+        'cmbiStatus
+        '
+        Me.cmbiStatus.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbiStatus.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbiStatus.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cmbiStatus.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbiStatus.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbiStatus.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbiStatus.Border.Class = "TextBoxBorder"
+        Me.cmbiStatus.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbiStatus.Cached = Nothing
+        Me.cmbiStatus.CacheID = Nothing
+        Me.cmbiStatus.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbiStatus.ColumnHeadersVisible = True
+        Me.cmbiStatus.ColumnShow = CType(2, Byte)
+        Me.cmbiStatus.Enabled = False
+        Me.cmbiStatus.FillterVisible = False
+        Me.cmbiStatus.FocusHighlightEnabled = True
+        Me.cmbiStatus.iAllow = CType(0, Byte)
+        Me.cmbiStatus.iOption = CType(0, Byte)
+        Me.cmbiStatus.IsASCII = True
+        Me.cmbiStatus.IsEmbed = False
+        Me.cmbiStatus.IsUseSP = False
+        Me.cmbiStatus.Location = New System.Drawing.Point(491, 32)
+        Me.cmbiStatus.LockedEdit = False
+        Me.cmbiStatus.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbiStatus.Name = "cmbiStatus"
+        Me.cmbiStatus.PreventEnterBeep = True
+        Me.cmbiStatus.RowHeadersVisible = True
+        Me.cmbiStatus.SelectedIndex = -1
+        Me.cmbiStatus.SelectedValue = ""
+        Me.cmbiStatus.Size = New System.Drawing.Size(50, 20)
+        Me.cmbiStatus.SQLSearchID = Nothing
+        Me.cmbiStatus.SQLTableName = ""
+        Me.cmbiStatus.SQLValueMember = Nothing
+        Me.cmbiStatus.TabIndex = 9
+        '
+        'txtiStatusName
+        '
+        Me.txtiStatusName.BackColor = System.Drawing.SystemColors.Window
+        Me.txtiStatusName.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiStatusName.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtiStatusName.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiStatusName.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiStatusName.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiStatusName.Border.Class = "TextBoxBorder"
+        Me.txtiStatusName.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtiStatusName.Enabled = False
+        Me.txtiStatusName.FocusHighlightEnabled = True
+        Me.txtiStatusName.IsASCII = False
+        Me.txtiStatusName.Location = New System.Drawing.Point(544, 32)
+        Me.txtiStatusName.LockedEdit = False
+        Me.txtiStatusName.Name = "txtiStatusName"
+        Me.txtiStatusName.PreventEnterBeep = True
+        Me.txtiStatusName.Size = New System.Drawing.Size(151, 20)
+        Me.txtiStatusName.TabIndex = 10
+        '
+        'JS_Label5
+        '
+        Me.JS_Label5.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label5.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label5.ForeColor = System.Drawing.Color.White
+        Me.JS_Label5.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label5.GradientRightToLeft = False
+        Me.JS_Label5.Location = New System.Drawing.Point(401, 32)
+        Me.JS_Label5.Name = "JS_Label5"
+        Me.JS_Label5.Size = New System.Drawing.Size(87, 20)
+        Me.JS_Label5.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label5.TabIndex = 8
+        Me.JS_Label5.Text = "Tình trạng LSX:"
+        Me.JS_Label5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label5.UseGradient = False
+        '
+        'txtMemoVN
+        '
+        Me.txtMemoVN.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtMemoVN.BackColor = System.Drawing.SystemColors.Window
+        Me.txtMemoVN.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemoVN.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtMemoVN.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemoVN.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemoVN.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemoVN.Border.Class = "TextBoxBorder"
+        Me.txtMemoVN.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtMemoVN.Enabled = False
+        Me.txtMemoVN.FocusHighlightEnabled = True
+        Me.txtMemoVN.IsASCII = False
+        Me.txtMemoVN.Location = New System.Drawing.Point(115, 54)
+        Me.txtMemoVN.LockedEdit = False
+        Me.txtMemoVN.Name = "txtMemoVN"
+        Me.txtMemoVN.PreventEnterBeep = True
+        Me.txtMemoVN.Size = New System.Drawing.Size(580, 20)
+        Me.txtMemoVN.TabIndex = 12
+        '
+        'JS_Label3
+        '
+        Me.JS_Label3.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label3.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label3.ForeColor = System.Drawing.Color.White
+        Me.JS_Label3.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label3.GradientRightToLeft = False
+        Me.JS_Label3.Location = New System.Drawing.Point(12, 54)
+        Me.JS_Label3.Name = "JS_Label3"
+        Me.JS_Label3.Size = New System.Drawing.Size(100, 20)
+        Me.JS_Label3.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label3.TabIndex = 11
+        Me.JS_Label3.Text = "Diễn giải:"
+        Me.JS_Label3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label3.UseGradient = False
+        '
+        'JS_Label4
+        '
+        Me.JS_Label4.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label4.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label4.ForeColor = System.Drawing.Color.White
+        Me.JS_Label4.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label4.GradientRightToLeft = False
+        Me.JS_Label4.Location = New System.Drawing.Point(12, 32)
+        Me.JS_Label4.Name = "JS_Label4"
+        Me.JS_Label4.Size = New System.Drawing.Size(100, 20)
+        Me.JS_Label4.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label4.TabIndex = 4
+        Me.JS_Label4.Text = "Đối tượng SX:"
+        Me.JS_Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label4.UseGradient = False
+        '
+        'cldDocumentDate
+        '
+        Me.cldDocumentDate.BackgroundStyle.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cldDocumentDate.BackgroundStyle.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cldDocumentDate.BackgroundStyle.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cldDocumentDate.BackgroundStyle.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cldDocumentDate.BackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cldDocumentDate.BackgroundStyle.Class = "TextBoxBorder"
+        Me.cldDocumentDate.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cldDocumentDate.Enabled = False
+        Me.cldDocumentDate.FocusHighlightColor = System.Drawing.Color.Yellow
+        Me.cldDocumentDate.FocusHighlightEnabled = True
+        Me.cldDocumentDate.Format = "Short"
+        Me.cldDocumentDate.InsertKeyMode = System.Windows.Forms.InsertKeyMode.Overwrite
+        Me.cldDocumentDate.Location = New System.Drawing.Point(315, 10)
+        Me.cldDocumentDate.LockedEdit = False
+        Me.cldDocumentDate.Mask = "00/00/0000"
+        Me.cldDocumentDate.Name = "cldDocumentDate"
+        Me.cldDocumentDate.Size = New System.Drawing.Size(80, 20)
+        Me.cldDocumentDate.TabIndex = 3
+        Me.cldDocumentDate.Text = "18072013"
+        Me.cldDocumentDate.Value = New Date(2013, 7, 18, 0, 0, 0, 0)
+        '
+        'JS_Label2
+        '
+        Me.JS_Label2.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label2.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label2.ForeColor = System.Drawing.Color.White
+        Me.JS_Label2.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label2.GradientRightToLeft = False
+        Me.JS_Label2.Location = New System.Drawing.Point(243, 10)
+        Me.JS_Label2.Name = "JS_Label2"
+        Me.JS_Label2.Size = New System.Drawing.Size(69, 20)
+        Me.JS_Label2.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label2.TabIndex = 2
+        Me.JS_Label2.Text = "Ngày lập:"
+        Me.JS_Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label2.UseGradient = False
+        '
+        'txtDocumentID
+        '
+        Me.txtDocumentID.BackColor = System.Drawing.SystemColors.Window
+        Me.txtDocumentID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtDocumentID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtDocumentID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtDocumentID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtDocumentID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtDocumentID.Border.Class = "TextBoxBorder"
+        Me.txtDocumentID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtDocumentID.Enabled = False
+        Me.txtDocumentID.FocusHighlightEnabled = True
+        Me.txtDocumentID.IsASCII = True
+        Me.txtDocumentID.Location = New System.Drawing.Point(115, 10)
+        Me.txtDocumentID.LockedEdit = False
+        Me.txtDocumentID.Name = "txtDocumentID"
+        Me.txtDocumentID.PreventEnterBeep = True
+        Me.txtDocumentID.Size = New System.Drawing.Size(120, 20)
+        Me.txtDocumentID.TabIndex = 1
+        '
+        'JS_Label1
+        '
+        Me.JS_Label1.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label1.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label1.ForeColor = System.Drawing.Color.White
+        Me.JS_Label1.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label1.GradientRightToLeft = False
+        Me.JS_Label1.Location = New System.Drawing.Point(12, 10)
+        Me.JS_Label1.Name = "JS_Label1"
+        Me.JS_Label1.Size = New System.Drawing.Size(100, 20)
+        Me.JS_Label1.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label1.TabIndex = 0
+        Me.JS_Label1.Text = "Lệnh sản xuất:"
+        Me.JS_Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label1.UseGradient = False
+        '
+        'txtMRowID
+        '
+        Me.txtMRowID.BackColor = System.Drawing.SystemColors.Window
+        Me.txtMRowID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMRowID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtMRowID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMRowID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMRowID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMRowID.Border.Class = "TextBoxBorder"
+        Me.txtMRowID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtMRowID.FocusHighlightEnabled = True
+        Me.txtMRowID.IsASCII = False
+        Me.txtMRowID.Location = New System.Drawing.Point(115, 10)
+        Me.txtMRowID.LockedEdit = False
+        Me.txtMRowID.Name = "txtMRowID"
+        Me.txtMRowID.PreventEnterBeep = True
+        Me.txtMRowID.Size = New System.Drawing.Size(120, 20)
+        Me.txtMRowID.TabIndex = 1
+        '
+        'chkSelectedM
+        '
+        Me.chkSelectedM.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.chkSelectedM.AutoSize = True
+        Me.chkSelectedM.Location = New System.Drawing.Point(972, 133)
+        Me.chkSelectedM.LockedEdit = False
+        Me.chkSelectedM.Name = "chkSelectedM"
+        Me.chkSelectedM.Size = New System.Drawing.Size(15, 14)
+        Me.chkSelectedM.TabIndex = 16
+        Me.chkSelectedM.TabStop = False
+        Me.chkSelectedM.UseVisualStyleBackColor = True
+        '
+        'Label2
+        '
+        Me.Label2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label2.Location = New System.Drawing.Point(5, 90)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(998, 5)
+        Me.Label2.TabIndex = 1
+        '
+        'dgvM
+        '
+        Me.dgvM.AllowUserToAddRows = False
+        Me.dgvM.AllowUserToDeleteRows = False
+        Me.dgvM.AllowUserToResizeRows = False
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.Linen
+        Me.dgvM.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvM.AutoColumnsName = True
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvM.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
+        Me.dgvM.ControlAutoShow = True
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle3.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle3.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle3.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle3.SelectionForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgvM.DefaultCellStyle = DataGridViewCellStyle3
+        Me.dgvM.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvM.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Arrow
+        Me.dgvM.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
+        Me.dgvM.IsFindAuto = True
+        Me.dgvM.IsHideZero = True
+        Me.dgvM.IsMenu = False
+        Me.dgvM.IsShow = False
+        Me.dgvM.IsUsedID = False
+        Me.dgvM.Location = New System.Drawing.Point(0, 0)
+        Me.dgvM.LockedEdit = False
+        Me.dgvM.Name = "dgvM"
+        Me.dgvM.ShowRowNumber = True
+        Me.dgvM.Size = New System.Drawing.Size(962, 154)
+        Me.dgvM.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        Me.dgvM.TabIndex = 4
+        '
+        'dgvList
+        '
+        Me.dgvList.AllowUserToAddRows = False
+        Me.dgvList.AllowUserToDeleteRows = False
+        DataGridViewCellStyle4.BackColor = System.Drawing.Color.Linen
+        Me.dgvList.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle4
+        Me.dgvList.AutoColumnsName = True
+        DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle5.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle5.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle5.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle5.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle5.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle5.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvList.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle5
+        Me.dgvList.ControlAutoShow = True
+        DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle6.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle6.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle6.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle6.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle6.SelectionForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgvList.DefaultCellStyle = DataGridViewCellStyle6
+        Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvList.EnabledTop = True
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Arrow
+        Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
+        Me.dgvList.IsFindAuto = True
+        Me.dgvList.IsHideZero = False
+        Me.dgvList.IsMenu = True
+        Me.dgvList.IsSearchBarEnable = True
+        Me.dgvList.IsShow = False
+        Me.dgvList.IsUseAdvMenu = False
+        Me.dgvList.IsUsedID = False
+        Me.dgvList.IsUseSearchBar = True
+        Me.dgvList.IsUseSummaryBar = True
+        Me.dgvList.Location = New System.Drawing.Point(3, 3)
+        Me.dgvList.LockedEdit = False
+        Me.dgvList.MultiSelect = False
+        Me.dgvList.Name = "dgvList"
+        Me.dgvList.ShowRowNumber = True
+        Me.dgvList.Size = New System.Drawing.Size(992, 206)
+        Me.dgvList.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        Me.dgvList.SQLException = ""
+        Me.dgvList.SQLNoRow = ""
+        Me.dgvList.SQLOrder = ""
+        Me.dgvList.SQLResult = ""
+        Me.dgvList.SQLSelect = ""
+        Me.dgvList.SQLWhere = ""
+        Me.dgvList.TabIndex = 0
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.ColumnCount = 1
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.dgvList, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.Panel1, 0, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.Panel2, 0, 2)
+        Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(5, 95)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.TableLayoutPanel1.RowCount = 3
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 40.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 30.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 30.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(998, 531)
+        Me.TableLayoutPanel1.TabIndex = 7
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.dgvF)
+        Me.Panel1.Controls.Add(Me.JS_GridBarF)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel1.Location = New System.Drawing.Point(3, 215)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(992, 153)
+        Me.Panel1.TabIndex = 5
+        '
+        'dgvF
+        '
+        Me.dgvF.AllowUserToAddRows = False
+        Me.dgvF.AllowUserToDeleteRows = False
+        DataGridViewCellStyle7.BackColor = System.Drawing.Color.Linen
+        Me.dgvF.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle7
+        Me.dgvF.AutoColumnsName = True
+        DataGridViewCellStyle8.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle8.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle8.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle8.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle8.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle8.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle8.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvF.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle8
+        Me.dgvF.ControlAutoShow = True
+        DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle9.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle9.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle9.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle9.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle9.SelectionForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle9.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgvF.DefaultCellStyle = DataGridViewCellStyle9
+        Me.dgvF.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvF.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Arrow
+        Me.dgvF.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
+        Me.dgvF.IsFindAuto = True
+        Me.dgvF.IsHideZero = True
+        Me.dgvF.IsMenu = False
+        Me.dgvF.IsShow = False
+        Me.dgvF.IsUsedID = False
+        Me.dgvF.Location = New System.Drawing.Point(0, 0)
+        Me.dgvF.LockedEdit = False
+        Me.dgvF.Name = "dgvF"
+        Me.dgvF.ShowRowNumber = True
+        Me.dgvF.Size = New System.Drawing.Size(962, 153)
+        Me.dgvF.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        Me.dgvF.TabIndex = 5
+        '
+        'JS_GridBarF
+        '
+        Me.JS_GridBarF.AddEnabled = True
+        Me.JS_GridBarF.AddTooltip = "Tách dòng"
+        Me.JS_GridBarF.AddVisible = False
+        Me.JS_GridBarF.BackColor = System.Drawing.Color.Transparent
+        Me.JS_GridBarF.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_GridBarF.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_GridBarF.Copy1Enabled = True
+        Me.JS_GridBarF.Copy1Tooltip = ""
+        Me.JS_GridBarF.Copy1Visible = True
+        Me.JS_GridBarF.Copy2Enabled = True
+        Me.JS_GridBarF.Copy2Tooltip = ""
+        Me.JS_GridBarF.Copy2Visible = True
+        Me.JS_GridBarF.Data = Nothing
+        Me.JS_GridBarF.DataGrid = Nothing
+        Me.JS_GridBarF.Dock = System.Windows.Forms.DockStyle.Right
+        Me.JS_GridBarF.DownEnabled = True
+        Me.JS_GridBarF.DownTooltip = "Dời dòng xuống dưới"
+        Me.JS_GridBarF.DownVisible = False
+        Me.JS_GridBarF.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.JS_GridBarF.Location = New System.Drawing.Point(962, 0)
+        Me.JS_GridBarF.Name = "JS_GridBarF"
+        Me.JS_GridBarF.Padding = New System.Windows.Forms.Padding(1)
+        Me.JS_GridBarF.PKID = "RowID"
+        Me.JS_GridBarF.RemoveEnabled = True
+        Me.JS_GridBarF.RemoveTooltip = "Xóa dòng"
+        Me.JS_GridBarF.RemoveVisible = False
+        Me.JS_GridBarF.Size = New System.Drawing.Size(30, 153)
+        Me.JS_GridBarF.TabIndex = 6
+        Me.JS_GridBarF.UpEnabled = True
+        Me.JS_GridBarF.UpTooltip = "Di chuyển dòng lên trên"
+        Me.JS_GridBarF.UpVisible = False
+        Me.JS_GridBarF.Value = CType(0, Byte)
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.chkSelectedM)
+        Me.Panel2.Controls.Add(Me.dgvM)
+        Me.Panel2.Controls.Add(Me.JS_GridBarM)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel2.Location = New System.Drawing.Point(3, 374)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(992, 154)
+        Me.Panel2.TabIndex = 6
+        '
+        'JS_GridBarM
+        '
+        Me.JS_GridBarM.AddEnabled = True
+        Me.JS_GridBarM.AddTooltip = "Tách dòng"
+        Me.JS_GridBarM.AddVisible = False
+        Me.JS_GridBarM.BackColor = System.Drawing.Color.Transparent
+        Me.JS_GridBarM.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_GridBarM.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_GridBarM.Copy1Enabled = True
+        Me.JS_GridBarM.Copy1Tooltip = ""
+        Me.JS_GridBarM.Copy1Visible = True
+        Me.JS_GridBarM.Copy2Enabled = True
+        Me.JS_GridBarM.Copy2Tooltip = ""
+        Me.JS_GridBarM.Copy2Visible = True
+        Me.JS_GridBarM.Data = Nothing
+        Me.JS_GridBarM.DataGrid = Nothing
+        Me.JS_GridBarM.Dock = System.Windows.Forms.DockStyle.Right
+        Me.JS_GridBarM.DownEnabled = True
+        Me.JS_GridBarM.DownTooltip = "Dời dòng xuống dưới"
+        Me.JS_GridBarM.DownVisible = False
+        Me.JS_GridBarM.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.JS_GridBarM.Location = New System.Drawing.Point(962, 0)
+        Me.JS_GridBarM.Name = "JS_GridBarM"
+        Me.JS_GridBarM.Padding = New System.Windows.Forms.Padding(1)
+        Me.JS_GridBarM.PKID = "RowID"
+        Me.JS_GridBarM.RemoveEnabled = True
+        Me.JS_GridBarM.RemoveTooltip = "Xóa dòng"
+        Me.JS_GridBarM.RemoveVisible = False
+        Me.JS_GridBarM.Size = New System.Drawing.Size(30, 154)
+        Me.JS_GridBarM.TabIndex = 7
+        Me.JS_GridBarM.UpEnabled = True
+        Me.JS_GridBarM.UpTooltip = "Di chuyển dòng lên trên"
+        Me.JS_GridBarM.UpVisible = False
+        Me.JS_GridBarM.Value = CType(0, Byte)
+        '
+        'OM_frmProcessingMExportOM
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1008, 662)
+        Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.JS_Panel1)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.JS_ActionBar1)
+        Me.KeyPreview = True
+        Me.Name = "OM_frmProcessingMExportOM"
+        Me.Padding = New System.Windows.Forms.Padding(5)
+        Me.Text = "Xuất NVL ra SX"
+        Me.JS_Panel1.ResumeLayout(False)
+        CType(Me.dgvM, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dgvList, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        Me.Panel1.ResumeLayout(False)
+        CType(Me.dgvF, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents JS_ActionBar1 As Cyvotor.Libs.JS_ActionBar
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents JS_Panel1 As Cyvotor.Libs.JS_Panel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents dgvM As Cyvotor.Libs.JS_Grid
+    Friend WithEvents dgvList As Cyvotor.Libs.JS_GridX
+    Friend WithEvents JS_Label4 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cldDocumentDate As Cyvotor.Libs.JS_Date
+    Friend WithEvents JS_Label2 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDocumentID As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label1 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtMemoVN As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label3 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbiStatus As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents txtiStatusName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label5 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_Label6 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtCreatorID As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents txtMRowID As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents txtObjectID As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents dgvF As Cyvotor.Libs.JS_Grid
+    Friend WithEvents chkSelectedM As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents btnM As Cyvotor.Libs.JS_Button
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents JS_GridBarF As Cyvotor.Libs.JS_GridBar
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents JS_GridBarM As Cyvotor.Libs.JS_GridBar
+End Class

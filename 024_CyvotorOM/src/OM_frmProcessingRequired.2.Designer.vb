@@ -1,0 +1,4 @@
+Partial Class OM_frmProcessingRequired
+    Inherits Cyvotor.Libs.JS_Form
+
+End Class

@@ -1,0 +1,52 @@
+Partial Class OM_frmProcessingReturn
+    Inherits Libs.JS_Form
+
+    Friend WithEvents cmbProfileID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label22 As Libs.JS_Label
+    Friend WithEvents txtProfileName As Libs.JS_TextBox
+    Friend WithEvents btnPM As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents SuperTabControlPanel7 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents dgvM As Libs.JS_GridX
+    Friend WithEvents SuperTabItem7 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents btnCalcM As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents txtiDataName As Libs.JS_TextBox
+    Friend WithEvents JS_Label7 As Libs.JS_Label
+    Friend WithEvents chkIsFixedCostF As Libs.JS_CheckBox
+    Friend WithEvents chkIsFixedCostM As Libs.JS_CheckBox
+    Friend WithEvents cmbACode5ID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label40 As Libs.JS_Label
+    Friend WithEvents cmbACode4ID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label41 As Libs.JS_Label
+    Friend WithEvents cmbACode3ID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label42 As Libs.JS_Label
+    Friend WithEvents cmbACode2ID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label43 As Libs.JS_Label
+    Friend WithEvents cmbACode1ID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label44 As Libs.JS_Label
+    Friend WithEvents cmbCostID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label39 As Libs.JS_Label
+    Friend WithEvents cmbJobID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label37 As Libs.JS_Label
+    Friend WithEvents btnIVB As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnTools As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuDelZero As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents lblPMID As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents btnPMID As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents SuperTabControlPanel5 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents SuperTabItem5 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents JS_Panel3 As Libs.JS_Panel
+    Friend WithEvents txtInvRemarks As Libs.JS_TextBox
+    Friend WithEvents JS_Label29 As Libs.JS_Label
+    Friend WithEvents txtInvAddress As Libs.JS_TextBox
+    Friend WithEvents JS_Label26 As Libs.JS_Label
+    Friend WithEvents txtTaxCode As Libs.JS_TextBox
+    Friend WithEvents JS_Label25 As Libs.JS_Label
+    Friend WithEvents txtInvName As Libs.JS_TextBox
+    Friend WithEvents JS_Label24 As Libs.JS_Label
+    Friend WithEvents cldInvDate As Libs.JS_Date
+    Friend WithEvents JS_Label10 As Libs.JS_Label
+    Friend WithEvents nudInvValue As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label30 As Libs.JS_Label
+    Friend WithEvents txtInvSeri As Libs.JS_TextBox
+    Friend WithEvents JS_Label31 As Libs.JS_Label
+End Class

@@ -1,0 +1,1838 @@
+Imports Cyvotor.Libs
+Partial Class PM_frmProductionFinished
+    Inherits JS_Form
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle11 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle12 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PM_frmProductionFinished))
+        Dim DataGridViewCellStyle13 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle14 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle15 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.sptList = New DevComponents.DotNetBar.SuperTabControl
+        Me.SuperTabControlPanel2 = New DevComponents.DotNetBar.SuperTabControlPanel
+        Me.sptDetail = New DevComponents.DotNetBar.SuperTabControl
+        Me.SuperTabControlPanel3 = New DevComponents.DotNetBar.SuperTabControlPanel
+        Me.Panel2 = New System.Windows.Forms.Panel
+        Me.dgvF = New Cyvotor.Libs.JS_GridX
+        Me.JS_GridBarF = New Cyvotor.Libs.JS_GridBar
+        Me.tabF = New DevComponents.DotNetBar.SuperTabItem
+        Me.SuperTabControlPanel8 = New DevComponents.DotNetBar.SuperTabControlPanel
+        Me.Panel1 = New System.Windows.Forms.Panel
+        Me.dgvE = New Cyvotor.Libs.JS_GridX
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.JS_GridBarE = New Cyvotor.Libs.JS_GridBar
+        Me.tabE = New DevComponents.DotNetBar.SuperTabItem
+        Me.SuperTabControlPanel5 = New DevComponents.DotNetBar.SuperTabControlPanel
+        Me.Panel3 = New System.Windows.Forms.Panel
+        Me.dgvS = New Cyvotor.Libs.JS_GridX
+        Me.JS_GridBarS = New Cyvotor.Libs.JS_GridBar
+        Me.SuperTabItem3 = New DevComponents.DotNetBar.SuperTabItem
+        Me.SuperTabControlPanel7 = New DevComponents.DotNetBar.SuperTabControlPanel
+        Me.dgvM = New Cyvotor.Libs.JS_GridX
+        Me.tabM = New DevComponents.DotNetBar.SuperTabItem
+        Me.btnCalcM = New DevComponents.DotNetBar.ButtonItem
+        Me.btnPM = New DevComponents.DotNetBar.ButtonItem
+        Me.btnPMID = New DevComponents.DotNetBar.ButtonItem
+        Me.btnMP = New DevComponents.DotNetBar.ButtonItem
+        Me.btnIRS = New DevComponents.DotNetBar.ButtonItem
+        Me.btnTools = New DevComponents.DotNetBar.ButtonItem
+        Me.btnIVB = New DevComponents.DotNetBar.ButtonItem
+        Me.mnuClearM = New DevComponents.DotNetBar.ButtonItem
+        Me.btnAlloF = New DevComponents.DotNetBar.ButtonItem
+        Me.btnAlloM = New DevComponents.DotNetBar.ButtonItem
+        Me.mnuDelZero = New DevComponents.DotNetBar.ButtonItem
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.sptGeneral = New DevComponents.DotNetBar.SuperTabControl
+        Me.SuperTabControlPanel4 = New DevComponents.DotNetBar.SuperTabControlPanel
+        Me.JS_Panel1 = New Cyvotor.Libs.JS_Panel
+        Me.txtProfileName = New Cyvotor.Libs.JS_TextBox
+        Me.cmbProfileID = New Cyvotor.Libs.JS_ComboEx
+        Me.JS_Label22 = New Cyvotor.Libs.JS_Label
+        Me.txtObjectName = New Cyvotor.Libs.JS_TextBox
+        Me.cmbBranchID = New Cyvotor.Libs.JS_ComboEx
+        Me.JS_Label6 = New Cyvotor.Libs.JS_Label
+        Me.txtMemoEG = New Cyvotor.Libs.JS_TextBox
+        Me.cmbObjectID = New Cyvotor.Libs.JS_ComboEx
+        Me.JS_Label4 = New Cyvotor.Libs.JS_Label
+        Me.txtMemoVN = New Cyvotor.Libs.JS_TextBox
+        Me.JS_Label3 = New Cyvotor.Libs.JS_Label
+        Me.cldDocumentDate = New Cyvotor.Libs.JS_Date
+        Me.JS_Label2 = New Cyvotor.Libs.JS_Label
+        Me.btnID = New Cyvotor.Libs.JS_Button
+        Me.txtDocumentID = New Cyvotor.Libs.JS_TextBox
+        Me.JS_Label1 = New Cyvotor.Libs.JS_Label
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.JS_Panel2 = New Cyvotor.Libs.JS_Panel
+        Me.nudiApp = New Cyvotor.Libs.JS_NumericUpDown
+        Me.nudiStatus = New Cyvotor.Libs.JS_NumericUpDown
+        Me.nudiData = New Cyvotor.Libs.JS_NumericUpDown
+        Me.cmbFactoryID = New Cyvotor.Libs.JS_ComboEx
+        Me.JS_Label8 = New Cyvotor.Libs.JS_Label
+        Me.txtiDataName = New Cyvotor.Libs.JS_TextBox
+        Me.JS_Label7 = New Cyvotor.Libs.JS_Label
+        Me.txtiAppName = New Cyvotor.Libs.JS_TextBox
+        Me.JS_Label12 = New Cyvotor.Libs.JS_Label
+        Me.txtiStatusName = New Cyvotor.Libs.JS_TextBox
+        Me.JS_Label5 = New Cyvotor.Libs.JS_Label
+        Me.SuperTabItem4 = New DevComponents.DotNetBar.SuperTabItem
+        Me.SuperTabControlPanel6 = New DevComponents.DotNetBar.SuperTabControlPanel
+        Me.JS_Panel4 = New Cyvotor.Libs.JS_Panel
+        Me.chkIsFixedCostF = New Cyvotor.Libs.JS_CheckBox
+        Me.chkIsFixedCostM = New Cyvotor.Libs.JS_CheckBox
+        Me.cmbACode5ID = New Cyvotor.Libs.JS_ComboEx
+        Me.JS_Label40 = New Cyvotor.Libs.JS_Label
+        Me.cmbACode4ID = New Cyvotor.Libs.JS_ComboEx
+        Me.JS_Label41 = New Cyvotor.Libs.JS_Label
+        Me.cmbACode3ID = New Cyvotor.Libs.JS_ComboEx
+        Me.JS_Label42 = New Cyvotor.Libs.JS_Label
+        Me.cmbACode2ID = New Cyvotor.Libs.JS_ComboEx
+        Me.JS_Label43 = New Cyvotor.Libs.JS_Label
+        Me.cmbACode1ID = New Cyvotor.Libs.JS_ComboEx
+        Me.JS_Label44 = New Cyvotor.Libs.JS_Label
+        Me.cmbCostID = New Cyvotor.Libs.JS_ComboEx
+        Me.JS_Label39 = New Cyvotor.Libs.JS_Label
+        Me.cmbJobID = New Cyvotor.Libs.JS_ComboEx
+        Me.JS_Label37 = New Cyvotor.Libs.JS_Label
+        Me.SuperTabItem6 = New DevComponents.DotNetBar.SuperTabItem
+        Me.lblPMID = New DevComponents.DotNetBar.LabelItem
+        Me.SuperTabItem2 = New DevComponents.DotNetBar.SuperTabItem
+        Me.SuperTabControlPanel1 = New DevComponents.DotNetBar.SuperTabControlPanel
+        Me.dgvList = New Cyvotor.Libs.JS_GridX
+        Me.SuperTabItem1 = New DevComponents.DotNetBar.SuperTabItem
+        Me.lblMRowID = New DevComponents.DotNetBar.LabelItem
+        Me.lblStampID = New DevComponents.DotNetBar.LabelItem
+        Me.lblIRSMRowID = New DevComponents.DotNetBar.LabelItem
+        Me.JS_ActionBar1 = New Cyvotor.Libs.JS_ActionBar
+        CType(Me.sptList, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.sptList.SuspendLayout()
+        Me.SuperTabControlPanel2.SuspendLayout()
+        CType(Me.sptDetail, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.sptDetail.SuspendLayout()
+        Me.SuperTabControlPanel3.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        CType(Me.dgvF, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuperTabControlPanel8.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        CType(Me.dgvE, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuperTabControlPanel5.SuspendLayout()
+        Me.Panel3.SuspendLayout()
+        CType(Me.dgvS, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuperTabControlPanel7.SuspendLayout()
+        CType(Me.dgvM, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.sptGeneral, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.sptGeneral.SuspendLayout()
+        Me.SuperTabControlPanel4.SuspendLayout()
+        Me.JS_Panel1.SuspendLayout()
+        Me.JS_Panel2.SuspendLayout()
+        CType(Me.nudiApp, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudiStatus, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudiData, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuperTabControlPanel6.SuspendLayout()
+        Me.JS_Panel4.SuspendLayout()
+        Me.SuperTabControlPanel1.SuspendLayout()
+        CType(Me.dgvList, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        'Label1
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Label1.Location = New System.Drawing.Point(3, 696)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(1344, 5)
+        Me.Label1.TabIndex = 1
+        'sptList
+        Me.sptList.ControlBox.CloseBox.Name = ""
+        Me.sptList.ControlBox.MenuBox.Name = ""
+        Me.sptList.ControlBox.Name = ""
+        Me.sptList.ControlBox.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.sptList.ControlBox.MenuBox, Me.sptList.ControlBox.CloseBox})
+        Me.sptList.Controls.Add(Me.SuperTabControlPanel2)
+        Me.sptList.Controls.Add(Me.SuperTabControlPanel1)
+        Me.sptList.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.sptList.ItemPadding.Left = 3
+        Me.sptList.Location = New System.Drawing.Point(3, 3)
+        Me.sptList.Name = "sptList"
+        Me.sptList.ReorderTabsEnabled = True
+        Me.sptList.SelectedTabFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.sptList.SelectedTabIndex = 1
+        Me.sptList.Size = New System.Drawing.Size(1344, 693)
+        Me.sptList.TabFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.sptList.TabIndex = 0
+        Me.sptList.Tabs.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.SuperTabItem1, Me.SuperTabItem2, Me.lblMRowID, Me.lblStampID, Me.lblIRSMRowID})
+        Me.sptList.TabStyle = DevComponents.DotNetBar.eSuperTabStyle.Office2010BackstageBlue
+        Me.sptList.Text = "SuperTabControl1"
+        'SuperTabControlPanel2
+        Me.SuperTabControlPanel2.Controls.Add(Me.sptDetail)
+        Me.SuperTabControlPanel2.Controls.Add(Me.Label2)
+        Me.SuperTabControlPanel2.Controls.Add(Me.sptGeneral)
+        Me.SuperTabControlPanel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SuperTabControlPanel2.Location = New System.Drawing.Point(0, 23)
+        Me.SuperTabControlPanel2.Name = "SuperTabControlPanel2"
+        Me.SuperTabControlPanel2.Size = New System.Drawing.Size(1344, 670)
+        Me.SuperTabControlPanel2.TabIndex = 0
+        Me.SuperTabControlPanel2.TabItem = Me.SuperTabItem2
+        'sptDetail
+        Me.sptDetail.ControlBox.CloseBox.Name = ""
+        Me.sptDetail.ControlBox.MenuBox.Name = ""
+        Me.sptDetail.ControlBox.Name = ""
+        Me.sptDetail.ControlBox.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.sptDetail.ControlBox.MenuBox, Me.sptDetail.ControlBox.CloseBox})
+        Me.sptDetail.Controls.Add(Me.SuperTabControlPanel3)
+        Me.sptDetail.Controls.Add(Me.SuperTabControlPanel8)
+        Me.sptDetail.Controls.Add(Me.SuperTabControlPanel5)
+        Me.sptDetail.Controls.Add(Me.SuperTabControlPanel7)
+        Me.sptDetail.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.sptDetail.ItemPadding.Left = 5
+        Me.sptDetail.Location = New System.Drawing.Point(0, 144)
+        Me.sptDetail.Name = "sptDetail"
+        Me.sptDetail.ReorderTabsEnabled = True
+        Me.sptDetail.SelectedTabFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.sptDetail.SelectedTabIndex = 0
+        Me.sptDetail.Size = New System.Drawing.Size(1344, 526)
+        Me.sptDetail.TabFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.sptDetail.TabIndex = 2
+        Me.sptDetail.Tabs.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.tabF, Me.tabM, Me.SuperTabItem3, Me.tabE, Me.btnCalcM, Me.btnPM, Me.btnPMID, Me.btnMP, Me.btnIRS, Me.btnTools})
+        Me.sptDetail.TabStyle = DevComponents.DotNetBar.eSuperTabStyle.Office2010Dock
+        Me.sptDetail.Text = "SuperTabControl2"
+        'SuperTabControlPanel3
+        Me.SuperTabControlPanel3.Controls.Add(Me.Panel2)
+        Me.SuperTabControlPanel3.Controls.Add(Me.JS_GridBarF)
+        Me.SuperTabControlPanel3.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SuperTabControlPanel3.Location = New System.Drawing.Point(0, 24)
+        Me.SuperTabControlPanel3.Name = "SuperTabControlPanel3"
+        Me.SuperTabControlPanel3.Size = New System.Drawing.Size(1344, 502)
+        Me.SuperTabControlPanel3.TabIndex = 1
+        Me.SuperTabControlPanel3.TabItem = Me.tabF
+        'Panel2
+        Me.Panel2.Controls.Add(Me.dgvF)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel2.Location = New System.Drawing.Point(0, 0)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(1314, 502)
+        Me.Panel2.TabIndex = 1
+        'dgvF
+        Me.dgvF.AllowUserToAddRows = False
+        Me.dgvF.AllowUserToDeleteRows = False
+        Me.dgvF.AllowUserToResizeRows = False
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.Linen
+        Me.dgvF.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvF.AutoColumnsName = True
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvF.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
+        Me.dgvF.ControlAutoShow = True
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle3.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle3.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle3.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle3.SelectionForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgvF.DefaultCellStyle = DataGridViewCellStyle3
+        Me.dgvF.EnabledTop = True
+        Me.dgvF.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.ReadOnly
+        Me.dgvF.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
+        Me.dgvF.IsFindAuto = True
+        Me.dgvF.IsHideZero = False
+        Me.dgvF.IsMenu = True
+        Me.dgvF.IsSearchBarEnable = True
+        Me.dgvF.IsShow = False
+        Me.dgvF.IsUseAdvMenu = False
+        Me.dgvF.IsUsedID = False
+        Me.dgvF.IsUseSearchBar = True
+        Me.dgvF.IsUseSummaryBar = True
+        Me.dgvF.Location = New System.Drawing.Point(72, 38)
+        Me.dgvF.LockedEdit = True
+        Me.dgvF.Name = "dgvF"
+        Me.dgvF.RowHeadersWidth = 30
+        Me.dgvF.ShowRowNumber = True
+        Me.dgvF.Size = New System.Drawing.Size(153, 129)
+        Me.dgvF.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.dgvF.SQLException = ""
+        Me.dgvF.SQLNoRow = ""
+        Me.dgvF.SQLOrder = ""
+        Me.dgvF.SQLResult = ""
+        Me.dgvF.SQLSelect = ""
+        Me.dgvF.SQLWhere = ""
+        Me.dgvF.TabIndex = 0
+        'JS_GridBarF
+        Me.JS_GridBarF.AddEnabled = True
+        Me.JS_GridBarF.AddTooltip = "Tách dòng"
+        Me.JS_GridBarF.AddVisible = True
+        Me.JS_GridBarF.BackColor = System.Drawing.Color.Transparent
+        Me.JS_GridBarF.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_GridBarF.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_GridBarF.Copy1Enabled = True
+        Me.JS_GridBarF.Copy1Tooltip = ""
+        Me.JS_GridBarF.Copy1Visible = False
+        Me.JS_GridBarF.Copy2Enabled = True
+        Me.JS_GridBarF.Copy2Tooltip = ""
+        Me.JS_GridBarF.Copy2Visible = False
+        Me.JS_GridBarF.Data = Nothing
+        Me.JS_GridBarF.DataGrid = Nothing
+        Me.JS_GridBarF.Dock = System.Windows.Forms.DockStyle.Right
+        Me.JS_GridBarF.DownEnabled = True
+        Me.JS_GridBarF.DownTooltip = "Dời dòng xuống dưới"
+        Me.JS_GridBarF.DownVisible = False
+        Me.JS_GridBarF.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.JS_GridBarF.Location = New System.Drawing.Point(1314, 0)
+        Me.JS_GridBarF.Name = "JS_GridBarF"
+        Me.JS_GridBarF.Padding = New System.Windows.Forms.Padding(1)
+        Me.JS_GridBarF.PKID = "RowID"
+        Me.JS_GridBarF.RemoveEnabled = True
+        Me.JS_GridBarF.RemoveTooltip = "Xóa dòng"
+        Me.JS_GridBarF.RemoveVisible = True
+        Me.JS_GridBarF.Size = New System.Drawing.Size(30, 502)
+        Me.JS_GridBarF.TabIndex = 5
+        Me.JS_GridBarF.UpEnabled = True
+        Me.JS_GridBarF.UpTooltip = "Di chuyển dòng lên trên"
+        Me.JS_GridBarF.UpVisible = False
+        Me.JS_GridBarF.Value = CType(0, Byte)
+        'tabF
+        Me.tabF.AttachedControl = Me.SuperTabControlPanel3
+        Me.tabF.GlobalItem = False
+        Me.tabF.Name = "tabF"
+        Me.tabF.Text = "5.Sản phẩm nhập kho"
+        'SuperTabControlPanel8
+        Me.SuperTabControlPanel8.Controls.Add(Me.Panel1)
+        Me.SuperTabControlPanel8.Controls.Add(Me.Label4)
+        Me.SuperTabControlPanel8.Controls.Add(Me.JS_GridBarE)
+        Me.SuperTabControlPanel8.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SuperTabControlPanel8.Location = New System.Drawing.Point(0, 24)
+        Me.SuperTabControlPanel8.Name = "SuperTabControlPanel8"
+        Me.SuperTabControlPanel8.Size = New System.Drawing.Size(1002, 502)
+        Me.SuperTabControlPanel8.TabIndex = 0
+        Me.SuperTabControlPanel8.TabItem = Me.tabE
+        'Panel1
+        Me.Panel1.Controls.Add(Me.dgvE)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel1.Location = New System.Drawing.Point(0, 0)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(967, 502)
+        Me.Panel1.TabIndex = 2
+        'dgvE
+        Me.dgvE.AllowUserToAddRows = False
+        Me.dgvE.AllowUserToDeleteRows = False
+        DataGridViewCellStyle4.BackColor = System.Drawing.Color.Linen
+        Me.dgvE.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle4
+        Me.dgvE.AutoColumnsName = True
+        DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle5.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle5.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle5.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle5.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle5.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle5.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvE.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle5
+        Me.dgvE.ControlAutoShow = True
+        DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle6.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle6.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle6.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle6.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle6.SelectionForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgvE.DefaultCellStyle = DataGridViewCellStyle6
+        Me.dgvE.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvE.EnabledTop = True
+        Me.dgvE.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Enter
+        Me.dgvE.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
+        Me.dgvE.IsFindAuto = True
+        Me.dgvE.IsHideZero = True
+        Me.dgvE.IsMenu = True
+        Me.dgvE.IsSearchBarEnable = True
+        Me.dgvE.IsShow = False
+        Me.dgvE.IsUseAdvMenu = False
+        Me.dgvE.IsUsedID = False
+        Me.dgvE.IsUseSearchBar = True
+        Me.dgvE.IsUseSummaryBar = True
+        Me.dgvE.Location = New System.Drawing.Point(0, 0)
+        Me.dgvE.LockedEdit = True
+        Me.dgvE.Name = "dgvE"
+        Me.dgvE.ShowRowNumber = True
+        Me.dgvE.Size = New System.Drawing.Size(967, 502)
+        Me.dgvE.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.dgvE.SQLException = ""
+        Me.dgvE.SQLNoRow = ""
+        Me.dgvE.SQLOrder = ""
+        Me.dgvE.SQLResult = ""
+        Me.dgvE.SQLSelect = ""
+        Me.dgvE.SQLWhere = ""
+        Me.dgvE.TabIndex = 0
+        'Label4
+        Me.Label4.Dock = System.Windows.Forms.DockStyle.Right
+        Me.Label4.Location = New System.Drawing.Point(967, 0)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(5, 502)
+        Me.Label4.TabIndex = 0
+        'JS_GridBarE
+        Me.JS_GridBarE.AddEnabled = True
+        Me.JS_GridBarE.AddTooltip = "Tách dòng"
+        Me.JS_GridBarE.AddVisible = True
+        Me.JS_GridBarE.BackColor = System.Drawing.Color.Transparent
+        Me.JS_GridBarE.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_GridBarE.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_GridBarE.Copy1Enabled = True
+        Me.JS_GridBarE.Copy1Tooltip = ""
+        Me.JS_GridBarE.Copy1Visible = False
+        Me.JS_GridBarE.Copy2Enabled = True
+        Me.JS_GridBarE.Copy2Tooltip = ""
+        Me.JS_GridBarE.Copy2Visible = False
+        Me.JS_GridBarE.Data = Nothing
+        Me.JS_GridBarE.DataGrid = Nothing
+        Me.JS_GridBarE.Dock = System.Windows.Forms.DockStyle.Right
+        Me.JS_GridBarE.DownEnabled = True
+        Me.JS_GridBarE.DownTooltip = "Dời dòng xuống dưới"
+        Me.JS_GridBarE.DownVisible = True
+        Me.JS_GridBarE.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.JS_GridBarE.Location = New System.Drawing.Point(972, 0)
+        Me.JS_GridBarE.Name = "JS_GridBarE"
+        Me.JS_GridBarE.Padding = New System.Windows.Forms.Padding(1)
+        Me.JS_GridBarE.PKID = "RowID"
+        Me.JS_GridBarE.RemoveEnabled = True
+        Me.JS_GridBarE.RemoveTooltip = "Xóa dòng"
+        Me.JS_GridBarE.RemoveVisible = True
+        Me.JS_GridBarE.Size = New System.Drawing.Size(30, 502)
+        Me.JS_GridBarE.TabIndex = 1
+        Me.JS_GridBarE.UpEnabled = True
+        Me.JS_GridBarE.UpTooltip = "Di chuyển dòng lên trên"
+        Me.JS_GridBarE.UpVisible = True
+        Me.JS_GridBarE.Value = CType(0, Byte)
+        'tabE
+        Me.tabE.AttachedControl = Me.SuperTabControlPanel8
+        Me.tabE.GlobalItem = False
+        Me.tabE.Name = "tabE"
+        Me.tabE.Text = "Thống kê sản xuất"
+        'SuperTabControlPanel5
+        Me.SuperTabControlPanel5.Controls.Add(Me.Panel3)
+        Me.SuperTabControlPanel5.Controls.Add(Me.JS_GridBarS)
+        Me.SuperTabControlPanel5.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SuperTabControlPanel5.Location = New System.Drawing.Point(0, 24)
+        Me.SuperTabControlPanel5.Name = "SuperTabControlPanel5"
+        Me.SuperTabControlPanel5.Size = New System.Drawing.Size(1002, 502)
+        Me.SuperTabControlPanel5.TabIndex = 0
+        Me.SuperTabControlPanel5.TabItem = Me.SuperTabItem3
+        'Panel3
+        Me.Panel3.Controls.Add(Me.dgvS)
+        Me.Panel3.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel3.Location = New System.Drawing.Point(0, 0)
+        Me.Panel3.Name = "Panel3"
+        Me.Panel3.Size = New System.Drawing.Size(972, 502)
+        Me.Panel3.TabIndex = 7
+        'dgvS
+        Me.dgvS.AllowUserToAddRows = False
+        Me.dgvS.AllowUserToDeleteRows = False
+        Me.dgvS.AllowUserToResizeRows = False
+        DataGridViewCellStyle7.BackColor = System.Drawing.Color.Linen
+        Me.dgvS.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle7
+        Me.dgvS.AutoColumnsName = True
+        DataGridViewCellStyle8.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle8.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle8.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle8.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle8.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle8.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle8.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvS.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle8
+        Me.dgvS.ControlAutoShow = True
+        DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle9.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle9.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle9.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle9.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle9.SelectionForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle9.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgvS.DefaultCellStyle = DataGridViewCellStyle9
+        Me.dgvS.EnabledTop = True
+        Me.dgvS.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.ReadOnly
+        Me.dgvS.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
+        Me.dgvS.IsFindAuto = True
+        Me.dgvS.IsHideZero = False
+        Me.dgvS.IsMenu = True
+        Me.dgvS.IsSearchBarEnable = True
+        Me.dgvS.IsShow = False
+        Me.dgvS.IsUseAdvMenu = False
+        Me.dgvS.IsUsedID = False
+        Me.dgvS.IsUseSearchBar = True
+        Me.dgvS.IsUseSummaryBar = True
+        Me.dgvS.Location = New System.Drawing.Point(60, 29)
+        Me.dgvS.LockedEdit = True
+        Me.dgvS.Name = "dgvS"
+        Me.dgvS.RowHeadersWidth = 30
+        Me.dgvS.ShowRowNumber = True
+        Me.dgvS.Size = New System.Drawing.Size(88, 77)
+        Me.dgvS.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.dgvS.SQLException = ""
+        Me.dgvS.SQLNoRow = ""
+        Me.dgvS.SQLOrder = ""
+        Me.dgvS.SQLResult = ""
+        Me.dgvS.SQLSelect = ""
+        Me.dgvS.SQLWhere = ""
+        Me.dgvS.TabIndex = 1
+        'JS_GridBarS
+        Me.JS_GridBarS.AddEnabled = True
+        Me.JS_GridBarS.AddTooltip = "Tách dòng"
+        Me.JS_GridBarS.AddVisible = True
+        Me.JS_GridBarS.BackColor = System.Drawing.Color.Transparent
+        Me.JS_GridBarS.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_GridBarS.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_GridBarS.Copy1Enabled = True
+        Me.JS_GridBarS.Copy1Tooltip = ""
+        Me.JS_GridBarS.Copy1Visible = False
+        Me.JS_GridBarS.Copy2Enabled = True
+        Me.JS_GridBarS.Copy2Tooltip = ""
+        Me.JS_GridBarS.Copy2Visible = False
+        Me.JS_GridBarS.Data = Nothing
+        Me.JS_GridBarS.DataGrid = Nothing
+        Me.JS_GridBarS.Dock = System.Windows.Forms.DockStyle.Right
+        Me.JS_GridBarS.DownEnabled = True
+        Me.JS_GridBarS.DownTooltip = "Dời dòng xuống dưới"
+        Me.JS_GridBarS.DownVisible = False
+        Me.JS_GridBarS.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.JS_GridBarS.Location = New System.Drawing.Point(972, 0)
+        Me.JS_GridBarS.Name = "JS_GridBarS"
+        Me.JS_GridBarS.Padding = New System.Windows.Forms.Padding(1)
+        Me.JS_GridBarS.PKID = "RowID"
+        Me.JS_GridBarS.RemoveEnabled = True
+        Me.JS_GridBarS.RemoveTooltip = "Xóa dòng"
+        Me.JS_GridBarS.RemoveVisible = True
+        Me.JS_GridBarS.Size = New System.Drawing.Size(30, 502)
+        Me.JS_GridBarS.TabIndex = 6
+        Me.JS_GridBarS.UpEnabled = True
+        Me.JS_GridBarS.UpTooltip = "Di chuyển dòng lên trên"
+        Me.JS_GridBarS.UpVisible = False
+        Me.JS_GridBarS.Value = CType(0, Byte)
+        'SuperTabItem3
+        Me.SuperTabItem3.AttachedControl = Me.SuperTabControlPanel5
+        Me.SuperTabItem3.GlobalItem = False
+        Me.SuperTabItem3.Name = "SuperTabItem3"
+        Me.SuperTabItem3.Text = "7.Phế liệu thu hồi"
+        'SuperTabControlPanel7
+        Me.SuperTabControlPanel7.Controls.Add(Me.dgvM)
+        Me.SuperTabControlPanel7.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SuperTabControlPanel7.Location = New System.Drawing.Point(0, 24)
+        Me.SuperTabControlPanel7.Name = "SuperTabControlPanel7"
+        Me.SuperTabControlPanel7.Size = New System.Drawing.Size(1002, 502)
+        Me.SuperTabControlPanel7.TabIndex = 0
+        Me.SuperTabControlPanel7.TabItem = Me.tabM
+        'dgvM
+        Me.dgvM.AllowUserToAddRows = False
+        Me.dgvM.AllowUserToDeleteRows = False
+        Me.dgvM.AllowUserToResizeRows = False
+        DataGridViewCellStyle10.BackColor = System.Drawing.Color.Linen
+        Me.dgvM.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle10
+        Me.dgvM.AutoColumnsName = True
+        DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle11.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle11.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle11.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle11.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle11.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle11.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvM.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle11
+        Me.dgvM.ControlAutoShow = True
+        DataGridViewCellStyle12.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle12.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle12.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle12.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle12.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle12.SelectionForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle12.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgvM.DefaultCellStyle = DataGridViewCellStyle12
+        Me.dgvM.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvM.EnabledTop = True
+        Me.dgvM.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.ReadOnly
+        Me.dgvM.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
+        Me.dgvM.IsFindAuto = True
+        Me.dgvM.IsHideZero = False
+        Me.dgvM.IsMenu = True
+        Me.dgvM.IsSearchBarEnable = True
+        Me.dgvM.IsShow = False
+        Me.dgvM.IsUseAdvMenu = False
+        Me.dgvM.IsUsedID = False
+        Me.dgvM.IsUseSearchBar = True
+        Me.dgvM.IsUseSummaryBar = True
+        Me.dgvM.Location = New System.Drawing.Point(0, 0)
+        Me.dgvM.LockedEdit = True
+        Me.dgvM.Name = "dgvM"
+        Me.dgvM.RowHeadersWidth = 30
+        Me.dgvM.ShowRowNumber = True
+        Me.dgvM.Size = New System.Drawing.Size(1002, 502)
+        Me.dgvM.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.dgvM.SQLException = ""
+        Me.dgvM.SQLNoRow = ""
+        Me.dgvM.SQLOrder = ""
+        Me.dgvM.SQLResult = ""
+        Me.dgvM.SQLSelect = ""
+        Me.dgvM.SQLWhere = ""
+        Me.dgvM.TabIndex = 0
+        'tabM
+        Me.tabM.AttachedControl = Me.SuperTabControlPanel7
+        Me.tabM.GlobalItem = False
+        Me.tabM.Name = "tabM"
+        Me.tabM.Text = "6.Nguyên liệu sử dụng"
+        'btnCalcM
+        Me.btnCalcM.ButtonStyle = DevComponents.DotNetBar.eButtonStyle.ImageAndText
+        Me.btnCalcM.Image = My.Resources.Resources.Calc
+        Me.btnCalcM.Name = "btnCalcM"
+        Me.btnCalcM.Text = "8.Tính NVL"
+        Me.btnCalcM.Tooltip = "Tính toán số lượng TP/BTP/NVL cần sản xuất, cần sử dụng"
+        'btnPM
+        Me.btnPM.BeginGroup = True
+        Me.btnPM.ButtonStyle = DevComponents.DotNetBar.eButtonStyle.ImageAndText
+        Me.btnPM.Image = My.Resources.Resources.Right
+        Me.btnPM.Name = "btnPM"
+        Me.btnPM.Text = "9.Tìm LSX"
+        Me.btnPM.Tooltip = "Tạo Kế hoạch sản xuất theo Đơn hàng"
+        'btnPMID
+        Me.btnPMID.ButtonStyle = DevComponents.DotNetBar.eButtonStyle.ImageAndText
+        Me.btnPMID.Image = My.Resources.Resources.Tag
+        Me.btnPMID.Name = "btnPMID"
+        Me.btnPMID.Text = "B. Đọc LSX"
+        'btnMP
+        Me.btnMP.ButtonStyle = DevComponents.DotNetBar.eButtonStyle.ImageAndText
+        Me.btnMP.Image = My.Resources.Resources.Tag
+        Me.btnMP.Name = "btnMP"
+        Me.btnMP.Text = "M. Lịch Chạy Máy"
+        'btnIRS
+        Me.btnIRS.ButtonStyle = DevComponents.DotNetBar.eButtonStyle.ImageAndText
+        Me.btnIRS.Image = My.Resources.Resources.Tag
+        Me.btnIRS.Name = "btnIRS"
+        Me.btnIRS.Text = "<u>V.</u> Đọc Yêu cầu NK"
+        'btnTools
+        Me.btnTools.AutoExpandOnClick = True
+        Me.btnTools.BeginGroup = True
+        Me.btnTools.ButtonStyle = DevComponents.DotNetBar.eButtonStyle.ImageAndText
+        Me.btnTools.Image = My.Resources.Resources.Tag
+        Me.btnTools.Name = "btnTools"
+        Me.btnTools.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.btnIVB, Me.mnuClearM, Me.btnAlloF, Me.btnAlloM, Me.mnuDelZero})
+        Me.btnTools.Text = "Tiện ích"
+        'btnIVB
+        Me.btnIVB.ButtonStyle = DevComponents.DotNetBar.eButtonStyle.ImageAndText
+        Me.btnIVB.Image = My.Resources.Resources.Tag
+        Me.btnIVB.Name = "btnIVB"
+        Me.btnIVB.Text = "Kiểm tra tồn kho"
+        'mnuClearM
+        Me.mnuClearM.BeginGroup = True
+        Me.mnuClearM.Image = My.Resources.Resources.Calc
+        Me.mnuClearM.Name = "mnuClearM"
+        Me.mnuClearM.Text = "Trừ hết NVL đã xuất của LSX"
+        'btnAlloF
+        Me.btnAlloF.BeginGroup = True
+        Me.btnAlloF.Name = "btnAlloF"
+        Me.btnAlloF.Symbol = ChrW(&HF055)
+        Me.btnAlloF.SymbolColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.btnAlloF.SymbolSize = 12.0!
+        Me.btnAlloF.Text = "Xem/Sửa Tổng số lượng Sản phẩm"
+        Me.btnAlloF.Tooltip = "Nếu 1 mã sản phẩm có nhiều dòng, tiện ích này cho phép nhập số tổng, và phần mềm " & _
+            "tự tính lại số lượng cho từng dòng"
+        'btnAlloM
+        Me.btnAlloM.Name = "btnAlloM"
+        Me.btnAlloM.Symbol = ChrW(&HF055)
+        Me.btnAlloM.SymbolColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.btnAlloM.SymbolSize = 12.0!
+        Me.btnAlloM.Text = "Xem/Sửa Tổng số lượng Nguyên phụ liệu"
+        Me.btnAlloM.Tooltip = "Nếu 1 Mã NPL có nhiều dòng, tiện ích này cho phép nhập số tổng, và phần mềm tự tí" & _
+            "nh lại số lượng cho từng dòng"
+        'mnuDelZero
+        Me.mnuDelZero.BeginGroup = True
+        Me.mnuDelZero.ButtonStyle = DevComponents.DotNetBar.eButtonStyle.ImageAndText
+        Me.mnuDelZero.Image = My.Resources.Resources.Del
+        Me.mnuDelZero.Name = "mnuDelZero"
+        Me.mnuDelZero.Text = "Xóa tất cả dòng Số lượng = 0"
+        'Label2
+        Me.Label2.BackColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.Label2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label2.Location = New System.Drawing.Point(0, 139)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(1344, 5)
+        Me.Label2.TabIndex = 1
+        'sptGeneral
+        Me.sptGeneral.ControlBox.CloseBox.Name = ""
+        Me.sptGeneral.ControlBox.MenuBox.Name = ""
+        Me.sptGeneral.ControlBox.Name = ""
+        Me.sptGeneral.ControlBox.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.sptGeneral.ControlBox.MenuBox, Me.sptGeneral.ControlBox.CloseBox})
+        Me.sptGeneral.Controls.Add(Me.SuperTabControlPanel4)
+        Me.sptGeneral.Controls.Add(Me.SuperTabControlPanel6)
+        Me.sptGeneral.Dock = System.Windows.Forms.DockStyle.Top
+        Me.sptGeneral.Location = New System.Drawing.Point(0, 0)
+        Me.sptGeneral.Name = "sptGeneral"
+        Me.sptGeneral.ReorderTabsEnabled = True
+        Me.sptGeneral.SelectedTabFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.sptGeneral.SelectedTabIndex = 0
+        Me.sptGeneral.Size = New System.Drawing.Size(1344, 139)
+        Me.sptGeneral.TabFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.sptGeneral.TabIndex = 0
+        Me.sptGeneral.Tabs.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.SuperTabItem4, Me.SuperTabItem6, Me.lblPMID})
+        Me.sptGeneral.TabStyle = DevComponents.DotNetBar.eSuperTabStyle.Office2010Dock
+        Me.sptGeneral.Text = "SuperTabControl3"
+        'SuperTabControlPanel4
+        Me.SuperTabControlPanel4.CanvasColor = System.Drawing.Color.SteelBlue
+        Me.SuperTabControlPanel4.Controls.Add(Me.JS_Panel1)
+        Me.SuperTabControlPanel4.Controls.Add(Me.Label3)
+        Me.SuperTabControlPanel4.Controls.Add(Me.JS_Panel2)
+        Me.SuperTabControlPanel4.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SuperTabControlPanel4.Location = New System.Drawing.Point(0, 23)
+        Me.SuperTabControlPanel4.Name = "SuperTabControlPanel4"
+        Me.SuperTabControlPanel4.Padding = New System.Windows.Forms.Padding(5)
+        Me.SuperTabControlPanel4.Size = New System.Drawing.Size(1344, 116)
+        Me.SuperTabControlPanel4.TabIndex = 0
+        Me.SuperTabControlPanel4.TabItem = Me.SuperTabItem4
+        'JS_Panel1
+        Me.JS_Panel1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_Panel1.BorderStyle = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_Panel1.Controls.Add(Me.txtProfileName)
+        Me.JS_Panel1.Controls.Add(Me.cmbProfileID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label22)
+        Me.JS_Panel1.Controls.Add(Me.txtObjectName)
+        Me.JS_Panel1.Controls.Add(Me.cmbBranchID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label6)
+        Me.JS_Panel1.Controls.Add(Me.txtMemoEG)
+        Me.JS_Panel1.Controls.Add(Me.cmbObjectID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label4)
+        Me.JS_Panel1.Controls.Add(Me.txtMemoVN)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label3)
+        Me.JS_Panel1.Controls.Add(Me.cldDocumentDate)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label2)
+        Me.JS_Panel1.Controls.Add(Me.btnID)
+        Me.JS_Panel1.Controls.Add(Me.txtDocumentID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label1)
+        Me.JS_Panel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.JS_Panel1.Location = New System.Drawing.Point(5, 5)
+        Me.JS_Panel1.Name = "JS_Panel1"
+        Me.JS_Panel1.Size = New System.Drawing.Size(1050, 106)
+        Me.JS_Panel1.TabIndex = 0
+        Me.JS_Panel1.Value = CType(0, Byte)
+        'txtProfileName
+        Me.txtProfileName.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtProfileName.BackColor = System.Drawing.SystemColors.Window
+        Me.txtProfileName.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtProfileName.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtProfileName.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtProfileName.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtProfileName.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtProfileName.Border.Class = "TextBoxBorder"
+        Me.txtProfileName.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtProfileName.Enabled = False
+        Me.txtProfileName.FocusHighlightEnabled = True
+        Me.txtProfileName.IsASCII = False
+        Me.txtProfileName.Location = New System.Drawing.Point(680, 10)
+        Me.txtProfileName.LockedEdit = False
+        Me.txtProfileName.Name = "txtProfileName"
+        Me.txtProfileName.PreventEnterBeep = True
+        Me.txtProfileName.Size = New System.Drawing.Size(357, 20)
+        Me.txtProfileName.TabIndex = 9
+        'cmbProfileID
+        Me.cmbProfileID.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbProfileID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbProfileID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cmbProfileID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbProfileID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbProfileID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbProfileID.Border.Class = "TextBoxBorder"
+        Me.cmbProfileID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbProfileID.Cached = Nothing
+        Me.cmbProfileID.CacheID = Nothing
+        Me.cmbProfileID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbProfileID.ColumnHeadersVisible = True
+        Me.cmbProfileID.ColumnShow = CType(2, Byte)
+        Me.cmbProfileID.FillterVisible = False
+        Me.cmbProfileID.FocusHighlightEnabled = True
+        Me.cmbProfileID.iAllow = CType(0, Byte)
+        Me.cmbProfileID.iOption = CType(0, Byte)
+        Me.cmbProfileID.IsASCII = True
+        Me.cmbProfileID.IsEmbed = False
+        Me.cmbProfileID.IsUseSP = False
+        Me.cmbProfileID.Location = New System.Drawing.Point(615, 10)
+        Me.cmbProfileID.LockedEdit = True
+        Me.cmbProfileID.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbProfileID.Name = "cmbProfileID"
+        Me.cmbProfileID.PreventEnterBeep = True
+        Me.cmbProfileID.RowHeadersVisible = True
+        Me.cmbProfileID.SelectedIndex = -1
+        Me.cmbProfileID.SelectedValue = ""
+        Me.cmbProfileID.ShortcutsEnabled = False
+        Me.cmbProfileID.Size = New System.Drawing.Size(62, 20)
+        Me.cmbProfileID.SQLSearchID = Nothing
+        Me.cmbProfileID.SQLTableName = Nothing
+        Me.cmbProfileID.SQLValueMember = Nothing
+        Me.cmbProfileID.TabIndex = 8
+        'JS_Label22
+        Me.JS_Label22.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.JS_Label22.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label22.ForeColor = System.Drawing.Color.White
+        Me.JS_Label22.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label22.GradientRightToLeft = False
+        Me.JS_Label22.Location = New System.Drawing.Point(543, 10)
+        Me.JS_Label22.Name = "JS_Label22"
+        Me.JS_Label22.Size = New System.Drawing.Size(69, 20)
+        Me.JS_Label22.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label22.TabIndex = 7
+        Me.JS_Label22.Text = "Mã cấu hình:"
+        Me.JS_Label22.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label22.UseGradient = False
+        'txtObjectName
+        Me.txtObjectName.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtObjectName.BackColor = System.Drawing.SystemColors.Window
+        Me.txtObjectName.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtObjectName.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtObjectName.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtObjectName.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtObjectName.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtObjectName.Border.Class = "TextBoxBorder"
+        Me.txtObjectName.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtObjectName.Enabled = False
+        Me.txtObjectName.FocusHighlightEnabled = True
+        Me.txtObjectName.IsASCII = False
+        Me.txtObjectName.Location = New System.Drawing.Point(243, 32)
+        Me.txtObjectName.LockedEdit = False
+        Me.txtObjectName.Name = "txtObjectName"
+        Me.txtObjectName.PreventEnterBeep = True
+        Me.txtObjectName.Size = New System.Drawing.Size(794, 20)
+        Me.txtObjectName.TabIndex = 12
+        'cmbBranchID
+        Me.cmbBranchID.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbBranchID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbBranchID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cmbBranchID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbBranchID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbBranchID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbBranchID.Border.Class = "TextBoxBorder"
+        Me.cmbBranchID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbBranchID.Cached = Nothing
+        Me.cmbBranchID.CacheID = Nothing
+        Me.cmbBranchID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbBranchID.ColumnHeadersVisible = True
+        Me.cmbBranchID.ColumnShow = CType(2, Byte)
+        Me.cmbBranchID.FillterVisible = False
+        Me.cmbBranchID.FocusHighlightEnabled = True
+        Me.cmbBranchID.iAllow = CType(0, Byte)
+        Me.cmbBranchID.iOption = CType(0, Byte)
+        Me.cmbBranchID.IsASCII = True
+        Me.cmbBranchID.IsEmbed = False
+        Me.cmbBranchID.IsUseSP = False
+        Me.cmbBranchID.Location = New System.Drawing.Point(475, 10)
+        Me.cmbBranchID.LockedEdit = True
+        Me.cmbBranchID.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbBranchID.Name = "cmbBranchID"
+        Me.cmbBranchID.PreventEnterBeep = True
+        Me.cmbBranchID.RowHeadersVisible = True
+        Me.cmbBranchID.SelectedIndex = -1
+        Me.cmbBranchID.SelectedValue = ""
+        Me.cmbBranchID.Size = New System.Drawing.Size(60, 20)
+        Me.cmbBranchID.SQLSearchID = Nothing
+        Me.cmbBranchID.SQLTableName = Nothing
+        Me.cmbBranchID.SQLValueMember = Nothing
+        Me.cmbBranchID.TabIndex = 6
+        'JS_Label6
+        Me.JS_Label6.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.JS_Label6.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label6.ForeColor = System.Drawing.Color.White
+        Me.JS_Label6.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label6.GradientRightToLeft = False
+        Me.JS_Label6.Location = New System.Drawing.Point(403, 10)
+        Me.JS_Label6.Name = "JS_Label6"
+        Me.JS_Label6.Size = New System.Drawing.Size(69, 20)
+        Me.JS_Label6.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label6.TabIndex = 5
+        Me.JS_Label6.Text = "Chi nhánh:"
+        Me.JS_Label6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label6.UseGradient = False
+        'txtMemoEG
+        Me.txtMemoEG.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtMemoEG.BackColor = System.Drawing.SystemColors.Window
+        Me.txtMemoEG.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemoEG.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtMemoEG.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemoEG.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemoEG.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemoEG.Border.Class = "TextBoxBorder"
+        Me.txtMemoEG.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtMemoEG.FocusHighlightEnabled = True
+        Me.txtMemoEG.IsASCII = False
+        Me.txtMemoEG.Location = New System.Drawing.Point(115, 76)
+        Me.txtMemoEG.LockedEdit = True
+        Me.txtMemoEG.MaxLength = 250
+        Me.txtMemoEG.Name = "txtMemoEG"
+        Me.txtMemoEG.PreventEnterBeep = True
+        Me.txtMemoEG.Size = New System.Drawing.Size(922, 20)
+        Me.txtMemoEG.TabIndex = 15
+        'cmbObjectID
+        Me.cmbObjectID.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbObjectID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbObjectID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cmbObjectID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbObjectID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbObjectID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbObjectID.Border.Class = "TextBoxBorder"
+        Me.cmbObjectID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbObjectID.Cached = Nothing
+        Me.cmbObjectID.CacheID = Nothing
+        Me.cmbObjectID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbObjectID.ColumnHeadersVisible = True
+        Me.cmbObjectID.ColumnShow = CType(2, Byte)
+        Me.cmbObjectID.FillterVisible = False
+        Me.cmbObjectID.FocusHighlightEnabled = True
+        Me.cmbObjectID.iAllow = CType(0, Byte)
+        Me.cmbObjectID.iOption = CType(0, Byte)
+        Me.cmbObjectID.IsASCII = True
+        Me.cmbObjectID.IsEmbed = False
+        Me.cmbObjectID.IsUseSP = False
+        Me.cmbObjectID.Location = New System.Drawing.Point(115, 32)
+        Me.cmbObjectID.LockedEdit = True
+        Me.cmbObjectID.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbObjectID.Name = "cmbObjectID"
+        Me.cmbObjectID.PreventEnterBeep = True
+        Me.cmbObjectID.RowHeadersVisible = True
+        Me.cmbObjectID.SelectedIndex = -1
+        Me.cmbObjectID.SelectedValue = ""
+        Me.cmbObjectID.Size = New System.Drawing.Size(120, 20)
+        Me.cmbObjectID.SQLSearchID = Nothing
+        Me.cmbObjectID.SQLTableName = Nothing
+        Me.cmbObjectID.SQLValueMember = Nothing
+        Me.cmbObjectID.TabIndex = 11
+        'JS_Label4
+        Me.JS_Label4.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.JS_Label4.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label4.ForeColor = System.Drawing.Color.White
+        Me.JS_Label4.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label4.GradientRightToLeft = False
+        Me.JS_Label4.Location = New System.Drawing.Point(12, 32)
+        Me.JS_Label4.Name = "JS_Label4"
+        Me.JS_Label4.Size = New System.Drawing.Size(100, 20)
+        Me.JS_Label4.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label4.TabIndex = 10
+        Me.JS_Label4.Text = "Đối tượng SX:"
+        Me.JS_Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label4.UseGradient = False
+        'txtMemoVN
+        Me.txtMemoVN.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtMemoVN.BackColor = System.Drawing.SystemColors.Window
+        Me.txtMemoVN.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemoVN.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtMemoVN.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemoVN.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemoVN.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemoVN.Border.Class = "TextBoxBorder"
+        Me.txtMemoVN.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtMemoVN.FocusHighlightEnabled = True
+        Me.txtMemoVN.IsASCII = False
+        Me.txtMemoVN.Location = New System.Drawing.Point(115, 54)
+        Me.txtMemoVN.LockedEdit = True
+        Me.txtMemoVN.MaxLength = 250
+        Me.txtMemoVN.Name = "txtMemoVN"
+        Me.txtMemoVN.PreventEnterBeep = True
+        Me.txtMemoVN.Size = New System.Drawing.Size(922, 20)
+        Me.txtMemoVN.TabIndex = 14
+        'JS_Label3
+        Me.JS_Label3.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.JS_Label3.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label3.ForeColor = System.Drawing.Color.White
+        Me.JS_Label3.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label3.GradientRightToLeft = False
+        Me.JS_Label3.Location = New System.Drawing.Point(12, 54)
+        Me.JS_Label3.Name = "JS_Label3"
+        Me.JS_Label3.Size = New System.Drawing.Size(100, 20)
+        Me.JS_Label3.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label3.TabIndex = 13
+        Me.JS_Label3.Text = "Diễn giải:"
+        Me.JS_Label3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label3.UseGradient = False
+        'cldDocumentDate
+        Me.cldDocumentDate.BackgroundStyle.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cldDocumentDate.BackgroundStyle.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cldDocumentDate.BackgroundStyle.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cldDocumentDate.BackgroundStyle.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cldDocumentDate.BackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cldDocumentDate.BackgroundStyle.Class = "TextBoxBorder"
+        Me.cldDocumentDate.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cldDocumentDate.FocusHighlightColor = System.Drawing.Color.Yellow
+        Me.cldDocumentDate.FocusHighlightEnabled = True
+        Me.cldDocumentDate.Format = "Short"
+        Me.cldDocumentDate.InsertKeyMode = System.Windows.Forms.InsertKeyMode.Overwrite
+        Me.cldDocumentDate.Location = New System.Drawing.Point(315, 10)
+        Me.cldDocumentDate.LockedEdit = True
+        Me.cldDocumentDate.Mask = "00/00/0000"
+        Me.cldDocumentDate.Name = "cldDocumentDate"
+        Me.cldDocumentDate.Size = New System.Drawing.Size(80, 20)
+        Me.cldDocumentDate.TabIndex = 4
+        Me.cldDocumentDate.Text = "18072013"
+        Me.cldDocumentDate.Value = New Date(2013, 7, 18, 0, 0, 0, 0)
+        'JS_Label2
+        Me.JS_Label2.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.JS_Label2.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label2.ForeColor = System.Drawing.Color.White
+        Me.JS_Label2.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label2.GradientRightToLeft = False
+        Me.JS_Label2.Location = New System.Drawing.Point(243, 10)
+        Me.JS_Label2.Name = "JS_Label2"
+        Me.JS_Label2.Size = New System.Drawing.Size(69, 20)
+        Me.JS_Label2.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label2.TabIndex = 3
+        Me.JS_Label2.Text = "Ngày lập:"
+        Me.JS_Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label2.UseGradient = False
+        'btnID
+        Me.btnID.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.btnID.ColorTable = DevComponents.DotNetBar.eButtonColor.Flat
+        Me.btnID.Location = New System.Drawing.Point(217, 12)
+        Me.btnID.LockedEdit = False
+        Me.btnID.Name = "btnID"
+        Me.btnID.Size = New System.Drawing.Size(16, 16)
+        Me.btnID.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.btnID.TabIndex = 2
+        Me.btnID.TabStop = False
+        Me.btnID.Tag2 = Nothing
+        Me.btnID.Text = "..."
+        Me.btnID.Tooltip = "Tạo số chứng từ mới hoặc đổi số chứng từ"
+        'txtDocumentID
+        Me.txtDocumentID.BackColor = System.Drawing.SystemColors.Window
+        Me.txtDocumentID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtDocumentID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtDocumentID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtDocumentID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtDocumentID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtDocumentID.Border.Class = "TextBoxBorder"
+        Me.txtDocumentID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtDocumentID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtDocumentID.FocusHighlightEnabled = True
+        Me.txtDocumentID.IsASCII = True
+        Me.txtDocumentID.Location = New System.Drawing.Point(115, 10)
+        Me.txtDocumentID.LockedEdit = True
+        Me.txtDocumentID.MaxLength = 15
+        Me.txtDocumentID.Name = "txtDocumentID"
+        Me.txtDocumentID.PreventEnterBeep = True
+        Me.txtDocumentID.Size = New System.Drawing.Size(120, 20)
+        Me.txtDocumentID.TabIndex = 1
+        'JS_Label1
+        Me.JS_Label1.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.JS_Label1.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label1.ForeColor = System.Drawing.Color.White
+        Me.JS_Label1.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label1.GradientRightToLeft = False
+        Me.JS_Label1.Location = New System.Drawing.Point(12, 10)
+        Me.JS_Label1.Name = "JS_Label1"
+        Me.JS_Label1.Size = New System.Drawing.Size(100, 20)
+        Me.JS_Label1.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label1.TabIndex = 0
+        Me.JS_Label1.Text = "Số chứng từ:"
+        Me.JS_Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label1.UseGradient = False
+        'Label3
+        Me.Label3.BackColor = System.Drawing.Color.Transparent
+        Me.Label3.Dock = System.Windows.Forms.DockStyle.Right
+        Me.Label3.Location = New System.Drawing.Point(1055, 5)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(5, 106)
+        Me.Label3.TabIndex = 2
+        'JS_Panel2
+        Me.JS_Panel2.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_Panel2.BorderStyle = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_Panel2.Controls.Add(Me.nudiApp)
+        Me.JS_Panel2.Controls.Add(Me.nudiStatus)
+        Me.JS_Panel2.Controls.Add(Me.nudiData)
+        Me.JS_Panel2.Controls.Add(Me.cmbFactoryID)
+        Me.JS_Panel2.Controls.Add(Me.JS_Label8)
+        Me.JS_Panel2.Controls.Add(Me.txtiDataName)
+        Me.JS_Panel2.Controls.Add(Me.JS_Label7)
+        Me.JS_Panel2.Controls.Add(Me.txtiAppName)
+        Me.JS_Panel2.Controls.Add(Me.JS_Label12)
+        Me.JS_Panel2.Controls.Add(Me.txtiStatusName)
+        Me.JS_Panel2.Controls.Add(Me.JS_Label5)
+        Me.JS_Panel2.Dock = System.Windows.Forms.DockStyle.Right
+        Me.JS_Panel2.Location = New System.Drawing.Point(1060, 5)
+        Me.JS_Panel2.Name = "JS_Panel2"
+        Me.JS_Panel2.Size = New System.Drawing.Size(279, 106)
+        Me.JS_Panel2.TabIndex = 1
+        Me.JS_Panel2.Value = CType(0, Byte)
+        'nudiApp
+        Me.nudiApp.BorderColor = System.Drawing.Color.SteelBlue
+        Me.nudiApp.BorderStyle = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.nudiApp.Enabled = False
+        Me.nudiApp.FocusColor = System.Drawing.Color.Yellow
+        Me.nudiApp.Location = New System.Drawing.Point(102, 54)
+        Me.nudiApp.LockedEdit = False
+        Me.nudiApp.Maximum = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.nudiApp.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
+        Me.nudiApp.Name = "nudiApp"
+        Me.nudiApp.Size = New System.Drawing.Size(50, 20)
+        Me.nudiApp.TabIndex = 7
+        Me.nudiApp.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.nudiApp.ThousandsSeparator = True
+        'nudiStatus
+        Me.nudiStatus.BorderColor = System.Drawing.Color.SteelBlue
+        Me.nudiStatus.BorderStyle = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.nudiStatus.Enabled = False
+        Me.nudiStatus.FocusColor = System.Drawing.Color.Yellow
+        Me.nudiStatus.Location = New System.Drawing.Point(102, 32)
+        Me.nudiStatus.LockedEdit = False
+        Me.nudiStatus.Maximum = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.nudiStatus.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
+        Me.nudiStatus.Name = "nudiStatus"
+        Me.nudiStatus.Size = New System.Drawing.Size(50, 20)
+        Me.nudiStatus.TabIndex = 4
+        Me.nudiStatus.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.nudiStatus.ThousandsSeparator = True
+        'nudiData
+        Me.nudiData.BorderColor = System.Drawing.Color.SteelBlue
+        Me.nudiData.BorderStyle = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.nudiData.Enabled = False
+        Me.nudiData.FocusColor = System.Drawing.Color.Yellow
+        Me.nudiData.Location = New System.Drawing.Point(102, 10)
+        Me.nudiData.LockedEdit = True
+        Me.nudiData.Maximum = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.nudiData.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
+        Me.nudiData.Name = "nudiData"
+        Me.nudiData.Size = New System.Drawing.Size(50, 20)
+        Me.nudiData.TabIndex = 1
+        Me.nudiData.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.nudiData.ThousandsSeparator = True
+        'cmbFactoryID
+        Me.cmbFactoryID.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbFactoryID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbFactoryID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cmbFactoryID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbFactoryID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbFactoryID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbFactoryID.Border.Class = "TextBoxBorder"
+        Me.cmbFactoryID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbFactoryID.Cached = Nothing
+        Me.cmbFactoryID.CacheID = Nothing
+        Me.cmbFactoryID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbFactoryID.ColumnHeadersVisible = True
+        Me.cmbFactoryID.ColumnShow = CType(2, Byte)
+        Me.cmbFactoryID.FillterVisible = False
+        Me.cmbFactoryID.FocusHighlightEnabled = True
+        Me.cmbFactoryID.iAllow = CType(0, Byte)
+        Me.cmbFactoryID.iOption = CType(0, Byte)
+        Me.cmbFactoryID.IsASCII = True
+        Me.cmbFactoryID.IsEmbed = False
+        Me.cmbFactoryID.IsUseSP = False
+        Me.cmbFactoryID.Location = New System.Drawing.Point(155, 76)
+        Me.cmbFactoryID.LockedEdit = True
+        Me.cmbFactoryID.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbFactoryID.Name = "cmbFactoryID"
+        Me.cmbFactoryID.PreventEnterBeep = True
+        Me.cmbFactoryID.RowHeadersVisible = True
+        Me.cmbFactoryID.SelectedIndex = -1
+        Me.cmbFactoryID.SelectedValue = ""
+        Me.cmbFactoryID.Size = New System.Drawing.Size(112, 20)
+        Me.cmbFactoryID.SQLSearchID = Nothing
+        Me.cmbFactoryID.SQLTableName = Nothing
+        Me.cmbFactoryID.SQLValueMember = Nothing
+        Me.cmbFactoryID.TabIndex = 10
+        'JS_Label8
+        Me.JS_Label8.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label8.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label8.ForeColor = System.Drawing.Color.White
+        Me.JS_Label8.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label8.GradientRightToLeft = False
+        Me.JS_Label8.Location = New System.Drawing.Point(12, 76)
+        Me.JS_Label8.Name = "JS_Label8"
+        Me.JS_Label8.Size = New System.Drawing.Size(140, 20)
+        Me.JS_Label8.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label8.TabIndex = 9
+        Me.JS_Label8.Text = "Phân xưởng thực hiện:"
+        Me.JS_Label8.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label8.UseGradient = False
+        'txtiDataName
+        Me.txtiDataName.BackColor = System.Drawing.SystemColors.Window
+        Me.txtiDataName.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiDataName.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtiDataName.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiDataName.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiDataName.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiDataName.Border.Class = "TextBoxBorder"
+        Me.txtiDataName.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtiDataName.Enabled = False
+        Me.txtiDataName.FocusHighlightEnabled = True
+        Me.txtiDataName.IsASCII = False
+        Me.txtiDataName.Location = New System.Drawing.Point(155, 10)
+        Me.txtiDataName.LockedEdit = False
+        Me.txtiDataName.Name = "txtiDataName"
+        Me.txtiDataName.PreventEnterBeep = True
+        Me.txtiDataName.Size = New System.Drawing.Size(112, 20)
+        Me.txtiDataName.TabIndex = 2
+        'JS_Label7
+        Me.JS_Label7.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.JS_Label7.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label7.ForeColor = System.Drawing.Color.White
+        Me.JS_Label7.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label7.GradientRightToLeft = False
+        Me.JS_Label7.Location = New System.Drawing.Point(12, 10)
+        Me.JS_Label7.Name = "JS_Label7"
+        Me.JS_Label7.Size = New System.Drawing.Size(87, 20)
+        Me.JS_Label7.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label7.TabIndex = 0
+        Me.JS_Label7.Text = "Lớp dữ liệu:"
+        Me.JS_Label7.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label7.UseGradient = False
+        'txtiAppName
+        Me.txtiAppName.BackColor = System.Drawing.SystemColors.Window
+        Me.txtiAppName.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiAppName.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtiAppName.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiAppName.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiAppName.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiAppName.Border.Class = "TextBoxBorder"
+        Me.txtiAppName.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtiAppName.Enabled = False
+        Me.txtiAppName.FocusHighlightEnabled = True
+        Me.txtiAppName.IsASCII = False
+        Me.txtiAppName.Location = New System.Drawing.Point(155, 54)
+        Me.txtiAppName.LockedEdit = False
+        Me.txtiAppName.Name = "txtiAppName"
+        Me.txtiAppName.PreventEnterBeep = True
+        Me.txtiAppName.Size = New System.Drawing.Size(112, 20)
+        Me.txtiAppName.TabIndex = 8
+        'JS_Label12
+        Me.JS_Label12.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.JS_Label12.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label12.ForeColor = System.Drawing.Color.White
+        Me.JS_Label12.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label12.GradientRightToLeft = False
+        Me.JS_Label12.Location = New System.Drawing.Point(12, 54)
+        Me.JS_Label12.Name = "JS_Label12"
+        Me.JS_Label12.Size = New System.Drawing.Size(87, 20)
+        Me.JS_Label12.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label12.TabIndex = 6
+        Me.JS_Label12.Text = "TT Xét duyệt:"
+        Me.JS_Label12.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label12.UseGradient = False
+        'txtiStatusName
+        Me.txtiStatusName.BackColor = System.Drawing.SystemColors.Window
+        Me.txtiStatusName.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiStatusName.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtiStatusName.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiStatusName.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiStatusName.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiStatusName.Border.Class = "TextBoxBorder"
+        Me.txtiStatusName.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtiStatusName.Enabled = False
+        Me.txtiStatusName.FocusHighlightEnabled = True
+        Me.txtiStatusName.IsASCII = False
+        Me.txtiStatusName.Location = New System.Drawing.Point(155, 32)
+        Me.txtiStatusName.LockedEdit = False
+        Me.txtiStatusName.Name = "txtiStatusName"
+        Me.txtiStatusName.PreventEnterBeep = True
+        Me.txtiStatusName.Size = New System.Drawing.Size(112, 20)
+        Me.txtiStatusName.TabIndex = 5
+        'JS_Label5
+        Me.JS_Label5.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.JS_Label5.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label5.ForeColor = System.Drawing.Color.White
+        Me.JS_Label5.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label5.GradientRightToLeft = False
+        Me.JS_Label5.Location = New System.Drawing.Point(12, 32)
+        Me.JS_Label5.Name = "JS_Label5"
+        Me.JS_Label5.Size = New System.Drawing.Size(87, 20)
+        Me.JS_Label5.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label5.TabIndex = 3
+        Me.JS_Label5.Text = "Tình trạng PNK:"
+        Me.JS_Label5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label5.UseGradient = False
+        'SuperTabItem4
+        Me.SuperTabItem4.AttachedControl = Me.SuperTabControlPanel4
+        Me.SuperTabItem4.GlobalItem = False
+        Me.SuperTabItem4.Name = "SuperTabItem4"
+        Me.SuperTabItem4.Text = "3.Thông tin chung"
+        'SuperTabControlPanel6
+        Me.SuperTabControlPanel6.Controls.Add(Me.JS_Panel4)
+        Me.SuperTabControlPanel6.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SuperTabControlPanel6.Location = New System.Drawing.Point(0, 23)
+        Me.SuperTabControlPanel6.Name = "SuperTabControlPanel6"
+        Me.SuperTabControlPanel6.Padding = New System.Windows.Forms.Padding(5)
+        Me.SuperTabControlPanel6.Size = New System.Drawing.Size(1002, 116)
+        Me.SuperTabControlPanel6.TabIndex = 0
+        Me.SuperTabControlPanel6.TabItem = Me.SuperTabItem6
+        'JS_Panel4
+        Me.JS_Panel4.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_Panel4.BorderStyle = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_Panel4.Controls.Add(Me.chkIsFixedCostF)
+        Me.JS_Panel4.Controls.Add(Me.chkIsFixedCostM)
+        Me.JS_Panel4.Controls.Add(Me.cmbACode5ID)
+        Me.JS_Panel4.Controls.Add(Me.JS_Label40)
+        Me.JS_Panel4.Controls.Add(Me.cmbACode4ID)
+        Me.JS_Panel4.Controls.Add(Me.JS_Label41)
+        Me.JS_Panel4.Controls.Add(Me.cmbACode3ID)
+        Me.JS_Panel4.Controls.Add(Me.JS_Label42)
+        Me.JS_Panel4.Controls.Add(Me.cmbACode2ID)
+        Me.JS_Panel4.Controls.Add(Me.JS_Label43)
+        Me.JS_Panel4.Controls.Add(Me.cmbACode1ID)
+        Me.JS_Panel4.Controls.Add(Me.JS_Label44)
+        Me.JS_Panel4.Controls.Add(Me.cmbCostID)
+        Me.JS_Panel4.Controls.Add(Me.JS_Label39)
+        Me.JS_Panel4.Controls.Add(Me.cmbJobID)
+        Me.JS_Panel4.Controls.Add(Me.JS_Label37)
+        Me.JS_Panel4.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.JS_Panel4.Location = New System.Drawing.Point(5, 5)
+        Me.JS_Panel4.Name = "JS_Panel4"
+        Me.JS_Panel4.Size = New System.Drawing.Size(992, 106)
+        Me.JS_Panel4.TabIndex = 0
+        Me.JS_Panel4.Value = CType(0, Byte)
+        'chkIsFixedCostF
+        Me.chkIsFixedCostF.AutoSize = True
+        Me.chkIsFixedCostF.Enabled = False
+        Me.chkIsFixedCostF.Location = New System.Drawing.Point(335, 77)
+        Me.chkIsFixedCostF.LockedEdit = False
+        Me.chkIsFixedCostF.Name = "chkIsFixedCostF"
+        Me.chkIsFixedCostF.Size = New System.Drawing.Size(109, 18)
+        Me.chkIsFixedCostF.TabIndex = 15
+        Me.chkIsFixedCostF.TabStop = False
+        Me.chkIsFixedCostF.Text = "Cố định giá thành"
+        Me.chkIsFixedCostF.UseVisualStyleBackColor = True
+        'chkIsFixedCostM
+        Me.chkIsFixedCostM.AutoSize = True
+        Me.chkIsFixedCostM.Location = New System.Drawing.Point(229, 77)
+        Me.chkIsFixedCostM.LockedEdit = True
+        Me.chkIsFixedCostM.Name = "chkIsFixedCostM"
+        Me.chkIsFixedCostM.Size = New System.Drawing.Size(100, 18)
+        Me.chkIsFixedCostM.TabIndex = 14
+        Me.chkIsFixedCostM.TabStop = False
+        Me.chkIsFixedCostM.Text = "Cố định giá vốn"
+        Me.chkIsFixedCostM.UseVisualStyleBackColor = True
+        'cmbACode5ID
+        Me.cmbACode5ID.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbACode5ID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbACode5ID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cmbACode5ID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbACode5ID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbACode5ID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbACode5ID.Border.Class = "TextBoxBorder"
+        Me.cmbACode5ID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbACode5ID.Cached = Nothing
+        Me.cmbACode5ID.CacheID = Nothing
+        Me.cmbACode5ID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbACode5ID.ColumnHeadersVisible = True
+        Me.cmbACode5ID.ColumnShow = CType(2, Byte)
+        Me.cmbACode5ID.FillterVisible = False
+        Me.cmbACode5ID.FocusHighlightEnabled = True
+        Me.cmbACode5ID.iAllow = CType(0, Byte)
+        Me.cmbACode5ID.iOption = CType(0, Byte)
+        Me.cmbACode5ID.IsASCII = True
+        Me.cmbACode5ID.IsEmbed = False
+        Me.cmbACode5ID.IsUseSP = False
+        Me.cmbACode5ID.Location = New System.Drawing.Point(332, 55)
+        Me.cmbACode5ID.LockedEdit = True
+        Me.cmbACode5ID.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbACode5ID.Name = "cmbACode5ID"
+        Me.cmbACode5ID.PreventEnterBeep = True
+        Me.cmbACode5ID.RowHeadersVisible = True
+        Me.cmbACode5ID.SelectedIndex = -1
+        Me.cmbACode5ID.SelectedValue = ""
+        Me.cmbACode5ID.Size = New System.Drawing.Size(100, 20)
+        Me.cmbACode5ID.SQLSearchID = Nothing
+        Me.cmbACode5ID.SQLTableName = Nothing
+        Me.cmbACode5ID.SQLValueMember = Nothing
+        Me.cmbACode5ID.TabIndex = 13
+        'JS_Label40
+        Me.JS_Label40.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label40.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label40.ForeColor = System.Drawing.Color.White
+        Me.JS_Label40.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label40.GradientRightToLeft = False
+        Me.JS_Label40.Location = New System.Drawing.Point(229, 55)
+        Me.JS_Label40.Name = "JS_Label40"
+        Me.JS_Label40.Size = New System.Drawing.Size(100, 20)
+        Me.JS_Label40.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label40.TabIndex = 12
+        Me.JS_Label40.Text = "Mã phân tích 5:"
+        Me.JS_Label40.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label40.UseGradient = False
+        'cmbACode4ID
+        Me.cmbACode4ID.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbACode4ID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbACode4ID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cmbACode4ID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbACode4ID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbACode4ID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbACode4ID.Border.Class = "TextBoxBorder"
+        Me.cmbACode4ID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbACode4ID.Cached = Nothing
+        Me.cmbACode4ID.CacheID = Nothing
+        Me.cmbACode4ID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbACode4ID.ColumnHeadersVisible = True
+        Me.cmbACode4ID.ColumnShow = CType(2, Byte)
+        Me.cmbACode4ID.FillterVisible = False
+        Me.cmbACode4ID.FocusHighlightEnabled = True
+        Me.cmbACode4ID.iAllow = CType(0, Byte)
+        Me.cmbACode4ID.iOption = CType(0, Byte)
+        Me.cmbACode4ID.IsASCII = True
+        Me.cmbACode4ID.IsEmbed = False
+        Me.cmbACode4ID.IsUseSP = False
+        Me.cmbACode4ID.Location = New System.Drawing.Point(332, 33)
+        Me.cmbACode4ID.LockedEdit = True
+        Me.cmbACode4ID.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbACode4ID.Name = "cmbACode4ID"
+        Me.cmbACode4ID.PreventEnterBeep = True
+        Me.cmbACode4ID.RowHeadersVisible = True
+        Me.cmbACode4ID.SelectedIndex = -1
+        Me.cmbACode4ID.SelectedValue = ""
+        Me.cmbACode4ID.Size = New System.Drawing.Size(100, 20)
+        Me.cmbACode4ID.SQLSearchID = Nothing
+        Me.cmbACode4ID.SQLTableName = Nothing
+        Me.cmbACode4ID.SQLValueMember = Nothing
+        Me.cmbACode4ID.TabIndex = 11
+        'JS_Label41
+        Me.JS_Label41.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label41.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label41.ForeColor = System.Drawing.Color.White
+        Me.JS_Label41.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label41.GradientRightToLeft = False
+        Me.JS_Label41.Location = New System.Drawing.Point(229, 33)
+        Me.JS_Label41.Name = "JS_Label41"
+        Me.JS_Label41.Size = New System.Drawing.Size(100, 20)
+        Me.JS_Label41.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label41.TabIndex = 10
+        Me.JS_Label41.Text = "Mã phân tích 4:"
+        Me.JS_Label41.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label41.UseGradient = False
+        'cmbACode3ID
+        Me.cmbACode3ID.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbACode3ID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbACode3ID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cmbACode3ID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbACode3ID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbACode3ID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbACode3ID.Border.Class = "TextBoxBorder"
+        Me.cmbACode3ID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbACode3ID.Cached = Nothing
+        Me.cmbACode3ID.CacheID = Nothing
+        Me.cmbACode3ID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbACode3ID.ColumnHeadersVisible = True
+        Me.cmbACode3ID.ColumnShow = CType(2, Byte)
+        Me.cmbACode3ID.FillterVisible = False
+        Me.cmbACode3ID.FocusHighlightEnabled = True
+        Me.cmbACode3ID.iAllow = CType(0, Byte)
+        Me.cmbACode3ID.iOption = CType(0, Byte)
+        Me.cmbACode3ID.IsASCII = True
+        Me.cmbACode3ID.IsEmbed = False
+        Me.cmbACode3ID.IsUseSP = False
+        Me.cmbACode3ID.Location = New System.Drawing.Point(332, 11)
+        Me.cmbACode3ID.LockedEdit = True
+        Me.cmbACode3ID.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbACode3ID.Name = "cmbACode3ID"
+        Me.cmbACode3ID.PreventEnterBeep = True
+        Me.cmbACode3ID.RowHeadersVisible = True
+        Me.cmbACode3ID.SelectedIndex = -1
+        Me.cmbACode3ID.SelectedValue = ""
+        Me.cmbACode3ID.Size = New System.Drawing.Size(100, 20)
+        Me.cmbACode3ID.SQLSearchID = Nothing
+        Me.cmbACode3ID.SQLTableName = Nothing
+        Me.cmbACode3ID.SQLValueMember = Nothing
+        Me.cmbACode3ID.TabIndex = 9
+        'JS_Label42
+        Me.JS_Label42.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label42.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label42.ForeColor = System.Drawing.Color.White
+        Me.JS_Label42.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label42.GradientRightToLeft = False
+        Me.JS_Label42.Location = New System.Drawing.Point(229, 11)
+        Me.JS_Label42.Name = "JS_Label42"
+        Me.JS_Label42.Size = New System.Drawing.Size(100, 20)
+        Me.JS_Label42.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label42.TabIndex = 8
+        Me.JS_Label42.Text = "Mã phân tích 3:"
+        Me.JS_Label42.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label42.UseGradient = False
+        'cmbACode2ID
+        Me.cmbACode2ID.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbACode2ID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbACode2ID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cmbACode2ID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbACode2ID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbACode2ID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbACode2ID.Border.Class = "TextBoxBorder"
+        Me.cmbACode2ID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbACode2ID.Cached = Nothing
+        Me.cmbACode2ID.CacheID = Nothing
+        Me.cmbACode2ID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbACode2ID.ColumnHeadersVisible = True
+        Me.cmbACode2ID.ColumnShow = CType(2, Byte)
+        Me.cmbACode2ID.FillterVisible = False
+        Me.cmbACode2ID.FocusHighlightEnabled = True
+        Me.cmbACode2ID.iAllow = CType(0, Byte)
+        Me.cmbACode2ID.iOption = CType(0, Byte)
+        Me.cmbACode2ID.IsASCII = True
+        Me.cmbACode2ID.IsEmbed = False
+        Me.cmbACode2ID.IsUseSP = False
+        Me.cmbACode2ID.Location = New System.Drawing.Point(115, 76)
+        Me.cmbACode2ID.LockedEdit = True
+        Me.cmbACode2ID.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbACode2ID.Name = "cmbACode2ID"
+        Me.cmbACode2ID.PreventEnterBeep = True
+        Me.cmbACode2ID.RowHeadersVisible = True
+        Me.cmbACode2ID.SelectedIndex = -1
+        Me.cmbACode2ID.SelectedValue = ""
+        Me.cmbACode2ID.Size = New System.Drawing.Size(100, 20)
+        Me.cmbACode2ID.SQLSearchID = Nothing
+        Me.cmbACode2ID.SQLTableName = Nothing
+        Me.cmbACode2ID.SQLValueMember = Nothing
+        Me.cmbACode2ID.TabIndex = 7
+        'JS_Label43
+        Me.JS_Label43.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label43.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label43.ForeColor = System.Drawing.Color.White
+        Me.JS_Label43.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label43.GradientRightToLeft = False
+        Me.JS_Label43.Location = New System.Drawing.Point(12, 76)
+        Me.JS_Label43.Name = "JS_Label43"
+        Me.JS_Label43.Size = New System.Drawing.Size(100, 20)
+        Me.JS_Label43.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label43.TabIndex = 6
+        Me.JS_Label43.Text = "Mã phân tích 2:"
+        Me.JS_Label43.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label43.UseGradient = False
+        'cmbACode1ID
+        Me.cmbACode1ID.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbACode1ID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbACode1ID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cmbACode1ID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbACode1ID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbACode1ID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbACode1ID.Border.Class = "TextBoxBorder"
+        Me.cmbACode1ID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbACode1ID.Cached = Nothing
+        Me.cmbACode1ID.CacheID = Nothing
+        Me.cmbACode1ID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbACode1ID.ColumnHeadersVisible = True
+        Me.cmbACode1ID.ColumnShow = CType(2, Byte)
+        Me.cmbACode1ID.FillterVisible = False
+        Me.cmbACode1ID.FocusHighlightEnabled = True
+        Me.cmbACode1ID.iAllow = CType(0, Byte)
+        Me.cmbACode1ID.iOption = CType(0, Byte)
+        Me.cmbACode1ID.IsASCII = True
+        Me.cmbACode1ID.IsEmbed = False
+        Me.cmbACode1ID.IsUseSP = False
+        Me.cmbACode1ID.Location = New System.Drawing.Point(115, 54)
+        Me.cmbACode1ID.LockedEdit = True
+        Me.cmbACode1ID.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbACode1ID.Name = "cmbACode1ID"
+        Me.cmbACode1ID.PreventEnterBeep = True
+        Me.cmbACode1ID.RowHeadersVisible = True
+        Me.cmbACode1ID.SelectedIndex = -1
+        Me.cmbACode1ID.SelectedValue = ""
+        Me.cmbACode1ID.Size = New System.Drawing.Size(100, 20)
+        Me.cmbACode1ID.SQLSearchID = Nothing
+        Me.cmbACode1ID.SQLTableName = Nothing
+        Me.cmbACode1ID.SQLValueMember = Nothing
+        Me.cmbACode1ID.TabIndex = 5
+        'JS_Label44
+        Me.JS_Label44.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label44.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label44.ForeColor = System.Drawing.Color.White
+        Me.JS_Label44.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label44.GradientRightToLeft = False
+        Me.JS_Label44.Location = New System.Drawing.Point(12, 54)
+        Me.JS_Label44.Name = "JS_Label44"
+        Me.JS_Label44.Size = New System.Drawing.Size(100, 20)
+        Me.JS_Label44.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label44.TabIndex = 4
+        Me.JS_Label44.Text = "Mã phân tích 1:"
+        Me.JS_Label44.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label44.UseGradient = False
+        'cmbCostID
+        Me.cmbCostID.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbCostID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbCostID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cmbCostID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbCostID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbCostID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbCostID.Border.Class = "TextBoxBorder"
+        Me.cmbCostID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbCostID.Cached = Nothing
+        Me.cmbCostID.CacheID = Nothing
+        Me.cmbCostID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbCostID.ColumnHeadersVisible = True
+        Me.cmbCostID.ColumnShow = CType(2, Byte)
+        Me.cmbCostID.FillterVisible = False
+        Me.cmbCostID.FocusHighlightEnabled = True
+        Me.cmbCostID.iAllow = CType(0, Byte)
+        Me.cmbCostID.iOption = CType(0, Byte)
+        Me.cmbCostID.IsASCII = True
+        Me.cmbCostID.IsEmbed = False
+        Me.cmbCostID.IsUseSP = False
+        Me.cmbCostID.Location = New System.Drawing.Point(115, 32)
+        Me.cmbCostID.LockedEdit = True
+        Me.cmbCostID.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbCostID.Name = "cmbCostID"
+        Me.cmbCostID.PreventEnterBeep = True
+        Me.cmbCostID.RowHeadersVisible = True
+        Me.cmbCostID.SelectedIndex = -1
+        Me.cmbCostID.SelectedValue = ""
+        Me.cmbCostID.Size = New System.Drawing.Size(100, 20)
+        Me.cmbCostID.SQLSearchID = Nothing
+        Me.cmbCostID.SQLTableName = Nothing
+        Me.cmbCostID.SQLValueMember = Nothing
+        Me.cmbCostID.TabIndex = 3
+        'JS_Label39
+        Me.JS_Label39.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label39.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label39.ForeColor = System.Drawing.Color.White
+        Me.JS_Label39.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label39.GradientRightToLeft = False
+        Me.JS_Label39.Location = New System.Drawing.Point(12, 32)
+        Me.JS_Label39.Name = "JS_Label39"
+        Me.JS_Label39.Size = New System.Drawing.Size(100, 20)
+        Me.JS_Label39.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label39.TabIndex = 2
+        Me.JS_Label39.Text = "Khoản mục phí:"
+        Me.JS_Label39.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label39.UseGradient = False
+        'cmbJobID
+        Me.cmbJobID.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbJobID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbJobID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cmbJobID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbJobID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbJobID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbJobID.Border.Class = "TextBoxBorder"
+        Me.cmbJobID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbJobID.Cached = Nothing
+        Me.cmbJobID.CacheID = Nothing
+        Me.cmbJobID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbJobID.ColumnHeadersVisible = True
+        Me.cmbJobID.ColumnShow = CType(2, Byte)
+        Me.cmbJobID.FillterVisible = False
+        Me.cmbJobID.FocusHighlightEnabled = True
+        Me.cmbJobID.iAllow = CType(0, Byte)
+        Me.cmbJobID.iOption = CType(0, Byte)
+        Me.cmbJobID.IsASCII = True
+        Me.cmbJobID.IsEmbed = False
+        Me.cmbJobID.IsUseSP = False
+        Me.cmbJobID.Location = New System.Drawing.Point(115, 10)
+        Me.cmbJobID.LockedEdit = True
+        Me.cmbJobID.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbJobID.Name = "cmbJobID"
+        Me.cmbJobID.PreventEnterBeep = True
+        Me.cmbJobID.RowHeadersVisible = True
+        Me.cmbJobID.SelectedIndex = -1
+        Me.cmbJobID.SelectedValue = ""
+        Me.cmbJobID.Size = New System.Drawing.Size(100, 20)
+        Me.cmbJobID.SQLSearchID = Nothing
+        Me.cmbJobID.SQLTableName = Nothing
+        Me.cmbJobID.SQLValueMember = Nothing
+        Me.cmbJobID.TabIndex = 1
+        'JS_Label37
+        Me.JS_Label37.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label37.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label37.ForeColor = System.Drawing.Color.White
+        Me.JS_Label37.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label37.GradientRightToLeft = False
+        Me.JS_Label37.Location = New System.Drawing.Point(12, 10)
+        Me.JS_Label37.Name = "JS_Label37"
+        Me.JS_Label37.Size = New System.Drawing.Size(100, 20)
+        Me.JS_Label37.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label37.TabIndex = 0
+        Me.JS_Label37.Text = "Trung tâm chi phí:"
+        Me.JS_Label37.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label37.UseGradient = False
+        'SuperTabItem6
+        Me.SuperTabItem6.AttachedControl = Me.SuperTabControlPanel6
+        Me.SuperTabItem6.GlobalItem = False
+        Me.SuperTabItem6.Name = "SuperTabItem6"
+        Me.SuperTabItem6.Text = "4. Thông tin khác"
+        'lblPMID
+        Me.lblPMID.Name = "lblPMID"
+        Me.lblPMID.Stretch = True
+        'SuperTabItem2
+        Me.SuperTabItem2.AttachedControl = Me.SuperTabControlPanel2
+        Me.SuperTabItem2.GlobalItem = False
+        Me.SuperTabItem2.Name = "SuperTabItem2"
+        Me.SuperTabItem2.Text = "2.Phiếu nhập TP"
+        'SuperTabControlPanel1
+        Me.SuperTabControlPanel1.Controls.Add(Me.dgvList)
+        Me.SuperTabControlPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SuperTabControlPanel1.Location = New System.Drawing.Point(0, 23)
+        Me.SuperTabControlPanel1.Name = "SuperTabControlPanel1"
+        Me.SuperTabControlPanel1.Size = New System.Drawing.Size(1344, 670)
+        Me.SuperTabControlPanel1.TabIndex = 1
+        Me.SuperTabControlPanel1.TabItem = Me.SuperTabItem1
+        'dgvList
+        Me.dgvList.AllowUserToAddRows = False
+        Me.dgvList.AllowUserToDeleteRows = False
+        DataGridViewCellStyle13.BackColor = System.Drawing.Color.Linen
+        Me.dgvList.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle13
+        Me.dgvList.AutoColumnsName = True
+        DataGridViewCellStyle14.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle14.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle14.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle14.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle14.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle14.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle14.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvList.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle14
+        Me.dgvList.ControlAutoShow = True
+        DataGridViewCellStyle15.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle15.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle15.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle15.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle15.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle15.SelectionForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle15.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgvList.DefaultCellStyle = DataGridViewCellStyle15
+        Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvList.EnabledTop = True
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.ReadOnly
+        Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
+        Me.dgvList.IsFindAuto = True
+        Me.dgvList.IsHideZero = False
+        Me.dgvList.IsMenu = True
+        Me.dgvList.IsSearchBarEnable = True
+        Me.dgvList.IsShow = False
+        Me.dgvList.IsUseAdvMenu = False
+        Me.dgvList.IsUsedID = False
+        Me.dgvList.IsUseSearchBar = True
+        Me.dgvList.IsUseSummaryBar = False
+        Me.dgvList.Location = New System.Drawing.Point(0, 0)
+        Me.dgvList.LockedEdit = False
+        Me.dgvList.Name = "dgvList"
+        Me.dgvList.ShowRowNumber = True
+        Me.dgvList.Size = New System.Drawing.Size(1344, 670)
+        Me.dgvList.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        Me.dgvList.SQLException = ""
+        Me.dgvList.SQLNoRow = ""
+        Me.dgvList.SQLOrder = ""
+        Me.dgvList.SQLResult = ""
+        Me.dgvList.SQLSelect = ""
+        Me.dgvList.SQLWhere = ""
+        Me.dgvList.TabIndex = 0
+        'SuperTabItem1
+        Me.SuperTabItem1.AttachedControl = Me.SuperTabControlPanel1
+        Me.SuperTabItem1.GlobalItem = False
+        Me.SuperTabItem1.Name = "SuperTabItem1"
+        Me.SuperTabItem1.Text = "1.Danh sách"
+        'lblMRowID
+        Me.lblMRowID.ForeColor = System.Drawing.Color.FromArgb(CType(CType(225, Byte), Integer), CType(CType(235, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.lblMRowID.Name = "lblMRowID"
+        Me.lblMRowID.Stretch = True
+        Me.lblMRowID.Width = 10
+        'lblStampID
+        Me.lblStampID.ForeColor = System.Drawing.Color.FromArgb(CType(CType(225, Byte), Integer), CType(CType(235, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.lblStampID.Name = "lblStampID"
+        Me.lblStampID.Stretch = True
+        Me.lblStampID.Width = 10
+        'lblIRSMRowID
+        Me.lblIRSMRowID.ForeColor = System.Drawing.Color.FromArgb(CType(CType(225, Byte), Integer), CType(CType(235, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.lblIRSMRowID.Name = "lblIRSMRowID"
+        Me.lblIRSMRowID.Stretch = True
+        Me.lblIRSMRowID.Width = 10
+        'JS_ActionBar1
+        Me.JS_ActionBar1.AddEnable = True
+        Me.JS_ActionBar1.AddImage = CType(resources.GetObject("JS_ActionBar1.AddImage"), System.Drawing.Image)
+        Me.JS_ActionBar1.AddText = "&Thêm"
+        Me.JS_ActionBar1.AddVisible = True
+        Me.JS_ActionBar1.BackColor = System.Drawing.Color.Transparent
+        Me.JS_ActionBar1.BarVisible = True
+        Me.JS_ActionBar1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_ActionBar1.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_ActionBar1.CanAdd = False
+        Me.JS_ActionBar1.CanAP = False
+        Me.JS_ActionBar1.CanCL = False
+        Me.JS_ActionBar1.CanDel = False
+        Me.JS_ActionBar1.CanEdit = False
+        Me.JS_ActionBar1.CanLK = False
+        Me.JS_ActionBar1.CanOP = False
+        Me.JS_ActionBar1.CanPrt = False
+        Me.JS_ActionBar1.CanRL = False
+        Me.JS_ActionBar1.CanUL = False
+        Me.JS_ActionBar1.CloseEnable = True
+        Me.JS_ActionBar1.CloseText = "Đó&ng"
+        Me.JS_ActionBar1.CloseVisible = True
+        Me.JS_ActionBar1.DelEnable = True
+        Me.JS_ActionBar1.DelText = "&Xóa"
+        Me.JS_ActionBar1.DelVisible = True
+        Me.JS_ActionBar1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.JS_ActionBar1.EditEnable = True
+        Me.JS_ActionBar1.EditText = "&Sửa"
+        Me.JS_ActionBar1.EditVisible = True
+        Me.JS_ActionBar1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.Near
+        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.Far
+        Me.JS_ActionBar1.iPri = CType(0, Byte)
+        Me.JS_ActionBar1.IsLockControl = True
+        Me.JS_ActionBar1.IsPrintBar = False
+        Me.JS_ActionBar1.Location = New System.Drawing.Point(3, 701)
+        Me.JS_ActionBar1.Name = "JS_ActionBar1"
+        Me.JS_ActionBar1.Padding = New System.Windows.Forms.Padding(1)
+        Me.JS_ActionBar1.PrintAutoExpandOnClick = False
+        Me.JS_ActionBar1.PrintEnable = True
+        Me.JS_ActionBar1.PrintText = "Xem/&In"
+        Me.JS_ActionBar1.PrintVisible = True
+        Me.JS_ActionBar1.SaveEnable = True
+        Me.JS_ActionBar1.SaveText = "&Lưu"
+        Me.JS_ActionBar1.SaveVisible = True
+        Me.JS_ActionBar1.Size = New System.Drawing.Size(1344, 26)
+        Me.JS_ActionBar1.Status = CType(3, Byte)
+        Me.JS_ActionBar1.TabIndex = 2
+        Me.JS_ActionBar1.UndoEnable = True
+        Me.JS_ActionBar1.UndoText = "&Khôi Phục"
+        Me.JS_ActionBar1.UndoVisible = True
+        Me.JS_ActionBar1.Value = CType(0, Byte)
+        'PM_frmProductionFinished
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1350, 730)
+        Me.Controls.Add(Me.sptList)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.JS_ActionBar1)
+        Me.KeyPreview = True
+        Me.Name = "PM_frmProductionFinished"
+        Me.Text = "Nhập kho thành phẩm"
+        CType(Me.sptList, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.sptList.ResumeLayout(False)
+        Me.SuperTabControlPanel2.ResumeLayout(False)
+        CType(Me.sptDetail, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.sptDetail.ResumeLayout(False)
+        Me.SuperTabControlPanel3.ResumeLayout(False)
+        Me.Panel2.ResumeLayout(False)
+        CType(Me.dgvF, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.SuperTabControlPanel8.ResumeLayout(False)
+        Me.Panel1.ResumeLayout(False)
+        CType(Me.dgvE, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.SuperTabControlPanel5.ResumeLayout(False)
+        Me.Panel3.ResumeLayout(False)
+        CType(Me.dgvS, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.SuperTabControlPanel7.ResumeLayout(False)
+        CType(Me.dgvM, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.sptGeneral, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.sptGeneral.ResumeLayout(False)
+        Me.SuperTabControlPanel4.ResumeLayout(False)
+        Me.JS_Panel1.ResumeLayout(False)
+        Me.JS_Panel2.ResumeLayout(False)
+        CType(Me.nudiApp, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudiStatus, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudiData, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.SuperTabControlPanel6.ResumeLayout(False)
+        Me.JS_Panel4.ResumeLayout(False)
+        Me.JS_Panel4.PerformLayout()
+        Me.SuperTabControlPanel1.ResumeLayout(False)
+        CType(Me.dgvList, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class

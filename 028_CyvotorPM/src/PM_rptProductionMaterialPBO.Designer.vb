@@ -1,0 +1,331 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class PM_rptProductionMaterialPBO
+    Inherits Libs.JS_Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PM_rptProductionMaterialPBO))
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.JS_ActionBar1 = New Cyvotor.Libs.JS_ActionBar()
+        Me.CF_ItemList1 = New Cyvotor.ALL.CF_ItemList()
+        Me.CF_ItemGrpSelect1 = New Cyvotor.ALL.CF_ItemGrpSelect()
+        Me.AP_BranchSelect1 = New Cyvotor.ALL.AP_BranchSelect()
+        Me.grbOption2 = New Cyvotor.Libs.JS_Option2Check()
+        Me.grbOption1 = New Cyvotor.Libs.JS_GroupBox()
+        Me.opt4 = New Cyvotor.Libs.JS_RadioButton()
+        Me.opt3 = New Cyvotor.Libs.JS_RadioButton()
+        Me.opt2 = New Cyvotor.Libs.JS_RadioButton()
+        Me.opt1 = New Cyvotor.Libs.JS_RadioButton()
+        Me.AP_PeriodDate1 = New Cyvotor.ALL.AP_PeriodDate()
+        Me.Panel1.SuspendLayout()
+        Me.grbOption1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Panel1
+        '
+        Me.Panel1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom), System.Windows.Forms.AnchorStyles)
+        Me.Panel1.Controls.Add(Me.JS_ActionBar1)
+        Me.Panel1.Controls.Add(Me.CF_ItemList1)
+        Me.Panel1.Controls.Add(Me.CF_ItemGrpSelect1)
+        Me.Panel1.Controls.Add(Me.AP_BranchSelect1)
+        Me.Panel1.Controls.Add(Me.grbOption2)
+        Me.Panel1.Controls.Add(Me.grbOption1)
+        Me.Panel1.Controls.Add(Me.AP_PeriodDate1)
+        Me.Panel1.Location = New System.Drawing.Point(59, 10)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(500, 708)
+        Me.Panel1.TabIndex = 0
+        '
+        'JS_ActionBar1
+        '
+        Me.JS_ActionBar1.AddEnable = True
+        Me.JS_ActionBar1.AddImage = CType(resources.GetObject("JS_ActionBar1.AddImage"), System.Drawing.Image)
+        Me.JS_ActionBar1.AddText = "&Thêm"
+        Me.JS_ActionBar1.AddVisible = False
+        Me.JS_ActionBar1.BackColor = System.Drawing.Color.Transparent
+        Me.JS_ActionBar1.BarVisible = False
+        Me.JS_ActionBar1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_ActionBar1.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_ActionBar1.CanAdd = False
+        Me.JS_ActionBar1.CanAP = False
+        Me.JS_ActionBar1.CanCL = False
+        Me.JS_ActionBar1.CanDel = False
+        Me.JS_ActionBar1.CanEdit = False
+        Me.JS_ActionBar1.CanLK = False
+        Me.JS_ActionBar1.CanOP = False
+        Me.JS_ActionBar1.CanPrt = False
+        Me.JS_ActionBar1.CanRL = False
+        Me.JS_ActionBar1.CanUL = False
+        Me.JS_ActionBar1.CloseEnable = True
+        Me.JS_ActionBar1.CloseText = "Đó&ng"
+        Me.JS_ActionBar1.CloseVisible = True
+        Me.JS_ActionBar1.DelEnable = True
+        Me.JS_ActionBar1.DelText = "&Xóa"
+        Me.JS_ActionBar1.DelVisible = False
+        Me.JS_ActionBar1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.JS_ActionBar1.EditEnable = True
+        Me.JS_ActionBar1.EditText = "&Sửa"
+        Me.JS_ActionBar1.EditVisible = False
+        Me.JS_ActionBar1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.Left
+        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.Right
+        Me.JS_ActionBar1.iPri = CType(0, Byte)
+        Me.JS_ActionBar1.IsLockControl = True
+        Me.JS_ActionBar1.IsPrintBar = True
+        Me.JS_ActionBar1.Location = New System.Drawing.Point(0, 380)
+        Me.JS_ActionBar1.Name = "JS_ActionBar1"
+        Me.JS_ActionBar1.Padding = New System.Windows.Forms.Padding(1)
+        Me.JS_ActionBar1.PrintAutoExpandOnClick = False
+        Me.JS_ActionBar1.PrintEnable = True
+        Me.JS_ActionBar1.PrintText = "Xem/&In"
+        Me.JS_ActionBar1.PrintVisible = True
+        Me.JS_ActionBar1.SaveEnable = True
+        Me.JS_ActionBar1.SaveText = "&Lưu"
+        Me.JS_ActionBar1.SaveVisible = False
+        Me.JS_ActionBar1.Size = New System.Drawing.Size(500, 26)
+        Me.JS_ActionBar1.Status = CType(3, Byte)
+        Me.JS_ActionBar1.TabIndex = 7
+        Me.JS_ActionBar1.UndoEnable = True
+        Me.JS_ActionBar1.UndoText = "&Khôi Phục"
+        Me.JS_ActionBar1.UndoVisible = False
+        Me.JS_ActionBar1.Value = CType(0, Byte)
+        '
+        'CF_ItemList1
+        '
+        Me.CF_ItemList1.BackColor = System.Drawing.Color.Transparent
+        Me.CF_ItemList1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.CF_ItemList1.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.CF_ItemList1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.CF_ItemList1.Enable1 = "True"
+        Me.CF_ItemList1.Enable2 = "True"
+        Me.CF_ItemList1.Enable3 = "True"
+        Me.CF_ItemList1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CF_ItemList1.Location = New System.Drawing.Point(0, 305)
+        Me.CF_ItemList1.Name = "CF_ItemList1"
+        Me.CF_ItemList1.Size = New System.Drawing.Size(500, 75)
+        Me.CF_ItemList1.TabIndex = 6
+        Me.CF_ItemList1.Text1 = "Tất cả nguyên liệu"
+        Me.CF_ItemList1.Text2 = "Mã nhóm ký tự (*):"
+        Me.CF_ItemList1.Text3 = "Mã nguyên liệu:"
+        Me.CF_ItemList1.TextTitle = "Mguyên liệu"
+        Me.CF_ItemList1.Value = CType(1, Byte)
+        '
+        'CF_ItemGrpSelect1
+        '
+        Me.CF_ItemGrpSelect1.BackColor = System.Drawing.Color.Transparent
+        Me.CF_ItemGrpSelect1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.CF_ItemGrpSelect1.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.CF_ItemGrpSelect1.CFID = "ItemGrpID"
+        Me.CF_ItemGrpSelect1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.CF_ItemGrpSelect1.Enable1 = "True"
+        Me.CF_ItemGrpSelect1.Enable2 = "True"
+        Me.CF_ItemGrpSelect1.Enable3 = "True"
+        Me.CF_ItemGrpSelect1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CF_ItemGrpSelect1.iAllow = CType(1, Byte)
+        Me.CF_ItemGrpSelect1.ItemGrpID = ""
+        Me.CF_ItemGrpSelect1.Location = New System.Drawing.Point(0, 230)
+        Me.CF_ItemGrpSelect1.Name = "CF_ItemGrpSelect1"
+        Me.CF_ItemGrpSelect1.SessionID = "42B42865-C188-4BFA-98A2-5F7845C82256"
+        Me.CF_ItemGrpSelect1.Size = New System.Drawing.Size(500, 75)
+        Me.CF_ItemGrpSelect1.SQLFillter = ""
+        Me.CF_ItemGrpSelect1.TabIndex = 5
+        Me.CF_ItemGrpSelect1.Text1 = "Tất cả nhóm NL"
+        Me.CF_ItemGrpSelect1.Text2 = "Mã nhóm ký tự (*):"
+        Me.CF_ItemGrpSelect1.Text3 = "Mã Nhóm nguyên liệu:"
+        Me.CF_ItemGrpSelect1.TextTitle = "Nhóm nguyên liệu"
+        Me.CF_ItemGrpSelect1.Value = CType(1, Byte)
+        '
+        'AP_BranchSelect1
+        '
+        Me.AP_BranchSelect1.BackColor = System.Drawing.Color.Transparent
+        Me.AP_BranchSelect1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.AP_BranchSelect1.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.AP_BranchSelect1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.AP_BranchSelect1.Enable1 = "True"
+        Me.AP_BranchSelect1.Enable2 = "True"
+        Me.AP_BranchSelect1.Enable3 = "True"
+        Me.AP_BranchSelect1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AP_BranchSelect1.iAllow = CType(1, Byte)
+        Me.AP_BranchSelect1.Location = New System.Drawing.Point(0, 155)
+        Me.AP_BranchSelect1.Name = "AP_BranchSelect1"
+        Me.AP_BranchSelect1.SessionID = "82522CBA-EA87-4C9A-87AA-4652AFCA56A8"
+        Me.AP_BranchSelect1.Size = New System.Drawing.Size(500, 75)
+        Me.AP_BranchSelect1.TabIndex = 3
+        Me.AP_BranchSelect1.Text1 = "Tất cả chi nhánh"
+        Me.AP_BranchSelect1.Text2 = "Mã nhóm ký tự (*):"
+        Me.AP_BranchSelect1.Text3 = "Mã chi nhánh:"
+        Me.AP_BranchSelect1.TextTitle = "Chi nhánh"
+        Me.AP_BranchSelect1.Value = CType(1, Byte)
+        '
+        'grbOption2
+        '
+        Me.grbOption2.BackColor = System.Drawing.Color.Transparent
+        Me.grbOption2.BorderColor = System.Drawing.Color.Teal
+        Me.grbOption2.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.grbOption2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.grbOption2.Enable1 = True
+        Me.grbOption2.Enable2 = True
+        Me.grbOption2.EnableChk = True
+        Me.grbOption2.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.grbOption2.IsChecked = True
+        Me.grbOption2.Location = New System.Drawing.Point(0, 105)
+        Me.grbOption2.Name = "grbOption2"
+        Me.grbOption2.Size = New System.Drawing.Size(500, 50)
+        Me.grbOption2.TabIndex = 2
+        Me.grbOption2.Text1 = "Chi tiết"
+        Me.grbOption2.Text2 = "Tổng hợp"
+        Me.grbOption2.TextChk = "Chỉ in những mã NL còn thiếu"
+        Me.grbOption2.TextTitle = "Kiểu in"
+        Me.grbOption2.Value = CType(1, Byte)
+        '
+        'grbOption1
+        '
+        Me.grbOption1.BackColor = System.Drawing.Color.Transparent
+        Me.grbOption1.BackgroundColor = System.Drawing.Color.Transparent
+        Me.grbOption1.BackgroundGradientColor = System.Drawing.SystemColors.Control
+        Me.grbOption1.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.Vertical
+        Me.grbOption1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.grbOption1.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Color2
+        Me.grbOption1.BorderThickness = 1.0!
+        Me.grbOption1.BorderTitle = False
+        Me.grbOption1.Controls.Add(Me.opt4)
+        Me.grbOption1.Controls.Add(Me.opt3)
+        Me.grbOption1.Controls.Add(Me.opt2)
+        Me.grbOption1.Controls.Add(Me.opt1)
+        Me.grbOption1.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.grbOption1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.grbOption1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Custom
+        Me.grbOption1.Location = New System.Drawing.Point(0, 36)
+        Me.grbOption1.Name = "grbOption1"
+        Me.grbOption1.PaintGroupBox = True
+        Me.grbOption1.RoundCorners = 3
+        Me.grbOption1.ShadowColor = System.Drawing.Color.DarkGray
+        Me.grbOption1.ShadowControl = False
+        Me.grbOption1.ShadowThickness = 3
+        Me.grbOption1.Size = New System.Drawing.Size(500, 69)
+        Me.grbOption1.TabIndex = 1
+        Me.grbOption1.TabStop = False
+        Me.grbOption1.Text = "Tùy chọn"
+        Me.grbOption1.Value = CType(2, Byte)
+        '
+        'opt4
+        '
+        Me.opt4.AutoSize = True
+        Me.opt4.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.opt4.Location = New System.Drawing.Point(299, 43)
+        Me.opt4.LockedEdit = False
+        Me.opt4.Name = "opt4"
+        Me.opt4.Size = New System.Drawing.Size(183, 18)
+        Me.opt4.TabIndex = 3
+        Me.opt4.Text = "KHNL đã đóng phát sinh trong kỳ"
+        Me.opt4.UseVisualStyleBackColor = True
+        Me.opt4.Value = CType(4, Byte)
+        '
+        'opt3
+        '
+        Me.opt3.AutoSize = True
+        Me.opt3.Location = New System.Drawing.Point(12, 43)
+        Me.opt3.LockedEdit = False
+        Me.opt3.Name = "opt3"
+        Me.opt3.Size = New System.Drawing.Size(167, 18)
+        Me.opt3.TabIndex = 2
+        Me.opt3.Text = "KHNL đang đặt hàng dở dang"
+        Me.opt3.UseVisualStyleBackColor = True
+        Me.opt3.Value = CType(3, Byte)
+        '
+        'opt2
+        '
+        Me.opt2.AutoSize = True
+        Me.opt2.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.opt2.Checked = True
+        Me.opt2.Location = New System.Drawing.Point(375, 20)
+        Me.opt2.LockedEdit = False
+        Me.opt2.Name = "opt2"
+        Me.opt2.Size = New System.Drawing.Size(107, 18)
+        Me.opt2.TabIndex = 1
+        Me.opt2.TabStop = True
+        Me.opt2.Text = "KHNL chưa đóng"
+        Me.opt2.UseVisualStyleBackColor = True
+        Me.opt2.Value = CType(2, Byte)
+        '
+        'opt1
+        '
+        Me.opt1.AutoSize = True
+        Me.opt1.Location = New System.Drawing.Point(12, 20)
+        Me.opt1.LockedEdit = False
+        Me.opt1.Name = "opt1"
+        Me.opt1.Size = New System.Drawing.Size(141, 18)
+        Me.opt1.TabIndex = 0
+        Me.opt1.Text = "KHNL phát sinh trong kỳ"
+        Me.opt1.UseVisualStyleBackColor = True
+        Me.opt1.Value = CType(1, Byte)
+        '
+        'AP_PeriodDate1
+        '
+        Me.AP_PeriodDate1.BackColor = System.Drawing.Color.Transparent
+        Me.AP_PeriodDate1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.AP_PeriodDate1.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.AP_PeriodDate1.Date1 = New Date(2012, 12, 6, 0, 0, 0, 0)
+        Me.AP_PeriodDate1.Date1Enabled = True
+        Me.AP_PeriodDate1.Date2 = New Date(2012, 12, 6, 0, 0, 0, 0)
+        Me.AP_PeriodDate1.Date2Enabled = True
+        Me.AP_PeriodDate1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.AP_PeriodDate1.Enabled = False
+        Me.AP_PeriodDate1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AP_PeriodDate1.IsHRM = False
+        Me.AP_PeriodDate1.IsRange = False
+        Me.AP_PeriodDate1.Location = New System.Drawing.Point(0, 0)
+        Me.AP_PeriodDate1.Name = "AP_PeriodDate1"
+        Me.AP_PeriodDate1.PeriodEnabled = True
+        Me.AP_PeriodDate1.PeriodTitle = "Kỳ kế toán:"
+        Me.AP_PeriodDate1.Size = New System.Drawing.Size(500, 36)
+        Me.AP_PeriodDate1.TabIndex = 0
+        Me.AP_PeriodDate1.Value = CType(0, Byte)
+        '
+        'PM_rptProductionMaterialPBO
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(619, 728)
+        Me.Controls.Add(Me.Panel1)
+        Me.KeyPreview = True
+        Me.Name = "PM_rptProductionMaterialPBO"
+        Me.Text = "Tình hình triển khai KHNL"
+        Me.Panel1.ResumeLayout(False)
+        Me.grbOption1.ResumeLayout(False)
+        Me.grbOption1.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents JS_ActionBar1 As Cyvotor.Libs.JS_ActionBar
+    Friend WithEvents AP_PeriodDate1 As Cyvotor.ALL.AP_PeriodDate
+    Friend WithEvents AP_BranchSelect1 As Cyvotor.ALL.AP_BranchSelect
+    Friend WithEvents grbOption1 As Cyvotor.Libs.JS_GroupBox
+    Friend WithEvents opt2 As Cyvotor.Libs.JS_RadioButton
+    Friend WithEvents opt1 As Cyvotor.Libs.JS_RadioButton
+    Friend WithEvents opt4 As Cyvotor.Libs.JS_RadioButton
+    Friend WithEvents opt3 As Cyvotor.Libs.JS_RadioButton
+    Friend WithEvents CF_ItemGrpSelect1 As Cyvotor.ALL.CF_ItemGrpSelect
+    Friend WithEvents CF_ItemList1 As Cyvotor.ALL.CF_ItemList
+    Friend WithEvents grbOption2 As Cyvotor.Libs.JS_Option2Check
+End Class

@@ -1,0 +1,235 @@
+Imports Cyvotor.Libs
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class PM_rptProductionMaterialReCalc
+    Inherits Cyvotor.Libs.JS_Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PM_rptProductionMaterialReCalc))
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.JS_ActionBar1 = New Cyvotor.Libs.JS_ActionBar()
+        Me.CF_ItemList1 = New Cyvotor.ALL.CF_ItemList()
+        Me.CF_ItemGrpSelect1 = New Cyvotor.ALL.CF_ItemGrpSelect()
+        Me.AP_BranchSelect1 = New Cyvotor.ALL.AP_BranchSelect()
+        Me.optPrint = New Cyvotor.Libs.JS_Option2Check()
+        Me.optSS = New Cyvotor.Libs.JS_Option3()
+        Me.Panel1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Panel1
+        '
+        Me.Panel1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom), System.Windows.Forms.AnchorStyles)
+        Me.Panel1.Controls.Add(Me.JS_ActionBar1)
+        Me.Panel1.Controls.Add(Me.CF_ItemList1)
+        Me.Panel1.Controls.Add(Me.CF_ItemGrpSelect1)
+        Me.Panel1.Controls.Add(Me.AP_BranchSelect1)
+        Me.Panel1.Controls.Add(Me.optPrint)
+        Me.Panel1.Controls.Add(Me.optSS)
+        Me.Panel1.Location = New System.Drawing.Point(59, 10)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(500, 708)
+        Me.Panel1.TabIndex = 0
+        '
+        'JS_ActionBar1
+        '
+        Me.JS_ActionBar1.AddEnable = True
+        Me.JS_ActionBar1.AddImage = CType(resources.GetObject("JS_ActionBar1.AddImage"), System.Drawing.Image)
+        Me.JS_ActionBar1.AddText = "&Thêm"
+        Me.JS_ActionBar1.AddVisible = False
+        Me.JS_ActionBar1.BackColor = System.Drawing.Color.Transparent
+        Me.JS_ActionBar1.BarVisible = False
+        Me.JS_ActionBar1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_ActionBar1.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_ActionBar1.CanAdd = False
+        Me.JS_ActionBar1.CanAP = False
+        Me.JS_ActionBar1.CanCL = False
+        Me.JS_ActionBar1.CanDel = False
+        Me.JS_ActionBar1.CanEdit = False
+        Me.JS_ActionBar1.CanLK = False
+        Me.JS_ActionBar1.CanOP = False
+        Me.JS_ActionBar1.CanPrt = False
+        Me.JS_ActionBar1.CanRL = False
+        Me.JS_ActionBar1.CanUL = False
+        Me.JS_ActionBar1.CloseEnable = True
+        Me.JS_ActionBar1.CloseText = "Đó&ng"
+        Me.JS_ActionBar1.CloseVisible = True
+        Me.JS_ActionBar1.DelEnable = True
+        Me.JS_ActionBar1.DelText = "&Xóa"
+        Me.JS_ActionBar1.DelVisible = False
+        Me.JS_ActionBar1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.JS_ActionBar1.EditEnable = True
+        Me.JS_ActionBar1.EditText = "&Sửa"
+        Me.JS_ActionBar1.EditVisible = False
+        Me.JS_ActionBar1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.Left
+        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.Right
+        Me.JS_ActionBar1.iPri = CType(0, Byte)
+        Me.JS_ActionBar1.IsLockControl = True
+        Me.JS_ActionBar1.IsPrintBar = True
+        Me.JS_ActionBar1.Location = New System.Drawing.Point(0, 325)
+        Me.JS_ActionBar1.Name = "JS_ActionBar1"
+        Me.JS_ActionBar1.Padding = New System.Windows.Forms.Padding(1)
+        Me.JS_ActionBar1.PrintAutoExpandOnClick = False
+        Me.JS_ActionBar1.PrintEnable = True
+        Me.JS_ActionBar1.PrintText = "Xem/&In"
+        Me.JS_ActionBar1.PrintVisible = True
+        Me.JS_ActionBar1.SaveEnable = True
+        Me.JS_ActionBar1.SaveText = "&Lưu"
+        Me.JS_ActionBar1.SaveVisible = False
+        Me.JS_ActionBar1.Size = New System.Drawing.Size(500, 26)
+        Me.JS_ActionBar1.Status = CType(3, Byte)
+        Me.JS_ActionBar1.TabIndex = 5
+        Me.JS_ActionBar1.UndoEnable = True
+        Me.JS_ActionBar1.UndoText = "&Khôi Phục"
+        Me.JS_ActionBar1.UndoVisible = False
+        Me.JS_ActionBar1.Value = CType(0, Byte)
+        '
+        'CF_ItemList1
+        '
+        Me.CF_ItemList1.BackColor = System.Drawing.Color.Transparent
+        Me.CF_ItemList1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.CF_ItemList1.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.CF_ItemList1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.CF_ItemList1.Enable1 = "True"
+        Me.CF_ItemList1.Enable2 = "True"
+        Me.CF_ItemList1.Enable3 = "True"
+        Me.CF_ItemList1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CF_ItemList1.Location = New System.Drawing.Point(0, 250)
+        Me.CF_ItemList1.Name = "CF_ItemList1"
+        Me.CF_ItemList1.Size = New System.Drawing.Size(500, 75)
+        Me.CF_ItemList1.TabIndex = 4
+        Me.CF_ItemList1.Text1 = "Tất cả nguyên liệu"
+        Me.CF_ItemList1.Text2 = "Mã nhóm ký tự (*):"
+        Me.CF_ItemList1.Text3 = "Mã nguyên liệu:"
+        Me.CF_ItemList1.TextTitle = "Nguyên liệu"
+        Me.CF_ItemList1.Value = CType(1, Byte)
+        '
+        'CF_ItemGrpSelect1
+        '
+        Me.CF_ItemGrpSelect1.BackColor = System.Drawing.Color.Transparent
+        Me.CF_ItemGrpSelect1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.CF_ItemGrpSelect1.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.CF_ItemGrpSelect1.CFID = "ItemGrpID"
+        Me.CF_ItemGrpSelect1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.CF_ItemGrpSelect1.Enable1 = "True"
+        Me.CF_ItemGrpSelect1.Enable2 = "True"
+        Me.CF_ItemGrpSelect1.Enable3 = "True"
+        Me.CF_ItemGrpSelect1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CF_ItemGrpSelect1.iAllow = CType(1, Byte)
+        Me.CF_ItemGrpSelect1.ItemGrpID = ""
+        Me.CF_ItemGrpSelect1.Location = New System.Drawing.Point(0, 175)
+        Me.CF_ItemGrpSelect1.Name = "CF_ItemGrpSelect1"
+        Me.CF_ItemGrpSelect1.SessionID = "1F530C51-8D25-42FD-B2B9-779C612CDFE5"
+        Me.CF_ItemGrpSelect1.Size = New System.Drawing.Size(500, 75)
+        Me.CF_ItemGrpSelect1.SQLFillter = ""
+        Me.CF_ItemGrpSelect1.TabIndex = 3
+        Me.CF_ItemGrpSelect1.Text1 = "Tất cả nhóm NL:"
+        Me.CF_ItemGrpSelect1.Text2 = "Mã nhóm ký tự (*):"
+        Me.CF_ItemGrpSelect1.Text3 = "Mã Nhóm nguyên liệu:"
+        Me.CF_ItemGrpSelect1.TextTitle = "Nhóm nguyên liệu"
+        Me.CF_ItemGrpSelect1.Value = CType(1, Byte)
+        '
+        'AP_BranchSelect1
+        '
+        Me.AP_BranchSelect1.BackColor = System.Drawing.Color.Transparent
+        Me.AP_BranchSelect1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.AP_BranchSelect1.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.AP_BranchSelect1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.AP_BranchSelect1.Enable1 = "True"
+        Me.AP_BranchSelect1.Enable2 = "True"
+        Me.AP_BranchSelect1.Enable3 = "True"
+        Me.AP_BranchSelect1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AP_BranchSelect1.iAllow = CType(1, Byte)
+        Me.AP_BranchSelect1.Location = New System.Drawing.Point(0, 100)
+        Me.AP_BranchSelect1.Name = "AP_BranchSelect1"
+        Me.AP_BranchSelect1.SessionID = "82522CBA-EA87-4C9A-87AA-4652AFCA56A8"
+        Me.AP_BranchSelect1.Size = New System.Drawing.Size(500, 75)
+        Me.AP_BranchSelect1.TabIndex = 2
+        Me.AP_BranchSelect1.Text1 = "Tất cả chi nhánh"
+        Me.AP_BranchSelect1.Text2 = "Mã nhóm ký tự (*):"
+        Me.AP_BranchSelect1.Text3 = "Mã chi nhánh:"
+        Me.AP_BranchSelect1.TextTitle = "Chi nhánh"
+        Me.AP_BranchSelect1.Value = CType(1, Byte)
+        '
+        'optPrint
+        '
+        Me.optPrint.BackColor = System.Drawing.Color.Transparent
+        Me.optPrint.BorderColor = System.Drawing.Color.Teal
+        Me.optPrint.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.optPrint.Dock = System.Windows.Forms.DockStyle.Top
+        Me.optPrint.Enable1 = True
+        Me.optPrint.Enable2 = True
+        Me.optPrint.EnableChk = True
+        Me.optPrint.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.optPrint.IsChecked = True
+        Me.optPrint.Location = New System.Drawing.Point(0, 50)
+        Me.optPrint.Name = "optPrint"
+        Me.optPrint.Size = New System.Drawing.Size(500, 50)
+        Me.optPrint.TabIndex = 1
+        Me.optPrint.Text1 = "Chi tiết"
+        Me.optPrint.Text2 = "Tổng hợp"
+        Me.optPrint.TextChk = "Chỉ in những mã NL còn thiếu"
+        Me.optPrint.TextTitle = "Kiểu in"
+        Me.optPrint.Value = CType(1, Byte)
+        '
+        'optSS
+        '
+        Me.optSS.BackColor = System.Drawing.Color.Transparent
+        Me.optSS.BorderColor = System.Drawing.Color.Teal
+        Me.optSS.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.optSS.Dock = System.Windows.Forms.DockStyle.Top
+        Me.optSS.Enable1 = True
+        Me.optSS.Enable2 = True
+        Me.optSS.Enable3 = True
+        Me.optSS.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.optSS.Location = New System.Drawing.Point(0, 0)
+        Me.optSS.Name = "optSS"
+        Me.optSS.Size = New System.Drawing.Size(500, 50)
+        Me.optSS.TabIndex = 0
+        Me.optSS.Text1 = "Trừ TP/BTP TK SS"
+        Me.optSS.Text2 = "Trừ BTP TK SS"
+        Me.optSS.Text3 = "Không trừ TP/BTP TK SS"
+        Me.optSS.TextTitle = "Tùy chọn in"
+        Me.optSS.Value = CType(1, Byte)
+        '
+        'PM_rptProductionMaterialReCalc
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(619, 728)
+        Me.Controls.Add(Me.Panel1)
+        Me.KeyPreview = True
+        Me.Name = "PM_rptProductionMaterialReCalc"
+        Me.Text = "Hoạch định nhu cầu NL"
+        Me.Panel1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents JS_ActionBar1 As Cyvotor.Libs.JS_ActionBar
+    Friend WithEvents AP_BranchSelect1 As Cyvotor.ALL.AP_BranchSelect
+    Friend WithEvents optSS As Cyvotor.Libs.JS_Option3
+    Friend WithEvents optPrint As Cyvotor.Libs.JS_Option2Check
+    Friend WithEvents CF_ItemList1 As Cyvotor.ALL.CF_ItemList
+    Friend WithEvents CF_ItemGrpSelect1 As Cyvotor.ALL.CF_ItemGrpSelect
+
+End Class

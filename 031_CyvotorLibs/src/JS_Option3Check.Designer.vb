@@ -1,0 +1,141 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class JS_Option3Check
+    Inherits Cyvotor.Libs.JS_UserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.grb = New Cyvotor.Libs.JS_GroupBox()
+        Me.opt3 = New Cyvotor.Libs.JS_RadioButton()
+        Me.opt2 = New Cyvotor.Libs.JS_RadioButton()
+        Me.opt1 = New Cyvotor.Libs.JS_RadioButton()
+        Me.chk = New Cyvotor.Libs.JS_CheckBox()
+        Me.grb.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'grb
+        '
+        Me.grb.BackColor = System.Drawing.Color.Transparent
+        Me.grb.BackgroundColor = System.Drawing.Color.Transparent
+        Me.grb.BackgroundGradientColor = System.Drawing.SystemColors.Control
+        Me.grb.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.None
+        Me.grb.BorderColor = System.Drawing.Color.SteelBlue
+        Me.grb.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Customize
+        Me.grb.BorderThickness = 1.0!
+        Me.grb.BorderTitle = False
+        Me.grb.Controls.Add(Me.opt3)
+        Me.grb.Controls.Add(Me.opt2)
+        Me.grb.Controls.Add(Me.opt1)
+        Me.grb.Controls.Add(Me.chk)
+        Me.grb.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.grb.Dock = System.Windows.Forms.DockStyle.Top
+        Me.grb.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Customize
+        Me.grb.Location = New System.Drawing.Point(0, 0)
+        Me.grb.Name = "grb"
+        Me.grb.PaintGroupBox = True
+        Me.grb.RoundCorners = 3
+        Me.grb.ShadowColor = System.Drawing.Color.DarkGray
+        Me.grb.ShadowControl = False
+        Me.grb.ShadowThickness = 3
+        Me.grb.Size = New System.Drawing.Size(625, 45)
+        Me.grb.TabIndex = 0
+        Me.grb.TabStop = False
+        Me.grb.Text = "Tùy chọn in"
+        Me.grb.Value = 1
+        '
+        'opt3
+        '
+        Me.opt3.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.opt3.AutoSize = True
+        Me.opt3.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.opt3.Location = New System.Drawing.Point(370, 20)
+        Me.opt3.LockedEdit = False
+        Me.opt3.Name = "opt3"
+        Me.opt3.Size = New System.Drawing.Size(79, 18)
+        Me.opt3.TabIndex = 2
+        Me.opt3.Text = "Tùy chọn 3"
+        Me.opt3.UseVisualStyleBackColor = True
+        Me.opt3.Value = 3
+        '
+        'opt2
+        '
+        Me.opt2.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.opt2.AutoSize = True
+        Me.opt2.Location = New System.Drawing.Point(185, 20)
+        Me.opt2.LockedEdit = False
+        Me.opt2.Name = "opt2"
+        Me.opt2.Size = New System.Drawing.Size(79, 18)
+        Me.opt2.TabIndex = 1
+        Me.opt2.Text = "Tùy chọn 2"
+        Me.opt2.UseVisualStyleBackColor = True
+        Me.opt2.Value = 2
+        '
+        'opt1
+        '
+        Me.opt1.AutoSize = True
+        Me.opt1.Checked = True
+        Me.opt1.Location = New System.Drawing.Point(12, 20)
+        Me.opt1.LockedEdit = False
+        Me.opt1.Name = "opt1"
+        Me.opt1.Size = New System.Drawing.Size(79, 18)
+        Me.opt1.TabIndex = 0
+        Me.opt1.TabStop = True
+        Me.opt1.Text = "Tùy chọn 1"
+        Me.opt1.UseVisualStyleBackColor = True
+        Me.opt1.Value = 1
+        '
+        'chk
+        '
+        Me.chk.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.chk.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.chk.Location = New System.Drawing.Point(374, 21)
+        Me.chk.LockedEdit = False
+        Me.chk.Name = "chk"
+        Me.chk.Size = New System.Drawing.Size(238, 17)
+        Me.chk.TabIndex = 3
+        Me.chk.TabStop = False
+        Me.chk.Text = "Check"
+        Me.chk.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.chk.UseVisualStyleBackColor = True
+        '
+        'JS_Option3Check
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.Transparent
+        Me.BorderColor = System.Drawing.Color.Teal
+        Me.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.Controls.Add(Me.grb)
+        Me.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.Name = "JS_Option3Check"
+        Me.Size = New System.Drawing.Size(625, 50)
+        Me.Value = 1
+        Me.grb.ResumeLayout(False)
+        Me.grb.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents grb As Cyvotor.Libs.JS_GroupBox
+    Friend WithEvents opt1 As Cyvotor.Libs.JS_RadioButton
+    Friend WithEvents chk As Cyvotor.Libs.JS_CheckBox
+    Public WithEvents opt2 As Cyvotor.Libs.JS_RadioButton
+    Public WithEvents opt3 As Cyvotor.Libs.JS_RadioButton
+
+End Class

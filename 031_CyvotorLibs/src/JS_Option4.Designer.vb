@@ -1,0 +1,139 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class JS_Option4
+    Inherits JS_UserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Control Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.grb = New JS_GroupBox
+        Me.opt4 = New JS_RadioButton
+        Me.opt2 = New JS_RadioButton
+        Me.opt3 = New JS_RadioButton
+        Me.opt1 = New JS_RadioButton
+        Me.grb.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'grb
+        '
+        Me.grb.BackColor = System.Drawing.Color.Transparent
+        Me.grb.BackgroundColor = System.Drawing.Color.Transparent
+        Me.grb.BackgroundGradientColor = System.Drawing.SystemColors.Control
+        Me.grb.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.None
+        Me.grb.BorderColor = System.Drawing.Color.SteelBlue
+        Me.grb.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Customize
+        Me.grb.BorderThickness = 1!
+        Me.grb.BorderTitle = False
+        Me.grb.Controls.Add(Me.opt4)
+        Me.grb.Controls.Add(Me.opt2)
+        Me.grb.Controls.Add(Me.opt3)
+        Me.grb.Controls.Add(Me.opt1)
+        Me.grb.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.grb.Dock = System.Windows.Forms.DockStyle.Top
+        Me.grb.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Customize
+        Me.grb.Location = New System.Drawing.Point(0, 0)
+        Me.grb.Name = "grb"
+        Me.grb.PaintGroupBox = True
+        Me.grb.RoundCorners = 3
+        Me.grb.ShadowColor = System.Drawing.Color.DarkGray
+        Me.grb.ShadowControl = False
+        Me.grb.ShadowThickness = 3
+        Me.grb.Size = New System.Drawing.Size(625, 70)
+        Me.grb.TabIndex = 0
+        Me.grb.TabStop = False
+        Me.grb.Text = "Tùy chọn in"
+        Me.grb.Value = 1
+        '
+        'opt4
+        '
+        Me.opt4.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.opt4.AutoSize = True
+        Me.opt4.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.opt4.Location = New System.Drawing.Point(532, 43)
+        Me.opt4.LockedEdit = False
+        Me.opt4.Name = "opt4"
+        Me.opt4.Size = New System.Drawing.Size(79, 18)
+        Me.opt4.TabIndex = 3
+        Me.opt4.Text = "Tùy chọn 4"
+        Me.opt4.UseVisualStyleBackColor = True
+        Me.opt4.Value = 4
+        '
+        'opt2
+        '
+        Me.opt2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.opt2.AutoSize = True
+        Me.opt2.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.opt2.Location = New System.Drawing.Point(532, 20)
+        Me.opt2.LockedEdit = False
+        Me.opt2.Name = "opt2"
+        Me.opt2.Size = New System.Drawing.Size(79, 18)
+        Me.opt2.TabIndex = 2
+        Me.opt2.Text = "Tùy chọn 2"
+        Me.opt2.UseVisualStyleBackColor = True
+        Me.opt2.Value = 2
+        '
+        'opt3
+        '
+        Me.opt3.AutoSize = True
+        Me.opt3.Location = New System.Drawing.Point(12, 43)
+        Me.opt3.LockedEdit = False
+        Me.opt3.Name = "opt3"
+        Me.opt3.Size = New System.Drawing.Size(79, 18)
+        Me.opt3.TabIndex = 1
+        Me.opt3.Text = "Tùy chọn 3"
+        Me.opt3.UseVisualStyleBackColor = True
+        Me.opt3.Value = 3
+        '
+        'opt1
+        '
+        Me.opt1.AutoSize = True
+        Me.opt1.Checked = True
+        Me.opt1.Location = New System.Drawing.Point(12, 20)
+        Me.opt1.LockedEdit = False
+        Me.opt1.Name = "opt1"
+        Me.opt1.Size = New System.Drawing.Size(79, 18)
+        Me.opt1.TabIndex = 0
+        Me.opt1.TabStop = True
+        Me.opt1.Text = "Tùy chọn 1"
+        Me.opt1.UseVisualStyleBackColor = True
+        Me.opt1.Value = 1
+        '
+        'JS_Option4
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.Transparent
+        Me.BorderColor = System.Drawing.Color.Teal
+        Me.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.Controls.Add(Me.grb)
+        Me.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.Name = "JS_Option4"
+        Me.Size = New System.Drawing.Size(625, 75)
+        Me.Value = CType(1, Byte)
+        Me.grb.ResumeLayout(False)
+        Me.grb.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents grb As JS_GroupBox
+    Friend WithEvents opt3 As JS_RadioButton
+    Friend WithEvents opt1 As JS_RadioButton
+    Friend WithEvents opt2 As JS_RadioButton
+    Friend WithEvents opt4 As JS_RadioButton
+End Class

@@ -1,0 +1,244 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class JS_frmGridSaveCopy
+    Inherits Cyvotor.Libs.JS_Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(JS_frmGridSaveCopy))
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.JS_GroupBox1 = New Cyvotor.Libs.JS_GroupBox()
+        Me.txtUserName = New Cyvotor.Libs.JS_TextBox()
+        Me.JS_ActionBar1 = New Cyvotor.Libs.JS_ActionBar()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.JS_GroupBox2 = New Cyvotor.Libs.JS_GroupBox()
+        Me.dgvUser = New Cyvotor.Libs.JS_Grid()
+        Me.JS_GroupBox1.SuspendLayout()
+        Me.JS_GroupBox2.SuspendLayout()
+        CType(Me.dgvUser, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'JS_GroupBox1
+        '
+        Me.JS_GroupBox1.BackColor = System.Drawing.Color.Transparent
+        Me.JS_GroupBox1.BackgroundColor = System.Drawing.Color.Transparent
+        Me.JS_GroupBox1.BackgroundGradientColor = System.Drawing.SystemColors.Control
+        Me.JS_GroupBox1.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.None
+        Me.JS_GroupBox1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_GroupBox1.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Customize
+        Me.JS_GroupBox1.BorderThickness = 1.0!
+        Me.JS_GroupBox1.BorderTitle = False
+        Me.JS_GroupBox1.Controls.Add(Me.txtUserName)
+        Me.JS_GroupBox1.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.JS_GroupBox1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.JS_GroupBox1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Customize
+        Me.JS_GroupBox1.Location = New System.Drawing.Point(3, 3)
+        Me.JS_GroupBox1.Name = "JS_GroupBox1"
+        Me.JS_GroupBox1.PaintGroupBox = True
+        Me.JS_GroupBox1.RoundCorners = 3
+        Me.JS_GroupBox1.ShadowColor = System.Drawing.Color.DarkGray
+        Me.JS_GroupBox1.ShadowControl = False
+        Me.JS_GroupBox1.ShadowThickness = 3
+        Me.JS_GroupBox1.Size = New System.Drawing.Size(380, 50)
+        Me.JS_GroupBox1.TabIndex = 0
+        Me.JS_GroupBox1.TabStop = False
+        Me.JS_GroupBox1.Text = "Sao chép quyền từ người dùng"
+        Me.JS_GroupBox1.Value = 0
+        '
+        'txtUserName
+        '
+        Me.txtUserName.BackColor = System.Drawing.SystemColors.Window
+        Me.txtUserName.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtUserName.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtUserName.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtUserName.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtUserName.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtUserName.Border.Class = "TextBoxBorder"
+        Me.txtUserName.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtUserName.Enabled = False
+        Me.txtUserName.FocusHighlightEnabled = True
+        Me.txtUserName.IsASCII = False
+        Me.txtUserName.Location = New System.Drawing.Point(12, 20)
+        Me.txtUserName.LockedEdit = False
+        Me.txtUserName.Name = "txtUserName"
+        Me.txtUserName.PreventEnterBeep = True
+        Me.txtUserName.Size = New System.Drawing.Size(357, 20)
+        Me.txtUserName.TabIndex = 0
+        '
+        'JS_ActionBar1
+        '
+        Me.JS_ActionBar1.AddEnable = True
+        Me.JS_ActionBar1.AddImage = CType(resources.GetObject("JS_ActionBar1.AddImage"), System.Drawing.Image)
+        Me.JS_ActionBar1.AddText = "&Thêm"
+        Me.JS_ActionBar1.AddVisible = False
+        Me.JS_ActionBar1.BackColor = System.Drawing.Color.Transparent
+        Me.JS_ActionBar1.BarVisible = False
+        Me.JS_ActionBar1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_ActionBar1.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_ActionBar1.CanAdd = False
+        Me.JS_ActionBar1.CanAP = False
+        Me.JS_ActionBar1.CanCL = False
+        Me.JS_ActionBar1.CanDel = False
+        Me.JS_ActionBar1.CanEdit = False
+        Me.JS_ActionBar1.CanLK = False
+        Me.JS_ActionBar1.CanOP = False
+        Me.JS_ActionBar1.CanPrt = False
+        Me.JS_ActionBar1.CanRL = False
+        Me.JS_ActionBar1.CanUL = False
+        Me.JS_ActionBar1.CloseEnable = True
+        Me.JS_ActionBar1.CloseText = "Đó&ng"
+        Me.JS_ActionBar1.CloseVisible = True
+        Me.JS_ActionBar1.DelEnable = True
+        Me.JS_ActionBar1.DelText = "&Xóa"
+        Me.JS_ActionBar1.DelVisible = False
+        Me.JS_ActionBar1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.JS_ActionBar1.EditEnable = True
+        Me.JS_ActionBar1.EditText = "&Sửa"
+        Me.JS_ActionBar1.EditVisible = False
+        Me.JS_ActionBar1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.Near
+        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.Far
+        Me.JS_ActionBar1.iPri = 0
+        Me.JS_ActionBar1.IsLockControl = True
+        Me.JS_ActionBar1.IsPrintBar = False
+        Me.JS_ActionBar1.Location = New System.Drawing.Point(3, 547)
+        Me.JS_ActionBar1.Name = "JS_ActionBar1"
+        Me.JS_ActionBar1.Padding = New System.Windows.Forms.Padding(1)
+        Me.JS_ActionBar1.PrintAutoExpandOnClick = False
+        Me.JS_ActionBar1.PrintEnable = True
+        Me.JS_ActionBar1.PrintText = "Xem/&In"
+        Me.JS_ActionBar1.PrintVisible = False
+        Me.JS_ActionBar1.SaveEnable = True
+        Me.JS_ActionBar1.SaveText = "&Sao chép"
+        Me.JS_ActionBar1.SaveVisible = True
+        Me.JS_ActionBar1.Size = New System.Drawing.Size(380, 26)
+        Me.JS_ActionBar1.Status = Cyvotor.Libs.AP.AllButtonOnClick.AllButton
+        Me.JS_ActionBar1.TabIndex = 1
+        Me.JS_ActionBar1.UndoEnable = True
+        Me.JS_ActionBar1.UndoText = "&Khôi Phục"
+        Me.JS_ActionBar1.UndoVisible = False
+        Me.JS_ActionBar1.Value = 0
+        '
+        'Label1
+        '
+        Me.Label1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Label1.Location = New System.Drawing.Point(3, 542)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(380, 5)
+        Me.Label1.TabIndex = 2
+        '
+        'JS_GroupBox2
+        '
+        Me.JS_GroupBox2.BackColor = System.Drawing.Color.Transparent
+        Me.JS_GroupBox2.BackgroundColor = System.Drawing.Color.Transparent
+        Me.JS_GroupBox2.BackgroundGradientColor = System.Drawing.SystemColors.Control
+        Me.JS_GroupBox2.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.None
+        Me.JS_GroupBox2.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_GroupBox2.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Customize
+        Me.JS_GroupBox2.BorderThickness = 1.0!
+        Me.JS_GroupBox2.BorderTitle = False
+        Me.JS_GroupBox2.Controls.Add(Me.dgvUser)
+        Me.JS_GroupBox2.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.JS_GroupBox2.Dock = System.Windows.Forms.DockStyle.Left
+        Me.JS_GroupBox2.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Customize
+        Me.JS_GroupBox2.Location = New System.Drawing.Point(3, 53)
+        Me.JS_GroupBox2.Name = "JS_GroupBox2"
+        Me.JS_GroupBox2.Padding = New System.Windows.Forms.Padding(5, 10, 5, 5)
+        Me.JS_GroupBox2.PaintGroupBox = True
+        Me.JS_GroupBox2.RoundCorners = 3
+        Me.JS_GroupBox2.ShadowColor = System.Drawing.Color.DarkGray
+        Me.JS_GroupBox2.ShadowControl = False
+        Me.JS_GroupBox2.ShadowThickness = 3
+        Me.JS_GroupBox2.Size = New System.Drawing.Size(380, 489)
+        Me.JS_GroupBox2.TabIndex = 3
+        Me.JS_GroupBox2.TabStop = False
+        Me.JS_GroupBox2.Text = "Cho những người dùng"
+        Me.JS_GroupBox2.Value = 0
+        '
+        'dgvUser
+        '
+        Me.dgvUser.AllowUserToAddRows = False
+        Me.dgvUser.AllowUserToDeleteRows = False
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.Linen
+        Me.dgvUser.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvUser.AutoColumnsName = True
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvUser.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
+        Me.dgvUser.ControlAutoShow = True
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle3.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle3.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle3.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle3.SelectionForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgvUser.DefaultCellStyle = DataGridViewCellStyle3
+        Me.dgvUser.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvUser.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
+        Me.dgvUser.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
+        Me.dgvUser.IsFindAuto = True
+        Me.dgvUser.IsHideZero = False
+        Me.dgvUser.IsMenu = True
+        Me.dgvUser.IsShow = False
+        Me.dgvUser.IsUsedID = False
+        Me.dgvUser.Location = New System.Drawing.Point(5, 23)
+        Me.dgvUser.LockedEdit = False
+        Me.dgvUser.Name = "dgvUser"
+        Me.dgvUser.ShowRowNumber = True
+        Me.dgvUser.Size = New System.Drawing.Size(370, 461)
+        Me.dgvUser.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        Me.dgvUser.TabIndex = 0
+        '
+        'JS_frmGridSaveCopy
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(386, 576)
+        Me.Controls.Add(Me.JS_GroupBox2)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.JS_ActionBar1)
+        Me.Controls.Add(Me.JS_GroupBox1)
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "JS_frmGridSaveCopy"
+        Me.Text = "Sao chép quyền Grid "
+        Me.JS_GroupBox1.ResumeLayout(False)
+        Me.JS_GroupBox2.ResumeLayout(False)
+        CType(Me.dgvUser, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents JS_GroupBox1 As Cyvotor.Libs.JS_GroupBox
+    Friend WithEvents txtUserName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_ActionBar1 As Cyvotor.Libs.JS_ActionBar
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents JS_GroupBox2 As Cyvotor.Libs.JS_GroupBox
+    Friend WithEvents dgvUser As Cyvotor.Libs.JS_Grid
+End Class

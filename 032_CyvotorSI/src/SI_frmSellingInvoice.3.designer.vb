@@ -1,0 +1,56 @@
+Partial Class SI_frmSellingInvoice
+    Inherits Libs.JS_Form
+
+    Friend WithEvents JS_Label12 As Libs.JS_Label
+    Friend WithEvents txtObjectName As Libs.JS_TextBox
+    Friend WithEvents cmbProfileID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label22 As Libs.JS_Label
+    Friend WithEvents txtProfileName As Libs.JS_TextBox
+    Friend WithEvents btnSI As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents SuperTabControlPanel7 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents JS_Panel5 As Libs.JS_Panel
+    Friend WithEvents SuperTabItem7 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents JS_Label15 As Libs.JS_Label
+    Friend WithEvents nudInvValue As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label16 As Libs.JS_Label
+    Friend WithEvents txtInvSeri As Libs.JS_TextBox
+    Friend WithEvents cldInvDate As Libs.JS_Date
+    Friend WithEvents JS_Label23 As Libs.JS_Label
+    Friend WithEvents txtInvName As Libs.JS_TextBox
+    Friend WithEvents JS_Label24 As Libs.JS_Label
+    Friend WithEvents txtInvAddress As Libs.JS_TextBox
+    Friend WithEvents JS_Label26 As Libs.JS_Label
+    Friend WithEvents txtTaxCode As Libs.JS_TextBox
+    Friend WithEvents JS_Label25 As Libs.JS_Label
+    Friend WithEvents txtInvBuyer As Libs.JS_TextBox
+    Friend WithEvents JS_Label27 As Libs.JS_Label
+    Friend WithEvents txtInvMode As Libs.JS_TextBox
+    Friend WithEvents JS_Label28 As Libs.JS_Label
+    Friend WithEvents txtInvRemarks As Libs.JS_TextBox
+    Friend WithEvents JS_Label29 As Libs.JS_Label
+    Friend WithEvents JS_Label32 As Libs.JS_Label
+    Friend WithEvents txtCusContract As Libs.JS_TextBox
+    Friend WithEvents JS_Label31 As Libs.JS_Label
+    Friend WithEvents txtCusNumber As Libs.JS_TextBox
+    Friend WithEvents cldCusDate As Libs.JS_Date
+    Friend WithEvents JS_Label30 As Libs.JS_Label
+    Friend WithEvents JS_Label33 As Libs.JS_Label
+    Friend WithEvents txtCusItem As Libs.JS_TextBox
+    Friend WithEvents txtiDataName As Libs.JS_TextBox
+    Friend WithEvents JS_Label34 As Libs.JS_Label
+    Friend WithEvents cmbCostID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label39 As Libs.JS_Label
+    Friend WithEvents cmbJobID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label37 As Libs.JS_Label
+    Friend WithEvents cmbACode5ID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label40 As Libs.JS_Label
+    Friend WithEvents cmbACode4ID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label41 As Libs.JS_Label
+    Friend WithEvents cmbACode3ID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label42 As Libs.JS_Label
+    Friend WithEvents cmbACode2ID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label43 As Libs.JS_Label
+    Friend WithEvents cmbACode1ID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label44 As Libs.JS_Label
+    Friend WithEvents cldDebtDate As Libs.JS_Date
+End Class

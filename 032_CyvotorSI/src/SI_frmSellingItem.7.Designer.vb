@@ -1,0 +1,55 @@
+Partial Class SI_frmSellingItem
+    Inherits Cyvotor.Libs.JS_Form
+
+    Friend WithEvents JS_Panel2 As Cyvotor.Libs.JS_Panel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents JS_Panel3 As Cyvotor.Libs.JS_Panel
+    Friend WithEvents JS_Panel4 As Cyvotor.Libs.JS_Panel
+    Friend WithEvents JS_Label5 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtiStatusName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents cmbBranchID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label6 As Cyvotor.Libs.JS_Label
+    Friend WithEvents nudOrglRate As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label11 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbOrglID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents lblStampID As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents JS_Label13 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbContractID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents txtiAppName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label12 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtObjectName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents txtSalemanName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents txtDevName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label14 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDevShipper As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label18 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDevAddress As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label17 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDevReceiver As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label19 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDevPayment As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label21 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtPaymentName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents cmbProfileID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label22 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtProfileName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents btnSO As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents SuperTabControlPanel7 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents JS_Panel5 As Cyvotor.Libs.JS_Panel
+    Friend WithEvents SuperTabItem7 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents txtDevDriver As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label7 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDevTruck As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label10 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_GroupBox2 As Cyvotor.Libs.JS_GroupBox
+    Friend WithEvents JS_Label32 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtCusContract As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label31 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtCusNumber As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents cldCusDate As Cyvotor.Libs.JS_Date
+    Friend WithEvents JS_Label30 As Cyvotor.Libs.JS_Label
+    Friend WithEvents JS_Label33 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtCusItem As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents txtiDataName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label34 As Cyvotor.Libs.JS_Label
+End Class

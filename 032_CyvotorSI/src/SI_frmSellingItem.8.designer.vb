@@ -1,0 +1,51 @@
+Partial Class SI_frmSellingItem
+    Inherits Libs.JS_Form
+
+    Friend WithEvents cmbCostID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label39 As Libs.JS_Label
+    Friend WithEvents cmbJobID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label37 As Libs.JS_Label
+    Friend WithEvents cmbVATCostAcctID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label38 As Libs.JS_Label
+    Friend WithEvents cmbVATAcctID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label36 As Libs.JS_Label
+    Friend WithEvents cmbDebtAcctID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label35 As Libs.JS_Label
+    Friend WithEvents cmbACode5ID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label40 As Libs.JS_Label
+    Friend WithEvents cmbACode4ID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label41 As Libs.JS_Label
+    Friend WithEvents cmbACode3ID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label42 As Libs.JS_Label
+    Friend WithEvents cmbACode2ID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label43 As Libs.JS_Label
+    Friend WithEvents cmbACode1ID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label44 As Libs.JS_Label
+    Friend WithEvents chkIsLocked As Libs.JS_CheckBox
+    Friend WithEvents chkIsFixedCost As Libs.JS_CheckBox
+    Friend WithEvents chkIsVATCost As Libs.JS_CheckBox
+    Friend WithEvents chkIsNoneVAT As Libs.JS_CheckBox
+    Friend WithEvents chkIsHadSV As Libs.JS_CheckBox
+    Friend WithEvents SuperTabControlPanel8 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents SuperTabItem8 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents dgvAcct As Libs.JS_GridX
+    Friend WithEvents cldDebtDate As Libs.JS_Date
+    Friend WithEvents JS_Label45 As Libs.JS_Label
+    Friend WithEvents JS_Label46 As Libs.JS_Label
+    Friend WithEvents txtInvObjectName As Libs.JS_TextBox
+    Friend WithEvents cmbInvObjectID As Libs.JS_ComboEx
+    Friend WithEvents SuperTooltip1 As DevComponents.DotNetBar.SuperTooltip
+    Friend WithEvents btnIVB As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnTools As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnCB As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnDebt As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnSOID As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents lblSOID As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents btnDelZero As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnDR As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents JS_Label47 As Libs.JS_Label
+    Friend WithEvents txtCusTruck As Libs.JS_TextBox
+    Friend WithEvents JS_Label20 As Libs.JS_Label
+    Friend WithEvents cmbDevNationID As Libs.JS_ComboEx
+    Friend WithEvents cldInvDate As Libs.JS_Date
+End Class

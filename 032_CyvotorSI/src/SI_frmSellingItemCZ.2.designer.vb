@@ -1,0 +1,683 @@
+Partial Class SI_frmSellingItemCZ
+    Inherits Cyvotor.Libs.JS_Form
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponentPart2()
+        Me.cmbProfileID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbProfileID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbProfileID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbProfileID.Border.Class = "TextBoxBorder"
+        Me.cmbProfileID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbProfileID.Cached = Nothing
+        Me.cmbProfileID.CacheID = Nothing
+        Me.cmbProfileID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbProfileID.ColumnHeadersVisible = True
+        Me.cmbProfileID.ColumnShow = CType(2, Byte)
+        Me.cmbProfileID.FillterVisible = False
+        Me.cmbProfileID.FocusHighlightEnabled = True
+        Me.cmbProfileID.iAllow = CType(0, Byte)
+        Me.cmbProfileID.iOption = CType(0, Byte)
+        Me.cmbProfileID.IsASCII = True
+        Me.cmbProfileID.IsEmbed = False
+        Me.cmbProfileID.IsUseSP = False
+        Me.cmbProfileID.Location = New System.Drawing.Point(615, 10)
+        Me.cmbProfileID.LockedEdit = True
+        Me.cmbProfileID.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbProfileID.Name = "cmbProfileID"
+        Me.cmbProfileID.PreventEnterBeep = True
+        Me.cmbProfileID.RowHeadersVisible = True
+        Me.cmbProfileID.SelectedIndex = -1
+        Me.cmbProfileID.SelectedValue = ""
+        Me.cmbProfileID.Size = New System.Drawing.Size(62, 20)
+        Me.cmbProfileID.SQLSearchID = Nothing
+        Me.cmbProfileID.SQLTableName = ""
+        Me.cmbProfileID.SQLValueMember = Nothing
+        Me.cmbProfileID.TabIndex = 8
+        '
+        'JS_Label22
+        '
+        Me.JS_Label22.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.JS_Label22.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label22.ForeColor = System.Drawing.Color.White
+        Me.JS_Label22.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label22.GradientRightToLeft = False
+        Me.JS_Label22.Location = New System.Drawing.Point(543, 10)
+        Me.JS_Label22.Name = "JS_Label22"
+        Me.JS_Label22.Size = New System.Drawing.Size(69, 20)
+        Me.JS_Label22.StartColor = System.Drawing.Color.SteelBlue
+        Me.SuperTooltip1.SetSuperTooltip(Me.JS_Label22, New DevComponents.DotNetBar.SuperTooltipInfo("", "", "Mã cấu hình là mã quy định những dữ liệu mặc định để nhập liệu cho nhanh, chính " & _
+                    "xác --> Phải chọn đúng mã cấu hình", Nothing, Nothing, CType(17, DevComponents.DotNetBar.eTooltipColor), False, False, New System.Drawing.Size(0, 0)))
+        Me.JS_Label22.TabIndex = 7
+        Me.JS_Label22.Text = "Mã cấu hình:"
+        Me.JS_Label22.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label22.UseGradient = False
+        '
+        'txtSalemanName
+        '
+        Me.txtSalemanName.BackColor = System.Drawing.SystemColors.Window
+        Me.txtSalemanName.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtSalemanName.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtSalemanName.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtSalemanName.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtSalemanName.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtSalemanName.Border.Class = "TextBoxBorder"
+        Me.txtSalemanName.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtSalemanName.Enabled = False
+        Me.txtSalemanName.FocusHighlightEnabled = True
+        Me.txtSalemanName.IsASCII = False
+        Me.txtSalemanName.Location = New System.Drawing.Point(243, 76)
+        Me.txtSalemanName.LockedEdit = False
+        Me.txtSalemanName.Name = "txtSalemanName"
+        Me.txtSalemanName.PreventEnterBeep = True
+        Me.txtSalemanName.Size = New System.Drawing.Size(152, 20)
+        Me.txtSalemanName.TabIndex = 18
+        '
+        'txtObjectName
+        '
+        Me.txtObjectName.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtObjectName.BackColor = System.Drawing.SystemColors.Window
+        Me.txtObjectName.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtObjectName.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtObjectName.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtObjectName.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtObjectName.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtObjectName.Border.Class = "TextBoxBorder"
+        Me.txtObjectName.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtObjectName.Enabled = False
+        Me.txtObjectName.FocusHighlightEnabled = True
+        Me.txtObjectName.IsASCII = False
+        Me.txtObjectName.Location = New System.Drawing.Point(243, 32)
+        Me.txtObjectName.LockedEdit = False
+        Me.txtObjectName.Name = "txtObjectName"
+        Me.txtObjectName.PreventEnterBeep = True
+        Me.txtObjectName.Size = New System.Drawing.Size(452, 20)
+        Me.txtObjectName.TabIndex = 12
+        '
+        'cmbBranchID
+        '
+        Me.cmbBranchID.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbBranchID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbBranchID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cmbBranchID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbBranchID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbBranchID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbBranchID.Border.Class = "TextBoxBorder"
+        Me.cmbBranchID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbBranchID.Cached = Nothing
+        Me.cmbBranchID.CacheID = Nothing
+        Me.cmbBranchID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbBranchID.ColumnHeadersVisible = True
+        Me.cmbBranchID.ColumnShow = CType(2, Byte)
+        Me.cmbBranchID.FillterVisible = False
+        Me.cmbBranchID.FocusHighlightEnabled = True
+        Me.cmbBranchID.iAllow = CType(0, Byte)
+        Me.cmbBranchID.iOption = CType(0, Byte)
+        Me.cmbBranchID.IsASCII = True
+        Me.cmbBranchID.IsEmbed = False
+        Me.cmbBranchID.IsUseSP = False
+        Me.cmbBranchID.Location = New System.Drawing.Point(475, 10)
+        Me.cmbBranchID.LockedEdit = True
+        Me.cmbBranchID.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbBranchID.Name = "cmbBranchID"
+        Me.cmbBranchID.PreventEnterBeep = True
+        Me.cmbBranchID.RowHeadersVisible = True
+        Me.cmbBranchID.SelectedIndex = -1
+        Me.cmbBranchID.SelectedValue = ""
+        Me.cmbBranchID.Size = New System.Drawing.Size(60, 20)
+        Me.cmbBranchID.SQLSearchID = Nothing
+        Me.cmbBranchID.SQLTableName = ""
+        Me.cmbBranchID.SQLValueMember = Nothing
+        Me.cmbBranchID.TabIndex = 6
+        '
+        'JS_Label6
+        '
+        Me.JS_Label6.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.JS_Label6.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label6.ForeColor = System.Drawing.Color.White
+        Me.JS_Label6.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label6.GradientRightToLeft = False
+        Me.JS_Label6.Location = New System.Drawing.Point(403, 10)
+        Me.JS_Label6.Name = "JS_Label6"
+        Me.JS_Label6.Size = New System.Drawing.Size(69, 20)
+        Me.JS_Label6.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label6.TabIndex = 5
+        Me.JS_Label6.Text = "Chi nhánh:"
+        Me.JS_Label6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label6.UseGradient = False
+        '
+        'txtMemoEG
+        '
+        Me.txtMemoEG.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtMemoEG.BackColor = System.Drawing.SystemColors.Window
+        Me.txtMemoEG.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemoEG.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtMemoEG.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemoEG.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemoEG.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemoEG.Border.Class = "TextBoxBorder"
+        Me.txtMemoEG.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtMemoEG.FocusHighlightEnabled = True
+        Me.txtMemoEG.IsASCII = False
+        Me.txtMemoEG.Location = New System.Drawing.Point(115, 120)
+        Me.txtMemoEG.LockedEdit = True
+        Me.txtMemoEG.MaxLength = 250
+        Me.txtMemoEG.Name = "txtMemoEG"
+        Me.txtMemoEG.PreventEnterBeep = True
+        Me.txtMemoEG.Size = New System.Drawing.Size(580, 20)
+        Me.txtMemoEG.TabIndex = 24
+        '
+        'cmbSalesmanID
+        '
+        Me.cmbSalesmanID.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbSalesmanID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbSalesmanID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cmbSalesmanID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbSalesmanID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbSalesmanID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbSalesmanID.Border.Class = "TextBoxBorder"
+        Me.cmbSalesmanID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbSalesmanID.Cached = Nothing
+        Me.cmbSalesmanID.CacheID = Nothing
+        Me.cmbSalesmanID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbSalesmanID.ColumnHeadersVisible = True
+        Me.cmbSalesmanID.ColumnShow = CType(2, Byte)
+        Me.cmbSalesmanID.FillterVisible = False
+        Me.cmbSalesmanID.FocusHighlightEnabled = True
+        Me.cmbSalesmanID.iAllow = CType(0, Byte)
+        Me.cmbSalesmanID.iOption = CType(0, Byte)
+        Me.cmbSalesmanID.IsASCII = True
+        Me.cmbSalesmanID.IsEmbed = False
+        Me.cmbSalesmanID.IsUseSP = False
+        Me.cmbSalesmanID.Location = New System.Drawing.Point(115, 76)
+        Me.cmbSalesmanID.LockedEdit = True
+        Me.cmbSalesmanID.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbSalesmanID.Name = "cmbSalesmanID"
+        Me.cmbSalesmanID.PreventEnterBeep = True
+        Me.cmbSalesmanID.RowHeadersVisible = True
+        Me.cmbSalesmanID.SelectedIndex = -1
+        Me.cmbSalesmanID.SelectedValue = ""
+        Me.cmbSalesmanID.Size = New System.Drawing.Size(120, 20)
+        Me.cmbSalesmanID.SQLSearchID = Nothing
+        Me.cmbSalesmanID.SQLTableName = ""
+        Me.cmbSalesmanID.SQLValueMember = Nothing
+        Me.cmbSalesmanID.TabIndex = 17
+        '
+        'cmbCusObjectID
+        '
+        Me.cmbCusObjectID.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbCusObjectID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbCusObjectID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cmbCusObjectID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbCusObjectID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbCusObjectID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbCusObjectID.Border.Class = "TextBoxBorder"
+        Me.cmbCusObjectID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbCusObjectID.Cached = Nothing
+        Me.cmbCusObjectID.CacheID = Nothing
+        Me.cmbCusObjectID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbCusObjectID.ColumnHeadersVisible = True
+        Me.cmbCusObjectID.ColumnShow = CType(2, Byte)
+        Me.cmbCusObjectID.FillterVisible = False
+        Me.cmbCusObjectID.FocusHighlightEnabled = True
+        Me.cmbCusObjectID.iAllow = CType(0, Byte)
+        Me.cmbCusObjectID.iOption = CType(0, Byte)
+        Me.cmbCusObjectID.IsASCII = True
+        Me.cmbCusObjectID.IsEmbed = False
+        Me.cmbCusObjectID.IsUseSP = False
+        Me.cmbCusObjectID.Location = New System.Drawing.Point(115, 32)
+        Me.cmbCusObjectID.LockedEdit = True
+        Me.cmbCusObjectID.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbCusObjectID.Name = "cmbCusObjectID"
+        Me.cmbCusObjectID.PreventEnterBeep = True
+        Me.cmbCusObjectID.RowHeadersVisible = True
+        Me.cmbCusObjectID.SelectedIndex = -1
+        Me.cmbCusObjectID.SelectedValue = ""
+        Me.cmbCusObjectID.Size = New System.Drawing.Size(120, 20)
+        Me.cmbCusObjectID.SQLSearchID = Nothing
+        Me.cmbCusObjectID.SQLTableName = ""
+        Me.cmbCusObjectID.SQLValueMember = Nothing
+        Me.cmbCusObjectID.TabIndex = 11
+        '
+        'JS_Label9
+        '
+        Me.JS_Label9.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label9.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label9.ForeColor = System.Drawing.Color.White
+        Me.JS_Label9.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label9.GradientRightToLeft = False
+        Me.JS_Label9.Location = New System.Drawing.Point(12, 76)
+        Me.JS_Label9.Name = "JS_Label9"
+        Me.JS_Label9.Size = New System.Drawing.Size(100, 20)
+        Me.JS_Label9.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label9.TabIndex = 16
+        Me.JS_Label9.Text = "Nhân viên BH:"
+        Me.JS_Label9.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label9.UseGradient = False
+        '
+        'JS_Label4
+        '
+        Me.JS_Label4.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.JS_Label4.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label4.ForeColor = System.Drawing.Color.White
+        Me.JS_Label4.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label4.GradientRightToLeft = False
+        Me.JS_Label4.Location = New System.Drawing.Point(12, 32)
+        Me.JS_Label4.Name = "JS_Label4"
+        Me.JS_Label4.Size = New System.Drawing.Size(100, 20)
+        Me.JS_Label4.StartColor = System.Drawing.Color.SteelBlue
+        Me.SuperTooltip1.SetSuperTooltip(Me.JS_Label4, New DevComponents.DotNetBar.SuperTooltipInfo("", "", "Khách hàng giao dịch trực tiếp", Nothing, Nothing, CType(17, DevComponents.DotNetBar.eTooltipColor), False, False, New System.Drawing.Size(0, 0)))
+        Me.JS_Label4.TabIndex = 10
+        Me.JS_Label4.Text = "Mã KH giao dịch:"
+        Me.JS_Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label4.UseGradient = False
+        '
+        'txtMemoVN
+        '
+        Me.txtMemoVN.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtMemoVN.BackColor = System.Drawing.SystemColors.Window
+        Me.txtMemoVN.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemoVN.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtMemoVN.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemoVN.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemoVN.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtMemoVN.Border.Class = "TextBoxBorder"
+        Me.txtMemoVN.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtMemoVN.FocusHighlightEnabled = True
+        Me.txtMemoVN.IsASCII = False
+        Me.txtMemoVN.Location = New System.Drawing.Point(115, 98)
+        Me.txtMemoVN.LockedEdit = True
+        Me.txtMemoVN.MaxLength = 250
+        Me.txtMemoVN.Name = "txtMemoVN"
+        Me.txtMemoVN.PreventEnterBeep = True
+        Me.txtMemoVN.Size = New System.Drawing.Size(580, 20)
+        Me.txtMemoVN.TabIndex = 23
+        '
+        'JS_Label3
+        '
+        Me.JS_Label3.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.JS_Label3.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label3.ForeColor = System.Drawing.Color.White
+        Me.JS_Label3.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label3.GradientRightToLeft = False
+        Me.JS_Label3.Location = New System.Drawing.Point(12, 98)
+        Me.JS_Label3.Name = "JS_Label3"
+        Me.JS_Label3.Size = New System.Drawing.Size(100, 20)
+        Me.JS_Label3.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label3.TabIndex = 22
+        Me.JS_Label3.Text = "Diễn giải:"
+        Me.JS_Label3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label3.UseGradient = False
+        '
+        'cldDocumentDate
+        '
+        '
+        '
+        '
+        Me.cldDocumentDate.BackgroundStyle.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cldDocumentDate.BackgroundStyle.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cldDocumentDate.BackgroundStyle.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cldDocumentDate.BackgroundStyle.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cldDocumentDate.BackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cldDocumentDate.BackgroundStyle.Class = "TextBoxBorder"
+        Me.cldDocumentDate.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cldDocumentDate.FocusHighlightColor = System.Drawing.Color.Yellow
+        Me.cldDocumentDate.FocusHighlightEnabled = True
+        Me.cldDocumentDate.Format = "Short"
+        Me.cldDocumentDate.InsertKeyMode = System.Windows.Forms.InsertKeyMode.Overwrite
+        Me.cldDocumentDate.Location = New System.Drawing.Point(315, 10)
+        Me.cldDocumentDate.LockedEdit = True
+        Me.cldDocumentDate.Mask = "00/00/0000"
+        Me.cldDocumentDate.Name = "cldDocumentDate"
+        Me.cldDocumentDate.Size = New System.Drawing.Size(80, 20)
+        Me.cldDocumentDate.TabIndex = 4
+        Me.cldDocumentDate.Text = "18072013"
+        Me.cldDocumentDate.Value = New Date(2013, 7, 18, 0, 0, 0, 0)
+        '
+        'JS_Label2
+        '
+        Me.JS_Label2.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.JS_Label2.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label2.ForeColor = System.Drawing.Color.White
+        Me.JS_Label2.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label2.GradientRightToLeft = False
+        Me.JS_Label2.Location = New System.Drawing.Point(243, 10)
+        Me.JS_Label2.Name = "JS_Label2"
+        Me.JS_Label2.Size = New System.Drawing.Size(69, 20)
+        Me.JS_Label2.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label2.TabIndex = 3
+        Me.JS_Label2.Text = "Ngày lập:"
+        Me.JS_Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label2.UseGradient = False
+        '
+        'btnID
+        '
+        Me.btnID.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.btnID.ColorTable = CType(8, DevComponents.DotNetBar.eButtonColor)
+        Me.btnID.Location = New System.Drawing.Point(217, 12)
+        Me.btnID.LockedEdit = False
+        Me.btnID.Name = "btnID"
+        Me.btnID.Size = New System.Drawing.Size(16, 16)
+        Me.btnID.Style = CType(6, DevComponents.DotNetBar.eDotNetBarStyle)
+        Me.SuperTooltip1.SetSuperTooltip(Me.btnID, New DevComponents.DotNetBar.SuperTooltipInfo("", "", "- Tạo số chứng từ nếu đang thêm mới" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "- Đổi số chứng từ nếu đang View", Nothing, Nothing, CType(17, DevComponents.DotNetBar.eTooltipColor), False, False, New System.Drawing.Size(0, 0)))
+        Me.btnID.TabIndex = 2
+        Me.btnID.TabStop = False
+        Me.btnID.Tag2 = Nothing
+        Me.btnID.Text = "..."
+        '
+        'txtDocumentID
+        '
+        Me.txtDocumentID.BackColor = System.Drawing.SystemColors.Window
+        Me.txtDocumentID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtDocumentID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtDocumentID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtDocumentID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtDocumentID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtDocumentID.Border.Class = "TextBoxBorder"
+        Me.txtDocumentID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtDocumentID.FocusHighlightEnabled = True
+        Me.txtDocumentID.IsASCII = True
+        Me.txtDocumentID.Location = New System.Drawing.Point(115, 10)
+        Me.txtDocumentID.LockedEdit = True
+        Me.txtDocumentID.MaxLength = 15
+        Me.txtDocumentID.Name = "txtDocumentID"
+        Me.txtDocumentID.PreventEnterBeep = True
+        Me.txtDocumentID.Size = New System.Drawing.Size(120, 20)
+        Me.txtDocumentID.TabIndex = 1
+        '
+        'JS_Label1
+        '
+        Me.JS_Label1.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.JS_Label1.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label1.ForeColor = System.Drawing.Color.White
+        Me.JS_Label1.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label1.GradientRightToLeft = False
+        Me.JS_Label1.Location = New System.Drawing.Point(12, 10)
+        Me.JS_Label1.Name = "JS_Label1"
+        Me.JS_Label1.Size = New System.Drawing.Size(100, 20)
+        Me.JS_Label1.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label1.TabIndex = 0
+        Me.JS_Label1.Text = "Số phiếu b.hàng:"
+        Me.JS_Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label1.UseGradient = False
+        '
+        'Label3
+        '
+        Me.Label3.BackColor = System.Drawing.Color.Transparent
+        Me.Label3.Dock = System.Windows.Forms.DockStyle.Right
+        Me.Label3.Location = New System.Drawing.Point(713, 5)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(5, 150)
+        Me.Label3.TabIndex = 1
+        '
+        'JS_Panel2
+        '
+        Me.JS_Panel2.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_Panel2.BorderStyle = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_Panel2.Controls.Add(Me.nudiApp)
+        Me.JS_Panel2.Controls.Add(Me.nudiStatus)
+        Me.JS_Panel2.Controls.Add(Me.nudiData)
+        Me.JS_Panel2.Controls.Add(Me.txtiDataName)
+        Me.JS_Panel2.Controls.Add(Me.JS_Label34)
+        Me.JS_Panel2.Controls.Add(Me.txtPaymentName)
+        Me.JS_Panel2.Controls.Add(Me.JS_Label13)
+        Me.JS_Panel2.Controls.Add(Me.cmbContractID)
+        Me.JS_Panel2.Controls.Add(Me.txtiAppName)
+        Me.JS_Panel2.Controls.Add(Me.JS_Label12)
+        Me.JS_Panel2.Controls.Add(Me.nudOrglRate)
+        Me.JS_Panel2.Controls.Add(Me.cmbPaymentID)
+        Me.JS_Panel2.Controls.Add(Me.JS_Label11)
+        Me.JS_Panel2.Controls.Add(Me.cmbOrglID)
+        Me.JS_Panel2.Controls.Add(Me.JS_Label8)
+        Me.JS_Panel2.Controls.Add(Me.txtiStatusName)
+        Me.JS_Panel2.Controls.Add(Me.JS_Label5)
+        Me.JS_Panel2.Dock = System.Windows.Forms.DockStyle.Right
+        Me.JS_Panel2.Location = New System.Drawing.Point(718, 5)
+        Me.JS_Panel2.Name = "JS_Panel2"
+        Me.JS_Panel2.Size = New System.Drawing.Size(279, 150)
+        Me.JS_Panel2.TabIndex = 2
+        Me.JS_Panel2.Value = 0
+        '
+        'nudiApp
+        '
+        Me.nudiApp.BorderColor = System.Drawing.Color.SteelBlue
+        Me.nudiApp.BorderStyle = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.nudiApp.Enabled = False
+        Me.nudiApp.FocusColor = System.Drawing.Color.Yellow
+        Me.nudiApp.Location = New System.Drawing.Point(102, 54)
+        Me.nudiApp.LockedEdit = False
+        Me.nudiApp.Maximum = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.nudiApp.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
+        Me.nudiApp.Name = "nudiApp"
+        Me.nudiApp.Size = New System.Drawing.Size(50, 20)
+        Me.nudiApp.TabIndex = 7
+        Me.nudiApp.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.nudiApp.ThousandsSeparator = True
+        '
+        'nudiStatus
+        '
+        Me.nudiStatus.BorderColor = System.Drawing.Color.SteelBlue
+        Me.nudiStatus.BorderStyle = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.nudiStatus.Enabled = False
+        Me.nudiStatus.FocusColor = System.Drawing.Color.Yellow
+        Me.nudiStatus.Location = New System.Drawing.Point(102, 32)
+        Me.nudiStatus.LockedEdit = False
+        Me.nudiStatus.Maximum = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.nudiStatus.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
+        Me.nudiStatus.Name = "nudiStatus"
+        Me.nudiStatus.Size = New System.Drawing.Size(50, 20)
+        Me.nudiStatus.TabIndex = 4
+        Me.nudiStatus.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.nudiStatus.ThousandsSeparator = True
+        '
+        'nudiData
+        '
+        Me.nudiData.BorderColor = System.Drawing.Color.SteelBlue
+        Me.nudiData.BorderStyle = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.nudiData.Enabled = False
+        Me.nudiData.FocusColor = System.Drawing.Color.Yellow
+        Me.nudiData.Location = New System.Drawing.Point(102, 10)
+        Me.nudiData.LockedEdit = True
+        Me.nudiData.Maximum = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.nudiData.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
+        Me.nudiData.Name = "nudiData"
+        Me.nudiData.Size = New System.Drawing.Size(50, 20)
+        Me.nudiData.TabIndex = 1
+        Me.nudiData.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.nudiData.ThousandsSeparator = True
+        '
+        'txtiDataName
+        '
+        Me.txtiDataName.BackColor = System.Drawing.SystemColors.Window
+        Me.txtiDataName.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiDataName.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtiDataName.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiDataName.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiDataName.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiDataName.Border.Class = "TextBoxBorder"
+        Me.txtiDataName.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtiDataName.Enabled = False
+        Me.txtiDataName.FocusHighlightEnabled = True
+        Me.txtiDataName.IsASCII = False
+        Me.txtiDataName.Location = New System.Drawing.Point(155, 10)
+        Me.txtiDataName.LockedEdit = False
+        Me.txtiDataName.Name = "txtiDataName"
+        Me.txtiDataName.PreventEnterBeep = True
+        Me.txtiDataName.Size = New System.Drawing.Size(112, 20)
+        Me.txtiDataName.TabIndex = 2
+        '
+        'JS_Label34
+        '
+        Me.JS_Label34.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.JS_Label34.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label34.ForeColor = System.Drawing.Color.White
+        Me.JS_Label34.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label34.GradientRightToLeft = False
+        Me.JS_Label34.Location = New System.Drawing.Point(12, 10)
+        Me.JS_Label34.Name = "JS_Label34"
+        Me.JS_Label34.Size = New System.Drawing.Size(87, 20)
+        Me.JS_Label34.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label34.TabIndex = 0
+        Me.JS_Label34.Text = "Lớp dữ liệu:"
+        Me.JS_Label34.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label34.UseGradient = False
+        '
+        'txtPaymentName
+        '
+        Me.txtPaymentName.BackColor = System.Drawing.SystemColors.Window
+        Me.txtPaymentName.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtPaymentName.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtPaymentName.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtPaymentName.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtPaymentName.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtPaymentName.Border.Class = "TextBoxBorder"
+        Me.txtPaymentName.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtPaymentName.Enabled = False
+        Me.txtPaymentName.FocusHighlightEnabled = True
+        Me.txtPaymentName.IsASCII = False
+        Me.txtPaymentName.Location = New System.Drawing.Point(155, 120)
+        Me.txtPaymentName.LockedEdit = False
+        Me.txtPaymentName.Name = "txtPaymentName"
+        Me.txtPaymentName.PreventEnterBeep = True
+        Me.txtPaymentName.Size = New System.Drawing.Size(112, 20)
+        Me.txtPaymentName.TabIndex = 16
+        '
+        'JS_Label13
+        '
+        Me.JS_Label13.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label13.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label13.ForeColor = System.Drawing.Color.White
+        Me.JS_Label13.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label13.GradientRightToLeft = False
+        Me.JS_Label13.Location = New System.Drawing.Point(12, 98)
+        Me.JS_Label13.Name = "JS_Label13"
+        Me.JS_Label13.Size = New System.Drawing.Size(87, 20)
+        Me.JS_Label13.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label13.TabIndex = 12
+        Me.JS_Label13.Text = "Số hợp đồng:"
+        Me.JS_Label13.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label13.UseGradient = False
+        '
+        'cmbContractID
+        '
+        Me.cmbContractID.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbContractID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbContractID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cmbContractID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbContractID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbContractID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbContractID.Border.Class = "TextBoxBorder"
+        Me.cmbContractID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbContractID.Cached = Nothing
+        Me.cmbContractID.CacheID = Nothing
+        Me.cmbContractID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbContractID.ColumnHeadersVisible = True
+        Me.cmbContractID.ColumnShow = CType(2, Byte)
+        Me.cmbContractID.FillterVisible = False
+        Me.cmbContractID.FocusHighlightEnabled = True
+        Me.cmbContractID.iAllow = CType(0, Byte)
+        Me.cmbContractID.iOption = CType(0, Byte)
+        Me.cmbContractID.IsASCII = True
+        Me.cmbContractID.IsEmbed = False
+        Me.cmbContractID.IsUseSP = False
+        Me.cmbContractID.Location = New System.Drawing.Point(102, 98)
+        Me.cmbContractID.LockedEdit = True
+        Me.cmbContractID.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbContractID.Name = "cmbContractID"
+        Me.cmbContractID.PreventEnterBeep = True
+        Me.cmbContractID.RowHeadersVisible = True
+        Me.cmbContractID.SelectedIndex = -1
+        Me.cmbContractID.SelectedValue = ""
+        Me.cmbContractID.Size = New System.Drawing.Size(165, 20)
+        Me.cmbContractID.SQLSearchID = Nothing
+        Me.cmbContractID.SQLTableName = ""
+        Me.cmbContractID.SQLValueMember = Nothing
+        Me.cmbContractID.TabIndex = 13
+        '
+        'txtiAppName
+        '
+        Me.txtiAppName.BackColor = System.Drawing.SystemColors.Window
+        Me.txtiAppName.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiAppName.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.txtiAppName.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiAppName.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiAppName.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.txtiAppName.Border.Class = "TextBoxBorder"
+        Me.txtiAppName.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.txtiAppName.Enabled = False
+        Me.txtiAppName.FocusHighlightEnabled = True
+        Me.txtiAppName.IsASCII = True
+        Me.txtiAppName.Location = New System.Drawing.Point(155, 54)
+        Me.txtiAppName.LockedEdit = False
+        Me.txtiAppName.Name = "txtiAppName"
+        Me.txtiAppName.PreventEnterBeep = True
+        Me.txtiAppName.Size = New System.Drawing.Size(112, 20)
+        Me.txtiAppName.TabIndex = 8
+        '
+        'JS_Label12
+        '
+        Me.JS_Label12.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(80, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.JS_Label12.EndColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label12.ForeColor = System.Drawing.Color.White
+        Me.JS_Label12.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Horizontal
+        Me.JS_Label12.GradientRightToLeft = False
+        Me.JS_Label12.Location = New System.Drawing.Point(12, 54)
+        Me.JS_Label12.Name = "JS_Label12"
+        Me.JS_Label12.Size = New System.Drawing.Size(87, 20)
+        Me.JS_Label12.StartColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label12.TabIndex = 6
+        Me.JS_Label12.Text = "TT Xét duyệt:"
+        Me.JS_Label12.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label12.UseGradient = False
+        '
+        'nudOrglRate
+        '
+        Me.nudOrglRate.BorderColor = System.Drawing.Color.SteelBlue
+        Me.nudOrglRate.BorderStyle = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.nudOrglRate.DecimalPlaces = 2
+        Me.nudOrglRate.FocusColor = System.Drawing.Color.Yellow
+        Me.nudOrglRate.Location = New System.Drawing.Point(155, 76)
+        Me.nudOrglRate.LockedEdit = True
+        Me.nudOrglRate.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudOrglRate.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
+        Me.nudOrglRate.Name = "nudOrglRate"
+        Me.nudOrglRate.Size = New System.Drawing.Size(112, 20)
+        Me.nudOrglRate.TabIndex = 11
+        Me.nudOrglRate.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.nudOrglRate.ThousandsSeparator = True
+        '
+        'cmbPaymentID
+        '
+        Me.cmbPaymentID.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbPaymentID.Border.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbPaymentID.Border.BorderColor = System.Drawing.Color.SteelBlue
+        Me.cmbPaymentID.Border.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbPaymentID.Border.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbPaymentID.Border.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.cmbPaymentID.Border.Class = "TextBoxBorder"
+        Me.cmbPaymentID.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.cmbPaymentID.Cached = Nothing
+        Me.cmbPaymentID.CacheID = Nothing
+        Me.cmbPaymentID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbPaymentID.ColumnHeadersVisible = True
+        Me.cmbPaymentID.ColumnShow = CType(2, Byte)
+        Me.cmbPaymentID.FillterVisible = False
+        Me.cmbPaymentID.FocusHighlightEnabled = True
+        Me.cmbPaymentID.iAllow = CType(0, Byte)
+        Me.cmbPaymentID.iOption = CType(0, Byte)
+        Me.cmbPaymentID.IsASCII = True
+        Me.cmbPaymentID.IsEmbed = False
+        Me.cmbPaymentID.IsUseSP = False
+        Me.cmbPaymentID.Location = New System.Drawing.Point(102, 120)
+        Me.cmbPaymentID.LockedEdit = True
+        Me.cmbPaymentID.Margin = New System.Windows.Forms.Padding(0)
+        Me.cmbPaymentID.Name = "cmbPaymentID"
+        Me.cmbPaymentID.PreventEnterBeep = True
+        Me.cmbPaymentID.RowHeadersVisible = True
+        Me.cmbPaymentID.SelectedIndex = -1
+        Me.cmbPaymentID.SelectedValue = ""
+    End Sub
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class SI_frmSellingOrderCZ
+    Inherits Cyvotor.Libs.JS_Form
+
+End Class

@@ -1,0 +1,49 @@
+Partial Class SI_frmSellingQuotation
+    Inherits Libs.JS_Form
+
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents JS_Panel3 As Libs.JS_Panel
+    Friend WithEvents JS_Panel4 As Libs.JS_Panel
+    Friend WithEvents JS_Label5 As Libs.JS_Label
+    Friend WithEvents txtiStatusName As Libs.JS_TextBox
+    Friend WithEvents JS_Label7 As Libs.JS_Label
+    Friend WithEvents cmbBranchID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label6 As Libs.JS_Label
+    Friend WithEvents txtiSQTypeName As Libs.JS_TextBox
+    Friend WithEvents nudOrglRate As Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label11 As Libs.JS_Label
+    Friend WithEvents cmbOrglID As Libs.JS_ComboEx
+    Friend WithEvents lblStampID As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents txtiAppName As Libs.JS_TextBox
+    Friend WithEvents JS_Label12 As Libs.JS_Label
+    Friend WithEvents txtObjectName As Libs.JS_TextBox
+    Friend WithEvents txtSalemanName As Libs.JS_TextBox
+    Friend WithEvents txtDevPRNumber As Libs.JS_TextBox
+    Friend WithEvents JS_Label16 As Libs.JS_Label
+    Friend WithEvents cldDevPRDate As Libs.JS_Date
+    Friend WithEvents JS_Label15 As Libs.JS_Label
+    Friend WithEvents txtDevName As Libs.JS_TextBox
+    Friend WithEvents JS_Label14 As Libs.JS_Label
+    Friend WithEvents txtDevShipper As Libs.JS_TextBox
+    Friend WithEvents JS_Label18 As Libs.JS_Label
+    Friend WithEvents txtDevAddress As Libs.JS_TextBox
+    Friend WithEvents JS_Label17 As Libs.JS_Label
+    Friend WithEvents cmbDevNationID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label20 As Libs.JS_Label
+    Friend WithEvents txtDevReceiver As Libs.JS_TextBox
+    Friend WithEvents JS_Label19 As Libs.JS_Label
+    Friend WithEvents txtDevPayment As Libs.JS_TextBox
+    Friend WithEvents JS_Label21 As Libs.JS_Label
+    Friend WithEvents txtPaymentName As Libs.JS_TextBox
+    Friend WithEvents cmbProfileID As Libs.JS_ComboEx
+    Friend WithEvents JS_Label22 As Libs.JS_Label
+    Friend WithEvents txtProfileName As Libs.JS_TextBox
+    Friend WithEvents btnIVB As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnTools As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnDebt As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnCFI As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnPrice As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents nudiApp As Libs.JS_NumericUpDown
+    Friend WithEvents nudiStatus As Libs.JS_NumericUpDown
+    Friend WithEvents nudiSQType As Libs.JS_NumericUpDown
+End Class
