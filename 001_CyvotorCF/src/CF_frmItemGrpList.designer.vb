@@ -1006,7 +1006,7 @@ Partial Class CF_frmItemGrpList
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.jsEnter_ToRight
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False
@@ -1110,7 +1110,7 @@ Partial Class CF_frmItemGrpList
         DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvPro.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvPro.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvPro.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.jsEnter_ToDown
+        Me.dgvPro.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvPro.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvPro.IsFindAuto = True
         Me.dgvPro.IsHideZero = True

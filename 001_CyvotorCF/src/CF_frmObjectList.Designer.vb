@@ -1321,7 +1321,7 @@ Partial Class CF_frmObjectList
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Right
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False
@@ -1446,7 +1446,7 @@ Partial Class CF_frmObjectList
         Me.JS_GroupBox2.Controls.Add(Me.JS_Label31)
         Me.JS_GroupBox2.Controls.Add(Me.JS_Label32)
         Me.JS_GroupBox2.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox2.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Custom
+        Me.JS_GroupBox2.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox2.Location = New System.Drawing.Point(250, 2)
         Me.JS_GroupBox2.Name = "JS_GroupBox2"
         Me.JS_GroupBox2.PaintGroupBox = True
@@ -1820,7 +1820,7 @@ Partial Class CF_frmObjectList
         Me.JS_GroupBox1.Controls.Add(Me.cmbACode2ID)
         Me.JS_GroupBox1.Controls.Add(Me.JS_Label28)
         Me.JS_GroupBox1.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Custom
+        Me.JS_GroupBox1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox1.Location = New System.Drawing.Point(12, 2)
         Me.JS_GroupBox1.Name = "JS_GroupBox1"
         Me.JS_GroupBox1.PaintGroupBox = True

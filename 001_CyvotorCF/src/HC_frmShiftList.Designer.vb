@@ -819,7 +819,7 @@ Partial Class HC_frmShiftList
         DataGridViewCellStyle29.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle29
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Move_Row_Horizontal
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False
@@ -1002,7 +1002,7 @@ Partial Class HC_frmShiftList
         Me.JS_GroupBox1.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.JS_GroupBox1.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.Vertical
         Me.JS_GroupBox1.BorderColor = System.Drawing.Color.SteelBlue
-        Me.JS_GroupBox1.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.CustomBorderColor
+        Me.JS_GroupBox1.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox1.BorderThickness = 1.0!
         Me.JS_GroupBox1.BorderTitle = False
         Me.JS_GroupBox1.Controls.Add(Me.JS_Label18)
@@ -1026,7 +1026,7 @@ Partial Class HC_frmShiftList
         Me.JS_GroupBox1.Controls.Add(Me.nudMinute1)
         Me.JS_GroupBox1.Controls.Add(Me.nudMinute2)
         Me.JS_GroupBox1.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Nomal
+        Me.JS_GroupBox1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox1.Location = New System.Drawing.Point(830, 0)
         Me.JS_GroupBox1.Name = "JS_GroupBox1"
         Me.JS_GroupBox1.PaintGroupBox = True
@@ -1175,7 +1175,7 @@ Partial Class HC_frmShiftList
         Me.JS_GroupBox2.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.JS_GroupBox2.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.Vertical
         Me.JS_GroupBox2.BorderColor = System.Drawing.Color.SteelBlue
-        Me.JS_GroupBox2.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.CustomBorderColor
+        Me.JS_GroupBox2.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox2.BorderThickness = 1.0!
         Me.JS_GroupBox2.BorderTitle = False
         Me.JS_GroupBox2.Controls.Add(Me.Label1)
@@ -1223,7 +1223,7 @@ Partial Class HC_frmShiftList
         Me.JS_GroupBox2.Controls.Add(Me.nudRatioPITOT)
         Me.JS_GroupBox2.Controls.Add(Me.cmbShiftTypeID)
         Me.JS_GroupBox2.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox2.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Nomal
+        Me.JS_GroupBox2.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox2.Location = New System.Drawing.Point(9, 0)
         Me.JS_GroupBox2.Name = "JS_GroupBox2"
         Me.JS_GroupBox2.PaintGroupBox = True
@@ -1512,7 +1512,7 @@ Partial Class HC_frmShiftList
         Me.JS_GroupBox3.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.JS_GroupBox3.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.Vertical
         Me.JS_GroupBox3.BorderColor = System.Drawing.Color.SteelBlue
-        Me.JS_GroupBox3.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.CustomBorderColor
+        Me.JS_GroupBox3.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox3.BorderThickness = 1.0!
         Me.JS_GroupBox3.BorderTitle = False
         Me.JS_GroupBox3.Controls.Add(Me.chkIsShiftCalcSI)
@@ -1523,7 +1523,7 @@ Partial Class HC_frmShiftList
         Me.JS_GroupBox3.Controls.Add(Me.chkIsInsurSalary)
         Me.JS_GroupBox3.Controls.Add(Me.chkIsBonusCalcTG)
         Me.JS_GroupBox3.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox3.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Nomal
+        Me.JS_GroupBox3.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox3.Location = New System.Drawing.Point(558, 0)
         Me.JS_GroupBox3.Name = "JS_GroupBox3"
         Me.JS_GroupBox3.PaintGroupBox = True

@@ -54,7 +54,7 @@ Public Class HP_frmAllowanceCalc
             ' Stops at the first failed allowance. Allowances already calculated in this run are
             ' not undone, and neither the audit log nor the success alert is written.
             If Calc(CStr(dgvList.Item("AllowanceID", i).Value)) = False Then
-                JS_fMsgBox("Quá trình tính phụ cấp gặp lỗi, Vui lòng kiểm tra lại.", MsgBoxStyle.OkCancel, JS_MsgImage.Warning, JS_MsgButton.Ok)
+                JS_fMsgBox("Quá trình tính phụ cấp gặp lỗi, Vui lòng kiểm tra lại.", MsgBoxStyle.OkCancel, JS_MsgImage.Warning, JS_MsgButton.OK)
                 Exit Sub
             End If
         Next

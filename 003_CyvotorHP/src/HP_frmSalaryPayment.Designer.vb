@@ -246,7 +246,7 @@ Partial Class HP_frmSalaryPayment
         Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle13
         Me.dgvDetail.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvDetail.EnabledTop = True
-        Me.dgvDetail.EnterMode = Libs.JS_Grid.EnterModeValue.EnterFlowDisplayInColumn
+        Me.dgvDetail.EnterMode = Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDetail.IsFindAuto = True
         Me.dgvDetail.IsHideZero = False
@@ -660,7 +660,7 @@ Partial Class HP_frmSalaryPayment
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle4
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Libs.JS_Grid.EnterModeValue.EnterFlowDisplayInRow
+        Me.dgvList.EnterMode = Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

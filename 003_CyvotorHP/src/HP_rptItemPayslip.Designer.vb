@@ -234,7 +234,7 @@ Partial Class HP_rptItemPayslip
         Me.dgvEmail.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvEmail.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvEmail.EnabledTop = True
-        Me.dgvEmail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Colum
+        Me.dgvEmail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvEmail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvEmail.IsHideZero = False
         Me.dgvEmail.IsMenu = True

@@ -113,7 +113,7 @@ Public Class HP_rptItemPayslip
 #End Region
 #Region "Click"
     Private Sub btnEmail_Click(ByVal Sender As Object, ByVal e As System.EventArgs)
-        If Funs.JS_fMsgBox("Hệ thống sẽ in phiếu thanh toán lương ra file pdf và gửi email đến từng nhân viên (in và gửi riêng từng nhân viên)." & vbCrLf & vbCrLf & "Anh/Chị có chắc muốn thực hiện điều này không ?", MsgBoxStyle.YesNo, JS_Enum.JS_MsgImage.Question, JS_Enum.JS_MsgButton.Button1) <> DialogResult.Yes Then Exit Sub
+        If Funs.JS_fMsgBox("Hệ thống sẽ in phiếu thanh toán lương ra file pdf và gửi email đến từng nhân viên (in và gửi riêng từng nhân viên)." & vbCrLf & vbCrLf & "Anh/Chị có chắc muốn thực hiện điều này không ?", MsgBoxStyle.YesNo, JS_Enum.JS_MsgImage.Question, JS_Enum.JS_MsgButton.Both) <> DialogResult.Yes Then Exit Sub
         Dim E_Email As New JS_Email
 
         If E_Email.EmailAddress = "" OrElse E_Email.EmailHost = "" Then
@@ -166,7 +166,7 @@ Public Class HP_rptItemPayslip
 
         JS_ActionBar1.Msg("")
         ' Reached only when every row was sent, so the count equals the rows in the list.
-        Funs.JS_fMsgBox("Đã gửi Email Phiếu thanh toán lương cho " & _dt.Rows.Count & " nhân viên.", MsgBoxStyle.OkCancel, JS_Enum.JS_MsgImage.Information, JS_Enum.JS_MsgButton.Button2)
+        Funs.JS_fMsgBox("Đã gửi Email Phiếu thanh toán lương cho " & _dt.Rows.Count & " nhân viên.", MsgBoxStyle.OkCancel, JS_Enum.JS_MsgImage.Information, JS_Enum.JS_MsgButton.Both)
         Exit Sub
 
 ErrorHandle:

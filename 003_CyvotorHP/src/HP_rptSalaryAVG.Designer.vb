@@ -180,7 +180,7 @@ Partial Class HP_rptSalaryAVG
         Me.grbSalary.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.grbSalary.BackgroundGradientMode = Global.Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.Vertical
         Me.grbSalary.BorderColor = System.Drawing.Color.SteelBlue
-        Me.grbSalary.BorderColorType = Global.Cyvotor.Libs.JS_GroupBox.BorderColorTypes.CustomColor
+        Me.grbSalary.BorderColorType = Global.Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.grbSalary.BorderThickness = 1.0!
         Me.grbSalary.BorderTitle = False
         Me.grbSalary.Controls.Add(Me.chkIsOW)
@@ -189,7 +189,7 @@ Partial Class HP_rptSalaryAVG
         Me.grbSalary.Controls.Add(Me.chkIsOH)
         Me.grbSalary.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.grbSalary.Dock = System.Windows.Forms.DockStyle.Top
-        Me.grbSalary.GroupType = Global.Cyvotor.Libs.JS_GroupBox.Type.GroupBox
+        Me.grbSalary.GroupType = Global.Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.grbSalary.Location = New System.Drawing.Point(0, 86)
         Me.grbSalary.Name = "grbSalary"
         Me.grbSalary.PaintGroupBox = True

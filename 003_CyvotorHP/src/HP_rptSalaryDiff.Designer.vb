@@ -179,7 +179,7 @@ Partial Class HP_rptSalaryDiff
         Me.grbSalary.BackColor = System.Drawing.Color.Transparent
         Me.grbSalary.BackgroundColor = System.Drawing.Color.Transparent
         Me.grbSalary.BackgroundGradientColor = System.Drawing.SystemColors.Control
-        Me.grbSalary.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.Downward
+        Me.grbSalary.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.Vertical
         Me.grbSalary.BorderColor = System.Drawing.Color.SteelBlue
         Me.grbSalary.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.grbSalary.BorderThickness = 1.0!

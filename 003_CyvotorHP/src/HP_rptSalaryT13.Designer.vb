@@ -191,7 +191,7 @@ Partial Class HP_rptSalaryT13
         Me.grbSalary.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.grbSalary.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.Horizontal
         Me.grbSalary.BorderColor = System.Drawing.Color.SteelBlue
-        Me.grbSalary.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.StopColor
+        Me.grbSalary.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.grbSalary.BorderThickness = 1.0!
         Me.grbSalary.BorderTitle = False
         Me.grbSalary.Controls.Add(Me.chkIsBL)
@@ -275,7 +275,7 @@ Partial Class HP_rptSalaryT13
         Me.grbRate.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.grbRate.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.Horizontal
         Me.grbRate.BorderColor = System.Drawing.Color.SteelBlue
-        Me.grbRate.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.StopColor
+        Me.grbRate.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.grbRate.BorderThickness = 1.0!
         Me.grbRate.BorderTitle = False
         Me.grbRate.Controls.Add(Me.chkIs12M)

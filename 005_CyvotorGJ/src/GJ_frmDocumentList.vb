@@ -39,7 +39,7 @@ Public Class GJ_frmDocumentList
             .IsUseSearchBar = False
             .IsUseSummaryBar = True
             .ReadOnly = True
-            .EnterMode = JS_Grid.EnterModeValue.Enter
+            .EnterMode = JS_Grid.EnterModeValue.None
             .CreatePanel()
         End With
     End Sub

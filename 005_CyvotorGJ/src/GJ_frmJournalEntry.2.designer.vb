@@ -203,7 +203,7 @@ Partial Class GJ_frmJournalEntry
         Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvDetail.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvDetail.EnabledTop = True
-        Me.dgvDetail.EnterMode = Libs.JS_Grid.EnterModeValue.ByColumn
+        Me.dgvDetail.EnterMode = Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDetail.IsFindAuto = True
         Me.dgvDetail.IsHideZero = True
@@ -273,7 +273,7 @@ Partial Class GJ_frmJournalEntry
         Me.dgvVAT.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvVAT.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvVAT.EnabledTop = True
-        Me.dgvVAT.EnterMode = Libs.JS_Grid.EnterModeValue.ByColumn
+        Me.dgvVAT.EnterMode = Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvVAT.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvVAT.IsFindAuto = True
         Me.dgvVAT.IsHideZero = False
@@ -1110,7 +1110,7 @@ Partial Class GJ_frmJournalEntry
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle9
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Libs.JS_Grid.EnterModeValue.ByColumn
+        Me.dgvList.EnterMode = Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

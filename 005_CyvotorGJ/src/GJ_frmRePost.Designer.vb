@@ -164,7 +164,7 @@ Partial Class GJ_frmRePost
         Me.grb.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.grb.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.Vertical
         Me.grb.BorderColor = System.Drawing.Color.SteelBlue
-        Me.grb.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.CustomColor
+        Me.grb.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.grb.BorderThickness = 1.0!
         Me.grb.BorderTitle = False
         Me.grb.Controls.Add(Me.chkNone)

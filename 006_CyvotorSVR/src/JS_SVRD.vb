@@ -222,7 +222,7 @@ Public Class JS_SVRD
             'STEP #2: Data Maint
             cmd.CommandText = "AD_spDataMaint"
             ' The parameter is added only after step 1 ran, so AP_spClear receives none.
-            cmd.Parameters.AddWithValue("@DataName", Cyvotor.Libs.Common.CNN.JS_SQLData)
+            cmd.Parameters.AddWithValue("@DataName", Cyvotor.Libs.CNN.JS_SQLData)
             cmd.ExecuteNonQuery()
         Catch ex As Exception
             Try

@@ -204,7 +204,7 @@ Partial Class HI_frmConvalescence
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle23
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Nomal
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsHideZero = False
         Me.dgvList.IsMenu = True
@@ -305,7 +305,7 @@ Partial Class HI_frmConvalescence
         Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle26
         Me.dgvDetail.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvDetail.EnabledTop = True
-        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Line
+        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDetail.IsHideZero = False
         Me.dgvDetail.IsMenu = True

@@ -117,7 +117,7 @@ Partial Class HI_frmInsurCardSuggestedUpdate
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvDetail.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.ByPass
+        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDetail.IsHideZero = False
         Me.dgvDetail.IsMenu = True

@@ -201,7 +201,7 @@ Public Class HI_frmInsurancePayment
 
         ' Saving is refused when the detail total is zero, negative or the grid is empty.
         If Not dgvDetail.SummaryGet("PaymentAmt") > 0 Then
-            JS_fMsgBox("Không có gì để lưu cả", MsgBoxStyle.OkCancel, JS_Enum.JS_MsgImage.Error, JS_Enum.JS_MsgButton.Ok)
+            JS_fMsgBox("Không có gì để lưu cả", MsgBoxStyle.OkCancel, JS_Enum.JS_MsgImage.Critical, JS_Enum.JS_MsgButton.OK)
             Return False
         End If
         Return True

@@ -190,7 +190,7 @@ Partial Class HI_frmPITPayment
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Libs.JS_Grid.EnterModeValue.Opposite
+        Me.dgvList.EnterMode = Libs.JS_Grid.EnterModeValue.MoveBack
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsHideZero = False
         Me.dgvList.IsMenu = True
@@ -288,7 +288,7 @@ Partial Class HI_frmPITPayment
         Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvDetail.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvDetail.EnabledTop = True
-        Me.dgvDetail.EnterMode = Libs.JS_Grid.EnterModeValue.Vertical
+        Me.dgvDetail.EnterMode = Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDetail.IsHideZero = False
         Me.dgvDetail.IsMenu = True

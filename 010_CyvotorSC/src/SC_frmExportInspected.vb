@@ -154,7 +154,7 @@ Public Class SC_frmExportInspected
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         ' Only cancelling asks for confirmation; confirming saves at once.
-        If JS_fMsgBox("Anh/Chị có muốn HỦY xác nhận Ra/Vào cổng cho Phiếu này không?", MsgBoxStyle.OkCancel, JS_Enum.JS_MsgImage.Question, JS_Enum.JS_MsgButton.Button1) = Windows.Forms.DialogResult.Cancel Then
+        If JS_fMsgBox("Anh/Chị có muốn HỦY xác nhận Ra/Vào cổng cho Phiếu này không?", MsgBoxStyle.OkCancel, JS_Enum.JS_MsgImage.Question, JS_Enum.JS_MsgButton.Both) = Windows.Forms.DialogResult.Cancel Then
             Exit Sub
         End If
         With New SC_clsInspectedLog

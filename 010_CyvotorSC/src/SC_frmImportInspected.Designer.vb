@@ -139,7 +139,7 @@ Partial Class SC_frmImportInspected
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvLog.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvLog.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvLog.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Right
+        Me.dgvLog.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvLog.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvLog.IsFindAuto = True
         Me.dgvLog.IsHideZero = False
@@ -652,7 +652,7 @@ Partial Class SC_frmImportInspected
         Me.dgvItem.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvItem.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvItem.EnabledTop = True
-        Me.dgvItem.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.LeftRight
+        Me.dgvItem.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvItem.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvItem.IsFindAuto = True
         Me.dgvItem.IsHideZero = False

@@ -113,7 +113,7 @@ Public Class SC_frmImportInspected
         End With
     End Sub
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        If JS_fMsgBox("Anh/Chị có muốn HỦY xác nhận Ra/Vào cổng cho Phiếu này khôn?", MsgBoxStyle.OkCancel, JS_Enum.JS_MsgImage.Question, JS_Enum.JS_MsgButton.Default) = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If JS_fMsgBox("Anh/Chị có muốn HỦY xác nhận Ra/Vào cổng cho Phiếu này khôn?", MsgBoxStyle.OkCancel, JS_Enum.JS_MsgImage.Question, JS_Enum.JS_MsgButton.Both) = Windows.Forms.DialogResult.Cancel Then Exit Sub
         Dim _Log As SC_clsInspectedLog = New SC_clsInspectedLog
         With _Log
             .MRowID = _List.MRowID : .UserID = JS_UserID : .IsInSpected = 0 : .Remarks = ""

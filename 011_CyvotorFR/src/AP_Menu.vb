@@ -263,7 +263,7 @@ Public Class PrintFR
             End With
 
         Catch ex As Exception
-            JS_fMsgBox(ex.Message, MsgBoxStyle.OkOnly, JS_MsgImage.Error, JS_MsgButton.OK)
+            JS_fMsgBox(ex.Message, MsgBoxStyle.OkOnly, JS_MsgImage.Critical, JS_MsgButton.OK)
 
         Finally
 

@@ -291,7 +291,7 @@ Partial Class MZ_frmJobMap
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvDetail.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.ColumnEnter
+        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDetail.IsFindAuto = True
         Me.dgvDetail.IsHideZero = False

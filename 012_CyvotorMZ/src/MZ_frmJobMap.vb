@@ -20,7 +20,7 @@ Public Class MZ_frmJobMap
         With dgvDetail
             .AutoGenerateColumns = False
             .ReadOnly = False
-            .EnterMode = JS_Grid.EnterModeValue.ColumnEnter
+            .EnterMode = JS_Grid.EnterModeValue.MoveDown
         End With
 
         ' The "JobIDC" column must already exist here because it is fetched by name.

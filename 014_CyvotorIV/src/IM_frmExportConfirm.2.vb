@@ -354,7 +354,7 @@ Partial Public Class IM_frmExportConfirm
         ' The list can only be used while the form's close button is enabled.
         dgvList.Enabled = Me.CloseButton
         dgvDetail.AllowUserToAddRows = False
-        dgvDetail.EnterMode = Libs.JS_Grid.EnterModeValue.MoveInRowOutRow
+        dgvDetail.EnterMode = Libs.JS_Grid.EnterModeValue.MoveNext
         btnBC.Enabled = Not Me.CloseButton
         btnAllo.Enabled = IIf(Status = 0, False, True)
         ' The document ID stays fixed while editing an existing record.

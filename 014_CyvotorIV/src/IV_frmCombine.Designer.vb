@@ -260,7 +260,7 @@ Partial Class IV_frmCombine
         Me.dgvI.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvI.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvI.EnabledTop = True
-        Me.dgvI.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Move_Right_Grid
+        Me.dgvI.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvI.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvI.IsFindAuto = True
         Me.dgvI.IsHideZero = False
@@ -314,7 +314,7 @@ Partial Class IV_frmCombine
         Me.dgvE.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvE.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvE.EnabledTop = True
-        Me.dgvE.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Move_Right_Grid
+        Me.dgvE.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvE.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvE.IsFindAuto = True
         Me.dgvE.IsHideZero = False
@@ -1806,7 +1806,7 @@ Partial Class IV_frmCombine
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle9
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Move_Right_Grid
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

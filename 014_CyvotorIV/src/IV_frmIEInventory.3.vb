@@ -13,7 +13,7 @@ Partial Public Class IV_frmIEInventory
             .IsUseSearchBar = False
             .IsUseSummaryBar = True
             .ReadOnly = False
-            .EnterMode = Libs.JS_Grid.EnterModeValue.Move_Right
+            .EnterMode = Libs.JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
             .IsViewUM = True
         End With

@@ -95,7 +95,7 @@ Partial Public Class IV_frmIEInventory
         _Entry.ActionStatus = Status
         dgvList.Enabled = CloseButton
         dgvDetail.AllowUserToAddRows = False
-        CType(dgvDetail, Libs.JS_Grid).EnterMode = JS_Grid.EnterModeValue.MoveHorz
+        CType(dgvDetail, Libs.JS_Grid).EnterMode = JS_Grid.EnterModeValue.MoveNext
         btnBOM1.Enabled = Not CloseButton
         btnBOM2.Enabled = Not CloseButton
         btnIST.Enabled = Not CloseButton

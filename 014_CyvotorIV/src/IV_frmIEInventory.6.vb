@@ -68,7 +68,7 @@ Partial Public Class IV_frmIEInventory
                 .Item("OffAcctID", i).Value = cmbProfileID.ColValue("AcctID1")
                 LockCell(i)
             Next
-            .EnterMode = JS_Grid.EnterModeValue.EnterIsTab
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
         End With
         JS_sDelNone(_dtD, "ItemID")
     End Sub

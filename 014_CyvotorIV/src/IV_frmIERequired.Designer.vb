@@ -191,7 +191,7 @@ Partial Class IV_frmIERequired
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvDetail.EnabledTop = True
-        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterInCell
+        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDetail.IsFindAuto = True
         Me.dgvDetail.IsHideZero = True
@@ -955,7 +955,7 @@ Partial Class IV_frmIERequired
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterInRow
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

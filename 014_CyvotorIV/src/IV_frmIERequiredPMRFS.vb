@@ -12,7 +12,7 @@ Public Class IV_frmIERequiredPMRFS
             .IsViewUM = False
             .IsUseSearchBar = False
             .IsUseSummaryBar = True
-            .EnterMode = Libs.JS_Grid.EnterModeValue.ENTER_AS_TAB
+            .EnterMode = Libs.JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
         End With
     End Sub

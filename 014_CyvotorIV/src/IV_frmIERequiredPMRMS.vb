@@ -14,7 +14,7 @@ Public Class IV_frmIERequiredPMRMS
             .IsViewUM = False
             .IsUseSearchBar = False
             .IsUseSummaryBar = True
-            .EnterMode = JS_Grid.EnterModeValue.NextColumn
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
         End With
     End Sub

@@ -424,7 +424,7 @@ Partial Class IV_frmIERequiredPMSM
         DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle2
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = True
@@ -480,7 +480,7 @@ Partial Class IV_frmIERequiredPMSM
         DataGridViewCellStyle12.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.JS_FillterList.DefaultCellStyle = DataGridViewCellStyle12
         Me.JS_FillterList.Dock = System.Windows.Forms.DockStyle.Top
-        Me.JS_FillterList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.JS_FillterList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.JS_FillterList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.JS_FillterList.IsFillter = False
         Me.JS_FillterList.IsFindAuto = True
@@ -553,7 +553,7 @@ Partial Class IV_frmIERequiredPMSM
         DataGridViewCellStyle22.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvM.DefaultCellStyle = DataGridViewCellStyle22
         Me.dgvM.EnabledTop = True
-        Me.dgvM.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.dgvM.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvM.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvM.IsFindAuto = True
         Me.dgvM.IsHideZero = True
@@ -619,7 +619,7 @@ Partial Class IV_frmIERequiredPMSM
         DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvF.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvF.EnabledTop = True
-        Me.dgvF.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.dgvF.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvF.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvF.IsFindAuto = True
         Me.dgvF.IsHideZero = True
@@ -675,7 +675,7 @@ Partial Class IV_frmIERequiredPMSM
         DataGridViewCellStyle10.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.JS_FillterDetail.DefaultCellStyle = DataGridViewCellStyle10
         Me.JS_FillterDetail.Dock = System.Windows.Forms.DockStyle.Top
-        Me.JS_FillterDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.JS_FillterDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.JS_FillterDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.JS_FillterDetail.IsFillter = False
         Me.JS_FillterDetail.IsFindAuto = True

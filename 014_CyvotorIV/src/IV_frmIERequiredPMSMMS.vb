@@ -16,7 +16,7 @@ Public Class IV_frmIERequiredPMSMMS
             .IsViewUM = False
             .IsUseSearchBar = False
             .IsUseSummaryBar = True
-            .EnterMode = JS_Grid.EnterModeValue.MoveToNext
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
         End With
         ' Just View Grid

@@ -362,7 +362,7 @@ Partial Class IV_frmIERequiredPOS
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False
@@ -418,7 +418,7 @@ Partial Class IV_frmIERequiredPOS
         DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.JS_FillterList.DefaultCellStyle = DataGridViewCellStyle6
         Me.JS_FillterList.Dock = System.Windows.Forms.DockStyle.Top
-        Me.JS_FillterList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.JS_FillterList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.JS_FillterList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.JS_FillterList.IsFillter = False
         Me.JS_FillterList.IsFindAuto = True
@@ -481,7 +481,7 @@ Partial Class IV_frmIERequiredPOS
         DataGridViewCellStyle9.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle9
         Me.dgvDetail.EnabledTop = True
-        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDetail.IsFindAuto = True
         Me.dgvDetail.IsHideZero = False
@@ -537,7 +537,7 @@ Partial Class IV_frmIERequiredPOS
         DataGridViewCellStyle12.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.JS_FillterDetail.DefaultCellStyle = DataGridViewCellStyle12
         Me.JS_FillterDetail.Dock = System.Windows.Forms.DockStyle.Top
-        Me.JS_FillterDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.JS_FillterDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.JS_FillterDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.JS_FillterDetail.IsFillter = False
         Me.JS_FillterDetail.IsFindAuto = True

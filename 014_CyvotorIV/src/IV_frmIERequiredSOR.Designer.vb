@@ -364,7 +364,7 @@ Partial Class IV_frmIERequiredSOR
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Bot
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False
@@ -420,7 +420,7 @@ Partial Class IV_frmIERequiredSOR
         DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.JS_FillterList.DefaultCellStyle = DataGridViewCellStyle6
         Me.JS_FillterList.Dock = System.Windows.Forms.DockStyle.Top
-        Me.JS_FillterList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Bot
+        Me.JS_FillterList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.JS_FillterList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.JS_FillterList.IsFillter = False
         Me.JS_FillterList.IsFindAuto = True
@@ -483,7 +483,7 @@ Partial Class IV_frmIERequiredSOR
         DataGridViewCellStyle9.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle9
         Me.dgvDetail.EnabledTop = True
-        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Bot
+        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDetail.IsFindAuto = True
         Me.dgvDetail.IsHideZero = False
@@ -539,7 +539,7 @@ Partial Class IV_frmIERequiredSOR
         DataGridViewCellStyle12.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.JS_FillterDetail.DefaultCellStyle = DataGridViewCellStyle12
         Me.JS_FillterDetail.Dock = System.Windows.Forms.DockStyle.Top
-        Me.JS_FillterDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Bot
+        Me.JS_FillterDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.JS_FillterDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.JS_FillterDetail.IsFillter = False
         Me.JS_FillterDetail.IsFindAuto = True

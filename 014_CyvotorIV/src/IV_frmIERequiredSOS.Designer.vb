@@ -351,7 +351,7 @@ Partial Class IV_frmIERequiredSOS
         DataGridViewCellStyle37.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle37
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterKeyLikeTabKey
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False
@@ -407,7 +407,7 @@ Partial Class IV_frmIERequiredSOS
         DataGridViewCellStyle35.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.JS_FillterList.DefaultCellStyle = DataGridViewCellStyle35
         Me.JS_FillterList.Dock = System.Windows.Forms.DockStyle.Top
-        Me.JS_FillterList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterKeyLikeTabKey
+        Me.JS_FillterList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.JS_FillterList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.JS_FillterList.IsFillter = False
         Me.JS_FillterList.IsFindAuto = True
@@ -470,7 +470,7 @@ Partial Class IV_frmIERequiredSOS
         DataGridViewCellStyle9.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle9
         Me.dgvDetail.EnabledTop = True
-        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterKeyLikeTabKey
+        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDetail.IsFindAuto = True
         Me.dgvDetail.IsHideZero = False
@@ -526,7 +526,7 @@ Partial Class IV_frmIERequiredSOS
         DataGridViewCellStyle17.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.JS_FillterDetail.DefaultCellStyle = DataGridViewCellStyle17
         Me.JS_FillterDetail.Dock = System.Windows.Forms.DockStyle.Top
-        Me.JS_FillterDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterKeyLikeTabKey
+        Me.JS_FillterDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.JS_FillterDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.JS_FillterDetail.IsFillter = False
         Me.JS_FillterDetail.IsFindAuto = True

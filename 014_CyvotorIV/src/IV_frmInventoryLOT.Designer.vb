@@ -175,9 +175,9 @@ Partial Class IV_frmInventoryLOT
         Me.JS_GroupBox1.BackColor = System.Drawing.Color.Transparent
         Me.JS_GroupBox1.BackgroundColor = System.Drawing.Color.Transparent
         Me.JS_GroupBox1.BackgroundGradientColor = System.Drawing.SystemColors.Control
-        Me.JS_GroupBox1.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.DiagonalBottomRight
+        Me.JS_GroupBox1.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.ForwardDiagonal
         Me.JS_GroupBox1.BorderColor = System.Drawing.Color.SteelBlue
-        Me.JS_GroupBox1.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.CustomColor
+        Me.JS_GroupBox1.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox1.BorderThickness = 1.0!
         Me.JS_GroupBox1.BorderTitle = False
         Me.JS_GroupBox1.Controls.Add(Me.chkIsAcct)
@@ -189,7 +189,7 @@ Partial Class IV_frmInventoryLOT
         Me.JS_GroupBox1.Controls.Add(Me.JS_Label1)
         Me.JS_GroupBox1.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.JS_GroupBox1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.JS_GroupBox1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Office12
+        Me.JS_GroupBox1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox1.Location = New System.Drawing.Point(0, 86)
         Me.JS_GroupBox1.Name = "JS_GroupBox1"
         Me.JS_GroupBox1.PaintGroupBox = True

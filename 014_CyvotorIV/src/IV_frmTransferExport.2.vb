@@ -49,7 +49,7 @@ Partial Public Class IV_frmTransferExport
             .IsUseSummaryBar = True
             .ReadOnly = False
             .IsViewUM = True
-            .EnterMode = JS_Grid.EnterModeValue.KeyTabCellByCol
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
             dgvDetail.Columns("LocationID2").Visible = False
         End With

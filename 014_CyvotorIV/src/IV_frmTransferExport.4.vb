@@ -243,7 +243,7 @@ Partial Public Class IV_frmTransferExport
         dgvList.Enabled = CloseButton
 
         dgvDetail.AllowUserToAddRows = False
-        dgvDetail.EnterMode = JS_Grid.EnterModeValue.ToRight
+        dgvDetail.EnterMode = JS_Grid.EnterModeValue.MoveNext
 
         btnISID.Enabled = Not CloseButton
         btnCFI.Enabled = Not CloseButton

@@ -27,7 +27,7 @@ Partial Public Class IV_frmTransferExport
 
             LockCell(i)
         Next i
-        dgvDetail.EnterMode = JS_Grid.EnterModeValue.NextColumn
+        dgvDetail.EnterMode = JS_Grid.EnterModeValue.MoveNext
 
         JS_sDelNone(_dtD, "ItemID")
     End Sub

@@ -33,7 +33,7 @@ Partial Public Class IV_frmTransferImport
             .IsUseSummaryBar = True
             .ReadOnly = False
             .IsViewUM = True
-            .EnterMode = Libs.JS_Grid.EnterModeValue.CENS
+            .EnterMode = Libs.JS_Grid.EnterModeValue.Selected
             .CreatePanel()
             .Columns("LocationID1").Visible = False
         End With

@@ -97,7 +97,7 @@ Partial Public Class IV_frmTransferImportTE
         With dgvDetail
             .AutoGenerateColumns = False
             .ReadOnly = False
-            .EnterMode = JS_Grid.EnterModeValue.DownTAB
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .IsViewUM = False
 
             .CreateCheck("Selected")

@@ -44,7 +44,7 @@ Partial Public Class IV_frmTransferItem
       .IsUseSummaryBar = True 'Create summary bar for grid
       .ReadOnly = False
       .IsViewUM = True
-      .EnterMode = JS_Grid.EnterModeValue.LoopCol 'Press col out row
+      .EnterMode = JS_Grid.EnterModeValue.MoveNext 'Press col out row
       .CreatePanel()
     End With
 

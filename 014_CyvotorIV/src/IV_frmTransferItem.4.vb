@@ -155,7 +155,7 @@ Partial Public Class IV_frmTransferItem
 
         dgvDetail.AllowUserToAddRows = False
 
-        dgvDetail.EnterMode = JS_Grid.EnterModeValue.ValueDo1
+        dgvDetail.EnterMode = JS_Grid.EnterModeValue.Selected
 
         btnExcel.Enabled = Not CloseButton
         btnIS.Enabled = Not CloseButton

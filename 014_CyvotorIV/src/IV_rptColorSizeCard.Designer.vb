@@ -144,7 +144,7 @@ Partial Class IV_rptColorSizeCard
         Me.grbLocation.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.grbLocation.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.BackwardDiagonal
         Me.grbLocation.BorderColor = System.Drawing.Color.SteelBlue
-        Me.grbLocation.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Manaul
+        Me.grbLocation.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.grbLocation.BorderThickness = 1.0!
         Me.grbLocation.BorderTitle = False
         Me.grbLocation.Controls.Add(Me.txtLocationID)
@@ -152,7 +152,7 @@ Partial Class IV_rptColorSizeCard
         Me.grbLocation.Controls.Add(Me.opt1)
         Me.grbLocation.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.grbLocation.Dock = System.Windows.Forms.DockStyle.Top
-        Me.grbLocation.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Custom
+        Me.grbLocation.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.grbLocation.Location = New System.Drawing.Point(0, 586)
         Me.grbLocation.Name = "grbLocation"
         Me.grbLocation.PaintGroupBox = True

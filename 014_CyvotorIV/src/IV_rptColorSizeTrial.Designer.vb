@@ -96,8 +96,8 @@ Partial Class IV_rptColorSizeTrial
         Me.JS_ActionBar1.EditText = "&Sửa"
         Me.JS_ActionBar1.EditVisible = False
         Me.JS_ActionBar1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
-        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.TopLeft
-        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.TopRight
+        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.Near
+        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.Far
         Me.JS_ActionBar1.iPri = CType(0, Byte)
         Me.JS_ActionBar1.IsLockControl = True
         Me.JS_ActionBar1.IsPrintBar = True
@@ -152,7 +152,7 @@ Partial Class IV_rptColorSizeTrial
         Me.grbLocation.Controls.Add(Me.opt1)
         Me.grbLocation.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.grbLocation.Dock = System.Windows.Forms.DockStyle.Top
-        Me.grbLocation.GroupType = Cyvotor.Libs.JS_GroupBox.Type.JS
+        Me.grbLocation.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.grbLocation.Location = New System.Drawing.Point(0, 586)
         Me.grbLocation.Name = "grbLocation"
         Me.grbLocation.PaintGroupBox = True

@@ -167,7 +167,7 @@ Partial Class IV_rptIMItemTrial
         Me.grb.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.grb.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.BackwardDiagonal
         Me.grb.BorderColor = System.Drawing.Color.SteelBlue
-        Me.grb.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.BorderColor
+        Me.grb.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.grb.BorderThickness = 1.0!
         Me.grb.BorderTitle = False
         Me.grb.Controls.Add(Me.chkIsDetailOnly)
@@ -176,7 +176,7 @@ Partial Class IV_rptIMItemTrial
         Me.grb.Controls.Add(Me.opt1)
         Me.grb.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.grb.Dock = System.Windows.Forms.DockStyle.Top
-        Me.grb.GroupType = Cyvotor.Libs.JS_GroupBox.Type.None
+        Me.grb.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.grb.Location = New System.Drawing.Point(0, 511)
         Me.grb.Name = "grb"
         Me.grb.PaintGroupBox = True

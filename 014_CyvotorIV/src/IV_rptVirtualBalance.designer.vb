@@ -89,8 +89,8 @@ Partial Class IV_rptVirtualBalance
         Me.JS_ActionBar1.EditText = "&Sửa"
         Me.JS_ActionBar1.EditVisible = False
         Me.JS_ActionBar1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
-        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.NearAlignment
-        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.FarAlignment
+        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.Near
+        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.Far
         Me.JS_ActionBar1.iPri = CType(0, Byte)
         Me.JS_ActionBar1.IsLockControl = True
         Me.JS_ActionBar1.IsPrintBar = True
@@ -257,7 +257,7 @@ Partial Class IV_rptVirtualBalance
         Me.JS_GroupBox1.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.JS_GroupBox1.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.Vertical
         Me.JS_GroupBox1.BorderColor = System.Drawing.Color.SteelBlue
-        Me.JS_GroupBox1.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.DeepColor
+        Me.JS_GroupBox1.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox1.BorderThickness = 1.0!
         Me.JS_GroupBox1.BorderTitle = False
         Me.JS_GroupBox1.Controls.Add(Me.chkIsPMD)
@@ -266,7 +266,7 @@ Partial Class IV_rptVirtualBalance
         Me.JS_GroupBox1.Controls.Add(Me.chkIsPO)
         Me.JS_GroupBox1.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.JS_GroupBox1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.JS_GroupBox1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.VisualStudio2005
+        Me.JS_GroupBox1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox1.Location = New System.Drawing.Point(0, 36)
         Me.JS_GroupBox1.Name = "JS_GroupBox1"
         Me.JS_GroupBox1.PaintGroupBox = True

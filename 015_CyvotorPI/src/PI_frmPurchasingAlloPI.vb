@@ -55,7 +55,7 @@ Public Class PI_frmPurchasingAlloPI
             .AutoGenerateColumns = False
             .ReadOnly = False
             .IsViewUM = True
-            .EnterMode = JS_Grid.EnterModeValue.Column
+            .EnterMode = JS_Grid.EnterModeValue.MoveDown
         End With
     End Sub
 #End Region

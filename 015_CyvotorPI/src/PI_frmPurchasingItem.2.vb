@@ -300,7 +300,7 @@ Partial Public Class PI_frmPurchasingItem
         ' switching receipts in the middle of an edit.
         dgvList.Enabled = CloseButton
 
-        dgvDetail.AllowUserToAddRows = False : dgvDetail.EnterMode = JS_Grid.EnterModeValue.EnterAsTab
+        dgvDetail.AllowUserToAddRows = False : dgvDetail.EnterMode = JS_Grid.EnterModeValue.MoveNext
 
         ' Excel import also requires status 2 or higher.
         btnExcel.Enabled = Not CloseButton AndAlso Status >= 2

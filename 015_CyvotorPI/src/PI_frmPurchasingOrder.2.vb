@@ -55,7 +55,7 @@ Partial Public Class PI_frmPurchasingOrder
             .ReadOnly = False
             .IsViewUM = True
 
-            .EnterMode = Libs.JS_Grid.EnterModeValue.ReturnEnter
+            .EnterMode = Libs.JS_Grid.EnterModeValue.None
 
             .CreatePanel()
 

@@ -288,7 +288,7 @@ Partial Public Class PI_frmPurchasingOrder
         dgvList.Enabled = Me.CloseButton
 
         dgvDetail.AllowUserToAddRows = False
-        dgvDetail.EnterMode = JS_GridX.EnterModeValue.ReadOnly
+        dgvDetail.EnterMode = JS_GridX.EnterModeValue.None
 
         btnExcel.Enabled = Me.CloseButton = False AndAlso Status = 2
 

@@ -17,7 +17,7 @@ Public Class PI_frmPurchasingOrderPB
             .IsUseSearchBar = False
             .IsUseSummaryBar = True
             .ReadOnly = False
-            .EnterMode = JS_Grid.EnterModeValue.Next
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
 
             .CreatePanel()
             ' Save reads the "Selected" value from the data table, so the calculated result must

@@ -183,7 +183,7 @@ Partial Class PI_frmPurchasingOrderSMP
         Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle15
         Me.dgvDetail.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvDetail.EnabledTop = True
-        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Grid
+        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDetail.IsFindAuto = True
         Me.dgvDetail.IsHideZero = True
@@ -258,7 +258,7 @@ Partial Class PI_frmPurchasingOrderSMP
         DataGridViewCellStyle18.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.JS_Fillter1.DefaultCellStyle = DataGridViewCellStyle18
         Me.JS_Fillter1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.JS_Fillter1.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Grid
+        Me.JS_Fillter1.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.JS_Fillter1.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.JS_Fillter1.IsFillter = False
         Me.JS_Fillter1.IsFindAuto = True

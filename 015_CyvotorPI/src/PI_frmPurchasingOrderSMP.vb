@@ -23,7 +23,7 @@ Public Class PI_frmPurchasingOrderSMP
             .IsUseSearchBar = False
             .IsUseSummaryBar = True
             .ReadOnly = False
-            .EnterMode = Libs.JS_Grid.EnterModeValue.Grid
+            .EnterMode = Libs.JS_Grid.EnterModeValue.None
             .CreatePanel()
             ' Save reads this "Selected" column to decide which rows are written.
             .CreateCheck("Selected")

@@ -20,7 +20,7 @@ Public Class PI_frmPurchasingOrderSO
             .IsUseSearchBar = False
             .IsUseSummaryBar = True
             .ReadOnly = False
-            .EnterMode = JS_Grid.EnterModeValue.MoveToRight
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
             ' Save reads this "Selected" column, so the name must stay in step with it.
             .CreateCheck("Selected")

@@ -22,7 +22,7 @@ Public Class PI_frmPurchasingRequestSMP
             .IsUseSearchBar = False
             .IsUseSummaryBar = True
             .ReadOnly = False
-            .EnterMode = JS_Grid.EnterModeValue.EnterKeyIsTabKey
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
             .CreateCheck("Selected")
         End With

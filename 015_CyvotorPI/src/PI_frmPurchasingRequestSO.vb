@@ -16,7 +16,7 @@ Public Class PI_frmPurchasingRequestSO
             .IsUseSearchBar = False
             .IsUseSummaryBar = True
             .ReadOnly = False
-            .EnterMode = JS_Grid.EnterModeValue.TAB
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
             .CreateCheck("Selected")
         End With

@@ -206,7 +206,7 @@ Partial Class PI_rptPurchasingOrderPOS
         Me.grbOption.Controls.Add(Me.opt1)
         Me.grbOption.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.grbOption.Dock = System.Windows.Forms.DockStyle.Top
-        Me.grbOption.GroupType = Cyvotor.Libs.JS_GroupBox.Type.A
+        Me.grbOption.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.grbOption.Location = New System.Drawing.Point(0, 36)
         Me.grbOption.Name = "grbOption"
         Me.grbOption.PaintGroupBox = True

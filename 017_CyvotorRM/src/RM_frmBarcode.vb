@@ -18,7 +18,7 @@ Public Class RM_frmBarcode
             .AllowUserToAddRows = False
             .AllowUserToDeleteRows = False
             ' This overrides the designer's MoveNextColumn setting.
-            .EnterMode = JS_GridX.EnterModeValue.MovePreviousColumn
+            .EnterMode = JS_GridX.EnterModeValue.MoveBack
             .IsUseSearchBar = True
             .IsUseSummaryBar = False
             .ReadOnly = False

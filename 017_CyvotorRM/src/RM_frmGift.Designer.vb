@@ -198,7 +198,7 @@ Partial Class RM_frmGift
         Me.dgvObj.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvObj.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvObj.EnabledTop = True
-        Me.dgvObj.EnterMode = Libs.JS_Grid.EnterModeValue.GoLeftRight
+        Me.dgvObj.EnterMode = Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvObj.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvObj.IsFindAuto = True
         Me.dgvObj.IsHideZero = False
@@ -268,7 +268,7 @@ Partial Class RM_frmGift
         Me.dgvItem.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvItem.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvItem.EnabledTop = True
-        Me.dgvItem.EnterMode = Libs.JS_Grid.EnterModeValue.GoLeftRight
+        Me.dgvItem.EnterMode = Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvItem.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvItem.IsFindAuto = True
         Me.dgvItem.IsHideZero = False
@@ -654,7 +654,7 @@ Partial Class RM_frmGift
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle9
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Libs.JS_Grid.EnterModeValue.EnterNextRow
+        Me.dgvList.EnterMode = Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False
@@ -724,8 +724,8 @@ Partial Class RM_frmGift
         Me.JS_ActionBar1.EditText = "&Sửa"
         Me.JS_ActionBar1.EditVisible = True
         Me.JS_ActionBar1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
-        Me.JS_ActionBar1.Group1Alignment = Libs.JS_eItemAlignment.LeftAlign
-        Me.JS_ActionBar1.Group2Alignment = Libs.JS_eItemAlignment.RightAlign
+        Me.JS_ActionBar1.Group1Alignment = Libs.JS_eItemAlignment.Near
+        Me.JS_ActionBar1.Group2Alignment = Libs.JS_eItemAlignment.Far
         Me.JS_ActionBar1.iPri = CType(0, Byte)
         Me.JS_ActionBar1.IsLockControl = True
         Me.JS_ActionBar1.IsPrintBar = False

@@ -146,7 +146,7 @@ Partial Class RM_frmGiftObj
         Me.dgvObj1.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvObj1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvObj1.EnabledTop = True
-        Me.dgvObj1.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.CellMove
+        Me.dgvObj1.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvObj1.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvObj1.IsFindAuto = True
         Me.dgvObj1.IsHideZero = True
@@ -209,7 +209,7 @@ Partial Class RM_frmGiftObj
         Me.dgvObj2.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvObj2.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvObj2.EnabledTop = True
-        Me.dgvObj2.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.CellMove
+        Me.dgvObj2.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvObj2.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvObj2.IsFindAuto = True
         Me.dgvObj2.IsHideZero = True

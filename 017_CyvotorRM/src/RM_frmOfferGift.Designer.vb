@@ -424,7 +424,7 @@ Partial Class RM_frmOfferGift
         DataGridViewCellStyle23.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle23
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterLikeTab
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False
@@ -526,7 +526,7 @@ Partial Class RM_frmOfferGift
         DataGridViewCellStyle26.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle26
         Me.dgvDetail.EnabledTop = True
-        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterLikeTab
+        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDetail.IsFindAuto = True
         Me.dgvDetail.IsHideZero = False

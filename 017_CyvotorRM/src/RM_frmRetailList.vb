@@ -118,7 +118,7 @@ Public Class RM_frmRetailList
         If Funs.JS_fErrorPro(txtRetailID, Status, "") _
             OrElse Funs.JS_fErrorPro(txtRetailName, Status, "") Then Return False
 
-        If Status = JS_eStatus.JS_AddNew _
+        If Status = JS_eStatus.AddNew _
              AndAlso Data.JS_fExistID(txtRetailID.Text, "RM_tblRetailList", "RetailID") Then
             Common.AP_Err.SetError(txtRetailID, "Mã danh mục này đã tồn tại. Vui lòng kiểm tra lại.")
             txtRetailID.Focus()
@@ -153,7 +153,7 @@ Public Class RM_frmRetailList
 
             ' Status is read before LockEdit resets it, so the audit records Add or Edit
             ' correctly.
-            Subs.JS_sAuditLog(MenuID, IIf(Status = JS_eStatus.JS_AddNew, "Add", "Edit"), Me.txtRetailID.Text, 0D)
+            Subs.JS_sAuditLog(MenuID, IIf(Status = JS_eStatus.AddNew, "Add", "Edit"), Me.txtRetailID.Text, 0D)
             LockEdit()
 
         Catch ex As Exception
@@ -180,7 +180,7 @@ Public Class RM_frmRetailList
 
     Private Sub JS_ActionBar1_StatusChanged(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.StatusChanged
         dgvList.Enabled = MyBase.CloseButton
-        btnSetup.Enabled = Me.Status = JS_eStatus.JS_Normal
+        btnSetup.Enabled = Me.Status = JS_eStatus.Normal
         ' In edit mode the key stays locked, because the save procedure finds the row by RetailID.
         If Status = 3 Then txtRetailID.Enabled = False
     End Sub

@@ -23,7 +23,7 @@ Public Class RM_frmRetailSetup
         With Me.dgvList
             .AutoGenerateColumns = False
             .ReadOnly = False
-            .EnterMode = JS_Grid.EnterModeValue.EnterMoveNextColumn
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
         End With
         Dim ObjectID As JS_GridColComboEx = Me.dgvList.Columns("ObjectID")
         Call JS_sObjectList(ObjectID, 2, 1)

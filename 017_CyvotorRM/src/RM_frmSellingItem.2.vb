@@ -42,7 +42,7 @@ Partial Public Class RM_frmSellingItem
         ' list grid.
         Dim Obj As New Libs.JS_GridCol(MenuID & "D", dgvDetail)
         With dgvDetail
-            .AutoGenerateColumns = False : .IsUseSearchBar = False : .IsUseSummaryBar = True : .ReadOnly = False : .EnterMode = Libs.JS_Grid.EnterModeValue.RightToLeft
+            .AutoGenerateColumns = False : .IsUseSearchBar = False : .IsUseSummaryBar = True : .ReadOnly = False : .EnterMode = Libs.JS_Grid.EnterModeValue.MoveBack
             .CreatePanel()
         End With
         Dim cboItemID As Libs.JS_GridColComboEx = dgvDetail.Columns!ItemID : Libs.DataLoad.JS_sItemList(cboItemID, 2)

@@ -20,7 +20,7 @@ Public Class RM_frmSetup
             ' names.
             .AutoGenerateColumns = False
             .ReadOnly = False
-            .EnterMode = JS_Grid.EnterModeValue.ENTER_TO_TAB
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
         End With
         '
         Dim objLocationList, objStoreList, objCashAcctList, objJobList As JS_GridColComboEx

@@ -39,7 +39,7 @@ Partial Class FA_AssetList
         Me.grb.BackColor = System.Drawing.Color.Transparent
         Me.grb.BackgroundColor = System.Drawing.Color.Transparent
         Me.grb.BackgroundGradientColor = System.Drawing.SystemColors.Control
-        Me.grb.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.VerticalCenter
+        Me.grb.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.Vertical
         Me.grb.BorderColor = System.Drawing.Color.SteelBlue
         Me.grb.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.grb.BorderThickness = 1.0!
@@ -52,7 +52,7 @@ Partial Class FA_AssetList
         Me.grb.Controls.Add(Me.opt1)
         Me.grb.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.grb.Dock = System.Windows.Forms.DockStyle.Top
-        Me.grb.GroupType = Cyvotor.Libs.JS_GroupBox.Type.SelectorForeColor
+        Me.grb.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.grb.Location = New System.Drawing.Point(0, 0)
         Me.grb.Name = "grb"
         Me.grb.PaintGroupBox = True

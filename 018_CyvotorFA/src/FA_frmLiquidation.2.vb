@@ -44,7 +44,7 @@ Partial Public Class FA_frmLiquidation
             .IsUseSearchBar = False
             .IsUseSummaryBar = True
             .ReadOnly = False
-            .EnterMode = JS_Grid.EnterModeValue.CellSelect
+            .EnterMode = JS_Grid.EnterModeValue.Selected
             .CreatePanel()
         End With
         'Load nguồn thuế

@@ -9,7 +9,7 @@ Partial Class FA_frmNewAsset
             .IsUseSearchBar = False
             .IsUseSummaryBar = True
             .ReadOnly = False
-            .EnterMode = Libs.JS_Grid.EnterModeValue.OnlyCell
+            .EnterMode = Libs.JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
         End With
 

@@ -65,7 +65,7 @@ Partial Class FA_frmPrecostList
     Me.JS_ActionBar1.EditText = "&Sửa"
     Me.JS_ActionBar1.EditVisible = False
     Me.JS_ActionBar1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
-    Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.Default
+    Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.Near
     Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.Far
     Me.JS_ActionBar1.iPri = CType(0, Byte)
     Me.JS_ActionBar1.IsLockControl = True
@@ -114,7 +114,7 @@ Partial Class FA_frmPrecostList
     Me.dgvList.DefaultCellStyle = DataGridViewCellStyle9
     Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
     Me.dgvList.EnabledTop = True
-    Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveToRight
+    Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
     Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
     Me.dgvList.IsHideZero = True
     Me.dgvList.IsMenu = True

@@ -90,7 +90,7 @@ Partial Class FA_frmReturnAsset
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle10
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Libs.JS_Grid.EnterModeValue.RowEnter
+        Me.dgvList.EnterMode = Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

@@ -69,7 +69,7 @@ Public Class FA_frmReturnAssetFAB
             With dgvDetail
                 .AutoGenerateColumns = False
                 .ReadOnly = False
-                .EnterMode = JS_Grid.EnterModeValue.Upper_Down_Left_Right
+                .EnterMode = JS_Grid.EnterModeValue.MoveNext
 
                 .CreateCheck("Selected")
 

@@ -212,7 +212,7 @@ Partial Class CB_frmPaymentRequest
         Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle27
         Me.dgvDetail.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvDetail.EnabledTop = True
-        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.AutoShow_Search
+        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Selected
         Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDetail.IsFindAuto = True
         Me.dgvDetail.IsHideZero = False
@@ -282,7 +282,7 @@ Partial Class CB_frmPaymentRequest
         Me.dgvVAT.DefaultCellStyle = DataGridViewCellStyle30
         Me.dgvVAT.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvVAT.EnabledTop = True
-        Me.dgvVAT.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.AutoShow_Search
+        Me.dgvVAT.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Selected
         Me.dgvVAT.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvVAT.IsFindAuto = True
         Me.dgvVAT.IsHideZero = False
@@ -1331,7 +1331,7 @@ Partial Class CB_frmPaymentRequest
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle33
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.AutoShow_Search
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Selected
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

@@ -22,7 +22,7 @@ Partial Public Class CB_frmReceiptVoucher
             .IsUseSearchBar = False
             .IsUseSummaryBar = True
             .ReadOnly = False
-            .EnterMode = JS_Grid.EnterModeValue.EnterLikeTab
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
         End With
 
@@ -73,7 +73,7 @@ Partial Public Class CB_frmReceiptVoucher
             .IsUseSearchBar = False
             .IsUseSummaryBar = True
             .ReadOnly = False
-            .EnterMode = JS_Grid.EnterModeValue.EnterLikeTab
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
         End With
     End Sub

@@ -228,7 +228,7 @@ Partial Class CB_frmReceiptVoucher
     Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle10
     Me.dgvDetail.Dock = System.Windows.Forms.DockStyle.Fill
     Me.dgvDetail.EnabledTop = True
-    Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MovingCell
+    Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
     Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
     Me.dgvDetail.IsFindAuto = True
     Me.dgvDetail.IsHideZero = True
@@ -298,7 +298,7 @@ Partial Class CB_frmReceiptVoucher
     Me.VatGrid.DefaultCellStyle = DataGridViewCellStyle13
     Me.VatGrid.Dock = System.Windows.Forms.DockStyle.Fill
     Me.VatGrid.EnabledTop = True
-    Me.VatGrid.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MovingCell
+    Me.VatGrid.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
     Me.VatGrid.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
     Me.VatGrid.IsFindAuto = True
     Me.VatGrid.IsHideZero = False
@@ -1537,7 +1537,7 @@ Partial Class CB_frmReceiptVoucher
     Me.dgvList.DefaultCellStyle = DataGridViewCellStyle3
     Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
     Me.dgvList.EnabledTop = True
-    Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MovingCell
+    Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
     Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
     Me.dgvList.IsFindAuto = True
     Me.dgvList.IsHideZero = False

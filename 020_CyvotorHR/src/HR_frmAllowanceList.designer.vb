@@ -971,7 +971,7 @@ Partial Class HR_frmAllowanceList
         DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle1
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Libs.JS_Grid.EnterModeValue.Skip
+        Me.dgvList.EnterMode = Libs.JS_Grid.EnterModeValue.None
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

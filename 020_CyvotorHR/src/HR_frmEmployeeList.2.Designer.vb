@@ -137,7 +137,7 @@ Partial Class HR_frmEmployeeList
         DataGridViewCellStyle33.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvJob.DefaultCellStyle = DataGridViewCellStyle33
         Me.dgvJob.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvJob.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterLeft
+        Me.dgvJob.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveBack
         Me.dgvJob.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvJob.IsFindAuto = True
         Me.dgvJob.IsHideZero = False
@@ -259,7 +259,7 @@ Partial Class HR_frmEmployeeList
         DataGridViewCellStyle36.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvDegree.DefaultCellStyle = DataGridViewCellStyle36
         Me.dgvDegree.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvDegree.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterLeft
+        Me.dgvDegree.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveBack
         Me.dgvDegree.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDegree.IsFindAuto = True
         Me.dgvDegree.IsHideZero = False
@@ -381,7 +381,7 @@ Partial Class HR_frmEmployeeList
         DataGridViewCellStyle39.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvPause.DefaultCellStyle = DataGridViewCellStyle39
         Me.dgvPause.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvPause.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterRight
+        Me.dgvPause.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvPause.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvPause.IsFindAuto = True
         Me.dgvPause.IsHideZero = False
@@ -504,7 +504,7 @@ Partial Class HR_frmEmployeeList
         DataGridViewCellStyle42.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvAccid.DefaultCellStyle = DataGridViewCellStyle42
         Me.dgvAccid.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvAccid.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterRight
+        Me.dgvAccid.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvAccid.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvAccid.IsFindAuto = True
         Me.dgvAccid.IsHideZero = False
@@ -626,7 +626,7 @@ Partial Class HR_frmEmployeeList
         DataGridViewCellStyle45.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvBHYT.DefaultCellStyle = DataGridViewCellStyle45
         Me.dgvBHYT.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvBHYT.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterRight
+        Me.dgvBHYT.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvBHYT.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvBHYT.IsFindAuto = True
         Me.dgvBHYT.IsHideZero = False
@@ -748,7 +748,7 @@ Partial Class HR_frmEmployeeList
         DataGridViewCellStyle48.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvFamily.DefaultCellStyle = DataGridViewCellStyle48
         Me.dgvFamily.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvFamily.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterRight
+        Me.dgvFamily.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvFamily.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvFamily.IsFindAuto = True
         Me.dgvFamily.IsHideZero = False
@@ -869,7 +869,7 @@ Partial Class HR_frmEmployeeList
         Me.dgvPIT.DefaultCellStyle = DataGridViewCellStyle51
         Me.dgvPIT.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvPIT.EnabledTop = True
-        Me.dgvPIT.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterRight
+        Me.dgvPIT.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvPIT.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvPIT.IsFindAuto = True
         Me.dgvPIT.IsHideZero = False

@@ -81,7 +81,7 @@ Partial Class HR_frmEmployeeList
         Me.dgvInsur.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvInsur.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvInsur.EnabledTop = True
-        Me.dgvInsur.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.dgvInsur.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvInsur.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvInsur.IsFindAuto = True
         Me.dgvInsur.IsHideZero = False
@@ -149,7 +149,7 @@ Partial Class HR_frmEmployeeList
         Me.dgvIncome.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvIncome.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvIncome.EnabledTop = True
-        Me.dgvIncome.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.dgvIncome.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvIncome.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvIncome.IsFindAuto = True
         Me.dgvIncome.IsHideZero = False
@@ -217,7 +217,7 @@ Partial Class HR_frmEmployeeList
         DataGridViewCellStyle9.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvSalary.DefaultCellStyle = DataGridViewCellStyle9
         Me.dgvSalary.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvSalary.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.ReadOnly
+        Me.dgvSalary.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvSalary.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvSalary.IsFindAuto = True
         Me.dgvSalary.IsHideZero = False

@@ -658,7 +658,7 @@ Partial Public Class HR_frmEmployeeList
         Me.JS_GroupBox8.Controls.Add(Me.cldQuitDate)
         Me.JS_GroupBox8.Controls.Add(Me.JS_Label67)
         Me.JS_GroupBox8.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox8.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Color
+        Me.JS_GroupBox8.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox8.Location = New System.Drawing.Point(611, 2)
         Me.JS_GroupBox8.Name = "JS_GroupBox8"
         Me.JS_GroupBox8.PaintGroupBox = True

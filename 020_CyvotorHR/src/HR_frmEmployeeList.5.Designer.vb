@@ -241,7 +241,7 @@ Partial Class HR_frmEmployeeList
         Me.JS_GroupBox7.BackColor = System.Drawing.Color.Transparent
         Me.JS_GroupBox7.BackgroundColor = System.Drawing.Color.Transparent
         Me.JS_GroupBox7.BackgroundGradientColor = System.Drawing.SystemColors.Control
-        Me.JS_GroupBox7.BackgroundGradientMode = Libs.JS_GroupBox.GroupBoxGradientMode.Vertical_Center
+        Me.JS_GroupBox7.BackgroundGradientMode = Libs.JS_GroupBox.GroupBoxGradientMode.Vertical
         Me.JS_GroupBox7.BorderColor = System.Drawing.Color.SteelBlue
         Me.JS_GroupBox7.BorderColorType = Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox7.BorderThickness = 1.0!
@@ -270,7 +270,7 @@ Partial Class HR_frmEmployeeList
         Me.JS_GroupBox7.Controls.Add(Me.txtDecisionNo)
         Me.JS_GroupBox7.Controls.Add(Me.JS_Label65)
         Me.JS_GroupBox7.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox7.GroupType = Libs.JS_GroupBox.Type.Slot
+        Me.JS_GroupBox7.GroupType = Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox7.Location = New System.Drawing.Point(8, 2)
         Me.JS_GroupBox7.Name = "JS_GroupBox7"
         Me.JS_GroupBox7.PaintGroupBox = True

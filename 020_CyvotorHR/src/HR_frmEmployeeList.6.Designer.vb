@@ -90,7 +90,7 @@ Partial Class HR_frmEmployeeList
         Me.JS_GroupBox6.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.JS_GroupBox6.BackgroundGradientMode = Libs.JS_GroupBox.GroupBoxGradientMode.Vertical
         Me.JS_GroupBox6.BorderColor = System.Drawing.Color.SteelBlue
-        Me.JS_GroupBox6.BorderColorType = Libs.JS_GroupBox.BorderColorTypes.GradientColor
+        Me.JS_GroupBox6.BorderColorType = Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox6.BorderThickness = 1.0!
         Me.JS_GroupBox6.BorderTitle = False
         Me.JS_GroupBox6.Controls.Add(Me.cmbBankID)
@@ -102,7 +102,7 @@ Partial Class HR_frmEmployeeList
         Me.JS_GroupBox6.Controls.Add(Me.chkIsPaidBank)
         Me.JS_GroupBox6.Controls.Add(Me.chkIsEmailPayslip)
         Me.JS_GroupBox6.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox6.GroupType = Libs.JS_GroupBox.Type.Office2007Form
+        Me.JS_GroupBox6.GroupType = Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox6.Location = New System.Drawing.Point(8, 168)
         Me.JS_GroupBox6.Name = "JS_GroupBox6"
         Me.JS_GroupBox6.PaintGroupBox = True
@@ -310,7 +310,7 @@ Partial Class HR_frmEmployeeList
         Me.JS_GroupBox5.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.JS_GroupBox5.BackgroundGradientMode = Libs.JS_GroupBox.GroupBoxGradientMode.Vertical
         Me.JS_GroupBox5.BorderColor = System.Drawing.Color.SteelBlue
-        Me.JS_GroupBox5.BorderColorType = Libs.JS_GroupBox.BorderColorTypes.GradientColor
+        Me.JS_GroupBox5.BorderColorType = Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox5.BorderThickness = 1.0!
         Me.JS_GroupBox5.BorderTitle = False
         Me.JS_GroupBox5.Controls.Add(Me.txtP_Weakness)
@@ -322,7 +322,7 @@ Partial Class HR_frmEmployeeList
         Me.JS_GroupBox5.Controls.Add(Me.txtP_Goal)
         Me.JS_GroupBox5.Controls.Add(Me.JS_Label48)
         Me.JS_GroupBox5.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox5.GroupType = Libs.JS_GroupBox.Type.Office2007Form
+        Me.JS_GroupBox5.GroupType = Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox5.Location = New System.Drawing.Point(8, 158)
         Me.JS_GroupBox5.Name = "JS_GroupBox5"
         Me.JS_GroupBox5.PaintGroupBox = True
@@ -503,7 +503,7 @@ Partial Class HR_frmEmployeeList
         Me.JS_GroupBox4.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.JS_GroupBox4.BackgroundGradientMode = Libs.JS_GroupBox.GroupBoxGradientMode.Vertical
         Me.JS_GroupBox4.BorderColor = System.Drawing.Color.SteelBlue
-        Me.JS_GroupBox4.BorderColorType = Libs.JS_GroupBox.BorderColorTypes.GradientColor
+        Me.JS_GroupBox4.BorderColorType = Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox4.BorderThickness = 1.0!
         Me.JS_GroupBox4.BorderTitle = False
         Me.JS_GroupBox4.Controls.Add(Me.cmbP_Blood)
@@ -515,7 +515,7 @@ Partial Class HR_frmEmployeeList
         Me.JS_GroupBox4.Controls.Add(Me.JS_Label45)
         Me.JS_GroupBox4.Controls.Add(Me.JS_Label46)
         Me.JS_GroupBox4.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox4.GroupType = Libs.JS_GroupBox.Type.Office2007Form
+        Me.JS_GroupBox4.GroupType = Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox4.Location = New System.Drawing.Point(446, 84)
         Me.JS_GroupBox4.Name = "JS_GroupBox4"
         Me.JS_GroupBox4.PaintGroupBox = True
@@ -692,7 +692,7 @@ Partial Class HR_frmEmployeeList
         Me.JS_GroupBox3.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.JS_GroupBox3.BackgroundGradientMode = Libs.JS_GroupBox.GroupBoxGradientMode.Vertical
         Me.JS_GroupBox3.BorderColor = System.Drawing.Color.SteelBlue
-        Me.JS_GroupBox3.BorderColorType = Libs.JS_GroupBox.BorderColorTypes.GradientColor
+        Me.JS_GroupBox3.BorderColorType = Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox3.BorderThickness = 1.0!
         Me.JS_GroupBox3.BorderTitle = False
         Me.JS_GroupBox3.Controls.Add(Me.cmbInsurPeriodID)
@@ -702,7 +702,7 @@ Partial Class HR_frmEmployeeList
         Me.JS_GroupBox3.Controls.Add(Me.txtInsurSocialNo)
         Me.JS_GroupBox3.Controls.Add(Me.JS_Label43)
         Me.JS_GroupBox3.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox3.GroupType = Libs.JS_GroupBox.Type.Office2007Form
+        Me.JS_GroupBox3.GroupType = Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox3.Location = New System.Drawing.Point(446, 6)
         Me.JS_GroupBox3.Name = "JS_GroupBox3"
         Me.JS_GroupBox3.PaintGroupBox = True

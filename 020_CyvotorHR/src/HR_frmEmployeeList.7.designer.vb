@@ -113,7 +113,7 @@ Partial Class HR_frmEmployeeList
         Me.JS_GroupBox2.Controls.Add(Me.txtP_Address2)
         Me.JS_GroupBox2.Controls.Add(Me.JS_Label40)
         Me.JS_GroupBox2.CustomGroupBoxColor = Global.System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox2.GroupType = Global.Cyvotor.Libs.JS_GroupBox.Type.ColorType
+        Me.JS_GroupBox2.GroupType = Global.Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox2.Location = New Global.System.Drawing.Point(8, 84)
         Me.JS_GroupBox2.Name = "JS_GroupBox2"
         Me.JS_GroupBox2.PaintGroupBox = True
@@ -293,7 +293,7 @@ Partial Class HR_frmEmployeeList
         Me.JS_GroupBox1.Controls.Add(Me.txtP_Address1)
         Me.JS_GroupBox1.Controls.Add(Me.JS_Label35)
         Me.JS_GroupBox1.CustomGroupBoxColor = Global.System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox1.GroupType = Global.Cyvotor.Libs.JS_GroupBox.Type.ColorType
+        Me.JS_GroupBox1.GroupType = Global.Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox1.Location = New Global.System.Drawing.Point(8, 6)
         Me.JS_GroupBox1.Name = "JS_GroupBox1"
         Me.JS_GroupBox1.PaintGroupBox = True
@@ -516,7 +516,7 @@ Partial Class HR_frmEmployeeList
         Me.dgvList.DefaultCellStyle = DataHeader3
         Me.dgvList.Dock = Global.System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Global.Cyvotor.Libs.JS_Grid.EnterModeValue.CellMode
+        Me.dgvList.EnterMode = Global.Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = Global.System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

@@ -504,7 +504,7 @@ Partial Public Class HR_frmEmployeeList
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvContract.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvContract.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvContract.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.NENE
+        Me.dgvContract.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvContract.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvContract.IsFindAuto = True
         Me.dgvContract.IsHideZero = False
@@ -616,7 +616,7 @@ Partial Public Class HR_frmEmployeeList
         DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvFile.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvFile.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvFile.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.NENE
+        Me.dgvFile.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvFile.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvFile.IsFindAuto = True
         Me.dgvFile.IsHideZero = False
@@ -727,7 +727,7 @@ Partial Public Class HR_frmEmployeeList
         Me.dgvVL.DefaultCellStyle = DataGridViewCellStyle9
         Me.dgvVL.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvVL.EnabledTop = True
-        Me.dgvVL.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.NENE
+        Me.dgvVL.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvVL.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvVL.IsFindAuto = True
         Me.dgvVL.IsHideZero = False
@@ -790,7 +790,7 @@ Partial Public Class HR_frmEmployeeList
         DataGridViewCellStyle12.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvExp.DefaultCellStyle = DataGridViewCellStyle12
         Me.dgvExp.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvExp.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EN
+        Me.dgvExp.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvExp.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvExp.IsFindAuto = True
         Me.dgvExp.IsHideZero = False

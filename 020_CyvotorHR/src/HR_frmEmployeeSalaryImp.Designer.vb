@@ -119,7 +119,7 @@ Partial Class HR_frmEmployeeSalaryImp
         DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvList.EnterMode = Libs.JS_Grid.EnterModeValue.OnlyValue
+        Me.dgvList.EnterMode = Libs.JS_Grid.EnterModeValue.Selected
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

@@ -90,7 +90,7 @@ Partial Class AL_frmObjectSelected
         Me.dgvSelected.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvSelected.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvSelected.EnabledTop = True
-        Me.dgvSelected.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.FollowColumns
+        Me.dgvSelected.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvSelected.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvSelected.IsHideZero = True
         Me.dgvSelected.IsMenu = True
@@ -140,7 +140,7 @@ Partial Class AL_frmObjectSelected
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.FollowColumns
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsHideZero = True
         Me.dgvList.IsMenu = True

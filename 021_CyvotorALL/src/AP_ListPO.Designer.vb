@@ -48,7 +48,7 @@ Partial Class AP_ListPO
         Me.grb.Controls.Add(Me.opt1)
         Me.grb.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.grb.Dock = System.Windows.Forms.DockStyle.Top
-        Me.grb.GroupType = Libs.JS_GroupBox.Type.ColorFromWindowsTheme
+        Me.grb.GroupType = Libs.JS_GroupBox.Type.Standard
         Me.grb.Location = New System.Drawing.Point(0, 0)
         Me.grb.Name = "grb"
         Me.grb.PaintGroupBox = True

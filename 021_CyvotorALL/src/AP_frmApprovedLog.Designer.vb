@@ -381,7 +381,7 @@ Partial Class AP_frmApprovedLog
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterMoveNextControl
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

@@ -38,7 +38,7 @@ Partial Class CF_AccountSelect
         Me.grb.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.grb.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.Vertical
         Me.grb.BorderColor = System.Drawing.Color.SteelBlue
-        Me.grb.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Highlight
+        Me.grb.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.grb.BorderThickness = 1.0!
         Me.grb.BorderTitle = False
         Me.grb.Controls.Add(Me.txtID)
@@ -48,7 +48,7 @@ Partial Class CF_AccountSelect
         Me.grb.Controls.Add(Me.opt1)
         Me.grb.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.grb.Dock = System.Windows.Forms.DockStyle.Top
-        Me.grb.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Custom
+        Me.grb.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.grb.Location = New System.Drawing.Point(0, 0)
         Me.grb.Name = "grb"
         Me.grb.PaintGroupBox = True

@@ -38,7 +38,7 @@ Partial Class CF_CostSelect
         Me.grb.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.grb.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.BackwardDiagonal
         Me.grb.BorderColor = System.Drawing.Color.SteelBlue
-        Me.grb.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.SteelBlue1
+        Me.grb.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.grb.BorderThickness = 1.0!
         Me.grb.BorderTitle = False
         Me.grb.Controls.Add(Me.txtID)

@@ -87,7 +87,7 @@ Public Class JS_frmFileEmbed1
                 Catch ex1 As Exception
 
                 End Try
-                Funs.JS_fMsgBox(ex.Message, MsgBoxStyle.OkCancel, JS_Enum.JS_MsgImage.Error, JS_Enum.JS_MsgButton.OkOnly)
+                Funs.JS_fMsgBox(ex.Message, MsgBoxStyle.OkCancel, JS_Enum.JS_MsgImage.Critical, JS_Enum.JS_MsgButton.OKOnly)
             Finally
                 cnn.Close()
                 cnn.Dispose()

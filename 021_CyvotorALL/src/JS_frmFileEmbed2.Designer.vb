@@ -56,7 +56,7 @@ Partial Class JS_frmFileEmbed2
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvFile.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvFile.Dock = System.Windows.Forms.DockStyle.Top
-        Me.dgvFile.EnterMode = Libs.JS_Grid.EnterModeValue.Tab
+        Me.dgvFile.EnterMode = Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvFile.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvFile.IsFindAuto = True
         Me.dgvFile.IsHideZero = False

@@ -4,8 +4,13 @@ Imports Cyvotor.Dock
 Imports Cyvotor.Libs
 Imports Cyvotor.Libs.Data
 Public Module MenuAll
+    ''' <summary>
+    ''' The main program's menu dispatcher (Cyvotor.ERP.MenuERP), handed in when it starts: this part
+    ''' is below the main program and cannot reference it.
+    ''' </summary>
+    Public MenuERPRun As Action(Of JS_MenuRun), MenuERPId As Action(Of String), MenuFRRun As Action(Of JS_MenuRun)
     Sub JS_MenuFR(ByVal _FR As Cyvotor.Libs.JS_MenuRun)
-        MenuERP.JS_MenuFR(_FR)
+        MenuFRRun?.Invoke(_FR)
     End Sub
     Sub JS_TransOpen(ByVal _FR As JS_MenuRun)
         ' PN entries take their own lookup and return before the wait indicator or error trap is
@@ -29,7 +34,7 @@ Public Module MenuAll
         ' An unknown menu ID opens nothing and shows no message.
         If _DataTable.Rows.Count > 0 Then
             _FR.ModuleID = _DataTable.Rows(0)(0)
-            Call MenuERP.JS_MenuERP(_FR)
+            MenuERPRun?.Invoke(_FR)
         End If
 ErrProc:
         JS_sWait(False, "")
@@ -46,12 +51,12 @@ ErrProc:
             ' The first match's MRowID is used as both RowID and EntryID.
             _FR.RowID = _DataTable.Rows(0)("MRowID")
             _FR.EntryID = _DataTable.Rows(0)("MRowID")
-            Call MenuERP.JS_MenuERP(_FR)
+            MenuERPRun?.Invoke(_FR)
         End If
     End Sub
     Sub JS_MenuERP(ByVal _MenuID As String)
         JS_sWait(True, "Đang thực hiện...")
-        MenuERP.JS_MenuERP(_MenuID)
+        MenuERPId?.Invoke(_MenuID)
         JS_sWait(False, "")
     End Sub
 End Module

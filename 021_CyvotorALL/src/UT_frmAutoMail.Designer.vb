@@ -62,7 +62,7 @@ Partial Class UT_frmAutoMail
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Top
         Me.dgvList.EnableHeadersVisualStyles = False
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.atFull
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False
@@ -118,8 +118,8 @@ Partial Class UT_frmAutoMail
         Me.JS_ActionBar1.EditText = "&Sửa"
         Me.JS_ActionBar1.EditVisible = True
         Me.JS_ActionBar1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
-        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.FarLeft
-        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.FarRight
+        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.Far
+        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.Far
         Me.JS_ActionBar1.iPri = CType(0, Byte)
         Me.JS_ActionBar1.IsLockControl = True
         Me.JS_ActionBar1.IsPrintBar = False

@@ -111,7 +111,7 @@ Partial Class TX_rptInvoiceVerified
         Me.JS_GroupBox1.BackColor = System.Drawing.Color.Transparent
         Me.JS_GroupBox1.BackgroundColor = System.Drawing.Color.Transparent
         Me.JS_GroupBox1.BackgroundGradientColor = System.Drawing.SystemColors.Control
-        Me.JS_GroupBox1.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.NorthEast
+        Me.JS_GroupBox1.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.ForwardDiagonal
         Me.JS_GroupBox1.BorderColor = System.Drawing.Color.SteelBlue
         Me.JS_GroupBox1.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox1.BorderThickness = 1.0!
@@ -122,7 +122,7 @@ Partial Class TX_rptInvoiceVerified
         Me.JS_GroupBox1.Controls.Add(Me.JS_Label1)
         Me.JS_GroupBox1.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.JS_GroupBox1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.JS_GroupBox1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Custom
+        Me.JS_GroupBox1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox1.Location = New System.Drawing.Point(0, 111)
         Me.JS_GroupBox1.Name = "JS_GroupBox1"
         Me.JS_GroupBox1.PaintGroupBox = True

@@ -52,13 +52,13 @@ Partial Class AP_frmMenuAllowCopy
         Me.JS_GroupBox1.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.JS_GroupBox1.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.BackwardDiagonal
         Me.JS_GroupBox1.BorderColor = System.Drawing.Color.SteelBlue
-        Me.JS_GroupBox1.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Solid
+        Me.JS_GroupBox1.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox1.BorderThickness = 1.0!
         Me.JS_GroupBox1.BorderTitle = False
         Me.JS_GroupBox1.Controls.Add(Me.txtUserName)
         Me.JS_GroupBox1.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.JS_GroupBox1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.JS_GroupBox1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Default
+        Me.JS_GroupBox1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox1.Location = New System.Drawing.Point(3, 3)
         Me.JS_GroupBox1.Name = "JS_GroupBox1"
         Me.JS_GroupBox1.PaintGroupBox = True
@@ -163,13 +163,13 @@ Partial Class AP_frmMenuAllowCopy
         Me.JS_GroupBox2.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.JS_GroupBox2.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.BackwardDiagonal
         Me.JS_GroupBox2.BorderColor = System.Drawing.Color.SteelBlue
-        Me.JS_GroupBox2.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Solid
+        Me.JS_GroupBox2.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox2.BorderThickness = 1.0!
         Me.JS_GroupBox2.BorderTitle = False
         Me.JS_GroupBox2.Controls.Add(Me.dgvUser)
         Me.JS_GroupBox2.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.JS_GroupBox2.Dock = System.Windows.Forms.DockStyle.Left
-        Me.JS_GroupBox2.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Default
+        Me.JS_GroupBox2.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox2.Location = New System.Drawing.Point(3, 53)
         Me.JS_GroupBox2.Name = "JS_GroupBox2"
         Me.JS_GroupBox2.Padding = New System.Windows.Forms.Padding(5, 10, 5, 5)
@@ -209,7 +209,7 @@ Partial Class AP_frmMenuAllowCopy
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvUser.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvUser.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvUser.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.CellSelection
+        Me.dgvUser.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Selected
         Me.dgvUser.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvUser.IsHideZero = False
         Me.dgvUser.IsMenu = True
@@ -230,13 +230,13 @@ Partial Class AP_frmMenuAllowCopy
         Me.JS_GroupBox3.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.JS_GroupBox3.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.BackwardDiagonal
         Me.JS_GroupBox3.BorderColor = System.Drawing.Color.SteelBlue
-        Me.JS_GroupBox3.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Solid
+        Me.JS_GroupBox3.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox3.BorderThickness = 1.0!
         Me.JS_GroupBox3.BorderTitle = False
         Me.JS_GroupBox3.Controls.Add(Me.dgvModule)
         Me.JS_GroupBox3.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.JS_GroupBox3.Dock = System.Windows.Forms.DockStyle.Right
-        Me.JS_GroupBox3.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Default
+        Me.JS_GroupBox3.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox3.Location = New System.Drawing.Point(313, 53)
         Me.JS_GroupBox3.Name = "JS_GroupBox3"
         Me.JS_GroupBox3.Padding = New System.Windows.Forms.Padding(5, 10, 5, 5)
@@ -276,7 +276,7 @@ Partial Class AP_frmMenuAllowCopy
         DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvModule.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvModule.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvModule.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.CellSelection
+        Me.dgvModule.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Selected
         Me.dgvModule.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvModule.IsHideZero = False
         Me.dgvModule.IsMenu = True

@@ -94,7 +94,7 @@ Public Class AP_frmReportManager
     Private Sub JS_ActionBar1_DeleteClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.DeleteClick
         If dgvDetail.CurrentCell Is Nothing Then Exit Sub
         ' The default button is No, and the list reloads only when the delete succeeds.
-        If Funs.JS_fMsgBox("Anh/Chị có chắc chắn muốn XÓA mẫu báo cáo này?", MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.YesNo, JS_Enum.JS_MsgImage.Img_Question, JS_Enum.JS_MsgButton.Btn_No) = DialogResult.No Then Exit Sub
+        If Funs.JS_fMsgBox("Anh/Chị có chắc chắn muốn XÓA mẫu báo cáo này?", MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.YesNo, JS_Enum.JS_MsgImage.Question, JS_Enum.JS_MsgButton.Both) = DialogResult.No Then Exit Sub
         Dim _param(0) As System.Data.SqlClient.SqlParameter
         _param(0) = New System.Data.SqlClient.SqlParameter
         _param(0).ParameterName = "@RowID"

@@ -605,7 +605,7 @@ Partial Class AP_frmSetup
         Me.JS_GroupBox3.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.JS_GroupBox3.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.None
         Me.JS_GroupBox3.BorderColor = System.Drawing.Color.SteelBlue
-        Me.JS_GroupBox3.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.CustomColor
+        Me.JS_GroupBox3.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox3.BorderThickness = 1.0!
         Me.JS_GroupBox3.BorderTitle = False
         Me.JS_GroupBox3.Controls.Add(Me.txtDecGroup)
@@ -625,7 +625,7 @@ Partial Class AP_frmSetup
         Me.JS_GroupBox3.Controls.Add(Me.nudDecBase)
         Me.JS_GroupBox3.Controls.Add(Me.JS_Label7)
         Me.JS_GroupBox3.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox3.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Style1
+        Me.JS_GroupBox3.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox3.Location = New System.Drawing.Point(0, 149)
         Me.JS_GroupBox3.Name = "JS_GroupBox3"
         Me.JS_GroupBox3.PaintGroupBox = True
@@ -910,7 +910,7 @@ Partial Class AP_frmSetup
         Me.JS_GroupBox2.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.JS_GroupBox2.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.None
         Me.JS_GroupBox2.BorderColor = System.Drawing.Color.SteelBlue
-        Me.JS_GroupBox2.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.CustomColor
+        Me.JS_GroupBox2.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox2.BorderThickness = 1.0!
         Me.JS_GroupBox2.BorderTitle = False
         Me.JS_GroupBox2.Controls.Add(Me.cmbPeriodID2)
@@ -922,7 +922,7 @@ Partial Class AP_frmSetup
         Me.JS_GroupBox2.Controls.Add(Me.JS_Label4)
         Me.JS_GroupBox2.Controls.Add(Me.JS_Label3)
         Me.JS_GroupBox2.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox2.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Style1
+        Me.JS_GroupBox2.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox2.Location = New System.Drawing.Point(227, 5)
         Me.JS_GroupBox2.Name = "JS_GroupBox2"
         Me.JS_GroupBox2.PaintGroupBox = True
@@ -1163,7 +1163,7 @@ Partial Class AP_frmSetup
         Me.JS_GroupBox1.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.JS_GroupBox1.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.None
         Me.JS_GroupBox1.BorderColor = System.Drawing.Color.SteelBlue
-        Me.JS_GroupBox1.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.CustomColor
+        Me.JS_GroupBox1.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox1.BorderThickness = 1.0!
         Me.JS_GroupBox1.BorderTitle = False
         Me.JS_GroupBox1.Controls.Add(Me.cmbiBranch)
@@ -1174,7 +1174,7 @@ Partial Class AP_frmSetup
         Me.JS_GroupBox1.Controls.Add(Me.JS_Label2)
         Me.JS_GroupBox1.Controls.Add(Me.JS_Label1)
         Me.JS_GroupBox1.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Style1
+        Me.JS_GroupBox1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox1.Location = New System.Drawing.Point(0, 5)
         Me.JS_GroupBox1.Name = "JS_GroupBox1"
         Me.JS_GroupBox1.PaintGroupBox = True

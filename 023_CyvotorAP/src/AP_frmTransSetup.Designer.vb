@@ -72,7 +72,7 @@ Partial Class AP_frmTransSetup
         DataGridViewCellStyle24.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle24
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.IsEnable
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsHideZero = False
         Me.dgvList.IsMenu = True

@@ -155,7 +155,7 @@ Partial Class HR_frmSetup
         Me.JS_GroupBox3.Controls.Add(Me.chkIsUseScale)
         Me.JS_GroupBox3.Controls.Add(Me.JS_Label27)
         Me.JS_GroupBox3.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox3.GroupType = Cyvotor.Libs.JS_GroupBox.Type._1
+        Me.JS_GroupBox3.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox3.Location = New System.Drawing.Point(9, 3)
         Me.JS_GroupBox3.Name = "JS_GroupBox3"
         Me.JS_GroupBox3.PaintGroupBox = True
@@ -380,7 +380,7 @@ Partial Class HR_frmSetup
         Me.JS_GroupBox2.Controls.Add(Me.nudInsurSocialE)
         Me.JS_GroupBox2.Controls.Add(Me.JS_Label9)
         Me.JS_GroupBox2.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox2.GroupType = Cyvotor.Libs.JS_GroupBox.Type._1
+        Me.JS_GroupBox2.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox2.Location = New System.Drawing.Point(8, 3)
         Me.JS_GroupBox2.Name = "JS_GroupBox2"
         Me.JS_GroupBox2.PaintGroupBox = True
@@ -864,7 +864,7 @@ Partial Class HR_frmSetup
         Me.JS_GroupBox1.Controls.Add(Me.nudWorkHour)
         Me.JS_GroupBox1.Controls.Add(Me.JS_Label1)
         Me.JS_GroupBox1.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox1.GroupType = Cyvotor.Libs.JS_GroupBox.Type._1
+        Me.JS_GroupBox1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox1.Location = New System.Drawing.Point(317, 3)
         Me.JS_GroupBox1.Name = "JS_GroupBox1"
         Me.JS_GroupBox1.PaintGroupBox = True
@@ -1178,7 +1178,7 @@ Partial Class HR_frmSetup
         Me.JS_GroupBox5.Controls.Add(Me.JS_Label18)
         Me.JS_GroupBox5.Controls.Add(Me.nudRatioUFC)
         Me.JS_GroupBox5.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox5.GroupType = Cyvotor.Libs.JS_GroupBox.Type._1
+        Me.JS_GroupBox5.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox5.Location = New System.Drawing.Point(317, 198)
         Me.JS_GroupBox5.Name = "JS_GroupBox5"
         Me.JS_GroupBox5.PaintGroupBox = True
@@ -1287,7 +1287,7 @@ Partial Class HR_frmSetup
         Me.JS_GroupBox6.Controls.Add(Me.cmbSIAcctID)
         Me.JS_GroupBox6.Controls.Add(Me.JS_Label5)
         Me.JS_GroupBox6.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox6.GroupType = Cyvotor.Libs.JS_GroupBox.Type._1
+        Me.JS_GroupBox6.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox6.Location = New System.Drawing.Point(317, 3)
         Me.JS_GroupBox6.Name = "JS_GroupBox6"
         Me.JS_GroupBox6.PaintGroupBox = True

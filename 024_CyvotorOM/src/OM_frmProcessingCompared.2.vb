@@ -60,7 +60,7 @@ Partial Public Class OM_frmProcessingCompared
                 .ReadOnly = True
                 .IsViewUM = True
                 ' Enter moves between cells the way it does in Excel.
-                .EnterMode = JS_Grid.EnterModeValue.EnterExcel
+                .EnterMode = JS_Grid.EnterModeValue.MoveNext
                 .CreatePanel()
             End With
         End With
@@ -74,7 +74,7 @@ Partial Public Class OM_frmProcessingCompared
                 .IsUseSummaryBar = True
                 .IsViewUM = True
                 .ReadOnly = True
-                .EnterMode = JS_Grid.EnterModeValue.EnterExcel
+                .EnterMode = JS_Grid.EnterModeValue.MoveNext
                 .CreatePanel()
             End With
         End With
@@ -89,7 +89,7 @@ Partial Public Class OM_frmProcessingCompared
                 ' Detail lines are the only editable grid; the list, finished and material grids
                 ' are read-only.
                 .ReadOnly = False
-                .EnterMode = JS_Grid.EnterModeValue.EnterExcel
+                .EnterMode = JS_Grid.EnterModeValue.MoveNext
                 .CreatePanel()
             End With
 

@@ -59,7 +59,7 @@ Partial Public Class OM_frmProcessingFinished
             .IsUseSummaryBar = True
             .ReadOnly = False
             .IsViewUM = True
-            .EnterMode = JS_Grid.EnterModeValue.emR1
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
         End With
         'Combobox
@@ -91,7 +91,7 @@ Partial Public Class OM_frmProcessingFinished
             .IsUseSummaryBar = True
             .ReadOnly = False
             .IsViewUM = True
-            .EnterMode = JS_Grid.EnterModeValue.emR1
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
         End With
         'Combobox
@@ -118,7 +118,7 @@ Partial Public Class OM_frmProcessingFinished
             .IsUseSummaryBar = True
             .ReadOnly = False
             .IsViewUM = True
-            .EnterMode = JS_Grid.EnterModeValue.emR1
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
             ' When editing is not allowed, InvQty, VolQty and Factor are locked together.
             If _OM.IsAllowOFQtyEditM = False Then

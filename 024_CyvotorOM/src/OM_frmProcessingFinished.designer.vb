@@ -289,7 +289,7 @@ Partial Class OM_frmProcessingFinished
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvF.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvF.EnabledTop = True
-        Me.dgvF.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Cell
+        Me.dgvF.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvF.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvF.IsFindAuto = True
         Me.dgvF.IsHideZero = False
@@ -403,7 +403,7 @@ Partial Class OM_frmProcessingFinished
         DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvS.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvS.EnabledTop = True
-        Me.dgvS.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Cell
+        Me.dgvS.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvS.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvS.IsFindAuto = True
         Me.dgvS.IsHideZero = False
@@ -508,7 +508,7 @@ Partial Class OM_frmProcessingFinished
         Me.dgvM.DefaultCellStyle = DataGridViewCellStyle9
         Me.dgvM.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvM.EnabledTop = True
-        Me.dgvM.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Cell
+        Me.dgvM.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvM.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvM.IsFindAuto = True
         Me.dgvM.IsHideZero = False
@@ -2345,7 +2345,7 @@ Partial Class OM_frmProcessingFinished
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle12
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Cell
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

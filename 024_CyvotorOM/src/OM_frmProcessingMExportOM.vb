@@ -70,7 +70,7 @@ Public Class OM_frmProcessingMExportOM
             .AutoGenerateColumns = False
             .ReadOnly = False
             .IsViewUM = False
-            .EnterMode = JS_Grid.EnterModeValue.Arrow
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .CreateCheck("Selected")
             .Columns("Selected").Visible = False
             .Columns("InvQtyRQ").Visible = True
@@ -85,7 +85,7 @@ Public Class OM_frmProcessingMExportOM
             .AutoGenerateColumns = False
             .ReadOnly = False
             .IsViewUM = False
-            .EnterMode = JS_Grid.EnterModeValue.Arrow
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .CreateCheck("Selected")
             .Columns("InvQtyEX").Visible = True
             .Columns("InvQtyEX").CellTemplate.Style.BackColor = Color.SteelBlue

@@ -54,7 +54,7 @@ Public Class OM_frmProcessingMImportOM
             .AutoGenerateColumns = False
             .ReadOnly = False
             .IsViewUM = False
-            .EnterMode = JS_Grid.EnterModeValue.NextRow
+            .EnterMode = JS_Grid.EnterModeValue.MoveDown
 
             .Columns("Selected").Visible = False
             .Columns("InvQtyRQ").Visible = True
@@ -68,7 +68,7 @@ Public Class OM_frmProcessingMImportOM
             .AutoGenerateColumns = False
             .ReadOnly = False
             .IsViewUM = False
-            .EnterMode = JS_Grid.EnterModeValue.NextRow
+            .EnterMode = JS_Grid.EnterModeValue.MoveDown
             .CreateCheck("Selected")
             .Columns("InvQtyMI").Visible = True
             .Columns("InvQtyMI").CellTemplate.Style.BackColor = Color.SteelBlue

@@ -48,7 +48,7 @@ Partial Public Class OM_frmProcessingOrder
             .IsUseSummaryBar = True
             .ReadOnly = False
             .IsViewUM = True
-            .EnterMode = JS_Grid.EnterModeValue.LeftToRight
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
         End With
         ' The item and color choice lists are filled only when changing finished goods is allowed.
@@ -86,7 +86,7 @@ Partial Public Class OM_frmProcessingOrder
             .IsUseSummaryBar = True
             .ReadOnly = False
             .IsViewUM = True
-            .EnterMode = JS_Grid.EnterModeValue.LeftToRight
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
         End With
         Dim cmbSItemID As JS_GridColComboEx = dgvS.Columns("FItemID")
@@ -109,7 +109,7 @@ Partial Public Class OM_frmProcessingOrder
             .IsUseSummaryBar = True
             .ReadOnly = False
             .IsViewUM = True
-            .EnterMode = JS_Grid.EnterModeValue.LeftToRight
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
         End With
         ' This is the same rule as for finished goods, but it uses the _PM setting instead of _OM.

@@ -259,7 +259,7 @@ Partial Class OM_frmProcessingOrder
         DataGridViewCellStyle17.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvF.DefaultCellStyle = DataGridViewCellStyle17
         Me.dgvF.EnabledTop = True
-        Me.dgvF.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterMode
+        Me.dgvF.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvF.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvF.IsFindAuto = True
         Me.dgvF.IsHideZero = False
@@ -373,7 +373,7 @@ Partial Class OM_frmProcessingOrder
         DataGridViewCellStyle24.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvS.DefaultCellStyle = DataGridViewCellStyle24
         Me.dgvS.EnabledTop = True
-        Me.dgvS.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterMode
+        Me.dgvS.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvS.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvS.IsFindAuto = True
         Me.dgvS.IsHideZero = False
@@ -487,7 +487,7 @@ Partial Class OM_frmProcessingOrder
         DataGridViewCellStyle12.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvM.DefaultCellStyle = DataGridViewCellStyle12
         Me.dgvM.EnabledTop = True
-        Me.dgvM.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterMode
+        Me.dgvM.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvM.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvM.IsFindAuto = True
         Me.dgvM.IsHideZero = False
@@ -1666,7 +1666,7 @@ Partial Class OM_frmProcessingOrder
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle14
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterMode
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

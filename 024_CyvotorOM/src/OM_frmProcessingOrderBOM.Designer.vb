@@ -99,7 +99,7 @@ Partial Class OM_frmProcessingOrderBOM
         DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvM.DefaultCellStyle = DataGridViewCellStyle1
         Me.dgvM.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvM.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterMoveNext
+        Me.dgvM.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvM.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvM.IsHideZero = True
         Me.dgvM.IsMenu = True
@@ -441,7 +441,7 @@ Partial Class OM_frmProcessingOrderBOM
         DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvF.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvF.Dock = System.Windows.Forms.DockStyle.Left
-        Me.dgvF.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterStopThere
+        Me.dgvF.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvF.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvF.IsHideZero = True
         Me.dgvF.IsMenu = False

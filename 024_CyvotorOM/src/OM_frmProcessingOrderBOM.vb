@@ -58,7 +58,7 @@ Public Class OM_frmProcessingOrderBOM
             .AutoGenerateColumns = False
             .ReadOnly = False
             .IsViewUM = False
-            .EnterMode = Libs.JS_Grid.EnterModeValue.EnterMoveNext
+            .EnterMode = Libs.JS_Grid.EnterModeValue.MoveNext
             .AllowUserToDeleteRows = True
         End With
 
@@ -254,7 +254,7 @@ Public Class OM_frmProcessingOrderBOM
         If dt Is Nothing OrElse dt.Rows.Count <= 0 Then Exit Sub
         ' Columns not present in DataM are ignored.
         _DataM.Merge(dt, False, MissingSchemaAction.Ignore)
-        dgvM.EnterMode = Libs.JS_Grid.EnterModeValue.EnterStopThere
+        dgvM.EnterMode = Libs.JS_Grid.EnterModeValue.None
         Libs.Subs.JS_sDelNone(_DataM, "MItemID")
         DataLoadM(lblPMFRowID.Text)
         ReRowID()

@@ -26,7 +26,7 @@ Public Class OM_frmProcessingOrderOQ
             .IsUseSummaryBar = True
             .ReadOnly = False
             .IsViewUM = False
-            .EnterMode = JS_Grid.EnterModeValue.Tab
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
             ' SaveF reads this "Selected" column to decide which rows to save.
             .CreateCheck("Selected")

@@ -38,7 +38,7 @@ Partial Public Class OM_frmProcessingRequired
             .IsUseSummaryBar = True
             .ReadOnly = False
             .IsViewUM = True
-            .EnterMode = JS_Grid.EnterModeValue.RowLevel
+            .EnterMode = JS_Grid.EnterModeValue.MoveDown
             .CreatePanel()
         End With
         ' When changes are not allowed, item, colour and size stay read-only. Only the store

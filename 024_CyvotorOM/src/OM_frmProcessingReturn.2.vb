@@ -52,7 +52,7 @@ Partial Public Class OM_frmProcessingReturn
             .IsUseSummaryBar = True
             .ReadOnly = False
             .IsViewUM = True
-            .EnterMode = Libs.JS_Grid.EnterModeValue.GoToNext
+            .EnterMode = Libs.JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
 
         End With
@@ -96,7 +96,7 @@ Partial Public Class OM_frmProcessingReturn
 
             .ReadOnly = False
             .IsViewUM = True
-            .EnterMode = Libs.JS_Grid.EnterModeValue.GoToNext
+            .EnterMode = Libs.JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
 
             ' Quantity and factor columns become editable only when the parameter

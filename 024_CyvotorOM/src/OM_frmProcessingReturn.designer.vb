@@ -266,7 +266,7 @@ Partial Class OM_frmProcessingReturn
         Me.dgvF.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvF.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvF.EnabledTop = True
-        Me.dgvF.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.dgvF.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvF.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvF.IsFindAuto = True
         Me.dgvF.IsHideZero = False
@@ -336,7 +336,7 @@ Partial Class OM_frmProcessingReturn
         Me.dgvM.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvM.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvM.EnabledTop = True
-        Me.dgvM.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.dgvM.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvM.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvM.IsFindAuto = True
         Me.dgvM.IsHideZero = False
@@ -2136,7 +2136,7 @@ Partial Class OM_frmProcessingReturn
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle9
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

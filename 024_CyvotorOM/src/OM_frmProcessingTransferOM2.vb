@@ -84,7 +84,7 @@ Public Class OM_frmProcessingTransferOM2
             .AutoGenerateColumns = False
             .ReadOnly = False
             .IsViewUM = False
-            .EnterMode = JS_Grid.EnterModeValue.EnterToNextCell
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
         End With
     End Sub
     Private Sub Bind()

@@ -190,7 +190,7 @@ Partial Class QC_frmChecking
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvItem.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvItem.EnabledTop = True
-        Me.dgvItem.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Right
+        Me.dgvItem.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvItem.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvItem.IsFindAuto = True
         Me.dgvItem.IsHideZero = False
@@ -332,7 +332,7 @@ Partial Class QC_frmChecking
         DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvSub.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvSub.EnabledTop = True
-        Me.dgvSub.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Right
+        Me.dgvSub.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvSub.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvSub.IsFindAuto = True
         Me.dgvSub.IsHideZero = False
@@ -974,7 +974,7 @@ Partial Class QC_frmChecking
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle9
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Down
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

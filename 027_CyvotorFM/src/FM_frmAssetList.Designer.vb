@@ -709,7 +709,7 @@ Partial Class FM_frmAssetList
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False
@@ -842,7 +842,7 @@ Partial Class FM_frmAssetList
         DataGridViewCellStyle6.SelectionForeColor = System.Drawing.SystemColors.ControlText
         DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvPlan.DefaultCellStyle = DataGridViewCellStyle6
-        Me.dgvPlan.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.dgvPlan.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvPlan.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvPlan.IsFindAuto = True
         Me.dgvPlan.IsHideZero = True
@@ -907,7 +907,7 @@ Partial Class FM_frmAssetList
         DataGridViewCellStyle9.SelectionForeColor = System.Drawing.SystemColors.ControlText
         DataGridViewCellStyle9.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvCfg.DefaultCellStyle = DataGridViewCellStyle9
-        Me.dgvCfg.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.dgvCfg.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvCfg.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvCfg.IsFindAuto = True
         Me.dgvCfg.IsHideZero = True
@@ -1043,7 +1043,7 @@ Partial Class FM_frmAssetList
         DataGridViewCellStyle12.SelectionForeColor = System.Drawing.SystemColors.ControlText
         DataGridViewCellStyle12.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvPart.DefaultCellStyle = DataGridViewCellStyle12
-        Me.dgvPart.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.dgvPart.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvPart.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvPart.IsFindAuto = True
         Me.dgvPart.IsHideZero = True
@@ -1108,7 +1108,7 @@ Partial Class FM_frmAssetList
         DataGridViewCellStyle15.SelectionForeColor = System.Drawing.SystemColors.ControlText
         DataGridViewCellStyle15.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvTranfer.DefaultCellStyle = DataGridViewCellStyle15
-        Me.dgvTranfer.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.dgvTranfer.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvTranfer.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvTranfer.IsFindAuto = True
         Me.dgvTranfer.IsHideZero = True

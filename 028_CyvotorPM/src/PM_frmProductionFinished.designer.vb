@@ -249,7 +249,7 @@ Partial Class PM_frmProductionFinished
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvF.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvF.EnabledTop = True
-        Me.dgvF.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.ReadOnly
+        Me.dgvF.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvF.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvF.IsFindAuto = True
         Me.dgvF.IsHideZero = False
@@ -354,7 +354,7 @@ Partial Class PM_frmProductionFinished
         Me.dgvE.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvE.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvE.EnabledTop = True
-        Me.dgvE.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Enter
+        Me.dgvE.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvE.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvE.IsFindAuto = True
         Me.dgvE.IsHideZero = True
@@ -463,7 +463,7 @@ Partial Class PM_frmProductionFinished
         DataGridViewCellStyle9.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvS.DefaultCellStyle = DataGridViewCellStyle9
         Me.dgvS.EnabledTop = True
-        Me.dgvS.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.ReadOnly
+        Me.dgvS.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvS.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvS.IsFindAuto = True
         Me.dgvS.IsHideZero = False
@@ -560,7 +560,7 @@ Partial Class PM_frmProductionFinished
         Me.dgvM.DefaultCellStyle = DataGridViewCellStyle12
         Me.dgvM.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvM.EnabledTop = True
-        Me.dgvM.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.ReadOnly
+        Me.dgvM.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvM.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvM.IsFindAuto = True
         Me.dgvM.IsHideZero = False
@@ -1696,7 +1696,7 @@ Partial Class PM_frmProductionFinished
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle15
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.ReadOnly
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

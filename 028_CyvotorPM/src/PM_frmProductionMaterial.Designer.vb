@@ -226,7 +226,7 @@ Partial Class PM_frmProductionMaterial
         Me.dgvF.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvF.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvF.EnabledTop = True
-        Me.dgvF.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.RightThenDown
+        Me.dgvF.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvF.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvF.IsFindAuto = True
         Me.dgvF.IsHideZero = True
@@ -305,7 +305,7 @@ Partial Class PM_frmProductionMaterial
         DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvM.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvM.EnabledTop = True
-        Me.dgvM.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.RightThenDown
+        Me.dgvM.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvM.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvM.IsFindAuto = True
         Me.dgvM.IsHideZero = True
@@ -410,7 +410,7 @@ Partial Class PM_frmProductionMaterial
         Me.dgvP.DefaultCellStyle = DataGridViewCellStyle9
         Me.dgvP.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvP.EnabledTop = True
-        Me.dgvP.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.RightThenDown
+        Me.dgvP.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvP.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvP.IsFindAuto = True
         Me.dgvP.IsHideZero = True
@@ -1302,7 +1302,7 @@ Partial Class PM_frmProductionMaterial
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle17
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.RightThenDown
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

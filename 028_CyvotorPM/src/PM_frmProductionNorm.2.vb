@@ -563,7 +563,7 @@ Partial Public Class PM_frmProductionNorm
 
 
         Me.dgvMaterial.DataSource = _dtMaterial
-        Me.dgvMaterial.EnterMode = JS_Grid.EnterModeValue.RightDown
+        Me.dgvMaterial.EnterMode = JS_Grid.EnterModeValue.MoveNext
 
         Call JS_sDelNone(_dtMaterial, "MItemID")
 

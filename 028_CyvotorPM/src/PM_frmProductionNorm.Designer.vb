@@ -305,7 +305,7 @@ Partial Class PM_frmProductionNorm
         Me.dgvMaterial.DefaultCellStyle = DataGridViewCellStyle31
         Me.dgvMaterial.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvMaterial.EnabledTop = True
-        Me.dgvMaterial.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Bottom
+        Me.dgvMaterial.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvMaterial.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvMaterial.IsFindAuto = True
         Me.dgvMaterial.IsHideZero = True
@@ -418,7 +418,7 @@ Partial Class PM_frmProductionNorm
         DataGridViewCellStyle34.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvCost.DefaultCellStyle = DataGridViewCellStyle34
         Me.dgvCost.EnabledTop = True
-        Me.dgvCost.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Bottom
+        Me.dgvCost.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvCost.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvCost.IsFindAuto = True
         Me.dgvCost.IsHideZero = True
@@ -529,7 +529,7 @@ Partial Class PM_frmProductionNorm
         Me.dgvScrap.DefaultCellStyle = DataGridViewCellStyle22
         Me.dgvScrap.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvScrap.EnabledTop = True
-        Me.dgvScrap.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Bottom
+        Me.dgvScrap.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvScrap.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvScrap.IsFindAuto = True
         Me.dgvScrap.IsHideZero = True
@@ -1422,7 +1422,7 @@ Partial Class PM_frmProductionNorm
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle25
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Right
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

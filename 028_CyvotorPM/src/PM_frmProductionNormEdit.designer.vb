@@ -123,7 +123,7 @@ Partial Class PM_frmProductionNormEdit
         Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle39
         Me.dgvDetail.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvDetail.EnabledTop = True
-        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.vxmEnterIsFieldRight_TabIsFieldRight
+        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDetail.IsHideZero = True
         Me.dgvDetail.IsMenu = True

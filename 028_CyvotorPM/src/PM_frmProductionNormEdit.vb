@@ -13,7 +13,7 @@ Public Class PM_frmProductionNormEdit
         Dim l_Col01 As JS_GridCol = New JS_GridCol(Me.MenuID, Me.dgvDetail)
         With Me.dgvDetail
             .AutoGenerateColumns = False
-            .EnterMode = JS_Grid.EnterModeValue.vxmEnterIsFieldDown_TabIsFieldRight
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .IsUseSearchBar = True
             .IsUseSummaryBar = True
             .ReadOnly = False : .IsViewUM = True

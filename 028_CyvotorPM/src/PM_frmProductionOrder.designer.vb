@@ -261,7 +261,7 @@ Partial Class PM_frmProductionOrder
         DataGridViewCellStyle79.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvF.DefaultCellStyle = DataGridViewCellStyle79
         Me.dgvF.EnabledTop = True
-        Me.dgvF.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.ColumnFirst
+        Me.dgvF.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvF.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvF.IsFindAuto = True
         Me.dgvF.IsHideZero = False
@@ -375,7 +375,7 @@ Partial Class PM_frmProductionOrder
         DataGridViewCellStyle83.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvM.DefaultCellStyle = DataGridViewCellStyle83
         Me.dgvM.EnabledTop = True
-        Me.dgvM.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.ColumnFirst
+        Me.dgvM.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvM.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvM.IsFindAuto = True
         Me.dgvM.IsHideZero = False
@@ -489,7 +489,7 @@ Partial Class PM_frmProductionOrder
         DataGridViewCellStyle87.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvS.DefaultCellStyle = DataGridViewCellStyle87
         Me.dgvS.EnabledTop = True
-        Me.dgvS.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.ColumnFirst
+        Me.dgvS.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvS.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvS.IsFindAuto = True
         Me.dgvS.IsHideZero = False
@@ -603,7 +603,7 @@ Partial Class PM_frmProductionOrder
         DataGridViewCellStyle78.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvJ.DefaultCellStyle = DataGridViewCellStyle78
         Me.dgvJ.EnabledTop = True
-        Me.dgvJ.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.ColumnFirst
+        Me.dgvJ.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvJ.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvJ.IsFindAuto = True
         Me.dgvJ.IsHideZero = False
@@ -1640,7 +1640,7 @@ Partial Class PM_frmProductionOrder
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.ColumnFirst
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

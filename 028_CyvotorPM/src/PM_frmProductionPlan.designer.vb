@@ -232,7 +232,7 @@ Partial Class PM_frmProductionPlan
         CellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvF.DefaultCellStyle = CellStyle6
         Me.dgvF.EnabledTop = True
-        Me.dgvF.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Cell
+        Me.dgvF.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvF.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvF.IsFindAuto = True
         Me.dgvF.IsHideZero = True
@@ -337,7 +337,7 @@ Partial Class PM_frmProductionPlan
         Me.dgvM.DefaultCellStyle = CellStyle9
         Me.dgvM.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvM.EnabledTop = True
-        Me.dgvM.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Cell
+        Me.dgvM.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvM.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvM.IsFindAuto = True
         Me.dgvM.IsHideZero = True
@@ -407,7 +407,7 @@ Partial Class PM_frmProductionPlan
         Me.dgvP.DefaultCellStyle = CellStyle12
         Me.dgvP.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvP.EnabledTop = True
-        Me.dgvP.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Cell
+        Me.dgvP.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvP.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvP.IsFindAuto = True
         Me.dgvP.IsHideZero = True
@@ -1275,7 +1275,7 @@ Partial Class PM_frmProductionPlan
         Me.dgvList.DefaultCellStyle = CellStyle4
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Cell
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

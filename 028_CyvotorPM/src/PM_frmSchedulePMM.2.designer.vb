@@ -135,7 +135,7 @@ Partial Class PM_frmSchedulePMM
         DataGridViewCellStyle25.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle25
         Me.dgvDetail.EnabledTop = True
-        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Default
+        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDetail.IsFindAuto = True
         Me.dgvDetail.IsHideZero = True

@@ -278,7 +278,7 @@ Partial Class PM_rptProductionFDetail
         Me.grbFGood.Controls.Add(Me.chkIsTP)
         Me.grbFGood.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.grbFGood.Dock = System.Windows.Forms.DockStyle.Right
-        Me.grbFGood.GroupType = Cyvotor.Libs.JS_GroupBox.Type.TextCenter
+        Me.grbFGood.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.grbFGood.Location = New System.Drawing.Point(231, 0)
         Me.grbFGood.Name = "grbFGood"
         Me.grbFGood.PaintGroupBox = True

@@ -95,8 +95,8 @@ Partial Class PM_rptProductionFSum
         Me.JS_ActionBar1.EditText = "&Sửa"
         Me.JS_ActionBar1.EditVisible = False
         Me.JS_ActionBar1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
-        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.JS_eLeft
-        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.JS_eRight
+        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.Near
+        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.Far
         Me.JS_ActionBar1.iPri = CType(0, Byte)
         Me.JS_ActionBar1.IsLockControl = True
         Me.JS_ActionBar1.IsPrintBar = True
@@ -304,7 +304,7 @@ Partial Class PM_rptProductionFSum
         Me.grbFGood.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.grbFGood.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.None
         Me.grbFGood.BorderColor = System.Drawing.Color.SteelBlue
-        Me.grbFGood.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.CustomColor
+        Me.grbFGood.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.grbFGood.BorderThickness = 1.0!
         Me.grbFGood.BorderTitle = False
         Me.grbFGood.Controls.Add(Me.chkIsPL)
@@ -312,7 +312,7 @@ Partial Class PM_rptProductionFSum
         Me.grbFGood.Controls.Add(Me.chkIsTP)
         Me.grbFGood.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.grbFGood.Dock = System.Windows.Forms.DockStyle.Right
-        Me.grbFGood.GroupType = Cyvotor.Libs.JS_GroupBox.Type.GroupBox
+        Me.grbFGood.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.grbFGood.Location = New System.Drawing.Point(231, 0)
         Me.grbFGood.Name = "grbFGood"
         Me.grbFGood.PaintGroupBox = True

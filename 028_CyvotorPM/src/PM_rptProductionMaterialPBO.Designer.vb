@@ -204,7 +204,7 @@ Partial Class PM_rptProductionMaterialPBO
         Me.grbOption1.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.grbOption1.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.Vertical
         Me.grbOption1.BorderColor = System.Drawing.Color.SteelBlue
-        Me.grbOption1.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Color2
+        Me.grbOption1.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.grbOption1.BorderThickness = 1.0!
         Me.grbOption1.BorderTitle = False
         Me.grbOption1.Controls.Add(Me.opt4)
@@ -213,7 +213,7 @@ Partial Class PM_rptProductionMaterialPBO
         Me.grbOption1.Controls.Add(Me.opt1)
         Me.grbOption1.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.grbOption1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.grbOption1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Custom
+        Me.grbOption1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.grbOption1.Location = New System.Drawing.Point(0, 36)
         Me.grbOption1.Name = "grbOption1"
         Me.grbOption1.PaintGroupBox = True

@@ -223,14 +223,14 @@ Partial Class PM_rptProductionSOS
         Me.grbOption.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.grbOption.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.Vertical
         Me.grbOption.BorderColor = System.Drawing.Color.SteelBlue
-        Me.grbOption.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Regular
+        Me.grbOption.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.grbOption.BorderThickness = 1.0!
         Me.grbOption.BorderTitle = False
         Me.grbOption.Controls.Add(Me.opt2)
         Me.grbOption.Controls.Add(Me.opt1)
         Me.grbOption.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.grbOption.Dock = System.Windows.Forms.DockStyle.Top
-        Me.grbOption.GroupType = Cyvotor.Libs.JS_GroupBox.Type.L1
+        Me.grbOption.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.grbOption.Location = New System.Drawing.Point(0, 36)
         Me.grbOption.Name = "grbOption"
         Me.grbOption.PaintGroupBox = True

@@ -80,7 +80,7 @@ Partial Class HT_frmEmployeeSelect
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterMoveToRight
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsHideZero = False
         Me.dgvList.IsMenu = True
@@ -180,7 +180,7 @@ Partial Class HT_frmEmployeeSelect
         DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvSelected.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvSelected.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvSelected.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterMoveNext
+        Me.dgvSelected.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvSelected.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvSelected.IsHideZero = False
         Me.dgvSelected.IsMenu = True
@@ -291,7 +291,7 @@ Partial Class HT_frmEmployeeSelect
         DataGridViewCellStyle9.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.JS_Fillter1.DefaultCellStyle = DataGridViewCellStyle9
         Me.JS_Fillter1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.JS_Fillter1.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterMoveNext
+        Me.JS_Fillter1.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.JS_Fillter1.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.JS_Fillter1.IsFillter = False
         Me.JS_Fillter1.IsHideZero = False

@@ -130,7 +130,7 @@ Partial Class HT_frmItemPriceAdd
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvSelected.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvSelected.Dock = System.Windows.Forms.DockStyle.Right
-        Me.dgvSelected.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterToRight
+        Me.dgvSelected.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvSelected.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvSelected.IsHideZero = False
         Me.dgvSelected.IsMenu = True
@@ -231,7 +231,7 @@ Partial Class HT_frmItemPriceAdd
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.EnterToRightAndDown
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsHideZero = False
         Me.dgvList.IsMenu = True

@@ -75,7 +75,7 @@ Partial Class HT_frmItemSelect
         DataGridViewCellStyle12.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle12
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvList.EnterMode = Libs.JS_Grid.EnterModeValue.DoubleClick
+        Me.dgvList.EnterMode = Libs.JS_Grid.EnterModeValue.Selected
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsHideZero = False
         Me.dgvList.IsMenu = True
@@ -119,8 +119,8 @@ Partial Class HT_frmItemSelect
         Me.JS_ActionBar1.EditText = "&Sửa"
         Me.JS_ActionBar1.EditVisible = False
         Me.JS_ActionBar1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
-        Me.JS_ActionBar1.Group1Alignment = Libs.JS_eItemAlignment.AllLeft
-        Me.JS_ActionBar1.Group2Alignment = Libs.JS_eItemAlignment.AllRight
+        Me.JS_ActionBar1.Group1Alignment = Libs.JS_eItemAlignment.Near
+        Me.JS_ActionBar1.Group2Alignment = Libs.JS_eItemAlignment.Far
         Me.JS_ActionBar1.iPri = CType(0, Byte)
         Me.JS_ActionBar1.IsLockControl = True
         Me.JS_ActionBar1.IsPrintBar = False
@@ -174,7 +174,7 @@ Partial Class HT_frmItemSelect
         DataGridViewCellStyle9.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvSelected.DefaultCellStyle = DataGridViewCellStyle9
         Me.dgvSelected.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvSelected.EnterMode = Libs.JS_Grid.EnterModeValue.Customer
+        Me.dgvSelected.EnterMode = Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvSelected.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvSelected.IsHideZero = False
         Me.dgvSelected.IsMenu = True
@@ -285,7 +285,7 @@ Partial Class HT_frmItemSelect
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.JS_Fillter1.DefaultCellStyle = DataGridViewCellStyle3
         Me.JS_Fillter1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.JS_Fillter1.EnterMode = Libs.JS_Grid.EnterModeValue.Customer
+        Me.JS_Fillter1.EnterMode = Libs.JS_Grid.EnterModeValue.MoveNext
         Me.JS_Fillter1.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.JS_Fillter1.IsFillter = False
         Me.JS_Fillter1.IsHideZero = False

@@ -57,7 +57,7 @@ Partial Class HT_frmVacationLicenseSeniority_Copy
         dgvList_DefaultCellStyle.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvList.DefaultCellStyle = dgvList_DefaultCellStyle
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Top
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Column
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

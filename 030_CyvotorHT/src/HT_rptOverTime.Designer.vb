@@ -180,14 +180,14 @@ Partial Class HT_rptOverTime
         Me.grbHour.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.grbHour.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.None
         Me.grbHour.BorderColor = System.Drawing.Color.SteelBlue
-        Me.grbHour.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.FixedColor
+        Me.grbHour.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.grbHour.BorderThickness = 1.0!
         Me.grbHour.BorderTitle = False
         Me.grbHour.Controls.Add(Me.nudWorkHourOT)
         Me.grbHour.Controls.Add(Me.JS_Label1)
         Me.grbHour.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.grbHour.Dock = System.Windows.Forms.DockStyle.Top
-        Me.grbHour.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Collapsible
+        Me.grbHour.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.grbHour.Location = New System.Drawing.Point(0, 86)
         Me.grbHour.Name = "grbHour"
         Me.grbHour.PaintGroupBox = True

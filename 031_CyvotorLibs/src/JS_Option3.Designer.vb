@@ -36,7 +36,7 @@ Partial Class JS_Option3
         Me.grb.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.grb.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.None
         Me.grb.BorderColor = System.Drawing.Color.SteelBlue
-        Me.grb.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Customize
+        Me.grb.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.grb.BorderThickness = 1.0!
         Me.grb.BorderTitle = False
         Me.grb.Controls.Add(Me.opt2)
@@ -44,7 +44,7 @@ Partial Class JS_Option3
         Me.grb.Controls.Add(Me.opt1)
         Me.grb.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.grb.Dock = System.Windows.Forms.DockStyle.Top
-        Me.grb.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Customize
+        Me.grb.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.grb.Location = New System.Drawing.Point(0, 0)
         Me.grb.Name = "grb"
         Me.grb.PaintGroupBox = True

@@ -164,13 +164,13 @@ Partial Class JS_frmErrorList
         Me.JS_GroupBox1.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.JS_GroupBox1.BackgroundGradientMode = Libs.JS_GroupBox.GroupBoxGradientMode.None
         Me.JS_GroupBox1.BorderColor = System.Drawing.Color.SteelBlue
-        Me.JS_GroupBox1.BorderColorType = Libs.JS_GroupBox.BorderColorTypes.Customize
+        Me.JS_GroupBox1.BorderColorType = Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox1.BorderThickness = 1.0!
         Me.JS_GroupBox1.BorderTitle = False
         Me.JS_GroupBox1.Controls.Add(Me.txtMsg)
         Me.JS_GroupBox1.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.JS_GroupBox1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.JS_GroupBox1.GroupType = Libs.JS_GroupBox.Type.Customize
+        Me.JS_GroupBox1.GroupType = Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox1.Location = New System.Drawing.Point(3, 3)
         Me.JS_GroupBox1.Name = "JS_GroupBox1"
         Me.JS_GroupBox1.Padding = New System.Windows.Forms.Padding(5, 10, 5, 5)

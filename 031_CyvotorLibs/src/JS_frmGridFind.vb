@@ -16,7 +16,7 @@ Public Class JS_frmGridFind
         txtCol.Tag = _Grid.Columns(_Grid.CurrentCell.ColumnIndex).Name
 
         txtText.Focus()
-        Me.Status = StatusValue.None
+        Me.Status = JS_eStatus.NoData
         JS_ActionBar1.AddEnable = True
     End Sub
 

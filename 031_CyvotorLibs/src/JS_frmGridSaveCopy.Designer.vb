@@ -45,13 +45,13 @@ Partial Class JS_frmGridSaveCopy
         Me.JS_GroupBox1.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.JS_GroupBox1.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.None
         Me.JS_GroupBox1.BorderColor = System.Drawing.Color.SteelBlue
-        Me.JS_GroupBox1.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Customize
+        Me.JS_GroupBox1.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox1.BorderThickness = 1.0!
         Me.JS_GroupBox1.BorderTitle = False
         Me.JS_GroupBox1.Controls.Add(Me.txtUserName)
         Me.JS_GroupBox1.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.JS_GroupBox1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.JS_GroupBox1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Customize
+        Me.JS_GroupBox1.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox1.Location = New System.Drawing.Point(3, 3)
         Me.JS_GroupBox1.Name = "JS_GroupBox1"
         Me.JS_GroupBox1.PaintGroupBox = True
@@ -132,7 +132,7 @@ Partial Class JS_frmGridSaveCopy
         Me.JS_ActionBar1.SaveText = "&Sao chép"
         Me.JS_ActionBar1.SaveVisible = True
         Me.JS_ActionBar1.Size = New System.Drawing.Size(380, 26)
-        Me.JS_ActionBar1.Status = Cyvotor.Libs.AP.AllButtonOnClick.AllButton
+        Me.JS_ActionBar1.Status = Cyvotor.Libs.JS_eStatus.Edit
         Me.JS_ActionBar1.TabIndex = 1
         Me.JS_ActionBar1.UndoEnable = True
         Me.JS_ActionBar1.UndoText = "&Khôi Phục"
@@ -154,13 +154,13 @@ Partial Class JS_frmGridSaveCopy
         Me.JS_GroupBox2.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.JS_GroupBox2.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.None
         Me.JS_GroupBox2.BorderColor = System.Drawing.Color.SteelBlue
-        Me.JS_GroupBox2.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Customize
+        Me.JS_GroupBox2.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox2.BorderThickness = 1.0!
         Me.JS_GroupBox2.BorderTitle = False
         Me.JS_GroupBox2.Controls.Add(Me.dgvUser)
         Me.JS_GroupBox2.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.JS_GroupBox2.Dock = System.Windows.Forms.DockStyle.Left
-        Me.JS_GroupBox2.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Customize
+        Me.JS_GroupBox2.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox2.Location = New System.Drawing.Point(3, 53)
         Me.JS_GroupBox2.Name = "JS_GroupBox2"
         Me.JS_GroupBox2.Padding = New System.Windows.Forms.Padding(5, 10, 5, 5)

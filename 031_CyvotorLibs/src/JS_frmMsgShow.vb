@@ -113,7 +113,7 @@ Public Class JS_frmMsgShow
 
         ' Ok hides Cancel and moves OK into its slot; Cancel hides OK; other values show both.
         Select Case Me._Button
-            Case JS_Enum.JS_MsgButton.Ok
+            Case JS_Enum.JS_MsgButton.OK
                 Me.btnCancel.Visible = False
                 Me.btnOK.Location = Me.btnCancel.Location
                 Me.btnOK.Focus()

@@ -134,6 +134,13 @@ Err_:
         End While
 Err_:
     End Sub
+    ''' <summary>
+    ''' Run by the constructors of the classes that read the database (JS_Regedit, JS_Session,
+    ''' JS_SetAccount): the connection is taken from the local store when none is set yet.
+    ''' </summary>
+    Public Sub JS_SubNewInit()
+        If CNN.JS_CNS.Equals("") Then Data.JS_sConnectString("")
+    End Sub
     Public Sub JS_sErrShow(ByVal _Msg As String, Optional ByVal _Title As String = "Thông báo lỗi ...")
 
         Dim JS_frmErrShow As New JS_frmErrShow

@@ -177,7 +177,7 @@ Partial Public Class SI_frmMasterPlan
         ' skips this.
         If Status = JS_Enum.JS_System.DataNew Then
             If _List.DataExists = True Then
-                JS_fMsgBox("Đơn hàng này đã lập Kế hoạch triển khai", MsgBoxStyle.Information, JS_Enum.JS_MsgImage.Infomation, JS_Enum.JS_MsgButton.Close)
+                JS_fMsgBox("Đơn hàng này đã lập Kế hoạch triển khai", MsgBoxStyle.Information, JS_Enum.JS_MsgImage.Information, JS_Enum.JS_MsgButton.OKOnly)
                 Return False
             End If
         End If
@@ -192,7 +192,7 @@ Partial Public Class SI_frmMasterPlan
                 "Phần Kế hoạch triển khai Tổng đã thay đổi." & vbCrLf & _
                 "Anh chị phải " & _
                     "điều chỉnh lại kế hoạch chi tiết (Mua/SX/GC) cho đúng với kế hoạch tổng.", _
-                    MsgBoxStyle.Information, JS_Enum.JS_MsgImage.Infomation, JS_Enum.JS_MsgButton.Close)
+                    MsgBoxStyle.Information, JS_Enum.JS_MsgImage.Information, JS_Enum.JS_MsgButton.OKOnly)
             Return False
         End If
         ' The checks run in this order and stop at the first failure. Balancing runs only after

@@ -204,7 +204,7 @@ Partial Class SI_frmMasterPlan
         DataGridViewCellStyle14.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvPlan.DefaultCellStyle = DataGridViewCellStyle14
         Me.dgvPlan.EnabledTop = True
-        Me.dgvPlan.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Column
+        Me.dgvPlan.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvPlan.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvPlan.IsFindAuto = True
         Me.dgvPlan.IsHideZero = False
@@ -308,7 +308,7 @@ Partial Class SI_frmMasterPlan
         DataGridViewCellStyle18.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvOR.DefaultCellStyle = DataGridViewCellStyle18
         Me.dgvOR.EnabledTop = True
-        Me.dgvOR.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Column
+        Me.dgvOR.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvOR.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvOR.IsFindAuto = True
         Me.dgvOR.IsHideZero = False
@@ -412,7 +412,7 @@ Partial Class SI_frmMasterPlan
         DataGridViewCellStyle21.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvMR.DefaultCellStyle = DataGridViewCellStyle21
         Me.dgvMR.EnabledTop = True
-        Me.dgvMR.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Column
+        Me.dgvMR.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvMR.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvMR.IsFindAuto = True
         Me.dgvMR.IsHideZero = False
@@ -516,7 +516,7 @@ Partial Class SI_frmMasterPlan
         DataGridViewCellStyle24.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvPR.DefaultCellStyle = DataGridViewCellStyle24
         Me.dgvPR.EnabledTop = True
-        Me.dgvPR.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Column
+        Me.dgvPR.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvPR.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvPR.IsFindAuto = True
         Me.dgvPR.IsHideZero = False
@@ -954,7 +954,7 @@ Partial Class SI_frmMasterPlan
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle27
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Row
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

@@ -164,7 +164,7 @@ Partial Class SI_frmMasterPlanIVB
     DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
     Me.dgvVirtual.DefaultCellStyle = DataGridViewCellStyle3
     Me.dgvVirtual.EnabledTop = True
-    Me.dgvVirtual.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab_LeftRightDownUp
+    Me.dgvVirtual.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
     Me.dgvVirtual.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
     Me.dgvVirtual.IsFindAuto = True
     Me.dgvVirtual.IsHideZero = True
@@ -220,7 +220,7 @@ Partial Class SI_frmMasterPlanIVB
     DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
     Me.JS_FillterVirtual.DefaultCellStyle = DataGridViewCellStyle6
     Me.JS_FillterVirtual.Dock = System.Windows.Forms.DockStyle.Top
-    Me.JS_FillterVirtual.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab_LeftRightDownUp
+    Me.JS_FillterVirtual.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
     Me.JS_FillterVirtual.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
     Me.JS_FillterVirtual.IsFillter = False
     Me.JS_FillterVirtual.IsFindAuto = True
@@ -292,7 +292,7 @@ Partial Class SI_frmMasterPlanIVB
     DataGridViewCellStyle8.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
     Me.dgvBal.DefaultCellStyle = DataGridViewCellStyle8
     Me.dgvBal.EnabledTop = True
-    Me.dgvBal.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab_LeftRightDownUp
+    Me.dgvBal.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
     Me.dgvBal.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
     Me.dgvBal.IsFindAuto = True
     Me.dgvBal.IsHideZero = True
@@ -348,7 +348,7 @@ Partial Class SI_frmMasterPlanIVB
     DataGridViewCellStyle12.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
     Me.JS_FillterBal.DefaultCellStyle = DataGridViewCellStyle12
     Me.JS_FillterBal.Dock = System.Windows.Forms.DockStyle.Top
-    Me.JS_FillterBal.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab_LeftRightDownUp
+    Me.JS_FillterBal.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
     Me.JS_FillterBal.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
     Me.JS_FillterBal.IsFillter = False
     Me.JS_FillterBal.IsFindAuto = True
@@ -481,7 +481,7 @@ Partial Class SI_frmMasterPlanIVB
     DataGridViewCellStyle15.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
     Me.dgvReady.DefaultCellStyle = DataGridViewCellStyle15
     Me.dgvReady.EnabledTop = True
-    Me.dgvReady.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab_LeftRightDownUp
+    Me.dgvReady.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
     Me.dgvReady.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
     Me.dgvReady.IsFindAuto = True
     Me.dgvReady.IsHideZero = True
@@ -537,7 +537,7 @@ Partial Class SI_frmMasterPlanIVB
     DataGridViewCellStyle18.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
     Me.JS_FillterReady.DefaultCellStyle = DataGridViewCellStyle18
     Me.JS_FillterReady.Dock = System.Windows.Forms.DockStyle.Top
-    Me.JS_FillterReady.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab_LeftRightDownUp
+    Me.JS_FillterReady.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
     Me.JS_FillterReady.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
     Me.JS_FillterReady.IsFillter = False
     Me.JS_FillterReady.IsFindAuto = True

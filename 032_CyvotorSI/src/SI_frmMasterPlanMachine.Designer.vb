@@ -581,7 +581,7 @@ Partial Class SI_frmMasterPlanMachine
         DataGridViewCellStyle27.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvPlan.DefaultCellStyle = DataGridViewCellStyle27
         Me.dgvPlan.EnabledTop = True
-        Me.dgvPlan.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.LeftToRight
+        Me.dgvPlan.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvPlan.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvPlan.IsFindAuto = True
         Me.dgvPlan.IsHideZero = True
@@ -654,7 +654,7 @@ Partial Class SI_frmMasterPlanMachine
         DataGridViewCellStyle30.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvMachine.DefaultCellStyle = DataGridViewCellStyle30
         Me.dgvMachine.EnabledTop = True
-        Me.dgvMachine.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.LeftToRight
+        Me.dgvMachine.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvMachine.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvMachine.IsFindAuto = True
         Me.dgvMachine.IsHideZero = True

@@ -40,7 +40,7 @@ Partial Public Class SI_frmSellingDisc
             ' _dtDetail must already exist.
             _dtDetail.Merge(_dt)
             dgvDetail.DataSource = _dtDetail
-            dgvDetail.EnterMode = Libs.JS_Grid.EnterModeValue.NextColumnAndNewLine
+            dgvDetail.EnterMode = Libs.JS_Grid.EnterModeValue.MoveNext
         End If
     End Sub
 
@@ -80,7 +80,7 @@ Partial Public Class SI_frmSellingDisc
             ' Merges into _dtObj the same way CFILoad merges into _dtDetail.
             _dtObj.Merge(_dt)
             dgvObj.DataSource = _dtObj
-            dgvObj.EnterMode = Libs.JS_Grid.EnterModeValue.NextColumnAndNewLine
+            dgvObj.EnterMode = Libs.JS_Grid.EnterModeValue.MoveNext
         End If
 
     End Sub
@@ -103,7 +103,7 @@ Partial Public Class SI_frmSellingDisc
         If IsNothing(_dt) = False AndAlso _dt.Rows.Count > 0 Then
             _dtGrp.Merge(_dt)
             dgvGrp.DataSource = _dtGrp
-            dgvGrp.EnterMode = Libs.JS_Grid.EnterModeValue.NextColumnAndNewLine
+            dgvGrp.EnterMode = Libs.JS_Grid.EnterModeValue.MoveNext
         End If
     End Sub
 End Class

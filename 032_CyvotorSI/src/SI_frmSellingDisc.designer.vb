@@ -223,7 +223,7 @@ Partial Class SI_frmSellingDisc
         DataGridViewCellStyle24.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle24
         Me.dgvDetail.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Right
+        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDetail.IsFindAuto = True
         Me.dgvDetail.IsHideZero = True
@@ -274,7 +274,7 @@ Partial Class SI_frmSellingDisc
         DataGridViewCellStyle27.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvGrp.DefaultCellStyle = DataGridViewCellStyle27
         Me.dgvGrp.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvGrp.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Right
+        Me.dgvGrp.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvGrp.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvGrp.IsFindAuto = True
         Me.dgvGrp.IsHideZero = True
@@ -325,7 +325,7 @@ Partial Class SI_frmSellingDisc
         DataGridViewCellStyle30.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvObj.DefaultCellStyle = DataGridViewCellStyle30
         Me.dgvObj.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvObj.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Right
+        Me.dgvObj.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvObj.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvObj.IsFindAuto = True
         Me.dgvObj.IsHideZero = True
@@ -780,7 +780,7 @@ Partial Class SI_frmSellingDisc
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Down
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = True

@@ -45,7 +45,7 @@ Partial Public Class SI_frmSellingInvoice
             .IsUseSummaryBar = True
             .ReadOnly = False
 
-            .EnterMode = Libs.JS_Grid.EnterModeValue.EnterLikeTab
+            .EnterMode = Libs.JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
         End With
     End Sub
@@ -59,7 +59,7 @@ Partial Public Class SI_frmSellingInvoice
             .ReadOnly = False
 
             .IsViewUM = True
-            .EnterMode = Libs.JS_Grid.EnterModeValue.EnterLikeTab
+            .EnterMode = Libs.JS_Grid.EnterModeValue.MoveNext
             .ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.EnableResizing
             .CreatePanel()
             ' Both columns must exist under these names after CreatePanel, or this line throws.

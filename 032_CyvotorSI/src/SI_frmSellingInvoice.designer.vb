@@ -256,7 +256,7 @@ Partial Class SI_frmSellingInvoice
         Me.dgvItem.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvItem.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvItem.EnabledTop = True
-        Me.dgvItem.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.ENTER
+        Me.dgvItem.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvItem.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvItem.IsFindAuto = True
         Me.dgvItem.IsHideZero = False
@@ -320,7 +320,7 @@ Partial Class SI_frmSellingInvoice
         Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle2
         Me.dgvDetail.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvDetail.EnabledTop = True
-        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.ENTER
+        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDetail.IsFindAuto = True
         Me.dgvDetail.IsHideZero = False
@@ -2220,7 +2220,7 @@ Partial Class SI_frmSellingInvoice
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle9
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.ENTER
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

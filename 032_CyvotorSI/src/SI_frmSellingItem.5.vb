@@ -190,7 +190,7 @@ Partial Public Class SI_frmSellingItem
         End If
         dgvList.Enabled = Me.CloseButton
         dgvDetail.AllowUserToAddRows = False
-        dgvDetail.EnterMode = JS_Grid.EnterModeValue.TAB
+        dgvDetail.EnterMode = JS_Grid.EnterModeValue.MoveNext
         dgvAcct.AllowUserToAddRows = False
 
         ' This is true only when CloseButton is False and Status is 2.

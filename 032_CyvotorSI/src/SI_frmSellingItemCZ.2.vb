@@ -57,7 +57,7 @@ Partial Public Class SI_frmSellingItemCZ
 
             .ReadOnly = False
             .IsViewUM = True
-            .EnterMode = Libs.JS_Grid.EnterModeValue.ToFirst
+            .EnterMode = Libs.JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
         End With
 
@@ -111,7 +111,7 @@ Partial Public Class SI_frmSellingItemCZ
 
             .ReadOnly = False
 
-            .EnterMode = Libs.JS_Grid.EnterModeValue.ToFirst
+            .EnterMode = Libs.JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
         End With
 

@@ -174,7 +174,7 @@ Partial Class SI_frmSellingItemCZ
         Me.JS_GroupBox2.BackgroundGradientColor = System.Drawing.SystemColors.Control
         Me.JS_GroupBox2.BackgroundGradientMode = Libs.JS_GroupBox.GroupBoxGradientMode.Vertical
         Me.JS_GroupBox2.BorderColor = System.Drawing.Color.SteelBlue
-        Me.JS_GroupBox2.BorderColorType = Libs.JS_GroupBox.BorderColorTypes.National
+        Me.JS_GroupBox2.BorderColorType = Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.JS_GroupBox2.BorderThickness = 1.0!
         Me.JS_GroupBox2.BorderTitle = False
         Me.JS_GroupBox2.Controls.Add(Me.cmbDevNationID)
@@ -190,7 +190,7 @@ Partial Class SI_frmSellingItemCZ
         Me.JS_GroupBox2.Controls.Add(Me.cldCusDate)
         Me.JS_GroupBox2.Controls.Add(Me.JS_Label30)
         Me.JS_GroupBox2.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.JS_GroupBox2.GroupType = Libs.JS_GroupBox.Type.Focus
+        Me.JS_GroupBox2.GroupType = Libs.JS_GroupBox.Type.Standard
         Me.JS_GroupBox2.Location = New System.Drawing.Point(650, 0)
         Me.JS_GroupBox2.Name = "JS_GroupBox2"
         Me.JS_GroupBox2.PaintGroupBox = True
@@ -512,7 +512,7 @@ Partial Class SI_frmSellingItemCZ
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle4
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.GoToFillter
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Selected
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

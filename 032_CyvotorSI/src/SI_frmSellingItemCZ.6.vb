@@ -145,7 +145,7 @@ Partial Public Class SI_frmSellingItemCZ
         End If
         dgvList.Enabled = CloseButton
         dgvItem.AllowUserToAddRows = False
-        dgvItem.EnterMode = JS_Grid.EnterModeValue.ByColumn
+        dgvItem.EnterMode = JS_Grid.EnterModeValue.MoveDown
         dgvAcct.AllowUserToAddRows = False
 
         btnSOID.Enabled = Not CloseButton

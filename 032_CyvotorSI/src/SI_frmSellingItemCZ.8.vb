@@ -187,7 +187,7 @@ Partial Public Class SI_frmSellingItemCZ
             ' lets it pass. Any other sum always blocks.
             If _InvQtyOverSO = 0 Then
                 msg = "Tổng số lượng giao hàng đã LỚN HƠN (>) số lượng đơn hàng." & vbCrLf & "Anh/Chị có muốn kiểm tra lại trước khi Lưu không?"
-                IsErrorList = (JS_fMsgBox(msg, MsgBoxStyle.YesNo, JS_Enum.JS_MsgImage.Question, JS_Enum.JS_MsgButton.Button1) = Windows.Forms.DialogResult.Yes)
+                IsErrorList = (JS_fMsgBox(msg, MsgBoxStyle.YesNo, JS_Enum.JS_MsgImage.Question, JS_Enum.JS_MsgButton.Both) = Windows.Forms.DialogResult.Yes)
             End If
             If IsErrorList Then
                 IsOverSO = True

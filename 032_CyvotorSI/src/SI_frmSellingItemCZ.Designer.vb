@@ -325,7 +325,7 @@ Partial Class SI_frmSellingItemCZ
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvItem.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvItem.EnabledTop = True
-        Me.dgvItem.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.NextCell
+        Me.dgvItem.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvItem.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvItem.IsFindAuto = True
         Me.dgvItem.IsHideZero = False
@@ -430,7 +430,7 @@ Partial Class SI_frmSellingItemCZ
         Me.dgvAcct.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvAcct.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvAcct.EnabledTop = True
-        Me.dgvAcct.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.NextCell
+        Me.dgvAcct.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvAcct.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvAcct.IsFindAuto = True
         Me.dgvAcct.IsHideZero = False

@@ -61,7 +61,7 @@ Public Class SI_frmSellingItemCZS
             .IsUseSummaryBar = True
             .ReadOnly = False
             .IsViewUM = True
-            .EnterMode = JS_Grid.EnterModeValue.EnterNoLoop
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
 
             .CreatePanel()
         End With

@@ -251,7 +251,7 @@ Partial Public Class SI_frmSellingOrder
 
         dgvList.Enabled = CloseButton   ' Khóa lưới danh mục
         dgvDetail.AllowUserToAddRows = False
-        dgvDetail.EnterMode = JS_Grid.EnterModeValue.EnterVal
+        dgvDetail.EnterMode = JS_Grid.EnterModeValue.MoveNext
         btnSQID.Enabled = Not CloseButton
         btnSOID.Enabled = Not CloseButton
 

@@ -246,7 +246,7 @@ SellDisc:
         ' Merge without preserveChanges uses MissingSchemaAction.Add, so columns from the
         ' selection result are added to the grid table, unlike the order load.
         _dtD.Merge(_dt, False)
-        dgvDetail.DataSource = _dtD : dgvDetail.EnterMode = JS_Grid.EnterModeValue.CFI
+        dgvDetail.DataSource = _dtD : dgvDetail.EnterMode = JS_Grid.EnterModeValue.Selected
 
         Subs.JS_sDelNone(_dtD, "ItemID")
         LockCell()

@@ -288,7 +288,7 @@ Partial Class SI_frmSellingOrder
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvDetail.EnabledTop = True
-        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.G_ROß
+        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDetail.IsFindAuto = True
         Me.dgvDetail.IsHideZero = False
@@ -704,7 +704,7 @@ Partial Class SI_frmSellingOrder
         Me.grbBorrow.Controls.Add(Me.JS_Label24)
         Me.grbBorrow.Controls.Add(Me.chkIsBorrow)
         Me.grbBorrow.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.grbBorrow.GroupType = Cyvotor.Libs.JS_GroupBox.Type.NONE
+        Me.grbBorrow.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.grbBorrow.Location = New System.Drawing.Point(680, 0)
         Me.grbBorrow.Name = "grbBorrow"
         Me.grbBorrow.PaintGroupBox = True
@@ -2359,7 +2359,7 @@ Partial Class SI_frmSellingOrder
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.G_ROß
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = False

@@ -286,7 +286,7 @@ Partial Public Class SI_frmSellingOrderCZ
         ' The list is usable only when the form is not in an entry state.
         dgvList.Enabled = Me.CloseButton
 
-        dgvDetail.AllowUserToAddRows = False : dgvDetail.EnterMode = JS_Grid.EnterModeValue.MoveEnter
+        dgvDetail.AllowUserToAddRows = False : dgvDetail.EnterMode = JS_Grid.EnterModeValue.MoveNext
         btnDelZero.Enabled = Not Me.CloseButton
         btnPrice.Enabled = Not Me.CloseButton
         btnCFI.Enabled = Not Me.CloseButton

@@ -53,7 +53,7 @@ Public Class SI_frmSellingOrderCZS
             .IsUseSummaryBar = True
             .ReadOnly = False
             .IsViewUM = True
-            .EnterMode = JS_Grid.EnterModeValue.Tab
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
         End With
 

@@ -259,7 +259,7 @@ Partial Class SI_frmSellingPriceCZ
         DataGridViewCellStyle11.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle11
         Me.dgvDetail.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvDetail.EnterMode = Global.Cyvotor.Libs.JS_Grid.EnterModeValue.EnterIsTab
+        Me.dgvDetail.EnterMode = Global.Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDetail.IsFindAuto = True
         Me.dgvDetail.IsHideZero = True
@@ -316,7 +316,7 @@ Partial Class SI_frmSellingPriceCZ
         DataGridViewCellStyle14.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvObj.DefaultCellStyle = DataGridViewCellStyle14
         Me.dgvObj.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvObj.EnterMode = Global.Cyvotor.Libs.JS_Grid.EnterModeValue.EnterIsTab
+        Me.dgvObj.EnterMode = Global.Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvObj.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvObj.IsFindAuto = True
         Me.dgvObj.IsHideZero = True
@@ -920,7 +920,7 @@ Partial Class SI_frmSellingPriceCZ
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle17
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnabledTop = True
-        Me.dgvList.EnterMode = Global.Cyvotor.Libs.JS_Grid.EnterModeValue.EnterIsRight
+        Me.dgvList.EnterMode = Global.Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsFindAuto = True
         Me.dgvList.IsHideZero = True

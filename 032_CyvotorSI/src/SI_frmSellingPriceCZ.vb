@@ -59,7 +59,7 @@ Public Class SI_frmSellingPriceCZ
             .AutoGenerateColumns = False
             .ReadOnly = False
             .IsViewUM = True
-            .EnterMode = JS_Grid.EnterModeValue.EnterIsTab
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
         End With
         Dim PItemID As JS_GridColComboEx
         PItemID = dgvDetail.Columns("PItemID")
@@ -82,7 +82,7 @@ Public Class SI_frmSellingPriceCZ
         With dgvObj
             .AutoGenerateColumns = False
             .ReadOnly = False
-            .EnterMode = JS_Grid.EnterModeValue.EnterIsTab
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
         End With
 
 
@@ -644,7 +644,7 @@ Public Class SI_frmSellingPriceCZ
         ' Reset on every status change. Rows are added only through DataAddRow and the import or
         ' quick-entry tools.
         dgvDetail.AllowUserToAddRows = False
-        dgvDetail.EnterMode = JS_Grid.EnterModeValue.EnterIsTab
+        dgvDetail.EnterMode = JS_Grid.EnterModeValue.MoveNext
 
 
         btnExcel.Enabled = Not CloseButton
@@ -963,7 +963,7 @@ Public Class SI_frmSellingPriceCZ
         If dt Is Nothing OrElse dt.Rows.Count <= 0 Then Exit Sub
         _dtObj.Merge(dt, False)
         dgvObj.DataSource = _dtObj
-        dgvObj.EnterMode = JS_Grid.EnterModeValue.EnterIsRight
+        dgvObj.EnterMode = JS_Grid.EnterModeValue.MoveNext
     End Sub
 
 #Region "Import Excel Finished"

@@ -43,7 +43,7 @@ Partial Public Class SI_frmSellingQuotation
             .IsUseSummaryBar = True
             .ReadOnly = False
             .IsViewUM = True
-            .EnterMode() = JS_Grid.EnterModeValue.EnterMoveNextColumn
+            .EnterMode() = JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
         End With
 

@@ -317,7 +317,7 @@ Partial Public Class SI_frmSellingQuotation
 
         dgvDetail.DataSource = Nothing
         dgvDetail.DataSource = _dtD
-        dgvDetail.EnterMode = JS_Grid.EnterModeValue.EnterCell
+        dgvDetail.EnterMode = JS_Grid.EnterModeValue.MoveNext
 
         JS_sDelNone(_dtD, "ItemID")
 

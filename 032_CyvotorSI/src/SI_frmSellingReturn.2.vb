@@ -50,7 +50,7 @@ Partial Public Class SI_frmSellingReturn
             .IsUseSummaryBar = True
             .ReadOnly = False
             .IsViewUM = True
-            .EnterMode = JS_Grid.EnterModeValue.FixedMode
+            .EnterMode = JS_Grid.EnterModeValue.None
             .CreatePanel()
         End With
 
@@ -70,7 +70,7 @@ Partial Public Class SI_frmSellingReturn
             .IsUseSearchBar = False
             .IsUseSummaryBar = True
             .ReadOnly = False
-            .EnterMode = JS_Grid.EnterModeValue.FixedMode
+            .EnterMode = JS_Grid.EnterModeValue.None
 
             .CreatePanel()
 

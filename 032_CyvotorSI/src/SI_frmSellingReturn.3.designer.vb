@@ -534,7 +534,7 @@ Partial Class SI_frmSellingReturn
             Me.JS_GroupBox2.BackgroundGradientColor = System.Drawing.SystemColors.Control
             Me.JS_GroupBox2.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.Vertical
             Me.JS_GroupBox2.BorderColor = System.Drawing.Color.SteelBlue
-            Me.JS_GroupBox2.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.SingleColor
+            Me.JS_GroupBox2.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
             Me.JS_GroupBox2.BorderThickness = 1.0!
             Me.JS_GroupBox2.BorderTitle = False
             Me.JS_GroupBox2.Controls.Add(Me.cmbDevNationID)
@@ -550,7 +550,7 @@ Partial Class SI_frmSellingReturn
             Me.JS_GroupBox2.Controls.Add(Me.cldCusDate)
             Me.JS_GroupBox2.Controls.Add(Me.JS_Label30)
             Me.JS_GroupBox2.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
-            Me.JS_GroupBox2.GroupType = Cyvotor.Libs.JS_GroupBox.Type.CustomColor
+            Me.JS_GroupBox2.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
             Me.JS_GroupBox2.Location = New System.Drawing.Point(632, 0)
             Me.JS_GroupBox2.Name = "JS_GroupBox2"
             Me.JS_GroupBox2.PaintGroupBox = True

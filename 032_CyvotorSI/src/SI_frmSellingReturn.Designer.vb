@@ -295,7 +295,7 @@ Partial Class SI_frmSellingReturn
         Me.dgvDetail.DefaultCellStyle = DataGridViewCellStyle8
         Me.dgvDetail.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvDetail.EnabledTop = True
-        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveToReg_Column
+        Me.dgvDetail.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvDetail.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvDetail.IsFindAuto = True
         Me.dgvDetail.IsHideZero = False
@@ -359,7 +359,7 @@ Partial Class SI_frmSellingReturn
         Me.dgvAcct.DefaultCellStyle = DataGridViewCellStyle5
         Me.dgvAcct.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvAcct.EnabledTop = True
-        Me.dgvAcct.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveToReg_Column
+        Me.dgvAcct.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvAcct.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvAcct.IsFindAuto = True
         Me.dgvAcct.IsHideZero = False

@@ -196,9 +196,9 @@ Partial Class SI_rptSellingQuotoSQS
         Me.grbOption.BackColor = System.Drawing.Color.Transparent
         Me.grbOption.BackgroundColor = System.Drawing.Color.Transparent
         Me.grbOption.BackgroundGradientColor = System.Drawing.SystemColors.Control
-        Me.grbOption.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.HorizontalCenter
+        Me.grbOption.BackgroundGradientMode = Cyvotor.Libs.JS_GroupBox.GroupBoxGradientMode.Horizontal
         Me.grbOption.BorderColor = System.Drawing.Color.SteelBlue
-        Me.grbOption.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Normal
+        Me.grbOption.BorderColorType = Cyvotor.Libs.JS_GroupBox.BorderColorTypes.Custom
         Me.grbOption.BorderThickness = 1.0!
         Me.grbOption.BorderTitle = False
         Me.grbOption.Controls.Add(Me.opt4)
@@ -207,7 +207,7 @@ Partial Class SI_rptSellingQuotoSQS
         Me.grbOption.Controls.Add(Me.opt1)
         Me.grbOption.CustomGroupBoxColor = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.grbOption.Dock = System.Windows.Forms.DockStyle.Top
-        Me.grbOption.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Normal
+        Me.grbOption.GroupType = Cyvotor.Libs.JS_GroupBox.Type.Standard
         Me.grbOption.Location = New System.Drawing.Point(0, 36)
         Me.grbOption.Name = "grbOption"
         Me.grbOption.PaintGroupBox = True

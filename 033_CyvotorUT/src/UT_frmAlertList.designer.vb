@@ -331,7 +331,7 @@ Partial Class UT_frmAlertList
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Enter
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsHideZero = True
         Me.dgvList.IsMenu = True
@@ -376,7 +376,7 @@ Partial Class UT_frmAlertList
         DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.JS_Fillter1.DefaultCellStyle = DataGridViewCellStyle6
         Me.JS_Fillter1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.JS_Fillter1.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.JS_Fillter1.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.JS_Fillter1.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.JS_Fillter1.IsFillter = False
         Me.JS_Fillter1.IsHideZero = False
@@ -473,7 +473,7 @@ Partial Class UT_frmAlertList
         Me.dgvItem.DefaultCellStyle = DataGridViewCellStyle9
         Me.dgvItem.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvItem.EnabledTop = True
-        Me.dgvItem.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Enter
+        Me.dgvItem.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvItem.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvItem.IsHideZero = True
         Me.dgvItem.IsMenu = True
@@ -554,7 +554,7 @@ Partial Class UT_frmAlertList
         DataGridViewCellStyle12.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.JS_Fillter2.DefaultCellStyle = DataGridViewCellStyle12
         Me.JS_Fillter2.Dock = System.Windows.Forms.DockStyle.Top
-        Me.JS_Fillter2.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Tab
+        Me.JS_Fillter2.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.JS_Fillter2.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.JS_Fillter2.IsFillter = False
         Me.JS_Fillter2.IsHideZero = False
@@ -607,7 +607,7 @@ Partial Class UT_frmAlertList
         DataGridViewCellStyle15.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvNorm.DefaultCellStyle = DataGridViewCellStyle15
         Me.dgvNorm.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvNorm.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Enter
+        Me.dgvNorm.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.None
         Me.dgvNorm.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvNorm.IsHideZero = True
         Me.dgvNorm.IsMenu = True

@@ -26,7 +26,7 @@ Public Class UT_frmImportPI
             .IsUseSummaryBar = True
             .ReadOnly = True
             .IsViewUM = True
-            .EnterMode = JS_Grid.EnterModeValue.EnterAsExceL
+            .EnterMode = JS_Grid.EnterModeValue.MoveNext
             .CreatePanel()
         End With
     End Sub

@@ -25,7 +25,7 @@ Public Class UT_frmImportSI
             .IsUseSummaryBar = True
             .ReadOnly = True
             .IsViewUM = True
-            .EnterMode = JS_Grid.EnterModeValue.ColumnIndex
+            .EnterMode = JS_Grid.EnterModeValue.MoveDown
             .CreatePanel()
         End With
     End Sub

@@ -190,7 +190,7 @@ Partial Class UT_frmMessageList
         Me.dgvOutbox.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvOutbox.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvOutbox.EnabledTop = True
-        Me.dgvOutbox.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Up
+        Me.dgvOutbox.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvOutbox.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvOutbox.IsHideZero = True
         Me.dgvOutbox.IsMenu = True
@@ -257,7 +257,7 @@ Partial Class UT_frmMessageList
         Me.dgvInbox.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvInbox.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvInbox.EnabledTop = True
-        Me.dgvInbox.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Up
+        Me.dgvInbox.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvInbox.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvInbox.IsHideZero = True
         Me.dgvInbox.IsMenu = True
@@ -375,7 +375,7 @@ Partial Class UT_frmMessageList
         Me.dgvView.DefaultCellStyle = DataGridViewCellStyle9
         Me.dgvView.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvView.EnabledTop = True
-        Me.dgvView.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.Up
+        Me.dgvView.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveDown
         Me.dgvView.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvView.IsHideZero = True
         Me.dgvView.IsMenu = True

@@ -64,7 +64,7 @@ Partial Class AP_frmDataList
         Me.JS_ActionBar1.EditText = "&Chọn"
         Me.JS_ActionBar1.EditVisible = True
         Me.JS_ActionBar1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
-        Me.JS_ActionBar1.Group1Alignment = Libs.JS_eItemAlignment.Default
+        Me.JS_ActionBar1.Group1Alignment = Libs.JS_eItemAlignment.Near
         Me.JS_ActionBar1.Group2Alignment = Libs.JS_eItemAlignment.Far
         Me.JS_ActionBar1.iPri = CType(0, Byte)
         Me.JS_ActionBar1.IsLockControl = True
@@ -112,7 +112,7 @@ Partial Class AP_frmDataList
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Top
-        Me.dgvList.EnterMode = Libs.JS_Grid.EnterModeValue.ReadOnly
+        Me.dgvList.EnterMode = Libs.JS_Grid.EnterModeValue.None
         Me.dgvList.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvList.IsHideZero = False
         Me.dgvList.IsMenu = True

@@ -67,6 +67,9 @@ Public Class AP_frmMain
         ' Common.AP_DockPanel and Common.AP_MainForm.
         Common.AP_MainForm = Me
         Common.AP_DockPanel = DockPanel1
+        Cyvotor.ALL.MenuAll.MenuERPRun = AddressOf MenuERP.JS_MenuERP
+        Cyvotor.ALL.MenuAll.MenuERPId = AddressOf MenuERP.JS_MenuERP
+        Cyvotor.ALL.MenuAll.MenuFRRun = AddressOf MenuERP.JS_MenuFR
 
         ' ---------------------------------------------------------------------
         Dim Cases As Byte

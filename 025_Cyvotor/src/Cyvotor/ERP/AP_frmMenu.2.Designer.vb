@@ -669,7 +669,7 @@ Partial Class AP_frmMenu
         DataGridViewCellStyle13.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvChart1.DefaultCellStyle = DataGridViewCellStyle13
         Me.dgvChart1.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvChart1.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.TabCell
+        Me.dgvChart1.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvChart1.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvChart1.IsFindAuto = True
         Me.dgvChart1.IsHideZero = False
@@ -1081,7 +1081,7 @@ Partial Class AP_frmMenu
         DataGridViewCellStyle16.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvChart2.DefaultCellStyle = DataGridViewCellStyle16
         Me.dgvChart2.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvChart2.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.TabCell
+        Me.dgvChart2.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvChart2.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvChart2.IsFindAuto = True
         Me.dgvChart2.IsHideZero = False

@@ -1,0 +1,34 @@
+// Stand-in for the docking library the forms are built on (Cyvotor.Dock: DockPanel, DockContent, DockAreas).
+// The real library cannot be had here; a DockContent shows as an MDI child of the form that holds the DockPanel.
+using System;
+using System.Windows.Forms;
+
+namespace Cyvotor.Dock
+{
+    [Flags]
+    public enum DockAreas { Float = 1, DockLeft = 2, DockRight = 4, DockTop = 8, DockBottom = 16, Document = 32 }
+
+    public class DockPanel : Panel
+    {
+        public DockContent ActiveAutoHideContent { get; set; }
+    }
+
+    public class DockContent : Form
+    {
+        private string _tabText;
+        public bool CloseButton { get; set; } = true;
+        public DockAreas DockAreas { get; set; } = DockAreas.Document;
+        public DockPanel DockPanel { get; set; }
+        public bool IsActivated
+        {
+            get { return MdiParent != null ? MdiParent.ActiveMdiChild == this : ActiveForm == this; }
+        }
+
+        public string TabText
+        {
+            get { return _tabText ?? Text; }
+            set { _tabText = value; }
+        }
+
+    }
+}

@@ -1,0 +1,70 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Cyvotor.Libs
+Imports Xunit
+
+''' <summary>
+''' Jobs of 031_CyvotorLibs that need no SQL Server: amounts in words, password hashes, the local
+''' connection store (SQL Server Compact stand-in) and the message box.
+''' </summary>
+Public Class LibsTests
+
+    <Fact>
+    Public Sub AmountInWords_ReadsGroupsCurrencyAndCents()
+        Dim _Doc As New JS_DocSoVN With {.Number = 1234567.5D, .OrglID = "VND"}
+        Assert.Equal("Một triệu hai trăm ba mươi bốn ngàn năm trăm sáu mươi bảy đồng và năm mươi xu", _Doc.ToWord().Trim())
+        Dim _Minus As New JS_DocSoVN With {.Number = -15D, .OrglID = "USD"}
+        Assert.StartsWith("Âm mười lăm", _Minus.ToWord())
+        Assert.EndsWith("chẵn", _Minus.ToWord().Trim())
+    End Sub
+
+    <Fact>
+    Public Sub PasswordHash_VerifiesOnlyTheSameTextAndSalt()
+        Dim _Code As New JS_Encryp("SALT1")
+        Dim _Hash As String = _Code.Encode("secret")
+        Assert.True(_Code.VerifyCode("secret", _Hash.ToLower()))
+        Assert.False(_Code.VerifyCode("Secret", _Hash))
+        Assert.False(New JS_Encryp("SALT2").VerifyCode("secret", _Hash))
+    End Sub
+
+    <Fact>
+    Public Sub LocalStore_SavesAndPicksTheActiveProfile()
+        Dim _Dir As String = Path.Combine(Path.GetTempPath(), "cyvotor-ce-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(_Dir)
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Cyvotor.Info.sql"), Path.Combine(_Dir, "Cyvotor.Info.sql"))
+        AppDomain.CurrentDomain.SetData("DataDirectory", _Dir)
+        Try
+            Dim _First As New JS_CECN With {.RowID = "A", .SQLServer = "srv1", .SQLData = "db1", .SQLUser = "u", .SQLPass = "p"}
+            Assert.True(_First.Save(2))
+            Dim _Second As New JS_CECN With {.RowID = "B", .SQLServer = "srv2", .SQLData = "db2", .SQLUser = "u", .SQLPass = "p"}
+            Assert.True(_Second.SetActive())
+            Assert.True(_Second.Save(2))
+
+            Dim _Read As New JS_CECN
+            Assert.True(_Read.DataGet())
+            Assert.Equal("B", _Read.RowID)
+            Assert.Equal("db2", _Read.SQLData)
+            Assert.Equal(2, _Read.DataLoad().Rows.Count)
+
+            Assert.True(_Read.Del("B"))
+            Assert.True(_Read.DataGet())
+            Assert.Equal("A", _Read.RowID)
+        Finally
+            AppDomain.CurrentDomain.SetData("DataDirectory", Nothing)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MessageBox_OpensAndReturnsTheButtonPressed()
+        Dim _Timer As New Timer With {.Interval = 300}
+        AddHandler _Timer.Tick, Sub()
+                                    Dim _Box As Form = Application.OpenForms.OfType(Of JS_frmMsgShow)().FirstOrDefault()
+                                    If _Box Is Nothing Then Exit Sub
+                                    _Timer.Stop()
+                                    Assert.False(_Box.Controls.Find("btnCancel", True)(0).Visible)
+                                    CType(_Box.Controls.Find("btnOK", True)(0), IButtonControl).PerformClick()
+                                End Sub
+        _Timer.Start()
+        Assert.Equal(DialogResult.OK, Funs.JS_fMsgBox("Thông báo", MsgBoxStyle.OkOnly, JS_MsgImage.Information, JS_MsgButton.OKOnly))
+    End Sub
+End Class
