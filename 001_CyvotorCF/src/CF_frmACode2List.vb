@@ -209,7 +209,7 @@ Public Class CF_frmACode2List
     End Sub
 
     Private Sub JS_ActionBar1_PrintClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.PrintClick
-        JS_MenuFR(New JS_MenuRun() With {.ReportID = MenuID, .ModuleID = "CF", .SQL = dgvList.SQLResult, .CanPrt = CanPrt})
+        MenuFR.JS_MenuFR(New JS_MenuRun() With {.ReportID = MenuID, .ModuleID = "CF", .SQL = dgvList.SQLResult, .CanPrt = CanPrt})
     End Sub
 
 #Region "Function Control"

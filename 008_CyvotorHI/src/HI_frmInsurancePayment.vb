@@ -285,7 +285,7 @@ Public Class HI_frmInsurancePayment
         If Status = 3 Then cmbSalaryPeriodID.Enabled = False
     End Sub
     Private Sub JS_ActionBar1_PrintClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.PrintClick
-        JS_MenuFR(New JS_MenuRun With {.ReportID = MenuID, .ModuleID = "HI", .SQL = "SELECT * FROM HI_tblInsurancePayment", .CanPrt = CanPrt})
+        MenuFR.JS_MenuFR(New JS_MenuRun With {.ReportID = MenuID, .ModuleID = "HI", .SQL = "SELECT * FROM HI_tblInsurancePayment", .CanPrt = CanPrt})
     End Sub
     Private Function SaveEmp() As Boolean
         Dim _Return As Boolean = False

@@ -253,7 +253,7 @@ Public Class HI_frmPITPayment
     End Sub
 
     Private Sub JS_ActionBar1_PrintClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.PrintClick
-        JS_MenuFR(New JS_MenuRun With {.ReportID = MenuID, .ModuleID = "HI", .SQL = "SELECT * FROM HI_tblPITPayment", .CanPrt = CanPrt})
+        MenuFR.JS_MenuFR(New JS_MenuRun With {.ReportID = MenuID, .ModuleID = "HI", .SQL = "SELECT * FROM HI_tblPITPayment", .CanPrt = CanPrt})
     End Sub
 
     Private Function SaveEmp() As Boolean

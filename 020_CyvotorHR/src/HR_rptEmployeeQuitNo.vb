@@ -35,7 +35,7 @@ Public Class HR_rptEmployeeQuitNo
         ' RowID, the same value sent as @SessionID. A failed Save stops before the procedure runs.
         If Not AP_BranchSelect1.Save(_FR.RowID) Then Exit Sub
         If Not AP_DepartmentSelect1.Save(_FR.RowID) Then Exit Sub
-        If RunSP(_FR) Then JS_MenuFR(_FR)
+        If RunSP(_FR) Then MenuFR.JS_MenuFR(_FR)
     End Sub
 
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean

@@ -50,7 +50,7 @@ Public Class TX_rptInvoiceVerified
         ' so they are saved first; a failed save stops before the procedure runs.
         If AP_BranchSelect1.Save(_FR.SessionID) = False Then Exit Sub       'Lưu dữ liệu vào bảng table&Kiểm tra lỗi
         If _Account.Save(_FR.SessionID) = False Then Exit Sub       'Lưu dữ liệu vào bảng table&Kiểm tra lỗi
-        If RunSP(_FR) Then JS_MenuFR(_FR)       'Chạy thủ tục trên nguồn dữ liệu&Chạy báo cáo
+        If RunSP(_FR) Then MenuFR.JS_MenuFR(_FR)       'Chạy thủ tục trên nguồn dữ liệu&Chạy báo cáo
     End Sub
 
     Private Function RunSP(ByVal _FR As Libs.JS_MenuRun) As Boolean
