@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.IO.Compression
 Imports System.Windows.Forms
 Imports Cyvotor.Libs
 Imports Xunit
@@ -66,5 +67,23 @@ Public Class LibsTests
                                 End Sub
         _Timer.Start()
         Assert.Equal(DialogResult.OK, Funs.JS_fMsgBox("Thông báo", MsgBoxStyle.OkOnly, JS_MsgImage.Information, JS_MsgButton.OKOnly))
+    End Sub
+    <Fact>
+    Public Sub GridExport_WritesAWorkbookThroughExcel()
+        Dim _Grid As New JS_Grid With {.Name = "dgvExport"}
+        _Grid.Columns.Add("ItemID", "Mã hàng")
+        _Grid.Columns.Add("ItemName", "Tên hàng")
+        _Grid.Rows.Add("A01", "Bút bi")
+        Dim _File As String = Path.Combine(Path.GetTempPath(), "Book1.xlsx")
+        If File.Exists(_File) Then File.Delete(_File)
+        Dim _Export As New JS_Export2Excel(_Grid)
+        _Export.Export()
+        Using _Zip As ZipArchive = ZipFile.OpenRead(_File)
+            Using _Reader As New StreamReader(_Zip.GetEntry("xl/sharedStrings.xml").Open())
+                Dim _Text As String = _Reader.ReadToEnd()
+                Assert.Contains("Tên hàng", _Text)
+                Assert.Contains("Bút bi", _Text)
+            End Using
+        End Using
     End Sub
 End Class
