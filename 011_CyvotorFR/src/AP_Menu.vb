@@ -114,7 +114,7 @@ Public Class PrintFR
         LangID = JS_Lang
     End Sub
 
-    Private Sub LoadInfo()
+    Friend Sub LoadInfo()
 
         Dim Src As String = "SELECT * FROM dbo.AP_tblFastReportList WHERE (RowID=@RowID)"
         Dim DT As New DataTable

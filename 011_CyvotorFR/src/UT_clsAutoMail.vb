@@ -106,8 +106,8 @@ Public Class UT_clsAutoMail
             Dim at As Attachment = New Attachment(PdfFile, "application/pdf")
             eFile.Add(at)
             With sMail
-                .EmailTo = _EmailName
-                .EmailName = _EmailAddess
+                .EmailTo = _EmailAddess
+                .EmailName = _EmailName
                 .EmailSubj = Subject
                 .EmailMsg = Msg
                 .EmailFile = eFile
