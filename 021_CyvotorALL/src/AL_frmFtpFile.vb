@@ -13,6 +13,15 @@ Public Class AL_frmFtpFile
             .ReadOnly = True
             .CreatePanel()
         End With
+        ' The file actions also stand at the head of the grid's menu, with Refresh, which has no
+        ' button.
+        Dim _mnu As New ContextMenuStrip
+        _mnu.Items.Add(btnDownLoad.Text, My.Resources.Resources.Down, AddressOf ToolDownLoad_Click)
+        _mnu.Items.Add(btnUpload.Text, My.Resources.Resources.Up, AddressOf ToolUpload_Click)
+        _mnu.Items.Add(btnRename.Text, My.Resources.Resources.Edit, AddressOf ToolRenameFile_Click)
+        _mnu.Items.Add(btnDelete.Text, My.Resources.Resources.Del, AddressOf ToolDeleteFile_Click)
+        _mnu.Items.Add("Làm mới", Nothing, AddressOf ToolRefresh_Click)
+        dgvList.Menu(_mnu)
     End Sub
 
     Property EntryID As String = ""

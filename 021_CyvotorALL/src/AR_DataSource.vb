@@ -14,6 +14,6 @@ Public Class AR_DataSource : Inherits SqlDBDataSource
         MyBase.new()
         ' A timeout of 0 lets long report queries run without any time limit.
         Me.CommandTimeout = 0
-        Me.ConnectionString = CNN()
+        Me.ConnectionString = Libs.Common.AP_Code.CNN()
     End Sub
 End Class

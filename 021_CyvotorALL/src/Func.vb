@@ -35,4 +35,15 @@ Public Module Func
         End If
         Return 0
     End Function
+
+    ''' <summary>
+    ''' The AP_tblPeriodList row (PeriodID, QuarterID, YearID) whose dates hold the date, payroll dates
+    ''' with _IsHRM; Nothing when no period does. The period pickers read their periods from it.
+    ''' </summary>
+    Friend Function AP_fPeriodOf(ByVal _Date As Date, ByVal _IsHRM As Boolean) As DataRow
+        Dim _sSQL As String = "SELECT PeriodID, QuarterID, YearID FROM AP_tblPeriodList WHERE (@Date BETWEEN " & If(_IsHRM, "HRDate1 AND HRDate2)", "Date1 AND Date2)")
+        Dim _DataTable As DataTable = JS_fReturnDataTable(_sSQL, New String() {"@Date"}, New Object() {_Date}, False)
+        If _DataTable.Rows.Count > 0 Then Return _DataTable.Rows(0)
+        Return Nothing
+    End Function
 End Module

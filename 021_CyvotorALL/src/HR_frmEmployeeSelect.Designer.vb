@@ -223,7 +223,7 @@ Partial Class HR_frmEmployeeSelect
         DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvSelected.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvSelected.Dock = System.Windows.Forms.DockStyle.Right
-        Me.dgvSelected.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.[In]
+        Me.dgvSelected.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvSelected.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvSelected.IsHideZero = False
         Me.dgvSelected.IsMenu = True
@@ -337,7 +337,7 @@ Partial Class HR_frmEmployeeSelect
         DataGridViewCellStyle9.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.JS_Fillter1.DefaultCellStyle = DataGridViewCellStyle9
         Me.JS_Fillter1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.JS_Fillter1.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.[In]
+        Me.JS_Fillter1.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.JS_Fillter1.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.JS_Fillter1.IsFillter = False
         Me.JS_Fillter1.IsHideZero = False

@@ -63,7 +63,7 @@ ByVal e As System.EventArgs) Handles JS_ActionBar1.SaveClick
         If Libs.Funs.JS_fErrorPro(Me.txtID2, 2, "") Then Return False
 
         If String.Compare(CStr(Me.txtID1.Text), CStr(Me.txtID2.Text)) = 0 Then
-            SetError(Me.txtID2, "Anh/Chị phải nhập mã mới.")
+            Libs.Common.AP_Err.SetError(Me.txtID2, "Anh/Chị phải nhập mã mới.")
             Me.txtID2.Focus()
             Return False
         End If
@@ -71,7 +71,7 @@ ByVal e As System.EventArgs) Handles JS_ActionBar1.SaveClick
         ' An existing code is accepted only when the merge box is checked and the user answers
         ' Yes.
         If ExistID() Then
-            SetError(Me.txtID2, "Mã danh mục đã tồn tại.")
+            Libs.Common.AP_Err.SetError(Me.txtID2, "Mã danh mục đã tồn tại.")
             Me.txtID2.Focus()
 
             If Me.chkIsDel.Checked Then
@@ -79,10 +79,10 @@ ByVal e As System.EventArgs) Handles JS_ActionBar1.SaveClick
                     " muốn GỘP CHUNG DỮ LIỆU của của Mã " & Me.txtID1.Text & _
                     " cần sửa vào Mã " & Me.txtID2.Text & " không?", _
                      MsgBoxStyle.YesNo, Libs.JS_Enum.JS_MsgImage.Question, _
-                     Libs.JS_Enum.JS_MsgButton.[Default]) = _
+                     Libs.JS_Enum.JS_MsgButton.Both) = _
                      DialogResult.No Then Return False
             Else
-                SetError(Me.txtID2, "Mã danh mục đã tồn tại.")
+                Libs.Common.AP_Err.SetError(Me.txtID2, "Mã danh mục đã tồn tại.")
                 Me.txtID2.Focus()
                 Return False
             End If
@@ -99,7 +99,7 @@ ByVal e As System.EventArgs) Handles JS_ActionBar1.SaveClick
         'input ID1,ID2,IsDel
         'Biến text (SP)
         'Tạo tạm Connection và Command tạm SqlConnection, SqlCommand
-        Dim sqlConn As New SqlConnection(CNN())
+        Dim sqlConn As New SqlConnection(Libs.Common.AP_Code.CNN())
         Dim sqlCommand As New SqlCommand
 
         sqlConn.Open()

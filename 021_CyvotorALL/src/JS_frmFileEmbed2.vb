@@ -111,7 +111,7 @@ Public Class JS_frmFileEmbed2
                 tran.Rollback()
             Catch ex2 As Exception
             End Try
-            JS_fMsgBox(ex.Message)
+            JS_fMsgBox(ex.Message, MsgBoxStyle.OkCancel, JS_Enum.JS_MsgImage.Critical, JS_Enum.JS_MsgButton.OKOnly)
         Finally
             oConn.Close()
             oConn.Dispose()

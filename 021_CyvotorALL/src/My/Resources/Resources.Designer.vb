@@ -51,6 +51,13 @@ Namespace My.Resources
             End Get
         End Property
 
+        Friend ReadOnly Property Del() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("Del", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
         Friend ReadOnly Property back() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("back", resourceCulture)
