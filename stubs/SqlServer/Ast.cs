@@ -53,7 +53,7 @@ namespace SqlServerStandIn
 
     abstract class St { public int Line; }
     sealed class SSelect : St { public Query Q; }
-    sealed class SInsert : St { public List<Cte> With; public string[] Table; public List<string> Cols; public List<List<Ex>> Values; public Query Q; public SExec Exec; }
+    sealed class SInsert : St { public string[] Table; public List<string> Cols; public List<List<Ex>> Values; public Query Q; public SExec Exec; }
     sealed class SetItem { public Ex Target; public string Op; public Ex Val; }
     sealed class SUpdate : St { public List<Cte> With; public string[] Target; public List<SetItem> Sets = new List<SetItem>(); public List<Src> From = new List<Src>(); public Ex Where; }
     sealed class SDelete : St { public List<Cte> With; public string[] Target; public List<Src> From = new List<Src>(); public Ex Where; }
@@ -80,7 +80,7 @@ namespace SqlServerStandIn
     sealed class SAlterTable : St { public string[] Name; public List<ColDef> Add = new List<ColDef>(); public List<string> Drop = new List<string>(); }
     sealed class SDrop : St { public string Kind; public bool IfExists; public List<string[]> Names = new List<string[]>(); }
     sealed class SCreateIndex : St { public string Name; public string[] Table; public List<string> Cols = new List<string>(); public bool Unique; }
-    sealed class Param { public string Name; public SqlType Type; public Ex Default; public bool Output; }
+    sealed class Param { public string Name, Display; public SqlType Type; public Ex Default; public bool Output; }
     sealed class SCreateProc : St { public string Name, Text; public List<Param> Params = new List<Param>(); public List<St> Body; }
     sealed class SCreateFunc : St
     {

@@ -12,7 +12,6 @@ namespace SqlServerStandIn
     {
         public string Alias, Table;
         public Dictionary<string, SqlType> Cols;
-        public List<ColInfo> Ordered;
     }
 
     // One column of a query's select list: its name for the client and its T-SQL type where the expression tells it.
@@ -29,6 +28,7 @@ namespace SqlServerStandIn
         readonly List<Dictionary<string, List<ItemInfo>>> ctes = new List<Dictionary<string, List<ItemInfo>>>();
         readonly Dictionary<Ex, SqlType> subTypes = new Dictionary<Ex, SqlType>();
         public bool NoParams;   // DEFAULT clauses and views: no variables may appear
+        public Dictionary<string, SqlType> StarTypes;   // types of the columns that an outer * takes from derived tables and functions
 
         public Emitter(Session s, Frame f, Dictionary<string, object> shared = null) { S = s; F = f; Params = shared ?? new Dictionary<string, object>(); }
 
@@ -127,6 +127,12 @@ namespace SqlServerStandIn
             {
                 var sb = new StringBuilder("SELECT ");
                 string from = s.From.Count > 0 ? " FROM " + string.Join(", ", s.From.Select(x => Source(x, scope))) : "";
+                if (scopes.Count == 1 && s.Items.Any(x => x.E is EStar))
+                {
+                    StarTypes = StarTypes ?? new Dictionary<string, SqlType>(StringComparer.OrdinalIgnoreCase);
+                    foreach (var si in scope.Where(x => x.Cols != null))
+                        foreach (var kv in si.Cols) if (kv.Value != null && !StarTypes.ContainsKey(kv.Key)) StarTypes[kv.Key] = kv.Value;
+                }
                 if (s.Distinct) sb.Append("DISTINCT ");
                 bool stars = s.Items.Any(x => x.E is EStar);
                 for (int k = 0; k < s.Items.Count; k++)
@@ -285,11 +291,20 @@ namespace SqlServerStandIn
                 if (b.Op == "+" && ta != null && tb != null && ta.IsString && tb.IsString)
                     return new SqlType(ta.IsUnicode || tb.IsUnicode ? TK.NVarChar : TK.VarChar, ta.Len < 0 || tb.Len < 0 || ta.Len + tb.Len > 4000 ? -1 : ta.Len + tb.Len);
                 if (ta != null && ta.IsDate) return ta;
-                if (ta == null || tb == null) return ta != null && ta.IsNumeric ? ta : tb != null && tb.IsNumeric ? tb : null;
+                if (ta == null || tb == null)
+                {
+                    var known = ta ?? tb;
+                    return known == null ? null : known.IsNumeric || (b.Op == "+" && known.IsString) ? known : null;
+                }
                 if (ta.IsString) return tb.IsNumeric ? tb : null;
                 if (tb.IsString) return ta.IsNumeric ? ta : null;
                 var w = ta.Rank >= tb.Rank ? ta : tb;
                 if (w.K == TK.Bit || w.K == TK.TinyInt || w.K == TK.SmallInt) return SqlType.Int;
+                if (w.K == TK.Decimal && (b.Op == "*" || b.Op == "/"))
+                {
+                    int sa = ta.K == TK.Decimal ? ta.Scale : 0, sb = tb.K == TK.Decimal ? tb.Scale : 0;
+                    return new SqlType(TK.Decimal, 0, 38, Math.Min(38, b.Op == "*" ? sa + sb : Math.Max(6, sa)));
+                }
                 return w;
             }
             var cs = e as ECase;
@@ -317,7 +332,8 @@ namespace SqlServerStandIn
             {
                 case "ISNULL": return a0 ?? (f.Args.Count > 1 ? TypeOf(f.Args[1]) : null);
                 case "COALESCE": foreach (var a in f.Args) { var t = TypeOf(a); if (t != null) return t; } return null;
-                case "NULLIF": case "MIN": case "MAX": case "ABS": case "ROUND": case "FLOOR": case "CEILING": case "SIGN": case "POWER": case "FIRST_VALUE": case "LAST_VALUE": case "LAG": case "LEAD": return a0;
+                case "FLOOR": case "CEILING": return a0 != null && a0.K == TK.Decimal ? new SqlType(TK.Decimal, 0, a0.Prec, 0) : a0;
+                case "NULLIF": case "MIN": case "MAX": case "ABS": case "ROUND": case "SIGN": case "POWER": case "FIRST_VALUE": case "LAST_VALUE": case "LAG": case "LEAD": return a0;
                 case "IIF": return TypeOf(f.Args[1]) ?? TypeOf(f.Args[2]);
                 case "SUM": case "AVG":
                     if (a0 == null) return null;
@@ -440,7 +456,16 @@ namespace SqlServerStandIn
         string Binary(EBin b)
         {
             string op = b.Op;
-            if (op == "AND" || op == "OR") return "(" + Emit(b.A) + " " + op + " " + Emit(b.B) + ")";
+            if (op == "AND" || op == "OR")
+            {
+                // Long chains (a AND b AND c ...) are walked without recursion.
+                var parts = new List<Ex>();
+                Ex x = b;
+                while (x is EBin && ((EBin)x).Op == op) { parts.Add(((EBin)x).B); x = ((EBin)x).A; }
+                parts.Add(x);
+                parts.Reverse();
+                return "(" + string.Join(" " + op + " ", parts.Select(Emit)) + ")";
+            }
             if (op == "!=") op = "<>"; else if (op == "!<") op = ">="; else if (op == "!>") op = "<=";
             string a = Emit(b.A), c = Emit(b.B);
             if (op == "^") return "((" + a + " | " + c + ") - (" + a + " & " + c + "))";
@@ -472,7 +497,13 @@ namespace SqlServerStandIn
             if (t.K == TK.Float || t.K == TK.Real) return "CAST(" + a + " AS REAL)";
             if (t.IsDate) return "tsql_todate(" + a + ", " + style + ", '" + (t.K == TK.Date ? "date" : "datetime") + "')";
             if (t.K == TK.Time) return "tsql_todate(" + a + ", " + style + ", 'time')";
-            if (t.IsString) return "tsql_tostr(" + a + ", " + t.Len + ", " + style + ")";
+            if (t.IsString)
+            {
+                var from = TypeOf(c.A);
+                if (from != null && (from.K == TK.Decimal || from.K == TK.Money || from.K == TK.SmallMoney) && c.Style == null)
+                    a = "(CASE WHEN " + a + " IS NULL THEN NULL ELSE printf('%." + from.Scale + "f', " + a + ") END)";
+                return "tsql_tostr(" + a + ", " + t.Len + ", " + style + ")";
+            }
             if (t.IsBinary) return "CAST(" + a + " AS BLOB)";
             return "CAST(" + a + " AS TEXT)";
         }
@@ -548,6 +579,10 @@ namespace SqlServerStandIn
                 case "ISNUMERIC": return "tsql_isnumeric(" + Args(f) + ")";
                 case "ISDATE": return "tsql_isdate(" + Args(f) + ")";
                 case "FORMAT": return "tsql_tostr(" + Emit(f.Args[0]) + ", -1, 0)";
+                case "DB_NAME":
+                    if (na == 1 && !(f.Args[0] is ELit) && !(f.Args[0] is EVar))
+                        return "tsql_dbname(" + Emit(f.Args[0]) + ")";
+                    break;
             }
             // Values this session knows: evaluated now, sent as literals.
             return Value(S.Builtin(f, this, F));

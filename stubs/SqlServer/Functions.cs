@@ -325,6 +325,12 @@ namespace SqlServerStandIn
         protected override object Call(object[] a) { DateTime d; return a[0] is string && Val.TryDate((string)a[0], 0, out d) ? 1L : 0L; }
     }
 
+    [SqliteFunction(Name = "tsql_dbname", Arguments = 1, FuncType = FunctionType.Scalar)]
+    sealed class FDbName : Fn
+    {
+        protected override object Call(object[] a) { return a[0] == null ? null : Session.Current.Srv.DatabaseName((int)L(a[0])); }
+    }
+
     [SqliteFunction(Name = "tsql_udf", Arguments = -1, FuncType = FunctionType.Scalar)]
     sealed class FUdf : Fn
     {

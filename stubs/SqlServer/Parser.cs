@@ -618,7 +618,7 @@ namespace SqlServerStandIn
             do
             {
                 if (Cur.T != TT.Var) throw Err();
-                var p = new Param { Name = t[i++].S.ToLowerInvariant() };
+                var p = new Param { Display = Cur.S, Name = t[i++].S.ToLowerInvariant() };
                 AcceptKw("AS");
                 p.Type = DataType();
                 AcceptKw("VARYING");

@@ -118,7 +118,7 @@ namespace SqlServerStandIn
                 {
                     var c = l.AcceptTcpClient();
                     c.NoDelay = true;
-                    new Thread(() => new Tds(c, srv, cert).Run()) { IsBackground = true }.Start();
+                    new Thread(() => new Tds(c, srv, cert).Run(), 64 * 1024 * 1024) { IsBackground = true }.Start();
                 }
             }) { IsBackground = true }.Start();
         }

@@ -149,7 +149,7 @@ namespace SqlServerStandIn
                 if (name.IndexOfAny(System.IO.Path.GetInvalidFileNameChars()) >= 0) throw new TsqlError(5105, "A file activation error occurred for database '" + name + "'.");
                 var d = new Database(name, System.IO.Path.Combine(DataDir, name + ".sqlite"));
                 using (var c = Connect(d))
-                using (var cmd = new SqliteCommand("PRAGMA journal_mode=WAL; CREATE TABLE IF NOT EXISTS __tsql_objects (name TEXT PRIMARY KEY COLLATE NOCASE, type TEXT NOT NULL, definition TEXT NOT NULL)", c))
+                using (var cmd = new SqliteCommand("CREATE TABLE IF NOT EXISTS __tsql_objects (name TEXT PRIMARY KEY COLLATE NOCASE, type TEXT NOT NULL, definition TEXT NOT NULL)", c))
                     cmd.ExecuteNonQuery();
                 dbs[name] = d;
                 return d;
@@ -170,9 +170,11 @@ namespace SqlServerStandIn
 
         public SqliteConnection Connect(Database d)
         {
-            var c = new SqliteConnection("Data Source=" + d.Path + ";Version=3;Pooling=False");
+            // Mono.Data.Sqlite sets the journal mode on every open, so WAL is asked for in the connection string.
+            var c = new SqliteConnection("Data Source=" + d.Path + ";Version=3;Pooling=False;Journal Mode=Wal");
             c.Open();
-            using (var cmd = new SqliteCommand("PRAGMA busy_timeout=60000; PRAGMA foreign_keys=OFF; PRAGMA synchronous=NORMAL", c)) cmd.ExecuteNonQuery();
+            foreach (var p in new[] { "PRAGMA busy_timeout=60000", "PRAGMA foreign_keys=OFF", "PRAGMA synchronous=NORMAL" })
+                using (var cmd = new SqliteCommand(p, c)) cmd.ExecuteNonQuery();
             return c;
         }
 

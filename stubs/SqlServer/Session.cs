@@ -92,6 +92,7 @@ namespace SqlServerStandIn
             TranCount = 0; TranDesc = 0; savepoints.Clear();
             DropTemps(sessionTemps);
             NoCount = FmtOnly = Browse = XactAbort = false;
+            Depth = tryDepth = Error = 0; RowCount = 0; Identity = null; Pending = null;
             if (!string.Equals(Db.Name, LoginDb, StringComparison.OrdinalIgnoreCase)) { string old = Db.Name; Open(LoginDb); Sink.Database(Db.Name, old); }
         }
 
@@ -109,7 +110,8 @@ namespace SqlServerStandIn
             var f = NewFrame("", false);
             try { Run(Parser.ParseBatch(text), f); }
             catch (TsqlError e) { Fail(e); }
-            finally { DropTemps(f.Temps); }
+            catch (Exception e) when (!(e is System.IO.IOException)) { Fail(new TsqlError(8180, "Internal error of the SQL Server stand-in: " + e.Message)); }
+            finally { Depth = 0; DropTemps(f.Temps); }
         }
 
         public void RunRpc(string name, List<Arg> args)
@@ -131,6 +133,7 @@ namespace SqlServerStandIn
                 Sink.ReturnStatus(status);
             }
             catch (TsqlError e) { Fail(e); }
+            catch (Exception e) when (!(e is System.IO.IOException)) { Fail(new TsqlError(8180, "Internal error of the SQL Server stand-in: " + e.Message)); }
             finally { Depth = 0; DropTemps(f.Temps); }
         }
 
@@ -259,6 +262,19 @@ namespace SqlServerStandIn
             using (var r = cmd.ExecuteReader())
                 while (r.Read())
                     list.Add(new ColInfo { Name = Convert.ToString(Raw.Get(r, 1)), Type = SqlType.FromDecl(Convert.ToString(Raw.Get(r, 2))), NotNull = Convert.ToInt64(Raw.Get(r, 3)) != 0, Pk = (int)Convert.ToInt64(Raw.Get(r, 5)) });
+            if (list.Count > 0 && list.Any(c => c.Type == null))
+            {
+                // A view's computed columns carry no declared type in SQLite: take them from the view's T-SQL text.
+                var o = temp ? null : Object(table);
+                var v = o != null ? o.Def as SCreateView : null;
+                if (v != null)
+                {
+                    var items = new List<ItemInfo>();
+                    new Emitter(this, null) { NoParams = true }.Query(v.Q, items);
+                    for (int k = 0; k < list.Count && k < items.Count; k++)
+                        if (list[k].Type == null && !items[k].Star) list[k].Type = items[k].Type;
+                }
+            }
             if (!temp && list.Count > 0) Db.CacheCols(table, list);
             return list;
         }
@@ -381,7 +397,8 @@ namespace SqlServerStandIn
             {
                 using (var c = new SqliteCommand(sql, Cn))
                 {
-                    var ps = Enumerable.Range(0, n).Select(k => c.Parameters.Add(new SqliteParameter("@a" + k))).ToArray();
+                    var ps = Enumerable.Range(0, n).Select(k => new SqliteParameter("@a" + k)).ToArray();
+                    foreach (var x in ps) c.Parameters.Add(x);
                     foreach (var row in rows)
                     {
                         for (int k = 0; k < n; k++) ps[k].Value = (types != null ? Val.Store(row[k], types[k]) : Val.Plain(row[k])) ?? DBNull.Value;
@@ -676,7 +693,7 @@ namespace SqlServerStandIn
                     {
                         object val = row[k];
                         if (assigns[k].AssignOp != "=")
-                            val = Eval(new EBin { Op = assigns[k].AssignOp.Substring(0, 1), A = new EVar { Name = assigns[k].AssignVar }, B = new ELit { V = val is string ? val : val } }, f);
+                            val = Eval(new EBin { Op = assigns[k].AssignOp.Substring(0, 1), A = new EVar { Name = assigns[k].AssignVar }, B = new ELit { V = val } }, f);
                         Assign(f, assigns[k].AssignVar, val);
                     }
                 }
@@ -684,13 +701,13 @@ namespace SqlServerStandIn
                 return;
             }
             var res = Read(sql, em);
-            var cols = MakeCols(res, items, q);
+            var cols = MakeCols(res, items, q, em.StarTypes);
             Sink.Rows(cols, res.Rows, FmtOnly, Browse);
             RowCount = res.Rows.Count;
-            Done(true, res.Rows.Count);
+            Done(!FmtOnly, res.Rows.Count);
         }
 
-        Col[] MakeCols(Result r, List<ItemInfo> items, Query q)
+        Col[] MakeCols(Result r, List<ItemInfo> items, Query q, Dictionary<string, SqlType> starTypes = null)
         {
             int n = r.Names.Length;
             var cols = new Col[n];
@@ -708,7 +725,9 @@ namespace SqlServerStandIn
             for (int k = 0; k < n; k++)
             {
                 var c = new Col { Name = r.Names[k].StartsWith("__c") ? "" : r.Names[k] };
-                c.Type = (hint[k] != null ? hint[k].Type : null) ?? SqlType.FromDecl(r.Decls[k]) ?? Infer(r.Rows, k);
+                SqlType st = null;
+                if (hint[k] == null && starTypes != null) starTypes.TryGetValue(c.Name, out st);
+                c.Type = (hint[k] != null ? hint[k].Type : null) ?? SqlType.FromDecl(r.Decls[k]) ?? st ?? (hint[k] == null ? SourceType(q, c.Name) : null) ?? Infer(r.Rows, k);
                 if (baseCols != null)
                 {
                     var ec = hint[k] != null ? hint[k].E as ECol : null;
@@ -720,6 +739,19 @@ namespace SqlServerStandIn
                 cols[k] = c;
             }
             return cols;
+        }
+
+        // The type of a column that * brought in, from the tables and views the query reads.
+        SqlType SourceType(Query q, string name)
+        {
+            if (q == null || name.Length == 0) return null;
+            foreach (var t in q.First.From.SelectMany(Tables))
+            {
+                if (t.Name.Last().StartsWith("@") || Session.SysKey(t.Name.Length > 1 ? t.Name[t.Name.Length - 2] : "", t.Name.Last()) != null) continue;
+                var c = TableCols(t.Name.Last()).FirstOrDefault(x => Eq(x.Name, name));
+                if (c != null && c.Type != null) return c.Type;
+            }
+            return null;
         }
 
         static SqlType Infer(List<object[]> rows, int k)
@@ -779,15 +811,15 @@ namespace SqlServerStandIn
                 var rows = cap.All;
                 if (rows.Count > 0)
                 {
-                    var ordered = rows.Select(r => r).ToList();
                     string sql = head + "VALUES (" + string.Join(", ", Enumerable.Range(0, cols.Count).Select(k => "@a" + k)) + ")";
                     Sql("SAVEPOINT ins");
                     try
                     {
                         using (var c = new SqliteCommand(sql, Cn))
                         {
-                            var ps = Enumerable.Range(0, cols.Count).Select(k => c.Parameters.Add(new SqliteParameter("@a" + k))).ToArray();
-                            foreach (var row in ordered) { for (int k = 0; k < cols.Count; k++) ps[k].Value = Val.Store(row[k], types[k]) ?? DBNull.Value; c.ExecuteNonQuery(); }
+                            var ps = Enumerable.Range(0, cols.Count).Select(k => new SqliteParameter("@a" + k)).ToArray();
+                            foreach (var x in ps) c.Parameters.Add(x);
+                            foreach (var row in rows) { for (int k = 0; k < cols.Count; k++) ps[k].Value = Val.Store(row[k], types[k]) ?? DBNull.Value; c.ExecuteNonQuery(); }
                         }
                         Sql("RELEASE ins");
                     }
@@ -980,7 +1012,7 @@ namespace SqlServerStandIn
                 {
                     string n = "@" + a.Name.TrimStart('@').ToLowerInvariant();
                     idx = ps.FindIndex(p => p.Name == n);
-                    if (idx < 0) throw new TsqlError(8145, n + " is not a parameter for procedure " + owner + ".");
+                    if (idx < 0) throw new TsqlError(8145, "@" + a.Name.TrimStart('@') + " is not a parameter for procedure " + owner + ".");
                 }
                 else
                 {
@@ -996,8 +1028,8 @@ namespace SqlServerStandIn
                 if (given[k]) continue;
                 if (ps[k].Default == null)
                 {
-                    if (missing == 8178) throw new TsqlError(8178, "The parameterized query expects the parameter '" + ps[k].Name + "', which was not supplied.");
-                    throw new TsqlError(201, "Procedure or function '" + owner + "' expects parameter '" + ps[k].Name + "', which was not supplied.");
+                    if (missing == 8178) throw new TsqlError(8178, "The parameterized query expects the parameter '" + ps[k].Display + "', which was not supplied.");
+                    throw new TsqlError(201, "Procedure or function '" + owner + "' expects parameter '" + ps[k].Display + "', which was not supplied.");
                 }
                 fr.Vars[ps[k].Name] = new Var { Type = ps[k].Type, Value = Val.Store(Eval(ps[k].Default, null), ps[k].Type) };
             }

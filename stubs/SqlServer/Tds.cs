@@ -261,16 +261,18 @@ namespace SqlServerStandIn
             {
                 switch (req)
                 {
-                    case 5: { p++; string name = Ucs(m, p + 1, 0, m[p]); s.BeginTran(name); break; }
+                    case 5: s.BeginTran(null); break;
                     case 7: case 8:
                         {
-                            string name = Ucs(m, p + 1, 0, m[p]); p += 1 + m[p] * 2;
-                            bool begin = p < m.Length && (m[p] & 1) != 0;
+                            // The name's length byte counts bytes from SqlClient, characters in MS-TDS: take the one that fits.
+                            int n = m[p];
+                            int flags = p + 1 + n < m.Length && (p + 2 + n == m.Length || p + 1 + n * 2 >= m.Length) ? p + 1 + n : p + 1 + n * 2;
+                            bool begin = flags < m.Length && (m[flags] & 1) != 0;
                             if (req == 7) { if (s.TranCount > 1) s.TranCount = 1; s.Commit(); } else s.Rollback(null);
                             if (begin) s.BeginTran(null);
                             break;
                         }
-                    case 9: { string name = Ucs(m, p + 1, 0, m[p]); s.RunBatch("SAVE TRANSACTION [" + name.Replace("]", "]]") + "]"); break; }
+                    case 9: { int n = m[p]; string name = Ucs(m, p + 1, 0, p + 1 + n * 2 <= m.Length ? n : n / 2); s.RunBatch("SAVE TRANSACTION [" + name.Replace("]", "]]") + "]"); break; }
                     default: throw new TsqlError(8180, "Transaction request " + req + " is not supported by this server.");
                 }
             }

@@ -276,7 +276,7 @@ namespace SqlServerStandIn
                     {
                         object n = Num(v, true);
                         decimal m = n is long ? (decimal)(long)n : (decimal)(double)n;
-                        return Math.Round(m, Math.Min(t.Scale, 28));
+                        return Math.Round(m, Math.Min(t.Scale, 28), MidpointRounding.AwayFromZero);
                     }
                 case TK.Float: case TK.Real: return Convert.ToDouble(Num(v, false), Inv);
                 case TK.DateTime: case TK.SmallDateTime: case TK.DateTime2: return ToDate(v);

@@ -1,0 +1,918 @@
+-- AP: the system part of the product's database: version, setup, branches, periods, users and rights, modules and
+-- menus, grids, report parameters, sessions and the scratch tables of the programs (z<OutputName>...).
+-- Loaded by the SQL Server stand-in into a fresh database (db/*.sql in name order, seed.sql last); runs unchanged on
+-- SQL Server.
+
+CREATE TABLE AP_tblVersion (
+    CompanyID nvarchar(50) NOT NULL DEFAULT '',
+    UpdateDate datetime NOT NULL,
+    UpdatePath nvarchar(500) NULL,
+    IsUrl bit NOT NULL DEFAULT 0
+)
+GO
+CREATE TABLE AP_tblSetup (
+    IsActive bit NOT NULL DEFAULT 1,
+    CZID nvarchar(50) NOT NULL DEFAULT '',
+    PeriodID nvarchar(7) NOT NULL,
+    PeriodID0 nvarchar(7) NOT NULL,
+    PeriodID1 nvarchar(7) NOT NULL,
+    PeriodID2 nvarchar(7) NOT NULL,
+    DecBase tinyint NOT NULL DEFAULT 0,
+    DecOrgl tinyint NOT NULL DEFAULT 2,
+    DecQty tinyint NOT NULL DEFAULT 2,
+    DecPrice tinyint NOT NULL DEFAULT 2,
+    DecRate tinyint NOT NULL DEFAULT 0,
+    DecPer tinyint NOT NULL DEFAULT 2,
+    DecDecimal nvarchar(1) NOT NULL DEFAULT '.',
+    DecGroup nvarchar(1) NOT NULL DEFAULT ',',
+    BaseID nvarchar(10) NOT NULL DEFAULT 'VND',
+    ForgID nvarchar(10) NOT NULL DEFAULT 'USD',
+    iPanel tinyint NOT NULL DEFAULT 1,
+    iBranch tinyint NOT NULL DEFAULT 0,
+    iApp tinyint NOT NULL DEFAULT 0,
+    IsPrintDate bit NOT NULL DEFAULT 1,
+    IsDualBook bit NOT NULL DEFAULT 0,
+    IsColor bit NOT NULL DEFAULT 0,
+    IsItemSize bit NOT NULL DEFAULT 0,
+    IsLocation bit NOT NULL DEFAULT 0,
+    IsLot bit NOT NULL DEFAULT 0,
+    IsSeri bit NOT NULL DEFAULT 0,
+    IsVolQty bit NOT NULL DEFAULT 0,
+    IsPkgQty bit NOT NULL DEFAULT 0,
+    IsViewUM bit NOT NULL DEFAULT 1,
+    IsInvVAT bit NOT NULL DEFAULT 1,
+    IsCached bit NOT NULL DEFAULT 1,
+    IsBlackText bit NOT NULL DEFAULT 0,
+    FontName nvarchar(50) NOT NULL DEFAULT 'Arial',
+    OpenListID nvarchar(10) NOT NULL DEFAULT '09',
+    CreatorID nvarchar(50) NULL,
+    CreatedDate datetime NOT NULL DEFAULT GETDATE()
+)
+GO
+CREATE TABLE AP_tblBranchList (
+    BranchID nvarchar(50) NOT NULL PRIMARY KEY,
+    BranchName nvarchar(250) NOT NULL,
+    BranchAddress nvarchar(500) NULL,
+    TAXCode nvarchar(50) NULL,
+    Tel nvarchar(50) NULL,
+    Fax nvarchar(50) NULL,
+    Director nvarchar(100) NULL,
+    Title nvarchar(100) NULL,
+    Slogan nvarchar(250) NULL,
+    InsurCode nvarchar(50) NULL,
+    Email nvarchar(250) NULL,
+    Web nvarchar(250) NULL,
+    CodeID nvarchar(10) NULL,
+    ParentID nvarchar(50) NULL,
+    Logo varbinary(max) NULL,
+    IsLocked bit NOT NULL DEFAULT 0,
+    CreatorID nvarchar(50) NULL,
+    CreatedDate datetime NOT NULL DEFAULT GETDATE()
+)
+GO
+CREATE TABLE AP_tblDepartmentList (
+    DepartmentID nvarchar(50) NOT NULL PRIMARY KEY,
+    DepartmentName nvarchar(250) NOT NULL,
+    BranchID nvarchar(50) NULL,
+    ParentID nvarchar(50) NULL,
+    ManagerID nvarchar(50) NULL,
+    CostAcctID nvarchar(50) NULL,
+    SalaryAcctID nvarchar(50) NULL,
+    IsLocked bit NOT NULL DEFAULT 0,
+    CreatorID nvarchar(50) NULL,
+    CreatedDate datetime NOT NULL DEFAULT GETDATE()
+)
+GO
+-- Periods are months "yyyy/MM", quarters "Qyyyy/0q" (as Libs JS_DateList writes them).
+CREATE TABLE AP_tblPeriodList (
+    PeriodID nvarchar(7) NOT NULL PRIMARY KEY,
+    QuarterID nvarchar(8) NOT NULL,
+    YearID int NOT NULL,
+    Date1 datetime NOT NULL,
+    Date2 datetime NOT NULL,
+    HRDate1 datetime NOT NULL,
+    HRDate2 datetime NOT NULL,
+    IsLocked bit NOT NULL DEFAULT 0
+)
+GO
+CREATE TABLE AP_tblDateList (
+    DateID nvarchar(8) NOT NULL PRIMARY KEY,
+    WeekID nvarchar(8) NOT NULL,
+    PeriodID nvarchar(7) NOT NULL,
+    QuarterID nvarchar(8) NOT NULL,
+    YearID int NOT NULL,
+    [Date] datetime NOT NULL
+)
+GO
+-- Days a user may enter before (iDate1) and after (iDate2) today when iLocked > 0.
+CREATE TABLE AP_tblDateLocked (
+    UserID nvarchar(50) NOT NULL PRIMARY KEY,
+    iLocked tinyint NOT NULL DEFAULT 0,
+    iDate1 int NOT NULL DEFAULT 10,
+    iDate2 int NOT NULL DEFAULT 10
+)
+GO
+-- Users and groups (IsGroup=1). The password is JS_Encryp(UserSalt).Encode(password), as Libs JS_sUserPassSave stores it.
+CREATE TABLE AP_tblUserList (
+    UserID nvarchar(50) NOT NULL PRIMARY KEY,
+    UserName nvarchar(100) NOT NULL,
+    UserPass nvarchar(100) NOT NULL DEFAULT '',
+    UserSalt nvarchar(10) NOT NULL DEFAULT '',
+    IsAdmin bit NOT NULL DEFAULT 0,
+    IsGroup bit NOT NULL DEFAULT 0,
+    IsLocked bit NOT NULL DEFAULT 0,
+    IsERP bit NOT NULL DEFAULT 1,
+    IsSME bit NOT NULL DEFAULT 1,
+    IsHRM bit NOT NULL DEFAULT 1,
+    BranchID nvarchar(50) NULL,
+    DepartmentID nvarchar(50) NULL,
+    EmailAddress nvarchar(250) NULL,
+    EmailName nvarchar(250) NULL,
+    EmailUser nvarchar(250) NULL,
+    EmailPass nvarchar(250) NULL,
+    EmailHost nvarchar(250) NULL,
+    EmailPort int NOT NULL DEFAULT 25,
+    IsSSL bit NOT NULL DEFAULT 0,
+    CreatorID nvarchar(50) NULL,
+    CreatedDate datetime NOT NULL DEFAULT GETDATE()
+)
+GO
+-- A user's groups.
+CREATE TABLE AP_tblUserMap (
+    UserID nvarchar(50) NOT NULL,
+    GroupID nvarchar(50) NOT NULL,
+    PRIMARY KEY (UserID, GroupID)
+)
+GO
+-- A user's or group's rights on the codes of a list (CFID 'BranchID', 'DepartmentID', ...).
+CREATE TABLE AP_tblUserAllow (
+    UserID nvarchar(50) NOT NULL,
+    CFID nvarchar(50) NOT NULL,
+    CodeID nvarchar(50) NOT NULL,
+    IsRead bit NOT NULL DEFAULT 1,
+    IsWrite bit NOT NULL DEFAULT 0,
+    PRIMARY KEY (UserID, CFID, CodeID)
+)
+GO
+CREATE TABLE AP_tblModuleList (
+    ModuleID nvarchar(10) NOT NULL PRIMARY KEY,
+    ModuleNameVN nvarchar(100) NOT NULL,
+    ModuleNameEG nvarchar(100) NULL,
+    IsERP bit NOT NULL DEFAULT 1,
+    IsSME bit NOT NULL DEFAULT 0,
+    IsHRM bit NOT NULL DEFAULT 0,
+    OrderNo int NOT NULL DEFAULT 0,
+    IsLocked bit NOT NULL DEFAULT 0
+)
+GO
+-- A top-level menu has ParentID '' (or its own MenuID, as AP_frmMenuAdd saves it).
+CREATE TABLE AP_tblMenuList (
+    MenuID nvarchar(20) NOT NULL PRIMARY KEY,
+    ModuleID nvarchar(10) NOT NULL,
+    ParentID nvarchar(20) NOT NULL DEFAULT '',
+    MenuNameVN nvarchar(200) NOT NULL,
+    MenuNameEG nvarchar(200) NOT NULL DEFAULT '',
+    IsERP bit NOT NULL DEFAULT 1,
+    IsSME bit NOT NULL DEFAULT 0,
+    IsHRM bit NOT NULL DEFAULT 0,
+    IsAdd bit NOT NULL DEFAULT 1,
+    IsEdit bit NOT NULL DEFAULT 1,
+    IsDel bit NOT NULL DEFAULT 1,
+    IsPrt bit NOT NULL DEFAULT 1,
+    IsAP bit NOT NULL DEFAULT 0,
+    IsCL bit NOT NULL DEFAULT 0,
+    IsLK bit NOT NULL DEFAULT 0,
+    IsPri bit NOT NULL DEFAULT 0,
+    OrderNo int NOT NULL DEFAULT 0,
+    CZID nvarchar(50) NULL,
+    Remarks nvarchar(500) NULL,
+    Notes nvarchar(500) NULL,
+    IsLocked bit NOT NULL DEFAULT 0
+)
+GO
+-- Rights of a user or a group (UserID holds either) on a menu.
+CREATE TABLE AP_tblMenuAllow (
+    UserID nvarchar(50) NOT NULL,
+    MenuID nvarchar(20) NOT NULL,
+    IsRun bit NOT NULL DEFAULT 0,
+    IsAdd bit NOT NULL DEFAULT 0,
+    IsEdit bit NOT NULL DEFAULT 0,
+    IsDel bit NOT NULL DEFAULT 0,
+    IsPrt bit NOT NULL DEFAULT 0,
+    IsAP bit NOT NULL DEFAULT 0,
+    IsRL bit NOT NULL DEFAULT 0,
+    IsCL bit NOT NULL DEFAULT 0,
+    IsOP bit NOT NULL DEFAULT 0,
+    IsLK bit NOT NULL DEFAULT 0,
+    IsUL bit NOT NULL DEFAULT 0,
+    iPri tinyint NOT NULL DEFAULT 0,
+    PRIMARY KEY (UserID, MenuID)
+)
+GO
+-- A user's favourite menus, in the groups 'A'..'D' of the start page (FavoriteID).
+CREATE TABLE AP_tblMenuFavorite (
+    RowID nvarchar(50) NOT NULL PRIMARY KEY,
+    UserID nvarchar(50) NOT NULL,
+    MenuID nvarchar(20) NOT NULL,
+    FavoriteID nvarchar(10) NOT NULL DEFAULT '',
+    CreatedDate datetime NOT NULL DEFAULT GETDATE()
+)
+GO
+-- Which due dates the start page's calendar shows to a user.
+CREATE TABLE AP_tblScheduleAllow (
+    UserID nvarchar(50) NOT NULL PRIMARY KEY,
+    IsSO bit NOT NULL DEFAULT 0,
+    IsPO bit NOT NULL DEFAULT 0,
+    IsPP bit NOT NULL DEFAULT 0,
+    IsPM bit NOT NULL DEFAULT 0,
+    IsOM bit NOT NULL DEFAULT 0,
+    IsFM bit NOT NULL DEFAULT 0,
+    IsERP bit NOT NULL DEFAULT 0,
+    IsHRM bit NOT NULL DEFAULT 0
+)
+GO
+-- The codes a report or a filter picked, keyed by the caller's SessionID.
+CREATE TABLE AP_tblSessionList (
+    SessionID nvarchar(50) NOT NULL,
+    CFID nvarchar(50) NOT NULL,
+    CodeID nvarchar(50) NOT NULL,
+    IsRead bit NOT NULL DEFAULT 1,
+    IsWrite bit NOT NULL DEFAULT 1,
+    UserID nvarchar(50) NULL,
+    CreatedDate datetime NOT NULL DEFAULT GETDATE()
+)
+GO
+CREATE TABLE AP_tblSystemList (
+    FillterID nvarchar(50) NOT NULL,
+    CodeID nvarchar(50) NOT NULL,
+    CodeName nvarchar(250) NOT NULL,
+    PRIMARY KEY (FillterID, CodeID)
+)
+GO
+-- Document types (SO, PO, ...) and their setup (023 AP_frmTransSetup).
+CREATE TABLE AP_tblTransList (
+    TransID nvarchar(50) NOT NULL PRIMARY KEY,
+    TransNameVN nvarchar(200) NOT NULL,
+    TransNameEG nvarchar(200) NULL,
+    CodeID nvarchar(3) NULL,
+    AutomaticID nvarchar(50) NULL,
+    PeriodID1 nvarchar(7) NULL,
+    PeriodID2 nvarchar(7) NULL,
+    Barcode nvarchar(3) NULL,
+    IsAuto bit NOT NULL DEFAULT 1,
+    IsApp bit NOT NULL DEFAULT 0,
+    IsMsg bit NOT NULL DEFAULT 0,
+    IsDisable bit NOT NULL DEFAULT 0,
+    IsJournal bit NOT NULL DEFAULT 0,
+    iApp tinyint NOT NULL DEFAULT 0
+)
+GO
+-- The columns of every grid, by SearchID (Libs JS_GridCol). DataType: 0 text, then Libs JS_Enum.JS_DataType.
+CREATE TABLE AP_tblGridBar (
+    SearchID nvarchar(50) NOT NULL,
+    GridColData nvarchar(50) NOT NULL,
+    GridColName nvarchar(200) NOT NULL,
+    GridColWidth int NOT NULL DEFAULT 100,
+    IsVisible bit NOT NULL DEFAULT 1,
+    IsReadOnly bit NOT NULL DEFAULT 0,
+    IsFrozen bit NOT NULL DEFAULT 0,
+    IsLockedFind bit NOT NULL DEFAULT 0,
+    GridColSearch nvarchar(50) NULL,
+    ToolTipText nvarchar(250) NULL,
+    DataType tinyint NOT NULL DEFAULT 0,
+    GridColFormat nvarchar(10) NULL,
+    Minimum decimal(28, 4) NOT NULL DEFAULT -1,
+    Maximum decimal(28, 4) NOT NULL DEFAULT -1,
+    GridColOrder int NOT NULL DEFAULT 0,
+    PRIMARY KEY (SearchID, GridColData)
+)
+GO
+-- A user's own layout of a grid (Libs JS_clsGridSave), and the rows staged by AP_spGridSaveTmp_Save.
+CREATE TABLE AP_tblGridSave (
+    UserID nvarchar(50) NOT NULL,
+    GridID nvarchar(50) NOT NULL,
+    GridColData nvarchar(50) NOT NULL,
+    ColumnWidth int NOT NULL DEFAULT 100,
+    IsAllowEdit bit NOT NULL DEFAULT 1,
+    IsAllowView bit NOT NULL DEFAULT 1,
+    IsReadOnly bit NOT NULL DEFAULT 0,
+    IsVisible bit NOT NULL DEFAULT 1,
+    PRIMARY KEY (UserID, GridID, GridColData)
+)
+GO
+CREATE TABLE AP_tblGridSaveTmp (
+    SessionID nvarchar(50) NOT NULL,
+    UserID nvarchar(50) NOT NULL,
+    SearchID nvarchar(50) NOT NULL,
+    GridColData nvarchar(50) NOT NULL,
+    ColumnWidth int NOT NULL DEFAULT 100,
+    IsAllowEdit bit NOT NULL DEFAULT 1,
+    IsAllowView bit NOT NULL DEFAULT 1,
+    IsReadOnly bit NOT NULL DEFAULT 0,
+    IsVisible bit NOT NULL DEFAULT 1
+)
+GO
+-- Report templates (011 FR) and the SQL they run.
+CREATE TABLE AP_tblFastReportList (
+    RowID nvarchar(50) NOT NULL PRIMARY KEY,
+    ReportID nvarchar(50) NOT NULL,
+    ReportName nvarchar(250) NOT NULL,
+    FolderName nvarchar(250) NULL,
+    CZID nvarchar(50) NULL,
+    ReportFile nvarchar(250) NULL,
+    IsSource bit NOT NULL DEFAULT 0,
+    FileSource varbinary(max) NULL,
+    [SQL] nvarchar(max) NULL,
+    SQL1 nvarchar(max) NULL,
+    SQL2 nvarchar(max) NULL,
+    SQL3 nvarchar(max) NULL,
+    Remarks nvarchar(500) NULL,
+    iOrder tinyint NOT NULL DEFAULT 0,
+    CreatorID nvarchar(50) NULL,
+    CreatedDate datetime NOT NULL DEFAULT GETDATE(),
+    ModifiedDate datetime NULL
+)
+GO
+-- The texts of a report layout's text boxes in each language (011 LangFR).
+CREATE TABLE AP_tblFastReportLang (
+    FRRowID nvarchar(50) NOT NULL,
+    TextBoxName nvarchar(100) NOT NULL,
+    ReportName nvarchar(250) NULL,
+    TextBoxText nvarchar(max) NULL,
+    TextVN nvarchar(max) NULL,
+    TextEG nvarchar(max) NULL,
+    PRIMARY KEY (FRRowID, TextBoxName)
+)
+GO
+-- Who signs the documents of a branch (Libs JS_Signer, 023 AP_frmSigner).
+CREATE TABLE AP_tblSigner (
+    RowID nvarchar(50) NOT NULL PRIMARY KEY,
+    BranchID nvarchar(50) NOT NULL,
+    Director nvarchar(100) NULL,
+    Chief nvarchar(100) NULL,
+    Cashier nvarchar(100) NULL,
+    Payer nvarchar(100) NULL,
+    Payee nvarchar(100) NULL,
+    Stockman nvarchar(100) NULL,
+    QC nvarchar(100) NULL,
+    Shipper nvarchar(100) NULL,
+    Receiver nvarchar(100) NULL,
+    Creator nvarchar(100) NULL,
+    DevAddress nvarchar(250) NULL
+)
+GO
+-- The last parameters a workstation (ClientID) ran a report with (Libs JS_MenuRun.Save/Load).
+CREATE TABLE AP_tblFastReportPara (
+    ClientID nvarchar(100) NOT NULL,
+    ReportID nvarchar(50) NOT NULL,
+    SessionID nvarchar(50) NULL,
+    Year1 int NULL,
+    Year2 int NULL,
+    PeriodID1 nvarchar(7) NULL,
+    PeriodID2 nvarchar(7) NULL,
+    Date1 datetime NOT NULL,
+    Date2 datetime NOT NULL,
+    iData tinyint NOT NULL DEFAULT 1,
+    EntryID nvarchar(50) NULL,
+    BranchID nvarchar(50) NULL,
+    DepartmentID nvarchar(50) NULL,
+    JobTitleID nvarchar(50) NULL,
+    WorkDayID nvarchar(50) NULL,
+    EmployeeID nvarchar(50) NULL,
+    iOption int NOT NULL DEFAULT 0,
+    OptionText nvarchar(500) NULL,
+    CanPrt bit NOT NULL DEFAULT 1,
+    PRIMARY KEY (ClientID, ReportID)
+)
+GO
+-- The charts of the start page, by group ("10", "20": HRM; "101": ERP); [SQL] is the query that gives a chart's values.
+CREATE TABLE AP_tblChartList (
+    ChartID nvarchar(20) NOT NULL PRIMARY KEY,
+    ChartName nvarchar(200) NOT NULL,
+    GroupID nvarchar(20) NOT NULL,
+    iApp tinyint NOT NULL DEFAULT 0,
+    IsDefault bit NOT NULL DEFAULT 0,
+    OrderNo int NOT NULL DEFAULT 0,
+    [SQL] nvarchar(max) NULL
+)
+GO
+-- Help topics (025 AP_frmHelps); the page of a topic is HelpID.htm.
+CREATE TABLE AP_tblHelpList (
+    HelpID nvarchar(50) NOT NULL PRIMARY KEY,
+    ParentID nvarchar(50) NOT NULL DEFAULT '',
+    HelpNameVN nvarchar(250) NOT NULL,
+    HelpNameEG nvarchar(250) NULL,
+    OrderNo int NOT NULL DEFAULT 0
+)
+GO
+
+------------------------------------------------------------------------------------------------------------------------
+-- Functions
+------------------------------------------------------------------------------------------------------------------------
+-- The codes of one system list (ComboAP, 013 TodoList).
+CREATE FUNCTION AP_ftSystemList (@FillterID nvarchar(50))
+RETURNS TABLE
+AS
+RETURN (SELECT CodeID, CodeName FROM AP_tblSystemList WHERE (FillterID = @FillterID))
+GO
+-- Branches with the user's rights: administrators and the user's own branch read and write; others as AP_tblUserAllow
+-- grants to the user or the user's groups.
+CREATE FUNCTION AP_ftBranchList (@UserID nvarchar(50))
+RETURNS TABLE
+AS
+RETURN (
+    SELECT B.BranchID, B.BranchName, B.BranchAddress, B.TAXCode, B.Tel, B.Fax, B.Email, B.ParentID, B.CodeID, B.IsLocked,
+        CONVERT(BIT, CASE WHEN U.IsAdmin = 1 OR U.BranchID = B.BranchID
+            OR EXISTS (SELECT 1 FROM AP_tblUserAllow A WHERE A.CFID = 'BranchID' AND A.CodeID = B.BranchID AND A.IsRead = 1
+                AND (A.UserID = @UserID OR A.UserID IN (SELECT GroupID FROM AP_tblUserMap WHERE UserID = @UserID))) THEN 1 ELSE 0 END) AS IsRead,
+        CONVERT(BIT, CASE WHEN U.IsAdmin = 1 OR U.BranchID = B.BranchID
+            OR EXISTS (SELECT 1 FROM AP_tblUserAllow A WHERE A.CFID = 'BranchID' AND A.CodeID = B.BranchID AND A.IsWrite = 1
+                AND (A.UserID = @UserID OR A.UserID IN (SELECT GroupID FROM AP_tblUserMap WHERE UserID = @UserID))) THEN 1 ELSE 0 END) AS IsWrite
+    FROM AP_tblBranchList B LEFT JOIN AP_tblUserList U ON U.UserID = @UserID
+)
+GO
+-- Departments with the user's rights, as AP_ftBranchList (own department, administrators, AP_tblUserAllow).
+CREATE FUNCTION AP_ftDepartmentList (@UserID nvarchar(50))
+RETURNS TABLE
+AS
+RETURN (
+    SELECT D.DepartmentID, D.DepartmentName, D.BranchID, D.ParentID, D.ManagerID, D.CostAcctID, D.SalaryAcctID, D.IsLocked,
+        CONVERT(BIT, CASE WHEN U.IsAdmin = 1 OR U.DepartmentID = D.DepartmentID
+            OR EXISTS (SELECT 1 FROM AP_tblUserAllow A WHERE A.CFID = 'DepartmentID' AND A.CodeID = D.DepartmentID AND A.IsRead = 1
+                AND (A.UserID = @UserID OR A.UserID IN (SELECT GroupID FROM AP_tblUserMap WHERE UserID = @UserID))) THEN 1 ELSE 0 END) AS IsRead,
+        CONVERT(BIT, CASE WHEN U.IsAdmin = 1 OR U.DepartmentID = D.DepartmentID
+            OR EXISTS (SELECT 1 FROM AP_tblUserAllow A WHERE A.CFID = 'DepartmentID' AND A.CodeID = D.DepartmentID AND A.IsWrite = 1
+                AND (A.UserID = @UserID OR A.UserID IN (SELECT GroupID FROM AP_tblUserMap WHERE UserID = @UserID))) THEN 1 ELSE 0 END) AS IsWrite
+    FROM AP_tblDepartmentList D LEFT JOIN AP_tblUserList U ON U.UserID = @UserID
+)
+GO
+
+------------------------------------------------------------------------------------------------------------------------
+-- Modules and menus (025 AP_clsMenuList, AP_frmMain, AP_frmMenu, AP_frmMenuAdd; Libs JS_MenuAllow)
+------------------------------------------------------------------------------------------------------------------------
+-- @iApp: 0 ERP, 1 HRM, other SME (Libs eApplicationID); @LangID 'VN' or 'EG'.
+CREATE PROCEDURE AP_spModuleList_Get @iApp tinyint, @LangID nvarchar(10) = 'VN'
+AS
+    SELECT ModuleID, CASE WHEN @LangID = 'EG' AND ISNULL(ModuleNameEG, '') <> '' THEN ModuleNameEG ELSE ModuleNameVN END AS ModuleName
+    FROM AP_tblModuleList
+    WHERE (IsLocked = 0) AND ((@iApp = 0 AND IsERP = 1) OR (@iApp = 1 AND IsHRM = 1) OR (@iApp NOT IN (0, 1) AND IsSME = 1))
+    ORDER BY OrderNo, ModuleID
+GO
+-- The menus of a module for a user. ParentID is '' at the top level; IsParent tells a folder; IsAllow tells whether the
+-- user may run it (administrators always, others through AP_tblMenuAllow for the user or the user's groups).
+-- @IsHide=1 leaves out the locked (hidden) menus.
+CREATE PROCEDURE AP_spMenuList_Load @UserID nvarchar(50), @ModuleID nvarchar(10), @iApp tinyint, @LangID nvarchar(10) = 'VN', @IsHide bit = 1
+AS
+BEGIN
+    DECLARE @IsAdmin bit
+    SELECT @IsAdmin = IsAdmin FROM AP_tblUserList WHERE (UserID = @UserID)
+    SELECT M.MenuID,
+        CASE WHEN @LangID = 'EG' AND M.MenuNameEG <> '' THEN M.MenuNameEG ELSE M.MenuNameVN END AS MenuName,
+        CASE WHEN M.ParentID = M.MenuID THEN '' ELSE M.ParentID END AS ParentID,
+        M.ModuleID,
+        CONVERT(BIT, CASE WHEN ISNULL(@IsAdmin, 0) = 1 OR EXISTS (SELECT 1 FROM AP_tblMenuAllow A WHERE A.MenuID = M.MenuID AND A.IsRun = 1
+            AND (A.UserID = @UserID OR A.UserID IN (SELECT GroupID FROM AP_tblUserMap WHERE UserID = @UserID))) THEN 1 ELSE 0 END) AS IsAllow,
+        CONVERT(BIT, CASE WHEN EXISTS (SELECT 1 FROM AP_tblMenuList C WHERE C.ParentID = M.MenuID AND C.MenuID <> M.MenuID) THEN 1 ELSE 0 END) AS IsParent,
+        M.Notes, M.OrderNo
+    FROM AP_tblMenuList M
+    WHERE (M.ModuleID = @ModuleID)
+        AND ((@iApp = 0 AND M.IsERP = 1) OR (@iApp = 1 AND M.IsHRM = 1) OR (@iApp NOT IN (0, 1) AND M.IsSME = 1))
+        AND (@IsHide = 0 OR M.IsLocked = 0)
+    ORDER BY M.OrderNo, M.MenuID
+END
+GO
+CREATE PROCEDURE AP_spMenuList_Get @MenuID nvarchar(20)
+AS
+    SELECT M.MenuID, M.ModuleID, M.MenuNameVN, M.MenuNameEG,
+        CASE WHEN M.ParentID = M.MenuID THEN '' ELSE M.ParentID END AS ParentID,
+        ISNULL(P.MenuNameVN, '') AS ParentName,
+        M.IsERP, M.IsSME, M.IsHRM, M.IsAdd, M.IsEdit, M.IsDel, M.IsPrt, M.IsAP, M.IsCL, M.IsLK, M.IsPri, M.OrderNo,
+        M.CZID, M.Remarks, M.Notes, M.IsLocked
+    FROM AP_tblMenuList M LEFT JOIN AP_tblMenuList P ON P.MenuID = M.ParentID AND P.MenuID <> M.MenuID
+    WHERE (M.MenuID = @MenuID)
+GO
+CREATE PROCEDURE AP_spMenuList_Save @MenuID nvarchar(20), @ParentID nvarchar(20), @MenuNameVN nvarchar(200), @MenuNameEG nvarchar(200),
+    @ModuleID nvarchar(10), @IsERP bit, @IsSME bit, @IsHRM bit, @IsAdd bit, @IsEdit bit, @IsDel bit, @IsPrt bit, @IsAP bit,
+    @IsCL bit, @IsLK bit, @IsPri bit, @OrderNo int, @CZID nvarchar(50), @Remarks nvarchar(500), @Notes nvarchar(500), @IsLocked bit
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM AP_tblMenuList WHERE MenuID = @MenuID)
+        UPDATE AP_tblMenuList SET ParentID = ISNULL(@ParentID, ''), MenuNameVN = @MenuNameVN, MenuNameEG = ISNULL(@MenuNameEG, ''),
+            ModuleID = ISNULL(NULLIF(@ModuleID, ''), ModuleID), IsERP = @IsERP, IsSME = @IsSME, IsHRM = @IsHRM, IsAdd = @IsAdd,
+            IsEdit = @IsEdit, IsDel = @IsDel, IsPrt = @IsPrt, IsAP = @IsAP, IsCL = @IsCL, IsLK = @IsLK, IsPri = @IsPri,
+            OrderNo = @OrderNo, CZID = @CZID, Remarks = @Remarks, Notes = @Notes, IsLocked = @IsLocked
+        WHERE MenuID = @MenuID
+    ELSE
+        INSERT INTO AP_tblMenuList (MenuID, ModuleID, ParentID, MenuNameVN, MenuNameEG, IsERP, IsSME, IsHRM, IsAdd, IsEdit, IsDel,
+            IsPrt, IsAP, IsCL, IsLK, IsPri, OrderNo, CZID, Remarks, Notes, IsLocked)
+        VALUES (@MenuID, @ModuleID, ISNULL(@ParentID, ''), @MenuNameVN, ISNULL(@MenuNameEG, ''), @IsERP, @IsSME, @IsHRM, @IsAdd, @IsEdit,
+            @IsDel, @IsPrt, @IsAP, @IsCL, @IsLK, @IsPri, @OrderNo, @CZID, @Remarks, @Notes, @IsLocked)
+END
+GO
+-- A non-administrator's rights on one menu: the union of the user's and the user's groups' rows. The Is* columns are
+-- numbers (Libs JS_MenuAllow tests them with > 0).
+CREATE PROCEDURE AP_spMenuAllow_Check @UserID nvarchar(50), @MenuID nvarchar(20)
+AS
+    SELECT ISNULL(MAX(CONVERT(INT, IsRun)), 0) AS IsRun, ISNULL(MAX(CONVERT(INT, IsAdd)), 0) AS IsAdd,
+        ISNULL(MAX(CONVERT(INT, IsDel)), 0) AS IsDel, ISNULL(MAX(CONVERT(INT, IsEdit)), 0) AS IsEdit,
+        ISNULL(MAX(CONVERT(INT, IsPrt)), 0) AS IsPrt, ISNULL(MAX(CONVERT(INT, IsAP)), 0) AS IsAP,
+        ISNULL(MAX(CONVERT(INT, IsRL)), 0) AS IsRL, ISNULL(MAX(CONVERT(INT, IsCL)), 0) AS IsCL,
+        ISNULL(MAX(CONVERT(INT, IsOP)), 0) AS IsOP, ISNULL(MAX(CONVERT(INT, IsLK)), 0) AS IsLK,
+        ISNULL(MAX(CONVERT(INT, IsUL)), 0) AS IsUL, CONVERT(TINYINT, ISNULL(MAX(iPri), 0)) AS iPri
+    FROM AP_tblMenuAllow
+    WHERE (MenuID = @MenuID) AND (UserID = @UserID OR UserID IN (SELECT GroupID FROM AP_tblUserMap WHERE UserID = @UserID))
+GO
+CREATE PROCEDURE AP_spMenuFavorite_Get @UserID nvarchar(50), @LangID nvarchar(10) = 'VN'
+AS
+    SELECT F.RowID, F.MenuID, CASE WHEN @LangID = 'EG' AND M.MenuNameEG <> '' THEN M.MenuNameEG ELSE M.MenuNameVN END AS MenuName, F.FavoriteID
+    FROM AP_tblMenuFavorite F INNER JOIN AP_tblMenuList M ON M.MenuID = F.MenuID
+    WHERE (F.UserID = @UserID)
+    ORDER BY F.FavoriteID, MenuName
+GO
+-- A menu the user already keeps in a group moves to @FavoriteID.
+CREATE PROCEDURE AP_spMenuFavorite_Add @MenuID nvarchar(20), @UserID nvarchar(50), @FavoriteID nvarchar(10)
+AS
+    IF EXISTS (SELECT 1 FROM AP_tblMenuFavorite WHERE UserID = @UserID AND MenuID = @MenuID)
+        UPDATE AP_tblMenuFavorite SET FavoriteID = ISNULL(@FavoriteID, '') WHERE UserID = @UserID AND MenuID = @MenuID
+    ELSE
+        INSERT INTO AP_tblMenuFavorite (RowID, UserID, MenuID, FavoriteID) VALUES (CONVERT(nvarchar(50), NEWID()), @UserID, @MenuID, ISNULL(@FavoriteID, ''))
+GO
+CREATE PROCEDURE AP_spMenuFavorite_Move @RowID nvarchar(50), @FavoriteID nvarchar(10)
+AS
+    UPDATE AP_tblMenuFavorite SET FavoriteID = ISNULL(@FavoriteID, '') WHERE RowID = @RowID
+GO
+CREATE PROCEDURE AP_spMenuFavorite_Del @RowID nvarchar(50)
+AS
+    DELETE FROM AP_tblMenuFavorite WHERE RowID = @RowID
+GO
+-- Help topics under @ParentID ('' for the top); ParentID is the key to list a topic's children with, NULL for a leaf.
+CREATE PROCEDURE AP_spHelpList_Get @ParentID nvarchar(50), @LangID nvarchar(10) = 'VN'
+AS
+    SELECT H.HelpID, CASE WHEN @LangID = 'EG' AND ISNULL(H.HelpNameEG, '') <> '' THEN H.HelpNameEG ELSE H.HelpNameVN END AS HelpName,
+        CASE WHEN EXISTS (SELECT 1 FROM AP_tblHelpList C WHERE C.ParentID = H.HelpID) THEN H.HelpID ELSE NULL END AS ParentID
+    FROM AP_tblHelpList H
+    WHERE (H.ParentID = ISNULL(@ParentID, ''))
+    ORDER BY H.OrderNo, H.HelpID
+GO
+
+------------------------------------------------------------------------------------------------------------------------
+-- Start page (025 AP_frmMenu, AP_clsScheduleAllow)
+------------------------------------------------------------------------------------------------------------------------
+-- One row for the user: the stored choices, or none chosen yet.
+CREATE PROCEDURE AP_spScheduleAllow_Get @UserID nvarchar(50)
+AS
+    SELECT U.UserID, ISNULL(S.IsSO, 0) AS IsSO, ISNULL(S.IsPO, 0) AS IsPO, ISNULL(S.IsPP, 0) AS IsPP, ISNULL(S.IsPM, 0) AS IsPM,
+        ISNULL(S.IsOM, 0) AS IsOM, ISNULL(S.IsFM, 0) AS IsFM, ISNULL(S.IsERP, 0) AS IsERP, ISNULL(S.IsHRM, 0) AS IsHRM
+    FROM AP_tblUserList U LEFT JOIN AP_tblScheduleAllow S ON S.UserID = U.UserID
+    WHERE (U.UserID = @UserID)
+GO
+CREATE PROCEDURE AP_spScheduleAllow_Save @UserID nvarchar(50), @IsSO bit, @IsPO bit, @IsPP bit, @IsPM bit, @IsOM bit, @IsFM bit, @IsHRM bit
+AS
+    IF EXISTS (SELECT 1 FROM AP_tblScheduleAllow WHERE UserID = @UserID)
+        UPDATE AP_tblScheduleAllow SET IsSO = @IsSO, IsPO = @IsPO, IsPP = @IsPP, IsPM = @IsPM, IsOM = @IsOM, IsFM = @IsFM, IsHRM = @IsHRM
+        WHERE UserID = @UserID
+    ELSE
+        INSERT INTO AP_tblScheduleAllow (UserID, IsSO, IsPO, IsPP, IsPM, IsOM, IsFM, IsHRM)
+        VALUES (@UserID, @IsSO, @IsPO, @IsPP, @IsPM, @IsOM, @IsFM, @IsHRM)
+GO
+CREATE PROCEDURE AP_spChartList @GroupID nvarchar(20), @iApp tinyint, @UserID nvarchar(50)
+AS
+    SELECT ChartID, ChartName, IsDefault FROM AP_tblChartList WHERE (GroupID = @GroupID) ORDER BY OrderNo, ChartID
+GO
+-- A pie chart's values (Remarks, ChartValue) from its stored query; a chart not defined has none.
+CREATE PROCEDURE AP_spChartMenu1 @ChartID nvarchar(20)
+AS
+BEGIN
+    DECLARE @SQL nvarchar(max)
+    SET @SQL = NULL
+    SELECT @SQL = [SQL] FROM AP_tblChartList WHERE ChartID = @ChartID
+    IF ISNULL(@SQL, '') = ''
+        SELECT CONVERT(nvarchar(250), '') AS Remarks, CONVERT(decimal(28, 4), 0) AS ChartValue WHERE 1 = 0
+    ELSE
+        EXEC (@SQL)
+END
+GO
+-- A column chart's values by period (PeriodID, JoinValue, QuitValue, BalValue) from its stored query.
+CREATE PROCEDURE AP_spChartMenu2 @ChartID nvarchar(20)
+AS
+BEGIN
+    DECLARE @SQL nvarchar(max)
+    SET @SQL = NULL
+    SELECT @SQL = [SQL] FROM AP_tblChartList WHERE ChartID = @ChartID
+    IF ISNULL(@SQL, '') = ''
+        SELECT CONVERT(nvarchar(7), '') AS PeriodID, CONVERT(decimal(28, 4), 0) AS JoinValue, CONVERT(decimal(28, 4), 0) AS QuitValue,
+            CONVERT(decimal(28, 4), 0) AS BalValue WHERE 1 = 0
+    ELSE
+        EXEC (@SQL)
+END
+GO
+
+------------------------------------------------------------------------------------------------------------------------
+-- Libs loaders: setup, configuration, grids, dates, report parameters, sessions, scratch tables, passwords
+------------------------------------------------------------------------------------------------------------------------
+-- Which document types are switched off (Libs AP_clsConfig).
+CREATE PROCEDURE AP_spConfig_Load
+AS
+    SELECT TransID, IsDisable FROM AP_tblTransList ORDER BY TransID
+GO
+-- Document types; @Where is the caller's " WHERE ..." on alias T.
+CREATE PROCEDURE AP_spTransSetup_Load @Where nvarchar(max) = '', @LangID nvarchar(10) = 'VN'
+AS
+BEGIN
+    DECLARE @SQL nvarchar(max)
+    SET @SQL = 'SELECT T.TransID, CASE WHEN @LangID = ''EG'' AND ISNULL(T.TransNameEG, '''') <> '''' THEN T.TransNameEG ELSE T.TransNameVN END AS TransName, '
+        + 'T.CodeID, T.AutomaticID, T.PeriodID1, T.PeriodID2, T.Barcode, T.IsAuto, T.IsApp, T.IsMsg, T.IsDisable, T.IsJournal, T.iApp '
+        + 'FROM AP_tblTransList T ' + ISNULL(@Where, '') + ' ORDER BY T.TransID'
+    EXEC sp_executesql @SQL, N'@LangID nvarchar(10)', @LangID = @LangID
+END
+GO
+CREATE PROCEDURE AP_spGridBar_Get @SearchID nvarchar(50)
+AS
+    SELECT GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, IsFrozen, IsLockedFind, GridColSearch, ToolTipText,
+        DataType, GridColFormat, Minimum, Maximum
+    FROM AP_tblGridBar WHERE (SearchID = @SearchID) ORDER BY GridColOrder, GridColData
+GO
+-- The grid's columns with the user's saved layout over the grid's own settings.
+CREATE PROCEDURE AP_spGridSave_Load @GridID nvarchar(50), @UserID nvarchar(50)
+AS
+    SELECT B.GridColData, B.GridColName, ISNULL(S.ColumnWidth, B.GridColWidth) AS ColumnWidth, ISNULL(S.IsAllowEdit, 1) AS IsAllowEdit,
+        ISNULL(S.IsAllowView, 1) AS IsAllowView, ISNULL(S.IsReadOnly, B.IsReadOnly) AS IsReadOnly, ISNULL(S.IsVisible, B.IsVisible) AS IsVisible
+    FROM AP_tblGridBar B LEFT JOIN AP_tblGridSave S ON S.GridID = B.SearchID AND S.GridColData = B.GridColData AND S.UserID = @UserID
+    WHERE (B.SearchID = @GridID)
+    ORDER BY B.GridColOrder, B.GridColData
+GO
+CREATE PROCEDURE AP_spGridSaveTmp_Save @UserID nvarchar(50), @SearchID nvarchar(50), @GridColData nvarchar(50), @ColumnWidth int,
+    @IsAllowEdit bit, @IsAllowView bit, @IsReadOnly bit, @IsVisible bit, @SessionID nvarchar(50)
+AS
+    INSERT INTO AP_tblGridSaveTmp (SessionID, UserID, SearchID, GridColData, ColumnWidth, IsAllowEdit, IsAllowView, IsReadOnly, IsVisible)
+    VALUES (@SessionID, @UserID, @SearchID, @GridColData, ISNULL(@ColumnWidth, 100), ISNULL(@IsAllowEdit, 1), ISNULL(@IsAllowView, 1),
+        ISNULL(@IsReadOnly, 0), ISNULL(@IsVisible, 1))
+GO
+-- The staged rows of @SessionID become the user's layout of the grid.
+CREATE PROCEDURE AP_spGridSave_Save @UserID nvarchar(50), @GridID nvarchar(50), @SessionID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM AP_tblGridSave WHERE UserID = @UserID AND GridID = @GridID
+    INSERT INTO AP_tblGridSave (UserID, GridID, GridColData, ColumnWidth, IsAllowEdit, IsAllowView, IsReadOnly, IsVisible)
+    SELECT @UserID, @GridID, GridColData, MAX(ColumnWidth), MAX(CONVERT(INT, IsAllowEdit)), MAX(CONVERT(INT, IsAllowView)),
+        MAX(CONVERT(INT, IsReadOnly)), MAX(CONVERT(INT, IsVisible))
+    FROM AP_tblGridSaveTmp WHERE SessionID = @SessionID GROUP BY GridColData
+    DELETE FROM AP_tblGridSaveTmp WHERE SessionID = @SessionID
+END
+GO
+CREATE PROCEDURE AP_spGridSave_Del @GridID nvarchar(50), @UserID nvarchar(50)
+AS
+    DELETE FROM AP_tblGridSave WHERE GridID = @GridID AND UserID = @UserID
+GO
+-- Copies user 1's layout of the grid to user 2.
+CREATE PROCEDURE AP_spGridSave_Copy @GridID nvarchar(50), @UserID1 nvarchar(50), @UserID2 nvarchar(50)
+AS
+BEGIN
+    DELETE FROM AP_tblGridSave WHERE GridID = @GridID AND UserID = @UserID2
+    INSERT INTO AP_tblGridSave (UserID, GridID, GridColData, ColumnWidth, IsAllowEdit, IsAllowView, IsReadOnly, IsVisible)
+    SELECT @UserID2, GridID, GridColData, ColumnWidth, IsAllowEdit, IsAllowView, IsReadOnly, IsVisible
+    FROM AP_tblGridSave WHERE GridID = @GridID AND UserID = @UserID1
+END
+GO
+-- Whether @Date may be entered by the user: iReturn 0 when it may, 1 when it lies outside Date1..Date2 (the days before
+-- and after today that AP_tblDateLocked allows), 2 when its period is locked.
+CREATE PROCEDURE AP_spDateLocked_Get @UserID nvarchar(50), @Date datetime, @TransID nvarchar(50) = 'CYVOTOR', @iApp tinyint = 0
+AS
+BEGIN
+    DECLARE @Today datetime, @Date1 datetime, @Date2 datetime, @iReturn int
+    SET @Today = CONVERT(datetime, CONVERT(date, GETDATE()))
+    SET @Date1 = NULL
+    SET @Date2 = NULL
+    SELECT @Date1 = DATEADD(DAY, -iDate1, @Today), @Date2 = DATEADD(DAY, iDate2, @Today) FROM AP_tblDateLocked WHERE UserID = @UserID AND iLocked > 0
+    SET @iReturn = 0
+    IF @Date1 IS NOT NULL AND (CONVERT(date, @Date) < CONVERT(date, @Date1) OR CONVERT(date, @Date) > CONVERT(date, @Date2))
+        SET @iReturn = 1
+    ELSE IF EXISTS (SELECT 1 FROM AP_tblPeriodList WHERE IsLocked = 1 AND @Date BETWEEN Date1 AND Date2)
+        SET @iReturn = 2
+    SELECT @iReturn AS iReturn, CONVERT(nvarchar(10), ISNULL(@Date1, @Date), 103) AS Date1, CONVERT(nvarchar(10), ISNULL(@Date2, @Date), 103) AS Date2
+END
+GO
+CREATE PROCEDURE AP_spFastReportPara_Save @SessionID nvarchar(50) = NULL, @ClientID nvarchar(100), @ReportID nvarchar(50), @Year1 int = NULL,
+    @Year2 int = NULL, @PeriodID1 nvarchar(7) = NULL, @PeriodID2 nvarchar(7) = NULL, @Date1 datetime, @Date2 datetime, @iData tinyint = 1,
+    @EntryID nvarchar(50) = NULL, @BranchID nvarchar(50) = NULL, @DepartmentID nvarchar(50) = NULL, @JobTitleID nvarchar(50) = NULL,
+    @WorkDayID nvarchar(50) = NULL, @EmployeeID nvarchar(50) = NULL, @iOption int = 0, @OptionText nvarchar(500) = NULL, @CanPrt bit = 1
+AS
+BEGIN
+    DELETE FROM AP_tblFastReportPara WHERE ClientID = @ClientID AND ReportID = @ReportID
+    INSERT INTO AP_tblFastReportPara (ClientID, ReportID, SessionID, Year1, Year2, PeriodID1, PeriodID2, Date1, Date2, iData, EntryID,
+        BranchID, DepartmentID, JobTitleID, WorkDayID, EmployeeID, iOption, OptionText, CanPrt)
+    VALUES (@ClientID, @ReportID, @SessionID, @Year1, @Year2, @PeriodID1, @PeriodID2, @Date1, @Date2, ISNULL(@iData, 1), @EntryID,
+        @BranchID, @DepartmentID, @JobTitleID, @WorkDayID, @EmployeeID, ISNULL(@iOption, 0), @OptionText, ISNULL(@CanPrt, 1))
+END
+GO
+CREATE PROCEDURE AP_spFastReportPara_Get @ClientID nvarchar(100), @ReportID nvarchar(50)
+AS
+    SELECT SessionID, Year1, Year2, PeriodID1, PeriodID2, Date1, Date2, iData, EntryID, BranchID, DepartmentID, JobTitleID,
+        WorkDayID, EmployeeID, iOption, OptionText, CanPrt
+    FROM AP_tblFastReportPara WHERE ClientID = @ClientID AND ReportID = @ReportID
+GO
+-- One picked code of a list for a session (Libs JS_Session.Save3/Save4).
+CREATE PROCEDURE AP_spSessionList_3Save @SessionID nvarchar(50), @UserID nvarchar(50), @CFID nvarchar(50), @CodeID nvarchar(50)
+AS
+    IF NOT EXISTS (SELECT 1 FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = @CFID AND CodeID = @CodeID)
+        INSERT INTO AP_tblSessionList (SessionID, CFID, CodeID, IsRead, IsWrite, UserID) VALUES (@SessionID, @CFID, @CodeID, 1, 1, @UserID)
+GO
+-- The codes of the list @CFID that match @CodeID ('%': all) and the caller's @SQLFillter, with the user's rights
+-- (@iAllow 1: those the user may read, 2: write, 0: all), become the session's picks (Libs JS_Session.Save12).
+CREATE PROCEDURE AP_spSessionList_2Save @SessionID nvarchar(50), @UserID nvarchar(50), @CFID nvarchar(50), @CodeID nvarchar(50) = '%',
+    @SQLFillter nvarchar(max) = '', @iAllow tinyint = 0
+AS
+BEGIN
+    DECLARE @Src nvarchar(200), @Col nvarchar(50), @SQL nvarchar(max)
+    SET @Col = @CFID
+    SET @Src = CASE @CFID WHEN 'BranchID' THEN 'AP_ftBranchList(@UserID)' WHEN 'DepartmentID' THEN 'AP_ftDepartmentList(@UserID)'
+        WHEN 'StoreID' THEN 'CF_ftStoreList(@UserID)' WHEN 'AccountID' THEN 'CF_tblAccountList' WHEN 'ItemGrpID' THEN 'CF_tblItemGrpList'
+        WHEN 'TransID' THEN 'AP_tblTransList' WHEN 'ShiftID' THEN 'HC_tblShiftList' WHEN 'JobTitleID' THEN 'HC_tblJobTitleList' ELSE NULL END
+    IF @CFID IN ('CashAcctID', 'AcctID') SELECT @Src = 'CF_tblAccountList', @Col = 'AccountID'
+    IF @CFID = 'CFO' SELECT @Src = 'CF_tblObjectList', @Col = 'ObjectID'
+    IF @Src IS NULL
+    BEGIN
+        RAISERROR ('AP_spSessionList_2Save: unknown list %s.', 16, 1, @CFID)
+        RETURN
+    END
+    SET @SQL = 'INSERT INTO AP_tblSessionList (SessionID, CFID, CodeID, IsRead, IsWrite, UserID) SELECT @SessionID, @CFID, L.' + @Col + ', '
+        + CASE WHEN @Src LIKE '%(@UserID)' THEN 'L.IsRead, L.IsWrite' ELSE 'CONVERT(BIT, 1), CONVERT(BIT, 1)' END + ', @UserID FROM ' + @Src
+        + ' L WHERE (L.' + @Col + ' LIKE @CodeID)'
+        + CASE WHEN ISNULL(@SQLFillter, '') <> '' THEN ' AND (' + @SQLFillter + ')' ELSE '' END
+        + CASE WHEN @iAllow = 1 AND @Src LIKE '%(@UserID)' THEN ' AND (L.IsRead = 1)' WHEN @iAllow = 2 AND @Src LIKE '%(@UserID)' THEN ' AND (L.IsWrite = 1)' ELSE '' END
+    DELETE FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = @CFID
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @CFID nvarchar(50), @UserID nvarchar(50), @CodeID nvarchar(50)',
+        @SessionID = @SessionID, @CFID = @CFID, @UserID = @UserID, @CodeID = @CodeID
+END
+GO
+CREATE PROCEDURE AP_spSessionList_Del @SessionID nvarchar(50), @CFID nvarchar(50) = '%'
+AS
+    DELETE FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID LIKE @CFID
+GO
+-- Drops the workstation's scratch tables z<OutputName><TempName> ('%': all of them).
+CREATE PROCEDURE AP_spTempTableDelete @TempName nvarchar(200) = '%', @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @Name nvarchar(300)
+    SET @Name = NULL
+    SELECT TOP 1 @Name = name FROM sys.tables WHERE name LIKE 'z' + @OutputName + @TempName ORDER BY name
+    WHILE @Name IS NOT NULL
+    BEGIN
+        EXEC ('DROP TABLE [' + @Name + ']')
+        SET @Name = NULL
+        SELECT TOP 1 @Name = name FROM sys.tables WHERE name LIKE 'z' + @OutputName + @TempName ORDER BY name
+    END
+END
+GO
+-- An empty scratch copy z<OutputName><TempName> of @TableName, keyed on @PrimaryID.
+CREATE PROCEDURE AP_spTempTableCreate @TableName nvarchar(200), @TempName nvarchar(200), @PrimaryID nvarchar(200), @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @Name nvarchar(300)
+    SET @Name = 'z' + @OutputName + @TempName
+    IF OBJECT_ID(@Name) IS NOT NULL EXEC ('DROP TABLE [' + @Name + ']')
+    EXEC ('SELECT * INTO [' + @Name + '] FROM [' + @TableName + '] WHERE 1 = 0')
+    EXEC ('ALTER TABLE [' + @Name + '] ADD CONSTRAINT [PK_' + @Name + '] PRIMARY KEY ([' + @PrimaryID + '])')
+END
+GO
+-- Password change (Libs JS_sUserPassSave): the hash and salt the client made.
+CREATE PROCEDURE AP_spUserList_Pass @UserID nvarchar(50), @UserPass nvarchar(100), @UserSalt nvarchar(10)
+AS
+    UPDATE AP_tblUserList SET UserPass = @UserPass, UserSalt = @UserSalt WHERE UserID = @UserID
+GO
+
+------------------------------------------------------------------------------------------------------------------------
+-- Reports (011 FR, 023 AP_frmReportManager), signers, F8 search, tiles, maintenance, server jobs (006 SVR)
+------------------------------------------------------------------------------------------------------------------------
+-- The layouts of a report, the one to use first (lowest iOrder).
+CREATE PROCEDURE AP_spFastReportList_Get @ReportID nvarchar(50), @UserID nvarchar(50) = NULL, @IsWelvoTro bit = 0
+AS
+    SELECT RowID, ReportID, ReportName, FolderName, CZID, ReportFile, IsSource, FileSource, [SQL], SQL1, SQL2, SQL3, Remarks, iOrder,
+        CreatorID, CreatedDate, ModifiedDate
+    FROM AP_tblFastReportList WHERE (ReportID = @ReportID) ORDER BY iOrder, ReportName
+GO
+CREATE PROCEDURE AP_spFastReportList_Save @RowID nvarchar(50), @ReportID nvarchar(50), @ReportName nvarchar(250), @FolderName nvarchar(250),
+    @CZID nvarchar(50), @ReportFile nvarchar(250), @IsSource bit, @FileSource varbinary(max) = NULL, @Remarks nvarchar(500),
+    @SQL nvarchar(max), @iOrder tinyint, @CreatorID nvarchar(50)
+AS
+    INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, CZID, ReportFile, IsSource, FileSource, Remarks, [SQL], iOrder, CreatorID)
+    VALUES (@RowID, @ReportID, @ReportName, @FolderName, @CZID, @ReportFile, @IsSource, @FileSource, @Remarks, @SQL, @iOrder, @CreatorID)
+GO
+-- The layout file is replaced only when @IsUpdate.
+CREATE PROCEDURE AP_spFastReportList_Update @RowID nvarchar(50), @ReportName nvarchar(250), @FolderName nvarchar(250), @CZID nvarchar(50),
+    @ReportFile nvarchar(250), @IsSource bit, @FileSource varbinary(max) = NULL, @Remarks nvarchar(500), @SQL nvarchar(max), @iOrder tinyint,
+    @IsUpdate bit = 0
+AS
+    UPDATE AP_tblFastReportList SET ReportName = @ReportName, FolderName = @FolderName, CZID = @CZID, ReportFile = @ReportFile,
+        IsSource = @IsSource, FileSource = CASE WHEN @IsUpdate = 1 THEN @FileSource ELSE FileSource END, Remarks = @Remarks, [SQL] = @SQL,
+        iOrder = @iOrder, ModifiedDate = GETDATE()
+    WHERE RowID = @RowID
+GO
+CREATE PROCEDURE AP_spFastReportList_Delete @RowID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM AP_tblFastReportLang WHERE FRRowID = @RowID
+    DELETE FROM AP_tblFastReportList WHERE RowID = @RowID
+END
+GO
+-- A text box is added once; its translations, once edited, stay.
+CREATE PROCEDURE AP_spFastReportLang_Save @FRRowID nvarchar(50), @ReportName nvarchar(250), @TextBoxName nvarchar(100), @TextBoxText nvarchar(max),
+    @TextVN nvarchar(max), @TextEG nvarchar(max)
+AS
+    IF NOT EXISTS (SELECT 1 FROM AP_tblFastReportLang WHERE FRRowID = @FRRowID AND TextBoxName = @TextBoxName)
+        INSERT INTO AP_tblFastReportLang (FRRowID, TextBoxName, ReportName, TextBoxText, TextVN, TextEG)
+        VALUES (@FRRowID, @TextBoxName, @ReportName, @TextBoxText, @TextVN, @TextEG)
+GO
+CREATE PROCEDURE AP_spSigner_Get @BranchID nvarchar(50)
+AS
+    SELECT TOP 1 RowID, BranchID, Director, Chief, Cashier, Payer, Payee, Stockman, QC, Shipper, Receiver, Creator, DevAddress
+    FROM AP_tblSigner WHERE (BranchID = @BranchID)
+GO
+-- F8: the document with number @EntryID, through the journal that every document posts to.
+CREATE PROCEDURE AP_spSearch @EntryID nvarchar(50)
+AS
+    SELECT TOP 1 J.TransID, M.ModuleID, J.MRowID
+    FROM GJ_tblJournalEntry J INNER JOIN AP_tblMenuList M ON M.MenuID = J.TransID
+    WHERE (J.DocumentID = @EntryID)
+    ORDER BY J.DocumentDate DESC
+GO
+-- The start page's tiles: the user's logged alerts per kind (AlertID), all of them (AlertID0) and by level 1..4.
+CREATE PROCEDURE AP_spMetroAlert @UserID nvarchar(50)
+AS
+    SELECT AlertID, COUNT(*) AS AlertID0, SUM(CASE WHEN iLevel = 1 THEN 1 ELSE 0 END) AS AlertID1,
+        SUM(CASE WHEN iLevel = 2 THEN 1 ELSE 0 END) AS AlertID2, SUM(CASE WHEN iLevel = 3 THEN 1 ELSE 0 END) AS AlertID3,
+        SUM(CASE WHEN iLevel = 4 THEN 1 ELSE 0 END) AS AlertID4
+    FROM UT_tblAlertLog
+    WHERE (ISNULL(UserID, '') IN ('', @UserID))
+    GROUP BY AlertID
+    ORDER BY AlertID
+GO
+-- Maintenance (Libs JS_DataMaint.DataClean, 006 SVR): drops the scratch tables z... and the filter sessions of past days.
+CREATE PROCEDURE AP_spClear
+AS
+BEGIN
+    DECLARE @Name nvarchar(300)
+    SET @Name = NULL
+    SELECT TOP 1 @Name = name FROM sys.tables WHERE name LIKE 'z%' ORDER BY name
+    WHILE @Name IS NOT NULL
+    BEGIN
+        EXEC ('DROP TABLE [' + @Name + ']')
+        SET @Name = NULL
+        SELECT TOP 1 @Name = name FROM sys.tables WHERE name LIKE 'z%' ORDER BY name
+    END
+    DELETE FROM AP_tblSessionList WHERE CreatedDate < CONVERT(date, GETDATE())
+    DELETE FROM AP_tblGridSaveTmp
+END
+GO
+-- Server jobs (006 JS_SVRN, JS_SVRD, JS_SVRS): a job's steps run in Ordinal order; iExec 1 runs [SQL] as text, 2 as a
+-- procedure, any other value names a built-in routine (POST, CBB, IVB, DUE, STATUS, ALERT, DMT). iInterval in minutes.
+CREATE TABLE AP_tblCyvotorSVR (
+    MRowID nvarchar(50) NOT NULL PRIMARY KEY,
+    JobName nvarchar(200) NULL,
+    iInterval int NOT NULL DEFAULT 1440,
+    NextDate datetime NULL,
+    LastDate datetime NULL,
+    IsActive bit NOT NULL DEFAULT 1
+)
+GO
+CREATE TABLE AP_tblCyvotorSVRDetail (
+    RowID nvarchar(50) NOT NULL PRIMARY KEY,
+    MRowID nvarchar(50) NOT NULL,
+    Ordinal int NOT NULL DEFAULT 0,
+    StepName nvarchar(200) NULL,
+    [SQL] nvarchar(max) NULL,
+    iExec tinyint NOT NULL DEFAULT 0
+)
+GO
+-- A step's parameters; ParaType 2 date, 3 decimal, 4 bit, other text.
+CREATE TABLE AP_tblCyvotorSVRSub (
+    RowID nvarchar(50) NOT NULL PRIMARY KEY,
+    SRowID nvarchar(50) NOT NULL,
+    Ordinal int NOT NULL DEFAULT 0,
+    ParaName nvarchar(100) NOT NULL,
+    ParaType tinyint NOT NULL DEFAULT 1,
+    ParaValue nvarchar(500) NULL
+)
+GO
+CREATE PROCEDURE AP_spCyvotorSVR_Get
+AS
+    SELECT MRowID, JobName FROM AP_tblCyvotorSVR WHERE (IsActive = 1) ORDER BY MRowID
+GO
+-- The job when it is active and due.
+CREATE PROCEDURE AP_spCyvotorSVRNext_Get @MRowID nvarchar(50)
+AS
+    SELECT MRowID, NextDate FROM AP_tblCyvotorSVR
+    WHERE (MRowID = @MRowID) AND (IsActive = 1) AND (NextDate IS NULL OR NextDate <= GETDATE())
+GO
+CREATE PROCEDURE AP_spCyvotorSVRNext_Save @MRowID nvarchar(50)
+AS
+    UPDATE AP_tblCyvotorSVR SET LastDate = GETDATE(), NextDate = DATEADD(MINUTE, iInterval, GETDATE()) WHERE MRowID = @MRowID
+GO
+CREATE PROCEDURE AP_spCyvotorSVRDetail_Get @MRowID nvarchar(50)
+AS
+    SELECT RowID, [SQL], iExec, StepName FROM AP_tblCyvotorSVRDetail WHERE (MRowID = @MRowID) ORDER BY Ordinal
+GO
+CREATE PROCEDURE AP_spCyvotorSVRSub_Get @SRowID nvarchar(50)
+AS
+    SELECT ParaName, ParaType, ParaValue FROM AP_tblCyvotorSVRSub WHERE (SRowID = @SRowID) ORDER BY Ordinal
+GO

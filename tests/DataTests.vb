@@ -1,0 +1,166 @@
+Imports System.Data.SqlClient
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports Cyvotor.ERP
+Imports Cyvotor.Libs
+Imports Xunit
+
+''' <summary>
+''' Starts the SQL Server stand-in (bin/SqlServerStandIn.exe) on free ports with a fresh data folder, so db/*.sql is
+''' loaded into a new database, and gives the tests a local store whose connection profile points at it.
+''' </summary>
+Public Class SqlServerFixture
+    Implements IDisposable
+    Public ReadOnly Port As Integer = FreePort()
+    Public ReadOnly LicencePort As Integer = FreePort()
+    Public ReadOnly StoreDir As String = Path.Combine(Path.GetTempPath(), "cyvotor-db-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly _Server As Process
+
+    Public Sub New()
+        Dim _Bin As String = AppDomain.CurrentDomain.BaseDirectory
+        Directory.CreateDirectory(StoreDir)
+        _Server = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" --port {1} --licence-port {2} --data ""{3}""",
+                                Path.Combine(_Bin, "SqlServerStandIn.exe"), Port, LicencePort, Path.Combine(StoreDir, "sql"))) With {
+                                .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        Dim _Line As String = _Server.StandardOutput.ReadLine()
+        While _Line IsNot Nothing AndAlso Not _Line.Contains("listening")
+            _Line = _Server.StandardOutput.ReadLine()
+        End While
+        If _Line Is Nothing Then
+            Throw New Exception("The SQL Server stand-in did not start: " & _Server.StandardError.ReadToEnd())
+        End If
+
+        File.Copy(Path.Combine(_Bin, "Cyvotor.Info.sql"), Path.Combine(StoreDir, "Cyvotor.Info.sql"))
+        AppDomain.CurrentDomain.SetData("DataDirectory", StoreDir)
+        Common.JS_IsSVRMode = True
+        Dim _Profile As New JS_CECN With {.RowID = "TEST", .SQLLAN = "", .SQLServer = "127.0.0.1," & Port, .SQLData = "Welvotro",
+                                          .SQLUser = "sa", .SQLPass = "sa"}
+        _Profile.Save(2)
+    End Sub
+
+    Private Shared Function FreePort() As Integer
+        Dim _Listener As New TcpListener(IPAddress.Loopback, 0)
+        _Listener.Start()
+        FreePort = CType(_Listener.LocalEndpoint, IPEndPoint).Port
+        _Listener.Stop()
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Common.JS_IsSVRMode = False
+        AppDomain.CurrentDomain.SetData("DataDirectory", Nothing)
+        If Not _Server.HasExited Then _Server.Kill()
+        _Server.Dispose()
+    End Sub
+End Class
+
+''' <summary>
+''' The product's database (db/) through the Libs data wrappers, as the program joins them: the connection profile,
+''' the start-up procedures, text queries, transactions, the rights on menus and the licence check.
+''' </summary>
+Public Class DataTests
+    Implements IClassFixture(Of SqlServerFixture)
+    Private ReadOnly _Db As SqlServerFixture
+
+    Public Sub New(ByVal _Fixture As SqlServerFixture)
+        _Db = _Fixture
+        AppDomain.CurrentDomain.SetData("DataDirectory", _Db.StoreDir)
+        Assert.Equal(0, CInt(Data.JS_sConnectString("")))
+        Common.JS_UserID = "ADMIN" : Common.JS_BranchID = "CN01" : Common.JS_IsAdmin = True
+    End Sub
+
+    <Fact>
+    Public Sub ConnectString_TriesTheStoredProfileAndReportsAServerThatIsDown()
+        Dim _Down As New JS_CECN With {.RowID = "DOWN", .SQLLAN = "", .SQLServer = "127.0.0.1,1", .SQLData = "Welvotro", .SQLUser = "sa", .SQLPass = "sa"}
+        Try
+            Assert.True(_Down.SetActive() AndAlso _Down.Save(2))
+            Assert.Equal(2, CInt(Data.JS_sConnectString("")))
+        Finally
+            _Down.Del("DOWN")
+        End Try
+        Assert.Equal(0, CInt(Data.JS_sConnectString("")))
+        Assert.Equal("Welvotro", CNN.JS_SQLData)
+        Assert.Equal("1", Data.JS_fReturn1Value("SELECT COUNT(*) FROM AP_tblUserList WHERE (UserID='ADMIN')", True).ToString())
+    End Sub
+
+    <Fact>
+    Public Sub StartUp_LoadsSetupModulesAndTheMenuTree()
+        Assert.Equal("2026/12", New JS_APSetup().PeriodID)
+        Assert.Equal("2026/01", New JS_HRSetup().PeriodID1)
+
+        Common.AP_Application = 0 : Common.JS_Lang = "VN"
+        Dim _Menu As New AP_clsMenuList
+        Dim _Modules As DataTable = _Menu.ModuleList()
+        Assert.Contains("CF", _Modules.AsEnumerable().Select(Function(r) r.Field(Of String)("ModuleID")))
+        _Menu.ModuleID = "CF" : _Menu.MenuList()
+        Dim _Top As List(Of DataRow) = _Menu.MenuList("")
+        Assert.True(_Top.Count > 0 AndAlso _Top.All(Function(r) CBool(r("IsParent"))))
+        Dim _Leaves As List(Of DataRow) = _Menu.MenuList(_Top(0).Field(Of String)("MenuID"))
+        Dim _Object As DataRow = _Leaves.Single(Function(r) r.Field(Of String)("MenuID") = "CFO")
+        Assert.Equal("Đối tượng", _Object("MenuName"))
+        Assert.True(CBool(_Object("IsAllow")) AndAlso Not CBool(_Object("IsParent")))
+
+        DataLoad.WelvotroCache("")
+        Assert.NotNull(Data.JS_fReturnDataTable("CF_spItemList_Get", {"@Where"}, {"WHERE (IsERP=1)"}, True))
+        Assert.True(CBool(Data.JS_fTempTableClear("%")))
+    End Sub
+
+    <Fact>
+    Public Sub TextQuery_ReadsTheSeededAdministratorsPassword()
+        Dim _User As DataTable = Data.JS_fReturnDataTable("SELECT UserPass, UserSalt FROM AP_tblUserList WHERE (UserID=@UserID)",
+                                                          {"@UserID"}, {"ADMIN"}, False)
+        Dim _Code As New JS_Encryp(_User.Rows(0).Field(Of String)("UserSalt"))
+        Assert.True(_Code.VerifyCode("123456", _User.Rows(0).Field(Of String)("UserPass")))
+    End Sub
+
+    <Fact>
+    Public Sub ExecuteNonQuery_CommitsAndRollsBackOnAServerError()
+        Assert.True(Data.JS_fExecuteNonQuery("AP_spMenuFavorite_Add", {"@MenuID", "@UserID", "@FavoriteID"}, {"CFO", "ADMIN", "1"}, True))
+        Assert.Equal(1, Data.JS_fReturnDataTable("SELECT RowID FROM AP_tblMenuFavorite WHERE (UserID='ADMIN') AND (MenuID='CFO')", False).Rows.Count)
+
+        Assert.False(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblSystemList(FillterID, CodeID, CodeName) VALUES('TEST', 'A', N'a'); " &
+                                              "INSERT INTO AP_tblSystemList(FillterID, CodeID, CodeName) VALUES('TEST', 'A', N'b')"))
+        Assert.Equal(0, Data.JS_fReturnDataTable("SELECT CodeID FROM AP_tblSystemList WHERE (FillterID='TEST')", False).Rows.Count)
+        Assert.False(Data.JS_fExecuteNonQuery("UT_spMessage_Set", {"@ColName", "@RowID"}, {"Subject", "X"}, True))
+    End Sub
+
+    <Fact>
+    Public Sub Rights_MenusAndEntryDatesFollowTheUsersGroupsAndLocks()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblUserList(UserID, UserName, IsGroup) VALUES('G1', N'Kế toán', 1); " &
+            "INSERT INTO AP_tblUserList(UserID, UserName, BranchID) VALUES('U1', N'Người dùng', 'CN01'); " &
+            "INSERT INTO AP_tblUserMap(UserID, GroupID) VALUES('U1', 'G1'); " &
+            "INSERT INTO AP_tblMenuAllow(UserID, MenuID, IsRun, IsAdd, iPri) VALUES('G1', 'CFO', 1, 1, 2); " &
+            "INSERT INTO AP_tblDateLocked(UserID, iLocked, iDate1, iDate2) VALUES('U1', 1, 3, 3)"))
+        Try
+            Common.JS_UserID = "U1" : Common.JS_IsAdmin = False
+            Dim _Object As New JS_MenuAllow("CFO") With {.IsShowMsg = False}
+            Assert.True(_Object.Allow())
+            Assert.True(_Object.CanAdd AndAlso Not _Object.CanDel)
+            Assert.Equal(2, CInt(_Object.iPri))
+            Dim _Item As New JS_MenuAllow("CFI") With {.IsShowMsg = False}
+            Assert.False(_Item.Allow())
+
+            Assert.True(CBool(Funs.JS_fDateVerified(Today.AddDays(-3))))
+            Assert.False(CBool(Funs.JS_fDateVerified(Today.AddDays(-4))))
+        Finally
+            Common.JS_UserID = "ADMIN" : Common.JS_IsAdmin = True
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Licence_TheCentralServerRefusesThisWorkstation()
+        If SQLCE.JS_sCEDataTable("SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE (TABLE_NAME='Client')").Rows.Count = 0 Then
+            Assert.True(SQLCE.JS_sCEExeQuery("CREATE TABLE [Client]([ClientID] nvarchar(50) NOT NULL PRIMARY KEY, [SiteKeyID] nvarchar(50) NOT NULL, IsWeb BIT NOT NULL DEFAULT(1))"))
+        End If
+        Assert.True(SQLCE.JS_sCEExeQuery("DELETE FROM WelvotroSVR"))
+        Assert.True(SQLCE.JS_sCEExeQuery("INSERT INTO WelvotroSVR([IP], [Data], [Login], [Pass]) VALUES(@IP, 'Welvotro.SVR', 'sa', 'sa')",
+                                         {"@IP"}, {"127.0.0.1," & _Db.LicencePort}))
+
+        Dim _Client As New JS_Client
+        Assert.True(_Client.ClientLoad())
+        Assert.True(_Client.IsWelvotroON)
+        Assert.False(_Client.Customer.IsRegisted)
+        Assert.False(_Client.IsAllow())
+    End Sub
+End Class
