@@ -466,7 +466,7 @@ Public Class HT_frmItemPrice
             ' printed only after that call succeeds.
             .SQL = "SELECT * FROM [z" & Common.JS_OutputName & "_HT_tmpItemPrice]"
         End With
-        If RunSP(aFR) Then JS_MenuFR(aFR)
+        If RunSP(aFR) Then MenuFR.JS_MenuFR(aFR)
     End Sub
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         Dim bReturn As Boolean = False
