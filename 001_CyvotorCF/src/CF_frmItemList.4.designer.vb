@@ -31,7 +31,7 @@ Partial Class CF_frmItemList
         DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvPro.DefaultCellStyle = DataGridViewCellStyle6
         Me.dgvPro.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvPro.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.[End]
+        Me.dgvPro.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
         Me.dgvPro.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.dgvPro.IsFindAuto = True
         Me.dgvPro.IsHideZero = False
@@ -320,15 +320,15 @@ Partial Class CF_frmItemList
         '
         'btnZenrofen
         '
-        Me.btnZenrofen.AutoExpandOnClick = True
-        Me.btnZenrofen.ButtonStyle = DevComponents.DotNetBar.eButtonStyle.ImageAndText
-        Me.btnZenrofen.Name = "btnZenrofen"
-        Me.btnZenrofen.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.btnPro, Me.btnCus, Me.btnProImp1, Me.btnProImp2, Me.btnCusImp})
-        Me.btnZenrofen.Symbol = ChrW(&HF00B)
-        Me.btnZenrofen.SymbolColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
-        Me.btnZenrofen.SymbolSize = 12.0!
-        Me.btnZenrofen.Text = "Cty Zenrofen"
-        Me.btnZenrofen.Visible = False
+        Me.btnHaca.AutoExpandOnClick = True
+        Me.btnHaca.ButtonStyle = DevComponents.DotNetBar.eButtonStyle.ImageAndText
+        Me.btnHaca.Name = "btnZenrofen"
+        Me.btnHaca.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.btnPro, Me.btnCus, Me.btnProImp1, Me.btnProImp2, Me.btnCusImp})
+        Me.btnHaca.Symbol = ChrW(&HF00B)
+        Me.btnHaca.SymbolColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.btnHaca.SymbolSize = 12.0!
+        Me.btnHaca.Text = "Cty Zenrofen"
+        Me.btnHaca.Visible = False
         '
         'btnPro
         '

@@ -48,7 +48,7 @@ Public Class CF_frmItemPictureAdd
         Dim ImageByte() As Byte = Nothing
         ImageByte = JS_sFile2Byte(picImage.Image)
         Dim Cmd As New SqlClient.SqlCommand
-        Dim Conn As New SqlClient.SqlConnection(CNN())
+        Dim Conn As New SqlClient.SqlConnection(AP_Code.CNN())
         Try
             Conn.Open()
             With Cmd

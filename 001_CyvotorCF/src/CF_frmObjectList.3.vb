@@ -116,13 +116,13 @@ Partial Public Class CF_frmObjectList
 
     Private Sub JS_ActionBar1_StatusChanged(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.StatusChanged
         dgvList.Enabled = CloseButton
-        ' Changing the code and setting access are allowed only in Edit status and with the edit
-        ' right.
-        btnID.Enabled = Status = ActionStatus.Edit AndAlso CanEdit
-        If Status = ActionStatus.Delete Then
+        ' Changing the code and setting access are allowed only while browsing (View) and with the
+        ' edit right; the code box is frozen while editing.
+        btnID.Enabled = Status = JS_eStatus.View AndAlso CanEdit
+        If Status = JS_eStatus.Edit Then
             txtObjectID.Enabled = False
         End If
-        btnAllow.Enabled = IIf(Status = ActionStatus.Edit, CanEdit, False)
+        btnAllow.Enabled = IIf(Status = JS_eStatus.View, CanEdit, False)
     End Sub
 
     Private Sub btnID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnID.Click

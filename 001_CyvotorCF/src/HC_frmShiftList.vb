@@ -122,4 +122,201 @@ Partial Public Class HC_frmShiftList
             JS_ActionBar1.Status = 0
         End If
     End Sub
+
+#Region "Commands"
+    Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ComboHR.JS_sHCShiftType(cmbShiftTypeID)
+        ComboHR.JS_sHCSalaryList(cmbSalaryOH)
+        ComboHR.JS_sHCSalaryList(cmbSalaryOT)
+        ComboHR.JS_sHCSalaryList(cmbSalaryON)
+        ComboHR.JS_sHCSalaryList(cmbSalaryOW)
+        Call Grid()
+        dgvList.Find()
+        Call Bind()
+        JS_ActionBar1.SubMenuAdd("Add", "Sao chép", "Copy", DevComponents.DotNetBar.eShortcut.CtrlS)
+    End Sub
+    Private Sub dgvList_FindClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
+        _dt = Data.JS_fReturnDataTable(dgvList.SQLResult, False)
+        bds.DataSource = _dt
+        JS_ActionBar1.BindingBar = bds
+        dgvList.DataSource = Nothing
+        dgvList.DataSource = bds
+        Call LockEdit()
+    End Sub
+    Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
+        _dt.Rows.Add()
+        bds.Position = _dt.Rows.Count - 1
+        JS_ActionBar1.Status = 2
+        chkIsLocked.Checked = False
+        txtShiftID.Focus()
+    End Sub
+    Private Sub JS_ActionBar1_SubItemClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.SubItemClick
+        Select Case Sender.Tag
+            Case "Copy"
+                If _dt.Rows.Count <= 0 Then Return
+                If _dt.Rows(bds.Position).RowState = DataRowState.Deleted Then Return
+                Dim myRow As DataRow = _dt.NewRow
+                For i As Integer = 0 To _dt.Columns.Count - 1
+                    myRow(i) = _dt.Rows(bds.Position)(i)
+                Next
+                _dt.Rows.Add(myRow)
+                bds.Position = _dt.Rows.Count - 1
+                JS_ActionBar1.Status = 2
+                chkIsLocked.Checked = False
+                txtShiftID.Focus()
+        End Select
+    End Sub
+    Private Sub JS_ActionBar1_DeleteClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.DeleteClick
+        Dim mParameter(0) As SqlClient.SqlParameter
+        mParameter(0) = New SqlClient.SqlParameter("@ShiftID", txtShiftID.Text)
+        Dim pos As Integer = bds.Position
+        Dim mShiftID As String = txtShiftID.Text
+        If Data.JS_fExecuteNonQuery("HC_spShiftList_Del", mParameter, True) Then
+            bds.RemoveAt(pos)
+            Call LockEdit()
+            If pos = bds.Count Then
+                bds.Position = pos - 1
+            ElseIf pos > 0 Then
+                bds.Position = pos
+            End If
+            Call Subs.JS_sAuditLog(Me.MenuID, "Delete", mShiftID, 0)
+        End If
+    End Sub
+    Private Sub JS_ActionBar1_EditClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.EditClick
+        JS_ActionBar1.Status = 3
+        txtShiftName.Focus()
+    End Sub
+    Private Function BefSave() As Boolean
+        AP_Err.Clear()
+        If Funs.JS_fErrorPro(txtShiftID, Status, "") _
+            OrElse Funs.JS_fErrorPro(txtShiftName, Status, "") Then
+            Return False
+        End If
+        If Status = 2 AndAlso Data.JS_fExistID(txtShiftID.Text, "HC_tblShiftList", "ShiftID") Then
+            AP_Err.SetError(txtShiftID, "Mã danh mục này đã tồn tại. Vui lòng kiểm tra lại.")
+            txtShiftID.Focus()
+            Return False
+        End If
+        Return ControlRequire()
+    End Function
+    Private Sub JS_ActionBar1_SaveClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.SaveClick
+        If BefSave() = False Then Return
+        If Save() = False Then Return
+        Call Subs.JS_sAuditLog(Me.MenuID, IIf(Status = 2, "Add", "Edit"), txtShiftID.Text, 0)
+        Call LockEdit()
+    End Sub
+    Private Function Save() As Boolean
+        Dim tmpReturn As Boolean = False
+        Dim mComm As New SqlClient.SqlCommand
+        Dim mConnect As New SqlClient.SqlConnection(AP_Code.CNN())
+        mConnect.Open()
+        Dim mTranx As SqlClient.SqlTransaction = mConnect.BeginTransaction("A")
+        Try
+            With mComm
+                .Connection = mConnect
+                .CommandTimeout = 0
+                .Transaction = mTranx
+                .Parameters.Clear()
+                .CommandType = CommandType.StoredProcedure
+                .CommandText = "HC_spShiftList_Save"
+                .Parameters.AddWithValue("@ShiftID", txtShiftID.Text)
+                .Parameters.AddWithValue("@ShiftName", txtShiftName.Text)
+                .Parameters.AddWithValue("@Remarks", txtRemarks.Text)
+                .Parameters.AddWithValue("@ShiftTypeID", cmbShiftTypeID.Text)
+                .Parameters.AddWithValue("@ShiftHour", nudShiftHour.Value)
+                .Parameters.AddWithValue("@HourBefOT", nudHourBefOT.Value)
+                .Parameters.AddWithValue("@HourBefON", nudHourBefON.Value)
+                .Parameters.AddWithValue("@RatioOH", nudRatioOH.Value)
+                .Parameters.AddWithValue("@RatioOT", nudRatioOT.Value)
+                .Parameters.AddWithValue("@RatioON", nudRatioON.Value)
+                .Parameters.AddWithValue("@RatioONT", nudRatioONT.Value)
+                .Parameters.AddWithValue("@RatioOW", nudRatioOW.Value)
+                .Parameters.AddWithValue("@RatioPITOH", nudRatioPITOH.Value)
+                .Parameters.AddWithValue("@RatioPITOT", nudRatioPITOT.Value)
+                .Parameters.AddWithValue("@RatioPITON", nudRatioPITON.Value)
+                .Parameters.AddWithValue("@RatioPITONT", nudRatioPITONT.Value)
+                .Parameters.AddWithValue("@RatioPITOW", nudRatioPITOW.Value)
+                .Parameters.AddWithValue("@Minute1", nudMinute1.Value)
+                .Parameters.AddWithValue("@Minute2", nudMinute2.Value)
+                .Parameters.AddWithValue("@Relax", nudRelax.Value)
+                .Parameters.AddWithValue("@LateIn", nudLateIn.Value)
+                .Parameters.AddWithValue("@EarlyOut", nudEarlyOut.Value)
+                .Parameters.AddWithValue("@EarlyIn", nudEarlyIn.Value)
+                .Parameters.AddWithValue("@LateOut", nudLateOut.Value)
+                .Parameters.AddWithValue("@MaxOT", nudMaxOT.Value)
+                .Parameters.AddWithValue("@Weekday1", nudWeekday1.Value)
+                .Parameters.AddWithValue("@Weekday2", nudWeekday2.Value)
+                .Parameters.AddWithValue("@SalaryOH", JS_fIsNull(cmbSalaryOH.SelectedValue, ""))
+                .Parameters.AddWithValue("@SalaryOT", JS_fIsNull(cmbSalaryOT.SelectedValue, ""))
+                .Parameters.AddWithValue("@SalaryON", JS_fIsNull(cmbSalaryON.SelectedValue, ""))
+                .Parameters.AddWithValue("@SalaryOW", JS_fIsNull(cmbSalaryOW.SelectedValue, ""))
+                .Parameters.AddWithValue("@IsNoneSalary", chkIsNoneSalary.Checked)
+                .Parameters.AddWithValue("@IsAbsence", chkIsAbsence.Checked)
+                .Parameters.AddWithValue("@IsBonusCalcTG", chkIsBonusCalcTG.Checked)
+                .Parameters.AddWithValue("@IsInsurSalary", chkIsInsurSalary.Checked)
+                .Parameters.AddWithValue("@IsShiftCalcSI", chkIsShiftCalcSI.Checked)
+                .Parameters.AddWithValue("@IsSalaryAVG", chkIsSalaryAVG.Checked)
+                .Parameters.AddWithValue("@IsSalaryBSC", chkIsSalaryBSC.Checked)
+                .Parameters.AddWithValue("@IsLocked", chkIsLocked.Checked)
+                .Parameters.AddWithValue("@CreatorID", JS_UserID)
+                .ExecuteNonQuery()
+            End With
+            mTranx.Commit()
+            bds.EndEdit()
+            tmpReturn = True
+        Catch ex As Exception
+            Try : mTranx.Rollback() : Catch ex2 As Exception : End Try
+            Call Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
+        Finally
+            mConnect.Close() : mConnect.Dispose() : mComm.Dispose()
+        End Try
+        Return tmpReturn
+    End Function
+#End Region
+
+    Private Sub JS_ActionBar1_UndoClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.UndoClick
+        dgvList.Find()
+    End Sub
+    Private Sub JS_ActionBar1_StatusChanged(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.StatusChanged
+        dgvList.Enabled = Me.CloseButton
+        If Status = 3 Then txtShiftID.Enabled = False
+    End Sub
+    Private Sub dgvList_DataSourceChanged(sender As Object, e As EventArgs) Handles dgvList.DataSourceChanged
+        Call LockEdit()
+    End Sub
+    Private Sub JS_ActionBar1_PrintClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.PrintClick
+        Dim mMenuRun As New JS_MenuRun()
+        With mMenuRun
+            .ReportID = Me.MenuID
+            .ModuleID = "HC"
+            .SQL = dgvList.SQLResult
+            .CanPrt = CanPrt
+        End With
+        MenuFR.JS_MenuFR(mMenuRun)
+    End Sub
+    Private Sub dgvList_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles dgvList.RowPrePaint
+        If Funs.JS_fC01(dgvList("IsLocked", e.RowIndex).Value) = 1 Then _
+            dgvList.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.LightGray
+    End Sub
+    ''' <summary>
+    ''' A shift that carries no salary has no salary ratios.
+    ''' </summary>
+    Private Sub chkIsNoneSalary_Click(sender As Object, e As EventArgs) Handles chkIsNoneSalary.Click
+        If Not chkIsNoneSalary.Checked Then Return
+        For Each _Nud As JS_NumericUpDown In New JS_NumericUpDown() {nudRatioOH, nudRatioOT, nudRatioON, nudRatioONT, nudRatioOW}
+            _Nud.Value = 0
+        Next
+    End Sub
+    Private Sub cmbSalaryOH_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbSalaryOH.SelectedIndexChanged
+        lblSalaryOH.Text = cmbSalaryOH.ColValue(1)
+    End Sub
+    Private Sub cmbSalaryOT_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbSalaryOT.SelectedIndexChanged
+        lblSalaryOT.Text = cmbSalaryOT.ColValue(1)
+    End Sub
+    Private Sub cmbSalaryON_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbSalaryON.SelectedIndexChanged
+        lblSalaryON.Text = cmbSalaryON.ColValue(1)
+    End Sub
+    Private Sub cmbSalaryOW_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbSalaryOW.SelectedIndexChanged
+        lblSalaryOW.Text = cmbSalaryOW.ColValue(1)
+    End Sub
 End Class

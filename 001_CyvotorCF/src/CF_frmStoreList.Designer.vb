@@ -1,0 +1,312 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class CF_frmStoreList
+    Inherits Cyvotor.Libs.JS_Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+
+        Me.JS_Panel1 = New Cyvotor.Libs.JS_Panel()
+        Me.JS_Label1 = New Cyvotor.Libs.JS_Label()
+        Me.txtStoreID = New Cyvotor.Libs.JS_TextBox()
+        Me.btnID = New Cyvotor.Libs.JS_Button()
+        Me.chkIsLocked = New Cyvotor.Libs.JS_CheckBox()
+        Me.JS_Label2 = New Cyvotor.Libs.JS_Label()
+        Me.txtStoreName = New Cyvotor.Libs.JS_TextBox()
+        Me.JS_Label3 = New Cyvotor.Libs.JS_Label()
+        Me.cmbBranchID = New Cyvotor.Libs.JS_ComboEx()
+        Me.txtBranchName = New Cyvotor.Libs.JS_TextBox()
+        Me.JS_Label4 = New Cyvotor.Libs.JS_Label()
+        Me.nudiStore = New Cyvotor.Libs.JS_NumericUpDown()
+        Me.JS_ActionBar1 = New Cyvotor.Libs.JS_ActionBar()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.dgvList = New Cyvotor.Libs.JS_GridX()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.JS_Panel1.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        CType(Me.dgvList, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel2.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'JS_Panel1
+        '
+        Me.JS_Panel1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_Panel1.BorderStyle = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_Panel1.Controls.Add(Me.JS_Label1)
+        Me.JS_Panel1.Controls.Add(Me.txtStoreID)
+        Me.JS_Panel1.Controls.Add(Me.btnID)
+        Me.JS_Panel1.Controls.Add(Me.chkIsLocked)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label2)
+        Me.JS_Panel1.Controls.Add(Me.txtStoreName)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label3)
+        Me.JS_Panel1.Controls.Add(Me.cmbBranchID)
+        Me.JS_Panel1.Controls.Add(Me.txtBranchName)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label4)
+        Me.JS_Panel1.Controls.Add(Me.nudiStore)
+        Me.JS_Panel1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.JS_Panel1.Name = "JS_Panel1"
+        Me.JS_Panel1.Size = New System.Drawing.Size(760, 108)
+        Me.JS_Panel1.TabIndex = 0
+        '
+        'JS_Label1
+        '
+        Me.JS_Label1.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label1.ForeColor = System.Drawing.Color.White
+        Me.JS_Label1.Location = New System.Drawing.Point(12, 12)
+        Me.JS_Label1.Name = "JS_Label1"
+        Me.JS_Label1.Size = New System.Drawing.Size(130, 20)
+        Me.JS_Label1.TabIndex = 0
+        Me.JS_Label1.Text = "Mã kho hàng:"
+        Me.JS_Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label1.UseGradient = False
+        '
+        'txtStoreID
+        '
+        Me.txtStoreID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtStoreID.IsASCII = True
+        Me.txtStoreID.Location = New System.Drawing.Point(146, 12)
+        Me.txtStoreID.LockedEdit = True
+        Me.txtStoreID.MaxLength = 20
+        Me.txtStoreID.Name = "txtStoreID"
+        Me.txtStoreID.Size = New System.Drawing.Size(100, 20)
+        Me.txtStoreID.TabIndex = 1
+        '
+        'btnID
+        '
+        Me.btnID.ColorTable = DevComponents.DotNetBar.eButtonColor.Flat
+        Me.btnID.Location = New System.Drawing.Point(234, 16)
+        Me.btnID.LockedEdit = False
+        Me.btnID.Name = "btnID"
+        Me.btnID.Size = New System.Drawing.Size(12, 12)
+        Me.btnID.Symbol = "" & Global.Microsoft.VisualBasic.ChrW(61671)
+        Me.btnID.SymbolSize = 6!
+        Me.btnID.TabIndex = 2
+        Me.btnID.TabStop = False
+        '
+        'chkIsLocked
+        '
+        Me.chkIsLocked.AutoSize = True
+        Me.chkIsLocked.Location = New System.Drawing.Point(252, 13)
+        Me.chkIsLocked.LockedEdit = True
+        Me.chkIsLocked.Name = "chkIsLocked"
+        Me.chkIsLocked.Size = New System.Drawing.Size(111, 18)
+        Me.chkIsLocked.TabIndex = 3
+        Me.chkIsLocked.TabStop = False
+        Me.chkIsLocked.Text = "Ngưng sử dụng"
+        Me.chkIsLocked.UseVisualStyleBackColor = True
+        '
+        'JS_Label2
+        '
+        Me.JS_Label2.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label2.ForeColor = System.Drawing.Color.White
+        Me.JS_Label2.Location = New System.Drawing.Point(12, 34)
+        Me.JS_Label2.Name = "JS_Label2"
+        Me.JS_Label2.Size = New System.Drawing.Size(130, 20)
+        Me.JS_Label2.TabIndex = 4
+        Me.JS_Label2.Text = "Tên kho hàng:"
+        Me.JS_Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label2.UseGradient = False
+        '
+        'txtStoreName
+        '
+        Me.txtStoreName.IsASCII = False
+        Me.txtStoreName.Location = New System.Drawing.Point(146, 34)
+        Me.txtStoreName.LockedEdit = True
+        Me.txtStoreName.MaxLength = 250
+        Me.txtStoreName.Name = "txtStoreName"
+        Me.txtStoreName.Size = New System.Drawing.Size(401, 20)
+        Me.txtStoreName.TabIndex = 5
+        '
+        'JS_Label3
+        '
+        Me.JS_Label3.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label3.ForeColor = System.Drawing.Color.White
+        Me.JS_Label3.Location = New System.Drawing.Point(12, 56)
+        Me.JS_Label3.Name = "JS_Label3"
+        Me.JS_Label3.Size = New System.Drawing.Size(130, 20)
+        Me.JS_Label3.TabIndex = 6
+        Me.JS_Label3.Text = "Chi nhánh:"
+        Me.JS_Label3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label3.UseGradient = False
+        '
+        'cmbBranchID
+        '
+        Me.cmbBranchID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cmbBranchID.ColumnShow = CType(2, Byte)
+        Me.cmbBranchID.IsASCII = True
+        Me.cmbBranchID.Location = New System.Drawing.Point(146, 56)
+        Me.cmbBranchID.LockedEdit = True
+        Me.cmbBranchID.Name = "cmbBranchID"
+        Me.cmbBranchID.Size = New System.Drawing.Size(100, 20)
+        Me.cmbBranchID.TabIndex = 7
+        '
+        'txtBranchName
+        '
+        Me.txtBranchName.Enabled = False
+        Me.txtBranchName.IsASCII = False
+        Me.txtBranchName.Location = New System.Drawing.Point(252, 56)
+        Me.txtBranchName.LockedEdit = False
+        Me.txtBranchName.MaxLength = 250
+        Me.txtBranchName.Name = "txtBranchName"
+        Me.txtBranchName.Size = New System.Drawing.Size(295, 20)
+        Me.txtBranchName.TabIndex = 8
+        '
+        'JS_Label4
+        '
+        Me.JS_Label4.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label4.ForeColor = System.Drawing.Color.White
+        Me.JS_Label4.Location = New System.Drawing.Point(12, 78)
+        Me.JS_Label4.Name = "JS_Label4"
+        Me.JS_Label4.Size = New System.Drawing.Size(130, 20)
+        Me.JS_Label4.TabIndex = 9
+        Me.JS_Label4.Text = "Loại kho (iStore):"
+        Me.JS_Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label4.UseGradient = False
+        '
+        'nudiStore
+        '
+        Me.nudiStore.DecimalPlaces = 0
+        Me.nudiStore.Location = New System.Drawing.Point(146, 78)
+        Me.nudiStore.LockedEdit = True
+        Me.nudiStore.Maximum = New Decimal(New Integer() {255, 0, 0, 0})
+        Me.nudiStore.Name = "nudiStore"
+        Me.nudiStore.Size = New System.Drawing.Size(100, 20)
+        Me.nudiStore.TabIndex = 10
+        '
+        'JS_ActionBar1
+        '
+        Me.JS_ActionBar1.AddText = "&Thêm"
+        Me.JS_ActionBar1.BackColor = System.Drawing.Color.Transparent
+        Me.JS_ActionBar1.BarVisible = True
+        Me.JS_ActionBar1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_ActionBar1.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_ActionBar1.CloseText = "Đó&ng"
+        Me.JS_ActionBar1.DelText = "&Xóa"
+        Me.JS_ActionBar1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.JS_ActionBar1.EditText = "&Sửa"
+        Me.JS_ActionBar1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.Near
+        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.Far
+        Me.JS_ActionBar1.IsLockControl = True
+        Me.JS_ActionBar1.Name = "JS_ActionBar1"
+        Me.JS_ActionBar1.Padding = New System.Windows.Forms.Padding(1)
+        Me.JS_ActionBar1.PrintText = "Xem/&In"
+        Me.JS_ActionBar1.SaveText = "&Lưu"
+        Me.JS_ActionBar1.Size = New System.Drawing.Size(760, 26)
+        Me.JS_ActionBar1.Status = CType(3, Byte)
+        Me.JS_ActionBar1.TabIndex = 2
+        Me.JS_ActionBar1.UndoText = "&Khôi Phục"
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.dgvList)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.TabIndex = 4
+        '
+        'dgvList
+        '
+        Me.dgvList.AllowUserToAddRows = False
+        Me.dgvList.AllowUserToDeleteRows = False
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.White
+        Me.dgvList.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvList.AutoColumnsName = True
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.dgvList.DefaultCellStyle = DataGridViewCellStyle2
+        Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
+        Me.dgvList.IsMenu = True
+        Me.dgvList.LockedEdit = False
+        Me.dgvList.IsUsedID = True
+        Me.dgvList.IsUseSearchBar = True
+        Me.dgvList.Name = "dgvList"
+        Me.dgvList.ShowRowNumber = True
+        Me.dgvList.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        Me.dgvList.TabIndex = 0
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.Panel1)
+        Me.Panel2.Controls.Add(Me.Label3)
+        Me.Panel2.Controls.Add(Me.JS_ActionBar1)
+        Me.Panel2.Controls.Add(Me.Label2)
+        Me.Panel2.Controls.Add(Me.JS_Panel1)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.TabIndex = 0
+        '
+        'Label3
+        '
+        Me.Label3.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(760, 5)
+        Me.Label3.TabIndex = 3
+        '
+        'Label2
+        '
+        Me.Label2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(760, 5)
+        Me.Label2.TabIndex = 1
+        '
+        'CF_frmStoreList
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(766, 480)
+        Me.Controls.Add(Me.Panel2)
+        Me.KeyPreview = True
+        Me.Name = "CF_frmStoreList"
+        Me.Padding = New System.Windows.Forms.Padding(3)
+        Me.Status = CType(3, Byte)
+        Me.Text = "Store List"
+        Me.JS_Panel1.ResumeLayout(False)
+        Me.JS_Panel1.PerformLayout()
+        Me.Panel1.ResumeLayout(False)
+        CType(Me.dgvList, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel2.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents JS_Panel1 As Cyvotor.Libs.JS_Panel
+
+    Friend WithEvents JS_Label1 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtStoreID As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents btnID As Cyvotor.Libs.JS_Button
+    Friend WithEvents chkIsLocked As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents JS_Label2 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtStoreName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label3 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbBranchID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents txtBranchName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label4 As Cyvotor.Libs.JS_Label
+    Friend WithEvents nudiStore As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_ActionBar1 As Cyvotor.Libs.JS_ActionBar
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents dgvList As Cyvotor.Libs.JS_GridX
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,127 @@
+Imports Cyvotor.Libs
+Imports Cyvotor.Libs.Common
+Imports Cyvotor.Libs.Data
+Imports Cyvotor.Libs.Funs
+Imports Cyvotor.Libs.Subs
+
+Public Class HC_frmPregnantList
+    Private _List As New HC_clsPregnantList
+
+    Private Sub Grid()
+        Dim Col As New JS_GridCol(MenuID, dgvList)
+        With dgvList
+            .AutoGenerateColumns = False
+            .AllowUserToAddRows = False
+            .AllowUserToDeleteRows = False
+            .IsUseSearchBar = True
+            .IsUseSummaryBar = False
+            .ReadOnly = True
+            .CreatePanel()
+        End With
+    End Sub
+    Private Sub Bind()
+        txtPregnantID.DataBindings.Add(New Binding("Text", _List.BindSource, "PregnantID", True))
+        txtPregnantText.DataBindings.Add(New Binding("Text", _List.BindSource, "PregnantText", True))
+        nudAlertStep.DataBindings.Add(New Binding("Value", _List.BindSource, "AlertStep", True))
+        nudAlertDay.DataBindings.Add(New Binding("Value", _List.BindSource, "AlertDay", True))
+    End Sub
+    Private Sub LockEdit()
+        If _List.BindSource.Count > 0 Then JS_ActionBar1.Status = 1 Else JS_ActionBar1.Status = 0
+    End Sub
+
+    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        _List.MenuAllow = MenuAllow
+        Grid()
+        dgvList.Find()
+        Bind()
+        JS_ActionBar1.SubMenuAdd("Add", "Sao chép", "Copy", DevComponents.DotNetBar.eShortcut.CtrlS)
+    End Sub
+    Private Sub dgvList_FindClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
+        _List.DataLoad(dgvList.SQLWhere)
+        JS_ActionBar1.BindingBar = _List.BindSource
+        dgvList.DataSource = Nothing
+        dgvList.DataSource = _List.BindSource
+        LockEdit()
+    End Sub
+    Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
+        _List.DataList.Rows.Add()
+        _List.BindSource.Position = _List.DataList.Rows.Count - 1
+        JS_ActionBar1.Status = 2
+        nudAlertStep.Value = 0
+        nudAlertDay.Value = 0
+        txtPregnantID.Focus()
+    End Sub
+    Private Sub JS_ActionBar1_SubItemClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.SubItemClick
+        Select Case Sender.Tag
+            Case "Copy"
+                If _List.DataList.Rows.Count <= 0 Then Exit Sub
+                If _List.DataList.Rows(_List.BindSource.Position).RowState = DataRowState.Deleted Then Exit Sub
+                Dim _Row As DataRow = _List.DataList.NewRow
+                For i As Integer = 0 To _List.DataList.Columns.Count - 1
+                    _Row(i) = _List.DataList.Rows(_List.BindSource.Position)(i)
+                Next
+                _List.DataList.Rows.Add(_Row)
+                _List.BindSource.Position = _List.DataList.Rows.Count - 1
+                JS_ActionBar1.Status = 2
+                txtPregnantID.Focus()
+        End Select
+    End Sub
+    Private Sub JS_ActionBar1_DeleteClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.DeleteClick
+        Dim RowIndex As Integer = _List.BindSource.Position
+        Dim sDeletedID As String = txtPregnantID.Text
+        _List.PregnantID = sDeletedID
+        If _List.DataDel Then
+            _List.BindSource.RemoveAt(RowIndex)
+            LockEdit()
+            If RowIndex = _List.BindSource.Count Then
+                _List.BindSource.Position = RowIndex - 1
+            ElseIf RowIndex > 0 Then
+                _List.BindSource.Position = RowIndex
+            End If
+            JS_sAuditLog(MenuID, "Delete", sDeletedID, 0D)
+        End If
+    End Sub
+    Private Sub JS_ActionBar1_EditClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.EditClick
+        JS_ActionBar1.Status = 3
+        txtPregnantText.Focus()
+    End Sub
+    Private Function BefSave() As Boolean
+        AP_Err.Clear()
+        If JS_fErrorPro(txtPregnantID, Status, "") OrElse _
+            JS_fErrorPro(txtPregnantText, Status, "") Then Return False
+        If Status = 2 AndAlso _List.DataExists(txtPregnantID.Text) Then
+            AP_Err.SetError(txtPregnantID, "Mã danh mục này đã tồn tại. Vui lòng kiểm tra lại.")
+            txtPregnantID.Focus()
+            Return False
+        End If
+        Return ControlRequire()
+    End Function
+    Private Sub JS_ActionBar1_SaveClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.SaveClick
+        If Not BefSave() Then Exit Sub
+        With _List
+            .PregnantID = txtPregnantID.Text
+            .PregnantText = txtPregnantText.Text
+            .AlertStep = nudAlertStep.Value
+            .AlertDay = nudAlertDay.Value
+            If .DataSave Then
+                _List.BindSource.EndEdit()
+                JS_sAuditLog(MenuID, IIf(Status = 2, "Add", "Edit"), txtPregnantID.Text, 0D)
+                LockEdit()
+            End If
+        End With
+    End Sub
+    Private Sub JS_ActionBar1_UndoClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.UndoClick
+        dgvList.Find()
+    End Sub
+    Private Sub JS_ActionBar1_StatusChanged(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.StatusChanged
+        dgvList.Enabled = CloseButton
+        If Status = 3 Then txtPregnantID.Enabled = False
+    End Sub
+    Private Sub dgvList_DataSourceChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvList.DataSourceChanged
+        LockEdit()
+    End Sub
+    Private Sub JS_ActionBar1_PrintClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.PrintClick
+        _List.MenuAllow = MenuAllow
+        _List.DataPrint()
+    End Sub
+End Class
