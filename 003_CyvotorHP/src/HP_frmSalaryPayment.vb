@@ -144,7 +144,7 @@ Public Class HP_frmSalaryPayment
         ' The new row is selected before the ID is set, so the bound controls write into it.
         bds.Position = _dtList.Rows.Count - 1
         lblMRowID.Text = JS_NewID()
-        JS_ActionBar1.Status = JS_ActionBar.EnumStatus.AddNew
+        JS_ActionBar1.Status = JS_eStatus.AddNew
         cmbBranchID.Text = JS_BranchID
         cmbPeriodID.Text = _HR.PeriodID
         cmbPeriodID.Focus()

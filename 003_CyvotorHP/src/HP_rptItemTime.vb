@@ -41,7 +41,7 @@ Public Class HP_rptItemTime
         ' stops the run.
         If AP_BranchSelect1.Save(_FR.RowID) = False Then Exit Sub
         If AP_DepartmentSelect1.Save(_FR.RowID) = False Then Exit Sub
-        If RunSP(_FR) Then JS_MenuFR(_FR)
+        If RunSP(_FR) Then MenuFR.JS_MenuFR(_FR)
     End Sub
 
 #Region "Run SP "

@@ -1,6 +1,6 @@
 Imports Cyvotor.Libs
 
-Module MenuHP
+Public Module MenuHP
 	''' <summary>
 	''' 編號執行對應做法(人事差勤)
 	''' </summary>
@@ -84,12 +84,18 @@ Module MenuHP
 			' ShowDialog blocks, so the audit entry is written only after the dialog closes.
 			.ShowDialog(AP_MainForm)
 		End With
-		JS_sAuditLog(_MenuRun.MenuID, "Run")
+		JS_sAuditLog(_MenuRun.MenuID, "Run", "")
 		_frm = Nothing
 		Application.DoEvents() : Application.UseWaitCursor = False
 		Exit Sub
 ShowMsgE:
 		ComonMessage()
+	End Sub
+	''' <summary>
+	''' Shows the error that ended JS_MenuDlg.
+	''' </summary>
+	Private Sub ComonMessage()
+		JS_sErrShow(Err.Description)
 	End Sub
 	''' <summary>
 	''' 編號執行對應做法(FR報表)

@@ -178,7 +178,7 @@ Public Class HR_frmAllowanceJob
     Private Function Save() As Boolean
         Save = False
         Dim _Cmd As New SqlClient.SqlCommand
-        Dim _CNN As New SqlClient.SqlConnection(CNN())
+        Dim _CNN As New SqlClient.SqlConnection(AP_Code.CNN())
         With _CNN
             .Open()
             Dim _Tran As SqlClient.SqlTransaction = .BeginTransaction("A")
@@ -228,7 +228,7 @@ Public Class HR_frmAllowanceJob
         SaveDetail = False
         Dim _DA As New SqlClient.SqlDataAdapter
         Dim _Cmd As New SqlClient.SqlCommand
-        Dim _Cnn As New SqlClient.SqlConnection(CNN)
+        Dim _Cnn As New SqlClient.SqlConnection(AP_Code.CNN)
         Try
             If _Cnn.State <> ConnectionState.Open Then _Cnn.Open()
             With _DA

@@ -98,12 +98,12 @@ Partial Public Class HR_frmAllowanceList
     ''' Selecting tab 1 first means tab 0 is always selected again on activation, even when it was
     ''' already the current tab.
     ''' </summary>
-    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Me.SuperTabControl1.SelectedTabIndex = 1
         Me.SuperTabControl1.SelectedTabIndex = 0
     End Sub
 
-    Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         _Trans = New JS_Trans(MenuID)
 
         'load combo static

@@ -5,6 +5,13 @@ Partial Public Class HR_frmEmployeeList
     Inherits Cyvotor.Libs.JS_Form
 
 #Region "BHYT"
+    Private Sub BHYT()
+        ' Reloads the health insurance cards of the employee in txtEmpRowID, then the bar as TNLD does.
+        _dtBHYT = SubTable("HR_spEmployeeInsurCard_Load")
+        Me.dgvBHYT.DataSource = _dtBHYT
+        SubBar(JS_ActionBarBHYT, dgvBHYT)
+    End Sub
+
     Private Sub JS_ActionBarBHYT_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBarBHYT.AddClick
         With New HR_frmEmployeeInsurCard
             .MenuID = MenuID

@@ -7,7 +7,7 @@ Imports Cyvotor.FR.MenuFR
 Public Class HR_rptEmployeeInsur
 
     Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Status = JS_eWinStatus.Edit
+        Status = JS_eStatus.Edit
         JS_ActionBar1.PrintEnable = True
     End Sub
 

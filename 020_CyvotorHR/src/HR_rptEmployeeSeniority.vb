@@ -58,7 +58,7 @@ Public Class HR_rptEmployeeSeniority
                 ' Zero lets the procedure run with no time limit.
                 .CommandTimeout = 0
                 .Parameters.Clear()
-                .CommandType = Data.CommandType.StoredProcedure
+                .CommandType = CommandType.StoredProcedure
                 .CommandText = "HR_rptEmployeeSeniority"
 
                 .Parameters.AddWithValue("@SessionID", _FR.RowID)

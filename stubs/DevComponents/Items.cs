@@ -414,6 +414,7 @@ namespace DevComponents.DotNetBar
         {
             base.SyncView();
             var bar = (TrackBar)((ToolStripControlHost)view).Control;
+            value = Math.Max(minimum, Math.Min(maximum, value));
             bar.Minimum = minimum;
             bar.Maximum = maximum;
             bar.Value = value;

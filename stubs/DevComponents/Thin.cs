@@ -431,6 +431,7 @@ namespace DevComponents.Tree
             }
         }
         public bool Expanded { get { return IsExpanded; } set { if (value) Expand(); else Collapse(); } }
+        public void CollapseAll() { Collapse(false); }
     }
 
     /// <summary>The diagram tree, shown as a TreeView; Zoom scales its font.</summary>
@@ -452,6 +453,7 @@ namespace DevComponents.Tree
         public NodeConnector RootConnector { get; set; }
         public ElementStyle NodeStyle { get; set; }
         public bool SuspendPaint { get; set; }
+        public new Node SelectedNode { get { return base.SelectedNode as Node; } set { base.SelectedNode = value; } }
 
         public double Zoom
         {

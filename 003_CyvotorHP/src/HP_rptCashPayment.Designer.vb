@@ -1,0 +1,137 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class HP_rptCashPayment
+    Inherits Libs.JS_Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.JS_ActionBar1 = New Cyvotor.Libs.JS_ActionBar()
+        Me.AP_DepartmentSelect1 = New Cyvotor.ALL.AP_DepartmentSelect()
+        Me.AP_BranchSelect1 = New Cyvotor.ALL.AP_BranchSelect()
+        Me.AP_Option21 = New Cyvotor.Libs.JS_Option2()
+        Me.AP_PeriodDate1 = New Cyvotor.ALL.AP_PeriodDate()
+        Me.Panel1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Panel1
+        '
+        Me.Panel1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom), System.Windows.Forms.AnchorStyles)
+        Me.Panel1.Controls.Add(Me.JS_ActionBar1)
+        Me.Panel1.Controls.Add(Me.AP_DepartmentSelect1)
+        Me.Panel1.Controls.Add(Me.AP_BranchSelect1)
+        Me.Panel1.Controls.Add(Me.AP_Option21)
+        Me.Panel1.Controls.Add(Me.AP_PeriodDate1)
+        Me.Panel1.Location = New System.Drawing.Point(59, 10)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(500, 322)
+        Me.Panel1.TabIndex = 1
+        '
+        'JS_ActionBar1
+        '
+        Me.JS_ActionBar1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.JS_ActionBar1.Location = New System.Drawing.Point(0, 236)
+        Me.JS_ActionBar1.Name = "JS_ActionBar1"
+        Me.JS_ActionBar1.Size = New System.Drawing.Size(500, 26)
+        Me.JS_ActionBar1.TabIndex = 4
+        Me.JS_ActionBar1.AddVisible = False
+        Me.JS_ActionBar1.BarVisible = False
+        Me.JS_ActionBar1.DelVisible = False
+        Me.JS_ActionBar1.EditVisible = False
+        Me.JS_ActionBar1.SaveVisible = False
+        Me.JS_ActionBar1.UndoVisible = False
+        Me.JS_ActionBar1.CloseText = "Đó&ng"
+        Me.JS_ActionBar1.CloseVisible = True
+        Me.JS_ActionBar1.IsLockControl = True
+        Me.JS_ActionBar1.IsPrintBar = True
+        Me.JS_ActionBar1.PrintText = "Xem/&In"
+        Me.JS_ActionBar1.PrintVisible = True
+        '
+        'AP_DepartmentSelect1
+        '
+        Me.AP_DepartmentSelect1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.AP_DepartmentSelect1.Location = New System.Drawing.Point(0, 161)
+        Me.AP_DepartmentSelect1.Name = "AP_DepartmentSelect1"
+        Me.AP_DepartmentSelect1.Size = New System.Drawing.Size(500, 75)
+        Me.AP_DepartmentSelect1.TabIndex = 3
+        Me.AP_DepartmentSelect1.iAllow = CType(1, Byte)
+        Me.AP_DepartmentSelect1.Text1 = "Tất cả Bộ phận"
+        Me.AP_DepartmentSelect1.Text2 = "Mã nhóm ký tự (*):"
+        Me.AP_DepartmentSelect1.Text3 = "Mã Bộ phận:"
+        Me.AP_DepartmentSelect1.TextTitle = "Bộ phận"
+        Me.AP_DepartmentSelect1.Value = CType(1, Byte)
+        '
+        'AP_BranchSelect1
+        '
+        Me.AP_BranchSelect1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.AP_BranchSelect1.Location = New System.Drawing.Point(0, 86)
+        Me.AP_BranchSelect1.Name = "AP_BranchSelect1"
+        Me.AP_BranchSelect1.Size = New System.Drawing.Size(500, 75)
+        Me.AP_BranchSelect1.TabIndex = 2
+        Me.AP_BranchSelect1.iAllow = CType(1, Byte)
+        Me.AP_BranchSelect1.Text1 = "Tất cả chi nhánh"
+        Me.AP_BranchSelect1.Text2 = "Mã nhóm ký tự (*):"
+        Me.AP_BranchSelect1.Text3 = "Mã chi nhánh:"
+        Me.AP_BranchSelect1.TextTitle = "Chi nhánh"
+        Me.AP_BranchSelect1.Value = CType(1, Byte)
+        '
+        'AP_Option21
+        '
+        Me.AP_Option21.Dock = System.Windows.Forms.DockStyle.Top
+        Me.AP_Option21.Location = New System.Drawing.Point(0, 36)
+        Me.AP_Option21.Name = "AP_Option21"
+        Me.AP_Option21.Size = New System.Drawing.Size(500, 50)
+        Me.AP_Option21.TabIndex = 1
+        Me.AP_Option21.Text1 = "Lương tháng"
+        Me.AP_Option21.Text2 = "Lương tạm ứng giữa kỳ"
+        Me.AP_Option21.TextTitle = "Tùy chọn in"
+        Me.AP_Option21.Value = CType(1, Byte)
+        '
+        'AP_PeriodDate1
+        '
+        Me.AP_PeriodDate1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.AP_PeriodDate1.Location = New System.Drawing.Point(0, 0)
+        Me.AP_PeriodDate1.Name = "AP_PeriodDate1"
+        Me.AP_PeriodDate1.Size = New System.Drawing.Size(500, 36)
+        Me.AP_PeriodDate1.TabIndex = 0
+        Me.AP_PeriodDate1.IsHRM = True
+        Me.AP_PeriodDate1.IsRange = False
+        Me.AP_PeriodDate1.PeriodEnabled = True
+        Me.AP_PeriodDate1.Date1Enabled = False
+        Me.AP_PeriodDate1.Date2Enabled = False
+        Me.AP_PeriodDate1.PeriodTitle = "Kỳ Lương:"
+        '
+        'HP_rptCashPayment
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(619, 342)
+        Me.Controls.Add(Me.Panel1)
+        Me.KeyPreview = True
+        Me.Name = "HP_rptCashPayment"
+        Me.Text = "Cash Payment"
+        Me.Panel1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents JS_ActionBar1 As Libs.JS_ActionBar
+    Friend WithEvents AP_DepartmentSelect1 As ALL.AP_DepartmentSelect
+    Friend WithEvents AP_BranchSelect1 As ALL.AP_BranchSelect
+    Friend WithEvents AP_Option21 As Libs.JS_Option2
+    Friend WithEvents AP_PeriodDate1 As ALL.AP_PeriodDate
+End Class

@@ -1,0 +1,86 @@
+Imports System.ComponentModel
+Imports System.Windows.Forms
+Imports Cyvotor.Libs
+
+''' <summary>
+''' Shortcut menu whose single item runs and shows the birthday report for Date1 to Date2.
+''' </summary>
+<ToolboxItem(False)> Public Class BirthDay : Inherits ContextMenuStrip
+    Private WithEvents mnu As ToolStripMenuItem
+    Public Property MenuRun() As JS_MenuRun
+    Public Property Date1 As Date = Today
+    Public Property Date2 As Date = Today
+
+    Public Sub New()
+        mnu = New ToolStripMenuItem
+        mnu.Text = "Xem danh sách"
+        Me.Items.Add(mnu)
+    End Sub
+
+    Private Sub mnu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu.Click
+        BirthDayList()
+    End Sub
+
+    Private Sub BirthDayList()
+        Dim SS As New JS_Session
+        With SS
+            ' Branch and department selections are saved under one SessionID, which the procedure
+            ' reads; if either save fails, nothing runs.
+            .CFID = "BranchID"
+            .SessionID = Funs.JS_NewID
+            .CodeID = "%"
+            .iAllow = 1
+            If Not .Save12() Then Return
+            .CFID = "DepartmentID"
+            If Not .Save12() Then Return
+        End With
+        ' run menuFR
+        Dim _FR As New JS_MenuRun
+        With _FR
+            .ReportID = "RE10"
+            .ModuleID = "HR"
+            .RowID = SS.SessionID
+            .EmployeeID = "%"
+            .Date1 = Date1
+            .Date2 = Date2
+            .OptionText = ""
+        End With
+        Print(_FR)
+    End Sub
+
+    Public Sub Print(ByVal _FR As JS_MenuRun)
+        ' Doubling "]" keeps the output name inside the bracketed identifier; the name must match
+        ' the table the procedure builds from @OutputName.
+        _FR.SQL = "SELECT * FROM dbo.[z" & Replace(Common.JS_OutputName, "]", "]]") & "_HR_tmpEmployeeBirthDay]"
+        If RunSP(_FR) Then FR.MenuFR.JS_MenuFR(_FR)
+    End Sub
+
+    Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
+        RunSP = False
+        Dim CON As New SqlClient.SqlConnection(Common.AP_Code.CNN)
+        Dim CMD As New SqlClient.SqlCommand
+        CON.Open()
+        Try
+            With CMD
+                .Connection = CON
+                ' Zero means no time limit.
+                .CommandTimeout = 0
+                .Parameters.Clear()
+                .CommandType = CommandType.StoredProcedure
+                .CommandText = "HR_rptEmployeeBirthDay"
+                .Parameters.AddWithValue("@SessionID", _FR.RowID)
+                .Parameters.AddWithValue("@Date1", _FR.Date1)
+                .Parameters.AddWithValue("@Date2", _FR.Date2)
+                .Parameters.AddWithValue("@OutputName", Common.JS_OutputName)
+                .ExecuteNonQuery()
+            End With
+            RunSP = True
+        Catch ex As Exception
+            Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
+        Finally
+            CON.Close()
+            CON.Dispose()
+            CMD.Dispose()
+        End Try
+    End Function
+End Class
