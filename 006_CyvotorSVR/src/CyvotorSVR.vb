@@ -1,10 +1,10 @@
 ''' <summary>
-''' One pass of the server jobs, run by the scheduler window (Cyvotor.SCH) on the database server for
-''' the database it is connected to.
+''' One pass of the server jobs, run by the scheduler window (Cyvotor.SCH) on the database server: the
+''' same pass the service makes each hour, over every Welvotro database of the server.
 ''' </summary>
 Public Class CyvotorSVR
     Public Sub Main()
-        Dim _Runner As New DatabaseRunner
-        _Runner.Exec()
+        Dim _Service As New SVR
+        _Service.Exec()
     End Sub
 End Class

@@ -38,7 +38,7 @@ Public Class SVR
         _IsRunning = False
     End Sub
 
-    Private Sub Exec()
+    Friend Sub Exec()
         Dim dt As New DataTable
         ' GROUP BY lists each database once even when several of its files match, and files
         ' prefixed Welvotro.SVR are excluded.

@@ -69,7 +69,9 @@ Public Class Live
 
     Private Sub CopyFile(ByVal sFromFileName As String, ByVal sToFileName As String)
         Try
-            My.Computer.FileSystem.CopyFile(sFromFileName, sToFileName, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
+            ' The FileIO call that My.Computer.FileSystem stands for: Mono's My proxy of this overload copies a
+            ' directory instead of the file.
+            Microsoft.VisualBasic.FileIO.FileSystem.CopyFile(sFromFileName, sToFileName, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
