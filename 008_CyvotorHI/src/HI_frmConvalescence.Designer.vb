@@ -682,7 +682,6 @@ Partial Class HI_frmConvalescence
         '
         Me.cldDocumentDate.Format = "dd/MM/yyyy"
         Me.cldDocumentDate.Enabled = False
-        Me.cldDocumentDate.Format = Cyvotor.Libs.JS_eDateFmt.DateDMYY
         Me.cldDocumentDate.Location = New System.Drawing.Point(339, 10)
         Me.cldDocumentDate.LockedEdit = True
         Me.cldDocumentDate.Name = "cldDocumentDate"

@@ -160,7 +160,7 @@ Public Class HI_frmConvalescence : Inherits JS_Form
     End Sub
 
     Private Sub JS_ActionBar1_EditClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.EditClick
-        JS_ActionBar1.Status = JS_Enum.JS_eStatus.View
+        JS_ActionBar1.Status = JS_Enum.JS_eStatus.Edit
         ' Reloading here drops any unsaved detail changes from before Edit was pressed.
         LoadDetail(lblRowID.Text)
         txtDocumentID.Focus()
@@ -289,7 +289,7 @@ Public Class HI_frmConvalescence : Inherits JS_Form
         If Status > JS_Enum.JS_eStatus.View Then SuperTabControl1.SelectedTabIndex = 1
         dgvList.Enabled = CloseButton : dgvDetail.AllowUserToAddRows = False
         btnEmp.Enabled = Not CloseButton : btnCalc.Enabled = Not CloseButton
-        If Status = JS_Enum.JS_eStatus.View Then
+        If Status = JS_Enum.JS_eStatus.Edit Then
             ' Once saved, the document number and branch are fixed while editing.
             txtDocumentID.Enabled = False : cmbBranchID.Enabled = False
         End If

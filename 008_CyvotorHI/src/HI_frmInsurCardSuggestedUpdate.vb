@@ -32,9 +32,9 @@ Public Class HI_frmInsurCardSuggestedUpdate
 
     Private Sub LockEdit()
         If dgvDetail.RowCount > 0 Then
-            JS_ActionBar1.Status = EnumBarStatus.Edit
+            JS_ActionBar1.Status = JS_eStatus.Edit
         Else
-            JS_ActionBar1.Status = EnumBarStatus.Normal
+            JS_ActionBar1.Status = JS_eStatus.Normal
         End If
     End Sub
 
@@ -57,7 +57,7 @@ Public Class HI_frmInsurCardSuggestedUpdate
         SaveEmp = False
         Dim insertCmd As New SqlCommand
         Dim deleteCmd As New SqlCommand
-        Dim conn As New SqlConnection(CNN())
+        Dim conn As New SqlConnection(AP_Code.CNN())
         Dim da As New SqlDataAdapter
 
         ' Pushes the value in the cell being edited into its bound row, so the row states below
@@ -110,7 +110,7 @@ Public Class HI_frmInsurCardSuggestedUpdate
         ' failed post leaves the saved details in place.
         If Not SaveEmp() Then Exit Sub
         Dim cmd As New SqlCommand
-        Dim con As New SqlConnection(CNN())
+        Dim con As New SqlConnection(AP_Code.CNN())
         Dim tran As SqlTransaction
         con.Open()
         tran = con.BeginTransaction("A")

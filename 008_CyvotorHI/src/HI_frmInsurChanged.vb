@@ -207,7 +207,7 @@ Public Class HI_frmInsurChanged
         With dgvDetail
             .ErrorClear()
             If .RowCount <= 0 Then
-                Funs.JS_fMsgBox("Anh/Chị phải chọn danh sách nhân viên tham gia Bảo hiểm.")
+                Funs.JS_fMsgBox("Anh/Chị phải chọn danh sách nhân viên tham gia Bảo hiểm.", MsgBoxStyle.OkOnly, JS_Enum.JS_MsgImage.Warning, JS_Enum.JS_MsgButton.OK)
                 Return False
             End If
 

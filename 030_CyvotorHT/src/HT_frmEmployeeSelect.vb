@@ -82,7 +82,7 @@ Public Class HT_frmEmployeeSelect
         ' AddRow copies values by column index and relies on this.
         _dtDetail = _dtList.Clone
         dgvSelected.DataSource = _dtDetail
-        If IsItem = True Then Libs.DataLoad.JS_sItemList(cmbItemID)
+        If IsItem = True Then Libs.DataLoad.JS_sItemList(cmbItemID, 0)
         pnlItem.Visible = IsItem
 
         ' Runs after the binding source is set, so the department filter acts on the loaded list.

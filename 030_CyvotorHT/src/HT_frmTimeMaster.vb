@@ -10,10 +10,10 @@ Public Class HT_frmTimeMaster
 
     Private Function Run() As Boolean
         Run = False
-        Dim SQLCnn As New Data.SqlClient.SqlConnection(Common.AP_Code.CNN())
-        Dim SQLCmd As New Data.SqlClient.SqlCommand
+        Dim SQLCnn As New System.Data.SqlClient.SqlConnection(Common.AP_Code.CNN())
+        Dim SQLCmd As New System.Data.SqlClient.SqlCommand
         SQLCnn.Open()
-        Dim tnx As Data.SqlClient.SqlTransaction
+        Dim tnx As System.Data.SqlClient.SqlTransaction
         tnx = SQLCnn.BeginTransaction("A")
         Try
             With SQLCmd

@@ -102,7 +102,7 @@ Imports System.Windows.Forms
                     .CommandText = "HT_rptVacationLicenseDetail"
                 End If
                 .Parameters.AddWithValue("@Year1", _FR.Year1)
-                .Parameters.AddWithValue("@Year2", _FR.Year1)
+                .Parameters.AddWithValue("@Year2", _FR.Year2)
                 .Parameters.AddWithValue("@EmployeeID", _FR.EmployeeID)
                 .Parameters.AddWithValue("@SessionID", _FR.RowID)
                 .Parameters.AddWithValue("@OutputName", Libs.Common.JS_OutputName)

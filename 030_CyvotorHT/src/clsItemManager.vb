@@ -226,7 +226,7 @@ Public Class ItemPrivate
         End With
 
         ' The report is shown only when the procedure finished without error.
-        If RunSP(_FR) Then JS_MenuFR(_FR)
+        If RunSP(_FR) Then FR.MenuFR.JS_MenuFR(_FR)
     End Sub
 
     Private Function RunSP(_FR As JS_MenuRun) As Boolean
@@ -263,3 +263,11 @@ Public Class ItemPrivate
         End Try
     End Function
 End Class
+
+''' <summary>
+''' The @iAllow values JS_Session.Save12 passes to AP_spSessionList_2Save: rView keeps the codes the
+''' user may read.
+''' </summary>
+Public Enum EnumRights As Byte
+    rView = 1
+End Enum
