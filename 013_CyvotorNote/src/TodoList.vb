@@ -13,6 +13,9 @@ Public Class TodoList
     Private _IsLoaded As Boolean = False
 
     Private Sub TodoList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' Run time, as the main client's and the config tool's main forms set it: the shared controls (the login's
+        ' branch list) load their data only then.
+        JS_IsDesignMode = False
         Cyvotor.Libs.Data.JS_sConnectString("")
         ' The application quits when the server cannot be reached.
         If TestConnect() = False Then

@@ -438,6 +438,16 @@ Loop1:
         End With
     End Function
     Public Sub InfoFixed()
+        ' Sets up the local store: the Client table with its IsWeb column, the LAN and RowID columns of CNN, and the
+        ' licence server's row, pointed at this machine on the licence port (CNN.JS_CYVOTORPort).
+        Funs.ZZZ()
+        Client_Add()
+        WelvotroSVR_Add()
+        SQLCE.JS_sCEExeQuery("UPDATE WelvotroSVR SET [IP]=@IP", New String() {"@IP"}, _
+                             New Object() {"127.0.0.1," & Cyvotor.Libs.CNN.JS_CYVOTORPort})
+        SQLLAN()
+        CNRowID()
+        AddIsWeb()
     End Sub
     Private Sub Client_Add()
         Dim tbl As New DataTable

@@ -82,6 +82,7 @@ namespace DevComponents.DotNetBar.Controls
 
     public class CircularProgress : ProgressBar
     {
+        public CircularProgress() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); }
         public ElementStyle BackgroundStyle { get; } = new ElementStyle();
         public Color ProgressColor { get; set; }
         public bool FocusCuesEnabled { get; set; }

@@ -55,7 +55,7 @@ namespace DevComponents.DotNetBar.Metro
 
 namespace DevComponents.DotNetBar.Schedule
 {
-    public enum eCalendarView { Day }
+    public enum eCalendarView { Day, Week }
 }
 
 namespace DevComponents.DotNetBar.SuperGrid

@@ -349,6 +349,16 @@ namespace DevComponents.DotNetBar.Schedule
         public eCalendarView SelectedView { get; set; }
         public bool ShowOnlyWorkDayHours { get; set; }
         public int TimeSlotDuration { get; set; }
+        public event EventHandler ItemClick;
+
+        /// <summary>A click on an appointment's line raises ItemClick with that appointment's view as sender.</summary>
+        protected override void OnMouseClick(MouseEventArgs e)
+        {
+            base.OnMouseClick(e);
+            int line = (e.Y - 2) / (Font.Height + 2);
+            if (model == null || line < 0 || line >= model.Appointments.Count) return;
+            ItemClick?.Invoke(new AppointmentView(model.Appointments[line]), EventArgs.Empty);
+        }
 
         protected override void OnPaint(PaintEventArgs e)
         {

@@ -11,6 +11,14 @@ namespace Cyvotor.Dock
     public class DockPanel : Panel
     {
         public DockContent ActiveAutoHideContent { get; set; }
+
+        // The documents are MDI children of the form: filling an MDI form, the panel would hide them.
+        protected override void OnDockChanged(EventArgs e)
+        {
+            base.OnDockChanged(e);
+            var form = Parent as Form;
+            if (form != null && form.IsMdiContainer && Dock == DockStyle.Fill) Visible = false;
+        }
     }
 
     public class DockContent : Form

@@ -93,10 +93,10 @@ Public Class AP_frmDataList
         End If
         Dim sID As String = CType(Me.dgvList.Item("RowID", Me.dgvList.CurrentCell.RowIndex).Value, String)
 
-        Dim cnn As New Data.SqlServerCe.SqlCeConnection(CE)
-        Dim sqlCmd As New Data.SqlServerCe.SqlCeCommand
+        Dim cnn As New System.Data.SqlServerCe.SqlCeConnection(Common.AP_Code.CE)
+        Dim sqlCmd As New System.Data.SqlServerCe.SqlCeCommand
         If (cnn.State <> ConnectionState.Open) Then cnn.Open()
-        Dim sqlTran As Data.SqlServerCe.SqlCeTransaction
+        Dim sqlTran As System.Data.SqlServerCe.SqlCeTransaction
         ' Both updates share one transaction, so a failure rolls back to the previous default
         ' instead of leaving every row cleared.
         sqlTran = cnn.BeginTransaction()

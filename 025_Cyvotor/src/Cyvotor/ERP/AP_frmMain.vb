@@ -314,7 +314,7 @@ Cancel:
         lblStatus.Text = _StatusText
     End Sub
 
-    Private Sub Timer1_Tick()
+    Private Sub Timer1_Tick(ByVal state As Object)
         ' _Index cycles from 1 to 11 and then back to 0, moving on each time the bar fills. For
         ' example, the sixth fill gives index 6, which falls through to Red.
         If _Index > 10 Then _Index = 0

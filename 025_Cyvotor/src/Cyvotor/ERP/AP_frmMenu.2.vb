@@ -11,7 +11,7 @@ Namespace Cyvotor.ERP
 Partial Public Class AP_frmMenu
     Inherits Cyvotor.Libs.JS_Form
 
-    Private Sub Me_Activated(sender As Object, e As System.EventArgs)
+    Private Sub Me_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         If Not _Activated Then
             ' Selecting tabs 2, 1, then 0 visits each tab once and leaves the first tab selected.
             SuperTabControl3.SelectedTabIndex = 2
@@ -63,12 +63,12 @@ Partial Public Class AP_frmMenu
         _Activated = True
     End Sub
 
-    Private Sub Me_Deactivate(sender As Object, e As System.EventArgs)
+    Private Sub Me_Deactivate(sender As Object, e As System.EventArgs) Handles Me.Deactivate
         ' Timer1 stops whenever the form loses activation.
         Me.Timer1.Enabled = False
     End Sub
 
-    Private Sub Me_Load(sender As Object, e As EventArgs)
+    Private Sub Me_Load(sender As Object, e As EventArgs) Handles Me.Load
         _Schedule.UserID = JS_UserID
         _Schedule.DataGet()
 

@@ -271,6 +271,7 @@ Partial Public Class AP_frmMenu : Inherits JS_Form
 #End Region
 #Region "Message"
     Private Sub MsgGrid()
+        sgvMsg.ContextMenuStrip = mnuMsg
         With sgvMsg.PrimaryGrid
             .SetGroup(.Columns("MenuName"))
             .AutoExpandSetGroup = True
@@ -298,7 +299,8 @@ Partial Public Class AP_frmMenu : Inherits JS_Form
         If _IsMsg Then Exit Sub
         _IsMsg = True
 
-        MsgGet()
+        ' The grid is bound on the form's own thread.
+        Me.Invoke(New MethodInvoker(AddressOf MsgGet))
     End Sub
     Private Sub bgwMsg_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwMsg.RunWorkerCompleted
         ' RunWorkerCompleted also fires after DoWork throws, so the flag is released even when a

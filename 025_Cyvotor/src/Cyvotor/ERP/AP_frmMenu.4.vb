@@ -317,6 +317,29 @@ L0:
             _Form.ShowDialog(Me)
         End Sub
 
+        ''' <summary>
+        ''' Fills the calendar with what falls due in the week shown.
+        ''' </summary>
+        Private Sub bgwCalendar_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgwCalendar.DoWork
+            ' The calendar is filled on the form's own thread.
+            Me.Invoke(New MethodInvoker(Sub() AppointmentsERP(CalendarView1.WeekViewStartDate, CalendarView1.WeekViewEndDate)))
+        End Sub
+
+        Private Sub btnWeek_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWeek.Click
+            CalendarView1.SelectedView = eCalendarView.Week
+            If Not bgwCalendar.IsBusy Then bgwCalendar.RunWorkerAsync()
+        End Sub
+
+        Private Sub CalendarView1_ItemClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CalendarView1.ItemClick
+            If AP_Application = 1 Then
+                AppointmentClickHRM(TryCast(sender, AppointmentView))
+            Else
+                ' The detail menu of an entry is built on the first click.
+                If mnuEventMenu.Items.Count = 0 Then EventMenu()
+                AppointmentClickERP(TryCast(sender, AppointmentView))
+            End If
+        End Sub
+
 #End Region
 
     End Class

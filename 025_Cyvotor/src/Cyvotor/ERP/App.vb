@@ -1,5 +1,13 @@
 Imports Cyvotor.Libs
 Namespace Cyvotor.ERP
+''' <summary>
+''' Common.AP_Application: 0 ERP, 1 HRM, 2 SME (the default).
+''' </summary>
+Public Enum ERP_Application As Byte
+    JS_ERP = 0
+    JS_HRM = 1
+    JS_SME = 2
+End Enum
 Module App
     Public _IsChangePass As Boolean = False
     Public _IsWaiting As Boolean = False
