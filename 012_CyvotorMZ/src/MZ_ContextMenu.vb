@@ -56,7 +56,7 @@ Public Class MZ_ContextMenu
                 ' Zero means no timeout, so a long ledger run waits until it finishes.
                 .CommandTimeout = 0
                 .Parameters.Clear()
-                .CommandType = Data.CommandType.StoredProcedure
+                .CommandType = CommandType.StoredProcedure
                 .CommandText = "GJ_rptAccountLedger"
 
                 ' Same SessionID the account filter was saved under, which ties that filter to
