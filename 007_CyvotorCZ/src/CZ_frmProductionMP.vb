@@ -13,7 +13,7 @@ Public Class CZ_frmProductionMP
                 ' Zero means no time limit for the report build.
                 .CommandTimeout = 0
                 .Parameters.Clear()
-                .CommandType = Data.CommandType.StoredProcedure
+                .CommandType = CommandType.StoredProcedure
                 .CommandText = "CZ_rptProductionMP"
                 .Parameters.AddWithValue("@MRowID", _FR.EntryID)
                 .Parameters.AddWithValue("@OutputName", Libs.Common.JS_OutputName)

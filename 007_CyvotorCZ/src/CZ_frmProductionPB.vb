@@ -8,7 +8,7 @@ Public Class CZ_frmProductionPB
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         Dim J As Boolean = False
         Dim SqlCom As New SqlCommand
-        Dim SqlCon As New SqlConnection(CNN())
+        Dim SqlCon As New SqlConnection(AP_Code.CNN())
         SqlCon.Open()
         Try
             With SqlCom

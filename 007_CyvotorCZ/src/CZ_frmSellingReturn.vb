@@ -10,7 +10,7 @@ Public Class CZ_frmSellingReturn
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         RunSP = False
         Dim objCmd As New SqlClient.SqlCommand
-        Dim objCnn As New SqlClient.SqlConnection(CNN)
+        Dim objCnn As New SqlClient.SqlConnection(AP_Code.CNN)
 
         objCnn.Open()
         Try

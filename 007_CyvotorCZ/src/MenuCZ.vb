@@ -97,7 +97,7 @@ Exi:
         fForm = Nothing : Application.DoEvents() : Application.UseWaitCursor = False
     End Sub
     Public Sub JS_MenuFR(ByVal _FR As JS_MenuRun)
-        Dim fMenu As ContextMenu = New ContextMenu
+        Dim fMenu As JS_ContextMenu = New JS_ContextMenu
         With fMenu
             ' MenuLoad runs before Show, with MenuRun and EntryID already set.
             .MenuRun = _FR : .EntryID = _FR.EntryID : .MenuLoad()

@@ -222,7 +222,7 @@ Partial Public Class PI_frmPurchasingItem
                 .Parameters.AddWithValue("@iStatus", nudiStatus.Value)
 
                 'Mua hang hay tra lai [0 la Mua; 1 la Tra]
-                .Parameters.AddWithValue("@IsPT", 0)
+                .Parameters.AddWithValue("@IsPT", IsPT)
 
                 'Mức thuế tiêu thụ Đb có tách bên Tab kế toán
                 .Parameters.AddWithValue("@IsNoneVAT", CType(chkIsNoneVAT, CheckBox).Checked)

@@ -65,7 +65,7 @@ Partial Public Class PI_frmPurchasingItem
     ''' <remarks></remarks>
     Private Sub nudOrglRate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudOrglRate.ValueChanged
         ' View and lower statuses are read-only, so the amounts are left untouched.
-        If Status <= JS_GridStatus.View Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         Dim _i As Integer
         ' Each line is recalculated from InvCost, so cost stays fixed and the foreign amounts
         ' follow the new rate.
@@ -84,7 +84,7 @@ Partial Public Class PI_frmPurchasingItem
     Private Sub dgvDetail_CellEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDetail.CellEnter
         Dim _colLocationID As JS_GridColComboEx
         Dim _strStoreID As String
-        If Status <= JS_GridStatus.View Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         If e.RowIndex < 0 Then Exit Sub '防止點標頭行時異常
         If e.ColumnIndex < 0 Then Exit Sub '防止點標頭行時異常
         With dgvDetail
@@ -106,7 +106,7 @@ Partial Public Class PI_frmPurchasingItem
         On Error GoTo ErrorHandle
         Dim _colComBox As JS_GridColComboEx
         If e.ColumnIndex < 0 Then Exit Sub '防止點標頭行時異常
-        If Status <= JS_GridStatus.View Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         With dgvDetail
             ' Changes made while the grid has no current cell, such as loading rows, are not
             ' recalculated.
@@ -223,7 +223,7 @@ ErrorHandle:
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub dgvDetail_CellValidated(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDetail.CellValidated
-        If Status <= JS_GridStatus.View Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         With dgvDetail
             ' A new row is added only after a cell on the last row is validated and that row has a
             ' non-blank ItemID. AndAlso keeps DBNull out of the string comparison.
@@ -241,7 +241,7 @@ ErrorHandle:
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub dgvDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgvDetail.Click
-        If Status <= JS_GridStatus.View Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         ' This handles only an empty grid. The first row is added only when BefDetail allows it.
         If dgvDetail.RowCount >= 1 Then Exit Sub
         If Not BefDetail() Then Exit Sub
@@ -255,7 +255,7 @@ ErrorHandle:
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub dgvDetail_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgvDetail.Enter
-        If Status <= JS_GridStatus.View Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         If dgvDetail.RowCount >= 1 Then Exit Sub
         If Not BefDetail() Then Exit Sub
         DataAddRow()
@@ -265,7 +265,7 @@ ErrorHandle:
 
 #Region "Combobox"
     Private Sub cmbBranchID_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbBranchID.SelectedIndexChanged
-        If Status <= JS_GridStatus.View Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         Dim _JS_Signer As New JS_Signer
         ' The signer's delivery address, when set, wins over the branch address. Only in that case
         ' is the receiver filled in too.
@@ -280,7 +280,7 @@ ErrorHandle:
         ' The name is shown in every status. The fields that follow are defaults copied only while
         ' editing.
         txtVenObjectName.Text = cmbVenObjectID.ColValue(1)
-        If Status <= JS_GridStatus.View Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         cmbInvObjectID.Text = cmbVenObjectID.Text
         cmbPaymentID.Text = cmbVenObjectID.ColValue("PaymentID")
         cmbDevNationID.Text = cmbVenObjectID.ColValue("NationID")
@@ -297,7 +297,7 @@ ErrorHandle:
     End Sub
     Private Sub cmbInvObjectID_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbInvObjectID.SelectedIndexChanged
         txtInvObjectName.Text = cmbInvObjectID.ColValue(1)
-        If Status <= JS_GridStatus.View Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         txtInvName.Text = cmbInvObjectID.ColValue("ObjectName")
         txtInvAddress.Text = cmbInvObjectID.ColValue("Address")
         txtTaxCode.Text = cmbInvObjectID.ColValue("TaxCode")
@@ -314,29 +314,29 @@ ErrorHandle:
         ' changes.
         cmbInvObjectID.ReLoad()
     End Sub
-    Private Sub cmbTransporterID_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbTransporterID_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbTransporterID.SelectedIndexChanged
         txtTransporterName.Text = cmbTransporterID.ColValue(1)
-        If Status <= JS_GridStatus.View Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         txtDevDriver.Text = cmbTransporterID.ColValue("Driver")
         txtDevTruck.Text = cmbTransporterID.ColValue("RegisterNo")
     End Sub
     Private Sub cmbBuymanID_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbBuymanID.SelectedIndexChanged
         txtSalemanName.Text = cmbBuymanID.ColValue(1)
     End Sub
-    Private Sub nudiData_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudiData_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudiData.ValueChanged
         txtiDataName.Text = JS_fSystemListGet("iData", nudiData.Value.ToString)
     End Sub
-    Private Sub nudiApp_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudiApp_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudiApp.ValueChanged
         txtiAppName.Text = JS_fSystemListGet("iApp", nudiApp.Value.ToString)
     End Sub
-    Private Sub nudiStatus_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudiStatus_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudiStatus.ValueChanged
         txtiStatusName.Text = JS_fSystemListGet("iPIStatus", nudiStatus.Value.ToString)
     End Sub
     Private Sub cmbPaymentID_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPaymentID.SelectedIndexChanged
         txtPaymentName.Text = cmbPaymentID.ColValue(1)
     End Sub
     Private Sub cmbOrglID_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbOrglID.SelectedIndexChanged
-        If Status <= JS_GridStatus.View Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
 
         ' Setting the rate raises nudOrglRate.ValueChanged, which recalculates every line. For the
         ' base currency the rate is then forced to 1 and locked, so the line amounts in both

@@ -115,7 +115,7 @@ Partial Public Class PI_frmPurchasingItem
     'AcctDebt; DebtAcctID; Debt->ConfirmYN:Chot
 #Region "If: Nhan Hang"
 
-    Private Sub btnIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIR.Click
         If nudiStatus.Value > 0 Then Exit Sub
         If Funs.JS_fErrorPro(cmbVenObjectID, 2, "") = True Then Exit Sub
         Dim f As JS_frmBarcodeRead = New JS_frmBarcodeRead
@@ -306,7 +306,7 @@ Partial Public Class PI_frmPurchasingItem
 #End Region
 
 #Region "Function: Gia mua moi nhat"
-    Private Sub btnPrice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPrice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrice.Click
         With dgvDetail
             For i As Integer = 0 To .RowCount - 1
                 ' Passing True reprices lines that came from an order too.
@@ -350,7 +350,7 @@ Partial Public Class PI_frmPurchasingItem
     End Sub
 #End Region
 
-    Private Sub btnConfirm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnConfirm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConfirm.Click
         Dim m As JS_MenuRun = New JS_MenuRun
         With m
             .IsThrilldown = True
@@ -363,7 +363,7 @@ Partial Public Class PI_frmPurchasingItem
     End Sub
 #Region "Invoice"
     'Hop dong Cong chua
-    Private Sub btnCFI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCFI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCFI.Click
         If nudiStatus.Value > 0 Then Exit Sub
         ' Contract lines can be added only when no purchase order is linked.
         If lblPOID.Text.Equals("") = False Then Exit Sub
@@ -433,7 +433,7 @@ Partial Public Class PI_frmPurchasingItem
 #End Region
 
 #Region "Tool"
-    Private Sub btnAllo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAllo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAllo.Click
         sptItem.SelectedTabIndex = 0
         ' Committing here sets every row to Unchanged before the allocation form gets the table.
         ' Rows marked deleted are dropped.

@@ -126,7 +126,7 @@ Partial Public Class PI_frmPurchasingOrder
 #End Region
 
 #Region "Toàn phần"
-    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Tabs are switched only on the first activation, and the sequence ends with both tabList
         ' and tabDoc on tab 0.
         If _ControlCreated = False Then

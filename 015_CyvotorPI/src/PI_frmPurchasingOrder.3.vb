@@ -9,7 +9,7 @@ Partial Public Class PI_frmPurchasingOrder : Inherits JS_Form
 
 #Region " [Event Me] "
 
-    Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' These helpers must exist before ButtonStatus, which hands _Entry to the status
         ' button.
         _Trans = New JS_Trans(TransID)
@@ -48,7 +48,7 @@ Partial Public Class PI_frmPurchasingOrder : Inherits JS_Form
 
 #Region " [Event KeyPress Shortcut] "
 
-    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.Control Then
             Select Case e.KeyCode
                 Case Keys.D1, Keys.NumPad1 ''#Tìm:

@@ -66,7 +66,7 @@ Public Class PI_frmPurchasingRequestSO
             '------------------------------------------------------------------------
             Dim cmd_Save As SqlCommand = New SqlCommand
             Dim cmd As SqlCommand = New SqlCommand
-            Dim conn As SqlConnection = New SqlConnection(CNN())
+            Dim conn As SqlConnection = New SqlConnection(Common.AP_Code.CNN())
             Dim da As SqlDataAdapter = New SqlDataAdapter
 
             If (conn.State <> ConnectionState.Open) Then

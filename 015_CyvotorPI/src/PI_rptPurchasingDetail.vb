@@ -68,7 +68,7 @@ Public Class PI_rptPurchasingDetail
         If Not CF_AccountSelect1.Save(_FR.SessionID) Then Exit Sub
 
         ' The report opens only when the procedure finished without error.
-        If RunSP(_FR) Then JS_MenuFR(_FR)
+        If RunSP(_FR) Then MenuFR.JS_MenuFR(_FR)
 
     End Sub
 
