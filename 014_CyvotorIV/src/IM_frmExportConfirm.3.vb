@@ -181,11 +181,11 @@ Partial Public Class IM_frmExportConfirm
         If Status <= 1 Then Exit Sub
     End Sub
 
-    Private Sub nudiData_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub nudiData_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles nudiData.ValueChanged
         txtiDataName.Text = Funs.JS_fSystemListGet("iData", nudiData.Value.ToString)
     End Sub
 
-    Private Sub nudiStatus_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub nudiStatus_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles nudiStatus.ValueChanged
         txtiStatusName.Text = Funs.JS_fSystemListGet("iIEStatus", nudiStatus.Value.ToString)
     End Sub
 
@@ -206,7 +206,7 @@ Partial Public Class IM_frmExportConfirm
         JS_ActionBar1.Wait(False)
     End Sub
 
-    Private Sub btnAllo_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnAllo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAllo.Click
         With New ALL.AP_frmItemSum
             .MenuAllow = MenuAllow
             ' These are column names in _dtD, not values.

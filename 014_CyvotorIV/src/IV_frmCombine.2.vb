@@ -130,7 +130,7 @@ Partial Public Class IV_frmCombine
     ''' Each tab is selected once, ending on the first tab of every strip, so controls on all tabs
     ''' have been shown before they are used. The flag limits this to the first activation.
     ''' </summary>
-    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         If Not _ControlCreated Then
             SuperTabControl1.SelectedTabIndex = 1
             SuperTabControl2.SelectedTabIndex = 3
@@ -166,7 +166,7 @@ Partial Public Class IV_frmCombine
         ' Moving to the detail tab raises SelectedTabChanged, which loads the detail grids.
         SuperTabControl1.SelectedTabIndex = 1
     End Sub
-    Private Sub Me_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Me_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         ' _Trans, _Entry and _Stamp must exist before ButtonStatus, which hands _Entry to the
         ' status button, and before any LockEntry call.
         _Trans = New JS_Trans(TransID)
@@ -205,7 +205,7 @@ Partial Public Class IV_frmCombine
         Dim AP_clsConfig As New Cyvotor.Libs.AP_clsConfig
         btnIR.Visible = AP_clsConfig.IsVisible("IS")
     End Sub
-    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         If e.Control Then
             Select Case e.KeyCode
                 Case Keys.D1, Keys.NumPad1
@@ -398,7 +398,7 @@ Partial Public Class IV_frmCombine
                     Case "DocumentID" : MN.ModuleID = "IV" : MN.MenuID = "IE"
                     Case "ObjectID" : MN.ModuleID = "DM" : MN.MenuID = "OBJ"
                 End Select
-                JS_MenuFR(MN)
+                ALL.JS_MenuFR(MN)
         End Select
     End Sub
 

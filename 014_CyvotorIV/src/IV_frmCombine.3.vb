@@ -66,7 +66,7 @@ Partial Public Class IV_frmCombine
         _dt.Rows.Add()
         bds.Position = _dt.Rows.Count - 1
 
-        JS_ActionBar1.Status = ActionStatus.AddNew
+        JS_ActionBar1.Status = JS_eStatus.AddNew
         lblMRowID.Text = JS_NewID
         cldDocumentDate.Value = Today
         cmbBranchID.Text = JS_BranchID
@@ -99,7 +99,7 @@ Partial Public Class IV_frmCombine
                 _dt.Rows.Add(dr)
                 bds.Position = _dt.Rows.Count - 1
 
-                JS_ActionBar1.Status = ActionStatus.AddNew
+                JS_ActionBar1.Status = JS_eStatus.AddNew
                 lblMRowID.Text = JS_NewID
                 nudiStatus.Value = 0
                 nudiData.Value = 1
@@ -146,7 +146,7 @@ Partial Public Class IV_frmCombine
         LockEntry()
         If Not JS_ActionBar1.EditEnable Then Exit Sub
 
-        JS_ActionBar1.Status = ActionStatus.Edit
+        JS_ActionBar1.Status = JS_eStatus.Edit
         LoadDetail(lblMRowID.Text)
 
         nudiApp.Value = IIf(_Trans.IsApp, 1, 2)

@@ -118,7 +118,7 @@ Partial Public Class IV_frmCombine
     Private Sub btnID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnID.Click
         ' In Edit mode the number is changed through the dialog, with the current number as both
         ' old and new value; otherwise a new number is generated.
-        If Status = EnumStatus.Edit Then
+        If Status = JS_eStatus.View Then
             Dim FrmIDChange As New JS_frmEntryIDChange
             With FrmIDChange
                 .TransID = TransID
@@ -147,7 +147,7 @@ Partial Public Class IV_frmCombine
             End If
         Else
             ' A document opened for viewing keeps its number.
-            If Status = EnumStatus.View Then Return True
+            If Status = JS_eStatus.Edit Then Return True
             Dim Automatic As New JS_Automatic
             With Automatic
                 .BranchID = cmbBranchID.Text
@@ -184,7 +184,7 @@ Partial Public Class IV_frmCombine
             ' Issued lines are stored with IsImport 0 and the profile's first store; received
             ' lines use 1 and the second store.
             .Item("IsImport") = 0
-            .Item("StoreID") = cmbProfileID.Columns("StoreID1").Value
+            .Item("StoreID") = cmbProfileID.ColValue("StoreID1")
             If _dtE.Rows.Count > 1 Then
                 ' OffsetID is one more than the previous row's value, not the largest in the
                 ' table: a last row of 4 gives 5.
@@ -203,7 +203,7 @@ Partial Public Class IV_frmCombine
             ' Same numbering rules as the issued grid, with IsImport 1 and the profile's second
             ' store.
             .Item("IsImport") = 1
-            .Item("StoreID") = cmbProfileID.Columns("StoreID2").Value
+            .Item("StoreID") = cmbProfileID.ColValue("StoreID2")
             If _dtI.Rows.Count > 1 Then
                 .Item("OffsetID") = _dtI.Rows(_dtI.Rows.Count - 2).Item("OffsetID") + 1
             Else

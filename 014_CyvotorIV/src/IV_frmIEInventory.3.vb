@@ -97,7 +97,7 @@ Partial Public Class IV_frmIEInventory
     ''' Runs on every activation. The tab walk happens only once, but OpenMRowID is checked each
     ''' time the form comes to the front.
     ''' </summary>
-    Private Sub Me_Activated(sender As Object, e As EventArgs)
+    Private Sub Me_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         If Not _ControlCreated Then
             ' Selects every tab page once so each page is shown before use. The walk ends on tab 0
             ' of each control, so the form opens on the list.
@@ -134,7 +134,7 @@ Partial Public Class IV_frmIEInventory
         SuperTabControl1.SelectedTabIndex = 1
     End Sub
 
-    Private Sub Me_Load(sender As Object, e As EventArgs)
+    Private Sub Me_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' These objects must exist before ButtonStatus, which hands _Entry to the status button,
         ' and before LockEntry runs.
         _Trans = New Libs.JS_Trans(TransID)
@@ -169,7 +169,7 @@ Partial Public Class IV_frmIEInventory
 
     End Sub
 
-    Private Sub Me_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub Me_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If Not e.Control Then Exit Sub
         Select Case e.KeyCode
             Case Keys.D1, Keys.NumPad1

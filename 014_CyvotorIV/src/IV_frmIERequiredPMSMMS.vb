@@ -51,7 +51,7 @@ Public Class IV_frmIERequiredPMSMMS
         ' source is bound.
         Grid()
         DataLoad()
-        JS_ActionBar1.Status = JS_ActionBar.eStatus.Find
+        JS_ActionBar1.Status = JS_System.DataFind
     End Sub
 
     ''' <summary>

@@ -78,7 +78,7 @@ Public Class IV_frmInventoryAVG
             End If
 
             JS_sAuditLog(MenuID, "Exec", AP_PeriodDate1.PeriodID1 & " - " & AP_PeriodDate1.PeriodID2 & " - " & nudCount.Value.ToString(), 0)
-            AP_PeriodDate1.Focus = True
+            AP_PeriodDate1.Focus()
         End If
 
     End Sub

@@ -64,7 +64,7 @@ Public Class IV_frmInventoryLOT
             ' Written after every run, failed or not: both period IDs and the repeat count, joined
             ' by " - ".
             JS_sAuditLog(MenuID, "Exec", AP_PeriodDate1.PeriodID1 & " - " & AP_PeriodDate1.PeriodID2 & " - " & nudCount.Value.ToString, 0)
-            AP_PeriodDate1.Focus = True
+            AP_PeriodDate1.Focus()
         End If
     End Sub
 #End Region

@@ -126,7 +126,7 @@ Partial Public Class IV_frmTransferExport
     ''' the controls on hidden tabs have been shown before use. _ControlCreated keeps this from
     ''' repeating. OpenMRowID still runs on every activation.
     ''' </summary>
-    Private Sub Me_Activated(sender As Object, e As System.EventArgs)
+    Private Sub Me_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         If Not _ControlCreated Then
             SuperTabControl1.SelectedTabIndex = 1
             SuperTabControl2.SelectedTabIndex = 3
@@ -161,7 +161,7 @@ Partial Public Class IV_frmTransferExport
         Find(strSearch, "")
         SuperTabControl1.SelectedTabIndex = 1
     End Sub
-    Private Sub Me_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub Me_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         _Trans = New JS_Trans(TransID)
         _Entry = New JS_Entry(TransID)
         _Stamp = New JS_Stamp(TransID)
@@ -200,7 +200,7 @@ Partial Public Class IV_frmTransferExport
         btnISID.Visible = cls.IsVisible("IS")
         btnConfirm.Visible = cls.IsVisible("IME")
     End Sub
-    Private Sub Me_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Me_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.Control Then
             Select Case e.KeyCode
                 Case Keys.D1, Keys.NumPad1

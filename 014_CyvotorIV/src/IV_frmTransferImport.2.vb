@@ -97,7 +97,7 @@ Partial Public Class IV_frmTransferImport
             Me.JS_ActionBar1.Status = 0
         End If
     End Sub
-    Private Sub Me_Activated(sender As Object, e As System.EventArgs)
+    Private Sub Me_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         If Not _ControlCreated Then
             'Create when form is focus
             SuperTabControl1.SelectedTabIndex = 1
@@ -129,7 +129,7 @@ Partial Public Class IV_frmTransferImport
         SuperTabControl1.SelectedTabIndex = 1
     End Sub
 
-    Private Sub Me_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub Me_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         _Trans = New Libs.JS_Trans(TransID)
         _Entry = New Libs.JS_Entry(TransID)
         _Stamp = New Libs.JS_Stamp(TransID)
@@ -137,7 +137,7 @@ Partial Public Class IV_frmTransferImport
         Libs.ComboAP.JS_sAPProfileList(cmbProfileID, TransID)
         Libs.ComboAP.JS_sAPBranchList(cmbBranchID, , True)
         Libs.ComboAP.JS_sAPBranchList(cmbITBranchID)
-        Libs.DataLoad.JS_sObjectList(cmbObjectID)
+        Libs.DataLoad.JS_sObjectList(cmbObjectID, 2, 0)
 
         Libs.ComboCF.JS_sCFTransporterList(cmbTransporterID)
         Libs.ComboCF.JS_sCFJobList(cmbJobID)
@@ -157,7 +157,7 @@ Partial Public Class IV_frmTransferImport
         Me.nudiData.Minimum = 0
         If Not _AP.IsDualBook Then nudiData.LockedEdit = False
     End Sub
-    Private Sub Me_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Me_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.Control = True Then
             Select Case e.KeyCode
                 Case Keys.D1, Keys.NumPad1

@@ -119,7 +119,7 @@ Partial Public Class IV_frmTransferItem
 #End Region
 
 #Region "On Active window"
-  Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
     Static _ControlCreated As Boolean
 
     ' The tab pages are selected one by one only on the first activation of this form instance, so
@@ -163,7 +163,7 @@ Partial Public Class IV_frmTransferItem
 #End Region
 
 #Region "Load"
-  Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
     ' These must exist before ButtonStatus, which hands _Entry to the status button.
     _Trans = New JS_Trans(TransID)
     _Entry = New JS_Entry(TransID)
@@ -201,7 +201,7 @@ Partial Public Class IV_frmTransferItem
 #End Region
 
 #Region "KeyDown"
-  Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+  Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
     If e.Control = True Then
       Select Case e.KeyCode
         Case Keys.D1, Keys.NumPad1

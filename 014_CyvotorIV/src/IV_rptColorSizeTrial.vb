@@ -85,7 +85,7 @@ Public Class IV_rptColorSizeTrial
         ElseIf CF_ItemGrpSelect1.SaveN(_FR.SessionID) = False Then
 
         ElseIf RunSP(_FR) Then
-            JS_MenuFR(_FR)
+            FR.MenuFR.JS_MenuFR(_FR)
         End If
     End Sub
 

@@ -55,7 +55,7 @@ Public Class IV_rptItemStoreDetail
         If Not CF_ItemGrpSelect1.SaveN(mJS_MenuRun.SessionID) Then Exit Sub
 
         Dim mIV_ContextMenu As New IV_ContextMenu
-        If mIV_ContextMenu.RunIVD(mJS_MenuRun) Then JS_MenuFR(mJS_MenuRun)
+        If mIV_ContextMenu.RunIVD(mJS_MenuRun) Then MenuFR.JS_MenuFR(mJS_MenuRun)
     End Sub
 
  

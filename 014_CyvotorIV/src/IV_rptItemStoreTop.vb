@@ -54,7 +54,7 @@ Public Class IV_rptItemStoreTop
     End Sub
     Private Function RunSP(ByVal _FR As Libs.JS_MenuRun) As Boolean
         RunSP = False
-        Dim oCMD As New Data.SqlClient.SqlCommand, oCNN As New Data.SqlClient.SqlConnection(Libs.Common.AP_Code.CNN)
+        Dim oCMD As New SqlClient.SqlCommand, oCNN As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN)
         oCNN.Open()
         Try
             With oCMD

@@ -64,7 +64,7 @@ Public Class IV_rptItemStoreTrial
         If CF_AccountSelect1.Save(_FR.SessionID) = False Then Exit Sub
         If CF_StoreSelect1.Save(_FR.SessionID) = False Then Exit Sub
         If CF_ItemGrpSelect1.SaveN(_FR.SessionID) = False Then Exit Sub
-        If RunSP(_FR) Then JS_MenuFR(_FR)
+        If RunSP(_FR) Then MenuFR.JS_MenuFR(_FR)
 
     End Sub
 

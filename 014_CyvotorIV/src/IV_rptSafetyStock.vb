@@ -69,7 +69,7 @@ Public Class IV_rptSafetyStock
 
         ' The report opens only after the procedure succeeds; on failure RunSP has already shown
         ' the error.
-        If RunSP(_FR) = True Then JS_MenuFR(_FR)
+        If RunSP(_FR) = True Then FR.MenuFR.JS_MenuFR(_FR)
 
     End Sub
 

@@ -8,7 +8,7 @@ Partial Public Class IV_frmIERequired
 
 #Region "菜单"
     '分配商品
-    Private Sub btnAllo_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnAllo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAllo.Click
         sptDetail.SelectedTabIndex = 0
         ' Commit pending detail edits first, so the item dialog works on the same list without
         ' pending changes.
@@ -29,7 +29,7 @@ Partial Public Class IV_frmIERequired
         End With
     End Sub
 
-    Private Sub btnTruck_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnTruck_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTruck.Click
         ' Load _List for the current row ID before handing it to the truck dialog below.
         _List.DataGet(lblMRowID.Text)
 
