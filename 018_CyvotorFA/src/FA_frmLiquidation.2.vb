@@ -113,7 +113,7 @@ Partial Public Class FA_frmLiquidation
     ''' so each page has been shown once before the user works with the form. _ControlCreated keeps
     ''' later activations from repeating this.
     ''' </summary>
-    Private Sub Me_Activated(sender As Object, e As EventArgs)
+    Private Sub Me_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         If _ControlCreated = False Then
             SuperTabControl1.SelectedTabIndex = 1
             SuperTabControl2.SelectedTabIndex = 3
@@ -152,7 +152,7 @@ Partial Public Class FA_frmLiquidation
         ' the found voucher.
         SuperTabControl1.SelectedTabIndex = 1
     End Sub
-    Private Sub Me_Load(sender As Object, e As EventArgs)
+    Private Sub Me_Load(sender As Object, e As EventArgs) Handles Me.Load
         _Trans = New JS_Trans(TransID)
         _Entry = New JS_Entry(TransID)
         _Stamp = New JS_Stamp(TransID)
@@ -191,7 +191,7 @@ Partial Public Class FA_frmLiquidation
         nudOrglRate.DecimalPlaces = _AP.DecRate
         If _AP.IsDualBook = False Then cmbiData.LockedEdit = False
     End Sub
-    Private Sub Me_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub Me_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.Control = True Then
             Select Case e.KeyCode
                 ' Ctrl+6 to Ctrl+8 are accepted here but do nothing.

@@ -121,7 +121,7 @@ Partial Class FA_frmNewAsset
     ''' Each tab is selected once, on the first activation only, so every tab page is shown before
     ''' records are viewed; the sequence ends with every tab control back on its first tab.
     ''' </summary>
-    Private Sub Me_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Me_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
         If _ControlCreated = False Then
             SuperTabControl1.SelectedTabIndex = 1
             SuperTabControl2.SelectedTabIndex = 3
@@ -157,7 +157,7 @@ Partial Class FA_frmNewAsset
         SuperTabControl1.SelectedTabIndex = 1
     End Sub
 
-    Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         _Trans = New Libs.JS_Trans(TransID)
         _Entry = New Libs.JS_Entry(TransID)
@@ -209,7 +209,7 @@ Partial Class FA_frmNewAsset
 
     End Sub
 
-    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.Control = True Then
             Select Case e.KeyCode
                 Case Keys.D1

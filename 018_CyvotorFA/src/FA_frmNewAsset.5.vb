@@ -24,7 +24,7 @@ Partial Public Class FA_frmNewAsset
         ' defaults are filled in.
         _dt.Rows.Add()
         bds.Position = _dt.Rows.Count - 1
-        JS_ActionBar1.Status = SMode.SAdd
+        JS_ActionBar1.Status = JS_eStatus.AddNew
         lblMRowID.Text = JS_NewID()
         cldDocumentDate.Value = Today
         cldDebtDate.Value = Today
@@ -97,7 +97,7 @@ Partial Public Class FA_frmNewAsset
         LockEntry()
         ' LockEntry can turn off editing, so this is checked after it runs.
         If JS_ActionBar1.EditEnable = False Then Exit Sub
-        JS_ActionBar1.Status = SMode.SEdit
+        JS_ActionBar1.Status = JS_eStatus.Edit
         LoadDetail(lblMRowID.Text)
         ' The document date stays editable only when AP_DateLocked.Check allows it. Otherwise the
         ' date is disabled and focus moves to the branch.
@@ -166,7 +166,7 @@ Partial Public Class FA_frmNewAsset
         ' difference means another user changed the document meanwhile, so the save is refused and
         ' the user must restore and redo the edits.
         Dim _StampNew As String
-        If Status = SMode.SEdit Then
+        If Status = JS_eStatus.Edit Then
             _Stamp.MRowID = lblMRowID.Text
             _StampNew = _Stamp.StampGet()
             If _StampNew <> lblStampID.Text Then

@@ -4,7 +4,7 @@ Partial Public Class FA_frmNewAsset
     Private Sub cmbOrglID_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbOrglID.SelectedIndexChanged
         ' Below or at Brows the handler stops, so a stored record keeps its saved rate and a
         ' selection change doesn't overwrite it; only states above Brows reload the rate.
-        If Status <= EmStatus.Brows Then Exit Sub
+        If Status <= Libs.JS_eStatus.View Then Exit Sub
         Me.nudOrglRate.Value = Me.cmbOrglID.ColValue("ToDayRate")
         ' The base currency is matched on the combo's displayed text, so that text must equal
         ' BaseID exactly. Its rate is forced to 1 after the load and locked.
@@ -20,7 +20,7 @@ Partial Public Class FA_frmNewAsset
         ' The template name is filled before the status check, so it also shows while browsing.
         Me.txtProfileName.Text = cmbProfileID.ColValue(1)
         ' Template defaults replace the current values only in states above Brows.
-        If Status <= EmStatus.Brows Then Exit Sub
+        If Status <= Libs.JS_eStatus.View Then Exit Sub
         Me.cmbiData.Text = cmbProfileID.ColValue("iData")
         Me.chkIsNoneVAT.Checked = cmbProfileID.ColValue("IsNoneVAT")
         Me.cmbOrglID.Text = cmbProfileID.ColValue("OrglID")

@@ -121,7 +121,7 @@ Public Class FA_ContextMenu
     ' Only the "FAD" tag runs a report, and any other tag does nothing.
     Select Case sender.Tag
       Case "FAD"
-        If RunSPFAD(FR) Then JS_MenuFR(FR)
+        If RunSPFAD(FR) Then MenuFR.JS_MenuFR(FR)
       Case Else
     End Select
   End Sub

@@ -47,14 +47,14 @@ Public Class FA_rptHistory
             Exit Sub
         End If
         ' The viewer opens only after the procedure succeeds.
-        If RunSP(_MenuRun) Then JS_MenuFR(_MenuRun)
+        If RunSP(_MenuRun) Then MenuFR.JS_MenuFR(_MenuRun)
 
     End Sub
 
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         RunSP = False
         Dim _sp As New SqlCommand
-        Dim _cnn As New SqlConnection(CNN)
+        Dim _cnn As New SqlConnection(AP_Code.CNN)
         ' Open sits outside the Try, so a connection failure propagates instead of showing the
         ' message and returning False.
         _cnn.Open()
@@ -64,7 +64,7 @@ Public Class FA_rptHistory
                 ' Zero removes the time limit, so a long report never times out.
                 .CommandTimeout = 0
                 .Parameters.Clear()
-                .CommandType = Data.CommandType.StoredProcedure
+                .CommandType = CommandType.StoredProcedure
                 .CommandText = "FA_rptHistory"
                 .Parameters.AddWithValue("@SessionID", _FR.SessionID)
                 .Parameters.AddWithValue("@Date1", _FR.Date1)

@@ -48,7 +48,7 @@ Public Class FA_rptLiquidation
 
         'Giải tờ
         If RunSP(_FR) Then
-            JS_MenuFR(_FR)
+            FR.MenuFR.JS_MenuFR(_FR)
         End If
     End Sub
 

@@ -269,7 +269,7 @@ Public Class FM_clsServiceList
             .SQL = "SELECT * FROM FM_tblServiceList"
             .CanPrt = Me.MenuAllow.CanPrt
         End With
-        Call JS_MenuFR(_MenuRun)
+        Call FR.MenuFR.JS_MenuFR(_MenuRun)
     End Sub
 End Class
 #End Region

@@ -176,7 +176,7 @@ Public Class FM_clsMaintenancePlan
         End With
         ' The report opens only if the tables were filled. A failed Print has already shown its
         ' error.
-        If Print() = True Then Call JS_MenuFR(_JS_MenuRun)
+        If Print() = True Then Call MenuFR.JS_MenuFR(_JS_MenuRun)
     End Sub
 
     ''' <summary>

@@ -159,7 +159,7 @@ Public Class FM_clsRunningHour
             ' in Print, so the report opens only after Print succeeds.
             .SQL = "SELECT * FROM [z" & JS_OutputName & "_CZ_tmpRunningHour]"
         End With
-        If Print() Then JS_MenuFR(mRun)
+        If Print() Then FR.MenuFR.JS_MenuFR(mRun)
     End Sub
     Private Function Print() As Boolean
         Print = False

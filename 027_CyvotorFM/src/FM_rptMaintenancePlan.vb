@@ -41,7 +41,7 @@ Partial Public Class FM_rptMaintenancePlan
         ' The branch selection is saved under the session ID first, because the procedure gets no
         ' branch parameter, only @SessionID. If saving fails, nothing runs.
         If Not AP_BranchSelect1.Save(FR.SessionID) Then Return
-        If RunSP(FR) Then JS_MenuFR(FR)
+        If RunSP(FR) Then Cyvotor.FR.MenuFR.JS_MenuFR(FR)
 
     End Sub
     Private Function RunSP(ByVal _FR As Libs.JS_MenuRun) As Boolean

@@ -1,0 +1,330 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FA_frmAssetList
+    Inherits Cyvotor.Libs.JS_Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.JS_Panel1 = New Cyvotor.Libs.JS_Panel()
+        Me.JS_Label1 = New Cyvotor.Libs.JS_Label()
+        Me.txtAssetID = New Cyvotor.Libs.JS_TextBox()
+        Me.chkIsLocked = New Cyvotor.Libs.JS_CheckBox()
+        Me.JS_Label2 = New Cyvotor.Libs.JS_Label()
+        Me.txtAssetName = New Cyvotor.Libs.JS_TextBox()
+        Me.JS_Label3 = New Cyvotor.Libs.JS_Label()
+        Me.cmbVATID = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label4 = New Cyvotor.Libs.JS_Label()
+        Me.cmbFAAcctID = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label5 = New Cyvotor.Libs.JS_Label()
+        Me.cmbDepAcctID = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label6 = New Cyvotor.Libs.JS_Label()
+        Me.cmbExpAcctID = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label7 = New Cyvotor.Libs.JS_Label()
+        Me.nudFALife = New Cyvotor.Libs.JS_NumericUpDown()
+        Me.JS_ActionBar1 = New Cyvotor.Libs.JS_ActionBar()
+        Me.dgvList = New Cyvotor.Libs.JS_GridX()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.JS_Panel1.SuspendLayout()
+        CType(Me.dgvList, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'JS_Panel1
+        '
+        Me.JS_Panel1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_Panel1.BorderStyle = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_Panel1.Controls.Add(Me.JS_Label1)
+        Me.JS_Panel1.Controls.Add(Me.txtAssetID)
+        Me.JS_Panel1.Controls.Add(Me.chkIsLocked)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label2)
+        Me.JS_Panel1.Controls.Add(Me.txtAssetName)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label3)
+        Me.JS_Panel1.Controls.Add(Me.cmbVATID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label4)
+        Me.JS_Panel1.Controls.Add(Me.cmbFAAcctID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label5)
+        Me.JS_Panel1.Controls.Add(Me.cmbDepAcctID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label6)
+        Me.JS_Panel1.Controls.Add(Me.cmbExpAcctID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label7)
+        Me.JS_Panel1.Controls.Add(Me.nudFALife)
+        Me.JS_Panel1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.JS_Panel1.Name = "JS_Panel1"
+        Me.JS_Panel1.Size = New System.Drawing.Size(760, 174)
+        Me.JS_Panel1.TabIndex = 0
+        '
+        'JS_Label1
+        '
+        Me.JS_Label1.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label1.ForeColor = System.Drawing.Color.White
+        Me.JS_Label1.Location = New System.Drawing.Point(12, 12)
+        Me.JS_Label1.Name = "JS_Label1"
+        Me.JS_Label1.Size = New System.Drawing.Size(130, 20)
+        Me.JS_Label1.TabIndex = 0
+        Me.JS_Label1.Text = "Mã tài sản:"
+        Me.JS_Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label1.UseGradient = False
+        '
+        'txtAssetID
+        '
+        Me.txtAssetID.Location = New System.Drawing.Point(146, 12)
+        Me.txtAssetID.LockedEdit = True
+        Me.txtAssetID.Name = "txtAssetID"
+        Me.txtAssetID.Size = New System.Drawing.Size(100, 20)
+        Me.txtAssetID.TabIndex = 1
+        Me.txtAssetID.MaxLength = 30
+        Me.txtAssetID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtAssetID.IsASCII = True
+        '
+        'chkIsLocked
+        '
+        Me.chkIsLocked.AutoSize = True
+        Me.chkIsLocked.Location = New System.Drawing.Point(250, 13)
+        Me.chkIsLocked.LockedEdit = True
+        Me.chkIsLocked.Name = "chkIsLocked"
+        Me.chkIsLocked.Size = New System.Drawing.Size(111, 18)
+        Me.chkIsLocked.TabIndex = 2
+        Me.chkIsLocked.TabStop = False
+        Me.chkIsLocked.Text = "Ngưng sử dụng"
+        Me.chkIsLocked.UseVisualStyleBackColor = True
+        '
+        'JS_Label2
+        '
+        Me.JS_Label2.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label2.ForeColor = System.Drawing.Color.White
+        Me.JS_Label2.Location = New System.Drawing.Point(12, 34)
+        Me.JS_Label2.Name = "JS_Label2"
+        Me.JS_Label2.Size = New System.Drawing.Size(130, 20)
+        Me.JS_Label2.TabIndex = 3
+        Me.JS_Label2.Text = "Tên tài sản:"
+        Me.JS_Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label2.UseGradient = False
+        '
+        'txtAssetName
+        '
+        Me.txtAssetName.Location = New System.Drawing.Point(146, 34)
+        Me.txtAssetName.LockedEdit = True
+        Me.txtAssetName.Name = "txtAssetName"
+        Me.txtAssetName.Size = New System.Drawing.Size(401, 20)
+        Me.txtAssetName.TabIndex = 4
+        Me.txtAssetName.MaxLength = 250
+        '
+        'JS_Label3
+        '
+        Me.JS_Label3.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label3.ForeColor = System.Drawing.Color.White
+        Me.JS_Label3.Location = New System.Drawing.Point(12, 56)
+        Me.JS_Label3.Name = "JS_Label3"
+        Me.JS_Label3.Size = New System.Drawing.Size(130, 20)
+        Me.JS_Label3.TabIndex = 5
+        Me.JS_Label3.Text = "Mã thuế GTGT:"
+        Me.JS_Label3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label3.UseGradient = False
+        '
+        'cmbVATID
+        '
+        Me.cmbVATID.Location = New System.Drawing.Point(146, 56)
+        Me.cmbVATID.LockedEdit = True
+        Me.cmbVATID.Name = "cmbVATID"
+        Me.cmbVATID.Size = New System.Drawing.Size(100, 20)
+        Me.cmbVATID.TabIndex = 6
+        '
+        'JS_Label4
+        '
+        Me.JS_Label4.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label4.ForeColor = System.Drawing.Color.White
+        Me.JS_Label4.Location = New System.Drawing.Point(12, 78)
+        Me.JS_Label4.Name = "JS_Label4"
+        Me.JS_Label4.Size = New System.Drawing.Size(130, 20)
+        Me.JS_Label4.TabIndex = 7
+        Me.JS_Label4.Text = "TK nguyên giá:"
+        Me.JS_Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label4.UseGradient = False
+        '
+        'cmbFAAcctID
+        '
+        Me.cmbFAAcctID.Location = New System.Drawing.Point(146, 78)
+        Me.cmbFAAcctID.LockedEdit = True
+        Me.cmbFAAcctID.Name = "cmbFAAcctID"
+        Me.cmbFAAcctID.Size = New System.Drawing.Size(100, 20)
+        Me.cmbFAAcctID.TabIndex = 8
+        '
+        'JS_Label5
+        '
+        Me.JS_Label5.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label5.ForeColor = System.Drawing.Color.White
+        Me.JS_Label5.Location = New System.Drawing.Point(12, 100)
+        Me.JS_Label5.Name = "JS_Label5"
+        Me.JS_Label5.Size = New System.Drawing.Size(130, 20)
+        Me.JS_Label5.TabIndex = 9
+        Me.JS_Label5.Text = "TK khấu hao:"
+        Me.JS_Label5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label5.UseGradient = False
+        '
+        'cmbDepAcctID
+        '
+        Me.cmbDepAcctID.Location = New System.Drawing.Point(146, 100)
+        Me.cmbDepAcctID.LockedEdit = True
+        Me.cmbDepAcctID.Name = "cmbDepAcctID"
+        Me.cmbDepAcctID.Size = New System.Drawing.Size(100, 20)
+        Me.cmbDepAcctID.TabIndex = 10
+        '
+        'JS_Label6
+        '
+        Me.JS_Label6.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label6.ForeColor = System.Drawing.Color.White
+        Me.JS_Label6.Location = New System.Drawing.Point(12, 122)
+        Me.JS_Label6.Name = "JS_Label6"
+        Me.JS_Label6.Size = New System.Drawing.Size(130, 20)
+        Me.JS_Label6.TabIndex = 11
+        Me.JS_Label6.Text = "TK chi phí:"
+        Me.JS_Label6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label6.UseGradient = False
+        '
+        'cmbExpAcctID
+        '
+        Me.cmbExpAcctID.Location = New System.Drawing.Point(146, 122)
+        Me.cmbExpAcctID.LockedEdit = True
+        Me.cmbExpAcctID.Name = "cmbExpAcctID"
+        Me.cmbExpAcctID.Size = New System.Drawing.Size(100, 20)
+        Me.cmbExpAcctID.TabIndex = 12
+        '
+        'JS_Label7
+        '
+        Me.JS_Label7.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label7.ForeColor = System.Drawing.Color.White
+        Me.JS_Label7.Location = New System.Drawing.Point(12, 144)
+        Me.JS_Label7.Name = "JS_Label7"
+        Me.JS_Label7.Size = New System.Drawing.Size(130, 20)
+        Me.JS_Label7.TabIndex = 13
+        Me.JS_Label7.Text = "Số kỳ khấu hao:"
+        Me.JS_Label7.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label7.UseGradient = False
+        '
+        'nudFALife
+        '
+        Me.nudFALife.Location = New System.Drawing.Point(146, 144)
+        Me.nudFALife.LockedEdit = True
+        Me.nudFALife.Name = "nudFALife"
+        Me.nudFALife.Size = New System.Drawing.Size(100, 20)
+        Me.nudFALife.TabIndex = 14
+        Me.nudFALife.DecimalPlaces = 0
+        Me.nudFALife.Maximum = New Decimal(New Integer() {999999999, 0, 0, 0})
+        Me.nudFALife.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'JS_ActionBar1
+        '
+        Me.JS_ActionBar1.AddText = "&Thêm"
+        Me.JS_ActionBar1.BackColor = System.Drawing.Color.Transparent
+        Me.JS_ActionBar1.BarVisible = True
+        Me.JS_ActionBar1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_ActionBar1.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_ActionBar1.CloseText = "Đó&ng"
+        Me.JS_ActionBar1.DelText = "&Xóa"
+        Me.JS_ActionBar1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.JS_ActionBar1.EditText = "&Sửa"
+        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.Near
+        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.Far
+        Me.JS_ActionBar1.IsLockControl = True
+        Me.JS_ActionBar1.Name = "JS_ActionBar1"
+        Me.JS_ActionBar1.Padding = New System.Windows.Forms.Padding(1)
+        Me.JS_ActionBar1.PrintText = "Xem/&In"
+        Me.JS_ActionBar1.PrintVisible = False
+        Me.JS_ActionBar1.SaveText = "&Lưu"
+        Me.JS_ActionBar1.Size = New System.Drawing.Size(760, 26)
+        Me.JS_ActionBar1.Status = CType(3, Byte)
+        Me.JS_ActionBar1.TabIndex = 2
+        Me.JS_ActionBar1.UndoText = "&Khôi Phục"
+        '
+        'dgvList
+        '
+        Me.dgvList.AllowUserToAddRows = False
+        Me.dgvList.AllowUserToDeleteRows = False
+        Me.dgvList.AutoColumnsName = True
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.dgvList.DefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
+        Me.dgvList.IsMenu = True
+        Me.dgvList.LockedEdit = False
+        Me.dgvList.IsUsedID = True
+        Me.dgvList.IsUseSearchBar = True
+        Me.dgvList.Name = "dgvList"
+        Me.dgvList.ShowRowNumber = True
+        Me.dgvList.TabIndex = 4
+        '
+        'Label2
+        '
+        Me.Label2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(760, 5)
+        Me.Label2.TabIndex = 1
+        '
+        'Label3
+        '
+        Me.Label3.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(760, 5)
+        Me.Label3.TabIndex = 3
+        '
+        'FA_frmAssetList
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(766, 480)
+        Me.Controls.Add(Me.dgvList)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.JS_ActionBar1)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.JS_Panel1)
+        Me.KeyPreview = True
+        Me.Name = "FA_frmAssetList"
+        Me.Padding = New System.Windows.Forms.Padding(3)
+        Me.Status = CType(3, Byte)
+        Me.Text = "Asset List"
+        Me.JS_Panel1.ResumeLayout(False)
+        Me.JS_Panel1.PerformLayout()
+        CType(Me.dgvList, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents JS_Panel1 As Cyvotor.Libs.JS_Panel
+    Friend WithEvents JS_Label1 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtAssetID As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents chkIsLocked As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents JS_Label2 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtAssetName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label3 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbVATID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label4 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbFAAcctID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label5 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbDepAcctID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label6 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbExpAcctID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label7 As Cyvotor.Libs.JS_Label
+    Friend WithEvents nudFALife As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_ActionBar1 As Cyvotor.Libs.JS_ActionBar
+    Friend WithEvents dgvList As Cyvotor.Libs.JS_GridX
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,322 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FM_frmDetailList
+    Inherits Cyvotor.Libs.JS_Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.JS_Panel1 = New Cyvotor.Libs.JS_Panel()
+        Me.JS_Label1 = New Cyvotor.Libs.JS_Label()
+        Me.txtDetailID = New Cyvotor.Libs.JS_TextBox()
+        Me.btnID = New Cyvotor.Libs.JS_Button()
+        Me.chkIsLocked = New Cyvotor.Libs.JS_CheckBox()
+        Me.JS_Label2 = New Cyvotor.Libs.JS_Label()
+        Me.txtDetailName = New Cyvotor.Libs.JS_TextBox()
+        Me.JS_Label3 = New Cyvotor.Libs.JS_Label()
+        Me.cmbModelID = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label4 = New Cyvotor.Libs.JS_Label()
+        Me.nudCycleDay = New Cyvotor.Libs.JS_NumericUpDown()
+        Me.JS_Label5 = New Cyvotor.Libs.JS_Label()
+        Me.nudCycleHour = New Cyvotor.Libs.JS_NumericUpDown()
+        Me.JS_Label6 = New Cyvotor.Libs.JS_Label()
+        Me.nudAlertValue = New Cyvotor.Libs.JS_NumericUpDown()
+        Me.JS_ActionBar1 = New Cyvotor.Libs.JS_ActionBar()
+        Me.dgvList = New Cyvotor.Libs.JS_GridX()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.JS_Panel1.SuspendLayout()
+        CType(Me.dgvList, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'JS_Panel1
+        '
+        Me.JS_Panel1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_Panel1.BorderStyle = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_Panel1.Controls.Add(Me.JS_Label1)
+        Me.JS_Panel1.Controls.Add(Me.txtDetailID)
+        Me.JS_Panel1.Controls.Add(Me.btnID)
+        Me.JS_Panel1.Controls.Add(Me.chkIsLocked)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label2)
+        Me.JS_Panel1.Controls.Add(Me.txtDetailName)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label3)
+        Me.JS_Panel1.Controls.Add(Me.cmbModelID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label4)
+        Me.JS_Panel1.Controls.Add(Me.nudCycleDay)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label5)
+        Me.JS_Panel1.Controls.Add(Me.nudCycleHour)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label6)
+        Me.JS_Panel1.Controls.Add(Me.nudAlertValue)
+        Me.JS_Panel1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.JS_Panel1.Name = "JS_Panel1"
+        Me.JS_Panel1.Size = New System.Drawing.Size(760, 152)
+        Me.JS_Panel1.TabIndex = 0
+        '
+        'JS_Label1
+        '
+        Me.JS_Label1.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label1.ForeColor = System.Drawing.Color.White
+        Me.JS_Label1.Location = New System.Drawing.Point(12, 12)
+        Me.JS_Label1.Name = "JS_Label1"
+        Me.JS_Label1.Size = New System.Drawing.Size(130, 20)
+        Me.JS_Label1.TabIndex = 0
+        Me.JS_Label1.Text = "Mã hạng mục:"
+        Me.JS_Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label1.UseGradient = False
+        '
+        'txtDetailID
+        '
+        Me.txtDetailID.Location = New System.Drawing.Point(146, 12)
+        Me.txtDetailID.LockedEdit = True
+        Me.txtDetailID.Name = "txtDetailID"
+        Me.txtDetailID.Size = New System.Drawing.Size(100, 20)
+        Me.txtDetailID.TabIndex = 1
+        Me.txtDetailID.MaxLength = 20
+        Me.txtDetailID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtDetailID.IsASCII = True
+        '
+        'btnID
+        '
+        Me.btnID.Location = New System.Drawing.Point(250, 12)
+        Me.btnID.Name = "btnID"
+        Me.btnID.Size = New System.Drawing.Size(24, 20)
+        Me.btnID.TabIndex = 2
+        Me.btnID.TabStop = False
+        Me.btnID.Text = "..."
+        '
+        'chkIsLocked
+        '
+        Me.chkIsLocked.AutoSize = True
+        Me.chkIsLocked.Location = New System.Drawing.Point(280, 13)
+        Me.chkIsLocked.LockedEdit = True
+        Me.chkIsLocked.Name = "chkIsLocked"
+        Me.chkIsLocked.Size = New System.Drawing.Size(111, 18)
+        Me.chkIsLocked.TabIndex = 3
+        Me.chkIsLocked.TabStop = False
+        Me.chkIsLocked.Text = "Ngưng sử dụng"
+        Me.chkIsLocked.UseVisualStyleBackColor = True
+        '
+        'JS_Label2
+        '
+        Me.JS_Label2.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label2.ForeColor = System.Drawing.Color.White
+        Me.JS_Label2.Location = New System.Drawing.Point(12, 34)
+        Me.JS_Label2.Name = "JS_Label2"
+        Me.JS_Label2.Size = New System.Drawing.Size(130, 20)
+        Me.JS_Label2.TabIndex = 4
+        Me.JS_Label2.Text = "Tên hạng mục:"
+        Me.JS_Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label2.UseGradient = False
+        '
+        'txtDetailName
+        '
+        Me.txtDetailName.Location = New System.Drawing.Point(146, 34)
+        Me.txtDetailName.LockedEdit = True
+        Me.txtDetailName.Name = "txtDetailName"
+        Me.txtDetailName.Size = New System.Drawing.Size(401, 20)
+        Me.txtDetailName.TabIndex = 5
+        Me.txtDetailName.MaxLength = 250
+        '
+        'JS_Label3
+        '
+        Me.JS_Label3.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label3.ForeColor = System.Drawing.Color.White
+        Me.JS_Label3.Location = New System.Drawing.Point(12, 56)
+        Me.JS_Label3.Name = "JS_Label3"
+        Me.JS_Label3.Size = New System.Drawing.Size(130, 20)
+        Me.JS_Label3.TabIndex = 6
+        Me.JS_Label3.Text = "Model:"
+        Me.JS_Label3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label3.UseGradient = False
+        '
+        'cmbModelID
+        '
+        Me.cmbModelID.Location = New System.Drawing.Point(146, 56)
+        Me.cmbModelID.LockedEdit = True
+        Me.cmbModelID.Name = "cmbModelID"
+        Me.cmbModelID.Size = New System.Drawing.Size(100, 20)
+        Me.cmbModelID.TabIndex = 7
+        '
+        'JS_Label4
+        '
+        Me.JS_Label4.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label4.ForeColor = System.Drawing.Color.White
+        Me.JS_Label4.Location = New System.Drawing.Point(12, 78)
+        Me.JS_Label4.Name = "JS_Label4"
+        Me.JS_Label4.Size = New System.Drawing.Size(130, 20)
+        Me.JS_Label4.TabIndex = 8
+        Me.JS_Label4.Text = "Chu kỳ (ngày):"
+        Me.JS_Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label4.UseGradient = False
+        '
+        'nudCycleDay
+        '
+        Me.nudCycleDay.Location = New System.Drawing.Point(146, 78)
+        Me.nudCycleDay.LockedEdit = True
+        Me.nudCycleDay.Name = "nudCycleDay"
+        Me.nudCycleDay.Size = New System.Drawing.Size(100, 20)
+        Me.nudCycleDay.TabIndex = 9
+        Me.nudCycleDay.DecimalPlaces = 0
+        Me.nudCycleDay.Maximum = New Decimal(New Integer() {999999999, 0, 0, 0})
+        Me.nudCycleDay.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'JS_Label5
+        '
+        Me.JS_Label5.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label5.ForeColor = System.Drawing.Color.White
+        Me.JS_Label5.Location = New System.Drawing.Point(12, 100)
+        Me.JS_Label5.Name = "JS_Label5"
+        Me.JS_Label5.Size = New System.Drawing.Size(130, 20)
+        Me.JS_Label5.TabIndex = 10
+        Me.JS_Label5.Text = "Chu kỳ (giờ chạy):"
+        Me.JS_Label5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label5.UseGradient = False
+        '
+        'nudCycleHour
+        '
+        Me.nudCycleHour.Location = New System.Drawing.Point(146, 100)
+        Me.nudCycleHour.LockedEdit = True
+        Me.nudCycleHour.Name = "nudCycleHour"
+        Me.nudCycleHour.Size = New System.Drawing.Size(100, 20)
+        Me.nudCycleHour.TabIndex = 11
+        Me.nudCycleHour.DecimalPlaces = 2
+        Me.nudCycleHour.Maximum = New Decimal(New Integer() {999999999, 0, 0, 0})
+        Me.nudCycleHour.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'JS_Label6
+        '
+        Me.JS_Label6.BackColor = System.Drawing.Color.SteelBlue
+        Me.JS_Label6.ForeColor = System.Drawing.Color.White
+        Me.JS_Label6.Location = New System.Drawing.Point(12, 122)
+        Me.JS_Label6.Name = "JS_Label6"
+        Me.JS_Label6.Size = New System.Drawing.Size(130, 20)
+        Me.JS_Label6.TabIndex = 12
+        Me.JS_Label6.Text = "Báo trước:"
+        Me.JS_Label6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.JS_Label6.UseGradient = False
+        '
+        'nudAlertValue
+        '
+        Me.nudAlertValue.Location = New System.Drawing.Point(146, 122)
+        Me.nudAlertValue.LockedEdit = True
+        Me.nudAlertValue.Name = "nudAlertValue"
+        Me.nudAlertValue.Size = New System.Drawing.Size(100, 20)
+        Me.nudAlertValue.TabIndex = 13
+        Me.nudAlertValue.DecimalPlaces = 2
+        Me.nudAlertValue.Maximum = New Decimal(New Integer() {999999999, 0, 0, 0})
+        Me.nudAlertValue.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'JS_ActionBar1
+        '
+        Me.JS_ActionBar1.AddText = "&Thêm"
+        Me.JS_ActionBar1.BackColor = System.Drawing.Color.Transparent
+        Me.JS_ActionBar1.BarVisible = True
+        Me.JS_ActionBar1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_ActionBar1.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_ActionBar1.CloseText = "Đó&ng"
+        Me.JS_ActionBar1.DelText = "&Xóa"
+        Me.JS_ActionBar1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.JS_ActionBar1.EditText = "&Sửa"
+        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.Near
+        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.Far
+        Me.JS_ActionBar1.IsLockControl = True
+        Me.JS_ActionBar1.Name = "JS_ActionBar1"
+        Me.JS_ActionBar1.Padding = New System.Windows.Forms.Padding(1)
+        Me.JS_ActionBar1.PrintText = "Xem/&In"
+        Me.JS_ActionBar1.PrintVisible = True
+        Me.JS_ActionBar1.SaveText = "&Lưu"
+        Me.JS_ActionBar1.Size = New System.Drawing.Size(760, 26)
+        Me.JS_ActionBar1.Status = CType(3, Byte)
+        Me.JS_ActionBar1.TabIndex = 2
+        Me.JS_ActionBar1.UndoText = "&Khôi Phục"
+        '
+        'dgvList
+        '
+        Me.dgvList.AllowUserToAddRows = False
+        Me.dgvList.AllowUserToDeleteRows = False
+        Me.dgvList.AutoColumnsName = True
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.dgvList.DefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
+        Me.dgvList.IsMenu = True
+        Me.dgvList.LockedEdit = False
+        Me.dgvList.IsUsedID = True
+        Me.dgvList.IsUseSearchBar = True
+        Me.dgvList.Name = "dgvList"
+        Me.dgvList.ShowRowNumber = True
+        Me.dgvList.TabIndex = 4
+        '
+        'Label2
+        '
+        Me.Label2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(760, 5)
+        Me.Label2.TabIndex = 1
+        '
+        'Label3
+        '
+        Me.Label3.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(760, 5)
+        Me.Label3.TabIndex = 3
+        '
+        'FM_frmDetailList
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(766, 480)
+        Me.Controls.Add(Me.dgvList)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.JS_ActionBar1)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.JS_Panel1)
+        Me.KeyPreview = True
+        Me.Name = "FM_frmDetailList"
+        Me.Padding = New System.Windows.Forms.Padding(3)
+        Me.Status = CType(3, Byte)
+        Me.Text = "Detail List"
+        Me.JS_Panel1.ResumeLayout(False)
+        Me.JS_Panel1.PerformLayout()
+        CType(Me.dgvList, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents JS_Panel1 As Cyvotor.Libs.JS_Panel
+    Friend WithEvents JS_Label1 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDetailID As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents btnID As Cyvotor.Libs.JS_Button
+    Friend WithEvents chkIsLocked As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents JS_Label2 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtDetailName As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label3 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbModelID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label4 As Cyvotor.Libs.JS_Label
+    Friend WithEvents nudCycleDay As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label5 As Cyvotor.Libs.JS_Label
+    Friend WithEvents nudCycleHour As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label6 As Cyvotor.Libs.JS_Label
+    Friend WithEvents nudAlertValue As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_ActionBar1 As Cyvotor.Libs.JS_ActionBar
+    Friend WithEvents dgvList As Cyvotor.Libs.JS_GridX
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+End Class

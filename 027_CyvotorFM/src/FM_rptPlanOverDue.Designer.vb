@@ -1,0 +1,228 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FM_rptPlanOverDue
+    Inherits Cyvotor.Libs.JS_Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FM_rptPlanOverDue))
+        Me.Panel1 = New System.Windows.Forms.Panel
+        Me.JS_ActionBar1 = New Cyvotor.Libs.JS_ActionBar
+        Me.FM_AssetList1 = New Cyvotor.FM.FM_AssetList
+        Me.FM_ModelList1 = New Cyvotor.FM.FM_ModelList
+        Me.FM_AssetGrpList1 = New Cyvotor.FM.FM_AssetGrpList
+        Me.AP_BranchSelect1 = New Cyvotor.ALL.AP_BranchSelect
+        Me.AP_PeriodDate1 = New Cyvotor.ALL.AP_PeriodDate
+        Me.Panel1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Panel1
+        '
+        Me.Panel1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom), System.Windows.Forms.AnchorStyles)
+        Me.Panel1.Controls.Add(Me.JS_ActionBar1)
+        Me.Panel1.Controls.Add(Me.FM_AssetList1)
+        Me.Panel1.Controls.Add(Me.FM_ModelList1)
+        Me.Panel1.Controls.Add(Me.FM_AssetGrpList1)
+        Me.Panel1.Controls.Add(Me.AP_BranchSelect1)
+        Me.Panel1.Controls.Add(Me.AP_PeriodDate1)
+        Me.Panel1.Location = New System.Drawing.Point(59, 10)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(500, 392)
+        Me.Panel1.TabIndex = 1
+        '
+        'JS_ActionBar1
+        '
+        Me.JS_ActionBar1.AddEnable = True
+        Me.JS_ActionBar1.AddImage = CType(resources.GetObject("JS_ActionBar1.AddImage"), System.Drawing.Image)
+        Me.JS_ActionBar1.AddText = "&Thêm"
+        Me.JS_ActionBar1.AddVisible = False
+        Me.JS_ActionBar1.BackColor = System.Drawing.Color.Transparent
+        Me.JS_ActionBar1.BarVisible = False
+        Me.JS_ActionBar1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_ActionBar1.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_ActionBar1.CanAdd = False
+        Me.JS_ActionBar1.CanAP = False
+        Me.JS_ActionBar1.CanCL = False
+        Me.JS_ActionBar1.CanDel = False
+        Me.JS_ActionBar1.CanEdit = False
+        Me.JS_ActionBar1.CanLK = False
+        Me.JS_ActionBar1.CanOP = False
+        Me.JS_ActionBar1.CanPrt = False
+        Me.JS_ActionBar1.CanRL = False
+        Me.JS_ActionBar1.CanUL = False
+        Me.JS_ActionBar1.CloseEnable = True
+        Me.JS_ActionBar1.CloseText = "Đó&ng"
+        Me.JS_ActionBar1.CloseVisible = True
+        Me.JS_ActionBar1.DelEnable = True
+        Me.JS_ActionBar1.DelText = "&Xóa"
+        Me.JS_ActionBar1.DelVisible = False
+        Me.JS_ActionBar1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.JS_ActionBar1.EditEnable = True
+        Me.JS_ActionBar1.EditText = "&Sửa"
+        Me.JS_ActionBar1.EditVisible = False
+        Me.JS_ActionBar1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.Far
+        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.Near
+        Me.JS_ActionBar1.iPri = CType(0, Byte)
+        Me.JS_ActionBar1.IsLockControl = True
+        Me.JS_ActionBar1.IsPrintBar = True
+        Me.JS_ActionBar1.Location = New System.Drawing.Point(0, 336)
+        Me.JS_ActionBar1.Name = "JS_ActionBar1"
+        Me.JS_ActionBar1.Padding = New System.Windows.Forms.Padding(1)
+        Me.JS_ActionBar1.PrintAutoExpandOnClick = False
+        Me.JS_ActionBar1.PrintEnable = True
+        Me.JS_ActionBar1.PrintText = "Xem/&In"
+        Me.JS_ActionBar1.PrintVisible = True
+        Me.JS_ActionBar1.SaveEnable = True
+        Me.JS_ActionBar1.SaveText = "&Lưu"
+        Me.JS_ActionBar1.SaveVisible = False
+        Me.JS_ActionBar1.Size = New System.Drawing.Size(500, 26)
+        Me.JS_ActionBar1.Status = CType(3, Byte)
+        Me.JS_ActionBar1.TabIndex = 5
+        Me.JS_ActionBar1.UndoEnable = True
+        Me.JS_ActionBar1.UndoText = "&Khôi Phục"
+        Me.JS_ActionBar1.UndoVisible = False
+        Me.JS_ActionBar1.Value = CType(0, Byte)
+        '
+        'FM_AssetList1
+        '
+        Me.FM_AssetList1.BackColor = System.Drawing.Color.Transparent
+        Me.FM_AssetList1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.FM_AssetList1.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.FM_AssetList1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.FM_AssetList1.Enable1 = "True"
+        Me.FM_AssetList1.Enable2 = "True"
+        Me.FM_AssetList1.Enable3 = "True"
+        Me.FM_AssetList1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FM_AssetList1.Location = New System.Drawing.Point(0, 261)
+        Me.FM_AssetList1.Name = "FM_AssetList1"
+        Me.FM_AssetList1.Size = New System.Drawing.Size(500, 75)
+        Me.FM_AssetList1.TabIndex = 4
+        Me.FM_AssetList1.Text1 = "Tất cả Tài sản"
+        Me.FM_AssetList1.Text2 = "Mã nhóm ký tự (*):"
+        Me.FM_AssetList1.Text3 = "Mã Tài sản:"
+        Me.FM_AssetList1.TextTitle = "Tài sản"
+        Me.FM_AssetList1.Value = CType(1, Byte)
+        '
+        'FM_ModelList1
+        '
+        Me.FM_ModelList1.BackColor = System.Drawing.Color.Transparent
+        Me.FM_ModelList1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.FM_ModelList1.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.FM_ModelList1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.FM_ModelList1.Enable1 = "True"
+        Me.FM_ModelList1.Enable2 = "True"
+        Me.FM_ModelList1.Enable3 = "True"
+        Me.FM_ModelList1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FM_ModelList1.Location = New System.Drawing.Point(0, 186)
+        Me.FM_ModelList1.Name = "FM_ModelList1"
+        Me.FM_ModelList1.Size = New System.Drawing.Size(500, 75)
+        Me.FM_ModelList1.TabIndex = 3
+        Me.FM_ModelList1.Text1 = "Tất cả Model"
+        Me.FM_ModelList1.Text2 = "Mã nhóm ký tự (*):"
+        Me.FM_ModelList1.Text3 = "Mã Model:"
+        Me.FM_ModelList1.TextTitle = "Model"
+        Me.FM_ModelList1.Value = CType(1, Byte)
+        '
+        'FM_AssetGrpList1
+        '
+        Me.FM_AssetGrpList1.BackColor = System.Drawing.Color.Transparent
+        Me.FM_AssetGrpList1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.FM_AssetGrpList1.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.FM_AssetGrpList1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.FM_AssetGrpList1.Enable1 = "True"
+        Me.FM_AssetGrpList1.Enable2 = "True"
+        Me.FM_AssetGrpList1.Enable3 = "True"
+        Me.FM_AssetGrpList1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FM_AssetGrpList1.Location = New System.Drawing.Point(0, 111)
+        Me.FM_AssetGrpList1.Name = "FM_AssetGrpList1"
+        Me.FM_AssetGrpList1.Size = New System.Drawing.Size(500, 75)
+        Me.FM_AssetGrpList1.TabIndex = 2
+        Me.FM_AssetGrpList1.Text1 = "Tất cả Nhóm tài sản"
+        Me.FM_AssetGrpList1.Text2 = "Mã nhóm ký tự (*):"
+        Me.FM_AssetGrpList1.Text3 = "Mã Nhóm tài sản:"
+        Me.FM_AssetGrpList1.TextTitle = "Nhóm tài sản"
+        Me.FM_AssetGrpList1.Value = CType(1, Byte)
+        '
+        'AP_BranchSelect1
+        '
+        Me.AP_BranchSelect1.BackColor = System.Drawing.Color.Transparent
+        Me.AP_BranchSelect1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.AP_BranchSelect1.BorderLine = System.Windows.Forms.ButtonBorderStyle.None
+        Me.AP_BranchSelect1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.AP_BranchSelect1.Enable1 = "True"
+        Me.AP_BranchSelect1.Enable2 = "True"
+        Me.AP_BranchSelect1.Enable3 = "True"
+        Me.AP_BranchSelect1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AP_BranchSelect1.iAllow = CType(1, Byte)
+        Me.AP_BranchSelect1.Location = New System.Drawing.Point(0, 36)
+        Me.AP_BranchSelect1.Name = "AP_BranchSelect1"
+        Me.AP_BranchSelect1.SessionID = "430D0F3B-3A8F-4296-8DFB-A799FC636D04"
+        Me.AP_BranchSelect1.Size = New System.Drawing.Size(500, 75)
+        Me.AP_BranchSelect1.TabIndex = 1
+        Me.AP_BranchSelect1.Text1 = "Tất cả chi nhánh"
+        Me.AP_BranchSelect1.Text2 = "Mã nhóm ký tự (*):"
+        Me.AP_BranchSelect1.Text3 = "Mã chi nhánh:"
+        Me.AP_BranchSelect1.TextTitle = "Chi nhánh"
+        Me.AP_BranchSelect1.Value = CType(1, Byte)
+        '
+        'AP_PeriodDate1
+        '
+        Me.AP_PeriodDate1.BackColor = System.Drawing.Color.Transparent
+        Me.AP_PeriodDate1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.AP_PeriodDate1.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.AP_PeriodDate1.Date1 = New Date(2013, 7, 17, 0, 0, 0, 0)
+        Me.AP_PeriodDate1.Date1Enabled = False
+        Me.AP_PeriodDate1.Date2 = New Date(2013, 7, 17, 0, 0, 0, 0)
+        Me.AP_PeriodDate1.Date2Enabled = True
+        Me.AP_PeriodDate1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.AP_PeriodDate1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AP_PeriodDate1.IsHRM = False
+        Me.AP_PeriodDate1.IsRange = False
+        Me.AP_PeriodDate1.Location = New System.Drawing.Point(0, 0)
+        Me.AP_PeriodDate1.Name = "AP_PeriodDate1"
+        Me.AP_PeriodDate1.PeriodEnabled = True
+        Me.AP_PeriodDate1.PeriodTitle = "Kỳ kế toán:"
+        Me.AP_PeriodDate1.Size = New System.Drawing.Size(500, 36)
+        Me.AP_PeriodDate1.TabIndex = 0
+        Me.AP_PeriodDate1.Value = CType(0, Byte)
+        '
+        'FM_rptPlanOverDue
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(619, 412)
+        Me.Controls.Add(Me.Panel1)
+        Me.KeyPreview = True
+        Me.Name = "FM_rptPlanOverDue"
+        Me.Text = "Plan Over Due"
+        Me.Panel1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents JS_ActionBar1 As Cyvotor.Libs.JS_ActionBar
+    Friend WithEvents AP_BranchSelect1 As Cyvotor.ALL.AP_BranchSelect
+    Friend WithEvents FM_AssetList1 As FM_AssetList
+    Friend WithEvents FM_AssetGrpList1 As FM_AssetGrpList
+    Friend WithEvents AP_PeriodDate1 As Cyvotor.ALL.AP_PeriodDate
+    Friend WithEvents FM_ModelList1 As FM_ModelList
+End Class
