@@ -45,15 +45,15 @@ Partial Public Class OM_frmProcessingCompared
 #Region "Lock Edit Code"
     Private Sub LockEdit()
         If bds.Count > 0 Then
-            JS_ActionBar1.Status = EnumStatus.NotInEdit
+            JS_ActionBar1.Status = JS_eStatus.View
         Else
-            JS_ActionBar1.Status = EnumStatus.Free
+            JS_ActionBar1.Status = JS_eStatus.NoData
         End If
     End Sub
 
 #End Region
 #Region "Open From Menu"
-    Private Sub Me_Activated(sender As Object, e As System.EventArgs)
+    Private Sub Me_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         If Me._ControlCreated = False Then
             Me.SuperTabControl1.SelectedTabIndex = 1
             Me.SuperTabControl2.SelectedTabIndex = 0
@@ -91,7 +91,7 @@ Partial Public Class OM_frmProcessingCompared
     End Sub
 #End Region
 #Region "Load Me"
-    Private Sub Me_Load(sender As Object, e As System.EventArgs)
+    Private Sub Me_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         _Trans = New JS_Trans(Me.TransID)
         _Entry = New JS_Entry(Me.TransID)
         _Stamp = New JS_Stamp(Me.TransID)
@@ -119,7 +119,7 @@ Partial Public Class OM_frmProcessingCompared
 
     End Sub
 
-    Private Sub Me_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub Me_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.Control = False Then Exit Sub
         Select Case e.KeyCode
             ' Ctrl+1 opens the list tab only outside add and edit, matching the tab rule.
@@ -327,7 +327,7 @@ Partial Public Class OM_frmProcessingCompared
         _dtList.Rows.Add()
         ' The empty row is appended last; moving to it makes the bound controls edit it.
         bds.Position = _dtList.Rows.Count - 1
-        JS_ActionBar1.Status = EnumStatus.InAdd
+        JS_ActionBar1.Status = JS_eStatus.AddNew
         ' Status is already InAdd, so the TextChanged handler skips loading; LoadDetail below is
         ' called directly for the new ID.
         lblMRowID.Text = Funs.JS_NewID()
@@ -388,7 +388,7 @@ Partial Public Class OM_frmProcessingCompared
         ' LockEntry has just refreshed EditEnable from the entry state; a record that cannot be
         ' edited stays read-only.
         If JS_ActionBar1.EditEnable = False Then Exit Sub
-        JS_ActionBar1.Status = EnumStatus.InEdit
+        JS_ActionBar1.Status = JS_eStatus.Edit
         Call LoadDetail(lblMRowID.Text)
         ' Editing resets approval the same way as adding, so an approved record is shown
         ' unapproved when the transaction needs approval.
@@ -452,7 +452,7 @@ Partial Public Class OM_frmProcessingCompared
         _dtDetail.AcceptChanges()
         If Not RequiredCell() Then Return False
         'Kiem tra thay doi
-        If Status = EnumStatus.InEdit Then
+        If Status = JS_eStatus.Edit Then
             _Stamp.MRowID = lblMRowID.Text
             Dim _Stampnew As String = _Stamp.StampGet
             ' A different stamp means the record was saved after LoadDetail read it, so saving is

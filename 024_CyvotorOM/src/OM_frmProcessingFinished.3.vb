@@ -69,7 +69,7 @@ Partial Public Class OM_frmProcessingFinished
         End If
     End Sub
 
-    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         If _ControlCreated = False Then
             'Design SuperTable
             sptList.SelectedTabIndex = 1
@@ -114,7 +114,7 @@ Partial Public Class OM_frmProcessingFinished
 #End Region
 
 #Region "MeLoad"
-    Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         '---Declare Class Libs---
         _Trans = New JS_Trans(TransID)
@@ -156,7 +156,7 @@ Partial Public Class OM_frmProcessingFinished
 #End Region
 
 #Region "Event Handles"
-    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If e.Control = True Then 'Ctrl 
             Select Case e.KeyCode

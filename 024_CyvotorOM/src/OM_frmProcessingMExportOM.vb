@@ -22,6 +22,8 @@ Public Class OM_frmProcessingMExportOM
 #End Region
 
 #Region "Properities"
+    ''' <summary>TransID of the orders listed: OM processing orders, PM production orders.</summary>
+    Public Property OrderTransID As String = "OM"
     Public Property ObjectID() As String
         Get
             Return txtObjectID.Text
@@ -60,7 +62,7 @@ Public Class OM_frmProcessingMExportOM
             ' Grid runs in Load, before Bind ties txtObjectID to the list, so ObjectID must be set
             ' before the form is shown. Single quotes are doubled so the value stays inside the
             ' SQL literal.
-            .SQLException = "(P.iApp>1) AND (P.IsClosed=0) AND (P.iStatus<2) AND (P.ObjectID='" & Replace(ObjectID, "'", "''") & "') AND (P.TransID='OM')"
+            .SQLException = "(P.iApp>1) AND (P.IsClosed=0) AND (P.iStatus<2) AND (P.ObjectID='" & Replace(ObjectID, "'", "''") & "') AND (P.TransID='" & Replace(OrderTransID, "'", "''") & "')"
         End With
 
     End Sub

@@ -12,6 +12,8 @@ Public Class OM_frmProcessingMImportOM
     Private _dtM As New DataTable
     Private bds As New BindingSource
     Private _IsActivated As Boolean = False
+    ''' <summary>TransID of the orders listed: OM processing orders, PM production orders.</summary>
+    Public Property OrderTransID As String = "OM"
     Public Property ObjectID() As String
         Get
             Return txtObjectID.Text
@@ -45,7 +47,7 @@ Public Class OM_frmProcessingMImportOM
             .CreatePanel()
             ' Apostrophes are doubled so the partner ID stays one string literal. ObjectID must be
             ' set before Load, because this runs there.
-            .SQLException = "(P.iApp>1) AND (P.IsClosed=0) AND (P.ObjectID='" & Replace(ObjectID, "'", "''") & "') AND (P.TransID='OM')"
+            .SQLException = "(P.iApp>1) AND (P.IsClosed=0) AND (P.ObjectID='" & Replace(ObjectID, "'", "''") & "') AND (P.TransID='" & Replace(OrderTransID, "'", "''") & "')"
         End With
     End Sub
     Private Sub GridF()

@@ -171,7 +171,7 @@ Partial Public Class OM_frmProcessingOrder
             JS_ActionBar1.Status = 0
         End If
     End Sub
-    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' On the first activation every tab of each strip is selected once, ending on tab 0, so
         ' each panel has been shown before it is used. _ControlCreated keeps this from running
         ' again.
@@ -211,7 +211,7 @@ Partial Public Class OM_frmProcessingOrder
         Find(SQLException, "")
 
     End Sub
-    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         _Trans = New JS_Trans(TransID)
         _Entry = New JS_Entry(TransID)
         _Stamp = New JS_Stamp(TransID)
@@ -246,7 +246,7 @@ Partial Public Class OM_frmProcessingOrder
         btnSMP.Visible = ap.IsVisible("SMP")
 
     End Sub
-    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.Control = True Then
             Select Case e.KeyCode
                 Case Keys.D1, Keys.NumPad1

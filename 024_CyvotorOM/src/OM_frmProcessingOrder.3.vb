@@ -181,7 +181,7 @@ Partial Public Class OM_frmProcessingOrder
                             .MenuID = "OBJ"
                         End With
                 End Select
-                JS_MenuFR(aMenuRun)
+                MenuAll.JS_MenuFR(aMenuRun)
         End Select
     End Sub
 
@@ -379,7 +379,7 @@ Partial Public Class OM_frmProcessingOrder
         With New JS_Signer
             _dtList.Rows.Add()
             bds.Position = _dtList.Rows.Count - 1
-            JS_ActionBar1.Status = Action.Add
+            JS_ActionBar1.Status = JS_eStatus.AddNew
             lblMRowID.Text = JS_NewID()
             lblSOID.Text = ""
             cldDocumentDate.Value = Today
@@ -440,7 +440,7 @@ Partial Public Class OM_frmProcessingOrder
 
         If Not JS_ActionBar1.EditEnable Then Exit Sub
 
-        JS_ActionBar1.Status = Action.Update
+        JS_ActionBar1.Status = JS_eStatus.Edit
         LoadDetail(lblMRowID.Text)
         ' Editing resets the approval level to the default, the same as Add: 1 when the
         ' transaction requires approval, otherwise 2.

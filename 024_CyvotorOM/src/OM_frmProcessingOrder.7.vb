@@ -9,7 +9,7 @@ Partial Public Class OM_frmProcessingOrder
         ' A negative column index means the row header, which holds no value to act on.
         If e.ColumnIndex < 0 Then Exit Sub
         ' At Query status or lower, edits neither recalculate nor fill in defaults.
-        If Status <= EnumFormStatus.Query Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         With dgvF
             If .CurrentCell Is Nothing Then Exit Sub
             Dim sColName As String = .Columns(e.ColumnIndex).Name
@@ -92,7 +92,7 @@ Partial Public Class OM_frmProcessingOrder
         _IsFChange = True
     End Sub
     Private Sub dgvF_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvF.CellValidated
-        If Status <= EnumFormStatus.Query Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         With dgvF
             ' A row is appended only after a cell in the last row is validated and that row has an
             ' item. Blank rows therefore never pile up at the end.
@@ -102,7 +102,7 @@ Partial Public Class OM_frmProcessingOrder
         End With
     End Sub
     Private Sub dgvF_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvF.Click
-        If Status <= EnumFormStatus.Query Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         ' Only an empty grid gets a first row, and only if BefDetail returns True. Click and Enter
         ' both lead here.
         If dgvF.RowCount >= 1 Then Exit Sub
@@ -110,7 +110,7 @@ Partial Public Class OM_frmProcessingOrder
         DataAddRowF()
     End Sub
     Private Sub dgvF_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvF.Enter
-        If Status <= EnumFormStatus.Query Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         If dgvF.RowCount >= 1 Then Exit Sub
         If Not BefDetail() Then Exit Sub
         DataAddRowF()
@@ -141,7 +141,7 @@ Partial Public Class OM_frmProcessingOrder
 
     Private Sub dgvS_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvS.CellValueChanged
         If e.ColumnIndex < 0 Then Exit Sub
-        If Status <= EnumFormStatus.Query Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         With dgvS
             If .CurrentCell Is Nothing Then Exit Sub
             Dim sColName As String = .Columns(e.ColumnIndex).Name
@@ -194,7 +194,7 @@ Partial Public Class OM_frmProcessingOrder
         End With
     End Sub
     Private Sub dgvS_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvS.CellValidated
-        If Status <= EnumFormStatus.Query Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         With dgvS
             If e.RowIndex < .RowCount - 1 Then Exit Sub
             If JS_fIsNull(.Item("FItemID", e.RowIndex).Value, "").Equals("") Then Exit Sub
@@ -202,20 +202,20 @@ Partial Public Class OM_frmProcessingOrder
         End With
     End Sub
     Private Sub dgvS_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvS.Click
-        If Status <= EnumFormStatus.Query Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         If dgvS.RowCount >= 1 Then Exit Sub
         If Not BefDetail() Then Exit Sub
         DataAddRowS()
     End Sub
     Private Sub dgvS_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvS.Enter
-        If Status <= EnumFormStatus.Query Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         If dgvS.RowCount >= 1 Then Exit Sub
         If Not BefDetail() Then Exit Sub
         DataAddRowS()
     End Sub
     Private Sub DataAddRowS()
         If Not lblSOID.Text.Equals("") Then Exit Sub
-        JS_sDataAddRow(_dtF) : JS_sDataAddRow(_dtF)
+        JS_sDataAddRow(_dtF)
         With _dtF.Rows(_dtF.Rows.Count - 1)
             .Item("SOMRowID") = ""
             .Item("SODRowID") = ""
@@ -234,7 +234,7 @@ Partial Public Class OM_frmProcessingOrder
 
     Private Sub dgvM_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvM.CellValueChanged
         If e.ColumnIndex < 0 Then Exit Sub
-        If Status <= EnumFormStatus.Query Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         With dgvM
             If .CurrentCell Is Nothing Then Exit Sub
             Dim sColName As String = .Columns(e.ColumnIndex).Name
@@ -253,7 +253,7 @@ Partial Public Class OM_frmProcessingOrder
 #End Region
 
     Private Sub cmbBranchID_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbBranchID.SelectedIndexChanged
-        If Status <= EnumFormStatus.Query Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         ' A non-empty DevAddress on JS_Signer supplies both the address and the receiver.
         ' Otherwise only the address comes from the branch, and the receiver keeps its current
         ' text.
@@ -278,7 +278,7 @@ Partial Public Class OM_frmProcessingOrder
         txtProfileName.Text = cmbProfileID.ColValue(1)
         ' The profile name always follows the selection. The IsCheck1 default is applied only
         ' above Query status, so in query mode the checkbox keeps its loaded value.
-        If Status <= EnumFormStatus.Query Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         chkIsAllowLessZero.Checked = cmbProfileID.ColValue("IsCheck1")
     End Sub
 

@@ -183,6 +183,7 @@ Partial Public Class OM_frmProcessingOrder
                     .ItemSize = CInt(dgvF("FItemSize", m).Value)
                     .InvQty = CDec(dgvF("InvQty", m).Value)
                     .VolQty = CDec(dgvF("VolQty", m).Value)
+                    .RowAdd()
                 End With
             Next
         End With

@@ -70,7 +70,7 @@ Partial Public Class OM_frmProcessingOrder
     ''' These flags start False for each new form instance.
     ''' </summary>
     Private _ControlCreated As Boolean = False
-    Private _IsCalculating As Boolean = False, _IsFChange As Boolean = False
+    Private _IsCalculating As Boolean = False
     ''' <summary>
     ''' This field is declared without New and without WithEvents, so it is Nothing until assigned.
     ''' No Handles clause can bind to it.

@@ -42,7 +42,7 @@ Public Class OM_frmProcessingOrderOQ
     End Sub
 
     Private Sub Me_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Status = EnumFormState.periListMode
+        Status = JS_eStatus.View
         GridF()
     End Sub
 
@@ -77,7 +77,7 @@ Public Class OM_frmProcessingOrderOQ
 
         Dim cmdi As New SqlClient.SqlCommand
         Dim cmdu As New SqlClient.SqlCommand
-        Dim sqlCnn As New SqlClient.SqlConnection(CNN())
+        Dim sqlCnn As New SqlClient.SqlConnection(AP_Code.CNN())
         Dim da As New SqlClient.SqlDataAdapter()
 
         Try

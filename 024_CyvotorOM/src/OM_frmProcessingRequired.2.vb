@@ -100,7 +100,7 @@ Partial Public Class OM_frmProcessingRequired
             JS_ActionBar1.Status = 0 'None
         End If
     End Sub
-    Private Sub Me_Activated(sender As Object, e As EventArgs)
+    Private Sub Me_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' Each tab page is shown once and then tab 0 is restored. The _ControlCreated flag keeps
         ' this to the first activation only.
         If _ControlCreated = False Then
@@ -134,7 +134,7 @@ Partial Public Class OM_frmProcessingRequired
 
         Find(SQLExc, "")
     End Sub
-    Private Sub Me_Load(sender As Object, e As System.EventArgs)
+    Private Sub Me_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         ' _Entry must exist before ButtonStatus runs, because the status button reads it.
         _Trans = New Libs.JS_Trans(TransID)
         _Entry = New Libs.JS_Entry(TransID)
@@ -173,7 +173,7 @@ Partial Public Class OM_frmProcessingRequired
     ''' Ctrl+1 to Ctrl+4 switch tabs, and Ctrl+B and Ctrl+S run the linked-document buttons. Ctrl+1
     ''' is ignored while Status &gt; 1, which matches the lock on the list tab.
     ''' </summary>
-    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.Control = True Then
             If e.KeyCode = Keys.NumPad1 _
                 OrElse e.KeyCode = Keys.D1 Then

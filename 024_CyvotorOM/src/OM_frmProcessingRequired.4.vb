@@ -3,7 +3,6 @@ Imports Cyvotor.Libs
 Partial Public Class OM_frmProcessingRequired
     Inherits Cyvotor.Libs.JS_Form
 
-    Private Property bds As BindingSource
 
 #Region " KHAI BÁO GRID VÀ PHÂN QUYỀN DL "
 

@@ -193,7 +193,7 @@ Partial Public Class OM_frmProcessingReturn
         End If
     End Sub
 
-    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Load grid
         If Not _ControlCreated Then
             ' Gọi event
@@ -243,7 +243,7 @@ Partial Public Class OM_frmProcessingReturn
 #End Region
 
 
-    Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         _Trans = New JS_Trans(TransID)
         _Entry = New JS_Entry(TransID)
@@ -251,7 +251,7 @@ Partial Public Class OM_frmProcessingReturn
 
         ComboAP.JS_sAPProfileList(cmbProfileID, TransID)
         ComboAP.JS_sAPBranchList(cmbBranchID)
-        DataLoad.JS_sObjectList(cmbObjectID)
+        DataLoad.JS_sObjectList(cmbObjectID, 0, 2)
         ComboCF.JS_sCFAccountList(cmbDebtAcctID, "(IsDebt=1)")
         ComboCF.JS_sCFAccountList(cmbVATAcctID, "(IsVAT=1)")
         ComboCF.JS_sCFJobList(cmbJobID)

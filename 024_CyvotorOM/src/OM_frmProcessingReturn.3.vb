@@ -2,7 +2,7 @@ Imports Cyvotor.Libs
 Partial Public Class OM_frmProcessingReturn
     Inherits Libs.JS_Form
 
-    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.Control Then
             Select Case e.KeyCode
                 ' Ctrl+1 goes to the list only outside add and edit mode.

@@ -8,6 +8,8 @@ Public Class OM_frmProcessingTransferOM2
     Private bds1 As New BindingSource
     Private bds2 As New BindingSource
     Private _IsActivated As Boolean = False
+    ''' <summary>TransID of the orders listed: OM processing orders, PM production orders.</summary>
+    Public Property OrderTransID As String = "OM"
     Public Property ObjectID() As String
         Get
             Return txtObjectID.Text
@@ -75,7 +77,7 @@ Public Class OM_frmProcessingTransferOM2
             .CreatePanel()
             ' Lists only this subcontractor's OM orders with iApp above 1 and IsClosed 0. ObjectID
             ' comes from txtObjectID, so the caller must set it before Load runs.
-            .SQLException = "(P.iApp>1) AND (P.IsClosed=0) AND (P.ObjectID='" & Replace(ObjectID, "'", "''") & "') AND (P.TransID='OM')"
+            .SQLException = "(P.iApp>1) AND (P.IsClosed=0) AND (P.ObjectID='" & Replace(ObjectID, "'", "''") & "') AND (P.TransID='" & Replace(OrderTransID, "'", "''") & "')"
         End With
     End Sub
     Private Sub GridDetail()

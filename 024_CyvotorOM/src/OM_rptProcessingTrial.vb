@@ -38,7 +38,7 @@ Public Class OM_rptProcessingTrial
         ' ID first, and a failed save stops the report.
         If AP_BranchSelect1.Save(MenuRun.SessionID) = False Then Return
         If CF_ItemGrpSelect1.SaveN(MenuRun.SessionID) = False Then Return
-        If RunSP(MenuRun) Then JS_MenuFR(MenuRun)
+        If RunSP(MenuRun) Then MenuFR.JS_MenuFR(MenuRun)
     End Sub
 
     ''' <summary>

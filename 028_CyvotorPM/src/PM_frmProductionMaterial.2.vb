@@ -200,7 +200,7 @@ Partial Public Class PM_frmProductionMaterial
 #End Region
 
 #Region "dgvP"
-    Private Sub dgvP_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvP_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvP.CellValueChanged
         If e.ColumnIndex < 0 Then Exit Sub
         If Status <= 1 Then Exit Sub
 
@@ -231,13 +231,13 @@ Partial Public Class PM_frmProductionMaterial
         End With
     End Sub
 
-    Private Sub dgvP_UserDeletedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs)
+    Private Sub dgvP_UserDeletedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dgvP.UserDeletedRow
         _IsPChange = True
     End Sub
 #End Region
 
 #Region "dgvM"
-    Private Sub dgvM_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvM_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvM.CellValueChanged
         If e.ColumnIndex < 0 Then Exit Sub
         If Status <= 1 Then Exit Sub
 
@@ -271,20 +271,20 @@ Partial Public Class PM_frmProductionMaterial
     Private Sub cmbObjectID_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbObjectID.SelectedIndexChanged
         txtObjectName.Text = cmbObjectID.ColValue(1)
     End Sub
-    Private Sub cmbiApp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbiApp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbiApp.SelectedIndexChanged
         txtiAppName.Text = cmbiApp.ColValue(1)
     End Sub
-    Private Sub cmbiStatus_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbiStatus_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbiStatus.SelectedIndexChanged
         txtiStatusName.Text = cmbiStatus.ColValue(1)
     End Sub
 
-    Private Sub cmbProfileID_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbProfileID_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbProfileID.SelectedIndexChanged
         txtProfileName.Text = cmbProfileID.ColValue(1)
     End Sub
 #End Region
 
 #Region "Menu"
-    Private Sub mnuDelZero_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuDelZero_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDelZero.Click
         ' Zero rows are judged by InvQty only.
         JS_sDelZero(_dtF, "InvQty")
     End Sub

@@ -48,8 +48,13 @@ Partial Public Class PM_frmProductionMaterial
 #End Region
 
 #Region "Load SO"
-    Private Sub btnSO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
+    Private Sub btnSO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSO.Click
+        With New OM.OM_frmProcessingOrderSO
+            .MenuAllow = MenuAllow
+            If .ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
+            LoadSO(.RowID)
+            lblSOID.Text = .RowID
+        End With
     End Sub
 
 
@@ -95,7 +100,7 @@ Partial Public Class PM_frmProductionMaterial
 #End Region
 
 #Region "Load SOID"
-    Private Sub btnSOID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSOID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSOID.Click
         JS_ActionBar1.Wait(True)
         Dim _f As New ALL.JS_frmBarcodeRead
         With _f
@@ -147,7 +152,7 @@ Partial Public Class PM_frmProductionMaterial
 
    
 #Region "Producti_Material F"   
-    Private Sub btnPMF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPMF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPMF.Click
         ' A new RowID is taken for every run. It is the SessionID passed to SaveF, the Calc
         ' procedure and both allocations.
         RowID = JS_NewID()
@@ -163,7 +168,7 @@ Partial Public Class PM_frmProductionMaterial
         tabDetail.SelectedTabIndex = 1
     End Sub
 
-    Private Sub btnPAV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPAV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPAV.Click
         InvQtyAVP()
         InvQtyRSP()
         Me._IsFChange = False
@@ -171,7 +176,7 @@ Partial Public Class PM_frmProductionMaterial
         tabDetail.SelectedTabIndex = 1
     End Sub
 
-    Private Sub btnAllF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAllF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAllF.Click
         RowID = JS_NewID()
         If Not BefDetail() Then Exit Sub
         If Not BomCheck() Then
@@ -372,7 +377,7 @@ Finish:
 #End Region
 
 #Region "Producation_Material M"
-    Private Sub btnPMM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPMM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPMM.Click
         If Not BefDetail() Then Exit Sub
         RowID = Cyvotor.Libs.Funs.JS_NewID()
         CalcM()
@@ -380,14 +385,14 @@ Finish:
         tabDetail.SelectedTabIndex = 2
     End Sub
 
-    Private Sub btnMAV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMAV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMAV.Click
         ' This reuses the RowID from the last CalcM run.
         InvQtyAVM()
         Me._IsPChange = False
         tabDetail.SelectedTabIndex = 2
     End Sub
 
-    Private Sub btnAllM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAllM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAllM.Click
         If Not BefDetail() Then Exit Sub
         RowID = JS_NewID()
         CalcM()

@@ -115,7 +115,7 @@ Partial Public Class PM_frmProductionMaterial
     End Sub
 
     '颜色尺码
-    Private Sub JS_GridBarM_AftClick(ByVal Sender As Object, ByVal e As EventArgs)
+    Private Sub JS_GridBarM_AftClick(ByVal Sender As Object, ByVal e As EventArgs) Handles JS_GridBarM.AftAddClick, JS_GridBarM.AftRemoveClick
         With dgvM
             For i As Int32 = 0 To .RowCount - 1
                 LockCellM(i)

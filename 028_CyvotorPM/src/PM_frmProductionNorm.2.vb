@@ -46,7 +46,7 @@ Partial Public Class PM_frmProductionNorm
 
     End Sub
 
-    Private Sub dgvScrap_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvScrap_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvScrap.CellValueChanged
 
         If e.ColumnIndex < 0 Then Exit Sub
         If Me.Status <= 1 Then Exit Sub
@@ -72,7 +72,7 @@ Partial Public Class PM_frmProductionNorm
 
     End Sub
 
-    Private Sub dgvScrap_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvScrap_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvScrap.CellValidated
         If Me.Status <= 1 Then Exit Sub
         With Me.dgvScrap
             ' A new row is appended only when the last row is validated with a filled key. Editing
@@ -90,7 +90,7 @@ Partial Public Class PM_frmProductionNorm
 
     End Sub
 
-    Private Sub dgvScrap_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dgvScrap_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvScrap.Click
         If Me.Status <= 1 Then Exit Sub
         If Me.dgvScrap.RowCount < 1 Then
             If Not BefDetail() Then Exit Sub
@@ -98,7 +98,7 @@ Partial Public Class PM_frmProductionNorm
         End If
     End Sub
 
-    Private Sub dgvScrap_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dgvScrap_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvScrap.Enter
         If Me.Status <= 1 Then Exit Sub
         If Me.dgvScrap.RowCount < 1 Then
             If Not BefDetail() Then Exit Sub
@@ -419,7 +419,7 @@ Partial Public Class PM_frmProductionNorm
     End Sub
 
 
-    Private Sub btnCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopy.Click
         Dim _Menu As New PM_frmProductionNormCopy1
 
         With _Menu
@@ -433,7 +433,7 @@ Partial Public Class PM_frmProductionNorm
         End With
     End Sub
 
-    Private Sub btnCopySize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCopySize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopySize.Click
 
         Dim _Menu As New PM_frmProductionNormCopy2
 
@@ -448,7 +448,7 @@ Partial Public Class PM_frmProductionNorm
 
     End Sub
 
-    Private Sub btnAR1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAR1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAR1.Click
         ' The combo and lock change only after the update succeeds.
         If Not _Entry.Update(1, 2) Then Exit Sub
         cmbiApp.SelectedValue = 2
@@ -457,7 +457,7 @@ Partial Public Class PM_frmProductionNorm
 
     End Sub
 
-    Private Sub btnAR2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAR2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAR2.Click
         If Not AR2() Then Exit Sub
         cmbiApp.SelectedValue = 2
         JS_sAuditLog(MenuID, "Approval Tree", txtFItemID.Text & "_" & cmbFColorID.Text, nudFItemSize.Value)
@@ -514,14 +514,14 @@ Partial Public Class PM_frmProductionNorm
 
 #Region " Material "
 
-    Private Sub btnUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUp.Click
         ' Moving rows applies only to the first tab. Other tabs would otherwise move material rows
         ' that are not on screen.
         If Me.sptM.SelectedTabIndex > 0 Then Exit Sub
         Me.dgvMaterial.MoveUp()
     End Sub
 
-    Private Sub btnDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDown.Click
         If Me.sptM.SelectedTabIndex > 0 Then Exit Sub
         Me.dgvMaterial.MoveDown()
     End Sub
@@ -531,7 +531,7 @@ Partial Public Class PM_frmProductionNorm
 
 #Region " Third: CFI "
 
-    Private Sub btnCFI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCFI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCFI.Click
         ' The material tab is shown before the picker opens, so it stays selected even if the
         ' picker is cancelled.
         Me.sptM.SelectedTabIndex = 0

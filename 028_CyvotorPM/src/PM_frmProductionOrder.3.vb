@@ -270,7 +270,7 @@ Partial Public Class PM_frmProductionOrder
 #End Region
 
 #Region "dgvJ"
-    Private Sub dgvJ_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvJ_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvJ.CellValueChanged
         If e.ColumnIndex < 0 Then Return
         If Status <= 1 Then Return
         With dgvJ

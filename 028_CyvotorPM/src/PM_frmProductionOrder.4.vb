@@ -12,7 +12,7 @@ Partial Public Class PM_frmProductionOrder
 #End Region
 
 #Region " --- Action --- "
-    Private Sub btnCalcJ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCalcJ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalcJ.Click
         JS_ActionBar1.Wait(True)
         ' A new RowID is generated for every calculation and passed as @SessionID. It is set
         ' before BefDetail and SaveF run, so both see the same session as the calculation
@@ -104,7 +104,7 @@ EndMe:
         txtObjectName.Text = cmbObjectID.ColValue(1)
     End Sub
 
-    Private Sub nudiApp_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudiApp_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudiApp.ValueChanged
         txtiAppName.Text = JS_fSystemListGet("iApp", nudiApp.Value().ToString())
     End Sub
 
@@ -199,7 +199,7 @@ EndMe:
                 ' This sets a baseline so that RejectChanges on cancel reverts only the edits made
                 ' inside the dialog.
                 _dtM.AcceptChanges()
-                Dim fProductionOrderBOM As New PM_frmProductionOrderBOM
+                Dim fProductionOrderBOM As New OM.OM_frmProcessingOrderBOM
                 With fProductionOrderBOM
                     ' Material lines use StoreID2 from the profile, while product and scrap lines
                     ' use StoreID1.
@@ -222,7 +222,7 @@ EndMe:
                 JS_sDelNone(_dtF, "FItemID")
                 ' This is a baseline for the scrap dialog, as with the material table above.
                 _dtF.AcceptChanges()
-                Dim fProductionOrderScrap As New PM_frmProductionOrderScrap
+                Dim fProductionOrderScrap As New OM.OM_frmProcessingOrderScrap
                 With fProductionOrderScrap
                     .StoreID = JS_fIsNull(cmbProfileID.ColValue("StoreID1"), "")
                     .DataF = _dtF
@@ -248,7 +248,7 @@ EndMe:
     Private Sub btnPP_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles btnPP.Click
         JS_ActionBar1.Wait(True)
         If Not BefDetail() Then GoTo EndMe
-        Dim fProductionOrderPP As New PM_frmProductionOrderPP
+        Dim fProductionOrderPP As New OM.OM_frmProcessingOrderPP
         With fProductionOrderPP
             .MenuAllow = MenuAllow
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
@@ -405,7 +405,7 @@ EndMe:
 #Region " --- LoadMQ --- "
     Private Sub btnMQID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMQID.Click
         JS_ActionBar1.Wait(True)
-        Dim fProductionOrderMQ As New PM_frmProductionOrderMQ
+        Dim fProductionOrderMQ As New OM.OM_frmProcessingOrderOQ
         With fProductionOrderMQ
             .MenuAllow = MenuAllow
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then

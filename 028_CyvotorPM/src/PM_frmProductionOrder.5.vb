@@ -107,7 +107,7 @@ FINISH:
 
     Private Sub btnSOID_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSOID.Click
         JS_ActionBar1.Wait(True)
-        Dim f As New PM_frmProductionOrderSO
+        Dim f As New OM.OM_frmProcessingOrderSO
         With f
             .MenuAllow = MenuAllow
 
@@ -153,8 +153,8 @@ FINISH:
         LockCell()
         sptDetail.SelectedTabIndex = 0
     End Sub
-    Private Sub btnSMP_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim f As New PM_frmProductionOrderSMP
+    Private Sub btnSMP_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSMP.Click
+        Dim f As New OM.OM_frmProcessingOrderSMP
         With f
             .MenuAllow = MenuAllow
             .BranchID = cmbBranchID.Text

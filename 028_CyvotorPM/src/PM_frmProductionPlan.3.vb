@@ -30,7 +30,7 @@ Partial Public Class PM_frmProductionPlan
         Next
     End Sub
 
-    Private Sub btnCalcM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCalcM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalcM.Click
         ' A new session ID is created on every click, and the purchase calculation reads only the
         ' rows saved under that session.
         RowID = Funs.JS_NewID()

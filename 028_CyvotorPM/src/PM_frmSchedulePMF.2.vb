@@ -8,7 +8,7 @@ Partial Public Class PM_frmSchedulePMF
     Inherits JS_Form
 
 #Region "Control + Form"
-    Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         'Init Value
         ComboAP.JS_sAPBranchList(cmbBranchID, "", True, False)
         Libs.DataLoad.JS_sObjectList(cmbObjectID, 0, 0)

@@ -16,7 +16,7 @@ Partial Public Class PM_frmSchedulePMM
     '   /*==========================================================================================
     ' *          Load - Click
     ' ==========================================================================================*/
-    Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Each list is filled with its own filter expression, such as only parent stages for
         ' cmbStageID.
         JS_sAPBranchList(cmbBranchID, "", True, False)

@@ -44,7 +44,7 @@ Public Class PM_rptProductionBalance
         If AP_BranchSelect1.Save(_FR.SessionID) = False Then Exit Sub
         If CF_ItemGrpSelect1.SaveN(_FR.SessionID) = False Then Exit Sub
         ' The report opens only when the procedure ran without error.
-        If RunSP(_FR) Then Call JS_MenuFR(_FR)
+        If RunSP(_FR) Then Call MenuFR.JS_MenuFR(_FR)
     End Sub
 
     ''' <summary>

@@ -50,7 +50,7 @@ Public Class PM_rptProductionFDetail
 
         If Not RunSP(FR) Then Exit Sub
 
-        JS_MenuFR(FR)
+        MenuFR.JS_MenuFR(FR)
     End Sub
 
     ''' <summary>

@@ -44,7 +44,7 @@ Public Class PM_rptProductionMDetail
         If AP_BranchSelect1.Save(_FR.SessionID) = False Then Exit Sub
         If CF_ItemGrpSelect1.SaveN(_FR.SessionID) = False Then Exit Sub
         ' The report opens only when the procedure finished without error.
-        If RunSP(_FR) Then JS_MenuFR(_FR)
+        If RunSP(_FR) Then MenuFR.JS_MenuFR(_FR)
     End Sub
 
     Function RunSP(ByVal _FR As JS_MenuRun) As Boolean

@@ -40,7 +40,7 @@ Public Class PM_rptProductionMachine
         If Not AP_BranchSelect1.Save(_FR.SessionID) Then Exit Sub
         If Not CF_ItemGrpSelect1.SaveN(_FR.SessionID) Then Exit Sub
         If RunSP(_FR) Then
-            JS_MenuFR(_FR)
+            MenuFR.JS_MenuFR(_FR)
         End If
     End Sub
 
@@ -48,7 +48,7 @@ Public Class PM_rptProductionMachine
     Public Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         Dim _Return As Boolean = False
         Dim _Cmd As New SqlClient.SqlCommand
-        Dim _Cnn As New SqlClient.SqlConnection(CNN())
+        Dim _Cnn As New SqlClient.SqlConnection(AP_Code.CNN())
         _Cnn.Open()
         Try
             With _Cmd

@@ -33,7 +33,7 @@ Public Class PM_rptProductionMaterialReCalc
         ' them through what is saved under this SessionID. A failed save stops the print.
         If AP_BranchSelect1.Save(_FR.SessionID) = False Then Exit Sub
         If CF_ItemGrpSelect1.SaveN(_FR.SessionID) = False Then Exit Sub
-        If RunSP(_FR) = True Then JS_MenuFR(_FR)
+        If RunSP(_FR) = True Then MenuFR.JS_MenuFR(_FR)
     End Sub
 
 

@@ -52,7 +52,7 @@ Public Class PM_rptProductivityEmployee
         ' Branch and item-group choices are not passed as parameters. They reach the procedure
         ' only through the saved session ID, so both saves must succeed before RunSP runs. The
         ' report opens only when the procedure succeeds.
-        If RunSP(_FR) Then JS_MenuFR(_FR)
+        If RunSP(_FR) Then MenuFR.JS_MenuFR(_FR)
     End Sub
 
 #End Region 'ActionBar event handlers
