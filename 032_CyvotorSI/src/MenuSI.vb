@@ -127,7 +127,7 @@ L0:
             .ShowDialog(AP_MainForm)
         End With
 
-        JS_sAuditLog(_MenuRun.MenuID, "Run")
+        JS_sAuditLog(_MenuRun.MenuID, "Run", "")
 
 L0:
         _Form = Nothing

@@ -26,7 +26,7 @@ Public Class SI_clsMasterPlanSub
         Dim nRetSave As Boolean = False
 
         Dim cmdInsert As New SqlClient.SqlCommand           'Insert data
-        Dim sqlCnn As New SqlClient.SqlConnection(CNN())    'Kết nối đến data
+        Dim sqlCnn As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN())    'Kết nối đến data
         Dim cmd As New SqlClient.SqlCommand
         Dim da As New SqlClient.SqlDataAdapter              'Data adapter
         Dim TmpList As DataTable

@@ -162,7 +162,7 @@ Public Class SI_clsSellingPlan
         ' CZ_rptSellingPlan gets the same OutputName and must finish first. If it fails, no report
         ' is opened.
         If Not Print() Then Exit Sub
-        JS_MenuFR(objMenuRun)
+        MenuFR.JS_MenuFR(objMenuRun)
     End Sub
     Private Function Print() As Boolean
         Print = False

@@ -119,7 +119,7 @@ Partial Public Class SI_frmMasterPlan
         dgvOR.DataSource = [OR].AsDataView
     End Sub
 
-    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         If _ControlCreated = False Then
             sptList.SelectedTabIndex = 1
             sptMaster.SelectedTabIndex = 0
@@ -135,7 +135,7 @@ Partial Public Class SI_frmMasterPlan
         End If
     End Sub
 
-    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         GridList()
         GridDetail()
         GridPR()

@@ -46,7 +46,7 @@ Partial Public Class SI_frmPackingList
         cmbObjectID.DataBindings.Add("Text", _List.BindSource, "ObjectID", True)
         txtPackingNo.DataBindings.Add("Text", _List.BindSource, "PackingNo", True)
         txtInvoiceNo.DataBindings.Add("Text", _List.BindSource, "InvoiceNo", True)
-        cldPackingDate.DataBindings.Add("Value", _List.BindSource, "InvoiceDate", True)
+        cldPackingDate.DataBindings.Add("Value", _List.BindSource, "PackingDate", True)
         cldInvoiceDate.DataBindings.Add("Value", _List.BindSource, "InvoiceDate", True)
         cldShipmentDate.DataBindings.Add("Value", _List.BindSource, "ShipmentDate", True)
         txtMemoVN.DataBindings.Add("Text", _List.BindSource, "MemoVN", True)
@@ -84,7 +84,7 @@ Partial Public Class SI_frmPackingList
         _Detail.DataLoad()
         dgvDetail.DataSource = _Detail.DataList
     End Sub
-    Private Sub Me_Activated(sender As Object, e As EventArgs)
+    Private Sub Me_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         If Not _ControlCreated Then
             ' Selecting each tab once on first activation creates the controls on those tabs so
             ' their bindings show values. The sequence ends back on the list tab.
@@ -95,7 +95,7 @@ Partial Public Class SI_frmPackingList
             _ControlCreated = True
         End If
     End Sub
-    Private Sub Me_Load(sender As Object, e As EventArgs)
+    Private Sub Me_Load(sender As Object, e As EventArgs) Handles Me.Load
         GridList()
         GridDetail()
         Combo()

@@ -84,7 +84,7 @@ Partial Public Class SI_frmSellingDisc
         End If
 
     End Sub
-    Private Sub btnCFG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCFG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCFG.Click
         Dim _SessionID As String = ""
         Dim _f As New ALL.AL_frmItemGrpSelected
         With _f

@@ -143,7 +143,7 @@ Partial Public Class SI_frmSellingInvoice
             Me.JS_ActionBar1.Status = 0
         End If
     End Sub
-    Private Sub Me_Activated(sender As Object, e As System.EventArgs)
+    Private Sub Me_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         If _ControlCreated = False Then
             SuperTabControl1.SelectedTabIndex = 1
             ' Cycling through the tabs once forces their panels to be built before the user sees

@@ -121,7 +121,7 @@ Partial Public Class SI_frmSellingItem
     ''' before they are used. The flag limits this to the first activation, but OpenMRowID still
     ''' runs on every activation.
     ''' </summary>
-    Private Sub Me_Activated(sender As Object, e As System.EventArgs)
+    Private Sub Me_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         If Not Me._ControlCreated Then
             Me.SuperTabControl1.SelectedTabIndex = 1
             Me.SuperTabControl2.SelectedTabIndex = 3
@@ -169,7 +169,7 @@ Partial Public Class SI_frmSellingItem
 
     End Sub
 
-    Private Sub Me_Load(sender As Object, e As System.EventArgs)
+    Private Sub Me_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         'Define TransID
         Me.TransID = "SI"
         Me._Trans = New Libs.JS_Trans(Me.TransID)
@@ -182,9 +182,9 @@ Partial Public Class SI_frmSellingItem
 
         ComboCF.JS_sCFForgList(Me.cmbOrglID, "")
 
-        DataLoad.JS_sObjectList(Me.cmbCusObjectID, DataLoad.JS_tObjectType.All, DataLoad.JS_tLOT.AR)
-        DataLoad.JS_sObjectList(Me.cmbInvObjectID, DataLoad.JS_tObjectType.All, DataLoad.JS_tLOT.AR)
-        DataLoad.JS_sObjectList(Me.cmbSalesmanID, DataLoad.JS_tObjectType.Person, DataLoad.JS_tLOT.Salesman)
+        DataLoad.JS_sObjectList(Me.cmbCusObjectID, 2, 1)
+        DataLoad.JS_sObjectList(Me.cmbInvObjectID, 2, 1)
+        DataLoad.JS_sObjectList(Me.cmbSalesmanID, 0, 3)
         ComboCF.JS_sCFPaymentList(Me.cmbPaymentID, "", True)
 
         ComboCF.JS_sCFNationList(Me.cmbDevNationID, "", True)
@@ -248,7 +248,7 @@ Partial Public Class SI_frmSellingItem
 
     End Sub
 
-    Private Sub Me_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Me_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.Control Then
             Select Case e.KeyCode
                 Case Windows.Forms.Keys.D1, Windows.Forms.Keys.NumPad1

@@ -81,7 +81,7 @@ Partial Public Class SI_frmSellingItemCZ
     End Sub
 
 #Region "Form Events"
-    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         If Me._ControlCreated = False Then
             ' On first activation only, each tab page of the three strips is selected once in
             ' turn. Each strip is left on tab 0, and _ControlCreated stops this from repeating on
@@ -124,7 +124,7 @@ Partial Public Class SI_frmSellingItemCZ
         Me.sptList.SelectedTabIndex = 1
     End Sub
 
-    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.TransID = "SI"
         ' _Trans, _Entry and _Stamp are created before anything else in the load, since the status
         ' button and LockEntry read _Entry.
@@ -180,7 +180,7 @@ Partial Public Class SI_frmSellingItemCZ
         If Me._AP.IsDualBook = False Then nudiData.LockedEdit = False
     End Sub
 
-    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.Control = True Then
             Select Case e.KeyCode
                 Case Keys.D1, Keys.NumPad1

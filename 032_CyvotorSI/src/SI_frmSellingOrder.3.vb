@@ -161,7 +161,7 @@ Partial Public Class SI_frmSellingOrder
 
 #Region "Events"
 
-    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
 
         ' On the first activation only, each tab is selected once and the form ends back on tab 0,
         ' so every tab page has been shown before use.
@@ -211,7 +211,7 @@ Partial Public Class SI_frmSellingOrder
         ' Shows the detail tab, which loads the lines of the order that was found.
         SuperTabControl1.SelectedTabIndex = 1
     End Sub
-    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         TransID = "SO"
 
@@ -270,7 +270,7 @@ Partial Public Class SI_frmSellingOrder
 
 #Region "Key + Mouse"
 
-    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         ' Ctrl+1 to Ctrl+9 switch tabs or trigger buttons. Disabled buttons are ignored, and
         ' Ctrl+1 does nothing while editing.

@@ -351,7 +351,7 @@ Partial Public Class SI_frmSellingOrder
 
         With aMail
             .MenuRun = MenuR
-            .AutoMail()
+            .AutoMail(True)
         End With
     End Sub
 #End Region

@@ -165,7 +165,7 @@ Partial Public Class SI_frmSellingOrderCZ
         If bds.Count > 0 Then JS_ActionBar1.Status = 1 Else JS_ActionBar1.Status = 0
     End Sub
 
-    Private Sub Me_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Me_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' On first activation every tab is selected once so controls on hidden tabs get created
         ' before use. The last selections return each control to its first tab, and
         ' _ControlCreated stops this from running again.

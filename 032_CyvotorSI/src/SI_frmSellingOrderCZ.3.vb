@@ -14,7 +14,7 @@ Imports Cyvotor.ALL.MenuAll
 Partial Public Class SI_frmSellingOrderCZ
     Inherits JS_Form
 
-    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         TransID = "SO"
         _Trans = New JS_Trans(TransID)
         _Entry = New JS_Entry(TransID)
@@ -43,7 +43,7 @@ Partial Public Class SI_frmSellingOrderCZ
         nudiSOType.Minimum = 0
     End Sub
 
-    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.Control Then
             Select Case e.KeyCode
                 Case Keys.D1, Keys.NumPad1
@@ -236,7 +236,7 @@ Partial Public Class SI_frmSellingOrderCZ
                             .MenuID = "OBJ"
                         End With
                 End Select
-                JS_MenuFR(clsFR)
+                MenuAll.JS_MenuFR(clsFR)
         End Select
     End Sub
 

@@ -107,7 +107,7 @@ Public Class SI_frmSellingOrderCZS
         _Data = _Row.AsDataView
         dgvDetail.DataSource = _Data
         _IsLoading = False
-        Status = EditMode.Liststatus
+        Status = JS_eStatus.AddNew
         JS_ActionBar1.SaveEnable = True
         JS_ActionBar1.CloseEnable = True
     End Sub
@@ -131,7 +131,7 @@ Public Class SI_frmSellingOrderCZS
 
     Private Sub dgvDetail_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDetail.CellValidated
         With dgvDetail
-            If Status <= EditMode.ViewMode Then Exit Sub
+            If Status <= JS_eStatus.View Then Exit Sub
             ' Only the last row counts. Once its ItemID is filled, another row is appended so
             ' there is always an empty row to type into.
             If e.RowIndex < .RowCount - 1 Then Exit Sub
@@ -141,14 +141,14 @@ Public Class SI_frmSellingOrderCZS
     End Sub
 
     Private Sub dgvDetail_Click(ByVal sender As Object, ByVal e As EventArgs) Handles dgvDetail.Click
-        If Status <= EditMode.ViewMode Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         ' Click and Enter add the first row when the grid is empty.
         If dgvDetail.RowCount >= 1 Then Exit Sub
         DataAddRow()
     End Sub
 
     Private Sub dgvDetail_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles dgvDetail.Enter
-        If Status <= EditMode.ViewMode Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         If dgvDetail.RowCount >= 1 Then Exit Sub
         DataAddRow()
     End Sub
@@ -158,7 +158,7 @@ Public Class SI_frmSellingOrderCZS
         Dim _ColumnName As String
         Dim _Item As JS_GridColComboEx
         If e.ColumnIndex < 0 Then Exit Sub
-        If Status <= EditMode.ViewMode Then Exit Sub
+        If Status <= JS_eStatus.View Then Exit Sub
         With dgvDetail
             If .CurrentCell Is Nothing Then Exit Sub
             _ColumnName = .Columns(e.ColumnIndex).Name

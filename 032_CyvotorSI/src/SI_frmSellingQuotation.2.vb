@@ -127,7 +127,7 @@ Partial Public Class SI_frmSellingQuotation
         End If
     End Sub
 
-    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' On the first activation only, each tab is selected once before returning to the first
         ' tabs. Each tab's controls are touched before use, and later activations skip this.
         If Not _ControlCreated Then
@@ -168,7 +168,7 @@ Partial Public Class SI_frmSellingQuotation
         SuperTabControl1.SelectedTabIndex = 1
     End Sub
 
-    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         TransID = "SQ"
         _Trans = New JS_Trans(TransID)
         _Entry = New JS_Entry(TransID)
@@ -198,7 +198,7 @@ Partial Public Class SI_frmSellingQuotation
         nudiSQType.Minimum = 0
     End Sub
 
-    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.Control Then
             Select Case e.KeyCode
                 Case Keys.D1, Keys.NumPad1

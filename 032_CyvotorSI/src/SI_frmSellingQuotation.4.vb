@@ -106,7 +106,7 @@ GoiTiep:
         Dim _SaveDetail As Boolean = False
         Dim _SqlComIns As New SqlClient.SqlCommand ' Insert 
         Dim _SqlComUpd As New SqlClient.SqlCommand ' Update
-        Dim _SqlConnect As New SqlClient.SqlConnection(CNN())
+        Dim _SqlConnect As New SqlClient.SqlConnection(AP_Code.CNN())
         Dim _sqlDap As New SqlClient.SqlDataAdapter
         Dim _dtChange As DataTable
 

@@ -98,7 +98,7 @@ Partial Public Class SI_frmSellingReturn
             JS_ActionBar1.Status = 0
         End If
     End Sub
-    Private Sub Me_Activated(sender As Object, e As System.EventArgs)
+    Private Sub Me_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         ' Create all SuperTabControl1 (Entry header data)
         If Not _ControlCreated Then
             ' Each tab is selected once so its controls are created before use; _ControlCreated
@@ -144,7 +144,7 @@ Partial Public Class SI_frmSellingReturn
         SuperTabControl1.SelectedTabIndex = 1
 
     End Sub
-    Private Sub Me_Load(sender As Object, e As System.EventArgs)
+    Private Sub Me_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         ' TransID must be set before the JS_Trans, JS_Entry and JS_Stamp objects and the profile
         ' list are built, because all of them take it.
         TransID = "ST"
@@ -215,7 +215,7 @@ Partial Public Class SI_frmSellingReturn
         btnSOID.Visible = _sv.IsVisible("SO")
 
     End Sub
-    Private Sub Me_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Me_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.Control Then
             Select Case e.KeyCode
                 Case Keys.D1, Keys.NumPad1

@@ -38,7 +38,7 @@ Public Class SI_rptMasterPlanDetail
         ' The procedure gets no branch parameter, so the branch selection must be saved under this
         ' session ID first; if saving fails, nothing runs.
         If AP_BranchSelect1.Save(_frmMenuRun.SessionID) = False Then Exit Sub
-        If RunSP(_frmMenuRun) Then JS_MenuFR(_frmMenuRun)
+        If RunSP(_frmMenuRun) Then MenuFR.JS_MenuFR(_frmMenuRun)
 
     End Sub
 

@@ -42,7 +42,7 @@ Public Class SI_rptMasterPlanSchedule
         End If
         ' The report opens only after the procedure succeeds.
         If Not RunSP(_FR) Then Exit Sub
-        Call JS_MenuFR(_FR)
+        Call MenuFR.JS_MenuFR(_FR)
     End Sub
 
     ''' <summary>

@@ -35,7 +35,7 @@ Public Class SI_rptSellingAVG
         ' session ID first, and a failed save stops before the procedure runs.
         If AP_BranchSelect1.Save(_rpt.SessionID) = False Then Exit Sub
         If CF_ItemGrpSelect1.SaveN(_rpt.SessionID) = False Then Exit Sub
-        If RunSP(_rpt) Then JS_MenuFR(_rpt)
+        If RunSP(_rpt) Then MenuFR.JS_MenuFR(_rpt)
     End Sub
     ''' <summary>
     ''' Returns False after showing the error message, so the report is not opened.

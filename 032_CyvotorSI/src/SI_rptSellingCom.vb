@@ -48,7 +48,7 @@ Public Class SI_rptSellingCom
         ' RunSP, and a failed save stops the report.
         If AP_BranchSelect1.Save(_FR.SessionID) = False Then Exit Sub
         If CF_ItemGrpSelect1.SaveN(_FR.SessionID) = False Then Exit Sub
-        If RunSP(_FR) Then JS_MenuFR(_FR)
+        If RunSP(_FR) Then MenuFR.JS_MenuFR(_FR)
     End Sub
 
 #End Region

@@ -49,7 +49,7 @@ Public Class SI_rptSellingJournal
         ' The procedure gets no branch parameter, only @SessionID, so the branch selection is
         ' saved under that session first. If saving fails, nothing runs.
         If AP_BranchSelect1.Save(FR.SessionID) = False Then Exit Sub
-        If RunSP(FR) Then JS_MenuFR(FR)
+        If RunSP(FR) Then MenuFR.JS_MenuFR(FR)
     End Sub
     ''' <summary>
     ''' Returns True only when the procedure finishes without an exception. Any error is shown to

@@ -31,7 +31,7 @@ Public Class SI_rptSellingNearest
         If CF_ItemGrpSelect1.SaveN(_FR.SessionID) = False Then Exit Sub
         If Not RunSP(_FR) Then Exit Sub
 
-        JS_MenuFR(_FR)
+        MenuFR.JS_MenuFR(_FR)
     End Sub
     ''' <summary>
     ''' Returns True only when the procedure finished; errors are shown and give False.

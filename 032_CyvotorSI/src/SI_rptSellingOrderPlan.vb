@@ -46,7 +46,7 @@ Public Class SI_rptSellingOrderPlan
         If Not AP_BranchSelect1.Save(_FR.SessionID) Then Exit Sub
         If Not CF_ItemGrpSelect1.SaveN(_FR.SessionID) Then Exit Sub
         If Not RunSP(_FR) Then Exit Sub
-        JS_MenuFR(_FR)
+        MenuFR.JS_MenuFR(_FR)
 
     End Sub
 
@@ -56,7 +56,7 @@ Public Class SI_rptSellingOrderPlan
     Public Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         Dim _Run As Boolean = False
         Dim Comm As New SqlCommand
-        Dim Conn As New SqlConnection(CNN())
+        Dim Conn As New SqlConnection(AP_Code.CNN())
         Conn.Open()
         Try
             With Comm

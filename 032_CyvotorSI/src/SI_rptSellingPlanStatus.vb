@@ -38,7 +38,7 @@ Public Class SI_rptSellingPlanStatus
 		' save fails, nothing runs.
 		If Not AP_BranchSelect1.Save(_FR.SessionID) Then : Exit Sub : End If
 		If Not CF_ItemGrpSelect1.SaveN(_FR.SessionID) Then : Exit Sub : End If
-		If RunSP(_FR) Then : JS_MenuFR(_FR) : End If
+		If RunSP(_FR) Then : MenuFR.JS_MenuFR(_FR) : End If
 	End Sub
 	''' <summary>
 	''' Returns False after showing the error, so the report opens only on success.

@@ -41,7 +41,7 @@ Public Class SI_rptSellingQuotoSQO
         If AP_BranchSelect1.Save(Menu.SessionID) = False Then Exit Sub
         Dim Rule As New SQ_ContextMenu
         ' Preview opens only when RunSQO returns True.
-        If Rule.RunSQO(Menu) Then JS_MenuFR(Menu)
+        If Rule.RunSQO(Menu) Then MenuFR.JS_MenuFR(Menu)
     End Sub
 
     Private Sub opt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles opt1.Click, opt2.Click, opt4.Click, opt3.Click

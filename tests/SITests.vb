@@ -1,0 +1,134 @@
+Imports System.Reflection
+Imports Cyvotor.SI
+Imports Cyvotor.Libs
+Imports Xunit
+
+''' <summary>
+''' The rules of 032_CyvotorSI's planning screens on their lines, run on the screens' own grids without opening
+''' them: a master plan makes or buys the rest of a requirement, its parts add up to the requirement and it splits
+''' into purchase, production and processing lines; a sales plan line keeps quantities, prices and amount together.
+''' </summary>
+Public Class SITests
+    Implements IClassFixture(Of SqlServerFixture)
+    Private Const _Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+
+    Public Sub New(ByVal _Fixture As SqlServerFixture)
+        AppDomain.CurrentDomain.SetData("DataDirectory", _Fixture.StoreDir)
+        Assert.Equal(0, CInt(Data.JS_sConnectString("")))
+        Common.JS_UserID = "ADMIN" : Common.JS_BranchID = "CN01"
+    End Sub
+
+    Private Shared Function Member(ByVal _Obj As Object, ByVal _Name As String) As Object
+        Return _Obj.GetType().GetProperty(_Name, _Flags).GetValue(_Obj, Nothing)
+    End Function
+    Private Shared Function Field(ByVal _Obj As Object, ByVal _Name As String) As Object
+        Return _Obj.GetType().GetField(_Name, _Flags).GetValue(_Obj)
+    End Function
+    Private Shared Function Run(ByVal _Obj As Object, ByVal _Name As String, ParamArray _Args() As Object) As Object
+        Return _Obj.GetType().GetMethod(_Name, _Flags).Invoke(_Obj, _Args)
+    End Function
+    ''' <summary>
+    ''' A table with the named columns (typed by the first row) and the given rows.
+    ''' </summary>
+    Private Shared Function Table(ByVal _Cols As String(), ParamArray _Rows()() As Object) As DataTable
+        Dim _dt As New DataTable
+        For i As Integer = 0 To _Cols.Length - 1
+            _dt.Columns.Add(_Cols(i), If(_Rows.Length > 0, _Rows(0)(i).GetType(), GetType(String)))
+        Next
+        For Each _Row As Object() In _Rows
+            _dt.Rows.Add(_Row)
+        Next
+        Return _dt
+    End Function
+
+    <Fact>
+    Public Sub MasterPlan_TheRestOfARequirementIsMadeOrBoughtAndMustAddUp()
+        Using _Form As New SI_frmMasterPlan
+            Dim _Handle As IntPtr = _Form.Handle
+            Dim _Cols As String() = {"SODRowID", "Factor", "InvUMID", "VolUMID", "IsDiff", "iFLevel", "iFGood", "InvQtyRQ", "InvQtyBA", "VolQtyBA",
+                                     "InvQtyPR", "VolQtyPR", "InvQtyMR", "VolQtyMR", "InvQtyOR", "VolQtyOR", "InvQtyRSum", "VolQtyRSum"}
+            ' A semi-finished line (level 1), a bought line and a line allowed to differ, each needing 10.
+            Dim _dt As DataTable = Table(_Cols,
+                New Object() {"D1", 2D, "CAI", "CAI", False, 1, 0, 10D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D},
+                New Object() {"D2", 2D, "CAI", "CAI", False, 0, 0, 10D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D},
+                New Object() {"D3", 2D, "CAI", "CAI", True, 0, 0, 10D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D})
+            Dim _dgv As JS_GridX = Member(_Form, "dgvPlan")
+            _dgv.DataSource = _dt
+            For i As Integer = 0 To 2
+                _dt.Rows(i)("InvQtyBA") = 3D
+                Run(_Form, "PlanQtyCalc", "InvQtyBA", i)
+            Next
+            Assert.Equal(7D, CDec(_dt.Rows(0)("InvQtyMR")))
+            Assert.Equal(14D, CDec(_dt.Rows(0)("VolQtyMR")))
+            Assert.Equal(0D, CDec(_dt.Rows(0)("InvQtyPR")))
+            Assert.Equal(7D, CDec(_dt.Rows(1)("InvQtyPR")))
+            Assert.Equal(0D, CDec(_dt.Rows(1)("InvQtyMR")))
+            Assert.Equal(10D, CDec(_dt.Rows(1)("InvQtyRSum")))
+            Assert.Equal(3D, CDec(_dt.Rows(2)("InvQtyRSum")))
+            Assert.True(CBool(Run(_Form, "CheckPlan")))
+
+            _dt.Rows(1)("InvQtyPR") = 6D
+            Assert.False(CBool(Run(_Form, "CheckPlan")))
+            Assert.NotEqual("", _dgv.Item("InvQtyRQ", 1).ErrorText)
+            Assert.Equal("", _dgv.Item("InvQtyRQ", 2).ErrorText)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MasterPlan_SplitsEachLineIntoPurchaseProductionAndProcessing()
+        Using _Form As New SI_frmMasterPlan
+            Dim _Handle As IntPtr = _Form.Handle
+            CType(Member(_Form, "cmbBranchID"), JS_ComboEx).Text = "CN01"
+            Dim _Detail As SI_clsMasterPlanDetail = Field(_Form, "_Detail")
+            _Detail.DataList = Table({"SODRowID", "ItemID", "InvQtyPR", "VolQtyPR", "InvQtyMR", "VolQtyMR", "InvQtyOR", "VolQtyOR"},
+                                     New Object() {"D1", "TP", 4D, 8D, 6D, 12D, 0D, 0D})
+            Dim _Sub As SI_clsMasterPlanSub = Field(_Form, "_Sub")
+            _Sub.DataList = Table({"RowID", "SODRowID", "RecType", "TransID", "BranchID", "ObjectID", "ItemID", "InvQty", "VolQty", "Date1", "Date2"},
+                                  New Object() {"R0", "D1", 1, "MR", "CN01", "", "TP", 6D, 12D, #1/5/2024#, #1/9/2024#})
+            Run(_Form, "PlanSplit")
+            Dim _Lines = _Sub.DataList.Select("", "RecType")
+            Assert.Equal(2, _Lines.Length)
+            ' The production line already matched the plan and keeps its id and dates.
+            Assert.Equal("R0", _Lines(1)("RowID"))
+            Assert.Equal(#1/9/2024#, CDate(_Lines(1)("Date2")))
+            Assert.Equal("PR", _Lines(0)("TransID"))
+            Assert.Equal(4D, CDec(_Lines(0)("InvQty")))
+            Assert.Equal(8D, CDec(_Lines(0)("VolQty")))
+            Assert.True(CBool(Run(_Form, "BalancePR")))
+
+            ' A changed purchase quantity replaces the purchase line, keeping its supplier.
+            _Lines(0)("ObjectID") = "NCC1"
+            _Detail.DataList.Rows(0)("InvQtyPR") = 5D
+            Run(_Form, "PlanSplit")
+            Dim _PR = _Sub.DataList.Select("RecType=0")
+            Assert.Equal(1, _PR.Length)
+            Assert.Equal(5D, CDec(_PR(0)("InvQty")))
+            Assert.Equal("NCC1", _PR(0)("ObjectID"))
+            Assert.Equal(1, _Sub.DataList.Select("RowID='R0'").Length)
+            Assert.Equal(1, CType(Member(_Form, "dgvPR"), JS_GridX).RowCount)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SellingPlan_LineKeepsQuantitiesPricesAndAmountTogether()
+        Using _Form As New SI_frmSellingPlan
+            Dim _Handle As IntPtr = _Form.Handle
+            Dim _dt As DataTable = Table({"Factor", "InvQty", "VolQty", "InvUnit", "VolUnit", "BaseAmt"}, New Object() {12D, 10D, 0D, 0D, 0D, 0D})
+            CType(Member(_Form, "dgvDetail"), JS_GridX).DataSource = _dt
+            Run(_Form, "PlanCalc", "InvQty", 0)
+            Assert.Equal(120D, CDec(_dt.Rows(0)("VolQty")))
+            _dt.Rows(0)("InvUnit") = 60D
+            Run(_Form, "PlanCalc", "InvUnit", 0)
+            Assert.Equal(600D, CDec(_dt.Rows(0)("BaseAmt")))
+            Assert.Equal(5D, CDec(_dt.Rows(0)("VolUnit")))
+            _dt.Rows(0)("BaseAmt") = 720D
+            Run(_Form, "PlanCalc", "BaseAmt", 0)
+            Assert.Equal(72D, CDec(_dt.Rows(0)("InvUnit")))
+            Assert.Equal(720D, CDec(_dt.Rows(0)("BaseAmt")))
+            _dt.Rows(0)("VolQty") = 60D
+            Run(_Form, "PlanCalc", "VolQty", 0)
+            Assert.Equal(5D, CDec(_dt.Rows(0)("InvQty")))
+            Assert.Equal(360D, CDec(_dt.Rows(0)("BaseAmt")))
+        End Using
+    End Sub
+End Class
