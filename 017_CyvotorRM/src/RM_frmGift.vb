@@ -71,14 +71,14 @@ Public Class RM_frmGift
 
 #Region "Lock Edit"
     ''' <summary>
-    ''' Any loaded row gives Normal status; an empty list gives View.
+    ''' Any loaded row gives View status; an empty list gives NoData.
     ''' </summary>
     Private Sub LockEdit()
         If _List.BindSource.Count > 0 Then
-            JS_ActionBar1.Status = cs_BarStatus.Normal
+            JS_ActionBar1.Status = JS_eStatus.View
             Exit Sub
         End If
-        JS_ActionBar1.Status = cs_BarStatus.View
+        JS_ActionBar1.Status = JS_eStatus.NoData
     End Sub
 #End Region
 
@@ -211,7 +211,7 @@ Public Class RM_frmGift
 
         ' Status is set before the label gets the new ID, so lblMRowID_TextChanged exits and
         ' DetailLoad runs once, just below.
-        JS_ActionBar1.Status = cs_BarStatus.Add
+        JS_ActionBar1.Status = JS_eStatus.AddNew
         lblMRowID.Text = JS_NewID() : cldDate1.Value = Today : cldDate2.Value = Today
 
         DetailLoad()
@@ -254,7 +254,7 @@ Public Class RM_frmGift
         End If
         If Not JS_ActionBar1.EditEnable Then Exit Sub
         DetailLoad()
-        JS_ActionBar1.Status = cs_BarStatus.Edit : txtMemoVN.Focus()
+        JS_ActionBar1.Status = JS_eStatus.Edit : txtMemoVN.Focus()
     End Sub
     Private Sub JS_ActionBar1_PrintClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.PrintClick
         _List.MenuAllow = MenuAllow
@@ -278,7 +278,7 @@ Public Class RM_frmGift
                 _List.BindSource.EndEdit()
                 ' Status is read before LockEdit below resets it, so the log records "Add" or
                 ' "Edit" correctly.
-                Call JS_sAuditLog(MenuID, CType(IIf(Status = cs_BarStatus.Add, "Add", "Edit"), String) _
+                Call JS_sAuditLog(MenuID, CType(IIf(Status = JS_eStatus.AddNew, "Add", "Edit"), String) _
                     , lblMRowID.Text, 0)
                 LockEdit()
                 DetailLoad()
@@ -290,7 +290,7 @@ Public Class RM_frmGift
         If Status > 1 Then sptList.SelectedTabIndex = 1 : sptMaster.SelectedTabIndex = 0
         ' dgvList and btnVIP are always enabled opposite each other.
         dgvList.Enabled = CloseButton : btnVIP.Enabled = Not CloseButton
-        If Status = cs_BarStatus.Edit Then lblMRowID.Enabled = False
+        If Status = JS_eStatus.Edit Then lblMRowID.Enabled = False
     End Sub
 
     ''' <summary>

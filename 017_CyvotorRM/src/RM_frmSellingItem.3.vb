@@ -58,7 +58,7 @@ Partial Public Class RM_frmSellingItem
         End If
     End Sub
 
-    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Each tab is selected once on the first activation so the controls on hidden tabs are
         ' shown at least once. Each strip ends back on its first tab.
         If Not _ControlCreated Then
@@ -93,7 +93,7 @@ Partial Public Class RM_frmSellingItem
         sptList.SelectedTabIndex = 1
     End Sub
 
-    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         AddHandler btnNumbad0.Click, AddressOf btnNumbad_Click
         AddHandler btnNumbad00.Click, AddressOf btnNumbad_Click
         AddHandler btnNumbad000.Click, AddressOf btnNumbad_Click
@@ -105,7 +105,7 @@ Partial Public Class RM_frmSellingItem
         AddHandler btnNumbad6.Click, AddressOf btnNumbad_Click
         AddHandler btnNumbad7.Click, AddressOf btnNumbad_Click
         AddHandler btnNumbad8.Click, AddressOf btnNumbad_Click
-        AddHandler btnNumbad0.Click, AddressOf btnNumbad_Click
+        AddHandler btnNumbad9.Click, AddressOf btnNumbad_Click
         AddHandler btnDot.Click, AddressOf btnNumbad_Click
 
         _Trans = New JS_Trans(TransID)
@@ -117,7 +117,7 @@ Partial Public Class RM_frmSellingItem
         DataLoad.JS_sObjectList(cmbCusObjectID, 2, 1)
         DataLoad.JS_sObjectList(cmbSalesmanID, 0, 3)
         ComboAP.JS_sAPSystemList(cmbVIPTypeID, "VIPTypeID", "")
-        Funs.RM_sRetailList(cmbRetailID)
+        RM_sRetailList(cmbRetailID)
         ComboHR.JS_sHCShiftList(cmbShiftID, "", True)
 
         ComboCF.JS_sCFAccountList(cmbDebtAcctID, "(IsDebt=1)", True, True)
@@ -139,7 +139,7 @@ Partial Public Class RM_frmSellingItem
 
     End Sub
 
-    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.Control Then
             Select Case e.KeyCode
                 Case Keys.NumPad1, Keys.D1

@@ -135,7 +135,7 @@ Partial Public Class RM_frmSellingItem
         sptList.SelectedTabIndex = 1
         ' Moves the binding source onto the new row so the header controls bind to it.
         _dt.Rows.Add() : bds.Position = _dt.Rows.Count - 1
-        JS_ActionBar1.Status = EnumAction.AddNew
+        JS_ActionBar1.Status = JS_eStatus.AddNew
         lblMRowID.Text = JS_NewID()
         cldDocumentDate.Value = Today
         cldInvDate.Value = Today
@@ -170,7 +170,7 @@ Partial Public Class RM_frmSellingItem
         If _Lock Then JS_ActionBar1.EditEnable = False
         If Not JS_ActionBar1.EditEnable Then Exit Sub
         '============================================================
-        JS_ActionBar1.Status = EnumAction.Edit
+        JS_ActionBar1.Status = JS_eStatus.Edit
         LoadDetail(lblMRowID.Text)
         ' When the check returns True the date stays open and gets focus. Otherwise the date field
         ' is disabled.
@@ -279,7 +279,7 @@ Partial Public Class RM_frmSellingItem
         Dim _iSave As Byte = Status
         If Save() Then
             LockEdit() : LoadDetail(lblMRowID.Text)
-            Call JS_sAuditLog(MenuID, IIf(_iSave = EnumAction.AddNew, "Add", "Edit"), txtDocumentID.Text, 0)
+            Call JS_sAuditLog(MenuID, IIf(_iSave = JS_eStatus.AddNew, "Add", "Edit"), txtDocumentID.Text, 0)
             ' A cash receipt is written only after a successful save with a nonzero payment.
             If nudBasePayAmt.Value <> 0 Then CashReceipt()
         End If

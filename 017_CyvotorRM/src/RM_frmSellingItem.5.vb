@@ -110,6 +110,22 @@ Partial Public Class RM_frmSellingItem
         End With
     End Function
 
+    Private Sub btnID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnID.Click
+        ' A saved bill changes its number through the dialog; a new one takes the next number.
+        If Status = 1 Then
+            With New JS_frmEntryIDChange
+                .TransID = TransID
+                .TransName = Me.Text
+                .RowID = lblMRowID.Text
+                .EntryID1 = txtDocumentID.Text
+                .EntryID2 = txtDocumentID.Text
+                If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then txtDocumentID.Text = .EntryID2
+            End With
+        Else
+            AutoID()
+        End If
+    End Sub
+
 #End Region
 
 #Region "Required"

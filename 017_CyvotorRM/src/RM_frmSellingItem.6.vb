@@ -134,7 +134,7 @@ Partial Public Class RM_frmSellingItem
         ' exception.
         SaveVIP = False
         Dim cmd As New SqlCommand
-        Dim conn As New SqlConnection(CNN())
+        Dim conn As New SqlConnection(AP_Code.CNN())
         conn.Open()
         ' The insert runs in its own transaction. A rollback error is swallowed so the user sees
         ' the original message.

@@ -78,11 +78,11 @@ Public Class RM_frmSetup
         '
         dgvList.DataSource = _dt
         ' Every load, including Undo and after Save, returns the form to View.
-        Me.Status = JS_Form.enuStatus.View
+        Me.Status = JS_eStatus.View
     End Sub
 
     Private Sub JS_ActionBar1_EditClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.EditClick
-        Me.Status = JS_Form.enuStatus.Edit
+        Me.Status = JS_eStatus.Edit
     End Sub
 
     Private Sub JS_ActionBar1_UndoClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.UndoClick

@@ -45,9 +45,9 @@ Public Class RM_frmVIPList
         ' With no rows only the initial actions are offered; otherwise the record is shown
         ' read-only.
         If bds.Count > 0 Then
-            JS_ActionBar1.Status = ActionBar.ActionStatus.View
+            JS_ActionBar1.Status = JS_eStatus.View
         Else
-            JS_ActionBar1.Status = ActionBar.ActionStatus.Init
+            JS_ActionBar1.Status = JS_eStatus.NoData
         End If
 
     End Sub
@@ -85,7 +85,7 @@ Public Class RM_frmVIPList
         ' This index is the new row only while bds shows the rows of _dt in their own order,
         ' unsorted and unfiltered.
         bds.Position = _dt.Rows.Count - 1
-        JS_ActionBar1.Status = ActionBar.ActionStatus.Add
+        JS_ActionBar1.Status = JS_eStatus.AddNew
         ' New records start with the first customer type and today as the birthday.
         Me.cmbVIPTypeID.SelectedIndex = 0
         Me.cldBirthday.Value = Today
@@ -104,7 +104,7 @@ Public Class RM_frmVIPList
 
         _dt.Rows.Add(Row)
         bds.Position = _dt.Rows.Count - 1
-        JS_ActionBar1.Status = ActionBar.ActionStatus.Add
+        JS_ActionBar1.Status = JS_eStatus.AddNew
         Me.txtVIPRowID.Text = JS_NewID()
         Me.txtVIPMobile.Focus()
     End Sub
@@ -133,7 +133,7 @@ Public Class RM_frmVIPList
 
 #Region " 4.3 Edit"
     Private Sub JS_ActionBar1_EditClick(ByVal Sender As Object, ByVal e As EventArgs) Handles JS_ActionBar1.EditClick
-        JS_ActionBar1.Status = ActionBar.ActionStatus.Edit
+        JS_ActionBar1.Status = JS_eStatus.Edit
         Me.txtVIPName.Focus()
     End Sub
 #End Region
@@ -144,7 +144,7 @@ Public Class RM_frmVIPList
            JS_fErrorPro(Me.cmbVIPTypeID, Status, "") OrElse _
            JS_fErrorPro(Me.txtVIPName, Status, "") Then
             Return False
-        ElseIf Status = ActionBar.ActionStatus.Add AndAlso JS_fExistID(Me.txtVIPMobile.Text, "RM_tblVIPList", "VIPRowID") Then
+        ElseIf Status = JS_eStatus.AddNew AndAlso JS_fExistID(Me.txtVIPMobile.Text, "RM_tblVIPList", "VIPRowID") Then
             AP_Err.SetError(txtVIPMobile, "Mã danh mục này đã tồn tại. Vui lòng kiểm tra lại.")
             txtVIPMobile.Focus()
             Return False
@@ -156,7 +156,7 @@ Public Class RM_frmVIPList
     Private Sub JS_ActionBar1_SaveClick(ByVal Sender As Object, ByVal e As EventArgs) Handles JS_ActionBar1.SaveClick
         If BefSave() = False Then Exit Sub  ' Kiểm tra trước khi lưu
         If Save() Then
-            JS_sAuditLog(MenuID, IIf(Status = ActionBar.ActionStatus.Add, "Add", "Edit"), txtVIPMobile.Text, 0D) ' AuditLog
+            JS_sAuditLog(MenuID, IIf(Status = JS_eStatus.AddNew, "Add", "Edit"), txtVIPMobile.Text, 0D) ' AuditLog
             LockEdit()  ' Khóa sửa
         End If
     End Sub
@@ -229,7 +229,7 @@ Public Class RM_frmVIPList
         ' can't change mid-edit.
         dgvList.Enabled = CloseButton
 
-        If Status = ActionBar.ActionStatus.Edit Then
+        If Status = JS_eStatus.Edit Then
             ' The phone number can't be changed on an existing record.
             Me.txtVIPMobile.Enabled = False
         End If
