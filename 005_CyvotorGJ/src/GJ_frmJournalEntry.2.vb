@@ -48,7 +48,7 @@ Partial Public Class GJ_frmJournalEntry
 #End Region
 
 #Region "Detail-VAT"
-    Private Sub dgvVAT_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvVAT_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvVAT.CellValueChanged
         If (e.ColumnIndex < 0) Then Return
         If Status <= 1 Then Return
         With dgvVAT
@@ -84,7 +84,7 @@ Partial Public Class GJ_frmJournalEntry
             End Select
         End With
     End Sub
-    Private Sub dgvVAT_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvVAT_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvVAT.CellValidated
         If (Status <= 1) Then Return
         With dgvVAT
             If e.RowIndex < .RowCount - 1 Then Exit Sub
@@ -92,13 +92,13 @@ Partial Public Class GJ_frmJournalEntry
             DataAddRowV()
         End With
     End Sub
-    Private Sub dgvVAT_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dgvVAT_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvVAT.Click
         If (Status <= 1) Then Return
         If dgvVAT.RowCount >= 1 Then Return
         If Not BefDetail() Then Return
         DataAddRowV()
     End Sub
-    Private Sub dgvVAT_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dgvVAT_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvVAT.Enter
         If (Status <= 1) Then Return
         If dgvVAT.RowCount >= 1 Then Return
         If Not BefDetail() Then Return
@@ -121,19 +121,19 @@ Partial Public Class GJ_frmJournalEntry
         txtObjectName.Text = cmbObjectID.ColValue(1)
         If Status <= 1 Then Exit Sub
     End Sub
-    Private Sub cmbiData_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbiData_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbiData.SelectedIndexChanged
         ' With nothing selected, the combo falls back to the value 1.
         If cmbiData.SelectedIndex < 0 Then cmbiData.SelectedValue = 1
         txtiDataName.Text = cmbiData.ColValue(1)
     End Sub
-    Private Sub cmbiApp_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbiApp_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbiApp.SelectedIndexChanged
         txtiAppName.Text = cmbiApp.ColValue(1)
     End Sub
-    Private Sub cmbiStatus_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbiStatus_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbiStatus.SelectedIndexChanged
         txtiStatusName.Text = cmbiStatus.ColValue(1)
     End Sub
 
-    Private Sub cmbProfileID_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbProfileID_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbProfileID.SelectedIndexChanged
         txtProfileName.Text = cmbProfileID.ColValue(1)
         If Status <= 1 Then Exit Sub
         ' The profile sets the data type only while the voucher is editable.
@@ -142,7 +142,7 @@ Partial Public Class GJ_frmJournalEntry
 
 
 #Region "Detail-Debt"
-    Private Sub btnDebt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDebt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDebt.Click
         If _FormLoading Then Exit Sub
         If JS_fErrorPro(cmbObjectID, Status, "") Then Exit Sub
         ' This flag blocks a second click from opening another picker while the dialog is open. It
@@ -180,7 +180,7 @@ Partial Public Class GJ_frmJournalEntry
 #End Region
 
 #Region "Detail-HRM"
-    Private Sub btnHRM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnHRM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHRM.Click
         If _FormLoading Then Exit Sub
         If JS_fErrorPro(cmbBranchID, Status, "") Then Exit Sub
         _FormLoading = True
@@ -206,7 +206,7 @@ Partial Public Class GJ_frmJournalEntry
 #End Region
 
 #Region "Detail-Import"
-    Private Sub btnExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExcel.Click
         Dim _frmImport As New Libs.JS_frmImport(MenuID)
         If _frmImport.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
         ' The imported lines replace the whole detail table rather than being added to it.

@@ -41,7 +41,7 @@ Public Class GJ_rptCostSum
         If AP_BranchSelect1.Save(_FR.SessionID) = False Then Return
         If CF_AccountSelect1.Save(_FR.SessionID) = False Then Return
         If RunSP(_FR) Then
-            JS_MenuFR(_FR)
+            MenuFR.JS_MenuFR(_FR)
         End If
     End Sub
 #End Region

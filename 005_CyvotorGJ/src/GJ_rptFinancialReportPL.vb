@@ -48,7 +48,7 @@ Public Class GJ_rptFinancialReportPL
         If Not AP_BranchSelect1.Save(_FR.SessionID) Then Exit Sub
 
         If RunSP(_FR) Then
-            JS_MenuFR(_FR)
+            FR.MenuFR.JS_MenuFR(_FR)
         End If
     End Sub
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean

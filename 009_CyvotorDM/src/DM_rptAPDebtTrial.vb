@@ -73,7 +73,7 @@ Public Class DM_rptAPDebtTrial
         If Not RunSP(_FR) Then Exit Sub
 
         'Show data on FR
-        Call JS_MenuFR(_FR)
+        Call MenuFR.JS_MenuFR(_FR)
     End Sub
     ''' <summary>
     ''' Returns True only when the procedure completes; errors are shown and give False.

@@ -65,7 +65,7 @@ Public Class DM_rptAPInvoiceAged
         ' The report is shown only when the procedure succeeded; on failure the error has already
         ' been shown.
         If RunSP(_FR) Then
-            JS_MenuFR(_FR)
+            FR.MenuFR.JS_MenuFR(_FR)
         End If
 
     End Sub

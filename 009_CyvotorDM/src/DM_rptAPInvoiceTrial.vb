@@ -48,7 +48,7 @@ Public Class DM_rptAPInvoiceTrial
         If Not Me.AP_BranchSelect1.Save(rpt.SessionID) Then Exit Sub
         If Not Me.CF_AccountSelect1.Save(rpt.SessionID) Then Exit Sub
         If RunSP(rpt) Then
-            JS_MenuFR(rpt)
+            MenuFR.JS_MenuFR(rpt)
         End If
     End Sub
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
@@ -64,7 +64,7 @@ Public Class DM_rptAPInvoiceTrial
                     ' Zero means no timeout, so a long run is never cut off.
                     .CommandTimeout = 0
                     .Parameters.Clear()
-                    .CommandType = Data.CommandType.StoredProcedure
+                    .CommandType = CommandType.StoredProcedure
                     .CommandText = "DM_rptAPInvoiceTrial"
                     .Parameters.AddWithValue("@SessionID", _FR.SessionID)
                     .Parameters.AddWithValue("@Date1", _FR.Date1)

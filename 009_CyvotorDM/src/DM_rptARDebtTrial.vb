@@ -72,7 +72,7 @@ Public Class DM_rptARDebtTrial
         ' failed save stops the report.
         If AP_BranchSelect1.Save(_FR.SessionID) = False Then Exit Sub
         If CF_AccountSelect1.Save(_FR.SessionID) = False Then Exit Sub
-        If RunSP(_FR) = True Then JS_MenuFR(_FR)
+        If RunSP(_FR) = True Then FR.MenuFR.JS_MenuFR(_FR)
     End Sub
 
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean

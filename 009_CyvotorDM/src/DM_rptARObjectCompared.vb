@@ -40,7 +40,7 @@ Public Class DM_rptARObjectCompared
         ' are saved under it first. A failed save stops the report.
         If Not AP_BranchSelect1.Save(_FR.SessionID) Then Exit Sub
         If Not CF_AccountSelect1.Save(_FR.SessionID) Then Exit Sub
-        If RunSP(_FR) Then JS_MenuFR(_FR)
+        If RunSP(_FR) Then MenuFR.JS_MenuFR(_FR)
     End Sub
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         ' This stays False if the procedure fails. The error is shown and no report opens.

@@ -43,7 +43,7 @@ Public Class DM_rptARSalesmanDue
         ' neither list is a parameter. They are saved first, and a failed save cancels the report.
         If (AP_BranchSelect1.Save(_FR.SessionID) = False) Then Exit Sub
         If (CF_AccountSelect1.Save(_FR.SessionID) = False) Then Exit Sub
-        If (RunSP(_FR) = True) Then JS_MenuFR(_FR)
+        If (RunSP(_FR) = True) Then MenuFR.JS_MenuFR(_FR)
     End Sub
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         Dim mRunSP As Boolean = False

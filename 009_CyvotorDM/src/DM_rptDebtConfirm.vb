@@ -55,7 +55,7 @@ Public Class DM_rptDebtConfirm
         ' must be saved under that ID first. A failed save stops before the procedure runs.
         If Not CF_AccountSelect1.Save(_RPT.SessionID) Then Return
 
-        If RunSP(_RPT) Then JS_MenuFR(_RPT)
+        If RunSP(_RPT) Then FR.MenuFR.JS_MenuFR(_RPT)
     End Sub
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         RunSP = False

@@ -11,7 +11,7 @@ Partial Public Class CB_frmReceiptRequest
 
 
 #Region " - Load "
-    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' The three helpers are built before ButtonStatus, which hands _Entry to the status
         ' button.
         _Trans = New JS_Trans(TransID)
@@ -44,7 +44,7 @@ Partial Public Class CB_frmReceiptRequest
         nudBaseAmt.DecimalPlaces = _apSetup.DecBase
     End Sub
 
-    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.Control Then
             Select Case e.KeyCode
                 Case Keys.D1, Keys.NumPad1
@@ -224,7 +224,7 @@ Partial Public Class CB_frmReceiptRequest
                             .MenuID = "OBJ"
                         End With
                 End Select
-                Call JS_MenuFR(mnu)
+                Call MenuAll.JS_MenuFR(mnu)
         End Select
     End Sub
 
@@ -320,7 +320,7 @@ Partial Public Class CB_frmReceiptRequest
         ' The new row is appended and made current first, so the values set below land in it.
         _dataTable.Rows.Add()
         Bindings.Position = _dataTable.Rows.Count - 1
-        JS_ActionBar1.Status = Actions.Add
+        JS_ActionBar1.Status = JS_eStatus.AddNew
 
         lblMRowID.Text = JS_NewID()
         cldDocumentDate.Value = Today
@@ -354,7 +354,7 @@ Partial Public Class CB_frmReceiptRequest
                 Next
                 _dataTable.Rows.Add(dr)
                 Bindings.Position = _dataTable.Rows.Count - 1
-                JS_ActionBar1.Status = Actions.Add
+                JS_ActionBar1.Status = JS_eStatus.AddNew
                 txtDocumentID.Focus()
 
                 ' The copy is given its own new ID after all values, including the old ID, have
@@ -411,7 +411,7 @@ Partial Public Class CB_frmReceiptRequest
         ' Permissions are refreshed from the stored entry before they are checked.
         LockEntry()
         If JS_ActionBar1.EditEnable = False Then Exit Sub
-        JS_ActionBar1.Status = Actions.Edit
+        JS_ActionBar1.Status = JS_eStatus.Edit
 
         LoadDetail(lblMRowID.Text)
         cmbiApp.SelectedValue = IIf(_Trans.IsApp, 1, 2)

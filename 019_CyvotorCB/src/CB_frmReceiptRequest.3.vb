@@ -37,7 +37,7 @@ Partial Public Class CB_frmReceiptRequest
         End If
 
         '2.2 Check Stamp
-        If Status = AP_Status.Update Then
+        If Status = JS_eStatus.Edit Then
             _Stamp.MRowID = lblMRowID.Text
             iStamp = _Stamp.StampGet
             If iStamp.Equals(lblStampID.Text) = False Then
@@ -89,7 +89,7 @@ Partial Public Class CB_frmReceiptRequest
         '9. Save and Notification
         If Save() = True Then
             ' The audit entry is written only when the header save has committed.
-            JS_sAuditLog(MenuID, IIf(ilocStatus = AP_Status.Add, "Add", "Edit"), txtDocumentID.Text, nudBaseAmt.Value)
+            JS_sAuditLog(MenuID, IIf(ilocStatus = JS_eStatus.AddNew, "Add", "Edit"), txtDocumentID.Text, nudBaseAmt.Value)
         End If
     End Sub
 
@@ -182,7 +182,7 @@ Partial Public Class CB_frmReceiptRequest
         _Entry.ActionStatus = Status
         ' This relies on the editing modes having values above View. When the document currency is
         ' the base currency, the rate is fixed at 1.
-        If Status > AP_Status.View Then
+        If Status > JS_eStatus.View Then
             SuperTabControl1.SelectedTabIndex = 1
             If cmbOrglID.Text.Equals(_apSetup.BaseID) = True Then
                 nudOrglRate.Value = 1
@@ -201,13 +201,13 @@ Partial Public Class CB_frmReceiptRequest
 
         ' In View the button opens the renumber dialog, and only if the user may edit. In Add it
         ' always regenerates the automatic number. Otherwise it is disabled.
-        btnID.Enabled = IIf(Status = AP_Status.View, CanEdit, _
-          IIf(Status = AP_Status.Add, True, False))
+        btnID.Enabled = IIf(Status = JS_eStatus.View, CanEdit, _
+          IIf(Status = JS_eStatus.AddNew, True, False))
 
         ' The document number cannot be typed when numbering is automatic or when updating an
         ' existing record.
         If _Trans.IsAuto = True Then txtDocumentID.Enabled = False
-        If Status = AP_Status.Update Then txtDocumentID.Enabled = False
+        If Status = JS_eStatus.Edit Then txtDocumentID.Enabled = False
 
     End Sub
     Private Sub JS_ActionBar1_PrintClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.PrintClick
@@ -297,7 +297,7 @@ Partial Public Class CB_frmReceiptRequest
         End Try
     End Function
     Private Sub btnID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnID.Click
-        If Status = AP_Status.View Then
+        If Status = JS_eStatus.View Then
             Dim FRM As New ALL.JS_frmEntryIDChange
             With FRM
                 .TransID = TransID
@@ -358,7 +358,7 @@ Partial Public Class CB_frmReceiptRequest
         If _Trans.IsAuto = False Then Return Not JS_fErrorPro(txtDocumentID, Status, "")
 
         ' An existing document keeps its number, so numbering runs only for new documents.
-        If Status = AP_Status.Update Then Return True
+        If Status = JS_eStatus.Edit Then Return True
         'Auto run
         Dim cTransRun As New Libs.JS_Automatic
         With cTransRun

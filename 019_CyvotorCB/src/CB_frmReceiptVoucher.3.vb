@@ -37,7 +37,7 @@ Partial Public Class CB_frmReceiptVoucher
         JS_sCFAccountList(oColOffAcctID2, "(IsCash=0) AND (IsDebt=0) AND (IsInv=0)", True)
 
         Dim oColObjectID As JS_GridColComboEx = dgvDetail.Columns("ObjectID")
-        JS_sObjectList(oColObjectID)
+        JS_sObjectList(oColObjectID, 2, 0)
 
         Dim oColVATID As JS_GridColComboEx = dgvDetail.Columns("VATID")
         ' Only output VAT codes with IsAftVAT=0 are offered.
@@ -131,7 +131,7 @@ Partial Public Class CB_frmReceiptVoucher
 #End Region
 
 #Region " Form Event "
-    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Each tab control is switched to tab 1 and back to tab 0 once. The _ControlCreated flag
         ' keeps later activations from repeating this.
         If Not _ControlCreated Then
@@ -169,7 +169,7 @@ Partial Public Class CB_frmReceiptVoucher
 
     End Sub
 
-    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' BR only offers cash accounts whose AccountID starts with 112, such as 11201. Every other
         ' TransID only offers cash accounts that do not, such as 1111.
         If TransID.Equals("BR") Then _CashAcctID = "((IsCash=1) AND (AccountID  LIKE '112%'))" Else _CashAcctID = "((IsCash=1) AND (AccountID NOT LIKE '112%'))"
@@ -214,7 +214,7 @@ Partial Public Class CB_frmReceiptVoucher
         btnDPR.Visible = o.IsVisible("DR")
     End Sub
 
-    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If Not e.Control Then Exit Sub
         Select Case e.KeyCode
             Case Keys.D1, Keys.NumPad1

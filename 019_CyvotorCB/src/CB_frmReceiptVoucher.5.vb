@@ -102,7 +102,7 @@ Partial Public Class CB_frmReceiptVoucher
     If Save() Then
       LoadDetail(lblMRowID.Text)
       LockEdit()
-      Subs.JS_sAuditLog(MenuID, IIf(lngAction = ObjectStatus.StatusAdd, "Add", "Edit"), txtDocumentID.Text, nudBaseAmt.Value)
+      Subs.JS_sAuditLog(MenuID, IIf(lngAction = JS_eStatus.AddNew, "Add", "Edit"), txtDocumentID.Text, nudBaseAmt.Value)
     End If
   End Sub
 
@@ -196,7 +196,7 @@ Partial Public Class CB_frmReceiptVoucher
     _Entry.ActionStatus = Status
 
     ' This relies on the add and edit statuses being numbered above view.
-    If Status > ObjectStatus.StatusView Then
+    If Status > JS_eStatus.View Then
       SuperTabControl1.SelectedTabIndex = 1
       ' When the currency equals the base currency, the rate is forced to 1 and locked.
       If String.Compare(cmbOrglID.Text, _apSetup.BaseID) = 0 Then
@@ -215,11 +215,11 @@ Partial Public Class CB_frmReceiptVoucher
     btnDebt.Enabled = Not Me.CloseButton
     ' In view the number can be changed only with edit rights. In add it can always be
     ' regenerated. In other statuses it is off.
-    btnID.Enabled = IIf(Status = ObjectStatus.StatusView, CanEdit, IIf(Status = ObjectStatus.StatusAdd, True, False))
+    btnID.Enabled = IIf(Status = JS_eStatus.View, CanEdit, IIf(Status = JS_eStatus.AddNew, True, False))
 
     ' Automatically numbered vouchers never allow typing the number.
     If _Trans.IsAuto Then txtDocumentID.Enabled = False
-    If Status = ObjectStatus.StatusDel Then txtDocumentID.Enabled = False
+    If Status = JS_eStatus.Edit Then txtDocumentID.Enabled = False
   End Sub
 
   Private Sub JS_ActionBar1_PrintClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.PrintClick
@@ -333,7 +333,7 @@ Partial Public Class CB_frmReceiptVoucher
 
   Private Sub btnID_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnID.Click
     ' In view the number is changed through a dialog. In add or edit it is regenerated.
-    If Status = ObjectStatus.StatusView Then
+    If Status = JS_eStatus.View Then
       With New ALL.JS_frmEntryIDChange
         .TransID = TransID
         .TransName = Me.Text
@@ -403,7 +403,7 @@ Partial Public Class CB_frmReceiptVoucher
       If Funs.JS_fErrorPro(txtDocumentID, Status, "") Then Return False
     Else
       ' In delete status no number is generated, and the function returns True.
-      If Status = ObjectStatus.StatusDel Then Exit Function
+      If Status = JS_eStatus.Edit Then Exit Function
       Dim cls As New Libs.JS_Automatic
       With cls
         .BranchID = cmbBranchID.Text

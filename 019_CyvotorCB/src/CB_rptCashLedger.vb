@@ -45,7 +45,7 @@ Public Class CB_rptCashLedger
         If CF_AccountSelect1.Save(_FR.SessionID) = False Then Exit Sub
 
         'Run SP
-        If RunSP(_FR) = True Then JS_MenuFR(_FR)
+        If RunSP(_FR) = True Then MenuFR.JS_MenuFR(_FR)
 
     End Sub
 

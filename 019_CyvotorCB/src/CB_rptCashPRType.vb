@@ -41,7 +41,7 @@ Public Class CB_rptCashPRType
     If CF_AccountSelect1.Save(_FR.SessionID) = False Then Exit Sub
     ' Branches and accounts are not passed to the procedure; they are saved under the SessionID
     ' above, and a failed save stops here. The listing opens only when RunSP returns True.
-    If RunSP(_FR) Then JS_MenuFR(_FR)
+    If RunSP(_FR) Then MenuFR.JS_MenuFR(_FR)
   End Sub
 #End Region
 #Region "Private"

@@ -49,7 +49,7 @@ Public Class CB_rptJournalPayment
 
         'Kiểm tra và Cập nhật lại Option
         If RunSP(_FR) = True Then
-            JS_MenuFR(_FR)
+            MenuFR.JS_MenuFR(_FR)
         End If
         _FR = Nothing
     End Sub

@@ -108,7 +108,7 @@ Public Class TX_rptInvoicePayment
         Else
             ProgressBarX1.ProgressType = DevComponents.DotNetBar.eProgressItemType.Standard
             ProgressBarX1.Text = "Đã tính toán dữ liệu xong. Thời gian thực hiện: " & DateDiff(DateInterval.Minute, _Time, Now).ToString & " phút"
-            AP_PeriodDate1.Focus = True
+            AP_PeriodDate1.Focus()
         End If
     End Sub
 End Class

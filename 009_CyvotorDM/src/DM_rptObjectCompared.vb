@@ -1,0 +1,64 @@
+Imports System.Data.SqlClient
+Imports Cyvotor.Libs
+Imports Cyvotor.Libs.Subs
+Imports Cyvotor.Libs.Common
+Imports Cyvotor.ALL
+Imports Cyvotor.FR
+Public Class DM_rptObjectCompared
+    Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        AP_PeriodDate1.Data("")
+        CF_ObjectList1.Data(1, 0)
+        CF_AccountSelect1.CFID = "AccountID" : CF_AccountSelect1.SQLFillter = "(IsDebt=1)"
+        Status = 1 : JS_ActionBar1.PrintEnable = True
+    End Sub
+    Private Sub JS_ActionBar1_PrintClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.PrintClick
+        Dim _FR As New JS_MenuRun
+        With _FR
+            .ReportID = MenuID & "." & JS_Option41.Value.ToString : .ModuleID = "DM" : .SessionID = RowID
+            .PeriodID1 = AP_PeriodDate1.PeriodID1 : .PeriodID2 = AP_PeriodDate1.PeriodID2 : .Date1 = AP_PeriodDate1.Date1 : .Date2 = AP_PeriodDate1.Date2
+            .BranchID = AP_BranchSelect1.Text : .ObjectID = CF_ObjectList1.Text : .iData = JS_iData1.Value
+            .OptionText = AP_BranchSelect1.TextSelected & CF_AccountSelect1.TextSelected & CF_ObjectList1.TextSelected
+            .IsChecked = IIf(JS_Option41.Value = 3, True, False)
+            .CanPrt = CanPrt
+            Select Case JS_Option41.Value
+                Case 2
+                    .SQL = "SELECT * FROM [z" & JS_OutputName & "_DM_tmpObjectComparedBal]"
+                    .SQL1 = "SELECT * FROM [z" & JS_OutputName & "_DM_tmpObjectComparedItem]"
+                Case 4
+                    .SQL = "SELECT * FROM [z" & JS_OutputName & "_DM_tmpObjectComparedBal]"
+                Case Else
+                    .SQL = "SELECT * FROM [z" & JS_OutputName & "_DM_tmpObjectComparedDebt]"
+            End Select
+        End With
+        If Not AP_BranchSelect1.Save(_FR.SessionID) Then Exit Sub
+        If Not CF_AccountSelect1.Save(_FR.SessionID) Then Exit Sub
+        If RunSP(_FR) Then MenuFR.JS_MenuFR(_FR)
+    End Sub
+    Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
+        RunSP = False
+        Dim Cmd As New SqlCommand
+        Dim oCNN As New SqlConnection(AP_Code.CNN())
+        oCNN.Open()
+        Try
+            With Cmd
+                .Connection = oCNN
+                .CommandTimeout = 0
+                .Parameters.Clear()
+                .CommandType = CommandType.StoredProcedure
+                Select Case JS_Option41.Value
+                    Case 2 : .CommandText = "DM_rptObjectComparedItem"
+                    Case 4 : .CommandText = "DM_rptObjectComparedBal"
+                    Case Else : .CommandText = "DM_rptObjectComparedDebt"
+                End Select
+                .Parameters.AddWithValue("@SessionID", _FR.SessionID) : .Parameters.AddWithValue("@Date1", _FR.Date1) : .Parameters.AddWithValue("@Date2", _FR.Date2)
+                .Parameters.AddWithValue("@ObjectID", _FR.ObjectID) : .Parameters.AddWithValue("@IsInv", _FR.IsChecked) : .Parameters.AddWithValue("@iData", _FR.iData)
+                .Parameters.AddWithValue("@OutputName", JS_OutputName) : .ExecuteNonQuery()
+            End With
+            RunSP = True
+        Catch ex As Exception
+            JS_sErrShow(ex.Message, "Thông báo lỗi ...")
+        Finally
+            oCNN.Close() : oCNN.Dispose() : Cmd.Dispose()
+        End Try
+    End Function
+End Class
