@@ -205,7 +205,7 @@ Partial Class AP_frmReportManager
         Me.JS_ActionBar1.AddEnable = True
         Me.JS_ActionBar1.AddImage = CType(resources.GetObject("JS_ActionBar1.AddImage"), System.Drawing.Image)
         Me.JS_ActionBar1.AddText = "&Thêm"
-        Me.JS_ActionBar1.AddVisible = False
+        Me.JS_ActionBar1.AddVisible = True
         Me.JS_ActionBar1.BackColor = System.Drawing.Color.Transparent
         Me.JS_ActionBar1.BarVisible = False
         Me.JS_ActionBar1.BorderColor = System.Drawing.Color.SteelBlue

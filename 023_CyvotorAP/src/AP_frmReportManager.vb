@@ -93,8 +93,9 @@ Public Class AP_frmReportManager
 #Region "Actions Bar"
     Private Sub JS_ActionBar1_DeleteClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.DeleteClick
         If dgvDetail.CurrentCell Is Nothing Then Exit Sub
-        ' The default button is No, and the list reloads only when the delete succeeds.
-        If Funs.JS_fMsgBox("Anh/Chị có chắc chắn muốn XÓA mẫu báo cáo này?", MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.YesNo, JS_Enum.JS_MsgImage.Question, JS_Enum.JS_MsgButton.Both) = DialogResult.No Then Exit Sub
+        ' This style answers OK or Cancel; Cancel stops here, and the list reloads only when the delete
+        ' succeeds.
+        If Funs.JS_fMsgBox("Anh/Chị có chắc chắn muốn XÓA mẫu báo cáo này?", MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.YesNo, JS_Enum.JS_MsgImage.Question, JS_Enum.JS_MsgButton.Both) = DialogResult.Cancel Then Exit Sub
         Dim _param(0) As System.Data.SqlClient.SqlParameter
         _param(0) = New System.Data.SqlClient.SqlParameter
         _param(0).ParameterName = "@RowID"
@@ -102,6 +103,14 @@ Public Class AP_frmReportManager
         If Libs.Data.JS_fExecuteNonQuery("AP_spFastReportList_Delete", _param, True) Then
             LoadDetail(txtReportID.Text)
         End If
+    End Sub
+    ''' <summary>
+    ''' Adds a template variant to the report selected in the list.
+    ''' </summary>
+    Private Sub JS_ActionBar1_AddClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
+        Dim frm As New FR.FR_frmReportAdd
+        frm.ReportID = txtReportID.Text
+        If frm.ShowDialog(Me) = DialogResult.OK Then LoadDetail(txtReportID.Text)
     End Sub
     Private Sub JS_ActionBar1_EditClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.EditClick
         Status = 3
@@ -136,7 +145,7 @@ Public Class AP_frmReportManager
             If Microsoft.VisualBasic.Right(_FolderName, 1) = "\" Then _FolderName = _FolderName.Substring(0, _FolderName.Length - 1)
         End If
         Dim cmd As New SqlClient.SqlCommand
-        Dim Conn As New SqlClient.SqlConnection(CNN())
+        Dim Conn As New SqlClient.SqlConnection(AP_Code.CNN())
         Conn.Open()
         Dim Tran As SqlClient.SqlTransaction
         Tran = Conn.BeginTransaction("A")

@@ -65,10 +65,10 @@ Partial Public Class AP_frmSetup
         nudDecRate.Maximum = 6
         nudiApp.Minimum = 0
         nudiApp.Maximum = 2
-        JS_ActionBar1.Status = EnumStatus.View
+        JS_ActionBar1.Status = JS_eStatus.View
     End Sub
 
-    Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' The lists are filled before DataLoad so the Text values it assigns can match existing
         ' items.
         JS_sAPSystemList(cmbiBranch, "iBranch", "")
@@ -84,7 +84,7 @@ Partial Public Class AP_frmSetup
     End Sub
 
     Private Sub JS_ActionBar1_EditClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.EditClick
-        JS_ActionBar1.Status = EnumStatus.Edit
+        JS_ActionBar1.Status = JS_eStatus.Edit
     End Sub
 
     Private Sub JS_ActionBar1_SaveClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.SaveClick
@@ -198,7 +198,7 @@ Partial Public Class AP_frmSetup
     Private Sub JS_ActionBar1_StatusChanged(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.StatusChanged
         ' This applies only to statuses above View, such as Edit. These controls become editable
         ' only when JS_IsWelvoTro is true.
-        If Status > EnumStatus.View Then
+        If Status > JS_eStatus.View Then
             chkIsDualBook.Enabled = JS_IsWelvoTro
             chkIsDualLang.Enabled = JS_IsWelvoTro
             chkIsDualBook.Enabled = JS_IsWelvoTro

@@ -1,0 +1,367 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class BS_frmPlan
+    Inherits Cyvotor.Libs.JS_Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.dgvKPI = New Cyvotor.Libs.JS_Grid()
+        Me.dgvGrp = New Cyvotor.Libs.JS_Grid()
+        Me.dgvObj = New Cyvotor.Libs.JS_Grid()
+        Me.JS_Panel1 = New Cyvotor.Libs.JS_Panel()
+        Me.JS_Label1 = New Cyvotor.Libs.JS_Label()
+        Me.cldDocumentDate = New Cyvotor.Libs.JS_Date()
+        Me.JS_Label2 = New Cyvotor.Libs.JS_Label()
+        Me.cmbBranchID = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label3 = New Cyvotor.Libs.JS_Label()
+        Me.cmbMQHY = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label4 = New Cyvotor.Libs.JS_Label()
+        Me.txtMQHYID = New Cyvotor.Libs.JS_TextBox()
+        Me.JS_Label5 = New Cyvotor.Libs.JS_Label()
+        Me.cmbApplyID = New Cyvotor.Libs.JS_ComboEx()
+        Me.chkIsClosed = New Cyvotor.Libs.JS_CheckBox()
+        Me.JS_Label6 = New Cyvotor.Libs.JS_Label()
+        Me.txtMemoVN = New Cyvotor.Libs.JS_TextBox()
+        Me.JS_Label7 = New Cyvotor.Libs.JS_Label()
+        Me.txtMemoEG = New Cyvotor.Libs.JS_TextBox()
+        Me.Splitter1 = New System.Windows.Forms.Splitter()
+        Me.dgvList = New Cyvotor.Libs.JS_GridX()
+        Me.JS_ActionBar1 = New Cyvotor.Libs.JS_ActionBar()
+        Me.JS_Panel1.SuspendLayout()
+        CType(Me.dgvKPI, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dgvGrp, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dgvObj, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dgvList, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'dgvKPI
+        '
+        Me.dgvKPI.AllowUserToAddRows = False
+        Me.dgvKPI.AllowUserToDeleteRows = False
+        Me.dgvKPI.AutoColumnsName = True
+        Me.dgvKPI.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvKPI.IsMenu = True
+        Me.dgvKPI.Location = New System.Drawing.Point(253, 282)
+        Me.dgvKPI.LockedEdit = True
+        Me.dgvKPI.Name = "dgvKPI"
+        Me.dgvKPI.ShowRowNumber = True
+        Me.dgvKPI.Size = New System.Drawing.Size(527, 292)
+        Me.dgvKPI.TabIndex = 0
+        '
+        'dgvGrp
+        '
+        Me.dgvGrp.AllowUserToAddRows = False
+        Me.dgvGrp.AllowUserToDeleteRows = False
+        Me.dgvGrp.AutoColumnsName = True
+        Me.dgvGrp.Dock = System.Windows.Forms.DockStyle.Top
+        Me.dgvGrp.IsMenu = True
+        Me.dgvGrp.Location = New System.Drawing.Point(253, 132)
+        Me.dgvGrp.LockedEdit = True
+        Me.dgvGrp.Name = "dgvGrp"
+        Me.dgvGrp.ShowRowNumber = True
+        Me.dgvGrp.Size = New System.Drawing.Size(747, 150)
+        Me.dgvGrp.TabIndex = 1
+        '
+        'dgvObj
+        '
+        Me.dgvObj.AllowUserToAddRows = False
+        Me.dgvObj.AllowUserToDeleteRows = False
+        Me.dgvObj.AutoColumnsName = True
+        Me.dgvObj.Dock = System.Windows.Forms.DockStyle.Right
+        Me.dgvObj.IsMenu = True
+        Me.dgvObj.Location = New System.Drawing.Point(780, 282)
+        Me.dgvObj.LockedEdit = True
+        Me.dgvObj.Name = "dgvObj"
+        Me.dgvObj.ShowRowNumber = True
+        Me.dgvObj.Size = New System.Drawing.Size(220, 292)
+        Me.dgvObj.TabIndex = 2
+        '
+        'JS_Panel1
+        '
+        Me.JS_Panel1.Controls.Add(Me.JS_Label1)
+        Me.JS_Panel1.Controls.Add(Me.cldDocumentDate)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label2)
+        Me.JS_Panel1.Controls.Add(Me.cmbBranchID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label3)
+        Me.JS_Panel1.Controls.Add(Me.cmbMQHY)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label4)
+        Me.JS_Panel1.Controls.Add(Me.txtMQHYID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label5)
+        Me.JS_Panel1.Controls.Add(Me.cmbApplyID)
+        Me.JS_Panel1.Controls.Add(Me.chkIsClosed)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label6)
+        Me.JS_Panel1.Controls.Add(Me.txtMemoVN)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label7)
+        Me.JS_Panel1.Controls.Add(Me.txtMemoEG)
+        Me.JS_Panel1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.JS_Panel1.Location = New System.Drawing.Point(253, 0)
+        Me.JS_Panel1.Name = "JS_Panel1"
+        Me.JS_Panel1.Size = New System.Drawing.Size(747, 132)
+        Me.JS_Panel1.TabIndex = 3
+        '
+        'JS_Label1
+        '
+        Me.JS_Label1.AutoSize = True
+        Me.JS_Label1.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label1.Location = New System.Drawing.Point(8, 11)
+        Me.JS_Label1.Name = "JS_Label1"
+        Me.JS_Label1.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label1.TabIndex = 0
+        Me.JS_Label1.Text = "Ngày lập:"
+        '
+        'cldDocumentDate
+        '
+        Me.cldDocumentDate.Format = "dd/MM/yyyy"
+        Me.cldDocumentDate.Mask = "00/00/0000"
+        Me.cldDocumentDate.Location = New System.Drawing.Point(128, 8)
+        Me.cldDocumentDate.LockedEdit = True
+        Me.cldDocumentDate.Name = "cldDocumentDate"
+        Me.cldDocumentDate.Size = New System.Drawing.Size(180, 20)
+        Me.cldDocumentDate.TabIndex = 1
+        '
+        'JS_Label2
+        '
+        Me.JS_Label2.AutoSize = True
+        Me.JS_Label2.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label2.Location = New System.Drawing.Point(338, 11)
+        Me.JS_Label2.Name = "JS_Label2"
+        Me.JS_Label2.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label2.TabIndex = 2
+        Me.JS_Label2.Text = "Chi nhánh:"
+        '
+        'cmbBranchID
+        '
+        Me.cmbBranchID.Location = New System.Drawing.Point(458, 8)
+        Me.cmbBranchID.LockedEdit = True
+        Me.cmbBranchID.Name = "cmbBranchID"
+        Me.cmbBranchID.Size = New System.Drawing.Size(180, 20)
+        Me.cmbBranchID.TabIndex = 3
+        '
+        'JS_Label3
+        '
+        Me.JS_Label3.AutoSize = True
+        Me.JS_Label3.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label3.Location = New System.Drawing.Point(8, 35)
+        Me.JS_Label3.Name = "JS_Label3"
+        Me.JS_Label3.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label3.TabIndex = 4
+        Me.JS_Label3.Text = "Loại kỳ:"
+        '
+        'cmbMQHY
+        '
+        Me.cmbMQHY.Location = New System.Drawing.Point(128, 32)
+        Me.cmbMQHY.LockedEdit = True
+        Me.cmbMQHY.Name = "cmbMQHY"
+        Me.cmbMQHY.Size = New System.Drawing.Size(180, 20)
+        Me.cmbMQHY.TabIndex = 5
+        '
+        'JS_Label4
+        '
+        Me.JS_Label4.AutoSize = True
+        Me.JS_Label4.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label4.Location = New System.Drawing.Point(338, 35)
+        Me.JS_Label4.Name = "JS_Label4"
+        Me.JS_Label4.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label4.TabIndex = 6
+        Me.JS_Label4.Text = "Kỳ kế hoạch:"
+        '
+        'txtMQHYID
+        '
+        Me.txtMQHYID.Location = New System.Drawing.Point(458, 32)
+        Me.txtMQHYID.LockedEdit = True
+        Me.txtMQHYID.Name = "txtMQHYID"
+        Me.txtMQHYID.Size = New System.Drawing.Size(180, 20)
+        Me.txtMQHYID.TabIndex = 7
+        '
+        'JS_Label5
+        '
+        Me.JS_Label5.AutoSize = True
+        Me.JS_Label5.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label5.Location = New System.Drawing.Point(8, 59)
+        Me.JS_Label5.Name = "JS_Label5"
+        Me.JS_Label5.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label5.TabIndex = 8
+        Me.JS_Label5.Text = "Áp dụng cho:"
+        '
+        'cmbApplyID
+        '
+        Me.cmbApplyID.Location = New System.Drawing.Point(128, 56)
+        Me.cmbApplyID.LockedEdit = True
+        Me.cmbApplyID.Name = "cmbApplyID"
+        Me.cmbApplyID.Size = New System.Drawing.Size(180, 20)
+        Me.cmbApplyID.TabIndex = 9
+        '
+        'chkIsClosed
+        '
+        Me.chkIsClosed.AutoSize = True
+        Me.chkIsClosed.Location = New System.Drawing.Point(458, 56)
+        Me.chkIsClosed.LockedEdit = True
+        Me.chkIsClosed.Name = "chkIsClosed"
+        Me.chkIsClosed.Size = New System.Drawing.Size(180, 18)
+        Me.chkIsClosed.TabIndex = 10
+        Me.chkIsClosed.Text = "Đã đóng"
+        Me.chkIsClosed.UseVisualStyleBackColor = True
+        '
+        'JS_Label6
+        '
+        Me.JS_Label6.AutoSize = True
+        Me.JS_Label6.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label6.Location = New System.Drawing.Point(8, 83)
+        Me.JS_Label6.Name = "JS_Label6"
+        Me.JS_Label6.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label6.TabIndex = 11
+        Me.JS_Label6.Text = "Diễn giải:"
+        '
+        'txtMemoVN
+        '
+        Me.txtMemoVN.Location = New System.Drawing.Point(128, 80)
+        Me.txtMemoVN.LockedEdit = True
+        Me.txtMemoVN.Name = "txtMemoVN"
+        Me.txtMemoVN.Size = New System.Drawing.Size(510, 20)
+        Me.txtMemoVN.TabIndex = 12
+        '
+        'JS_Label7
+        '
+        Me.JS_Label7.AutoSize = True
+        Me.JS_Label7.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label7.Location = New System.Drawing.Point(8, 107)
+        Me.JS_Label7.Name = "JS_Label7"
+        Me.JS_Label7.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label7.TabIndex = 13
+        Me.JS_Label7.Text = "Diễn giải (EG):"
+        '
+        'txtMemoEG
+        '
+        Me.txtMemoEG.Location = New System.Drawing.Point(128, 104)
+        Me.txtMemoEG.LockedEdit = True
+        Me.txtMemoEG.Name = "txtMemoEG"
+        Me.txtMemoEG.Size = New System.Drawing.Size(510, 20)
+        Me.txtMemoEG.TabIndex = 14
+        '
+        'Splitter1
+        '
+        Me.Splitter1.Dock = System.Windows.Forms.DockStyle.Left
+        Me.Splitter1.Location = New System.Drawing.Point(250, 0)
+        Me.Splitter1.Name = "Splitter1"
+        Me.Splitter1.Size = New System.Drawing.Size(3, 574)
+        Me.Splitter1.TabIndex = 4
+        Me.Splitter1.TabStop = False
+        '
+        'dgvList
+        '
+        Me.dgvList.AllowUserToAddRows = False
+        Me.dgvList.AllowUserToDeleteRows = False
+        Me.dgvList.AutoColumnsName = True
+        Me.dgvList.Dock = System.Windows.Forms.DockStyle.Left
+        Me.dgvList.IsMenu = True
+        Me.dgvList.Location = New System.Drawing.Point(0, 0)
+        Me.dgvList.LockedEdit = False
+        Me.dgvList.Name = "dgvList"
+        Me.dgvList.ShowRowNumber = True
+        Me.dgvList.Size = New System.Drawing.Size(250, 574)
+        Me.dgvList.TabIndex = 5
+        '
+        'JS_ActionBar1
+        '
+        Me.JS_ActionBar1.BackColor = System.Drawing.Color.Transparent
+        Me.JS_ActionBar1.BarVisible = True
+        Me.JS_ActionBar1.BorderColor = System.Drawing.Color.SteelBlue
+        Me.JS_ActionBar1.BorderLine = System.Windows.Forms.ButtonBorderStyle.Solid
+        Me.JS_ActionBar1.AddEnable = True
+        Me.JS_ActionBar1.AddText = "&Thêm"
+        Me.JS_ActionBar1.AddVisible = True
+        Me.JS_ActionBar1.EditEnable = True
+        Me.JS_ActionBar1.EditText = "&Sửa"
+        Me.JS_ActionBar1.EditVisible = True
+        Me.JS_ActionBar1.DelEnable = True
+        Me.JS_ActionBar1.DelText = "&Xóa"
+        Me.JS_ActionBar1.DelVisible = True
+        Me.JS_ActionBar1.UndoEnable = True
+        Me.JS_ActionBar1.UndoText = "&Khôi Phục"
+        Me.JS_ActionBar1.UndoVisible = True
+        Me.JS_ActionBar1.SaveEnable = True
+        Me.JS_ActionBar1.SaveText = "&Lưu"
+        Me.JS_ActionBar1.SaveVisible = True
+        Me.JS_ActionBar1.PrintEnable = True
+        Me.JS_ActionBar1.PrintText = "Xem/&In"
+        Me.JS_ActionBar1.PrintVisible = True
+        Me.JS_ActionBar1.CloseEnable = True
+        Me.JS_ActionBar1.CloseText = "Đó&ng"
+        Me.JS_ActionBar1.CloseVisible = True
+        Me.JS_ActionBar1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.JS_ActionBar1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.JS_ActionBar1.Group1Alignment = Cyvotor.Libs.JS_eItemAlignment.Near
+        Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.Far
+        Me.JS_ActionBar1.IsLockControl = True
+        Me.JS_ActionBar1.IsPrintBar = False
+        Me.JS_ActionBar1.Location = New System.Drawing.Point(0, 574)
+        Me.JS_ActionBar1.Name = "JS_ActionBar1"
+        Me.JS_ActionBar1.Padding = New System.Windows.Forms.Padding(1)
+        Me.JS_ActionBar1.Size = New System.Drawing.Size(1000, 26)
+        Me.JS_ActionBar1.TabIndex = 6
+        '
+        'BS_frmPlan
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1000, 600)
+        Me.Controls.Add(Me.dgvKPI)
+        Me.Controls.Add(Me.dgvGrp)
+        Me.Controls.Add(Me.dgvObj)
+        Me.Controls.Add(Me.JS_Panel1)
+        Me.Controls.Add(Me.Splitter1)
+        Me.Controls.Add(Me.dgvList)
+        Me.Controls.Add(Me.JS_ActionBar1)
+        Me.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.KeyPreview = True
+        Me.Name = "BS_frmPlan"
+        Me.Text = "Kế hoạch chỉ tiêu KPI"
+        CType(Me.dgvKPI, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dgvGrp, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dgvObj, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dgvList, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.JS_Panel1.ResumeLayout(False)
+        Me.JS_Panel1.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents dgvKPI As Cyvotor.Libs.JS_Grid
+    Friend WithEvents dgvGrp As Cyvotor.Libs.JS_Grid
+    Friend WithEvents dgvObj As Cyvotor.Libs.JS_Grid
+    Friend WithEvents JS_Panel1 As Cyvotor.Libs.JS_Panel
+    Friend WithEvents JS_Label1 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cldDocumentDate As Cyvotor.Libs.JS_Date
+    Friend WithEvents JS_Label2 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbBranchID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label3 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbMQHY As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label4 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtMQHYID As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label5 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbApplyID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents chkIsClosed As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents JS_Label6 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtMemoVN As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents JS_Label7 As Cyvotor.Libs.JS_Label
+    Friend WithEvents txtMemoEG As Cyvotor.Libs.JS_TextBox
+    Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
+    Friend WithEvents dgvList As Cyvotor.Libs.JS_GridX
+    Friend WithEvents JS_ActionBar1 As Cyvotor.Libs.JS_ActionBar
+End Class
