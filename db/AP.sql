@@ -76,8 +76,19 @@ CREATE TABLE AP_tblDepartmentList (
     BranchID nvarchar(50) NULL,
     ParentID nvarchar(50) NULL,
     ManagerID nvarchar(50) NULL,
+    ManagerName nvarchar(100) NULL,
     CostAcctID nvarchar(50) NULL,
     SalaryAcctID nvarchar(50) NULL,
+    JobID nvarchar(50) NULL,
+    CostID nvarchar(50) NULL,
+    ACode1ID nvarchar(50) NULL,
+    ACode2ID nvarchar(50) NULL,
+    ACode3ID nvarchar(50) NULL,
+    ACode4ID nvarchar(50) NULL,
+    ACode5ID nvarchar(50) NULL,
+    iEmpMin int NOT NULL DEFAULT 0,
+    iEmpAVG int NOT NULL DEFAULT 0,
+    iEmpMax int NOT NULL DEFAULT 0,
     IsLocked bit NOT NULL DEFAULT 0,
     CreatorID nvarchar(50) NULL,
     CreatedDate datetime NOT NULL DEFAULT GETDATE()
@@ -415,6 +426,25 @@ RETURNS TABLE
 AS
 RETURN (SELECT CodeID, CodeName FROM AP_tblSystemList WHERE (FillterID = @FillterID))
 GO
+-- The WHERE clause of a list's Find: the caller's search-bar clause (@Where1, " WHERE ..." or ""), its advanced find
+-- (@Where2, with or without WHERE) and the procedure's own condition (@Where3), joined with AND.
+CREATE FUNCTION AP_fWhere (@Where1 nvarchar(max), @Where2 nvarchar(max), @Where3 nvarchar(max))
+RETURNS nvarchar(max)
+AS
+BEGIN
+    DECLARE @W nvarchar(max), @Part nvarchar(max), @i int
+    SET @W = ''
+    SET @i = 1
+    WHILE @i <= 3
+    BEGIN
+        SET @Part = LTRIM(RTRIM(ISNULL(CASE @i WHEN 1 THEN @Where1 WHEN 2 THEN @Where2 ELSE @Where3 END, '')))
+        IF UPPER(LEFT(@Part, 6)) = 'WHERE ' SET @Part = LTRIM(SUBSTRING(@Part, 7, LEN(@Part)))
+        IF @Part <> '' SET @W = CASE WHEN @W = '' THEN ' WHERE ' ELSE @W + ' AND ' END + '(' + @Part + ')'
+        SET @i = @i + 1
+    END
+    RETURN @W
+END
+GO
 -- Branches with the user's rights: administrators and the user's own branch read and write; others as AP_tblUserAllow
 -- grants to the user or the user's groups.
 CREATE FUNCTION AP_ftBranchList (@UserID nvarchar(50))
@@ -558,13 +588,14 @@ GO
 ------------------------------------------------------------------------------------------------------------------------
 -- Start page (025 AP_frmMenu, AP_clsScheduleAllow)
 ------------------------------------------------------------------------------------------------------------------------
--- One row for the user: the stored choices, or none chosen yet.
+-- One row for each user matching @UserID ('%': every user, AP_frmScheduleAllow): the stored choices, or none chosen yet.
 CREATE PROCEDURE AP_spScheduleAllow_Get @UserID nvarchar(50)
 AS
-    SELECT U.UserID, ISNULL(S.IsSO, 0) AS IsSO, ISNULL(S.IsPO, 0) AS IsPO, ISNULL(S.IsPP, 0) AS IsPP, ISNULL(S.IsPM, 0) AS IsPM,
+    SELECT U.UserID, U.UserName, ISNULL(S.IsSO, 0) AS IsSO, ISNULL(S.IsPO, 0) AS IsPO, ISNULL(S.IsPP, 0) AS IsPP, ISNULL(S.IsPM, 0) AS IsPM,
         ISNULL(S.IsOM, 0) AS IsOM, ISNULL(S.IsFM, 0) AS IsFM, ISNULL(S.IsERP, 0) AS IsERP, ISNULL(S.IsHRM, 0) AS IsHRM
     FROM AP_tblUserList U LEFT JOIN AP_tblScheduleAllow S ON S.UserID = U.UserID
-    WHERE (U.UserID = @UserID)
+    WHERE (U.UserID LIKE @UserID) AND (U.IsGroup = 0)
+    ORDER BY U.UserID
 GO
 CREATE PROCEDURE AP_spScheduleAllow_Save @UserID nvarchar(50), @IsSO bit, @IsPO bit, @IsPP bit, @IsPM bit, @IsOM bit, @IsFM bit, @IsHRM bit
 AS
@@ -836,12 +867,13 @@ AS
     WHERE (J.DocumentID = @EntryID)
     ORDER BY J.DocumentDate DESC
 GO
--- The start page's tiles: the user's logged alerts per kind (AlertID), all of them (AlertID0) and by level 1..4.
+-- The start page's tiles: the user's logged alerts per kind (AlertID), all of them (AlertID0), by level 1..4 and of
+-- level 8 (AlertID5).
 CREATE PROCEDURE AP_spMetroAlert @UserID nvarchar(50)
 AS
     SELECT AlertID, COUNT(*) AS AlertID0, SUM(CASE WHEN iLevel = 1 THEN 1 ELSE 0 END) AS AlertID1,
         SUM(CASE WHEN iLevel = 2 THEN 1 ELSE 0 END) AS AlertID2, SUM(CASE WHEN iLevel = 3 THEN 1 ELSE 0 END) AS AlertID3,
-        SUM(CASE WHEN iLevel = 4 THEN 1 ELSE 0 END) AS AlertID4
+        SUM(CASE WHEN iLevel = 4 THEN 1 ELSE 0 END) AS AlertID4, SUM(CASE WHEN iLevel = 8 THEN 1 ELSE 0 END) AS AlertID5
     FROM UT_tblAlertLog
     WHERE (ISNULL(UserID, '') IN ('', @UserID))
     GROUP BY AlertID
@@ -915,4 +947,296 @@ GO
 CREATE PROCEDURE AP_spCyvotorSVRSub_Get @SRowID nvarchar(50)
 AS
     SELECT ParaName, ParaType, ParaValue FROM AP_tblCyvotorSVRSub WHERE (SRowID = @SRowID) ORDER BY Ordinal
+GO
+
+------------------------------------------------------------------------------------------------------------------------
+-- Setup, profiles, numbering, rights and signers (Libs JS_APSetup, JS_Profile, JS_Automatic, JS_Stamp; 023 screens)
+------------------------------------------------------------------------------------------------------------------------
+CREATE PROCEDURE AP_spSetup_Save @CZID nvarchar(50), @PeriodID0 nvarchar(7), @PeriodID1 nvarchar(7), @PeriodID2 nvarchar(7),
+    @PeriodID nvarchar(7), @DecBase tinyint, @DecOrgl tinyint, @DecQty tinyint, @DecPrice tinyint, @DecRate tinyint, @DecPer tinyint,
+    @DecDecimal nvarchar(1), @DecGroup nvarchar(1), @BaseID nvarchar(10), @ForgID nvarchar(10), @iBranch tinyint, @iPanel tinyint,
+    @iApp tinyint, @IsPrintDate bit, @IsDualBook bit, @IsColor bit, @IsItemSize bit, @IsLocation bit, @IsLot bit, @IsSeri bit,
+    @IsVolQty bit, @IsPkgQty bit, @IsViewUM bit, @IsInvVAT bit, @IsCached bit, @IsBlackText bit, @FontName nvarchar(50),
+    @OpenListID nvarchar(10), @CreatorID nvarchar(50)
+AS
+BEGIN
+    IF NOT EXISTS (SELECT 1 FROM AP_tblSetup WHERE IsActive = 1)
+        INSERT INTO AP_tblSetup (IsActive, PeriodID, PeriodID0, PeriodID1, PeriodID2) VALUES (1, @PeriodID, @PeriodID0, @PeriodID1, @PeriodID2)
+    UPDATE AP_tblSetup SET CZID = ISNULL(@CZID, ''), PeriodID0 = @PeriodID0, PeriodID1 = @PeriodID1, PeriodID2 = @PeriodID2,
+        PeriodID = @PeriodID, DecBase = @DecBase, DecOrgl = @DecOrgl, DecQty = @DecQty, DecPrice = @DecPrice, DecRate = @DecRate,
+        DecPer = @DecPer, DecDecimal = @DecDecimal, DecGroup = @DecGroup, BaseID = @BaseID, ForgID = @ForgID, iBranch = @iBranch,
+        iPanel = @iPanel, iApp = @iApp, IsPrintDate = @IsPrintDate, IsDualBook = @IsDualBook, IsColor = @IsColor,
+        IsItemSize = @IsItemSize, IsLocation = @IsLocation, IsLot = @IsLot, IsSeri = @IsSeri, IsVolQty = @IsVolQty,
+        IsPkgQty = @IsPkgQty, IsViewUM = @IsViewUM, IsInvVAT = @IsInvVAT, IsCached = @IsCached, IsBlackText = @IsBlackText,
+        FontName = @FontName, OpenListID = @OpenListID, CreatorID = @CreatorID
+    WHERE IsActive = 1
+END
+GO
+-- A document type's profiles: its data book (iData), currency, order type and the accounts, store and codes its
+-- documents take by default (Libs JS_Profile, ComboAP.JS_sAPProfileList).
+CREATE TABLE AP_tblProfileList (
+    ProfileID nvarchar(50) NOT NULL PRIMARY KEY,
+    ProfileName nvarchar(250) NOT NULL,
+    TransID nvarchar(50) NOT NULL,
+    CodeID nvarchar(10) NULL,
+    OrglID nvarchar(10) NULL,
+    iData tinyint NOT NULL DEFAULT 1,
+    SO_iSOType tinyint NOT NULL DEFAULT 1,
+    iType tinyint NOT NULL DEFAULT 0,
+    ObjectID nvarchar(50) NULL,
+    AcctID1 nvarchar(50) NULL,
+    AcctID2 nvarchar(50) NULL,
+    AcctID3 nvarchar(50) NULL,
+    AcctID4 nvarchar(50) NULL,
+    VATAcctID nvarchar(50) NULL,
+    StoreID1 nvarchar(50) NULL,
+    StoreID2 nvarchar(50) NULL,
+    JobID nvarchar(50) NULL,
+    CostID nvarchar(50) NULL,
+    ACode1ID nvarchar(50) NULL,
+    ACode2ID nvarchar(50) NULL,
+    ACode3ID nvarchar(50) NULL,
+    ACode4ID nvarchar(50) NULL,
+    ACode5ID nvarchar(50) NULL,
+    IsNoneVAT bit NOT NULL DEFAULT 0,
+    IsCheck1 bit NOT NULL DEFAULT 0,
+    IsPT bit NOT NULL DEFAULT 0,
+    IsLocked bit NOT NULL DEFAULT 0,
+    CreatorID nvarchar(50) NULL,
+    CreatedDate datetime NOT NULL DEFAULT GETDATE()
+)
+GO
+-- The profiles a user may pick for a document type.
+CREATE PROCEDURE AP_spProfileList @UserID nvarchar(50), @TransID nvarchar(50)
+AS
+    SELECT ProfileID, ProfileName, TransID, CodeID, OrglID, iData, SO_iSOType, iType, ObjectID, AcctID1, AcctID2, AcctID3, AcctID4,
+        VATAcctID, StoreID1, StoreID2, JobID, CostID, ACode1ID, ACode2ID, ACode3ID, ACode4ID, ACode5ID, IsNoneVAT, IsCheck1, IsLocked
+    FROM AP_tblProfileList WHERE (TransID = @TransID) AND (IsLocked = 0) ORDER BY ProfileID
+GO
+CREATE PROCEDURE AP_spProfileList_Save @ProfileID nvarchar(50), @ProfileName nvarchar(250), @TransID nvarchar(50), @CodeID nvarchar(10),
+    @OrglID nvarchar(10), @iData tinyint, @SO_iSOType tinyint, @IsLocked bit, @CreatorID nvarchar(50)
+AS
+    IF EXISTS (SELECT 1 FROM AP_tblProfileList WHERE ProfileID = @ProfileID)
+        UPDATE AP_tblProfileList SET ProfileName = @ProfileName, TransID = @TransID, CodeID = @CodeID, OrglID = @OrglID, iData = @iData,
+            SO_iSOType = @SO_iSOType, IsLocked = @IsLocked WHERE ProfileID = @ProfileID
+    ELSE
+        INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, CodeID, OrglID, iData, SO_iSOType, IsLocked, CreatorID)
+        VALUES (@ProfileID, @ProfileName, @TransID, @CodeID, @OrglID, @iData, @SO_iSOType, @IsLocked, @CreatorID)
+GO
+CREATE PROCEDURE AP_spProfileList_Del @ProfileID nvarchar(50)
+AS
+    DELETE FROM AP_tblProfileList WHERE ProfileID = @ProfileID
+GO
+-- Numbering rules (023 AP_frmAutomatic) and their parts in order; iAutomatic is the kind of a part (Libs JS_Automatic).
+CREATE TABLE AP_tblAutomatic (
+    AutomaticID nvarchar(50) NOT NULL PRIMARY KEY,
+    AutomaticName nvarchar(250) NOT NULL,
+    IsNumberFront bit NOT NULL DEFAULT 0,
+    iNumberLen int NOT NULL DEFAULT 4,
+    iFullLen int NOT NULL DEFAULT 20,
+    CreatorID nvarchar(50) NULL,
+    CreatedDate datetime NOT NULL DEFAULT GETDATE()
+)
+GO
+CREATE TABLE AP_tblAutomaticDetail (
+    RowID int IDENTITY(1, 1) NOT NULL PRIMARY KEY,
+    AutomaticID nvarchar(50) NOT NULL,
+    iOrder int NOT NULL DEFAULT 0,
+    iAutomatic tinyint NOT NULL DEFAULT 0,
+    FixText nvarchar(50) NULL,
+    FixLen int NOT NULL DEFAULT 0,
+    IsID bit NOT NULL DEFAULT 0,
+    IsRun bit NOT NULL DEFAULT 0
+)
+GO
+CREATE TABLE AP_tblAutomaticDetailTmp (
+    SessionID nvarchar(50) NOT NULL,
+    iOrder int NOT NULL DEFAULT 0,
+    iAutomatic tinyint NOT NULL DEFAULT 0,
+    FixText nvarchar(50) NULL,
+    FixLen int NOT NULL DEFAULT 0,
+    IsID bit NOT NULL DEFAULT 0,
+    IsRun bit NOT NULL DEFAULT 0
+)
+GO
+-- Per document type (RunID = TransID or MenuID): its numbering rule, the master table and key its documents are kept
+-- in (Libs JS_Stamp, JS_fMasterTable, JS_fEntryID), the column that holds the numbering text and the code prefix.
+CREATE TABLE AP_tblAutomaticSetup (
+    RunID nvarchar(50) NOT NULL PRIMARY KEY,
+    AutomaticID nvarchar(50) NULL,
+    MasterTable nvarchar(128) NULL,
+    PrimaryID nvarchar(128) NULL,
+    MRowID nvarchar(128) NULL,
+    AutomaticText nvarchar(128) NULL,
+    CodeID nvarchar(10) NULL
+)
+GO
+CREATE PROCEDURE AP_spAutomaticDetailTmp_Save @iOrder int, @iAutomatic tinyint, @FixText nvarchar(50), @FixLen int, @IsID bit, @IsRun bit,
+    @SessionID nvarchar(50)
+AS
+    INSERT INTO AP_tblAutomaticDetailTmp (SessionID, iOrder, iAutomatic, FixText, FixLen, IsID, IsRun)
+    VALUES (@SessionID, @iOrder, @iAutomatic, @FixText, @FixLen, @IsID, @IsRun)
+GO
+CREATE PROCEDURE AP_spAutomatic_Save @AutomaticID nvarchar(50), @AutomaticName nvarchar(250), @IsNumberFront bit, @iNumberLen int,
+    @iFullLen int, @SessionID nvarchar(50), @CreatorID nvarchar(50)
+AS
+BEGIN
+    IF EXISTS (SELECT 1 FROM AP_tblAutomatic WHERE AutomaticID = @AutomaticID)
+        UPDATE AP_tblAutomatic SET AutomaticName = @AutomaticName, IsNumberFront = @IsNumberFront, iNumberLen = @iNumberLen,
+            iFullLen = @iFullLen WHERE AutomaticID = @AutomaticID
+    ELSE
+        INSERT INTO AP_tblAutomatic (AutomaticID, AutomaticName, IsNumberFront, iNumberLen, iFullLen, CreatorID)
+        VALUES (@AutomaticID, @AutomaticName, @IsNumberFront, @iNumberLen, @iFullLen, @CreatorID)
+    DELETE FROM AP_tblAutomaticDetail WHERE AutomaticID = @AutomaticID
+    INSERT INTO AP_tblAutomaticDetail (AutomaticID, iOrder, iAutomatic, FixText, FixLen, IsID, IsRun)
+    SELECT @AutomaticID, iOrder, iAutomatic, FixText, FixLen, IsID, IsRun FROM AP_tblAutomaticDetailTmp WHERE SessionID = @SessionID
+    DELETE FROM AP_tblAutomaticDetailTmp WHERE SessionID = @SessionID
+END
+GO
+CREATE PROCEDURE AP_spAutomatic_Del @AutomaticID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM AP_tblAutomaticDetail WHERE AutomaticID = @AutomaticID
+    DELETE FROM AP_tblAutomatic WHERE AutomaticID = @AutomaticID
+END
+GO
+-- Departments; @Where is the caller's " WHERE ..." on the list's columns.
+CREATE PROCEDURE AP_spDepartmentList_Find @Where nvarchar(max) = ''
+AS
+    EXEC ('SELECT * FROM AP_tblDepartmentList' + ISNULL(@Where, '') + ' ORDER BY DepartmentID')
+GO
+CREATE PROCEDURE AP_spDepartmentList_Save @DepartmentID nvarchar(50), @DepartmentName nvarchar(250), @BranchID nvarchar(50),
+    @ManagerID nvarchar(50), @ManagerName nvarchar(100), @SalaryAcctID nvarchar(50), @CostAcctID nvarchar(50), @JobID nvarchar(50),
+    @CostID nvarchar(50), @ACode1ID nvarchar(50), @ACode2ID nvarchar(50), @ACode3ID nvarchar(50), @ACode4ID nvarchar(50),
+    @ACode5ID nvarchar(50), @iEmpMin int, @iEmpAVG int, @iEmpMax int, @IsLocked bit, @CreatorID nvarchar(50)
+AS
+BEGIN
+    IF NOT EXISTS (SELECT 1 FROM AP_tblDepartmentList WHERE DepartmentID = @DepartmentID)
+        INSERT INTO AP_tblDepartmentList (DepartmentID, DepartmentName, CreatorID) VALUES (@DepartmentID, @DepartmentName, @CreatorID)
+    UPDATE AP_tblDepartmentList SET DepartmentName = @DepartmentName, BranchID = @BranchID, ManagerID = @ManagerID,
+        ManagerName = @ManagerName, SalaryAcctID = @SalaryAcctID, CostAcctID = @CostAcctID, JobID = @JobID, CostID = @CostID,
+        ACode1ID = @ACode1ID, ACode2ID = @ACode2ID, ACode3ID = @ACode3ID, ACode4ID = @ACode4ID, ACode5ID = @ACode5ID,
+        iEmpMin = @iEmpMin, iEmpAVG = @iEmpAVG, iEmpMax = @iEmpMax, IsLocked = @IsLocked
+    WHERE DepartmentID = @DepartmentID
+END
+GO
+CREATE PROCEDURE AP_spDepartmentList_Del @DepartmentID nvarchar(50)
+AS
+    DELETE FROM AP_tblDepartmentList WHERE DepartmentID = @DepartmentID
+GO
+-- Every menu of a module with the rights of one user or group (0 where it has none).
+CREATE PROCEDURE AP_spMenuAllow_Load @UserID nvarchar(50), @ModuleID nvarchar(10), @iApp tinyint, @LangID nvarchar(10) = 'VN'
+AS
+    SELECT M.MenuID, CASE WHEN @LangID = 'EG' AND M.MenuNameEG <> '' THEN M.MenuNameEG ELSE M.MenuNameVN END AS MenuName,
+        ISNULL(A.IsRun, 0) AS IsRun, ISNULL(A.IsAdd, 0) AS IsAdd, ISNULL(A.IsEdit, 0) AS IsEdit, ISNULL(A.IsDel, 0) AS IsDel,
+        ISNULL(A.IsPrt, 0) AS IsPrt, ISNULL(A.IsAP, 0) AS IsAP, ISNULL(A.IsRL, 0) AS IsRL, ISNULL(A.IsCL, 0) AS IsCL,
+        ISNULL(A.IsOP, 0) AS IsOP, ISNULL(A.IsLK, 0) AS IsLK, ISNULL(A.IsUL, 0) AS IsUL, ISNULL(A.iPri, 0) AS iPri
+    FROM AP_tblMenuList M LEFT JOIN AP_tblMenuAllow A ON A.MenuID = M.MenuID AND A.UserID = @UserID
+    WHERE (M.ModuleID = @ModuleID) AND ((@iApp = 0 AND M.IsERP = 1) OR (@iApp = 1 AND M.IsHRM = 1) OR (@iApp NOT IN (0, 1) AND M.IsSME = 1))
+        AND NOT EXISTS (SELECT 1 FROM AP_tblMenuList C WHERE C.ParentID = M.MenuID AND C.MenuID <> M.MenuID)
+    ORDER BY M.ParentID, M.OrderNo, M.MenuID
+GO
+CREATE PROCEDURE AP_spMenuAllow_Save @UserID nvarchar(50), @MenuID nvarchar(20), @IsRun bit, @IsAdd bit, @IsEdit bit, @IsDel bit, @IsPrt bit,
+    @IsAP bit, @IsRL bit, @IsCL bit, @IsOP bit, @IsLK bit, @IsUL bit, @iPri tinyint
+AS
+BEGIN
+    DELETE FROM AP_tblMenuAllow WHERE UserID = @UserID AND MenuID = @MenuID
+    INSERT INTO AP_tblMenuAllow (UserID, MenuID, IsRun, IsAdd, IsEdit, IsDel, IsPrt, IsAP, IsRL, IsCL, IsOP, IsLK, IsUL, iPri)
+    VALUES (@UserID, @MenuID, @IsRun, @IsAdd, @IsEdit, @IsDel, @IsPrt, @IsAP, @IsRL, @IsCL, @IsOP, @IsLK, @IsUL, ISNULL(@iPri, 0))
+END
+GO
+-- Every user (not group), with the days before and after today each may enter (defaults where none are set).
+CREATE PROCEDURE AP_spDateLocked_Load
+AS
+    SELECT U.UserID, U.UserName, ISNULL(D.iLocked, 0) AS iLocked, ISNULL(D.iDate1, 10) AS iDate1, ISNULL(D.iDate2, 10) AS iDate2
+    FROM AP_tblUserList U LEFT JOIN AP_tblDateLocked D ON D.UserID = U.UserID
+    WHERE (U.IsGroup = 0) ORDER BY U.UserID
+GO
+CREATE PROCEDURE AP_spDateLocked_Save @UserID nvarchar(50), @iLocked tinyint, @iDate1 int, @iDate2 int
+AS
+BEGIN
+    DELETE FROM AP_tblDateLocked WHERE UserID = @UserID
+    INSERT INTO AP_tblDateLocked (UserID, iLocked, iDate1, iDate2) VALUES (@UserID, @iLocked, @iDate1, @iDate2)
+END
+GO
+CREATE PROCEDURE AP_spSigner_Load
+AS
+    SELECT RowID, BranchID, Director, Chief, Cashier, Payer, Payee, Stockman, QC, Shipper, Receiver, Creator, DevAddress
+    FROM AP_tblSigner ORDER BY BranchID
+GO
+CREATE PROCEDURE AP_spSigner_Save @RowID nvarchar(50), @BranchID nvarchar(50), @Director nvarchar(100), @Chief nvarchar(100),
+    @Cashier nvarchar(100), @Payer nvarchar(100), @Payee nvarchar(100), @Stockman nvarchar(100), @QC nvarchar(100), @Shipper nvarchar(100),
+    @Receiver nvarchar(100), @Creator nvarchar(100), @DevAddress nvarchar(250)
+AS
+BEGIN
+    DELETE FROM AP_tblSigner WHERE RowID = @RowID
+    INSERT INTO AP_tblSigner (RowID, BranchID, Director, Chief, Cashier, Payer, Payee, Stockman, QC, Shipper, Receiver, Creator, DevAddress)
+    VALUES (ISNULL(@RowID, CONVERT(nvarchar(50), NEWID())), @BranchID, @Director, @Chief, @Cashier, @Payer, @Payee, @Stockman, @QC,
+        @Shipper, @Receiver, @Creator, @DevAddress)
+END
+GO
+-- Files attached to a document or a record (021 JS_frmFileEmbed*): MenuID and EntryID name what they belong to.
+CREATE TABLE AP_tblFileEmbed (
+    RowID nvarchar(50) NOT NULL PRIMARY KEY,
+    MenuID nvarchar(20) NOT NULL,
+    EntryID nvarchar(50) NULL,
+    FileName nvarchar(250) NOT NULL,
+    FileExt nvarchar(20) NULL,
+    FileSize decimal(28, 2) NOT NULL DEFAULT 0,
+    FileSource varbinary(max) NULL,
+    Remarks nvarchar(500) NULL,
+    CreatorID nvarchar(50) NULL,
+    CreatedDate datetime NOT NULL DEFAULT GETDATE()
+)
+GO
+-- The files of a record (@EntryID '' for all those of the menu), without their contents.
+CREATE PROCEDURE AP_spFileEmbed_List @MenuID nvarchar(20), @EntryID nvarchar(50) = ''
+AS
+    SELECT RowID, MenuID, EntryID, FileName, FileExt, FileSize, Remarks, CONVERT(nvarchar(500), '') AS FilePath, CreatorID, CreatedDate
+    FROM AP_tblFileEmbed WHERE (MenuID = @MenuID) AND (ISNULL(@EntryID, '') = '' OR EntryID = @EntryID) ORDER BY CreatedDate
+GO
+CREATE PROCEDURE AP_spFileEmbed_Save @RowID nvarchar(50), @MenuID nvarchar(20), @EntryID nvarchar(50), @FileName nvarchar(250),
+    @FileExt nvarchar(20), @FileSize decimal(28, 2), @FileSource varbinary(max), @CreatorID nvarchar(50), @Remarks nvarchar(500) = NULL
+AS
+BEGIN
+    DELETE FROM AP_tblFileEmbed WHERE RowID = @RowID
+    INSERT INTO AP_tblFileEmbed (RowID, MenuID, EntryID, FileName, FileExt, FileSize, FileSource, Remarks, CreatorID)
+    VALUES (@RowID, @MenuID, @EntryID, @FileName, @FileExt, ISNULL(@FileSize, 0), @FileSource, @Remarks, @CreatorID)
+END
+GO
+CREATE PROCEDURE AP_spFileEmbed_Del @RowID nvarchar(50)
+AS
+    DELETE FROM AP_tblFileEmbed WHERE RowID = @RowID
+GO
+-- The user groups of the application @iApp (0 ERP, 1 HRM, other SME), for the user trees of the alert and message
+-- screens; AP_spUserList_Get / AP_spUserAssign_Get give a group's users (@GroupID 'JS': the users in no group), the
+-- latter only the requesting user himself unless he is an administrator.
+CREATE PROCEDURE AP_spUserGroup_Get @iApp tinyint = 0
+AS
+    SELECT UserID, UserName FROM AP_tblUserList
+    WHERE (IsGroup = 1) AND (IsLocked = 0) AND ((@iApp = 0 AND IsERP = 1) OR (@iApp = 1 AND IsHRM = 1) OR (@iApp NOT IN (0, 1) AND IsSME = 1))
+    ORDER BY UserID
+GO
+CREATE PROCEDURE AP_spUserList_Get @GroupID nvarchar(50), @iApp tinyint = 0
+AS
+    SELECT U.UserID, U.UserName, @GroupID AS GroupID FROM AP_tblUserList U
+    WHERE (U.IsGroup = 0) AND (U.IsLocked = 0)
+        AND ((@iApp = 0 AND U.IsERP = 1) OR (@iApp = 1 AND U.IsHRM = 1) OR (@iApp NOT IN (0, 1) AND U.IsSME = 1))
+        AND ((@GroupID = 'JS' AND NOT EXISTS (SELECT 1 FROM AP_tblUserMap G WHERE G.UserID = U.UserID))
+            OR EXISTS (SELECT 1 FROM AP_tblUserMap G WHERE G.UserID = U.UserID AND G.GroupID = @GroupID))
+    ORDER BY U.UserID
+GO
+CREATE PROCEDURE AP_spUserAssign_Get @UserID nvarchar(50), @GroupID nvarchar(50), @iApp tinyint = 0
+AS
+BEGIN
+    DECLARE @IsAdmin bit
+    SET @IsAdmin = 0
+    SELECT @IsAdmin = IsAdmin FROM AP_tblUserList WHERE UserID = @UserID
+    SELECT U.UserID, U.UserName, @GroupID AS GroupID FROM AP_tblUserList U
+    WHERE (U.IsGroup = 0) AND (U.IsLocked = 0) AND (@IsAdmin = 1 OR U.UserID = @UserID)
+        AND ((@iApp = 0 AND U.IsERP = 1) OR (@iApp = 1 AND U.IsHRM = 1) OR (@iApp NOT IN (0, 1) AND U.IsSME = 1))
+        AND ((@GroupID = 'JS' AND NOT EXISTS (SELECT 1 FROM AP_tblUserMap G WHERE G.UserID = U.UserID))
+            OR EXISTS (SELECT 1 FROM AP_tblUserMap G WHERE G.UserID = U.UserID AND G.GroupID = @GroupID))
+    ORDER BY U.UserID
+END
 GO

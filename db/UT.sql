@@ -1,4 +1,5 @@
--- UT: messages between users, the marquee proverbs, the audit log and the to-do notes (start page, 013 Note).
+-- UT: messages between users, the marquee proverbs, the audit log, the to-do notes (start page, 013 Note) and the alert
+-- centre (033 UT_frmAlertList).
 
 CREATE TABLE UT_tblMessage (
     MRowID nvarchar(50) NOT NULL PRIMARY KEY,
@@ -135,4 +136,52 @@ AS
         UPDATE UT_tblAutoMail SET RptRowID = @RptRowID, IsAuto = @IsAuto WHERE TransID = @TransID AND UserID = @UserID
     ELSE
         INSERT INTO UT_tblAutoMail (TransID, UserID, RptRowID, IsAuto) VALUES (@TransID, @UserID, @RptRowID, @IsAuto)
+GO
+-- The kinds of alerts (CodeID SO, PO, PM, OM, PN) and, under each, its levels (SO1 .. SO4, PM8 ...): the tree of
+-- 033 UT_frmAlertList; a level's last digit is the iLevel of UT_tblAlertLog.
+CREATE TABLE UT_tblAlertList (
+    CodeID nvarchar(10) NOT NULL PRIMARY KEY,
+    CodeName nvarchar(200) NOT NULL,
+    ParentID nvarchar(10) NOT NULL DEFAULT '',
+    iRow int NOT NULL DEFAULT 0
+)
+GO
+-- The kinds (@IsParent = 1) or the levels of the kind @ParentID.
+CREATE PROCEDURE UT_spAlertList_Get @ParentID nvarchar(10) = '', @IsParent bit = 1
+AS
+    SELECT CodeID, CodeName FROM UT_tblAlertList
+    WHERE ((@IsParent = 1 AND ParentID = '') OR (@IsParent = 0 AND ParentID = @ParentID)) ORDER BY iRow, CodeID
+GO
+-- The alerts of a kind for a user (alerts logged for everyone included) at level @iDue (9: every level).
+CREATE PROCEDURE UT_spAlertList_Load @UserID nvarchar(50), @AlertID nvarchar(10), @iDue tinyint = 9
+AS
+    SELECT MRowID, TransID, DocumentID, AlertID, iLevel, LogDate, UserID FROM UT_tblAlertLog
+    WHERE (AlertID = @AlertID) AND (ISNULL(UserID, '') IN ('', @UserID)) AND (@iDue = 9 OR iLevel = @iDue)
+    ORDER BY LogDate DESC
+GO
+-- The lines of the document an alert is about.
+CREATE PROCEDURE UT_spAlertList_Detail @TransID nvarchar(50), @MRowID nvarchar(50)
+AS
+BEGIN
+    IF @TransID = 'SO'
+        EXEC SI_spSellingOrderDetail_Load @MRowID
+    ELSE IF @TransID = 'PO'
+        EXEC PI_spPurchasingOrderDetail_Load @MRowID
+    ELSE IF @TransID IN ('PM', 'OM')
+        EXEC PM_spProductionOrderF_Load @MRowID
+    ELSE
+        EXEC PM_spProductionNormMaterial_Load @MRowID
+END
+GO
+-- Messages with their recipients (033 UT_frmMessageList): aliases U (message) and M (recipient row).
+CREATE PROCEDURE UT_spMessage_Find @Where nvarchar(max) = '', @LangID nvarchar(10) = 'VN'
+AS
+BEGIN
+    DECLARE @SQL nvarchar(max)
+    SET @SQL = 'SELECT M.RowID, U.MRowID, U.SenderID, M.RecipientID, U.SendDate, U.[Subject], U.Messages, U.MenuID, '
+        + 'ISNULL(CASE WHEN @LangID = ''EG'' AND L.MenuNameEG <> '''' THEN L.MenuNameEG ELSE L.MenuNameVN END, '''') AS MenuName, U.EntryID, U.DocID, '
+        + 'M.IsReaded, M.IsLocked, M.ReadDate FROM UT_tblMessageDetail M INNER JOIN UT_tblMessage U ON U.MRowID = M.MRowID '
+        + 'LEFT JOIN AP_tblMenuList L ON L.MenuID = U.MenuID' + ISNULL(@Where, '') + ' ORDER BY U.SendDate DESC'
+    EXEC sp_executesql @SQL, N'@LangID nvarchar(10)', @LangID = @LangID
+END
 GO

@@ -7,6 +7,10 @@ Imports Xunit
 ''' </summary>
 Public Class CFTests
 
+    Public Sub New()
+        AppDomain.CurrentDomain.SetData("DataDirectory", SqlServerFixture.BinDir)
+    End Sub
+
     <Fact>
     Public Sub NextItemID_FollowsTheHighestNumberOfTheGroupOrOfAllCodes()
         Dim _IDs As String() = {"NG-0001", "NG-0009", "NG-00A1", "XX-0100", "C"}

@@ -17,9 +17,14 @@ Public Class SqlServerFixture
     Public ReadOnly LicencePort As Integer = FreePort()
     Public ReadOnly StoreDir As String = Path.Combine(Path.GetTempPath(), "cyvotor-db-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly _Server As Process
+    ''' <summary>
+    ''' Where the build puts the programs and the local store's schema. The runner shares its own domain with the tests,
+    ''' so |DataDirectory| is pointed here whenever no test store is in use.
+    ''' </summary>
+    Public Shared ReadOnly BinDir As String = Path.GetDirectoryName(GetType(SqlServerFixture).Assembly.Location)
 
     Public Sub New()
-        Dim _Bin As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim _Bin As String = BinDir
         Directory.CreateDirectory(StoreDir)
         _Server = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" --port {1} --licence-port {2} --data ""{3}""",
                                 Path.Combine(_Bin, "SqlServerStandIn.exe"), Port, LicencePort, Path.Combine(StoreDir, "sql"))) With {
@@ -31,6 +36,9 @@ Public Class SqlServerFixture
         If _Line Is Nothing Then
             Throw New Exception("The SQL Server stand-in did not start: " & _Server.StandardError.ReadToEnd())
         End If
+        ' What the server writes later is read and dropped, so a full pipe never stops it.
+        Threading.Tasks.Task.Run(Function() _Server.StandardOutput.ReadToEnd())
+        Threading.Tasks.Task.Run(Function() _Server.StandardError.ReadToEnd())
 
         File.Copy(Path.Combine(_Bin, "Cyvotor.Info.sql"), Path.Combine(StoreDir, "Cyvotor.Info.sql"))
         AppDomain.CurrentDomain.SetData("DataDirectory", StoreDir)
@@ -49,7 +57,7 @@ Public Class SqlServerFixture
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Common.JS_IsSVRMode = False
-        AppDomain.CurrentDomain.SetData("DataDirectory", Nothing)
+        AppDomain.CurrentDomain.SetData("DataDirectory", BinDir)
         If Not _Server.HasExited Then _Server.Kill()
         _Server.Dispose()
     End Sub
@@ -145,6 +153,55 @@ Public Class DataTests
             Assert.False(CBool(Funs.JS_fDateVerified(Today.AddDays(-4))))
         Finally
             Common.JS_UserID = "ADMIN" : Common.JS_IsAdmin = True
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DocumentFind_ListsTheSessionBranchesDocumentsThatMatchTheGridClauses()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblBranchList(BranchID, BranchName) VALUES('CN09', N'Chi nhánh 9'); " &
+            "INSERT INTO AP_tblUserList(UserID, UserName, BranchID) VALUES('U9', N'Thu ngân', 'CN09'); " &
+            "INSERT INTO CB_tblPRVoucher(MRowID, DocumentID, DocumentDate, PeriodID, TransID, BranchID) VALUES " &
+            "('V1', 'PT01', '2026-12-01', '2026/12', 'RV', 'CN01'), ('V2', 'PT02', '2026-11-01', '2026/11', 'RV', 'CN01'), " &
+            "('V3', 'PT03', '2026-12-02', '2026/12', 'RV', 'CN09')"))
+        Common.JS_IsDesignMode = False
+        Try
+            Common.JS_UserID = "U9" : Common.JS_IsAdmin = False
+            With New JS_Session With {.CFID = "BranchID", .SessionID = "S9", .CodeID = "%", .iAllow = 1}
+                Assert.True(.Save12())
+            End With
+            Dim _Found As DataTable = Data.JS_fReturnDataTable("CB_spPRVoucher_Find", {"@SessionID", "@Where1", "@Where2", "@OutputName"},
+                                                               {"S9", " WHERE (G.PeriodID='2026/12')", "", "T"}, True)
+            Assert.Equal({"PT03"}, _Found.AsEnumerable().Select(Function(r) r.Field(Of String)("DocumentID")).ToArray())
+
+            Common.JS_UserID = "ADMIN" : Common.JS_IsAdmin = True
+            With New JS_Session With {.CFID = "BranchID", .SessionID = "S1", .CodeID = "%", .iAllow = 1}
+                Assert.True(.Save12())
+            End With
+            _Found = Data.JS_fReturnDataTable("CB_spPRVoucher_Find", {"@SessionID", "@Where1", "@Where2", "@OutputName"},
+                                              {"S1", " WHERE (G.PeriodID='2026/12')", "(G.TransID='RV')", "T"}, True)
+            Assert.Equal({"PT01", "PT03"}, _Found.AsEnumerable().Select(Function(r) r.Field(Of String)("DocumentID")).ToArray())
+        Finally
+            Common.JS_IsDesignMode = True : Common.JS_UserID = "ADMIN" : Common.JS_IsAdmin = True
+            Data.JS_fExecuteNonQuery("DELETE FROM CB_tblPRVoucher; DELETE FROM AP_tblUserList WHERE UserID='U9'; DELETE FROM AP_tblBranchList WHERE BranchID='CN09'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AlertCentre_ShowsOnlyAdministratorsEveryUserOfAGroup()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblUserList(UserID, UserName, IsGroup) VALUES('G7', N'Kho', 1); " &
+            "INSERT INTO AP_tblUserList(UserID, UserName) VALUES('U7', N'Thủ kho'), ('U8', N'Kế toán kho'); " &
+            "INSERT INTO AP_tblUserMap(UserID, GroupID) VALUES('U7', 'G7'), ('U8', 'G7')"))
+        Try
+            Dim _Users = Function(_UserID As String, _GroupID As String) Data.JS_fReturnDataTable("AP_spUserAssign_Get",
+                {"@UserID", "@GroupID", "@iApp"}, {_UserID, _GroupID, 0}, True).AsEnumerable().Select(Function(r) r.Field(Of String)("UserID")).ToArray()
+            Assert.Equal({"U7", "U8"}, _Users("ADMIN", "G7"))
+            Assert.Equal({"U7"}, _Users("U7", "G7"))
+            Assert.Contains("ADMIN", _Users("ADMIN", "JS"))
+            Assert.DoesNotContain("U7", _Users("ADMIN", "JS"))
+            Dim _Levels = Data.JS_fReturnDataTable("UT_spAlertList_Get", {"@ParentID", "@IsParent"}, {"PM", 0}, True)
+            Assert.Contains("PM8", _Levels.AsEnumerable().Select(Function(r) r.Field(Of String)("CodeID")))
+        Finally
+            Data.JS_fExecuteNonQuery("DELETE FROM AP_tblUserMap WHERE GroupID='G7'; DELETE FROM AP_tblUserList WHERE UserID IN ('G7', 'U7', 'U8')")
         End Try
     End Sub
 

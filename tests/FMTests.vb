@@ -8,6 +8,10 @@ Imports Xunit
 ''' procedures, and the check of a maintenance result's jobs before they are saved.
 ''' </summary>
 Public Class FMTests
+
+    Public Sub New()
+        AppDomain.CurrentDomain.SetData("DataDirectory", SqlServerFixture.BinDir)
+    End Sub
     Private Const _Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
 
     <Fact>

@@ -9,6 +9,10 @@ Imports Xunit
 ''' </summary>
 Public Class HTTests
 
+    Public Sub New()
+        AppDomain.CurrentDomain.SetData("DataDirectory", SqlServerFixture.BinDir)
+    End Sub
+
     Private Shared Function Member(ByVal _Obj As Object, ByVal _Name As String) As Object
         Return _Obj.GetType().GetProperty(_Name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(_Obj, Nothing)
     End Function

@@ -32,7 +32,7 @@ Public Class LibsTests
     Public Sub LocalStore_SavesAndPicksTheActiveProfile()
         Dim _Dir As String = Path.Combine(Path.GetTempPath(), "cyvotor-ce-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(_Dir)
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Cyvotor.Info.sql"), Path.Combine(_Dir, "Cyvotor.Info.sql"))
+        File.Copy(Path.Combine(SqlServerFixture.BinDir, "Cyvotor.Info.sql"), Path.Combine(_Dir, "Cyvotor.Info.sql"))
         AppDomain.CurrentDomain.SetData("DataDirectory", _Dir)
         Try
             Dim _First As New JS_CECN With {.RowID = "A", .SQLServer = "srv1", .SQLData = "db1", .SQLUser = "u", .SQLPass = "p"}
@@ -51,7 +51,7 @@ Public Class LibsTests
             Assert.True(_Read.DataGet())
             Assert.Equal("A", _Read.RowID)
         Finally
-            AppDomain.CurrentDomain.SetData("DataDirectory", Nothing)
+            AppDomain.CurrentDomain.SetData("DataDirectory", SqlServerFixture.BinDir)
         End Try
     End Sub
 

@@ -9,6 +9,10 @@ Imports Xunit
 ''' </summary>
 Public Class MZTests
 
+    Public Sub New()
+        AppDomain.CurrentDomain.SetData("DataDirectory", SqlServerFixture.BinDir)
+    End Sub
+
     <Fact>
     Public Sub JobMap_EachChildNeedsARatioAndIsNotItsOwnParent()
         Using _Form As New MZ_frmJobMap

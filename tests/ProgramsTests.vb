@@ -45,7 +45,7 @@ Public Class ProgramsTests
         Dim _Dir As String = Path.Combine(_Db.StoreDir, "bin")
         If Not Directory.Exists(_Dir) Then
             Directory.CreateDirectory(_Dir)
-            Process.Start("cp", "-rs """ & AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/."" """ & _Dir & """").WaitForExit()
+            Process.Start("cp", "-rs """ & SqlServerFixture.BinDir & "/."" """ & _Dir & """").WaitForExit()
         End If
         File.Delete(Path.Combine(_Dir, "Cyvotor.Info.sdf"))
         File.Copy(Path.Combine(_Db.StoreDir, "Cyvotor.Info.sdf"), Path.Combine(_Dir, "Cyvotor.Info.sdf"))

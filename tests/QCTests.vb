@@ -9,6 +9,10 @@ Imports Xunit
 ''' </summary>
 Public Class QCTests
 
+    Public Sub New()
+        AppDomain.CurrentDomain.SetData("DataDirectory", SqlServerFixture.BinDir)
+    End Sub
+
     <Fact>
     Public Sub CheckingCate_CopyAddsAnUnlockedCopyInAddMode()
         Using _Form As New QC_frmCheckingCate

@@ -3,7 +3,9 @@ Imports System.Data.SqlServerCe
 Imports System.ComponentModel
 Public Class JS_GridColDateTime
     Inherits DataGridViewColumn
-
+    Public Sub New()
+        MyBase.New(New JS_GridColDateTimeCell())
+    End Sub
 End Class
 Public Class JS_GridColDateTimeCell
     Inherits DataGridViewTextBoxCell

@@ -5,6 +5,15 @@ Public Class JS_GridColNumber
     Private _Minimum As Decimal
     Private _DecimalPlaces As Integer
     Private _Increment As Integer
+    ''' <summary>
+    ''' Cells are TVNumberCell; with no limits set a cell takes any value, stepping by 1.
+    ''' </summary>
+    Public Sub New()
+        MyBase.New(New TVNumberCell())
+        _Maximum = Decimal.MaxValue
+        _Minimum = Decimal.MinValue
+        _Increment = 1
+    End Sub
     Public Property Increment() As Decimal
         Get
             Return _Increment
