@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class HP_rptSalaryDiff
     Inherits Cyvotor.Libs.JS_Form
 
