@@ -94,6 +94,15 @@ CREATE TABLE RM_tblVIPList (
     CreatedDate datetime NOT NULL DEFAULT GETDATE()
 )
 GO
+-- The retail receipt finds its customer by mobile number or by row.
+CREATE PROCEDURE RM_spVIPList_Find @VIPMobile nvarchar(50)
+AS
+    SELECT * FROM RM_tblVIPList WHERE (VIPMobile = @VIPMobile)
+GO
+CREATE PROCEDURE RM_spVIPList_Get @VIPRowID nvarchar(50)
+AS
+    SELECT * FROM RM_tblVIPList WHERE (VIPRowID = @VIPRowID)
+GO
 -- Gift programmes (RGIF): the items given and the customers; gifts given (ROF).
 CREATE TABLE RM_tblGift (
     MRowID nvarchar(50) NOT NULL PRIMARY KEY,

@@ -34,13 +34,12 @@ Partial Public Class SI_frmSellingDisc
             .SQLException = _Where
         End With
     End Sub
-    Private Sub GridLines(ByVal _Grid As JS_GridX, ByVal _ID As String)
+    Private Sub GridLines(ByVal _Grid As JS_Grid, ByVal _ID As String)
         Dim _Col As New JS_GridCol(MenuID & _ID, _Grid)
         With _Grid
             .AutoGenerateColumns = False
             .ReadOnly = False
             .EnterMode = JS_Grid.EnterModeValue.MoveNext
-            .CreatePanel()
         End With
     End Sub
     Private Sub GridDetail()
