@@ -500,3 +500,79 @@ BEGIN
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
 END
 GO
+-- Posting to the ledger (GJ_frmRePost, GJ_spJournalEntry_Post), through GJ_spJournalEntry_Write, for the documents dated
+-- @Date1..@Date2: a new asset (FN, FU) debits its asset account and the VAT account and credits the debt account; an
+-- adjustment (FA) moves the change of cost and of depreciation between the card's accounts and the lines' other accounts;
+-- a liquidation (FQ) bills the sale to the debt account and writes the asset off against its depreciation and cost account.
+CREATE PROCEDURE FA_spNewAsset_Post @MRowID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @iPost tinyint = 1
+AS
+BEGIN
+    SELECT MRowID, StampID, DocumentID, DocumentDate, TransID, PeriodID, BranchID, CONVERT(nvarchar(10), 'FA') AS SystemID, ProfileID, ObjectID,
+        OrglID, MemoVN, MemoEG, AutomaticText, DebtDate AS DueDate, iData, iApp, iStatus, IsLocked, CreatorID
+    INTO #H FROM FA_tblNewAsset
+    WHERE (MRowID LIKE ISNULL(@MRowID, '%')) AND (DocumentDate >= CONVERT(date, @Date1)) AND (DocumentDate < DATEADD(DAY, 1, CONVERT(date, @Date2)))
+    SELECT D.MRowID, D.RowID + '.1' AS RowID, D.FAAcctID AS DrAcctID, V.DebtAcctID AS CrAcctID, V.ObjectID, CONVERT(nvarchar(50), NULL) AS DebtID,
+        D.BaseAmtBefVAT AS BaseAmt, D.OrglAmtBefVAT AS OrglAmt, V.OrglID, V.JobID, V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID,
+        V.ACode5ID, D.Remarks, D.iRow * 2 - 1 AS iRow
+    INTO #L FROM FA_tblNewAsset V INNER JOIN FA_tblNewAssetDetail D ON D.MRowID = V.MRowID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H)
+    INSERT INTO #L SELECT D.MRowID, D.RowID + '.2', V.VATAcctID, V.DebtAcctID, V.ObjectID, NULL, D.BaseAmtVAT, D.OrglAmtVAT, V.OrglID, V.JobID,
+        V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID, V.ACode5ID, D.Remarks, D.iRow * 2
+    FROM FA_tblNewAsset V INNER JOIN FA_tblNewAssetDetail D ON D.MRowID = V.MRowID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H) AND V.IsNoneVAT = 0
+    EXEC GJ_spJournalEntry_Write
+    IF @iPost = 1 EXEC GJ_spJournalEntry_Post @MRowID, @Date1, @Date2, 0
+END
+GO
+CREATE PROCEDURE FA_spAdjustment_Post @MRowID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @iPost tinyint = 1
+AS
+BEGIN
+    SELECT MRowID, StampID, DocumentID, DocumentDate, TransID, PeriodID, BranchID, CONVERT(nvarchar(10), 'FA') AS SystemID, ProfileID, CONVERT(nvarchar(50), NULL) AS ObjectID,
+        CONVERT(nvarchar(10), NULL) AS OrglID, MemoVN, MemoEG, AutomaticText, CONVERT(datetime, NULL) AS DueDate, iData, iApp, iStatus, IsLocked, CreatorID
+    INTO #H FROM FA_tblAdjustment
+    WHERE (MRowID LIKE ISNULL(@MRowID, '%')) AND (DocumentDate >= CONVERT(date, @Date1)) AND (DocumentDate < DATEADD(DAY, 1, CONVERT(date, @Date2)))
+    SELECT D.MRowID, D.RowID + '.1' AS RowID, CASE WHEN D.FAAmt > 0 THEN C.FAAcctID ELSE D.OffFAAcctID END AS DrAcctID,
+        CASE WHEN D.FAAmt > 0 THEN D.OffFAAcctID ELSE C.FAAcctID END AS CrAcctID, CONVERT(nvarchar(50), NULL) AS ObjectID,
+        CONVERT(nvarchar(50), NULL) AS DebtID, ABS(D.FAAmt) AS BaseAmt, ABS(D.FAAmt) AS OrglAmt, CONVERT(nvarchar(10), NULL) AS OrglID,
+        CONVERT(nvarchar(50), NULL) AS JobID, CONVERT(nvarchar(50), NULL) AS CostID,
+        CONVERT(nvarchar(50), NULL) AS ACode1ID, CONVERT(nvarchar(50), NULL) AS ACode2ID, CONVERT(nvarchar(50), NULL) AS ACode3ID,
+        CONVERT(nvarchar(50), NULL) AS ACode4ID, CONVERT(nvarchar(50), NULL) AS ACode5ID, D.Remarks, D.iRow * 2 - 1 AS iRow
+    INTO #L FROM FA_tblAdjustment V INNER JOIN FA_tblAdjustmentDetail D ON D.MRowID = V.MRowID LEFT JOIN FA_tblCardList C ON C.CardID = D.CardID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H)
+    INSERT INTO #L SELECT D.MRowID, D.RowID + '.2', CASE WHEN D.DepAmt > 0 THEN D.OffDepAcctID ELSE C.DepAcctID END,
+        CASE WHEN D.DepAmt > 0 THEN C.DepAcctID ELSE D.OffDepAcctID END, NULL, NULL, ABS(D.DepAmt), ABS(D.DepAmt), NULL, NULL, NULL,
+        NULL, NULL, NULL, NULL, NULL, D.Remarks, D.iRow * 2
+    FROM FA_tblAdjustment V INNER JOIN FA_tblAdjustmentDetail D ON D.MRowID = V.MRowID LEFT JOIN FA_tblCardList C ON C.CardID = D.CardID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H)
+    EXEC GJ_spJournalEntry_Write
+    IF @iPost = 1 EXEC GJ_spJournalEntry_Post @MRowID, @Date1, @Date2, 0
+END
+GO
+CREATE PROCEDURE FA_spLiquidation_Post @MRowID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @iPost tinyint = 1
+AS
+BEGIN
+    SELECT MRowID, StampID, DocumentID, DocumentDate, TransID, PeriodID, BranchID, CONVERT(nvarchar(10), 'FA') AS SystemID, ProfileID, ObjectID,
+        OrglID, MemoVN, MemoEG, AutomaticText, DebtDate AS DueDate, iData, iApp, iStatus, IsLocked, CreatorID
+    INTO #H FROM FA_tblLiquidation
+    WHERE (MRowID LIKE ISNULL(@MRowID, '%')) AND (DocumentDate >= CONVERT(date, @Date1)) AND (DocumentDate < DATEADD(DAY, 1, CONVERT(date, @Date2)))
+    SELECT D.MRowID, D.RowID + '.1' AS RowID, V.DebtAcctID AS DrAcctID, D.SaleAcctID AS CrAcctID, V.ObjectID, CONVERT(nvarchar(50), NULL) AS DebtID,
+        D.BaseAmtBefVAT AS BaseAmt, D.OrglAmtBefVAT AS OrglAmt, V.OrglID, V.JobID, V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID,
+        V.ACode5ID, D.Remarks, D.iRow * 4 - 3 AS iRow
+    INTO #L FROM FA_tblLiquidation V INNER JOIN FA_tblLiquidationDetail D ON D.MRowID = V.MRowID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H)
+    INSERT INTO #L SELECT D.MRowID, D.RowID + '.2', V.DebtAcctID, V.VATAcctID, V.ObjectID, NULL, D.BaseAmtVAT, D.OrglAmtVAT, V.OrglID, V.JobID,
+        V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID, V.ACode5ID, D.Remarks, D.iRow * 4 - 2
+    FROM FA_tblLiquidation V INNER JOIN FA_tblLiquidationDetail D ON D.MRowID = V.MRowID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H) AND V.IsNoneVAT = 0
+    INSERT INTO #L SELECT D.MRowID, D.RowID + '.3', C.DepAcctID, C.FAAcctID, NULL, NULL, D.DepAmt, D.DepAmt, NULL, V.JobID, V.CostID,
+        V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID, V.ACode5ID, D.Remarks, D.iRow * 4 - 1
+    FROM FA_tblLiquidation V INNER JOIN FA_tblLiquidationDetail D ON D.MRowID = V.MRowID LEFT JOIN FA_tblCardList C ON C.CardID = D.CardID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H)
+    INSERT INTO #L SELECT D.MRowID, D.RowID + '.4', D.CostAcctID, C.FAAcctID, NULL, NULL, D.FAAmt - D.DepAmt, D.FAAmt - D.DepAmt, NULL, V.JobID,
+        V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID, V.ACode5ID, D.Remarks, D.iRow * 4
+    FROM FA_tblLiquidation V INNER JOIN FA_tblLiquidationDetail D ON D.MRowID = V.MRowID LEFT JOIN FA_tblCardList C ON C.CardID = D.CardID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H)
+    EXEC GJ_spJournalEntry_Write
+    IF @iPost = 1 EXEC GJ_spJournalEntry_Post @MRowID, @Date1, @Date2, 0
+END
+GO

@@ -539,3 +539,62 @@ AS
     GROUP BY D.LocationID, D.ItemID, I.ItemName, I.InvUMID, D.ColorID, D.ItemSize
     ORDER BY D.LocationID, D.ItemID
 GO
+-- Posting to the ledger (GJ_frmRePost, GJ_spJournalEntry_Post): the stock vouchers dated @Date1..@Date2 (MRowID LIKE @MRowID)
+-- through GJ_spJournalEntry_Write. A receipt (II) debits the stock account and credits the line's other account at cost,
+-- an issue (IE) the other way round; a transfer moves its cost from the first store's account to the second's; a combine
+-- (IC) receives its IsImport lines and issues the others against each line's OffsetID.
+CREATE PROCEDURE IV_spIEInventory_Post @MRowID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @iPost tinyint = 1
+AS
+BEGIN
+    SELECT MRowID, StampID, DocumentID, DocumentDate, TransID, PeriodID, BranchID, CONVERT(nvarchar(10), 'IV') AS SystemID, ProfileID, ObjectID,
+        OrglID, MemoVN, MemoEG, AutomaticText, CONVERT(datetime, NULL) AS DueDate, iData, iApp, iStatus, IsLocked, CreatorID
+    INTO #H FROM IV_tblIEInventory
+    WHERE (MRowID LIKE ISNULL(@MRowID, '%')) AND (DocumentDate >= CONVERT(date, @Date1)) AND (DocumentDate < DATEADD(DAY, 1, CONVERT(date, @Date2)))
+    SELECT D.MRowID, D.RowID, CASE WHEN V.TransID = 'II' THEN D.InvAcctID ELSE D.OffAcctID END AS DrAcctID,
+        CASE WHEN V.TransID = 'II' THEN D.OffAcctID ELSE D.InvAcctID END AS CrAcctID, V.ObjectID, CONVERT(nvarchar(50), NULL) AS DebtID,
+        D.CostAmt AS BaseAmt, D.CostAmt AS OrglAmt, V.OrglID, D.JobID, D.CostID, D.ACode1ID, D.ACode2ID, D.ACode3ID, D.ACode4ID, D.ACode5ID,
+        D.Remarks, D.iRow
+    INTO #L FROM IV_tblIEInventory V INNER JOIN IV_tblIEInventoryDetail D ON D.MRowID = V.MRowID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H)
+    EXEC GJ_spJournalEntry_Write
+    IF @iPost = 1 EXEC GJ_spJournalEntry_Post @MRowID, @Date1, @Date2, 0
+END
+GO
+CREATE PROCEDURE IV_spTransferItem_Post @MRowID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @iPost tinyint = 1
+AS
+BEGIN
+    SELECT MRowID, StampID, DocumentID, DocumentDate, TransID, PeriodID, BranchID, CONVERT(nvarchar(10), 'IV') AS SystemID, ProfileID, ObjectID,
+        OrglID, MemoVN, MemoEG, AutomaticText, CONVERT(datetime, NULL) AS DueDate, iData, iApp, iStatus, IsLocked, CreatorID
+    INTO #H FROM IV_tblTransferItem
+    WHERE (MRowID LIKE ISNULL(@MRowID, '%')) AND (DocumentDate >= CONVERT(date, @Date1)) AND (DocumentDate < DATEADD(DAY, 1, CONVERT(date, @Date2)))
+    SELECT D.MRowID, D.RowID, D.InvAcctID2 AS DrAcctID, D.InvAcctID1 AS CrAcctID, V.ObjectID, CONVERT(nvarchar(50), NULL) AS DebtID,
+        D.CostAmt AS BaseAmt, D.CostAmt AS OrglAmt, V.OrglID, V.JobID, V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID, V.ACode5ID,
+        D.Remarks, D.iRow
+    INTO #L FROM IV_tblTransferItem V INNER JOIN IV_tblTransferItemDetail D ON D.MRowID = V.MRowID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H) AND ISNULL(D.InvAcctID1, '') <> ISNULL(D.InvAcctID2, '')
+    EXEC GJ_spJournalEntry_Write
+    IF @iPost = 1 EXEC GJ_spJournalEntry_Post @MRowID, @Date1, @Date2, 0
+END
+GO
+CREATE PROCEDURE IV_spCombine_Post @MRowID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @iPost tinyint = 1
+AS
+BEGIN
+    SELECT MRowID, StampID, DocumentID, DocumentDate, TransID, PeriodID, BranchID, CONVERT(nvarchar(10), 'IV') AS SystemID, ProfileID, ObjectID,
+        OrglID, MemoVN, MemoEG, AutomaticText, CONVERT(datetime, NULL) AS DueDate, iData, iApp, iStatus, IsLocked, CreatorID
+    INTO #H FROM IV_tblCombine
+    WHERE (MRowID LIKE ISNULL(@MRowID, '%')) AND (DocumentDate >= CONVERT(date, @Date1)) AND (DocumentDate < DATEADD(DAY, 1, CONVERT(date, @Date2)))
+    SELECT D.MRowID, D.RowID, CASE WHEN D.IsImport = 1 THEN D.InvAcctID ELSE D.OffsetID END AS DrAcctID,
+        CASE WHEN D.IsImport = 1 THEN D.OffsetID ELSE D.InvAcctID END AS CrAcctID, V.ObjectID, CONVERT(nvarchar(50), NULL) AS DebtID,
+        D.CostAmt AS BaseAmt, D.CostAmt AS OrglAmt, V.OrglID, V.JobID, V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID, V.ACode5ID,
+        D.Remarks, D.iRow
+    INTO #L FROM IV_tblCombine V INNER JOIN IV_tblCombineDetail D ON D.MRowID = V.MRowID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H)
+    EXEC GJ_spJournalEntry_Write
+    IF @iPost = 1 EXEC GJ_spJournalEntry_Post @MRowID, @Date1, @Date2, 0
+END
+GO
+-- The stock balances for the periods @PeriodID1..@PeriodID2 (GJ_frmReBal): the balance calculation of the stock.
+CREATE PROCEDURE IV_spViewBalance_Calc2 @PeriodID1 nvarchar(7), @PeriodID2 nvarchar(7)
+AS
+    EXEC IV_spInventoryBal_Calc3
+GO

@@ -32,3 +32,22 @@ BEGIN
     WHERE IsActive = 1
 END
 GO
+-- Posting to the ledger (GJ_frmRePost, GJ_spJournalEntry_Post) of the processing invoices (OV) dated @Date1..@Date2: the
+-- VAT of the processed goods received (OF) they bill, to those receipts' VAT and debt accounts. Through GJ_spJournalEntry_Write.
+CREATE PROCEDURE OM_spProcessingInvoice_Post @MRowID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @iPost tinyint = 1
+AS
+BEGIN
+    SELECT MRowID, StampID, DocumentID, DocumentDate, TransID, PeriodID, BranchID, CONVERT(nvarchar(10), 'OM') AS SystemID, CONVERT(nvarchar(50), NULL) AS ProfileID, ObjectID,
+        CONVERT(nvarchar(10), NULL) AS OrglID, MemoVN, CONVERT(nvarchar(500), NULL) AS MemoEG, AutomaticText, CONVERT(datetime, NULL) AS DueDate, CONVERT(tinyint, 1) AS iData, iApp, CONVERT(tinyint, 0) AS iStatus, IsLocked, CreatorID
+    INTO #H FROM OM_tblProcessingInvoice
+    WHERE (MRowID LIKE ISNULL(@MRowID, '%')) AND (DocumentDate >= CONVERT(date, @Date1)) AND (DocumentDate < DATEADD(DAY, 1, CONVERT(date, @Date2)))
+    SELECT D.MRowID, D.RowID, F.VATAcctID AS DrAcctID, F.DebtAcctID AS CrAcctID, V.ObjectID, CONVERT(nvarchar(50), NULL) AS DebtID,
+        D.BaseAmtVAT AS BaseAmt, D.BaseAmtVAT AS OrglAmt, F.OrglID, F.JobID, F.CostID, F.ACode1ID, F.ACode2ID, F.ACode3ID, F.ACode4ID, F.ACode5ID,
+        D.Remarks, D.iRow
+    INTO #L FROM OM_tblProcessingInvoice V INNER JOIN OM_tblProcessingInvoiceDetail D ON D.MRowID = V.MRowID
+        INNER JOIN PM_tblProductionFinished F ON F.MRowID = D.OFMRowID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H)
+    EXEC GJ_spJournalEntry_Write
+    IF @iPost = 1 EXEC GJ_spJournalEntry_Post @MRowID, @Date1, @Date2, 0
+END
+GO

@@ -1073,3 +1073,31 @@ AS
             WHERE E.PMMRowID = @PMMRowID AND E.ItemID = M.MItemID AND H.DocumentDate BETWEEN ISNULL(@Date1, H.DocumentDate) AND ISNULL(@Date2, H.DocumentDate)), 0) AS InvQtyME
     FROM PM_tblProductionOrderM M LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID WHERE (M.MRowID = @PMMRowID) ORDER BY M.iRow
 GO
+-- Posting to the ledger (GJ_frmRePost, GJ_spJournalEntry_Post) of the processed goods received (OF) dated @Date1..@Date2:
+-- their cost from the lines' other account to the stock account, the processing fee (to ExpAcctID, else the stock account)
+-- and its VAT billed to the debt account. Through GJ_spJournalEntry_Write.
+CREATE PROCEDURE PM_spProductionFinished_Post @MRowID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @iPost tinyint = 1
+AS
+BEGIN
+    SELECT MRowID, StampID, DocumentID, DocumentDate, TransID, PeriodID, BranchID, CONVERT(nvarchar(10), 'PM') AS SystemID, ProfileID, ObjectID,
+        OrglID, MemoVN, MemoEG, AutomaticText, CONVERT(datetime, NULL) AS DueDate, iData, iApp, iStatus, IsLocked, CreatorID
+    INTO #H FROM PM_tblProductionFinished
+    WHERE (MRowID LIKE ISNULL(@MRowID, '%')) AND (DocumentDate >= CONVERT(date, @Date1)) AND (DocumentDate < DATEADD(DAY, 1, CONVERT(date, @Date2)))
+    SELECT D.MRowID, D.RowID + '.1' AS RowID, D.InvAcctID AS DrAcctID, D.OffAcctID AS CrAcctID, V.ObjectID, CONVERT(nvarchar(50), NULL) AS DebtID,
+        D.CostAmt AS BaseAmt, D.CostAmt AS OrglAmt, V.OrglID, V.JobID, V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID, V.ACode5ID,
+        D.Remarks, D.iRow * 3 - 2 AS iRow
+    INTO #L FROM PM_tblProductionFinished V INNER JOIN PM_tblProductionFinishedF D ON D.MRowID = V.MRowID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H)
+    INSERT INTO #L SELECT D.MRowID, D.RowID + '.2', CASE WHEN ISNULL(D.ExpAcctID, '') = '' THEN D.InvAcctID ELSE D.ExpAcctID END, V.DebtAcctID,
+        V.ObjectID, NULL, D.BaseAmtBefVAT, D.BaseAmtBefVAT, V.OrglID, V.JobID, V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID, V.ACode5ID,
+        D.Remarks, D.iRow * 3 - 1
+    FROM PM_tblProductionFinished V INNER JOIN PM_tblProductionFinishedF D ON D.MRowID = V.MRowID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H)
+    INSERT INTO #L SELECT D.MRowID, D.RowID + '.3', V.VATAcctID, V.DebtAcctID, V.ObjectID, NULL, D.BaseAmtVAT, D.BaseAmtVAT, V.OrglID, V.JobID,
+        V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID, V.ACode5ID, D.Remarks, D.iRow * 3
+    FROM PM_tblProductionFinished V INNER JOIN PM_tblProductionFinishedF D ON D.MRowID = V.MRowID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H) AND V.IsNoneVAT = 0
+    EXEC GJ_spJournalEntry_Write
+    IF @iPost = 1 EXEC GJ_spJournalEntry_Post @MRowID, @Date1, @Date2, 0
+END
+GO

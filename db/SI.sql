@@ -856,3 +856,53 @@ BEGIN
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
 END
 GO
+-- Posting to the ledger (GJ_frmRePost, GJ_spJournalEntry_Post): a sale (SI; a return ST the other way round) debits the
+-- debt account and credits each line's sales account (before discount, with the discount debited to DiscAcctID when
+-- the line names one) and the VAT account, and moves its cost from the stock account to the cost account; an invoice
+-- (SV) records the VAT of the sales it bills. Through GJ_spJournalEntry_Write, for the documents dated @Date1..@Date2.
+CREATE PROCEDURE SI_spSellingItem_Post @MRowID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @iPost tinyint = 1
+AS
+BEGIN
+    SELECT MRowID, StampID, DocumentID, DocumentDate, TransID, PeriodID, BranchID, CONVERT(nvarchar(10), 'SI') AS SystemID, ProfileID, ObjectID,
+        OrglID, MemoVN, MemoEG, AutomaticText, DebtDate AS DueDate, iData, iApp, iStatus, IsLocked, CreatorID
+    INTO #H FROM SI_tblSellingItem
+    WHERE (MRowID LIKE ISNULL(@MRowID, '%')) AND (DocumentDate >= CONVERT(date, @Date1)) AND (DocumentDate < DATEADD(DAY, 1, CONVERT(date, @Date2)))
+    SELECT D.MRowID, D.RowID + '.1' AS RowID, V.DebtAcctID AS DrAcctID, D.SaleAcctID AS CrAcctID, V.ObjectID, CONVERT(nvarchar(50), NULL) AS DebtID,
+        CASE WHEN ISNULL(D.DiscAcctID, '') = '' THEN D.BaseAmtBefVAT ELSE D.BaseAmtBefDisc END AS BaseAmt,
+        CASE WHEN ISNULL(D.DiscAcctID, '') = '' THEN D.OrglAmtBefVAT ELSE D.OrglAmtBefDisc END AS OrglAmt, V.OrglID, V.JobID, V.CostID, V.ACode1ID,
+        V.ACode2ID, V.ACode3ID, V.ACode4ID, V.ACode5ID, D.Remarks, D.iRow * 4 - 3 AS iRow
+    INTO #L FROM SI_tblSellingItem V INNER JOIN SI_tblSellingItemDetail D ON D.MRowID = V.MRowID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H)
+    INSERT INTO #L SELECT D.MRowID, D.RowID + '.2', D.DiscAcctID, V.DebtAcctID, V.ObjectID, NULL, D.BaseAmtDisc, D.OrglAmtDisc, V.OrglID, V.JobID,
+        V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID, V.ACode5ID, D.Remarks, D.iRow * 4 - 2
+    FROM SI_tblSellingItem V INNER JOIN SI_tblSellingItemDetail D ON D.MRowID = V.MRowID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H) AND ISNULL(D.DiscAcctID, '') <> ''
+    INSERT INTO #L SELECT D.MRowID, D.RowID + '.3', V.DebtAcctID, V.VATAcctID, V.ObjectID, NULL, D.BaseAmtVAT, D.OrglAmtVAT, V.OrglID, V.JobID,
+        V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID, V.ACode5ID, D.Remarks, D.iRow * 4 - 1
+    FROM SI_tblSellingItem V INNER JOIN SI_tblSellingItemDetail D ON D.MRowID = V.MRowID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H) AND V.IsNoneVAT = 0
+    INSERT INTO #L SELECT D.MRowID, D.RowID + '.4', D.CostAcctID, D.InvAcctID, V.ObjectID, NULL, D.AmtCost, D.AmtCost, V.OrglID, V.JobID,
+        V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID, V.ACode5ID, D.Remarks, D.iRow * 4
+    FROM SI_tblSellingItem V INNER JOIN SI_tblSellingItemDetail D ON D.MRowID = V.MRowID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H)
+    UPDATE #L SET DrAcctID = CrAcctID, CrAcctID = DrAcctID WHERE MRowID IN (SELECT MRowID FROM #H WHERE TransID = 'ST')
+    EXEC GJ_spJournalEntry_Write
+    IF @iPost = 1 EXEC GJ_spJournalEntry_Post @MRowID, @Date1, @Date2, 0
+END
+GO
+CREATE PROCEDURE SI_spSellingInvoice_Post @MRowID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @iPost tinyint = 1
+AS
+BEGIN
+    SELECT MRowID, StampID, DocumentID, DocumentDate, TransID, PeriodID, BranchID, CONVERT(nvarchar(10), 'SI') AS SystemID, ProfileID, ObjectID,
+        OrglID, MemoVN, MemoEG, AutomaticText, DebtDate AS DueDate, iData, iApp, iStatus, IsLocked, CreatorID
+    INTO #H FROM SI_tblSellingInvoice
+    WHERE (MRowID LIKE ISNULL(@MRowID, '%')) AND (DocumentDate >= CONVERT(date, @Date1)) AND (DocumentDate < DATEADD(DAY, 1, CONVERT(date, @Date2)))
+    SELECT D.MRowID, D.RowID, V.DebtAcctID AS DrAcctID, V.VATAcctID AS CrAcctID, V.ObjectID, CONVERT(nvarchar(50), NULL) AS DebtID,
+        D.BaseAmtVAT AS BaseAmt, D.OrglAmtVAT AS OrglAmt, V.OrglID, V.JobID, V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID, V.ACode5ID,
+        D.Remarks, D.iRow
+    INTO #L FROM SI_tblSellingInvoice V INNER JOIN SI_tblSellingInvoiceItem D ON D.MRowID = V.MRowID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H)
+    EXEC GJ_spJournalEntry_Write
+    IF @iPost = 1 EXEC GJ_spJournalEntry_Post @MRowID, @Date1, @Date2, 0
+END
+GO
