@@ -1240,3 +1240,176 @@ BEGIN
     ORDER BY U.UserID
 END
 GO
+-- The save path every entry screen takes (Libs). Required fields of a form (JS_ControlRequire, JS_frmControlRequire,
+-- F12): every JS_Combo and JS_TextBox of the form is registered by name, and those marked IsRequire are checked
+-- before a save.
+CREATE TABLE AP_tblControlRequire (
+    FormName nvarchar(100) NOT NULL,
+    ControlName nvarchar(100) NOT NULL,
+    IsSystem bit NOT NULL DEFAULT 0,
+    IsRequire bit NOT NULL DEFAULT 0,
+    PRIMARY KEY (FormName, ControlName)
+)
+GO
+CREATE PROCEDURE AP_spControlRequire_Load @FormName nvarchar(100)
+AS
+    SELECT ControlName, IsSystem, IsRequire FROM AP_tblControlRequire WHERE FormName = @FormName ORDER BY ControlName
+GO
+CREATE PROCEDURE AP_spControlRequire_Get @FormName nvarchar(100)
+AS
+    SELECT ControlName, IsSystem, IsRequire FROM AP_tblControlRequire WHERE (FormName = @FormName) AND (IsRequire = 1)
+GO
+-- @IsControlSave = 1 registers a control and keeps what is already set for it; 0 saves a row of the setup grid.
+CREATE PROCEDURE AP_spControlRequire_Save @FormName nvarchar(100), @ControlName nvarchar(100), @IsSystem bit, @IsRequire bit,
+    @IsControlSave bit
+AS
+BEGIN
+    IF NOT EXISTS (SELECT 1 FROM AP_tblControlRequire WHERE FormName = @FormName AND ControlName = @ControlName)
+        INSERT INTO AP_tblControlRequire (FormName, ControlName, IsSystem, IsRequire) VALUES (@FormName, @ControlName, @IsSystem, @IsRequire)
+    ELSE IF @IsControlSave = 0
+        UPDATE AP_tblControlRequire SET IsSystem = @IsSystem, IsRequire = @IsRequire
+        WHERE FormName = @FormName AND ControlName = @ControlName
+END
+GO
+CREATE PROCEDURE AP_spControlRequire_Del @FormName nvarchar(100)
+AS
+    DELETE FROM AP_tblControlRequire WHERE FormName = @FormName
+GO
+-- A document's state (Libs JS_Entry) in the master table its TransID keeps its documents in (AP_tblAutomaticSetup).
+-- A table without one of the state columns reads 0 (or '' for the creator) there.
+CREATE PROCEDURE AP_spEntryInfo @TransID nvarchar(50), @MRowID nvarchar(50)
+AS
+BEGIN
+    DECLARE @Table nvarchar(128), @Key nvarchar(128), @SQL nvarchar(max)
+    SELECT @Table = MasterTable, @Key = ISNULL(MRowID, 'MRowID') FROM AP_tblAutomaticSetup WHERE RunID = @TransID
+    IF @Table IS NULL
+    BEGIN
+        SELECT CONVERT(tinyint, 0) AS iApp, CONVERT(tinyint, 0) AS iStatus, CONVERT(bit, 0) AS IsLocked, CONVERT(bit, 0) AS IsClosed,
+            CONVERT(nvarchar(50), '') AS CreatorID WHERE 1 = 0
+        RETURN
+    END
+    SET @SQL = 'SELECT ' + CASE WHEN COL_LENGTH(@Table, 'iApp') IS NULL THEN 'CONVERT(tinyint, 0)' ELSE 'ISNULL(iApp, 0)' END + ' AS iApp, '
+        + CASE WHEN COL_LENGTH(@Table, 'iStatus') IS NULL THEN 'CONVERT(tinyint, 0)' ELSE 'ISNULL(iStatus, 0)' END + ' AS iStatus, '
+        + CASE WHEN COL_LENGTH(@Table, 'IsLocked') IS NULL THEN 'CONVERT(bit, 0)' ELSE 'ISNULL(IsLocked, 0)' END + ' AS IsLocked, '
+        + CASE WHEN COL_LENGTH(@Table, 'IsClosed') IS NULL THEN 'CONVERT(bit, 0)' ELSE 'ISNULL(IsClosed, 0)' END + ' AS IsClosed, '
+        + CASE WHEN COL_LENGTH(@Table, 'CreatorID') IS NULL THEN 'CONVERT(nvarchar(50), '''')' ELSE 'ISNULL(CreatorID, '''')' END + ' AS CreatorID'
+        + ' FROM [' + @Table + '] WHERE ([' + @Key + '] = @MRowID)'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID
+END
+GO
+-- Approve (@iMenu 1: iApp = @iValue), close (2: IsClosed) or lock (3: IsLocked) one document (Libs JS_Entry.Update).
+CREATE PROCEDURE AP_spEntryUpdate @TransID nvarchar(50), @MRowID nvarchar(50), @iMenu tinyint, @iValue tinyint
+AS
+BEGIN
+    DECLARE @Table nvarchar(128), @Key nvarchar(128), @Column nvarchar(20), @SQL nvarchar(max)
+    SELECT @Table = MasterTable, @Key = ISNULL(MRowID, 'MRowID') FROM AP_tblAutomaticSetup WHERE RunID = @TransID
+    SET @Column = CASE @iMenu WHEN 1 THEN 'iApp' WHEN 2 THEN 'IsClosed' WHEN 3 THEN 'IsLocked' END
+    IF @Table IS NULL OR @Column IS NULL
+    BEGIN
+        RAISERROR (N'Chứng từ này không cập nhật được trạng thái.', 16, 1)
+        RETURN
+    END
+    SET @SQL = 'UPDATE [' + @Table + '] SET [' + @Column + '] = @iValue WHERE ([' + @Key + '] = @MRowID)'
+    EXEC sp_executesql @SQL, N'@iValue tinyint, @MRowID nvarchar(50)', @iValue, @MRowID
+END
+GO
+-- Other documents of the same kind that already carry this number (Libs JS_Document_Dup).
+CREATE PROCEDURE AP_spDocumentDup @TransID nvarchar(50), @MRowID nvarchar(50), @DocumentID nvarchar(50)
+AS
+BEGIN
+    DECLARE @Table nvarchar(128), @Key nvarchar(128), @Number nvarchar(128), @SQL nvarchar(max)
+    SELECT @Table = MasterTable, @Key = ISNULL(MRowID, 'MRowID'), @Number = ISNULL(PrimaryID, 'DocumentID')
+    FROM AP_tblAutomaticSetup WHERE RunID = @TransID
+    IF @Table IS NULL
+    BEGIN
+        SELECT CONVERT(nvarchar(50), '') AS DocumentID WHERE 1 = 0
+        RETURN
+    END
+    SET @SQL = 'SELECT [' + @Number + '] AS DocumentID'
+        + CASE WHEN COL_LENGTH(@Table, 'DocumentDate') IS NULL THEN '' ELSE ', DocumentDate' END
+        + CASE WHEN COL_LENGTH(@Table, 'BranchID') IS NULL THEN '' ELSE ', BranchID' END
+        + CASE WHEN COL_LENGTH(@Table, 'CreatorID') IS NULL THEN '' ELSE ', CreatorID' END
+        + ' FROM [' + @Table + '] WHERE ([' + @Number + '] = @DocumentID) AND ([' + @Key + '] <> @MRowID)'
+        + CASE WHEN COL_LENGTH(@Table, 'TransID') IS NULL THEN '' ELSE ' AND (TransID = @TransID)' END
+    EXEC sp_executesql @SQL, N'@DocumentID nvarchar(50), @MRowID nvarchar(50), @TransID nvarchar(50)', @DocumentID, @MRowID, @TransID
+END
+GO
+-- The drill-down menu of a module's reports (Libs JS_ContextMenu): rows for the menu itself, or for every menu of the
+-- module (MenuID ''). iType 0 is an entry, any other a separator.
+CREATE TABLE AP_tblMenuContext (
+    ModuleID nvarchar(10) NOT NULL,
+    MenuID nvarchar(20) NOT NULL DEFAULT '',
+    RunID nvarchar(20) NOT NULL,
+    RunNameVN nvarchar(200) NOT NULL,
+    RunNameEG nvarchar(200) NULL,
+    iType tinyint NOT NULL DEFAULT 0,
+    iOrder int NOT NULL DEFAULT 0
+)
+GO
+CREATE PROCEDURE AP_spMenuContext @ModuleID nvarchar(10), @MenuID nvarchar(20), @LangID nvarchar(10) = 'VN'
+AS
+    SELECT RunID, CASE WHEN @LangID = 'EG' AND ISNULL(RunNameEG, '') <> '' THEN RunNameEG ELSE RunNameVN END AS RunName, iType
+    FROM AP_tblMenuContext WHERE (ModuleID = @ModuleID) AND (MenuID = @MenuID OR MenuID = '')
+    ORDER BY iOrder, RunID
+GO
+-- A year's calendar (Libs JS_DateList): the days are staged one by one, then replace the stored days of the year.
+CREATE TABLE AP_tblDateListTmp (
+    DateID nvarchar(8) NOT NULL PRIMARY KEY,
+    WeekID nvarchar(8) NOT NULL,
+    PeriodID nvarchar(7) NOT NULL,
+    QuarterID nvarchar(8) NOT NULL,
+    YearID int NOT NULL,
+    [Date] datetime NOT NULL
+)
+GO
+CREATE PROCEDURE AP_spDateListTmp_Save @DateID nvarchar(8), @WeekID nvarchar(8), @PeriodID nvarchar(7), @QuarterID nvarchar(8),
+    @YearID int, @Date datetime
+AS
+BEGIN
+    DELETE FROM AP_tblDateListTmp WHERE DateID = @DateID
+    INSERT INTO AP_tblDateListTmp (DateID, WeekID, PeriodID, QuarterID, YearID, [Date]) VALUES (@DateID, @WeekID, @PeriodID, @QuarterID, @YearID, @Date)
+END
+GO
+CREATE PROCEDURE AP_spDateList_Save @YearID int
+AS
+BEGIN
+    DELETE FROM AP_tblDateList WHERE YearID = @YearID
+    INSERT INTO AP_tblDateList (DateID, WeekID, PeriodID, QuarterID, YearID, [Date])
+        SELECT DateID, WeekID, PeriodID, QuarterID, YearID, [Date] FROM AP_tblDateListTmp WHERE YearID = @YearID
+    DELETE FROM AP_tblDateListTmp WHERE YearID = @YearID
+END
+GO
+-- The columns of an import screen's Excel template (Libs JS_Import), by the screen's MenuID. iType (the column's
+-- format, Libs JS_Import.Header): 4 whole number, 3 amount, 2 date, 8 date and time, any other text.
+CREATE TABLE AP_tblImport (
+    ImportID nvarchar(20) NOT NULL,
+    ColumnID nvarchar(100) NOT NULL,
+    Remarks nvarchar(250) NULL,
+    ColumnWidth int NOT NULL DEFAULT 15,
+    iType tinyint NOT NULL DEFAULT 0,
+    SheetName nvarchar(31) NOT NULL DEFAULT 'Sheet1',
+    iOrder int NOT NULL DEFAULT 0,
+    PRIMARY KEY (ImportID, ColumnID)
+)
+GO
+CREATE PROCEDURE AP_spImport_Get @ImportID nvarchar(20)
+AS
+    SELECT ColumnID, Remarks, ColumnWidth, iType, SheetName FROM AP_tblImport WHERE ImportID = @ImportID ORDER BY iOrder, ColumnID
+GO
+-- The signed-in user's own mail account (Libs JS_Email).
+CREATE PROCEDURE AP_spUserEmail_Save @UserID nvarchar(50), @EmailName nvarchar(250), @EmailAddress nvarchar(250),
+    @EmailUser nvarchar(250), @EmailPass nvarchar(250), @EmailHost nvarchar(250), @EmailPort int, @IsSSL bit
+AS
+    UPDATE AP_tblUserList SET EmailName = @EmailName, EmailAddress = @EmailAddress, EmailUser = @EmailUser, EmailPass = @EmailPass,
+        EmailHost = @EmailHost, EmailPort = @EmailPort, IsSSL = @IsSSL
+    WHERE UserID = @UserID
+GO
+-- Column captions of the lists built from a query's own columns (Libs JS_sDictionary: the duplicate and error lists,
+-- JS_frmListSelect). iDataType: 1 text, 2 date, 3 number.
+CREATE TABLE AP_tblDictionary (
+    ColumnID nvarchar(100) NOT NULL PRIMARY KEY,
+    ColumnNameVN nvarchar(200) NOT NULL,
+    ColumnNameEG nvarchar(200) NULL,
+    iDataType tinyint NOT NULL DEFAULT 1
+)
+GO

@@ -561,3 +561,30 @@ CREATE PROCEDURE CF_spTransporterList_Find @Where nvarchar(max) = ''
 AS
     EXEC ('SELECT * FROM CF_tblTransporterList' + ISNULL(@Where, '') + ' ORDER BY TransporterID')
 GO
+-- Lines staged under @SessionID for a document of @TransID (the master table's ...DetailTmp rows, or ...FTmp for the
+-- finished goods) whose store keeps locations (IsLocation) but whose location is empty or not one of that store's
+-- (Libs JS_fCheckLocation). A transfer's two sides (StoreID1/LocationID1, StoreID2/LocationID2) are each checked.
+CREATE PROCEDURE CF_spLocationList_Check @TransID nvarchar(50), @SessionID nvarchar(50)
+AS
+BEGIN
+    DECLARE @Table nvarchar(128), @SQL nvarchar(max), @Side nvarchar(1), @i int
+    SELECT @Table = MasterTable + 'DetailTmp' FROM AP_tblAutomaticSetup WHERE RunID = @TransID
+    IF OBJECT_ID(@Table) IS NULL SELECT @Table = MasterTable + 'FTmp' FROM AP_tblAutomaticSetup WHERE RunID = @TransID
+    SET @SQL = ''
+    SET @i = 0
+    WHILE @i < 3
+    BEGIN
+        SET @Side = CASE @i WHEN 0 THEN '' ELSE CONVERT(nvarchar(1), @i) END
+        IF OBJECT_ID(@Table) IS NOT NULL AND COL_LENGTH(@Table, 'StoreID' + @Side) IS NOT NULL AND COL_LENGTH(@Table, 'LocationID' + @Side) IS NOT NULL
+            SET @SQL = @SQL + CASE WHEN @SQL = '' THEN '' ELSE ' UNION ALL ' END
+                + 'SELECT D.ItemID, D.StoreID' + @Side + ' AS StoreID, D.LocationID' + @Side + ' AS LocationID FROM [' + @Table + '] D'
+                + ' INNER JOIN CF_tblStoreList S ON S.StoreID = D.StoreID' + @Side + ' WHERE (D.SessionID = @SessionID) AND (S.IsLocation = 1)'
+                + ' AND NOT EXISTS (SELECT 1 FROM CF_tblLocationList L WHERE L.LocationID = D.LocationID' + @Side + ' AND L.StoreID = S.StoreID)'
+        SET @i = @i + 1
+    END
+    IF @SQL = ''
+        SELECT CONVERT(nvarchar(50), '') AS ItemID, CONVERT(nvarchar(50), '') AS StoreID, CONVERT(nvarchar(50), '') AS LocationID WHERE 1 = 0
+    ELSE
+        EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID
+END
+GO

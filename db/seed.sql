@@ -6985,3 +6985,56 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('VPD', 'BaseAmtBefDisc', N'Tiền hàng', 100, 1, 0, 1, 'B', 70),
     ('VPD', 'BaseAmtVAT', N'Tiền thuế', 100, 1, 0, 1, 'B', 80)
 GO
+-- The required-fields setup grid (Libs JS_frmControlRequire, SearchID CTRQ); DataType 4 check box.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsReadOnly, DataType, GridColOrder) VALUES
+    ('CTRQ', 'ControlName', N'Ô nhập', 200, 1, 0, 1),
+    ('CTRQ', 'IsSystem', N'Hệ thống', 80, 0, 4, 2),
+    ('CTRQ', 'IsRequire', N'Bắt buộc', 80, 0, 4, 3)
+GO
+-- The drill-down menus of the reports (Libs JS_ContextMenu): the items each module's context menu handles.
+INSERT INTO AP_tblMenuContext (ModuleID, MenuID, RunID, RunNameVN, RunNameEG, iType, iOrder) VALUES
+    ('CB', '', 'CBR', N'Nhật ký thu tiền', N'Journal Receipt', 0, 1),
+    ('CB', '', 'CBP', N'Nhật ký chi tiền', N'Journal Payment', 0, 2),
+    ('CB', '', 'CBL', N'Sổ quỹ', N'Cash Ledger', 0, 3),
+    ('DM', '', 'DUE1', N'Công nợ đến/quá hạn phải thu', N'AR Debt Due', 0, 1),
+    ('DM', '', 'AGE1', N'Tuổi nợ phải thu', N'AR Debt Aged', 0, 2),
+    ('DM', '', 'DUE2', N'Công nợ đến/quá hạn phải trả', N'AP Debt Due', 0, 3),
+    ('DM', '', 'AGE2', N'Tuổi nợ phải trả', N'AP Debt Aged', 0, 4),
+    ('GJ', '', 'GAT1', N'Sổ chi tiết tài khoản', N'Account Ledger', 0, 1),
+    ('GJ', '', 'GAT3', N'Sổ chi tiết tài khoản và tài khoản con', N'Account Ledger with sub-accounts', 0, 2),
+    ('TX', '', 'GAT1', N'Sổ chi tiết tài khoản', N'Account Ledger', 0, 1),
+    ('TX', '', 'GAT3', N'Sổ chi tiết tài khoản và tài khoản con', N'Account Ledger with sub-accounts', 0, 2),
+    ('IV', '', 'IVD', N'Sổ chi tiết vật tư', N'Item Store Detail', 0, 1),
+    ('IV', '', 'IVC', N'Thẻ kho', N'Item Store Card', 0, 2),
+    ('FA', '', 'FAD', N'Thẻ tài sản', N'Asset Card', 0, 1),
+    ('PI', '', 'PO', N'Đơn đặt hàng', N'Purchasing Order', 0, 1),
+    ('PI', '', 'POS', N'Tình trạng Đơn đặt hàng', N'Purchasing Order Status', 0, 2),
+    ('PI', '', 'POI', N'Nhập hàng theo Đơn đặt hàng', N'Receipts of the Order', 0, 3),
+    ('SI', 'SQ', 'SQ', N'Báo giá', N'Selling Quotation', 0, 1),
+    ('SI', 'SQ', 'SQS', N'Tình trạng Báo giá', N'Selling Quotation Status', 0, 2),
+    ('SI', 'SQ', 'SQO', N'Bảng kê Đơn hàng', N'Orders of the Quotation', 0, 3),
+    ('SI', 'SO', 'SO', N'Đơn hàng bán', N'Selling Order', 0, 1),
+    ('SI', 'SO', 'SOS', N'Tình trạng Đơn hàng bán', N'Selling Order Status', 0, 2),
+    ('SI', 'SO', 'SOP', N'Tình trạng Sản xuất theo Đơn hàng', N'Selling Order Production', 0, 2),
+    ('SI', 'SO', 'SOF', N'Tiến độ SX theo Đơn hàng', N'Production Progress of the Order', 0, 2),
+    ('SI', 'SO', 'SOM', N'Nguyên vật liệu theo Đơn hàng bán', N'Materials of the Order', 0, 2),
+    ('SI', 'SO', 'SWS', N'Tình hình thực hiện đơn hàng bán', N'Selling Order Progress', 0, 2),
+    ('SI', 'SO', 'SOC', N'Hợp đồng bán', N'Selling Contract', 0, 3),
+    ('SI', 'SO', 'SOR', N'Báo giá bán', N'Selling Quotation', 0, 4),
+    ('SI', 'SO', 'SIL', N'Bảng giá bán', N'Selling Price List', 0, 5),
+    ('SI', 'SO', 'SME', N'Kế hoạch sản xuất theo Đơn mua hàng', N'Plan by Purchasing Order', 0, 6),
+    ('SI', 'SO', 'SMF', N'Kế hoạch sản xuất theo Kế hoạch sản xuất', N'Plan by Production Plan', 0, 7),
+    ('SI', 'SO', 'SMO', N'Kế hoạch sản xuất theo Đơn hàng bán', N'Plan by Selling Order', 0, 8),
+    ('SI', 'SO', 'SPO', N'Đơn mua nguyên vật liệu theo Kế hoạch sản xuất', N'Material Orders of the Plan', 0, 9),
+    ('SI', 'SO', 'BOM', N'Định mức nguyên vật liệu', N'Bill of Materials', 0, 10)
+GO
+-- Captions of the columns the duplicate and error lists show (AP_tblDictionary).
+INSERT INTO AP_tblDictionary (ColumnID, ColumnNameVN, ColumnNameEG, iDataType) VALUES
+    ('DocumentID', N'Số chứng từ', N'Document No', 1),
+    ('DocumentDate', N'Ngày chứng từ', N'Document Date', 2),
+    ('BranchID', N'Chi nhánh', N'Branch', 1),
+    ('CreatorID', N'Người tạo', N'Creator', 1),
+    ('ItemID', N'Mã hàng', N'Item', 1),
+    ('StoreID', N'Mã kho', N'Store', 1),
+    ('LocationID', N'Mã vị trí', N'Location', 1)
+GO

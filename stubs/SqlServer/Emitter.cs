@@ -341,7 +341,7 @@ namespace SqlServerStandIn
                     if (a0.K == TK.Bit || a0.K == TK.TinyInt || a0.K == TK.SmallInt) return SqlType.Int;
                     return a0;
                 case "COUNT": case "LEN": case "CHARINDEX": case "PATINDEX": case "DATEDIFF": case "DATEPART": case "YEAR": case "MONTH": case "DAY":
-                case "DATALENGTH": case "ISNUMERIC": case "ISDATE": case "ASCII": case "UNICODE": case "OBJECT_ID": case "DB_ID":
+                case "DATALENGTH": case "ISNUMERIC": case "ISDATE": case "ASCII": case "UNICODE": case "OBJECT_ID": case "COL_LENGTH": case "DB_ID":
                 case "ERROR_NUMBER": case "ERROR_SEVERITY": case "ERROR_STATE": case "ERROR_LINE": case "@@SPID": return SqlType.Int;
                 case "COUNT_BIG": case "ROW_NUMBER": case "RANK": case "DENSE_RANK": case "NTILE": case "DATEDIFF_BIG": return SqlType.BigInt;
                 case "GETDATE": case "SYSDATETIME": case "GETUTCDATE": case "SYSUTCDATETIME": return SqlType.DateTime;

@@ -479,6 +479,13 @@ namespace SqlServerStandIn
                             if (Eq(o.Key, last) && (type == null || type == o.Value)) return (long)ObjId(o.Key);
                         return null;
                     }
+                case "COL_LENGTH":
+                    {
+                        string t = Val.Str(em.ArgValue(f, 0)), c = Val.Str(em.ArgValue(f, 1));
+                        if (t == null || c == null) return null;
+                        var col = TableCols(t.Split('.').Last().Trim('[', ']')).FirstOrDefault(x => Eq(x.Name, c));
+                        return col == null ? null : (object)(long)(col.Type != null && col.Type.Len > 0 ? (col.Type.IsUnicode ? 2 * col.Type.Len : col.Type.Len) : col.Type != null && col.Type.Len < 0 ? -1 : 8);
+                    }
                 case "OBJECT_NAME":
                     {
                         var id = em.ArgValue(f, 0);
