@@ -434,6 +434,7 @@ BEGIN
     DELETE FROM CB_tblPRVoucher WHERE MRowID = @MRowID
     DELETE FROM GJ_tblJournalEntryDetail WHERE MRowID = @MRowID
     DELETE FROM GJ_tblJournalEntry WHERE MRowID = @MRowID
+    DELETE FROM DM_tblDebtList WHERE MRowID = @MRowID
     EXEC GJ_spJournalEntry_Post @MRowID, '2000-01-01', '2000-01-01', 0
 END
 GO

@@ -65,14 +65,15 @@ GO
 CREATE PROCEDURE GJ_spJournalEntryDetail_DEBT @SessionID nvarchar(50)
 AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, L.DebtAcctID AS AccountID, L.ObjectID, L.DebtID,
-        CASE WHEN L.BaseBal < 0 THEN -L.BaseBal ELSE 0 END AS Debit, CASE WHEN L.BaseBal > 0 THEN L.BaseBal ELSE 0 END AS Credit,
+        CASE WHEN L.DebtAcctID LIKE '3%' AND L.BaseBal > 0 OR L.DebtAcctID NOT LIKE '3%' AND L.BaseBal < 0 THEN ABS(L.BaseBal) ELSE 0 END AS Debit,
+        CASE WHEN L.DebtAcctID LIKE '3%' AND L.BaseBal < 0 OR L.DebtAcctID NOT LIKE '3%' AND L.BaseBal > 0 THEN ABS(L.BaseBal) ELSE 0 END AS Credit,
         CONVERT(nvarchar(500), T.Memo) AS Remarks
     FROM DM_tblDebtBalListTmp T INNER JOIN DM_tblDebtList L ON L.DebtID = T.DebtID
     WHERE T.SessionID = @SessionID
 GO
 -- The debts of the session's picked debt accounts (CFID AccountID) and branches, of objects like @ObjectID ('' or '%': all),
 -- from the ledger to @Date2: the balance before @Date1 (OpenBal), the debits and credits from @Date1 and the balance at
--- @Date2 (CloseBal), each debit less credit. Every debt report reads them through it.
+-- @Date2 (CloseBal), each debit less credit, and the debt's amount as owed (BaseAmt). Every debt report reads them through it.
 CREATE FUNCTION DM_ftDebt (@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @iData tinyint, @ObjectID nvarchar(50))
 RETURNS TABLE
 AS
@@ -98,7 +99,7 @@ CREATE PROCEDURE DM_rptARDebtDue @SessionID nvarchar(50), @Date1 datetime, @Date
 AS
 BEGIN
     SELECT D.DebtID, D.DocumentID, D.DocumentDate, D.InvNo, D.InvDate, D.DueDate, D.ObjectID, O.ObjectName, D.DebtAcctID, D.MemoVN,
-        @Sign * D.BaseAmt AS BaseAmt, @Sign * D.CloseBal AS Bal,
+        D.BaseAmt, @Sign * D.CloseBal AS Bal,
         DATEDIFF(DAY, CASE @iOption WHEN 2 THEN D.InvDate WHEN 3 THEN D.DueDate ELSE D.DocumentDate END, @Date2) AS iDays
     INTO #D FROM dbo.DM_ftDebt(@SessionID, '1900-01-01', @Date2, @iData, @ObjectID) D LEFT JOIN CF_tblObjectList O ON O.ObjectID = D.ObjectID
     WHERE @Sign * D.CloseBal > 0
@@ -148,7 +149,7 @@ AS
 BEGIN
     IF @iOption > 0 SELECT @Date1 = '1900-01-01', @Date2 = '2999-12-31'
     SELECT D.DebtID, D.DocumentID, D.DocumentDate, D.InvNo, D.InvDate, D.DueDate, D.ObjectID, O.ObjectName, D.DebtAcctID, D.MemoVN,
-        @Sign * D.BaseAmt AS BaseAmt, @Sign * D.OpenBal AS OpenBal, D.Debit, D.Credit, @Sign * D.CloseBal AS CloseBal
+        D.BaseAmt, @Sign * D.OpenBal AS OpenBal, D.Debit, D.Credit, @Sign * D.CloseBal AS CloseBal
     INTO #R FROM dbo.DM_ftDebt(@SessionID, @Date1, @Date2, @iData, @ObjectID) D LEFT JOIN CF_tblObjectList O ON O.ObjectID = D.ObjectID
     WHERE (D.OpenBal <> 0 OR D.Debit <> 0 OR D.Credit <> 0)
         AND (@iOption = 0 OR (@iOption = 1 AND D.DocumentID LIKE REPLACE(@DocumentID, '*', '%')) OR (@iOption = 2 AND ISNULL(D.InvNo, '') LIKE REPLACE(@DocumentID, '*', '%')))
@@ -207,7 +208,7 @@ AS
 BEGIN
     DECLARE @d int
     SET @d = CASE WHEN @iDay > 0 THEN @iDay ELSE 30 END
-    SELECT D.ObjectID, O.ObjectName, ISNULL(D.InvNo, D.DocumentID) AS InvNo, D.InvDate, D.DocumentID, @Sign * D.BaseAmt AS BaseAmt,
+    SELECT D.ObjectID, O.ObjectName, ISNULL(D.InvNo, D.DocumentID) AS InvNo, D.InvDate, D.DocumentID, D.BaseAmt,
         @Sign * D.CloseBal AS Bal, DATEDIFF(DAY, D.InvDate, @DateEnd) AS iDays
     INTO #D FROM dbo.DM_ftDebt(@SessionID, '1900-01-01', @DateEnd, @iData, @ObjectID) D LEFT JOIN CF_tblObjectList O ON O.ObjectID = D.ObjectID
     WHERE D.CloseBal <> 0 AND ISNULL(D.InvNo, D.DocumentID) LIKE ISNULL(NULLIF(REPLACE(@InvNo, '*', '%'), ''), '%')

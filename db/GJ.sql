@@ -100,8 +100,9 @@ GO
 -- @iPost 1 first posts every module's documents of those dates anew (their XX_sp..._Post), 0 posts the entries as they
 -- stand. The entries are marked posted, and the debts follow them: a line on a debt account (IsDebt) with no debt is a
 -- debt of its own entry; DM_tblDebtList holds one row a debt entry, with the invoice its document records and its balance
--- from every line naming the debt; a debt is closed when it is settled, or with the other closed debts of its object and
--- account (DM_spDebtClear_Calc) while these add up to nothing.
+-- from every line naming the debt, amounts as owed (debit less credit; credit less debit on a payable account, 3...).
+-- A debt is closed when it is settled, or with the other closed debts of its object and account (DM_spDebtClear_Calc)
+-- while these add up to nothing. The purchases' own posting (PI_spPurchasingItem_Post) is run by their screens.
 CREATE PROCEDURE GJ_spJournalEntry_Post @MRowID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @iPost tinyint = 1
 AS
 BEGIN
@@ -111,31 +112,30 @@ BEGIN
     SET @Day2 = DATEADD(DAY, 1, CONVERT(date, @Date2))
     IF @iPost = 1
     BEGIN
-        EXEC CB_spPRVoucher_Post @MRowID, @Date1, @Date2, 0
-        EXEC IV_spIEInventory_Post @MRowID, @Date1, @Date2, 0
-        EXEC IV_spTransferItem_Post @MRowID, @Date1, @Date2, 0
-        EXEC IV_spCombine_Post @MRowID, @Date1, @Date2, 0
-        EXEC FA_spNewAsset_Post @MRowID, @Date1, @Date2, 0
-        EXEC FA_spAdjustment_Post @MRowID, @Date1, @Date2, 0
-        EXEC FA_spLiquidation_Post @MRowID, @Date1, @Date2, 0
-        EXEC PI_spPurchasingItem_Post @MRowID, @Date1, @Date2, 0
-        EXEC PI_spPurchasingInvoice_Post @MRowID, @Date1, @Date2, 0
-        EXEC SI_spSellingItem_Post @MRowID, @Date1, @Date2, 0
-        EXEC SI_spSellingInvoice_Post @MRowID, @Date1, @Date2, 0
-        EXEC PM_spProductionFinished_Post @MRowID, @Date1, @Date2, 0
-        EXEC OM_spProcessingInvoice_Post @MRowID, @Date1, @Date2, 0
+        EXEC CB_spPRVoucher_Post @MRowID, @Date1, @Date2
+        EXEC IV_spIEInventory_Post @MRowID, @Date1, @Date2
+        EXEC IV_spTransferItem_Post @MRowID, @Date1, @Date2
+        EXEC IV_spCombine_Post @MRowID, @Date1, @Date2
+        EXEC FA_spNewAsset_Post @MRowID, @Date1, @Date2
+        EXEC FA_spAdjustment_Post @MRowID, @Date1, @Date2
+        EXEC FA_spLiquidation_Post @MRowID, @Date1, @Date2
+        EXEC PI_spPurchasingInvoice_Post @MRowID, @Date1, @Date2
+        EXEC SI_spSellingItem_Post @MRowID, @Date1, @Date2
+        EXEC SI_spSellingInvoice_Post @MRowID, @Date1, @Date2
+        EXEC PM_spProductionFinished_Post @MRowID, @Date1, @Date2
+        EXEC OM_spProcessingInvoice_Post @MRowID, @Date1, @Date2
     END
     UPDATE GJ_tblJournalEntry SET IsPosted = 1
     WHERE (MRowID LIKE @MRowID) AND (DocumentDate >= @Day1) AND (DocumentDate < @Day2)
     UPDATE GJ_tblJournalEntryDetail SET DebtID = MRowID
     WHERE (ISNULL(DebtID, '') = '') AND AccountID IN (SELECT AccountID FROM CF_tblAccountList WHERE IsDebt = 1)
-    DELETE FROM DM_tblDebtList WHERE MRowID NOT IN (SELECT MRowID FROM GJ_tblJournalEntry)
-        OR MRowID IN (SELECT MRowID FROM GJ_tblJournalEntry WHERE (MRowID LIKE @MRowID) AND (DocumentDate >= @Day1) AND (DocumentDate < @Day2))
+    DELETE FROM DM_tblDebtList
+    WHERE MRowID IN (SELECT MRowID FROM GJ_tblJournalEntry WHERE (MRowID LIKE @MRowID) AND (DocumentDate >= @Day1) AND (DocumentDate < @Day2))
     INSERT INTO DM_tblDebtList (DebtID, MRowID, TransID, DocumentID, DocumentDate, DueDate, BranchID, ObjectID, DebtAcctID, OrglID,
         OrglAmt, BaseAmt, MemoVN, InvNo, InvDate, CreatorID)
     SELECT G.MRowID, G.MRowID, G.TransID, G.DocumentID, G.DocumentDate, ISNULL(G.DueDate, G.DocumentDate), G.BranchID, MIN(D.ObjectID),
-        MIN(D.AccountID), MIN(ISNULL(D.OrglID, G.OrglID)), SUM(D.OrglDebit - D.OrglCredit), SUM(D.Debit - D.Credit), G.MemoVN,
-        MIN(I.InvNo), MIN(I.InvDate), G.CreatorID
+        MIN(D.AccountID), MIN(ISNULL(D.OrglID, G.OrglID)), CASE WHEN MIN(D.AccountID) LIKE '3%' THEN -1 ELSE 1 END * SUM(D.OrglDebit - D.OrglCredit),
+        CASE WHEN MIN(D.AccountID) LIKE '3%' THEN -1 ELSE 1 END * SUM(D.Debit - D.Credit), G.MemoVN, MIN(I.InvNo), MIN(I.InvDate), G.CreatorID
     FROM GJ_tblJournalEntry G INNER JOIN GJ_tblJournalEntryDetail D ON D.MRowID = G.MRowID AND D.DebtID = G.MRowID
         LEFT JOIN (SELECT MRowID, InvNo, InvDate FROM SI_tblSellingItem UNION ALL SELECT MRowID, InvNo, InvDate FROM SI_tblSellingInvoice
             UNION ALL SELECT MRowID, InvNo, InvDate FROM PI_tblPurchasingItem UNION ALL SELECT MRowID, InvNo, InvDate FROM FA_tblNewAsset
@@ -144,11 +144,14 @@ BEGIN
     WHERE (G.MRowID LIKE @MRowID) AND (G.DocumentDate >= @Day1) AND (G.DocumentDate < @Day2)
     GROUP BY G.MRowID, G.TransID, G.DocumentID, G.DocumentDate, G.DueDate, G.BranchID, G.MemoVN, G.CreatorID
     UPDATE DM_tblDebtList SET
-        OrglBal = ISNULL((SELECT SUM(D.OrglDebit - D.OrglCredit) FROM GJ_tblJournalEntryDetail D WHERE D.DebtID = DM_tblDebtList.DebtID), 0),
-        BaseBal = ISNULL((SELECT SUM(D.Debit - D.Credit) FROM GJ_tblJournalEntryDetail D WHERE D.DebtID = DM_tblDebtList.DebtID), 0),
+        OrglBal = CASE WHEN DebtAcctID LIKE '3%' THEN -1 ELSE 1 END
+            * (SELECT SUM(D.OrglDebit - D.OrglCredit) FROM GJ_tblJournalEntryDetail D WHERE D.DebtID = DM_tblDebtList.DebtID),
+        BaseBal = CASE WHEN DebtAcctID LIKE '3%' THEN -1 ELSE 1 END
+            * (SELECT SUM(D.Debit - D.Credit) FROM GJ_tblJournalEntryDetail D WHERE D.DebtID = DM_tblDebtList.DebtID),
         OrglRate = CASE WHEN OrglAmt = 0 THEN 1 ELSE BaseAmt / OrglAmt END,
         IsHadDRP = CASE WHEN EXISTS (SELECT 1 FROM CB_tblPRRequestDetail R INNER JOIN CB_tblPRRequest M ON M.MRowID = R.MRowID
             WHERE R.DebtID = DM_tblDebtList.DebtID AND M.IsClosed = 0) THEN 1 ELSE 0 END
+    WHERE EXISTS (SELECT 1 FROM GJ_tblJournalEntryDetail D WHERE D.DebtID = DM_tblDebtList.DebtID)
     UPDATE DM_tblDebtList SET IsClosed = 1 WHERE BaseBal = 0
     UPDATE DM_tblDebtList SET IsClosed = 0
     WHERE BaseBal <> 0 AND (SELECT SUM(T.BaseBal) FROM DM_tblDebtList T WHERE T.ObjectID = DM_tblDebtList.ObjectID
@@ -262,6 +265,7 @@ BEGIN
     DELETE FROM GJ_tblJournalEntryDetail WHERE MRowID = @MRowID
     DELETE FROM GJ_tblJournalEntryVAT WHERE MRowID = @MRowID
     DELETE FROM GJ_tblJournalEntry WHERE MRowID = @MRowID
+    DELETE FROM DM_tblDebtList WHERE MRowID = @MRowID
     EXEC GJ_spJournalEntry_Post @MRowID, @Date, @Date, 0
 END
 GO

@@ -560,32 +560,8 @@ BEGIN
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
 END
 GO
--- Posting to the ledger (GJ_frmRePost, GJ_spJournalEntry_Post): the purchase receipts (PI; a return PT the other way round)
--- debit each line's stock account and the VAT account and credit the debt account at the amounts before and of VAT; an
--- invoice (VP) records the VAT of the receipts it bills. Through GJ_spJournalEntry_Write, for the documents dated
--- @Date1..@Date2 (MRowID LIKE @MRowID).
-CREATE PROCEDURE PI_spPurchasingItem_Post @MRowID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @iPost tinyint = 1
-AS
-BEGIN
-    SELECT MRowID, StampID, DocumentID, DocumentDate, TransID, PeriodID, BranchID, CONVERT(nvarchar(10), 'PI') AS SystemID, ProfileID, ObjectID,
-        OrglID, MemoVN, MemoEG, AutomaticText, DebtDate AS DueDate, iData, iApp, iStatus, IsLocked, CreatorID
-    INTO #H FROM PI_tblPurchasingItem
-    WHERE (MRowID LIKE ISNULL(@MRowID, '%')) AND (DocumentDate >= CONVERT(date, @Date1)) AND (DocumentDate < DATEADD(DAY, 1, CONVERT(date, @Date2)))
-    SELECT D.MRowID, D.RowID + '.1' AS RowID, CASE WHEN V.TransID = 'PT' THEN V.DebtAcctID ELSE D.InvAcctID END AS DrAcctID,
-        CASE WHEN V.TransID = 'PT' THEN D.InvAcctID ELSE V.DebtAcctID END AS CrAcctID, V.ObjectID, CONVERT(nvarchar(50), NULL) AS DebtID,
-        D.BaseAmtBefVAT AS BaseAmt, D.OrglAmtBefVAT AS OrglAmt, V.OrglID, V.JobID, V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID,
-        V.ACode5ID, D.Remarks, D.iRow * 2 - 1 AS iRow
-    INTO #L FROM PI_tblPurchasingItem V INNER JOIN PI_tblPurchasingItemDetail D ON D.MRowID = V.MRowID
-    WHERE V.MRowID IN (SELECT MRowID FROM #H)
-    INSERT INTO #L SELECT D.MRowID, D.RowID + '.2', CASE WHEN V.TransID = 'PT' THEN V.DebtAcctID ELSE V.VATAcctID END,
-        CASE WHEN V.TransID = 'PT' THEN V.VATAcctID ELSE V.DebtAcctID END, V.ObjectID, NULL, D.BaseAmtVAT, D.OrglAmtVAT, V.OrglID, V.JobID, V.CostID,
-        V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID, V.ACode5ID, D.Remarks, D.iRow * 2
-    FROM PI_tblPurchasingItem V INNER JOIN PI_tblPurchasingItemDetail D ON D.MRowID = V.MRowID
-    WHERE V.MRowID IN (SELECT MRowID FROM #H) AND V.IsNoneVAT = 0
-    EXEC GJ_spJournalEntry_Write
-    IF @iPost = 1 EXEC GJ_spJournalEntry_Post @MRowID, @Date1, @Date2, 0
-END
-GO
+-- Posting to the ledger (GJ_frmRePost, GJ_spJournalEntry_Post) of the purchase invoices (VP) dated @Date1..@Date2 (MRowID LIKE
+-- @MRowID): the VAT of the receipts they bill, to those receipts' VAT and debt accounts. Through GJ_spJournalEntry_Write.
 CREATE PROCEDURE PI_spPurchasingInvoice_Post @MRowID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @iPost tinyint = 1
 AS
 BEGIN

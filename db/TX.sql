@@ -6,14 +6,14 @@
 CREATE PROCEDURE TX_rptInvoicePayment @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @iData tinyint, @OutputName nvarchar(100)
 AS
 BEGIN
-    SELECT D.DebtID, D.ObjectID, O.ObjectName, O.TAXCode, D.InvNo, ISNULL(D.InvDate, D.DocumentDate) AS InvDate, D.DocumentID, -D.BaseAmt AS BaseAmt,
+    SELECT D.DebtID, D.ObjectID, O.ObjectName, O.TAXCode, D.InvNo, ISNULL(D.InvDate, D.DocumentDate) AS InvDate, D.DocumentID, D.BaseAmt,
         ISNULL(SUM(CASE WHEN G.TransID = 'PV' THEN L.Debit - L.Credit ELSE 0 END), 0) AS CashAmt,
         ISNULL(SUM(CASE WHEN G.TransID = 'BP' THEN L.Debit - L.Credit ELSE 0 END), 0) AS BankAmt,
         ISNULL(SUM(CASE WHEN G.TransID NOT IN ('PV', 'BP') THEN L.Debit - L.Credit ELSE 0 END), 0) AS OtherAmt,
-        -D.BaseBal AS Bal
+        D.BaseBal AS Bal
     INTO #R FROM DM_tblDebtList D LEFT JOIN GJ_tblJournalEntryDetail L ON L.DebtID = D.DebtID AND L.MRowID <> D.MRowID
         LEFT JOIN GJ_tblJournalEntry G ON G.MRowID = L.MRowID LEFT JOIN CF_tblObjectList O ON O.ObjectID = D.ObjectID
-    WHERE D.BaseAmt < 0 AND ISNULL(D.InvNo, '') <> ''
+    WHERE D.DebtAcctID LIKE '3%' AND D.BaseAmt > 0 AND ISNULL(D.InvNo, '') <> ''
         AND EXISTS (SELECT 1 FROM dbo.GJ_ftLedger(@SessionID, @Date1, @Date2, @iData) H WHERE H.MRowID = D.MRowID)
     GROUP BY D.DebtID, D.ObjectID, O.ObjectName, O.TAXCode, D.InvNo, D.InvDate, D.DocumentDate, D.DocumentID, D.BaseAmt, D.BaseBal
     ORDER BY 6, 5

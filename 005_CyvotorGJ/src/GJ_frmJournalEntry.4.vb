@@ -395,7 +395,7 @@ Partial Public Class GJ_frmJournalEntry
         ' One session keys the staged lines and invoices and the header save.
         RowID = JS_NewID()
         If Not BefSave() Then Exit Sub
-        If Not SaveTmp(_dtDetail, "GJ_spJournalEntryDetailTmp_Save", New String() {"RowID", "AccountID", "OffsetID", "ObjectID", "Debit", "Credit", "JobID", "CostID", "ACode1ID", "ACode2ID", "ACode3ID", "ACode4ID", "ACode5ID", "Remarks"}) Then Exit Sub
+        If Not SaveTmp(_dtDetail, "GJ_spJournalEntryDetailTmp_Save", New String() {"RowID", "AccountID", "OffsetID", "ObjectID", "Debit", "Credit", "JobID", "CostID", "ACode1ID", "ACode2ID", "ACode3ID", "ACode4ID", "ACode5ID", "Remarks", "DebtID"}) Then Exit Sub
         If Not SaveTmp(_dtVAT, "GJ_spJournalEntryVATTmp_Save", New String() {"RowID", "VATID", "VATAcctID", "InvObjectID", "InvForm", "InvCode", "InvSeri", "InvNo", "InvDate", "InvName", "InvAddress", "TaxCode", "BaseAmtBefVAT", "BaseAmtVAT", "InvRemarks"}) Then Exit Sub
         If Not AutoID() Then Exit Sub
         If JS_DupEntryID(TransID, lblMRowID.Text, txtDocumentID.Text) Then
