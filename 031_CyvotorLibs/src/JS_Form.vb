@@ -195,6 +195,26 @@ Public Class JS_Form
             e.Cancel = True
         End If
     End Sub
+    ''' <summary>
+    ''' After the screen's own Load has bound its controls: Mono's Binding hands the DBNull of a new list row to a
+    ''' value-type property as it is and fails where .NET gives the property its default, so each binding formats DBNull
+    ''' to that default (a JS_Date then shows today).
+    ''' </summary>
+    Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
+        MyBase.OnLoad(e)
+        BindDBNull(Me)
+    End Sub
+    Private Shared Sub BindDBNull(ByVal _Parent As Control)
+        For Each _Control As Control In _Parent.Controls
+            For Each _Binding As Binding In _Control.DataBindings
+                AddHandler _Binding.Format, AddressOf DBNullFormat
+            Next
+            BindDBNull(_Control)
+        Next
+    End Sub
+    Private Shared Sub DBNullFormat(ByVal sender As Object, ByVal e As ConvertEventArgs)
+        If e.Value Is DBNull.Value AndAlso e.DesiredType IsNot Nothing AndAlso e.DesiredType.IsValueType Then e.Value = Activator.CreateInstance(e.DesiredType)
+    End Sub
     Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.TabText = Me.Text
         ' KeyPreview lets the form handle Enter, F12 and Escape before the focused control sees
