@@ -102,7 +102,8 @@ GO
 -- debt of its own entry; DM_tblDebtList holds one row a debt entry, with the invoice its document records and its balance
 -- from every line naming the debt, amounts as owed (debit less credit; credit less debit on a payable account, 3...).
 -- A debt is closed when it is settled, or with the other closed debts of its object and account (DM_spDebtClear_Calc)
--- while these add up to nothing. The purchases' own posting (PI_spPurchasingItem_Post) is run by their screens.
+-- while these add up to nothing. The purchases' own posting (PI_spPurchasingItem_Post) is run by their screens; the stock
+-- vouchers' postings are IV's, run when the stock part has them.
 CREATE PROCEDURE GJ_spJournalEntry_Post @MRowID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @iPost tinyint = 1
 AS
 BEGIN
@@ -113,9 +114,9 @@ BEGIN
     IF @iPost = 1
     BEGIN
         EXEC CB_spPRVoucher_Post @MRowID, @Date1, @Date2
-        EXEC IV_spIEInventory_Post @MRowID, @Date1, @Date2
-        EXEC IV_spTransferItem_Post @MRowID, @Date1, @Date2
-        EXEC IV_spCombine_Post @MRowID, @Date1, @Date2
+        IF OBJECT_ID('IV_spIEInventory_Post') IS NOT NULL EXEC IV_spIEInventory_Post @MRowID, @Date1, @Date2
+        IF OBJECT_ID('IV_spTransferItem_Post') IS NOT NULL EXEC IV_spTransferItem_Post @MRowID, @Date1, @Date2
+        IF OBJECT_ID('IV_spCombine_Post') IS NOT NULL EXEC IV_spCombine_Post @MRowID, @Date1, @Date2
         EXEC FA_spNewAsset_Post @MRowID, @Date1, @Date2
         EXEC FA_spAdjustment_Post @MRowID, @Date1, @Date2
         EXEC FA_spLiquidation_Post @MRowID, @Date1, @Date2
