@@ -1,0 +1,162 @@
+Imports System.Linq
+Imports System.Reflection
+Imports Cyvotor.CB
+Imports Cyvotor.Libs
+Imports Xunit
+
+''' <summary>
+''' 019_CyvotorCB: a receipt saved through its screen posts cash against the debt it pays; a payment picked from a
+''' request pays what is still open and closes it; the cash reports total two vouchers; the revaluation of a currency's
+''' cash books its difference.
+''' </summary>
+Public Class CBTests
+    Implements IClassFixture(Of SqlServerFixture), IDisposable
+    Private Const _Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+
+    Public Sub New(ByVal _Fixture As SqlServerFixture)
+        AppDomain.CurrentDomain.SetData("DataDirectory", _Fixture.StoreDir)
+        Assert.Equal(0, CInt(Data.JS_sConnectString("")))
+        Common.JS_UserID = "ADMIN" : Common.JS_BranchID = "CN01" : Common.JS_IsAdmin = True
+        Common.JS_IsDesignMode = False
+        Ledger.Master()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Common.JS_IsDesignMode = True
+    End Sub
+
+    Private Shared Function Member(ByVal _Obj As Object, ByVal _Name As String) As Object
+        Return _Obj.GetType().GetProperty(_Name, _Flags).GetValue(_Obj, Nothing)
+    End Function
+
+    ''' <summary>Saves voucher _MRowID of kind _TransID on cash account _Cash with one line (account, object, debt, amount).</summary>
+    Private Shared Sub Voucher(ByVal _MRowID As String, ByVal _TransID As String, ByVal _Date As Date, ByVal _Cash As String, ByVal _OrglID As String,
+                               ByVal _Rate As Decimal, ByVal _Acct As String, ByVal _Object As String, ByVal _DebtID As String, ByVal _Orgl As Decimal,
+                               Optional ByVal _DPRMRowID As String = "", Optional ByVal _DPRDRowID As String = "")
+        Dim _Session As String = Funs.JS_NewID()
+        Assert.True(Data.JS_fExecuteNonQuery("CB_spPRVoucherDetailTmp_Save",
+            {"@SRowID", "@DPRMRowID", "@DPRDRowID", "@OffAcctID1", "@ObjectID", "@DebtID", "@OrglID", "@OrglRate", "@VATID", "@OffAcctID2", "@OrglAmt1",
+             "@BaseAmt1", "@OrglAmt2", "@BaseAmt2", "@OrglAmt", "@BaseAmt", "@JobID", "@CostID", "@ACode1ID", "@ACode2ID", "@ACode3ID", "@ACode4ID",
+             "@ACode5ID", "@InvForm", "@InvCode", "@InvSeri", "@InvNo", "@InvDate", "@InvName", "@InvAddress", "@TaxCode", "@InvRemarks", "@InvMode",
+             "@IsImpInv", "@Remarks", "@iRow", "@SessionID"},
+            {"", _DPRMRowID, _DPRDRowID, _Acct, _Object, _DebtID, _OrglID, _Rate, "", "", _Orgl, _Orgl * _Rate, 0D, 0D, _Orgl, _Orgl * _Rate, "", "", "",
+             "", "", "", "", "", "", "", "", DBNull.Value, "", "", "", "", "", False, "", 1, _Session}, True))
+        Assert.True(Data.JS_fExecuteNonQuery("CB_spPRVoucher_Save",
+            {"@MRowID", "@DocumentID", "@DocumentDate", "@MemoVN", "@MemoEG", "@OrglID", "@OrglRate", "@ObjectID", "@ProfileID", "@BranchID",
+             "@TransID", "@CashAcctID", "@PRTypeID", "@Payer", "@OrglAmt", "@BaseAmt", "@VoucherCount", "@VoucherNumber", "@BankVoucher", "@ShiftID",
+             "@iData", "@iApp", "@iStatus", "@AutomaticText", "@CreatorID", "@iSave", "@SessionID"},
+            {_MRowID, _MRowID, _Date, _MRowID, "", _OrglID, _Rate, _Object, "", "CN01", _TransID, _Cash, "", "", _Orgl, _Orgl * _Rate, "1", "", "", "",
+             1, 2, 0, "", "ADMIN", 2, _Session}, True))
+    End Sub
+
+    Private Shared Function Bal(ByVal _DebtID As String) As Decimal
+        Return CDec(Data.JS_fReturn1Value("SELECT BaseBal FROM DM_tblDebtList WHERE DebtID='" & _DebtID & "'", True))
+    End Function
+
+    <Fact>
+    Public Sub ReceiptVoucher_SavedFromItsScreenDebitsCashAndPaysTheDebt()
+        Ledger.Entry("SALE1", #12/2/2026#, 1, New Object() {"131", "511", "KH1", 900D, 0D}, New Object() {"511", "131", "", 0D, 900D})
+        Using _Form As New CB_frmReceiptVoucher With {.MenuAllow = New JS_MenuAllow("RV")}
+            Dim _Handle As IntPtr = _Form.Handle
+            _Form.GetType().GetMethod("Me_Load", _Flags).Invoke(_Form, {_Form, EventArgs.Empty})
+            _Form.Status = JS_eStatus.AddNew
+            Dim _MRowID As String = Funs.JS_NewID()
+            CType(Member(_Form, "lblMRowID"), DevComponents.DotNetBar.LabelItem).Text = _MRowID
+            CType(Member(_Form, "cldDocumentDate"), JS_Date).Value = #12/12/2026#
+            CType(Member(_Form, "cmbBranchID"), JS_ComboEx).Text = "CN01"
+            CType(Member(_Form, "txtMemoVN"), JS_TextBox).Text = "Thu KH1"
+            CType(Member(_Form, "cmbProfileID"), JS_ComboEx).Text = "RV01"
+            CType(Member(_Form, "cmbCashAcctID"), JS_ComboEx).Text = "1111"
+            CType(Member(_Form, "cmbOrglID"), JS_ComboEx).Text = "VND"
+            CType(Member(_Form, "nudOrglRate"), JS_NumericUpDown).Value = 1
+            CType(Member(_Form, "nudOrglAmt"), JS_NumericUpDown).Value = 600
+            _Form.GetType().GetMethod("LoadDetail", _Flags).Invoke(_Form, {""})
+            Dim _dt As DataTable = CType(_Form.GetType().GetField("_detailTable", _Flags).GetValue(_Form), DataTable)
+            Subs.JS_sDataAddRow(_dt)
+            With _dt.Rows(0)
+                .Item("OffAcctID1") = "131" : .Item("ObjectID") = "KH1" : .Item("DebtID") = "SALE1" : .Item("RefID") = "SALE1" : .Item("IsDebt") = 1
+                .Item("OrglID") = "VND" : .Item("OrglRate") = 1D : .Item("OrglAmt1") = 600D : .Item("BaseAmt1") = 600D : .Item("OrglAmt") = 600D
+                .Item("BaseAmt") = 600D
+            End With
+            _Form.GetType().GetMethod("JS_ActionBar1_SaveClick", _Flags).Invoke(_Form, {_Form, EventArgs.Empty})
+            Dim _Lines As DataTable = Data.JS_fReturnDataTable("SELECT AccountID, Debit, Credit, DebtID FROM GJ_tblJournalEntryDetail WHERE MRowID=@ID",
+                                                              {"@ID"}, {_MRowID}, False)
+            Assert.Equal(600D, Ledger.Amount(_Lines, "AccountID='1111'", "Debit"))
+            Assert.Equal("SALE1", _Lines.Select("AccountID='131'")(0)("DebtID"))
+            Assert.Equal(300D, Bal("SALE1"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Payment_FromARequestPaysWhatIsOpenAndClosesItOncePaid()
+        Data.JS_fExecuteNonQuery("UPDATE CB_tblSetup SET IsDPAutoClose = 1")
+        Ledger.Entry("BUY1", #12/3/2026#, 1, New Object() {"156", "331", "NCC1", 500D, 0D}, New Object() {"331", "156", "NCC1", 0D, 500D})
+        Dim _Session As String = Funs.JS_NewID()
+        Data.JS_fExecuteNonQuery("DM_spDebtBalList_Save", {"@SessionID", "@DebtID", "@Memo"}, {_Session, "BUY1", "Trả"}, True)
+        Dim _Line As DataRow = Data.JS_fReturnDataTable("CB_spPRRequestDetail_DEBT", {"@TransID", "@SessionID"}, {"DP", _Session}, True).Rows(0)
+        Assert.Equal(500D, CDec(_Line("BaseAmt1")))
+        Data.JS_fExecuteNonQuery("CB_spPRRequestDetailTmp_Save",
+            {"@SRowID", "@DebtID", "@OrglID", "@OrglRate", "@VATID", "@OrglAmt1", "@BaseAmt1", "@OrglAmt2", "@BaseAmt2", "@JobID", "@CostID", "@ACode1ID",
+             "@ACode2ID", "@ACode3ID", "@ACode4ID", "@ACode5ID", "@InvSeri", "@InvNo", "@InvDate", "@InvName", "@InvAddress", "@TaxCode", "@InvRemarks",
+             "@InvMode", "@IsImpInv", "@Remarks", "@iRow", "@SessionID"},
+            {"DPL1", "BUY1", "VND", 1D, "", 500D, 500D, 0D, 0D, "", "", "", "", "", "", "", "", "", DBNull.Value, "", "", "", "", "", False, "", 1, _Session}, True)
+        Assert.True(Data.JS_fExecuteNonQuery("CB_spPRRequest_Save",
+            {"@MRowID", "@DocumentID", "@DocumentDate", "@RequestDate", "@MemoVN", "@MemoEG", "@OrglID", "@OrglRate", "@ObjectID", "@ProfileID",
+             "@BranchID", "@TransID", "@PRTypeID", "@Payer", "@OrglAmt", "@BaseAmt", "@VoucherNumber", "@iApp", "@iStatus", "@AutomaticText",
+             "@CreatorID", "@iSave", "@SessionID"},
+            {"DP1", "DP1", #12/4/2026#, #12/5/2026#, "Đề nghị", "", "VND", 1D, "NCC1", "", "CN01", "DP", "", "", 500D, 500D, "", 2, 0, "", "ADMIN", 2, _Session}, True))
+        Assert.True(CBool(Data.JS_fReturn1Value("SELECT IsHadDRP FROM DM_tblDebtList WHERE DebtID='BUY1'", False)))
+        ' A first payment of 200 leaves 300 of the request to pay; paying that closes it.
+        Voucher("PV1", "PV", #12/6/2026#, "1111", "VND", 1D, "331", "NCC1", "BUY1", 200D, "DP1", "DPL1")
+        Dim _Picked As String = Funs.JS_NewID()
+        Data.JS_fExecuteNonQuery("CB_spPRRequestList_Save", {"@SessionID", "@MRowID"}, {_Picked, "DP1"}, True)
+        Dim _Open As DataTable = Data.JS_fReturnDataTable("CB_spPRVoucherDetail_PRQ", {"@SessionID"}, {_Picked}, True)
+        Assert.Equal(300D, CDec(_Open.Rows(0)("BaseAmt1")))
+        Assert.Equal("331", _Open.Rows(0)("OffAcctID1"))
+        Voucher("PV2", "PV", #12/7/2026#, "1111", "VND", 1D, "331", "NCC1", "BUY1", 300D, "DP1", "DPL1")
+        Assert.True(CBool(Data.JS_fReturn1Value("SELECT IsClosed FROM CB_tblPRRequest WHERE MRowID='DP1'", False)))
+        Assert.Equal(0D, Bal("BUY1"))
+        ' Deleting a payment opens its part of the debt again.
+        Assert.True(Data.JS_fExecuteNonQuery("CB_spPRVoucher_Del", {"@MRowID"}, {"PV2"}, True))
+        Assert.Equal(300D, Bal("BUY1"))
+    End Sub
+
+    <Fact>
+    Public Sub CashReports_TotalTheReceiptsAndPaymentsOfTwoVouchers()
+        Voucher("RV5", "RV", #11/3/2026#, "1111", "VND", 1D, "711", "", "", 800D)
+        Voucher("PV5", "PV", #11/9/2026#, "1111", "VND", 1D, "642", "", "", 350D)
+        Dim _Session As String = Ledger.Session("CashAcctID", "AccountID='1111'")
+        Dim _Keys As String() = {"@SessionID", "@Date1", "@Date2", "@iData"}
+        Dim _Trial As DataTable = Ledger.Report("CB_rptCashTrial", "_CB_tmpCashTrial", _Keys, {_Session, #11/1/2026#, #11/30/2026#, 1})
+        Assert.Equal(800D, Ledger.Amount(_Trial, "", "Debit"))
+        Assert.Equal(350D, Ledger.Amount(_Trial, "", "Credit"))
+        Assert.Equal(450D, Ledger.Amount(_Trial, "", "BaseEnd"))
+        Dim _Book As DataTable = Ledger.Report("CB_rptCashLedger2", "_CB_tmpCashLedger", _Keys, {_Session, #11/1/2026#, #11/30/2026#, 1})
+        Assert.Equal(450D, CDec(_Book.Select("DocumentID='PV5'")(0)("BaseEnd")))
+        Assert.Equal("642", _Book.Select("DocumentID='PV5'")(0)("OffsetID"))
+        Dim _Receipts As DataTable = Ledger.Report("CB_rptJournalReceipt", "_CB_tmpJournalReceipt", {"@SessionID", "@Date1", "@Date2", "@ObjectID", "@iData"},
+                                                   {_Session, #11/1/2026#, #11/30/2026#, "%", 1})
+        Assert.Equal(1, _Receipts.Rows.Count)
+        Assert.Equal("711", _Receipts.Rows(0)("AccountID"))
+    End Sub
+
+    <Fact>
+    Public Sub CashBalAdj_BooksTheDifferenceOfACurrencysCashAtTheNewRate()
+        Voucher("RVU", "RV", #10/5/2026#, "1112", "USD", 25000D, "711", "", "", 100D)
+        Dim _Adj As DataTable = Data.JS_fReturnDataTable("CB_spCashBalAdj_Load", {"@DateBal", "@BranchID", "@OrglID", "@OrglRate", "@iData"},
+                                                         {#10/31/2026#, "CN01", "USD", 26000D, 1}, True)
+        Dim _Row As DataRow = _Adj.Rows(0)
+        Assert.Equal(-100000D, CDec(_Row("BaseDiff")))
+        Dim _Session As String = Funs.JS_NewID()
+        Data.JS_fExecuteNonQuery("CB_spCashBalAdjTmp_Save",
+            {"@MRowID", "@DocumentID", "@DocumentDate", "@OrglID", "@OrglRate", "@MemoVN", "@MemoEG", "@TransID", "@BranchID", "@iData", "@CashAcctID",
+             "@OffAcctID", "@BaseDiff", "@PRTypeID", "@JobID", "@CostID", "@ACode1ID", "@ACode2ID", "@ACode3ID", "@ACode4ID", "@ACode5ID", "@Remarks",
+             "@AutomaticText", "@SessionID"},
+            {_Row("MRowID"), "ADJ1", #10/31/2026#, "USD", 26000D, "Đánh giá lại", "", "RV", "CN01", 1, "1112", "515", _Row("BaseDiff"), "", "", "", "", "",
+             "", "", "", "", "", _Session}, True)
+        Assert.True(Data.JS_fExecuteNonQuery("CB_spCashBalAdj_Save", {"@SessionID", "@DocumentDate", "@CreatorID"}, {_Session, #10/31/2026#, "ADMIN"}, True))
+        Dim _Cash As DataTable = Data.JS_fReturnDataTable("CB_spCashBal_Rate", {"@MRowID", "@AccountID", "@OrglID", "@iData"}, {"", "1112", "USD", 1}, True)
+        Assert.Equal(100D, CDec(_Cash.Rows(0)("OrglBal")))
+        Assert.Equal(2600000D, CDec(_Cash.Rows(0)("BaseBal")))
+    End Sub
+End Class
