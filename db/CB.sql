@@ -301,7 +301,7 @@ GO
 CREATE PROCEDURE CB_spPRRequest_Save @MRowID nvarchar(50), @DocumentID nvarchar(50), @DocumentDate datetime, @RequestDate datetime,
     @MemoVN nvarchar(500), @MemoEG nvarchar(500), @OrglID nvarchar(10), @OrglRate decimal(28, 4), @ObjectID nvarchar(50),
     @ProfileID nvarchar(50), @BranchID nvarchar(50), @TransID nvarchar(50), @PRTypeID nvarchar(50), @Payer nvarchar(250),
-    @OrglAmt decimal(28, 4), @BaseAmt decimal(28, 4), @VoucherNumber nvarchar(50), @iApp tinyint, @iStatus tinyint,
+    @OrglAmt decimal(28, 4), @BaseAmt decimal(28, 4), @VoucherNumber nvarchar(50), @iApp tinyint = 0, @iStatus tinyint = 0,
     @AutomaticText nvarchar(50), @CreatorID nvarchar(50), @iSave tinyint, @SessionID nvarchar(50)
 AS
 BEGIN
@@ -438,24 +438,31 @@ BEGIN
     EXEC GJ_spJournalEntry_Post @MRowID, '2000-01-01', '2000-01-01', 0
 END
 GO
--- A receipt or payment line for each debt picked under @SessionID (AL_frmDebtBalList), for its balance now.
+-- A receipt or payment line for each debt picked under @SessionID (AL_frmDebtBalList), for its balance now, with every
+-- column of a voucher line (the screen merges it into its lines).
 CREATE PROCEDURE CB_spPRVoucherDetail_DEBT @TransID nvarchar(50), @SessionID nvarchar(50)
 AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, '' AS DPRMRowID, '' AS DPRDRowID, L.DebtAcctID AS OffAcctID1, L.ObjectID, L.DebtID,
         L.DocumentID AS RefID, ISNULL(L.OrglID, S.BaseID) AS OrglID, CONVERT(decimal(28, 4), CASE WHEN L.OrglBal = 0 THEN 1 ELSE L.BaseBal / L.OrglBal END) AS OrglRate,
         ABS(L.OrglBal) AS OrglAmt1, ABS(L.BaseBal) AS BaseAmt1, CONVERT(decimal(28, 4), 0) AS OrglAmt2, CONVERT(decimal(28, 4), 0) AS BaseAmt2,
-        ABS(L.OrglBal) AS OrglAmt, ABS(L.BaseBal) AS BaseAmt, CONVERT(nvarchar(500), T.Memo) AS Remarks, 1 AS IsDebt, 0 AS IsCash
+        ABS(L.OrglBal) AS OrglAmt, ABS(L.BaseBal) AS BaseAmt, CONVERT(nvarchar(500), T.Memo) AS Remarks, 1 AS IsDebt, 0 AS IsCash,
+        ABS(L.BaseBal) AS BaseAmtAftVAT, V.VATID, V.OffAcctID2, V.JobID, V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID, V.ACode5ID,
+        V.InvForm, V.InvCode, V.InvSeri, V.InvNo, V.InvDate, V.InvName, V.InvAddress, V.TaxCode, V.InvRemarks, V.InvMode, V.IsImpInv, V.iRow
     FROM DM_tblDebtBalListTmp T INNER JOIN DM_tblDebtList L ON L.DebtID = T.DebtID LEFT JOIN AP_tblSetup S ON S.IsActive = 1
+        LEFT JOIN CB_tblPRVoucherDetail V ON 1 = 0
     WHERE T.SessionID = @SessionID
 GO
--- A request line for each debt picked under @SessionID, for its balance now.
+-- A request line, with every column of one, for each debt picked under @SessionID, for its balance now.
 CREATE PROCEDURE CB_spPRRequestDetail_DEBT @TransID nvarchar(50), @SessionID nvarchar(50)
 AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, L.DebtID, L.DocumentID AS RefID, ISNULL(L.OrglID, S.BaseID) AS OrglID,
         CONVERT(decimal(28, 4), CASE WHEN L.OrglBal = 0 THEN 1 ELSE L.BaseBal / L.OrglBal END) AS OrglRate, ABS(L.OrglBal) AS OrglAmt1, ABS(L.BaseBal) AS BaseAmt1,
         CONVERT(decimal(28, 4), 0) AS OrglAmt2, CONVERT(decimal(28, 4), 0) AS BaseAmt2, ABS(L.OrglBal) AS OrglAmt, ABS(L.BaseBal) AS BaseAmt,
-        CONVERT(nvarchar(500), T.Memo) AS Remarks
+        CONVERT(nvarchar(500), T.Memo) AS Remarks, CONVERT(decimal(28, 4), 0) AS OrglAmtCB, R.VATID, R.JobID, R.CostID, R.ACode1ID, R.ACode2ID,
+        R.ACode3ID, R.ACode4ID, R.ACode5ID, R.InvSeri, R.InvNo, R.InvDate, R.InvName, R.InvAddress, R.TaxCode, R.InvRemarks, R.InvMode, R.IsImpInv,
+        R.iRow
     FROM DM_tblDebtBalListTmp T INNER JOIN DM_tblDebtList L ON L.DebtID = T.DebtID LEFT JOIN AP_tblSetup S ON S.IsActive = 1
+        LEFT JOIN CB_tblPRRequestDetail R ON 1 = 0
     WHERE T.SessionID = @SessionID
 GO
 -- The open requests (TransID DR or DP) of an object in one currency, with what vouchers have not yet paid (OrglBal).
@@ -472,7 +479,8 @@ CREATE PROCEDURE CB_spPRRequestList_Save @SessionID nvarchar(50), @MRowID nvarch
 AS
     INSERT INTO AP_tblSessionList (SessionID, CFID, CodeID) VALUES (@SessionID, 'DPRMRowID', @MRowID)
 GO
--- A voucher line for each unpaid request line of the requests picked under @SessionID (CB_spPRRequestList_Save).
+-- A voucher line, with every column of one, for each unpaid request line of the requests picked under @SessionID
+-- (CB_spPRRequestList_Save).
 CREATE PROCEDURE CB_spPRVoucherDetail_PRQ @SessionID nvarchar(50)
 AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, R.MRowID AS DPRMRowID, D.RowID AS DPRDRowID, L.DebtAcctID AS OffAcctID1, R.ObjectID,
@@ -480,12 +488,14 @@ AS
         D.BaseAmt - ISNULL(P.BaseAmt, 0) AS BaseAmt1, CONVERT(decimal(28, 4), 0) AS OrglAmt2, CONVERT(decimal(28, 4), 0) AS BaseAmt2,
         D.OrglAmt - ISNULL(P.OrglAmt, 0) AS OrglAmt, D.BaseAmt - ISNULL(P.BaseAmt, 0) AS BaseAmt, D.JobID, D.CostID, D.ACode1ID, D.ACode2ID,
         D.ACode3ID, D.ACode4ID, D.ACode5ID, D.InvSeri, D.InvNo, D.InvDate, D.InvName, D.InvAddress, D.TaxCode, D.Remarks,
-        CASE WHEN ISNULL(D.DebtID, '') = '' THEN 0 ELSE 1 END AS IsDebt, 0 AS IsCash
+        CASE WHEN ISNULL(D.DebtID, '') = '' THEN 0 ELSE 1 END AS IsDebt, 0 AS IsCash, D.BaseAmt - ISNULL(P.BaseAmt, 0) AS BaseAmtAftVAT,
+        V.OffAcctID2, V.InvForm, V.InvCode, D.InvRemarks, D.InvMode, D.IsImpInv, D.iRow
     FROM AP_tblSessionList S INNER JOIN CB_tblPRRequest R ON R.MRowID = S.CodeID
         INNER JOIN CB_tblPRRequestDetail D ON D.MRowID = R.MRowID
         LEFT JOIN DM_tblDebtList L ON L.DebtID = D.DebtID
         LEFT JOIN (SELECT DPRDRowID, SUM(OrglAmt) AS OrglAmt, SUM(BaseAmt) AS BaseAmt FROM CB_tblPRVoucherDetail GROUP BY DPRDRowID) P
             ON P.DPRDRowID = D.RowID
+        LEFT JOIN CB_tblPRVoucherDetail V ON 1 = 0
     WHERE (S.SessionID = @SessionID) AND (S.CFID = 'DPRMRowID') AND (D.OrglAmt > ISNULL(P.OrglAmt, 0))
     ORDER BY R.DocumentID, D.iRow
 GO

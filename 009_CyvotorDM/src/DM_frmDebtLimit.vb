@@ -2,8 +2,8 @@ Imports Cyvotor.Libs
 Imports Cyvotor.Libs.Common
 
 ''' <summary>
-''' The debt limit of each object (DM_tblDebtLimit): found through the list's search bar, edited in the
-''' list and saved row by row (DM_spDebtLimit_Save).
+''' The debt limit of each object (every object of CF_tblObjectList, 0 without one in DM_tblDebtLimit): found through the
+''' list's search bar, edited in the list and saved row by row (DM_spDebtLimit_Save).
 ''' </summary>
 Public Class DM_frmDebtLimit
     Private _dt As New DataTable
@@ -18,7 +18,8 @@ Public Class DM_frmDebtLimit
             .IsUseSummaryBar = False
             .ReadOnly = True
             .CreatePanel()
-            .SQLSelect = "SELECT * FROM DM_tblDebtLimit"
+            .SQLSelect = "SELECT * FROM (SELECT O.ObjectID, O.ObjectName, ISNULL(L.DebtLimit, 0) AS DebtLimit, L.CreatorID, L.CreatedDate " &
+                "FROM CF_tblObjectList O LEFT JOIN DM_tblDebtLimit L ON L.ObjectID = O.ObjectID) AS L"
             .SQLOrder = "ObjectID"
         End With
     End Sub
