@@ -1240,3 +1240,135 @@ BEGIN
     ORDER BY U.UserID
 END
 GO
+
+------------------------------------------------------------------------------------------------------------------------
+-- Administration screens (023): branches, users, rights copy, periods, document types, approvals, data transfer
+------------------------------------------------------------------------------------------------------------------------
+CREATE PROCEDURE AP_spBranchList_Save @BranchID nvarchar(50), @BranchName nvarchar(250), @BranchAddress nvarchar(500), @TAXCode nvarchar(50),
+    @CodeID nvarchar(10), @Tel nvarchar(50), @Fax nvarchar(50), @Email nvarchar(250), @Web nvarchar(250), @Director nvarchar(100),
+    @Title nvarchar(100), @InsurCode nvarchar(50), @Slogan nvarchar(250), @IsLocked bit, @CreatorID nvarchar(50)
+AS
+BEGIN
+    IF NOT EXISTS (SELECT 1 FROM AP_tblBranchList WHERE BranchID = @BranchID)
+        INSERT INTO AP_tblBranchList (BranchID, BranchName, CreatorID) VALUES (@BranchID, @BranchName, @CreatorID)
+    UPDATE AP_tblBranchList SET BranchName = @BranchName, BranchAddress = @BranchAddress, TAXCode = @TAXCode, CodeID = @CodeID, Tel = @Tel,
+        Fax = @Fax, Email = @Email, Web = @Web, Director = @Director, Title = @Title, InsurCode = @InsurCode, Slogan = @Slogan,
+        IsLocked = @IsLocked
+    WHERE BranchID = @BranchID
+END
+GO
+CREATE PROCEDURE AP_spBranchList_Del @BranchID nvarchar(50)
+AS
+    DELETE FROM AP_tblBranchList WHERE BranchID = @BranchID
+GO
+-- The password is not touched here: the screen stores a typed one through AP_spUserList_Pass.
+CREATE PROCEDURE AP_spUserList_Save @UserID nvarchar(50), @UserName nvarchar(100), @IsGroup bit, @BranchID nvarchar(50),
+    @DepartmentID nvarchar(50), @EmailAddress nvarchar(250), @IsAdmin bit, @IsLocked bit, @IsERP bit, @IsHRM bit, @IsSME bit,
+    @CreatorID nvarchar(50)
+AS
+BEGIN
+    IF NOT EXISTS (SELECT 1 FROM AP_tblUserList WHERE UserID = @UserID)
+        INSERT INTO AP_tblUserList (UserID, UserName, CreatorID) VALUES (@UserID, @UserName, @CreatorID)
+    UPDATE AP_tblUserList SET UserName = @UserName, IsGroup = @IsGroup, BranchID = @BranchID, DepartmentID = @DepartmentID,
+        EmailAddress = @EmailAddress, IsAdmin = @IsAdmin, IsLocked = @IsLocked, IsERP = @IsERP, IsHRM = @IsHRM, IsSME = @IsSME
+    WHERE UserID = @UserID
+END
+GO
+-- A user or group goes with its group links and its rights.
+CREATE PROCEDURE AP_spUserList_Del @UserID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM AP_tblUserMap WHERE UserID = @UserID OR GroupID = @UserID
+    DELETE FROM AP_tblMenuAllow WHERE UserID = @UserID
+    DELETE FROM AP_tblUserAllow WHERE UserID = @UserID
+    DELETE FROM AP_tblUserList WHERE UserID = @UserID
+END
+GO
+-- User 2 gets user 1's rights on the menus of the module that the application @iApp shows (AP_spMenuAllow_Load's menus).
+CREATE PROCEDURE AP_spMenuAllow_Copy @UserID1 nvarchar(50), @UserID2 nvarchar(50), @ModuleID nvarchar(10), @iApp tinyint
+AS
+BEGIN
+    DELETE FROM AP_tblMenuAllow WHERE UserID = @UserID2 AND MenuID IN (SELECT MenuID FROM AP_tblMenuList
+        WHERE (ModuleID = @ModuleID) AND ((@iApp = 0 AND IsERP = 1) OR (@iApp = 1 AND IsHRM = 1) OR (@iApp NOT IN (0, 1) AND IsSME = 1)))
+    INSERT INTO AP_tblMenuAllow (UserID, MenuID, IsRun, IsAdd, IsEdit, IsDel, IsPrt, IsAP, IsRL, IsCL, IsOP, IsLK, IsUL, iPri)
+    SELECT @UserID2, A.MenuID, A.IsRun, A.IsAdd, A.IsEdit, A.IsDel, A.IsPrt, A.IsAP, A.IsRL, A.IsCL, A.IsOP, A.IsLK, A.IsUL, A.iPri
+    FROM AP_tblMenuAllow A INNER JOIN AP_tblMenuList M ON M.MenuID = A.MenuID
+    WHERE (A.UserID = @UserID1) AND (M.ModuleID = @ModuleID)
+        AND ((@iApp = 0 AND M.IsERP = 1) OR (@iApp = 1 AND M.IsHRM = 1) OR (@iApp NOT IN (0, 1) AND M.IsSME = 1))
+END
+GO
+-- A period's payroll dates and lock (the period itself is made by Libs JS_DateList).
+CREATE PROCEDURE AP_spPeriodList_Save @PeriodID nvarchar(7), @HRDate1 datetime, @HRDate2 datetime, @IsLocked bit
+AS
+    UPDATE AP_tblPeriodList SET HRDate1 = @HRDate1, HRDate2 = @HRDate2, IsLocked = ISNULL(@IsLocked, 0) WHERE PeriodID = @PeriodID
+GO
+CREATE PROCEDURE AP_spTransSetup_Save @TransID nvarchar(50), @CodeID nvarchar(3), @AutomaticID nvarchar(50), @PeriodID1 nvarchar(7),
+    @PeriodID2 nvarchar(7), @Barcode nvarchar(3), @IsAuto bit, @IsApp bit, @IsMsg bit, @IsDisable bit, @iApp tinyint
+AS
+    UPDATE AP_tblTransList SET CodeID = @CodeID, AutomaticID = @AutomaticID, PeriodID1 = @PeriodID1, PeriodID2 = @PeriodID2,
+        Barcode = @Barcode, IsAuto = ISNULL(@IsAuto, 0), IsApp = ISNULL(@IsApp, 0), IsMsg = ISNULL(@IsMsg, 0),
+        IsDisable = ISNULL(@IsDisable, 0), iApp = ISNULL(@iApp, 0)
+    WHERE TransID = @TransID
+GO
+-- Who approves a branch's documents of a type, at which level and up to which amount (IsOver: also above it).
+CREATE TABLE AP_tblApproval (
+    BranchID nvarchar(50) NOT NULL,
+    TransID nvarchar(50) NOT NULL,
+    UserID nvarchar(50) NOT NULL,
+    iLevel tinyint NOT NULL DEFAULT 1,
+    MaxAmount decimal(28, 4) NOT NULL DEFAULT 0,
+    IsOver bit NOT NULL DEFAULT 0,
+    Remarks nvarchar(250) NULL,
+    PRIMARY KEY (BranchID, TransID, UserID)
+)
+GO
+CREATE PROCEDURE AP_spApproval_Load @BranchID nvarchar(50), @TransID nvarchar(50)
+AS
+    SELECT A.UserID, U.UserName, A.iLevel, A.MaxAmount, A.IsOver, A.Remarks
+    FROM AP_tblApproval A LEFT JOIN AP_tblUserList U ON U.UserID = A.UserID
+    WHERE (A.BranchID = @BranchID) AND (A.TransID = @TransID) ORDER BY A.iLevel, A.UserID
+GO
+-- One approver of the set the screen rewrites (after AP_spApproval_Del); its empty new line is no approver.
+CREATE PROCEDURE AP_spApproval_Save @BranchID nvarchar(50), @TransID nvarchar(50), @UserID nvarchar(50), @MaxAmount decimal(28, 4),
+    @IsOver bit, @iLevel tinyint, @Remarks nvarchar(250)
+AS
+    IF ISNULL(@UserID, '') <> ''
+        INSERT INTO AP_tblApproval (BranchID, TransID, UserID, iLevel, MaxAmount, IsOver, Remarks)
+        VALUES (@BranchID, @TransID, @UserID, ISNULL(@iLevel, 1), ISNULL(@MaxAmount, 0), ISNULL(@IsOver, 0), @Remarks)
+GO
+CREATE PROCEDURE AP_spApproval_Del @BranchID nvarchar(50), @TransID nvarchar(50)
+AS
+    DELETE FROM AP_tblApproval WHERE BranchID = @BranchID AND TransID = @TransID
+GO
+-- Brings the lists of an earlier database on this server (@DataName) into this one: version 1 adds the codes this
+-- database lacks, version 2 also takes the earlier rows over this database's where a code is in both.
+CREATE PROCEDURE AP_spDataTransfer1 @DataName nvarchar(128), @CreatorID nvarchar(50), @IsReplace bit = 0
+AS
+BEGIN
+    DECLARE @Src nvarchar(200), @List nvarchar(max), @Item nvarchar(200), @Table nvarchar(100), @Key nvarchar(100), @k int
+    SET @Src = '[' + REPLACE(@DataName, ']', ']]') + '].dbo.'
+    IF DB_ID(@DataName) IS NULL
+    BEGIN
+        RAISERROR ('Database %s does not exist.', 16, 1, @DataName)
+        RETURN
+    END
+    SET @List = 'AP_tblBranchList:BranchID,AP_tblDepartmentList:DepartmentID,CF_tblAccountList:AccountID,CF_tblUMList:UMID,'
+        + 'CF_tblItemGrpList:ItemGrpID,CF_tblItemList:ItemID,CF_tblStoreList:StoreID,CF_tblObjectList:ObjectID,'
+    WHILE CHARINDEX(',', @List) > 0
+    BEGIN
+        SET @Item = LEFT(@List, CHARINDEX(',', @List) - 1)
+        SET @List = SUBSTRING(@List, CHARINDEX(',', @List) + 1, LEN(@List))
+        SET @k = CHARINDEX(':', @Item)
+        SET @Table = LEFT(@Item, @k - 1)
+        SET @Key = SUBSTRING(@Item, @k + 1, LEN(@Item))
+        IF @IsReplace = 1
+            EXEC ('DELETE FROM ' + @Table + ' WHERE ' + @Key + ' IN (SELECT ' + @Key + ' FROM ' + @Src + @Table + ')')
+        EXEC ('INSERT INTO ' + @Table + ' SELECT S.* FROM ' + @Src + @Table + ' S WHERE NOT EXISTS (SELECT 1 FROM ' + @Table
+            + ' T WHERE T.' + @Key + ' = S.' + @Key + ')')
+    END
+END
+GO
+CREATE PROCEDURE AP_spDataTransfer2 @DataName nvarchar(128), @CreatorID nvarchar(50)
+AS
+    EXEC AP_spDataTransfer1 @DataName, @CreatorID, 1
+GO

@@ -511,3 +511,12 @@ RETURN (
         ORDER BY X.BeginDate DESC)
 )
 GO
+-- Every branch with its payroll periods (023 HR_frmPeriodLocked); a branch without its own has the AP setup's.
+CREATE PROCEDURE HR_spPeriodLocked_Load
+AS
+    SELECT B.BranchID, B.BranchName, ISNULL(P.PeriodID, S.PeriodID) AS PeriodID, ISNULL(P.PeriodID1, S.PeriodID1) AS PeriodID1,
+        ISNULL(P.PeriodID2, S.PeriodID2) AS PeriodID2
+    FROM AP_tblBranchList B LEFT JOIN HR_tblPeriodLocked P ON P.BranchID = B.BranchID
+        LEFT JOIN AP_tblSetup S ON S.IsActive = 1
+    ORDER BY B.BranchID
+GO

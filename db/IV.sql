@@ -539,3 +539,30 @@ AS
     GROUP BY D.LocationID, D.ItemID, I.ItemName, I.InvUMID, D.ColorID, D.ItemSize
     ORDER BY D.LocationID, D.ItemID
 GO
+-- Closing stock at @DateEnd by branch, store and item (033 IV_rptItemStoreEnd02C): every receipt (purchases, stock
+-- receipts, transfers in) less every issue (sales, stock issues, transfers out) dated up to then, for the branches,
+-- stores and item groups picked under @SessionID and the items matching @ItemID; into z<OutputName>_IV_tmpItemStoreEnd02C.
+CREATE PROCEDURE IV_rptItemStoreEnd02C @SessionID nvarchar(50), @DateEnd datetime, @ItemID nvarchar(50) = '%', @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @Name nvarchar(300), @SQL nvarchar(max)
+    SET @Name = 'z' + @OutputName + '_IV_tmpItemStoreEnd02C'
+    IF OBJECT_ID(@Name) IS NOT NULL EXEC ('DROP TABLE [' + @Name + ']')
+    SET @SQL = 'SELECT X.BranchID, X.StoreID, S.StoreName, X.ItemID, I.ItemName, I.InvUMID, I.ItemGrpID, SUM(X.InvQty) AS EndQty, SUM(X.Amount) AS EndAmt '
+        + 'INTO [' + @Name + '] FROM ('
+        + 'SELECT M.BranchID, M.DocumentDate, D.StoreID, D.ItemID, D.InvQty, D.BaseAmtBefVAT AS Amount FROM PI_tblPurchasingItem M INNER JOIN PI_tblPurchasingItemDetail D ON D.MRowID = M.MRowID '
+        + 'UNION ALL SELECT M.BranchID, M.DocumentDate, D.StoreID, D.ItemID, -D.InvQty, -D.AmtCost FROM SI_tblSellingItem M INNER JOIN SI_tblSellingItemDetail D ON D.MRowID = M.MRowID '
+        + 'UNION ALL SELECT M.BranchID, M.DocumentDate, D.StoreID, D.ItemID, CASE WHEN M.TransID = ''IE'' THEN -D.InvQty ELSE D.InvQty END, '
+        + 'CASE WHEN M.TransID = ''IE'' THEN -D.CostAmt ELSE D.CostAmt END FROM IV_tblIEInventory M INNER JOIN IV_tblIEInventoryDetail D ON D.MRowID = M.MRowID '
+        + 'UNION ALL SELECT M.BranchID, M.DocumentDate, D.StoreID1, D.ItemID, -D.InvQty, -D.CostAmt FROM IV_tblTransferItem M INNER JOIN IV_tblTransferItemDetail D ON D.MRowID = M.MRowID '
+        + 'UNION ALL SELECT M.BranchID, M.DocumentDate, D.StoreID2, D.ItemID, D.InvQty, D.CostAmt FROM IV_tblTransferItem M INNER JOIN IV_tblTransferItemDetail D ON D.MRowID = M.MRowID'
+        + ') X INNER JOIN CF_tblItemList I ON I.ItemID = X.ItemID LEFT JOIN CF_tblStoreList S ON S.StoreID = X.StoreID '
+        + 'WHERE (CONVERT(date, X.DocumentDate) <= CONVERT(date, @DateEnd)) AND (X.ItemID LIKE @ItemID) '
+        + 'AND X.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''BranchID'') '
+        + 'AND X.StoreID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''StoreID'') '
+        + 'AND I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''ItemGrpID'') '
+        + 'GROUP BY X.BranchID, X.StoreID, S.StoreName, X.ItemID, I.ItemName, I.InvUMID, I.ItemGrpID ORDER BY X.BranchID, X.StoreID, X.ItemID'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @DateEnd datetime, @ItemID nvarchar(50)', @SessionID = @SessionID, @DateEnd = @DateEnd,
+        @ItemID = @ItemID
+END
+GO

@@ -185,3 +185,314 @@ BEGIN
     EXEC sp_executesql @SQL, N'@LangID nvarchar(10)', @LangID = @LangID
 END
 GO
+-- The workstations registered for this company (from the licence server), staged for one read of 023 AP_frmClient.
+CREATE TABLE UT_tblClientTmp (
+    SessionID nvarchar(50) NOT NULL,
+    ClientID nvarchar(50) NOT NULL,
+    CompanyID nvarchar(50) NULL,
+    SiteKeyID nvarchar(50) NULL,
+    DataName nvarchar(50) NULL,
+    BranchID nvarchar(50) NULL,
+    iCount int NOT NULL DEFAULT 0,
+    Net_AddressIP nvarchar(50) NULL,
+    Net_AddressID nvarchar(50) NULL,
+    ClientName nvarchar(50) NULL,
+    LastUsedDate datetime NULL,
+    IsLocked bit NOT NULL DEFAULT 0,
+    CreatorID nvarchar(50) NULL,
+    CreatedDate datetime NULL
+)
+GO
+CREATE PROCEDURE UT_spClientTmp_Save @SessionID nvarchar(50), @ClientID nvarchar(50), @CompanyID nvarchar(50), @SiteKeyID nvarchar(50),
+    @DataName nvarchar(50), @BranchID nvarchar(50), @iCount int, @Net_AddressIP nvarchar(50), @Net_AddressID nvarchar(50),
+    @ClientName nvarchar(50), @LastUsedDate datetime, @IsLocked bit, @CreatorID nvarchar(50), @CreatedDate datetime
+AS
+    INSERT INTO UT_tblClientTmp (SessionID, ClientID, CompanyID, SiteKeyID, DataName, BranchID, iCount, Net_AddressIP, Net_AddressID,
+        ClientName, LastUsedDate, IsLocked, CreatorID, CreatedDate)
+    VALUES (@SessionID, @ClientID, @CompanyID, @SiteKeyID, @DataName, @BranchID, ISNULL(@iCount, 0), @Net_AddressIP, @Net_AddressID,
+        @ClientName, @LastUsedDate, ISNULL(@IsLocked, 0), @CreatorID, @CreatedDate)
+GO
+-- The staged workstations of database @DataName: Online while one of them holds a connection to it on this server.
+CREATE PROCEDURE UT_spClientTmp @SessionID nvarchar(50), @DataName nvarchar(50)
+AS
+BEGIN
+    SELECT CASE WHEN EXISTS (SELECT 1 FROM master.dbo.sysprocesses P WHERE P.hostname = C.ClientName AND DB_NAME(P.dbid) = @DataName)
+            THEN 'Online' ELSE 'Offline' END AS StatusName, C.ClientID, C.IsLocked, C.ClientName, C.Net_AddressIP, C.BranchID,
+        C.iCount, C.LastUsedDate, C.CompanyID, C.DataName
+    FROM UT_tblClientTmp C WHERE (C.SessionID = @SessionID) AND (C.DataName = @DataName) ORDER BY C.ClientName
+    DELETE FROM UT_tblClientTmp WHERE SessionID = @SessionID
+END
+GO
+-- The audit log of Date1..Date2 for the users matching @UserID (a LIKE pattern), into z<OutputName>_UT_tmpAuditLog.
+CREATE PROCEDURE UT_rptAuditLog @Date1 datetime, @Date2 datetime, @UserID nvarchar(50) = '%', @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @Name nvarchar(300), @SQL nvarchar(max)
+    SET @Name = 'z' + @OutputName + '_UT_tmpAuditLog'
+    IF OBJECT_ID(@Name) IS NOT NULL EXEC ('DROP TABLE [' + @Name + ']')
+    SET @SQL = 'SELECT L.LogDate, L.UserID, U.UserName, L.MenuID, M.MenuNameVN AS MenuName, L.WorkStation, L.ActionID, L.EntryID, L.EntryValue '
+        + 'INTO [' + @Name + '] FROM UT_tblAuditLog L LEFT JOIN AP_tblUserList U ON U.UserID = L.UserID '
+        + 'LEFT JOIN AP_tblMenuList M ON M.MenuID = L.MenuID '
+        + 'WHERE (CONVERT(date, L.LogDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)) AND (ISNULL(L.UserID, '''') LIKE @UserID) '
+        + 'ORDER BY L.LogDate, L.RowID'
+    EXEC sp_executesql @SQL, N'@Date1 datetime, @Date2 datetime, @UserID nvarchar(50)', @Date1 = @Date1, @Date2 = @Date2, @UserID = @UserID
+END
+GO
+-- The alerts logged in Date1..Date2 for the users matching @UserID (those logged for everyone included), with the
+-- names of their kind and level, into z<OutputName>_UT_tmpAlertLog.
+CREATE PROCEDURE UT_rptAlertLog @Date1 datetime, @Date2 datetime, @UserID nvarchar(50) = '%', @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @Name nvarchar(300), @SQL nvarchar(max)
+    SET @Name = 'z' + @OutputName + '_UT_tmpAlertLog'
+    IF OBJECT_ID(@Name) IS NOT NULL EXEC ('DROP TABLE [' + @Name + ']')
+    SET @SQL = 'SELECT L.LogDate, L.AlertID, K.CodeName AS AlertName, L.iLevel, V.CodeName AS LevelName, ISNULL(L.UserID, '''') AS UserID, '
+        + 'U.UserName, L.TransID, L.DocumentID, L.MRowID INTO [' + @Name + '] FROM UT_tblAlertLog L '
+        + 'LEFT JOIN UT_tblAlertList K ON K.CodeID = L.AlertID '
+        + 'LEFT JOIN UT_tblAlertList V ON V.ParentID = L.AlertID AND V.CodeID = L.AlertID + CONVERT(nvarchar(3), L.iLevel) '
+        + 'LEFT JOIN AP_tblUserList U ON U.UserID = L.UserID '
+        + 'WHERE (CONVERT(date, L.LogDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)) '
+        + 'AND (ISNULL(L.UserID, '''') = '''' OR L.UserID LIKE @UserID) ORDER BY L.LogDate, L.AlertID'
+    EXEC sp_executesql @SQL, N'@Date1 datetime, @Date2 datetime, @UserID nvarchar(50)', @Date1 = @Date1, @Date2 = @Date2, @UserID = @UserID
+END
+GO
+-- Excel imports (033 UT_frmImportPI, UT_frmImportSI, UT_frmImportII and its IE, IT, PN forms): JS_frmImport loads the
+-- sheet U<ImportID> (UPI, USI, UII, UIE, UIT, UPN) into z<OutputName>_U<ImportID>, one row a document line. Its rows
+-- are staged here in the sheet's order (iLine), each line with its own RowID and the RowID of its document's first line
+-- as the document's MRowID.
+CREATE TABLE UT_tblImportTmp (
+    RowID nvarchar(50) NOT NULL PRIMARY KEY,
+    MRowID nvarchar(50) NULL,
+    OutputName nvarchar(100) NOT NULL,
+    ImportID nvarchar(10) NOT NULL,
+    DocumentID nvarchar(50) NULL,
+    DocumentDate datetime NULL,
+    ObjectID nvarchar(50) NULL,
+    MemoVN nvarchar(500) NULL,
+    ItemID nvarchar(50) NULL,
+    StoreID nvarchar(50) NULL,
+    StoreID2 nvarchar(50) NULL,
+    InvQty decimal(28, 4) NOT NULL DEFAULT 0,
+    Price decimal(28, 4) NOT NULL DEFAULT 0,
+    VATID nvarchar(50) NULL,
+    iLine int IDENTITY(1, 1) NOT NULL,
+    iRow int NOT NULL DEFAULT 0
+)
+GO
+-- The sheet's columns by kind: purchases and sales carry a price (InvCost, InvUnit) and a VAT code, stock receipts and
+-- issues a cost, transfers the store moved from and to (StoreID1, StoreID2), production norms the finished item
+-- (FItemID, as the document) and its materials (MItemID).
+CREATE PROCEDURE UT_spImport_Tmp @ImportID nvarchar(10), @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @Cols nvarchar(500)
+    SET @Cols = CASE @ImportID
+        WHEN 'PI' THEN 'DocumentID, DocumentDate, ObjectID, MemoVN, ItemID, StoreID, NULL, InvQty, InvCost, VATID'
+        WHEN 'SI' THEN 'DocumentID, DocumentDate, ObjectID, MemoVN, ItemID, StoreID, NULL, InvQty, InvUnit, VATID'
+        WHEN 'IT' THEN 'DocumentID, DocumentDate, NULL, MemoVN, ItemID, StoreID1, StoreID2, InvQty, 0, NULL'
+        WHEN 'PN' THEN 'FItemID, NULL, NULL, MemoVN, MItemID, NULL, NULL, InvQty, 0, NULL'
+        ELSE 'DocumentID, DocumentDate, ObjectID, MemoVN, ItemID, StoreID, NULL, InvQty, InvCost, NULL' END
+    DELETE FROM UT_tblImportTmp WHERE OutputName = @OutputName
+    EXEC ('INSERT INTO UT_tblImportTmp (RowID, OutputName, ImportID, DocumentID, DocumentDate, ObjectID, MemoVN, ItemID, StoreID, StoreID2, InvQty, Price, VATID) '
+        + 'SELECT NEWID(), ''' + @OutputName + ''', ''' + @ImportID + ''', S.* FROM (SELECT ' + @Cols + ' FROM [z' + @OutputName + '_U' + @ImportID
+        + ']) S WHERE ISNULL(S.DocumentID, '''') <> ''''')
+    UPDATE UT_tblImportTmp SET iRow = (SELECT COUNT(*) FROM UT_tblImportTmp X WHERE X.OutputName = UT_tblImportTmp.OutputName
+        AND X.DocumentID = UT_tblImportTmp.DocumentID AND X.iLine <= UT_tblImportTmp.iLine)
+    WHERE OutputName = @OutputName
+    UPDATE UT_tblImportTmp SET MRowID = (SELECT X.RowID FROM UT_tblImportTmp X WHERE X.OutputName = UT_tblImportTmp.OutputName
+        AND X.DocumentID = UT_tblImportTmp.DocumentID AND X.iRow = 1)
+    WHERE OutputName = @OutputName
+END
+GO
+-- The sheet read (@IsDetail 0: its documents with their amount; 1: their lines).
+CREATE PROCEDURE UT_spImport_Load @ImportID nvarchar(10), @IsDetail bit, @OutputName nvarchar(100)
+AS
+BEGIN
+    IF @IsDetail = 0
+    BEGIN
+        EXEC UT_spImport_Tmp @ImportID, @OutputName
+        SELECT T.DocumentID, MIN(T.DocumentDate) AS DocumentDate, MIN(T.ObjectID) AS ObjectID, MIN(O.ObjectName) AS ObjectName,
+            MIN(T.MemoVN) AS MemoVN, SUM(T.InvQty) AS InvQty, SUM(ROUND(T.InvQty * T.Price, 0)) AS Amount
+        FROM UT_tblImportTmp T LEFT JOIN CF_tblObjectList O ON O.ObjectID = T.ObjectID
+        WHERE T.OutputName = @OutputName GROUP BY T.DocumentID ORDER BY T.DocumentID
+    END
+    ELSE
+        SELECT T.DocumentID, T.ItemID, I.ItemName, I.InvUMID, T.StoreID, T.StoreID2, T.InvQty, T.Price, ROUND(T.InvQty * T.Price, 0) AS Amount,
+            T.VATID, T.iRow
+        FROM UT_tblImportTmp T LEFT JOIN CF_tblItemList I ON I.ItemID = T.ItemID
+        WHERE T.OutputName = @OutputName ORDER BY T.DocumentID, T.iRow
+END
+GO
+CREATE PROCEDURE UT_spImportPI_Load @IsDetail bit, @OutputName nvarchar(100)
+AS
+    EXEC UT_spImport_Load 'PI', @IsDetail, @OutputName
+GO
+CREATE PROCEDURE UT_spImportSI_Load @IsDetail bit, @OutputName nvarchar(100)
+AS
+    EXEC UT_spImport_Load 'SI', @IsDetail, @OutputName
+GO
+CREATE PROCEDURE UT_spImportII_Load @IsDetail bit, @OutputName nvarchar(100)
+AS
+    EXEC UT_spImport_Load 'II', @IsDetail, @OutputName
+GO
+CREATE PROCEDURE UT_spImportIE_Load @IsDetail bit, @OutputName nvarchar(100)
+AS
+    EXEC UT_spImport_Load 'IE', @IsDetail, @OutputName
+GO
+CREATE PROCEDURE UT_spImportIT_Load @IsDetail bit, @OutputName nvarchar(100)
+AS
+    EXEC UT_spImport_Load 'IT', @IsDetail, @OutputName
+GO
+CREATE PROCEDURE UT_spImportPN_Load @IsDetail bit, @OutputName nvarchar(100)
+AS
+    EXEC UT_spImport_Load 'PN', @IsDetail, @OutputName
+GO
+-- The documents of the sheet that are already stored.
+CREATE PROCEDURE UT_spImportPI_Dup @OutputName nvarchar(100)
+AS
+    SELECT DISTINCT T.DocumentID, D.DocumentDate FROM UT_tblImportTmp T INNER JOIN PI_tblPurchasingItem D ON D.DocumentID = T.DocumentID
+    WHERE T.OutputName = @OutputName
+GO
+CREATE PROCEDURE UT_spImportSI_Dup @OutputName nvarchar(100)
+AS
+    SELECT DISTINCT T.DocumentID, D.DocumentDate FROM UT_tblImportTmp T INNER JOIN SI_tblSellingItem D ON D.DocumentID = T.DocumentID
+    WHERE T.OutputName = @OutputName
+GO
+CREATE PROCEDURE UT_spImportII_Dup @OutputName nvarchar(100)
+AS
+    SELECT DISTINCT T.DocumentID, D.DocumentDate FROM UT_tblImportTmp T INNER JOIN IV_tblIEInventory D ON D.DocumentID = T.DocumentID
+    WHERE T.OutputName = @OutputName AND D.TransID = 'II'
+GO
+CREATE PROCEDURE UT_spImportIE_Dup @OutputName nvarchar(100)
+AS
+    SELECT DISTINCT T.DocumentID, D.DocumentDate FROM UT_tblImportTmp T INNER JOIN IV_tblIEInventory D ON D.DocumentID = T.DocumentID
+    WHERE T.OutputName = @OutputName AND D.TransID = 'IE'
+GO
+CREATE PROCEDURE UT_spImportIT_Dup @OutputName nvarchar(100)
+AS
+    SELECT DISTINCT T.DocumentID, D.DocumentDate FROM UT_tblImportTmp T INNER JOIN IV_tblTransferItem D ON D.DocumentID = T.DocumentID
+    WHERE T.OutputName = @OutputName
+GO
+CREATE PROCEDURE UT_spImportPN_Dup @OutputName nvarchar(100)
+AS
+    SELECT DISTINCT T.DocumentID, D.CreatedDate AS DocumentDate FROM UT_tblImportTmp T INNER JOIN PM_tblProductionNorm D ON D.FItemID = T.DocumentID
+    WHERE T.OutputName = @OutputName
+GO
+-- The branch an import's documents go to: the importing user's.
+CREATE FUNCTION UT_fImportBranch (@UserID nvarchar(50))
+RETURNS nvarchar(50)
+AS
+BEGIN
+    RETURN (SELECT ISNULL(U.BranchID, (SELECT MIN(BranchID) FROM AP_tblBranchList)) FROM AP_tblUserList U WHERE U.UserID = @UserID)
+END
+GO
+-- The staged documents dated in Date1..Date2 become purchases (the profile gives their type, currency, supplier, store
+-- and accounts where the sheet leaves them out); amounts in the base currency at rate 1, VAT at the line's VAT rate.
+CREATE PROCEDURE UT_spImportPI_Save @Date1 datetime, @Date2 datetime, @iData tinyint, @ProfileID nvarchar(50), @CreatorID nvarchar(50),
+    @OutputName nvarchar(100)
+AS
+BEGIN
+    INSERT INTO PI_tblPurchasingItem (MRowID, DocumentID, DocumentDate, DebtDate, PeriodID, TransID, MemoVN, ProfileID, BranchID, ObjectID,
+        OrglID, OrglRate, DebtAcctID, VATAcctID, iData, IsImport, CreatorID)
+    SELECT T.MRowID, T.DocumentID, T.DocumentDate, T.DocumentDate, CONVERT(nvarchar(7), T.DocumentDate, 111), P.TransID, T.MemoVN, P.ProfileID,
+        dbo.UT_fImportBranch(@CreatorID), ISNULL(T.ObjectID, P.ObjectID), ISNULL(P.OrglID, (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), 1,
+        P.AcctID1, P.VATAcctID, @iData, 1, @CreatorID
+    FROM UT_tblImportTmp T INNER JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID
+    WHERE T.OutputName = @OutputName AND T.RowID = T.MRowID AND CONVERT(date, T.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
+    INSERT INTO PI_tblPurchasingItemDetail (RowID, MRowID, ItemID, StoreID, InvQty, InvCost, OrglAmtBefDisc, BaseAmtBefDisc, VATID,
+        OrglAmtBefVAT, BaseAmtBefVAT, OrglAmtVAT, BaseAmtVAT, OrglAmtAftVAT, BaseAmtAftVAT, InvAcctID, iRow)
+    SELECT T.RowID, T.MRowID, T.ItemID, ISNULL(T.StoreID, P.StoreID1), T.InvQty, T.Price, A.Amt, A.Amt, T.VATID, A.Amt, A.Amt, A.VAT, A.VAT,
+        A.Amt + A.VAT, A.Amt + A.VAT, I.InvAcctID, T.iRow
+    FROM UT_tblImportTmp T INNER JOIN PI_tblPurchasingItem M ON M.MRowID = T.MRowID
+        INNER JOIN (SELECT X.RowID, ROUND(X.InvQty * X.Price, 0) AS Amt, ROUND(ROUND(X.InvQty * X.Price, 0) * ISNULL(V.VATPer, 0) / 100, 0) AS VAT
+            FROM UT_tblImportTmp X LEFT JOIN CF_tblVATList V ON V.VATID = X.VATID WHERE X.OutputName = @OutputName) A ON A.RowID = T.RowID
+        LEFT JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID LEFT JOIN CF_tblItemList I ON I.ItemID = T.ItemID
+    WHERE T.OutputName = @OutputName
+    DELETE FROM UT_tblImportTmp WHERE OutputName = @OutputName
+END
+GO
+-- The same for sales, at the selling price InvUnit.
+CREATE PROCEDURE UT_spImportSI_Save @Date1 datetime, @Date2 datetime, @iData tinyint, @ProfileID nvarchar(50), @CreatorID nvarchar(50),
+    @OutputName nvarchar(100)
+AS
+BEGIN
+    INSERT INTO SI_tblSellingItem (MRowID, DocumentID, DocumentDate, DebtDate, PeriodID, TransID, MemoVN, ProfileID, BranchID, ObjectID,
+        OrglID, OrglRate, DebtAcctID, VATAcctID, iData, CreatorID)
+    SELECT T.MRowID, T.DocumentID, T.DocumentDate, T.DocumentDate, CONVERT(nvarchar(7), T.DocumentDate, 111), P.TransID, T.MemoVN, P.ProfileID,
+        dbo.UT_fImportBranch(@CreatorID), ISNULL(T.ObjectID, P.ObjectID), ISNULL(P.OrglID, (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), 1,
+        P.AcctID1, P.VATAcctID, @iData, @CreatorID
+    FROM UT_tblImportTmp T INNER JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID
+    WHERE T.OutputName = @OutputName AND T.RowID = T.MRowID AND CONVERT(date, T.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
+    INSERT INTO SI_tblSellingItemDetail (RowID, MRowID, ItemID, StoreID, InvQty, InvUnit, OrglAmtBefDisc, BaseAmtBefDisc, VATID,
+        OrglAmtBefVAT, BaseAmtBefVAT, OrglAmtVAT, BaseAmtVAT, OrglAmtAftVAT, BaseAmtAftVAT, InvAcctID, iRow)
+    SELECT T.RowID, T.MRowID, T.ItemID, ISNULL(T.StoreID, P.StoreID1), T.InvQty, T.Price, A.Amt, A.Amt, T.VATID, A.Amt, A.Amt, A.VAT, A.VAT,
+        A.Amt + A.VAT, A.Amt + A.VAT, I.InvAcctID, T.iRow
+    FROM UT_tblImportTmp T INNER JOIN SI_tblSellingItem M ON M.MRowID = T.MRowID
+        INNER JOIN (SELECT X.RowID, ROUND(X.InvQty * X.Price, 0) AS Amt, ROUND(ROUND(X.InvQty * X.Price, 0) * ISNULL(V.VATPer, 0) / 100, 0) AS VAT
+            FROM UT_tblImportTmp X LEFT JOIN CF_tblVATList V ON V.VATID = X.VATID WHERE X.OutputName = @OutputName) A ON A.RowID = T.RowID
+        LEFT JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID LEFT JOIN CF_tblItemList I ON I.ItemID = T.ItemID
+    WHERE T.OutputName = @OutputName
+    DELETE FROM UT_tblImportTmp WHERE OutputName = @OutputName
+END
+GO
+-- Stock receipts (II) and issues (IE) at the sheet's unit cost.
+CREATE PROCEDURE UT_spImport_IEInventory @Date1 datetime, @Date2 datetime, @iData tinyint, @ProfileID nvarchar(50), @CreatorID nvarchar(50),
+    @OutputName nvarchar(100)
+AS
+BEGIN
+    INSERT INTO IV_tblIEInventory (MRowID, DocumentID, DocumentDate, PeriodID, TransID, MemoVN, OrglID, ObjectID, ProfileID, BranchID, iData, CreatorID)
+    SELECT T.MRowID, T.DocumentID, T.DocumentDate, CONVERT(nvarchar(7), T.DocumentDate, 111), P.TransID, T.MemoVN,
+        ISNULL(P.OrglID, (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), ISNULL(T.ObjectID, P.ObjectID), P.ProfileID,
+        dbo.UT_fImportBranch(@CreatorID), @iData, @CreatorID
+    FROM UT_tblImportTmp T INNER JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID
+    WHERE T.OutputName = @OutputName AND T.RowID = T.MRowID AND CONVERT(date, T.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
+    INSERT INTO IV_tblIEInventoryDetail (RowID, MRowID, ItemID, StoreID, InvQty, InvCost, CostAmt, InvAcctID, OffAcctID, iRow)
+    SELECT T.RowID, T.MRowID, T.ItemID, ISNULL(T.StoreID, P.StoreID1), T.InvQty, T.Price, ROUND(T.InvQty * T.Price, 0), I.InvAcctID, P.AcctID1, T.iRow
+    FROM UT_tblImportTmp T INNER JOIN IV_tblIEInventory M ON M.MRowID = T.MRowID
+        LEFT JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID LEFT JOIN CF_tblItemList I ON I.ItemID = T.ItemID
+    WHERE T.OutputName = @OutputName
+    DELETE FROM UT_tblImportTmp WHERE OutputName = @OutputName
+END
+GO
+CREATE PROCEDURE UT_spImportII_Save @Date1 datetime, @Date2 datetime, @iData tinyint, @ProfileID nvarchar(50), @CreatorID nvarchar(50),
+    @OutputName nvarchar(100)
+AS
+    EXEC UT_spImport_IEInventory @Date1, @Date2, @iData, @ProfileID, @CreatorID, @OutputName
+GO
+CREATE PROCEDURE UT_spImportIE_Save @Date1 datetime, @Date2 datetime, @iData tinyint, @ProfileID nvarchar(50), @CreatorID nvarchar(50),
+    @OutputName nvarchar(100)
+AS
+    EXEC UT_spImport_IEInventory @Date1, @Date2, @iData, @ProfileID, @CreatorID, @OutputName
+GO
+-- Transfers from StoreID1 to StoreID2 within the user's branch.
+CREATE PROCEDURE UT_spImportIT_Save @Date1 datetime, @Date2 datetime, @iData tinyint, @ProfileID nvarchar(50), @CreatorID nvarchar(50),
+    @OutputName nvarchar(100)
+AS
+BEGIN
+    INSERT INTO IV_tblTransferItem (MRowID, DocumentID, DocumentDate, PeriodID, TransID, MemoVN, OrglID, ProfileID, BranchID, iData, CreatorID)
+    SELECT T.MRowID, T.DocumentID, T.DocumentDate, CONVERT(nvarchar(7), T.DocumentDate, 111), P.TransID, T.MemoVN,
+        ISNULL(P.OrglID, (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), P.ProfileID, dbo.UT_fImportBranch(@CreatorID), @iData, @CreatorID
+    FROM UT_tblImportTmp T INNER JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID
+    WHERE T.OutputName = @OutputName AND T.RowID = T.MRowID AND CONVERT(date, T.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
+    INSERT INTO IV_tblTransferItemDetail (RowID, MRowID, ItemID, StoreID1, StoreID2, InvQty, InvAcctID1, InvAcctID2, iRow)
+    SELECT T.RowID, T.MRowID, T.ItemID, ISNULL(T.StoreID, P.StoreID1), ISNULL(T.StoreID2, P.StoreID2), T.InvQty, I.InvAcctID, I.InvAcctID, T.iRow
+    FROM UT_tblImportTmp T INNER JOIN IV_tblTransferItem M ON M.MRowID = T.MRowID
+        LEFT JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID LEFT JOIN CF_tblItemList I ON I.ItemID = T.ItemID
+    WHERE T.OutputName = @OutputName
+    DELETE FROM UT_tblImportTmp WHERE OutputName = @OutputName
+END
+GO
+-- Production norms: a finished item (FItemID) and the quantity of each material (MItemID) it takes; they carry no date.
+CREATE PROCEDURE UT_spImportPN_Save @Date1 datetime, @Date2 datetime, @iData tinyint, @ProfileID nvarchar(50), @CreatorID nvarchar(50),
+    @OutputName nvarchar(100)
+AS
+BEGIN
+    INSERT INTO PM_tblProductionNorm (MRowID, FItemID, TransID, MemoVN, CreatorID)
+    SELECT T.MRowID, T.DocumentID, P.TransID, T.MemoVN, @CreatorID
+    FROM UT_tblImportTmp T INNER JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID
+    WHERE T.OutputName = @OutputName AND T.RowID = T.MRowID
+    INSERT INTO PM_tblProductionNormMaterial (RowID, MRowID, MItemID, InvQty, iRow)
+    SELECT T.RowID, T.MRowID, T.ItemID, T.InvQty, T.iRow FROM UT_tblImportTmp T WHERE T.OutputName = @OutputName
+    DELETE FROM UT_tblImportTmp WHERE OutputName = @OutputName
+END
+GO

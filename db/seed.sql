@@ -6985,3 +6985,58 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('VPD', 'BaseAmtBefDisc', N'Tiền hàng', 100, 1, 0, 1, 'B', 70),
     ('VPD', 'BaseAmtVAT', N'Tiền thuế', 100, 1, 0, 1, 'B', 80)
 GO
+-- Grids of the administration dialogs and imports (023 AP_frmApproval ATRA, AP_frmMenuAllowCopy APCU/APCM,
+-- HR_frmPeriodLocked under its setup's ARS; 033 imports U..; 029 BSZ9).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('ATRA', 'UserID', N'Người duyệt', 100, 1, 0, 5, NULL, 10),
+    ('ATRA', 'UserName', N'Tên người duyệt', 200, 1, 1, 0, NULL, 20),
+    ('ATRA', 'iLevel', N'Cấp duyệt', 80, 1, 0, 1, NULL, 30),
+    ('ATRA', 'MaxAmount', N'Hạn mức', 120, 1, 0, 1, 'B', 40),
+    ('ATRA', 'IsOver', N'Vượt hạn mức', 60, 1, 0, 4, NULL, 50),
+    ('ATRA', 'Remarks', N'Ghi chú', 200, 1, 0, 0, NULL, 60),
+    ('APCU', 'Selected', N'Chọn', 30, 1, 0, 4, NULL, 10),
+    ('APCU', 'UserID', N'Người dùng', 100, 1, 1, 0, NULL, 20),
+    ('APCU', 'UserName', N'Tên người dùng', 200, 1, 1, 0, NULL, 30),
+    ('APCM', 'Selected', N'Chọn', 30, 1, 0, 4, NULL, 10),
+    ('APCM', 'ModuleID', N'Phân hệ', 100, 1, 1, 0, NULL, 20),
+    ('APCM', 'ModuleName', N'Tên phân hệ', 200, 1, 1, 0, NULL, 30),
+    ('ARS', 'BranchID', N'Chi nhánh', 100, 1, 1, 0, NULL, 10),
+    ('ARS', 'BranchName', N'Tên chi nhánh', 200, 1, 1, 0, NULL, 20),
+    ('ARS', 'PeriodID', N'Kỳ lương', 100, 1, 0, 5, NULL, 30),
+    ('ARS', 'PeriodID1', N'Từ kỳ', 100, 1, 0, 5, NULL, 40),
+    ('ARS', 'PeriodID2', N'Đến kỳ', 100, 1, 0, 5, NULL, 50),
+    ('BSZ9', 'DepartmentID', N'Bộ phận', 100, 1, 1, 0, NULL, 10),
+    ('BSZ9', 'DepartmentName', N'Tên bộ phận', 200, 1, 1, 0, NULL, 20),
+    ('BSZ9', 'KPIID', N'Chỉ tiêu', 100, 1, 1, 0, NULL, 30),
+    ('BSZ9', 'KPIName', N'Tên chỉ tiêu', 200, 1, 1, 0, NULL, 40),
+    ('BSZ9', 'UMName', N'ĐVT', 80, 1, 1, 0, NULL, 50),
+    ('BSZ9', 'ResultValue', N'Kết quả', 100, 1, 1, 1, NULL, 60),
+    ('BSZ9', 'Ratio', N'Tỷ lệ', 100, 1, 1, 1, 'P', 70)
+GO
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder)
+SELECT M.MenuID, C.GridColData, C.GridColName, C.GridColWidth, 1, 1, C.DataType, C.GridColFormat, C.GridColOrder
+FROM AP_tblMenuList M CROSS JOIN (
+    SELECT 'DocumentID' AS GridColData, N'Số chứng từ' AS GridColName, 100 AS GridColWidth, 0 AS DataType, NULL AS GridColFormat, 10 AS GridColOrder
+    UNION ALL SELECT 'DocumentDate', N'Ngày chứng từ', 90, 2, NULL, 20
+    UNION ALL SELECT 'ObjectID', N'Mã đối tượng', 100, 0, NULL, 30
+    UNION ALL SELECT 'ObjectName', N'Tên đối tượng', 200, 0, NULL, 40
+    UNION ALL SELECT 'MemoVN', N'Diễn giải', 200, 0, NULL, 50
+    UNION ALL SELECT 'InvQty', N'Số lượng', 100, 1, 'Q', 60
+    UNION ALL SELECT 'Amount', N'Thành tiền', 120, 1, 'B', 70) C
+WHERE M.MenuID IN ('UPI', 'USI', 'UII', 'UIE', 'UIT', 'UPN')
+GO
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder)
+SELECT M.MenuID + 'D', C.GridColData, C.GridColName, C.GridColWidth, 1, 1, C.DataType, C.GridColFormat, C.GridColOrder
+FROM AP_tblMenuList M CROSS JOIN (
+    SELECT 'DocumentID' AS GridColData, N'Số chứng từ' AS GridColName, 100 AS GridColWidth, 0 AS DataType, NULL AS GridColFormat, 10 AS GridColOrder
+    UNION ALL SELECT 'ItemID', N'Mã hàng', 100, 0, NULL, 20
+    UNION ALL SELECT 'ItemName', N'Tên hàng', 200, 0, NULL, 30
+    UNION ALL SELECT 'InvUMID', N'ĐVT', 60, 0, NULL, 40
+    UNION ALL SELECT 'StoreID', N'Kho', 80, 0, NULL, 50
+    UNION ALL SELECT 'StoreID2', N'Kho nhận', 80, 0, NULL, 60
+    UNION ALL SELECT 'InvQty', N'Số lượng', 100, 1, 'Q', 70
+    UNION ALL SELECT 'Price', N'Đơn giá', 100, 1, 'U', 80
+    UNION ALL SELECT 'Amount', N'Thành tiền', 120, 1, 'B', 90
+    UNION ALL SELECT 'VATID', N'Thuế GTGT', 80, 0, NULL, 100) C
+WHERE M.MenuID IN ('UPI', 'USI', 'UII', 'UIE', 'UIT', 'UPN')
+GO

@@ -739,6 +739,10 @@ Public Class JS_ActionBar
                 Exit Sub
             Case Else
                 Me.WaitShow()
+                ' The screens reload their list here, which replaces the list under the bound grid. Mono's grid then
+                ' still seeks the old position (often the row added for the entry given up) and fails, where the
+                ' framework moves to the first row; so the bar goes to the first row before the reload.
+                If _bds.Count > 0 Then _bds.Position = 0
                 RaiseEvent UndoClick(btnUndo, e)
                 Me.WaitHide()
         End Select

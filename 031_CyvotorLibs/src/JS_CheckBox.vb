@@ -7,6 +7,7 @@ Public Class JS_CheckBox
     Public Sub New()
         ' Tab skips this box, but it still responds to clicks.
         TabStop = False
+        JS_BindingFormat.Watch(Me)
     End Sub
 
     <Category("Welvotro"), Description("Cho phép Lock/Unlock khi chuyển Status")> _

@@ -21,6 +21,7 @@ Public Class JS_NumericUpDown
         ' Range ±999,999,999,999,999,999 admits values of up to 18 integer digits of either sign.
         Me.Maximum = 999999999999999999D
         Me.Minimum = -999999999999999999D
+        JS_BindingFormat.Watch(Me)
     End Sub
 
     <Category("Welvotro")> _

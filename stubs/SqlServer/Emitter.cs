@@ -62,6 +62,8 @@ namespace SqlServerStandIn
             string schema = parts.Length > 1 ? parts[parts.Length - 2] : "";
             string key = Session.SysKey(schema, name);
             if (key != null) { alias = name; return S.SysTable(key); }
+            string db = parts.Length > 2 ? parts[parts.Length - 3] : "";
+            if (db != "" && !Eq(db, S.Db.Name)) { alias = name; return S.OtherDbTable(db, name); }
             return name;
         }
 

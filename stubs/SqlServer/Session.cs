@@ -255,7 +255,7 @@ namespace SqlServerStandIn
 
         public List<ColInfo> TableCols(string table)
         {
-            bool temp = table.StartsWith("#") || table.StartsWith("@") || table.StartsWith("sys$");
+            bool temp = table.StartsWith("#") || table.StartsWith("@") || table.StartsWith("sys$") || table.StartsWith("db$");
             if (!temp) { var c = Db.CachedCols(table); if (c != null) return c; }
             var list = new List<ColInfo>();
             using (var cmd = new SqliteCommand("PRAGMA table_info(" + Emitter.Q(table) + ")", Cn))
@@ -387,6 +387,21 @@ namespace SqlServerStandIn
             return name;
         }
 
+        // A table of another database of this server (three-part name), read through a temporary view of its file attached
+        // to this connection: db$<database>$<table>.
+        SqliteConnection attachedOn;
+        readonly HashSet<string> attached = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
+        public string OtherDbTable(string db, string table)
+        {
+            var d = Srv.Find(db);
+            if (d == null) throw new TsqlError(911, "Database '" + db + "' does not exist. Make sure that the name is entered correctly.");
+            if (attachedOn != Cn) { attached.Clear(); attachedOn = Cn; }
+            string schema = "db$" + d.Name, name = schema + "$" + table;
+            if (attached.Add(d.Name)) Sql("ATTACH DATABASE " + "'" + d.Path.Replace("'", "''") + "' AS " + Emitter.Q(schema));
+            Sql("CREATE TEMP VIEW IF NOT EXISTS " + Emitter.Q(name) + " AS SELECT * FROM " + Emitter.Q(schema) + "." + Emitter.Q(table));
+            return name;
+        }
+
         void InsertRows(string table, List<object[]> rows, List<SqlType> types)
         {
             if (rows.Count == 0) return;
@@ -449,7 +464,7 @@ namespace SqlServerStandIn
             switch (f.Name)
             {
                 case "DB_NAME": { var a = em.ArgValue(f, 0); return a == null ? Db.Name : Srv.DatabaseName(Convert.ToInt32(Val.Num(a, true))); }
-                case "DB_ID": { var a = em.ArgValue(f, 0); return (long)Srv.DatabaseId(a == null ? Db.Name : Val.Str(a)); }
+                case "DB_ID": { var a = em.ArgValue(f, 0); long id = Srv.DatabaseId(a == null ? Db.Name : Val.Str(a)); return id == 0 ? null : (object)id; }
                 case "HOST_NAME": return Host;
                 case "APP_NAME": return App;
                 case "SUSER_SNAME": case "SUSER_NAME": case "USER_NAME": case "ORIGINAL_LOGIN": return Login;
