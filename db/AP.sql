@@ -481,9 +481,11 @@ GO
 -- Modules and menus (025 AP_clsMenuList, AP_frmMain, AP_frmMenu, AP_frmMenuAdd; Libs JS_MenuAllow)
 ------------------------------------------------------------------------------------------------------------------------
 -- @iApp: 0 ERP, 1 HRM, other SME (Libs eApplicationID); @LangID 'VN' or 'EG'.
+-- Selected: the tick of each module in 023 AP_frmMenuAllowCopy.
 CREATE PROCEDURE AP_spModuleList_Get @iApp tinyint, @LangID nvarchar(10) = 'VN'
 AS
-    SELECT ModuleID, CASE WHEN @LangID = 'EG' AND ISNULL(ModuleNameEG, '') <> '' THEN ModuleNameEG ELSE ModuleNameVN END AS ModuleName
+    SELECT ModuleID, CASE WHEN @LangID = 'EG' AND ISNULL(ModuleNameEG, '') <> '' THEN ModuleNameEG ELSE ModuleNameVN END AS ModuleName,
+        CONVERT(BIT, 0) AS Selected
     FROM AP_tblModuleList
     WHERE (IsLocked = 0) AND ((@iApp = 0 AND IsERP = 1) OR (@iApp = 1 AND IsHRM = 1) OR (@iApp NOT IN (0, 1) AND IsSME = 1))
     ORDER BY OrderNo, ModuleID
@@ -780,18 +782,19 @@ CREATE PROCEDURE AP_spSessionList_Del @SessionID nvarchar(50), @CFID nvarchar(50
 AS
     DELETE FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID LIKE @CFID
 GO
--- Drops the workstation's scratch tables z<OutputName><TempName> ('%': all of them).
+-- Drops the workstation's scratch tables z<OutputName><TempName> ('%': all of them), and z<OutputName>_<TempName>, the
+-- sheet an import (Libs IELib) loaded.
 CREATE PROCEDURE AP_spTempTableDelete @TempName nvarchar(200) = '%', @OutputName nvarchar(100)
 AS
 BEGIN
     DECLARE @Name nvarchar(300)
     SET @Name = NULL
-    SELECT TOP 1 @Name = name FROM sys.tables WHERE name LIKE 'z' + @OutputName + @TempName ORDER BY name
+    SELECT TOP 1 @Name = name FROM sys.tables WHERE name LIKE 'z' + @OutputName + @TempName OR name = 'z' + @OutputName + '_' + @TempName ORDER BY name
     WHILE @Name IS NOT NULL
     BEGIN
         EXEC ('DROP TABLE [' + @Name + ']')
         SET @Name = NULL
-        SELECT TOP 1 @Name = name FROM sys.tables WHERE name LIKE 'z' + @OutputName + @TempName ORDER BY name
+        SELECT TOP 1 @Name = name FROM sys.tables WHERE name LIKE 'z' + @OutputName + @TempName OR name = 'z' + @OutputName + '_' + @TempName ORDER BY name
     END
 END
 GO
@@ -1371,4 +1374,13 @@ GO
 CREATE PROCEDURE AP_spDataTransfer2 @DataName nvarchar(128), @CreatorID nvarchar(50)
 AS
     EXEC AP_spDataTransfer1 @DataName, @CreatorID, 1
+GO
+-- Column captions for the lists Libs shows from a bare table (JS_sDictionary: JS_frmErrorList); iDataType 1 text,
+-- 2 date, 3 number. Codes starting CYVOTOR are the program's own and not shown.
+CREATE TABLE AP_tblDictionary (
+    ColumnID nvarchar(100) NOT NULL PRIMARY KEY,
+    ColumnNameVN nvarchar(250) NOT NULL,
+    ColumnNameEG nvarchar(250) NULL,
+    iDataType tinyint NOT NULL DEFAULT 1
+)
 GO

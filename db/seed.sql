@@ -7040,3 +7040,15 @@ FROM AP_tblMenuList M CROSS JOIN (
     UNION ALL SELECT 'VATID', N'Thuế GTGT', 80, 0, NULL, 100) C
 WHERE M.MenuID IN ('UPI', 'USI', 'UII', 'UIE', 'UIT', 'UPN')
 GO
+INSERT INTO AP_tblDictionary (ColumnID, ColumnNameVN, ColumnNameEG, iDataType) VALUES
+    ('DocumentID', N'Số chứng từ', N'Document No.', 1),
+    ('DocumentDate', N'Ngày chứng từ', N'Document date', 2),
+    ('ObjectID', N'Mã đối tượng', N'Object', 1),
+    ('ItemID', N'Mã hàng', N'Item', 1),
+    ('InvQty', N'Số lượng', N'Quantity', 3)
+GO
+-- What a KPI plan (029 BS_frmPlan) covers: a month, quarter, half or year (MQHY), and whom it applies to (ApplyID).
+INSERT INTO AP_tblSystemList (FillterID, CodeID, CodeName) VALUES
+    ('MQHY', 'M', N'Tháng'), ('MQHY', 'Q', N'Quý'), ('MQHY', 'H', N'Nửa năm'), ('MQHY', 'Y', N'Năm'),
+    ('ApplyID', 'B', N'Chi nhánh'), ('ApplyID', 'D', N'Bộ phận'), ('ApplyID', 'E', N'Nhân viên')
+GO

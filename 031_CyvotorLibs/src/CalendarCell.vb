@@ -22,8 +22,7 @@ Public Class CalendarCell
         ByVal initialFormattedValue As Object, _
         ByVal dataGridViewCellStyle As DataGridViewCellStyle)
 
-        ' Grant DataGridView the ability to associate new control with existing cell.
-        MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+        ' Mono's text cell would put its own text box in the grid in place of this editor, so its setup is left out.
 
         ' Cast existing control to specific type.
         Dim CalendarController As CalendarEditingControl = CType(Me.DataGridView.EditingControl, _

@@ -202,8 +202,10 @@ Public Class JS_GridColComboExCell
     Inherits DataGridViewTextBoxCell
 
     Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
-        MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+        ' Mono's text cell would put its own text box in the grid in place of this editor, so its setup is left out. Mono's grid
+        ' leaves it to the cell to hand itself to the editor.
         Dim _Edit As JS_GridColComboExEdit = CType(DataGridView.EditingControl, JS_GridColComboExEdit)
+        _Edit.EditingControlDataGridView = DataGridView
         CType(OwningColumn, JS_GridColComboEx).EditInit(_Edit)
         _Edit.Text = Funs.JS_fIsNull(Value, "").ToString
     End Sub

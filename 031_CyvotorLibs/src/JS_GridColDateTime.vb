@@ -17,7 +17,7 @@ Public Class JS_GridColDateTimeCell
         Me.Style.Format = "dd/MM/yyyy HH:mm"
     End Sub
     Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
-        MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+        ' Mono's text cell would put its own text box in the grid in place of this editor, so its setup is left out.
 
         ' The grid builds this editor from EditType, so the cast holds only while EditType returns
         ' JS_GridColDateTimeEdit.

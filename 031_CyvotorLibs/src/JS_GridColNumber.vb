@@ -59,10 +59,12 @@ Public Class TVNumberCell
         MyBase.Value = 0
     End Sub
     Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
-        MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+        ' Mono's text cell would put its own text box in the grid in place of this editor, so its setup is left out. Mono's grid
+        ' leaves it to the cell to hand itself to the editor.
         ' The cell must sit in a JS_GridColNumber column, or this cast fails.
         Dim Column As JS_GridColNumber = CType(Me.OwningColumn, JS_GridColNumber)
         Dim Eidt As TVNumberEditing = CType(Me.DataGridView.EditingControl, TVNumberEditing)
+        Eidt.EditingControlDataGridView = Me.DataGridView
 
         ' An empty cell is edited as 0.
         Dim NewValue As Decimal = CDec(IIf(Me.Value Is DBNull.Value, 0, Me.Value))
@@ -94,6 +96,17 @@ Public Class TVNumberCell
             Return GetType(System.Decimal)
         End Get
     End Property
+    ''' <summary>
+    ''' Mono's grid commits a cell that is not being edited by reading back its shown text, thousands separators
+    ''' included, which its plain conversion refuses.
+    ''' </summary>
+    Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle, _
+            ByVal formattedValueTypeConverter As System.ComponentModel.TypeConverter, ByVal valueTypeConverter As System.ComponentModel.TypeConverter) As Object
+        If TypeOf formattedValue Is String AndAlso formattedValue <> "" Then
+            Return Decimal.Parse(formattedValue, Globalization.NumberStyles.Number, If(cellStyle.FormatProvider, Globalization.CultureInfo.CurrentCulture))
+        End If
+        Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
+    End Function
     '设置初值
     Public Overrides ReadOnly Property DefaultNewRowValue() As Object
         Get

@@ -134,6 +134,8 @@ Public Class JS_frmImport
             tab2.Visible = True
         Else
             If Not Imported() Then Exit Sub
+            ' The import is done: out of Edit, the form no longer refuses the close below as a user's close.
+            JS_ActionBar1.Status = JS_Enum.JSStatus.View
             DialogResult = DialogResult.OK
             Close()
         End If

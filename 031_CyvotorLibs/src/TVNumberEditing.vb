@@ -31,7 +31,8 @@ Friend Class TVNumberEditing
             ByVal context As DataGridViewDataErrorContexts) _
             As Object Implements IDataGridViewEditingControl.GetEditingControlFormattedValue
 
-        Return Me.Value
+        ' The cell's formatted values are text, as the calendar editor hands them back.
+        Return Me.Value.ToString()
     End Function
 
     Public Sub ApplyCellStyleToEditingControl( _
