@@ -244,16 +244,22 @@ RETURN (
     FROM CF_tblStoreList S LEFT JOIN AP_tblUserList U ON U.UserID = @UserID
 )
 GO
--- The objects (customers, vendors, employees) for the user's cache (Libs JS_Object): every object may be read; an object
--- assigned to a user (UserID) is written only by that user and the administrators. @Where is the caller's " WHERE ...".
+-- The objects (customers, vendors, employees) for the user's cache (Libs JS_Object): administrators read and write every
+-- object; a user's or group's rights on an object (AP_tblUserAllow 'CFO', CF_frmUserAllow1/2) decide for it; without them
+-- every object may be read, and one assigned to a user (UserID) is written only by that user. @Where is the caller's " WHERE ...".
 CREATE PROCEDURE CF_spObjectList_Get @UserID nvarchar(50), @Where nvarchar(max) = ''
 AS
 BEGIN
     DECLARE @SQL nvarchar(max)
     SET @SQL = 'SELECT * FROM (SELECT O.ObjectID, O.ObjectName, O.Address, O.TAXCode, O.Tel, O.Contact, O.CodeID, O.DepartmentID, O.UserID, '
-        + 'O.PaymentID, O.DebtRecAcctID, O.DebtPayAcctID, O.IsCustomer, O.IsVendor, O.IsEmployee, O.IsLocked, CONVERT(BIT, 1) AS IsRead, '
-        + 'CONVERT(BIT, CASE WHEN ISNULL(U.IsAdmin, 0) = 1 OR ISNULL(O.UserID, '''') IN ('''', @UserID) THEN 1 ELSE 0 END) AS IsWrite '
-        + 'FROM CF_tblObjectList O LEFT JOIN AP_tblUserList U ON U.UserID = @UserID) AS O ' + ISNULL(@Where, '') + ' ORDER BY ObjectID'
+        + 'O.PaymentID, O.DebtRecAcctID, O.DebtPayAcctID, O.IsCustomer, O.IsVendor, O.IsEmployee, O.IsLocked, '
+        + 'CONVERT(BIT, CASE WHEN ISNULL(U.IsAdmin, 0) = 1 THEN 1 ELSE ISNULL(A.R, 1) END) AS IsRead, '
+        + 'CONVERT(BIT, CASE WHEN ISNULL(U.IsAdmin, 0) = 1 THEN 1 WHEN A.W IS NOT NULL THEN A.W '
+        + 'WHEN ISNULL(O.UserID, '''') IN ('''', @UserID) THEN 1 ELSE 0 END) AS IsWrite '
+        + 'FROM CF_tblObjectList O LEFT JOIN AP_tblUserList U ON U.UserID = @UserID '
+        + 'LEFT JOIN (SELECT CodeID, MAX(CONVERT(int, IsRead)) AS R, MAX(CONVERT(int, IsWrite)) AS W FROM AP_tblUserAllow '
+        + 'WHERE CFID = ''CFO'' AND (UserID = @UserID OR UserID IN (SELECT GroupID FROM AP_tblUserMap WHERE UserID = @UserID)) '
+        + 'GROUP BY CodeID) A ON A.CodeID = O.ObjectID) AS O ' + ISNULL(@Where, '') + ' ORDER BY ObjectID'
     EXEC sp_executesql @SQL, N'@UserID nvarchar(50)', @UserID = @UserID
 END
 GO
@@ -560,4 +566,675 @@ GO
 CREATE PROCEDURE CF_spTransporterList_Find @Where nvarchar(max) = ''
 AS
     EXEC ('SELECT * FROM CF_tblTransporterList' + ISNULL(@Where, '') + ' ORDER BY TransporterID')
+GO
+
+-- Save (insert or update on the code) and delete of each master list screen (001 CF_frm*List, CF_cls*List).
+CREATE PROCEDURE CF_spAccountList_Save @AccountID nvarchar(50), @ParentID nvarchar(50), @AccountName nvarchar(250), @IsParent bit,
+    @OrglID nvarchar(10), @IsCash bit, @IsDebt bit, @IsInv bit, @IsVAT bit, @IsLocked bit, @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblAccountList WHERE AccountID = @AccountID)
+        UPDATE CF_tblAccountList SET ParentID = @ParentID, AccountName = @AccountName, IsParent = @IsParent, OrglID = @OrglID,
+            IsCash = @IsCash, IsDebt = @IsDebt, IsInv = @IsInv, IsVAT = @IsVAT, IsLocked = @IsLocked WHERE AccountID = @AccountID
+    ELSE
+        INSERT INTO CF_tblAccountList (AccountID, ParentID, AccountName, IsParent, OrglID, IsCash, IsDebt, IsInv, IsVAT, IsLocked)
+        VALUES (@AccountID, @ParentID, @AccountName, @IsParent, @OrglID, @IsCash, @IsDebt, @IsInv, @IsVAT, @IsLocked)
+GO
+CREATE PROCEDURE CF_spAccountList_Del @AccountID nvarchar(50)
+AS
+    DELETE FROM CF_tblAccountList WHERE AccountID = @AccountID
+GO
+CREATE PROCEDURE CF_spJobList_Save @JobID nvarchar(50), @ParentID nvarchar(50), @JobName nvarchar(250), @IsParent bit, @IsLocked bit,
+    @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblJobList WHERE JobID = @JobID)
+        UPDATE CF_tblJobList SET ParentID = @ParentID, JobName = @JobName, IsParent = @IsParent, IsLocked = @IsLocked WHERE JobID = @JobID
+    ELSE
+        INSERT INTO CF_tblJobList (JobID, ParentID, JobName, IsParent, IsLocked) VALUES (@JobID, @ParentID, @JobName, @IsParent, @IsLocked)
+GO
+CREATE PROCEDURE CF_spJobList_Del @JobID nvarchar(50)
+AS
+    DELETE FROM CF_tblJobList WHERE JobID = @JobID
+GO
+CREATE PROCEDURE CF_spCostList_Save @CostID nvarchar(50), @ParentID nvarchar(50), @CostName nvarchar(250), @IsParent bit, @IsLocked bit,
+    @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblCostList WHERE CostID = @CostID)
+        UPDATE CF_tblCostList SET ParentID = @ParentID, CostName = @CostName, IsParent = @IsParent, IsLocked = @IsLocked WHERE CostID = @CostID
+    ELSE
+        INSERT INTO CF_tblCostList (CostID, ParentID, CostName, IsParent, IsLocked) VALUES (@CostID, @ParentID, @CostName, @IsParent, @IsLocked)
+GO
+CREATE PROCEDURE CF_spCostList_Del @CostID nvarchar(50)
+AS
+    DELETE FROM CF_tblCostList WHERE CostID = @CostID
+GO
+-- The cost items of the sheet imported as z<OutputName>_CostList (CostID, CostName, ParentID): new codes are added, known
+-- ones renamed; the screen then shows the whole list.
+CREATE PROCEDURE CF_spCostList_Imp @CreatorID nvarchar(50) = NULL, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @Imp nvarchar(200)
+    SET @Imp = '[z' + @OutputName + '_CostList]'
+    EXEC ('UPDATE CF_tblCostList SET CostName = I.CostName, ParentID = I.ParentID FROM ' + @Imp + ' I WHERE I.CostID = CF_tblCostList.CostID')
+    EXEC ('INSERT INTO CF_tblCostList (CostID, CostName, ParentID) SELECT I.CostID, I.CostName, I.ParentID FROM ' + @Imp
+        + ' I WHERE ISNULL(I.CostID, '''') <> '''' AND NOT EXISTS (SELECT 1 FROM CF_tblCostList C WHERE C.CostID = I.CostID)')
+    SELECT * FROM CF_tblCostList ORDER BY CostID
+END
+GO
+CREATE PROCEDURE CF_spACode1List_Save @ACode1ID nvarchar(50), @ParentID nvarchar(50), @ACode1Name nvarchar(250), @IsParent bit, @IsLocked bit,
+    @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblACode1List WHERE ACode1ID = @ACode1ID)
+        UPDATE CF_tblACode1List SET ParentID = @ParentID, ACode1Name = @ACode1Name, IsParent = @IsParent, IsLocked = @IsLocked
+        WHERE ACode1ID = @ACode1ID
+    ELSE
+        INSERT INTO CF_tblACode1List (ACode1ID, ParentID, ACode1Name, IsParent, IsLocked) VALUES (@ACode1ID, @ParentID, @ACode1Name, @IsParent, @IsLocked)
+GO
+CREATE PROCEDURE CF_spACode1List_Del @ACode1ID nvarchar(50)
+AS
+    DELETE FROM CF_tblACode1List WHERE ACode1ID = @ACode1ID
+GO
+CREATE PROCEDURE CF_spACode2List_Save @ACode2ID nvarchar(50), @ParentID nvarchar(50), @ACode2Name nvarchar(250), @IsParent bit, @IsLocked bit,
+    @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblACode2List WHERE ACode2ID = @ACode2ID)
+        UPDATE CF_tblACode2List SET ParentID = @ParentID, ACode2Name = @ACode2Name, IsParent = @IsParent, IsLocked = @IsLocked
+        WHERE ACode2ID = @ACode2ID
+    ELSE
+        INSERT INTO CF_tblACode2List (ACode2ID, ParentID, ACode2Name, IsParent, IsLocked) VALUES (@ACode2ID, @ParentID, @ACode2Name, @IsParent, @IsLocked)
+GO
+CREATE PROCEDURE CF_spACode2List_Del @ACode2ID nvarchar(50)
+AS
+    DELETE FROM CF_tblACode2List WHERE ACode2ID = @ACode2ID
+GO
+CREATE PROCEDURE CF_spACode3List_Save @ACode3ID nvarchar(50), @ParentID nvarchar(50), @ACode3Name nvarchar(250), @IsParent bit, @IsLocked bit,
+    @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblACode3List WHERE ACode3ID = @ACode3ID)
+        UPDATE CF_tblACode3List SET ParentID = @ParentID, ACode3Name = @ACode3Name, IsParent = @IsParent, IsLocked = @IsLocked
+        WHERE ACode3ID = @ACode3ID
+    ELSE
+        INSERT INTO CF_tblACode3List (ACode3ID, ParentID, ACode3Name, IsParent, IsLocked) VALUES (@ACode3ID, @ParentID, @ACode3Name, @IsParent, @IsLocked)
+GO
+CREATE PROCEDURE CF_spACode3List_Del @ACode3ID nvarchar(50)
+AS
+    DELETE FROM CF_tblACode3List WHERE ACode3ID = @ACode3ID
+GO
+CREATE PROCEDURE CF_spACode4List_Save @ACode4ID nvarchar(50), @ParentID nvarchar(50), @ACode4Name nvarchar(250), @IsParent bit, @IsLocked bit,
+    @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblACode4List WHERE ACode4ID = @ACode4ID)
+        UPDATE CF_tblACode4List SET ParentID = @ParentID, ACode4Name = @ACode4Name, IsParent = @IsParent, IsLocked = @IsLocked
+        WHERE ACode4ID = @ACode4ID
+    ELSE
+        INSERT INTO CF_tblACode4List (ACode4ID, ParentID, ACode4Name, IsParent, IsLocked) VALUES (@ACode4ID, @ParentID, @ACode4Name, @IsParent, @IsLocked)
+GO
+CREATE PROCEDURE CF_spACode4List_Del @ACode4ID nvarchar(50)
+AS
+    DELETE FROM CF_tblACode4List WHERE ACode4ID = @ACode4ID
+GO
+CREATE PROCEDURE CF_spACode5List_Save @ACode5ID nvarchar(50), @ParentID nvarchar(50), @ACode5Name nvarchar(250), @IsParent bit, @IsLocked bit,
+    @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblACode5List WHERE ACode5ID = @ACode5ID)
+        UPDATE CF_tblACode5List SET ParentID = @ParentID, ACode5Name = @ACode5Name, IsParent = @IsParent, IsLocked = @IsLocked
+        WHERE ACode5ID = @ACode5ID
+    ELSE
+        INSERT INTO CF_tblACode5List (ACode5ID, ParentID, ACode5Name, IsParent, IsLocked) VALUES (@ACode5ID, @ParentID, @ACode5Name, @IsParent, @IsLocked)
+GO
+CREATE PROCEDURE CF_spACode5List_Del @ACode5ID nvarchar(50)
+AS
+    DELETE FROM CF_tblACode5List WHERE ACode5ID = @ACode5ID
+GO
+CREATE PROCEDURE CF_spStoreList_Save @StoreID nvarchar(50), @StoreName nvarchar(250), @BranchID nvarchar(50), @iStore tinyint, @IsLocked bit,
+    @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblStoreList WHERE StoreID = @StoreID)
+        UPDATE CF_tblStoreList SET StoreName = @StoreName, BranchID = @BranchID, iStore = @iStore, IsLocked = @IsLocked WHERE StoreID = @StoreID
+    ELSE
+        INSERT INTO CF_tblStoreList (StoreID, StoreName, BranchID, iStore, IsLocked) VALUES (@StoreID, @StoreName, @BranchID, @iStore, @IsLocked)
+GO
+CREATE PROCEDURE CF_spStoreList_Del @StoreID nvarchar(50)
+AS
+    DELETE FROM CF_tblStoreList WHERE StoreID = @StoreID
+GO
+CREATE PROCEDURE CF_spLocationList_Save @LocationID nvarchar(50), @LocationName nvarchar(250), @StoreID nvarchar(50), @IsLocked bit,
+    @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblLocationList WHERE LocationID = @LocationID)
+        UPDATE CF_tblLocationList SET LocationName = @LocationName, StoreID = @StoreID, IsLocked = @IsLocked WHERE LocationID = @LocationID
+    ELSE
+        INSERT INTO CF_tblLocationList (LocationID, LocationName, StoreID, IsLocked) VALUES (@LocationID, @LocationName, @StoreID, @IsLocked)
+GO
+CREATE PROCEDURE CF_spLocationList_Del @LocationID nvarchar(50)
+AS
+    DELETE FROM CF_tblLocationList WHERE LocationID = @LocationID
+GO
+CREATE PROCEDURE CF_spVATList_Save @VATID nvarchar(50), @VATName nvarchar(250), @VATPer decimal(28, 4), @IsOutput bit, @IsAftVAT bit,
+    @IsLocked bit, @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblVATList WHERE VATID = @VATID)
+        UPDATE CF_tblVATList SET VATName = @VATName, VATPer = @VATPer, IsOutput = @IsOutput, IsAftVAT = @IsAftVAT, IsLocked = @IsLocked
+        WHERE VATID = @VATID
+    ELSE
+        INSERT INTO CF_tblVATList (VATID, VATName, VATPer, IsOutput, IsAftVAT, IsLocked) VALUES (@VATID, @VATName, @VATPer, @IsOutput, @IsAftVAT, @IsLocked)
+GO
+CREATE PROCEDURE CF_spVATList_Del @VATID nvarchar(50)
+AS
+    DELETE FROM CF_tblVATList WHERE VATID = @VATID
+GO
+CREATE PROCEDURE CF_spItemColorList_Save @ColorID nvarchar(50), @ColorName nvarchar(250), @IsDimension bit, @Length decimal(28, 4),
+    @Width decimal(28, 4), @Perimeter decimal(28, 4), @Acreage decimal(28, 4), @IsLocked bit, @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblItemColorList WHERE ColorID = @ColorID)
+        UPDATE CF_tblItemColorList SET ColorName = @ColorName, IsDimension = @IsDimension, Length = @Length, Width = @Width,
+            Perimeter = @Perimeter, Acreage = @Acreage, IsLocked = @IsLocked WHERE ColorID = @ColorID
+    ELSE
+        INSERT INTO CF_tblItemColorList (ColorID, ColorName, IsDimension, Length, Width, Perimeter, Acreage, IsLocked)
+        VALUES (@ColorID, @ColorName, @IsDimension, @Length, @Width, @Perimeter, @Acreage, @IsLocked)
+GO
+CREATE PROCEDURE CF_spItemColorList_Del @ColorID nvarchar(50)
+AS
+    DELETE FROM CF_tblItemColorList WHERE ColorID = @ColorID
+GO
+CREATE PROCEDURE CF_spForgList_Save @ForgID nvarchar(10), @ForgName nvarchar(100), @ToDayRate decimal(28, 4), @IsMultiply bit,
+    @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblForgList WHERE ForgID = @ForgID)
+        UPDATE CF_tblForgList SET ForgName = @ForgName, ToDayRate = @ToDayRate, IsMultiply = @IsMultiply WHERE ForgID = @ForgID
+    ELSE
+        INSERT INTO CF_tblForgList (ForgID, ForgName, ToDayRate, IsMultiply) VALUES (@ForgID, @ForgName, @ToDayRate, @IsMultiply)
+GO
+CREATE PROCEDURE CF_spForgList_Del @ForgID nvarchar(10)
+AS
+    DELETE FROM CF_tblForgList WHERE ForgID = @ForgID
+GO
+CREATE PROCEDURE CF_spNationList_Save @NationID nvarchar(50), @NationName nvarchar(250), @IsLocked bit, @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblNationList WHERE NationID = @NationID)
+        UPDATE CF_tblNationList SET NationName = @NationName, IsLocked = @IsLocked WHERE NationID = @NationID
+    ELSE
+        INSERT INTO CF_tblNationList (NationID, NationName, IsLocked) VALUES (@NationID, @NationName, @IsLocked)
+GO
+CREATE PROCEDURE CF_spNationList_Del @NationID nvarchar(50)
+AS
+    DELETE FROM CF_tblNationList WHERE NationID = @NationID
+GO
+CREATE PROCEDURE CF_spPaymentList_Save @PaymentID nvarchar(50), @PaymentName nvarchar(250), @IsLocked bit, @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblPaymentList WHERE PaymentID = @PaymentID)
+        UPDATE CF_tblPaymentList SET PaymentName = @PaymentName, IsLocked = @IsLocked WHERE PaymentID = @PaymentID
+    ELSE
+        INSERT INTO CF_tblPaymentList (PaymentID, PaymentName, IsLocked) VALUES (@PaymentID, @PaymentName, @IsLocked)
+GO
+CREATE PROCEDURE CF_spPaymentList_Del @PaymentID nvarchar(50)
+AS
+    DELETE FROM CF_tblPaymentList WHERE PaymentID = @PaymentID
+GO
+CREATE PROCEDURE CF_spPRTypeList_Save @PRTypeID nvarchar(50), @PRTypeName nvarchar(250), @iPRType tinyint, @IsLocked bit,
+    @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblPRTypeList WHERE PRTypeID = @PRTypeID)
+        UPDATE CF_tblPRTypeList SET PRTypeName = @PRTypeName, iPRType = @iPRType, IsLocked = @IsLocked WHERE PRTypeID = @PRTypeID
+    ELSE
+        INSERT INTO CF_tblPRTypeList (PRTypeID, PRTypeName, iPRType, IsLocked) VALUES (@PRTypeID, @PRTypeName, @iPRType, @IsLocked)
+GO
+CREATE PROCEDURE CF_spPRTypeList_Del @PRTypeID nvarchar(50)
+AS
+    DELETE FROM CF_tblPRTypeList WHERE PRTypeID = @PRTypeID
+GO
+CREATE PROCEDURE CF_spTransporterList_Save @TransporterID nvarchar(50), @TransporterName nvarchar(250), @RegisterNo nvarchar(50),
+    @Driver nvarchar(100), @LicenseNo nvarchar(50), @ObjectID nvarchar(50), @IsLocked bit, @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblTransporterList WHERE TransporterID = @TransporterID)
+        UPDATE CF_tblTransporterList SET TransporterName = @TransporterName, RegisterNo = @RegisterNo, Driver = @Driver,
+            LicenseNo = @LicenseNo, ObjectID = @ObjectID, IsLocked = @IsLocked WHERE TransporterID = @TransporterID
+    ELSE
+        INSERT INTO CF_tblTransporterList (TransporterID, TransporterName, RegisterNo, Driver, LicenseNo, ObjectID, IsLocked)
+        VALUES (@TransporterID, @TransporterName, @RegisterNo, @Driver, @LicenseNo, @ObjectID, @IsLocked)
+GO
+CREATE PROCEDURE CF_spTransporterList_Del @TransporterID nvarchar(50)
+AS
+    DELETE FROM CF_tblTransporterList WHERE TransporterID = @TransporterID
+GO
+CREATE PROCEDURE CF_spComboList_Save @ComboID nvarchar(50), @ComboName1 nvarchar(250), @ComboName2 nvarchar(250), @IsLocked bit,
+    @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblComboList WHERE ComboID = @ComboID)
+        UPDATE CF_tblComboList SET ComboName1 = @ComboName1, ComboName2 = @ComboName2, IsLocked = @IsLocked WHERE ComboID = @ComboID
+    ELSE
+        INSERT INTO CF_tblComboList (ComboID, ComboName1, ComboName2, IsLocked) VALUES (@ComboID, @ComboName1, @ComboName2, @IsLocked)
+GO
+CREATE PROCEDURE CF_spComboList_Del @ComboID nvarchar(50)
+AS
+    DELETE FROM CF_tblComboList WHERE ComboID = @ComboID
+GO
+CREATE PROCEDURE CF_spPackList_Save @PackID nvarchar(50), @PackName1 nvarchar(250), @PackName2 nvarchar(250), @iPack int,
+    @PackText1 nvarchar(250), @PackText2 nvarchar(250), @PackText3 nvarchar(250), @IsLocked bit, @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblPackList WHERE PackID = @PackID)
+        UPDATE CF_tblPackList SET PackName1 = @PackName1, PackName2 = @PackName2, iPack = @iPack, PackText1 = @PackText1,
+            PackText2 = @PackText2, PackText3 = @PackText3, IsLocked = @IsLocked WHERE PackID = @PackID
+    ELSE
+        INSERT INTO CF_tblPackList (PackID, PackName1, PackName2, iPack, PackText1, PackText2, PackText3, IsLocked)
+        VALUES (@PackID, @PackName1, @PackName2, @iPack, @PackText1, @PackText2, @PackText3, @IsLocked)
+GO
+CREATE PROCEDURE CF_spPackList_Del @PackID nvarchar(50)
+AS
+    DELETE FROM CF_tblPackList WHERE PackID = @PackID
+GO
+CREATE PROCEDURE CF_spItemAbcList_Save @AbcID nvarchar(50), @AbcName nvarchar(250), @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblItemAbcList WHERE AbcID = @AbcID)
+        UPDATE CF_tblItemAbcList SET AbcName = @AbcName WHERE AbcID = @AbcID
+    ELSE
+        INSERT INTO CF_tblItemAbcList (AbcID, AbcName) VALUES (@AbcID, @AbcName)
+GO
+CREATE PROCEDURE CF_spItemAbcList_Del @AbcID nvarchar(50)
+AS
+    DELETE FROM CF_tblItemAbcList WHERE AbcID = @AbcID
+GO
+CREATE PROCEDURE CF_spFactoryList_Save @FactoryID nvarchar(50), @FactoryName nvarchar(250), @IsLocked bit, @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblFactoryList WHERE FactoryID = @FactoryID)
+        UPDATE CF_tblFactoryList SET FactoryName = @FactoryName, IsLocked = @IsLocked WHERE FactoryID = @FactoryID
+    ELSE
+        INSERT INTO CF_tblFactoryList (FactoryID, FactoryName, IsLocked) VALUES (@FactoryID, @FactoryName, @IsLocked)
+GO
+CREATE PROCEDURE CF_spFactoryList_Del @FactoryID nvarchar(50)
+AS
+    DELETE FROM CF_tblFactoryList WHERE FactoryID = @FactoryID
+GO
+CREATE PROCEDURE CF_spMachineList_Save @MachineID nvarchar(50), @MachineName nvarchar(250), @IsLocked bit, @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblMachineList WHERE MachineID = @MachineID)
+        UPDATE CF_tblMachineList SET MachineName = @MachineName, IsLocked = @IsLocked WHERE MachineID = @MachineID
+    ELSE
+        INSERT INTO CF_tblMachineList (MachineID, MachineName, IsLocked) VALUES (@MachineID, @MachineName, @IsLocked)
+GO
+CREATE PROCEDURE CF_spMachineList_Del @MachineID nvarchar(50)
+AS
+    DELETE FROM CF_tblMachineList WHERE MachineID = @MachineID
+GO
+CREATE PROCEDURE CF_spStageList_Save @StageID nvarchar(50), @StageName nvarchar(250), @ParentID nvarchar(50), @IsParent bit, @IsLocked bit,
+    @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblStageList WHERE StageID = @StageID)
+        UPDATE CF_tblStageList SET StageName = @StageName, ParentID = @ParentID, IsParent = @IsParent, IsLocked = @IsLocked WHERE StageID = @StageID
+    ELSE
+        INSERT INTO CF_tblStageList (StageID, StageName, ParentID, IsParent, IsLocked) VALUES (@StageID, @StageName, @ParentID, @IsParent, @IsLocked)
+GO
+CREATE PROCEDURE CF_spStageList_Del @StageID nvarchar(50)
+AS
+    DELETE FROM CF_tblStageList WHERE StageID = @StageID
+GO
+CREATE PROCEDURE CF_spBankList_Save @BankID nvarchar(50), @BankName nvarchar(250), @IsOwner bit, @IsLocked bit, @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblBankList WHERE BankID = @BankID)
+        UPDATE CF_tblBankList SET BankName = @BankName, IsOwner = @IsOwner, IsLocked = @IsLocked WHERE BankID = @BankID
+    ELSE
+        INSERT INTO CF_tblBankList (BankID, BankName, IsOwner, IsLocked) VALUES (@BankID, @BankName, @IsOwner, @IsLocked)
+GO
+CREATE PROCEDURE CF_spBankList_Del @BankID nvarchar(50)
+AS
+    DELETE FROM CF_tblBankList WHERE BankID = @BankID
+GO
+CREATE PROCEDURE CF_spProvinceList_Save @ProvinceID nvarchar(50), @ProvinceName nvarchar(250), @ZoneID nvarchar(50), @IsLocked bit,
+    @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblProvinceList WHERE ProvinceID = @ProvinceID)
+        UPDATE CF_tblProvinceList SET ProvinceName = @ProvinceName, ZoneID = @ZoneID, IsLocked = @IsLocked WHERE ProvinceID = @ProvinceID
+    ELSE
+        INSERT INTO CF_tblProvinceList (ProvinceID, ProvinceName, ZoneID, IsLocked) VALUES (@ProvinceID, @ProvinceName, @ZoneID, @IsLocked)
+GO
+CREATE PROCEDURE CF_spProvinceList_Del @ProvinceID nvarchar(50)
+AS
+    DELETE FROM CF_tblProvinceList WHERE ProvinceID = @ProvinceID
+GO
+CREATE PROCEDURE CF_spUMList_Save @UMID nvarchar(50), @UMName nvarchar(250), @DecQty tinyint, @IsLocked bit, @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblUMList WHERE UMID = @UMID)
+        UPDATE CF_tblUMList SET UMName = @UMName, DecQty = @DecQty, IsLocked = @IsLocked WHERE UMID = @UMID
+    ELSE
+        INSERT INTO CF_tblUMList (UMID, UMName, DecQty, IsLocked) VALUES (@UMID, @UMName, @DecQty, @IsLocked)
+GO
+CREATE PROCEDURE CF_spUMList_Del @UMID nvarchar(50)
+AS
+    DELETE FROM CF_tblUMList WHERE UMID = @UMID
+GO
+CREATE PROCEDURE CF_spItemGrpList_Save @ItemGrpID nvarchar(50), @ItemGrpName nvarchar(250), @IsBuy bit, @IsSell bit, @IsFGood bit,
+    @IsHRM bit, @IsERP bit, @IsSeri bit, @IsColor bit, @IsLot bit, @IsSize bit, @IsUseGrpID bit, @IsUseGrpName bit, @IsAutoByGrpID bit,
+    @IsLocked bit, @InvUMID nvarchar(50), @VolUMID nvarchar(50), @PkgUMID nvarchar(50), @InvAcctID nvarchar(50), @StoreID nvarchar(50),
+    @InVATID nvarchar(50), @OutVATID nvarchar(50), @JobID nvarchar(50), @StageID nvarchar(50), @CateID nvarchar(50), @BrandID nvarchar(50),
+    @SeriesID nvarchar(50), @ManuID nvarchar(50), @MadeInID nvarchar(50), @InvMetd nvarchar(10), @iItem tinyint, @iFGood tinyint,
+    @ImpPer decimal(28, 4), @ExcPer decimal(28, 4), @zRatio decimal(28, 4), @iFLevel int, @iLength tinyint, @DashText nvarchar(1),
+    @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblItemGrpList WHERE ItemGrpID = @ItemGrpID)
+        UPDATE CF_tblItemGrpList SET ItemGrpName = @ItemGrpName, IsBuy = @IsBuy, IsSell = @IsSell, IsFGood = @IsFGood, IsHRM = @IsHRM,
+            IsERP = @IsERP, IsSeri = @IsSeri, IsColor = @IsColor, IsLot = @IsLot, IsSize = @IsSize, IsUseGrpID = @IsUseGrpID,
+            IsUseGrpName = @IsUseGrpName, IsAutoByGrpID = @IsAutoByGrpID, IsLocked = @IsLocked, InvUMID = @InvUMID, VolUMID = @VolUMID,
+            PkgUMID = @PkgUMID, InvAcctID = @InvAcctID, StoreID = @StoreID, InVATID = @InVATID, OutVATID = @OutVATID, JobID = @JobID,
+            StageID = @StageID, CateID = @CateID, BrandID = @BrandID, SeriesID = @SeriesID, ManuID = @ManuID, MadeInID = @MadeInID,
+            InvMetd = @InvMetd, iItem = @iItem, iFGood = @iFGood, ImpPer = @ImpPer, ExcPer = @ExcPer, zRatio = @zRatio, iFLevel = @iFLevel,
+            iLength = @iLength, DashText = @DashText
+        WHERE ItemGrpID = @ItemGrpID
+    ELSE
+        INSERT INTO CF_tblItemGrpList (ItemGrpID, ItemGrpName, IsBuy, IsSell, IsFGood, IsHRM, IsERP, IsSeri, IsColor, IsLot, IsSize, IsUseGrpID,
+            IsUseGrpName, IsAutoByGrpID, IsLocked, InvUMID, VolUMID, PkgUMID, InvAcctID, StoreID, InVATID, OutVATID, JobID, StageID, CateID,
+            BrandID, SeriesID, ManuID, MadeInID, InvMetd, iItem, iFGood, ImpPer, ExcPer, zRatio, iFLevel, iLength, DashText, CreatorID)
+        VALUES (@ItemGrpID, @ItemGrpName, @IsBuy, @IsSell, @IsFGood, @IsHRM, @IsERP, @IsSeri, @IsColor, @IsLot, @IsSize, @IsUseGrpID,
+            @IsUseGrpName, @IsAutoByGrpID, @IsLocked, @InvUMID, @VolUMID, @PkgUMID, @InvAcctID, @StoreID, @InVATID, @OutVATID, @JobID, @StageID,
+            @CateID, @BrandID, @SeriesID, @ManuID, @MadeInID, @InvMetd, @iItem, @iFGood, @ImpPer, @ExcPer, @zRatio, @iFLevel, @iLength,
+            @DashText, @CreatorID)
+GO
+CREATE PROCEDURE CF_spItemGrpList_Del @ItemGrpID nvarchar(50)
+AS
+    DELETE FROM CF_tblItemGrpList WHERE ItemGrpID = @ItemGrpID
+GO
+-- An item; a new one takes its kind (iItem) from its group, the screen passes the rest.
+CREATE PROCEDURE CF_spItemList_Save @ItemID nvarchar(50), @ItemName nvarchar(250), @ItemName2 nvarchar(250), @Barcode nvarchar(50),
+    @Dimension nvarchar(100), @Capacity nvarchar(100), @Weight nvarchar(100), @Descriptions nvarchar(max), @ItemGrpID nvarchar(50),
+    @InvUMID nvarchar(50), @VolUMID nvarchar(50), @PkgUMID nvarchar(50), @StoreID nvarchar(50), @InvAcctID nvarchar(50),
+    @InVATID nvarchar(50), @OutVATID nvarchar(50), @JobID nvarchar(50), @StageID nvarchar(50), @ACode1ID nvarchar(50),
+    @ACode2ID nvarchar(50), @ACode3ID nvarchar(50), @ACode4ID nvarchar(50), @ACode5ID nvarchar(50), @CateID nvarchar(50),
+    @BrandID nvarchar(50), @SeriesID nvarchar(50), @ManuID nvarchar(50), @MadeInID nvarchar(50), @InvMetd nvarchar(10),
+    @Factor1 decimal(28, 6), @Factor2 decimal(28, 6), @iFGood tinyint, @ImpPer decimal(28, 4), @ExcPer decimal(28, 4),
+    @zRatio1 decimal(28, 4), @iFLevel int, @IsFixedFactor bit, @IsBuy bit, @IsSell bit, @IsFGood bit, @IsHRM bit, @IsERP bit,
+    @IsSeri bit, @IsColor bit, @IsLot bit, @IsSize bit, @IsLocked bit, @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblItemList WHERE ItemID = @ItemID)
+        UPDATE CF_tblItemList SET ItemName = @ItemName, ItemName2 = @ItemName2, Barcode = @Barcode, Dimension = @Dimension,
+            Capacity = @Capacity, Weight = @Weight, Descriptions = @Descriptions, ItemGrpID = @ItemGrpID, InvUMID = @InvUMID,
+            VolUMID = @VolUMID, PkgUMID = @PkgUMID, StoreID = @StoreID, InvAcctID = @InvAcctID, InVATID = @InVATID, OutVATID = @OutVATID,
+            JobID = @JobID, StageID = @StageID, ACode1ID = @ACode1ID, ACode2ID = @ACode2ID, ACode3ID = @ACode3ID, ACode4ID = @ACode4ID,
+            ACode5ID = @ACode5ID, CateID = @CateID, BrandID = @BrandID, SeriesID = @SeriesID, ManuID = @ManuID, MadeInID = @MadeInID,
+            InvMetd = @InvMetd, Factor1 = @Factor1, Factor2 = @Factor2, iFGood = @iFGood, ImpPer = @ImpPer, ExcPer = @ExcPer,
+            zRatio1 = @zRatio1, iFLevel = @iFLevel, IsFixedFactor = @IsFixedFactor, IsBuy = @IsBuy, IsSell = @IsSell, IsFGood = @IsFGood,
+            IsHRM = @IsHRM, IsERP = @IsERP, IsSeri = @IsSeri, IsColor = @IsColor, IsLot = @IsLot, IsSize = @IsSize, IsLocked = @IsLocked
+        WHERE ItemID = @ItemID
+    ELSE
+        INSERT INTO CF_tblItemList (ItemID, ItemName, ItemName2, Barcode, Dimension, Capacity, Weight, Descriptions, ItemGrpID, InvUMID,
+            VolUMID, PkgUMID, StoreID, InvAcctID, InVATID, OutVATID, JobID, StageID, ACode1ID, ACode2ID, ACode3ID, ACode4ID, ACode5ID,
+            CateID, BrandID, SeriesID, ManuID, MadeInID, InvMetd, Factor1, Factor2, iItem, iFGood, ImpPer, ExcPer, zRatio1, iFLevel,
+            IsFixedFactor, IsBuy, IsSell, IsFGood, IsHRM, IsERP, IsSeri, IsColor, IsLot, IsSize, IsLocked, CreatorID)
+        VALUES (@ItemID, @ItemName, @ItemName2, @Barcode, @Dimension, @Capacity, @Weight, @Descriptions, @ItemGrpID, @InvUMID,
+            @VolUMID, @PkgUMID, @StoreID, @InvAcctID, @InVATID, @OutVATID, @JobID, @StageID, @ACode1ID, @ACode2ID, @ACode3ID, @ACode4ID,
+            @ACode5ID, @CateID, @BrandID, @SeriesID, @ManuID, @MadeInID, @InvMetd, @Factor1, @Factor2,
+            ISNULL((SELECT iItem FROM CF_tblItemGrpList WHERE ItemGrpID = @ItemGrpID), 1), @iFGood, @ImpPer, @ExcPer, @zRatio1, @iFLevel,
+            @IsFixedFactor, @IsBuy, @IsSell, @IsFGood, @IsHRM, @IsERP, @IsSeri, @IsColor, @IsLot, @IsSize, @IsLocked, @CreatorID)
+GO
+-- An item with what is kept per item: its unit factors, properties, customer names and pictures.
+CREATE PROCEDURE CF_spItemList_Del @ItemID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM CF_tblItemFactor WHERE ItemID = @ItemID
+    DELETE FROM CF_tblItemPro WHERE ItemID = @ItemID
+    DELETE FROM CF_tblItemCus WHERE ItemID = @ItemID
+    DELETE FROM CF_tblItemPicture WHERE ItemID = @ItemID
+    DELETE FROM CF_tblItemList WHERE ItemID = @ItemID
+END
+GO
+CREATE PROCEDURE CF_spObjectList_Save @ObjectID nvarchar(50), @CodeID nvarchar(50), @ObjectName nvarchar(250), @Address nvarchar(500),
+    @TAXCode nvarchar(50), @IsCustomer bit, @IsVendor bit, @IsEmployee bit, @Tel nvarchar(50), @Fax nvarchar(50), @Email nvarchar(250),
+    @Contact nvarchar(100), @Title nvarchar(100), @Mobile nvarchar(50), @BankNo nvarchar(50), @BankName nvarchar(250),
+    @BankAddress nvarchar(500), @SwiftCode nvarchar(50), @DebtRecAcctID nvarchar(50), @DebtPayAcctID nvarchar(50),
+    @PaymentID nvarchar(50), @DepartmentID nvarchar(50), @UserID nvarchar(50), @DistrictID nvarchar(50), @ProvinceID nvarchar(50),
+    @ZoneID nvarchar(50), @NationID nvarchar(50), @ACode1ID nvarchar(50), @ACode2ID nvarchar(50), @ACode3ID nvarchar(50),
+    @ACode4ID nvarchar(50), @ACode5ID nvarchar(50), @InvForm nvarchar(50), @InvCode nvarchar(50), @InvSeri nvarchar(50),
+    @Buyer nvarchar(100), @BuyMobile nvarchar(50), @BuyEmail nvarchar(250), @Remarks nvarchar(500), @IsDenySelling bit,
+    @IsDenyPayment bit, @IsOversea bit, @IsNoneVAT bit, @IsBorrow bit, @IsLocked bit, @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblObjectList WHERE ObjectID = @ObjectID)
+        UPDATE CF_tblObjectList SET CodeID = @CodeID, ObjectName = @ObjectName, Address = @Address, TAXCode = @TAXCode,
+            IsCustomer = @IsCustomer, IsVendor = @IsVendor, IsEmployee = @IsEmployee, Tel = @Tel, Fax = @Fax, Email = @Email,
+            Contact = @Contact, Title = @Title, Mobile = @Mobile, BankNo = @BankNo, BankName = @BankName, BankAddress = @BankAddress,
+            SwiftCode = @SwiftCode, DebtRecAcctID = @DebtRecAcctID, DebtPayAcctID = @DebtPayAcctID, PaymentID = @PaymentID,
+            DepartmentID = @DepartmentID, UserID = @UserID, DistrictID = @DistrictID, ProvinceID = @ProvinceID, ZoneID = @ZoneID,
+            NationID = @NationID, ACode1ID = @ACode1ID, ACode2ID = @ACode2ID, ACode3ID = @ACode3ID, ACode4ID = @ACode4ID,
+            ACode5ID = @ACode5ID, InvForm = @InvForm, InvCode = @InvCode, InvSeri = @InvSeri, Buyer = @Buyer, BuyMobile = @BuyMobile,
+            BuyEmail = @BuyEmail, Remarks = @Remarks, IsDenySelling = @IsDenySelling, IsDenyPayment = @IsDenyPayment,
+            IsOversea = @IsOversea, IsNoneVAT = @IsNoneVAT, IsBorrow = @IsBorrow, IsLocked = @IsLocked
+        WHERE ObjectID = @ObjectID
+    ELSE
+        INSERT INTO CF_tblObjectList (ObjectID, CodeID, ObjectName, Address, TAXCode, IsCustomer, IsVendor, IsEmployee, Tel, Fax, Email,
+            Contact, Title, Mobile, BankNo, BankName, BankAddress, SwiftCode, DebtRecAcctID, DebtPayAcctID, PaymentID, DepartmentID, UserID,
+            DistrictID, ProvinceID, ZoneID, NationID, ACode1ID, ACode2ID, ACode3ID, ACode4ID, ACode5ID, InvForm, InvCode, InvSeri, Buyer,
+            BuyMobile, BuyEmail, Remarks, IsDenySelling, IsDenyPayment, IsOversea, IsNoneVAT, IsBorrow, IsLocked, CreatorID)
+        VALUES (@ObjectID, @CodeID, @ObjectName, @Address, @TAXCode, @IsCustomer, @IsVendor, @IsEmployee, @Tel, @Fax, @Email,
+            @Contact, @Title, @Mobile, @BankNo, @BankName, @BankAddress, @SwiftCode, @DebtRecAcctID, @DebtPayAcctID, @PaymentID,
+            @DepartmentID, @UserID, @DistrictID, @ProvinceID, @ZoneID, @NationID, @ACode1ID, @ACode2ID, @ACode3ID, @ACode4ID, @ACode5ID,
+            @InvForm, @InvCode, @InvSeri, @Buyer, @BuyMobile, @BuyEmail, @Remarks, @IsDenySelling, @IsDenyPayment, @IsOversea,
+            @IsNoneVAT, @IsBorrow, @IsLocked, @CreatorID)
+GO
+-- An object with the users' rights on it (CF_frmUserAllow1/2, CFID 'CFO').
+CREATE PROCEDURE CF_spObjectList_Del @ObjectID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM AP_tblUserAllow WHERE CFID = 'CFO' AND CodeID = @ObjectID
+    DELETE FROM CF_tblObjectList WHERE ObjectID = @ObjectID
+END
+GO
+CREATE PROCEDURE CF_spItemPro_Save @ItemID nvarchar(50), @HQItemID nvarchar(50), @HQItemName1 nvarchar(250), @HQItemName2 nvarchar(250),
+    @TLenght decimal(28, 4), @TWidth decimal(28, 4), @BLenght decimal(28, 4), @BWidth decimal(28, 4), @Height decimal(28, 4),
+    @Weight decimal(28, 4), @Capacity decimal(28, 4), @Acreage decimal(28, 4), @Style nvarchar(100), @SizeID nvarchar(50),
+    @ColorID nvarchar(50)
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblItemPro WHERE ItemID = @ItemID)
+        UPDATE CF_tblItemPro SET HQItemID = @HQItemID, HQItemName1 = @HQItemName1, HQItemName2 = @HQItemName2, TLenght = @TLenght,
+            TWidth = @TWidth, BLenght = @BLenght, BWidth = @BWidth, Height = @Height, Weight = @Weight, Capacity = @Capacity,
+            Acreage = @Acreage, Style = ISNULL(@Style, ''), SizeID = @SizeID, ColorID = @ColorID
+        WHERE ItemID = @ItemID
+    ELSE
+        INSERT INTO CF_tblItemPro (ItemID, HQItemID, HQItemName1, HQItemName2, TLenght, TWidth, BLenght, BWidth, Height, Weight, Capacity,
+            Acreage, Style, SizeID, ColorID)
+        VALUES (@ItemID, @HQItemID, @HQItemName1, @HQItemName2, @TLenght, @TWidth, @BLenght, @BWidth, @Height, @Weight, @Capacity,
+            @Acreage, ISNULL(@Style, ''), @SizeID, @ColorID)
+GO
+CREATE PROCEDURE CF_spItemPro_Del @ItemID nvarchar(50)
+AS
+    DELETE FROM CF_tblItemPro WHERE ItemID = @ItemID
+GO
+-- The properties of the sheet imported as z<OutputName>_ItemPro (the CF_tblItemPro columns) replace those of the items it
+-- names that are in the item list.
+CREATE PROCEDURE CF_spItemPro_Imp1 @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @Imp nvarchar(200)
+    SET @Imp = '[z' + @OutputName + '_ItemPro]'
+    EXEC ('DELETE FROM CF_tblItemPro WHERE ItemID IN (SELECT I.ItemID FROM ' + @Imp + ' I)')
+    EXEC ('INSERT INTO CF_tblItemPro (ItemID, HQItemID, HQItemName1, HQItemName2, TLenght, TWidth, BLenght, BWidth, Height, Weight, '
+        + 'Capacity, Acreage, Style, SizeID, ColorID) SELECT I.ItemID, I.HQItemID, I.HQItemName1, I.HQItemName2, ISNULL(I.TLenght, 0), '
+        + 'ISNULL(I.TWidth, 0), ISNULL(I.BLenght, 0), ISNULL(I.BWidth, 0), ISNULL(I.Height, 0), ISNULL(I.Weight, 0), ISNULL(I.Capacity, 0), '
+        + 'ISNULL(I.Acreage, 0), ISNULL(I.Style, ''''), I.SizeID, I.ColorID FROM ' + @Imp + ' I WHERE I.ItemID IN (SELECT ItemID FROM CF_tblItemList)')
+END
+GO
+-- As _Imp1, and first the sheet's items that the list lacks are added (ItemID, ItemName, ItemGrpID, InvUMID).
+CREATE PROCEDURE CF_spItemPro_Imp2 @CreatorID nvarchar(50) = NULL, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @SQL nvarchar(max)
+    SET @SQL = 'INSERT INTO CF_tblItemList (ItemID, ItemName, ItemGrpID, InvUMID, CreatorID) SELECT I.ItemID, ISNULL(I.ItemName, I.ItemID), '
+        + 'I.ItemGrpID, I.InvUMID, @CreatorID FROM [z' + @OutputName + '_ItemPro] I '
+        + 'WHERE ISNULL(I.ItemID, '''') <> '''' AND NOT EXISTS (SELECT 1 FROM CF_tblItemList L WHERE L.ItemID = I.ItemID)'
+    EXEC sp_executesql @SQL, N'@CreatorID nvarchar(50)', @CreatorID = @CreatorID
+    EXEC CF_spItemPro_Imp1 @OutputName = @OutputName
+END
+GO
+-- An item's codes, names, barcodes, colours and box, pack and master sizes by customer (CF_frmItemCus through CF_clsItemCus),
+-- and the rows staged under the screen's session before CF_spItemCus_Save puts them in place.
+CREATE TABLE CF_tblItemCus (
+    ItemID nvarchar(50) NOT NULL,
+    ObjectID nvarchar(50) NULL,
+    SItemID nvarchar(50) NULL,
+    OItemID nvarchar(50) NULL,
+    OItemName nvarchar(250) NULL,
+    OBarcode nvarchar(20) NULL,
+    OColorName nvarchar(50) NULL,
+    PackID nvarchar(20) NULL,
+    BoxPcs decimal(28, 4) NOT NULL DEFAULT 0,
+    BoxL decimal(28, 4) NOT NULL DEFAULT 0,
+    BoxW decimal(28, 4) NOT NULL DEFAULT 0,
+    BoxH decimal(28, 4) NOT NULL DEFAULT 0,
+    BoxVol decimal(28, 4) NOT NULL DEFAULT 0,
+    PackPcs decimal(28, 4) NOT NULL DEFAULT 0,
+    PackL decimal(28, 4) NOT NULL DEFAULT 0,
+    PackW decimal(28, 4) NOT NULL DEFAULT 0,
+    PackH decimal(28, 4) NOT NULL DEFAULT 0,
+    PackVol decimal(28, 4) NOT NULL DEFAULT 0,
+    MasterPcs decimal(28, 4) NOT NULL DEFAULT 0,
+    MasterL decimal(28, 4) NOT NULL DEFAULT 0,
+    MasterW decimal(28, 4) NOT NULL DEFAULT 0,
+    MasterH decimal(28, 4) NOT NULL DEFAULT 0,
+    MasterVol decimal(28, 4) NOT NULL DEFAULT 0
+)
+GO
+CREATE TABLE CF_tblItemCusTmp (
+    SessionID nvarchar(50) NOT NULL,
+    ItemID nvarchar(50) NOT NULL,
+    ObjectID nvarchar(50) NULL,
+    SItemID nvarchar(50) NULL,
+    OItemID nvarchar(50) NULL,
+    OItemName nvarchar(250) NULL,
+    OBarcode nvarchar(20) NULL,
+    OColorName nvarchar(50) NULL,
+    PackID nvarchar(20) NULL,
+    BoxPcs decimal(28, 4) NULL,
+    BoxL decimal(28, 4) NULL,
+    BoxW decimal(28, 4) NULL,
+    BoxH decimal(28, 4) NULL,
+    BoxVol decimal(28, 4) NULL,
+    PackPcs decimal(28, 4) NULL,
+    PackL decimal(28, 4) NULL,
+    PackW decimal(28, 4) NULL,
+    PackH decimal(28, 4) NULL,
+    PackVol decimal(28, 4) NULL,
+    MasterPcs decimal(28, 4) NULL,
+    MasterL decimal(28, 4) NULL,
+    MasterW decimal(28, 4) NULL,
+    MasterH decimal(28, 4) NULL,
+    MasterVol decimal(28, 4) NULL
+)
+GO
+CREATE PROCEDURE CF_spItemCus_Get @ItemID nvarchar(50)
+AS
+    SELECT ObjectID, SItemID, OItemID, OItemName, OBarcode, OColorName, PackID, BoxPcs, BoxL, BoxW, BoxH, BoxVol, PackPcs, PackL, PackW,
+        PackH, PackVol, MasterPcs, MasterL, MasterW, MasterH, MasterVol
+    FROM CF_tblItemCus WHERE ItemID = @ItemID ORDER BY ObjectID
+GO
+CREATE PROCEDURE CF_spItemCusTmp_Save @ItemID nvarchar(50), @ObjectID nvarchar(50), @SItemID nvarchar(50), @OItemID nvarchar(50),
+    @OItemName nvarchar(250), @OBarcode nvarchar(20), @OColorName nvarchar(50), @PackID nvarchar(20), @BoxPcs decimal(28, 4),
+    @BoxL decimal(28, 4), @BoxW decimal(28, 4), @BoxH decimal(28, 4), @BoxVol decimal(28, 4), @PackPcs decimal(28, 4),
+    @PackL decimal(28, 4), @PackW decimal(28, 4), @PackH decimal(28, 4), @PackVol decimal(28, 4), @MasterPcs decimal(28, 4),
+    @MasterL decimal(28, 4), @MasterW decimal(28, 4), @MasterH decimal(28, 4), @MasterVol decimal(28, 4), @SessionID nvarchar(50)
+AS
+    INSERT INTO CF_tblItemCusTmp (SessionID, ItemID, ObjectID, SItemID, OItemID, OItemName, OBarcode, OColorName, PackID, BoxPcs, BoxL,
+        BoxW, BoxH, BoxVol, PackPcs, PackL, PackW, PackH, PackVol, MasterPcs, MasterL, MasterW, MasterH, MasterVol)
+    VALUES (@SessionID, @ItemID, @ObjectID, @SItemID, @OItemID, @OItemName, @OBarcode, @OColorName, @PackID, @BoxPcs, @BoxL,
+        @BoxW, @BoxH, @BoxVol, @PackPcs, @PackL, @PackW, @PackH, @PackVol, @MasterPcs, @MasterL, @MasterW, @MasterH, @MasterVol)
+GO
+-- The item's rows become those staged under @SessionID.
+CREATE PROCEDURE CF_spItemCus_Save @ItemID nvarchar(50), @SessionID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM CF_tblItemCus WHERE ItemID = @ItemID
+    INSERT INTO CF_tblItemCus (ItemID, ObjectID, SItemID, OItemID, OItemName, OBarcode, OColorName, PackID, BoxPcs, BoxL, BoxW, BoxH,
+        BoxVol, PackPcs, PackL, PackW, PackH, PackVol, MasterPcs, MasterL, MasterW, MasterH, MasterVol)
+    SELECT ItemID, ObjectID, SItemID, OItemID, OItemName, OBarcode, OColorName, PackID, ISNULL(BoxPcs, 0), ISNULL(BoxL, 0), ISNULL(BoxW, 0),
+        ISNULL(BoxH, 0), ISNULL(BoxVol, 0), ISNULL(PackPcs, 0), ISNULL(PackL, 0), ISNULL(PackW, 0), ISNULL(PackH, 0), ISNULL(PackVol, 0),
+        ISNULL(MasterPcs, 0), ISNULL(MasterL, 0), ISNULL(MasterW, 0), ISNULL(MasterH, 0), ISNULL(MasterVol, 0)
+    FROM CF_tblItemCusTmp WHERE SessionID = @SessionID AND ItemID = @ItemID
+    DELETE FROM CF_tblItemCusTmp WHERE SessionID = @SessionID
+END
+GO
+CREATE PROCEDURE CF_spItemCus_Del @ItemID nvarchar(50)
+AS
+    DELETE FROM CF_tblItemCus WHERE ItemID = @ItemID
+GO
+-- The rows of the sheet imported as z<OutputName>_ItemCus (ItemID and the CF_tblItemCus columns) replace those of the items
+-- it names.
+CREATE PROCEDURE CF_spItemCus_Imp @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @Imp nvarchar(200)
+    SET @Imp = '[z' + @OutputName + '_ItemCus]'
+    EXEC ('DELETE FROM CF_tblItemCus WHERE ItemID IN (SELECT I.ItemID FROM ' + @Imp + ' I)')
+    EXEC ('INSERT INTO CF_tblItemCus (ItemID, ObjectID, SItemID, OItemID, OItemName, OBarcode, OColorName, PackID, BoxPcs, BoxL, BoxW, '
+        + 'BoxH, BoxVol, PackPcs, PackL, PackW, PackH, PackVol, MasterPcs, MasterL, MasterW, MasterH, MasterVol) '
+        + 'SELECT I.ItemID, I.ObjectID, I.SItemID, I.OItemID, I.OItemName, I.OBarcode, I.OColorName, I.PackID, ISNULL(I.BoxPcs, 0), '
+        + 'ISNULL(I.BoxL, 0), ISNULL(I.BoxW, 0), ISNULL(I.BoxH, 0), ISNULL(I.BoxVol, 0), ISNULL(I.PackPcs, 0), ISNULL(I.PackL, 0), '
+        + 'ISNULL(I.PackW, 0), ISNULL(I.PackH, 0), ISNULL(I.PackVol, 0), ISNULL(I.MasterPcs, 0), ISNULL(I.MasterL, 0), ISNULL(I.MasterW, 0), '
+        + 'ISNULL(I.MasterH, 0), ISNULL(I.MasterVol, 0) FROM ' + @Imp + ' I WHERE I.ItemID IN (SELECT ItemID FROM CF_tblItemList)')
+END
+GO
+-- An item's pictures, one a colour (CF_frmItemPicture, CF_frmItemPictureAdd).
+CREATE TABLE CF_tblItemPicture (
+    RowID nvarchar(50) NOT NULL PRIMARY KEY,
+    ItemID nvarchar(50) NOT NULL,
+    ColorID nvarchar(50) NULL,
+    Picture varbinary(max) NULL
+)
+GO
+CREATE PROCEDURE CF_spItemPicture_Get @ItemID nvarchar(50)
+AS
+    SELECT RowID, ItemID, ColorID, Picture FROM CF_tblItemPicture WHERE ItemID = @ItemID ORDER BY ColorID
+GO
+CREATE PROCEDURE CF_spItemPicture_Save @RowID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50), @Picture varbinary(max)
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblItemPicture WHERE RowID = @RowID)
+        UPDATE CF_tblItemPicture SET ItemID = @ItemID, ColorID = @ColorID, Picture = @Picture WHERE RowID = @RowID
+    ELSE
+        INSERT INTO CF_tblItemPicture (RowID, ItemID, ColorID, Picture) VALUES (@RowID, @ItemID, @ColorID, @Picture)
+GO
+CREATE PROCEDURE CF_spItemPicture_Del @RowID nvarchar(50)
+AS
+    DELETE FROM CF_tblItemPicture WHERE RowID = @RowID
+GO
+-- Storage periods: the import date and due date of each (CF_clsDueStore).
+CREATE TABLE CF_tblDueStore (
+    DueStoreID nvarchar(50) NOT NULL PRIMARY KEY,
+    ImpDate datetime NOT NULL,
+    DueDate datetime NOT NULL,
+    Remark nvarchar(500) NULL
+)
+GO
+-- @ItemID is sent by the data class; the periods are not kept per item, so @Where alone selects them.
+CREATE PROCEDURE CF_spDueStore_Find @ItemID nvarchar(50) = '', @Where nvarchar(max) = ''
+AS
+    EXEC ('SELECT * FROM CF_tblDueStore' + ISNULL(@Where, '') + ' ORDER BY ImpDate')
+GO
+CREATE PROCEDURE CF_spDueStore_Save @DueStoreID nvarchar(50), @ImpDate datetime, @DueDate datetime, @Remark nvarchar(500)
+AS
+    IF EXISTS (SELECT 1 FROM CF_tblDueStore WHERE DueStoreID = @DueStoreID)
+        UPDATE CF_tblDueStore SET ImpDate = @ImpDate, DueDate = @DueDate, Remark = @Remark WHERE DueStoreID = @DueStoreID
+    ELSE
+        INSERT INTO CF_tblDueStore (DueStoreID, ImpDate, DueDate, Remark) VALUES (@DueStoreID, @ImpDate, @DueDate, @Remark)
+GO
+CREATE PROCEDURE CF_spDueStore_Del @DueStoreID nvarchar(50)
+AS
+    DELETE FROM CF_tblDueStore WHERE DueStoreID = @DueStoreID
+GO
+-- The rights on the objects (CFID 'CFO'): a user's or group's own row; without one an object is read by all and written
+-- by the user it is assigned to (or all when it is assigned to none), as CF_spObjectList_Get.
+CREATE PROCEDURE CF_spUserAllow1_Load @UserID nvarchar(50), @CFID nvarchar(50)
+AS
+    SELECT O.ObjectID AS CodeID, O.ObjectName AS CodeName, CONVERT(BIT, ISNULL(A.IsRead, 1)) AS IsRead,
+        CONVERT(BIT, ISNULL(A.IsWrite, CASE WHEN ISNULL(O.UserID, '') IN ('', @UserID) THEN 1 ELSE 0 END)) AS IsWrite
+    FROM CF_tblObjectList O LEFT JOIN AP_tblUserAllow A ON A.UserID = @UserID AND A.CFID = @CFID AND A.CodeID = O.ObjectID
+    ORDER BY O.ObjectID
+GO
+CREATE PROCEDURE CF_spUserAllow2_Load @CFID nvarchar(50), @CodeID nvarchar(50)
+AS
+    SELECT U.UserID, U.UserName, CONVERT(BIT, ISNULL(A.IsRead, 1)) AS IsRead,
+        CONVERT(BIT, ISNULL(A.IsWrite, CASE WHEN ISNULL(O.UserID, '') IN ('', U.UserID) THEN 1 ELSE 0 END)) AS IsWrite
+    FROM AP_tblUserList U LEFT JOIN AP_tblUserAllow A ON A.UserID = U.UserID AND A.CFID = @CFID AND A.CodeID = @CodeID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = @CodeID
+    ORDER BY U.UserID
+GO
+CREATE PROCEDURE CF_spUserAllow_Save @UserID nvarchar(50), @CFID nvarchar(50), @CodeID nvarchar(50), @IsRead bit, @IsWrite bit,
+    @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM AP_tblUserAllow WHERE UserID = @UserID AND CFID = @CFID AND CodeID = @CodeID)
+        UPDATE AP_tblUserAllow SET IsRead = @IsRead, IsWrite = @IsWrite WHERE UserID = @UserID AND CFID = @CFID AND CodeID = @CodeID
+    ELSE
+        INSERT INTO AP_tblUserAllow (UserID, CFID, CodeID, IsRead, IsWrite) VALUES (@UserID, @CFID, @CodeID, @IsRead, @IsWrite)
 GO

@@ -284,3 +284,36 @@ CREATE TABLE HC_tblShiftList (
     CreatedDate datetime NOT NULL DEFAULT GETDATE()
 )
 GO
+CREATE PROCEDURE HC_spShiftList_Save @ShiftID nvarchar(50), @ShiftName nvarchar(250), @Remarks nvarchar(500), @ShiftTypeID nvarchar(50),
+    @ShiftHour decimal(28, 4), @HourBefOT decimal(28, 4), @HourBefON decimal(28, 4), @RatioOH decimal(28, 4), @RatioOT decimal(28, 4),
+    @RatioON decimal(28, 4), @RatioONT decimal(28, 4), @RatioOW decimal(28, 4), @RatioPITOH decimal(28, 4), @RatioPITOT decimal(28, 4),
+    @RatioPITON decimal(28, 4), @RatioPITONT decimal(28, 4), @RatioPITOW decimal(28, 4), @Minute1 int, @Minute2 int, @Relax int,
+    @LateIn int, @EarlyOut int, @EarlyIn int, @LateOut int, @MaxOT int, @Weekday1 decimal(28, 4), @Weekday2 decimal(28, 4),
+    @SalaryOH nvarchar(50), @SalaryOT nvarchar(50), @SalaryON nvarchar(50), @SalaryOW nvarchar(50), @IsNoneSalary bit, @IsAbsence bit,
+    @IsBonusCalcTG bit, @IsInsurSalary bit, @IsShiftCalcSI bit, @IsSalaryAVG bit, @IsSalaryBSC bit, @IsLocked bit,
+    @CreatorID nvarchar(50) = NULL
+AS
+    IF EXISTS (SELECT 1 FROM HC_tblShiftList WHERE ShiftID = @ShiftID)
+        UPDATE HC_tblShiftList SET ShiftName = @ShiftName, Remarks = @Remarks, ShiftTypeID = @ShiftTypeID, ShiftHour = @ShiftHour,
+            HourBefOT = @HourBefOT, HourBefON = @HourBefON, RatioOH = @RatioOH, RatioOT = @RatioOT, RatioON = @RatioON,
+            RatioONT = @RatioONT, RatioOW = @RatioOW, RatioPITOH = @RatioPITOH, RatioPITOT = @RatioPITOT, RatioPITON = @RatioPITON,
+            RatioPITONT = @RatioPITONT, RatioPITOW = @RatioPITOW, Minute1 = @Minute1, Minute2 = @Minute2, Relax = @Relax,
+            LateIn = @LateIn, EarlyOut = @EarlyOut, EarlyIn = @EarlyIn, LateOut = @LateOut, MaxOT = @MaxOT, Weekday1 = @Weekday1,
+            Weekday2 = @Weekday2, SalaryOH = @SalaryOH, SalaryOT = @SalaryOT, SalaryON = @SalaryON, SalaryOW = @SalaryOW,
+            IsNoneSalary = @IsNoneSalary, IsAbsence = @IsAbsence, IsBonusCalcTG = @IsBonusCalcTG, IsInsurSalary = @IsInsurSalary,
+            IsShiftCalcSI = @IsShiftCalcSI, IsSalaryAVG = @IsSalaryAVG, IsSalaryBSC = @IsSalaryBSC, IsLocked = @IsLocked
+        WHERE ShiftID = @ShiftID
+    ELSE
+        INSERT INTO HC_tblShiftList (ShiftID, ShiftName, Remarks, ShiftTypeID, ShiftHour, HourBefOT, HourBefON, RatioOH, RatioOT, RatioON,
+            RatioONT, RatioOW, RatioPITOH, RatioPITOT, RatioPITON, RatioPITONT, RatioPITOW, Minute1, Minute2, Relax, LateIn, EarlyOut,
+            EarlyIn, LateOut, MaxOT, Weekday1, Weekday2, SalaryOH, SalaryOT, SalaryON, SalaryOW, IsNoneSalary, IsAbsence, IsBonusCalcTG,
+            IsInsurSalary, IsShiftCalcSI, IsSalaryAVG, IsSalaryBSC, IsLocked, CreatorID)
+        VALUES (@ShiftID, @ShiftName, @Remarks, @ShiftTypeID, @ShiftHour, @HourBefOT, @HourBefON, @RatioOH, @RatioOT, @RatioON,
+            @RatioONT, @RatioOW, @RatioPITOH, @RatioPITOT, @RatioPITON, @RatioPITONT, @RatioPITOW, @Minute1, @Minute2, @Relax, @LateIn,
+            @EarlyOut, @EarlyIn, @LateOut, @MaxOT, @Weekday1, @Weekday2, @SalaryOH, @SalaryOT, @SalaryON, @SalaryOW, @IsNoneSalary,
+            @IsAbsence, @IsBonusCalcTG, @IsInsurSalary, @IsShiftCalcSI, @IsSalaryAVG, @IsSalaryBSC, @IsLocked, @CreatorID)
+GO
+CREATE PROCEDURE HC_spShiftList_Del @ShiftID nvarchar(50)
+AS
+    DELETE FROM HC_tblShiftList WHERE ShiftID = @ShiftID
+GO

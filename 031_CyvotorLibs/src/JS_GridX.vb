@@ -121,10 +121,19 @@ Public Class JS_GridX
         ' With the search bar off, nothing runs and FindClick is not raised. The summary runs
         ' after FindClick so totals match the new rows.
         If IsUseSearchBar = False Then Exit Sub
+        PositionTop()
         dgvTop.Find()
         RaiseEvent FindClick(dgvTop, New EventArgs)
         If IsUseSummaryBar = False Then Exit Sub
         dgvBottom.Summary()
+    End Sub
+    ''' <summary>
+    ''' The screens then replace the list behind their BindingSource; Mono's grid moves to the old
+    ''' position in the new list and fails when that row is gone (a row added and not saved), so the
+    ''' position goes back to the top first.
+    ''' </summary>
+    Private Sub PositionTop()
+        If TypeOf DataSource Is BindingSource AndAlso CType(DataSource, BindingSource).Count > 0 Then CType(DataSource, BindingSource).Position = 0
     End Sub
     Public Sub FindClear()
         If IsUseSearchBar = False Then Exit Sub
@@ -132,6 +141,7 @@ Public Class JS_GridX
     End Sub
     Public Sub Find(ByVal _Value As JS_SearchBarValue)
         If IsUseSearchBar = False Then Exit Sub
+        PositionTop()
         dgvTop.Find(_Value)
         RaiseEvent FindClick(dgvTop, New EventArgs)
         If IsUseSummaryBar = False Then Exit Sub

@@ -21,6 +21,18 @@ Public Class JS_NumericUpDown
         ' Range ±999,999,999,999,999,999 admits values of up to 18 integer digits of either sign.
         Me.Maximum = 999999999999999999D
         Me.Minimum = -999999999999999999D
+        AddHandler DataBindings.CollectionChanged, AddressOf DataBindings_CollectionChanged
+    End Sub
+
+    ''' <summary>
+    ''' A null field (a row just added) leaves the box as it is, as the framework's formatting binding
+    ''' does; Mono's binding would throw on converting it.
+    ''' </summary>
+    Private Sub DataBindings_CollectionChanged(ByVal sender As Object, ByVal e As CollectionChangeEventArgs)
+        If e.Action = CollectionChangeAction.Add Then AddHandler CType(e.Element, Binding).Format, AddressOf Binding_Format
+    End Sub
+    Private Sub Binding_Format(ByVal sender As Object, ByVal e As ConvertEventArgs)
+        If e.Value Is DBNull.Value Then e.Value = Value
     End Sub
 
     <Category("Welvotro")> _
