@@ -466,8 +466,10 @@ Partial Public Class CF_frmItemList
     End Sub
     Private Sub btnFactor_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFactor.Click
         If txtID.Text = "" Then Return
+        Dim _Allow As New JS_MenuAllow("CIF")
+        If Not _Allow.Allow Then Return
         With New CF_frmItemFactor
-            .MenuAllow = New JS_MenuAllow("CIF")
+            .MenuAllow = _Allow
             .ItemID = txtID.Text
             .ShowDialog(Me)
         End With
@@ -538,14 +540,18 @@ Partial Public Class CF_frmItemList
         If txtID.Text = "" Then Return
         With New CF_frmItemPicture
             .MenuAllow = MenuAllow
+            ' The pictures' own grid layout (CFIP), with the item list's rights.
+            .MenuID = "CFIP"
             .ItemID = txtID.Text
             .ShowDialog(Me)
         End With
     End Sub
     Private Sub btnPro_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPro.Click
         If txtID.Text = "" Then Return
+        Dim _Allow As New JS_MenuAllow("CFPRO")
+        If Not _Allow.Allow Then Return
         With New CF_frmItemProList
-            .MenuAllow = New JS_MenuAllow("CFPRO")
+            .MenuAllow = _Allow
             .ItemID = txtID.Text
             .ShowDialog(Me)
         End With

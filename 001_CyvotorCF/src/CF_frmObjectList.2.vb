@@ -136,6 +136,8 @@ Partial Public Class CF_frmObjectList
         Dim mObjectID As String = txtObjectID.Text
         If Data.JS_fExecuteNonQuery("CF_spObjectList_Del", mParameter, True) Then
             bds.RemoveAt(pos)
+            ' Undo rejects what is not accepted (CF_frmObjectList.3): what the database holds is.
+            _dt.AcceptChanges()
             Call LockEdit()
             If pos = bds.Count Then
                 bds.Position = pos - 1
@@ -167,6 +169,7 @@ Partial Public Class CF_frmObjectList
     Private Sub JS_ActionBar1_SaveClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.SaveClick
         If BefSave() = False Then Return
         If Save() = False Then Return
+        _dt.AcceptChanges()
         Call Subs.JS_sAuditLog(Me.MenuID, IIf(Status = 2, "Add", "Edit"), txtObjectID.Text, 0)
         Call LockEdit()
         If Not bwk.IsBusy Then bwk.RunWorkerAsync()

@@ -37,6 +37,7 @@ Partial Class CF_frmSetup
         Me.JS_Label2 = New Cyvotor.Libs.JS_Label()
         Me.nudDecPrice = New Cyvotor.Libs.JS_NumericUpDown()
         Me.JS_ActionBar1 = New Cyvotor.Libs.JS_ActionBar()
+        Me.JS_Panel1 = New Cyvotor.Libs.JS_Panel()
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
@@ -212,8 +213,17 @@ Partial Class CF_frmSetup
         Me.JS_ActionBar1.DelVisible = False
         Me.JS_ActionBar1.PrintVisible = False
         '
+        'JS_Panel1
+        '
+        Me.JS_Panel1.Controls.AddRange(New System.Windows.Forms.Control() {Me.chkIsColor, Me.chkIsItemSize, Me.chkIsLocation, Me.chkIsLot, _
+            Me.chkIsSeri, Me.chkIsViewUM, Me.chkIsVolQty, Me.chkIsPkgQty, Me.JS_Label1, Me.nudDecQty, Me.JS_Label2, Me.nudDecPrice})
+        Me.JS_Panel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.JS_Panel1.Name = "JS_Panel1"
+        Me.JS_Panel1.TabIndex = 4
+        '
         'Panel2
         '
+        Me.Panel2.Controls.Add(Me.JS_Panel1)
         Me.Panel2.Controls.Add(Me.Label3)
         Me.Panel2.Controls.Add(Me.JS_ActionBar1)
         Me.Panel2.Controls.Add(Me.Label2)
@@ -264,6 +274,7 @@ Partial Class CF_frmSetup
     Friend WithEvents JS_Label2 As Cyvotor.Libs.JS_Label
     Friend WithEvents nudDecPrice As Cyvotor.Libs.JS_NumericUpDown
     Friend WithEvents JS_ActionBar1 As Cyvotor.Libs.JS_ActionBar
+    Friend WithEvents JS_Panel1 As Cyvotor.Libs.JS_Panel
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
