@@ -7053,3 +7053,28 @@ INSERT INTO AP_tblDictionary (ColumnID, ColumnNameVN, ColumnNameEG, iDataType) V
     ('StoreID', N'Mã kho', N'Store', 1),
     ('LocationID', N'Mã vị trí', N'Location', 1)
 GO
+-- The Excel templates of the master lists' imports (JS_frmImport): the sheet becomes z<OutputName>_<SheetName>, which
+-- CF_spCostList_Imp (CostList) and CF_spItemPro_Imp1/_Imp2 (ItemPro) read.
+INSERT INTO AP_tblImport (ImportID, ColumnID, Remarks, ColumnWidth, iType, SheetName, iOrder) VALUES
+    ('CFC', 'CostID', N'Mã mục phí', 15, 0, 'CostList', 1),
+    ('CFC', 'CostName', N'Tên mục phí', 40, 0, 'CostList', 2),
+    ('CFC', 'ParentID', N'Mục phí cha', 15, 0, 'CostList', 3),
+    ('CFI', 'ItemID', N'Mã hàng', 15, 0, 'ItemPro', 1),
+    ('CFI', 'ItemName', N'Tên hàng', 40, 0, 'ItemPro', 2),
+    ('CFI', 'ItemGrpID', N'Nhóm hàng', 15, 0, 'ItemPro', 3),
+    ('CFI', 'InvUMID', N'ĐVT', 10, 0, 'ItemPro', 4),
+    ('CFI', 'HQItemID', N'Mã hàng khách', 15, 0, 'ItemPro', 5),
+    ('CFI', 'HQItemName1', N'Tên hàng khách 1', 30, 0, 'ItemPro', 6),
+    ('CFI', 'HQItemName2', N'Tên hàng khách 2', 30, 0, 'ItemPro', 7),
+    ('CFI', 'TLenght', N'Dài trên', 10, 3, 'ItemPro', 8),
+    ('CFI', 'TWidth', N'Rộng trên', 10, 3, 'ItemPro', 9),
+    ('CFI', 'BLenght', N'Dài đáy', 10, 3, 'ItemPro', 10),
+    ('CFI', 'BWidth', N'Rộng đáy', 10, 3, 'ItemPro', 11),
+    ('CFI', 'Height', N'Cao', 10, 3, 'ItemPro', 12),
+    ('CFI', 'Weight', N'Trọng lượng', 10, 3, 'ItemPro', 13),
+    ('CFI', 'Capacity', N'Dung tích', 10, 3, 'ItemPro', 14),
+    ('CFI', 'Acreage', N'Diện tích', 10, 3, 'ItemPro', 15),
+    ('CFI', 'Style', N'Kiểu', 15, 0, 'ItemPro', 16),
+    ('CFI', 'SizeID', N'Size', 10, 0, 'ItemPro', 17),
+    ('CFI', 'ColorID', N'Màu', 10, 0, 'ItemPro', 18)
+GO
