@@ -1240,3 +1240,262 @@ BEGIN
     ORDER BY U.UserID
 END
 GO
+
+------------------------------------------------------------------------------------------------------------------------
+-- Shared selectors and dialogs of 021_CyvotorALL: code changes, document number changes, list picks, item lines
+------------------------------------------------------------------------------------------------------------------------
+-- The lists whose code JS_frmCFIDChange renumbers (its TransID is CFID): the list's table and key, and which columns hold
+-- the code in the other tables (ColumnLike, in tables named like TableLike).
+CREATE TABLE AP_tblCFIDList (
+    CFID nvarchar(50) NOT NULL PRIMARY KEY,
+    MasterTable nvarchar(128) NOT NULL,
+    KeyColumn nvarchar(128) NOT NULL,
+    ColumnLike nvarchar(128) NOT NULL,
+    TableLike nvarchar(128) NOT NULL DEFAULT '%'
+)
+GO
+-- Gives the code @ID1 of the list @CFID the code @ID2 in every table that holds it (the list's own row, its children's
+-- ParentID and the users' rights included). When @ID2 already exists, the row of @ID1 goes and its data joins @ID2.
+CREATE PROCEDURE AP_spCodeMove @CFID nvarchar(50), @ID1 nvarchar(50), @ID2 nvarchar(50)
+AS
+BEGIN
+    DECLARE @Master nvarchar(128), @Key nvarchar(128), @ColumnLike nvarchar(128), @TableLike nvarchar(128)
+    DECLARE @Table nvarchar(128), @Column nvarchar(128), @SQL nvarchar(max)
+    SET @Master = NULL
+    SELECT @Master = MasterTable, @Key = KeyColumn, @ColumnLike = ColumnLike, @TableLike = TableLike FROM AP_tblCFIDList WHERE CFID = @CFID
+    IF @Master IS NULL
+    BEGIN
+        RAISERROR ('AP_spCodeMove: unknown list %s.', 16, 1, @CFID)
+        RETURN
+    END
+    SET @SQL = 'DELETE FROM [' + @Master + '] WHERE [' + @Key + '] = @ID1 AND EXISTS (SELECT 1 FROM [' + @Master + '] X WHERE X.[' + @Key + '] = @ID2)'
+    EXEC sp_executesql @SQL, N'@ID1 nvarchar(50), @ID2 nvarchar(50)', @ID1 = @ID1, @ID2 = @ID2
+    SELECT C.TABLE_NAME, C.COLUMN_NAME INTO #CodeColumns
+    FROM INFORMATION_SCHEMA.COLUMNS C INNER JOIN INFORMATION_SCHEMA.TABLES T ON T.TABLE_NAME = C.TABLE_NAME
+    WHERE (T.TABLE_TYPE = 'BASE TABLE') AND (C.TABLE_NAME NOT LIKE 'z%')
+        AND ((C.TABLE_NAME LIKE @TableLike AND C.COLUMN_NAME LIKE @ColumnLike) OR (C.TABLE_NAME = @Master AND C.COLUMN_NAME = 'ParentID'))
+    WHILE EXISTS (SELECT 1 FROM #CodeColumns)
+    BEGIN
+        SELECT TOP 1 @Table = TABLE_NAME, @Column = COLUMN_NAME FROM #CodeColumns ORDER BY TABLE_NAME, COLUMN_NAME
+        SET @SQL = 'UPDATE [' + @Table + '] SET [' + @Column + '] = @ID2 WHERE [' + @Column + '] = @ID1'
+        EXEC sp_executesql @SQL, N'@ID1 nvarchar(50), @ID2 nvarchar(50)', @ID1 = @ID1, @ID2 = @ID2
+        DELETE FROM #CodeColumns WHERE TABLE_NAME = @Table AND COLUMN_NAME = @Column
+    END
+    DROP TABLE #CodeColumns
+    UPDATE AP_tblUserAllow SET CodeID = @ID2 WHERE CFID = @CFID AND CodeID = @ID1
+        AND NOT EXISTS (SELECT 1 FROM AP_tblUserAllow X WHERE X.UserID = AP_tblUserAllow.UserID AND X.CFID = @CFID AND X.CodeID = @ID2)
+    DELETE FROM AP_tblUserAllow WHERE CFID = @CFID AND CodeID = @ID1
+END
+GO
+CREATE PROCEDURE AP_spDepartmentList_Move @ID1 nvarchar(50), @ID2 nvarchar(50), @IsDel bit = 1, @OutputName nvarchar(100) = ''
+AS
+    EXEC AP_spCodeMove 'DepartmentID', @ID1, @ID2
+GO
+-- A document's new number (JS_frmEntryIDChange): its own row, found through AP_tblAutomaticSetup, and every row other
+-- tables keep of it under its MRowID (journal entry, debts, alerts) take @EntryID2 in place of @EntryID1.
+CREATE PROCEDURE AP_spEntryIDChanged @TransID nvarchar(50), @MRowID nvarchar(50), @EntryID1 nvarchar(50), @EntryID2 nvarchar(50)
+AS
+BEGIN
+    DECLARE @Master nvarchar(128), @Primary nvarchar(128), @Row nvarchar(128), @Table nvarchar(128), @SQL nvarchar(max)
+    SET @Master = NULL
+    SELECT @Master = MasterTable, @Primary = ISNULL(PrimaryID, 'DocumentID'), @Row = ISNULL(MRowID, 'MRowID') FROM AP_tblAutomaticSetup WHERE RunID = @TransID
+    IF @Master IS NULL
+    BEGIN
+        RAISERROR ('AP_spEntryIDChanged: no document table for %s.', 16, 1, @TransID)
+        RETURN
+    END
+    SET @SQL = 'UPDATE [' + @Master + '] SET [' + @Primary + '] = @EntryID2 WHERE [' + @Row + '] = @MRowID'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50), @EntryID2 nvarchar(50)', @MRowID = @MRowID, @EntryID2 = @EntryID2
+    SELECT C.TABLE_NAME INTO #DocTables
+    FROM INFORMATION_SCHEMA.COLUMNS C INNER JOIN INFORMATION_SCHEMA.COLUMNS R ON R.TABLE_NAME = C.TABLE_NAME AND R.COLUMN_NAME = 'MRowID'
+        INNER JOIN INFORMATION_SCHEMA.TABLES T ON T.TABLE_NAME = C.TABLE_NAME
+    WHERE (C.COLUMN_NAME = 'DocumentID') AND (T.TABLE_TYPE = 'BASE TABLE') AND (C.TABLE_NAME NOT LIKE 'z%') AND (C.TABLE_NAME <> @Master)
+    WHILE EXISTS (SELECT 1 FROM #DocTables)
+    BEGIN
+        SELECT TOP 1 @Table = TABLE_NAME FROM #DocTables ORDER BY TABLE_NAME
+        SET @SQL = 'UPDATE [' + @Table + '] SET DocumentID = @EntryID2 WHERE MRowID = @MRowID AND DocumentID = @EntryID1'
+        EXEC sp_executesql @SQL, N'@MRowID nvarchar(50), @EntryID1 nvarchar(50), @EntryID2 nvarchar(50)', @MRowID = @MRowID, @EntryID1 = @EntryID1, @EntryID2 = @EntryID2
+        DELETE FROM #DocTables WHERE TABLE_NAME = @Table
+    END
+    DROP TABLE #DocTables
+END
+GO
+-- The codes of the list @CFID the user may pick (JS_frmListSelect): Selected, the code under the list's name and its name,
+-- with the caller's @SQLFillter; lists with rights show those the user may read.
+CREATE PROCEDURE AP_spSessionList_Load @CFID nvarchar(50), @UserID nvarchar(50), @SQLFillter nvarchar(max) = ''
+AS
+BEGIN
+    DECLARE @Src nvarchar(200), @Col nvarchar(50), @Name nvarchar(50), @SQL nvarchar(max)
+    SELECT @Src = NULL, @Col = @CFID
+    SELECT @Src = CASE @CFID WHEN 'BranchID' THEN 'AP_ftBranchList(@UserID)' WHEN 'DepartmentID' THEN 'AP_ftDepartmentList(@UserID)'
+        WHEN 'StoreID' THEN 'CF_ftStoreList(@UserID)' WHEN 'ItemGrpID' THEN 'CF_tblItemGrpList' WHEN 'TransID' THEN 'AP_tblTransList'
+        WHEN 'ShiftID' THEN 'HC_tblShiftList' WHEN 'JobTitleID' THEN 'HC_tblJobTitleList' WHEN 'CostID' THEN 'CF_tblCostList'
+        WHEN 'JobID' THEN 'CF_tblJobList' ELSE NULL END,
+        @Name = CASE @CFID WHEN 'TransID' THEN 'TransNameVN' ELSE REPLACE(@CFID, 'ID', 'Name') END
+    IF @CFID IN ('AccountID', 'CashAcctID', 'AcctID') SELECT @Src = 'CF_tblAccountList', @Col = 'AccountID', @Name = 'AccountName'
+    IF @Src IS NULL
+    BEGIN
+        RAISERROR ('AP_spSessionList_Load: unknown list %s.', 16, 1, @CFID)
+        RETURN
+    END
+    SET @SQL = 'SELECT CONVERT(BIT, 0) AS Selected, L.' + @Col + ' AS [' + @CFID + '], L.' + @Name + ' FROM ' + @Src + ' L WHERE (1 = 1)'
+        + CASE WHEN ISNULL(@SQLFillter, '') <> '' THEN ' AND (' + @SQLFillter + ')' ELSE '' END
+        + CASE WHEN @Src LIKE '%(@UserID)' THEN ' AND (L.IsRead = 1)' ELSE '' END + ' ORDER BY L.' + @Col
+    EXEC sp_executesql @SQL, N'@UserID nvarchar(50)', @UserID = @UserID
+END
+GO
+-- Free text kept with a document (021 AL_frmDocumentText); the order prints read it.
+CREATE TABLE AP_tblDocumentText (
+    MRowID nvarchar(50) NOT NULL PRIMARY KEY,
+    TransID nvarchar(50) NULL,
+    DocText nvarchar(max) NULL,
+    UserID nvarchar(50) NULL,
+    ModifiedDate datetime NOT NULL DEFAULT GETDATE()
+)
+GO
+CREATE PROCEDURE AP_spDocumentText_Save @MRowID nvarchar(50), @TransID nvarchar(50), @DocText nvarchar(max), @UserID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM AP_tblDocumentText WHERE MRowID = @MRowID
+    INSERT INTO AP_tblDocumentText (MRowID, TransID, DocText, UserID) VALUES (@MRowID, @TransID, @DocText, @UserID)
+END
+GO
+-- Item lines a screen hands over under its SessionID (021 AP_ItemList; AP_ItemDetailBal adds lot and serial): the stock
+-- print and the stock checks read them. iData tells the kind of lines.
+CREATE TABLE AP_tblItemList (
+    RowID int IDENTITY(1, 1) NOT NULL PRIMARY KEY,
+    SessionID nvarchar(50) NOT NULL,
+    BranchID nvarchar(50) NULL,
+    MRowID nvarchar(50) NULL,
+    iData tinyint NOT NULL DEFAULT 0,
+    InvAcctID nvarchar(50) NULL,
+    StoreID nvarchar(50) NULL,
+    LocationID nvarchar(50) NULL,
+    ItemID nvarchar(50) NOT NULL,
+    ColorID nvarchar(50) NULL,
+    ItemSize int NOT NULL DEFAULT 0,
+    InvQty decimal(28, 4) NOT NULL DEFAULT 0,
+    VolQty decimal(28, 4) NOT NULL DEFAULT 0,
+    LotID nvarchar(50) NULL,
+    ItemSeri nvarchar(50) NULL
+)
+GO
+CREATE PROCEDURE AP_spItemList_Save @SessionID nvarchar(50), @BranchID nvarchar(50), @MRowID nvarchar(50), @iData tinyint, @InvAcctID nvarchar(50),
+    @StoreID nvarchar(50), @LocationID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50), @ItemSize int, @InvQty decimal(28, 4),
+    @VolQty decimal(28, 4), @LotID nvarchar(50) = NULL, @ItemSeri nvarchar(50) = NULL
+AS
+    INSERT INTO AP_tblItemList (SessionID, BranchID, MRowID, iData, InvAcctID, StoreID, LocationID, ItemID, ColorID, ItemSize, InvQty, VolQty, LotID, ItemSeri)
+    VALUES (@SessionID, @BranchID, @MRowID, ISNULL(@iData, 0), @InvAcctID, @StoreID, @LocationID, @ItemID, ISNULL(@ColorID, ''), ISNULL(@ItemSize, 0),
+        ISNULL(@InvQty, 0), ISNULL(@VolQty, 0), @LotID, @ItemSeri)
+GO
+CREATE PROCEDURE AP_spItemList_Del @SessionID nvarchar(50)
+AS
+    DELETE FROM AP_tblItemList WHERE SessionID = @SessionID
+GO
+-- The session's lines that want more than the store holds, the document @MRowID's own moves left out (when it is edited).
+CREATE PROCEDURE AP_spItemList_BalCheck @SessionID nvarchar(50), @BranchID nvarchar(50) = '', @MRowID nvarchar(50) = '', @iData tinyint = 0
+AS
+    SELECT L.StoreID, L.ItemID, I.ItemName, I.InvUMID, L.ColorID, L.ItemSize, SUM(L.InvQty) AS InvQty,
+        ISNULL((SELECT SUM(V.InvQty) FROM IV_vwInventoryMove V WHERE V.StoreID = L.StoreID AND V.ItemID = L.ItemID AND V.ColorID = ISNULL(L.ColorID, '')
+            AND V.ItemSize = CONVERT(nvarchar(50), L.ItemSize) AND V.MRowID <> ISNULL(@MRowID, '')), 0) AS BalQty
+    FROM AP_tblItemList L LEFT JOIN CF_tblItemList I ON I.ItemID = L.ItemID
+    WHERE (L.SessionID = @SessionID)
+    GROUP BY L.StoreID, L.ItemID, I.ItemName, I.InvUMID, L.ColorID, L.ItemSize
+    HAVING SUM(L.InvQty) > ISNULL((SELECT SUM(V.InvQty) FROM IV_vwInventoryMove V WHERE V.StoreID = L.StoreID AND V.ItemID = L.ItemID
+        AND V.ColorID = ISNULL(L.ColorID, '') AND V.ItemSize = CONVERT(nvarchar(50), L.ItemSize) AND V.MRowID <> ISNULL(@MRowID, '')), 0)
+GO
+-- The session's lines whose store, once they are taken out, is at or below the item's safety stock there.
+CREATE PROCEDURE AP_spItemList_Alert @SessionID nvarchar(50), @BranchID nvarchar(50) = '', @MRowID nvarchar(50) = '', @iData tinyint = 0
+AS
+    SELECT L.StoreID, L.ItemID, I.ItemName, I.InvUMID, S.InvQtyMin,
+        ISNULL((SELECT SUM(V.InvQty) FROM IV_vwInventoryMove V WHERE V.StoreID = L.StoreID AND V.ItemID = L.ItemID AND V.MRowID <> ISNULL(@MRowID, '')), 0)
+            - SUM(L.InvQty) AS BalQty
+    FROM AP_tblItemList L INNER JOIN IV_tblSafetyStock S ON S.StoreID = L.StoreID AND S.ItemID = L.ItemID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = L.ItemID
+    WHERE (L.SessionID = @SessionID)
+    GROUP BY L.StoreID, L.ItemID, I.ItemName, I.InvUMID, S.InvQtyMin
+    HAVING ISNULL((SELECT SUM(V.InvQty) FROM IV_vwInventoryMove V WHERE V.StoreID = L.StoreID AND V.ItemID = L.ItemID
+        AND V.MRowID <> ISNULL(@MRowID, '')), 0) - SUM(L.InvQty) <= S.InvQtyMin
+GO
+CREATE PROCEDURE AP_spItemDetailBal_Save @SessionID nvarchar(50), @BranchID nvarchar(50), @MRowID nvarchar(50), @iData tinyint, @InvAcctID nvarchar(50),
+    @StoreID nvarchar(50), @LocationID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50), @ItemSize int, @InvQty decimal(28, 4),
+    @VolQty decimal(28, 4), @LotID nvarchar(50), @ItemSeri nvarchar(50)
+AS
+    EXEC AP_spItemList_Save @SessionID, @BranchID, @MRowID, @iData, @InvAcctID, @StoreID, @LocationID, @ItemID, @ColorID, @ItemSize, @InvQty, @VolQty, @LotID, @ItemSeri
+GO
+CREATE PROCEDURE AP_spItemDetailBal_Del @SessionID nvarchar(50)
+AS
+    EXEC AP_spItemList_Del @SessionID
+GO
+CREATE PROCEDURE AP_spItemDetailBal_BalCheck @SessionID nvarchar(50), @BranchID nvarchar(50) = '', @MRowID nvarchar(50) = '', @iData tinyint = 0
+AS
+    EXEC AP_spItemList_BalCheck @SessionID, @BranchID, @MRowID, @iData
+GO
+
+------------------------------------------------------------------------------------------------------------------------
+-- The start page's calendar (025 AP_frmMenu): what falls due from @Date1 to @Date2
+------------------------------------------------------------------------------------------------------------------------
+-- Fills the caller's #ScheduleLine with the lines due in the days @Date1..@Date2, of the kinds like @TransID: SO goods to
+-- deliver on open sales orders, PO goods to receive on open purchase orders, PMF/OMF products to finish and PMM/OMM
+-- materials to issue on open production and processing orders, FMO maintenance items planned and not yet done.
+CREATE PROCEDURE AP_spScheduleLine @TransID nvarchar(50), @Date1 datetime, @Date2 datetime
+AS
+BEGIN
+    DECLARE @Day1 datetime, @Day2 datetime
+    SELECT @Day1 = CONVERT(date, @Date1), @Day2 = CONVERT(date, @Date2)
+    INSERT INTO #ScheduleLine (TransID, MRowID, DocumentID, DocumentDate, ObjectID, ObjectName, ItemID, ItemName, DueDate, InvQty)
+    SELECT 'SO', G.MRowID, G.DocumentID, G.DocumentDate, G.CusObjectID, O.ObjectName, D.ItemID, I.ItemName, CONVERT(date, D.Date2), D.InvQty
+    FROM SI_tblSellingOrder G INNER JOIN SI_tblSellingOrderDetail D ON D.MRowID = G.MRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.CusObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE (G.IsClosed = 0) AND (G.iStatus < 2) AND (CONVERT(date, D.Date2) BETWEEN @Day1 AND @Day2)
+    UNION ALL
+    SELECT 'PO', G.MRowID, G.DocumentID, G.DocumentDate, G.VenObjectID, O.ObjectName, D.ItemID, I.ItemName, CONVERT(date, D.Date2), D.InvQty
+    FROM PI_tblPurchasingOrder G INNER JOIN PI_tblPurchasingOrderDetail D ON D.MRowID = G.MRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.VenObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE (G.IsClosed = 0) AND (G.iStatus < 2) AND (CONVERT(date, D.Date2) BETWEEN @Day1 AND @Day2)
+    UNION ALL
+    SELECT G.TransID + 'F', G.MRowID, G.DocumentID, G.DocumentDate, G.ObjectID, O.ObjectName, D.FItemID, I.ItemName, CONVERT(date, D.Date2), D.InvQty
+    FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderF D ON D.MRowID = G.MRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID
+    WHERE (G.IsClosed = 0) AND (G.iStatus < 2) AND (G.TransID IN ('PM', 'OM')) AND (CONVERT(date, D.Date2) BETWEEN @Day1 AND @Day2)
+    UNION ALL
+    SELECT G.TransID + 'M', G.MRowID, G.DocumentID, G.DocumentDate, G.ObjectID, O.ObjectName, D.MItemID, I.ItemName, CONVERT(date, D.Date1), D.InvQty
+    FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderM D ON D.MRowID = G.MRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.MItemID
+    WHERE (G.IsClosed = 0) AND (G.iStatus < 2) AND (G.TransID IN ('PM', 'OM')) AND (CONVERT(date, D.Date1) BETWEEN @Day1 AND @Day2)
+    UNION ALL
+    SELECT 'FMO', G.MRowID, G.AssetID, G.PlanDate1, G.AssetID, A.AssetName, D.DetailID, L.DetailName, CONVERT(date, D.PlanDate), 1
+    FROM FM_tblMaintenancePlan G INNER JOIN FM_tblMaintenancePlanDetail D ON D.MRowID = G.MRowID
+        LEFT JOIN FM_tblAssetList A ON A.AssetID = G.AssetID LEFT JOIN FM_tblDetailList L ON L.DetailID = D.DetailID
+    WHERE (G.IsClosed = 0) AND (CONVERT(date, D.PlanDate) BETWEEN @Day1 AND @Day2)
+        AND NOT EXISTS (SELECT 1 FROM FM_tblMaintenanceResultDetail R WHERE R.PlanRowID = D.RowID)
+    DELETE FROM #ScheduleLine WHERE TransID NOT LIKE @TransID
+END
+GO
+-- The calendar's entries: for each day and kind, how many documents fall due and their quantity, day by day.
+CREATE PROCEDURE AP_spSchedule @TransID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime
+AS
+BEGIN
+    CREATE TABLE #ScheduleLine (TransID nvarchar(10), MRowID nvarchar(50), DocumentID nvarchar(50), DocumentDate datetime, ObjectID nvarchar(50),
+        ObjectName nvarchar(250), ItemID nvarchar(50), ItemName nvarchar(250), DueDate datetime, InvQty decimal(28, 4))
+    EXEC AP_spScheduleLine @TransID, @Date1, @Date2
+    SELECT DueDate, TransID, COUNT(DISTINCT MRowID) AS iCount, SUM(InvQty) AS InvQty FROM #ScheduleLine
+    GROUP BY DueDate, TransID ORDER BY DueDate, TransID
+    DROP TABLE #ScheduleLine
+END
+GO
+-- The calendar's detail (its Xem chi tiết): every line of those entries, into [z<OutputName>_AP_tmpSchedule].
+CREATE PROCEDURE AP_rptSchedule @TransID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300)
+    SET @T = 'z' + @OutputName + '_AP_tmpSchedule'
+    CREATE TABLE #ScheduleLine (TransID nvarchar(10), MRowID nvarchar(50), DocumentID nvarchar(50), DocumentDate datetime, ObjectID nvarchar(50),
+        ObjectName nvarchar(250), ItemID nvarchar(50), ItemName nvarchar(250), DueDate datetime, InvQty decimal(28, 4))
+    EXEC AP_spScheduleLine @TransID, @Date1, @Date2
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    EXEC ('SELECT L.DueDate, L.TransID, T.TransNameVN, L.DocumentID, L.DocumentDate, L.ObjectID, L.ObjectName, L.ItemID, L.ItemName, L.InvQty, L.MRowID '
+        + 'INTO [' + @T + '] FROM #ScheduleLine L LEFT JOIN AP_tblTransList T ON T.TransID = LEFT(L.TransID, 2) ORDER BY L.DueDate, L.TransID, L.DocumentID')
+    DROP TABLE #ScheduleLine
+END
+GO

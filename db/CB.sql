@@ -210,3 +210,25 @@ AS
     GROUP BY V.CashAcctID, A.AccountName, V.OrglID
     ORDER BY V.CashAcctID, V.OrglID
 GO
+-- The balance of each cash and bank account by currency as the server's CBB step last computed it from the vouchers
+-- (receipts RV, BR in; payments PV, BP out).
+CREATE TABLE CB_tblCashBal (
+    AccountID nvarchar(50) NOT NULL,
+    OrglID nvarchar(10) NOT NULL DEFAULT '',
+    OrglBal decimal(28, 4) NOT NULL DEFAULT 0,
+    BaseBal decimal(28, 4) NOT NULL DEFAULT 0,
+    CalcDate datetime NOT NULL DEFAULT GETDATE()
+)
+GO
+CREATE PROCEDURE CB_spCashBal_Calc
+AS
+BEGIN
+    DELETE FROM CB_tblCashBal
+    INSERT INTO CB_tblCashBal (AccountID, OrglID, OrglBal, BaseBal, CalcDate)
+    SELECT CashAcctID, ISNULL(OrglID, ''), SUM(CASE WHEN TransID IN ('RV', 'BR') THEN OrglAmt ELSE -OrglAmt END),
+        SUM(CASE WHEN TransID IN ('RV', 'BR') THEN BaseAmt ELSE -BaseAmt END), GETDATE()
+    FROM CB_tblPRVoucher
+    WHERE (ISNULL(CashAcctID, '') <> '') AND (TransID IN ('RV', 'BR', 'PV', 'BP'))
+    GROUP BY CashAcctID, ISNULL(OrglID, '')
+END
+GO

@@ -561,3 +561,68 @@ CREATE PROCEDURE CF_spTransporterList_Find @Where nvarchar(max) = ''
 AS
     EXEC ('SELECT * FROM CF_tblTransporterList' + ISNULL(@Where, '') + ' ORDER BY TransporterID')
 GO
+-- Whether the code @ID exists in the list @CFID (021 JS_frmCFIDChange, before a code is renumbered; AP_tblCFIDList).
+CREATE PROCEDURE CF_spExisted @CFID nvarchar(50), @ID nvarchar(50)
+AS
+BEGIN
+    DECLARE @Master nvarchar(128), @Key nvarchar(128), @SQL nvarchar(max)
+    SET @Master = NULL
+    SELECT @Master = MasterTable, @Key = KeyColumn FROM AP_tblCFIDList WHERE CFID = @CFID
+    IF @Master IS NULL
+    BEGIN
+        RAISERROR ('CF_spExisted: unknown list %s.', 16, 1, @CFID)
+        RETURN
+    END
+    SET @SQL = 'SELECT [' + @Key + '] FROM [' + @Master + '] WHERE [' + @Key + '] = @ID'
+    EXEC sp_executesql @SQL, N'@ID nvarchar(50)', @ID = @ID
+END
+GO
+-- A list code renumbered across the data (021 JS_frmCFIDChange, through AP_spCodeMove).
+CREATE PROCEDURE CF_spAccountList_Move @ID1 nvarchar(50), @ID2 nvarchar(50), @IsDel bit = 1, @OutputName nvarchar(100) = ''
+AS
+    EXEC AP_spCodeMove 'AccountID', @ID1, @ID2
+GO
+CREATE PROCEDURE CF_spJobList_Move @ID1 nvarchar(50), @ID2 nvarchar(50), @IsDel bit = 1, @OutputName nvarchar(100) = ''
+AS
+    EXEC AP_spCodeMove 'JobID', @ID1, @ID2
+GO
+CREATE PROCEDURE CF_spCostList_Move @ID1 nvarchar(50), @ID2 nvarchar(50), @IsDel bit = 1, @OutputName nvarchar(100) = ''
+AS
+    EXEC AP_spCodeMove 'CostID', @ID1, @ID2
+GO
+CREATE PROCEDURE CF_spItemColorList_Move @ID1 nvarchar(50), @ID2 nvarchar(50), @IsDel bit = 1, @OutputName nvarchar(100) = ''
+AS
+    EXEC AP_spCodeMove 'ColorID', @ID1, @ID2
+GO
+CREATE PROCEDURE CF_spItemList_Move @ID1 nvarchar(50), @ID2 nvarchar(50), @IsDel bit = 1, @OutputName nvarchar(100) = ''
+AS
+    EXEC AP_spCodeMove 'ItemID', @ID1, @ID2
+GO
+CREATE PROCEDURE CF_spStoreList_Move @ID1 nvarchar(50), @ID2 nvarchar(50), @IsDel bit = 1, @OutputName nvarchar(100) = ''
+AS
+    EXEC AP_spCodeMove 'StoreID', @ID1, @ID2
+GO
+CREATE PROCEDURE CF_spItemGrpList_Move @ID1 nvarchar(50), @ID2 nvarchar(50), @IsDel bit = 1, @OutputName nvarchar(100) = ''
+AS
+    EXEC AP_spCodeMove 'ItemGrpID', @ID1, @ID2
+GO
+CREATE PROCEDURE CF_spObjectList_Move @ID1 nvarchar(50), @ID2 nvarchar(50), @IsDel bit = 1, @OutputName nvarchar(100) = ''
+AS
+    EXEC AP_spCodeMove 'ObjectID', @ID1, @ID2
+GO
+CREATE PROCEDURE CF_spPRTypeList_Move @ID1 nvarchar(50), @ID2 nvarchar(50), @IsDel bit = 1, @OutputName nvarchar(100) = ''
+AS
+    EXEC AP_spCodeMove 'PRTypeID', @ID1, @ID2
+GO
+CREATE PROCEDURE CF_spVATList_Move @ID1 nvarchar(50), @ID2 nvarchar(50), @IsDel bit = 1, @OutputName nvarchar(100) = ''
+AS
+    EXEC AP_spCodeMove 'VATID', @ID1, @ID2
+GO
+CREATE PROCEDURE CF_spStageList_Move @ID1 nvarchar(50), @ID2 nvarchar(50), @IsDel bit = 1, @OutputName nvarchar(100) = ''
+AS
+    EXEC AP_spCodeMove 'StageID', @ID1, @ID2
+GO
+CREATE PROCEDURE CF_spTransporterList_Move @ID1 nvarchar(50), @ID2 nvarchar(50), @IsDel bit = 1, @OutputName nvarchar(100) = ''
+AS
+    EXEC AP_spCodeMove 'TransporterID', @ID1, @ID2
+GO

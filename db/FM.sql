@@ -353,3 +353,35 @@ AS
     SELECT D.DetailID, D.DetailName, D.CycleDay, D.CycleHour, D.AlertValue
     FROM FM_tblDetailList D INNER JOIN FM_tblAssetList A ON A.ModelID = D.ModelID WHERE (A.AssetID = @AssetID) ORDER BY D.DetailID
 GO
+-- A maintenance item or machine code renumbered across the FM data (021 JS_frmCFIDChange, through AP_spCodeMove).
+CREATE PROCEDURE FM_spDetailList_Move @ID1 nvarchar(50), @ID2 nvarchar(50), @IsDel bit = 1, @OutputName nvarchar(100) = ''
+AS
+    EXEC AP_spCodeMove 'DetailID', @ID1, @ID2
+GO
+CREATE PROCEDURE FM_spAssetList_Move @ID1 nvarchar(50), @ID2 nvarchar(50), @IsDel bit = 1, @OutputName nvarchar(100) = ''
+AS
+    EXEC AP_spCodeMove 'FMAssetID', @ID1, @ID2
+GO
+-- The maintenance items planned on or before @Date2 and not done yet, of the machines of the session's branches that
+-- match the group, model and machine patterns, into [z<OutputName>_FM_tmpPlanOverDue] (027 FM_rptPlanOverDue and the
+-- start page's calendar).
+CREATE PROCEDURE FM_rptPlanOverDue @SessionID nvarchar(50), @Date2 datetime, @AssetGrpID nvarchar(50) = '%', @ModelID nvarchar(50) = '%',
+    @AssetID nvarchar(50) = '%', @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_FM_tmpPlanOverDue'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT P.BranchID, P.PeriodID, M.AssetGrpID, G.AssetGrpName, A.ModelID, M.ModelName, P.AssetID, A.AssetName, D.DetailID, L.DetailName, '
+        + 'D.PlanDate, DATEDIFF(DAY, D.PlanDate, @Date2) AS OverDays, D.PlanHour, D.ExecutorID, D.DepartmentID, D.Remarks, P.MRowID '
+        + 'INTO [' + @T + '] FROM FM_tblMaintenancePlanDetail D INNER JOIN FM_tblMaintenancePlan P ON P.MRowID = D.MRowID '
+        + 'LEFT JOIN FM_tblAssetList A ON A.AssetID = P.AssetID LEFT JOIN FM_tblModelList M ON M.ModelID = A.ModelID '
+        + 'LEFT JOIN FM_tblAssetGrpList G ON G.AssetGrpID = M.AssetGrpID LEFT JOIN FM_tblDetailList L ON L.DetailID = D.DetailID '
+        + 'WHERE (CONVERT(date, D.PlanDate) <= CONVERT(date, @Date2)) AND (P.IsClosed = 0) '
+        + 'AND (P.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''BranchID'')) '
+        + 'AND (ISNULL(M.AssetGrpID, '''') LIKE @AssetGrpID) AND (ISNULL(A.ModelID, '''') LIKE @ModelID) AND (P.AssetID LIKE @AssetID) '
+        + 'AND NOT EXISTS (SELECT 1 FROM FM_tblMaintenanceResultDetail R WHERE R.PlanRowID = D.RowID) ORDER BY D.PlanDate, P.AssetID'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date2 datetime, @AssetGrpID nvarchar(50), @ModelID nvarchar(50), @AssetID nvarchar(50)',
+        @SessionID = @SessionID, @Date2 = @Date2, @AssetGrpID = @AssetGrpID, @ModelID = @ModelID, @AssetID = @AssetID
+END
+GO

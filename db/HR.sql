@@ -511,3 +511,23 @@ RETURN (
         ORDER BY X.BeginDate DESC)
 )
 GO
+-- An allowance or employee code renumbered across the HR data (021 JS_frmCFIDChange, through AP_spCodeMove).
+CREATE PROCEDURE HR_spAllowanceList_Move @ID1 nvarchar(50), @ID2 nvarchar(50), @IsDel bit = 1, @OutputName nvarchar(100) = ''
+AS
+    EXEC AP_spCodeMove 'AllowanceID', @ID1, @ID2
+GO
+CREATE PROCEDURE HR_spEmployeeList_Move @ID1 nvarchar(50), @ID2 nvarchar(50), @IsDel bit = 1, @OutputName nvarchar(100) = ''
+AS
+    EXEC AP_spCodeMove 'EmployeeID', @ID1, @ID2
+GO
+-- The working employees of the branch and department patterns that the user may read, with their current job and
+-- salary (021 HR_frmEmployeeSelect, grid TPM1EMP).
+CREATE PROCEDURE HR_spEmployeeSelect @BranchID nvarchar(50) = '%', @DepartmentID nvarchar(50) = '%', @UserID nvarchar(50)
+AS
+    SELECT E.EmpRowID, E.EmployeeID, E.EmployeeName, J.BranchID, J.DepartmentID, J.JobTitleID, J.ManagerID, E.JoinDate, E.BirthDay,
+        (SELECT TOP 1 S.SalaryID FROM HR_tblEmployeeSalary S WHERE S.EmpRowID = E.EmpRowID ORDER BY S.EffectDate DESC) AS SalaryID
+    FROM HR_tblEmployeeList E INNER JOIN HR_tblEmployeeJob J ON J.RowID = E.JobRowID
+        INNER JOIN AP_ftBranchList(@UserID) B ON B.BranchID = J.BranchID AND B.IsRead = 1
+    WHERE (J.BranchID LIKE @BranchID) AND (ISNULL(J.DepartmentID, '') LIKE @DepartmentID) AND (E.QuitID <> 'Q03')
+    ORDER BY E.EmployeeID
+GO

@@ -539,3 +539,59 @@ AS
     GROUP BY D.LocationID, D.ItemID, I.ItemName, I.InvUMID, D.ColorID, D.ItemSize
     ORDER BY D.LocationID, D.ItemID
 GO
+-- Every stock move of the saved documents, signed: imports (II) in and exports (IE) out of their store, transfers out of
+-- StoreID1 and into StoreID2. Colour and size come as text, '' and '0' when none.
+CREATE VIEW IV_vwInventoryMove
+AS
+    SELECT G.MRowID, G.TransID, G.DocumentDate, G.BranchID, D.StoreID, D.ItemID, ISNULL(D.ColorID, '') AS ColorID,
+        ISNULL(NULLIF(D.ItemSize, ''), '0') AS ItemSize, CASE WHEN G.TransID = 'II' THEN D.InvQty ELSE -D.InvQty END AS InvQty,
+        CASE WHEN G.TransID = 'II' THEN D.VolQty ELSE -D.VolQty END AS VolQty
+    FROM IV_tblIEInventory G INNER JOIN IV_tblIEInventoryDetail D ON D.MRowID = G.MRowID
+    UNION ALL
+    SELECT G.MRowID, G.TransID, G.DocumentDate, G.BranchID, D.StoreID1, D.ItemID, ISNULL(D.ColorID, ''), ISNULL(NULLIF(D.ItemSize, ''), '0'),
+        -D.InvQty, -D.VolQty
+    FROM IV_tblTransferItem G INNER JOIN IV_tblTransferItemDetail D ON D.MRowID = G.MRowID WHERE (ISNULL(D.StoreID1, '') <> '')
+    UNION ALL
+    SELECT G.MRowID, G.TransID, G.DocumentDate, G.BranchID, D.StoreID2, D.ItemID, ISNULL(D.ColorID, ''), ISNULL(NULLIF(D.ItemSize, ''), '0'),
+        D.InvQty, D.VolQty
+    FROM IV_tblTransferItem G INNER JOIN IV_tblTransferItemDetail D ON D.MRowID = G.MRowID WHERE (ISNULL(D.StoreID2, '') <> '')
+GO
+-- The stock of each store, item, colour and size as the server's IVB step (006) and the cache screen (025 AP_frmCache)
+-- last computed it.
+CREATE TABLE IV_tblInventoryBal (
+    StoreID nvarchar(50) NOT NULL,
+    ItemID nvarchar(50) NOT NULL,
+    ColorID nvarchar(50) NOT NULL DEFAULT '',
+    ItemSize nvarchar(50) NOT NULL DEFAULT '0',
+    InvQty decimal(28, 4) NOT NULL DEFAULT 0,
+    VolQty decimal(28, 4) NOT NULL DEFAULT 0,
+    CalcDate datetime NOT NULL DEFAULT GETDATE()
+)
+GO
+CREATE PROCEDURE IV_spInventoryBal_Calc3
+AS
+BEGIN
+    DELETE FROM IV_tblInventoryBal
+    INSERT INTO IV_tblInventoryBal (StoreID, ItemID, ColorID, ItemSize, InvQty, VolQty, CalcDate)
+    SELECT StoreID, ItemID, ColorID, ItemSize, SUM(InvQty), SUM(VolQty), GETDATE() FROM IV_vwInventoryMove
+    WHERE (ISNULL(StoreID, '') <> '') AND (ISNULL(ItemID, '') <> '')
+    GROUP BY StoreID, ItemID, ColorID, ItemSize
+    HAVING (SUM(InvQty) <> 0) OR (SUM(VolQty) <> 0)
+END
+GO
+-- The instant stock (021 AP_frmIVB) of the item lines saved under @SessionID with kind @iData, in the store @StoreID
+-- ('%': every store), into [z<OutputName>_IV_tmpInventoryBal].
+CREATE PROCEDURE IV_rptInventoryBal @SessionID nvarchar(50), @StoreID nvarchar(50) = '%', @iData tinyint = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_IV_tmpInventoryBal'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT V.StoreID, S.StoreName, L.ItemID, I.ItemName, I.InvUMID, V.ColorID, V.ItemSize, SUM(V.InvQty) AS InvQty, SUM(V.VolQty) AS VolQty '
+        + 'INTO [' + @T + '] FROM (SELECT DISTINCT ItemID, ISNULL(ColorID, '''') AS ColorID, CONVERT(nvarchar(50), ItemSize) AS ItemSize FROM AP_tblItemList '
+        + 'WHERE SessionID = @SessionID AND iData = @iData) L INNER JOIN IV_vwInventoryMove V ON V.ItemID = L.ItemID AND V.ColorID = L.ColorID '
+        + 'AND V.ItemSize = L.ItemSize LEFT JOIN CF_tblItemList I ON I.ItemID = L.ItemID LEFT JOIN CF_tblStoreList S ON S.StoreID = V.StoreID '
+        + 'WHERE (V.StoreID LIKE @StoreID) GROUP BY V.StoreID, S.StoreName, L.ItemID, I.ItemName, I.InvUMID, V.ColorID, V.ItemSize'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @StoreID nvarchar(50), @iData tinyint', @SessionID = @SessionID, @StoreID = @StoreID, @iData = @iData
+END
+GO

@@ -1073,3 +1073,12 @@ AS
             WHERE E.PMMRowID = @PMMRowID AND E.ItemID = M.MItemID AND H.DocumentDate BETWEEN ISNULL(@Date1, H.DocumentDate) AND ISNULL(@Date2, H.DocumentDate)), 0) AS InvQtyME
     FROM PM_tblProductionOrderM M LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID WHERE (M.MRowID = @PMMRowID) ORDER BY M.iRow
 GO
+-- The approved (iApp 2), unlocked production norms of a product, colour and size (021 PM_BOMCheck, MenuAll.JS_OpenPN);
+-- a norm @MRowID itself is left out.
+CREATE PROCEDURE PM_spProductionNorm_Verified @MRowID nvarchar(50) = '', @FItemID nvarchar(50), @FColorID nvarchar(50) = '', @FItemSize int = 0
+AS
+    SELECT MRowID, FItemID, FColorID, FItemSize, MemoVN FROM PM_tblProductionNorm
+    WHERE (FItemID = @FItemID) AND (ISNULL(FColorID, '') = ISNULL(@FColorID, '')) AND (FItemSize = ISNULL(@FItemSize, 0))
+        AND (iApp = 2) AND (IsLocked = 0) AND (MRowID <> ISNULL(@MRowID, ''))
+    ORDER BY CreatedDate DESC
+GO

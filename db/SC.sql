@@ -31,3 +31,29 @@ CREATE PROCEDURE SC_spInspectedLog_Save @MRowID nvarchar(50), @Remarks nvarchar(
 AS
     INSERT INTO SC_tblInspectedLog (MRowID, Remarks, IsInSpected, CreatorID) VALUES (@MRowID, @Remarks, ISNULL(@IsInSpected, 0), @CreatorID)
 GO
+-- The gate checks logged from @Date1 to @Date2 of the stock documents of the session's branches: goods out (exports IE,
+-- SC_rptInspectedLogE) or in (imports II, SC_rptInspectedLogI), into [z<OutputName>_SC_tmpInspectedLogE] / ..I.
+CREATE PROCEDURE SC_spInspectedLog_Rpt @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @OutputName nvarchar(100), @TransID nvarchar(50)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_SC_tmpInspectedLog' + CASE WHEN @TransID = 'II' THEN 'I' ELSE 'E' END
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.BranchID, G.DocumentID, G.DocumentDate, G.ObjectID, O.ObjectName, G.MemoVN, L.Remarks, L.IsInSpected, L.CreatorID, '
+        + 'L.CreatedDate, G.MRowID INTO [' + @T + '] FROM SC_tblInspectedLog L INNER JOIN IV_tblIEInventory G ON G.MRowID = L.MRowID '
+        + 'LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID WHERE (G.TransID = @TransID) '
+        + 'AND (CONVERT(date, L.CreatedDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)) '
+        + 'AND (G.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''BranchID'')) '
+        + 'ORDER BY L.CreatedDate'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @TransID nvarchar(50)',
+        @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @TransID = @TransID
+END
+GO
+CREATE PROCEDURE SC_rptInspectedLogE @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @OutputName nvarchar(100)
+AS
+    EXEC SC_spInspectedLog_Rpt @SessionID, @Date1, @Date2, @OutputName, 'IE'
+GO
+CREATE PROCEDURE SC_rptInspectedLogI @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @OutputName nvarchar(100)
+AS
+    EXEC SC_spInspectedLog_Rpt @SessionID, @Date1, @Date2, @OutputName, 'II'
+GO

@@ -6985,3 +6985,48 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('VPD', 'BaseAmtBefDisc', N'Tiền hàng', 100, 1, 0, 1, 'B', 70),
     ('VPD', 'BaseAmtVAT', N'Tiền thuế', 100, 1, 0, 1, 'B', 80)
 GO
+-- The lists whose codes the change dialog (021 JS_frmCFIDChange) renumbers, and the columns that hold each code.
+INSERT INTO AP_tblCFIDList (CFID, MasterTable, KeyColumn, ColumnLike, TableLike) VALUES
+    ('DepartmentID', 'AP_tblDepartmentList', 'DepartmentID', '%DepartmentID%', '%'),
+    ('AccountID', 'CF_tblAccountList', 'AccountID', '%Acc%ID%', '%'),
+    ('JobID', 'CF_tblJobList', 'JobID', '%JobID%', '%'),
+    ('CostID', 'CF_tblCostList', 'CostID', '%CostID%', '%'),
+    ('ColorID', 'CF_tblItemColorList', 'ColorID', '%ColorID%', '%'),
+    ('ItemID', 'CF_tblItemList', 'ItemID', '%ItemID%', '%'),
+    ('StoreID', 'CF_tblStoreList', 'StoreID', '%StoreID%', '%'),
+    ('ItemGrpID', 'CF_tblItemGrpList', 'ItemGrpID', '%ItemGrpID%', '%'),
+    ('ObjectID', 'CF_tblObjectList', 'ObjectID', '%ObjectID%', '%'),
+    ('PRTypeID', 'CF_tblPRTypeList', 'PRTypeID', '%PRTypeID%', '%'),
+    ('VATID', 'CF_tblVATList', 'VATID', '%VATID%', '%'),
+    ('AllowanceID', 'HR_tblAllowanceList', 'AllowanceID', '%AllowanceID%', 'H%'),
+    ('DetailID', 'FM_tblDetailList', 'DetailID', '%DetailID%', 'FM%'),
+    ('FMAssetID', 'FM_tblAssetList', 'AssetID', '%AssetID%', 'FM%'),
+    ('EmployeeID', 'HR_tblEmployeeList', 'EmployeeID', '%EmployeeID%', 'H%'),
+    ('StageID', 'CF_tblStageList', 'StageID', '%StageID%', '%'),
+    ('TransporterID', 'CF_tblTransporterList', 'TransporterID', '%TransporterID%', '%')
+GO
+-- The server's other daily steps (006 JS_SVRD): cash and stock balances, how far the orders were carried out, their due
+-- states, then the alerts of the start page's tiles.
+INSERT INTO AP_tblCyvotorSVRDetail (RowID, MRowID, Ordinal, StepName, [SQL], iExec) VALUES
+    ('DAILY-2', 'DAILY', 2, N'Cash balances', 'CBB', 0),
+    ('DAILY-3', 'DAILY', 3, N'Stock balances', 'IVB', 0),
+    ('DAILY-4', 'DAILY', 4, N'Order status', 'STATUS', 0),
+    ('DAILY-5', 'DAILY', 5, N'Due states', 'DUE', 0),
+    ('DAILY-6', 'DAILY', 6, N'Alerts', 'ALERT', 0)
+GO
+-- The report layouts of the auto-mail dialog (021 UT_frmAutoMail) and the employees of the employee pickers (021
+-- HR_frmEmployeeSelect, 030 HT_frmEmployeeSelect).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('RPT3', 'IsAuto', N'Tự động', 60, 1, 0, 4, NULL, 10),
+    ('RPT3', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 20),
+    ('RPT3', 'ReportID', N'Mã báo cáo', 100, 1, 1, 0, NULL, 30),
+    ('RPT3', 'ReportName', N'Tên báo cáo', 250, 1, 1, 0, NULL, 40),
+    ('RPT3', 'ReportFile', N'Tệp mẫu', 150, 1, 1, 0, NULL, 50),
+    ('TPM1EMP', 'EmpRowID', N'EmpRowID', 100, 0, 1, 0, NULL, 10),
+    ('TPM1EMP', 'EmployeeID', N'Mã nhân viên', 100, 1, 1, 0, NULL, 20),
+    ('TPM1EMP', 'EmployeeName', N'Tên nhân viên', 200, 1, 1, 0, NULL, 30),
+    ('TPM1EMP', 'BranchID', N'Chi nhánh', 80, 1, 1, 0, NULL, 40),
+    ('TPM1EMP', 'DepartmentID', N'Bộ phận', 80, 1, 1, 0, NULL, 50),
+    ('TPM1EMP', 'JobTitleID', N'Chức danh', 80, 1, 1, 0, NULL, 60),
+    ('TPM1EMP', 'JoinDate', N'Ngày vào làm', 90, 1, 1, 2, NULL, 70)
+GO
