@@ -302,7 +302,7 @@ Partial Public Class AP_frmMenu
         For Each _Tile As DevComponents.DotNetBar.BaseItem In mtrGroup.SubItems
             If _Tile.Tag Is Nothing Then Continue For
             Dim _Row() As DataRow = _dt.Select("AlertID='" & _Tile.Tag & "' AND AlertID0>0")
-            _Tile.Text = IIf(_Row.Length > 0, _Row(0)("AlertID0").ToString, "")
+            _Tile.Text = If(_Row.Length > 0, _Row(0)("AlertID0").ToString, "")
         Next
     End Sub
     Private Sub btnMetro_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMetro.Click
