@@ -76,7 +76,8 @@ BEGIN
         RAISERROR ('UT_spMessage_Set: unknown column %s.', 16, 1, @ColName)
 END
 GO
-CREATE PROCEDURE UT_spAuditLog_Save @MenuID nvarchar(20), @WorkStation nvarchar(100), @UserID nvarchar(50), @ActionID nvarchar(20),
+-- A dialog opened without a menu (the instant stock of 021 AP_frmIVB) logs its print with no @MenuID.
+CREATE PROCEDURE UT_spAuditLog_Save @MenuID nvarchar(20) = NULL, @WorkStation nvarchar(100), @UserID nvarchar(50), @ActionID nvarchar(20),
     @EntryID nvarchar(50), @EntryValue decimal(28, 4) = 0
 AS
     INSERT INTO UT_tblAuditLog (MenuID, WorkStation, UserID, ActionID, EntryID, EntryValue)
