@@ -1503,6 +1503,7 @@ BEGIN
         + 'INTO [' + @T + '] FROM #ScheduleLine L LEFT JOIN AP_tblTransList T ON T.TransID = LEFT(L.TransID, 2) ORDER BY L.DueDate, L.TransID, L.DocumentID')
     DROP TABLE #ScheduleLine
 END
+GO
 -- The save path every entry screen takes (Libs). Required fields of a form (JS_ControlRequire, JS_frmControlRequire,
 -- F12): every JS_Combo and JS_TextBox of the form is registered by name, and those marked IsRequire are checked
 -- before a save.

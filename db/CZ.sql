@@ -2,7 +2,8 @@
 -- [z<OutputName>_CZ_tmp...] from the saved orders, which the report layouts then read.
 
 -- The sales orders listed under @SessionID (AP_DocumentList, CFID MRowID), one row per line with the order's header and
--- its customer; lines of the sizes @ItemSize1..@ItemSize2 when @ItemSize2 is given.
+-- its customer. The mailed print (011 UT_clsAutoMail) also passes @ItemSize1, @ItemSize2 (its menu run's years) and
+-- @iOption; they do not narrow the lines.
 CREATE PROCEDURE CZ_rptSellingOrder @SessionID nvarchar(50), @OutputName nvarchar(100), @ItemSize1 int = 0, @ItemSize2 int = 0, @iOption int = 0
 AS
 BEGIN
@@ -15,10 +16,8 @@ BEGIN
         + 'D.OrglAmtDisc, D.BaseAmtDisc, D.VATID, D.OrglAmtVAT, D.BaseAmtVAT, D.OrglAmtAftVAT, D.BaseAmtAftVAT, D.Date1, D.Date2, D.Remarks '
         + 'INTO [' + @T + '] FROM SI_tblSellingOrder G INNER JOIN SI_tblSellingOrderDetail D ON D.MRowID = G.MRowID '
         + 'LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.CusObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID '
-        + 'WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''MRowID'') '
-        + 'AND (ISNULL(@ItemSize2, 0) = 0 OR CASE WHEN ISNUMERIC(D.ItemSize) = 1 THEN CONVERT(int, D.ItemSize) END BETWEEN @ItemSize1 AND @ItemSize2) '
-        + 'ORDER BY G.DocumentID, D.iRow'
-    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @ItemSize1 int, @ItemSize2 int', @SessionID = @SessionID, @ItemSize1 = @ItemSize1, @ItemSize2 = @ItemSize2
+        + 'WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''MRowID'') ORDER BY G.DocumentID, D.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
 END
 GO
 -- The purchase orders listed under @SessionID, one row per line with the order's header and its vendor, and their texts

@@ -103,4 +103,93 @@ Public Class ALLTests
         End Using
         Assert.Equal({3.33D, 5D, 6.67D}, _Lines.AsEnumerable().Select(Function(r) r.Field(Of Decimal)("InvQty")))
     End Sub
+
+    Private Shared Function Rows(ByVal _SQL As String) As String
+        Return String.Join(";", Data.JS_fReturnDataTable(_SQL, False).AsEnumerable().Select(Function(r) String.Join(",", r.ItemArray)))
+    End Function
+
+    ''' <summary>
+    ''' Answers each message dialog with its OK button, as the user would, closes an error dialog, and keeps their texts.
+    ''' </summary>
+    Private Shared Function Answering(ByVal _Texts As List(Of String)) As Timer
+        Answering = New Timer With {.Interval = 150}
+        AddHandler Answering.Tick, Sub()
+                                       Dim _Err As Form = Application.OpenForms("JS_frmErrShow")
+                                       If _Err IsNot Nothing Then _Texts.Add(CStr(_Err.GetType().GetProperty("Msg").GetValue(_Err))) : _Err.Close()
+                                       Dim _Msg As Form = Application.OpenForms("JS_frmMsgShow")
+                                       If _Msg Is Nothing Then Exit Sub
+                                       _Texts.Add(CStr(_Msg.GetType().GetProperty("Msg").GetValue(_Msg)))
+                                       CType(_Msg.Controls.Find("btnOK", True)(0), IButtonControl).PerformClick()
+                                   End Sub
+        Answering.Start()
+    End Function
+
+    Private Shared Sub Run(ByVal _Form As Form, ByVal _Handler As String)
+        _Form.GetType().GetMethod(_Handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(_Form, New Object() {Nothing, EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub CodeChange_RenumbersTheCodeInEveryTableAndMergesOnlyWhenAsked()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblStoreList (StoreID, StoreName) VALUES ('K01', N'Kho 1'), ('K02', N'Kho 2'); " &
+            "INSERT INTO IV_tblIEInventoryDetail (RowID, MRowID, ItemID, StoreID, InvQty) VALUES ('D1', 'I1', 'H01', 'K01', 5); " &
+            "INSERT INTO IV_tblTransferItemDetail (RowID, MRowID, ItemID, StoreID1, StoreID2, InvQty) VALUES ('T1', 'T1', 'H01', 'K01', 'K02', 2); " &
+            "INSERT INTO AP_tblUserAllow (UserID, CFID, CodeID) VALUES ('NV01', 'StoreID', 'K01')"))
+        Const _Moved As String = "SELECT StoreID FROM IV_tblIEInventoryDetail UNION ALL SELECT StoreID1 + '>' + StoreID2 FROM IV_tblTransferItemDetail " &
+            "UNION ALL SELECT CodeID FROM AP_tblUserAllow UNION ALL SELECT '|' + StoreID FROM CF_tblStoreList"
+        Using _Form As New JS_frmCFIDChange With {.TransID = "StoreID", .MenuID = "CFS", .ID1 = "K01"}
+            ' No new code, the old one, and a code in use without merging are each refused.
+            For Each _ID2 As String In {"", "K01", "K02"}
+                _Form.ID2 = _ID2
+                Run(_Form, "JS_ActionBar1_SaveClick")
+                Assert.Equal(DialogResult.None, _Form.DialogResult)
+            Next
+            Assert.Equal("K01;K01>K02;K01;|K01;|K02", Rows(_Moved))
+            _Form.ID2 = "K09"
+            Run(_Form, "JS_ActionBar1_SaveClick")
+            Assert.Equal(DialogResult.OK, _Form.DialogResult)
+        End Using
+        Assert.Equal("K09;K09>K02;K09;|K02;|K09", Rows(_Moved))
+
+        Dim _Texts As New List(Of String)
+        Dim _Timer As Timer = Answering(_Texts)
+        Using _Form As New JS_frmCFIDChange With {.TransID = "StoreID", .MenuID = "CFS", .ID1 = "K09", .ID2 = "K02"}
+            CType(_Form.Controls.Find("chkIsDel", True)(0), CheckBox).Checked = True
+            Run(_Form, "JS_ActionBar1_SaveClick")
+            Assert.Equal(DialogResult.OK, _Form.DialogResult)
+        End Using
+        _Timer.Stop()
+        Assert.Single(_Texts)
+        Assert.Equal("K02;K02>K02;K02;|K02", Rows(_Moved))
+    End Sub
+
+    <Fact>
+    Public Sub Message_GoesToTheTickedUsersAndTheReplyToItsSender()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblUserList (UserID, UserName) VALUES ('NV01', N'Nhân viên 1')"))
+        Dim _Texts As New List(Of String)
+        Dim _Timer As Timer = Answering(_Texts)
+        Try
+            Using _Form As New UT_frmMessage With {.MenuID = "GJ", .EntryID = "M-PK01", .Subject = "Công nợ", .DocID = "PK01"}
+                _Form.Show()
+                Run(_Form, "JS_ActionBar1_AddClick")
+                Assert.Single(_Texts)
+                CType(_Form.Controls.Find("tvUser", True)(0), DevComponents.AdvTree.AdvTree).Nodes.Find("NV01", True)(0).Checked = True
+                Run(_Form, "JS_ActionBar1_AddClick")
+                Assert.Equal(DialogResult.OK, _Form.DialogResult)
+            End Using
+            Dim _RowID As String = Data.JS_fReturn1Value("SELECT RowID FROM UT_tblMessageDetail WHERE (RecipientID='NV01')", False)
+            Common.JS_UserID = "NV01"
+            Using _Reply As New UT_frmMessage With {.IsReply = True, .RowID = _RowID}
+                _Reply.Show()
+                Assert.Equal("Re:Công nợ", _Reply.Subject)
+                Run(_Reply, "JS_ActionBar1_AddClick")
+            End Using
+            Assert.Single(_Texts)
+        Finally
+            _Timer.Stop()
+            Common.JS_UserID = "ADMIN"
+        End Try
+        Assert.Equal("ADMIN,Công nợ,,NV01;NV01,Re:Công nợ,Công nợ,ADMIN",
+                     Rows("SELECT M.SenderID, M.[Subject], P.[Subject], D.RecipientID FROM UT_tblMessage M INNER JOIN UT_tblMessageDetail D " &
+                          "ON D.MRowID = M.MRowID LEFT JOIN UT_tblMessage P ON P.MRowID = M.PRowID AND P.MRowID <> M.MRowID ORDER BY M.SenderID"))
+    End Sub
 End Class
