@@ -416,7 +416,7 @@ BEGIN
     DELETE FROM UT_tblImportTmp WHERE OutputName = @OutputName
     EXEC ('INSERT INTO UT_tblImportTmp (RowID, OutputName, ImportID, DocumentID, DocumentDate, ObjectID, MemoVN, ItemID, StoreID, StoreID2, InvQty, Price, VATID) '
         + 'SELECT NEWID(), ''' + @OutputName + ''', ''' + @ImportID + ''', S.* FROM (SELECT ' + @Cols + ' FROM [z' + @OutputName + '_U' + @ImportID
-        + ']) S WHERE ISNULL(S.DocumentID, '''') <> ''''')
+        + ']) S (DocumentID, DocumentDate, ObjectID, MemoVN, ItemID, StoreID, StoreID2, InvQty, Price, VATID) WHERE ISNULL(S.DocumentID, '''') <> ''''')
     UPDATE UT_tblImportTmp SET iRow = (SELECT COUNT(*) FROM UT_tblImportTmp X WHERE X.OutputName = UT_tblImportTmp.OutputName
         AND X.DocumentID = UT_tblImportTmp.DocumentID AND X.iLine <= UT_tblImportTmp.iLine)
     WHERE OutputName = @OutputName

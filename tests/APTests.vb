@@ -4,8 +4,8 @@ Imports Cyvotor.Libs
 Imports Xunit
 
 ''' <summary>
-''' 023_CyvotorAP's HRM setup screen [ARS] as the menu opens it, against the SQL Server stand-in: it
-''' loads the payroll settings with the names of their options and stores what was edited.
+''' 023_CyvotorAP's screens as the menu opens them, against the SQL Server stand-in: the HRM setup [ARS], the branch
+''' list kept by its buttons, the rights copied to another user and the approvers of a document type.
 ''' </summary>
 Public Class APTests
     Implements IClassFixture(Of SqlServerFixture), IDisposable
@@ -25,6 +25,16 @@ Public Class APTests
 
     Private Shared Function Member(ByVal _Obj As Object, ByVal _Name As String) As Object
         Return _Obj.GetType().GetProperty(_Name, Flags).GetValue(_Obj, Nothing)
+    End Function
+
+    ''' <summary>A handler of the screen, as its button or grid raises it.</summary>
+    Private Shared Sub Press(ByVal _Form As Form, ByVal _Handler As String)
+        _Form.GetType().GetMethod(_Handler, Flags).Invoke(_Form, New Object() {Nothing, EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Rows(ByVal _SQL As String) As DataRowCollection
+        Return Data.JS_fReturnDataTable(_SQL, False).Rows
     End Function
 
     <Fact>
@@ -47,5 +57,80 @@ Public Class APTests
         Dim _Row As DataRow = Data.JS_fReturnDataTable("SELECT WorkHour, iDayOff FROM HR_tblSetup WHERE (IsActive=1)", False).Rows(0)
         Assert.Equal(7.5D, CDec(_Row("WorkHour")))
         Assert.Equal(1, CInt(_Row("iDayOff")))
+    End Sub
+
+    <Fact>
+    Public Sub BranchList_AddsEditsDeletesAndRefusesAnEmptyOrTakenCode()
+        Using _Form As New AP_frmBranchList With {.MenuAllow = New JS_MenuAllow("AB")}
+            _Form.Show()
+            Application.DoEvents()
+            For Each _ID As String In {"CN02", "CN03"}
+                Press(_Form, "JS_ActionBar1_AddClick")
+                CType(Member(_Form, "txtBranchID"), JS_TextBox).Text = _ID
+                CType(Member(_Form, "txtBranchName"), JS_TextBox).Text = "Chi nhánh " & _ID
+                Press(_Form, "JS_ActionBar1_SaveClick")
+                Assert.Equal(CByte(1), _Form.Status)
+            Next
+            Press(_Form, "JS_ActionBar1_EditClick")
+            CType(Member(_Form, "chkIsLocked"), JS_CheckBox).Checked = True
+            Press(_Form, "JS_ActionBar1_SaveClick")
+            Assert.True(CBool(Rows("SELECT IsLocked FROM AP_tblBranchList WHERE BranchID='CN03'")(0)(0)))
+            Press(_Form, "JS_ActionBar1_DeleteClick")
+
+            Press(_Form, "JS_ActionBar1_AddClick")
+            Press(_Form, "JS_ActionBar1_SaveClick")
+            Assert.Equal("Dữ liệu này bắt buộc nhập.", Common.AP_Err.GetError(CType(Member(_Form, "txtBranchID"), JS_TextBox)))
+            CType(Member(_Form, "txtBranchID"), JS_TextBox).Text = "CN02"
+            CType(Member(_Form, "txtBranchName"), JS_TextBox).Text = "Trùng"
+            Press(_Form, "JS_ActionBar1_SaveClick")
+            Assert.Equal(CByte(2), _Form.Status)
+            Press(_Form, "JS_ActionBar1_UndoClick")
+        End Using
+        Dim _Saved As DataRowCollection = Rows("SELECT BranchID, BranchName, CreatorID FROM AP_tblBranchList WHERE BranchID <> 'CN01'")
+        Assert.Equal(1, _Saved.Count)
+        Assert.Equal("Chi nhánh CN02", _Saved(0)("BranchName"))
+        Assert.Equal("ADMIN", _Saved(0)("CreatorID"))
+    End Sub
+
+    <Fact>
+    Public Sub RightsCopy_ReplacesTheOtherUsersRightsOnTheTickedModuleOnly()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblUserList (UserID, UserName) VALUES ('U1', N'Một'), ('U2', N'Hai'); " &
+            "INSERT INTO AP_tblMenuAllow (UserID, MenuID, IsRun, IsAdd) VALUES ('U1', 'AB', 1, 1), ('U1', 'CFS', 1, 1), ('U2', 'AU', 1, 1)"))
+        Using _Form As New AP_frmMenuAllowCopy With {.UserID = "U1"}
+            _Form.Show()
+            Application.DoEvents()
+            Dim _Users As JS_Grid = CType(Member(_Form, "dgvUser"), JS_Grid)
+            Dim _Modules As JS_Grid = CType(Member(_Form, "dgvModule"), JS_Grid)
+            _Users.Item("Selected", 0).Value = True
+            For i As Integer = 0 To _Modules.RowCount - 1
+                _Modules.Item("Selected", i).Value = _Modules.Item("ModuleID", i).Value.Equals("AP")
+            Next
+            Press(_Form, "JS_ActionBar1_SaveClick")
+            Assert.Equal(DialogResult.OK, _Form.DialogResult)
+        End Using
+        Dim _Rights As DataRowCollection = Rows("SELECT MenuID, IsAdd FROM AP_tblMenuAllow WHERE UserID='U2' ORDER BY MenuID")
+        Assert.Equal(1, _Rights.Count)
+        Assert.Equal("AB", _Rights(0)("MenuID"))
+        Assert.True(CBool(_Rights(0)("IsAdd")))
+    End Sub
+
+    <Fact>
+    Public Sub Approvals_AreRewrittenForTheBranchAndTypeWithoutTheEmptyLine()
+        Dim _List As New AP_clsApproval With {.BranchID = "CN01", .TransID = "PO"}
+        _List.DataLoad()
+        For Each _User As String In {"ADMIN", Nothing}
+            Dim _Row As DataRow = _List.DataList.NewRow()
+            _Row("UserID") = If(_User, CObj(DBNull.Value))
+            _Row("iLevel") = 1 : _Row("MaxAmount") = 5000000D : _Row("IsOver") = False
+            _List.DataList.Rows.Add(_Row)
+        Next
+        Assert.True(_List.SaveDetail())
+        _List.DataLoad()
+        _List.DataList.Rows(0)("MaxAmount") = 7000000D
+        Assert.True(_List.SaveDetail())
+        _List.DataLoad()
+        Assert.Equal(1, _List.DataList.Rows.Count)
+        Assert.Equal("Quản trị hệ thống", _List.DataList.Rows(0)("UserName"))
+        Assert.Equal(7000000D, CDec(_List.DataList.Rows(0)("MaxAmount")))
     End Sub
 End Class

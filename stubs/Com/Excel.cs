@@ -59,7 +59,7 @@ namespace Cyvotor.Com.Excel
 
     public class Workbooks
     {
-        private static int _count;
+        private int _count;   // each Excel numbers its new workbooks from Book1
         private readonly ExcelApplication _app;
         internal readonly List<Workbook> List = new List<Workbook>();
 
