@@ -1775,6 +1775,10 @@ BEGIN
     INSERT INTO AP_tblDateList (DateID, WeekID, PeriodID, QuarterID, YearID, [Date])
         SELECT DateID, WeekID, PeriodID, QuarterID, YearID, [Date] FROM AP_tblDateListTmp WHERE YearID = @YearID
     DELETE FROM AP_tblDateListTmp WHERE YearID = @YearID
+    -- The year's months become its periods (023 AP_frmPeriodList); periods already there keep their payroll dates and lock.
+    INSERT INTO AP_tblPeriodList (PeriodID, QuarterID, YearID, Date1, Date2, HRDate1, HRDate2)
+    SELECT PeriodID, MIN(QuarterID), @YearID, MIN([Date]), MAX([Date]), MIN([Date]), MAX([Date]) FROM AP_tblDateList
+    WHERE YearID = @YearID AND PeriodID NOT IN (SELECT PeriodID FROM AP_tblPeriodList) GROUP BY PeriodID
 END
 GO
 -- The columns of an import screen's Excel template (Libs JS_Import), by the screen's MenuID. iType (the column's

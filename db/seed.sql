@@ -7210,3 +7210,10 @@ INSERT INTO AP_tblImport (ImportID, ColumnID, Remarks, ColumnWidth, iType, Sheet
     ('BSZ9', 'ResultValue', N'Kết quả', 15, 3, 'BSZ9', 3),
     ('BSZ9', 'Ratio', N'Tỷ lệ (%)', 10, 3, 'BSZ9', 4)
 GO
+-- The same plain list layout for what the AP, UT and BS screens print (their lists, and the logs and stock reports,
+-- whose SQL reads the report's z table).
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT M.ModuleID + '.' + M.MenuID, M.MenuID, M.MenuNameVN, M.ModuleID, M.ModuleID + '_List.frx', 1, F.FileSource, 0
+FROM AP_tblMenuList M CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'CF.CFS') F
+WHERE M.MenuID IN ('AB', 'AU', 'APF', 'UY01', 'UY02', 'UY11', 'BSG', 'BSI', 'BSP', 'BSRR')
+GO
