@@ -622,3 +622,8 @@ BEGIN
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @StoreID nvarchar(50), @iData tinyint', @SessionID = @SessionID, @StoreID = @StoreID, @iData = @iData
 END
 GO
+-- The stock balances for the periods @PeriodID1..@PeriodID2 (GJ_frmReBal): the balance calculation of the stock.
+CREATE PROCEDURE IV_spViewBalance_Calc2 @PeriodID1 nvarchar(7), @PeriodID2 nvarchar(7)
+AS
+    EXEC IV_spInventoryBal_Calc3
+GO

@@ -560,3 +560,22 @@ BEGIN
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
 END
 GO
+-- Posting to the ledger (GJ_frmRePost, GJ_spJournalEntry_Post) of the purchase invoices (VP) dated @Date1..@Date2 (MRowID LIKE
+-- @MRowID): the VAT of the receipts they bill, to those receipts' VAT and debt accounts. Through GJ_spJournalEntry_Write.
+CREATE PROCEDURE PI_spPurchasingInvoice_Post @MRowID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @iPost tinyint = 1
+AS
+BEGIN
+    SELECT MRowID, StampID, DocumentID, DocumentDate, TransID, PeriodID, BranchID, CONVERT(nvarchar(10), 'PI') AS SystemID, CONVERT(nvarchar(50), NULL) AS ProfileID, ObjectID,
+        OrglID, MemoVN, CONVERT(nvarchar(500), NULL) AS MemoEG, AutomaticText, CONVERT(datetime, NULL) AS DueDate, CONVERT(tinyint, 1) AS iData, iApp, CONVERT(tinyint, 0) AS iStatus, IsLocked, CreatorID
+    INTO #H FROM PI_tblPurchasingInvoice
+    WHERE (MRowID LIKE ISNULL(@MRowID, '%')) AND (DocumentDate >= CONVERT(date, @Date1)) AND (DocumentDate < DATEADD(DAY, 1, CONVERT(date, @Date2)))
+    SELECT D.MRowID, D.RowID, P.VATAcctID AS DrAcctID, P.DebtAcctID AS CrAcctID, V.ObjectID, CONVERT(nvarchar(50), NULL) AS DebtID,
+        D.BaseAmtVAT AS BaseAmt, CASE WHEN V.OrglRate = 0 THEN D.BaseAmtVAT ELSE D.BaseAmtVAT / V.OrglRate END AS OrglAmt, V.OrglID, P.JobID,
+        P.CostID, P.ACode1ID, P.ACode2ID, P.ACode3ID, P.ACode4ID, P.ACode5ID, D.Remarks, D.iRow
+    INTO #L FROM PI_tblPurchasingInvoice V INNER JOIN PI_tblPurchasingInvoiceDetail D ON D.MRowID = V.MRowID
+        INNER JOIN PI_tblPurchasingItem P ON P.MRowID = D.PIMRowID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H)
+    EXEC GJ_spJournalEntry_Write
+    IF @iPost = 1 EXEC GJ_spJournalEntry_Post @MRowID, @Date1, @Date2, 0
+END
+GO
