@@ -73,7 +73,7 @@ CREATE TABLE IV_tblIEInventoryDetail (
     PMFRowID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NOT NULL DEFAULT 0,
     StoreID nvarchar(50) NULL,
     LocationID nvarchar(50) NULL,
     Factor decimal(28, 6) NOT NULL DEFAULT 1,
@@ -169,7 +169,7 @@ CREATE TABLE IV_tblTransferItemDetail (
     ITDRowID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NOT NULL DEFAULT 0,
     StoreID1 nvarchar(50) NULL,
     StoreID2 nvarchar(50) NULL,
     LocationID1 nvarchar(50) NULL,
@@ -260,7 +260,7 @@ CREATE TABLE IV_tblCombineDetail (
     MRowID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NOT NULL DEFAULT 0,
     StoreID nvarchar(50) NULL,
     LocationID nvarchar(50) NULL,
     Factor decimal(28, 6) NOT NULL DEFAULT 1,
@@ -334,7 +334,7 @@ CREATE TABLE IV_tblIERequiredDetail (
     RQDRowID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NOT NULL DEFAULT 0,
     StoreID nvarchar(50) NULL,
     Factor decimal(28, 6) NOT NULL DEFAULT 1,
     InvQty decimal(28, 4) NOT NULL DEFAULT 0,
@@ -408,7 +408,7 @@ CREATE TABLE IV_tblStockTakingDetail (
     MRowID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NOT NULL DEFAULT 0,
     LocationID nvarchar(50) NULL,
     InvQtyBal decimal(28, 4) NOT NULL DEFAULT 0,
     InvQty decimal(28, 4) NOT NULL DEFAULT 0,
@@ -468,7 +468,7 @@ CREATE TABLE IV_tblIEConfirmDetail (
     InvAcctID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NOT NULL DEFAULT 0,
     StoreID nvarchar(50) NULL,
     LocationID nvarchar(50) NULL,
     LotID nvarchar(50) NULL,
@@ -562,7 +562,7 @@ CREATE TABLE IV_tblIEInventoryDetailTmp (
     PMFRowID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NULL,
     StoreID nvarchar(50) NULL,
     LocationID nvarchar(50) NULL,
     Factor decimal(28, 6) NULL,
@@ -679,7 +679,7 @@ CREATE TABLE IV_tblTransferItemDetailTmp (
     ITDRowID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NULL,
     StoreID1 nvarchar(50) NULL,
     StoreID2 nvarchar(50) NULL,
     LocationID1 nvarchar(50) NULL,
@@ -787,7 +787,7 @@ CREATE TABLE IV_tblCombineDetailTmp (
     RowID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NULL,
     StoreID nvarchar(50) NULL,
     LocationID nvarchar(50) NULL,
     Factor decimal(28, 6) NULL,
@@ -875,43 +875,36 @@ BEGIN
 END
 GO
 ------------------------------------------------------------------------------------------------------------------------
--- Every stock movement dated @Date1..@Date2, one row a line and side: the vouchers of this part (II in, IE out; IT out of
--- StoreID1 and into StoreID2; TE out of StoreID1; TI into StoreID2; IC lines by IsImport), the purchase receipts (PI in,
--- PT out) and the sales deliveries (SI out, ST in). The balances and the stock reports read it.
+-- Every stock movement dated @Date1..@Date2, one row a line and side: II in, IE out (the other parts' stock documents are
+-- II/IE vouchers too, their SystemID naming the source, as purchases 'PI' and returns 'PT'); IT out of StoreID1 and into
+-- StoreID2; TE out of StoreID1; TI into StoreID2; IC lines by IsImport. The balances and the stock reports read it.
 ------------------------------------------------------------------------------------------------------------------------
 CREATE FUNCTION IV_ftItemLine (@Date1 datetime, @Date2 datetime)
 RETURNS @Line TABLE (MRowID nvarchar(50), RowID nvarchar(50), TransID nvarchar(50), DocumentID nvarchar(50), DocumentDate datetime,
     BranchID nvarchar(50), ObjectID nvarchar(50), StoreID nvarchar(50), LocationID nvarchar(50), ItemID nvarchar(50), ColorID nvarchar(50),
     ItemSize nvarchar(50), InvAcctID nvarchar(50), iData tinyint, IsImport bit, InvQty decimal(28, 4), VolQty decimal(28, 4),
-    CostAmt decimal(28, 4), MemoVN nvarchar(500), iRow int)
+    CostAmt decimal(28, 4), MemoVN nvarchar(500), iRow int, SystemID nvarchar(50))
 AS
 BEGIN
     INSERT INTO @Line
     SELECT G.MRowID, D.RowID, G.TransID, G.DocumentID, G.DocumentDate, G.BranchID, G.ObjectID, D.StoreID, D.LocationID, D.ItemID, D.ColorID,
-        D.ItemSize, D.InvAcctID, G.iData, CASE WHEN G.TransID = 'II' THEN 1 ELSE 0 END, D.InvQty, D.VolQty, D.CostAmt, G.MemoVN, D.iRow
+        D.ItemSize, D.InvAcctID, G.iData, CASE WHEN G.TransID = 'II' THEN 1 ELSE 0 END, D.InvQty, D.VolQty, D.CostAmt, G.MemoVN, D.iRow,
+        ISNULL(G.SystemID, '')
     FROM IV_tblIEInventoryDetail D INNER JOIN IV_tblIEInventory G ON G.MRowID = D.MRowID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2
     INSERT INTO @Line
     SELECT G.MRowID, D.RowID, G.TransID, G.DocumentID, G.DocumentDate, G.BranchID, G.ObjectID, D.StoreID1, D.LocationID1, D.ItemID, D.ColorID,
-        D.ItemSize, D.InvAcctID1, G.iData, 0, D.InvQty, D.VolQty, D.CostAmt, G.MemoVN, D.iRow
+        D.ItemSize, D.InvAcctID1, G.iData, 0, D.InvQty, D.VolQty, D.CostAmt, G.MemoVN, D.iRow, ''
     FROM IV_tblTransferItemDetail D INNER JOIN IV_tblTransferItem G ON G.MRowID = D.MRowID
     WHERE G.TransID IN ('IT', 'TE') AND G.DocumentDate BETWEEN @Date1 AND @Date2
     INSERT INTO @Line
     SELECT G.MRowID, D.RowID, G.TransID, G.DocumentID, G.DocumentDate, G.BranchID, G.ObjectID, D.StoreID2, D.LocationID2, D.ItemID, D.ColorID,
-        D.ItemSize, D.InvAcctID2, G.iData, 1, D.InvQty, D.VolQty, D.CostAmt, G.MemoVN, D.iRow
+        D.ItemSize, D.InvAcctID2, G.iData, 1, D.InvQty, D.VolQty, D.CostAmt, G.MemoVN, D.iRow, ''
     FROM IV_tblTransferItemDetail D INNER JOIN IV_tblTransferItem G ON G.MRowID = D.MRowID
     WHERE G.TransID IN ('IT', 'TI') AND G.DocumentDate BETWEEN @Date1 AND @Date2
     INSERT INTO @Line
     SELECT G.MRowID, D.RowID, G.TransID, G.DocumentID, G.DocumentDate, G.BranchID, G.ObjectID, D.StoreID, D.LocationID, D.ItemID, D.ColorID,
-        D.ItemSize, D.InvAcctID, G.iData, D.IsImport, D.InvQty, D.VolQty, D.CostAmt, G.MemoVN, D.iRow
+        D.ItemSize, D.InvAcctID, G.iData, D.IsImport, D.InvQty, D.VolQty, D.CostAmt, G.MemoVN, D.iRow, ''
     FROM IV_tblCombineDetail D INNER JOIN IV_tblCombine G ON G.MRowID = D.MRowID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2
-    INSERT INTO @Line
-    SELECT G.MRowID, D.RowID, G.TransID, G.DocumentID, G.DocumentDate, G.BranchID, G.ObjectID, D.StoreID, D.LocationID, D.ItemID, D.ColorID,
-        D.ItemSize, D.InvAcctID, G.iData, CASE WHEN G.TransID = 'PT' THEN 0 ELSE 1 END, D.InvQty, D.VolQty, D.BaseAmtBefVAT, G.MemoVN, D.iRow
-    FROM PI_tblPurchasingItemDetail D INNER JOIN PI_tblPurchasingItem G ON G.MRowID = D.MRowID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2
-    INSERT INTO @Line
-    SELECT G.MRowID, D.RowID, G.TransID, G.DocumentID, G.DocumentDate, G.BranchID, G.ObjectID, D.StoreID, D.LocationID, D.ItemID, D.ColorID,
-        D.ItemSize, D.InvAcctID, G.iData, CASE WHEN G.TransID = 'ST' THEN 1 ELSE 0 END, D.InvQty, D.VolQty, D.AmtCost, G.MemoVN, D.iRow
-    FROM SI_tblSellingItemDetail D INNER JOIN SI_tblSellingItem G ON G.MRowID = D.MRowID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2
     RETURN
 END
 GO
@@ -924,10 +917,10 @@ CREATE PROCEDURE IV_spIEInventoryDetail_CFI @SessionID nvarchar(50)
 AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, '' AS SOMRowID, '' AS PPMRowID, '' AS PMMRowID, '' AS PMFRowID, L.ItemID,
         CASE WHEN L.ColorID = 'ZZZ' THEN '' ELSE ISNULL(L.ColorID, '') END AS ColorID, ISNULL(L.ItemSize, 0) AS ItemSize,
-        ISNULL(NULLIF(L.StoreID, ''), I.StoreID) AS StoreID, L.LocationID, I.Factor1 AS Factor, L.InvQty, L.VolQty, 0 AS PkgQty, 0 AS InvCost,
-        0 AS VolCost, 0 AS CostAmt, ISNULL(NULLIF(L.InvAcctID, ''), I.InvAcctID) AS InvAcctID, '' AS OffAcctID, I.JobID, '' AS CostID,
+        ISNULL(NULLIF(L.StoreID, ''), I.StoreID) AS StoreID, L.LocationID, I.Factor1 AS Factor, L.InvQty, L.VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost,
+        CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS CostAmt, ISNULL(NULLIF(L.InvAcctID, ''), I.InvAcctID) AS InvAcctID, '' AS OffAcctID, I.JobID, '' AS CostID,
         I.ACode1ID, I.ACode2ID, I.ACode3ID, I.ACode4ID, I.ACode5ID, '' AS Remarks, 0 AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem,
-        I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID, CONVERT(bit, 0) AS IsDimension, 0 AS Acreage
+        I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID, CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage
     FROM AP_tblItemList L INNER JOIN CF_tblItemList I ON I.ItemID = L.ItemID WHERE L.SessionID = @SessionID ORDER BY L.ItemID
 GO
 CREATE PROCEDURE IV_spTransferItemDetail_CFI @SessionID nvarchar(50)
@@ -935,35 +928,35 @@ AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, '' AS SOMRowID, '' AS PPMRowID, '' AS PMMRowID, '' AS PMFRowID, '' AS ITMRowID,
         '' AS ITDRowID, L.ItemID, CASE WHEN L.ColorID = 'ZZZ' THEN '' ELSE ISNULL(L.ColorID, '') END AS ColorID, ISNULL(L.ItemSize, 0) AS ItemSize,
         I.StoreID AS StoreID1, I.StoreID AS StoreID2, '' AS LocationID1, '' AS LocationID2, I.Factor1 AS Factor, L.InvQty, L.VolQty,
-        0 AS PkgQty, 0 AS InvCost, 0 AS VolCost, 0 AS CostAmt, 0 AS InvQtyExt, 0 AS VolQtyExt, I.InvAcctID AS InvAcctID1,
+        CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost, CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS CostAmt, CONVERT(decimal(28, 4), 0) AS InvQtyExt, CONVERT(decimal(28, 4), 0) AS VolQtyExt, I.InvAcctID AS InvAcctID1,
         I.InvAcctID AS InvAcctID2, '' AS Remarks, 0 AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor,
-        I.PkgUMID, CONVERT(bit, 0) AS IsDimension, 0 AS Acreage, I.StoreID, I.InvAcctID, L.InvQty AS InvQtyRM
+        I.PkgUMID, CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage, I.StoreID, I.InvAcctID, L.InvQty AS InvQtyRM
     FROM AP_tblItemList L INNER JOIN CF_tblItemList I ON I.ItemID = L.ItemID WHERE L.SessionID = @SessionID ORDER BY L.ItemID
 GO
 CREATE PROCEDURE IV_spCombineDetail_CFI @SessionID nvarchar(50)
 AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, L.ItemID, CASE WHEN L.ColorID = 'ZZZ' THEN '' ELSE ISNULL(L.ColorID, '') END AS ColorID,
-        ISNULL(L.ItemSize, 0) AS ItemSize, I.StoreID, '' AS LocationID, I.Factor1 AS Factor, L.InvQty, L.VolQty, 0 AS PkgQty, 0 AS InvCost,
-        0 AS VolCost, 0 AS CostAmt, I.InvAcctID, 0 AS OffsetID, CONVERT(bit, 0) AS IsImport, '' AS Remarks, 0 AS iRow, I.ItemName, I.InvUMID,
-        I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, CONVERT(bit, 0) AS IsDimension, 0 AS Acreage
+        ISNULL(L.ItemSize, 0) AS ItemSize, I.StoreID, '' AS LocationID, I.Factor1 AS Factor, L.InvQty, L.VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost,
+        CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS CostAmt, I.InvAcctID, 0 AS OffsetID, CONVERT(bit, 0) AS IsImport, '' AS Remarks, 0 AS iRow, I.ItemName, I.InvUMID,
+        I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage
     FROM AP_tblItemList L INNER JOIN CF_tblItemList I ON I.ItemID = L.ItemID WHERE L.SessionID = @SessionID ORDER BY L.ItemID
 GO
 -- What each line of the stock requests numbered @IRSID (a pattern) still asks for: asked less served by the vouchers that name the
 -- request (IRSMRowID) with the same item, colour and size.
 CREATE FUNCTION IV_ftIERequiredOpen (@IRSID nvarchar(50))
 RETURNS @Open TABLE (IRSMRowID nvarchar(50), RowID nvarchar(50), SOMRowID nvarchar(50), POMRowID nvarchar(50), PMMRowID nvarchar(50),
-    PMFRowID nvarchar(50), ItemID nvarchar(50), ColorID nvarchar(50), ItemSize nvarchar(50), StoreID nvarchar(50), Factor decimal(28, 6),
+    PMFRowID nvarchar(50), ItemID nvarchar(50), ColorID nvarchar(50), ItemSize int, StoreID nvarchar(50), Factor decimal(28, 6),
     InvQty decimal(28, 4), iRow int, ObjectID nvarchar(50), BranchID nvarchar(50))
 AS
 BEGIN
     INSERT INTO @Open
-    SELECT R.MRowID, D.RowID, D.SOMRowID, D.POMRowID, D.PMMRowID, D.PMFRowID, D.ItemID, ISNULL(D.ColorID, ''), ISNULL(D.ItemSize, '0'), D.StoreID,
+    SELECT R.MRowID, D.RowID, D.SOMRowID, D.POMRowID, D.PMMRowID, D.PMFRowID, D.ItemID, ISNULL(D.ColorID, ''), D.ItemSize, D.StoreID,
         D.Factor, D.InvQty - ISNULL((SELECT SUM(L.InvQty) FROM IV_tblIEInventoryDetail L INNER JOIN IV_tblIEInventory G ON G.MRowID = L.MRowID
             WHERE G.IRSMRowID = R.MRowID AND L.ItemID = D.ItemID AND ISNULL(L.ColorID, '') = ISNULL(D.ColorID, '')
-            AND ISNULL(L.ItemSize, '0') = ISNULL(D.ItemSize, '0')), 0)
+            AND L.ItemSize = D.ItemSize), 0)
         - ISNULL((SELECT SUM(L.InvQty) FROM IV_tblTransferItemDetail L INNER JOIN IV_tblTransferItem G ON G.MRowID = L.MRowID
             WHERE G.IRSMRowID = R.MRowID AND L.ItemID = D.ItemID AND ISNULL(L.ColorID, '') = ISNULL(D.ColorID, '')
-            AND ISNULL(L.ItemSize, '0') = ISNULL(D.ItemSize, '0')), 0), D.iRow, R.ObjectID, R.BranchID
+            AND L.ItemSize = D.ItemSize), 0), D.iRow, R.ObjectID, R.BranchID
     FROM IV_tblIERequiredDetail D INNER JOIN IV_tblIERequired R ON R.MRowID = D.MRowID WHERE R.DocumentID LIKE @IRSID
     RETURN
 END
@@ -972,7 +965,7 @@ CREATE PROCEDURE IV_spIEInventoryDetail_IRSID @IRSID nvarchar(50), @ObjectID nva
 AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, O.IRSMRowID, ISNULL(O.SOMRowID, '') AS SOMRowID, '' AS PPMRowID, ISNULL(O.PMMRowID, '') AS PMMRowID,
         ISNULL(O.PMFRowID, '') AS PMFRowID, O.ItemID, O.ColorID, O.ItemSize, O.StoreID, '' AS LocationID, O.Factor, O.InvQty,
-        O.InvQty * O.Factor AS VolQty, 0 AS PkgQty, 0 AS InvCost, 0 AS VolCost, 0 AS CostAmt, I.InvAcctID, '' AS OffAcctID, I.JobID,
+        O.InvQty * O.Factor AS VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost, CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS CostAmt, I.InvAcctID, '' AS OffAcctID, I.JobID,
         '' AS CostID, I.ACode1ID, I.ACode2ID, I.ACode3ID, I.ACode4ID, I.ACode5ID, '' AS Remarks, O.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem,
         I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID, CONVERT(bit, ISNULL(C.IsDimension, 0)) AS IsDimension, ISNULL(C.Acreage, 0) AS Acreage
     FROM IV_ftIERequiredOpen(@IRSID) O INNER JOIN CF_tblItemList I ON I.ItemID = O.ItemID LEFT JOIN CF_tblItemColorList C ON C.ColorID = O.ColorID
@@ -982,8 +975,8 @@ CREATE PROCEDURE IV_spTransferItemDetail_ISID @ISID nvarchar(50), @TransID nvarc
 AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, O.IRSMRowID, ISNULL(O.SOMRowID, '') AS SOMRowID, '' AS PPMRowID, ISNULL(O.PMMRowID, '') AS PMMRowID,
         ISNULL(O.PMFRowID, '') AS PMFRowID, '' AS ITMRowID, '' AS ITDRowID, O.ItemID, O.ColorID, O.ItemSize, O.StoreID AS StoreID1,
-        '' AS StoreID2, '' AS LocationID1, '' AS LocationID2, O.Factor, O.InvQty, O.InvQty * O.Factor AS VolQty, 0 AS PkgQty, 0 AS InvCost,
-        0 AS VolCost, 0 AS CostAmt, 0 AS InvQtyExt, 0 AS VolQtyExt, I.InvAcctID AS InvAcctID1, I.InvAcctID AS InvAcctID2, '' AS Remarks, O.iRow,
+        '' AS StoreID2, '' AS LocationID1, '' AS LocationID2, O.Factor, O.InvQty, O.InvQty * O.Factor AS VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost,
+        CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS CostAmt, CONVERT(decimal(28, 4), 0) AS InvQtyExt, CONVERT(decimal(28, 4), 0) AS VolQtyExt, I.InvAcctID AS InvAcctID1, I.InvAcctID AS InvAcctID2, '' AS Remarks, O.iRow,
         I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID, CONVERT(bit, ISNULL(C.IsDimension, 0)) AS IsDimension,
         ISNULL(C.Acreage, 0) AS Acreage, O.StoreID, I.InvAcctID, O.InvQty AS InvQtyRM
     FROM IV_ftIERequiredOpen(@ISID) O INNER JOIN CF_tblItemList I ON I.ItemID = O.ItemID LEFT JOIN CF_tblItemColorList C ON C.ColorID = O.ColorID
@@ -996,9 +989,9 @@ AS
 BEGIN
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, T.SOMRowID, T.PPMRowID, T.PMMRowID, T.PMFRowID, E.MRowID AS ITMRowID, E.RowID AS ITDRowID,
         T.ItemID, T.ColorID, T.ItemSize, T.StoreID1, T.StoreID2, T.LocationID1, T.LocationID2, T.Factor, T.InvQty, T.InvQty * T.Factor AS VolQty,
-        T.PkgQty, E.InvCost, E.VolCost, T.InvQty * E.InvCost AS CostAmt, 0 AS InvQtyExt, 0 AS VolQtyExt, T.InvAcctID1, T.InvAcctID2, T.Remarks,
+        T.PkgQty, E.InvCost, E.VolCost, T.InvQty * E.InvCost AS CostAmt, CONVERT(decimal(28, 4), 0) AS InvQtyExt, CONVERT(decimal(28, 4), 0) AS VolQtyExt, T.InvAcctID1, T.InvAcctID2, T.Remarks,
         T.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID, CONVERT(bit, 0) AS IsDimension,
-        0 AS Acreage, T.StoreID1 AS StoreID, T.InvAcctID1 AS InvAcctID, T.InvQty AS InvQtyRM
+        CONVERT(decimal(28, 4), 0) AS Acreage, T.StoreID1 AS StoreID, T.InvAcctID1 AS InvAcctID, T.InvQty AS InvQtyRM
     FROM IV_tblTransferItemDetailTmp T INNER JOIN IV_tblTransferItemDetail E ON E.RowID = T.RowID LEFT JOIN CF_tblItemList I ON I.ItemID = T.ItemID
     WHERE T.SessionID = @SessionID ORDER BY T.iRow
     DELETE FROM IV_tblTransferItemDetailTmp WHERE SessionID = @SessionID
@@ -1009,9 +1002,9 @@ CREATE PROCEDURE IV_spTransferItemDetail_TEID @TEID nvarchar(50)
 AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, D.SOMRowID, D.PPMRowID, D.PMMRowID, D.PMFRowID, D.MRowID AS ITMRowID, D.RowID AS ITDRowID,
         D.ItemID, D.ColorID, D.ItemSize, D.StoreID1, D.StoreID2, D.LocationID1, D.LocationID2, D.Factor, D.InvQty - ISNULL(R.InvQty, 0) AS InvQty,
-        (D.InvQty - ISNULL(R.InvQty, 0)) * D.Factor AS VolQty, 0 AS PkgQty, D.InvCost, D.VolCost, (D.InvQty - ISNULL(R.InvQty, 0)) * D.InvCost AS CostAmt,
-        0 AS InvQtyExt, 0 AS VolQtyExt, D.InvAcctID1, D.InvAcctID2, D.Remarks, D.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor,
-        I.IsSize, I.IsFixedFactor, I.PkgUMID, CONVERT(bit, 0) AS IsDimension, 0 AS Acreage, D.StoreID1 AS StoreID, D.InvAcctID1 AS InvAcctID,
+        (D.InvQty - ISNULL(R.InvQty, 0)) * D.Factor AS VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty, D.InvCost, D.VolCost, (D.InvQty - ISNULL(R.InvQty, 0)) * D.InvCost AS CostAmt,
+        CONVERT(decimal(28, 4), 0) AS InvQtyExt, CONVERT(decimal(28, 4), 0) AS VolQtyExt, D.InvAcctID1, D.InvAcctID2, D.Remarks, D.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor,
+        I.IsSize, I.IsFixedFactor, I.PkgUMID, CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage, D.StoreID1 AS StoreID, D.InvAcctID1 AS InvAcctID,
         D.InvQty - ISNULL(R.InvQty, 0) AS InvQtyRM
     FROM IV_tblTransferItemDetail D INNER JOIN IV_tblTransferItem G ON G.MRowID = D.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
         LEFT JOIN (SELECT ITDRowID, SUM(InvQty) AS InvQty FROM IV_tblTransferItemDetail GROUP BY ITDRowID) R ON R.ITDRowID = D.RowID
@@ -1051,10 +1044,10 @@ BEGIN
     FROM AP_tblItemList L INNER JOIN PM_tblProductionNorm N ON N.FItemID = L.ItemID INNER JOIN PM_tblProductionNormScrap S ON S.MRowID = N.MRowID
     WHERE L.SessionID = @SessionID AND @TransID = 'II'
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, '' AS SOMRowID, '' AS PPMRowID, '' AS PMMRowID, '' AS PMFRowID, M.ItemID, M.ColorID,
-        M.ItemSize, I.StoreID, '' AS LocationID, I.Factor1 AS Factor, M.InvQty, M.InvQty * I.Factor1 AS VolQty, 0 AS PkgQty, 0 AS InvCost,
-        0 AS VolCost, 0 AS CostAmt, I.InvAcctID, '' AS OffAcctID, I.JobID, '' AS CostID, I.ACode1ID, I.ACode2ID, I.ACode3ID, I.ACode4ID,
+        M.ItemSize, I.StoreID, '' AS LocationID, I.Factor1 AS Factor, M.InvQty, M.InvQty * I.Factor1 AS VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost,
+        CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS CostAmt, I.InvAcctID, '' AS OffAcctID, I.JobID, '' AS CostID, I.ACode1ID, I.ACode2ID, I.ACode3ID, I.ACode4ID,
         I.ACode5ID, '' AS Remarks, 0 AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID,
-        CONVERT(bit, 0) AS IsDimension, 0 AS Acreage
+        CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage
     FROM #m M INNER JOIN CF_tblItemList I ON I.ItemID = M.ItemID ORDER BY M.ItemID
 END
 GO
@@ -1071,10 +1064,10 @@ BEGIN
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, '' AS SOMRowID, '' AS PPMRowID, M.PMMRowID, ISNULL(M.PMFRowID, '') AS PMFRowID, M.ItemID,
         M.ColorID, M.ItemSize, ISNULL(M.StoreID, I.StoreID) AS StoreID, '' AS LocationID, I.Factor1 AS Factor,
         CASE WHEN @TransID = 'II' THEN M.InvQtyIE ELSE M.InvQty - M.InvQtyIE END AS InvQty,
-        CASE WHEN @TransID = 'II' THEN M.InvQtyIE ELSE M.InvQty - M.InvQtyIE END * I.Factor1 AS VolQty, 0 AS PkgQty, 0 AS InvCost,
-        0 AS VolCost, 0 AS CostAmt, I.InvAcctID, '' AS OffAcctID, I.JobID, '' AS CostID, I.ACode1ID, I.ACode2ID, I.ACode3ID, I.ACode4ID,
+        CASE WHEN @TransID = 'II' THEN M.InvQtyIE ELSE M.InvQty - M.InvQtyIE END * I.Factor1 AS VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost,
+        CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS CostAmt, I.InvAcctID, '' AS OffAcctID, I.JobID, '' AS CostID, I.ACode1ID, I.ACode2ID, I.ACode3ID, I.ACode4ID,
         I.ACode5ID, '' AS Remarks, 0 AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID,
-        CONVERT(bit, 0) AS IsDimension, 0 AS Acreage
+        CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage
     FROM #m M INNER JOIN CF_tblItemList I ON I.ItemID = M.ItemID
     WHERE CASE WHEN @TransID = 'II' THEN M.InvQtyIE ELSE M.InvQty - M.InvQtyIE END > 0 ORDER BY M.ItemID
 END
@@ -1093,7 +1086,7 @@ CREATE TABLE IV_tblIERequiredDetailTmp (
     RQDRowID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NULL,
     StoreID nvarchar(50) NULL,
     Factor decimal(28, 6) NULL,
     InvQty decimal(28, 4) NULL,
@@ -1192,7 +1185,7 @@ CREATE PROCEDURE IV_spIERequiredDetail_Out
 AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, '' AS MRowID, ISNULL(S.SOMRowID, '') AS SOMRowID, ISNULL(S.POMRowID, '') AS POMRowID,
         ISNULL(S.PMMRowID, '') AS PMMRowID, ISNULL(S.PMFRowID, '') AS PMFRowID, ISNULL(S.RQDRowID, '') AS RQDRowID, S.ItemID,
-        ISNULL(S.ColorID, '') AS ColorID, ISNULL(S.ItemSize, '0') AS ItemSize, ISNULL(S.StoreID, I.StoreID) AS StoreID, I.Factor1 AS Factor, S.InvQty,
+        ISNULL(S.ColorID, '') AS ColorID, CONVERT(int, ISNULL(S.ItemSize, 0)) AS ItemSize, ISNULL(S.StoreID, I.StoreID) AS StoreID, I.Factor1 AS Factor, S.InvQty,
         S.InvQty * I.Factor1 AS VolQty, ISNULL(S.PMFQty, 0) AS PMFQty, '' AS Remarks, 0 AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem,
         I.IsColor, I.IsSize, I.IsFixedFactor
     FROM #src S INNER JOIN CF_tblItemList I ON I.ItemID = S.ItemID
@@ -1349,7 +1342,7 @@ CREATE TABLE IV_tblStockTakingDetailTmp (
     RowID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NULL,
     LocationID nvarchar(50) NULL,
     InvQtyBal decimal(28, 4) NULL,
     InvQty decimal(28, 4) NULL,
@@ -1392,10 +1385,10 @@ CREATE PROCEDURE IV_spStockTakingDetail_Bal @BranchID nvarchar(50), @StoreID nva
 AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, B.ItemID, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor,
         B.ColorID, B.ItemSize, B.LocationID, B.InvQty AS InvQtyBal, B.InvQty, CONVERT(decimal(28, 4), 0) AS InvQtyDiff, '' AS Remarks, 0 AS iRow
-    FROM (SELECT L.ItemID, ISNULL(L.ColorID, '') AS ColorID, ISNULL(L.ItemSize, '0') AS ItemSize, ISNULL(L.LocationID, '') AS LocationID,
+    FROM (SELECT L.ItemID, ISNULL(L.ColorID, '') AS ColorID, CONVERT(int, ISNULL(L.ItemSize, '0')) AS ItemSize, ISNULL(L.LocationID, '') AS LocationID,
             SUM(CASE WHEN L.IsImport = 1 THEN L.InvQty ELSE -L.InvQty END) AS InvQty
         FROM IV_ftItemLine('1900-01-01', @DateBal) L WHERE L.BranchID = @BranchID AND L.StoreID = @StoreID
-        GROUP BY L.ItemID, ISNULL(L.ColorID, ''), ISNULL(L.ItemSize, '0'), ISNULL(L.LocationID, '')) B
+        GROUP BY L.ItemID, ISNULL(L.ColorID, ''), CONVERT(int, ISNULL(L.ItemSize, '0')), ISNULL(L.LocationID, '')) B
         INNER JOIN CF_tblItemList I ON I.ItemID = B.ItemID
     WHERE B.InvQty <> 0
     ORDER BY B.ItemID, B.ColorID, B.ItemSize, B.LocationID
@@ -1415,9 +1408,9 @@ CREATE PROCEDURE IV_spStockTakingDetail_ExecIE @SessionID nvarchar(50), @TransID
 AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, '' AS SOMRowID, '' AS PPMRowID, '' AS PMMRowID, '' AS PMFRowID, D.ItemID, D.ColorID,
         D.ItemSize, V.StoreID, D.LocationID, I.Factor1 AS Factor, ABS(D.InvQty - D.InvQtyBal) AS InvQty, ABS(D.InvQty - D.InvQtyBal) * I.Factor1 AS VolQty,
-        0 AS PkgQty, 0 AS InvCost, 0 AS VolCost, 0 AS CostAmt, I.InvAcctID, '' AS OffAcctID, I.JobID, '' AS CostID, I.ACode1ID, I.ACode2ID,
+        CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost, CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS CostAmt, I.InvAcctID, '' AS OffAcctID, I.JobID, '' AS CostID, I.ACode1ID, I.ACode2ID,
         I.ACode3ID, I.ACode4ID, I.ACode5ID, V.DocumentID AS Remarks, D.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize,
-        I.IsFixedFactor, I.PkgUMID, CONVERT(bit, 0) AS IsDimension, 0 AS Acreage
+        I.IsFixedFactor, I.PkgUMID, CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage
     FROM IV_tblStockTakingDetail D INNER JOIN IV_tblStockTaking V ON V.MRowID = D.MRowID INNER JOIN CF_tblItemList I ON I.ItemID = D.ItemID
     WHERE V.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
         AND ((@TransID = 'II' AND D.InvQty > D.InvQtyBal) OR (@TransID <> 'II' AND D.InvQty < D.InvQtyBal))
@@ -1431,10 +1424,10 @@ AS
         D.ItemID, D.ColorID, D.ItemSize, V.StoreID AS StoreID1, V.StoreID AS StoreID2, D.LocationID AS LocationID1,
         ISNULL((SELECT MIN(P.LocationID) FROM IV_tblStockTakingDetail P WHERE P.MRowID = D.MRowID AND P.ItemID = D.ItemID
             AND P.ColorID = D.ColorID AND P.ItemSize = D.ItemSize AND P.InvQty > P.InvQtyBal), '') AS LocationID2,
-        I.Factor1 AS Factor, D.InvQtyBal - D.InvQty AS InvQty, (D.InvQtyBal - D.InvQty) * I.Factor1 AS VolQty, 0 AS PkgQty, 0 AS InvCost,
-        0 AS VolCost, 0 AS CostAmt, 0 AS InvQtyExt, 0 AS VolQtyExt, I.InvAcctID AS InvAcctID1, I.InvAcctID AS InvAcctID2,
+        I.Factor1 AS Factor, D.InvQtyBal - D.InvQty AS InvQty, (D.InvQtyBal - D.InvQty) * I.Factor1 AS VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost,
+        CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS CostAmt, CONVERT(decimal(28, 4), 0) AS InvQtyExt, CONVERT(decimal(28, 4), 0) AS VolQtyExt, I.InvAcctID AS InvAcctID1, I.InvAcctID AS InvAcctID2,
         V.DocumentID AS Remarks, D.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID,
-        CONVERT(bit, 0) AS IsDimension, 0 AS Acreage, V.StoreID, I.InvAcctID, D.InvQtyBal - D.InvQty AS InvQtyRM
+        CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage, V.StoreID, I.InvAcctID, D.InvQtyBal - D.InvQty AS InvQtyRM
     FROM IV_tblStockTakingDetail D INNER JOIN IV_tblStockTaking V ON V.MRowID = D.MRowID INNER JOIN CF_tblItemList I ON I.ItemID = D.ItemID
     WHERE V.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID') AND D.InvQty < D.InvQtyBal
     ORDER BY V.DocumentID, D.iRow
@@ -1445,7 +1438,7 @@ GO
 ------------------------------------------------------------------------------------------------------------------------
 CREATE FUNCTION IV_ftVoucherLine ()
 RETURNS @Line TABLE (MRowID nvarchar(50), RowID nvarchar(50), TransID nvarchar(50), IsImport bit, ItemID nvarchar(50), ColorID nvarchar(50),
-    ItemSize nvarchar(50), StoreID nvarchar(50), LocationID nvarchar(50), InvAcctID nvarchar(50), Factor decimal(28, 6), InvQty decimal(28, 4),
+    ItemSize int, StoreID nvarchar(50), LocationID nvarchar(50), InvAcctID nvarchar(50), Factor decimal(28, 6), InvQty decimal(28, 4),
     VolQty decimal(28, 4), Remarks nvarchar(500), iRow int)
 AS
 BEGIN
@@ -1497,7 +1490,7 @@ CREATE TABLE IV_tblIEConfirmDetailTmp (
     InvAcctID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NULL,
     StoreID nvarchar(50) NULL,
     LocationID nvarchar(50) NULL,
     LotID nvarchar(50) NULL,
@@ -1549,7 +1542,7 @@ BEGIN
     DELETE FROM IV_tblIEConfirmDetail WHERE MRowID = @MRowID AND IsImport IN (SELECT IsImport FROM IV_tblIEConfirmDetailTmp WHERE SessionID = @SessionID)
     INSERT INTO IV_tblIEConfirmDetail (RowID, MRowID, IVRowID, InvAcctID, ItemID, ColorID, ItemSize, StoreID, LocationID, LotID, ItemLot, ItemSeri,
         InvQty, InvQtyIV, VolQty, IsImport, Remarks, iRow)
-    SELECT CONVERT(nvarchar(50), NEWID()), @MRowID, T.IVRowID, T.InvAcctID, T.ItemID, ISNULL(T.ColorID, ''), ISNULL(T.ItemSize, '0'), T.StoreID,
+    SELECT CONVERT(nvarchar(50), NEWID()), @MRowID, T.IVRowID, T.InvAcctID, T.ItemID, ISNULL(T.ColorID, ''), ISNULL(T.ItemSize, 0), T.StoreID,
         T.LocationID, NULLIF(T.LotID, ''), NULL, T.ItemSeri, ISNULL(T.InvQty, 0), ISNULL(L.InvQty, 0), ISNULL(T.VolQty, 0), ISNULL(T.IsImport, 0),
         T.Remarks, ISNULL(T.iRow, 0)
     FROM IV_tblIEConfirmDetailTmp T LEFT JOIN IV_ftVoucherLine() L ON L.RowID = T.IVRowID AND L.IsImport = T.IsImport
@@ -2291,8 +2284,8 @@ BEGIN
 END
 GO
 -- One pass of the average for the branches @BranchID1 ('%': all together) over @Date1..@Date2. Receipts priced are the
--- purchases, the transfers in when a branch stands alone, and with @iOption the internal imports (1: those not offset
--- against work in progress 154, 2: all); an issue of a voucher marked IsFixedCost keeps its cost.
+-- purchases (imports of SystemID 'PI'), the transfers in when a branch stands alone, and with @iOption the internal imports
+-- (1: those not offset against work in progress 154, 2: all); an issue of a voucher marked IsFixedCost keeps its cost.
 CREATE PROCEDURE IV_spInventoryAVG_Save @Date1 datetime, @Date2 datetime, @BranchID1 nvarchar(50) = '%', @BranchID2 nvarchar(50) = '',
     @iDelEmpty tinyint = 0, @iOption tinyint = 0, @iData tinyint = 1, @IsDelEmpty bit = 0, @IsAcct bit = 0, @OutputName nvarchar(100) = ''
 AS
@@ -2300,8 +2293,8 @@ BEGIN
     DECLARE @DecBase int, @DecPrice int
     SELECT @DecBase = DecBase, @DecPrice = DecPrice FROM AP_tblSetup WHERE IsActive = 1
     SELECT L.*, CASE WHEN @IsAcct = 1 THEN ISNULL(L.InvAcctID, '') ELSE '' END AS AcctKey,
-        CASE WHEN L.IsImport = 1 AND L.DocumentDate >= @Date1 AND (L.TransID = 'PI' OR (L.TransID = 'TI' AND @BranchID1 <> '%')
-            OR (L.TransID = 'II' AND (@iOption = 2 OR (@iOption = 1 AND NOT EXISTS (SELECT 1 FROM IV_tblIEInventoryDetail X
+        CASE WHEN L.IsImport = 1 AND L.DocumentDate >= @Date1 AND (L.SystemID = 'PI' OR (L.TransID = 'TI' AND @BranchID1 <> '%')
+            OR (L.TransID = 'II' AND L.SystemID = '' AND (@iOption = 2 OR (@iOption = 1 AND NOT EXISTS (SELECT 1 FROM IV_tblIEInventoryDetail X
                 WHERE X.RowID = L.RowID AND ISNULL(X.OffAcctID, '') LIKE '154%'))))) THEN 1 ELSE 0 END AS IsPriced
     INTO #l
     FROM IV_ftItemLine('1900-01-01', @Date2) L WHERE L.BranchID LIKE ISNULL(NULLIF(@BranchID1, ''), '%') AND (ISNULL(@iData, 0) = 0 OR L.iData = @iData)
@@ -2320,7 +2313,7 @@ BEGIN
     SELECT L.RowID, L.TransID, L.InvQty, A.InvCost INTO #c
     FROM #l L INNER JOIN IV_tblInventoryAVG A ON A.ItemID = L.ItemID AND A.InvAcctID = L.AcctKey AND A.Date1 = @Date1 AND A.Date2 = @Date2
         AND A.BranchID = ISNULL(NULLIF(@BranchID1, ''), '%') AND A.iData = @iData
-    WHERE L.DocumentDate >= @Date1 AND L.IsImport = 0 AND L.TransID IN ('IE', 'IT', 'TE', 'IC', 'SI')
+    WHERE L.DocumentDate >= @Date1 AND L.IsImport = 0 AND L.TransID IN ('IE', 'IT', 'TE', 'IC')
     UPDATE IV_tblIEInventoryDetail SET InvCost = (SELECT InvCost FROM #c WHERE #c.RowID = IV_tblIEInventoryDetail.RowID),
         CostAmt = ROUND(InvQty * (SELECT InvCost FROM #c WHERE #c.RowID = IV_tblIEInventoryDetail.RowID), @DecBase)
     WHERE RowID IN (SELECT RowID FROM #c WHERE TransID = 'IE')
@@ -2343,9 +2336,6 @@ BEGIN
     WHERE IsImport = 1 AND InvQty <> 0 AND MRowID IN (SELECT DISTINCT D.MRowID FROM IV_tblCombineDetail D WHERE D.RowID IN (SELECT RowID FROM #c))
     UPDATE IV_tblCombineDetail SET InvCost = CostAmt / InvQty
     WHERE IsImport = 1 AND InvQty <> 0 AND MRowID IN (SELECT DISTINCT D.MRowID FROM IV_tblCombineDetail D WHERE D.RowID IN (SELECT RowID FROM #c))
-    UPDATE SI_tblSellingItemDetail SET InvCost = (SELECT InvCost FROM #c WHERE #c.RowID = SI_tblSellingItemDetail.RowID),
-        AmtCost = ROUND(InvQty * (SELECT InvCost FROM #c WHERE #c.RowID = SI_tblSellingItemDetail.RowID), @DecBase)
-    WHERE RowID IN (SELECT RowID FROM #c WHERE TransID = 'SI')
 END
 GO
 -- Takes out the clearing vouchers (SystemID 'AVG') the costing made in the period for @BranchID.

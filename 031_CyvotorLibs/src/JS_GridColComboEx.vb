@@ -203,7 +203,9 @@ Public Class JS_GridColComboExCell
 
     Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
         MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
-        Dim _Edit As JS_GridColComboExEdit = CType(DataGridView.EditingControl, JS_GridColComboExEdit)
+        ' Mono's text box cell hands the grid its own text box as the editor; the code is then typed there.
+        Dim _Edit As JS_GridColComboExEdit = TryCast(DataGridView.EditingControl, JS_GridColComboExEdit)
+        If _Edit Is Nothing Then Exit Sub
         CType(OwningColumn, JS_GridColComboEx).EditInit(_Edit)
         _Edit.Text = Funs.JS_fIsNull(Value, "").ToString
     End Sub
