@@ -85,6 +85,13 @@ Public Class JS_Date
         AddHandler dropDownlist.Closed, AddressOf Drop_Closed
         AddHandler dropDownlist.Opened, AddressOf Drop_Opened
         AddHandler btn.Click, AddressOf btn_Click
+        AddHandler DataBindings.CollectionChanged, AddressOf BindingAdded
+    End Sub
+    ''' <summary>
+    ''' A bound field that holds no date yet (a new row) keeps the date shown; Mono's binding cannot turn DBNull into a Date.
+    ''' </summary>
+    Private Sub BindingAdded(ByVal sender As Object, ByVal e As CollectionChangeEventArgs)
+        If e.Action = CollectionChangeAction.Add Then AddHandler CType(e.Element, Binding).Format, Sub(s, a) If a.Value Is DBNull.Value Then a.Value = Value
     End Sub
 
     Private Sub Drop_Closed(sender As Object, e As EventArgs)
