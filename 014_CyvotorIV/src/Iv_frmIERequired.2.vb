@@ -31,11 +31,13 @@ Partial Public Class IV_frmIERequired
 
     Private Sub btnTruck_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTruck.Click
         ' Load _List for the current row ID before handing it to the truck dialog below.
-        _List.DataGet(lblMRowID.Text)
+        ' The request is read into its own object, so the screen's list keeps its rows.
+        Dim _Doc As New IV_clsIERequired
+        _Doc.DataGet(lblMRowID.Text)
 
         Dim f As New IV_frmIERequiredTruck
         With f
-            .List = _List
+            .List = _Doc
             .MenuAllow = Me.MenuAllow
             .MPID = txtDocumentID.Text
             .ExpectDate = cldExpectDate.Value
