@@ -195,7 +195,11 @@ CREATE PROCEDURE IV_spTransferItem_Find @SessionID nvarchar(50),
 AS
 BEGIN
     DECLARE @SQL nvarchar(max)
-    SET @SQL = 'SELECT G.* FROM IV_tblTransferItem G INNER JOIN IV_tblTransferItem V ON V.MRowID = G.MRowID' + dbo.AP_fWhere(@Where1, @Where2,
+    -- iStatusTI: what the imports received of an export, 0 nothing, 1 part, 2 all (IV_frmTransferImportTE).
+    SET @SQL = 'SELECT G.* FROM (SELECT T.*, CASE WHEN R.InvQty IS NULL THEN 0 WHEN R.InvQty < E.InvQty THEN 1 ELSE 2 END AS iStatusTI '
+        + 'FROM IV_tblTransferItem T LEFT JOIN (SELECT MRowID, SUM(InvQty) AS InvQty FROM IV_tblTransferItemDetail GROUP BY MRowID) E ON E.MRowID = T.MRowID '
+        + 'LEFT JOIN (SELECT ITMRowID, SUM(InvQty) AS InvQty FROM IV_tblTransferItemDetail GROUP BY ITMRowID) R ON R.ITMRowID = T.MRowID) G '
+        + 'INNER JOIN IV_tblTransferItem V ON V.MRowID = G.MRowID' + dbo.AP_fWhere(@Where1, @Where2,
         'G.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''BranchID'')')
         + ' ORDER BY G.DocumentDate, G.DocumentID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
@@ -666,8 +670,7 @@ BEGIN
     WHERE D.MRowID IN (SELECT MRowID FROM #doc) AND ISNULL(D.InvAcctID, '') <> '' AND ISNULL(D.OffAcctID, '') <> ''
 END
 GO
--- Transfers: the staged lines, the document, and its journal (the receiving store's account against the sending one's;
--- an export to another branch credits the sending account, the import there debits the receiving one).
+-- Transfers: the staged lines, the document, and its journal (the receiving store's account against the sending one's).
 CREATE TABLE IV_tblTransferItemDetailTmp (
     SessionID nvarchar(50) NOT NULL,
     RowID nvarchar(50) NULL,
@@ -766,19 +769,19 @@ BEGIN
     SELECT G.MRowID, G.StampID, ISNULL(G.DocumentID, ''), G.DocumentDate, G.TransID, G.PeriodID, G.BranchID, G.ProfileID, G.ObjectID,
         G.OrglID, G.MemoVN, G.MemoEG, G.AutomaticText, G.iData, G.iApp, G.iStatus, 1, G.IsLocked, G.IsClosed, G.CreatorID
     FROM IV_tblTransferItem G WHERE G.MRowID IN (SELECT MRowID FROM #doc)
-    -- The receiving side (IT, TI) debits InvAcctID2, the sending side (IT, TE) credits InvAcctID1.
+    -- The receiving store's account InvAcctID2 is debited, the sending one's InvAcctID1 credited.
     INSERT INTO GJ_tblJournalEntryDetail (RowID, MRowID, AccountID, OffsetID, ObjectID, Debit, Credit, JobID, CostID, ACode1ID, ACode2ID,
         ACode3ID, ACode4ID, ACode5ID, MemoVN, Remarks, iRow)
     SELECT CONVERT(nvarchar(50), NEWID()), D.MRowID, D.InvAcctID2, D.InvAcctID1, G.ObjectID, D.CostAmt, 0, G.JobID, G.CostID, G.ACode1ID,
         G.ACode2ID, G.ACode3ID, G.ACode4ID, G.ACode5ID, G.MemoVN, D.Remarks, D.iRow * 2 - 1
     FROM IV_tblTransferItemDetail D INNER JOIN IV_tblTransferItem G ON G.MRowID = D.MRowID
-    WHERE D.MRowID IN (SELECT MRowID FROM #doc) AND G.TransID IN ('IT', 'TI') AND ISNULL(D.InvAcctID2, '') <> ''
+    WHERE D.MRowID IN (SELECT MRowID FROM #doc) AND ISNULL(D.InvAcctID2, '') <> ''
     INSERT INTO GJ_tblJournalEntryDetail (RowID, MRowID, AccountID, OffsetID, ObjectID, Debit, Credit, JobID, CostID, ACode1ID, ACode2ID,
         ACode3ID, ACode4ID, ACode5ID, MemoVN, Remarks, iRow)
     SELECT CONVERT(nvarchar(50), NEWID()), D.MRowID, D.InvAcctID1, D.InvAcctID2, G.ObjectID, 0, D.CostAmt, G.JobID, G.CostID, G.ACode1ID,
         G.ACode2ID, G.ACode3ID, G.ACode4ID, G.ACode5ID, G.MemoVN, D.Remarks, D.iRow * 2
     FROM IV_tblTransferItemDetail D INNER JOIN IV_tblTransferItem G ON G.MRowID = D.MRowID
-    WHERE D.MRowID IN (SELECT MRowID FROM #doc) AND G.TransID IN ('IT', 'TE') AND ISNULL(D.InvAcctID1, '') <> ''
+    WHERE D.MRowID IN (SELECT MRowID FROM #doc) AND ISNULL(D.InvAcctID1, '') <> ''
 END
 GO
 -- Combinations: the lines taken out (IsImport 0, from IV_frmCombine's dgvE) and put in (1, dgvI), paired by OffsetID.
@@ -876,8 +879,9 @@ END
 GO
 ------------------------------------------------------------------------------------------------------------------------
 -- Every stock movement dated @Date1..@Date2, one row a line and side: II in, IE out (the other parts' stock documents are
--- II/IE vouchers too, their SystemID naming the source, as purchases 'PI' and returns 'PT'); IT out of StoreID1 and into
--- StoreID2; TE out of StoreID1; TI into StoreID2; IC lines by IsImport. The balances and the stock reports read it.
+-- II/IE vouchers too, their SystemID naming the source, as purchases 'PI' and returns 'PT'); a transfer out of StoreID1 and
+-- into StoreID2 (IT within a branch; TE from a store into the transit store, iStore 4, that TI empties into the receiving
+-- branch's store); IC lines by IsImport. The balances and the stock reports read it.
 ------------------------------------------------------------------------------------------------------------------------
 CREATE FUNCTION IV_ftItemLine (@Date1 datetime, @Date2 datetime)
 RETURNS @Line TABLE (MRowID nvarchar(50), RowID nvarchar(50), TransID nvarchar(50), DocumentID nvarchar(50), DocumentDate datetime,
@@ -894,13 +898,11 @@ BEGIN
     INSERT INTO @Line
     SELECT G.MRowID, D.RowID, G.TransID, G.DocumentID, G.DocumentDate, G.BranchID, G.ObjectID, D.StoreID1, D.LocationID1, D.ItemID, D.ColorID,
         D.ItemSize, D.InvAcctID1, G.iData, 0, D.InvQty, D.VolQty, D.CostAmt, G.MemoVN, D.iRow, ''
-    FROM IV_tblTransferItemDetail D INNER JOIN IV_tblTransferItem G ON G.MRowID = D.MRowID
-    WHERE G.TransID IN ('IT', 'TE') AND G.DocumentDate BETWEEN @Date1 AND @Date2
+    FROM IV_tblTransferItemDetail D INNER JOIN IV_tblTransferItem G ON G.MRowID = D.MRowID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2
     INSERT INTO @Line
     SELECT G.MRowID, D.RowID, G.TransID, G.DocumentID, G.DocumentDate, G.BranchID, G.ObjectID, D.StoreID2, D.LocationID2, D.ItemID, D.ColorID,
         D.ItemSize, D.InvAcctID2, G.iData, 1, D.InvQty, D.VolQty, D.CostAmt, G.MemoVN, D.iRow, ''
-    FROM IV_tblTransferItemDetail D INNER JOIN IV_tblTransferItem G ON G.MRowID = D.MRowID
-    WHERE G.TransID IN ('IT', 'TI') AND G.DocumentDate BETWEEN @Date1 AND @Date2
+    FROM IV_tblTransferItemDetail D INNER JOIN IV_tblTransferItem G ON G.MRowID = D.MRowID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2
     INSERT INTO @Line
     SELECT G.MRowID, D.RowID, G.TransID, G.DocumentID, G.DocumentDate, G.BranchID, G.ObjectID, D.StoreID, D.LocationID, D.ItemID, D.ColorID,
         D.ItemSize, D.InvAcctID, G.iData, D.IsImport, D.InvQty, D.VolQty, D.CostAmt, G.MemoVN, D.iRow, ''
@@ -920,7 +922,7 @@ AS
         ISNULL(NULLIF(L.StoreID, ''), I.StoreID) AS StoreID, L.LocationID, I.Factor1 AS Factor, L.InvQty, L.VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost,
         CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS CostAmt, ISNULL(NULLIF(L.InvAcctID, ''), I.InvAcctID) AS InvAcctID, '' AS OffAcctID, I.JobID, '' AS CostID,
         I.ACode1ID, I.ACode2ID, I.ACode3ID, I.ACode4ID, I.ACode5ID, '' AS Remarks, 0 AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem,
-        I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID, CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage
+        I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID, CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage, CONVERT(tinyint, 0) AS iLock
     FROM AP_tblItemList L INNER JOIN CF_tblItemList I ON I.ItemID = L.ItemID WHERE L.SessionID = @SessionID ORDER BY L.ItemID
 GO
 CREATE PROCEDURE IV_spTransferItemDetail_CFI @SessionID nvarchar(50)
@@ -930,7 +932,7 @@ AS
         I.StoreID AS StoreID1, I.StoreID AS StoreID2, '' AS LocationID1, '' AS LocationID2, I.Factor1 AS Factor, L.InvQty, L.VolQty,
         CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost, CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS CostAmt, CONVERT(decimal(28, 4), 0) AS InvQtyExt, CONVERT(decimal(28, 4), 0) AS VolQtyExt, I.InvAcctID AS InvAcctID1,
         I.InvAcctID AS InvAcctID2, '' AS Remarks, 0 AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor,
-        I.PkgUMID, CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage, I.StoreID, I.InvAcctID, L.InvQty AS InvQtyRM
+        I.PkgUMID, CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage, I.StoreID, I.InvAcctID, L.InvQty AS InvQtyRM, CONVERT(tinyint, 0) AS iLock
     FROM AP_tblItemList L INNER JOIN CF_tblItemList I ON I.ItemID = L.ItemID WHERE L.SessionID = @SessionID ORDER BY L.ItemID
 GO
 CREATE PROCEDURE IV_spCombineDetail_CFI @SessionID nvarchar(50)
@@ -967,7 +969,7 @@ AS
         ISNULL(O.PMFRowID, '') AS PMFRowID, O.ItemID, O.ColorID, O.ItemSize, O.StoreID, '' AS LocationID, O.Factor, O.InvQty,
         O.InvQty * O.Factor AS VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost, CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS CostAmt, I.InvAcctID, '' AS OffAcctID, I.JobID,
         '' AS CostID, I.ACode1ID, I.ACode2ID, I.ACode3ID, I.ACode4ID, I.ACode5ID, '' AS Remarks, O.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem,
-        I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID, CONVERT(bit, ISNULL(C.IsDimension, 0)) AS IsDimension, ISNULL(C.Acreage, 0) AS Acreage
+        I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID, CONVERT(bit, ISNULL(C.IsDimension, 0)) AS IsDimension, ISNULL(C.Acreage, 0) AS Acreage, CONVERT(tinyint, 0) AS iLock
     FROM IV_ftIERequiredOpen(@IRSID) O INNER JOIN CF_tblItemList I ON I.ItemID = O.ItemID LEFT JOIN CF_tblItemColorList C ON C.ColorID = O.ColorID
     WHERE O.InvQty > 0 AND (ISNULL(@ObjectID, '') = '' OR ISNULL(O.ObjectID, '') IN ('', @ObjectID)) ORDER BY O.iRow
 GO
@@ -978,20 +980,21 @@ AS
         '' AS StoreID2, '' AS LocationID1, '' AS LocationID2, O.Factor, O.InvQty, O.InvQty * O.Factor AS VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost,
         CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS CostAmt, CONVERT(decimal(28, 4), 0) AS InvQtyExt, CONVERT(decimal(28, 4), 0) AS VolQtyExt, I.InvAcctID AS InvAcctID1, I.InvAcctID AS InvAcctID2, '' AS Remarks, O.iRow,
         I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID, CONVERT(bit, ISNULL(C.IsDimension, 0)) AS IsDimension,
-        ISNULL(C.Acreage, 0) AS Acreage, O.StoreID, I.InvAcctID, O.InvQty AS InvQtyRM
+        ISNULL(C.Acreage, 0) AS Acreage, O.StoreID, I.InvAcctID, O.InvQty AS InvQtyRM, CONVERT(tinyint, 0) AS iLock
     FROM IV_ftIERequiredOpen(@ISID) O INNER JOIN CF_tblItemList I ON I.ItemID = O.ItemID LEFT JOIN CF_tblItemColorList C ON C.ColorID = O.ColorID
     WHERE O.InvQty > 0 AND (ISNULL(@ObjectID, '') = '' OR ISNULL(O.ObjectID, '') IN ('', @ObjectID)) ORDER BY O.iRow
 GO
--- The export lines ticked in IV_frmTransferImportTE (staged under @SessionID, their own RowID and export as ITDRowID,
--- ITMRowID) as new import lines.
+-- The export lines ticked in IV_frmTransferImportTE (staged under @SessionID with their own RowID) as new import lines:
+-- each takes the goods out of the transit store the export put them in (ITMRowID, ITDRowID name the export line).
 CREATE PROCEDURE IV_spTransferItemDetail_TE @SessionID nvarchar(50)
 AS
 BEGIN
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, T.SOMRowID, T.PPMRowID, T.PMMRowID, T.PMFRowID, E.MRowID AS ITMRowID, E.RowID AS ITDRowID,
-        T.ItemID, T.ColorID, T.ItemSize, T.StoreID1, T.StoreID2, T.LocationID1, T.LocationID2, T.Factor, T.InvQty, T.InvQty * T.Factor AS VolQty,
-        T.PkgQty, E.InvCost, E.VolCost, T.InvQty * E.InvCost AS CostAmt, CONVERT(decimal(28, 4), 0) AS InvQtyExt, CONVERT(decimal(28, 4), 0) AS VolQtyExt, T.InvAcctID1, T.InvAcctID2, T.Remarks,
-        T.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID, CONVERT(bit, 0) AS IsDimension,
-        CONVERT(decimal(28, 4), 0) AS Acreage, T.StoreID1 AS StoreID, T.InvAcctID1 AS InvAcctID, T.InvQty AS InvQtyRM
+        T.ItemID, T.ColorID, T.ItemSize, E.StoreID2 AS StoreID1, CONVERT(nvarchar(50), '') AS StoreID2, E.LocationID2 AS LocationID1,
+        CONVERT(nvarchar(50), '') AS LocationID2, T.Factor, T.InvQty, T.InvQty * T.Factor AS VolQty, T.PkgQty, E.InvCost, E.VolCost,
+        T.InvQty * E.InvCost AS CostAmt, CONVERT(decimal(28, 4), 0) AS InvQtyExt, CONVERT(decimal(28, 4), 0) AS VolQtyExt, E.InvAcctID2 AS InvAcctID1,
+        I.InvAcctID AS InvAcctID2, T.Remarks, T.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID,
+        CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage, E.StoreID2 AS StoreID, E.InvAcctID2 AS InvAcctID, T.InvQty AS InvQtyRM, CONVERT(tinyint, 0) AS iLock
     FROM IV_tblTransferItemDetailTmp T INNER JOIN IV_tblTransferItemDetail E ON E.RowID = T.RowID LEFT JOIN CF_tblItemList I ON I.ItemID = T.ItemID
     WHERE T.SessionID = @SessionID ORDER BY T.iRow
     DELETE FROM IV_tblTransferItemDetailTmp WHERE SessionID = @SessionID
@@ -1001,11 +1004,12 @@ GO
 CREATE PROCEDURE IV_spTransferItemDetail_TEID @TEID nvarchar(50)
 AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, D.SOMRowID, D.PPMRowID, D.PMMRowID, D.PMFRowID, D.MRowID AS ITMRowID, D.RowID AS ITDRowID,
-        D.ItemID, D.ColorID, D.ItemSize, D.StoreID1, D.StoreID2, D.LocationID1, D.LocationID2, D.Factor, D.InvQty - ISNULL(R.InvQty, 0) AS InvQty,
-        (D.InvQty - ISNULL(R.InvQty, 0)) * D.Factor AS VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty, D.InvCost, D.VolCost, (D.InvQty - ISNULL(R.InvQty, 0)) * D.InvCost AS CostAmt,
-        CONVERT(decimal(28, 4), 0) AS InvQtyExt, CONVERT(decimal(28, 4), 0) AS VolQtyExt, D.InvAcctID1, D.InvAcctID2, D.Remarks, D.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor,
-        I.IsSize, I.IsFixedFactor, I.PkgUMID, CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage, D.StoreID1 AS StoreID, D.InvAcctID1 AS InvAcctID,
-        D.InvQty - ISNULL(R.InvQty, 0) AS InvQtyRM
+        D.ItemID, D.ColorID, D.ItemSize, D.StoreID2 AS StoreID1, CONVERT(nvarchar(50), '') AS StoreID2, D.LocationID2 AS LocationID1,
+        CONVERT(nvarchar(50), '') AS LocationID2, D.Factor, D.InvQty - ISNULL(R.InvQty, 0) AS InvQty, (D.InvQty - ISNULL(R.InvQty, 0)) * D.Factor AS VolQty,
+        CONVERT(decimal(28, 4), 0) AS PkgQty, D.InvCost, D.VolCost, (D.InvQty - ISNULL(R.InvQty, 0)) * D.InvCost AS CostAmt,
+        CONVERT(decimal(28, 4), 0) AS InvQtyExt, CONVERT(decimal(28, 4), 0) AS VolQtyExt, D.InvAcctID2 AS InvAcctID1, I.InvAcctID AS InvAcctID2,
+        D.Remarks, D.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID, CONVERT(bit, 0) AS IsDimension,
+        CONVERT(decimal(28, 4), 0) AS Acreage, D.StoreID2 AS StoreID, D.InvAcctID2 AS InvAcctID, D.InvQty - ISNULL(R.InvQty, 0) AS InvQtyRM, CONVERT(tinyint, 0) AS iLock
     FROM IV_tblTransferItemDetail D INNER JOIN IV_tblTransferItem G ON G.MRowID = D.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
         LEFT JOIN (SELECT ITDRowID, SUM(InvQty) AS InvQty FROM IV_tblTransferItemDetail GROUP BY ITDRowID) R ON R.ITDRowID = D.RowID
     WHERE G.TransID = 'TE' AND G.DocumentID = @TEID AND D.InvQty - ISNULL(R.InvQty, 0) > 0 ORDER BY D.iRow
@@ -1047,7 +1051,7 @@ BEGIN
         M.ItemSize, I.StoreID, '' AS LocationID, I.Factor1 AS Factor, M.InvQty, M.InvQty * I.Factor1 AS VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost,
         CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS CostAmt, I.InvAcctID, '' AS OffAcctID, I.JobID, '' AS CostID, I.ACode1ID, I.ACode2ID, I.ACode3ID, I.ACode4ID,
         I.ACode5ID, '' AS Remarks, 0 AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID,
-        CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage
+        CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage, CONVERT(tinyint, 0) AS iLock
     FROM #m M INNER JOIN CF_tblItemList I ON I.ItemID = M.ItemID ORDER BY M.ItemID
 END
 GO
@@ -1067,7 +1071,7 @@ BEGIN
         CASE WHEN @TransID = 'II' THEN M.InvQtyIE ELSE M.InvQty - M.InvQtyIE END * I.Factor1 AS VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost,
         CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS CostAmt, I.InvAcctID, '' AS OffAcctID, I.JobID, '' AS CostID, I.ACode1ID, I.ACode2ID, I.ACode3ID, I.ACode4ID,
         I.ACode5ID, '' AS Remarks, 0 AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID,
-        CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage
+        CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage, CONVERT(tinyint, 0) AS iLock
     FROM #m M INNER JOIN CF_tblItemList I ON I.ItemID = M.ItemID
     WHERE CASE WHEN @TransID = 'II' THEN M.InvQtyIE ELSE M.InvQty - M.InvQtyIE END > 0 ORDER BY M.ItemID
 END
@@ -1410,7 +1414,7 @@ AS
         D.ItemSize, V.StoreID, D.LocationID, I.Factor1 AS Factor, ABS(D.InvQty - D.InvQtyBal) AS InvQty, ABS(D.InvQty - D.InvQtyBal) * I.Factor1 AS VolQty,
         CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost, CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS CostAmt, I.InvAcctID, '' AS OffAcctID, I.JobID, '' AS CostID, I.ACode1ID, I.ACode2ID,
         I.ACode3ID, I.ACode4ID, I.ACode5ID, V.DocumentID AS Remarks, D.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize,
-        I.IsFixedFactor, I.PkgUMID, CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage
+        I.IsFixedFactor, I.PkgUMID, CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage, CONVERT(tinyint, 0) AS iLock
     FROM IV_tblStockTakingDetail D INNER JOIN IV_tblStockTaking V ON V.MRowID = D.MRowID INNER JOIN CF_tblItemList I ON I.ItemID = D.ItemID
     WHERE V.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
         AND ((@TransID = 'II' AND D.InvQty > D.InvQtyBal) OR (@TransID <> 'II' AND D.InvQty < D.InvQtyBal))
@@ -1427,7 +1431,7 @@ AS
         I.Factor1 AS Factor, D.InvQtyBal - D.InvQty AS InvQty, (D.InvQtyBal - D.InvQty) * I.Factor1 AS VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost,
         CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS CostAmt, CONVERT(decimal(28, 4), 0) AS InvQtyExt, CONVERT(decimal(28, 4), 0) AS VolQtyExt, I.InvAcctID AS InvAcctID1, I.InvAcctID AS InvAcctID2,
         V.DocumentID AS Remarks, D.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID,
-        CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage, V.StoreID, I.InvAcctID, D.InvQtyBal - D.InvQty AS InvQtyRM
+        CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage, V.StoreID, I.InvAcctID, D.InvQtyBal - D.InvQty AS InvQtyRM, CONVERT(tinyint, 0) AS iLock
     FROM IV_tblStockTakingDetail D INNER JOIN IV_tblStockTaking V ON V.MRowID = D.MRowID INNER JOIN CF_tblItemList I ON I.ItemID = D.ItemID
     WHERE V.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID') AND D.InvQty < D.InvQtyBal
     ORDER BY V.DocumentID, D.iRow
@@ -1449,11 +1453,11 @@ BEGIN
     INSERT INTO @Line
     SELECT D.MRowID, D.RowID, G.TransID, 0, D.ItemID, D.ColorID, D.ItemSize, D.StoreID1, D.LocationID1, D.InvAcctID1, D.Factor, D.InvQty, D.VolQty,
         D.Remarks, D.iRow
-    FROM IV_tblTransferItemDetail D INNER JOIN IV_tblTransferItem G ON G.MRowID = D.MRowID WHERE G.TransID IN ('IT', 'TE')
+    FROM IV_tblTransferItemDetail D INNER JOIN IV_tblTransferItem G ON G.MRowID = D.MRowID
     INSERT INTO @Line
     SELECT D.MRowID, D.RowID, G.TransID, 1, D.ItemID, D.ColorID, D.ItemSize, D.StoreID2, D.LocationID2, D.InvAcctID2, D.Factor, D.InvQty, D.VolQty,
         D.Remarks, D.iRow
-    FROM IV_tblTransferItemDetail D INNER JOIN IV_tblTransferItem G ON G.MRowID = D.MRowID WHERE G.TransID IN ('IT', 'TI')
+    FROM IV_tblTransferItemDetail D INNER JOIN IV_tblTransferItem G ON G.MRowID = D.MRowID
     RETURN
 END
 GO
@@ -1663,7 +1667,7 @@ BEGIN
         WHEN 3 THEN (SELECT StoreName FROM CF_tblStoreList WHERE StoreID = @GroupID) ELSE @GroupID END
 END
 GO
--- IVX11: opening, in, out and closing of each item by group; without transfers (@IsIT 0) the moves leave out IT.
+-- IVX11: opening, in, out and closing of each item by group; without transfers (@IsIT 0) the moves leave out IT, TE, TI.
 CREATE PROCEDURE IV_rptItemStoreTrial @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ItemID nvarchar(50) = '%', @iData tinyint = 1,
     @IsIT bit = 1, @iDetail tinyint = 0, @iGroup tinyint = 3, @OutputName nvarchar(100)
 AS
@@ -1671,12 +1675,12 @@ BEGIN
     SELECT L.GroupID, dbo.IV_fGroupName(@iGroup, L.GroupID) AS GroupName, L.ItemID, L.ItemName, L.InvUMID, L.VolUMID,
         SUM(CASE WHEN L.DocumentDate < @Date1 THEN L.Qty ELSE 0 END) AS OpenQty, SUM(CASE WHEN L.DocumentDate < @Date1 THEN L.Vol ELSE 0 END) AS OpenVol,
         SUM(CASE WHEN L.DocumentDate < @Date1 THEN L.Amt ELSE 0 END) AS OpenAmt,
-        SUM(CASE WHEN L.DocumentDate >= @Date1 AND L.IsImport = 1 AND (@IsIT = 1 OR L.TransID <> 'IT') THEN L.Qty ELSE 0 END) AS ImpQty,
-        SUM(CASE WHEN L.DocumentDate >= @Date1 AND L.IsImport = 1 AND (@IsIT = 1 OR L.TransID <> 'IT') THEN L.Vol ELSE 0 END) AS ImpVol,
-        SUM(CASE WHEN L.DocumentDate >= @Date1 AND L.IsImport = 1 AND (@IsIT = 1 OR L.TransID <> 'IT') THEN L.Amt ELSE 0 END) AS ImpAmt,
-        SUM(CASE WHEN L.DocumentDate >= @Date1 AND L.IsImport = 0 AND (@IsIT = 1 OR L.TransID <> 'IT') THEN -L.Qty ELSE 0 END) AS ExpQty,
-        SUM(CASE WHEN L.DocumentDate >= @Date1 AND L.IsImport = 0 AND (@IsIT = 1 OR L.TransID <> 'IT') THEN -L.Vol ELSE 0 END) AS ExpVol,
-        SUM(CASE WHEN L.DocumentDate >= @Date1 AND L.IsImport = 0 AND (@IsIT = 1 OR L.TransID <> 'IT') THEN -L.Amt ELSE 0 END) AS ExpAmt,
+        SUM(CASE WHEN L.DocumentDate >= @Date1 AND L.IsImport = 1 AND (@IsIT = 1 OR L.TransID NOT IN ('IT', 'TE', 'TI')) THEN L.Qty ELSE 0 END) AS ImpQty,
+        SUM(CASE WHEN L.DocumentDate >= @Date1 AND L.IsImport = 1 AND (@IsIT = 1 OR L.TransID NOT IN ('IT', 'TE', 'TI')) THEN L.Vol ELSE 0 END) AS ImpVol,
+        SUM(CASE WHEN L.DocumentDate >= @Date1 AND L.IsImport = 1 AND (@IsIT = 1 OR L.TransID NOT IN ('IT', 'TE', 'TI')) THEN L.Amt ELSE 0 END) AS ImpAmt,
+        SUM(CASE WHEN L.DocumentDate >= @Date1 AND L.IsImport = 0 AND (@IsIT = 1 OR L.TransID NOT IN ('IT', 'TE', 'TI')) THEN -L.Qty ELSE 0 END) AS ExpQty,
+        SUM(CASE WHEN L.DocumentDate >= @Date1 AND L.IsImport = 0 AND (@IsIT = 1 OR L.TransID NOT IN ('IT', 'TE', 'TI')) THEN -L.Vol ELSE 0 END) AS ExpVol,
+        SUM(CASE WHEN L.DocumentDate >= @Date1 AND L.IsImport = 0 AND (@IsIT = 1 OR L.TransID NOT IN ('IT', 'TE', 'TI')) THEN -L.Amt ELSE 0 END) AS ExpAmt,
         SUM(L.Qty) AS EndQty, SUM(L.Vol) AS EndVol, SUM(L.Amt) AS EndAmt
     INTO #rpt
     FROM IV_ftReportLine(@SessionID, '1900-01-01', @Date2, @ItemID, @iData, @iGroup) L
@@ -1829,7 +1833,7 @@ BEGIN
             WHERE R.ITDRowID = L.RowID AND T.DocumentDate <= @Date2), 0) AS InvQtyTrans, -L.Amt AS CostAmt
     INTO #t
     FROM IV_ftReportLine(@SessionID, '1900-01-01', @Date2, @ItemID, @iData, @iGroup) L INNER JOIN IV_tblTransferItem G ON G.MRowID = L.MRowID
-    WHERE L.TransID = 'TE'
+    WHERE L.TransID = 'TE' AND L.IsImport = 0
     SELECT *, CASE WHEN InvQtyTE = 0 THEN 0 ELSE CostAmt * InvQtyTrans / InvQtyTE END AS AmtTrans INTO #rpt FROM #t WHERE InvQtyTrans <> 0
     ORDER BY GroupID, DocumentDate, DocumentID
     EXEC IV_spReportOut @OutputName, '_IV_tmpItemStoreTrialTrans'

@@ -7164,3 +7164,15 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('IRPMSMM', 'PMFQty', N'SL định mức', 100, 1, 1, 1, 'Q', 90),
     ('IRPMSMM', 'InvQty', N'SL yêu cầu', 100, 1, 0, 1, 'Q', 100)
 GO
+-- Columns the stock screens' code fills or checks: the combination lines' item name and area, the confirmations'
+-- voucher quantity and their location and serial switches.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('ICD', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 200),
+    ('ICD', 'Acreage', N'Diện tích', 100, 0, 1, 1, NULL, 210),
+    ('IMED', 'InvQtyIV', N'SL phiếu', 100, 1, 1, 1, 'Q', 200),
+    ('IMED', 'IsLocation', N'Theo vị trí', 60, 0, 1, 4, NULL, 210),
+    ('IMED', 'IsSeri', N'Theo seri', 60, 0, 1, 4, NULL, 220),
+    ('IMID', 'InvQtyIV', N'SL phiếu', 100, 1, 1, 1, 'Q', 200),
+    ('IMID', 'IsLocation', N'Theo vị trí', 60, 0, 1, 4, NULL, 210),
+    ('IMID', 'IsSeri', N'Theo seri', 60, 0, 1, 4, NULL, 220)
+GO

@@ -85,8 +85,11 @@ Partial Public Class IV_frmCombine
         If Status <= 1 Then Exit Sub
         Dim _Grid As JS_GridX = sender
         If e.RowIndex < _Grid.RowCount - 1 Then Exit Sub
-        If JS_fIsNull(_Grid.Item("ItemID", e.RowIndex).Value, "").Equals("") Then Exit Sub
+        If JS_fIsNull(_Grid.Item("ItemID", e.RowIndex).Value, "").Equals("") OrElse _IsCalculating Then Exit Sub
+        ' The new row's AcceptChanges makes Mono's grid validate the cell again; the flag keeps that from adding rows.
+        _IsCalculating = True
         If sender Is dgvE Then DataAddRowE() Else DataAddRowI()
+        _IsCalculating = False
     End Sub
 
     Private Sub dgvEI_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles dgvE.Click, dgvE.Enter, dgvI.Click, dgvI.Enter

@@ -62,7 +62,9 @@ Public Class TVNumberCell
         MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
         ' The cell must sit in a JS_GridColNumber column, or this cast fails.
         Dim Column As JS_GridColNumber = CType(Me.OwningColumn, JS_GridColNumber)
-        Dim Eidt As TVNumberEditing = CType(Me.DataGridView.EditingControl, TVNumberEditing)
+        ' Mono's text box cell hands the grid its own text box as the editor; the number is then typed there.
+        Dim Eidt As TVNumberEditing = TryCast(Me.DataGridView.EditingControl, TVNumberEditing)
+        If Eidt Is Nothing Then Exit Sub
 
         ' An empty cell is edited as 0.
         Dim NewValue As Decimal = CDec(IIf(Me.Value Is DBNull.Value, 0, Me.Value))

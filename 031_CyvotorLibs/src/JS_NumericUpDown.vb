@@ -21,6 +21,16 @@ Public Class JS_NumericUpDown
         ' Range ±999,999,999,999,999,999 admits values of up to 18 integer digits of either sign.
         Me.Maximum = 999999999999999999D
         Me.Minimum = -999999999999999999D
+        AddHandler DataBindings.CollectionChanged, AddressOf BindingAdded
+    End Sub
+    ''' <summary>
+    ''' A bound field that holds no value yet (a new row) shows the value already there; Mono's binding cannot turn DBNull
+    ''' into a number.
+    ''' </summary>
+    Private Sub BindingAdded(ByVal sender As Object, ByVal e As CollectionChangeEventArgs)
+        If e.Action = CollectionChangeAction.Add AndAlso CType(e.Element, Binding).PropertyName = "Value" Then
+            AddHandler CType(e.Element, Binding).Format, Sub(s, a) If a.Value Is DBNull.Value Then a.Value = Value
+        End If
     End Sub
 
     <Category("Welvotro")> _
