@@ -1461,13 +1461,14 @@ BEGIN
     RETURN
 END
 GO
--- The vouchers of the session's branches with their confirmation (alias G, as the screens' clauses name it).
+-- The vouchers of the session's branches with their confirmation (alias G, as the screens' clauses name it); one not
+-- confirmed yet is dated its own day.
 CREATE PROCEDURE IV_spIEConfirm_Find @SessionID nvarchar(50), @Where nvarchar(max) = '', @OutputName nvarchar(100) = ''
 AS
 BEGIN
     DECLARE @SQL nvarchar(max)
     SET @SQL = 'SELECT G.* FROM (SELECT V.MRowID, V.DocumentID, V.DocumentDate, V.PeriodID, V.TransID, V.BranchID, V.ObjectID, V.MemoVN, V.MemoEG, '
-        + 'V.iData, V.iStatus, C.ConfirmDate, C.MenuID, C.DevNumber, C.DevName, C.DevAddress, C.DevShipper, C.DevReceiver, C.DevDriver, C.DevTruck, '
+        + 'V.iData, V.iStatus, ISNULL(C.ConfirmDate, V.DocumentDate) AS ConfirmDate, C.MenuID, C.DevNumber, C.DevName, C.DevAddress, C.DevShipper, C.DevReceiver, C.DevDriver, C.DevTruck, '
         + 'C.DevMobile, C.DevLicense, CONVERT(bit, ISNULL(C.IsFixedCost, 0)) AS IsFixedCost, CONVERT(bit, ISNULL(C.IsLocked, 0)) AS IsLocked, '
         + 'CONVERT(bit, ISNULL(C.IsClosed, 0)) AS IsClosed, C.CreatorID, C.CreatedDate '
         + 'FROM (SELECT MRowID, DocumentID, DocumentDate, PeriodID, TransID, BranchID, ObjectID, MemoVN, MemoEG, iData, iStatus FROM IV_tblIEInventory '
@@ -1524,8 +1525,8 @@ AS
     WHERE L.MRowID = @MRowID AND L.IsImport = @IsImport AND L.InvQty <> ISNULL(T.InvQty, 0)
     ORDER BY L.iRow
 GO
--- Confirms the voucher @MRowID with the staged lines; a lot named on an import line that no lot holds yet becomes a lot
--- of the voucher's supplier, and every lot keeps the quantity its import lines confirmed.
+-- Confirms the voucher @MRowID with the staged lines; a new lot an import line picked is opened for the voucher's
+-- supplier, and every lot keeps the quantity its import lines confirmed.
 CREATE PROCEDURE IV_spIEConfirm_Save @MRowID nvarchar(50), @ConfirmDate datetime, @DevNumber nvarchar(50), @DevName nvarchar(250),
     @DevAddress nvarchar(500), @DevShipper nvarchar(250), @DevReceiver nvarchar(250), @DevDriver nvarchar(50), @DevTruck nvarchar(50),
     @DevMobile nvarchar(50), @DevLicense nvarchar(50), @IsFixedCost bit, @MenuID nvarchar(50), @CreatorID nvarchar(50), @SessionID nvarchar(50)
@@ -1552,6 +1553,11 @@ BEGIN
     FROM IV_tblIEConfirmDetailTmp T LEFT JOIN IV_ftVoucherLine() L ON L.RowID = T.IVRowID AND L.IsImport = T.IsImport
     WHERE T.SessionID = @SessionID AND ISNULL(T.ItemID, '') <> ''
     DELETE FROM IV_tblIEConfirmDetailTmp WHERE SessionID = @SessionID
+    INSERT INTO IM_tblItemLot (LotID, ItemLot, ItemID, ObjectID, StoreID, ImpDate, InvQty, CreatorID)
+    SELECT D.LotID, D.LotID, MIN(D.ItemID), MIN(C.ObjectID), MIN(D.StoreID), MIN(C.ConfirmDate), 0, @CreatorID
+    FROM IV_tblIEConfirmDetail D INNER JOIN IV_tblIEConfirm C ON C.MRowID = D.MRowID
+    WHERE D.MRowID = @MRowID AND D.IsImport = 1 AND D.LotID IS NOT NULL AND NOT EXISTS (SELECT 1 FROM IM_tblItemLot L WHERE L.LotID = D.LotID)
+    GROUP BY D.LotID
     UPDATE IV_tblIEConfirmDetail SET ItemLot = (SELECT ItemLot FROM IM_tblItemLot L WHERE L.LotID = IV_tblIEConfirmDetail.LotID)
     WHERE MRowID = @MRowID AND LotID IS NOT NULL
     UPDATE IM_tblItemLot SET InvQty = (SELECT SUM(D.InvQty) FROM IV_tblIEConfirmDetail D WHERE D.LotID = IM_tblItemLot.LotID AND D.IsImport = 1)
@@ -1575,15 +1581,24 @@ BEGIN
 END
 GO
 -- The lots of @ItemID in @StoreID imported by @ImpDate, with what is left of each (imports confirmed less exports
--- confirmed), the supplier @ObjectID's first.
+-- confirmed), the supplier @ObjectID's first; for a receipt, the lot the goods of @ObjectID received on @ImpDate make
+-- (numbered by the date and the supplier) when it is not there yet: the confirmation that picks it opens it.
 CREATE PROCEDURE IM_spItemLot_Get @ObjectID nvarchar(50) = '', @ImpDate datetime, @ItemID nvarchar(50), @StoreID nvarchar(50) = ''
 AS
+BEGIN
+    DECLARE @NewLot nvarchar(50)
+    SET @NewLot = CONVERT(nvarchar(8), @ImpDate, 112) + '-' + ISNULL(@ObjectID, '')
     SELECT L.LotID, L.ItemLot, L.ItemID, I.ItemName, I.InvUMID, L.ObjectID, L.StoreID, L.ImpDate, L.DueDate, L.InvQty,
         L.InvQty - ISNULL((SELECT SUM(D.InvQty) FROM IV_tblIEConfirmDetail D WHERE D.LotID = L.LotID AND D.IsImport = 0), 0) AS InvQtyBal, L.Remarks
     FROM IM_tblItemLot L LEFT JOIN CF_tblItemList I ON I.ItemID = L.ItemID
     WHERE L.IsLocked = 0 AND L.ItemID = @ItemID AND (ISNULL(@StoreID, '') = '' OR ISNULL(L.StoreID, '') IN ('', @StoreID))
         AND (L.ImpDate IS NULL OR L.ImpDate <= @ImpDate)
-    ORDER BY CASE WHEN L.ObjectID = @ObjectID THEN 0 ELSE 1 END, L.ImpDate, L.ItemLot
+    UNION ALL
+    SELECT @NewLot, @NewLot, I.ItemID, I.ItemName, I.InvUMID, @ObjectID, @StoreID, @ImpDate, NULL, 0, 0, N'Lô mới'
+    FROM CF_tblItemList I
+    WHERE I.ItemID = @ItemID AND ISNULL(@ObjectID, '') <> '' AND NOT EXISTS (SELECT 1 FROM IM_tblItemLot WHERE LotID = @NewLot)
+    ORDER BY ImpDate, ItemLot
+END
 GO
 ------------------------------------------------------------------------------------------------------------------------
 -- Safety stock (ISS): the levels staged under @SessionID replace the list.
