@@ -6985,6 +6985,125 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('VPD', 'BaseAmtBefDisc', N'Tiền hàng', 100, 1, 0, 1, 'B', 70),
     ('VPD', 'BaseAmtVAT', N'Tiền thuế', 100, 1, 0, 1, 'B', 80)
 GO
+-- Grids of the administration dialogs and imports (023 AP_frmApproval ATRA, AP_frmMenuAllowCopy APCU/APCM,
+-- HR_frmPeriodLocked under its setup's ARS; 033 imports U..; 029 BSZ9).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('ATRA', 'UserID', N'Người duyệt', 100, 1, 0, 5, NULL, 10),
+    ('ATRA', 'UserName', N'Tên người duyệt', 200, 1, 1, 0, NULL, 20),
+    ('ATRA', 'iLevel', N'Cấp duyệt', 80, 1, 0, 1, NULL, 30),
+    ('ATRA', 'MaxAmount', N'Hạn mức', 120, 1, 0, 1, 'B', 40),
+    ('ATRA', 'IsOver', N'Vượt hạn mức', 60, 1, 0, 4, NULL, 50),
+    ('ATRA', 'Remarks', N'Ghi chú', 200, 1, 0, 0, NULL, 60),
+    ('APCU', 'Selected', N'Chọn', 30, 1, 0, 4, NULL, 10),
+    ('APCU', 'UserID', N'Người dùng', 100, 1, 1, 0, NULL, 20),
+    ('APCU', 'UserName', N'Tên người dùng', 200, 1, 1, 0, NULL, 30),
+    ('APCM', 'Selected', N'Chọn', 30, 1, 0, 4, NULL, 10),
+    ('APCM', 'ModuleID', N'Phân hệ', 100, 1, 1, 0, NULL, 20),
+    ('APCM', 'ModuleName', N'Tên phân hệ', 200, 1, 1, 0, NULL, 30),
+    ('ARS', 'BranchID', N'Chi nhánh', 100, 1, 1, 0, NULL, 10),
+    ('ARS', 'BranchName', N'Tên chi nhánh', 200, 1, 1, 0, NULL, 20),
+    ('ARS', 'PeriodID', N'Kỳ lương', 100, 1, 0, 5, NULL, 30),
+    ('ARS', 'PeriodID1', N'Từ kỳ', 100, 1, 0, 5, NULL, 40),
+    ('ARS', 'PeriodID2', N'Đến kỳ', 100, 1, 0, 5, NULL, 50),
+    ('BSZ9', 'DepartmentID', N'Bộ phận', 100, 1, 1, 0, NULL, 10),
+    ('BSZ9', 'DepartmentName', N'Tên bộ phận', 200, 1, 1, 0, NULL, 20),
+    ('BSZ9', 'KPIID', N'Chỉ tiêu', 100, 1, 1, 0, NULL, 30),
+    ('BSZ9', 'KPIName', N'Tên chỉ tiêu', 200, 1, 1, 0, NULL, 40),
+    ('BSZ9', 'UMName', N'ĐVT', 80, 1, 1, 0, NULL, 50),
+    ('BSZ9', 'ResultValue', N'Kết quả', 100, 1, 1, 1, NULL, 60),
+    ('BSZ9', 'Ratio', N'Tỷ lệ', 100, 1, 1, 1, 'P', 70)
+GO
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder)
+SELECT M.MenuID, C.GridColData, C.GridColName, C.GridColWidth, 1, 1, C.DataType, C.GridColFormat, C.GridColOrder
+FROM AP_tblMenuList M CROSS JOIN (
+    SELECT 'DocumentID' AS GridColData, N'Số chứng từ' AS GridColName, 100 AS GridColWidth, 0 AS DataType, NULL AS GridColFormat, 10 AS GridColOrder
+    UNION ALL SELECT 'DocumentDate', N'Ngày chứng từ', 90, 2, NULL, 20
+    UNION ALL SELECT 'ObjectID', N'Mã đối tượng', 100, 0, NULL, 30
+    UNION ALL SELECT 'ObjectName', N'Tên đối tượng', 200, 0, NULL, 40
+    UNION ALL SELECT 'MemoVN', N'Diễn giải', 200, 0, NULL, 50
+    UNION ALL SELECT 'InvQty', N'Số lượng', 100, 1, 'Q', 60
+    UNION ALL SELECT 'Amount', N'Thành tiền', 120, 1, 'B', 70) C
+WHERE M.MenuID IN ('UPI', 'USI', 'UII', 'UIE', 'UIT', 'UPN')
+GO
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder)
+SELECT M.MenuID + 'D', C.GridColData, C.GridColName, C.GridColWidth, 1, 1, C.DataType, C.GridColFormat, C.GridColOrder
+FROM AP_tblMenuList M CROSS JOIN (
+    SELECT 'DocumentID' AS GridColData, N'Số chứng từ' AS GridColName, 100 AS GridColWidth, 0 AS DataType, NULL AS GridColFormat, 10 AS GridColOrder
+    UNION ALL SELECT 'ItemID', N'Mã hàng', 100, 0, NULL, 20
+    UNION ALL SELECT 'ItemName', N'Tên hàng', 200, 0, NULL, 30
+    UNION ALL SELECT 'InvUMID', N'ĐVT', 60, 0, NULL, 40
+    UNION ALL SELECT 'StoreID', N'Kho', 80, 0, NULL, 50
+    UNION ALL SELECT 'StoreID2', N'Kho nhận', 80, 0, NULL, 60
+    UNION ALL SELECT 'InvQty', N'Số lượng', 100, 1, 'Q', 70
+    UNION ALL SELECT 'Price', N'Đơn giá', 100, 1, 'U', 80
+    UNION ALL SELECT 'Amount', N'Thành tiền', 120, 1, 'B', 90
+    UNION ALL SELECT 'VATID', N'Thuế GTGT', 80, 0, NULL, 100) C
+WHERE M.MenuID IN ('UPI', 'USI', 'UII', 'UIE', 'UIT', 'UPN')
+GO
+-- What a KPI plan (029 BS_frmPlan) covers: a month, quarter, half or year (MQHY), and whom it applies to (ApplyID).
+INSERT INTO AP_tblSystemList (FillterID, CodeID, CodeName) VALUES
+    ('MQHY', 'M', N'Tháng'), ('MQHY', 'Q', N'Quý'), ('MQHY', 'H', N'Nửa năm'), ('MQHY', 'Y', N'Năm'),
+    ('ApplyID', 'B', N'Chi nhánh'), ('ApplyID', 'D', N'Bộ phận'), ('ApplyID', 'E', N'Nhân viên')
+GO
+
+-- The print layout of the master lists (001: each list's Print opens MenuFR.JS_MenuFR with its MenuID as ReportID and the
+-- grid's query as SQL): one plain layout listing the rows (data source CYVOTOR) under the branch and the list's name, kept
+-- in the row itself (IsSource) and written to Report\CF\CF_List.frx when printed.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'CF.' + MenuID, MenuID, MenuNameVN, 'CF', 'CF_List.frx', 1,
+    0x3C3F786D6C2076657273696F6E3D22312E302220656E636F64696E673D227574662D38223F3E3C5265706F72743E3C44696374696F6E6172793E3C4D7353716C44617461436F6E6E656374696F6E204E616D653D22436F6E6E656374696F6E2220436F6E6E656374696F6E537472696E673D22223E3C5461626C6544617461536F75726365204E616D653D224359564F544F522220416C6961733D224359564F544F52222F3E3C2F4D7353716C44617461436F6E6E656374696F6E3E3C2F44696374696F6E6172793E3C5265706F727450616765204E616D653D225061676531223E3C5265706F72745469746C6542616E64204E616D653D225265706F72745469746C6531223E3C546578744F626A656374204E616D653D2254657874312220546578743D225B4272616E63684E616D655D222F3E3C546578744F626A656374204E616D653D2254657874322220546578743D225B5265706F72744E616D655D222F3E3C2F5265706F72745469746C6542616E643E3C4461746142616E64204E616D653D224461746131222044617461536F757263653D224359564F544F52222F3E3C2F5265706F7274506167653E3C2F5265706F72743E,
+    0 FROM AP_tblMenuList WHERE ModuleID = 'CF' AND ParentID = 'CF.1'
+GO
+-- The item pictures' grid (CF_frmItemPicture, opened from the item list under CFIP): the row's key, its colour and the picture.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('CFIP', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 10),
+    ('CFIP', 'ColorID', N'Màu', 100, 1, 1, 0, NULL, 20),
+    ('CFIP', 'Picture', N'Hình ảnh', 300, 1, 1, 7, NULL, 30)
+GO
+-- The lists whose codes the change dialog (021 JS_frmCFIDChange) renumbers, and the columns that hold each code.
+INSERT INTO AP_tblCFIDList (CFID, MasterTable, KeyColumn, ColumnLike, TableLike) VALUES
+    ('DepartmentID', 'AP_tblDepartmentList', 'DepartmentID', '%DepartmentID%', '%'),
+    ('AccountID', 'CF_tblAccountList', 'AccountID', '%Acc%ID%', '%'),
+    ('JobID', 'CF_tblJobList', 'JobID', '%JobID%', '%'),
+    ('CostID', 'CF_tblCostList', 'CostID', '%CostID%', '%'),
+    ('ColorID', 'CF_tblItemColorList', 'ColorID', '%ColorID%', '%'),
+    ('ItemID', 'CF_tblItemList', 'ItemID', '%ItemID%', '%'),
+    ('StoreID', 'CF_tblStoreList', 'StoreID', '%StoreID%', '%'),
+    ('ItemGrpID', 'CF_tblItemGrpList', 'ItemGrpID', '%ItemGrpID%', '%'),
+    ('ObjectID', 'CF_tblObjectList', 'ObjectID', '%ObjectID%', '%'),
+    ('PRTypeID', 'CF_tblPRTypeList', 'PRTypeID', '%PRTypeID%', '%'),
+    ('VATID', 'CF_tblVATList', 'VATID', '%VATID%', '%'),
+    ('AllowanceID', 'HR_tblAllowanceList', 'AllowanceID', '%AllowanceID%', 'H%'),
+    ('DetailID', 'FM_tblDetailList', 'DetailID', '%DetailID%', 'FM%'),
+    ('FMAssetID', 'FM_tblAssetList', 'AssetID', '%AssetID%', 'FM%'),
+    ('EmployeeID', 'HR_tblEmployeeList', 'EmployeeID', '%EmployeeID%', 'H%'),
+    ('StageID', 'CF_tblStageList', 'StageID', '%StageID%', '%'),
+    ('TransporterID', 'CF_tblTransporterList', 'TransporterID', '%TransporterID%', '%')
+GO
+-- The server's other daily steps (006 JS_SVRD): cash and stock balances, how far the orders were carried out, their due
+-- states, then the alerts of the start page's tiles.
+INSERT INTO AP_tblCyvotorSVRDetail (RowID, MRowID, Ordinal, StepName, [SQL], iExec) VALUES
+    ('DAILY-2', 'DAILY', 2, N'Cash balances', 'CBB', 0),
+    ('DAILY-3', 'DAILY', 3, N'Stock balances', 'IVB', 0),
+    ('DAILY-4', 'DAILY', 4, N'Order status', 'STATUS', 0),
+    ('DAILY-5', 'DAILY', 5, N'Due states', 'DUE', 0),
+    ('DAILY-6', 'DAILY', 6, N'Alerts', 'ALERT', 0)
+GO
+-- The report layouts of the auto-mail dialog (021 UT_frmAutoMail) and the employees of the employee pickers (021
+-- HR_frmEmployeeSelect, 030 HT_frmEmployeeSelect).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('RPT3', 'IsAuto', N'Tự động', 60, 1, 0, 4, NULL, 10),
+    ('RPT3', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 20),
+    ('RPT3', 'ReportID', N'Mã báo cáo', 100, 1, 1, 0, NULL, 30),
+    ('RPT3', 'ReportName', N'Tên báo cáo', 250, 1, 1, 0, NULL, 40),
+    ('RPT3', 'ReportFile', N'Tệp mẫu', 150, 1, 1, 0, NULL, 50),
+    ('TPM1EMP', 'EmpRowID', N'EmpRowID', 100, 0, 1, 0, NULL, 10),
+    ('TPM1EMP', 'EmployeeID', N'Mã nhân viên', 100, 1, 1, 0, NULL, 20),
+    ('TPM1EMP', 'EmployeeName', N'Tên nhân viên', 200, 1, 1, 0, NULL, 30),
+    ('TPM1EMP', 'BranchID', N'Chi nhánh', 80, 1, 1, 0, NULL, 40),
+    ('TPM1EMP', 'DepartmentID', N'Bộ phận', 80, 1, 1, 0, NULL, 50),
+    ('TPM1EMP', 'JobTitleID', N'Chức danh', 80, 1, 1, 0, NULL, 60),
+    ('TPM1EMP', 'JoinDate', N'Ngày vào làm', 90, 1, 1, 2, NULL, 70)
 -- The required-fields setup grid (Libs JS_frmControlRequire, SearchID CTRQ); DataType 4 check box.
 INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsReadOnly, DataType, GridColOrder) VALUES
     ('CTRQ', 'ControlName', N'Ô nhập', 200, 1, 0, 1),
@@ -7037,6 +7156,66 @@ INSERT INTO AP_tblDictionary (ColumnID, ColumnNameVN, ColumnNameEG, iDataType) V
     ('ItemID', N'Mã hàng', N'Item', 1),
     ('StoreID', N'Mã kho', N'Store', 1),
     ('LocationID', N'Mã vị trí', N'Location', 1)
+GO
+-- The Excel templates of the master lists' imports (JS_frmImport): the sheet becomes z<OutputName>_<SheetName>, which
+-- CF_spCostList_Imp (CostList) and CF_spItemPro_Imp1/_Imp2 (ItemPro) read.
+INSERT INTO AP_tblImport (ImportID, ColumnID, Remarks, ColumnWidth, iType, SheetName, iOrder) VALUES
+    ('CFC', 'CostID', N'Mã mục phí', 15, 0, 'CostList', 1),
+    ('CFC', 'CostName', N'Tên mục phí', 40, 0, 'CostList', 2),
+    ('CFC', 'ParentID', N'Mục phí cha', 15, 0, 'CostList', 3),
+    ('CFI', 'ItemID', N'Mã hàng', 15, 0, 'ItemPro', 1),
+    ('CFI', 'ItemName', N'Tên hàng', 40, 0, 'ItemPro', 2),
+    ('CFI', 'ItemGrpID', N'Nhóm hàng', 15, 0, 'ItemPro', 3),
+    ('CFI', 'InvUMID', N'ĐVT', 10, 0, 'ItemPro', 4),
+    ('CFI', 'HQItemID', N'Mã hàng khách', 15, 0, 'ItemPro', 5),
+    ('CFI', 'HQItemName1', N'Tên hàng khách 1', 30, 0, 'ItemPro', 6),
+    ('CFI', 'HQItemName2', N'Tên hàng khách 2', 30, 0, 'ItemPro', 7),
+    ('CFI', 'TLenght', N'Dài trên', 10, 3, 'ItemPro', 8),
+    ('CFI', 'TWidth', N'Rộng trên', 10, 3, 'ItemPro', 9),
+    ('CFI', 'BLenght', N'Dài đáy', 10, 3, 'ItemPro', 10),
+    ('CFI', 'BWidth', N'Rộng đáy', 10, 3, 'ItemPro', 11),
+    ('CFI', 'Height', N'Cao', 10, 3, 'ItemPro', 12),
+    ('CFI', 'Weight', N'Trọng lượng', 10, 3, 'ItemPro', 13),
+    ('CFI', 'Capacity', N'Dung tích', 10, 3, 'ItemPro', 14),
+    ('CFI', 'Acreage', N'Diện tích', 10, 3, 'ItemPro', 15),
+    ('CFI', 'Style', N'Kiểu', 15, 0, 'ItemPro', 16),
+    ('CFI', 'SizeID', N'Size', 10, 0, 'ItemPro', 17),
+    ('CFI', 'ColorID', N'Màu', 10, 0, 'ItemPro', 18)
+GO
+-- The Excel templates of the UT and BS imports: one sheet, named after the import's menu, one row a document line
+-- (033 UT_spImport_Tmp reads z<OutputName>_U<ImportID>; 029 BS_spResultRatioImp_* read z<OutputName>_BSZ9).
+INSERT INTO AP_tblImport (ImportID, ColumnID, Remarks, ColumnWidth, iType, SheetName, iOrder)
+SELECT M.MenuID, C.ColumnID, C.Remarks, C.ColumnWidth, C.iType, M.MenuID, C.iOrder
+FROM AP_tblMenuList M CROSS JOIN (
+    SELECT 'DocumentID' AS ColumnID, N'Số chứng từ' AS Remarks, 15 AS ColumnWidth, 0 AS iType, 1 AS iOrder, 'PSIET' AS Kinds
+    UNION ALL SELECT 'DocumentDate', N'Ngày chứng từ', 12, 2, 2, 'PSIET'
+    UNION ALL SELECT 'ObjectID', N'Mã đối tượng', 15, 0, 3, 'PSIE'
+    UNION ALL SELECT 'MemoVN', N'Diễn giải', 40, 0, 4, 'PSIETN'
+    UNION ALL SELECT 'ItemID', N'Mã hàng', 15, 0, 5, 'PSIET'
+    UNION ALL SELECT 'StoreID', N'Mã kho', 10, 0, 6, 'PSIE'
+    UNION ALL SELECT 'InvQty', N'Số lượng', 12, 3, 8, 'PSIETN'
+    UNION ALL SELECT 'InvCost', N'Đơn giá', 12, 3, 9, 'PIE'
+    UNION ALL SELECT 'InvUnit', N'Đơn giá bán', 12, 3, 9, 'S'
+    UNION ALL SELECT 'VATID', N'Mã thuế GTGT', 10, 0, 10, 'PS'
+    UNION ALL SELECT 'StoreID1', N'Kho xuất', 10, 0, 6, 'T'
+    UNION ALL SELECT 'StoreID2', N'Kho nhập', 10, 0, 7, 'T'
+    UNION ALL SELECT 'FItemID', N'Mã thành phẩm', 15, 0, 1, 'N'
+    UNION ALL SELECT 'MItemID', N'Mã nguyên vật liệu', 15, 0, 5, 'N') C
+WHERE M.MenuID IN ('UPI', 'USI', 'UII', 'UIE', 'UIT', 'UPN')
+    AND C.Kinds LIKE '%' + CASE M.MenuID WHEN 'UPI' THEN 'P' WHEN 'USI' THEN 'S' WHEN 'UII' THEN 'I' WHEN 'UIE' THEN 'E' WHEN 'UIT' THEN 'T' ELSE 'N' END + '%'
+GO
+INSERT INTO AP_tblImport (ImportID, ColumnID, Remarks, ColumnWidth, iType, SheetName, iOrder) VALUES
+    ('BSZ9', 'DepartmentID', N'Mã bộ phận', 15, 0, 'BSZ9', 1),
+    ('BSZ9', 'KPIID', N'Mã chỉ tiêu', 15, 0, 'BSZ9', 2),
+    ('BSZ9', 'ResultValue', N'Kết quả', 15, 3, 'BSZ9', 3),
+    ('BSZ9', 'Ratio', N'Tỷ lệ (%)', 10, 3, 'BSZ9', 4)
+GO
+-- The same plain list layout for what the AP, UT and BS screens print (their lists, and the logs and stock reports,
+-- whose SQL reads the report's z table).
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT M.ModuleID + '.' + M.MenuID, M.MenuID, M.MenuNameVN, M.ModuleID, M.ModuleID + '_List.frx', 1, F.FileSource, 0
+FROM AP_tblMenuList M CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'CF.CFS') F
+WHERE M.MenuID IN ('AB', 'AU', 'APF', 'UY01', 'UY02', 'UY11', 'BSG', 'BSI', 'BSP', 'BSRR')
 GO
 -- Grid layouts of 014's dialogs: trucks of a request, counts to book, exports to receive, lots, and the order pickers of
 -- the requests.

@@ -21,16 +21,18 @@ Public Class JS_NumericUpDown
         ' Range ±999,999,999,999,999,999 admits values of up to 18 integer digits of either sign.
         Me.Maximum = 999999999999999999D
         Me.Minimum = -999999999999999999D
-        AddHandler DataBindings.CollectionChanged, AddressOf BindingAdded
+        AddHandler DataBindings.CollectionChanged, AddressOf DataBindings_CollectionChanged
     End Sub
+
     ''' <summary>
-    ''' A bound field that holds no value yet (a new row) shows the value already there; Mono's binding cannot turn DBNull
-    ''' into a number.
+    ''' A null field (a row just added) leaves the box as it is, as the framework's formatting binding
+    ''' does; Mono's binding would throw on converting it.
     ''' </summary>
-    Private Sub BindingAdded(ByVal sender As Object, ByVal e As CollectionChangeEventArgs)
-        If e.Action = CollectionChangeAction.Add AndAlso CType(e.Element, Binding).PropertyName = "Value" Then
-            AddHandler CType(e.Element, Binding).Format, Sub(s, a) If a.Value Is DBNull.Value Then a.Value = Value
-        End If
+    Private Sub DataBindings_CollectionChanged(ByVal sender As Object, ByVal e As CollectionChangeEventArgs)
+        If e.Action = CollectionChangeAction.Add Then AddHandler CType(e.Element, Binding).Format, AddressOf Binding_Format
+    End Sub
+    Private Sub Binding_Format(ByVal sender As Object, ByVal e As ConvertEventArgs)
+        If e.Value Is DBNull.Value Then e.Value = Value
     End Sub
 
     <Category("Welvotro")> _
