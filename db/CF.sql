@@ -1331,19 +1331,3 @@ BEGIN
         EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID
 END
 GO
--- The factor that turns a quantity in @UMID1 into @UMID2 for @ItemID (Libs JS_UMFactor): 1 for the same unit, the item's
--- Factor1 from its stock unit to its second unit, else the factor CF_tblItemFactor keeps for @UMID2 against the stock
--- unit; @Value when none of these applies.
-CREATE FUNCTION CF_sfUMFactor (@ItemID nvarchar(50), @UMID1 nvarchar(50), @UMID2 nvarchar(50), @Value decimal(28, 6))
-RETURNS decimal(28, 6)
-AS
-BEGIN
-    DECLARE @Factor decimal(28, 6)
-    IF ISNULL(@UMID1, '') = ISNULL(@UMID2, '') RETURN 1
-    SELECT @Factor = Factor1 FROM CF_tblItemList WHERE ItemID = @ItemID AND InvUMID = @UMID1 AND VolUMID = @UMID2
-    IF @Factor IS NULL
-        SELECT @Factor = F.Factor FROM CF_tblItemFactor F INNER JOIN CF_tblItemList I ON I.ItemID = F.ItemID
-        WHERE F.ItemID = @ItemID AND F.UMID = @UMID2 AND I.InvUMID = @UMID1
-    RETURN ISNULL(@Factor, @Value)
-END
-GO

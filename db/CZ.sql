@@ -1,93 +1,3 @@
--- CZ: the voucher prints' helpers the shared screens call.
-
--- Which sub-codes the accounts a screen saved under @SessionID (021 AP_RequireSubAcct, AP_tblSessionList 'MRowID') ask a
--- line for: the accounts' cash, debt and inventory switches; the list keeps no job, cost or analysis-code switch, so none
--- of those is asked.
-CREATE PROCEDURE CZ_spRequireSubAcct @SessionID nvarchar(50)
-AS
-    SELECT MAX(CONVERT(int, A.IsCash)) AS IsCash, MAX(CONVERT(int, A.IsDebt)) AS IsDebt, 0 AS IsOpen, MAX(CONVERT(int, A.IsInv)) AS IsInv,
-        0 AS IsJob, 0 AS IsCost, 0 AS IsACode1, 0 AS IsACode2, 0 AS IsACode3, 0 AS IsACode4, 0 AS IsACode5
-    FROM CF_tblAccountList A
-    WHERE A.AccountID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
-GO
--- The stock documents picked for printing (AP_tblSessionList 'MRowID' of @SessionID), header and lines, for the voucher
--- layouts of 014's screens.
-CREATE PROCEDURE CZ_spReportOut @OutputName nvarchar(100), @TempName nvarchar(100)
-AS
-BEGIN
-    DECLARE @Name nvarchar(300)
-    SET @Name = 'z' + @OutputName + @TempName
-    IF OBJECT_ID(@Name) IS NOT NULL EXEC ('DROP TABLE [' + @Name + ']')
-    EXEC ('SELECT * INTO [' + @Name + '] FROM #rpt')
-END
-GO
-CREATE PROCEDURE CZ_rptIEInventory @SessionID nvarchar(50), @OutputName nvarchar(100)
-AS
-BEGIN
-    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, B.BranchName, G.ObjectID, O.ObjectName, G.MemoVN, G.DevName,
-        G.DevAddress, G.DevShipper, G.DevReceiver, G.DevTruck, G.DevDriver, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.StoreID, S.StoreName,
-        D.LocationID, D.InvQty, D.InvCost, D.CostAmt, D.InvAcctID, D.OffAcctID, D.Remarks
-    INTO #rpt
-    FROM IV_tblIEInventory G INNER JOIN IV_tblIEInventoryDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
-        LEFT JOIN CF_tblStoreList S ON S.StoreID = D.StoreID LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID
-        LEFT JOIN AP_tblBranchList B ON B.BranchID = G.BranchID
-    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
-    ORDER BY G.DocumentID, D.iRow
-    EXEC CZ_spReportOut @OutputName, '_CZ_tmpIEInventory'
-END
-GO
-CREATE PROCEDURE CZ_rptTransferItem @SessionID nvarchar(50), @OutputName nvarchar(100)
-AS
-BEGIN
-    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.ITBranchID, G.ObjectID, G.MemoVN, G.DevShipper, G.DevReceiver, G.DevTruck,
-        G.DevDriver, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.StoreID1, S1.StoreName AS StoreName1, D.StoreID2, S2.StoreName AS StoreName2,
-        D.LocationID1, D.LocationID2, D.InvQty, D.InvCost, D.CostAmt, D.Remarks
-    INTO #rpt
-    FROM IV_tblTransferItem G INNER JOIN IV_tblTransferItemDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
-        LEFT JOIN CF_tblStoreList S1 ON S1.StoreID = D.StoreID1 LEFT JOIN CF_tblStoreList S2 ON S2.StoreID = D.StoreID2
-    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
-    ORDER BY G.DocumentID, D.iRow
-    EXEC CZ_spReportOut @OutputName, '_CZ_tmpTransferItem'
-END
-GO
-CREATE PROCEDURE CZ_rptCombine @SessionID nvarchar(50), @OutputName nvarchar(100)
-AS
-BEGIN
-    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.BranchID, G.ObjectID, G.MemoVN, D.IsImport, D.OffsetID, D.iRow, D.ItemID, I.ItemName, I.InvUMID,
-        D.StoreID, D.InvQty, D.InvCost, D.CostAmt, D.InvAcctID, D.Remarks
-    INTO #rpt
-    FROM IV_tblCombine G INNER JOIN IV_tblCombineDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
-    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
-    ORDER BY G.DocumentID, D.IsImport, D.iRow
-    EXEC CZ_spReportOut @OutputName, '_CZ_tmpCombine'
-END
-GO
-CREATE PROCEDURE CZ_rptIERequired @SessionID nvarchar(50), @OutputName nvarchar(100)
-AS
-BEGIN
-    SELECT V.MRowID, V.DocumentID, V.DocumentDate, V.ExpectDate, V.TransID, V.BranchID, V.ObjectID, O.ObjectName, V.MemoVN, V.DevShipper,
-        V.DevReceiver, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.StoreID, D.InvQty, D.Remarks
-    INTO #rpt
-    FROM IV_tblIERequired V INNER JOIN IV_tblIERequiredDetail D ON D.MRowID = V.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
-        LEFT JOIN CF_tblObjectList O ON O.ObjectID = V.ObjectID
-    WHERE V.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
-    ORDER BY V.DocumentID, D.iRow
-    EXEC CZ_spReportOut @OutputName, '_CZ_tmpIERequired'
-END
-GO
--- The confirmation of the voucher @MRowID, line by line.
-CREATE PROCEDURE CZ_rptIEConfirm @MRowID nvarchar(50), @MenuID nvarchar(50) = '', @OutputName nvarchar(100)
-AS
-BEGIN
-    SELECT C.MRowID, C.DocumentID, C.DocumentDate, C.ConfirmDate, C.TransID, C.BranchID, C.ObjectID, C.MemoVN, C.DevNumber, C.DevName, C.DevTruck,
-        C.DevDriver, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.StoreID, D.LocationID, D.ItemLot, D.ItemSeri, D.InvQtyIV, D.InvQty, D.Remarks
-    INTO #rpt
-    FROM IV_tblIEConfirm C INNER JOIN IV_tblIEConfirmDetail D ON D.MRowID = C.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
-    WHERE C.MRowID = @MRowID
-    ORDER BY D.IsImport, D.iRow
-    EXEC CZ_spReportOut @OutputName, '_CZ_tmpIEConfirm'
-END
-GO
 -- CZ: the order prints (007 CZ screens, 011 UT_clsAutoMail's mailed orders): each fills scratch tables
 -- [z<OutputName>_CZ_tmp...] from the saved orders, which the report layouts then read.
 
@@ -167,5 +77,83 @@ BEGIN
     EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @MRowID
     SET @SQL = 'SELECT MRowID, DocText INTO [' + @T + 'Text] FROM AP_tblDocumentText WHERE MRowID = @MRowID'
     EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @MRowID
+END
+GO
+-- The stock documents picked for printing (AP_tblSessionList 'MRowID' of @SessionID), header and lines, for the voucher
+-- layouts of 014's screens.
+CREATE PROCEDURE CZ_spReportOut @OutputName nvarchar(100), @TempName nvarchar(100)
+AS
+BEGIN
+    DECLARE @Name nvarchar(300)
+    SET @Name = 'z' + @OutputName + @TempName
+    IF OBJECT_ID(@Name) IS NOT NULL EXEC ('DROP TABLE [' + @Name + ']')
+    EXEC ('SELECT * INTO [' + @Name + '] FROM #rpt')
+END
+GO
+CREATE PROCEDURE CZ_rptIEInventory @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, B.BranchName, G.ObjectID, O.ObjectName, G.MemoVN, G.DevName,
+        G.DevAddress, G.DevShipper, G.DevReceiver, G.DevTruck, G.DevDriver, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.StoreID, S.StoreName,
+        D.LocationID, D.InvQty, D.InvCost, D.CostAmt, D.InvAcctID, D.OffAcctID, D.Remarks
+    INTO #rpt
+    FROM IV_tblIEInventory G INNER JOIN IV_tblIEInventoryDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        LEFT JOIN CF_tblStoreList S ON S.StoreID = D.StoreID LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID
+        LEFT JOIN AP_tblBranchList B ON B.BranchID = G.BranchID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpIEInventory'
+END
+GO
+CREATE PROCEDURE CZ_rptTransferItem @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.ITBranchID, G.ObjectID, G.MemoVN, G.DevShipper, G.DevReceiver, G.DevTruck,
+        G.DevDriver, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.StoreID1, S1.StoreName AS StoreName1, D.StoreID2, S2.StoreName AS StoreName2,
+        D.LocationID1, D.LocationID2, D.InvQty, D.InvCost, D.CostAmt, D.Remarks
+    INTO #rpt
+    FROM IV_tblTransferItem G INNER JOIN IV_tblTransferItemDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        LEFT JOIN CF_tblStoreList S1 ON S1.StoreID = D.StoreID1 LEFT JOIN CF_tblStoreList S2 ON S2.StoreID = D.StoreID2
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpTransferItem'
+END
+GO
+CREATE PROCEDURE CZ_rptCombine @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.BranchID, G.ObjectID, G.MemoVN, D.IsImport, D.OffsetID, D.iRow, D.ItemID, I.ItemName, I.InvUMID,
+        D.StoreID, D.InvQty, D.InvCost, D.CostAmt, D.InvAcctID, D.Remarks
+    INTO #rpt
+    FROM IV_tblCombine G INNER JOIN IV_tblCombineDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.IsImport, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpCombine'
+END
+GO
+CREATE PROCEDURE CZ_rptIERequired @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT V.MRowID, V.DocumentID, V.DocumentDate, V.ExpectDate, V.TransID, V.BranchID, V.ObjectID, O.ObjectName, V.MemoVN, V.DevShipper,
+        V.DevReceiver, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.StoreID, D.InvQty, D.Remarks
+    INTO #rpt
+    FROM IV_tblIERequired V INNER JOIN IV_tblIERequiredDetail D ON D.MRowID = V.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = V.ObjectID
+    WHERE V.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY V.DocumentID, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpIERequired'
+END
+GO
+-- The confirmation of the voucher @MRowID, line by line.
+CREATE PROCEDURE CZ_rptIEConfirm @MRowID nvarchar(50), @MenuID nvarchar(50) = '', @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT C.MRowID, C.DocumentID, C.DocumentDate, C.ConfirmDate, C.TransID, C.BranchID, C.ObjectID, C.MemoVN, C.DevNumber, C.DevName, C.DevTruck,
+        C.DevDriver, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.StoreID, D.LocationID, D.ItemLot, D.ItemSeri, D.InvQtyIV, D.InvQty, D.Remarks
+    INTO #rpt
+    FROM IV_tblIEConfirm C INNER JOIN IV_tblIEConfirmDetail D ON D.MRowID = C.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE C.MRowID = @MRowID
+    ORDER BY D.IsImport, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpIEConfirm'
 END
 GO

@@ -943,6 +943,29 @@ AS
         I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage
     FROM AP_tblItemList L INNER JOIN CF_tblItemList I ON I.ItemID = L.ItemID WHERE L.SessionID = @SessionID ORDER BY L.ItemID
 GO
+-- The lines of the workbook's sheet that JS_frmImport staged as z<OutputName>_IEInventory (II, IE) or _TransferItem (IT),
+-- with the columns of AP_tblImport's template; a line without a store takes its item's store (the issuing one of a transfer).
+CREATE PROCEDURE IV_spIEInventoryDetail_Imp @OutputName nvarchar(100)
+AS
+    EXEC ('SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, '''' AS SOMRowID, '''' AS PPMRowID, '''' AS PMMRowID, '''' AS PMFRowID, X.ItemID, '
+        + 'ISNULL(X.ColorID, '''') AS ColorID, CONVERT(int, ISNULL(X.ItemSize, 0)) AS ItemSize, ISNULL(NULLIF(X.StoreID, ''''), I.StoreID) AS StoreID, '
+        + ''''' AS LocationID, I.Factor1 AS Factor, X.InvQty, X.InvQty AS VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty, ISNULL(X.InvCost, 0) AS InvCost, '
+        + 'CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS CostAmt, I.InvAcctID, '''' AS OffAcctID, I.JobID, '''' AS CostID, '
+        + 'I.ACode1ID, I.ACode2ID, I.ACode3ID, I.ACode4ID, I.ACode5ID, X.Remarks, 0 AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, '
+        + 'I.IsSize, I.IsFixedFactor, I.PkgUMID, CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage, CONVERT(tinyint, 0) AS iLock '
+        + 'FROM [z' + @OutputName + '_IEInventory] X INNER JOIN CF_tblItemList I ON I.ItemID = X.ItemID')
+GO
+CREATE PROCEDURE IV_spTransferItemDetail_Imp @OutputName nvarchar(100)
+AS
+    EXEC ('SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, '''' AS SOMRowID, '''' AS PPMRowID, '''' AS PMMRowID, '''' AS PMFRowID, '''' AS ITMRowID, '
+        + ''''' AS ITDRowID, X.ItemID, ISNULL(X.ColorID, '''') AS ColorID, CONVERT(int, ISNULL(X.ItemSize, 0)) AS ItemSize, '
+        + 'ISNULL(NULLIF(X.StoreID1, ''''), I.StoreID) AS StoreID1, X.StoreID2, '''' AS LocationID1, '''' AS LocationID2, I.Factor1 AS Factor, X.InvQty, '
+        + 'X.InvQty AS VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost, CONVERT(decimal(28, 4), 0) AS VolCost, '
+        + 'CONVERT(decimal(28, 4), 0) AS CostAmt, CONVERT(decimal(28, 4), 0) AS InvQtyExt, CONVERT(decimal(28, 4), 0) AS VolQtyExt, I.InvAcctID AS InvAcctID1, '
+        + 'I.InvAcctID AS InvAcctID2, X.Remarks, 0 AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID, '
+        + 'CONVERT(bit, 0) AS IsDimension, CONVERT(decimal(28, 4), 0) AS Acreage, ISNULL(NULLIF(X.StoreID1, ''''), I.StoreID) AS StoreID, I.InvAcctID, '
+        + 'X.InvQty AS InvQtyRM, CONVERT(tinyint, 0) AS iLock FROM [z' + @OutputName + '_TransferItem] X INNER JOIN CF_tblItemList I ON I.ItemID = X.ItemID')
+GO
 -- What each line of the stock requests numbered @IRSID (a pattern) still asks for: asked less served by the vouchers that name the
 -- request (IRSMRowID) with the same item, colour and size.
 CREATE FUNCTION IV_ftIERequiredOpen (@IRSID nvarchar(50))
@@ -2484,7 +2507,7 @@ BEGIN
 END
 GO
 -- Every stock move of the saved documents, signed: imports (II) in and exports (IE) out of their store, transfers out of
--- StoreID1 and into StoreID2. Colour and size come as text, '' and '0' when none.
+-- StoreID1 and into StoreID2, combinations' lines by IsImport. Colour and size come as text, '' and '0' when none.
 CREATE VIEW IV_vwInventoryMove
 AS
     SELECT G.MRowID, G.TransID, G.DocumentDate, G.BranchID, D.StoreID, D.ItemID, ISNULL(D.ColorID, '') AS ColorID,
@@ -2499,6 +2522,10 @@ AS
     SELECT G.MRowID, G.TransID, G.DocumentDate, G.BranchID, D.StoreID2, D.ItemID, ISNULL(D.ColorID, ''), ISNULL(NULLIF(D.ItemSize, ''), '0'),
         D.InvQty, D.VolQty
     FROM IV_tblTransferItem G INNER JOIN IV_tblTransferItemDetail D ON D.MRowID = G.MRowID WHERE (ISNULL(D.StoreID2, '') <> '')
+    UNION ALL
+    SELECT G.MRowID, G.TransID, G.DocumentDate, G.BranchID, D.StoreID, D.ItemID, ISNULL(D.ColorID, ''), ISNULL(NULLIF(D.ItemSize, ''), '0'),
+        CASE WHEN D.IsImport = 1 THEN D.InvQty ELSE -D.InvQty END, CASE WHEN D.IsImport = 1 THEN D.VolQty ELSE -D.VolQty END
+    FROM IV_tblCombine G INNER JOIN IV_tblCombineDetail D ON D.MRowID = G.MRowID
 GO
 -- The stock of each store, item, colour and size as the server's IVB step (006) and the cache screen (025 AP_frmCache)
 -- last computed it.

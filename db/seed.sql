@@ -7355,3 +7355,19 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('IMID', 'IsLocation', N'Theo vị trí', 60, 0, 1, 4, NULL, 210),
     ('IMID', 'IsSeri', N'Theo seri', 60, 0, 1, 4, NULL, 220)
 GO
+-- The Excel templates of the stock vouchers' line imports (014 IV_frmIEInventory, IV_frmTransferItem): the sheet becomes
+-- z<OutputName>_IEInventory or _TransferItem, which IV_spIEInventoryDetail_Imp and IV_spTransferItemDetail_Imp read.
+INSERT INTO AP_tblImport (ImportID, ColumnID, Remarks, ColumnWidth, iType, SheetName, iOrder)
+SELECT M.MenuID, C.ColumnID, C.Remarks, C.ColumnWidth, C.iType, CASE WHEN M.MenuID = 'IT' THEN 'TransferItem' ELSE 'IEInventory' END, C.iOrder
+FROM (SELECT 'II' AS MenuID UNION ALL SELECT 'IE' UNION ALL SELECT 'IT') M CROSS JOIN (
+    SELECT 'ItemID' AS ColumnID, N'Mã hàng' AS Remarks, 15 AS ColumnWidth, 0 AS iType, 1 AS iOrder, 'II,IE,IT' AS Kinds
+    UNION ALL SELECT 'ColorID', N'Màu', 10, 0, 2, 'II,IE,IT'
+    UNION ALL SELECT 'ItemSize', N'Size', 10, 4, 3, 'II,IE,IT'
+    UNION ALL SELECT 'StoreID', N'Mã kho', 10, 0, 4, 'II,IE'
+    UNION ALL SELECT 'StoreID1', N'Kho xuất', 10, 0, 4, 'IT'
+    UNION ALL SELECT 'StoreID2', N'Kho nhập', 10, 0, 5, 'IT'
+    UNION ALL SELECT 'InvQty', N'Số lượng', 12, 3, 6, 'II,IE,IT'
+    UNION ALL SELECT 'InvCost', N'Đơn giá', 12, 3, 7, 'II,IE'
+    UNION ALL SELECT 'Remarks', N'Ghi chú', 40, 0, 8, 'II,IE,IT') C
+WHERE C.Kinds LIKE '%' + M.MenuID + '%'
+GO
