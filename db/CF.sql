@@ -260,7 +260,8 @@ GO
 -- The items for the cache (Libs JS_Item); @Where is the caller's " WHERE (IsERP=1)" or " WHERE (IsHRM=1)".
 CREATE PROCEDURE CF_spItemList_Get @Where nvarchar(max) = ''
 AS
-    EXEC ('SELECT ItemID, ItemName, ItemGrpID, InvUMID, Barcode, iItem, iFGood, IsBuy, IsSell, IsFGood, IsERP, IsHRM, IsLocked '
+    EXEC ('SELECT ItemID, ItemName, ItemGrpID, InvUMID, Barcode, iItem, iFGood, IsBuy, IsSell, IsFGood, IsERP, IsHRM, IsLocked, '
+        + 'VolUMID, PkgUMID, StoreID, InvAcctID, InVATID, OutVATID, Factor1 AS Factor, IsFixedFactor, IsColor, IsSize '
         + 'FROM CF_tblItemList ' + ISNULL(@Where, '') + ' ORDER BY ItemID')
 GO
 

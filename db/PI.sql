@@ -717,7 +717,7 @@ BEGIN
         Factor, InvQty, VolQty, Date1, Date2, Remarks, iRow)
     SELECT ISNULL(RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, SOMRowID, SODRowID, PBMRowID, PBDRowID, ItemID, ColorID,
         ISNULL(ItemSize, 0), StoreID, ISNULL(Factor, 1), ISNULL(InvQty, 0), ISNULL(VolQty, 0), Date1, Date2, Remarks, ISNULL(iRow, 0)
-    FROM PI_tblPurchasingDetailTmp WHERE SessionID = @SessionID
+    FROM PI_tblPurchasingDetailTmp WHERE SessionID = @SessionID AND ISNULL(ItemID, '') <> ''
     DELETE FROM PI_tblPurchasingDetailTmp WHERE SessionID = @SessionID
     DELETE FROM PI_tblPurchasingRequestObj WHERE MRowID = @MRowID
     INSERT INTO PI_tblPurchasingRequestObj (RowID, MRowID, ObjectID, Remarks)
@@ -854,7 +854,7 @@ BEGIN
         + 'BranchID = @BranchID, MemoVN = @MemoVN, AutomaticText = @AutomaticText WHERE MRowID = @MRowID '
         + 'DELETE FROM ' + @Table + 'Detail WHERE MRowID = @MRowID '
         + 'INSERT INTO ' + @Table + 'Detail (RowID, MRowID, ' + @Cols + ', iRow) SELECT ISNULL(RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, '
-        + @Cols + ', ISNULL(iRow, 0) FROM PI_tblPurchasingDetailTmp WHERE SessionID = @SessionID '
+        + @Cols + ', ISNULL(iRow, 0) FROM PI_tblPurchasingDetailTmp WHERE SessionID = @SessionID AND ISNULL(ItemID, '''') <> '''' '
         + 'DELETE FROM PI_tblPurchasingDetailTmp WHERE SessionID = @SessionID'
     EXEC sp_executesql @SQL, N'@MRowID nvarchar(50), @DocumentID nvarchar(50), @DocumentDate datetime, @ObjectID nvarchar(50), @OrglID nvarchar(10),
         @OrglRate decimal(28, 4), @BranchID nvarchar(50), @MemoVN nvarchar(500), @TransID nvarchar(50), @AutomaticText nvarchar(500),
@@ -982,7 +982,7 @@ BEGIN
             OR EXISTS (SELECT 1 FROM SI_tblSellingOrderDetail S WHERE S.RowID = T.SODRowID)
             OR EXISTS (SELECT 1 FROM PM_tblProductionPlanM B WHERE B.RowID = T.PBDRowID)
             OR EXISTS (SELECT 1 FROM PI_tblPurchasingOrderDetail O WHERE O.RowID = T.PODRowID) THEN 1 ELSE 0 END
-    FROM PI_tblPurchasingDetailTmp T WHERE T.SessionID = @SessionID
+    FROM PI_tblPurchasingDetailTmp T WHERE T.SessionID = @SessionID AND ISNULL(T.ItemID, '') <> ''
     DELETE FROM PI_tblPurchasingDetailTmp WHERE SessionID = @SessionID
     UPDATE PI_tblPurchasingOrder SET
         PRID = (SELECT MIN(R.DocumentID) FROM PI_tblPurchasingOrderDetail D INNER JOIN PI_tblPurchasingRequest R ON R.MRowID = D.PRMRowID WHERE D.MRowID = @MRowID),
@@ -1167,7 +1167,7 @@ BEGIN
         CASE WHEN OD.RowID IS NOT NULL OR ISNULL(@IRSMRowID, '') <> '' THEN 1 ELSE 0 END
     FROM PI_tblPurchasingDetailTmp T LEFT JOIN PI_tblPurchasingOrderDetail OD ON OD.RowID = T.PODRowID
         LEFT JOIN PI_tblPurchasingOrder O ON O.MRowID = OD.MRowID
-    WHERE T.SessionID = @SessionID
+    WHERE T.SessionID = @SessionID AND ISNULL(T.ItemID, '') <> ''
     DELETE FROM PI_tblPurchasingDetailTmp WHERE SessionID = @SessionID
     UPDATE PI_tblPurchasingItem SET POID = (SELECT MIN(POID) FROM PI_tblPurchasingItemDetail WHERE MRowID = @MRowID) WHERE MRowID = @MRowID
     EXEC PI_spPurchasingItem_Post @MRowID

@@ -6985,3 +6985,39 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('VPD', 'BaseAmtBefDisc', N'Tiền hàng', 100, 1, 0, 1, 'B', 70),
     ('VPD', 'BaseAmtVAT', N'Tiền thuế', 100, 1, 0, 1, 'B', 80)
 GO
+
+-- The print layout of the purchasing reports (PI menu's PI.2, the order's receipts POI) and documents (PR.1, PQ.1, PO.1,
+-- PI.1/.2, PT.1/.2 of the 007 print screens): one plain layout listing the rows of the report's table (data source
+-- CYVOTOR) under the branch and the report's name, kept in the row itself (IsSource) and written to Report\PI\PI_List.frx.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'PI.' + R.ReportID, R.ReportID, R.ReportName, 'PI', 'PI_List.frx', 1,
+    0x3C3F786D6C2076657273696F6E3D22312E302220656E636F64696E673D227574662D38223F3E3C5265706F72743E3C44696374696F6E6172793E3C4D7353716C44617461436F6E6E656374696F6E204E616D653D22436F6E6E656374696F6E2220436F6E6E656374696F6E537472696E673D22223E3C5461626C6544617461536F75726365204E616D653D224359564F544F522220416C6961733D224359564F544F52222F3E3C2F4D7353716C44617461436F6E6E656374696F6E3E3C2F44696374696F6E6172793E3C5265706F727450616765204E616D653D225061676531223E3C5265706F72745469746C6542616E64204E616D653D225265706F72745469746C6531223E3C546578744F626A656374204E616D653D2254657874312220546578743D225B4272616E63684E616D655D222F3E3C546578744F626A656374204E616D653D2254657874322220546578743D225B5265706F72744E616D655D222F3E3C2F5265706F72745469746C6542616E643E3C4461746142616E64204E616D653D224461746131222044617461536F757263653D224359564F544F52222F3E3C2F5265706F7274506167653E3C2F5265706F72743E,
+    0
+FROM (SELECT MenuID AS ReportID, MenuNameVN AS ReportName FROM AP_tblMenuList WHERE ModuleID = 'PI' AND ParentID = 'PI.2'
+    UNION ALL SELECT 'POI', N'Nhận hàng theo đơn đặt hàng' UNION ALL SELECT 'PR.1', N'Yêu cầu mua hàng'
+    UNION ALL SELECT 'PQ.1', N'Phiếu báo giá' UNION ALL SELECT 'PO.1', N'Đơn đặt hàng - PO' UNION ALL SELECT 'PI.1', N'Phiếu mua hàng'
+    UNION ALL SELECT 'PI.2', N'Phiếu nhập kho' UNION ALL SELECT 'PT.1', N'Phiếu trả hàng' UNION ALL SELECT 'PT.2', N'Phiếu xuất kho') R
+GO
+-- The lines of the pick lists of purchasing: materials of a sales order (SOPR, SOPO), of a master plan (MPPO), of a
+-- production plan (PBPO), purchase lines for invoices and cost allocations (PIVPD).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('SOPR', 'ItemID', N'Thành phẩm', 100, 1, 1, 0, NULL, 10), ('SOPR', 'MItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 20),
+    ('SOPR', 'MItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 30), ('SOPR', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 40),
+    ('SOPR', 'StoreID', N'Kho', 80, 1, 0, 0, NULL, 50), ('SOPR', 'Date2', N'Ngày cần', 90, 1, 0, 2, NULL, 60),
+    ('SOPR', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 70),
+    ('SOPO', 'ItemID', N'Thành phẩm', 100, 1, 1, 0, NULL, 10), ('SOPO', 'MItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 20),
+    ('SOPO', 'MItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 30), ('SOPO', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 40),
+    ('SOPO', 'StoreID', N'Kho', 80, 1, 0, 0, NULL, 50), ('SOPO', 'Date2', N'Ngày cần', 90, 1, 0, 2, NULL, 60),
+    ('SOPO', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 70),
+    ('MPPO', 'ObjectID', N'Nhà cung cấp', 100, 1, 1, 0, NULL, 10), ('MPPO', 'ItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 20),
+    ('MPPO', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 30), ('MPPO', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 40),
+    ('MPPO', 'Date2', N'Ngày cần', 90, 1, 0, 2, NULL, 50), ('MPPO', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 60),
+    ('MPPO', 'InvCost', N'Đơn giá', 100, 1, 1, 1, 'U', 70),
+    ('PBPO', 'MItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 10), ('PBPO', 'MItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 20),
+    ('PBPO', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 30), ('PBPO', 'Date2', N'Ngày cần', 90, 1, 0, 2, NULL, 40),
+    ('PBPO', 'InvQty', N'Kế hoạch', 100, 1, 1, 1, 'Q', 50), ('PBPO', 'InvQtyRM', N'Còn lại', 100, 1, 0, 1, 'Q', 60),
+    ('PIVPD', 'ItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 10), ('PIVPD', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 20),
+    ('PIVPD', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 30), ('PIVPD', 'InvQty', N'Số lượng', 100, 1, 1, 1, 'Q', 40),
+    ('PIVPD', 'InvCost', N'Đơn giá', 100, 1, 1, 1, 'U', 50), ('PIVPD', 'BaseAmtBefVAT', N'Tiền hàng', 100, 1, 1, 1, 'B', 60),
+    ('PIVPD', 'BaseAmtVAT', N'Tiền thuế', 100, 1, 1, 1, 'B', 70)
+GO

@@ -744,6 +744,26 @@ Public Class JS_ActionBar
         End Select
     End Sub
 
+    Private Sub BindingWrite(ByVal _Parent As Control)
+        If _Parent Is Nothing Then Exit Sub
+        Dim _Bound As New List(Of IBindableComponent)
+        For Each _Control As Control In _Parent.Controls
+            _Bound.Add(_Control)
+            ' Labels kept among a tab strip's items carry their own bindings.
+            If TypeOf _Control Is DevComponents.DotNetBar.SuperTabControl Then _Bound.AddRange(CType(_Control, DevComponents.DotNetBar.SuperTabControl).Tabs.OfType(Of IBindableComponent))
+            BindingWrite(_Control)
+        Next
+        For Each _Component As IBindableComponent In _Bound
+            For Each _Binding As Binding In _Component.DataBindings
+                ' A value its column cannot take (an empty number) leaves the row's own.
+                Try
+                    If _Binding.DataSource Is _bds Then _Binding.WriteValue()
+                Catch ex As Exception
+                End Try
+            Next
+        Next
+    End Sub
+
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' Any exception from a SaveClick handler jumps to L0 and is swallowed. The wait message is
         ' cleared and the main form re-enabled either way.
@@ -753,6 +773,9 @@ Public Class JS_ActionBar
         ' clicking elsewhere while the save runs.
         If Not Common.AP_MainForm Is Nothing Then Common.AP_MainForm.Enabled = False
         RaiseEvent SaveClick(btnSave, e)
+        ' Mono's BindingSource.EndEdit leaves the controls' values out of the current row, where .NET
+        ' writes them; a saved document's values are written into its row of the list here.
+        If Status = 1 Then BindingWrite(FindForm())
 L0:
         Me.WaitHide()
         If Not Common.AP_MainForm Is Nothing Then Common.AP_MainForm.Enabled = True

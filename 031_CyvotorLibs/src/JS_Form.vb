@@ -201,6 +201,25 @@ Public Class JS_Form
         ' them.
         Me.KeyPreview = True
     End Sub
+    ''' <summary>
+    ''' Mono's bindings throw when a new row's DBNull reaches a date, number or check box; the control gets
+    ''' the type's empty value instead (a date: today), as the screens then set it.
+    ''' </summary>
+    Private Sub Me_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        BindingNull(Me)
+    End Sub
+    Private Sub BindingNull(ByVal _Parent As Control)
+        For Each _Control As Control In _Parent.Controls
+            For Each _Binding As Binding In _Control.DataBindings
+                AddHandler _Binding.Format, AddressOf BindingNullFormat
+            Next
+            BindingNull(_Control)
+        Next
+    End Sub
+    Private Shared Sub BindingNullFormat(ByVal sender As Object, ByVal e As ConvertEventArgs)
+        If e.Value IsNot DBNull.Value OrElse e.DesiredType Is Nothing OrElse Not e.DesiredType.IsValueType Then Exit Sub
+        e.Value = If(e.DesiredType Is GetType(Date), CObj(Today), Activator.CreateInstance(e.DesiredType))
+    End Sub
     Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter And e.Shift = False Then
             ' Grids, rich text and multiline text boxes keep Enter for themselves instead of

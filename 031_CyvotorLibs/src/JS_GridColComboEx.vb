@@ -203,7 +203,9 @@ Public Class JS_GridColComboExCell
 
     Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
         MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
-        Dim _Edit As JS_GridColComboExEdit = CType(DataGridView.EditingControl, JS_GridColComboExEdit)
+        ' Mono's text box cell puts its own editing control in place, which then edits the value.
+        Dim _Edit As JS_GridColComboExEdit = TryCast(DataGridView.EditingControl, JS_GridColComboExEdit)
+        If _Edit Is Nothing Then Exit Sub
         CType(OwningColumn, JS_GridColComboEx).EditInit(_Edit)
         _Edit.Text = Funs.JS_fIsNull(Value, "").ToString
     End Sub
