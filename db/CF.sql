@@ -251,7 +251,8 @@ AS
 BEGIN
     DECLARE @SQL nvarchar(max)
     SET @SQL = 'SELECT * FROM (SELECT O.ObjectID, O.ObjectName, O.Address, O.TAXCode, O.Tel, O.Contact, O.CodeID, O.DepartmentID, O.UserID, '
-        + 'O.PaymentID, O.DebtRecAcctID, O.DebtPayAcctID, O.IsCustomer, O.IsVendor, O.IsEmployee, O.IsLocked, CONVERT(BIT, 1) AS IsRead, '
+        + 'O.PaymentID, O.DebtRecAcctID, O.DebtPayAcctID, O.Email, O.NationID, O.ACode1ID, O.ACode2ID, O.ACode3ID, O.ACode4ID, O.ACode5ID, '
+        + 'O.InvForm, O.InvCode, O.InvSeri, O.Buyer, O.IsOversea, O.IsCustomer, O.IsVendor, O.IsEmployee, O.IsLocked, CONVERT(BIT, 1) AS IsRead, '
         + 'CONVERT(BIT, CASE WHEN ISNULL(U.IsAdmin, 0) = 1 OR ISNULL(O.UserID, '''') IN ('''', @UserID) THEN 1 ELSE 0 END) AS IsWrite '
         + 'FROM CF_tblObjectList O LEFT JOIN AP_tblUserList U ON U.UserID = @UserID) AS O ' + ISNULL(@Where, '') + ' ORDER BY ObjectID'
     EXEC sp_executesql @SQL, N'@UserID nvarchar(50)', @UserID = @UserID

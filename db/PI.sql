@@ -262,7 +262,7 @@ END
 GO
 CREATE PROCEDURE PI_spPurchasingOrderDetail_Load @MRowID nvarchar(50), @TransID nvarchar(50) = NULL
 AS
-    SELECT D.*, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.IsDimension, C.Acreage FROM PI_tblPurchasingOrderDetail D LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID LEFT JOIN CF_tblItemColorList C ON C.ColorID = D.ColorID WHERE (D.MRowID = @MRowID) ORDER BY D.iRow
+    SELECT D.*, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, ISNULL(C.IsDimension, CONVERT(bit, 0)) AS IsDimension, ISNULL(C.Acreage, 0) AS Acreage FROM PI_tblPurchasingOrderDetail D LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID LEFT JOIN CF_tblItemColorList C ON C.ColorID = D.ColorID WHERE (D.MRowID = @MRowID) ORDER BY D.iRow
 GO
 -- Purchases (PI) and returns to suppliers (PT, IsPT).
 CREATE TABLE PI_tblPurchasingItem (
@@ -395,7 +395,7 @@ END
 GO
 CREATE PROCEDURE PI_spPurchasingItemDetail_Load @MRowID nvarchar(50), @TransID nvarchar(50) = NULL
 AS
-    SELECT D.*, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID, I.IsDimension, C.Acreage FROM PI_tblPurchasingItemDetail D LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID LEFT JOIN CF_tblItemColorList C ON C.ColorID = D.ColorID WHERE (D.MRowID = @MRowID) ORDER BY D.iRow
+    SELECT D.*, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.PkgUMID, ISNULL(C.IsDimension, CONVERT(bit, 0)) AS IsDimension, ISNULL(C.Acreage, 0) AS Acreage FROM PI_tblPurchasingItemDetail D LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID LEFT JOIN CF_tblItemColorList C ON C.ColorID = D.ColorID WHERE (D.MRowID = @MRowID) ORDER BY D.iRow
 GO
 -- Purchase invoices (VP), cost allocations onto purchases (PA), purchase prices (BPM).
 CREATE TABLE PI_tblPurchasingInvoice (
@@ -650,8 +650,8 @@ BEGIN
         ISNULL(T.BaseAmtVAT, 0) AS BaseAmtVAT, ISNULL(T.OrglAmtBefVAT, 0) + ISNULL(T.OrglAmtVAT, 0) AS OrglAmtAftVAT,
         ISNULL(T.BaseAmtBefVAT, 0) + ISNULL(T.BaseAmtVAT, 0) AS BaseAmtAftVAT, ISNULL(T.InvAcctID, I.InvAcctID) AS InvAcctID,
         ISNULL(T.ScopePer, 0) AS ScopePer, T.Date1, T.Date2, ISNULL(T.Remarks, '') AS Remarks, ISNULL(T.iRow, 0) AS iRow,
-        ISNULL(T.iLock, 0) AS iLock, I.ItemName, I.InvUMID, I.VolUMID, I.PkgUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.IsDimension,
-        C.Acreage
+        ISNULL(T.iLock, 0) AS iLock, I.ItemName, I.InvUMID, I.VolUMID, I.PkgUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor,
+        ISNULL(C.IsDimension, CONVERT(bit, 0)) AS IsDimension, ISNULL(C.Acreage, 0) AS Acreage
     FROM #Out T LEFT JOIN CF_tblItemList I ON I.ItemID = T.ItemID LEFT JOIN CF_tblItemColorList C ON C.ColorID = T.ColorID
         LEFT JOIN PI_tblPurchasingOrder O ON O.MRowID = T.POMRowID
     ORDER BY T.iRow, T.ItemID

@@ -7021,3 +7021,8 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('PIVPD', 'InvCost', N'Đơn giá', 100, 1, 1, 1, 'U', 50), ('PIVPD', 'BaseAmtBefVAT', N'Tiền hàng', 100, 1, 1, 1, 'B', 60),
     ('PIVPD', 'BaseAmtVAT', N'Tiền thuế', 100, 1, 1, 1, 'B', 70)
 GO
+-- The tick column of the purchasing lists, shown where a pick list takes the ticked documents.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('PR', 'Selected', N'Chọn', 30, 0, 0, 4, NULL, 0), ('PQ', 'Selected', N'Chọn', 30, 0, 0, 4, NULL, 0),
+    ('PO', 'Selected', N'Chọn', 30, 0, 0, 4, NULL, 0), ('PI', 'Selected', N'Chọn', 30, 0, 0, 4, NULL, 0)
+GO

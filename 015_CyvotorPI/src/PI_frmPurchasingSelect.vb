@@ -38,6 +38,7 @@ Public Class PI_frmPurchasingSelect
             .IsUseSearchBar = True
             .IsUseSummaryBar = False
             .ReadOnly = False
+            .Columns("Selected").Visible = True
             .CreatePanel()
             .CreateCheck("Selected")
             .SQLException = "(P.iApp>=1)"
