@@ -597,14 +597,19 @@ AS
     WHERE (U.UserID LIKE @UserID) AND (U.IsGroup = 0)
     ORDER BY U.UserID
 GO
+-- IsERP, which the calendar needs before it shows anything, is on when any of the ERP kinds is.
 CREATE PROCEDURE AP_spScheduleAllow_Save @UserID nvarchar(50), @IsSO bit, @IsPO bit, @IsPP bit, @IsPM bit, @IsOM bit, @IsFM bit, @IsHRM bit
 AS
+BEGIN
+    DECLARE @IsERP bit
+    SET @IsERP = CASE WHEN @IsSO = 1 OR @IsPO = 1 OR @IsPP = 1 OR @IsPM = 1 OR @IsOM = 1 OR @IsFM = 1 THEN 1 ELSE 0 END
     IF EXISTS (SELECT 1 FROM AP_tblScheduleAllow WHERE UserID = @UserID)
-        UPDATE AP_tblScheduleAllow SET IsSO = @IsSO, IsPO = @IsPO, IsPP = @IsPP, IsPM = @IsPM, IsOM = @IsOM, IsFM = @IsFM, IsHRM = @IsHRM
-        WHERE UserID = @UserID
+        UPDATE AP_tblScheduleAllow SET IsSO = @IsSO, IsPO = @IsPO, IsPP = @IsPP, IsPM = @IsPM, IsOM = @IsOM, IsFM = @IsFM, IsHRM = @IsHRM,
+            IsERP = @IsERP WHERE UserID = @UserID
     ELSE
-        INSERT INTO AP_tblScheduleAllow (UserID, IsSO, IsPO, IsPP, IsPM, IsOM, IsFM, IsHRM)
-        VALUES (@UserID, @IsSO, @IsPO, @IsPP, @IsPM, @IsOM, @IsFM, @IsHRM)
+        INSERT INTO AP_tblScheduleAllow (UserID, IsSO, IsPO, IsPP, IsPM, IsOM, IsFM, IsHRM, IsERP)
+        VALUES (@UserID, @IsSO, @IsPO, @IsPP, @IsPM, @IsOM, @IsFM, @IsHRM, @IsERP)
+END
 GO
 CREATE PROCEDURE AP_spChartList @GroupID nvarchar(20), @iApp tinyint, @UserID nvarchar(50)
 AS
@@ -1239,4 +1244,436 @@ BEGIN
             OR EXISTS (SELECT 1 FROM AP_tblUserMap G WHERE G.UserID = U.UserID AND G.GroupID = @GroupID))
     ORDER BY U.UserID
 END
+GO
+
+------------------------------------------------------------------------------------------------------------------------
+-- Shared selectors and dialogs of 021_CyvotorALL: code changes, document number changes, list picks, item lines
+------------------------------------------------------------------------------------------------------------------------
+-- The lists whose code JS_frmCFIDChange renumbers (its TransID is CFID): the list's table and key, and which columns hold
+-- the code in the other tables (ColumnLike, in tables named like TableLike).
+CREATE TABLE AP_tblCFIDList (
+    CFID nvarchar(50) NOT NULL PRIMARY KEY,
+    MasterTable nvarchar(128) NOT NULL,
+    KeyColumn nvarchar(128) NOT NULL,
+    ColumnLike nvarchar(128) NOT NULL,
+    TableLike nvarchar(128) NOT NULL DEFAULT '%'
+)
+GO
+-- Gives the code @ID1 of the list @CFID the code @ID2 in every table that holds it (the list's own row, its children's
+-- ParentID and the users' rights included). When @ID2 already exists, the row of @ID1 goes and its data joins @ID2.
+CREATE PROCEDURE AP_spCodeMove @CFID nvarchar(50), @ID1 nvarchar(50), @ID2 nvarchar(50)
+AS
+BEGIN
+    DECLARE @Master nvarchar(128), @Key nvarchar(128), @ColumnLike nvarchar(128), @TableLike nvarchar(128)
+    DECLARE @Table nvarchar(128), @Column nvarchar(128), @SQL nvarchar(max)
+    SET @Master = NULL
+    SELECT @Master = MasterTable, @Key = KeyColumn, @ColumnLike = ColumnLike, @TableLike = TableLike FROM AP_tblCFIDList WHERE CFID = @CFID
+    IF @Master IS NULL
+    BEGIN
+        RAISERROR ('AP_spCodeMove: unknown list %s.', 16, 1, @CFID)
+        RETURN
+    END
+    SET @SQL = 'DELETE FROM [' + @Master + '] WHERE [' + @Key + '] = @ID1 AND EXISTS (SELECT 1 FROM [' + @Master + '] X WHERE X.[' + @Key + '] = @ID2)'
+    EXEC sp_executesql @SQL, N'@ID1 nvarchar(50), @ID2 nvarchar(50)', @ID1 = @ID1, @ID2 = @ID2
+    SELECT C.TABLE_NAME, C.COLUMN_NAME INTO #CodeColumns
+    FROM INFORMATION_SCHEMA.COLUMNS C INNER JOIN INFORMATION_SCHEMA.TABLES T ON T.TABLE_NAME = C.TABLE_NAME
+    WHERE (T.TABLE_TYPE = 'BASE TABLE') AND (C.TABLE_NAME NOT LIKE 'z%')
+        AND ((C.TABLE_NAME LIKE @TableLike AND C.COLUMN_NAME LIKE @ColumnLike) OR (C.TABLE_NAME = @Master AND C.COLUMN_NAME = 'ParentID'))
+    WHILE EXISTS (SELECT 1 FROM #CodeColumns)
+    BEGIN
+        SELECT TOP 1 @Table = TABLE_NAME, @Column = COLUMN_NAME FROM #CodeColumns ORDER BY TABLE_NAME, COLUMN_NAME
+        SET @SQL = 'UPDATE [' + @Table + '] SET [' + @Column + '] = @ID2 WHERE [' + @Column + '] = @ID1'
+        EXEC sp_executesql @SQL, N'@ID1 nvarchar(50), @ID2 nvarchar(50)', @ID1 = @ID1, @ID2 = @ID2
+        DELETE FROM #CodeColumns WHERE TABLE_NAME = @Table AND COLUMN_NAME = @Column
+    END
+    DROP TABLE #CodeColumns
+    UPDATE AP_tblUserAllow SET CodeID = @ID2 WHERE CFID = @CFID AND CodeID = @ID1
+        AND NOT EXISTS (SELECT 1 FROM AP_tblUserAllow X WHERE X.UserID = AP_tblUserAllow.UserID AND X.CFID = @CFID AND X.CodeID = @ID2)
+    DELETE FROM AP_tblUserAllow WHERE CFID = @CFID AND CodeID = @ID1
+END
+GO
+CREATE PROCEDURE AP_spDepartmentList_Move @ID1 nvarchar(50), @ID2 nvarchar(50), @IsDel bit = 1, @OutputName nvarchar(100) = ''
+AS
+    EXEC AP_spCodeMove 'DepartmentID', @ID1, @ID2
+GO
+-- A document's new number (JS_frmEntryIDChange): its own row, found through AP_tblAutomaticSetup, and every row other
+-- tables keep of it under its MRowID (journal entry, debts, alerts) take @EntryID2 in place of @EntryID1.
+CREATE PROCEDURE AP_spEntryIDChanged @TransID nvarchar(50), @MRowID nvarchar(50), @EntryID1 nvarchar(50), @EntryID2 nvarchar(50)
+AS
+BEGIN
+    DECLARE @Master nvarchar(128), @Primary nvarchar(128), @Row nvarchar(128), @Table nvarchar(128), @SQL nvarchar(max)
+    SET @Master = NULL
+    SELECT @Master = MasterTable, @Primary = ISNULL(PrimaryID, 'DocumentID'), @Row = ISNULL(MRowID, 'MRowID') FROM AP_tblAutomaticSetup WHERE RunID = @TransID
+    IF @Master IS NULL
+    BEGIN
+        RAISERROR ('AP_spEntryIDChanged: no document table for %s.', 16, 1, @TransID)
+        RETURN
+    END
+    SET @SQL = 'UPDATE [' + @Master + '] SET [' + @Primary + '] = @EntryID2 WHERE [' + @Row + '] = @MRowID'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50), @EntryID2 nvarchar(50)', @MRowID = @MRowID, @EntryID2 = @EntryID2
+    SELECT C.TABLE_NAME INTO #DocTables
+    FROM INFORMATION_SCHEMA.COLUMNS C INNER JOIN INFORMATION_SCHEMA.COLUMNS R ON R.TABLE_NAME = C.TABLE_NAME AND R.COLUMN_NAME = 'MRowID'
+        INNER JOIN INFORMATION_SCHEMA.TABLES T ON T.TABLE_NAME = C.TABLE_NAME
+    WHERE (C.COLUMN_NAME = 'DocumentID') AND (T.TABLE_TYPE = 'BASE TABLE') AND (C.TABLE_NAME NOT LIKE 'z%') AND (C.TABLE_NAME <> @Master)
+    WHILE EXISTS (SELECT 1 FROM #DocTables)
+    BEGIN
+        SELECT TOP 1 @Table = TABLE_NAME FROM #DocTables ORDER BY TABLE_NAME
+        SET @SQL = 'UPDATE [' + @Table + '] SET DocumentID = @EntryID2 WHERE MRowID = @MRowID AND DocumentID = @EntryID1'
+        EXEC sp_executesql @SQL, N'@MRowID nvarchar(50), @EntryID1 nvarchar(50), @EntryID2 nvarchar(50)', @MRowID = @MRowID, @EntryID1 = @EntryID1, @EntryID2 = @EntryID2
+        DELETE FROM #DocTables WHERE TABLE_NAME = @Table
+    END
+    DROP TABLE #DocTables
+END
+GO
+-- The codes of the list @CFID the user may pick (JS_frmListSelect): Selected, the code under the list's name and its name,
+-- with the caller's @SQLFillter; lists with rights show those the user may read.
+CREATE PROCEDURE AP_spSessionList_Load @CFID nvarchar(50), @UserID nvarchar(50), @SQLFillter nvarchar(max) = ''
+AS
+BEGIN
+    DECLARE @Src nvarchar(200), @Col nvarchar(50), @Name nvarchar(50), @SQL nvarchar(max)
+    SELECT @Src = NULL, @Col = @CFID
+    SELECT @Src = CASE @CFID WHEN 'BranchID' THEN 'AP_ftBranchList(@UserID)' WHEN 'DepartmentID' THEN 'AP_ftDepartmentList(@UserID)'
+        WHEN 'StoreID' THEN 'CF_ftStoreList(@UserID)' WHEN 'ItemGrpID' THEN 'CF_tblItemGrpList' WHEN 'TransID' THEN 'AP_tblTransList'
+        WHEN 'ShiftID' THEN 'HC_tblShiftList' WHEN 'JobTitleID' THEN 'HC_tblJobTitleList' WHEN 'CostID' THEN 'CF_tblCostList'
+        WHEN 'JobID' THEN 'CF_tblJobList' ELSE NULL END,
+        @Name = CASE @CFID WHEN 'TransID' THEN 'TransNameVN' ELSE REPLACE(@CFID, 'ID', 'Name') END
+    IF @CFID IN ('AccountID', 'CashAcctID', 'AcctID') SELECT @Src = 'CF_tblAccountList', @Col = 'AccountID', @Name = 'AccountName'
+    IF @Src IS NULL
+    BEGIN
+        RAISERROR ('AP_spSessionList_Load: unknown list %s.', 16, 1, @CFID)
+        RETURN
+    END
+    SET @SQL = 'SELECT CONVERT(BIT, 0) AS Selected, L.' + @Col + ' AS [' + @CFID + '], L.' + @Name + ' FROM ' + @Src + ' L WHERE (1 = 1)'
+        + CASE WHEN ISNULL(@SQLFillter, '') <> '' THEN ' AND (' + @SQLFillter + ')' ELSE '' END
+        + CASE WHEN @Src LIKE '%(@UserID)' THEN ' AND (L.IsRead = 1)' ELSE '' END + ' ORDER BY L.' + @Col
+    EXEC sp_executesql @SQL, N'@UserID nvarchar(50)', @UserID = @UserID
+END
+GO
+-- Free text kept with a document (021 AL_frmDocumentText); the order prints read it.
+CREATE TABLE AP_tblDocumentText (
+    MRowID nvarchar(50) NOT NULL PRIMARY KEY,
+    TransID nvarchar(50) NULL,
+    DocText nvarchar(max) NULL,
+    UserID nvarchar(50) NULL,
+    ModifiedDate datetime NOT NULL DEFAULT GETDATE()
+)
+GO
+CREATE PROCEDURE AP_spDocumentText_Save @MRowID nvarchar(50), @TransID nvarchar(50), @DocText nvarchar(max), @UserID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM AP_tblDocumentText WHERE MRowID = @MRowID
+    INSERT INTO AP_tblDocumentText (MRowID, TransID, DocText, UserID) VALUES (@MRowID, @TransID, @DocText, @UserID)
+END
+GO
+-- Item lines a screen hands over under its SessionID (021 AP_ItemList; AP_ItemDetailBal adds lot and serial): the stock
+-- print and the stock checks read them. iData tells the kind of lines.
+CREATE TABLE AP_tblItemList (
+    RowID int IDENTITY(1, 1) NOT NULL PRIMARY KEY,
+    SessionID nvarchar(50) NOT NULL,
+    BranchID nvarchar(50) NULL,
+    MRowID nvarchar(50) NULL,
+    iData tinyint NOT NULL DEFAULT 0,
+    InvAcctID nvarchar(50) NULL,
+    StoreID nvarchar(50) NULL,
+    LocationID nvarchar(50) NULL,
+    ItemID nvarchar(50) NOT NULL,
+    ColorID nvarchar(50) NULL,
+    ItemSize int NOT NULL DEFAULT 0,
+    InvQty decimal(28, 4) NOT NULL DEFAULT 0,
+    VolQty decimal(28, 4) NOT NULL DEFAULT 0,
+    LotID nvarchar(50) NULL,
+    ItemSeri nvarchar(50) NULL
+)
+GO
+CREATE PROCEDURE AP_spItemList_Save @SessionID nvarchar(50), @BranchID nvarchar(50), @MRowID nvarchar(50), @iData tinyint, @InvAcctID nvarchar(50),
+    @StoreID nvarchar(50), @LocationID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50), @ItemSize int, @InvQty decimal(28, 4),
+    @VolQty decimal(28, 4), @LotID nvarchar(50) = NULL, @ItemSeri nvarchar(50) = NULL
+AS
+    INSERT INTO AP_tblItemList (SessionID, BranchID, MRowID, iData, InvAcctID, StoreID, LocationID, ItemID, ColorID, ItemSize, InvQty, VolQty, LotID, ItemSeri)
+    VALUES (@SessionID, @BranchID, @MRowID, ISNULL(@iData, 0), @InvAcctID, @StoreID, @LocationID, @ItemID, ISNULL(@ColorID, ''), ISNULL(@ItemSize, 0),
+        ISNULL(@InvQty, 0), ISNULL(@VolQty, 0), @LotID, @ItemSeri)
+GO
+CREATE PROCEDURE AP_spItemList_Del @SessionID nvarchar(50)
+AS
+    DELETE FROM AP_tblItemList WHERE SessionID = @SessionID
+GO
+-- The session's lines that want more than the store holds, the document @MRowID's own moves left out (when it is edited).
+CREATE PROCEDURE AP_spItemList_BalCheck @SessionID nvarchar(50), @BranchID nvarchar(50) = '', @MRowID nvarchar(50) = '', @iData tinyint = 0
+AS
+    SELECT L.StoreID, L.ItemID, I.ItemName, I.InvUMID, L.ColorID, L.ItemSize, SUM(L.InvQty) AS InvQty,
+        ISNULL((SELECT SUM(V.InvQty) FROM IV_vwInventoryMove V WHERE V.StoreID = L.StoreID AND V.ItemID = L.ItemID AND V.ColorID = ISNULL(L.ColorID, '')
+            AND V.ItemSize = CONVERT(nvarchar(50), L.ItemSize) AND V.MRowID <> ISNULL(@MRowID, '')), 0) AS BalQty
+    FROM AP_tblItemList L LEFT JOIN CF_tblItemList I ON I.ItemID = L.ItemID
+    WHERE (L.SessionID = @SessionID)
+    GROUP BY L.StoreID, L.ItemID, I.ItemName, I.InvUMID, L.ColorID, L.ItemSize
+    HAVING SUM(L.InvQty) > ISNULL((SELECT SUM(V.InvQty) FROM IV_vwInventoryMove V WHERE V.StoreID = L.StoreID AND V.ItemID = L.ItemID
+        AND V.ColorID = ISNULL(L.ColorID, '') AND V.ItemSize = CONVERT(nvarchar(50), L.ItemSize) AND V.MRowID <> ISNULL(@MRowID, '')), 0)
+GO
+-- The session's lines whose store, once they are taken out, is at or below the item's safety stock there.
+CREATE PROCEDURE AP_spItemList_Alert @SessionID nvarchar(50), @BranchID nvarchar(50) = '', @MRowID nvarchar(50) = '', @iData tinyint = 0
+AS
+    SELECT L.StoreID, L.ItemID, I.ItemName, I.InvUMID, S.InvQtyMin,
+        ISNULL((SELECT SUM(V.InvQty) FROM IV_vwInventoryMove V WHERE V.StoreID = L.StoreID AND V.ItemID = L.ItemID AND V.MRowID <> ISNULL(@MRowID, '')), 0)
+            - SUM(L.InvQty) AS BalQty
+    FROM AP_tblItemList L INNER JOIN IV_tblSafetyStock S ON S.StoreID = L.StoreID AND S.ItemID = L.ItemID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = L.ItemID
+    WHERE (L.SessionID = @SessionID)
+    GROUP BY L.StoreID, L.ItemID, I.ItemName, I.InvUMID, S.InvQtyMin
+    HAVING ISNULL((SELECT SUM(V.InvQty) FROM IV_vwInventoryMove V WHERE V.StoreID = L.StoreID AND V.ItemID = L.ItemID
+        AND V.MRowID <> ISNULL(@MRowID, '')), 0) - SUM(L.InvQty) <= S.InvQtyMin
+GO
+CREATE PROCEDURE AP_spItemDetailBal_Save @SessionID nvarchar(50), @BranchID nvarchar(50), @MRowID nvarchar(50), @iData tinyint, @InvAcctID nvarchar(50),
+    @StoreID nvarchar(50), @LocationID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50), @ItemSize int, @InvQty decimal(28, 4),
+    @VolQty decimal(28, 4), @LotID nvarchar(50), @ItemSeri nvarchar(50)
+AS
+    EXEC AP_spItemList_Save @SessionID, @BranchID, @MRowID, @iData, @InvAcctID, @StoreID, @LocationID, @ItemID, @ColorID, @ItemSize, @InvQty, @VolQty, @LotID, @ItemSeri
+GO
+CREATE PROCEDURE AP_spItemDetailBal_Del @SessionID nvarchar(50)
+AS
+    EXEC AP_spItemList_Del @SessionID
+GO
+CREATE PROCEDURE AP_spItemDetailBal_BalCheck @SessionID nvarchar(50), @BranchID nvarchar(50) = '', @MRowID nvarchar(50) = '', @iData tinyint = 0
+AS
+    EXEC AP_spItemList_BalCheck @SessionID, @BranchID, @MRowID, @iData
+GO
+
+------------------------------------------------------------------------------------------------------------------------
+-- The start page's calendar (025 AP_frmMenu): what falls due from @Date1 to @Date2
+------------------------------------------------------------------------------------------------------------------------
+-- Fills the caller's #ScheduleLine with the lines due in the days @Date1..@Date2, of the kinds like @TransID: SO goods to
+-- deliver on open sales orders, PO goods to receive on open purchase orders, PMF/OMF products to finish and PMM/OMM
+-- materials to issue on open production and processing orders, FMO maintenance items planned and not yet done.
+CREATE PROCEDURE AP_spScheduleLine @TransID nvarchar(50), @Date1 datetime, @Date2 datetime
+AS
+BEGIN
+    DECLARE @Day1 datetime, @Day2 datetime
+    SELECT @Day1 = CONVERT(date, @Date1), @Day2 = CONVERT(date, @Date2)
+    INSERT INTO #ScheduleLine (TransID, MRowID, DocumentID, DocumentDate, ObjectID, ObjectName, ItemID, ItemName, DueDate, InvQty)
+    SELECT 'SO', G.MRowID, G.DocumentID, G.DocumentDate, G.CusObjectID, O.ObjectName, D.ItemID, I.ItemName, CONVERT(date, D.Date2), D.InvQty
+    FROM SI_tblSellingOrder G INNER JOIN SI_tblSellingOrderDetail D ON D.MRowID = G.MRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.CusObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE (G.IsClosed = 0) AND (G.iStatus < 2) AND (CONVERT(date, D.Date2) BETWEEN @Day1 AND @Day2)
+    UNION ALL
+    SELECT 'PO', G.MRowID, G.DocumentID, G.DocumentDate, G.VenObjectID, O.ObjectName, D.ItemID, I.ItemName, CONVERT(date, D.Date2), D.InvQty
+    FROM PI_tblPurchasingOrder G INNER JOIN PI_tblPurchasingOrderDetail D ON D.MRowID = G.MRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.VenObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE (G.IsClosed = 0) AND (G.iStatus < 2) AND (CONVERT(date, D.Date2) BETWEEN @Day1 AND @Day2)
+    UNION ALL
+    SELECT G.TransID + 'F', G.MRowID, G.DocumentID, G.DocumentDate, G.ObjectID, O.ObjectName, D.FItemID, I.ItemName, CONVERT(date, D.Date2), D.InvQty
+    FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderF D ON D.MRowID = G.MRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID
+    WHERE (G.IsClosed = 0) AND (G.iStatus < 2) AND (G.TransID IN ('PM', 'OM')) AND (CONVERT(date, D.Date2) BETWEEN @Day1 AND @Day2)
+    UNION ALL
+    SELECT G.TransID + 'M', G.MRowID, G.DocumentID, G.DocumentDate, G.ObjectID, O.ObjectName, D.MItemID, I.ItemName, CONVERT(date, D.Date1), D.InvQty
+    FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderM D ON D.MRowID = G.MRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.MItemID
+    WHERE (G.IsClosed = 0) AND (G.iStatus < 2) AND (G.TransID IN ('PM', 'OM')) AND (CONVERT(date, D.Date1) BETWEEN @Day1 AND @Day2)
+    UNION ALL
+    SELECT 'FMO', G.MRowID, G.AssetID, G.PlanDate1, G.AssetID, A.AssetName, D.DetailID, L.DetailName, CONVERT(date, D.PlanDate), 1
+    FROM FM_tblMaintenancePlan G INNER JOIN FM_tblMaintenancePlanDetail D ON D.MRowID = G.MRowID
+        LEFT JOIN FM_tblAssetList A ON A.AssetID = G.AssetID LEFT JOIN FM_tblDetailList L ON L.DetailID = D.DetailID
+    WHERE (G.IsClosed = 0) AND (CONVERT(date, D.PlanDate) BETWEEN @Day1 AND @Day2)
+        AND NOT EXISTS (SELECT 1 FROM FM_tblMaintenanceResultDetail R WHERE R.PlanRowID = D.RowID)
+    DELETE FROM #ScheduleLine WHERE TransID NOT LIKE @TransID
+END
+GO
+-- The calendar's entries: for each day and kind, how many documents fall due and their quantity, day by day.
+CREATE PROCEDURE AP_spSchedule @TransID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime
+AS
+BEGIN
+    CREATE TABLE #ScheduleLine (TransID nvarchar(10), MRowID nvarchar(50), DocumentID nvarchar(50), DocumentDate datetime, ObjectID nvarchar(50),
+        ObjectName nvarchar(250), ItemID nvarchar(50), ItemName nvarchar(250), DueDate datetime, InvQty decimal(28, 4))
+    EXEC AP_spScheduleLine @TransID, @Date1, @Date2
+    SELECT DueDate, TransID, COUNT(DISTINCT MRowID) AS iCount, SUM(InvQty) AS InvQty FROM #ScheduleLine
+    GROUP BY DueDate, TransID ORDER BY DueDate, TransID
+    DROP TABLE #ScheduleLine
+END
+GO
+-- The calendar's detail (its Xem chi tiết): every line of those entries, into [z<OutputName>_AP_tmpSchedule].
+CREATE PROCEDURE AP_rptSchedule @TransID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300)
+    SET @T = 'z' + @OutputName + '_AP_tmpSchedule'
+    CREATE TABLE #ScheduleLine (TransID nvarchar(10), MRowID nvarchar(50), DocumentID nvarchar(50), DocumentDate datetime, ObjectID nvarchar(50),
+        ObjectName nvarchar(250), ItemID nvarchar(50), ItemName nvarchar(250), DueDate datetime, InvQty decimal(28, 4))
+    EXEC AP_spScheduleLine @TransID, @Date1, @Date2
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    EXEC ('SELECT L.DueDate, L.TransID, T.TransNameVN, L.DocumentID, L.DocumentDate, L.ObjectID, L.ObjectName, L.ItemID, L.ItemName, L.InvQty, L.MRowID '
+        + 'INTO [' + @T + '] FROM #ScheduleLine L LEFT JOIN AP_tblTransList T ON T.TransID = LEFT(L.TransID, 2) ORDER BY L.DueDate, L.TransID, L.DocumentID')
+    DROP TABLE #ScheduleLine
+END
+GO
+-- The save path every entry screen takes (Libs). Required fields of a form (JS_ControlRequire, JS_frmControlRequire,
+-- F12): every JS_Combo and JS_TextBox of the form is registered by name, and those marked IsRequire are checked
+-- before a save.
+CREATE TABLE AP_tblControlRequire (
+    FormName nvarchar(100) NOT NULL,
+    ControlName nvarchar(100) NOT NULL,
+    IsSystem bit NOT NULL DEFAULT 0,
+    IsRequire bit NOT NULL DEFAULT 0,
+    PRIMARY KEY (FormName, ControlName)
+)
+GO
+CREATE PROCEDURE AP_spControlRequire_Load @FormName nvarchar(100)
+AS
+    SELECT ControlName, IsSystem, IsRequire FROM AP_tblControlRequire WHERE FormName = @FormName ORDER BY ControlName
+GO
+CREATE PROCEDURE AP_spControlRequire_Get @FormName nvarchar(100)
+AS
+    SELECT ControlName, IsSystem, IsRequire FROM AP_tblControlRequire WHERE (FormName = @FormName) AND (IsRequire = 1)
+GO
+-- @IsControlSave = 1 registers a control and keeps what is already set for it; 0 saves a row of the setup grid.
+CREATE PROCEDURE AP_spControlRequire_Save @FormName nvarchar(100), @ControlName nvarchar(100), @IsSystem bit, @IsRequire bit,
+    @IsControlSave bit
+AS
+BEGIN
+    IF NOT EXISTS (SELECT 1 FROM AP_tblControlRequire WHERE FormName = @FormName AND ControlName = @ControlName)
+        INSERT INTO AP_tblControlRequire (FormName, ControlName, IsSystem, IsRequire) VALUES (@FormName, @ControlName, @IsSystem, @IsRequire)
+    ELSE IF @IsControlSave = 0
+        UPDATE AP_tblControlRequire SET IsSystem = @IsSystem, IsRequire = @IsRequire
+        WHERE FormName = @FormName AND ControlName = @ControlName
+END
+GO
+CREATE PROCEDURE AP_spControlRequire_Del @FormName nvarchar(100)
+AS
+    DELETE FROM AP_tblControlRequire WHERE FormName = @FormName
+GO
+-- A document's state (Libs JS_Entry) in the master table its TransID keeps its documents in (AP_tblAutomaticSetup).
+-- A table without one of the state columns reads 0 (or '' for the creator) there.
+CREATE PROCEDURE AP_spEntryInfo @TransID nvarchar(50), @MRowID nvarchar(50)
+AS
+BEGIN
+    DECLARE @Table nvarchar(128), @Key nvarchar(128), @SQL nvarchar(max)
+    SELECT @Table = MasterTable, @Key = ISNULL(MRowID, 'MRowID') FROM AP_tblAutomaticSetup WHERE RunID = @TransID
+    IF @Table IS NULL
+    BEGIN
+        SELECT CONVERT(tinyint, 0) AS iApp, CONVERT(tinyint, 0) AS iStatus, CONVERT(bit, 0) AS IsLocked, CONVERT(bit, 0) AS IsClosed,
+            CONVERT(nvarchar(50), '') AS CreatorID WHERE 1 = 0
+        RETURN
+    END
+    SET @SQL = 'SELECT ' + CASE WHEN COL_LENGTH(@Table, 'iApp') IS NULL THEN 'CONVERT(tinyint, 0)' ELSE 'ISNULL(iApp, 0)' END + ' AS iApp, '
+        + CASE WHEN COL_LENGTH(@Table, 'iStatus') IS NULL THEN 'CONVERT(tinyint, 0)' ELSE 'ISNULL(iStatus, 0)' END + ' AS iStatus, '
+        + CASE WHEN COL_LENGTH(@Table, 'IsLocked') IS NULL THEN 'CONVERT(bit, 0)' ELSE 'ISNULL(IsLocked, 0)' END + ' AS IsLocked, '
+        + CASE WHEN COL_LENGTH(@Table, 'IsClosed') IS NULL THEN 'CONVERT(bit, 0)' ELSE 'ISNULL(IsClosed, 0)' END + ' AS IsClosed, '
+        + CASE WHEN COL_LENGTH(@Table, 'CreatorID') IS NULL THEN 'CONVERT(nvarchar(50), '''')' ELSE 'ISNULL(CreatorID, '''')' END + ' AS CreatorID'
+        + ' FROM [' + @Table + '] WHERE ([' + @Key + '] = @MRowID)'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID
+END
+GO
+-- Approve (@iMenu 1: iApp = @iValue), close (2: IsClosed) or lock (3: IsLocked) one document (Libs JS_Entry.Update).
+CREATE PROCEDURE AP_spEntryUpdate @TransID nvarchar(50), @MRowID nvarchar(50), @iMenu tinyint, @iValue tinyint
+AS
+BEGIN
+    DECLARE @Table nvarchar(128), @Key nvarchar(128), @Column nvarchar(20), @SQL nvarchar(max)
+    SELECT @Table = MasterTable, @Key = ISNULL(MRowID, 'MRowID') FROM AP_tblAutomaticSetup WHERE RunID = @TransID
+    SET @Column = CASE @iMenu WHEN 1 THEN 'iApp' WHEN 2 THEN 'IsClosed' WHEN 3 THEN 'IsLocked' END
+    IF @Table IS NULL OR @Column IS NULL
+    BEGIN
+        RAISERROR (N'Chứng từ này không cập nhật được trạng thái.', 16, 1)
+        RETURN
+    END
+    SET @SQL = 'UPDATE [' + @Table + '] SET [' + @Column + '] = @iValue WHERE ([' + @Key + '] = @MRowID)'
+    EXEC sp_executesql @SQL, N'@iValue tinyint, @MRowID nvarchar(50)', @iValue, @MRowID
+END
+GO
+-- Other documents of the same kind that already carry this number (Libs JS_Document_Dup).
+CREATE PROCEDURE AP_spDocumentDup @TransID nvarchar(50), @MRowID nvarchar(50), @DocumentID nvarchar(50)
+AS
+BEGIN
+    DECLARE @Table nvarchar(128), @Key nvarchar(128), @Number nvarchar(128), @SQL nvarchar(max)
+    SELECT @Table = MasterTable, @Key = ISNULL(MRowID, 'MRowID'), @Number = ISNULL(PrimaryID, 'DocumentID')
+    FROM AP_tblAutomaticSetup WHERE RunID = @TransID
+    IF @Table IS NULL
+    BEGIN
+        SELECT CONVERT(nvarchar(50), '') AS DocumentID WHERE 1 = 0
+        RETURN
+    END
+    SET @SQL = 'SELECT [' + @Number + '] AS DocumentID'
+        + CASE WHEN COL_LENGTH(@Table, 'DocumentDate') IS NULL THEN '' ELSE ', DocumentDate' END
+        + CASE WHEN COL_LENGTH(@Table, 'BranchID') IS NULL THEN '' ELSE ', BranchID' END
+        + CASE WHEN COL_LENGTH(@Table, 'CreatorID') IS NULL THEN '' ELSE ', CreatorID' END
+        + ' FROM [' + @Table + '] WHERE ([' + @Number + '] = @DocumentID) AND ([' + @Key + '] <> @MRowID)'
+        + CASE WHEN COL_LENGTH(@Table, 'TransID') IS NULL THEN '' ELSE ' AND (TransID = @TransID)' END
+    EXEC sp_executesql @SQL, N'@DocumentID nvarchar(50), @MRowID nvarchar(50), @TransID nvarchar(50)', @DocumentID, @MRowID, @TransID
+END
+GO
+-- The drill-down menu of a module's reports (Libs JS_ContextMenu): rows for the menu itself, or for every menu of the
+-- module (MenuID ''). iType 0 is an entry, any other a separator.
+CREATE TABLE AP_tblMenuContext (
+    ModuleID nvarchar(10) NOT NULL,
+    MenuID nvarchar(20) NOT NULL DEFAULT '',
+    RunID nvarchar(20) NOT NULL,
+    RunNameVN nvarchar(200) NOT NULL,
+    RunNameEG nvarchar(200) NULL,
+    iType tinyint NOT NULL DEFAULT 0,
+    iOrder int NOT NULL DEFAULT 0
+)
+GO
+CREATE PROCEDURE AP_spMenuContext @ModuleID nvarchar(10), @MenuID nvarchar(20), @LangID nvarchar(10) = 'VN'
+AS
+    SELECT RunID, CASE WHEN @LangID = 'EG' AND ISNULL(RunNameEG, '') <> '' THEN RunNameEG ELSE RunNameVN END AS RunName, iType
+    FROM AP_tblMenuContext WHERE (ModuleID = @ModuleID) AND (MenuID = @MenuID OR MenuID = '')
+    ORDER BY iOrder, RunID
+GO
+-- A year's calendar (Libs JS_DateList): the days are staged one by one, then replace the stored days of the year.
+CREATE TABLE AP_tblDateListTmp (
+    DateID nvarchar(8) NOT NULL PRIMARY KEY,
+    WeekID nvarchar(8) NOT NULL,
+    PeriodID nvarchar(7) NOT NULL,
+    QuarterID nvarchar(8) NOT NULL,
+    YearID int NOT NULL,
+    [Date] datetime NOT NULL
+)
+GO
+CREATE PROCEDURE AP_spDateListTmp_Save @DateID nvarchar(8), @WeekID nvarchar(8), @PeriodID nvarchar(7), @QuarterID nvarchar(8),
+    @YearID int, @Date datetime
+AS
+BEGIN
+    DELETE FROM AP_tblDateListTmp WHERE DateID = @DateID
+    INSERT INTO AP_tblDateListTmp (DateID, WeekID, PeriodID, QuarterID, YearID, [Date]) VALUES (@DateID, @WeekID, @PeriodID, @QuarterID, @YearID, @Date)
+END
+GO
+CREATE PROCEDURE AP_spDateList_Save @YearID int
+AS
+BEGIN
+    DELETE FROM AP_tblDateList WHERE YearID = @YearID
+    INSERT INTO AP_tblDateList (DateID, WeekID, PeriodID, QuarterID, YearID, [Date])
+        SELECT DateID, WeekID, PeriodID, QuarterID, YearID, [Date] FROM AP_tblDateListTmp WHERE YearID = @YearID
+    DELETE FROM AP_tblDateListTmp WHERE YearID = @YearID
+END
+GO
+-- The columns of an import screen's Excel template (Libs JS_Import), by the screen's MenuID. iType (the column's
+-- format, Libs JS_Import.Header): 4 whole number, 3 amount, 2 date, 8 date and time, any other text.
+CREATE TABLE AP_tblImport (
+    ImportID nvarchar(20) NOT NULL,
+    ColumnID nvarchar(100) NOT NULL,
+    Remarks nvarchar(250) NULL,
+    ColumnWidth int NOT NULL DEFAULT 15,
+    iType tinyint NOT NULL DEFAULT 0,
+    SheetName nvarchar(31) NOT NULL DEFAULT 'Sheet1',
+    iOrder int NOT NULL DEFAULT 0,
+    PRIMARY KEY (ImportID, ColumnID)
+)
+GO
+CREATE PROCEDURE AP_spImport_Get @ImportID nvarchar(20)
+AS
+    SELECT ColumnID, Remarks, ColumnWidth, iType, SheetName FROM AP_tblImport WHERE ImportID = @ImportID ORDER BY iOrder, ColumnID
+GO
+-- The signed-in user's own mail account (Libs JS_Email).
+CREATE PROCEDURE AP_spUserEmail_Save @UserID nvarchar(50), @EmailName nvarchar(250), @EmailAddress nvarchar(250),
+    @EmailUser nvarchar(250), @EmailPass nvarchar(250), @EmailHost nvarchar(250), @EmailPort int, @IsSSL bit
+AS
+    UPDATE AP_tblUserList SET EmailName = @EmailName, EmailAddress = @EmailAddress, EmailUser = @EmailUser, EmailPass = @EmailPass,
+        EmailHost = @EmailHost, EmailPort = @EmailPort, IsSSL = @IsSSL
+    WHERE UserID = @UserID
+GO
+-- Column captions of the lists built from a query's own columns (Libs JS_sDictionary: the duplicate and error lists,
+-- JS_frmListSelect). iDataType: 1 text, 2 date, 3 number.
+CREATE TABLE AP_tblDictionary (
+    ColumnID nvarchar(100) NOT NULL PRIMARY KEY,
+    ColumnNameVN nvarchar(200) NOT NULL,
+    ColumnNameEG nvarchar(200) NULL,
+    iDataType tinyint NOT NULL DEFAULT 1
+)
 GO

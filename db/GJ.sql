@@ -97,3 +97,22 @@ AS
     UPDATE GJ_tblJournalEntry SET IsPosted = CASE WHEN @iPost = 0 THEN 0 ELSE 1 END
     WHERE (MRowID LIKE ISNULL(@MRowID, '%')) AND (DocumentDate BETWEEN @Date1 AND @Date2)
 GO
+-- The documents that refer to the entry @MRowID (ALL's AP_fLockDebt: such an entry is neither edited nor deleted): the
+-- payments and payment requests on its debt, and the returns, invoices and cost allocations of a purchase.
+CREATE PROCEDURE GJ_spJournalEntry_Locked @MRowID nvarchar(50)
+AS
+    SELECT V.TransID, V.DocumentID, V.DocumentDate, V.MemoVN FROM CB_tblPRVoucher V
+    WHERE V.MRowID IN (SELECT MRowID FROM CB_tblPRVoucherDetail WHERE DebtID = @MRowID)
+    UNION ALL
+    SELECT R.TransID, R.DocumentID, R.DocumentDate, R.MemoVN FROM CB_tblPRRequest R
+    WHERE R.MRowID IN (SELECT MRowID FROM CB_tblPRRequestDetail WHERE DebtID = @MRowID)
+    UNION ALL
+    SELECT P.TransID, P.DocumentID, P.DocumentDate, P.MemoVN FROM PI_tblPurchasingItem P
+    WHERE P.MRowID IN (SELECT MRowID FROM PI_tblPurchasingItemDetail WHERE PIMReturnID = @MRowID)
+    UNION ALL
+    SELECT P.TransID, P.DocumentID, P.DocumentDate, P.MemoVN FROM PI_tblPurchasingInvoice P
+    WHERE P.MRowID IN (SELECT MRowID FROM PI_tblPurchasingInvoiceDetail WHERE PIMRowID = @MRowID)
+    UNION ALL
+    SELECT P.TransID, P.DocumentID, P.DocumentDate, P.MemoVN FROM PI_tblPurchasingAllo P
+    WHERE P.MRowID IN (SELECT MRowID FROM PI_tblPurchasingAlloDetail WHERE PIMRowID = @MRowID)
+GO

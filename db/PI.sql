@@ -620,6 +620,11 @@ CREATE TABLE PI_tblPurchasingDetailTmp (
     iLock tinyint NULL
 )
 GO
+-- The staged purchase lines where the location check (CF_spLocationList_Check) looks for them.
+CREATE VIEW PI_tblPurchasingItemDetailTmp
+AS
+    SELECT SessionID, ItemID, StoreID, LocationID FROM PI_tblPurchasingDetailTmp
+GO
 CREATE TABLE PI_tblPurchasingRequestObjTmp (
     SessionID nvarchar(50) NOT NULL,
     ObjectID nvarchar(50) NULL,
@@ -657,8 +662,9 @@ BEGIN
     ORDER BY T.iRow, T.ItemID
 END
 GO
--- Marks how far the requests are ordered and the orders received: iStatus 1 in part, 2 in full (iPRDue/iPODue 9: no
--- longer due); a full one is closed where the setup closes them so. Ordered lines that are received are locked (iLock 2).
+-- Marks how far the requests are ordered and the orders received: iStatus 1 in part, 2 in full; a full one is closed
+-- where the setup closes them so; iPRDue/iPODue as the server's due step gives them. Ordered lines that are received are
+-- locked (iLock 2).
 CREATE PROCEDURE PI_spPurchasing_Status
 AS
 BEGIN
@@ -669,8 +675,9 @@ BEGIN
     UPDATE PI_tblPurchasingRequest SET
         iStatus = CASE WHEN NOT EXISTS (SELECT 1 FROM #PR X WHERE X.MRowID = PI_tblPurchasingRequest.MRowID AND X.DoneQty > 0) THEN 0
             WHEN EXISTS (SELECT 1 FROM #PR X WHERE X.MRowID = PI_tblPurchasingRequest.MRowID AND X.DoneQty < X.InvQty) THEN 1 ELSE 2 END
-    UPDATE PI_tblPurchasingRequest SET iPRDue = CASE WHEN iStatus = 2 THEN 9 ELSE 0 END,
-        IsClosed = CASE WHEN iStatus = 2 AND ISNULL(@IsPRAutoClose, 0) = 1 THEN 1 ELSE IsClosed END
+    UPDATE PI_tblPurchasingRequest SET IsClosed = CASE WHEN iStatus = 2 AND ISNULL(@IsPRAutoClose, 0) = 1 THEN 1 ELSE IsClosed END
+    UPDATE PI_tblPurchasingRequest SET iPRDue = dbo.AD_fDueState(IsClosed, iStatus,
+        (SELECT MIN(D.Date2) FROM PI_tblPurchasingRequestDetail D WHERE D.MRowID = PI_tblPurchasingRequest.MRowID))
     SELECT D.RowID, D.MRowID, D.InvQty, ISNULL((SELECT SUM(L.InvQty) FROM PI_tblPurchasingItemDetail L INNER JOIN PI_tblPurchasingItem P
         ON P.MRowID = L.MRowID WHERE L.PODRowID = D.RowID AND P.IsPT = 0), 0) AS DoneQty
     INTO #PO FROM PI_tblPurchasingOrderDetail D
@@ -679,8 +686,9 @@ BEGIN
     UPDATE PI_tblPurchasingOrder SET
         iStatus = CASE WHEN NOT EXISTS (SELECT 1 FROM #PO X WHERE X.MRowID = PI_tblPurchasingOrder.MRowID AND X.DoneQty > 0) THEN 0
             WHEN EXISTS (SELECT 1 FROM #PO X WHERE X.MRowID = PI_tblPurchasingOrder.MRowID AND X.DoneQty < X.InvQty) THEN 1 ELSE 2 END
-    UPDATE PI_tblPurchasingOrder SET iPODue = CASE WHEN iStatus = 2 THEN 9 ELSE 0 END,
-        IsClosed = CASE WHEN iStatus = 2 AND ISNULL(@IsPOAutoClose, 0) = 1 THEN 1 ELSE IsClosed END
+    UPDATE PI_tblPurchasingOrder SET IsClosed = CASE WHEN iStatus = 2 AND ISNULL(@IsPOAutoClose, 0) = 1 THEN 1 ELSE IsClosed END
+    UPDATE PI_tblPurchasingOrder SET iPODue = dbo.AD_fDueState(IsClosed, iStatus,
+        (SELECT MIN(D.Date2) FROM PI_tblPurchasingOrderDetail D WHERE D.MRowID = PI_tblPurchasingOrder.MRowID))
 END
 GO
 

@@ -7026,3 +7026,140 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('PR', 'Selected', N'Chọn', 30, 0, 0, 4, NULL, 0), ('PQ', 'Selected', N'Chọn', 30, 0, 0, 4, NULL, 0),
     ('PO', 'Selected', N'Chọn', 30, 0, 0, 4, NULL, 0), ('PI', 'Selected', N'Chọn', 30, 0, 0, 4, NULL, 0)
 GO
+
+-- The print layout of the master lists (001: each list's Print opens MenuFR.JS_MenuFR with its MenuID as ReportID and the
+-- grid's query as SQL): one plain layout listing the rows (data source CYVOTOR) under the branch and the list's name, kept
+-- in the row itself (IsSource) and written to Report\CF\CF_List.frx when printed.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'CF.' + MenuID, MenuID, MenuNameVN, 'CF', 'CF_List.frx', 1,
+    0x3C3F786D6C2076657273696F6E3D22312E302220656E636F64696E673D227574662D38223F3E3C5265706F72743E3C44696374696F6E6172793E3C4D7353716C44617461436F6E6E656374696F6E204E616D653D22436F6E6E656374696F6E2220436F6E6E656374696F6E537472696E673D22223E3C5461626C6544617461536F75726365204E616D653D224359564F544F522220416C6961733D224359564F544F52222F3E3C2F4D7353716C44617461436F6E6E656374696F6E3E3C2F44696374696F6E6172793E3C5265706F727450616765204E616D653D225061676531223E3C5265706F72745469746C6542616E64204E616D653D225265706F72745469746C6531223E3C546578744F626A656374204E616D653D2254657874312220546578743D225B4272616E63684E616D655D222F3E3C546578744F626A656374204E616D653D2254657874322220546578743D225B5265706F72744E616D655D222F3E3C2F5265706F72745469746C6542616E643E3C4461746142616E64204E616D653D224461746131222044617461536F757263653D224359564F544F52222F3E3C2F5265706F7274506167653E3C2F5265706F72743E,
+    0 FROM AP_tblMenuList WHERE ModuleID = 'CF' AND ParentID = 'CF.1'
+GO
+-- The item pictures' grid (CF_frmItemPicture, opened from the item list under CFIP): the row's key, its colour and the picture.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('CFIP', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 10),
+    ('CFIP', 'ColorID', N'Màu', 100, 1, 1, 0, NULL, 20),
+    ('CFIP', 'Picture', N'Hình ảnh', 300, 1, 1, 7, NULL, 30)
+GO
+-- The lists whose codes the change dialog (021 JS_frmCFIDChange) renumbers, and the columns that hold each code.
+INSERT INTO AP_tblCFIDList (CFID, MasterTable, KeyColumn, ColumnLike, TableLike) VALUES
+    ('DepartmentID', 'AP_tblDepartmentList', 'DepartmentID', '%DepartmentID%', '%'),
+    ('AccountID', 'CF_tblAccountList', 'AccountID', '%Acc%ID%', '%'),
+    ('JobID', 'CF_tblJobList', 'JobID', '%JobID%', '%'),
+    ('CostID', 'CF_tblCostList', 'CostID', '%CostID%', '%'),
+    ('ColorID', 'CF_tblItemColorList', 'ColorID', '%ColorID%', '%'),
+    ('ItemID', 'CF_tblItemList', 'ItemID', '%ItemID%', '%'),
+    ('StoreID', 'CF_tblStoreList', 'StoreID', '%StoreID%', '%'),
+    ('ItemGrpID', 'CF_tblItemGrpList', 'ItemGrpID', '%ItemGrpID%', '%'),
+    ('ObjectID', 'CF_tblObjectList', 'ObjectID', '%ObjectID%', '%'),
+    ('PRTypeID', 'CF_tblPRTypeList', 'PRTypeID', '%PRTypeID%', '%'),
+    ('VATID', 'CF_tblVATList', 'VATID', '%VATID%', '%'),
+    ('AllowanceID', 'HR_tblAllowanceList', 'AllowanceID', '%AllowanceID%', 'H%'),
+    ('DetailID', 'FM_tblDetailList', 'DetailID', '%DetailID%', 'FM%'),
+    ('FMAssetID', 'FM_tblAssetList', 'AssetID', '%AssetID%', 'FM%'),
+    ('EmployeeID', 'HR_tblEmployeeList', 'EmployeeID', '%EmployeeID%', 'H%'),
+    ('StageID', 'CF_tblStageList', 'StageID', '%StageID%', '%'),
+    ('TransporterID', 'CF_tblTransporterList', 'TransporterID', '%TransporterID%', '%')
+GO
+-- The server's other daily steps (006 JS_SVRD): cash and stock balances, how far the orders were carried out, their due
+-- states, then the alerts of the start page's tiles.
+INSERT INTO AP_tblCyvotorSVRDetail (RowID, MRowID, Ordinal, StepName, [SQL], iExec) VALUES
+    ('DAILY-2', 'DAILY', 2, N'Cash balances', 'CBB', 0),
+    ('DAILY-3', 'DAILY', 3, N'Stock balances', 'IVB', 0),
+    ('DAILY-4', 'DAILY', 4, N'Order status', 'STATUS', 0),
+    ('DAILY-5', 'DAILY', 5, N'Due states', 'DUE', 0),
+    ('DAILY-6', 'DAILY', 6, N'Alerts', 'ALERT', 0)
+GO
+-- The report layouts of the auto-mail dialog (021 UT_frmAutoMail) and the employees of the employee pickers (021
+-- HR_frmEmployeeSelect, 030 HT_frmEmployeeSelect).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('RPT3', 'IsAuto', N'Tự động', 60, 1, 0, 4, NULL, 10),
+    ('RPT3', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 20),
+    ('RPT3', 'ReportID', N'Mã báo cáo', 100, 1, 1, 0, NULL, 30),
+    ('RPT3', 'ReportName', N'Tên báo cáo', 250, 1, 1, 0, NULL, 40),
+    ('RPT3', 'ReportFile', N'Tệp mẫu', 150, 1, 1, 0, NULL, 50),
+    ('TPM1EMP', 'EmpRowID', N'EmpRowID', 100, 0, 1, 0, NULL, 10),
+    ('TPM1EMP', 'EmployeeID', N'Mã nhân viên', 100, 1, 1, 0, NULL, 20),
+    ('TPM1EMP', 'EmployeeName', N'Tên nhân viên', 200, 1, 1, 0, NULL, 30),
+    ('TPM1EMP', 'BranchID', N'Chi nhánh', 80, 1, 1, 0, NULL, 40),
+    ('TPM1EMP', 'DepartmentID', N'Bộ phận', 80, 1, 1, 0, NULL, 50),
+    ('TPM1EMP', 'JobTitleID', N'Chức danh', 80, 1, 1, 0, NULL, 60),
+    ('TPM1EMP', 'JoinDate', N'Ngày vào làm', 90, 1, 1, 2, NULL, 70)
+-- The required-fields setup grid (Libs JS_frmControlRequire, SearchID CTRQ); DataType 4 check box.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsReadOnly, DataType, GridColOrder) VALUES
+    ('CTRQ', 'ControlName', N'Ô nhập', 200, 1, 0, 1),
+    ('CTRQ', 'IsSystem', N'Hệ thống', 80, 0, 4, 2),
+    ('CTRQ', 'IsRequire', N'Bắt buộc', 80, 0, 4, 3)
+GO
+-- The drill-down menus of the reports (Libs JS_ContextMenu): the items each module's context menu handles.
+INSERT INTO AP_tblMenuContext (ModuleID, MenuID, RunID, RunNameVN, RunNameEG, iType, iOrder) VALUES
+    ('CB', '', 'CBR', N'Nhật ký thu tiền', N'Journal Receipt', 0, 1),
+    ('CB', '', 'CBP', N'Nhật ký chi tiền', N'Journal Payment', 0, 2),
+    ('CB', '', 'CBL', N'Sổ quỹ', N'Cash Ledger', 0, 3),
+    ('DM', '', 'DUE1', N'Công nợ đến/quá hạn phải thu', N'AR Debt Due', 0, 1),
+    ('DM', '', 'AGE1', N'Tuổi nợ phải thu', N'AR Debt Aged', 0, 2),
+    ('DM', '', 'DUE2', N'Công nợ đến/quá hạn phải trả', N'AP Debt Due', 0, 3),
+    ('DM', '', 'AGE2', N'Tuổi nợ phải trả', N'AP Debt Aged', 0, 4),
+    ('GJ', '', 'GAT1', N'Sổ chi tiết tài khoản', N'Account Ledger', 0, 1),
+    ('GJ', '', 'GAT3', N'Sổ chi tiết tài khoản và tài khoản con', N'Account Ledger with sub-accounts', 0, 2),
+    ('TX', '', 'GAT1', N'Sổ chi tiết tài khoản', N'Account Ledger', 0, 1),
+    ('TX', '', 'GAT3', N'Sổ chi tiết tài khoản và tài khoản con', N'Account Ledger with sub-accounts', 0, 2),
+    ('IV', '', 'IVD', N'Sổ chi tiết vật tư', N'Item Store Detail', 0, 1),
+    ('IV', '', 'IVC', N'Thẻ kho', N'Item Store Card', 0, 2),
+    ('FA', '', 'FAD', N'Thẻ tài sản', N'Asset Card', 0, 1),
+    ('PI', '', 'PO', N'Đơn đặt hàng', N'Purchasing Order', 0, 1),
+    ('PI', '', 'POS', N'Tình trạng Đơn đặt hàng', N'Purchasing Order Status', 0, 2),
+    ('PI', '', 'POI', N'Nhập hàng theo Đơn đặt hàng', N'Receipts of the Order', 0, 3),
+    ('SI', 'SQ', 'SQ', N'Báo giá', N'Selling Quotation', 0, 1),
+    ('SI', 'SQ', 'SQS', N'Tình trạng Báo giá', N'Selling Quotation Status', 0, 2),
+    ('SI', 'SQ', 'SQO', N'Bảng kê Đơn hàng', N'Orders of the Quotation', 0, 3),
+    ('SI', 'SO', 'SO', N'Đơn hàng bán', N'Selling Order', 0, 1),
+    ('SI', 'SO', 'SOS', N'Tình trạng Đơn hàng bán', N'Selling Order Status', 0, 2),
+    ('SI', 'SO', 'SOP', N'Tình trạng Sản xuất theo Đơn hàng', N'Selling Order Production', 0, 2),
+    ('SI', 'SO', 'SOF', N'Tiến độ SX theo Đơn hàng', N'Production Progress of the Order', 0, 2),
+    ('SI', 'SO', 'SOM', N'Nguyên vật liệu theo Đơn hàng bán', N'Materials of the Order', 0, 2),
+    ('SI', 'SO', 'SWS', N'Tình hình thực hiện đơn hàng bán', N'Selling Order Progress', 0, 2),
+    ('SI', 'SO', 'SOC', N'Hợp đồng bán', N'Selling Contract', 0, 3),
+    ('SI', 'SO', 'SOR', N'Báo giá bán', N'Selling Quotation', 0, 4),
+    ('SI', 'SO', 'SIL', N'Bảng giá bán', N'Selling Price List', 0, 5),
+    ('SI', 'SO', 'SME', N'Kế hoạch sản xuất theo Đơn mua hàng', N'Plan by Purchasing Order', 0, 6),
+    ('SI', 'SO', 'SMF', N'Kế hoạch sản xuất theo Kế hoạch sản xuất', N'Plan by Production Plan', 0, 7),
+    ('SI', 'SO', 'SMO', N'Kế hoạch sản xuất theo Đơn hàng bán', N'Plan by Selling Order', 0, 8),
+    ('SI', 'SO', 'SPO', N'Đơn mua nguyên vật liệu theo Kế hoạch sản xuất', N'Material Orders of the Plan', 0, 9),
+    ('SI', 'SO', 'BOM', N'Định mức nguyên vật liệu', N'Bill of Materials', 0, 10)
+GO
+-- Captions of the columns the duplicate and error lists show (AP_tblDictionary).
+INSERT INTO AP_tblDictionary (ColumnID, ColumnNameVN, ColumnNameEG, iDataType) VALUES
+    ('DocumentID', N'Số chứng từ', N'Document No', 1),
+    ('DocumentDate', N'Ngày chứng từ', N'Document Date', 2),
+    ('BranchID', N'Chi nhánh', N'Branch', 1),
+    ('CreatorID', N'Người tạo', N'Creator', 1),
+    ('ItemID', N'Mã hàng', N'Item', 1),
+    ('StoreID', N'Mã kho', N'Store', 1),
+    ('LocationID', N'Mã vị trí', N'Location', 1)
+GO
+-- The Excel templates of the master lists' imports (JS_frmImport): the sheet becomes z<OutputName>_<SheetName>, which
+-- CF_spCostList_Imp (CostList) and CF_spItemPro_Imp1/_Imp2 (ItemPro) read.
+INSERT INTO AP_tblImport (ImportID, ColumnID, Remarks, ColumnWidth, iType, SheetName, iOrder) VALUES
+    ('CFC', 'CostID', N'Mã mục phí', 15, 0, 'CostList', 1),
+    ('CFC', 'CostName', N'Tên mục phí', 40, 0, 'CostList', 2),
+    ('CFC', 'ParentID', N'Mục phí cha', 15, 0, 'CostList', 3),
+    ('CFI', 'ItemID', N'Mã hàng', 15, 0, 'ItemPro', 1),
+    ('CFI', 'ItemName', N'Tên hàng', 40, 0, 'ItemPro', 2),
+    ('CFI', 'ItemGrpID', N'Nhóm hàng', 15, 0, 'ItemPro', 3),
+    ('CFI', 'InvUMID', N'ĐVT', 10, 0, 'ItemPro', 4),
+    ('CFI', 'HQItemID', N'Mã hàng khách', 15, 0, 'ItemPro', 5),
+    ('CFI', 'HQItemName1', N'Tên hàng khách 1', 30, 0, 'ItemPro', 6),
+    ('CFI', 'HQItemName2', N'Tên hàng khách 2', 30, 0, 'ItemPro', 7),
+    ('CFI', 'TLenght', N'Dài trên', 10, 3, 'ItemPro', 8),
+    ('CFI', 'TWidth', N'Rộng trên', 10, 3, 'ItemPro', 9),
+    ('CFI', 'BLenght', N'Dài đáy', 10, 3, 'ItemPro', 10),
+    ('CFI', 'BWidth', N'Rộng đáy', 10, 3, 'ItemPro', 11),
+    ('CFI', 'Height', N'Cao', 10, 3, 'ItemPro', 12),
+    ('CFI', 'Weight', N'Trọng lượng', 10, 3, 'ItemPro', 13),
+    ('CFI', 'Capacity', N'Dung tích', 10, 3, 'ItemPro', 14),
+    ('CFI', 'Acreage', N'Diện tích', 10, 3, 'ItemPro', 15),
+    ('CFI', 'Style', N'Kiểu', 15, 0, 'ItemPro', 16),
+    ('CFI', 'SizeID', N'Size', 10, 0, 'ItemPro', 17),
+    ('CFI', 'ColorID', N'Màu', 10, 0, 'ItemPro', 18)
+GO

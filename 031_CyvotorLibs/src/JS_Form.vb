@@ -195,30 +195,31 @@ Public Class JS_Form
             e.Cancel = True
         End If
     End Sub
+    ''' <summary>
+    ''' After the screen's own Load has bound its controls: Mono's Binding hands the DBNull of a new list row to a
+    ''' value-type property as it is and fails where .NET gives the property its default, so each binding formats DBNull
+    ''' to that default (a JS_Date then shows today).
+    ''' </summary>
+    Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
+        MyBase.OnLoad(e)
+        BindDBNull(Me)
+    End Sub
+    Private Shared Sub BindDBNull(ByVal _Parent As Control)
+        For Each _Control As Control In _Parent.Controls
+            For Each _Binding As Binding In _Control.DataBindings
+                AddHandler _Binding.Format, AddressOf DBNullFormat
+            Next
+            BindDBNull(_Control)
+        Next
+    End Sub
+    Private Shared Sub DBNullFormat(ByVal sender As Object, ByVal e As ConvertEventArgs)
+        If e.Value Is DBNull.Value AndAlso e.DesiredType IsNot Nothing AndAlso e.DesiredType.IsValueType Then e.Value = Activator.CreateInstance(e.DesiredType)
+    End Sub
     Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.TabText = Me.Text
         ' KeyPreview lets the form handle Enter, F12 and Escape before the focused control sees
         ' them.
         Me.KeyPreview = True
-    End Sub
-    ''' <summary>
-    ''' Mono's bindings throw when a new row's DBNull reaches a date, number or check box; the control gets
-    ''' the type's empty value instead (a date: today), as the screens then set it.
-    ''' </summary>
-    Private Sub Me_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        BindingNull(Me)
-    End Sub
-    Private Sub BindingNull(ByVal _Parent As Control)
-        For Each _Control As Control In _Parent.Controls
-            For Each _Binding As Binding In _Control.DataBindings
-                AddHandler _Binding.Format, AddressOf BindingNullFormat
-            Next
-            BindingNull(_Control)
-        Next
-    End Sub
-    Private Shared Sub BindingNullFormat(ByVal sender As Object, ByVal e As ConvertEventArgs)
-        If e.Value IsNot DBNull.Value OrElse e.DesiredType Is Nothing OrElse Not e.DesiredType.IsValueType Then Exit Sub
-        e.Value = If(e.DesiredType Is GetType(Date), CObj(Today), Activator.CreateInstance(e.DesiredType))
     End Sub
     Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter And e.Shift = False Then

@@ -203,7 +203,7 @@ Public Class JS_GridColComboExCell
 
     Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
         MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
-        ' Mono's text box cell puts its own editing control in place, which then edits the value.
+        ' Mono's text box cell hands the grid its own text box as the editor; the code is then typed there.
         Dim _Edit As JS_GridColComboExEdit = TryCast(DataGridView.EditingControl, JS_GridColComboExEdit)
         If _Edit Is Nothing Then Exit Sub
         CType(OwningColumn, JS_GridColComboEx).EditInit(_Edit)
