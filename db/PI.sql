@@ -29,7 +29,8 @@ END
 GO
 
 -- Purchasing documents keep their header and lines in one table each (alias P; a purchase is also named G, the journal
--- header, by its screen's clauses). Lines come back with the item's name, units and switches.
+-- header, by its screen's clauses) with a Selected tick for the pick lists. Lines come back with the item's name, units and
+-- switches.
 -- Purchase requests (PR) and the suppliers asked.
 CREATE TABLE PI_tblPurchasingRequest (
     MRowID nvarchar(50) NOT NULL PRIMARY KEY,
@@ -90,7 +91,7 @@ CREATE PROCEDURE PI_spPurchasingRequest_Find @SessionID nvarchar(50),
 AS
 BEGIN
     DECLARE @SQL nvarchar(max)
-    SET @SQL = 'SELECT P.* FROM PI_tblPurchasingRequest P' + dbo.AP_fWhere(@Where1, @Where2,
+    SET @SQL = 'SELECT CONVERT(BIT, 0) AS Selected, P.* FROM PI_tblPurchasingRequest P' + dbo.AP_fWhere(@Where1, @Where2,
         'P.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''BranchID'')')
         + ' ORDER BY P.DocumentDate, P.DocumentID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
@@ -149,7 +150,7 @@ CREATE PROCEDURE PI_spPurchasingQuotation_Find @SessionID nvarchar(50),
 AS
 BEGIN
     DECLARE @SQL nvarchar(max)
-    SET @SQL = 'SELECT P.* FROM PI_tblPurchasingQuotation P' + dbo.AP_fWhere(@Where1, @Where2,
+    SET @SQL = 'SELECT CONVERT(BIT, 0) AS Selected, P.* FROM PI_tblPurchasingQuotation P' + dbo.AP_fWhere(@Where1, @Where2,
         'P.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''BranchID'')')
         + ' ORDER BY P.DocumentDate, P.DocumentID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
@@ -254,7 +255,7 @@ CREATE PROCEDURE PI_spPurchasingOrder_Find @SessionID nvarchar(50),
 AS
 BEGIN
     DECLARE @SQL nvarchar(max)
-    SET @SQL = 'SELECT P.* FROM PI_tblPurchasingOrder P' + dbo.AP_fWhere(@Where1, @Where2,
+    SET @SQL = 'SELECT CONVERT(BIT, 0) AS Selected, P.* FROM PI_tblPurchasingOrder P' + dbo.AP_fWhere(@Where1, @Where2,
         'P.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''BranchID'')')
         + ' ORDER BY P.DocumentDate, P.DocumentID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
@@ -387,7 +388,7 @@ CREATE PROCEDURE PI_spPurchasingItem_Find @SessionID nvarchar(50),
 AS
 BEGIN
     DECLARE @SQL nvarchar(max)
-    SET @SQL = 'SELECT G.* FROM PI_tblPurchasingItem G INNER JOIN PI_tblPurchasingItem P ON P.MRowID = G.MRowID' + dbo.AP_fWhere(@Where1, @Where2,
+    SET @SQL = 'SELECT CONVERT(BIT, 0) AS Selected, G.* FROM PI_tblPurchasingItem G INNER JOIN PI_tblPurchasingItem P ON P.MRowID = G.MRowID' + dbo.AP_fWhere(@Where1, @Where2,
         'G.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''BranchID'')')
         + ' ORDER BY G.DocumentDate, G.DocumentID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
@@ -497,7 +498,7 @@ END
 GO
 CREATE PROCEDURE PI_spPurchasingAlloDetail_Load @MRowID nvarchar(50), @TransID nvarchar(50) = NULL
 AS
-    SELECT D.*, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor FROM PI_tblPurchasingAlloDetail D LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID WHERE (D.MRowID = @MRowID) ORDER BY D.iRow
+    SELECT D.*, CASE WHEN D.InvQty = 0 THEN 0 ELSE D.OrglAmtBefDisc / D.InvQty END AS InvCost, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor FROM PI_tblPurchasingAlloDetail D LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID WHERE (D.MRowID = @MRowID) ORDER BY D.iRow
 GO
 CREATE TABLE PI_tblPurchasingPrice (
     MRowID nvarchar(50) NOT NULL PRIMARY KEY,
@@ -1374,7 +1375,8 @@ BEGIN
 END
 GO
 -- @BaseAmtBefVAT spread over the lines of the purchases picked (AP_DocumentList under @SessionID) by quantity (@iAllo
--- 1), converted quantity (2) or value (3), with its VAT at @VATID's rate.
+-- 1), converted quantity (2) or value (3), with its VAT at @VATID's rate; InvCost is a line's share a unit, which the
+-- screen multiplies back.
 CREATE PROCEDURE PI_spPurchasingAlloDetail_PI @SessionID nvarchar(50), @BaseAmtBefVAT decimal(28, 4), @VATID nvarchar(50), @iAllo tinyint
 AS
 BEGIN
@@ -1385,6 +1387,7 @@ BEGIN
     SELECT @Total = SUM(Basis) FROM #L
     SELECT @VATPer = VATPer FROM CF_tblVATList WHERE VATID = @VATID
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, L.MRowID AS PIMRowID, L.RowID AS PIDRowID, L.ItemID, L.InvQty,
+        CASE WHEN ISNULL(@Total, 0) = 0 OR L.InvQty = 0 THEN 0 ELSE @BaseAmtBefVAT * L.Basis / @Total / L.InvQty END AS InvCost,
         CASE WHEN ISNULL(@Total, 0) = 0 THEN 0 ELSE @BaseAmtBefVAT * L.Basis / @Total END AS OrglAmtBefDisc,
         CASE WHEN ISNULL(@Total, 0) = 0 THEN 0 ELSE @BaseAmtBefVAT * L.Basis / @Total END AS BaseAmtBefDisc, @VATID AS VATID,
         CASE WHEN ISNULL(@Total, 0) = 0 THEN 0 ELSE @BaseAmtBefVAT * L.Basis / @Total * ISNULL(@VATPer, 0) / 100 END AS BaseAmtVAT,

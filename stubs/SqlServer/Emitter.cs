@@ -483,6 +483,12 @@ namespace SqlServerStandIn
                 var ta = TypeOf(b.A);
                 if (ta != null && ta.IsDate) return "tsql_add(" + a + ", -(" + c + "))";
             }
+            if (op == "/")
+            {
+                // SQLite keeps whole decimals as integers and would divide them as such; T-SQL's decimal quotient keeps its fraction.
+                var ta = TypeOf(b.A); var tb = TypeOf(b.B);
+                if ((ta != null && !ta.IsInteger && ta.IsNumeric) || (tb != null && !tb.IsInteger && tb.IsNumeric)) return "(CAST(" + a + " AS REAL) / " + c + ")";
+            }
             return "(" + a + " " + op + " " + c + ")";
         }
 
