@@ -252,7 +252,8 @@ AS
 BEGIN
     DECLARE @SQL nvarchar(max)
     SET @SQL = 'SELECT * FROM (SELECT O.ObjectID, O.ObjectName, O.Address, O.TAXCode, O.Tel, O.Contact, O.CodeID, O.DepartmentID, O.UserID, '
-        + 'O.PaymentID, O.DebtRecAcctID, O.DebtPayAcctID, O.IsCustomer, O.IsVendor, O.IsEmployee, O.IsLocked, '
+        + 'O.PaymentID, O.DebtRecAcctID, O.DebtPayAcctID, O.Email, O.NationID, O.ACode1ID, O.ACode2ID, O.ACode3ID, O.ACode4ID, O.ACode5ID, '
+        + 'O.InvForm, O.InvCode, O.InvSeri, O.Buyer, O.IsOversea, O.IsCustomer, O.IsVendor, O.IsEmployee, O.IsLocked, '
         + 'CONVERT(BIT, CASE WHEN ISNULL(U.IsAdmin, 0) = 1 THEN 1 ELSE ISNULL(A.R, 1) END) AS IsRead, '
         + 'CONVERT(BIT, CASE WHEN ISNULL(U.IsAdmin, 0) = 1 THEN 1 WHEN A.W IS NOT NULL THEN A.W '
         + 'WHEN ISNULL(O.UserID, '''') IN ('''', @UserID) THEN 1 ELSE 0 END) AS IsWrite '
@@ -267,7 +268,7 @@ GO
 CREATE PROCEDURE CF_spItemList_Get @Where nvarchar(max) = ''
 AS
     EXEC ('SELECT ItemID, ItemName, ItemGrpID, InvUMID, Barcode, iItem, iFGood, IsBuy, IsSell, IsFGood, IsERP, IsHRM, IsLocked, '
-        + 'VolUMID, PkgUMID, StoreID, InvAcctID, Factor1 AS Factor, IsColor, IsSize, IsFixedFactor, IsLot, IsSeri '
+        + 'VolUMID, PkgUMID, StoreID, InvAcctID, InVATID, OutVATID, Factor1 AS Factor, IsColor, IsSize, IsFixedFactor, IsLot, IsSeri '
         + 'FROM CF_tblItemList ' + ISNULL(@Where, '') + ' ORDER BY ItemID')
 GO
 
@@ -1329,5 +1330,21 @@ BEGIN
         SELECT CONVERT(nvarchar(50), '') AS ItemID, CONVERT(nvarchar(50), '') AS StoreID, CONVERT(nvarchar(50), '') AS LocationID WHERE 1 = 0
     ELSE
         EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID
+END
+GO
+-- The factor from unit @UMID1 to unit @UMID2 of item @ItemID (quantity in @UMID2 = quantity in @UMID1 x factor; Libs
+-- JS_UMFactor): a unit is worth its CF_tblItemFactor factor in the item's stock unit, the stock unit 1; @Value where a
+-- unit has no factor.
+CREATE FUNCTION CF_sfUMFactor (@ItemID nvarchar(50), @UMID1 nvarchar(50), @UMID2 nvarchar(50), @Value decimal(28, 6))
+RETURNS decimal(28, 6)
+AS
+BEGIN
+    DECLARE @InvUMID nvarchar(50), @F1 decimal(28, 6), @F2 decimal(28, 6)
+    IF ISNULL(@UMID1, '') = ISNULL(@UMID2, '') RETURN 1
+    SELECT @InvUMID = InvUMID FROM CF_tblItemList WHERE ItemID = @ItemID
+    SET @F1 = CASE WHEN @UMID1 = @InvUMID THEN 1 ELSE (SELECT Factor FROM CF_tblItemFactor WHERE ItemID = @ItemID AND UMID = @UMID1) END
+    SET @F2 = CASE WHEN @UMID2 = @InvUMID THEN 1 ELSE (SELECT Factor FROM CF_tblItemFactor WHERE ItemID = @ItemID AND UMID = @UMID2) END
+    IF ISNULL(@F1, 0) = 0 OR ISNULL(@F2, 0) = 0 RETURN @Value
+    RETURN @F1 / @F2
 END
 GO
