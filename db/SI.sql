@@ -501,6 +501,7 @@ GO
 -- Packing lists (SPI).
 CREATE TABLE SI_tblPackingList (
     MRowID nvarchar(50) NOT NULL PRIMARY KEY,
+    StampID nvarchar(50) NULL,
     PackingNo nvarchar(50) NULL,
     InvoiceNo nvarchar(50) NULL,
     PackingDate datetime NULL,
@@ -552,7 +553,9 @@ CREATE PROCEDURE SI_spPackingList_Find @SessionID nvarchar(50), @Where nvarchar(
 AS
 BEGIN
     DECLARE @SQL nvarchar(max)
-    SET @SQL = 'SELECT S.* FROM SI_tblPackingList S' + dbo.AP_fWhere(@Where, '',
+    SET @SQL = 'SELECT S.*, (SELECT ISNULL(SUM(D.NetWeight), 0) FROM SI_tblPackingListDetail D WHERE D.MRowID = S.MRowID) AS NetWeight, '
+        + '(SELECT ISNULL(SUM(D.GrossWeight), 0) FROM SI_tblPackingListDetail D WHERE D.MRowID = S.MRowID) AS GrossWeight FROM SI_tblPackingList S'
+        + dbo.AP_fWhere(@Where, '',
         'S.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''BranchID'')')
         + ' ORDER BY S.PackingDate'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
@@ -854,5 +857,998 @@ BEGIN
         + dbo.AP_fWhere(@Where1, @Where2, 'P.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''BranchID'')')
         + ' ORDER BY P.DocumentDate'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
+END
+GO
+
+------------------------------------------------------------------------------------------------------------------------
+-- Saving the documents: the screens stage their lines under @SessionID (..DetailTmp_Save, one call a line), then the
+-- header's _Save replaces the document's lines with the staged ones and clears them.
+------------------------------------------------------------------------------------------------------------------------
+-- Staged lines of quotations, orders, deliveries and returns.
+CREATE TABLE SI_tblSellingDetailTmp (
+    SessionID nvarchar(50) NOT NULL,
+    RowID nvarchar(50) NULL,
+    SQMRowID nvarchar(50) NULL,
+    SQDRowID nvarchar(50) NULL,
+    SOMRowID nvarchar(50) NULL,
+    SODRowID nvarchar(50) NULL,
+    SIMReturnID nvarchar(50) NULL,
+    SIDReturnID nvarchar(50) NULL,
+    PRowID nvarchar(50) NULL,
+    ItemID nvarchar(50) NULL,
+    ColorID nvarchar(50) NULL,
+    ItemSize nvarchar(50) NULL,
+    StoreID nvarchar(50) NULL,
+    LocationID nvarchar(50) NULL,
+    Factor decimal(28, 6) NULL,
+    InvQty decimal(28, 4) NULL,
+    VolQty decimal(28, 4) NULL,
+    PkgQty decimal(28, 4) NULL,
+    InvUnit decimal(28, 4) NULL,
+    VolUnit decimal(28, 4) NULL,
+    OrglAmtBefDisc decimal(28, 4) NULL,
+    BaseAmtBefDisc decimal(28, 4) NULL,
+    DiscPercent decimal(28, 4) NULL,
+    OrglAmtDisc decimal(28, 4) NULL,
+    BaseAmtDisc decimal(28, 4) NULL,
+    VATID nvarchar(50) NULL,
+    OrglAmtBefVAT decimal(28, 4) NULL,
+    BaseAmtBefVAT decimal(28, 4) NULL,
+    OrglAmtVAT decimal(28, 4) NULL,
+    BaseAmtVAT decimal(28, 4) NULL,
+    ComUnit decimal(28, 4) NULL,
+    ComOrglAmt decimal(28, 4) NULL,
+    ComBaseAmt decimal(28, 4) NULL,
+    InvCost decimal(28, 4) NULL,
+    VolCost decimal(28, 4) NULL,
+    AmtCost decimal(28, 4) NULL,
+    InvAcctID nvarchar(50) NULL,
+    CostAcctID nvarchar(50) NULL,
+    SaleAcctID nvarchar(50) NULL,
+    DiscAcctID nvarchar(50) NULL,
+    ScopePer decimal(28, 4) NULL,
+    ComboID nvarchar(50) NULL,
+    PackID nvarchar(50) NULL,
+    Date1 datetime NULL,
+    Date2 datetime NULL,
+    Remarks nvarchar(500) NULL,
+    iRow int NULL
+)
+GO
+CREATE PROCEDURE SI_spSellingQuotationDetailTmp_Save @SRowID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50), @ItemSize nvarchar(50),
+    @Date1 datetime, @Date2 datetime, @Factor decimal(28, 6), @InvQty decimal(28, 4), @VolQty decimal(28, 4), @InvUnit decimal(28, 4),
+    @VolUnit decimal(28, 4), @OrglAmtBefDisc decimal(28, 4), @BaseAmtBefDisc decimal(28, 4), @DiscPercent decimal(28, 4),
+    @OrglAmtDisc decimal(28, 4), @BaseAmtDisc decimal(28, 4), @VATID nvarchar(50), @OrglAmtBefVAT decimal(28, 4), @BaseAmtBefVAT decimal(28, 4),
+    @OrglAmtVAT decimal(28, 4), @BaseAmtVAT decimal(28, 4), @ComUnit decimal(28, 4), @ComBaseAmt decimal(28, 4), @ComOrglAmt decimal(28, 4),
+    @Remarks nvarchar(500), @iRow int, @SessionID nvarchar(50)
+AS
+    INSERT INTO SI_tblSellingDetailTmp (SessionID, RowID, ItemID, ColorID, ItemSize, Date1, Date2, Factor, InvQty, VolQty, InvUnit, VolUnit,
+        OrglAmtBefDisc, BaseAmtBefDisc, DiscPercent, OrglAmtDisc, BaseAmtDisc, VATID, OrglAmtBefVAT, BaseAmtBefVAT, OrglAmtVAT, BaseAmtVAT,
+        ComUnit, ComBaseAmt, ComOrglAmt, Remarks, iRow)
+    VALUES (@SessionID, @SRowID, @ItemID, @ColorID, @ItemSize, @Date1, @Date2, @Factor, @InvQty, @VolQty, @InvUnit, @VolUnit,
+        @OrglAmtBefDisc, @BaseAmtBefDisc, @DiscPercent, @OrglAmtDisc, @BaseAmtDisc, @VATID, @OrglAmtBefVAT, @BaseAmtBefVAT, @OrglAmtVAT, @BaseAmtVAT,
+        @ComUnit, @ComBaseAmt, @ComOrglAmt, @Remarks, @iRow)
+GO
+CREATE PROCEDURE SI_spSellingQuotation_Save @MRowID nvarchar(50), @DocumentID nvarchar(50), @DocumentDate datetime, @MemoVN nvarchar(500),
+    @MemoEG nvarchar(500), @OrglID nvarchar(10), @OrglRate decimal(28, 4), @ObjectID nvarchar(50), @SalesmanID nvarchar(50),
+    @PaymentID nvarchar(50), @ProfileID nvarchar(50), @BranchID nvarchar(50), @TransID nvarchar(50), @DevPRNumber nvarchar(50),
+    @DevPRDate datetime, @DevNationID nvarchar(50), @DevName nvarchar(250), @DevAddress nvarchar(500), @DevShipper nvarchar(250),
+    @DevReceiver nvarchar(250), @DevPayment nvarchar(50), @iSQType tinyint, @iApp tinyint, @iStatus tinyint, @AutomaticText nvarchar(500),
+    @CreatorID nvarchar(50), @iSave tinyint, @SessionID nvarchar(50)
+AS
+BEGIN
+    IF NOT EXISTS (SELECT 1 FROM SI_tblSellingQuotation WHERE MRowID = @MRowID)
+        INSERT INTO SI_tblSellingQuotation (MRowID, CreatorID) VALUES (@MRowID, @CreatorID)
+    UPDATE SI_tblSellingQuotation SET StampID = CONVERT(nvarchar(50), NEWID()), DocumentID = @DocumentID, DocumentDate = @DocumentDate,
+        PeriodID = CONVERT(nvarchar(7), @DocumentDate, 111), TransID = @TransID, MemoVN = @MemoVN, MemoEG = @MemoEG, ProfileID = @ProfileID,
+        BranchID = @BranchID, ObjectID = @ObjectID, SalesmanID = @SalesmanID, PaymentID = @PaymentID, OrglID = @OrglID, OrglRate = @OrglRate,
+        DevNationID = @DevNationID, DevName = @DevName, DevAddress = @DevAddress, DevPayment = @DevPayment, DevReceiver = @DevReceiver,
+        DevShipper = @DevShipper, DevPRNumber = @DevPRNumber, DevPRDate = @DevPRDate, AutomaticText = @AutomaticText, iSQType = @iSQType,
+        iApp = @iApp, iStatus = @iStatus
+    WHERE MRowID = @MRowID
+    DELETE FROM SI_tblSellingQuotationDetail WHERE MRowID = @MRowID
+    INSERT INTO SI_tblSellingQuotationDetail (RowID, MRowID, ItemID, ColorID, ItemSize, Factor, InvQty, VolQty, InvUnit, VolUnit,
+        OrglAmtBefDisc, BaseAmtBefDisc, DiscPercent, OrglAmtDisc, BaseAmtDisc, VATID, OrglAmtBefVAT, BaseAmtBefVAT, OrglAmtVAT, BaseAmtVAT,
+        OrglAmtAftVAT, BaseAmtAftVAT, ComUnit, ComOrglAmt, ComBaseAmt, Date1, Date2, Remarks, iRow)
+    SELECT ISNULL(RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, ItemID, ColorID, ItemSize, ISNULL(Factor, 1), ISNULL(InvQty, 0),
+        ISNULL(VolQty, 0), ISNULL(InvUnit, 0), ISNULL(VolUnit, 0), ISNULL(OrglAmtBefDisc, 0), ISNULL(BaseAmtBefDisc, 0), ISNULL(DiscPercent, 0),
+        ISNULL(OrglAmtDisc, 0), ISNULL(BaseAmtDisc, 0), VATID, ISNULL(OrglAmtBefVAT, 0), ISNULL(BaseAmtBefVAT, 0), ISNULL(OrglAmtVAT, 0),
+        ISNULL(BaseAmtVAT, 0), ISNULL(OrglAmtBefVAT, 0) + ISNULL(OrglAmtVAT, 0), ISNULL(BaseAmtBefVAT, 0) + ISNULL(BaseAmtVAT, 0),
+        ISNULL(ComUnit, 0), ISNULL(ComOrglAmt, 0), ISNULL(ComBaseAmt, 0), Date1, Date2, Remarks, ISNULL(iRow, 0)
+    FROM SI_tblSellingDetailTmp WHERE SessionID = @SessionID
+    DELETE FROM SI_tblSellingDetailTmp WHERE SessionID = @SessionID
+END
+GO
+CREATE PROCEDURE SI_spSellingQuotation_Del @MRowID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM SI_tblSellingQuotationDetail WHERE MRowID = @MRowID
+    DELETE FROM SI_tblSellingQuotation WHERE MRowID = @MRowID
+END
+GO
+-- Items picked in AL_frmItemSelected (AP_tblItemList under @SessionID) as new lines: the item's units, switches,
+-- factor, store, stock account and output VAT, nothing sold yet. Quotations and orders take the same lines.
+CREATE PROCEDURE SI_spSellingItemDetail_CFI @SessionID nvarchar(50)
+AS
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, '' AS SQMRowID, '' AS SQDRowID, '' AS SOMRowID, '' AS SODRowID, '' AS SIMReturnID,
+        '' AS SIDReturnID, '' AS PRowID, I.ItemID, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor,
+        CONVERT(nvarchar(50), ISNULL(L.ColorID, 'ZZZ')) AS ColorID, CONVERT(nvarchar(50), ISNULL(L.ItemSize, 0)) AS ItemSize,
+        CONVERT(nvarchar(50), ISNULL(I.StoreID, '')) AS StoreID, CONVERT(nvarchar(50), '') AS LocationID, I.Factor1 AS Factor,
+        CONVERT(decimal(28, 4), 0) AS InvQty, CONVERT(decimal(28, 4), 0) AS VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty,
+        CONVERT(decimal(28, 4), 0) AS InvUnit, CONVERT(decimal(28, 4), 0) AS VolUnit, CONVERT(decimal(28, 4), 0) AS OrglAmtBefDisc,
+        CONVERT(decimal(28, 4), 0) AS BaseAmtBefDisc, CONVERT(decimal(28, 4), 0) AS DiscPercent, CONVERT(decimal(28, 4), 0) AS OrglAmtDisc,
+        CONVERT(decimal(28, 4), 0) AS BaseAmtDisc, CONVERT(nvarchar(50), ISNULL(I.OutVATID, '')) AS VATID,
+        CONVERT(decimal(28, 4), 0) AS OrglAmtBefVAT, CONVERT(decimal(28, 4), 0) AS BaseAmtBefVAT, CONVERT(decimal(28, 4), 0) AS OrglAmtVAT,
+        CONVERT(decimal(28, 4), 0) AS BaseAmtVAT, CONVERT(decimal(28, 4), 0) AS OrglAmtAftVAT, CONVERT(decimal(28, 4), 0) AS BaseAmtAftVAT,
+        CONVERT(decimal(28, 4), 0) AS ComUnit, CONVERT(decimal(28, 4), 0) AS ComOrglAmt, CONVERT(decimal(28, 4), 0) AS ComBaseAmt,
+        CONVERT(decimal(28, 4), 0) AS InvCost, CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS AmtCost,
+        CONVERT(nvarchar(50), ISNULL(I.InvAcctID, '')) AS InvAcctID, CONVERT(nvarchar(50), '') AS CostAcctID, CONVERT(nvarchar(50), '') AS SaleAcctID,
+        CONVERT(nvarchar(50), '') AS DiscAcctID, CONVERT(decimal(28, 4), 0) AS ScopePer, CONVERT(nvarchar(50), '') AS ComboID,
+        CONVERT(nvarchar(50), '') AS PackID, CONVERT(datetime, CONVERT(nvarchar(10), GETDATE(), 111)) AS Date1,
+        CONVERT(datetime, CONVERT(nvarchar(10), GETDATE(), 111)) AS Date2, CONVERT(nvarchar(500), '') AS Remarks, CONVERT(int, 0) AS iRow,
+        CONVERT(tinyint, 0) AS iLock
+    FROM AP_tblItemList L INNER JOIN CF_tblItemList I ON I.ItemID = L.ItemID
+    WHERE (L.SessionID = @SessionID)
+    ORDER BY I.ItemID
+GO
+CREATE PROCEDURE SI_spSellingQuotationDetail_CFI @SessionID nvarchar(50)
+AS
+    EXEC SI_spSellingItemDetail_CFI @SessionID
+GO
+CREATE PROCEDURE SI_spSellingOrderDetail_CFI @SessionID nvarchar(50)
+AS
+    EXEC SI_spSellingItemDetail_CFI @SessionID
+GO
+-- Orders (SO, SOPA). Lines taken from quotations (SQMRowID/SQDRowID) or from a parent order (SOMRowID/SODRowID) mark
+-- how far those are ordered; the customer's open debts are held against the setup's rules (SI_tblSetup iDebtLimit on
+-- DM_tblDebtLimit, iDebtOverDue on debts past their due date: 2 leaves the order waiting for approval, 3 refuses it).
+CREATE PROCEDURE SI_spSellingOrderDetailTmp_Save @SRowID nvarchar(50), @SQMRowID nvarchar(50), @SQDRowID nvarchar(50), @SOMRowID nvarchar(50),
+    @SODRowID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50), @ItemSize nvarchar(50), @StoreID nvarchar(50), @Date1 datetime,
+    @Date2 datetime, @Factor decimal(28, 6), @InvQty decimal(28, 4), @VolQty decimal(28, 4), @InvUnit decimal(28, 4), @VolUnit decimal(28, 4),
+    @OrglAmtBefDisc decimal(28, 4), @BaseAmtBefDisc decimal(28, 4), @DiscPercent decimal(28, 4), @OrglAmtDisc decimal(28, 4),
+    @BaseAmtDisc decimal(28, 4), @VATID nvarchar(50), @OrglAmtBefVAT decimal(28, 4), @BaseAmtBefVAT decimal(28, 4), @OrglAmtVAT decimal(28, 4),
+    @BaseAmtVAT decimal(28, 4), @ScopePer decimal(28, 4), @ComUnit decimal(28, 4), @ComBaseAmt decimal(28, 4), @ComOrglAmt decimal(28, 4),
+    @Remarks nvarchar(500), @ComboID nvarchar(50), @PackID nvarchar(50), @PRowID nvarchar(50), @iRow int, @SessionID nvarchar(50)
+AS
+    INSERT INTO SI_tblSellingDetailTmp (SessionID, RowID, SQMRowID, SQDRowID, SOMRowID, SODRowID, ItemID, ColorID, ItemSize, StoreID, Date1,
+        Date2, Factor, InvQty, VolQty, InvUnit, VolUnit, OrglAmtBefDisc, BaseAmtBefDisc, DiscPercent, OrglAmtDisc, BaseAmtDisc, VATID,
+        OrglAmtBefVAT, BaseAmtBefVAT, OrglAmtVAT, BaseAmtVAT, ScopePer, ComUnit, ComBaseAmt, ComOrglAmt, Remarks, ComboID, PackID, PRowID, iRow)
+    VALUES (@SessionID, @SRowID, @SQMRowID, @SQDRowID, @SOMRowID, @SODRowID, @ItemID, @ColorID, @ItemSize, @StoreID, @Date1,
+        @Date2, @Factor, @InvQty, @VolQty, @InvUnit, @VolUnit, @OrglAmtBefDisc, @BaseAmtBefDisc, @DiscPercent, @OrglAmtDisc, @BaseAmtDisc, @VATID,
+        @OrglAmtBefVAT, @BaseAmtBefVAT, @OrglAmtVAT, @BaseAmtVAT, @ScopePer, @ComUnit, @ComBaseAmt, @ComOrglAmt, @Remarks, @ComboID, @PackID,
+        @PRowID, @iRow)
+GO
+CREATE PROCEDURE SI_spSellingOrder_Save @MRowID nvarchar(50), @DocumentID nvarchar(50), @DocumentDate datetime, @MemoVN nvarchar(500),
+    @MemoEG nvarchar(500), @Remarks nvarchar(500), @OrglID nvarchar(10), @OrglRate decimal(28, 4), @CusObjectID nvarchar(50),
+    @InvObjectID nvarchar(50), @SalesmanID nvarchar(50), @PaymentID nvarchar(50), @ContractID nvarchar(50), @ExecutorID nvarchar(50),
+    @ProfileID nvarchar(50), @BranchID nvarchar(50), @TransID nvarchar(50), @DevNationID nvarchar(50), @DevPONumber nvarchar(50),
+    @DevPODate datetime, @DevCountDate datetime, @DevName nvarchar(250), @DevAddress nvarchar(500), @DevShipper nvarchar(250),
+    @DevReceiver nvarchar(250), @DevNotify nvarchar(50), @DevPort1 nvarchar(50), @DevPort2 nvarchar(50), @DevPayment nvarchar(50),
+    @iSOType tinyint, @iApp tinyint, @iStatus tinyint, @IsParentSO bit, @IsCZ bit, @IsBorrow bit, @BorrowID nvarchar(50),
+    @BorrowAmt decimal(28, 4), @BorrowDate datetime, @BorrowDue nvarchar(50), @BorrowNotes nvarchar(500), @AutomaticText nvarchar(500),
+    @CreatorID nvarchar(50), @iSave tinyint, @SessionID nvarchar(50)
+AS
+BEGIN
+    DECLARE @iDebtLimit tinyint, @iDebtOverDue tinyint, @Debt decimal(28, 4), @Limit decimal(28, 4), @OverDue int
+    SELECT @iDebtLimit = iDebtLimit, @iDebtOverDue = iDebtOverDue FROM SI_tblSetup WHERE IsActive = 1
+    SELECT @Debt = ISNULL(SUM(BaseBal), 0), @OverDue = ISNULL(SUM(CASE WHEN DueDate < @DocumentDate AND BaseBal > 0 THEN 1 ELSE 0 END), 0)
+    FROM DM_tblDebtList WHERE ObjectID = @CusObjectID AND IsClosed = 0 AND ISNULL(MRowID, '') <> @MRowID
+    SELECT @Limit = DebtLimit FROM DM_tblDebtLimit WHERE ObjectID = @CusObjectID
+    IF ISNULL(@iDebtLimit, 0) = 3 AND @Limit IS NOT NULL AND @Debt > @Limit
+    BEGIN
+        RAISERROR (N'Khách hàng %s có công nợ vượt hạn mức: không được lập đơn hàng.', 16, 1, @CusObjectID)
+        RETURN
+    END
+    IF ISNULL(@iDebtOverDue, 0) = 3 AND @OverDue > 0
+    BEGIN
+        RAISERROR (N'Khách hàng %s có công nợ quá hạn thanh toán: không được lập đơn hàng.', 16, 1, @CusObjectID)
+        RETURN
+    END
+    IF (ISNULL(@iDebtLimit, 0) = 2 AND @Limit IS NOT NULL AND @Debt > @Limit) OR (ISNULL(@iDebtOverDue, 0) = 2 AND @OverDue > 0)
+        SET @iApp = 1
+    IF NOT EXISTS (SELECT 1 FROM SI_tblSellingOrder WHERE MRowID = @MRowID)
+        INSERT INTO SI_tblSellingOrder (MRowID, CreatorID) VALUES (@MRowID, @CreatorID)
+    UPDATE SI_tblSellingOrder SET StampID = CONVERT(nvarchar(50), NEWID()), DocumentID = @DocumentID, DocumentDate = @DocumentDate,
+        PeriodID = CONVERT(nvarchar(7), @DocumentDate, 111), TransID = @TransID, MemoVN = @MemoVN, MemoEG = @MemoEG, Remarks = @Remarks,
+        ProfileID = @ProfileID, BranchID = @BranchID, CusObjectID = @CusObjectID, InvObjectID = @InvObjectID, SalesmanID = @SalesmanID,
+        ExecutorID = @ExecutorID, PaymentID = @PaymentID, ContractID = @ContractID, OrglID = @OrglID, OrglRate = @OrglRate,
+        DevNationID = @DevNationID, DevName = @DevName, DevAddress = @DevAddress, DevPayment = @DevPayment, DevReceiver = @DevReceiver,
+        DevShipper = @DevShipper, DevNotify = @DevNotify, DevPort1 = @DevPort1, DevPort2 = @DevPort2, DevPONumber = @DevPONumber,
+        DevPODate = @DevPODate, DevCountDate = @DevCountDate, IsBorrow = @IsBorrow, BorrowID = @BorrowID, BorrowAmt = @BorrowAmt,
+        BorrowDate = @BorrowDate, BorrowDue = @BorrowDue, BorrowNotes = @BorrowNotes, AutomaticText = @AutomaticText, iSOType = @iSOType,
+        iApp = @iApp, iStatus = @iStatus, IsCZ = @IsCZ, IsParentSO = @IsParentSO
+    WHERE MRowID = @MRowID
+    DELETE FROM SI_tblSellingOrderDetail WHERE MRowID = @MRowID
+    INSERT INTO SI_tblSellingOrderDetail (RowID, MRowID, SQMRowID, SQDRowID, SOMRowID, SODRowID, PRowID, SQID, ItemID, ColorID, ItemSize, StoreID,
+        Factor, InvQty, VolQty, InvUnit, VolUnit, OrglAmtBefDisc, BaseAmtBefDisc, DiscPercent, OrglAmtDisc, BaseAmtDisc, VATID, OrglAmtBefVAT,
+        BaseAmtBefVAT, OrglAmtVAT, BaseAmtVAT, OrglAmtAftVAT, BaseAmtAftVAT, ComUnit, ComOrglAmt, ComBaseAmt, ComboID, PackID, ScopePer, Date1,
+        Date2, Remarks, iRow)
+    SELECT ISNULL(T.RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, T.SQMRowID, T.SQDRowID, T.SOMRowID, T.SODRowID, T.PRowID, Q.DocumentID,
+        T.ItemID, T.ColorID, T.ItemSize, T.StoreID, ISNULL(T.Factor, 1), ISNULL(T.InvQty, 0), ISNULL(T.VolQty, 0), ISNULL(T.InvUnit, 0),
+        ISNULL(T.VolUnit, 0), ISNULL(T.OrglAmtBefDisc, 0), ISNULL(T.BaseAmtBefDisc, 0), ISNULL(T.DiscPercent, 0), ISNULL(T.OrglAmtDisc, 0),
+        ISNULL(T.BaseAmtDisc, 0), T.VATID, ISNULL(T.OrglAmtBefVAT, 0), ISNULL(T.BaseAmtBefVAT, 0), ISNULL(T.OrglAmtVAT, 0), ISNULL(T.BaseAmtVAT, 0),
+        ISNULL(T.OrglAmtBefVAT, 0) + ISNULL(T.OrglAmtVAT, 0), ISNULL(T.BaseAmtBefVAT, 0) + ISNULL(T.BaseAmtVAT, 0), ISNULL(T.ComUnit, 0),
+        ISNULL(T.ComOrglAmt, 0), ISNULL(T.ComBaseAmt, 0), T.ComboID, T.PackID, ISNULL(T.ScopePer, 0), T.Date1, T.Date2, T.Remarks, ISNULL(T.iRow, 0)
+    FROM SI_tblSellingDetailTmp T LEFT JOIN SI_tblSellingQuotation Q ON Q.MRowID = T.SQMRowID
+    WHERE T.SessionID = @SessionID
+    DELETE FROM SI_tblSellingDetailTmp WHERE SessionID = @SessionID
+    UPDATE SI_tblSellingOrder SET SQID = (SELECT MIN(SQID) FROM SI_tblSellingOrderDetail WHERE MRowID = @MRowID) WHERE MRowID = @MRowID
+    EXEC SI_spSellingQuotation_Status
+END
+GO
+-- How far each quotation is ordered: 1 in part, 2 in full (closed when the setup closes quotations so).
+CREATE PROCEDURE SI_spSellingQuotation_Status
+AS
+BEGIN
+    UPDATE SI_tblSellingQuotation SET iStatus = CASE
+        WHEN NOT EXISTS (SELECT 1 FROM SI_tblSellingOrderDetail O WHERE O.SQMRowID = SI_tblSellingQuotation.MRowID) THEN 0
+        WHEN EXISTS (SELECT 1 FROM SI_tblSellingQuotationDetail D WHERE D.MRowID = SI_tblSellingQuotation.MRowID
+            AND D.InvQty > (SELECT ISNULL(SUM(O.InvQty), 0) FROM SI_tblSellingOrderDetail O WHERE O.SQDRowID = D.RowID)) THEN 1
+        ELSE 2 END
+    UPDATE SI_tblSellingQuotation SET IsClosed = 1 WHERE iStatus = 2 AND EXISTS (SELECT 1 FROM SI_tblSetup WHERE IsActive = 1 AND IsSQAutoClose = 1)
+END
+GO
+CREATE PROCEDURE SI_spSellingOrder_Del @MRowID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM SI_tblSellingOrderDetail WHERE MRowID = @MRowID
+    DELETE FROM SI_tblSellingOrder WHERE MRowID = @MRowID
+    EXEC SI_spSellingQuotation_Status
+END
+GO
+-- The loan contract of an order (SI_frmSellingOrder's borrow tab), saved on its own.
+CREATE PROCEDURE SI_spSellingOrder_Borrow @MRowID nvarchar(50), @IsBorrow bit, @BorrowID nvarchar(50), @BorrowAmt decimal(28, 4),
+    @BorrowDate datetime, @BorrowDue nvarchar(50), @BorrowNotes nvarchar(500)
+AS
+    UPDATE SI_tblSellingOrder SET IsBorrow = @IsBorrow, BorrowID = @BorrowID, BorrowAmt = @BorrowAmt, BorrowDate = @BorrowDate,
+        BorrowDue = @BorrowDue, BorrowNotes = @BorrowNotes
+    WHERE MRowID = @MRowID
+GO
+-- Deposits taken on an order (SI_frmSellingOrderCB).
+CREATE TABLE SI_tblSellingOrderCB (
+    RowID nvarchar(50) NOT NULL PRIMARY KEY,
+    MRowID nvarchar(50) NULL,
+    TransID nvarchar(50) NULL,
+    DocumentDate datetime NULL,
+    BaseAmt decimal(28, 4) NOT NULL DEFAULT 0,
+    MemoVN nvarchar(500) NULL,
+    CreatorID nvarchar(50) NULL,
+    CreatedDate datetime NOT NULL DEFAULT GETDATE()
+)
+GO
+CREATE PROCEDURE SI_spSellingOrderCB_Load @TransID nvarchar(50), @MRowID nvarchar(50)
+AS
+    SELECT RowID, DocumentDate, BaseAmt, MemoVN, CreatorID FROM SI_tblSellingOrderCB WHERE MRowID = @MRowID AND TransID = @TransID
+    ORDER BY DocumentDate, CreatedDate
+GO
+CREATE PROCEDURE SI_spSellingOrderCB_Save @TransID nvarchar(50), @MRowID nvarchar(50), @DocumentDate datetime, @BaseAmt decimal(28, 4),
+    @MemoVN nvarchar(500), @CreatorID nvarchar(50)
+AS
+    INSERT INTO SI_tblSellingOrderCB (RowID, MRowID, TransID, DocumentDate, BaseAmt, MemoVN, CreatorID)
+    VALUES (CONVERT(nvarchar(50), NEWID()), @MRowID, @TransID, @DocumentDate, @BaseAmt, @MemoVN, @CreatorID)
+GO
+-- The open lines of the quotations picked (AP_tblSessionList, MRowID) as order lines: what is not yet ordered.
+CREATE PROCEDURE SI_spSellingOrderDetail_SQ @SessionID nvarchar(50)
+AS
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, D.MRowID AS SQMRowID, D.RowID AS SQDRowID, Q.DocumentID AS SQID, CONVERT(nvarchar(50), '') AS SOMRowID,
+        CONVERT(nvarchar(50), '') AS SODRowID, CONVERT(nvarchar(50), '') AS PRowID, D.ItemID, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor,
+        I.IsSize, I.IsFixedFactor, D.ColorID, D.ItemSize, CONVERT(nvarchar(50), ISNULL(I.StoreID, '')) AS StoreID, D.Factor,
+        D.InvQty - ISNULL(O.InvQty, 0) AS InvQty, (D.InvQty - ISNULL(O.InvQty, 0)) * D.Factor AS VolQty, D.InvUnit, D.VolUnit,
+        D.OrglAmtBefDisc, D.BaseAmtBefDisc, D.DiscPercent, D.OrglAmtDisc, D.BaseAmtDisc, D.VATID, D.OrglAmtBefVAT, D.BaseAmtBefVAT, D.OrglAmtVAT,
+        D.BaseAmtVAT, D.OrglAmtAftVAT, D.BaseAmtAftVAT, D.ComUnit, D.ComOrglAmt, D.ComBaseAmt, D.Date1, D.Date2, D.Remarks, D.iRow, D.iLock
+    FROM SI_tblSellingQuotationDetail D INNER JOIN SI_tblSellingQuotation Q ON Q.MRowID = D.MRowID
+        INNER JOIN AP_tblSessionList S ON S.SessionID = @SessionID AND S.CFID = 'MRowID' AND S.CodeID = D.MRowID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        LEFT JOIN (SELECT SQDRowID, SUM(InvQty) AS InvQty FROM SI_tblSellingOrderDetail GROUP BY SQDRowID) O ON O.SQDRowID = D.RowID
+    WHERE D.InvQty > ISNULL(O.InvQty, 0)
+    ORDER BY Q.DocumentDate, Q.DocumentID, D.iRow
+GO
+-- The open lines of the quotation numbered @SQID.
+CREATE PROCEDURE SI_spSellingOrderDetail_SQID @SQID nvarchar(50)
+AS
+BEGIN
+    DECLARE @SessionID nvarchar(50)
+    SET @SessionID = CONVERT(nvarchar(50), NEWID())
+    INSERT INTO AP_tblSessionList (SessionID, CFID, CodeID) SELECT @SessionID, 'MRowID', MRowID FROM SI_tblSellingQuotation WHERE DocumentID = @SQID
+    EXEC SI_spSellingOrderDetail_SQ @SessionID
+    DELETE FROM AP_tblSessionList WHERE SessionID = @SessionID
+END
+GO
+-- The lines of the parent order numbered @SOID not yet taken by its child orders.
+CREATE PROCEDURE SI_spSellingOrderDetail_SOID @SOID nvarchar(50)
+AS
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, CONVERT(nvarchar(50), '') AS SQMRowID, CONVERT(nvarchar(50), '') AS SQDRowID,
+        D.MRowID AS SOMRowID, D.RowID AS SODRowID, D.PRowID, D.ItemID, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize,
+        I.IsFixedFactor, D.ColorID, D.ItemSize, D.StoreID, D.Factor, D.InvQty - ISNULL(C.InvQty, 0) AS InvQty,
+        (D.InvQty - ISNULL(C.InvQty, 0)) * D.Factor AS VolQty, D.InvUnit, D.VolUnit, D.OrglAmtBefDisc, D.BaseAmtBefDisc, D.DiscPercent,
+        D.OrglAmtDisc, D.BaseAmtDisc, D.VATID, D.OrglAmtBefVAT, D.BaseAmtBefVAT, D.OrglAmtVAT, D.BaseAmtVAT, D.OrglAmtAftVAT, D.BaseAmtAftVAT,
+        D.ComUnit, D.ComOrglAmt, D.ComBaseAmt, D.ComboID, D.PackID, D.ScopePer, D.Date1, D.Date2, D.Remarks, D.iRow, D.iLock
+    FROM SI_tblSellingOrderDetail D INNER JOIN SI_tblSellingOrder S ON S.MRowID = D.MRowID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        LEFT JOIN (SELECT SODRowID, SUM(InvQty) AS InvQty FROM SI_tblSellingOrderDetail GROUP BY SODRowID) C ON C.SODRowID = D.RowID
+    WHERE (S.DocumentID = @SOID) AND D.InvQty > ISNULL(C.InvQty, 0)
+    ORDER BY D.iRow
+GO
+-- Deliveries (SI, SIPA) and returns (ST, IsST 1; their lines name the delivery line returned, SIDReturnID). A saved
+-- delivery leaves its receivable in DM_tblDebtList (a return a negative one) and marks how far its orders are
+-- delivered (SI_tblSellingOrder.iSODue: 1 in part, 9 in full, closed when the setup closes orders so).
+CREATE PROCEDURE SI_spSellingItemDetailTmp_Save @SRowID nvarchar(50), @SOMRowID nvarchar(50), @SODRowID nvarchar(50), @SIMReturnID nvarchar(50),
+    @SIDReturnID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50), @ItemSize nvarchar(50), @StoreID nvarchar(50),
+    @LocationID nvarchar(50), @Factor decimal(28, 6), @InvQty decimal(28, 4), @VolQty decimal(28, 4), @PkgQty decimal(28, 4),
+    @InvUnit decimal(28, 4), @VolUnit decimal(28, 4), @OrglAmtBefDisc decimal(28, 4), @BaseAmtBefDisc decimal(28, 4),
+    @DiscPercent decimal(28, 4), @OrglAmtDisc decimal(28, 4), @BaseAmtDisc decimal(28, 4), @VATID nvarchar(50), @OrglAmtBefVAT decimal(28, 4),
+    @BaseAmtBefVAT decimal(28, 4), @OrglAmtVAT decimal(28, 4), @BaseAmtVAT decimal(28, 4), @ComUnit decimal(28, 4), @ComBaseAmt decimal(28, 4),
+    @ComOrglAmt decimal(28, 4), @InvCost decimal(28, 4), @VolCost decimal(28, 4), @AmtCost decimal(28, 4), @InvAcctID nvarchar(50),
+    @CostAcctID nvarchar(50), @SaleAcctID nvarchar(50), @DiscAcctID nvarchar(50), @Remarks nvarchar(500), @PRowID nvarchar(50), @iRow int,
+    @SessionID nvarchar(50)
+AS
+    INSERT INTO SI_tblSellingDetailTmp (SessionID, RowID, SOMRowID, SODRowID, SIMReturnID, SIDReturnID, ItemID, ColorID, ItemSize, StoreID,
+        LocationID, Factor, InvQty, VolQty, PkgQty, InvUnit, VolUnit, OrglAmtBefDisc, BaseAmtBefDisc, DiscPercent, OrglAmtDisc, BaseAmtDisc,
+        VATID, OrglAmtBefVAT, BaseAmtBefVAT, OrglAmtVAT, BaseAmtVAT, ComUnit, ComBaseAmt, ComOrglAmt, InvCost, VolCost, AmtCost, InvAcctID,
+        CostAcctID, SaleAcctID, DiscAcctID, Remarks, PRowID, iRow)
+    VALUES (@SessionID, @SRowID, @SOMRowID, @SODRowID, @SIMReturnID, @SIDReturnID, @ItemID, @ColorID, @ItemSize, @StoreID,
+        @LocationID, @Factor, @InvQty, @VolQty, @PkgQty, @InvUnit, @VolUnit, @OrglAmtBefDisc, @BaseAmtBefDisc, @DiscPercent, @OrglAmtDisc,
+        @BaseAmtDisc, @VATID, @OrglAmtBefVAT, @BaseAmtBefVAT, @OrglAmtVAT, @BaseAmtVAT, @ComUnit, @ComBaseAmt, @ComOrglAmt, @InvCost, @VolCost,
+        @AmtCost, @InvAcctID, @CostAcctID, @SaleAcctID, @DiscAcctID, @Remarks, @PRowID, @iRow)
+GO
+CREATE PROCEDURE SI_spSellingItem_Save @MRowID nvarchar(50), @DocumentID nvarchar(50), @DocumentDate datetime, @DebtDate datetime,
+    @MemoVN nvarchar(500), @MemoEG nvarchar(500), @OrglID nvarchar(10), @OrglRate decimal(28, 4), @ObjectID nvarchar(50),
+    @InvObjectID nvarchar(50), @SalesmanID nvarchar(50), @PaymentID nvarchar(50), @ContractID nvarchar(50), @DebtAcctID nvarchar(50),
+    @VATAcctID nvarchar(50), @VATCostAcctID nvarchar(50), @JobID nvarchar(50), @CostID nvarchar(50), @ACode1ID nvarchar(50),
+    @ACode2ID nvarchar(50), @ACode3ID nvarchar(50), @ACode4ID nvarchar(50), @ACode5ID nvarchar(50), @ProfileID nvarchar(50),
+    @BranchID nvarchar(50), @TransID nvarchar(50), @InvForm nvarchar(50), @InvCode nvarchar(50), @InvSeri nvarchar(50), @InvNo nvarchar(50),
+    @InvValue decimal(28, 4), @InvDate datetime, @InvName nvarchar(250), @InvAddress nvarchar(500), @TaxCode nvarchar(50),
+    @InvBuyer nvarchar(250), @InvRemarks nvarchar(500), @InvMode nvarchar(50), @TransporterID nvarchar(50), @IRSMRowID nvarchar(50),
+    @DevNationID nvarchar(50), @DevName nvarchar(250), @DevAddress nvarchar(500), @DevShipper nvarchar(250), @DevReceiver nvarchar(250),
+    @DevPayment nvarchar(50), @DevDriver nvarchar(50), @DevTruck nvarchar(50), @CusNumber nvarchar(50), @CusDate datetime,
+    @CusContract nvarchar(50), @CusItem nvarchar(50), @CusTruck nvarchar(50), @IsBill bit, @IsST bit, @IsNoneVAT bit, @IsVATCost bit,
+    @IsFixedCost bit, @iData tinyint, @iApp tinyint, @iStatus tinyint, @AutomaticText nvarchar(500), @CreatorID nvarchar(50),
+    @iSave tinyint, @SessionID nvarchar(50)
+AS
+BEGIN
+    IF NOT EXISTS (SELECT 1 FROM SI_tblSellingItem WHERE MRowID = @MRowID)
+        INSERT INTO SI_tblSellingItem (MRowID, CreatorID) VALUES (@MRowID, @CreatorID)
+    UPDATE SI_tblSellingItem SET StampID = CONVERT(nvarchar(50), NEWID()), DocumentID = @DocumentID, DocumentDate = @DocumentDate,
+        DebtDate = @DebtDate, PeriodID = CONVERT(nvarchar(7), @DocumentDate, 111), TransID = @TransID, MemoVN = @MemoVN, MemoEG = @MemoEG,
+        OrglID = @OrglID, OrglRate = @OrglRate, ObjectID = @ObjectID, CusObjectID = @ObjectID, InvObjectID = @InvObjectID,
+        SalesmanID = @SalesmanID, PaymentID = @PaymentID, ContractID = @ContractID, DebtAcctID = @DebtAcctID, VATAcctID = @VATAcctID,
+        VATCostAcctID = @VATCostAcctID, JobID = @JobID, CostID = @CostID, ACode1ID = @ACode1ID, ACode2ID = @ACode2ID, ACode3ID = @ACode3ID,
+        ACode4ID = @ACode4ID, ACode5ID = @ACode5ID, ProfileID = @ProfileID, BranchID = @BranchID, InvForm = @InvForm, InvCode = @InvCode,
+        InvSeri = @InvSeri, InvNo = @InvNo, InvValue = @InvValue, InvDate = @InvDate, InvName = @InvName, InvAddress = @InvAddress,
+        TaxCode = @TaxCode, InvBuyer = @InvBuyer, InvRemarks = @InvRemarks, InvMode = @InvMode, TransporterID = @TransporterID,
+        IRSMRowID = @IRSMRowID, DevNationID = @DevNationID, DevName = @DevName, DevAddress = @DevAddress, DevShipper = @DevShipper,
+        DevReceiver = @DevReceiver, DevPayment = @DevPayment, DevDriver = @DevDriver, DevTruck = @DevTruck, CusNumber = @CusNumber,
+        CusDate = @CusDate, CusContract = @CusContract, CusItem = @CusItem, CusTruck = @CusTruck, IsBill = @IsBill, IsST = @IsST,
+        IsNoneVAT = @IsNoneVAT, IsVATCost = @IsVATCost, IsFixedCost = @IsFixedCost, iData = @iData, iApp = @iApp, iStatus = @iStatus,
+        AutomaticText = @AutomaticText
+    WHERE MRowID = @MRowID
+    DELETE FROM SI_tblSellingItemDetail WHERE MRowID = @MRowID
+    INSERT INTO SI_tblSellingItemDetail (RowID, MRowID, SOMRowID, SODRowID, SIMReturnID, SIDReturnID, PRowID, ItemID, ColorID, ItemSize,
+        StoreID, LocationID, Factor, InvQty, VolQty, PkgQty, InvUnit, VolUnit, OrglAmtBefDisc, BaseAmtBefDisc, DiscPercent, OrglAmtDisc,
+        BaseAmtDisc, VATID, OrglAmtBefVAT, BaseAmtBefVAT, OrglAmtVAT, BaseAmtVAT, OrglAmtAftVAT, BaseAmtAftVAT, ComUnit, ComOrglAmt, ComBaseAmt,
+        InvCost, VolCost, AmtCost, InvAcctID, CostAcctID, SaleAcctID, DiscAcctID, Remarks, iRow)
+    SELECT ISNULL(RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, SOMRowID, SODRowID, SIMReturnID, SIDReturnID, PRowID, ItemID, ColorID,
+        ItemSize, StoreID, LocationID, ISNULL(Factor, 1), ISNULL(InvQty, 0), ISNULL(VolQty, 0), ISNULL(PkgQty, 0), ISNULL(InvUnit, 0),
+        ISNULL(VolUnit, 0), ISNULL(OrglAmtBefDisc, 0), ISNULL(BaseAmtBefDisc, 0), ISNULL(DiscPercent, 0), ISNULL(OrglAmtDisc, 0),
+        ISNULL(BaseAmtDisc, 0), VATID, ISNULL(OrglAmtBefVAT, 0), ISNULL(BaseAmtBefVAT, 0), ISNULL(OrglAmtVAT, 0), ISNULL(BaseAmtVAT, 0),
+        ISNULL(OrglAmtBefVAT, 0) + ISNULL(OrglAmtVAT, 0), ISNULL(BaseAmtBefVAT, 0) + ISNULL(BaseAmtVAT, 0), ISNULL(ComUnit, 0),
+        ISNULL(ComOrglAmt, 0), ISNULL(ComBaseAmt, 0), ISNULL(InvCost, 0), ISNULL(VolCost, 0), ISNULL(AmtCost, 0), InvAcctID, CostAcctID,
+        SaleAcctID, DiscAcctID, Remarks, ISNULL(iRow, 0)
+    FROM SI_tblSellingDetailTmp WHERE SessionID = @SessionID
+    DELETE FROM SI_tblSellingDetailTmp WHERE SessionID = @SessionID
+    DELETE FROM DM_tblDebtList WHERE DebtID = @MRowID
+    INSERT INTO DM_tblDebtList (DebtID, MRowID, TransID, DocumentID, DocumentDate, DueDate, BranchID, ObjectID, DebtAcctID, OrglID, OrglRate,
+        OrglAmt, BaseAmt, OrglBal, BaseBal, MemoVN, CreatorID)
+    SELECT @MRowID, @MRowID, @TransID, @DocumentID, @DocumentDate, @DebtDate, @BranchID, @InvObjectID, @DebtAcctID, @OrglID, @OrglRate,
+        S.OrglAmt, S.BaseAmt, S.OrglAmt, S.BaseAmt, @MemoVN, @CreatorID
+    FROM (SELECT CASE WHEN @IsST = 1 THEN -1 ELSE 1 END * SUM(OrglAmtAftVAT) AS OrglAmt,
+        CASE WHEN @IsST = 1 THEN -1 ELSE 1 END * SUM(BaseAmtAftVAT) AS BaseAmt FROM SI_tblSellingItemDetail WHERE MRowID = @MRowID) S
+    EXEC SI_spSellingOrder_Status
+END
+GO
+-- How far each order is delivered, deliveries less returns: iSODue 0 nothing, 1 in part, 9 in full.
+CREATE PROCEDURE SI_spSellingOrder_Status
+AS
+BEGIN
+    UPDATE SI_tblSellingOrder SET iSODue = CASE
+        WHEN NOT EXISTS (SELECT 1 FROM SI_tblSellingItemDetail D WHERE D.SOMRowID = SI_tblSellingOrder.MRowID) THEN 0
+        WHEN EXISTS (SELECT 1 FROM SI_tblSellingOrderDetail O WHERE O.MRowID = SI_tblSellingOrder.MRowID
+            AND O.InvQty > (SELECT ISNULL(SUM(CASE WHEN G.IsST = 1 THEN -D.InvQty ELSE D.InvQty END), 0)
+                FROM SI_tblSellingItemDetail D INNER JOIN SI_tblSellingItem G ON G.MRowID = D.MRowID WHERE D.SODRowID = O.RowID)) THEN 1
+        ELSE 9 END
+    UPDATE SI_tblSellingOrder SET IsClosed = 1 WHERE iSODue = 9 AND EXISTS (SELECT 1 FROM SI_tblSetup WHERE IsActive = 1 AND IsSOAutoClose = 1)
+END
+GO
+CREATE PROCEDURE SI_spSellingItem_Del @MRowID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM DM_tblDebtList WHERE DebtID = @MRowID
+    DELETE FROM SI_tblSellingItemDetail WHERE MRowID = @MRowID
+    DELETE FROM SI_tblSellingItem WHERE MRowID = @MRowID
+    EXEC SI_spSellingOrder_Status
+END
+GO
+-- The open lines of the orders picked (AP_tblSessionList, MRowID) as delivery lines: ordered less delivered.
+CREATE PROCEDURE SI_spSellingItemDetail_SO @SessionID nvarchar(50)
+AS
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, D.MRowID AS SOMRowID, D.RowID AS SODRowID, CONVERT(nvarchar(50), '') AS SIMReturnID,
+        CONVERT(nvarchar(50), '') AS SIDReturnID, D.PRowID, S.DocumentID AS SOID, D.ItemID, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor,
+        I.IsSize, I.IsFixedFactor, D.ColorID, D.ItemSize, D.StoreID, CONVERT(nvarchar(50), '') AS LocationID, D.Factor,
+        D.InvQty - ISNULL(X.InvQty, 0) AS InvQty, (D.InvQty - ISNULL(X.InvQty, 0)) * D.Factor AS VolQty, D.PkgQty, D.InvUnit, D.VolUnit,
+        D.OrglAmtBefDisc, D.BaseAmtBefDisc, D.DiscPercent, D.OrglAmtDisc, D.BaseAmtDisc, D.VATID, D.OrglAmtBefVAT, D.BaseAmtBefVAT, D.OrglAmtVAT,
+        D.BaseAmtVAT, D.OrglAmtAftVAT, D.BaseAmtAftVAT, D.ComUnit, D.ComOrglAmt, D.ComBaseAmt, CONVERT(decimal(28, 4), 0) AS InvCost,
+        CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS AmtCost, CONVERT(nvarchar(50), ISNULL(I.InvAcctID, '')) AS InvAcctID,
+        CONVERT(nvarchar(50), '') AS CostAcctID, CONVERT(nvarchar(50), '') AS SaleAcctID, CONVERT(nvarchar(50), '') AS DiscAcctID, D.Date1,
+        D.Date2, D.Remarks, D.iRow, D.iLock
+    FROM SI_tblSellingOrderDetail D INNER JOIN SI_tblSellingOrder S ON S.MRowID = D.MRowID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        LEFT JOIN (SELECT L.SODRowID, SUM(CASE WHEN G.IsST = 1 THEN -L.InvQty ELSE L.InvQty END) AS InvQty FROM SI_tblSellingItemDetail L
+            INNER JOIN SI_tblSellingItem G ON G.MRowID = L.MRowID GROUP BY L.SODRowID) X ON X.SODRowID = D.RowID
+    WHERE D.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID') AND D.InvQty > ISNULL(X.InvQty, 0)
+    ORDER BY S.DocumentDate, S.DocumentID, D.iRow
+GO
+-- The open lines of the order numbered @SOID.
+CREATE PROCEDURE SI_spSellingItemDetail_SOID @SOID nvarchar(50)
+AS
+BEGIN
+    DECLARE @SessionID nvarchar(50)
+    SET @SessionID = CONVERT(nvarchar(50), NEWID())
+    INSERT INTO AP_tblSessionList (SessionID, CFID, CodeID) SELECT @SessionID, 'MRowID', MRowID FROM SI_tblSellingOrder WHERE DocumentID = @SOID
+    EXEC SI_spSellingItemDetail_SO @SessionID
+    DELETE FROM AP_tblSessionList WHERE SessionID = @SessionID
+END
+GO
+-- The lines of the deliveries picked (AP_tblSessionList, MRowID) as return lines: delivered less already returned.
+CREATE PROCEDURE SI_spSellingItemDetail_SI @SessionID nvarchar(50)
+AS
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, D.SOMRowID, D.SODRowID, D.MRowID AS SIMReturnID, D.RowID AS SIDReturnID, D.PRowID,
+        S.DocumentID AS SIID, D.ItemID, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, D.ColorID, D.ItemSize,
+        D.StoreID, D.LocationID, D.Factor, D.InvQty - ISNULL(R.InvQty, 0) AS InvQty, (D.InvQty - ISNULL(R.InvQty, 0)) * D.Factor AS VolQty,
+        D.PkgQty, D.InvUnit, D.VolUnit, D.OrglAmtBefDisc, D.BaseAmtBefDisc, D.DiscPercent, D.OrglAmtDisc, D.BaseAmtDisc, D.VATID, D.OrglAmtBefVAT,
+        D.BaseAmtBefVAT, D.OrglAmtVAT, D.BaseAmtVAT, D.OrglAmtAftVAT, D.BaseAmtAftVAT, D.ComUnit, D.ComOrglAmt, D.ComBaseAmt, D.InvCost,
+        D.VolCost, D.AmtCost, D.InvAcctID, D.CostAcctID, D.SaleAcctID, D.DiscAcctID, D.Remarks, D.iRow, D.iLock
+    FROM SI_tblSellingItemDetail D INNER JOIN SI_tblSellingItem S ON S.MRowID = D.MRowID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        LEFT JOIN (SELECT SIDReturnID, SUM(InvQty) AS InvQty FROM SI_tblSellingItemDetail GROUP BY SIDReturnID) R ON R.SIDReturnID = D.RowID
+    WHERE D.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID') AND D.InvQty > ISNULL(R.InvQty, 0)
+    ORDER BY S.DocumentDate, S.DocumentID, D.iRow
+GO
+-- The lines of the stock issue request numbered @ISID for the customer (IV_tblIERequired) as delivery lines.
+CREATE PROCEDURE SI_spSellingItemDetail_ISID @TransID nvarchar(50), @ISID nvarchar(50), @ObjectID nvarchar(50)
+AS
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, R.MRowID AS IRSMRowID, D.SOMRowID, CONVERT(nvarchar(50), '') AS SODRowID,
+        CONVERT(nvarchar(50), '') AS SIMReturnID, CONVERT(nvarchar(50), '') AS SIDReturnID, CONVERT(nvarchar(50), '') AS PRowID, D.ItemID,
+        I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, D.ColorID, D.ItemSize, D.StoreID,
+        CONVERT(nvarchar(50), '') AS LocationID, D.Factor, D.InvQty, D.VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty,
+        CONVERT(decimal(28, 4), 0) AS InvUnit, CONVERT(decimal(28, 4), 0) AS VolUnit, CONVERT(decimal(28, 4), 0) AS OrglAmtBefDisc,
+        CONVERT(decimal(28, 4), 0) AS BaseAmtBefDisc, CONVERT(decimal(28, 4), 0) AS DiscPercent, CONVERT(decimal(28, 4), 0) AS OrglAmtDisc,
+        CONVERT(decimal(28, 4), 0) AS BaseAmtDisc, CONVERT(nvarchar(50), ISNULL(I.OutVATID, '')) AS VATID,
+        CONVERT(decimal(28, 4), 0) AS OrglAmtBefVAT, CONVERT(decimal(28, 4), 0) AS BaseAmtBefVAT, CONVERT(decimal(28, 4), 0) AS OrglAmtVAT,
+        CONVERT(decimal(28, 4), 0) AS BaseAmtVAT, CONVERT(decimal(28, 4), 0) AS OrglAmtAftVAT, CONVERT(decimal(28, 4), 0) AS BaseAmtAftVAT,
+        CONVERT(decimal(28, 4), 0) AS ComUnit, CONVERT(decimal(28, 4), 0) AS ComOrglAmt, CONVERT(decimal(28, 4), 0) AS ComBaseAmt,
+        CONVERT(decimal(28, 4), 0) AS InvCost, CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS AmtCost,
+        CONVERT(nvarchar(50), ISNULL(I.InvAcctID, '')) AS InvAcctID, CONVERT(nvarchar(50), '') AS CostAcctID, CONVERT(nvarchar(50), '') AS SaleAcctID,
+        CONVERT(nvarchar(50), '') AS DiscAcctID, D.Remarks, D.iRow, CONVERT(tinyint, 0) AS iLock
+    FROM IV_tblIERequiredDetail D INNER JOIN IV_tblIERequired R ON R.MRowID = D.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE (R.DocumentID = @ISID) AND (R.ObjectID = @ObjectID) AND (R.IVTransID = @TransID OR ISNULL(R.IVTransID, '') = '')
+    ORDER BY D.iRow
+GO
+-- The staged lines (@SessionID) that take an order line past its quantity, with what the order allows (its quantity
+-- and ScopePer % more) less all delivered: InvQtyDiff below 0 when even that is passed.
+CREATE PROCEDURE SI_spSellingItem_OverPO @MRowID nvarchar(50), @SessionID nvarchar(50)
+AS
+    SELECT S.DocumentID AS SOID, O.ItemID, I.ItemName, O.InvQty AS InvQtySO, X.InvQty AS InvQtySI,
+        O.InvQty * (1 + O.ScopePer / 100) - X.InvQty AS InvQtyDiff
+    FROM SI_tblSellingOrderDetail O INNER JOIN SI_tblSellingOrder S ON S.MRowID = O.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = O.ItemID
+        INNER JOIN (SELECT SODRowID, SUM(InvQty) AS InvQty FROM (
+            SELECT L.SODRowID, CASE WHEN G.IsST = 1 THEN -L.InvQty ELSE L.InvQty END AS InvQty FROM SI_tblSellingItemDetail L
+                INNER JOIN SI_tblSellingItem G ON G.MRowID = L.MRowID WHERE L.MRowID <> @MRowID
+            UNION ALL SELECT SODRowID, InvQty FROM SI_tblSellingDetailTmp WHERE SessionID = @SessionID) A GROUP BY SODRowID) X ON X.SODRowID = O.RowID
+    WHERE X.InvQty > O.InvQty AND O.RowID IN (SELECT SODRowID FROM SI_tblSellingDetailTmp WHERE SessionID = @SessionID)
+GO
+-- Invoices (SV) over deliveries made without one (IsNoneVAT): the deliveries invoiced (IsHadSV) and their item lines.
+CREATE TABLE SI_tblSellingInvoiceDetailTmp (
+    SessionID nvarchar(50) NOT NULL,
+    RowID nvarchar(50) NULL,
+    MRowID nvarchar(50) NULL,
+    SIMRowID nvarchar(50) NULL,
+    DocumentID nvarchar(50) NULL,
+    DocumentDate datetime NULL,
+    MemoVN nvarchar(500) NULL,
+    BaseAmt decimal(28, 4) NULL,
+    iRow int NULL
+)
+GO
+CREATE TABLE SI_tblSellingInvoiceItemTmp (
+    SessionID nvarchar(50) NOT NULL,
+    RowID nvarchar(50) NULL,
+    MRowID nvarchar(50) NULL,
+    SIMRowID nvarchar(50) NULL,
+    ItemName nvarchar(250) NULL,
+    VATID nvarchar(50) NULL,
+    BaseAmtBefDisc decimal(28, 4) NULL,
+    BaseAmtDisc decimal(28, 4) NULL,
+    BaseAmtBefVAT decimal(28, 4) NULL,
+    BaseAmtVAT decimal(28, 4) NULL,
+    BaseAmtAftVAT decimal(28, 4) NULL,
+    OrglAmtBefVAT decimal(28, 4) NULL,
+    OrglAmtVAT decimal(28, 4) NULL,
+    OrglAmtAftVAT decimal(28, 4) NULL,
+    Remarks nvarchar(500) NULL,
+    iRow int NULL
+)
+GO
+CREATE PROCEDURE SI_spSellingInvoiceDetailTmp_Save @RowID nvarchar(50), @MRowID nvarchar(50), @SIMRowID nvarchar(50), @DocumentID nvarchar(50),
+    @DocumentDate datetime, @MemoVN nvarchar(500), @BaseAmt decimal(28, 4), @iRow int, @SessionID nvarchar(50)
+AS
+    INSERT INTO SI_tblSellingInvoiceDetailTmp (SessionID, RowID, MRowID, SIMRowID, DocumentID, DocumentDate, MemoVN, BaseAmt, iRow)
+    VALUES (@SessionID, @RowID, @MRowID, @SIMRowID, @DocumentID, @DocumentDate, @MemoVN, @BaseAmt, @iRow)
+GO
+CREATE PROCEDURE SI_spSellingInvoiceItemTmp_Save @RowID nvarchar(50), @MRowID nvarchar(50), @SIMRowID nvarchar(50), @ItemName nvarchar(250),
+    @VATID nvarchar(50), @BaseAmtBefDisc decimal(28, 4), @BaseAmtDisc decimal(28, 4), @BaseAmtBefVAT decimal(28, 4), @BaseAmtVAT decimal(28, 4),
+    @BaseAmtAftVAT decimal(28, 4), @OrglAmtBefVAT decimal(28, 4), @OrglAmtVAT decimal(28, 4), @OrglAmtAftVAT decimal(28, 4),
+    @Remarks nvarchar(500), @iRow int, @SessionID nvarchar(50)
+AS
+    INSERT INTO SI_tblSellingInvoiceItemTmp (SessionID, RowID, MRowID, SIMRowID, ItemName, VATID, BaseAmtBefDisc, BaseAmtDisc, BaseAmtBefVAT,
+        BaseAmtVAT, BaseAmtAftVAT, OrglAmtBefVAT, OrglAmtVAT, OrglAmtAftVAT, Remarks, iRow)
+    VALUES (@SessionID, @RowID, @MRowID, @SIMRowID, @ItemName, @VATID, @BaseAmtBefDisc, @BaseAmtDisc, @BaseAmtBefVAT, @BaseAmtVAT,
+        @BaseAmtAftVAT, @OrglAmtBefVAT, @OrglAmtVAT, @OrglAmtAftVAT, @Remarks, @iRow)
+GO
+CREATE PROCEDURE SI_spSellingInvoice_Save @MRowID nvarchar(50), @DocumentID nvarchar(50), @DocumentDate datetime, @DebtDate datetime,
+    @MemoVN nvarchar(500), @MemoEG nvarchar(500), @ProfileID nvarchar(50), @BranchID nvarchar(50), @ObjectID nvarchar(50),
+    @InvObjectID nvarchar(50), @OrglID nvarchar(10), @OrglRate decimal(28, 4), @DebtAcctID nvarchar(50), @VATAcctID nvarchar(50),
+    @JobID nvarchar(50), @CostID nvarchar(50), @ACode1ID nvarchar(50), @ACode2ID nvarchar(50), @ACode3ID nvarchar(50), @ACode4ID nvarchar(50),
+    @ACode5ID nvarchar(50), @InvForm nvarchar(50), @InvCode nvarchar(50), @InvSeri nvarchar(50), @InvNo nvarchar(50), @InvValue decimal(28, 4),
+    @InvDate datetime, @InvName nvarchar(250), @InvAddress nvarchar(500), @TaxCode nvarchar(50), @InvBuyer nvarchar(250),
+    @InvRemarks nvarchar(500), @InvMode nvarchar(50), @CusNationID nvarchar(50), @CusNumber nvarchar(50), @CusDate datetime,
+    @CusContract nvarchar(50), @CusItem nvarchar(50), @CusTruck nvarchar(50), @iData tinyint, @iApp tinyint, @TransID nvarchar(50),
+    @AutomaticText nvarchar(500), @CreatorID nvarchar(50), @iSave tinyint, @SessionID nvarchar(50)
+AS
+BEGIN
+    IF NOT EXISTS (SELECT 1 FROM SI_tblSellingInvoice WHERE MRowID = @MRowID)
+        INSERT INTO SI_tblSellingInvoice (MRowID, CreatorID) VALUES (@MRowID, @CreatorID)
+    UPDATE SI_tblSellingInvoice SET StampID = CONVERT(nvarchar(50), NEWID()), DocumentID = @DocumentID, DocumentDate = @DocumentDate,
+        DebtDate = @DebtDate, PeriodID = CONVERT(nvarchar(7), @DocumentDate, 111), TransID = @TransID, MemoVN = @MemoVN, MemoEG = @MemoEG,
+        ProfileID = @ProfileID, BranchID = @BranchID, ObjectID = @ObjectID, InvObjectID = @InvObjectID, OrglID = @OrglID, OrglRate = @OrglRate,
+        DebtAcctID = @DebtAcctID, VATAcctID = @VATAcctID, JobID = @JobID, CostID = @CostID, ACode1ID = @ACode1ID, ACode2ID = @ACode2ID,
+        ACode3ID = @ACode3ID, ACode4ID = @ACode4ID, ACode5ID = @ACode5ID, InvForm = @InvForm, InvCode = @InvCode, InvSeri = @InvSeri,
+        InvNo = @InvNo, InvValue = @InvValue, InvDate = @InvDate, InvName = @InvName, InvAddress = @InvAddress, TaxCode = @TaxCode,
+        InvBuyer = @InvBuyer, InvRemarks = @InvRemarks, InvMode = @InvMode, CusNationID = @CusNationID, CusNumber = @CusNumber,
+        CusDate = @CusDate, CusContract = @CusContract, CusItem = @CusItem, CusTruck = @CusTruck, iData = @iData, iApp = @iApp,
+        AutomaticText = @AutomaticText
+    WHERE MRowID = @MRowID
+    UPDATE SI_tblSellingItem SET IsHadSV = 0 WHERE MRowID IN (SELECT SIMRowID FROM SI_tblSellingInvoiceDetail WHERE MRowID = @MRowID)
+    DELETE FROM SI_tblSellingInvoiceDetail WHERE MRowID = @MRowID
+    INSERT INTO SI_tblSellingInvoiceDetail (RowID, MRowID, SIMRowID, DocumentID, DocumentDate, MemoVN, BaseAmt, iRow)
+    SELECT ISNULL(RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, SIMRowID, DocumentID, DocumentDate, MemoVN, ISNULL(BaseAmt, 0), ISNULL(iRow, 0)
+    FROM SI_tblSellingInvoiceDetailTmp WHERE SessionID = @SessionID
+    DELETE FROM SI_tblSellingInvoiceItem WHERE MRowID = @MRowID
+    INSERT INTO SI_tblSellingInvoiceItem (RowID, MRowID, SIMRowID, ItemName, VATID, BaseAmtBefDisc, BaseAmtDisc, BaseAmtBefVAT, BaseAmtVAT,
+        BaseAmtAftVAT, OrglAmtBefVAT, OrglAmtVAT, OrglAmtAftVAT, Remarks, iRow)
+    SELECT ISNULL(RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, SIMRowID, ItemName, VATID, ISNULL(BaseAmtBefDisc, 0), ISNULL(BaseAmtDisc, 0),
+        ISNULL(BaseAmtBefVAT, 0), ISNULL(BaseAmtVAT, 0), ISNULL(BaseAmtAftVAT, 0), ISNULL(OrglAmtBefVAT, 0), ISNULL(OrglAmtVAT, 0),
+        ISNULL(OrglAmtAftVAT, 0), Remarks, ISNULL(iRow, 0)
+    FROM SI_tblSellingInvoiceItemTmp WHERE SessionID = @SessionID
+    DELETE FROM SI_tblSellingInvoiceDetailTmp WHERE SessionID = @SessionID
+    DELETE FROM SI_tblSellingInvoiceItemTmp WHERE SessionID = @SessionID
+    UPDATE SI_tblSellingItem SET IsHadSV = 1 WHERE MRowID IN (SELECT SIMRowID FROM SI_tblSellingInvoiceDetail WHERE MRowID = @MRowID)
+END
+GO
+CREATE PROCEDURE SI_spSellingInvoice_Del @MRowID nvarchar(50)
+AS
+BEGIN
+    UPDATE SI_tblSellingItem SET IsHadSV = 0 WHERE MRowID IN (SELECT SIMRowID FROM SI_tblSellingInvoiceDetail WHERE MRowID = @MRowID)
+    DELETE FROM SI_tblSellingInvoiceItem WHERE MRowID = @MRowID
+    DELETE FROM SI_tblSellingInvoiceDetail WHERE MRowID = @MRowID
+    DELETE FROM SI_tblSellingInvoice WHERE MRowID = @MRowID
+END
+GO
+-- The deliveries picked (AP_tblSessionList, MRowID) as invoice lines, and their goods by item and VAT rate.
+CREATE PROCEDURE SI_spSellingInvoiceDetail_SI @SessionID nvarchar(50)
+AS
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, CONVERT(nvarchar(50), NULL) AS MRowID, G.MRowID AS SIMRowID, G.DocumentID, G.DocumentDate,
+        G.MemoVN, (SELECT ISNULL(SUM(D.BaseAmtAftVAT), 0) FROM SI_tblSellingItemDetail D WHERE D.MRowID = G.MRowID) AS BaseAmt,
+        CONVERT(int, 0) AS iRow
+    FROM SI_tblSellingItem G
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentDate, G.DocumentID
+GO
+CREATE PROCEDURE SI_spSellingInvoiceItem_SI @SessionID nvarchar(50)
+AS
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, CONVERT(nvarchar(50), NULL) AS MRowID, D.MRowID AS SIMRowID, I.ItemName, D.VATID,
+        SUM(D.BaseAmtBefDisc) AS BaseAmtBefDisc, SUM(D.BaseAmtDisc) AS BaseAmtDisc, SUM(D.BaseAmtBefVAT) AS BaseAmtBefVAT,
+        SUM(D.BaseAmtVAT) AS BaseAmtVAT, SUM(D.BaseAmtAftVAT) AS BaseAmtAftVAT, SUM(D.OrglAmtBefVAT) AS OrglAmtBefVAT,
+        SUM(D.OrglAmtVAT) AS OrglAmtVAT, SUM(D.OrglAmtAftVAT) AS OrglAmtAftVAT, CONVERT(nvarchar(500), '') AS Remarks, CONVERT(int, 0) AS iRow
+    FROM SI_tblSellingItemDetail D LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE D.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    GROUP BY D.MRowID, I.ItemName, D.VATID
+    ORDER BY D.MRowID, I.ItemName
+GO
+
+------------------------------------------------------------------------------------------------------------------------
+-- Reports: each fills #rpt from the saved documents and hands it to SI_spReportOut, which keeps it as the
+-- workstation's scratch table z<OutputName><TempName> that the screen then reads.
+------------------------------------------------------------------------------------------------------------------------
+CREATE PROCEDURE SI_spReportOut @OutputName nvarchar(100), @TempName nvarchar(100)
+AS
+BEGIN
+    DECLARE @Name nvarchar(300)
+    SET @Name = 'z' + @OutputName + @TempName
+    IF OBJECT_ID(@Name) IS NOT NULL EXEC ('DROP TABLE [' + @Name + ']')
+    EXEC ('SELECT * INTO [' + @Name + '] FROM #rpt')
+END
+GO
+-- Discount policies (SD) and price lists (SPM, SPS, SPA): their lines staged through SI_fSaveRows, every column of the
+-- screen's table a parameter.
+CREATE TABLE SI_tblSellingMatrixTmp (
+    SessionID nvarchar(50) NOT NULL,
+    RecType tinyint NOT NULL DEFAULT 0,
+    RowID nvarchar(50) NULL,
+    PItemID nvarchar(50) NULL,
+    ItemID nvarchar(50) NULL,
+    ItemGrpID nvarchar(50) NULL,
+    ObjectID nvarchar(50) NULL,
+    ColorID nvarchar(50) NULL,
+    ItemSize nvarchar(50) NULL,
+    InvQty decimal(28, 4) NULL,
+    VolQty decimal(28, 4) NULL,
+    InvUnit decimal(28, 4) NULL,
+    VolUnit decimal(28, 4) NULL,
+    IsVolPrice bit NULL,
+    DiscPer decimal(28, 4) NULL,
+    Remarks nvarchar(500) NULL,
+    iRow int NULL
+)
+GO
+-- RecType 0: item lines, 1: item groups, 2: customers.
+CREATE PROCEDURE SI_spSellingDiscDetailTmp_Save @RowID nvarchar(50), @MRowID nvarchar(50) = NULL, @ItemID nvarchar(50), @ColorID nvarchar(50),
+    @ItemSize nvarchar(50), @InvQty decimal(28, 4), @DiscPer decimal(28, 4), @iRow int, @ItemName nvarchar(250) = NULL,
+    @InvUMID nvarchar(50) = NULL, @VolUMID nvarchar(50) = NULL, @iItem tinyint = NULL, @IsColor bit = NULL, @IsSize bit = NULL,
+    @IsFixedFactor bit = NULL, @SessionID nvarchar(50)
+AS
+    INSERT INTO SI_tblSellingMatrixTmp (SessionID, RecType, RowID, ItemID, ColorID, ItemSize, InvQty, DiscPer, iRow)
+    VALUES (@SessionID, 0, @RowID, @ItemID, @ColorID, @ItemSize, @InvQty, @DiscPer, @iRow)
+GO
+CREATE PROCEDURE SI_spSellingDiscGrpTmp_Save @RowID nvarchar(50), @MRowID nvarchar(50) = NULL, @ItemGrpID nvarchar(50), @DiscPer decimal(28, 4),
+    @iRow int, @ItemGrpName nvarchar(250) = NULL, @SessionID nvarchar(50)
+AS
+    INSERT INTO SI_tblSellingMatrixTmp (SessionID, RecType, RowID, ItemGrpID, DiscPer, iRow) VALUES (@SessionID, 1, @RowID, @ItemGrpID, @DiscPer, @iRow)
+GO
+CREATE PROCEDURE SI_spSellingDiscObjTmp_Save @RowID nvarchar(50), @MRowID nvarchar(50) = NULL, @ObjectID nvarchar(50), @iRow int = 0,
+    @ObjectName nvarchar(250) = NULL, @SessionID nvarchar(50)
+AS
+    INSERT INTO SI_tblSellingMatrixTmp (SessionID, RecType, RowID, ObjectID, iRow) VALUES (@SessionID, 2, @RowID, @ObjectID, @iRow)
+GO
+CREATE PROCEDURE SI_spSellingDisc_Save @MRowID nvarchar(50), @DocumentID nvarchar(50), @DocumentDate datetime, @Date1 datetime, @Date2 datetime,
+    @MemoVN nvarchar(500), @MemoEG nvarchar(500), @SPMID nvarchar(50), @BranchID nvarchar(50), @TransID nvarchar(50), @iApp tinyint,
+    @IsLocked bit, @CreatorID nvarchar(50), @iSave tinyint = NULL, @SessionID nvarchar(50)
+AS
+BEGIN
+    IF NOT EXISTS (SELECT 1 FROM SI_tblSellingDisc WHERE MRowID = @MRowID)
+        INSERT INTO SI_tblSellingDisc (MRowID, CreatorID) VALUES (@MRowID, @CreatorID)
+    UPDATE SI_tblSellingDisc SET DocumentID = @DocumentID, DocumentDate = @DocumentDate, Date1 = @Date1, Date2 = @Date2, MemoVN = @MemoVN,
+        MemoEG = @MemoEG, SPMID = @SPMID, BranchID = @BranchID, TransID = @TransID, iApp = @iApp, IsLocked = @IsLocked
+    WHERE MRowID = @MRowID
+    DELETE FROM SI_tblSellingDiscDetail WHERE MRowID = @MRowID
+    INSERT INTO SI_tblSellingDiscDetail (RowID, MRowID, ItemID, ColorID, ItemSize, InvQty, DiscPer, iRow)
+    SELECT ISNULL(RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, ItemID, ISNULL(ColorID, 'ZZZ'), ISNULL(ItemSize, '0'), ISNULL(InvQty, 0),
+        ISNULL(DiscPer, 0), ISNULL(iRow, 0)
+    FROM SI_tblSellingMatrixTmp WHERE SessionID = @SessionID AND RecType = 0 AND ISNULL(ItemID, '') <> ''
+    DELETE FROM SI_tblSellingDiscGrp WHERE MRowID = @MRowID
+    INSERT INTO SI_tblSellingDiscGrp (RowID, MRowID, ItemGrpID, DiscPer, iRow)
+    SELECT ISNULL(RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, ItemGrpID, ISNULL(DiscPer, 0), ISNULL(iRow, 0)
+    FROM SI_tblSellingMatrixTmp WHERE SessionID = @SessionID AND RecType = 1 AND ISNULL(ItemGrpID, '') <> ''
+    DELETE FROM SI_tblSellingDiscObj WHERE MRowID = @MRowID
+    INSERT INTO SI_tblSellingDiscObj (RowID, MRowID, ObjectID, iRow)
+    SELECT ISNULL(RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, ObjectID, ISNULL(iRow, 0)
+    FROM SI_tblSellingMatrixTmp WHERE SessionID = @SessionID AND RecType = 2 AND ISNULL(ObjectID, '') <> ''
+    DELETE FROM SI_tblSellingMatrixTmp WHERE SessionID = @SessionID
+END
+GO
+CREATE PROCEDURE SI_spSellingDisc_Del @MRowID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM SI_tblSellingDiscDetail WHERE MRowID = @MRowID
+    DELETE FROM SI_tblSellingDiscGrp WHERE MRowID = @MRowID
+    DELETE FROM SI_tblSellingDiscObj WHERE MRowID = @MRowID
+    DELETE FROM SI_tblSellingDisc WHERE MRowID = @MRowID
+END
+GO
+-- The discount % for a sale (SellDisc): of the policies of the branch in force on @Date for the customer (or for
+-- everyone, with no customer listed), the item line with the largest quantity tier reached, else the item's group;
+-- the latest policy first.
+CREATE PROCEDURE SI_spSellingDisc_Get @Date datetime, @BranchID nvarchar(50), @ObjectID nvarchar(50), @ItemID nvarchar(50),
+    @ColorID nvarchar(50), @ItemSize nvarchar(50), @InvQty decimal(28, 4)
+AS
+    SELECT TOP 1 DiscPer FROM (
+        SELECT D.DiscPer, S.DocumentDate, 0 AS iLevel, D.InvQty
+        FROM SI_tblSellingDiscDetail D INNER JOIN SI_tblSellingDisc S ON S.MRowID = D.MRowID
+        WHERE D.ItemID = @ItemID AND ISNULL(D.ColorID, 'ZZZ') IN ('ZZZ', '', @ColorID) AND ISNULL(D.ItemSize, '0') IN ('0', '', @ItemSize)
+            AND D.InvQty <= @InvQty AND @Date BETWEEN S.Date1 AND S.Date2 AND S.BranchID = @BranchID AND S.IsLocked = 0
+            AND (NOT EXISTS (SELECT 1 FROM SI_tblSellingDiscObj O WHERE O.MRowID = S.MRowID)
+                OR EXISTS (SELECT 1 FROM SI_tblSellingDiscObj O WHERE O.MRowID = S.MRowID AND O.ObjectID = @ObjectID))
+        UNION ALL
+        SELECT G.DiscPer, S.DocumentDate, 1 AS iLevel, 0 AS InvQty
+        FROM SI_tblSellingDiscGrp G INNER JOIN SI_tblSellingDisc S ON S.MRowID = G.MRowID
+            INNER JOIN CF_tblItemList I ON I.ItemGrpID = G.ItemGrpID AND I.ItemID = @ItemID
+        WHERE @Date BETWEEN S.Date1 AND S.Date2 AND S.BranchID = @BranchID AND S.IsLocked = 0
+            AND (NOT EXISTS (SELECT 1 FROM SI_tblSellingDiscObj O WHERE O.MRowID = S.MRowID)
+                OR EXISTS (SELECT 1 FROM SI_tblSellingDiscObj O WHERE O.MRowID = S.MRowID AND O.ObjectID = @ObjectID))) A
+    ORDER BY iLevel, InvQty DESC, DocumentDate DESC
+GO
+-- Picked items, item groups (AL_frmItemGrpSelected) and customers (AL_frmObjectSelected), all kept in AP_tblItemList.
+CREATE PROCEDURE SI_spSellingDiscDetail_CFI @SessionID nvarchar(50)
+AS
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, CONVERT(nvarchar(50), NULL) AS MRowID, I.ItemID, CONVERT(nvarchar(50), 'ZZZ') AS ColorID,
+        CONVERT(nvarchar(50), '0') AS ItemSize, CONVERT(decimal(28, 4), 0) AS InvQty, CONVERT(decimal(28, 4), 0) AS DiscPer, CONVERT(int, 0) AS iRow,
+        I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
+    FROM AP_tblItemList L INNER JOIN CF_tblItemList I ON I.ItemID = L.ItemID
+    WHERE (L.SessionID = @SessionID) ORDER BY I.ItemID
+GO
+CREATE PROCEDURE SI_spSellingDiscGrp_CFG @SessionID nvarchar(50)
+AS
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, CONVERT(nvarchar(50), NULL) AS MRowID, G.ItemGrpID, CONVERT(decimal(28, 4), 0) AS DiscPer,
+        CONVERT(int, 0) AS iRow, G.ItemGrpName
+    FROM AP_tblItemList L INNER JOIN CF_tblItemGrpList G ON G.ItemGrpID = L.ItemID
+    WHERE (L.SessionID = @SessionID) ORDER BY G.ItemGrpID
+GO
+CREATE PROCEDURE SI_spSellingDiscObj_CFO @SessionID nvarchar(50)
+AS
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, CONVERT(nvarchar(50), NULL) AS MRowID, O.ObjectID, CONVERT(int, 0) AS iRow, O.ObjectName
+    FROM AP_tblItemList L INNER JOIN CF_tblObjectList O ON O.ObjectID = L.ItemID
+    WHERE (L.SessionID = @SessionID) ORDER BY O.ObjectID
+GO
+CREATE PROCEDURE SI_spSellingPriceObj_CFO @SessionID nvarchar(50)
+AS
+    EXEC SI_spSellingDiscObj_CFO @SessionID
+GO
+CREATE PROCEDURE SI_spSellingPriceDetail_CFI @SessionID nvarchar(50)
+AS
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, CONVERT(nvarchar(50), NULL) AS MRowID, CONVERT(nvarchar(50), '') AS PItemID, I.ItemID,
+        CONVERT(nvarchar(50), 'ZZZ') AS ColorID, CONVERT(nvarchar(50), '0') AS ItemSize, CONVERT(decimal(28, 4), 0) AS InvQty,
+        CONVERT(decimal(28, 4), 0) AS VolQty, CONVERT(decimal(28, 4), 0) AS InvUnit, CONVERT(decimal(28, 4), 0) AS VolUnit,
+        CONVERT(bit, 0) AS IsVolPrice, CONVERT(nvarchar(500), '') AS Remarks, CONVERT(int, 0) AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem,
+        I.IsColor, I.IsSize, I.IsFixedFactor
+    FROM AP_tblItemList L INNER JOIN CF_tblItemList I ON I.ItemID = L.ItemID
+    WHERE (L.SessionID = @SessionID) ORDER BY I.ItemID
+GO
+CREATE PROCEDURE SI_spSellingPriceDetailTmp_Save @SRowID nvarchar(50), @PItemID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50),
+    @ItemSize nvarchar(50), @InvQty decimal(28, 4), @VolQty decimal(28, 4), @InvUnit decimal(28, 4), @VolUnit decimal(28, 4), @IsVolPrice bit,
+    @Remarks nvarchar(500), @iRow int, @SessionID nvarchar(50)
+AS
+    INSERT INTO SI_tblSellingMatrixTmp (SessionID, RecType, RowID, PItemID, ItemID, ColorID, ItemSize, InvQty, VolQty, InvUnit, VolUnit, IsVolPrice,
+        Remarks, iRow)
+    VALUES (@SessionID, 0, @SRowID, @PItemID, @ItemID, @ColorID, @ItemSize, @InvQty, @VolQty, @InvUnit, @VolUnit, @IsVolPrice, @Remarks, @iRow)
+GO
+CREATE PROCEDURE SI_spSellingPriceObjTmp_Save @SRowID nvarchar(50), @ObjectID nvarchar(50), @SessionID nvarchar(50)
+AS
+    INSERT INTO SI_tblSellingMatrixTmp (SessionID, RecType, RowID, ObjectID) VALUES (@SessionID, 2, @SRowID, @ObjectID)
+GO
+CREATE PROCEDURE SI_spSellingPrice_Save @MRowID nvarchar(50), @DocumentID nvarchar(50), @DocumentDate datetime, @Date1 datetime, @Date2 datetime,
+    @MemoVN nvarchar(500), @MemoEG nvarchar(500), @OrglID nvarchar(10), @SPMID nvarchar(50), @BranchID nvarchar(50), @TransID nvarchar(50),
+    @iApp tinyint, @IsLocked bit, @CreatorID nvarchar(50), @iSave tinyint = NULL, @SessionID nvarchar(50)
+AS
+BEGIN
+    IF NOT EXISTS (SELECT 1 FROM SI_tblSellingPrice WHERE MRowID = @MRowID)
+        INSERT INTO SI_tblSellingPrice (MRowID, CreatorID) VALUES (@MRowID, @CreatorID)
+    UPDATE SI_tblSellingPrice SET DocumentID = @DocumentID, DocumentDate = @DocumentDate, Date1 = @Date1, Date2 = @Date2, MemoVN = @MemoVN,
+        MemoEG = @MemoEG, OrglID = @OrglID, SPMID = @SPMID, BranchID = @BranchID, TransID = @TransID, iApp = @iApp, IsLocked = @IsLocked
+    WHERE MRowID = @MRowID
+    DELETE FROM SI_tblSellingPriceDetail WHERE MRowID = @MRowID
+    INSERT INTO SI_tblSellingPriceDetail (RowID, MRowID, PItemID, ItemID, ColorID, ItemSize, InvQty, VolQty, InvUnit, VolUnit, IsVolPrice, Remarks, iRow)
+    SELECT ISNULL(RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, ISNULL(PItemID, ''), ItemID, ISNULL(ColorID, 'ZZZ'), ISNULL(ItemSize, '0'),
+        ISNULL(InvQty, 0), ISNULL(VolQty, 0), ISNULL(InvUnit, 0), ISNULL(VolUnit, 0), ISNULL(IsVolPrice, 0), Remarks, ISNULL(iRow, 0)
+    FROM SI_tblSellingMatrixTmp WHERE SessionID = @SessionID AND RecType = 0 AND ISNULL(ItemID, '') <> ''
+    DELETE FROM SI_tblSellingPriceObj WHERE MRowID = @MRowID
+    INSERT INTO SI_tblSellingPriceObj (RowID, MRowID, ObjectID, iRow)
+    SELECT ISNULL(RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, ObjectID, ISNULL(iRow, 0)
+    FROM SI_tblSellingMatrixTmp WHERE SessionID = @SessionID AND RecType = 2 AND ISNULL(ObjectID, '') <> ''
+    DELETE FROM SI_tblSellingMatrixTmp WHERE SessionID = @SessionID
+END
+GO
+CREATE PROCEDURE SI_spSellingPrice_Del @MRowID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM SI_tblSellingPriceDetail WHERE MRowID = @MRowID
+    DELETE FROM SI_tblSellingPriceObj WHERE MRowID = @MRowID
+    DELETE FROM SI_tblSellingPrice WHERE MRowID = @MRowID
+END
+GO
+-- The price for a sale (SellPrice): of the price lists of the branch and currency in force on @Date, a list naming
+-- the customer before a standard list (SPS, or one with no customer listed), then the largest quantity tier reached
+-- and the latest list. _Get2 prices a processing (@PItemID) of the item (SPA).
+CREATE PROCEDURE SI_spSellingPrice_Get2 @Date datetime, @BranchID nvarchar(50), @OrglID nvarchar(10), @ObjectID nvarchar(50),
+    @PItemID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50), @ItemSize nvarchar(50), @InvQty decimal(28, 4)
+AS
+    SELECT TOP 1 D.InvUnit, D.VolUnit, D.IsVolPrice
+    FROM SI_tblSellingPriceDetail D INNER JOIN SI_tblSellingPrice S ON S.MRowID = D.MRowID
+    WHERE ISNULL(D.PItemID, '') = ISNULL(@PItemID, '') AND D.ItemID = @ItemID AND ISNULL(D.ColorID, 'ZZZ') IN ('ZZZ', '', @ColorID)
+        AND ISNULL(D.ItemSize, '0') IN ('0', '', @ItemSize) AND D.InvQty <= @InvQty AND @Date BETWEEN S.Date1 AND S.Date2
+        AND S.BranchID = @BranchID AND ISNULL(S.OrglID, @OrglID) = @OrglID AND S.IsLocked = 0
+        AND (S.TransID = 'SPS' OR NOT EXISTS (SELECT 1 FROM SI_tblSellingPriceObj O WHERE O.MRowID = S.MRowID)
+            OR EXISTS (SELECT 1 FROM SI_tblSellingPriceObj O WHERE O.MRowID = S.MRowID AND O.ObjectID = @ObjectID))
+    ORDER BY CASE WHEN EXISTS (SELECT 1 FROM SI_tblSellingPriceObj O WHERE O.MRowID = S.MRowID AND O.ObjectID = @ObjectID) THEN 0 ELSE 1 END,
+        D.InvQty DESC, S.DocumentDate DESC
+GO
+CREATE PROCEDURE SI_spSellingPrice_Get1 @Date datetime, @BranchID nvarchar(50), @OrglID nvarchar(10), @ObjectID nvarchar(50), @ItemID nvarchar(50),
+    @ColorID nvarchar(50), @ItemSize nvarchar(50), @InvQty decimal(28, 4)
+AS
+    EXEC SI_spSellingPrice_Get2 @Date, @BranchID, @OrglID, @ObjectID, '', @ItemID, @ColorID, @ItemSize, @InvQty
+GO
+-- Delivery and return lines with their document, customer and item, for the reports: quantities and amounts signed
+-- (a return takes off what was sold, iSign -1). A report's branches are those saved under its session.
+CREATE VIEW SI_vwSellingLine
+AS
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.PeriodID, G.TransID, G.BranchID, G.ObjectID, O.ObjectName, O.IsOversea,
+        G.InvObjectID, G.SalesmanID, G.CreatorID, G.iData, G.IsST, G.InvNo, G.InvDate, G.OrglID, G.MemoVN,
+        CASE WHEN G.IsST = 1 THEN -1 ELSE 1 END AS iSign, D.RowID, D.SOMRowID, D.SODRowID, D.ItemID, I.ItemName, I.ItemGrpID, I.InvUMID,
+        D.ColorID, D.ItemSize, D.StoreID, D.InvQty, D.InvUnit, D.BaseAmtBefDisc, D.BaseAmtDisc, D.BaseAmtBefVAT, D.BaseAmtVAT,
+        D.BaseAmtAftVAT, D.ComBaseAmt, D.AmtCost
+    FROM SI_tblSellingItemDetail D INNER JOIN SI_tblSellingItem G ON G.MRowID = D.MRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+GO
+-- The lines a sales report takes: in the session's branches, the dates, the book (@iData 2: the financial book only)
+-- and the customer, item, item group (session 'ItemGrpID', when saved), salesman and creator patterns.
+CREATE FUNCTION SI_ftSellingLine (@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @iData tinyint, @ObjectID nvarchar(50),
+    @ItemID nvarchar(50), @SalesmanID nvarchar(50), @CreatorID nvarchar(50))
+RETURNS TABLE
+AS
+RETURN (
+    SELECT L.* FROM SI_vwSellingLine L
+    WHERE L.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
+        AND L.DocumentDate >= @Date1 AND L.DocumentDate < DATEADD(day, 1, @Date2) AND (ISNULL(@iData, 1) <> 2 OR L.iData > 0)
+        AND ISNULL(L.ObjectID, '') LIKE ISNULL(@ObjectID, '%') AND ISNULL(L.ItemID, '') LIKE ISNULL(@ItemID, '%')
+        AND ISNULL(L.SalesmanID, '') LIKE ISNULL(@SalesmanID, '%') AND ISNULL(L.CreatorID, '') LIKE ISNULL(@CreatorID, '%')
+        AND (NOT EXISTS (SELECT 1 FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID') OR ISNULL(L.ItemGrpID, '') = ''
+            OR L.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
+)
+GO
+-- SIY11: the sales journal, one row a delivery.
+CREATE PROCEDURE SI_rptSellingJournal @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @CusObjectID nvarchar(50) = '%',
+    @InvObjectID nvarchar(50) = '%', @SalesmanID nvarchar(50) = '%', @CreatorID nvarchar(50) = '%', @iData tinyint = 1, @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT L.MRowID, L.DocumentDate, L.DocumentID, L.TransID, L.InvNo, L.InvDate, L.ObjectID, L.ObjectName, L.InvObjectID, L.SalesmanID,
+        L.MemoVN, SUM(L.BaseAmtBefDisc) AS BaseAmtBefDisc, SUM(L.BaseAmtDisc) AS BaseAmtDisc, SUM(L.BaseAmtBefVAT) AS BaseAmtBefVAT,
+        SUM(L.BaseAmtVAT) AS BaseAmtVAT, SUM(L.BaseAmtAftVAT) AS BaseAmtAftVAT
+    INTO #rpt
+    FROM SI_ftSellingLine(@SessionID, @Date1, @Date2, @iData, @CusObjectID, '%', @SalesmanID, @CreatorID) L
+    WHERE L.IsST = 0 AND ISNULL(L.InvObjectID, '') LIKE ISNULL(@InvObjectID, '%')
+    GROUP BY L.MRowID, L.DocumentDate, L.DocumentID, L.TransID, L.InvNo, L.InvDate, L.ObjectID, L.ObjectName, L.InvObjectID, L.SalesmanID, L.MemoVN
+    ORDER BY L.DocumentDate, L.DocumentID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingJournal'
+END
+GO
+-- SIY12, SIY16: the lines sold (or returned), for all customers, domestic (@iOption 2) or oversea (3) ones.
+CREATE PROCEDURE SI_rptSellingDetail @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ItemID nvarchar(50) = '%',
+    @ObjectID nvarchar(50) = '%', @SaleManID nvarchar(50) = '%', @UserID nvarchar(50) = '%', @iData tinyint = 1, @iOption tinyint = 1,
+    @OutputName nvarchar(100), @IsST bit = 0, @TempName nvarchar(100) = '_SI_tmpSellingDetail'
+AS
+BEGIN
+    SELECT L.DocumentDate, L.DocumentID, L.TransID, L.InvNo, L.ObjectID, L.ObjectName, L.SalesmanID, L.ItemID, L.ItemName, L.InvUMID,
+        L.ColorID, L.ItemSize, L.StoreID, L.InvQty, L.InvUnit, L.BaseAmtBefDisc, L.BaseAmtDisc, L.BaseAmtBefVAT, L.BaseAmtVAT, L.BaseAmtAftVAT,
+        L.AmtCost, L.BaseAmtBefVAT - L.AmtCost AS BaseAmtProfit
+    INTO #rpt
+    FROM SI_ftSellingLine(@SessionID, @Date1, @Date2, @iData, @ObjectID, @ItemID, @SaleManID, @UserID) L
+    WHERE L.IsST = @IsST AND (ISNULL(@iOption, 1) = 1 OR L.IsOversea = CASE WHEN @iOption = 3 THEN 1 ELSE 0 END)
+    ORDER BY L.DocumentDate, L.DocumentID, L.ItemID
+    EXEC SI_spReportOut @OutputName, @TempName
+END
+GO
+CREATE PROCEDURE SI_rptSellingReturn @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ItemID nvarchar(50) = '%',
+    @ObjectID nvarchar(50) = '%', @SaleManID nvarchar(50) = '%', @iData tinyint = 1, @iOption tinyint = 1, @OutputName nvarchar(100)
+AS
+    EXEC SI_rptSellingDetail @SessionID, @Date1, @Date2, @ItemID, @ObjectID, @SaleManID, '%', @iData, @iOption, @OutputName, 1, '_SI_tmpSellingReturn'
+GO
+-- SIY13: sold, returned and net by item.
+CREATE PROCEDURE SI_rptSellingSum @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ItemID nvarchar(50) = '%',
+    @ObjectID nvarchar(50) = '%', @SaleManID nvarchar(50) = '%', @UserID nvarchar(50) = '%', @iData tinyint = 1, @iOption tinyint = 1,
+    @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT L.ItemID, L.ItemName, L.InvUMID, SUM(CASE WHEN L.IsST = 0 THEN L.InvQty ELSE 0 END) AS InvQtySI,
+        SUM(CASE WHEN L.IsST = 0 THEN L.BaseAmtBefVAT ELSE 0 END) AS BaseAmtSI, SUM(CASE WHEN L.IsST = 1 THEN L.InvQty ELSE 0 END) AS InvQtyST,
+        SUM(CASE WHEN L.IsST = 1 THEN L.BaseAmtBefVAT ELSE 0 END) AS BaseAmtST, SUM(L.iSign * L.InvQty) AS InvQty,
+        SUM(L.iSign * L.BaseAmtBefDisc) AS BaseAmtBefDisc, SUM(L.iSign * L.BaseAmtDisc) AS BaseAmtDisc, SUM(L.iSign * L.BaseAmtBefVAT) AS BaseAmtBefVAT,
+        SUM(L.iSign * L.BaseAmtVAT) AS BaseAmtVAT, SUM(L.iSign * L.BaseAmtAftVAT) AS BaseAmtAftVAT, SUM(L.iSign * L.AmtCost) AS AmtCost
+    INTO #rpt
+    FROM SI_ftSellingLine(@SessionID, @Date1, @Date2, @iData, @ObjectID, @ItemID, @SaleManID, @UserID) L
+    WHERE (ISNULL(@iOption, 1) = 1 OR L.IsOversea = CASE WHEN @iOption = 3 THEN 1 ELSE 0 END)
+    GROUP BY L.ItemID, L.ItemName, L.InvUMID
+    ORDER BY L.ItemID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingSum'
+END
+GO
+-- SIY17: the latest price each customer was sold each item at.
+CREATE PROCEDURE SI_rptSellingNearest @SessionID nvarchar(50), @ItemID nvarchar(50) = '%', @iData tinyint = 1, @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT ItemID, ItemName, InvUMID, ObjectID, ObjectName, DocumentDate, DocumentID, OrglID, InvQty, InvUnit
+    INTO #rpt
+    FROM (SELECT L.*, ROW_NUMBER() OVER (PARTITION BY L.ItemID, L.ObjectID ORDER BY L.DocumentDate DESC, L.DocumentID DESC) AS iLast
+        FROM SI_ftSellingLine(@SessionID, '19000101', '99991231', @iData, '%', @ItemID, '%', '%') L WHERE L.IsST = 0) A
+    WHERE iLast = 1
+    ORDER BY ItemID, ObjectID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingNearest'
+END
+GO
+-- SIY18: the average selling price of each item, net of returns.
+CREATE PROCEDURE SI_rptSellingAVG @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ItemID nvarchar(50) = '%', @ObjectID nvarchar(50) = '%',
+    @iData tinyint = 1, @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT L.ItemID, L.ItemName, L.InvUMID, SUM(L.iSign * L.InvQty) AS InvQty, SUM(L.iSign * L.BaseAmtBefVAT) AS BaseAmt,
+        CASE WHEN SUM(L.iSign * L.InvQty) = 0 THEN 0 ELSE SUM(L.iSign * L.BaseAmtBefVAT) / SUM(L.iSign * L.InvQty) END AS InvUnit,
+        MIN(CASE WHEN L.IsST = 0 THEN L.InvUnit END) AS InvUnitMin, MAX(CASE WHEN L.IsST = 0 THEN L.InvUnit END) AS InvUnitMax
+    INTO #rpt
+    FROM SI_ftSellingLine(@SessionID, @Date1, @Date2, @iData, @ObjectID, @ItemID, '%', '%') L
+    GROUP BY L.ItemID, L.ItemName, L.InvUMID
+    ORDER BY L.ItemID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingAVG'
+END
+GO
+-- SIY90: the commission earned by each salesman on the net sales.
+CREATE PROCEDURE SI_rptSellingCom @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ItemID nvarchar(50) = '%', @ObjectID nvarchar(50) = '%',
+    @SaleManID nvarchar(50) = '%', @iData tinyint = 1, @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT L.SalesmanID, L.DocumentDate, L.DocumentID, L.ObjectID, L.ObjectName, L.ItemID, L.ItemName, L.iSign * L.InvQty AS InvQty,
+        L.iSign * L.BaseAmtBefVAT AS BaseAmtBefVAT, L.iSign * L.ComBaseAmt AS ComBaseAmt
+    INTO #rpt
+    FROM SI_ftSellingLine(@SessionID, @Date1, @Date2, @iData, @ObjectID, @ItemID, @SaleManID, '%') L
+    ORDER BY L.SalesmanID, L.DocumentDate, L.DocumentID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingCom'
+END
+GO
+-- SIY99: net sales by customer, item, colour and size (sizes @ItemSize1..@ItemSize2 when @IsSize); @iOption 2 by item only.
+CREATE PROCEDURE SI_rptSellingAnalysis @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ItemID nvarchar(50) = '%',
+    @ObjectID nvarchar(50) = '%', @SaleManID nvarchar(50) = '%', @ColorID nvarchar(50) = '%', @IsSize bit = 0, @ItemSize1 int = 0,
+    @ItemSize2 int = 0, @iData tinyint = 1, @iOption tinyint = 1, @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT CASE WHEN @iOption = 2 THEN '' ELSE L.ObjectID END AS ObjectID, CASE WHEN @iOption = 2 THEN '' ELSE L.ObjectName END AS ObjectName,
+        L.ItemID, L.ItemName, L.InvUMID, L.ColorID, L.ItemSize, SUM(L.iSign * L.InvQty) AS InvQty, SUM(L.iSign * L.BaseAmtBefVAT) AS BaseAmt,
+        SUM(L.iSign * L.AmtCost) AS AmtCost, SUM(L.iSign * (L.BaseAmtBefVAT - L.AmtCost)) AS BaseAmtProfit
+    INTO #rpt
+    FROM SI_ftSellingLine(@SessionID, @Date1, @Date2, @iData, @ObjectID, @ItemID, @SaleManID, '%') L
+    WHERE ISNULL(L.ColorID, '') LIKE ISNULL(@ColorID, '%')
+        AND (ISNULL(@IsSize, 0) = 0 OR CONVERT(int, ISNULL(L.ItemSize, '0')) BETWEEN @ItemSize1 AND @ItemSize2)
+    GROUP BY CASE WHEN @iOption = 2 THEN '' ELSE L.ObjectID END, CASE WHEN @iOption = 2 THEN '' ELSE L.ObjectName END, L.ItemID, L.ItemName,
+        L.InvUMID, L.ColorID, L.ItemSize
+    ORDER BY 1, L.ItemID, L.ColorID, L.ItemSize
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingAnalysis'
+END
+GO
+-- SIY98: net sales by item and the import lots their issues were confirmed from (IV_tblIEConfirmDetail, IVRowID).
+CREATE PROCEDURE SI_rptSellingAnalysisIM @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ItemID nvarchar(50) = '%',
+    @ObjectID nvarchar(50) = '%', @SaleManID nvarchar(50) = '%', @iData tinyint = 1, @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT L.ItemID, L.ItemName, L.InvUMID, ISNULL(C.LotID, '') AS LotID, ISNULL(C.ItemLot, '') AS ItemLot,
+        SUM(L.iSign * ISNULL(C.InvQty, L.InvQty)) AS InvQty,
+        SUM(L.iSign * CASE WHEN C.InvQty IS NULL OR L.InvQty = 0 THEN L.BaseAmtBefVAT ELSE L.BaseAmtBefVAT * C.InvQty / L.InvQty END) AS BaseAmt
+    INTO #rpt
+    FROM SI_ftSellingLine(@SessionID, @Date1, @Date2, @iData, @ObjectID, @ItemID, @SaleManID, '%') L
+        LEFT JOIN IV_tblIEConfirmDetail C ON C.IVRowID = L.RowID
+    GROUP BY L.ItemID, L.ItemName, L.InvUMID, ISNULL(C.LotID, ''), ISNULL(C.ItemLot, '')
+    ORDER BY L.ItemID, 4
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingAnalysisIM'
+END
+GO
+-- SIY20: what customers paid on their deliveries: receipt lines (CB_tblPRVoucherDetail) settling a delivery's debt.
+CREATE PROCEDURE SI_rptSellingReceipt @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50) = '%',
+    @SaleManID nvarchar(50) = '%', @iData tinyint = 1, @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT V.DocumentDate, V.DocumentID, V.TransID, G.ObjectID, O.ObjectName, G.SalesmanID, G.DocumentID AS SIID, G.DocumentDate AS SIDate,
+        (SELECT SUM(D.BaseAmtAftVAT) FROM SI_tblSellingItemDetail D WHERE D.MRowID = G.MRowID) AS BaseAmtSI, R.BaseAmt
+    INTO #rpt
+    FROM CB_tblPRVoucherDetail R INNER JOIN CB_tblPRVoucher V ON V.MRowID = R.MRowID INNER JOIN SI_tblSellingItem G ON G.MRowID = R.DebtID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID
+    WHERE G.IsST = 0 AND V.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
+        AND V.DocumentDate >= @Date1 AND V.DocumentDate < DATEADD(day, 1, @Date2) AND (ISNULL(@iData, 1) <> 2 OR V.iData > 0)
+        AND ISNULL(G.ObjectID, '') LIKE ISNULL(@ObjectID, '%') AND ISNULL(G.SalesmanID, '') LIKE ISNULL(@SaleManID, '%')
+    ORDER BY V.DocumentDate, V.DocumentID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingReceipt'
 END
 GO
