@@ -251,7 +251,8 @@ AS
 BEGIN
     DECLARE @SQL nvarchar(max)
     SET @SQL = 'SELECT * FROM (SELECT O.ObjectID, O.ObjectName, O.Address, O.TAXCode, O.Tel, O.Contact, O.CodeID, O.DepartmentID, O.UserID, '
-        + 'O.PaymentID, O.DebtRecAcctID, O.DebtPayAcctID, O.IsCustomer, O.IsVendor, O.IsEmployee, O.IsLocked, CONVERT(BIT, 1) AS IsRead, '
+        + 'O.PaymentID, O.DebtRecAcctID, O.DebtPayAcctID, O.IsCustomer, O.IsVendor, O.IsEmployee, O.IsLocked, O.NationID, O.Email, O.Buyer, '
+        + 'O.InvForm, O.InvCode, O.InvSeri, O.IsNoneVAT, O.IsOversea, O.IsBorrow, O.IsDenySelling, CONVERT(BIT, 1) AS IsRead, '
         + 'CONVERT(BIT, CASE WHEN ISNULL(U.IsAdmin, 0) = 1 OR ISNULL(O.UserID, '''') IN ('''', @UserID) THEN 1 ELSE 0 END) AS IsWrite '
         + 'FROM CF_tblObjectList O LEFT JOIN AP_tblUserList U ON U.UserID = @UserID) AS O ' + ISNULL(@Where, '') + ' ORDER BY ObjectID'
     EXEC sp_executesql @SQL, N'@UserID nvarchar(50)', @UserID = @UserID
@@ -260,7 +261,8 @@ GO
 -- The items for the cache (Libs JS_Item); @Where is the caller's " WHERE (IsERP=1)" or " WHERE (IsHRM=1)".
 CREATE PROCEDURE CF_spItemList_Get @Where nvarchar(max) = ''
 AS
-    EXEC ('SELECT ItemID, ItemName, ItemGrpID, InvUMID, Barcode, iItem, iFGood, IsBuy, IsSell, IsFGood, IsERP, IsHRM, IsLocked '
+    EXEC ('SELECT ItemID, ItemName, ItemGrpID, InvUMID, Barcode, iItem, iFGood, IsBuy, IsSell, IsFGood, IsERP, IsHRM, IsLocked, VolUMID, PkgUMID, '
+        + 'StoreID, InvAcctID, InVATID, OutVATID, Factor1 AS Factor, IsColor, IsSize, IsFixedFactor, IsLot, IsSeri '
         + 'FROM CF_tblItemList ' + ISNULL(@Where, '') + ' ORDER BY ItemID')
 GO
 
@@ -560,4 +562,21 @@ GO
 CREATE PROCEDURE CF_spTransporterList_Find @Where nvarchar(max) = ''
 AS
     EXEC ('SELECT * FROM CF_tblTransporterList' + ISNULL(@Where, '') + ' ORDER BY TransporterID')
+GO
+-- @Value of an item in unit @UMID1 expressed in unit @UMID2 (Libs JS_UMFactor): through the stock unit, a unit's
+-- CF_tblItemFactor.Factor being the stock units it holds (the item's VolUMID 1/Factor1 when it has none).
+CREATE FUNCTION CF_sfUMFactor (@ItemID nvarchar(50), @UMID1 nvarchar(50), @UMID2 nvarchar(50), @Value decimal(28, 6))
+RETURNS decimal(28, 6)
+AS
+BEGIN
+    DECLARE @F1 decimal(28, 6), @F2 decimal(28, 6)
+    IF ISNULL(@UMID1, '') = ISNULL(@UMID2, '') RETURN @Value
+    SELECT @F1 = CASE WHEN @UMID1 = I.InvUMID THEN 1 ELSE ISNULL((SELECT F.Factor FROM CF_tblItemFactor F WHERE F.ItemID = I.ItemID AND F.UMID = @UMID1),
+            CASE WHEN @UMID1 = I.VolUMID AND I.Factor1 <> 0 THEN 1 / I.Factor1 END) END,
+        @F2 = CASE WHEN @UMID2 = I.InvUMID THEN 1 ELSE ISNULL((SELECT F.Factor FROM CF_tblItemFactor F WHERE F.ItemID = I.ItemID AND F.UMID = @UMID2),
+            CASE WHEN @UMID2 = I.VolUMID AND I.Factor1 <> 0 THEN 1 / I.Factor1 END) END
+    FROM CF_tblItemList I WHERE I.ItemID = @ItemID
+    IF ISNULL(@F2, 0) = 0 OR @F1 IS NULL RETURN @Value
+    RETURN @Value * @F1 / @F2
+END
 GO

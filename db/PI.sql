@@ -560,3 +560,17 @@ BEGIN
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
 END
 GO
+-- The purchase order lines bought for a sales order (032 SO_ContextMenu SPO): lines or orders naming it.
+CREATE PROCEDURE PI_rptPurchasingOrderSPO @SOID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT S.DocumentID AS SOID, P.DocumentID AS POID, P.DocumentDate AS PODate, P.VenObjectID, O.ObjectName, D.ItemID, I.ItemName, I.InvUMID,
+        D.InvQty, D.InvCost, D.BaseAmtAftVAT, D.Date1, D.Date2
+    INTO #rpt
+    FROM PI_tblPurchasingOrderDetail D INNER JOIN PI_tblPurchasingOrder P ON P.MRowID = D.MRowID
+        INNER JOIN SI_tblSellingOrder S ON S.MRowID = D.SOMRowID OR S.DocumentID = P.SOID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = P.VenObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE S.DocumentID = @SOID ORDER BY P.DocumentDate, D.iRow
+    EXEC SI_spReportOut @OutputName, '_PI_tmpPurchasingOrderSPO'
+END
+GO

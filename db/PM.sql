@@ -1073,3 +1073,81 @@ AS
             WHERE E.PMMRowID = @PMMRowID AND E.ItemID = M.MItemID AND H.DocumentDate BETWEEN ISNULL(@Date1, H.DocumentDate) AND ISNULL(@Date2, H.DocumentDate)), 0) AS InvQtyME
     FROM PM_tblProductionOrderM M LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID WHERE (M.MRowID = @PMMRowID) ORDER BY M.iRow
 GO
+-- The production of a sales order (032 SO_ContextMenu; 028 PM_rptProductionSOS): for each order line the products
+-- ordered into production (PM_tblProductionOrderF) and finished (PM_tblProductionFinishedF); the materials those
+-- production orders take (SOM); the production plan (SMF) and production orders (SMO) lines of the order and the
+-- purchase order lines bought for it (SME).
+CREATE PROCEDURE PM_rptProductionSOF @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @SOID nvarchar(50) = '', @ObjectID nvarchar(50) = '%',
+    @CreatorID nvarchar(50) = '%', @ItemID nvarchar(50) = '%', @iOption tinyint = 9, @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT L.SOID, L.SODate, L.CusObjectID, L.ObjectName, L.ItemID, L.ItemName, L.InvUMID, L.InvQty,
+        ISNULL((SELECT SUM(F.InvQty) FROM PM_tblProductionOrderF F WHERE F.SODRowID = L.SODRowID), 0) AS InvQtyPM,
+        ISNULL((SELECT SUM(F.InvQty) FROM PM_tblProductionFinishedF F INNER JOIN PM_tblProductionOrderF P ON P.RowID = F.PMFRowID
+            WHERE P.SODRowID = L.SODRowID), 0) AS InvQtyPF, L.InvQtySI
+    INTO #rpt
+    FROM SI_vwSellingOrderLine L
+    WHERE (ISNULL(@iOption, 0) = 9 AND L.SOID = @SOID) OR (ISNULL(@iOption, 0) <> 9
+        AND L.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID') AND L.SODate >= @Date1
+        AND L.SODate < DATEADD(day, 1, @Date2) AND ISNULL(L.CusObjectID, '') LIKE ISNULL(@ObjectID, '%') AND ISNULL(L.CreatorID, '') LIKE ISNULL(@CreatorID, '%') AND ISNULL(L.ItemID, '') LIKE ISNULL(@ItemID, '%'))
+    ORDER BY L.SODate, L.SOID, L.ItemID
+    EXEC SI_spReportOut @OutputName, '_PM_tmpProductionSOF'
+END
+GO
+CREATE PROCEDURE PM_rptProductionSOM @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @SOID nvarchar(50) = '', @ObjectID nvarchar(50) = '%',
+    @CreatorID nvarchar(50) = '%', @ItemID nvarchar(50) = '%', @iOption tinyint = 9, @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT S.DocumentID AS SOID, P.DocumentID AS PMID, P.DocumentDate AS PMDate, M.FItemID, M.MItemID, I.ItemName, I.InvUMID, M.InvQty, M.VolQty
+    INTO #rpt
+    FROM PM_tblProductionOrderM M INNER JOIN PM_tblProductionOrder P ON P.MRowID = M.MRowID INNER JOIN SI_tblSellingOrder S ON S.MRowID = M.SOMRowID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID
+    WHERE S.MRowID IN (SELECT L.MRowID FROM SI_vwSellingOrderLine L WHERE (ISNULL(@iOption, 0) = 9 AND L.SOID = @SOID) OR (ISNULL(@iOption, 0) <> 9
+            AND L.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID') AND L.SODate >= @Date1
+            AND L.SODate < DATEADD(day, 1, @Date2) AND ISNULL(L.CusObjectID, '') LIKE ISNULL(@ObjectID, '%') AND ISNULL(L.CreatorID, '') LIKE ISNULL(@CreatorID, '%')))
+        AND ISNULL(M.MItemID, '') LIKE ISNULL(@ItemID, '%')
+    ORDER BY S.DocumentID, P.DocumentDate, M.iRow
+    EXEC SI_spReportOut @OutputName, '_PM_tmpProductionSOM'
+END
+GO
+CREATE PROCEDURE PM_rptProductionOrderSMF @SOID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT S.DocumentID AS SOID, P.DocumentID AS PPID, P.DocumentDate AS PPDate, F.FItemID, I.ItemName, I.InvUMID, F.InvQty, F.Date1, F.Date2
+    INTO #rpt
+    FROM PM_tblProductionPlanF F INNER JOIN PM_tblProductionPlan P ON P.MRowID = F.MRowID INNER JOIN SI_tblSellingOrder S ON S.MRowID = F.SOMRowID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = F.FItemID
+    WHERE S.DocumentID = @SOID ORDER BY P.DocumentDate, F.iRow
+    EXEC SI_spReportOut @OutputName, '_PM_tmpProductionOrderSMF'
+END
+GO
+CREATE PROCEDURE PM_rptProductionOrderSMO @SOID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT S.DocumentID AS SOID, P.DocumentID AS PMID, P.DocumentDate AS PMDate, P.TransID, F.FItemID, I.ItemName, I.InvUMID, F.InvQty, F.Date1, F.Date2
+    INTO #rpt
+    FROM PM_tblProductionOrderF F INNER JOIN PM_tblProductionOrder P ON P.MRowID = F.MRowID INNER JOIN SI_tblSellingOrder S ON S.MRowID = F.SOMRowID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = F.FItemID
+    WHERE S.DocumentID = @SOID ORDER BY P.DocumentDate, F.iRow
+    EXEC SI_spReportOut @OutputName, '_PM_tmpProductionOrderSMO'
+END
+GO
+CREATE PROCEDURE PM_rptProductionOrderSME @SOID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT S.DocumentID AS SOID, P.DocumentID AS POID, P.DocumentDate AS PODate, P.VenObjectID, D.ItemID, I.ItemName, I.InvUMID, D.InvQty, D.Date1, D.Date2
+    INTO #rpt
+    FROM PI_tblPurchasingOrderDetail D INNER JOIN PI_tblPurchasingOrder P ON P.MRowID = D.MRowID INNER JOIN SI_tblSellingOrder S ON S.MRowID = D.SOMRowID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE S.DocumentID = @SOID ORDER BY P.DocumentDate, D.iRow
+    EXEC SI_spReportOut @OutputName, '_PM_tmpProductionOrderSME'
+END
+GO
+-- The machines of the branch that make the item, with the hours @InvQty of it takes (PM_tblProductivity.InvQty an hour).
+CREATE PROCEDURE PM_spProductivity_Get @BranchID nvarchar(50), @ItemID nvarchar(50), @InvQty decimal(28, 4)
+AS
+    SELECT P.MachineID, M.MachineName, P.InvQty, P.DayHour, CASE WHEN P.InvQty > 0 THEN @InvQty / P.InvQty ELSE P.WorkHour END AS WorkHour
+    FROM PM_tblProductivity P LEFT JOIN CF_tblMachineList M ON M.MachineID = P.MachineID
+    WHERE P.BranchID = @BranchID AND P.ItemID = @ItemID
+    ORDER BY P.MachineID
+GO

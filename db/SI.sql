@@ -88,7 +88,7 @@ CREATE TABLE SI_tblSellingQuotationDetail (
     MRowID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NOT NULL DEFAULT 0,
     StoreID nvarchar(50) NULL,
     LocationID nvarchar(50) NULL,
     Factor decimal(28, 6) NOT NULL DEFAULT 1,
@@ -173,7 +173,7 @@ CREATE TABLE SI_tblSellingOrder (
     BorrowID nvarchar(50) NULL,
     BorrowAmt decimal(28, 4) NOT NULL DEFAULT 0,
     BorrowDate datetime NULL,
-    BorrowDue nvarchar(50) NULL,
+    BorrowDue datetime NULL,
     BorrowNotes nvarchar(500) NULL,
     AutomaticText nvarchar(500) NULL,
     iSOType tinyint NOT NULL DEFAULT 0,
@@ -199,7 +199,7 @@ CREATE TABLE SI_tblSellingOrderDetail (
     SQID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NOT NULL DEFAULT 0,
     StoreID nvarchar(50) NULL,
     LocationID nvarchar(50) NULL,
     Factor decimal(28, 6) NOT NULL DEFAULT 1,
@@ -341,7 +341,7 @@ CREATE TABLE SI_tblSellingItemDetail (
     PRowID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NOT NULL DEFAULT 0,
     StoreID nvarchar(50) NULL,
     LocationID nvarchar(50) NULL,
     Factor decimal(28, 6) NOT NULL DEFAULT 1,
@@ -537,7 +537,7 @@ CREATE TABLE SI_tblPackingListDetail (
     ItemName nvarchar(250) NULL,
     ItemNo nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NOT NULL DEFAULT 0,
     InvQty decimal(28, 4) NOT NULL DEFAULT 0,
     InvUnit decimal(28, 4) NOT NULL DEFAULT 0,
     OrglAmt decimal(28, 4) NOT NULL DEFAULT 0,
@@ -588,7 +588,7 @@ CREATE TABLE SI_tblSellingDiscDetail (
     MRowID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NOT NULL DEFAULT 0,
     InvQty decimal(28, 4) NOT NULL DEFAULT 0,
     DiscPer decimal(28, 4) NOT NULL DEFAULT 0,
     iRow int NOT NULL DEFAULT 0
@@ -657,7 +657,7 @@ CREATE TABLE SI_tblSellingPriceDetail (
     PItemID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NOT NULL DEFAULT 0,
     InvQty decimal(28, 4) NOT NULL DEFAULT 0,
     VolQty decimal(28, 4) NOT NULL DEFAULT 0,
     InvUnit decimal(28, 4) NOT NULL DEFAULT 0,
@@ -712,7 +712,7 @@ CREATE TABLE SI_tblSellingPlanDetail (
     MRowID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NOT NULL DEFAULT 0,
     Factor decimal(28, 6) NOT NULL DEFAULT 1,
     InvQty decimal(28, 4) NOT NULL DEFAULT 0,
     VolQty decimal(28, 4) NOT NULL DEFAULT 0,
@@ -760,7 +760,7 @@ CREATE TABLE SI_tblMasterPlanDetail (
     SODRowID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NOT NULL DEFAULT 0,
     InvQtyRQ decimal(28, 4) NOT NULL DEFAULT 0,
     VolQtyRQ decimal(28, 4) NOT NULL DEFAULT 0,
     InvQtyBA decimal(28, 4) NOT NULL DEFAULT 0,
@@ -795,7 +795,7 @@ CREATE TABLE SI_tblMasterPlanSub (
     MachineID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NOT NULL DEFAULT 0,
     InvQty decimal(28, 4) NOT NULL DEFAULT 0,
     VolQty decimal(28, 4) NOT NULL DEFAULT 0,
     InvCost decimal(28, 4) NOT NULL DEFAULT 0,
@@ -877,7 +877,7 @@ CREATE TABLE SI_tblSellingDetailTmp (
     PRowID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NULL,
     StoreID nvarchar(50) NULL,
     LocationID nvarchar(50) NULL,
     Factor decimal(28, 6) NULL,
@@ -915,7 +915,7 @@ CREATE TABLE SI_tblSellingDetailTmp (
     iRow int NULL
 )
 GO
-CREATE PROCEDURE SI_spSellingQuotationDetailTmp_Save @SRowID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50), @ItemSize nvarchar(50),
+CREATE PROCEDURE SI_spSellingQuotationDetailTmp_Save @SRowID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50), @ItemSize int,
     @Date1 datetime, @Date2 datetime, @Factor decimal(28, 6), @InvQty decimal(28, 4), @VolQty decimal(28, 4), @InvUnit decimal(28, 4),
     @VolUnit decimal(28, 4), @OrglAmtBefDisc decimal(28, 4), @BaseAmtBefDisc decimal(28, 4), @DiscPercent decimal(28, 4),
     @OrglAmtDisc decimal(28, 4), @BaseAmtDisc decimal(28, 4), @VATID nvarchar(50), @OrglAmtBefVAT decimal(28, 4), @BaseAmtBefVAT decimal(28, 4),
@@ -950,7 +950,7 @@ BEGIN
     INSERT INTO SI_tblSellingQuotationDetail (RowID, MRowID, ItemID, ColorID, ItemSize, Factor, InvQty, VolQty, InvUnit, VolUnit,
         OrglAmtBefDisc, BaseAmtBefDisc, DiscPercent, OrglAmtDisc, BaseAmtDisc, VATID, OrglAmtBefVAT, BaseAmtBefVAT, OrglAmtVAT, BaseAmtVAT,
         OrglAmtAftVAT, BaseAmtAftVAT, ComUnit, ComOrglAmt, ComBaseAmt, Date1, Date2, Remarks, iRow)
-    SELECT ISNULL(RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, ItemID, ColorID, ItemSize, ISNULL(Factor, 1), ISNULL(InvQty, 0),
+    SELECT ISNULL(RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, ItemID, ColorID, ISNULL(ItemSize, 0), ISNULL(Factor, 1), ISNULL(InvQty, 0),
         ISNULL(VolQty, 0), ISNULL(InvUnit, 0), ISNULL(VolUnit, 0), ISNULL(OrglAmtBefDisc, 0), ISNULL(BaseAmtBefDisc, 0), ISNULL(DiscPercent, 0),
         ISNULL(OrglAmtDisc, 0), ISNULL(BaseAmtDisc, 0), VATID, ISNULL(OrglAmtBefVAT, 0), ISNULL(BaseAmtBefVAT, 0), ISNULL(OrglAmtVAT, 0),
         ISNULL(BaseAmtVAT, 0), ISNULL(OrglAmtBefVAT, 0) + ISNULL(OrglAmtVAT, 0), ISNULL(BaseAmtBefVAT, 0) + ISNULL(BaseAmtVAT, 0),
@@ -966,30 +966,63 @@ BEGIN
     DELETE FROM SI_tblSellingQuotation WHERE MRowID = @MRowID
 END
 GO
--- Items picked in AL_frmItemSelected (AP_tblItemList under @SessionID) as new lines: the item's units, switches,
--- factor, store, stock account and output VAT, nothing sold yet. Quotations and orders take the same lines.
-CREATE PROCEDURE SI_spSellingItemDetail_CFI @SessionID nvarchar(50)
+-- New lines of the items in #imp (SI_spSellingItemDetail_CFI, _Imp): the item's units, switches, factor, store, stock
+-- account and output VAT (unless #imp names one), the quantity and price given and their amount.
+CREATE PROCEDURE SI_spSellingLine_New
 AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, '' AS SQMRowID, '' AS SQDRowID, '' AS SOMRowID, '' AS SODRowID, '' AS SIMReturnID,
         '' AS SIDReturnID, '' AS PRowID, I.ItemID, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor,
-        CONVERT(nvarchar(50), ISNULL(L.ColorID, 'ZZZ')) AS ColorID, CONVERT(nvarchar(50), ISNULL(L.ItemSize, 0)) AS ItemSize,
+        CONVERT(nvarchar(50), ISNULL(L.ColorID, 'ZZZ')) AS ColorID, CONVERT(int, ISNULL(L.ItemSize, 0)) AS ItemSize,
         CONVERT(nvarchar(50), ISNULL(I.StoreID, '')) AS StoreID, CONVERT(nvarchar(50), '') AS LocationID, I.Factor1 AS Factor,
-        CONVERT(decimal(28, 4), 0) AS InvQty, CONVERT(decimal(28, 4), 0) AS VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty,
-        CONVERT(decimal(28, 4), 0) AS InvUnit, CONVERT(decimal(28, 4), 0) AS VolUnit, CONVERT(decimal(28, 4), 0) AS OrglAmtBefDisc,
-        CONVERT(decimal(28, 4), 0) AS BaseAmtBefDisc, CONVERT(decimal(28, 4), 0) AS DiscPercent, CONVERT(decimal(28, 4), 0) AS OrglAmtDisc,
-        CONVERT(decimal(28, 4), 0) AS BaseAmtDisc, CONVERT(nvarchar(50), ISNULL(I.OutVATID, '')) AS VATID,
-        CONVERT(decimal(28, 4), 0) AS OrglAmtBefVAT, CONVERT(decimal(28, 4), 0) AS BaseAmtBefVAT, CONVERT(decimal(28, 4), 0) AS OrglAmtVAT,
-        CONVERT(decimal(28, 4), 0) AS BaseAmtVAT, CONVERT(decimal(28, 4), 0) AS OrglAmtAftVAT, CONVERT(decimal(28, 4), 0) AS BaseAmtAftVAT,
-        CONVERT(decimal(28, 4), 0) AS ComUnit, CONVERT(decimal(28, 4), 0) AS ComOrglAmt, CONVERT(decimal(28, 4), 0) AS ComBaseAmt,
-        CONVERT(decimal(28, 4), 0) AS InvCost, CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS AmtCost,
-        CONVERT(nvarchar(50), ISNULL(I.InvAcctID, '')) AS InvAcctID, CONVERT(nvarchar(50), '') AS CostAcctID, CONVERT(nvarchar(50), '') AS SaleAcctID,
-        CONVERT(nvarchar(50), '') AS DiscAcctID, CONVERT(decimal(28, 4), 0) AS ScopePer, CONVERT(nvarchar(50), '') AS ComboID,
-        CONVERT(nvarchar(50), '') AS PackID, CONVERT(datetime, CONVERT(nvarchar(10), GETDATE(), 111)) AS Date1,
-        CONVERT(datetime, CONVERT(nvarchar(10), GETDATE(), 111)) AS Date2, CONVERT(nvarchar(500), '') AS Remarks, CONVERT(int, 0) AS iRow,
-        CONVERT(tinyint, 0) AS iLock
-    FROM AP_tblItemList L INNER JOIN CF_tblItemList I ON I.ItemID = L.ItemID
-    WHERE (L.SessionID = @SessionID)
-    ORDER BY I.ItemID
+        CONVERT(decimal(28, 4), ISNULL(L.InvQty, 0)) AS InvQty, CONVERT(decimal(28, 4), ISNULL(L.InvQty, 0) * I.Factor1) AS VolQty,
+        CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), ISNULL(L.InvUnit, 0)) AS InvUnit,
+        CONVERT(decimal(28, 4), CASE WHEN I.Factor1 = 0 THEN 0 ELSE ISNULL(L.InvUnit, 0) / I.Factor1 END) AS VolUnit,
+        CONVERT(decimal(28, 4), ISNULL(L.InvQty, 0) * ISNULL(L.InvUnit, 0)) AS OrglAmtBefDisc,
+        CONVERT(decimal(28, 4), ISNULL(L.InvQty, 0) * ISNULL(L.InvUnit, 0)) AS BaseAmtBefDisc, CONVERT(decimal(28, 4), 0) AS DiscPercent,
+        CONVERT(decimal(28, 4), 0) AS OrglAmtDisc, CONVERT(decimal(28, 4), 0) AS BaseAmtDisc,
+        CONVERT(nvarchar(50), ISNULL(NULLIF(L.VATID, ''), ISNULL(I.OutVATID, ''))) AS VATID,
+        CONVERT(decimal(28, 4), ISNULL(L.InvQty, 0) * ISNULL(L.InvUnit, 0)) AS OrglAmtBefVAT,
+        CONVERT(decimal(28, 4), ISNULL(L.InvQty, 0) * ISNULL(L.InvUnit, 0)) AS BaseAmtBefVAT, CONVERT(decimal(28, 4), 0) AS OrglAmtVAT,
+        CONVERT(decimal(28, 4), 0) AS BaseAmtVAT, CONVERT(decimal(28, 4), ISNULL(L.InvQty, 0) * ISNULL(L.InvUnit, 0)) AS OrglAmtAftVAT,
+        CONVERT(decimal(28, 4), ISNULL(L.InvQty, 0) * ISNULL(L.InvUnit, 0)) AS BaseAmtAftVAT, CONVERT(decimal(28, 4), 0) AS ComUnit,
+        CONVERT(decimal(28, 4), 0) AS ComOrglAmt, CONVERT(decimal(28, 4), 0) AS ComBaseAmt, CONVERT(decimal(28, 4), 0) AS InvCost,
+        CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS AmtCost, CONVERT(nvarchar(50), ISNULL(I.InvAcctID, '')) AS InvAcctID,
+        CONVERT(nvarchar(50), '') AS CostAcctID, CONVERT(nvarchar(50), '') AS SaleAcctID, CONVERT(nvarchar(50), '') AS DiscAcctID,
+        CONVERT(decimal(28, 4), 0) AS ScopePer, CONVERT(nvarchar(50), '') AS ComboID, CONVERT(nvarchar(50), '') AS PackID,
+        CONVERT(datetime, CONVERT(nvarchar(10), GETDATE(), 111)) AS Date1, CONVERT(datetime, CONVERT(nvarchar(10), GETDATE(), 111)) AS Date2,
+        CONVERT(nvarchar(500), ISNULL(L.Remarks, '')) AS Remarks, CONVERT(int, 0) AS iRow, CONVERT(tinyint, 0) AS iLock
+    FROM #imp L INNER JOIN CF_tblItemList I ON I.ItemID = L.ItemID
+    ORDER BY L.iRow, I.ItemID
+GO
+-- Items picked in AL_frmItemSelected (AP_tblItemList under @SessionID); quotations and orders take the same lines.
+CREATE PROCEDURE SI_spSellingItemDetail_CFI @SessionID nvarchar(50)
+AS
+BEGIN
+    CREATE TABLE #imp (ItemID nvarchar(50), ColorID nvarchar(50), ItemSize int, InvQty decimal(28, 4), InvUnit decimal(28, 4),
+        VATID nvarchar(50), Remarks nvarchar(500), iRow int)
+    INSERT INTO #imp (ItemID, ColorID, ItemSize, iRow) SELECT ItemID, ColorID, ItemSize, 0 FROM AP_tblItemList WHERE SessionID = @SessionID
+    EXEC SI_spSellingLine_New
+END
+GO
+-- The lines imported from Excel (JS_frmImport) into z<OutputName>_<sheet>, the sheet named after the screen (SQ, SO,
+-- SI): ItemID, ColorID, ItemSize, InvQty, InvUnit, VATID, Remarks.
+CREATE PROCEDURE SI_spSellingItemDetail_Imp @OutputName nvarchar(100), @Sheet nvarchar(50) = 'SI'
+AS
+BEGIN
+    CREATE TABLE #imp (ItemID nvarchar(50), ColorID nvarchar(50), ItemSize int, InvQty decimal(28, 4), InvUnit decimal(28, 4),
+        VATID nvarchar(50), Remarks nvarchar(500), iRow int IDENTITY(1, 1))
+    EXEC ('INSERT INTO #imp (ItemID, ColorID, ItemSize, InvQty, InvUnit, VATID, Remarks) SELECT ItemID, ColorID, ItemSize, InvQty, InvUnit, VATID, '
+        + 'Remarks FROM [z' + @OutputName + '_' + @Sheet + '] WHERE ISNULL(ItemID, '''') <> ''''')
+    EXEC SI_spSellingLine_New
+END
+GO
+CREATE PROCEDURE SI_spSellingQuotationDetail_Imp @OutputName nvarchar(100)
+AS
+    EXEC SI_spSellingItemDetail_Imp @OutputName, 'SQ'
+GO
+CREATE PROCEDURE SI_spSellingOrderDetail_Imp @OutputName nvarchar(100)
+AS
+    EXEC SI_spSellingItemDetail_Imp @OutputName, 'SO'
 GO
 CREATE PROCEDURE SI_spSellingQuotationDetail_CFI @SessionID nvarchar(50)
 AS
@@ -1003,7 +1036,7 @@ GO
 -- how far those are ordered; the customer's open debts are held against the setup's rules (SI_tblSetup iDebtLimit on
 -- DM_tblDebtLimit, iDebtOverDue on debts past their due date: 2 leaves the order waiting for approval, 3 refuses it).
 CREATE PROCEDURE SI_spSellingOrderDetailTmp_Save @SRowID nvarchar(50), @SQMRowID nvarchar(50), @SQDRowID nvarchar(50), @SOMRowID nvarchar(50),
-    @SODRowID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50), @ItemSize nvarchar(50), @StoreID nvarchar(50), @Date1 datetime,
+    @SODRowID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50), @ItemSize int, @StoreID nvarchar(50), @Date1 datetime,
     @Date2 datetime, @Factor decimal(28, 6), @InvQty decimal(28, 4), @VolQty decimal(28, 4), @InvUnit decimal(28, 4), @VolUnit decimal(28, 4),
     @OrglAmtBefDisc decimal(28, 4), @BaseAmtBefDisc decimal(28, 4), @DiscPercent decimal(28, 4), @OrglAmtDisc decimal(28, 4),
     @BaseAmtDisc decimal(28, 4), @VATID nvarchar(50), @OrglAmtBefVAT decimal(28, 4), @BaseAmtBefVAT decimal(28, 4), @OrglAmtVAT decimal(28, 4),
@@ -1025,7 +1058,7 @@ CREATE PROCEDURE SI_spSellingOrder_Save @MRowID nvarchar(50), @DocumentID nvarch
     @DevPODate datetime, @DevCountDate datetime, @DevName nvarchar(250), @DevAddress nvarchar(500), @DevShipper nvarchar(250),
     @DevReceiver nvarchar(250), @DevNotify nvarchar(50), @DevPort1 nvarchar(50), @DevPort2 nvarchar(50), @DevPayment nvarchar(50),
     @iSOType tinyint, @iApp tinyint, @iStatus tinyint, @IsParentSO bit, @IsCZ bit, @IsBorrow bit, @BorrowID nvarchar(50),
-    @BorrowAmt decimal(28, 4), @BorrowDate datetime, @BorrowDue nvarchar(50), @BorrowNotes nvarchar(500), @AutomaticText nvarchar(500),
+    @BorrowAmt decimal(28, 4), @BorrowDate datetime, @BorrowDue datetime, @BorrowNotes nvarchar(500), @AutomaticText nvarchar(500),
     @CreatorID nvarchar(50), @iSave tinyint, @SessionID nvarchar(50)
 AS
 BEGIN
@@ -1064,7 +1097,7 @@ BEGIN
         BaseAmtBefVAT, OrglAmtVAT, BaseAmtVAT, OrglAmtAftVAT, BaseAmtAftVAT, ComUnit, ComOrglAmt, ComBaseAmt, ComboID, PackID, ScopePer, Date1,
         Date2, Remarks, iRow)
     SELECT ISNULL(T.RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, T.SQMRowID, T.SQDRowID, T.SOMRowID, T.SODRowID, T.PRowID, Q.DocumentID,
-        T.ItemID, T.ColorID, T.ItemSize, T.StoreID, ISNULL(T.Factor, 1), ISNULL(T.InvQty, 0), ISNULL(T.VolQty, 0), ISNULL(T.InvUnit, 0),
+        T.ItemID, T.ColorID, ISNULL(T.ItemSize, 0), T.StoreID, ISNULL(T.Factor, 1), ISNULL(T.InvQty, 0), ISNULL(T.VolQty, 0), ISNULL(T.InvUnit, 0),
         ISNULL(T.VolUnit, 0), ISNULL(T.OrglAmtBefDisc, 0), ISNULL(T.BaseAmtBefDisc, 0), ISNULL(T.DiscPercent, 0), ISNULL(T.OrglAmtDisc, 0),
         ISNULL(T.BaseAmtDisc, 0), T.VATID, ISNULL(T.OrglAmtBefVAT, 0), ISNULL(T.BaseAmtBefVAT, 0), ISNULL(T.OrglAmtVAT, 0), ISNULL(T.BaseAmtVAT, 0),
         ISNULL(T.OrglAmtBefVAT, 0) + ISNULL(T.OrglAmtVAT, 0), ISNULL(T.BaseAmtBefVAT, 0) + ISNULL(T.BaseAmtVAT, 0), ISNULL(T.ComUnit, 0),
@@ -1098,7 +1131,7 @@ END
 GO
 -- The loan contract of an order (SI_frmSellingOrder's borrow tab), saved on its own.
 CREATE PROCEDURE SI_spSellingOrder_Borrow @MRowID nvarchar(50), @IsBorrow bit, @BorrowID nvarchar(50), @BorrowAmt decimal(28, 4),
-    @BorrowDate datetime, @BorrowDue nvarchar(50), @BorrowNotes nvarchar(500)
+    @BorrowDate datetime, @BorrowDue datetime, @BorrowNotes nvarchar(500)
 AS
     UPDATE SI_tblSellingOrder SET IsBorrow = @IsBorrow, BorrowID = @BorrowID, BorrowAmt = @BorrowAmt, BorrowDate = @BorrowDate,
         BorrowDue = @BorrowDue, BorrowNotes = @BorrowNotes
@@ -1173,7 +1206,7 @@ GO
 -- delivery leaves its receivable in DM_tblDebtList (a return a negative one) and marks how far its orders are
 -- delivered (SI_tblSellingOrder.iSODue: 1 in part, 9 in full, closed when the setup closes orders so).
 CREATE PROCEDURE SI_spSellingItemDetailTmp_Save @SRowID nvarchar(50), @SOMRowID nvarchar(50), @SODRowID nvarchar(50), @SIMReturnID nvarchar(50),
-    @SIDReturnID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50), @ItemSize nvarchar(50), @StoreID nvarchar(50),
+    @SIDReturnID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50), @ItemSize int, @StoreID nvarchar(50),
     @LocationID nvarchar(50), @Factor decimal(28, 6), @InvQty decimal(28, 4), @VolQty decimal(28, 4), @PkgQty decimal(28, 4),
     @InvUnit decimal(28, 4), @VolUnit decimal(28, 4), @OrglAmtBefDisc decimal(28, 4), @BaseAmtBefDisc decimal(28, 4),
     @DiscPercent decimal(28, 4), @OrglAmtDisc decimal(28, 4), @BaseAmtDisc decimal(28, 4), @VATID nvarchar(50), @OrglAmtBefVAT decimal(28, 4),
@@ -1228,7 +1261,7 @@ BEGIN
         BaseAmtDisc, VATID, OrglAmtBefVAT, BaseAmtBefVAT, OrglAmtVAT, BaseAmtVAT, OrglAmtAftVAT, BaseAmtAftVAT, ComUnit, ComOrglAmt, ComBaseAmt,
         InvCost, VolCost, AmtCost, InvAcctID, CostAcctID, SaleAcctID, DiscAcctID, Remarks, iRow)
     SELECT ISNULL(RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, SOMRowID, SODRowID, SIMReturnID, SIDReturnID, PRowID, ItemID, ColorID,
-        ItemSize, StoreID, LocationID, ISNULL(Factor, 1), ISNULL(InvQty, 0), ISNULL(VolQty, 0), ISNULL(PkgQty, 0), ISNULL(InvUnit, 0),
+        ISNULL(ItemSize, 0), StoreID, LocationID, ISNULL(Factor, 1), ISNULL(InvQty, 0), ISNULL(VolQty, 0), ISNULL(PkgQty, 0), ISNULL(InvUnit, 0),
         ISNULL(VolUnit, 0), ISNULL(OrglAmtBefDisc, 0), ISNULL(BaseAmtBefDisc, 0), ISNULL(DiscPercent, 0), ISNULL(OrglAmtDisc, 0),
         ISNULL(BaseAmtDisc, 0), VATID, ISNULL(OrglAmtBefVAT, 0), ISNULL(BaseAmtBefVAT, 0), ISNULL(OrglAmtVAT, 0), ISNULL(BaseAmtVAT, 0),
         ISNULL(OrglAmtBefVAT, 0) + ISNULL(OrglAmtVAT, 0), ISNULL(BaseAmtBefVAT, 0) + ISNULL(BaseAmtVAT, 0), ISNULL(ComUnit, 0),
@@ -1243,7 +1276,58 @@ BEGIN
         S.OrglAmt, S.BaseAmt, S.OrglAmt, S.BaseAmt, @MemoVN, @CreatorID
     FROM (SELECT CASE WHEN @IsST = 1 THEN -1 ELSE 1 END * SUM(OrglAmtAftVAT) AS OrglAmt,
         CASE WHEN @IsST = 1 THEN -1 ELSE 1 END * SUM(BaseAmtAftVAT) AS BaseAmt FROM SI_tblSellingItemDetail WHERE MRowID = @MRowID) S
+    EXEC SI_spSellingItem_Post @MRowID
     EXEC SI_spSellingOrder_Status
+END
+GO
+-- What a saved delivery or return posts: its goods out of stock (a return's back in) as a stock voucher of the same
+-- id (IV_tblIEInventory IE or II, SystemID the sales TransID, read-only in IV), and its journal entry: debt against
+-- sales, discount and VAT, cost against stock (a return the other way round).
+CREATE PROCEDURE SI_spSellingItem_Post @MRowID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM IV_tblIEInventoryDetail WHERE MRowID = @MRowID
+    DELETE FROM IV_tblIEInventory WHERE MRowID = @MRowID
+    DELETE FROM GJ_tblJournalEntryDetail WHERE MRowID = @MRowID
+    DELETE FROM GJ_tblJournalEntry WHERE MRowID = @MRowID
+    INSERT INTO IV_tblIEInventory (MRowID, StampID, DocumentID, DocumentDate, PeriodID, TransID, SystemID, MemoVN, MemoEG, OrglID, ObjectID,
+        ProfileID, BranchID, TransporterID, DevName, DevAddress, DevShipper, DevReceiver, DevTruck, DevDriver, iData, iApp, IsFixedCost, CreatorID)
+    SELECT MRowID, StampID, DocumentID, DocumentDate, PeriodID, CASE WHEN IsST = 1 THEN 'II' ELSE 'IE' END, TransID, MemoVN, MemoEG, OrglID, ObjectID,
+        ProfileID, BranchID, TransporterID, DevName, DevAddress, DevShipper, DevReceiver, DevTruck, DevDriver, iData, iApp, IsFixedCost, CreatorID
+    FROM SI_tblSellingItem WHERE MRowID = @MRowID
+    INSERT INTO IV_tblIEInventoryDetail (RowID, MRowID, SOMRowID, ItemID, ColorID, ItemSize, StoreID, LocationID, Factor, InvQty, VolQty, PkgQty,
+        InvCost, VolCost, CostAmt, InvAcctID, OffAcctID, Remarks, iRow)
+    SELECT D.RowID, D.MRowID, D.SOMRowID, D.ItemID, D.ColorID, D.ItemSize, D.StoreID, D.LocationID, D.Factor, D.InvQty, D.VolQty, D.PkgQty, D.InvCost,
+        D.VolCost, D.AmtCost, D.InvAcctID, D.CostAcctID, D.Remarks, D.iRow
+    FROM SI_tblSellingItemDetail D INNER JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE D.MRowID = @MRowID AND I.iItem <> 0
+    INSERT INTO GJ_tblJournalEntry (MRowID, StampID, DocumentID, DocumentDate, TransID, PeriodID, BranchID, SystemID, ProfileID, ObjectID, OrglID,
+        MemoVN, MemoEG, AutomaticText, iData, iApp, iStatus, CreatorID)
+    SELECT MRowID, StampID, DocumentID, DocumentDate, TransID, PeriodID, BranchID, 'SI', ProfileID, ObjectID, OrglID, MemoVN, MemoEG,
+        LEFT(AutomaticText, 50), iData, iApp, iStatus, CreatorID
+    FROM SI_tblSellingItem WHERE MRowID = @MRowID AND ISNULL(DocumentID, '') <> ''
+    SELECT D.MRowID, D.iRow, CASE WHEN G.IsST = 1 THEN 0 ELSE 1 END AS F, G.DebtAcctID, G.VATAcctID, D.SaleAcctID, D.DiscAcctID, D.CostAcctID,
+        D.InvAcctID, D.BaseAmtBefDisc, D.BaseAmtDisc, D.BaseAmtVAT, D.AmtCost
+    INTO #GJ
+    FROM SI_tblSellingItemDetail D INNER JOIN SI_tblSellingItem G ON G.MRowID = D.MRowID WHERE D.MRowID = @MRowID
+    INSERT INTO GJ_tblJournalEntryDetail (RowID, MRowID, AccountID, OffsetID, ObjectID, Debit, Credit, JobID, CostID, ACode1ID, ACode2ID, ACode3ID,
+        ACode4ID, ACode5ID, MemoVN, iRow)
+    SELECT CONVERT(nvarchar(50), NEWID()), @MRowID, CASE WHEN E.iSide = 0 THEN E.DrAcctID ELSE E.CrAcctID END,
+        CASE WHEN E.iSide = 0 THEN E.CrAcctID ELSE E.DrAcctID END, G.InvObjectID, CASE WHEN E.iSide = 0 THEN E.Amt ELSE 0 END,
+        CASE WHEN E.iSide = 1 THEN E.Amt ELSE 0 END, G.JobID, G.CostID, G.ACode1ID, G.ACode2ID, G.ACode3ID, G.ACode4ID, G.ACode5ID, G.MemoVN, E.iRow
+    FROM (SELECT P.*, S.iSide FROM (
+            SELECT MRowID, iRow, CASE WHEN F = 1 THEN DebtAcctID ELSE SaleAcctID END AS DrAcctID,
+                CASE WHEN F = 1 THEN SaleAcctID ELSE DebtAcctID END AS CrAcctID, BaseAmtBefDisc AS Amt FROM #GJ
+            UNION ALL SELECT MRowID, iRow, CASE WHEN F = 1 THEN DiscAcctID ELSE DebtAcctID END, CASE WHEN F = 1 THEN DebtAcctID ELSE DiscAcctID END,
+                BaseAmtDisc FROM #GJ
+            UNION ALL SELECT MRowID, iRow, CASE WHEN F = 1 THEN DebtAcctID ELSE VATAcctID END, CASE WHEN F = 1 THEN VATAcctID ELSE DebtAcctID END,
+                BaseAmtVAT FROM #GJ
+            UNION ALL SELECT MRowID, iRow, CASE WHEN F = 1 THEN CostAcctID ELSE InvAcctID END, CASE WHEN F = 1 THEN InvAcctID ELSE CostAcctID END,
+                AmtCost FROM #GJ) P
+        CROSS JOIN (SELECT 0 AS iSide UNION ALL SELECT 1) S) E
+        INNER JOIN SI_tblSellingItem G ON G.MRowID = E.MRowID
+    WHERE E.Amt <> 0 AND ISNULL(E.DrAcctID, '') <> '' AND ISNULL(E.CrAcctID, '') <> ''
+        AND EXISTS (SELECT 1 FROM GJ_tblJournalEntry J WHERE J.MRowID = @MRowID)
 END
 GO
 -- How far each order is delivered, deliveries less returns: iSODue 0 nothing, 1 in part, 9 in full.
@@ -1265,6 +1349,7 @@ BEGIN
     DELETE FROM DM_tblDebtList WHERE DebtID = @MRowID
     DELETE FROM SI_tblSellingItemDetail WHERE MRowID = @MRowID
     DELETE FROM SI_tblSellingItem WHERE MRowID = @MRowID
+    EXEC SI_spSellingItem_Post @MRowID
     EXEC SI_spSellingOrder_Status
 END
 GO
@@ -1466,16 +1551,16 @@ AS
 GO
 
 ------------------------------------------------------------------------------------------------------------------------
--- Reports: each fills #rpt from the saved documents and hands it to SI_spReportOut, which keeps it as the
+-- Reports: each fills #rpt (a second table #rpt1) from the saved documents and hands it to SI_spReportOut, which keeps it as the
 -- workstation's scratch table z<OutputName><TempName> that the screen then reads.
 ------------------------------------------------------------------------------------------------------------------------
-CREATE PROCEDURE SI_spReportOut @OutputName nvarchar(100), @TempName nvarchar(100)
+CREATE PROCEDURE SI_spReportOut @OutputName nvarchar(100), @TempName nvarchar(100), @Source nvarchar(50) = '#rpt'
 AS
 BEGIN
     DECLARE @Name nvarchar(300)
     SET @Name = 'z' + @OutputName + @TempName
     IF OBJECT_ID(@Name) IS NOT NULL EXEC ('DROP TABLE [' + @Name + ']')
-    EXEC ('SELECT * INTO [' + @Name + '] FROM #rpt')
+    EXEC ('SELECT * INTO [' + @Name + '] FROM ' + @Source)
 END
 GO
 -- Discount policies (SD) and price lists (SPM, SPS, SPA): their lines staged through SI_fSaveRows, every column of the
@@ -1489,7 +1574,7 @@ CREATE TABLE SI_tblSellingMatrixTmp (
     ItemGrpID nvarchar(50) NULL,
     ObjectID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NULL,
     InvQty decimal(28, 4) NULL,
     VolQty decimal(28, 4) NULL,
     InvUnit decimal(28, 4) NULL,
@@ -1502,7 +1587,7 @@ CREATE TABLE SI_tblSellingMatrixTmp (
 GO
 -- RecType 0: item lines, 1: item groups, 2: customers.
 CREATE PROCEDURE SI_spSellingDiscDetailTmp_Save @RowID nvarchar(50), @MRowID nvarchar(50) = NULL, @ItemID nvarchar(50), @ColorID nvarchar(50),
-    @ItemSize nvarchar(50), @InvQty decimal(28, 4), @DiscPer decimal(28, 4), @iRow int, @ItemName nvarchar(250) = NULL,
+    @ItemSize int, @InvQty decimal(28, 4), @DiscPer decimal(28, 4), @iRow int, @ItemName nvarchar(250) = NULL,
     @InvUMID nvarchar(50) = NULL, @VolUMID nvarchar(50) = NULL, @iItem tinyint = NULL, @IsColor bit = NULL, @IsSize bit = NULL,
     @IsFixedFactor bit = NULL, @SessionID nvarchar(50)
 AS
@@ -1531,7 +1616,7 @@ BEGIN
     WHERE MRowID = @MRowID
     DELETE FROM SI_tblSellingDiscDetail WHERE MRowID = @MRowID
     INSERT INTO SI_tblSellingDiscDetail (RowID, MRowID, ItemID, ColorID, ItemSize, InvQty, DiscPer, iRow)
-    SELECT ISNULL(RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, ItemID, ISNULL(ColorID, 'ZZZ'), ISNULL(ItemSize, '0'), ISNULL(InvQty, 0),
+    SELECT ISNULL(RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, ItemID, ISNULL(ColorID, 'ZZZ'), ISNULL(ItemSize, 0), ISNULL(InvQty, 0),
         ISNULL(DiscPer, 0), ISNULL(iRow, 0)
     FROM SI_tblSellingMatrixTmp WHERE SessionID = @SessionID AND RecType = 0 AND ISNULL(ItemID, '') <> ''
     DELETE FROM SI_tblSellingDiscGrp WHERE MRowID = @MRowID
@@ -1558,12 +1643,12 @@ GO
 -- everyone, with no customer listed), the item line with the largest quantity tier reached, else the item's group;
 -- the latest policy first.
 CREATE PROCEDURE SI_spSellingDisc_Get @Date datetime, @BranchID nvarchar(50), @ObjectID nvarchar(50), @ItemID nvarchar(50),
-    @ColorID nvarchar(50), @ItemSize nvarchar(50), @InvQty decimal(28, 4)
+    @ColorID nvarchar(50), @ItemSize int, @InvQty decimal(28, 4)
 AS
     SELECT TOP 1 DiscPer FROM (
         SELECT D.DiscPer, S.DocumentDate, 0 AS iLevel, D.InvQty
         FROM SI_tblSellingDiscDetail D INNER JOIN SI_tblSellingDisc S ON S.MRowID = D.MRowID
-        WHERE D.ItemID = @ItemID AND ISNULL(D.ColorID, 'ZZZ') IN ('ZZZ', '', @ColorID) AND ISNULL(D.ItemSize, '0') IN ('0', '', @ItemSize)
+        WHERE D.ItemID = @ItemID AND ISNULL(D.ColorID, 'ZZZ') IN ('ZZZ', '', @ColorID) AND D.ItemSize IN (0, @ItemSize)
             AND D.InvQty <= @InvQty AND @Date BETWEEN S.Date1 AND S.Date2 AND S.BranchID = @BranchID AND S.IsLocked = 0
             AND (NOT EXISTS (SELECT 1 FROM SI_tblSellingDiscObj O WHERE O.MRowID = S.MRowID)
                 OR EXISTS (SELECT 1 FROM SI_tblSellingDiscObj O WHERE O.MRowID = S.MRowID AND O.ObjectID = @ObjectID))
@@ -1580,7 +1665,7 @@ GO
 CREATE PROCEDURE SI_spSellingDiscDetail_CFI @SessionID nvarchar(50)
 AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, CONVERT(nvarchar(50), NULL) AS MRowID, I.ItemID, CONVERT(nvarchar(50), 'ZZZ') AS ColorID,
-        CONVERT(nvarchar(50), '0') AS ItemSize, CONVERT(decimal(28, 4), 0) AS InvQty, CONVERT(decimal(28, 4), 0) AS DiscPer, CONVERT(int, 0) AS iRow,
+        CONVERT(int, 0) AS ItemSize, CONVERT(decimal(28, 4), 0) AS InvQty, CONVERT(decimal(28, 4), 0) AS DiscPer, CONVERT(int, 0) AS iRow,
         I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     FROM AP_tblItemList L INNER JOIN CF_tblItemList I ON I.ItemID = L.ItemID
     WHERE (L.SessionID = @SessionID) ORDER BY I.ItemID
@@ -1605,7 +1690,7 @@ GO
 CREATE PROCEDURE SI_spSellingPriceDetail_CFI @SessionID nvarchar(50)
 AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, CONVERT(nvarchar(50), NULL) AS MRowID, CONVERT(nvarchar(50), '') AS PItemID, I.ItemID,
-        CONVERT(nvarchar(50), 'ZZZ') AS ColorID, CONVERT(nvarchar(50), '0') AS ItemSize, CONVERT(decimal(28, 4), 0) AS InvQty,
+        CONVERT(nvarchar(50), 'ZZZ') AS ColorID, CONVERT(int, 0) AS ItemSize, CONVERT(decimal(28, 4), 0) AS InvQty,
         CONVERT(decimal(28, 4), 0) AS VolQty, CONVERT(decimal(28, 4), 0) AS InvUnit, CONVERT(decimal(28, 4), 0) AS VolUnit,
         CONVERT(bit, 0) AS IsVolPrice, CONVERT(nvarchar(500), '') AS Remarks, CONVERT(int, 0) AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem,
         I.IsColor, I.IsSize, I.IsFixedFactor
@@ -1613,7 +1698,7 @@ AS
     WHERE (L.SessionID = @SessionID) ORDER BY I.ItemID
 GO
 CREATE PROCEDURE SI_spSellingPriceDetailTmp_Save @SRowID nvarchar(50), @PItemID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50),
-    @ItemSize nvarchar(50), @InvQty decimal(28, 4), @VolQty decimal(28, 4), @InvUnit decimal(28, 4), @VolUnit decimal(28, 4), @IsVolPrice bit,
+    @ItemSize int, @InvQty decimal(28, 4), @VolQty decimal(28, 4), @InvUnit decimal(28, 4), @VolUnit decimal(28, 4), @IsVolPrice bit,
     @Remarks nvarchar(500), @iRow int, @SessionID nvarchar(50)
 AS
     INSERT INTO SI_tblSellingMatrixTmp (SessionID, RecType, RowID, PItemID, ItemID, ColorID, ItemSize, InvQty, VolQty, InvUnit, VolUnit, IsVolPrice,
@@ -1636,7 +1721,7 @@ BEGIN
     WHERE MRowID = @MRowID
     DELETE FROM SI_tblSellingPriceDetail WHERE MRowID = @MRowID
     INSERT INTO SI_tblSellingPriceDetail (RowID, MRowID, PItemID, ItemID, ColorID, ItemSize, InvQty, VolQty, InvUnit, VolUnit, IsVolPrice, Remarks, iRow)
-    SELECT ISNULL(RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, ISNULL(PItemID, ''), ItemID, ISNULL(ColorID, 'ZZZ'), ISNULL(ItemSize, '0'),
+    SELECT ISNULL(RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, ISNULL(PItemID, ''), ItemID, ISNULL(ColorID, 'ZZZ'), ISNULL(ItemSize, 0),
         ISNULL(InvQty, 0), ISNULL(VolQty, 0), ISNULL(InvUnit, 0), ISNULL(VolUnit, 0), ISNULL(IsVolPrice, 0), Remarks, ISNULL(iRow, 0)
     FROM SI_tblSellingMatrixTmp WHERE SessionID = @SessionID AND RecType = 0 AND ISNULL(ItemID, '') <> ''
     DELETE FROM SI_tblSellingPriceObj WHERE MRowID = @MRowID
@@ -1658,12 +1743,12 @@ GO
 -- the customer before a standard list (SPS, or one with no customer listed), then the largest quantity tier reached
 -- and the latest list. _Get2 prices a processing (@PItemID) of the item (SPA).
 CREATE PROCEDURE SI_spSellingPrice_Get2 @Date datetime, @BranchID nvarchar(50), @OrglID nvarchar(10), @ObjectID nvarchar(50),
-    @PItemID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50), @ItemSize nvarchar(50), @InvQty decimal(28, 4)
+    @PItemID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50), @ItemSize int, @InvQty decimal(28, 4)
 AS
     SELECT TOP 1 D.InvUnit, D.VolUnit, D.IsVolPrice
     FROM SI_tblSellingPriceDetail D INNER JOIN SI_tblSellingPrice S ON S.MRowID = D.MRowID
     WHERE ISNULL(D.PItemID, '') = ISNULL(@PItemID, '') AND D.ItemID = @ItemID AND ISNULL(D.ColorID, 'ZZZ') IN ('ZZZ', '', @ColorID)
-        AND ISNULL(D.ItemSize, '0') IN ('0', '', @ItemSize) AND D.InvQty <= @InvQty AND @Date BETWEEN S.Date1 AND S.Date2
+        AND D.ItemSize IN (0, @ItemSize) AND D.InvQty <= @InvQty AND @Date BETWEEN S.Date1 AND S.Date2
         AND S.BranchID = @BranchID AND ISNULL(S.OrglID, @OrglID) = @OrglID AND S.IsLocked = 0
         AND (S.TransID = 'SPS' OR NOT EXISTS (SELECT 1 FROM SI_tblSellingPriceObj O WHERE O.MRowID = S.MRowID)
             OR EXISTS (SELECT 1 FROM SI_tblSellingPriceObj O WHERE O.MRowID = S.MRowID AND O.ObjectID = @ObjectID))
@@ -1671,7 +1756,7 @@ AS
         D.InvQty DESC, S.DocumentDate DESC
 GO
 CREATE PROCEDURE SI_spSellingPrice_Get1 @Date datetime, @BranchID nvarchar(50), @OrglID nvarchar(10), @ObjectID nvarchar(50), @ItemID nvarchar(50),
-    @ColorID nvarchar(50), @ItemSize nvarchar(50), @InvQty decimal(28, 4)
+    @ColorID nvarchar(50), @ItemSize int, @InvQty decimal(28, 4)
 AS
     EXEC SI_spSellingPrice_Get2 @Date, @BranchID, @OrglID, @ObjectID, '', @ItemID, @ColorID, @ItemSize, @InvQty
 GO
@@ -1812,7 +1897,7 @@ BEGIN
     INTO #rpt
     FROM SI_ftSellingLine(@SessionID, @Date1, @Date2, @iData, @ObjectID, @ItemID, @SaleManID, '%') L
     WHERE ISNULL(L.ColorID, '') LIKE ISNULL(@ColorID, '%')
-        AND (ISNULL(@IsSize, 0) = 0 OR CONVERT(int, ISNULL(L.ItemSize, '0')) BETWEEN @ItemSize1 AND @ItemSize2)
+        AND (ISNULL(@IsSize, 0) = 0 OR L.ItemSize BETWEEN @ItemSize1 AND @ItemSize2)
     GROUP BY CASE WHEN @iOption = 2 THEN '' ELSE L.ObjectID END, CASE WHEN @iOption = 2 THEN '' ELSE L.ObjectName END, L.ItemID, L.ItemName,
         L.InvUMID, L.ColorID, L.ItemSize
     ORDER BY 1, L.ItemID, L.ColorID, L.ItemSize
@@ -1850,5 +1935,731 @@ BEGIN
         AND ISNULL(G.ObjectID, '') LIKE ISNULL(@ObjectID, '%') AND ISNULL(G.SalesmanID, '') LIKE ISNULL(@SaleManID, '%')
     ORDER BY V.DocumentDate, V.DocumentID
     EXEC SI_spReportOut @OutputName, '_SI_tmpSellingReceipt'
+END
+GO
+-- Order lines with their order, customer and item, and what deliveries less returns (InvQtySI, BaseAmtSI) and child
+-- orders (InvQtySO) took of them.
+CREATE VIEW SI_vwSellingOrderLine
+AS
+    SELECT S.MRowID, S.DocumentID AS SOID, S.DocumentDate AS SODate, S.TransID, S.BranchID, S.CusObjectID, O.ObjectName, S.InvObjectID,
+        S.SalesmanID, S.CreatorID, S.DevPONumber, S.MemoVN, S.IsParentSO, S.IsClosed, S.iSODue, S.iApp, S.SQID, D.RowID AS SODRowID,
+        D.SOMRowID AS PSOMRowID, D.SQDRowID, D.ItemID, I.ItemName, I.ItemGrpID, I.InvUMID, D.ColorID, D.ItemSize, D.InvQty, D.InvUnit,
+        D.BaseAmtBefVAT, D.BaseAmtVAT, D.BaseAmtAftVAT, D.ScopePer, D.Date1, D.Date2,
+        ISNULL((SELECT SUM(CASE WHEN G.IsST = 1 THEN -L.InvQty ELSE L.InvQty END) FROM SI_tblSellingItemDetail L
+            INNER JOIN SI_tblSellingItem G ON G.MRowID = L.MRowID WHERE L.SODRowID = D.RowID), 0) AS InvQtySI,
+        ISNULL((SELECT SUM(CASE WHEN G.IsST = 1 THEN -L.BaseAmtAftVAT ELSE L.BaseAmtAftVAT END) FROM SI_tblSellingItemDetail L
+            INNER JOIN SI_tblSellingItem G ON G.MRowID = L.MRowID WHERE L.SODRowID = D.RowID), 0) AS BaseAmtSI,
+        ISNULL((SELECT SUM(C.InvQty) FROM SI_tblSellingOrderDetail C WHERE C.SODRowID = D.RowID), 0) AS InvQtySO
+    FROM SI_tblSellingOrderDetail D INNER JOIN SI_tblSellingOrder S ON S.MRowID = D.MRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = S.CusObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+GO
+-- The order lines a report takes: the session's branches, orders dated @Date1..@Date2 (or the one numbered @SOID when
+-- @iOption is 9, or all of them with @SOID not '%'), the customer, item, salesman and creator patterns.
+CREATE FUNCTION SI_ftSellingOrderLine (@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @SOID nvarchar(50), @iOption tinyint,
+    @ObjectID nvarchar(50), @ItemID nvarchar(50), @SalesmanID nvarchar(50), @CreatorID nvarchar(50))
+RETURNS TABLE
+AS
+RETURN (
+    SELECT L.* FROM SI_vwSellingOrderLine L
+    WHERE (ISNULL(@iOption, 0) = 9 AND L.SOID = @SOID)
+        OR (ISNULL(@iOption, 0) <> 9 AND L.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
+            AND L.SODate >= @Date1 AND L.SODate < DATEADD(day, 1, @Date2) AND L.SOID LIKE ISNULL(NULLIF(@SOID, ''), '%')
+            AND ISNULL(L.CusObjectID, '') LIKE ISNULL(@ObjectID, '%') AND ISNULL(L.ItemID, '') LIKE ISNULL(@ItemID, '%')
+            AND ISNULL(L.SalesmanID, '') LIKE ISNULL(@SalesmanID, '%') AND ISNULL(L.CreatorID, '') LIKE ISNULL(@CreatorID, '%'))
+)
+GO
+-- SIY52: how far the orders are delivered (SOS1) or, for parent orders, taken by their child orders (SOS2); @iOption
+-- 2 open orders, 3 closed ones, 9 the order @SOID; @IsBal the lines not yet done only.
+CREATE PROCEDURE SI_rptSellingOrderSOS1 @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @SOID nvarchar(50) = '',
+    @CusObjectID nvarchar(50) = '%', @InvObjectID nvarchar(50) = '%', @SalesmanID nvarchar(50) = '%', @CreatorID nvarchar(50) = '%',
+    @iOption tinyint = 1, @IsBal bit = 0, @OutputName nvarchar(100), @IsParentSO bit = 0
+AS
+BEGIN
+    SELECT L.SOID, L.SODate, L.CusObjectID, L.ObjectName, L.InvObjectID, L.SalesmanID, L.DevPONumber, L.ItemID, L.ItemName, L.InvUMID, L.ColorID,
+        L.ItemSize, L.Date1, L.Date2, L.InvQty, L.InvUnit, L.BaseAmtAftVAT, L.InvQtySO, L.InvQtySI, L.BaseAmtSI,
+        L.InvQty - CASE WHEN @IsParentSO = 1 THEN L.InvQtySO ELSE L.InvQtySI END AS InvQtyBal, L.iSODue, L.IsClosed
+    INTO #rpt
+    FROM SI_ftSellingOrderLine(@SessionID, @Date1, @Date2, @SOID, @iOption, @CusObjectID, '%', @SalesmanID, @CreatorID) L
+    WHERE ISNULL(L.InvObjectID, '') LIKE ISNULL(@InvObjectID, '%') AND L.IsParentSO = @IsParentSO
+        AND (ISNULL(@iOption, 1) NOT IN (2, 3) OR L.IsClosed = CASE WHEN @iOption = 3 THEN 1 ELSE 0 END)
+        AND (ISNULL(@IsBal, 0) = 0 OR L.InvQty > CASE WHEN @IsParentSO = 1 THEN L.InvQtySO ELSE L.InvQtySI END)
+    ORDER BY L.SODate, L.SOID, L.ItemID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingOrderSOS'
+END
+GO
+CREATE PROCEDURE SI_rptSellingOrderSOS2 @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @SOID nvarchar(50) = '',
+    @CusObjectID nvarchar(50) = '%', @InvObjectID nvarchar(50) = '%', @SalesmanID nvarchar(50) = '%', @CreatorID nvarchar(50) = '%',
+    @iOption tinyint = 1, @IsBal bit = 0, @OutputName nvarchar(100)
+AS
+    EXEC SI_rptSellingOrderSOS1 @SessionID, @Date1, @Date2, @SOID, @CusObjectID, @InvObjectID, @SalesmanID, @CreatorID, @iOption, @IsBal, @OutputName, 1
+GO
+-- SIY53: what production ordered (PM_tblProductionOrderF) and finished (PM_tblProductionFinishedF) for each order line
+-- (SOP1) or order (SOP2); @iOption 2 open orders, 3 closed ones, 9 the order @SOID; @IsBal the lines not yet finished.
+CREATE PROCEDURE SI_rptSellingOrderSOP1 @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @SOID nvarchar(50) = '',
+    @ObjectID nvarchar(50) = '%', @SalesmanID nvarchar(50) = '%', @CreatorID nvarchar(50) = '%', @iOption tinyint = 1, @IsBal bit = 0,
+    @OutputName nvarchar(100), @IsSum bit = 0
+AS
+BEGIN
+    SELECT L.MRowID, L.SOID, L.SODate, L.CusObjectID, L.ObjectName, CASE WHEN @IsSum = 1 THEN '' ELSE L.ItemID END AS ItemID,
+        CASE WHEN @IsSum = 1 THEN '' ELSE L.ItemName END AS ItemName, CASE WHEN @IsSum = 1 THEN '' ELSE L.InvUMID END AS InvUMID, L.InvQty,
+        ISNULL((SELECT SUM(F.InvQty) FROM PM_tblProductionOrderF F WHERE F.SODRowID = L.SODRowID), 0) AS InvQtyPM,
+        ISNULL((SELECT SUM(F.InvQty) FROM PM_tblProductionFinishedF F INNER JOIN PM_tblProductionOrderF P ON P.RowID = F.PMFRowID
+            WHERE P.SODRowID = L.SODRowID), 0) AS InvQtyPF, L.InvQtySI
+    INTO #rpt1
+    FROM SI_ftSellingOrderLine(@SessionID, @Date1, @Date2, @SOID, @iOption, @ObjectID, '%', @SalesmanID, @CreatorID) L
+    WHERE ISNULL(@iOption, 1) NOT IN (2, 3) OR L.IsClosed = CASE WHEN @iOption = 3 THEN 1 ELSE 0 END
+    SELECT MRowID, SOID, SODate, CusObjectID, ObjectName, ItemID, ItemName, InvUMID, SUM(InvQty) AS InvQty, SUM(InvQtyPM) AS InvQtyPM,
+        SUM(InvQtyPF) AS InvQtyPF, SUM(InvQty - InvQtyPF) AS InvQtyBal, SUM(InvQtySI) AS InvQtySI
+    INTO #rpt
+    FROM #rpt1
+    GROUP BY MRowID, SOID, SODate, CusObjectID, ObjectName, ItemID, ItemName, InvUMID
+    HAVING ISNULL(@IsBal, 0) = 0 OR SUM(InvQty - InvQtyPF) > 0
+    ORDER BY SODate, SOID, ItemID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingOrderSOP'
+END
+GO
+CREATE PROCEDURE SI_rptSellingOrderSOP2 @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @SOID nvarchar(50) = '',
+    @ObjectID nvarchar(50) = '%', @SalesmanID nvarchar(50) = '%', @CreatorID nvarchar(50) = '%', @iOption tinyint = 1, @IsBal bit = 0,
+    @OutputName nvarchar(100)
+AS
+    EXEC SI_rptSellingOrderSOP1 @SessionID, @Date1, @Date2, @SOID, @ObjectID, @SalesmanID, @CreatorID, @iOption, @IsBal, @OutputName, 1
+GO
+-- SIY54: each order line and what was bought (purchase orders), produced and delivered for it; @iOption as SIY53.
+CREATE PROCEDURE SI_rptSellingOrderSWS @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @SOID nvarchar(50) = '',
+    @ObjectID nvarchar(50) = '%', @SalesmanID nvarchar(50) = '%', @CreatorID nvarchar(50) = '%', @iOption tinyint = 1, @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT L.SOID, L.SODate, L.ObjectName AS SOObjectName, L.CusObjectID, L.ItemID, L.ItemName, L.InvUMID, L.Date1, L.Date2, L.InvQty,
+        ISNULL((SELECT SUM(P.InvQty) FROM PI_tblPurchasingOrderDetail P WHERE P.SODRowID = L.SODRowID), 0) AS InvQtyPO,
+        ISNULL((SELECT SUM(F.InvQty) FROM PM_tblProductionOrderF F WHERE F.SODRowID = L.SODRowID), 0) AS InvQtyPM,
+        L.InvQtySI, L.InvQty - L.InvQtySI AS InvQtyBal
+    INTO #rpt
+    FROM SI_ftSellingOrderLine(@SessionID, @Date1, @Date2, @SOID, @iOption, @ObjectID, '%', @SalesmanID, @CreatorID) L
+    WHERE ISNULL(@iOption, 1) NOT IN (2, 3) OR L.IsClosed = CASE WHEN @iOption = 3 THEN 1 ELSE 0 END
+    ORDER BY L.SODate, L.SOID, L.ItemID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingOrderSWS'
+END
+GO
+-- SIY55: closed orders and the quantity left undelivered when they were closed.
+CREATE PROCEDURE SI_rptSellingOrderCancel @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50) = '%',
+    @ItemID nvarchar(50) = '%', @CreatorID nvarchar(50) = '%', @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT L.SOID, L.SODate, L.CusObjectID, L.ObjectName, L.SalesmanID, L.ItemID, L.ItemName, L.InvUMID, L.InvQty, L.InvQtySI,
+        L.InvQty - L.InvQtySI AS InvQtyCancel, L.InvUnit, (L.InvQty - L.InvQtySI) * L.InvUnit AS BaseAmtCancel
+    INTO #rpt
+    FROM SI_ftSellingOrderLine(@SessionID, @Date1, @Date2, '', 1, @ObjectID, @ItemID, '%', @CreatorID) L
+    WHERE L.IsClosed = 1 AND L.InvQty > L.InvQtySI
+    ORDER BY L.SODate, L.SOID, L.ItemID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingOrderCancel'
+END
+GO
+-- SIY56, SIY57: the open order lines to deliver by @Date (from Date1), IsOverDue when their last day (Date2) is past.
+CREATE PROCEDURE SI_rptSellingOrderDue @SessionID nvarchar(50), @Date datetime, @ObjectID nvarchar(50) = '%', @ItemID nvarchar(50) = '%',
+    @CreatorID nvarchar(50) = '%', @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT L.SOID, L.SODate, L.CusObjectID, L.ObjectName, L.SalesmanID, L.ItemID, L.ItemName, L.InvUMID, L.Date1, L.Date2, L.InvQty,
+        L.InvQtySI, L.InvQty - L.InvQtySI AS InvQtyBal, CONVERT(bit, CASE WHEN L.Date2 < CONVERT(date, @Date) THEN 1 ELSE 0 END) AS IsOverDue,
+        DATEDIFF(day, L.Date2, @Date) AS iOverDay
+    INTO #rpt
+    FROM SI_ftSellingOrderLine(@SessionID, '19000101', @Date, '', 1, @ObjectID, @ItemID, '%', @CreatorID) L
+    WHERE L.IsClosed = 0 AND L.InvQty > L.InvQtySI AND L.Date1 < DATEADD(day, 1, @Date)
+    ORDER BY L.Date2, L.SOID, L.ItemID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingOrderDue'
+END
+GO
+-- SIY58: the value of the orders by salesman and order, ordered and delivered; @iOption 2 the orders not fully
+-- delivered, whatever their date.
+CREATE PROCEDURE SI_rptSellingOrderSales @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50) = '%',
+    @ItemID nvarchar(50) = '%', @SalesmanID nvarchar(50) = '%', @CreatorID nvarchar(50) = '%', @iOption tinyint = 1, @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT L.SalesmanID, L.SOID, L.SODate, L.CusObjectID, L.ObjectName, SUM(L.InvQty) AS InvQty, SUM(L.BaseAmtBefVAT) AS BaseAmtBefVAT,
+        SUM(L.BaseAmtAftVAT) AS BaseAmtAftVAT, SUM(L.InvQtySI) AS InvQtySI, SUM(L.BaseAmtSI) AS BaseAmtSI,
+        SUM(L.BaseAmtAftVAT - L.BaseAmtSI) AS BaseAmtBal
+    INTO #rpt
+    FROM SI_ftSellingOrderLine(@SessionID, CASE WHEN @iOption = 2 THEN '19000101' ELSE @Date1 END, @Date2, '', 1, @ObjectID, @ItemID,
+        @SalesmanID, @CreatorID) L
+    WHERE ISNULL(@iOption, 1) <> 2 OR L.iSODue < 9
+    GROUP BY L.SalesmanID, L.SOID, L.SODate, L.CusObjectID, L.ObjectName
+    ORDER BY L.SalesmanID, L.SODate, L.SOID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingOrderSales'
+END
+GO
+-- SIY59: the orders' loan contracts: borrowed in the period (@iOption 1), due in it (2), or orders of the period with
+-- none (3).
+CREATE PROCEDURE SI_rptBorrowSO @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50) = '%', @iOption tinyint = 1,
+    @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT S.DocumentID AS SOID, S.DocumentDate AS SODate, S.CusObjectID, O.ObjectName, S.BorrowID, S.BorrowAmt, S.BorrowDate, S.BorrowDue,
+        S.BorrowNotes, (SELECT SUM(D.BaseAmtAftVAT) FROM SI_tblSellingOrderDetail D WHERE D.MRowID = S.MRowID) AS BaseAmtSO
+    INTO #rpt
+    FROM SI_tblSellingOrder S LEFT JOIN CF_tblObjectList O ON O.ObjectID = S.CusObjectID
+    WHERE S.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
+        AND ISNULL(S.CusObjectID, '') LIKE ISNULL(@ObjectID, '%')
+        AND ((@iOption = 1 AND S.IsBorrow = 1 AND S.BorrowDate >= @Date1 AND S.BorrowDate < DATEADD(day, 1, @Date2))
+            OR (@iOption = 2 AND S.IsBorrow = 1 AND S.BorrowDue >= @Date1 AND S.BorrowDue < DATEADD(day, 1, @Date2))
+            OR (@iOption = 3 AND S.IsBorrow = 0 AND S.DocumentDate >= @Date1 AND S.DocumentDate < DATEADD(day, 1, @Date2)))
+    ORDER BY S.DocumentDate, S.DocumentID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpBorrowSO'
+END
+GO
+-- SIY60: the delivery schedule: open order lines whose delivery days (Date1..Date2) meet the period.
+CREATE PROCEDURE SI_rptSellingOrderPlan @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50) = '%',
+    @ItemID nvarchar(50) = '%', @CreatorID nvarchar(50) = '%', @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT L.Date1, L.Date2, L.SOID, L.SODate, L.CusObjectID, L.ObjectName, L.ItemID, L.ItemName, L.InvUMID, L.InvQty, L.InvQtySI,
+        L.InvQty - L.InvQtySI AS InvQtyBal
+    INTO #rpt
+    FROM SI_ftSellingOrderLine(@SessionID, '19000101', '99991231', '', 1, @ObjectID, @ItemID, '%', @CreatorID) L
+    WHERE L.IsClosed = 0 AND L.InvQty > L.InvQtySI AND L.Date1 < DATEADD(day, 1, @Date2) AND L.Date2 >= @Date1
+    ORDER BY L.Date1, L.SOID, L.ItemID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingOrderPlan'
+END
+GO
+-- The order @SOID for its contract (SOC), the quotation lines it came from (SOR) and the prices in force for its items
+-- on its date (SIL).
+CREATE PROCEDURE SI_rptSellingOrderSOC @SOID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT S.DocumentID AS SOID, S.DocumentDate AS SODate, S.CusObjectID, O.ObjectName, O.Address, O.TAXCode, O.Tel, S.PaymentID, S.ContractID,
+        S.DevName, S.DevAddress, S.DevPayment, S.OrglID, D.ItemID, I.ItemName, I.InvUMID, D.InvQty, D.InvUnit, D.BaseAmtBefVAT, D.BaseAmtVAT,
+        D.BaseAmtAftVAT, D.Date1, D.Date2, D.Remarks
+    INTO #rpt
+    FROM SI_tblSellingOrder S INNER JOIN SI_tblSellingOrderDetail D ON D.MRowID = S.MRowID LEFT JOIN CF_tblObjectList O ON O.ObjectID = S.CusObjectID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE S.DocumentID = @SOID
+    ORDER BY D.iRow
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingOrderSOC'
+END
+GO
+CREATE PROCEDURE SI_rptSellingOrderSOR @SOID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT S.DocumentID AS SOID, Q.DocumentID AS SQID, Q.DocumentDate AS SQDate, Q.ObjectID, QD.ItemID, I.ItemName, I.InvUMID, QD.InvQty AS InvQtySQ,
+        QD.InvUnit AS InvUnitSQ, D.InvQty AS InvQtySO, D.InvUnit AS InvUnitSO, D.BaseAmtAftVAT
+    INTO #rpt
+    FROM SI_tblSellingOrder S INNER JOIN SI_tblSellingOrderDetail D ON D.MRowID = S.MRowID
+        INNER JOIN SI_tblSellingQuotationDetail QD ON QD.RowID = D.SQDRowID INNER JOIN SI_tblSellingQuotation Q ON Q.MRowID = QD.MRowID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE S.DocumentID = @SOID
+    ORDER BY Q.DocumentID, QD.iRow
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingOrderSOR'
+END
+GO
+CREATE PROCEDURE SI_rptSellingOrderSIL @SOID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT S.DocumentID AS SOID, D.ItemID, I.ItemName, I.InvUMID, D.InvQty, D.InvUnit AS InvUnitSO, P.DocumentID AS SPID, P.TransID, P.Date1,
+        P.Date2, PD.InvQty AS InvQtyFrom, PD.InvUnit, PD.VolUnit
+    INTO #rpt
+    FROM SI_tblSellingOrder S INNER JOIN SI_tblSellingOrderDetail D ON D.MRowID = S.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        INNER JOIN SI_tblSellingPriceDetail PD ON PD.ItemID = D.ItemID INNER JOIN SI_tblSellingPrice P ON P.MRowID = PD.MRowID
+    WHERE S.DocumentID = @SOID AND S.DocumentDate BETWEEN P.Date1 AND P.Date2 AND P.BranchID = S.BranchID
+        AND (P.TransID = 'SPS' OR NOT EXISTS (SELECT 1 FROM SI_tblSellingPriceObj X WHERE X.MRowID = P.MRowID)
+            OR EXISTS (SELECT 1 FROM SI_tblSellingPriceObj X WHERE X.MRowID = P.MRowID AND X.ObjectID = S.CusObjectID))
+    ORDER BY D.iRow, PD.InvQty
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingOrderSIL'
+END
+GO
+-- The materials the order's products need by their production norms (PM_tblProductionNorm): order quantity times
+-- the norm's quantity for one product.
+CREATE PROCEDURE SI_rptSellingOrderBOM @SOID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT S.DocumentID AS SOID, D.ItemID AS FItemID, F.ItemName AS FItemName, D.InvQty AS FInvQty, M.MItemID, I.ItemName AS MItemName,
+        I.InvUMID, M.InvQty AS NormQty, D.InvQty * M.InvQty AS InvQty
+    INTO #rpt
+    FROM SI_tblSellingOrder S INNER JOIN SI_tblSellingOrderDetail D ON D.MRowID = S.MRowID
+        INNER JOIN PM_tblProductionNorm N ON N.FItemID = D.ItemID AND N.IsLocked = 0 INNER JOIN PM_tblProductionNormMaterial M ON M.MRowID = N.MRowID
+        LEFT JOIN CF_tblItemList F ON F.ItemID = D.ItemID LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID
+    WHERE S.DocumentID = @SOID
+    ORDER BY D.iRow, M.iRow
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingOrderBOMF'
+END
+GO
+-- SIY91: the quotations and how far each line is ordered; SIY92: the orders made from them. @iOption 1: dated in the
+-- period, 2: open, 3: ordered in part, 4: closed and dated in the period, 9: the quotation @SQID.
+CREATE PROCEDURE SI_rptSellingQuotaSQS @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @SQID nvarchar(50) = '',
+    @ObjectID nvarchar(50) = '%', @SalesmanID nvarchar(50) = '%', @CreatorID nvarchar(50) = '%', @iOption tinyint = 1, @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT Q.DocumentID AS SQID, Q.DocumentDate AS SQDate, Q.ObjectID, O.ObjectName, Q.SalesmanID, D.ItemID, I.ItemName, I.InvUMID, D.InvQty,
+        D.InvUnit, D.BaseAmtAftVAT, ISNULL((SELECT SUM(X.InvQty) FROM SI_tblSellingOrderDetail X WHERE X.SQDRowID = D.RowID), 0) AS InvQtySO,
+        D.InvQty - ISNULL((SELECT SUM(X.InvQty) FROM SI_tblSellingOrderDetail X WHERE X.SQDRowID = D.RowID), 0) AS InvQtyBal, Q.iStatus, Q.IsClosed
+    INTO #rpt
+    FROM SI_tblSellingQuotationDetail D INNER JOIN SI_tblSellingQuotation Q ON Q.MRowID = D.MRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = Q.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE (ISNULL(@iOption, 0) = 9 AND Q.DocumentID = @SQID)
+        OR (ISNULL(@iOption, 0) <> 9 AND Q.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
+            AND ((@iOption IN (1, 4) AND Q.DocumentDate >= @Date1 AND Q.DocumentDate < DATEADD(day, 1, @Date2) AND (@iOption = 1 OR Q.IsClosed = 1))
+                OR (@iOption = 2 AND Q.IsClosed = 0) OR (@iOption = 3 AND Q.iStatus = 1)) AND ISNULL(Q.ObjectID, '') LIKE ISNULL(@ObjectID, '%')
+            AND ISNULL(Q.SalesmanID, '') LIKE ISNULL(@SalesmanID, '%') AND ISNULL(Q.CreatorID, '') LIKE ISNULL(@CreatorID, '%'))
+    ORDER BY Q.DocumentDate, Q.DocumentID, D.iRow
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingQuotaSQS'
+END
+GO
+CREATE PROCEDURE SI_rptSellingQuotaSQO @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @SQID nvarchar(50) = '',
+    @ObjectID nvarchar(50) = '%', @SalesmanID nvarchar(50) = '%', @CreatorID nvarchar(50) = '%', @iOption tinyint = 1, @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT Q.DocumentID AS SQID, Q.DocumentDate AS SQDate, Q.ObjectID, O.ObjectName, S.DocumentID AS SOID, S.DocumentDate AS SODate, X.ItemID,
+        I.ItemName, I.InvUMID, D.InvQty AS InvQtySQ, X.InvQty AS InvQtySO, X.InvUnit, X.BaseAmtAftVAT
+    INTO #rpt
+    FROM SI_tblSellingOrderDetail X INNER JOIN SI_tblSellingOrder S ON S.MRowID = X.MRowID
+        INNER JOIN SI_tblSellingQuotationDetail D ON D.RowID = X.SQDRowID INNER JOIN SI_tblSellingQuotation Q ON Q.MRowID = D.MRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = Q.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = X.ItemID
+    WHERE (ISNULL(@iOption, 0) = 9 AND Q.DocumentID = @SQID)
+        OR (ISNULL(@iOption, 0) <> 9 AND Q.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
+            AND ((@iOption IN (1, 4) AND Q.DocumentDate >= @Date1 AND Q.DocumentDate < DATEADD(day, 1, @Date2) AND (@iOption = 1 OR Q.IsClosed = 1))
+                OR (@iOption = 2 AND Q.IsClosed = 0) OR (@iOption = 3 AND Q.iStatus = 1)) AND ISNULL(Q.ObjectID, '') LIKE ISNULL(@ObjectID, '%')
+            AND ISNULL(Q.SalesmanID, '') LIKE ISNULL(@SalesmanID, '%') AND ISNULL(Q.CreatorID, '') LIKE ISNULL(@CreatorID, '%'))
+    ORDER BY Q.DocumentDate, Q.DocumentID, S.DocumentID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingQuotaSQO'
+END
+GO
+-- Sales plans (SP): one a customer and period; its lines staged without their ids.
+CREATE TABLE SI_tblSellingPlanTmp (
+    SessionID nvarchar(50) NOT NULL,
+    ItemID nvarchar(50) NULL,
+    ColorID nvarchar(50) NULL,
+    ItemSize int NULL,
+    Factor decimal(28, 6) NULL,
+    InvQty decimal(28, 4) NULL,
+    VolQty decimal(28, 4) NULL,
+    InvUnit decimal(28, 4) NULL,
+    VolUnit decimal(28, 4) NULL,
+    BaseAmt decimal(28, 4) NULL,
+    Remarks nvarchar(500) NULL
+)
+GO
+CREATE PROCEDURE SI_spSellingPlanTmp_Save @ItemID nvarchar(50), @ColorID nvarchar(50), @ItemSize int, @Factor decimal(28, 6),
+    @InvQty decimal(28, 4), @VolQty decimal(28, 4), @InvUnit decimal(28, 4), @VolUnit decimal(28, 4), @BaseAmt decimal(28, 4),
+    @Remarks nvarchar(500), @SessionID nvarchar(50)
+AS
+    INSERT INTO SI_tblSellingPlanTmp (SessionID, ItemID, ColorID, ItemSize, Factor, InvQty, VolQty, InvUnit, VolUnit, BaseAmt, Remarks)
+    VALUES (@SessionID, @ItemID, @ColorID, @ItemSize, @Factor, @InvQty, @VolQty, @InvUnit, @VolUnit, @BaseAmt, @Remarks)
+GO
+CREATE PROCEDURE SI_spSellingPlan_Save @MRowID nvarchar(50), @BranchID nvarchar(50), @PeriodID nvarchar(7), @ObjectID nvarchar(50),
+    @SalesmanID nvarchar(50), @MemoVN nvarchar(500), @MemoEG nvarchar(500), @iApp tinyint, @CreatorID nvarchar(50), @iSave tinyint = NULL,
+    @SessionID nvarchar(50)
+AS
+BEGIN
+    IF NOT EXISTS (SELECT 1 FROM SI_tblSellingPlan WHERE MRowID = @MRowID)
+        INSERT INTO SI_tblSellingPlan (MRowID, CreatorID) VALUES (@MRowID, @CreatorID)
+    UPDATE SI_tblSellingPlan SET BranchID = @BranchID, PeriodID = @PeriodID, ObjectID = @ObjectID, SalesmanID = @SalesmanID, MemoVN = @MemoVN,
+        MemoEG = @MemoEG, iApp = @iApp
+    WHERE MRowID = @MRowID
+    DELETE FROM SI_tblSellingPlanDetail WHERE MRowID = @MRowID
+    INSERT INTO SI_tblSellingPlanDetail (RowID, MRowID, ItemID, ColorID, ItemSize, Factor, InvQty, VolQty, InvUnit, VolUnit, BaseAmt, Remarks, iRow)
+    SELECT CONVERT(nvarchar(50), NEWID()), @MRowID, ItemID, ColorID, ISNULL(ItemSize, 0), ISNULL(Factor, 1), ISNULL(InvQty, 0), ISNULL(VolQty, 0),
+        ISNULL(InvUnit, 0), ISNULL(VolUnit, 0), ISNULL(BaseAmt, 0), Remarks, 0
+    FROM SI_tblSellingPlanTmp WHERE SessionID = @SessionID AND ISNULL(ItemID, '') <> ''
+    DELETE FROM SI_tblSellingPlanTmp WHERE SessionID = @SessionID
+END
+GO
+CREATE PROCEDURE SI_spSellingPlan_Del @MRowID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM SI_tblSellingPlanDetail WHERE MRowID = @MRowID
+    DELETE FROM SI_tblSellingPlan WHERE MRowID = @MRowID
+END
+GO
+CREATE PROCEDURE SI_spSellingPlanDetail_Del @RowID nvarchar(50)
+AS
+    DELETE FROM SI_tblSellingPlanDetail WHERE RowID = @RowID
+GO
+-- SIY19: each plan line of the periods against what was sold (net of returns) to its customer by its salesman.
+CREATE PROCEDURE SI_rptSellingPlanStatus @SessionID nvarchar(50), @PeriodID1 nvarchar(7), @PeriodID2 nvarchar(7), @ObjectID nvarchar(50) = '%',
+    @SaleManID nvarchar(50) = '%', @ItemID nvarchar(50) = '%', @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT P.PeriodID, P.ObjectID, O.ObjectName, P.SalesmanID, D.ItemID, I.ItemName, I.InvUMID, D.InvQty AS InvQtyPlan, D.BaseAmt AS BaseAmtPlan,
+        ISNULL((SELECT SUM(L.iSign * L.InvQty) FROM SI_vwSellingLine L WHERE L.PeriodID = P.PeriodID AND L.ObjectID = P.ObjectID AND L.ItemID = D.ItemID
+            AND L.BranchID = P.BranchID AND ISNULL(L.SalesmanID, '') LIKE CASE WHEN ISNULL(P.SalesmanID, '') = '' THEN '%' ELSE P.SalesmanID END), 0) AS InvQty,
+        ISNULL((SELECT SUM(L.iSign * L.BaseAmtBefVAT) FROM SI_vwSellingLine L WHERE L.PeriodID = P.PeriodID AND L.ObjectID = P.ObjectID AND L.ItemID = D.ItemID
+            AND L.BranchID = P.BranchID AND ISNULL(L.SalesmanID, '') LIKE CASE WHEN ISNULL(P.SalesmanID, '') = '' THEN '%' ELSE P.SalesmanID END), 0) AS BaseAmt
+    INTO #rpt1
+    FROM SI_tblSellingPlanDetail D INNER JOIN SI_tblSellingPlan P ON P.MRowID = D.MRowID LEFT JOIN CF_tblObjectList O ON O.ObjectID = P.ObjectID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE P.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
+        AND P.PeriodID BETWEEN @PeriodID1 AND @PeriodID2 AND ISNULL(P.ObjectID, '') LIKE ISNULL(@ObjectID, '%')
+        AND ISNULL(P.SalesmanID, '') LIKE ISNULL(@SaleManID, '%') AND ISNULL(D.ItemID, '') LIKE ISNULL(@ItemID, '%')
+        AND (NOT EXISTS (SELECT 1 FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID') OR ISNULL(I.ItemGrpID, '') = ''
+            OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
+    SELECT *, CASE WHEN BaseAmtPlan = 0 THEN 0 ELSE BaseAmt * 100 / BaseAmtPlan END AS PerDone INTO #rpt FROM #rpt1
+    ORDER BY PeriodID, ObjectID, ItemID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingPlanStatus'
+END
+GO
+-- Packing lists (SPI) of export orders and deliveries; their lines staged without ids, replaced on each save.
+CREATE TABLE SI_tblPackingListTmp (
+    SessionID nvarchar(50) NOT NULL,
+    SOMRowID nvarchar(50) NULL,
+    SIMRowID nvarchar(50) NULL,
+    ItemID nvarchar(50) NULL,
+    ItemNo nvarchar(50) NULL,
+    ItemName nvarchar(250) NULL,
+    ColorID nvarchar(50) NULL,
+    ItemSize int NULL,
+    InvQty decimal(28, 4) NULL,
+    InvUnit decimal(28, 4) NULL,
+    OrglAmt decimal(28, 4) NULL,
+    PcsInBox decimal(28, 4) NULL,
+    NumberBox decimal(28, 4) NULL,
+    PcsWeight decimal(28, 4) NULL,
+    NetWeight decimal(28, 4) NULL,
+    GrossWeight decimal(28, 4) NULL,
+    Remarks nvarchar(500) NULL
+)
+GO
+CREATE PROCEDURE SI_spPackingListTmp_Save @SOMRowID nvarchar(50), @SIMRowID nvarchar(50), @ItemID nvarchar(50), @ItemNo nvarchar(50),
+    @ItemName nvarchar(250), @ColorID nvarchar(50), @ItemSize int, @InvQty decimal(28, 4), @InvUnit decimal(28, 4), @OrglAmt decimal(28, 4),
+    @PcsInBox decimal(28, 4), @NumberBox decimal(28, 4), @PcsWeight decimal(28, 4), @NetWeight decimal(28, 4), @GrossWeight decimal(28, 4),
+    @Remarks nvarchar(500), @SessionID nvarchar(50)
+AS
+    INSERT INTO SI_tblPackingListTmp (SessionID, SOMRowID, SIMRowID, ItemID, ItemNo, ItemName, ColorID, ItemSize, InvQty, InvUnit, OrglAmt, PcsInBox,
+        NumberBox, PcsWeight, NetWeight, GrossWeight, Remarks)
+    VALUES (@SessionID, @SOMRowID, @SIMRowID, @ItemID, @ItemNo, @ItemName, @ColorID, @ItemSize, @InvQty, @InvUnit, @OrglAmt, @PcsInBox,
+        @NumberBox, @PcsWeight, @NetWeight, @GrossWeight, @Remarks)
+GO
+CREATE PROCEDURE SI_spPackingList_Save @MRowID nvarchar(50), @PackingNo nvarchar(50), @InvoiceNo nvarchar(50), @PackingDate datetime,
+    @InvoiceDate datetime, @ShipmentDate datetime, @BranchID nvarchar(50), @PeriodID nvarchar(7), @ObjectID nvarchar(50), @MemoVN nvarchar(500),
+    @MemoEG nvarchar(500), @OrderNo nvarchar(50), @Payment nvarchar(50), @Consignee nvarchar(50), @LCNo nvarchar(50), @BLNo nvarchar(50),
+    @ContNo nvarchar(50), @SealNo nvarchar(50), @Vessel nvarchar(50), @Port1 nvarchar(50), @Port2 nvarchar(50), @Remarks nvarchar(500),
+    @iApp tinyint, @CreatorID nvarchar(50), @SessionID nvarchar(50)
+AS
+BEGIN
+    IF NOT EXISTS (SELECT 1 FROM SI_tblPackingList WHERE MRowID = @MRowID)
+        INSERT INTO SI_tblPackingList (MRowID, CreatorID) VALUES (@MRowID, @CreatorID)
+    UPDATE SI_tblPackingList SET StampID = CONVERT(nvarchar(50), NEWID()), PackingNo = @PackingNo, InvoiceNo = @InvoiceNo,
+        PackingDate = @PackingDate, InvoiceDate = @InvoiceDate, ShipmentDate = @ShipmentDate, BranchID = @BranchID, PeriodID = @PeriodID,
+        ObjectID = @ObjectID, MemoVN = @MemoVN, MemoEG = @MemoEG, OrderNo = @OrderNo, Payment = @Payment, Consignee = @Consignee, LCNo = @LCNo,
+        BLNo = @BLNo, ContNo = @ContNo, SealNo = @SealNo, Vessel = @Vessel, Port1 = @Port1, Port2 = @Port2, Remarks = @Remarks, iApp = @iApp
+    WHERE MRowID = @MRowID
+    DELETE FROM SI_tblPackingListDetail WHERE MRowID = @MRowID
+    INSERT INTO SI_tblPackingListDetail (RowID, MRowID, SOMRowID, SIMRowID, ItemID, ItemName, ItemNo, ColorID, ItemSize, InvQty, InvUnit, OrglAmt,
+        PcsInBox, NumberBox, PcsWeight, NetWeight, GrossWeight, Remarks)
+    SELECT CONVERT(nvarchar(50), NEWID()), @MRowID, SOMRowID, SIMRowID, ItemID, ItemName, ItemNo, ColorID, ISNULL(ItemSize, 0), ISNULL(InvQty, 0),
+        ISNULL(InvUnit, 0), ISNULL(OrglAmt, 0), ISNULL(PcsInBox, 0), ISNULL(NumberBox, 0), ISNULL(PcsWeight, 0), ISNULL(NetWeight, 0),
+        ISNULL(GrossWeight, 0), Remarks
+    FROM SI_tblPackingListTmp WHERE SessionID = @SessionID
+    DELETE FROM SI_tblPackingListTmp WHERE SessionID = @SessionID
+END
+GO
+CREATE PROCEDURE SI_spPackingList_Del @MRowID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM SI_tblPackingListDetail WHERE MRowID = @MRowID
+    DELETE FROM SI_tblPackingList WHERE MRowID = @MRowID
+END
+GO
+CREATE PROCEDURE SI_spPackingListDetail_Del @RowID nvarchar(50)
+AS
+    DELETE FROM SI_tblPackingListDetail WHERE RowID = @RowID
+GO
+-- The lines of the order (@TransID SO) or delivery (SI) numbered @EntryID as packing lines, and its header.
+CREATE PROCEDURE SI_spPackingListDetail_SOID @SOID nvarchar(50)
+AS
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, CONVERT(nvarchar(50), NULL) AS MRowID, S.MRowID AS SOMRowID, CONVERT(nvarchar(50), '') AS SIMRowID,
+        D.ItemID, I.ItemName, CONVERT(nvarchar(50), '') AS ItemNo, D.ColorID, D.ItemSize, D.InvQty, D.InvUnit, D.OrglAmtBefVAT AS OrglAmt,
+        CONVERT(decimal(28, 4), 0) AS PcsInBox, CONVERT(decimal(28, 4), 0) AS NumberBox, CONVERT(decimal(28, 4), 0) AS PcsWeight,
+        CONVERT(decimal(28, 4), 0) AS NetWeight, CONVERT(decimal(28, 4), 0) AS GrossWeight, D.Remarks
+    FROM SI_tblSellingOrderDetail D INNER JOIN SI_tblSellingOrder S ON S.MRowID = D.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE S.DocumentID = @SOID ORDER BY D.iRow
+GO
+CREATE PROCEDURE SI_spPackingListDetail_SIID @SIID nvarchar(50)
+AS
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, CONVERT(nvarchar(50), NULL) AS MRowID, D.SOMRowID, G.MRowID AS SIMRowID, D.ItemID, I.ItemName,
+        CONVERT(nvarchar(50), '') AS ItemNo, D.ColorID, D.ItemSize, D.InvQty, D.InvUnit, D.OrglAmtBefVAT AS OrglAmt,
+        CONVERT(decimal(28, 4), 0) AS PcsInBox, CONVERT(decimal(28, 4), 0) AS NumberBox, CONVERT(decimal(28, 4), 0) AS PcsWeight,
+        CONVERT(decimal(28, 4), 0) AS NetWeight, CONVERT(decimal(28, 4), 0) AS GrossWeight, D.Remarks
+    FROM SI_tblSellingItemDetail D INNER JOIN SI_tblSellingItem G ON G.MRowID = D.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE G.DocumentID = @SIID ORDER BY D.iRow
+GO
+CREATE PROCEDURE SI_spPackingList_Info @TransID nvarchar(50), @EntryID nvarchar(50)
+AS
+    SELECT D.MemoVN, D.ObjectID, P.PaymentName FROM (
+        SELECT MemoVN, CusObjectID AS ObjectID, PaymentID FROM SI_tblSellingOrder WHERE @TransID = 'SO' AND DocumentID = @EntryID
+        UNION ALL SELECT MemoVN, ObjectID, PaymentID FROM SI_tblSellingItem WHERE @TransID = 'SI' AND DocumentID = @EntryID) D
+        LEFT JOIN CF_tblPaymentList P ON P.PaymentID = D.PaymentID
+GO
+-- Delivery dates of one order line (SI_frmScheduleSIDetail).
+CREATE PROCEDURE SI_spScheduleSI_Get @RowID nvarchar(50)
+AS
+    SELECT D.RowID, S.DocumentID AS SOID, S.DocumentDate AS SODate, S.CusObjectID AS ObjectID, O.ObjectName, D.ItemID, I.ItemName, I.InvUMID,
+        I.VolUMID, D.InvQty, D.VolQty, D.Date1, D.Date2
+    FROM SI_tblSellingOrderDetail D INNER JOIN SI_tblSellingOrder S ON S.MRowID = D.MRowID LEFT JOIN CF_tblObjectList O ON O.ObjectID = S.CusObjectID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE D.RowID = @RowID
+GO
+CREATE PROCEDURE SI_spScheduleSI_Save @RowID nvarchar(50), @Date1 datetime, @Date2 datetime
+AS
+    UPDATE SI_tblSellingOrderDetail SET Date1 = @Date1, Date2 = @Date2 WHERE RowID = @RowID
+GO
+-- Master plans (SMP) of an order. The stock of an item in a branch is what its imports (II) left after its exports
+-- (IV_tblIEInventory, where deliveries and returns post too).
+CREATE VIEW SI_vwItemStock
+AS
+    SELECT G.BranchID, D.ItemID, D.ColorID, D.ItemSize, SUM(CASE WHEN G.TransID = 'II' THEN D.InvQty ELSE -D.InvQty END) AS InvQty
+    FROM IV_tblIEInventoryDetail D INNER JOIN IV_tblIEInventory G ON G.MRowID = D.MRowID
+    GROUP BY G.BranchID, D.ItemID, D.ColorID, D.ItemSize
+GO
+CREATE TABLE SI_tblMasterPlanDetailTmp (
+    SessionID nvarchar(50) NOT NULL,
+    SODRowID nvarchar(50) NULL,
+    ItemID nvarchar(50) NULL,
+    ColorID nvarchar(50) NULL,
+    ItemSize int NULL,
+    InvQtyRQ decimal(28, 4) NULL,
+    VolQtyRQ decimal(28, 4) NULL,
+    InvQtyBA decimal(28, 4) NULL,
+    VolQtyBA decimal(28, 4) NULL,
+    InvQtyPR decimal(28, 4) NULL,
+    VolQtyPR decimal(28, 4) NULL,
+    InvQtyMR decimal(28, 4) NULL,
+    VolQtyMR decimal(28, 4) NULL,
+    InvQtyOR decimal(28, 4) NULL,
+    VolQtyOR decimal(28, 4) NULL,
+    InvQtyAJ decimal(28, 4) NULL,
+    VolQtyAJ decimal(28, 4) NULL,
+    InvQtyPO decimal(28, 4) NULL,
+    VolQtyPO decimal(28, 4) NULL,
+    InvQtyPM decimal(28, 4) NULL,
+    VolQtyPM decimal(28, 4) NULL,
+    InvQtyOM decimal(28, 4) NULL,
+    VolQtyOM decimal(28, 4) NULL,
+    IsDiff bit NULL,
+    Remarks nvarchar(500) NULL,
+    iRow int NULL
+)
+GO
+CREATE TABLE SI_tblMasterPlanSubTmp (
+    SessionID nvarchar(50) NOT NULL,
+    SODRowID nvarchar(50) NULL,
+    TransID nvarchar(50) NULL,
+    BranchID nvarchar(50) NULL,
+    ObjectID nvarchar(50) NULL,
+    MachineID nvarchar(50) NULL,
+    ItemID nvarchar(50) NULL,
+    ColorID nvarchar(50) NULL,
+    ItemSize int NULL,
+    InvQty decimal(28, 4) NULL,
+    VolQty decimal(28, 4) NULL,
+    InvCost decimal(28, 4) NULL,
+    VolCost decimal(28, 4) NULL,
+    WorkHour decimal(28, 4) NULL,
+    Date1 datetime NULL,
+    Date2 datetime NULL,
+    Remarks nvarchar(500) NULL,
+    iRow int NULL
+)
+GO
+CREATE PROCEDURE SI_spMasterPlanDetailTmp_Save @SODRowID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50), @ItemSize int,
+    @InvQtyRQ decimal(28, 4), @VolQtyRQ decimal(28, 4), @InvQtyBA decimal(28, 4), @VolQtyBA decimal(28, 4), @InvQtyPR decimal(28, 4),
+    @VolQtyPR decimal(28, 4), @InvQtyMR decimal(28, 4), @VolQtyMR decimal(28, 4), @InvQtyOR decimal(28, 4), @VolQtyOR decimal(28, 4),
+    @InvQtyAJ decimal(28, 4), @VolQtyAJ decimal(28, 4), @InvQtyPO decimal(28, 4), @VolQtyPO decimal(28, 4), @InvQtyPM decimal(28, 4),
+    @VolQtyPM decimal(28, 4), @InvQtyOM decimal(28, 4), @VolQtyOM decimal(28, 4), @IsDiff bit, @Remarks nvarchar(500), @iRow int,
+    @SessionID nvarchar(50)
+AS
+    INSERT INTO SI_tblMasterPlanDetailTmp (SessionID, SODRowID, ItemID, ColorID, ItemSize, InvQtyRQ, VolQtyRQ, InvQtyBA, VolQtyBA, InvQtyPR, VolQtyPR,
+        InvQtyMR, VolQtyMR, InvQtyOR, VolQtyOR, InvQtyAJ, VolQtyAJ, InvQtyPO, VolQtyPO, InvQtyPM, VolQtyPM, InvQtyOM, VolQtyOM, IsDiff, Remarks, iRow)
+    VALUES (@SessionID, @SODRowID, @ItemID, @ColorID, @ItemSize, @InvQtyRQ, @VolQtyRQ, @InvQtyBA, @VolQtyBA, @InvQtyPR, @VolQtyPR,
+        @InvQtyMR, @VolQtyMR, @InvQtyOR, @VolQtyOR, @InvQtyAJ, @VolQtyAJ, @InvQtyPO, @VolQtyPO, @InvQtyPM, @VolQtyPM, @InvQtyOM, @VolQtyOM, @IsDiff,
+        @Remarks, @iRow)
+GO
+CREATE PROCEDURE SI_spMasterPlanSubTmp_Save @SODRowID nvarchar(50), @TransID nvarchar(50), @BranchID nvarchar(50), @ObjectID nvarchar(50),
+    @MachineID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50), @ItemSize int, @InvQty decimal(28, 4), @VolQty decimal(28, 4),
+    @InvCost decimal(28, 4), @VolCost decimal(28, 4), @WorkHour decimal(28, 4), @Date1 datetime, @Date2 datetime, @Remarks nvarchar(500),
+    @iRow int, @SessionID nvarchar(50)
+AS
+    INSERT INTO SI_tblMasterPlanSubTmp (SessionID, SODRowID, TransID, BranchID, ObjectID, MachineID, ItemID, ColorID, ItemSize, InvQty, VolQty,
+        InvCost, VolCost, WorkHour, Date1, Date2, Remarks, iRow)
+    VALUES (@SessionID, @SODRowID, @TransID, @BranchID, @ObjectID, @MachineID, @ItemID, @ColorID, @ItemSize, @InvQty, @VolQty, @InvCost, @VolCost,
+        @WorkHour, @Date1, @Date2, @Remarks, @iRow)
+GO
+-- The plan: its lines and their purchase (PR, RecType 0), production (MR, 1) and processing (OR, 2) lines.
+CREATE PROCEDURE SI_spMasterPlan_Save @SOMRowID nvarchar(50), @DocumentDate datetime, @BranchID nvarchar(50), @PeriodID nvarchar(7),
+    @MemoVN nvarchar(500), @MemoEG nvarchar(500), @Remarks nvarchar(500), @iApp tinyint, @iSave tinyint = NULL, @CreatorID nvarchar(50),
+    @SessionID nvarchar(50)
+AS
+BEGIN
+    IF NOT EXISTS (SELECT 1 FROM SI_tblMasterPlan WHERE SOMRowID = @SOMRowID)
+        INSERT INTO SI_tblMasterPlan (SOMRowID, CreatorID) VALUES (@SOMRowID, @CreatorID)
+    UPDATE SI_tblMasterPlan SET DocumentDate = @DocumentDate, BranchID = @BranchID, PeriodID = @PeriodID, MemoVN = @MemoVN, MemoEG = @MemoEG,
+        Remarks = @Remarks, iApp = @iApp
+    WHERE SOMRowID = @SOMRowID
+    DELETE FROM SI_tblMasterPlanDetail WHERE SOMRowID = @SOMRowID
+    INSERT INTO SI_tblMasterPlanDetail (RowID, SOMRowID, SODRowID, ItemID, ColorID, ItemSize, InvQtyRQ, VolQtyRQ, InvQtyBA, VolQtyBA, InvQtyPR, VolQtyPR,
+        InvQtyMR, VolQtyMR, InvQtyOR, VolQtyOR, InvQtyAJ, VolQtyAJ, InvQtyPO, VolQtyPO, InvQtyPM, VolQtyPM, InvQtyOM, VolQtyOM, IsDiff, Remarks, iRow)
+    SELECT CONVERT(nvarchar(50), NEWID()), @SOMRowID, SODRowID, ItemID, ColorID, ISNULL(ItemSize, 0), ISNULL(InvQtyRQ, 0), ISNULL(VolQtyRQ, 0), ISNULL(InvQtyBA, 0),
+        ISNULL(VolQtyBA, 0), ISNULL(InvQtyPR, 0), ISNULL(VolQtyPR, 0), ISNULL(InvQtyMR, 0), ISNULL(VolQtyMR, 0), ISNULL(InvQtyOR, 0), ISNULL(VolQtyOR, 0),
+        ISNULL(InvQtyAJ, 0), ISNULL(VolQtyAJ, 0), ISNULL(InvQtyPO, 0), ISNULL(VolQtyPO, 0), ISNULL(InvQtyPM, 0), ISNULL(VolQtyPM, 0), ISNULL(InvQtyOM, 0),
+        ISNULL(VolQtyOM, 0), ISNULL(IsDiff, 0), Remarks, ISNULL(iRow, 0)
+    FROM SI_tblMasterPlanDetailTmp WHERE SessionID = @SessionID
+    DELETE FROM SI_tblMasterPlanSub WHERE SOMRowID = @SOMRowID
+    INSERT INTO SI_tblMasterPlanSub (RowID, SOMRowID, SODRowID, RecType, TransID, BranchID, ObjectID, MachineID, ItemID, ColorID, ItemSize, InvQty,
+        VolQty, InvCost, VolCost, WorkHour, Date1, Date2, Remarks, iRow)
+    SELECT CONVERT(nvarchar(50), NEWID()), @SOMRowID, SODRowID, CASE TransID WHEN 'MR' THEN 1 WHEN 'OR' THEN 2 ELSE 0 END, TransID, BranchID, ObjectID,
+        MachineID, ItemID, ColorID, ISNULL(ItemSize, 0), ISNULL(InvQty, 0), ISNULL(VolQty, 0), ISNULL(InvCost, 0), ISNULL(VolCost, 0), ISNULL(WorkHour, 0), Date1,
+        Date2, Remarks, ISNULL(iRow, 0)
+    FROM SI_tblMasterPlanSubTmp WHERE SessionID = @SessionID
+    DELETE FROM SI_tblMasterPlanDetailTmp WHERE SessionID = @SessionID
+    DELETE FROM SI_tblMasterPlanSubTmp WHERE SessionID = @SessionID
+END
+GO
+CREATE PROCEDURE SI_spMasterPlan_Del @SOMRowID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM SI_tblMasterPlanSub WHERE SOMRowID = @SOMRowID
+    DELETE FROM SI_tblMasterPlanDetail WHERE SOMRowID = @SOMRowID
+    DELETE FROM SI_tblMasterPlan WHERE SOMRowID = @SOMRowID
+END
+GO
+-- The order's lines as the plan's lines: all of each line required, nothing planned yet.
+CREATE PROCEDURE SI_spMasterPlanDetail_SO @SOMRowID nvarchar(50), @BranchID nvarchar(50)
+AS
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, D.MRowID AS SOMRowID, D.RowID AS SODRowID, D.ItemID, D.ColorID, D.ItemSize,
+        D.InvQty AS InvQtyRQ, D.VolQty AS VolQtyRQ, CONVERT(decimal(28, 4), 0) AS InvQtyBA, CONVERT(decimal(28, 4), 0) AS VolQtyBA,
+        CONVERT(decimal(28, 4), 0) AS InvQtyPR, CONVERT(decimal(28, 4), 0) AS VolQtyPR, CONVERT(decimal(28, 4), 0) AS InvQtyMR,
+        CONVERT(decimal(28, 4), 0) AS VolQtyMR, CONVERT(decimal(28, 4), 0) AS InvQtyOR, CONVERT(decimal(28, 4), 0) AS VolQtyOR,
+        CONVERT(decimal(28, 4), 0) AS InvQtyAJ, CONVERT(decimal(28, 4), 0) AS VolQtyAJ, CONVERT(decimal(28, 4), 0) AS InvQtyPO,
+        CONVERT(decimal(28, 4), 0) AS VolQtyPO, CONVERT(decimal(28, 4), 0) AS InvQtyPM, CONVERT(decimal(28, 4), 0) AS VolQtyPM,
+        CONVERT(decimal(28, 4), 0) AS InvQtyOM, CONVERT(decimal(28, 4), 0) AS VolQtyOM, CONVERT(bit, 0) AS IsDiff, D.Remarks, D.iRow, I.ItemName,
+        I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.iFLevel, I.iFGood, D.Factor, CONVERT(decimal(28, 4), 0) AS InvQtyRSum,
+        CONVERT(decimal(28, 4), 0) AS VolQtyRSum
+    FROM SI_tblSellingOrderDetail D LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE D.MRowID = @SOMRowID ORDER BY D.iRow
+GO
+-- For the staged plan lines: what the branch's stock can give each (InvQtyBA), less what other plans already took.
+CREATE PROCEDURE SI_spMasterPlan_IAV @SessionID nvarchar(50), @SOMRowID nvarchar(50), @BranchID nvarchar(50)
+AS
+    SELECT SODRowID, CASE WHEN InvQty <= 0 THEN CONVERT(decimal(28, 4), 0) WHEN InvQty < InvQtyRQ THEN InvQty ELSE InvQtyRQ END AS InvQtyBA
+    FROM (SELECT T.SODRowID, T.InvQtyRQ, ISNULL((SELECT SUM(S.InvQty) FROM SI_vwItemStock S WHERE S.BranchID = @BranchID
+            AND S.ItemID = T.ItemID AND ISNULL(S.ColorID, '') = ISNULL(T.ColorID, '') AND S.ItemSize = T.ItemSize), 0)
+        - ISNULL((SELECT SUM(B.InvQtyBA) FROM SI_tblMasterPlanDetail B INNER JOIN SI_tblMasterPlan P ON P.SOMRowID = B.SOMRowID
+            WHERE P.BranchID = @BranchID AND P.IsClosed = 0 AND B.SOMRowID <> @SOMRowID AND B.ItemID = T.ItemID
+            AND ISNULL(B.ColorID, '') = ISNULL(T.ColorID, '') AND B.ItemSize = T.ItemSize), 0) AS InvQty
+        FROM SI_tblMasterPlanDetailTmp T WHERE T.SessionID = @SessionID) A
+GO
+-- For the staged plan lines: what purchase orders (PO), production (PM) and processing (OM) orders already cover of
+-- the order's item, and what is left to arrange (AJ) of what the plan buys, makes and has processed.
+CREATE PROCEDURE SI_spMasterPlan_RSV @SessionID nvarchar(50), @SOMRowID nvarchar(50), @BranchID nvarchar(50)
+AS
+    SELECT SODRowID, InvQtyPO, InvQtyPM, InvQtyOM, InvQtyPR + InvQtyMR + InvQtyOR - InvQtyPO - InvQtyPM - InvQtyOM AS InvQtyAJ
+    FROM (SELECT T.SODRowID, ISNULL(T.InvQtyPR, 0) AS InvQtyPR, ISNULL(T.InvQtyMR, 0) AS InvQtyMR, ISNULL(T.InvQtyOR, 0) AS InvQtyOR,
+            ISNULL((SELECT SUM(P.InvQty) FROM PI_tblPurchasingOrderDetail P WHERE P.SOMRowID = @SOMRowID AND P.ItemID = T.ItemID), 0) AS InvQtyPO,
+            ISNULL((SELECT SUM(F.InvQty) FROM PM_tblProductionOrderF F INNER JOIN PM_tblProductionOrder M ON M.MRowID = F.MRowID
+                WHERE F.SOMRowID = @SOMRowID AND F.FItemID = T.ItemID AND M.TransID <> 'OM'), 0) AS InvQtyPM,
+            ISNULL((SELECT SUM(F.InvQty) FROM PM_tblProductionOrderF F INNER JOIN PM_tblProductionOrder M ON M.MRowID = F.MRowID
+                WHERE F.SOMRowID = @SOMRowID AND F.FItemID = T.ItemID AND M.TransID = 'OM'), 0) AS InvQtyOM
+        FROM SI_tblMasterPlanDetailTmp T WHERE T.SessionID = @SessionID) A
+GO
+-- The branch's items: their stock (@iTab 1), that less what open orders still want plus what purchase orders bring
+-- (2), and the stock not taken by the master plans (3).
+CREATE PROCEDURE SI_spMasterPlan_IVB @BranchID nvarchar(50), @SOMRowID nvarchar(50) = '', @iTab tinyint = 1, @SessionID nvarchar(50) = ''
+AS
+    SELECT S.ItemID, I.ItemName, I.InvUMID, S.ColorID, S.ItemSize, S.InvQty,
+        ISNULL((SELECT SUM(L.InvQty - L.InvQtySI) FROM SI_vwSellingOrderLine L WHERE L.BranchID = @BranchID AND L.IsClosed = 0 AND L.ItemID = S.ItemID
+            AND L.InvQty > L.InvQtySI), 0) AS InvQtySO,
+        ISNULL((SELECT SUM(P.InvQty) FROM PI_tblPurchasingOrderDetail P INNER JOIN PI_tblPurchasingOrder M ON M.MRowID = P.MRowID
+            WHERE M.BranchID = @BranchID AND M.IsClosed = 0 AND P.ItemID = S.ItemID), 0) AS InvQtyPO,
+        ISNULL((SELECT SUM(B.InvQtyBA) FROM SI_tblMasterPlanDetail B INNER JOIN SI_tblMasterPlan P ON P.SOMRowID = B.SOMRowID
+            WHERE P.BranchID = @BranchID AND P.IsClosed = 0 AND B.ItemID = S.ItemID), 0) AS InvQtyBA, CONVERT(tinyint, @iTab) AS iTab
+    INTO #rpt
+    FROM SI_vwItemStock S LEFT JOIN CF_tblItemList I ON I.ItemID = S.ItemID
+    WHERE S.BranchID = @BranchID
+    SELECT ItemID, ItemName, InvUMID, ColorID, ItemSize, InvQty, InvQtySO, InvQtyPO, InvQtyBA,
+        CASE @iTab WHEN 2 THEN InvQty - InvQtySO + InvQtyPO WHEN 3 THEN InvQty - InvQtyBA ELSE InvQty END AS InvQtyBal
+    FROM #rpt ORDER BY ItemID
+GO
+-- The production lines (MR) planned on a machine in the branch, by order, for its schedule.
+CREATE PROCEDURE SI_spMasterPlan_Machine @BranchID nvarchar(50), @MachineID nvarchar(50), @SOMRowID nvarchar(50) = ''
+AS
+    SELECT S.DocumentID AS SOID, B.SOMRowID, B.ItemID, I.ItemName, I.InvUMID, B.InvQty, B.WorkHour, B.Date1, B.Date2, B.MachineID
+    FROM SI_tblMasterPlanSub B INNER JOIN SI_tblMasterPlan P ON P.SOMRowID = B.SOMRowID LEFT JOIN SI_tblSellingOrder S ON S.MRowID = B.SOMRowID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = B.ItemID
+    WHERE P.BranchID = @BranchID AND B.MachineID = @MachineID AND B.RecType = 1 AND B.Date1 IS NOT NULL
+    ORDER BY B.Date1, S.DocumentID
+GO
+-- Moves the other plans' production lines on the machine from @Date1 (up to @Date2 with @IsDate2) by @DayInsert days.
+CREATE PROCEDURE SI_spMasterPlanInsert @BranchID nvarchar(50), @SOMRowID nvarchar(50), @MachineID nvarchar(50), @DayInsert int, @Date1 datetime,
+    @Date2 datetime, @IsDate2 bit = 0
+AS
+    UPDATE SI_tblMasterPlanSub SET Date1 = DATEADD(day, @DayInsert, Date1), Date2 = DATEADD(day, @DayInsert, Date2)
+    WHERE MachineID = @MachineID AND RecType = 1 AND SOMRowID <> ISNULL(@SOMRowID, '') AND Date1 >= CONVERT(date, @Date1)
+        AND (ISNULL(@IsDate2, 0) = 0 OR Date1 < DATEADD(day, 1, CONVERT(date, @Date2)))
+        AND SOMRowID IN (SELECT SOMRowID FROM SI_tblMasterPlan WHERE BranchID = @BranchID)
+GO
+-- SIY71, SIY76: the plans' lines (_tmpMasterPlanDetail) and their purchase, production and processing lines (..1);
+-- SIY72 sums them by order. @iOption 1: open orders, 2: the orders of the period; @SOID a number pattern; @ObjectID
+-- the supplier or processor of the lines, @CustomerID the order's customer.
+CREATE PROCEDURE SI_rptMasterPlanDetail @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @SOID nvarchar(50) = '%',
+    @CustomerID nvarchar(50) = '%', @ObjectID nvarchar(50) = '%', @iOption tinyint = 1, @OutputName nvarchar(100), @IsSum bit = 0
+AS
+BEGIN
+    SELECT P.SOMRowID, S.DocumentID AS SOID, S.DocumentDate AS SODate, S.CusObjectID, O.ObjectName, P.DocumentDate, D.ItemID, I.ItemName,
+        I.InvUMID, D.InvQtyRQ, D.InvQtyBA, D.InvQtyPR, D.InvQtyMR, D.InvQtyOR, D.InvQtyPO, D.InvQtyPM, D.InvQtyOM, D.InvQtyAJ, D.iRow
+    INTO #rpt
+    FROM SI_tblMasterPlanDetail D INNER JOIN SI_tblMasterPlan P ON P.SOMRowID = D.SOMRowID INNER JOIN SI_tblSellingOrder S ON S.MRowID = P.SOMRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = S.CusObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE P.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
+        AND S.DocumentID LIKE ISNULL(NULLIF(@SOID, ''), '%') AND ISNULL(S.CusObjectID, '') LIKE ISNULL(@CustomerID, '%')
+        AND ((ISNULL(@iOption, 1) = 1 AND S.IsClosed = 0) OR (@iOption = 2 AND S.DocumentDate >= @Date1 AND S.DocumentDate < DATEADD(day, 1, @Date2)))
+    SELECT R.SOID, R.SODate, R.CusObjectID, B.RecType, B.TransID, B.ObjectID, B.MachineID, B.ItemID, I.ItemName, I.InvUMID, B.InvQty, B.WorkHour,
+        B.Date1, B.Date2
+    INTO #rpt1
+    FROM SI_tblMasterPlanSub B INNER JOIN (SELECT DISTINCT SOMRowID, SOID, SODate, CusObjectID FROM #rpt) R ON R.SOMRowID = B.SOMRowID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = B.ItemID
+    WHERE ISNULL(B.ObjectID, '') LIKE ISNULL(@ObjectID, '%')
+    IF @IsSum = 1
+    BEGIN
+        SELECT SOID, SODate, CusObjectID, ObjectName, SUM(InvQtyRQ) AS InvQtyRQ, SUM(InvQtyBA) AS InvQtyBA, SUM(InvQtyPR) AS InvQtyPR,
+            SUM(InvQtyMR) AS InvQtyMR, SUM(InvQtyOR) AS InvQtyOR, SUM(InvQtyPO) AS InvQtyPO, SUM(InvQtyPM) AS InvQtyPM, SUM(InvQtyOM) AS InvQtyOM
+        INTO #rpt2 FROM #rpt GROUP BY SOID, SODate, CusObjectID, ObjectName
+        SELECT SOID, TransID, SUM(InvQty) AS InvQty, MIN(Date1) AS Date1, MAX(Date2) AS Date2 INTO #rpt3 FROM #rpt1 GROUP BY SOID, TransID
+        EXEC SI_spReportOut @OutputName, '_SI_tmpMasterPlanSum', '#rpt2'
+        EXEC SI_spReportOut @OutputName, '_SI_tmpMasterPlanSum1', '#rpt3'
+        RETURN
+    END
+    EXEC SI_spReportOut @OutputName, '_SI_tmpMasterPlanDetail'
+    EXEC SI_spReportOut @OutputName, '_SI_tmpMasterPlanDetail1', '#rpt1'
+END
+GO
+CREATE PROCEDURE SI_rptMasterPlanSum @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @SOID nvarchar(50) = '%', @ObjectID nvarchar(50) = '%',
+    @iOption tinyint = 1, @OutputName nvarchar(100)
+AS
+    EXEC SI_rptMasterPlanDetail @SessionID, @Date1, @Date2, @SOID, @ObjectID, '%', @iOption, @OutputName, 1
+GO
+-- Discount and price lines imported from Excel: the sheet SD (ItemID, ColorID, ItemSize, InvQty, DiscPer) and SPA
+-- (PItemID, ItemID, InvUnit).
+CREATE PROCEDURE SI_spSellingDiscDetail_Imp @OutputName nvarchar(100)
+AS
+BEGIN
+    CREATE TABLE #imp (ItemID nvarchar(50), ColorID nvarchar(50), ItemSize int, InvQty decimal(28, 4), DiscPer decimal(28, 4),
+        iRow int IDENTITY(1, 1))
+    EXEC ('INSERT INTO #imp (ItemID, ColorID, ItemSize, InvQty, DiscPer) SELECT ItemID, ColorID, ItemSize, InvQty, DiscPer FROM [z'
+        + @OutputName + '_SD] WHERE ISNULL(ItemID, '''') <> ''''')
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, CONVERT(nvarchar(50), NULL) AS MRowID, I.ItemID, CONVERT(nvarchar(50), ISNULL(L.ColorID, 'ZZZ')) AS ColorID,
+        CONVERT(int, ISNULL(L.ItemSize, 0)) AS ItemSize, CONVERT(decimal(28, 4), ISNULL(L.InvQty, 0)) AS InvQty,
+        CONVERT(decimal(28, 4), ISNULL(L.DiscPer, 0)) AS DiscPer, L.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize,
+        I.IsFixedFactor
+    FROM #imp L INNER JOIN CF_tblItemList I ON I.ItemID = L.ItemID ORDER BY L.iRow
+END
+GO
+CREATE PROCEDURE SI_spSellingPriceDetail_Imp @OutputName nvarchar(100)
+AS
+BEGIN
+    CREATE TABLE #imp (PItemID nvarchar(50), ItemID nvarchar(50), InvUnit decimal(28, 4), iRow int IDENTITY(1, 1))
+    EXEC ('INSERT INTO #imp (PItemID, ItemID, InvUnit) SELECT PItemID, ItemID, InvUnit FROM [z' + @OutputName + '_SPA] WHERE ISNULL(ItemID, '''') <> ''''')
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, CONVERT(nvarchar(50), NULL) AS MRowID, CONVERT(nvarchar(50), ISNULL(L.PItemID, '')) AS PItemID, I.ItemID,
+        CONVERT(nvarchar(50), 'ZZZ') AS ColorID, CONVERT(int, 0) AS ItemSize, CONVERT(decimal(28, 4), 0) AS InvQty,
+        CONVERT(decimal(28, 4), 0) AS VolQty, CONVERT(decimal(28, 4), ISNULL(L.InvUnit, 0)) AS InvUnit, CONVERT(decimal(28, 4), ISNULL(L.InvUnit, 0)) AS VolUnit,
+        CONVERT(bit, 0) AS IsVolPrice, CONVERT(nvarchar(500), '') AS Remarks, L.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize,
+        I.IsFixedFactor
+    FROM #imp L INNER JOIN CF_tblItemList I ON I.ItemID = L.ItemID ORDER BY L.iRow
 END
 GO

@@ -202,7 +202,8 @@ Public Class JS_GridColComboExCell
     Inherits DataGridViewTextBoxCell
 
     Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
-        MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+        ' The text box cell's own InitializeEditingControl is not called: Mono's puts its text box in place of the combo the
+        ' grid made from EditType, and .NET's leaves a control that is no text box alone.
         Dim _Edit As JS_GridColComboExEdit = CType(DataGridView.EditingControl, JS_GridColComboExEdit)
         CType(OwningColumn, JS_GridColComboEx).EditInit(_Edit)
         _Edit.Text = Funs.JS_fIsNull(Value, "").ToString
