@@ -955,7 +955,7 @@ BEGIN
         ISNULL(OrglAmtDisc, 0), ISNULL(BaseAmtDisc, 0), VATID, ISNULL(OrglAmtBefVAT, 0), ISNULL(BaseAmtBefVAT, 0), ISNULL(OrglAmtVAT, 0),
         ISNULL(BaseAmtVAT, 0), ISNULL(OrglAmtBefVAT, 0) + ISNULL(OrglAmtVAT, 0), ISNULL(BaseAmtBefVAT, 0) + ISNULL(BaseAmtVAT, 0),
         ISNULL(ComUnit, 0), ISNULL(ComOrglAmt, 0), ISNULL(ComBaseAmt, 0), Date1, Date2, Remarks, ISNULL(iRow, 0)
-    FROM SI_tblSellingDetailTmp WHERE SessionID = @SessionID
+    FROM SI_tblSellingDetailTmp WHERE SessionID = @SessionID AND ISNULL(ItemID, '') <> ''
     DELETE FROM SI_tblSellingDetailTmp WHERE SessionID = @SessionID
 END
 GO
@@ -1103,7 +1103,7 @@ BEGIN
         ISNULL(T.OrglAmtBefVAT, 0) + ISNULL(T.OrglAmtVAT, 0), ISNULL(T.BaseAmtBefVAT, 0) + ISNULL(T.BaseAmtVAT, 0), ISNULL(T.ComUnit, 0),
         ISNULL(T.ComOrglAmt, 0), ISNULL(T.ComBaseAmt, 0), T.ComboID, T.PackID, ISNULL(T.ScopePer, 0), T.Date1, T.Date2, T.Remarks, ISNULL(T.iRow, 0)
     FROM SI_tblSellingDetailTmp T LEFT JOIN SI_tblSellingQuotation Q ON Q.MRowID = T.SQMRowID
-    WHERE T.SessionID = @SessionID
+    WHERE T.SessionID = @SessionID AND ISNULL(T.ItemID, '') <> ''
     DELETE FROM SI_tblSellingDetailTmp WHERE SessionID = @SessionID
     UPDATE SI_tblSellingOrder SET SQID = (SELECT MIN(SQID) FROM SI_tblSellingOrderDetail WHERE MRowID = @MRowID) WHERE MRowID = @MRowID
     EXEC SI_spSellingQuotation_Status
@@ -1267,7 +1267,7 @@ BEGIN
         ISNULL(OrglAmtBefVAT, 0) + ISNULL(OrglAmtVAT, 0), ISNULL(BaseAmtBefVAT, 0) + ISNULL(BaseAmtVAT, 0), ISNULL(ComUnit, 0),
         ISNULL(ComOrglAmt, 0), ISNULL(ComBaseAmt, 0), ISNULL(InvCost, 0), ISNULL(VolCost, 0), ISNULL(AmtCost, 0), InvAcctID, CostAcctID,
         SaleAcctID, DiscAcctID, Remarks, ISNULL(iRow, 0)
-    FROM SI_tblSellingDetailTmp WHERE SessionID = @SessionID
+    FROM SI_tblSellingDetailTmp WHERE SessionID = @SessionID AND ISNULL(ItemID, '') <> ''
     DELETE FROM SI_tblSellingDetailTmp WHERE SessionID = @SessionID
     DELETE FROM DM_tblDebtList WHERE DebtID = @MRowID
     INSERT INTO DM_tblDebtList (DebtID, MRowID, TransID, DocumentID, DocumentDate, DueDate, BranchID, ObjectID, DebtAcctID, OrglID, OrglRate,

@@ -81,7 +81,7 @@ Partial Public Class SI_frmSellingQuotation
         With dgvDetail
             ' Only a change on the last row can add a new row.
             If e.RowIndex < .RowCount - 1 Then Exit Sub
-            If .Item("ItemID", e.RowIndex).Value IsNot DBNull.Value AndAlso .Item("ItemID", e.RowIndex).Value <> "" Then Exit Sub
+            If .Item("ItemID", e.RowIndex).Value Is DBNull.Value OrElse .Item("ItemID", e.RowIndex).Value = "" Then Exit Sub
 
             DataAddRow()
         End With
