@@ -42,6 +42,8 @@ Public Class SI_frmSellingSelect
             .IsUseSummaryBar = False
             .ReadOnly = False
             .CreatePanel()
+            ' The documents' own list layout has no tick column, so the pick list adds it.
+            If Not .Columns.Contains("Selected") Then .Columns.Insert(0, New DataGridViewCheckBoxColumn With {.Name = "Selected", .DataPropertyName = "Selected"})
             .CreateCheck("Selected")
             .SQLException = Where & " AND (" & ObjectCol & "='" & Replace(CusObjectID, "'", "''") & "') AND (" & OrglCol & "='" & Replace(OrglID, "'", "''") & "')"
         End With
