@@ -1282,37 +1282,43 @@ END
 GO
 -- What a saved delivery or return posts: its goods out of stock (a return's back in) as a stock voucher of the same
 -- id (IV_tblIEInventory IE or II, SystemID the sales TransID, read-only in IV), and its journal entry: debt against
--- sales, discount and VAT, cost against stock (a return the other way round).
-CREATE PROCEDURE SI_spSellingItem_Post @MRowID nvarchar(50)
+-- sales, discount and VAT, cost against stock (a return the other way round). The deliveries are those whose MRowID is
+-- LIKE @MRowID and dated @Date1..@Date2 when given (GJ_frmRePost and the ledger's re-post: '%' and the range); @iPost 0
+-- takes their postings away.
+CREATE PROCEDURE SI_spSellingItem_Post @MRowID nvarchar(50) = '%', @Date1 datetime = NULL, @Date2 datetime = NULL, @iPost tinyint = 1
 AS
 BEGIN
-    DELETE FROM IV_tblIEInventoryDetail WHERE MRowID = @MRowID
-    DELETE FROM IV_tblIEInventory WHERE MRowID = @MRowID
-    DELETE FROM GJ_tblJournalEntryDetail WHERE MRowID = @MRowID
-    DELETE FROM GJ_tblJournalEntry WHERE MRowID = @MRowID
+    SELECT MRowID INTO #SI FROM SI_tblSellingItem
+    WHERE (MRowID LIKE ISNULL(@MRowID, '%')) AND (@Date1 IS NULL OR DocumentDate >= CONVERT(date, @Date1))
+        AND (@Date2 IS NULL OR DocumentDate < DATEADD(DAY, 1, CONVERT(date, @Date2)))
+    DELETE FROM IV_tblIEInventoryDetail WHERE MRowID IN (SELECT MRowID FROM #SI)
+    DELETE FROM IV_tblIEInventory WHERE MRowID IN (SELECT MRowID FROM #SI)
+    DELETE FROM GJ_tblJournalEntryDetail WHERE MRowID IN (SELECT MRowID FROM #SI)
+    DELETE FROM GJ_tblJournalEntry WHERE MRowID IN (SELECT MRowID FROM #SI)
+    IF @iPost = 0 RETURN
     INSERT INTO IV_tblIEInventory (MRowID, StampID, DocumentID, DocumentDate, PeriodID, TransID, SystemID, MemoVN, MemoEG, OrglID, ObjectID,
         ProfileID, BranchID, TransporterID, DevName, DevAddress, DevShipper, DevReceiver, DevTruck, DevDriver, iData, iApp, IsFixedCost, CreatorID)
     SELECT MRowID, StampID, DocumentID, DocumentDate, PeriodID, CASE WHEN IsST = 1 THEN 'II' ELSE 'IE' END, TransID, MemoVN, MemoEG, OrglID, ObjectID,
         ProfileID, BranchID, TransporterID, DevName, DevAddress, DevShipper, DevReceiver, DevTruck, DevDriver, iData, iApp, IsFixedCost, CreatorID
-    FROM SI_tblSellingItem WHERE MRowID = @MRowID
+    FROM SI_tblSellingItem WHERE MRowID IN (SELECT MRowID FROM #SI)
     INSERT INTO IV_tblIEInventoryDetail (RowID, MRowID, SOMRowID, ItemID, ColorID, ItemSize, StoreID, LocationID, Factor, InvQty, VolQty, PkgQty,
         InvCost, VolCost, CostAmt, InvAcctID, OffAcctID, Remarks, iRow)
     SELECT D.RowID, D.MRowID, D.SOMRowID, D.ItemID, D.ColorID, D.ItemSize, D.StoreID, D.LocationID, D.Factor, D.InvQty, D.VolQty, D.PkgQty, D.InvCost,
         D.VolCost, D.AmtCost, D.InvAcctID, D.CostAcctID, D.Remarks, D.iRow
     FROM SI_tblSellingItemDetail D INNER JOIN CF_tblItemList I ON I.ItemID = D.ItemID
-    WHERE D.MRowID = @MRowID AND I.iItem <> 0
+    WHERE D.MRowID IN (SELECT MRowID FROM #SI) AND I.iItem <> 0
     INSERT INTO GJ_tblJournalEntry (MRowID, StampID, DocumentID, DocumentDate, TransID, PeriodID, BranchID, SystemID, ProfileID, ObjectID, OrglID,
         MemoVN, MemoEG, AutomaticText, iData, iApp, iStatus, CreatorID)
     SELECT MRowID, StampID, DocumentID, DocumentDate, TransID, PeriodID, BranchID, 'SI', ProfileID, ObjectID, OrglID, MemoVN, MemoEG,
         LEFT(AutomaticText, 50), iData, iApp, iStatus, CreatorID
-    FROM SI_tblSellingItem WHERE MRowID = @MRowID AND ISNULL(DocumentID, '') <> ''
+    FROM SI_tblSellingItem WHERE MRowID IN (SELECT MRowID FROM #SI) AND ISNULL(DocumentID, '') <> ''
     SELECT D.MRowID, D.iRow, CASE WHEN G.IsST = 1 THEN 0 ELSE 1 END AS F, G.DebtAcctID, G.VATAcctID, D.SaleAcctID, D.DiscAcctID, D.CostAcctID,
         D.InvAcctID, D.BaseAmtBefDisc, D.BaseAmtDisc, D.BaseAmtVAT, D.AmtCost
     INTO #GJ
-    FROM SI_tblSellingItemDetail D INNER JOIN SI_tblSellingItem G ON G.MRowID = D.MRowID WHERE D.MRowID = @MRowID
+    FROM SI_tblSellingItemDetail D INNER JOIN SI_tblSellingItem G ON G.MRowID = D.MRowID WHERE D.MRowID IN (SELECT MRowID FROM #SI)
     INSERT INTO GJ_tblJournalEntryDetail (RowID, MRowID, AccountID, OffsetID, ObjectID, Debit, Credit, JobID, CostID, ACode1ID, ACode2ID, ACode3ID,
         ACode4ID, ACode5ID, MemoVN, iRow)
-    SELECT CONVERT(nvarchar(50), NEWID()), @MRowID, CASE WHEN E.iSide = 0 THEN E.DrAcctID ELSE E.CrAcctID END,
+    SELECT CONVERT(nvarchar(50), NEWID()), E.MRowID, CASE WHEN E.iSide = 0 THEN E.DrAcctID ELSE E.CrAcctID END,
         CASE WHEN E.iSide = 0 THEN E.CrAcctID ELSE E.DrAcctID END, G.InvObjectID, CASE WHEN E.iSide = 0 THEN E.Amt ELSE 0 END,
         CASE WHEN E.iSide = 1 THEN E.Amt ELSE 0 END, G.JobID, G.CostID, G.ACode1ID, G.ACode2ID, G.ACode3ID, G.ACode4ID, G.ACode5ID, G.MemoVN, E.iRow
     FROM (SELECT P.*, S.iSide FROM (
@@ -1327,7 +1333,7 @@ BEGIN
         CROSS JOIN (SELECT 0 AS iSide UNION ALL SELECT 1) S) E
         INNER JOIN SI_tblSellingItem G ON G.MRowID = E.MRowID
     WHERE E.Amt <> 0 AND ISNULL(E.DrAcctID, '') <> '' AND ISNULL(E.CrAcctID, '') <> ''
-        AND EXISTS (SELECT 1 FROM GJ_tblJournalEntry J WHERE J.MRowID = @MRowID)
+        AND EXISTS (SELECT 1 FROM GJ_tblJournalEntry J WHERE J.MRowID = E.MRowID)
 END
 GO
 -- How far each order is delivered, deliveries less returns: iSODue 0 nothing, 1 in part, 9 in full.
@@ -1346,10 +1352,10 @@ GO
 CREATE PROCEDURE SI_spSellingItem_Del @MRowID nvarchar(50)
 AS
 BEGIN
+    EXEC SI_spSellingItem_Post @MRowID, NULL, NULL, 0
     DELETE FROM DM_tblDebtList WHERE DebtID = @MRowID
     DELETE FROM SI_tblSellingItemDetail WHERE MRowID = @MRowID
     DELETE FROM SI_tblSellingItem WHERE MRowID = @MRowID
-    EXEC SI_spSellingItem_Post @MRowID
     EXEC SI_spSellingOrder_Status
 END
 GO

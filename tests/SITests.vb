@@ -131,4 +131,32 @@ Public Class SITests
             Assert.Equal(360D, CDec(_dt.Rows(0)("BaseAmt")))
         End Using
     End Sub
+    ''' <summary>
+    ''' A delivery posts its stock voucher and journal entry; the ledger's re-post (GJ_frmRePost: '%' and a range, no @iPost)
+    ''' posts each delivery of the range, @iPost 0 takes the postings of its range away, and a delete takes its own.
+    ''' </summary>
+    <Fact>
+    Public Sub SellingItem_PostWritesStockAndEntryForEachDeliveryOfTheRange()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemList (ItemID, ItemName, iItem) VALUES ('SIP1', 'Hang', 1)"))
+        For Each _Doc As String() In {New String() {"SIP-A", "2026-12-10", "100"}, New String() {"SIP-B", "2026-12-20", "200"}}
+            Assert.True(Data.JS_fExecuteNonQuery(String.Format("INSERT INTO SI_tblSellingItem (MRowID, DocumentID, DocumentDate, TransID, " &
+                "DebtAcctID, VATAcctID, BranchID) VALUES ('{0}', '{0}', '{1}', 'SI', '131', '3331', 'CN01'); INSERT INTO SI_tblSellingItemDetail " &
+                "(RowID, MRowID, ItemID, InvQty, BaseAmtBefDisc, BaseAmtVAT, AmtCost, SaleAcctID, CostAcctID, InvAcctID, iRow) VALUES " &
+                "('{0}.1', '{0}', 'SIP1', 2, {2}, 10, 60, '511', '632', '156', 1)", _Doc(0), _Doc(1), _Doc(2))))
+        Next
+        Dim _Posted = Function() Data.JS_fReturnDataTable("SELECT G.MRowID, SUM(D.Debit) AS Debit, (SELECT COUNT(*) FROM IV_tblIEInventoryDetail V " &
+            "WHERE V.MRowID = G.MRowID) AS Lines FROM GJ_tblJournalEntry G INNER JOIN GJ_tblJournalEntryDetail D ON D.MRowID = G.MRowID " &
+            "WHERE G.MRowID LIKE 'SIP-%' GROUP BY G.MRowID ORDER BY G.MRowID", False)
+        Assert.True(Data.JS_fExecuteNonQuery("SI_spSellingItem_Post", {"@MRowID"}, {"SIP-A"}))
+        Assert.Equal(1, _Posted().Rows.Count)
+        Assert.True(Data.JS_fExecuteNonQuery("SI_spSellingItem_Post", {"@MRowID", "@Date1", "@Date2"}, {"%", #12/1/2026#, #12/31/2026#}))
+        Dim _dt As DataTable = _Posted()
+        Assert.Equal({170D, 270D}, {CDec(_dt.Rows(0)("Debit")), CDec(_dt.Rows(1)("Debit"))})
+        Assert.Equal(1, CInt(_dt.Rows(1)("Lines")))
+        Assert.True(Data.JS_fExecuteNonQuery("SI_spSellingItem_Post", {"@MRowID", "@Date1", "@Date2", "@iPost"}, {"%", #12/15/2026#, #12/31/2026#, 0}))
+        Assert.Equal("SIP-A", _Posted().Rows(0)("MRowID"))
+        Assert.Equal(1, _Posted().Rows.Count)
+        Assert.True(Data.JS_fExecuteNonQuery("SI_spSellingItem_Del", {"@MRowID"}, {"SIP-A"}))
+        Assert.Equal(0, _Posted().Rows.Count)
+    End Sub
 End Class
