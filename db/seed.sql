@@ -6985,3 +6985,16 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('VPD', 'BaseAmtBefDisc', N'Tiền hàng', 100, 1, 0, 1, 'B', 70),
     ('VPD', 'BaseAmtVAT', N'Tiền thuế', 100, 1, 0, 1, 'B', 80)
 GO
+-- The codes of the HR and payroll screens: to whom an allowance applies (T01 every employee of its branch, T02 and T04
+-- the employees listed for it, T03 its job titles), how its value counts (a month, a day worked, a percent of the
+-- basic salary), whether it goes by shift, how it prints and counts on the payslip (PC allowance and TG bonus add, BL
+-- deducts), contract kinds and blood groups.
+INSERT INTO AP_tblSystemList (FillterID, CodeID, CodeName) VALUES
+    ('ApplyID', 'T01', N'Tất cả nhân viên'), ('ApplyID', 'T02', N'Theo nhân viên'), ('ApplyID', 'T03', N'Theo chức danh'),
+    ('ApplyID', 'T04', N'Theo nhân viên (thời hạn)'),
+    ('AllowanceValueID', 'V01', N'Số tiền/tháng'), ('AllowanceValueID', 'V02', N'Số tiền/ngày công'), ('AllowanceValueID', 'V03', N'% lương cơ bản'),
+    ('AllowanceShift', 'V09', N'Không theo ca'), ('AllowanceShift', 'V01', N'Theo ca'),
+    ('PrintID', 'PC', N'Phụ cấp'), ('PrintID', 'TG', N'Thưởng'), ('PrintID', 'BL', N'Biệt lệ (khấu trừ)'),
+    ('ContractID', 'HD01', N'Hợp đồng thử việc'), ('ContractID', 'HD02', N'Hợp đồng có thời hạn'), ('ContractID', 'HD03', N'Hợp đồng không thời hạn'),
+    ('Blood', 'A', N'Nhóm A'), ('Blood', 'B', N'Nhóm B'), ('Blood', 'AB', N'Nhóm AB'), ('Blood', 'O', N'Nhóm O')
+GO

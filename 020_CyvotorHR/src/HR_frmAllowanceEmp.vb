@@ -103,8 +103,8 @@ Public Class HR_frmAllowanceEmp
 
 #Region "Load"
     Private Sub ListLoad()
-        Dim _sql As String = "SELECT EmpRowID, EmployeeID, EmployeeName FROM HR_tblEmployeeList " & _
-                             "WHERE (QuitID<='Q02') AND ((BranchID=@BranchID) OR (@BranchID='')) ORDER BY EmployeeID"
+        Dim _sql As String = "SELECT E.EmpRowID, E.EmployeeID, E.EmployeeName FROM HR_tblEmployeeList E LEFT JOIN HR_tblEmployeeJob J ON J.RowID = E.JobRowID " & _
+                             "WHERE (E.QuitID<='Q02') AND ((J.BranchID=@BranchID) OR (@BranchID='')) ORDER BY E.EmployeeID"
         _dtList = JS_fReturnDataTable(_sql, New String() {"@BranchID"}, New Object() {BranchID}, False)
         bds.DataSource = _dtList
         dgvList.DataSource = Nothing

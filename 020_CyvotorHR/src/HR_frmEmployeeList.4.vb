@@ -321,8 +321,11 @@ Partial Public Class HR_frmEmployeeList
 #Region "Event"
     Private Sub Me_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         If _ControlCreated Then Exit Sub
-        ' Runs only on the first activation: every tab control shows its first tab.
+        ' Runs only on the first activation: each tab of the employee's fields is shown once, so its bound controls
+        ' are created and write back, then every tab control shows its first tab.
         SuperTabControl1.SelectedTabIndex = 1
+        SuperTabControl2.SelectedTabIndex = 2
+        SuperTabControl2.SelectedTabIndex = 1
         SuperTabControl2.SelectedTabIndex = 0
         SuperTabControl3.SelectedTabIndex = 0
         SuperTabControl1.SelectedTabIndex = 0
