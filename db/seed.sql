@@ -7050,3 +7050,56 @@ INSERT INTO AP_tblDictionary (ColumnID, ColumnNameVN, ColumnNameEG, iDataType) V
     ('StoreID', N'Mã kho', N'Store', 1),
     ('LocationID', N'Mã vị trí', N'Location', 1)
 GO
+-- Where the employee screen finds a salary decision's state (JS_Entry "HRS": approved or locked ones are not deleted).
+INSERT INTO AP_tblAutomaticSetup (RunID, MasterTable, PrimaryID, MRowID, AutomaticText, CodeID) VALUES
+    ('HRS', 'HR_tblEmployeeSalary', 'DecisionNo', 'RowID', 'AutomaticText', 'HRS')
+GO
+-- The print layout of the HR and payroll reports and prints (ReportID as each screen names it): one plain layout listing the
+-- rows of its data sources (CYVOTOR, and DT1-DT3 where the screen gives more queries), kept in the row itself (IsSource)
+-- and written to Report\HR\HR_List.frx when printed.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder) VALUES
+    ('HR.RE1', 'RE1', N'Danh sách nhân viên đang làm', 'HR', 'HR_List.frx', 1,
+    0x3C3F786D6C2076657273696F6E3D22312E302220656E636F64696E673D227574662D38223F3E3C5265706F72743E3C44696374696F6E6172793E3C4D7353716C44617461436F6E6E656374696F6E204E616D653D22436F6E6E656374696F6E2220436F6E6E656374696F6E537472696E673D22223E3C5461626C6544617461536F75726365204E616D653D224359564F544F522220416C6961733D224359564F544F52222F3E3C5461626C6544617461536F75726365204E616D653D224454312220416C6961733D22445431222F3E3C5461626C6544617461536F75726365204E616D653D224454322220416C6961733D22445432222F3E3C5461626C6544617461536F75726365204E616D653D224454332220416C6961733D22445433222F3E3C2F4D7353716C44617461436F6E6E656374696F6E3E3C2F44696374696F6E6172793E3C5265706F727450616765204E616D653D225061676531223E3C5265706F72745469746C6542616E64204E616D653D225265706F72745469746C6531223E3C546578744F626A656374204E616D653D2254657874312220546578743D225B4272616E63684E616D655D222F3E3C546578744F626A656374204E616D653D2254657874322220546578743D225B5265706F72744E616D655D222F3E3C2F5265706F72745469746C6542616E643E3C4461746142616E64204E616D653D224461746131222044617461536F757263653D224359564F544F52222F3E3C4461746142616E64204E616D653D224461746132222044617461536F757263653D22445431222F3E3C4461746142616E64204E616D653D224461746133222044617461536F757263653D22445432222F3E3C4461746142616E64204E616D653D224461746134222044617461536F757263653D22445433222F3E3C2F5265706F7274506167653E3C2F5265706F72743E, 0)
+GO
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'HR.' + V.ReportID, V.ReportID, V.ReportName, 'HR', 'HR_List.frx', 1, F.FileSource, 0
+FROM AP_tblFastReportList F INNER JOIN (
+    SELECT 'RE2.1' AS ReportID, N'Thâm niên (từ ngày vào làm)' AS ReportName
+    UNION ALL SELECT 'RE2.2' AS ReportID, N'Thâm niên (từ ngày chính thức)' AS ReportName
+    UNION ALL SELECT 'RE3.1' AS ReportID, N'Nhân viên tham gia BH' AS ReportName
+    UNION ALL SELECT 'RE3.2' AS ReportID, N'Nhân viên không tham gia BH' AS ReportName
+    UNION ALL SELECT 'RE4.1' AS ReportID, N'Nhân viên bị tính thuế TNCN' AS ReportName
+    UNION ALL SELECT 'RE4.2' AS ReportID, N'Nhân viên không bị tính thuế TNCN' AS ReportName
+    UNION ALL SELECT 'RE5' AS ReportID, N'Nhân viên đến hẹn tăng lương' AS ReportName
+    UNION ALL SELECT 'RE6' AS ReportID, N'Nhân viên hết hạn thử việc' AS ReportName
+    UNION ALL SELECT 'RE7' AS ReportID, N'Nhân viên hết hạn hợp đồng' AS ReportName
+    UNION ALL SELECT 'HRES' AS ReportID, N'Quyết định lương' AS ReportName
+    UNION ALL SELECT 'HREQ' AS ReportID, N'Quyết định thôi việc' AS ReportName
+    UNION ALL SELECT 'RE10' AS ReportID, N'Nhân viên đến ngày sinh nhật' AS ReportName
+    UNION ALL SELECT 'RE11.1' AS ReportID, N'Nhân viên tham gia Công đoàn' AS ReportName
+    UNION ALL SELECT 'RE11.2' AS ReportID, N'Nhân viên không tham gia Công đoàn' AS ReportName
+    UNION ALL SELECT 'HRA' AS ReportID, N'Danh mục phụ cấp' AS ReportName
+    UNION ALL SELECT 'HREC' AS ReportID, N'Hợp đồng lao động' AS ReportName
+    UNION ALL SELECT 'PY21' AS ReportID, N'Bảng lương' AS ReportName
+    UNION ALL SELECT 'PY221' AS ReportID, N'Bảng tính lương thời gian (tổng hợp)' AS ReportName
+    UNION ALL SELECT 'PY222' AS ReportID, N'Bảng tính lương thời gian (chi tiết)' AS ReportName
+    UNION ALL SELECT 'PY231' AS ReportID, N'Bảng tính lương sản phẩm (tổng hợp)' AS ReportName
+    UNION ALL SELECT 'PY232' AS ReportID, N'Bảng tính lương sản phẩm (chi tiết)' AS ReportName
+    UNION ALL SELECT 'PY24' AS ReportID, N'Phiếu thanh toán lương' AS ReportName
+    UNION ALL SELECT 'PY251' AS ReportID, N'Bảng tính lương TG+SP (tổng hợp)' AS ReportName
+    UNION ALL SELECT 'PY252' AS ReportID, N'Bảng tính lương TG+SP (chi tiết)' AS ReportName
+    UNION ALL SELECT 'PY05' AS ReportID, N'Thanh toán lương qua ngân hàng' AS ReportName
+    UNION ALL SELECT 'PY11' AS ReportID, N'Thanh toán lương tiền mặt' AS ReportName
+    UNION ALL SELECT 'PY06' AS ReportID, N'Tạm ứng lương' AS ReportName
+    UNION ALL SELECT 'PY071' AS ReportID, N'Bảng kê phụ cấp (tổng hợp)' AS ReportName
+    UNION ALL SELECT 'PY072' AS ReportID, N'Bảng kê phụ cấp (chi tiết)' AS ReportName
+    UNION ALL SELECT 'PY081' AS ReportID, N'Bảng kê biệt lệ (tổng hợp)' AS ReportName
+    UNION ALL SELECT 'PY082' AS ReportID, N'Bảng kê biệt lệ (chi tiết)' AS ReportName
+    UNION ALL SELECT 'PY10' AS ReportID, N'Lương còn phải trả' AS ReportName
+    UNION ALL SELECT 'PY97.1' AS ReportID, N'Lương thấp hơn lương BH' AS ReportName
+    UNION ALL SELECT 'PY97.2' AS ReportID, N'Lương từ lương BH trở lên' AS ReportName
+    UNION ALL SELECT 'PY98' AS ReportID, N'Phân tích lương' AS ReportName
+    UNION ALL SELECT 'PY99' AS ReportID, N'Bảng lương bình quân' AS ReportName
+    UNION ALL SELECT 'HPA' AS ReportID, N'Điều chỉnh phụ cấp' AS ReportName
+) V ON F.RowID = 'HR.RE1'
+GO

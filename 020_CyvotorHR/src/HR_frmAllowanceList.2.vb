@@ -155,7 +155,7 @@ Partial Public Class HR_frmAllowanceList
             If .RowCount <= 0 Then Exit Sub
             ' Rows with iApp = 1 are painted green. The Else branch resets every other row to
             ' white, so a row that is no longer approved loses its highlight.
-            If .Item("iApp", e.RowIndex).Value = 1 Then
+            If JS_fIsNull(.Item("iApp", e.RowIndex).Value, 0) = 1 Then
                 .Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.LightGreen
             Else : .Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.White
             End If

@@ -190,8 +190,8 @@ Public Class JS_Form
     End Function
     Private Sub Me_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Only a user close is blocked when CloseButton is off; closing from code still goes
-        ' through.
-        If e.CloseReason = CloseReason.UserClosing And Me.CloseButton = False Then
+        ' through, a dialog's DialogResult too (Mono raises that close as UserClosing).
+        If e.CloseReason = CloseReason.UserClosing And Me.CloseButton = False And Me.DialogResult = DialogResult.None Then
             e.Cancel = True
         End If
     End Sub
