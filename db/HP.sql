@@ -110,12 +110,12 @@ BEGIN
     DELETE FROM HP_tblAllowance WHERE MRowID = @MRowID
 END
 GO
--- Lines read from the import sheet HPA (EmployeeID, AllowanceAmt, Remarks), in the shape of HP_spAllowanceDetail_Load.
+-- Lines read from the import sheet AllowanceDetail (EmployeeID, AllowanceAmt, Remarks), in the shape of HP_spAllowanceDetail_Load.
 CREATE PROCEDURE HP_spAllowanceDetail_Imp @OuputName nvarchar(100)
 AS
     EXEC ('SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, CONVERT(nvarchar(50), NULL) AS MRowID, E.EmpRowID, '
         + 'CONVERT(decimal(28, 4), ISNULL(X.AllowanceAmt, 0)) AS AllowanceAmt, 0 AS iYear, 0 AS iDay, CONVERT(datetime, NULL) AS RefDate, '
-        + 'X.Remarks, E.EmployeeID, E.EmployeeName FROM [z' + @OuputName + '_HPA] X INNER JOIN HR_tblEmployeeList E ON E.EmployeeID = X.EmployeeID '
+        + 'X.Remarks, E.EmployeeID, E.EmployeeName FROM [z' + @OuputName + '_AllowanceDetail] X INNER JOIN HR_tblEmployeeList E ON E.EmployeeID = X.EmployeeID '
         + 'ORDER BY E.EmployeeID')
 GO
 -- The children's allowance (HP_frmAllowanceChild): one line of @Amount for each family member of a working employee
@@ -227,7 +227,7 @@ AS
     EXEC ('SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, CONVERT(nvarchar(50), NULL) AS MRowID, E.EmpRowID, '
         + 'CONVERT(decimal(28, 4), 0) AS WorkDayWR, CONVERT(decimal(28, 4), 0) AS WorkDayRA, '
         + 'CONVERT(decimal(28, 4), ISNULL(X.PaymentAmt, 0)) AS PaymentAmt, X.Remarks, E.EmployeeID, E.EmployeeName '
-        + 'FROM [z' + @OuputName + '_HPP] X INNER JOIN HR_tblEmployeeList E ON E.EmployeeID = X.EmployeeID ORDER BY E.EmployeeID')
+        + 'FROM [z' + @OuputName + '_SalaryPayment] X INNER JOIN HR_tblEmployeeList E ON E.EmployeeID = X.EmployeeID ORDER BY E.EmployeeID')
 GO
 ------------------------------------------------------------------------------------------------------------------------
 -- Payroll (PZ01): each employee at work in the period with an approved salary decision in force at its end, the job

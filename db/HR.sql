@@ -634,11 +634,12 @@ CREATE PROCEDURE HR_spEmployeeJobHistory_Dup @EmpRowID nvarchar(50), @BeginDate 
 AS
     SELECT RowID FROM HR_tblEmployeeJob WHERE EmpRowID = @EmpRowID AND BeginDate = @BeginDate
 GO
--- The rows of an import sheet named as the screen (z<OutputName>_<MenuID>), matched to employees by EmployeeID.
+-- The rows of an import screen's sheet (its Excel template in AP_tblImport, read into z<OutputName>_<SheetName>), matched to
+-- employees by EmployeeID.
 CREATE PROCEDURE HR_spEmployeeJobHistory_Imp @OutputName nvarchar(100)
 AS
     EXEC ('SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, E.EmpRowID, E.EmployeeID, E.EmployeeName, X.DepartmentID, D.BranchID, X.JobTitleID, '
-        + 'T.JobTitleName, X.DecisionNo, X.DecisionDate, X.BeginDate FROM [z' + @OutputName + '_RZU2] X '
+        + 'T.JobTitleName, X.DecisionNo, X.DecisionDate, X.BeginDate FROM [z' + @OutputName + '_EmployeeJob] X '
         + 'INNER JOIN HR_tblEmployeeList E ON E.EmployeeID = X.EmployeeID LEFT JOIN AP_tblDepartmentList D ON D.DepartmentID = X.DepartmentID '
         + 'LEFT JOIN HC_tblJobTitleList T ON T.JobTitleID = X.JobTitleID ORDER BY E.EmployeeID')
 GO
@@ -693,7 +694,7 @@ AS
     EXEC ('SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, E.EmpRowID, E.EmployeeID, E.EmployeeName, J.BranchID, T.JobTitleName, X.DecisionNo, '
         + 'X.EffectDate, X.SalaryID, X.OrglID, X.PITID, X.DayStd, X.WorkHour, X.InsurSalary, X.BasicSalary, X.BonusSalary, X.SalaryRate, '
         + 'X.IncreaseDue, X.iInsurSocial, X.iInsurHealth, X.iInsurJobless, X.iUnionFee, X.iPIT, CONVERT(bit, ISNULL(X.IsJobTrial, 0)) AS IsJobTrial '
-        + 'FROM [z' + @OutputName + '_RZU3] X INNER JOIN HR_tblEmployeeList E ON E.EmployeeID = X.EmployeeID '
+        + 'FROM [z' + @OutputName + '_EmployeeSalary] X INNER JOIN HR_tblEmployeeList E ON E.EmployeeID = X.EmployeeID '
         + 'LEFT JOIN HR_tblEmployeeJob J ON J.RowID = E.JobRowID LEFT JOIN HC_tblJobTitleList T ON T.JobTitleID = J.JobTitleID ORDER BY E.EmployeeID')
 GO
 -- The decisions waiting for approval (RZU5).
@@ -740,7 +741,7 @@ CREATE PROCEDURE HR_spEmployeeFamily_Imp @OutputName nvarchar(100)
 AS
     EXEC ('SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, E.EmpRowID, E.EmployeeID, E.EmployeeName, X.RefName, X.RefRelation, X.BirthDay, '
         + 'X.RefIDCard, X.RefAddress, X.RefTel, X.RefTaxCode, CONVERT(bit, ISNULL(X.IsDependent, 0)) AS IsDependent, X.PeriodID1, X.PeriodID2, '
-        + 'X.Remarks FROM [z' + @OutputName + '_RZU4] X INNER JOIN HR_tblEmployeeList E ON E.EmployeeID = X.EmployeeID ORDER BY E.EmployeeID')
+        + 'X.Remarks FROM [z' + @OutputName + '_EmployeeFamily] X INNER JOIN HR_tblEmployeeList E ON E.EmployeeID = X.EmployeeID ORDER BY E.EmployeeID')
 GO
 CREATE PROCEDURE HR_spEmployeeExp_Get @RowID nvarchar(50)
 AS
@@ -864,7 +865,7 @@ GO
 -- Bank accounts (RZU6 import).
 CREATE PROCEDURE HR_spEmployeeBank_Imp @OutputName nvarchar(100)
 AS
-    EXEC ('SELECT E.EmpRowID, E.EmployeeID, E.EmployeeName, X.BankID, X.BankNo FROM [z' + @OutputName + '_RZU6] X '
+    EXEC ('SELECT E.EmpRowID, E.EmployeeID, E.EmployeeName, X.BankID, X.BankNo FROM [z' + @OutputName + '_EmployeeBank] X '
         + 'INNER JOIN HR_tblEmployeeList E ON E.EmployeeID = X.EmployeeID ORDER BY E.EmployeeID')
 GO
 CREATE PROCEDURE HR_spEmployeeBank_Save @EmpRowID nvarchar(50), @BankID nvarchar(50), @BankNo nvarchar(50)

@@ -63,7 +63,7 @@ INSERT INTO AP_tblSystemList (FillterID, CodeID, CodeName) VALUES
     ('iApp', '0', N'Chưa duyệt'), ('iApp', '1', N'Chờ duyệt'), ('iApp', '2', N'Đã duyệt'),
     ('iData', '0', N'Sổ quản trị'), ('iData', '1', N'Sổ tài chính'), ('iData', '2', N'Sổ tài chính và quản trị'),
     ('DepStyle', '01', N'Khấu hao đường thẳng'),
-    ('Gender', '0', N'Nữ'), ('Gender', '1', N'Nam'),
+    ('Gender', '0', N'Nam'), ('Gender', '1', N'Nữ'),
     ('QuitID', 'Q01', N'Đang làm việc'), ('QuitID', 'Q02', N'Tạm nghỉ'), ('QuitID', 'Q03', N'Đã nghỉ việc')
 GO
 -- The proverbs the start page scrolls.
@@ -7186,4 +7186,79 @@ INSERT INTO AP_tblImport (ImportID, ColumnID, Remarks, ColumnWidth, iType, Sheet
     ('CFI', 'Style', N'Kiểu', 15, 0, 'ItemPro', 16),
     ('CFI', 'SizeID', N'Size', 10, 0, 'ItemPro', 17),
     ('CFI', 'ColorID', N'Màu', 10, 0, 'ItemPro', 18)
+GO
+-- The grids of the allowance dialogs: the employees to pick and those picked (with their dates), the job titles, the
+-- value by shift.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('HRAEMP', 'EmpRowID', N'EmpRowID', 100, 0, 1, 0, NULL, 10),
+    ('HRAEMP', 'EmployeeID', N'Mã nhân viên', 100, 1, 1, 0, NULL, 20),
+    ('HRAEMP', 'EmployeeName', N'Tên nhân viên', 200, 1, 1, 0, NULL, 30),
+    ('HRAEMPD', 'EmpRowID', N'EmpRowID', 100, 0, 1, 0, NULL, 10),
+    ('HRAEMPD', 'EmployeeID', N'Mã nhân viên', 100, 1, 1, 0, NULL, 20),
+    ('HRAEMPD', 'EmployeeName', N'Tên nhân viên', 200, 1, 1, 0, NULL, 30),
+    ('HRAEMPD', 'Date1', N'Từ ngày', 90, 1, 0, 2, NULL, 40),
+    ('HRAEMPD', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 50),
+    ('TPM1JOB', 'JobTitleID', N'Chức danh', 100, 1, 1, 0, NULL, 10),
+    ('TPM1JOB', 'JobTitleName', N'Tên chức danh', 200, 1, 1, 0, NULL, 20),
+    ('HRASH', 'ShiftID', N'Ca', 100, 1, 1, 0, NULL, 10),
+    ('HRASH', 'ShiftName', N'Tên ca', 200, 1, 1, 0, NULL, 20),
+    ('HRASH', 'AllowanceValue', N'Mức phụ cấp', 120, 1, 0, 1, 'B', 30)
+GO
+-- The Excel templates of the HR and payroll imports (JS_frmImport): the sheet each screen's _Imp procedure reads.
+INSERT INTO AP_tblImport (ImportID, ColumnID, Remarks, ColumnWidth, iType, SheetName, iOrder) VALUES
+    ('RZU2', 'EmployeeID', N'Mã nhân viên', 15, 0, 'EmployeeJob', 1),
+    ('RZU2', 'DepartmentID', N'Bộ phận', 15, 0, 'EmployeeJob', 2),
+    ('RZU2', 'JobTitleID', N'Chức danh', 15, 0, 'EmployeeJob', 3),
+    ('RZU2', 'DecisionNo', N'Số quyết định', 20, 0, 'EmployeeJob', 4),
+    ('RZU2', 'DecisionDate', N'Ngày quyết định', 12, 2, 'EmployeeJob', 5),
+    ('RZU2', 'BeginDate', N'Ngày hiệu lực', 12, 2, 'EmployeeJob', 6),
+    ('RZU3', 'EmployeeID', N'Mã nhân viên', 15, 0, 'EmployeeSalary', 1),
+    ('RZU3', 'DecisionNo', N'Số quyết định', 20, 0, 'EmployeeSalary', 2),
+    ('RZU3', 'EffectDate', N'Ngày hiệu lực', 12, 2, 'EmployeeSalary', 3),
+    ('RZU3', 'SalaryID', N'Khoản lương', 15, 0, 'EmployeeSalary', 4),
+    ('RZU3', 'OrglID', N'Loại tiền', 10, 0, 'EmployeeSalary', 5),
+    ('RZU3', 'PITID', N'Biểu thuế TNCN', 15, 0, 'EmployeeSalary', 6),
+    ('RZU3', 'DayStd', N'Ngày công chuẩn', 10, 3, 'EmployeeSalary', 7),
+    ('RZU3', 'WorkHour', N'Giờ công/ngày', 10, 3, 'EmployeeSalary', 8),
+    ('RZU3', 'InsurSalary', N'Lương BH', 15, 3, 'EmployeeSalary', 9),
+    ('RZU3', 'BasicSalary', N'Lương cơ bản', 15, 3, 'EmployeeSalary', 10),
+    ('RZU3', 'BonusSalary', N'Lương thưởng', 15, 3, 'EmployeeSalary', 11),
+    ('RZU3', 'SalaryRate', N'Tỷ lệ hưởng (%)', 10, 3, 'EmployeeSalary', 12),
+    ('RZU3', 'IncreaseDue', N'Tháng đến hẹn tăng lương', 10, 4, 'EmployeeSalary', 13),
+    ('RZU3', 'iInsurSocial', N'BHXH (1/0)', 8, 4, 'EmployeeSalary', 14),
+    ('RZU3', 'iInsurHealth', N'BHYT (1/0)', 8, 4, 'EmployeeSalary', 15),
+    ('RZU3', 'iInsurJobless', N'BHTN (1/0)', 8, 4, 'EmployeeSalary', 16),
+    ('RZU3', 'iUnionFee', N'Công đoàn (1/0)', 8, 4, 'EmployeeSalary', 17),
+    ('RZU3', 'iPIT', N'Thuế TNCN (1/0)', 8, 4, 'EmployeeSalary', 18),
+    ('RZU3', 'IsJobTrial', N'Thử việc (1/0)', 8, 4, 'EmployeeSalary', 19),
+    ('RZU4', 'EmployeeID', N'Mã nhân viên', 15, 0, 'EmployeeFamily', 1),
+    ('RZU4', 'RefName', N'Họ tên thân nhân', 30, 0, 'EmployeeFamily', 2),
+    ('RZU4', 'RefRelation', N'Quan hệ', 15, 0, 'EmployeeFamily', 3),
+    ('RZU4', 'BirthDay', N'Ngày sinh', 12, 2, 'EmployeeFamily', 4),
+    ('RZU4', 'RefIDCard', N'Số CMND', 15, 0, 'EmployeeFamily', 5),
+    ('RZU4', 'RefAddress', N'Địa chỉ', 30, 0, 'EmployeeFamily', 6),
+    ('RZU4', 'RefTel', N'Điện thoại', 15, 0, 'EmployeeFamily', 7),
+    ('RZU4', 'RefTaxCode', N'Mã số thuế', 15, 0, 'EmployeeFamily', 8),
+    ('RZU4', 'IsDependent', N'Người phụ thuộc (1/0)', 8, 4, 'EmployeeFamily', 9),
+    ('RZU4', 'PeriodID1', N'Từ kỳ', 10, 0, 'EmployeeFamily', 10),
+    ('RZU4', 'PeriodID2', N'Đến kỳ', 10, 0, 'EmployeeFamily', 11),
+    ('RZU4', 'Remarks', N'Ghi chú', 30, 0, 'EmployeeFamily', 12),
+    ('RZU6', 'EmployeeID', N'Mã nhân viên', 15, 0, 'EmployeeBank', 1),
+    ('RZU6', 'BankID', N'Ngân hàng', 15, 0, 'EmployeeBank', 2),
+    ('RZU6', 'BankNo', N'Số tài khoản', 20, 0, 'EmployeeBank', 3),
+    ('HPA', 'EmployeeID', N'Mã nhân viên', 15, 0, 'AllowanceDetail', 1),
+    ('HPA', 'AllowanceAmt', N'Số tiền', 15, 3, 'AllowanceDetail', 2),
+    ('HPA', 'Remarks', N'Ghi chú', 30, 0, 'AllowanceDetail', 3),
+    ('HPP', 'EmployeeID', N'Mã nhân viên', 15, 0, 'SalaryPayment', 1),
+    ('HPP', 'PaymentAmt', N'Số tiền', 15, 3, 'SalaryPayment', 2),
+    ('HPP', 'Remarks', N'Ghi chú', 30, 0, 'SalaryPayment', 3)
+GO
+-- The salary decisions waiting for approval (RZU5): whose, which and how much.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('RZU5', 'EmployeeID', N'Mã nhân viên', 100, 1, 1, 0, NULL, 30),
+    ('RZU5', 'EmployeeName', N'Tên nhân viên', 200, 1, 1, 0, NULL, 40),
+    ('RZU5', 'DecisionNo', N'Số quyết định', 100, 1, 1, 0, NULL, 50),
+    ('RZU5', 'EffectDate', N'Ngày hiệu lực', 90, 1, 1, 2, NULL, 60),
+    ('RZU5', 'BasicSalary', N'Lương cơ bản', 120, 1, 1, 1, 'B', 70),
+    ('RZU5', 'InsurSalary', N'Lương BH', 120, 1, 1, 1, 'B', 80)
 GO

@@ -1,4 +1,5 @@
 Imports System.Reflection
+Imports System.Windows.Forms
 Imports Cyvotor.HR
 Imports Cyvotor.Libs
 Imports Xunit
@@ -34,5 +35,116 @@ Public Class HRTests
             _iApp.Value = 1
             Assert.False(_App.Checked)
         End Using
+    End Sub
+End Class
+
+''' <summary>
+''' 020_CyvotorHR's employee records against the SQL Server stand-in, through the screens' own handlers: an employee saved
+''' with the job of its fields' tabs, a salary decision saved and read back by its dialog, and the HR reports'
+''' employees of the session with the decision in force.
+''' </summary>
+Public Class HREmployeeTests
+    Implements IClassFixture(Of SqlServerFixture), IDisposable
+
+    Public Sub New(ByVal _Fixture As SqlServerFixture)
+        AppDomain.CurrentDomain.SetData("DataDirectory", _Fixture.StoreDir)
+        Assert.Equal(0, CInt(Data.JS_sConnectString("")))
+        Common.JS_UserID = "ADMIN" : Common.JS_BranchID = "CN01" : Common.JS_IsAdmin = True
+        Common.JS_IsDesignMode = False
+        Data.JS_fExecuteNonQuery("DELETE FROM AP_tblDepartmentList; DELETE FROM HC_tblJobTitleList; DELETE FROM HC_tblSalaryList; DELETE FROM CF_tblForgList; " &
+            "INSERT INTO AP_tblDepartmentList (DepartmentID, DepartmentName, BranchID) VALUES ('D01', N'Kế toán', 'CN01'); " &
+            "INSERT INTO HC_tblJobTitleList (JobTitleID, JobTitleName) VALUES ('NV', N'Nhân viên'); " &
+            "INSERT INTO HC_tblSalaryList (SalaryID, SalaryName) VALUES ('L01', N'Lương'); INSERT INTO CF_tblForgList (ForgID, ForgName) VALUES ('VND', N'Đồng')")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Common.JS_IsDesignMode = True
+    End Sub
+
+    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+
+    Private Shared Function Ctl(ByVal _Form As Form, ByVal _Name As String) As Control
+        Return _Form.Controls.Find(_Name, True)(0)
+    End Function
+
+    Private Shared Sub Press(ByVal _Form As Form, ByVal _Handler As String)
+        _Form.GetType().GetMethod(_Handler, Flags).Invoke(_Form, New Object() {Nothing, EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Rows(ByVal _SQL As String) As DataRowCollection
+        Return Data.JS_fReturnDataTable(_SQL, False).Rows
+    End Function
+
+    <Fact>
+    Public Sub EmployeeList_SavesTheEmployeeWithTheJobOfItsTabsAndRefusesAnEmptyName()
+        Dim _Allow As New JS_MenuAllow("HRE")
+        Assert.True(_Allow.Allow())
+        Using _Form As New HR_frmEmployeeList With {.MenuAllow = _Allow}
+            _Form.Show()
+            Press(_Form, "Me_Activated")
+            Press(_Form, "JS_ActionBarEmp_AddClick")
+            Ctl(_Form, "txtEmployeeID").Text = "NV01"
+            Ctl(_Form, "txtEmployeeName").Text = "Nguyễn Văn An"
+            CType(Ctl(_Form, "cmbDepartmentID"), JS_ComboEx).Text = "D01"
+            CType(Ctl(_Form, "cmbJobTitleID"), JS_ComboEx).Text = "NV"
+            Press(_Form, "JS_ActionBarEmp_SaveClick")
+            Assert.Equal(CByte(1), _Form.Status)
+
+            Press(_Form, "JS_ActionBarEmp_AddClick")
+            Ctl(_Form, "txtEmployeeID").Text = "NV02"
+            Press(_Form, "JS_ActionBarEmp_SaveClick")
+            Assert.Equal(CByte(2), _Form.Status)
+            Assert.Equal("Dữ liệu này bắt buộc nhập.", Common.AP_Err.GetError(Ctl(_Form, "txtEmployeeName")))
+        End Using
+        Dim _Saved As DataRowCollection = Rows("SELECT E.EmployeeID, J.BranchID, J.DepartmentID, J.JobTitleID FROM HR_tblEmployeeList E " &
+                                                "INNER JOIN HR_tblEmployeeJob J ON J.RowID = E.JobRowID WHERE E.EmployeeID LIKE 'NV%'")
+        Assert.Equal(1, _Saved.Count)
+        Assert.Equal({"NV01", "CN01", "D01", "NV"}, _Saved(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub SalaryDecision_IsSavedAndReadBackByItsDialog()
+        Dim _Allow As New JS_MenuAllow("HRE")
+        Assert.True(_Allow.Allow())
+        Using _Form As New HR_frmEmployeeSalary With {.MenuID = "HRES", .MenuAllow = _Allow, .RowID = "S1", .EmpRowID = "E1", .Status = 2}
+            _Form.Show()
+            Application.DoEvents()
+            Ctl(_Form, "txtDecisionNo").Text = "QDL-01"
+            CType(Ctl(_Form, "cmbSalaryID"), JS_ComboEx).Text = "L01"
+            CType(Ctl(_Form, "cmbOrglID"), JS_ComboEx).Text = "VND"
+            CType(Ctl(_Form, "nudBasicSalary"), JS_NumericUpDown).Value = 10400000
+            Press(_Form, "JS_ActionBar1_SaveClick")
+            Assert.Equal(DialogResult.OK, _Form.DialogResult)
+        End Using
+        Using _Form As New HR_frmEmployeeSalary With {.MenuID = "HRES", .MenuAllow = _Allow, .RowID = "S1", .EmpRowID = "E1", .Status = 1}
+            _Form.Show()
+            Application.DoEvents()
+            Assert.Equal("QDL-01", Ctl(_Form, "txtDecisionNo").Text)
+            Assert.Equal(10400000D, CType(Ctl(_Form, "nudBasicSalary"), JS_NumericUpDown).Value)
+            Assert.True(CType(Ctl(_Form, "chkIsApp"), JS_CheckBox).Checked)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Reports_TakeTheSessionsEmployeesWithTheApprovedDecisionInForce()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblDepartmentList (DepartmentID, DepartmentName, BranchID) VALUES ('D09', N'Kho', 'CN01'); " &
+            "INSERT INTO HR_tblEmployeeList (EmpRowID, JobRowID, EmployeeID, EmployeeName, EnterDate) VALUES " &
+            "('R1', 'RJ1', 'R01', N'Có BH', '2020-01-01'), ('R2', 'RJ2', 'R02', N'Không BH', '2020-01-01'), ('R3', 'RJ3', 'R03', N'Bộ phận khác', '2020-01-01'); " &
+            "INSERT INTO HR_tblEmployeeJob (RowID, EmpRowID, BranchID, DepartmentID, BeginDate) VALUES " &
+            "('RJ1', 'R1', 'CN01', 'D01', '2020-01-01'), ('RJ2', 'R2', 'CN01', 'D01', '2020-01-01'), ('RJ3', 'R3', 'CN01', 'D09', '2020-01-01'); " &
+            "INSERT INTO HR_tblEmployeeSalary (RowID, EmpRowID, EffectDate, iInsurSocial, IncreaseDue, iApp) VALUES " &
+            "('RS1', 'R1', '2025-01-01', 1, 12, 2), ('RS2', 'R2', '2025-01-01', 1, 12, 2), ('RS3', 'R2', '2025-06-01', 0, 0, 2), " &
+            "('RS4', 'R2', '2025-09-01', 1, 0, 1), ('RS5', 'R3', '2025-01-01', 1, 0, 2); " &
+            "INSERT INTO AP_tblSessionList (SessionID, CFID, CodeID) VALUES ('RS', 'BranchID', 'CN01'), ('RS', 'DepartmentID', 'D01')"))
+        Dim _Report = Function(_SP As String, _Names As String(), _Values As Object(), _Table As String) As String()
+                          Assert.True(Data.JS_fExecuteNonQuery(_SP, _Names.Concat({"@SessionID", "@OutputName"}).ToArray(), _Values.Concat({"RS", "T"}).ToArray(), True))
+                          Return Rows("SELECT EmployeeID FROM [zT" & _Table & "] ORDER BY EmployeeID").Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray()
+                      End Function
+        ' The later decision without insurance is in force for R02; the one still waiting for approval is not.
+        Assert.Equal({"R01"}, _Report("HR_rptEmployeeInsur", {"@iOption"}, {1}, "_HR_tmpEmployeeInsur"))
+        Assert.Equal({"R02"}, _Report("HR_rptEmployeeInsur", {"@iOption"}, {2}, "_HR_tmpEmployeeInsur"))
+        Assert.Equal({"R01"}, _Report("HR_rptEmployeeDueSalary", {"@DueDate"}, {#1/1/2026#}, "_HR_tmpEmployeeDueSalary"))
+        Assert.Empty(_Report("HR_rptEmployeeDueSalary", {"@DueDate"}, {#12/31/2025#}, "_HR_tmpEmployeeDueSalary"))
     End Sub
 End Class
