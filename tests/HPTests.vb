@@ -70,7 +70,11 @@ Public Class HPTests
             "('PA3', '2026/11', 'CN01', 'PBL'), ('PA4', '2026/10', 'CN01', 'PPC'); INSERT INTO HP_tblAllowanceDetail (RowID, MRowID, EmpRowID, AllowanceAmt) VALUES " &
             "('PL1', 'PA1', 'P1', 500000), ('PL2', 'PA1', 'P2', 500000), ('PL3', 'PA2', 'P1', 1000000), ('PL4', 'PA3', 'P1', 200000), ('PL5', 'PA4', 'P1', 9000000); " &
             "INSERT INTO HI_tblInsurance (MRowID, PeriodID, BranchID) VALUES ('PI1', '2026/11', 'CN01'); " &
-            "INSERT INTO HI_tblInsuranceDetail (MRowID, EmpRowID, SIAmtEmp, HIAmtEmp, JLAmtEmp, UFAmtEmp) VALUES ('PI1', 'P1', 640000, 120000, 80000, 10000)"))
+            "INSERT INTO HI_tblInsuranceDetail (MRowID, EmpRowID, SIAmtEmp, HIAmtEmp, JLAmtEmp, UFAmtEmp) VALUES ('PI1', 'P1', 640000, 120000, 80000, 10000); " &
+            "INSERT INTO HT_tblItemPrice (MRowID, PriceDate, PeriodID1, PeriodID2, BranchID, iApp) VALUES ('PH1', '2026-01-01', '2026/01', '2026/12', 'CN01', 2), " &
+            "('PH2', '2026-11-01', '2026/11', '2026/11', 'CN01', 1); INSERT INTO HT_tblItemPriceDetail (RowID, MRowID, ItemID, PriceOH) VALUES " &
+            "('PR1', 'PH1', 'SP1', 2000), ('PR2', 'PH2', 'SP1', 9999); INSERT INTO HT_tblItemPrivate (MRowID, PeriodID, BranchID) VALUES ('PV1', '2026/11', 'CN01'); " &
+            "INSERT INTO HT_tblItemPrivateDetail (RowID, MRowID, EmpRowID, ItemID, Quantity) VALUES ('PW1', 'PV1', 'P2', 'SP1', 100)"))
         ' The advance of the 15th pays the days of the timesheets dated by then.
         Dim _Advance As DataTable = Data.JS_fReturnDataTable("HP_spSalaryPayment_Load", {"@PeriodID", "@BranchID", "@AdvanceDate", "@IsAdvance"},
                                                              {"2026/11", "CN01", #11/15/2026#, True}, True)
@@ -84,8 +88,8 @@ Public Class HPTests
         ' 400,000 a day for 22 days, 4 hours at 150% of 50,000, the fixed bonus for 22 of 26 days, the lunch and the bonus added.
         Assert.Equal({8800000D, 300000D, 880000D, 1500000D, 11480000D}, {"SalaryOH", "SalaryOT", "SalaryBonus", "AllowanceAmt", "IncomeGross"}.Select(Function(c) CDec(_Pay(c))).ToArray())
         Assert.Equal({840000D, 10000D, 200000D, 10430000D, 4400000D, 6030000D}, {"InsurAmt", "UnionAmt", "ExceptionAmt", "IncomeNET", "AdvanceAmt", "PaymentAmt"}.Select(Function(c) CDec(_Pay(c))).ToArray())
-        ' A decision without standard days takes the HR setup's.
-        Assert.Equal(6500000D, CDec(Rows("SELECT IncomeGross FROM HP_tblSalaryMaster WHERE PeriodID='2026/11' AND EmpRowID='P2'")(0)(0)))
+        ' A decision without standard days takes the HR setup's; piece-rate work is paid at the approved price list's price.
+        Assert.Equal(6700000D, CDec(Rows("SELECT IncomeGross FROM HP_tblSalaryMaster WHERE PeriodID='2026/11' AND EmpRowID='P2'")(0)(0)))
 
         ' The payslip of the period: the pay, the allowances that add, the deductions and the payments.
         Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblSessionList (SessionID, CFID, CodeID) VALUES ('PS', 'BranchID', 'CN01'), ('PS', 'DepartmentID', 'D01')"))
