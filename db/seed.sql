@@ -63,7 +63,7 @@ INSERT INTO AP_tblSystemList (FillterID, CodeID, CodeName) VALUES
     ('iApp', '0', N'Chưa duyệt'), ('iApp', '1', N'Chờ duyệt'), ('iApp', '2', N'Đã duyệt'),
     ('iData', '0', N'Sổ quản trị'), ('iData', '1', N'Sổ tài chính'), ('iData', '2', N'Sổ tài chính và quản trị'),
     ('DepStyle', '01', N'Khấu hao đường thẳng'),
-    ('Gender', '0', N'Nữ'), ('Gender', '1', N'Nam'),
+    ('Gender', '0', N'Nam'), ('Gender', '1', N'Nữ'),
     ('QuitID', 'Q01', N'Đang làm việc'), ('QuitID', 'Q02', N'Tạm nghỉ'), ('QuitID', 'Q03', N'Đã nghỉ việc')
 GO
 -- The proverbs the start page scrolls.
@@ -7087,6 +7087,19 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('PO', 'Selected', N'Chọn', 30, 0, 0, 4, NULL, 0), ('PI', 'Selected', N'Chọn', 30, 0, 0, 4, NULL, 0)
 GO
 
+-- The codes of the HR and payroll screens: to whom an allowance applies (T01 every employee of its branch, T02 and T04
+-- the employees listed for it, T03 its job titles), how its value counts (a month, a day worked, a percent of the
+-- basic salary), whether it goes by shift, how it prints and counts on the payslip (PC allowance and TG bonus add, BL
+-- deducts), contract kinds and blood groups.
+INSERT INTO AP_tblSystemList (FillterID, CodeID, CodeName) VALUES
+    ('ApplyID', 'T01', N'Tất cả nhân viên'), ('ApplyID', 'T02', N'Theo nhân viên'), ('ApplyID', 'T03', N'Theo chức danh'),
+    ('ApplyID', 'T04', N'Theo nhân viên (thời hạn)'),
+    ('AllowanceValueID', 'V01', N'Số tiền/tháng'), ('AllowanceValueID', 'V02', N'Số tiền/ngày công'), ('AllowanceValueID', 'V03', N'% lương cơ bản'),
+    ('AllowanceShift', 'V09', N'Không theo ca'), ('AllowanceShift', 'V01', N'Theo ca'),
+    ('PrintID', 'PC', N'Phụ cấp'), ('PrintID', 'TG', N'Thưởng'), ('PrintID', 'BL', N'Biệt lệ (khấu trừ)'),
+    ('ContractID', 'HD01', N'Hợp đồng thử việc'), ('ContractID', 'HD02', N'Hợp đồng có thời hạn'), ('ContractID', 'HD03', N'Hợp đồng không thời hạn'),
+    ('Blood', 'A', N'Nhóm A'), ('Blood', 'B', N'Nhóm B'), ('Blood', 'AB', N'Nhóm AB'), ('Blood', 'O', N'Nhóm O')
+GO
 -- The print layout of the master lists (001: each list's Print opens MenuFR.JS_MenuFR with its MenuID as ReportID and the
 -- grid's query as SQL): one plain layout listing the rows (data source CYVOTOR) under the branch and the list's name, kept
 -- in the row itself (IsSource) and written to Report\CF\CF_List.frx when printed.
@@ -7145,6 +7158,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('TPM1EMP', 'DepartmentID', N'Bộ phận', 80, 1, 1, 0, NULL, 50),
     ('TPM1EMP', 'JobTitleID', N'Chức danh', 80, 1, 1, 0, NULL, 60),
     ('TPM1EMP', 'JoinDate', N'Ngày vào làm', 90, 1, 1, 2, NULL, 70)
+GO
 -- The required-fields setup grid (Libs JS_frmControlRequire, SearchID CTRQ); DataType 4 check box.
 INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsReadOnly, DataType, GridColOrder) VALUES
     ('CTRQ', 'ControlName', N'Ô nhập', 200, 1, 0, 1),
@@ -7198,6 +7212,58 @@ INSERT INTO AP_tblDictionary (ColumnID, ColumnNameVN, ColumnNameEG, iDataType) V
     ('StoreID', N'Mã kho', N'Store', 1),
     ('LocationID', N'Mã vị trí', N'Location', 1)
 GO
+-- Where the employee screen finds a salary decision's state (JS_Entry "HRS": approved or locked ones are not deleted).
+INSERT INTO AP_tblAutomaticSetup (RunID, MasterTable, PrimaryID, MRowID, AutomaticText, CodeID) VALUES
+    ('HRS', 'HR_tblEmployeeSalary', 'DecisionNo', 'RowID', 'AutomaticText', 'HRS')
+GO
+-- The print layout of the HR and payroll reports and prints (ReportID as each screen names it): one plain layout listing the
+-- rows of its data sources (CYVOTOR, and DT1-DT3 where the screen gives more queries), kept in the row itself (IsSource)
+-- and written to Report\HR\HR_List.frx when printed.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder) VALUES
+    ('HR.RE1', 'RE1', N'Danh sách nhân viên đang làm', 'HR', 'HR_List.frx', 1,
+    0x3C3F786D6C2076657273696F6E3D22312E302220656E636F64696E673D227574662D38223F3E3C5265706F72743E3C44696374696F6E6172793E3C4D7353716C44617461436F6E6E656374696F6E204E616D653D22436F6E6E656374696F6E2220436F6E6E656374696F6E537472696E673D22223E3C5461626C6544617461536F75726365204E616D653D224359564F544F522220416C6961733D224359564F544F52222F3E3C5461626C6544617461536F75726365204E616D653D224454312220416C6961733D22445431222F3E3C5461626C6544617461536F75726365204E616D653D224454322220416C6961733D22445432222F3E3C5461626C6544617461536F75726365204E616D653D224454332220416C6961733D22445433222F3E3C2F4D7353716C44617461436F6E6E656374696F6E3E3C2F44696374696F6E6172793E3C5265706F727450616765204E616D653D225061676531223E3C5265706F72745469746C6542616E64204E616D653D225265706F72745469746C6531223E3C546578744F626A656374204E616D653D2254657874312220546578743D225B4272616E63684E616D655D222F3E3C546578744F626A656374204E616D653D2254657874322220546578743D225B5265706F72744E616D655D222F3E3C2F5265706F72745469746C6542616E643E3C4461746142616E64204E616D653D224461746131222044617461536F757263653D224359564F544F52222F3E3C4461746142616E64204E616D653D224461746132222044617461536F757263653D22445431222F3E3C4461746142616E64204E616D653D224461746133222044617461536F757263653D22445432222F3E3C4461746142616E64204E616D653D224461746134222044617461536F757263653D22445433222F3E3C2F5265706F7274506167653E3C2F5265706F72743E, 0)
+GO
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'HR.' + V.ReportID, V.ReportID, V.ReportName, 'HR', 'HR_List.frx', 1, F.FileSource, 0
+FROM AP_tblFastReportList F INNER JOIN (
+    SELECT 'RE2.1' AS ReportID, N'Thâm niên (từ ngày vào làm)' AS ReportName
+    UNION ALL SELECT 'RE2.2' AS ReportID, N'Thâm niên (từ ngày chính thức)' AS ReportName
+    UNION ALL SELECT 'RE3.1' AS ReportID, N'Nhân viên tham gia BH' AS ReportName
+    UNION ALL SELECT 'RE3.2' AS ReportID, N'Nhân viên không tham gia BH' AS ReportName
+    UNION ALL SELECT 'RE4.1' AS ReportID, N'Nhân viên bị tính thuế TNCN' AS ReportName
+    UNION ALL SELECT 'RE4.2' AS ReportID, N'Nhân viên không bị tính thuế TNCN' AS ReportName
+    UNION ALL SELECT 'RE5' AS ReportID, N'Nhân viên đến hẹn tăng lương' AS ReportName
+    UNION ALL SELECT 'RE6' AS ReportID, N'Nhân viên hết hạn thử việc' AS ReportName
+    UNION ALL SELECT 'RE7' AS ReportID, N'Nhân viên hết hạn hợp đồng' AS ReportName
+    UNION ALL SELECT 'HRES' AS ReportID, N'Quyết định lương' AS ReportName
+    UNION ALL SELECT 'HREQ' AS ReportID, N'Quyết định thôi việc' AS ReportName
+    UNION ALL SELECT 'RE10' AS ReportID, N'Nhân viên đến ngày sinh nhật' AS ReportName
+    UNION ALL SELECT 'RE11.1' AS ReportID, N'Nhân viên tham gia Công đoàn' AS ReportName
+    UNION ALL SELECT 'RE11.2' AS ReportID, N'Nhân viên không tham gia Công đoàn' AS ReportName
+    UNION ALL SELECT 'HRA' AS ReportID, N'Danh mục phụ cấp' AS ReportName
+    UNION ALL SELECT 'HREC' AS ReportID, N'Hợp đồng lao động' AS ReportName
+    UNION ALL SELECT 'PY21' AS ReportID, N'Bảng lương' AS ReportName
+    UNION ALL SELECT 'PY221' AS ReportID, N'Bảng tính lương thời gian (tổng hợp)' AS ReportName
+    UNION ALL SELECT 'PY222' AS ReportID, N'Bảng tính lương thời gian (chi tiết)' AS ReportName
+    UNION ALL SELECT 'PY231' AS ReportID, N'Bảng tính lương sản phẩm (tổng hợp)' AS ReportName
+    UNION ALL SELECT 'PY232' AS ReportID, N'Bảng tính lương sản phẩm (chi tiết)' AS ReportName
+    UNION ALL SELECT 'PY24' AS ReportID, N'Phiếu thanh toán lương' AS ReportName
+    UNION ALL SELECT 'PY251' AS ReportID, N'Bảng tính lương TG+SP (tổng hợp)' AS ReportName
+    UNION ALL SELECT 'PY252' AS ReportID, N'Bảng tính lương TG+SP (chi tiết)' AS ReportName
+    UNION ALL SELECT 'PY05' AS ReportID, N'Thanh toán lương qua ngân hàng' AS ReportName
+    UNION ALL SELECT 'PY11' AS ReportID, N'Thanh toán lương tiền mặt' AS ReportName
+    UNION ALL SELECT 'PY06' AS ReportID, N'Tạm ứng lương' AS ReportName
+    UNION ALL SELECT 'PY071' AS ReportID, N'Bảng kê phụ cấp (tổng hợp)' AS ReportName
+    UNION ALL SELECT 'PY072' AS ReportID, N'Bảng kê phụ cấp (chi tiết)' AS ReportName
+    UNION ALL SELECT 'PY081' AS ReportID, N'Bảng kê biệt lệ (tổng hợp)' AS ReportName
+    UNION ALL SELECT 'PY082' AS ReportID, N'Bảng kê biệt lệ (chi tiết)' AS ReportName
+    UNION ALL SELECT 'PY10' AS ReportID, N'Lương còn phải trả' AS ReportName
+    UNION ALL SELECT 'PY97.1' AS ReportID, N'Lương thấp hơn lương BH' AS ReportName
+    UNION ALL SELECT 'PY97.2' AS ReportID, N'Lương từ lương BH trở lên' AS ReportName
+    UNION ALL SELECT 'PY98' AS ReportID, N'Phân tích lương' AS ReportName
+    UNION ALL SELECT 'PY99' AS ReportID, N'Bảng lương bình quân' AS ReportName
+    UNION ALL SELECT 'HPA' AS ReportID, N'Điều chỉnh phụ cấp' AS ReportName
+) V ON F.RowID = 'HR.RE1'
 -- The Excel templates of the master lists' imports (JS_frmImport): the sheet becomes z<OutputName>_<SheetName>, which
 -- CF_spCostList_Imp (CostList) and CF_spItemPro_Imp1/_Imp2 (ItemPro) read.
 INSERT INTO AP_tblImport (ImportID, ColumnID, Remarks, ColumnWidth, iType, SheetName, iOrder) VALUES
@@ -7411,4 +7477,78 @@ FROM (SELECT 'II' AS MenuID UNION ALL SELECT 'IE' UNION ALL SELECT 'IT') M CROSS
     UNION ALL SELECT 'InvCost', N'Đơn giá', 12, 3, 7, 'II,IE'
     UNION ALL SELECT 'Remarks', N'Ghi chú', 40, 0, 8, 'II,IE,IT') C
 WHERE C.Kinds LIKE '%' + M.MenuID + '%'
+-- The grids of the allowance dialogs: the employees to pick and those picked (with their dates), the job titles, the
+-- value by shift.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('HRAEMP', 'EmpRowID', N'EmpRowID', 100, 0, 1, 0, NULL, 10),
+    ('HRAEMP', 'EmployeeID', N'Mã nhân viên', 100, 1, 1, 0, NULL, 20),
+    ('HRAEMP', 'EmployeeName', N'Tên nhân viên', 200, 1, 1, 0, NULL, 30),
+    ('HRAEMPD', 'EmpRowID', N'EmpRowID', 100, 0, 1, 0, NULL, 10),
+    ('HRAEMPD', 'EmployeeID', N'Mã nhân viên', 100, 1, 1, 0, NULL, 20),
+    ('HRAEMPD', 'EmployeeName', N'Tên nhân viên', 200, 1, 1, 0, NULL, 30),
+    ('HRAEMPD', 'Date1', N'Từ ngày', 90, 1, 0, 2, NULL, 40),
+    ('HRAEMPD', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 50),
+    ('TPM1JOB', 'JobTitleID', N'Chức danh', 100, 1, 1, 0, NULL, 10),
+    ('TPM1JOB', 'JobTitleName', N'Tên chức danh', 200, 1, 1, 0, NULL, 20),
+    ('HRASH', 'ShiftID', N'Ca', 100, 1, 1, 0, NULL, 10),
+    ('HRASH', 'ShiftName', N'Tên ca', 200, 1, 1, 0, NULL, 20),
+    ('HRASH', 'AllowanceValue', N'Mức phụ cấp', 120, 1, 0, 1, 'B', 30)
+GO
+-- The Excel templates of the HR and payroll imports (JS_frmImport): the sheet each screen's _Imp procedure reads.
+INSERT INTO AP_tblImport (ImportID, ColumnID, Remarks, ColumnWidth, iType, SheetName, iOrder) VALUES
+    ('RZU2', 'EmployeeID', N'Mã nhân viên', 15, 0, 'EmployeeJob', 1),
+    ('RZU2', 'DepartmentID', N'Bộ phận', 15, 0, 'EmployeeJob', 2),
+    ('RZU2', 'JobTitleID', N'Chức danh', 15, 0, 'EmployeeJob', 3),
+    ('RZU2', 'DecisionNo', N'Số quyết định', 20, 0, 'EmployeeJob', 4),
+    ('RZU2', 'DecisionDate', N'Ngày quyết định', 12, 2, 'EmployeeJob', 5),
+    ('RZU2', 'BeginDate', N'Ngày hiệu lực', 12, 2, 'EmployeeJob', 6),
+    ('RZU3', 'EmployeeID', N'Mã nhân viên', 15, 0, 'EmployeeSalary', 1),
+    ('RZU3', 'DecisionNo', N'Số quyết định', 20, 0, 'EmployeeSalary', 2),
+    ('RZU3', 'EffectDate', N'Ngày hiệu lực', 12, 2, 'EmployeeSalary', 3),
+    ('RZU3', 'SalaryID', N'Khoản lương', 15, 0, 'EmployeeSalary', 4),
+    ('RZU3', 'OrglID', N'Loại tiền', 10, 0, 'EmployeeSalary', 5),
+    ('RZU3', 'PITID', N'Biểu thuế TNCN', 15, 0, 'EmployeeSalary', 6),
+    ('RZU3', 'DayStd', N'Ngày công chuẩn', 10, 3, 'EmployeeSalary', 7),
+    ('RZU3', 'WorkHour', N'Giờ công/ngày', 10, 3, 'EmployeeSalary', 8),
+    ('RZU3', 'InsurSalary', N'Lương BH', 15, 3, 'EmployeeSalary', 9),
+    ('RZU3', 'BasicSalary', N'Lương cơ bản', 15, 3, 'EmployeeSalary', 10),
+    ('RZU3', 'BonusSalary', N'Lương thưởng', 15, 3, 'EmployeeSalary', 11),
+    ('RZU3', 'SalaryRate', N'Tỷ lệ hưởng (%)', 10, 3, 'EmployeeSalary', 12),
+    ('RZU3', 'IncreaseDue', N'Tháng đến hẹn tăng lương', 10, 4, 'EmployeeSalary', 13),
+    ('RZU3', 'iInsurSocial', N'BHXH (1/0)', 8, 4, 'EmployeeSalary', 14),
+    ('RZU3', 'iInsurHealth', N'BHYT (1/0)', 8, 4, 'EmployeeSalary', 15),
+    ('RZU3', 'iInsurJobless', N'BHTN (1/0)', 8, 4, 'EmployeeSalary', 16),
+    ('RZU3', 'iUnionFee', N'Công đoàn (1/0)', 8, 4, 'EmployeeSalary', 17),
+    ('RZU3', 'iPIT', N'Thuế TNCN (1/0)', 8, 4, 'EmployeeSalary', 18),
+    ('RZU3', 'IsJobTrial', N'Thử việc (1/0)', 8, 4, 'EmployeeSalary', 19),
+    ('RZU4', 'EmployeeID', N'Mã nhân viên', 15, 0, 'EmployeeFamily', 1),
+    ('RZU4', 'RefName', N'Họ tên thân nhân', 30, 0, 'EmployeeFamily', 2),
+    ('RZU4', 'RefRelation', N'Quan hệ', 15, 0, 'EmployeeFamily', 3),
+    ('RZU4', 'BirthDay', N'Ngày sinh', 12, 2, 'EmployeeFamily', 4),
+    ('RZU4', 'RefIDCard', N'Số CMND', 15, 0, 'EmployeeFamily', 5),
+    ('RZU4', 'RefAddress', N'Địa chỉ', 30, 0, 'EmployeeFamily', 6),
+    ('RZU4', 'RefTel', N'Điện thoại', 15, 0, 'EmployeeFamily', 7),
+    ('RZU4', 'RefTaxCode', N'Mã số thuế', 15, 0, 'EmployeeFamily', 8),
+    ('RZU4', 'IsDependent', N'Người phụ thuộc (1/0)', 8, 4, 'EmployeeFamily', 9),
+    ('RZU4', 'PeriodID1', N'Từ kỳ', 10, 0, 'EmployeeFamily', 10),
+    ('RZU4', 'PeriodID2', N'Đến kỳ', 10, 0, 'EmployeeFamily', 11),
+    ('RZU4', 'Remarks', N'Ghi chú', 30, 0, 'EmployeeFamily', 12),
+    ('RZU6', 'EmployeeID', N'Mã nhân viên', 15, 0, 'EmployeeBank', 1),
+    ('RZU6', 'BankID', N'Ngân hàng', 15, 0, 'EmployeeBank', 2),
+    ('RZU6', 'BankNo', N'Số tài khoản', 20, 0, 'EmployeeBank', 3),
+    ('HPA', 'EmployeeID', N'Mã nhân viên', 15, 0, 'AllowanceDetail', 1),
+    ('HPA', 'AllowanceAmt', N'Số tiền', 15, 3, 'AllowanceDetail', 2),
+    ('HPA', 'Remarks', N'Ghi chú', 30, 0, 'AllowanceDetail', 3),
+    ('HPP', 'EmployeeID', N'Mã nhân viên', 15, 0, 'SalaryPayment', 1),
+    ('HPP', 'PaymentAmt', N'Số tiền', 15, 3, 'SalaryPayment', 2),
+    ('HPP', 'Remarks', N'Ghi chú', 30, 0, 'SalaryPayment', 3)
+GO
+-- The salary decisions waiting for approval (RZU5): whose, which and how much.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('RZU5', 'EmployeeID', N'Mã nhân viên', 100, 1, 1, 0, NULL, 30),
+    ('RZU5', 'EmployeeName', N'Tên nhân viên', 200, 1, 1, 0, NULL, 40),
+    ('RZU5', 'DecisionNo', N'Số quyết định', 100, 1, 1, 0, NULL, 50),
+    ('RZU5', 'EffectDate', N'Ngày hiệu lực', 90, 1, 1, 2, NULL, 60),
+    ('RZU5', 'BasicSalary', N'Lương cơ bản', 120, 1, 1, 1, 'B', 70),
+    ('RZU5', 'InsurSalary', N'Lương BH', 120, 1, 1, 1, 'B', 80)
 GO
