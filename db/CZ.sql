@@ -79,3 +79,96 @@ BEGIN
     EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @MRowID
 END
 GO
+-- The asset documents listed under @SessionID (AP_DocumentList, CFID MRowID), one row per line with the document's header
+-- and its object: purchases and returns (..._CZ_tmpNewAsset), liquidations (..._CZ_tmpLiquidation) and transfers
+-- (..._CZ_tmpAssetTransfer); kept through FA_spReportOut.
+CREATE PROCEDURE CZ_rptNewAsset @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, B.BranchName, G.MemoVN, G.ObjectID, O.ObjectName, O.Address, O.TAXCode,
+        G.InvSeri, G.InvNo, G.InvDate, G.OrglID, G.OrglRate, D.iRow, D.AssetID, A.AssetName, D.CardNo, D.InvQty, D.InvUnit, D.BaseAmtBefDisc,
+        D.BaseAmtDisc, D.ExciseBaseAmt, D.ImpTaxBaseAmt, D.VATID, D.BaseAmtBefVAT, D.BaseAmtVAT, D.BaseAmtAftVAT, D.FAAcctID, D.FALife,
+        D.DepartmentID, D.UsedDate, D.Remarks
+    INTO #rpt
+    FROM FA_tblNewAsset G INNER JOIN FA_tblNewAssetDetail D ON D.MRowID = G.MRowID LEFT JOIN FA_tblAssetList A ON A.AssetID = D.AssetID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID LEFT JOIN AP_tblBranchList B ON B.BranchID = G.BranchID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    EXEC FA_spReportOut @OutputName, '_CZ_tmpNewAsset'
+END
+GO
+CREATE PROCEDURE CZ_rptLiquidation @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, B.BranchName, G.MemoVN, G.ObjectID, O.ObjectName, O.Address, O.TAXCode,
+        G.InvSeri, G.InvNo, G.InvDate, D.iRow, D.CardID, C.CardNo, C.AssetID, C.AssetName, D.FAAmt, D.DepAmt, D.FAAmt - D.DepAmt AS RemainAmt,
+        D.InvQty, D.InvUnit, D.VATID, D.BaseAmtBefVAT, D.BaseAmtVAT, D.BaseAmtAftVAT, D.Remarks
+    INTO #rpt
+    FROM FA_tblLiquidation G INNER JOIN FA_tblLiquidationDetail D ON D.MRowID = G.MRowID LEFT JOIN FA_tblCardList C ON C.CardID = D.CardID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID LEFT JOIN AP_tblBranchList B ON B.BranchID = G.BranchID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    EXEC FA_spReportOut @OutputName, '_CZ_tmpLiquidation'
+END
+GO
+CREATE PROCEDURE CZ_rptAssetTransfer @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, B.BranchName, G.MemoVN, D.iRow, D.CardID, C.CardNo, C.AssetID, C.AssetName,
+        D.DepartmentID1, P1.DepartmentName AS DepartmentName1, D.UserID1, D.DepartmentID2, P2.DepartmentName AS DepartmentName2, D.UserID2,
+        D.Remarks
+    INTO #rpt
+    FROM FA_tblAssetTransfer G INNER JOIN FA_tblAssetTransferDetail D ON D.MRowID = G.MRowID LEFT JOIN FA_tblCardList C ON C.CardID = D.CardID
+        LEFT JOIN AP_tblDepartmentList P1 ON P1.DepartmentID = D.DepartmentID1 LEFT JOIN AP_tblDepartmentList P2 ON P2.DepartmentID = D.DepartmentID2
+        LEFT JOIN AP_tblBranchList B ON B.BranchID = G.BranchID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    EXEC FA_spReportOut @OutputName, '_CZ_tmpAssetTransfer'
+END
+GO
+-- A maintenance plan, result or running-hour sheet @MRowID: its header with the machine (..._CZ_tmpMaintenancePlan1,
+-- ..._CZ_tmpMaintenanceResult1) and its lines with the items' names (...2); the running hours, one row a machine
+-- (..._CZ_tmpRunningHour); kept through FM_spReportOut.
+CREATE PROCEDURE CZ_rptMaintenancePlan @MRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT P.MRowID, P.AssetID, A.AssetName, A.ModelID, M.ModelName, P.PeriodID, P.PlanDate1, P.PlanDate2, P.BranchID, B.BranchName, P.MemoVN,
+        P.IsException
+    INTO #rpt
+    FROM FM_tblMaintenancePlan P LEFT JOIN FM_tblAssetList A ON A.AssetID = P.AssetID LEFT JOIN FM_tblModelList M ON M.ModelID = A.ModelID
+        LEFT JOIN AP_tblBranchList B ON B.BranchID = P.BranchID
+    WHERE P.MRowID = @MRowID
+    EXEC FM_spReportOut @OutputName, '_CZ_tmpMaintenancePlan1'
+    DROP TABLE #rpt
+    SELECT D.MRowID, D.iRow, D.DetailID, L.DetailName, D.PlanDate, D.PlanHour, D.ExecutorID, D.DepartmentID, D.Remarks INTO #rpt
+    FROM FM_tblMaintenancePlanDetail D LEFT JOIN FM_tblDetailList L ON L.DetailID = D.DetailID WHERE D.MRowID = @MRowID ORDER BY D.PlanDate, D.iRow
+    EXEC FM_spReportOut @OutputName, '_CZ_tmpMaintenancePlan2'
+END
+GO
+CREATE PROCEDURE CZ_rptMaintenanceResult @MRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT R.MRowID, R.AssetID, A.AssetName, A.ModelID, M.ModelName, R.InputDate, R.PeriodID, R.BranchID, B.BranchName, R.MemoVN
+    INTO #rpt
+    FROM FM_tblMaintenanceResult R LEFT JOIN FM_tblAssetList A ON A.AssetID = R.AssetID LEFT JOIN FM_tblModelList M ON M.ModelID = A.ModelID
+        LEFT JOIN AP_tblBranchList B ON B.BranchID = R.BranchID
+    WHERE R.MRowID = @MRowID
+    EXEC FM_spReportOut @OutputName, '_CZ_tmpMaintenanceResult1'
+    DROP TABLE #rpt
+    SELECT D.MRowID, D.iRow, D.DetailID, L.DetailName, D.ResultDate, D.ResultHour, D.ExecutorID, D.DepartmentID, D.Remarks INTO #rpt
+    FROM FM_tblMaintenanceResultDetail D LEFT JOIN FM_tblDetailList L ON L.DetailID = D.DetailID WHERE D.MRowID = @MRowID
+    ORDER BY D.ResultDate, D.iRow
+    EXEC FM_spReportOut @OutputName, '_CZ_tmpMaintenanceResult2'
+END
+GO
+CREATE PROCEDURE CZ_rptRunningHour @MRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT H.MRowID, H.RunDate, H.PeriodID, H.BranchID, B.BranchName, H.MemoVN, D.AssetID, A.AssetName, D.RunHour, D.Remark
+    INTO #rpt
+    FROM FM_tblRunningHour H INNER JOIN FM_tblRunningHourDetail D ON D.MRowID = H.MRowID LEFT JOIN FM_tblAssetList A ON A.AssetID = D.AssetID
+        LEFT JOIN AP_tblBranchList B ON B.BranchID = H.BranchID
+    WHERE H.MRowID = @MRowID ORDER BY D.AssetID
+    EXEC FM_spReportOut @OutputName, '_CZ_tmpRunningHour'
+END
+GO

@@ -7082,3 +7082,52 @@ INSERT INTO AP_tblDictionary (ColumnID, ColumnNameVN, ColumnNameEG, iDataType) V
     ('StoreID', N'Mã kho', N'Store', 1),
     ('LocationID', N'Mã vị trí', N'Location', 1)
 GO
+-- The asset statuses (FA_tblStatusList, which no screen keeps): '09' is the status of the cards no longer held, which
+-- liquidations and returns give and the pick dialogs leave out (StatusID < '09').
+INSERT INTO FA_tblStatusList (StatusID, StatusName) VALUES
+    ('01', N'Đang sử dụng'), ('02', N'Chưa sử dụng'), ('03', N'Hỏng chờ sửa chữa'), ('09', N'Đã thanh lý, trả lại')
+GO
+-- The pick lists of 018 and 027: the cards to adjust, liquidate or move (FAB), the purchase lines to return (FNFUD), the
+-- prepaid journal lines to allocate (FCG), the running hours' lines (FMHD) and the parts of a maintenance item (FMRJ).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('FAB', 'Selected', N'Chọn', 40, 1, 0, 4, NULL, 10),
+    ('FAB', 'CardID', N'Card ID', 100, 0, 1, 0, NULL, 20),
+    ('FAB', 'CardNo', N'Số thẻ', 100, 1, 1, 0, NULL, 30),
+    ('FAB', 'AssetID', N'Mã tài sản', 100, 1, 1, 0, NULL, 40),
+    ('FAB', 'AssetName', N'Tên tài sản', 200, 1, 1, 0, NULL, 50),
+    ('FAB', 'BranchID', N'Chi nhánh', 80, 1, 1, 0, NULL, 60),
+    ('FAB', 'DepartmentID', N'Bộ phận', 100, 1, 1, 0, NULL, 70),
+    ('FAB', 'UserID', N'Người dùng', 100, 1, 1, 0, NULL, 80),
+    ('FAB', 'StatusID', N'Trạng thái', 80, 1, 1, 0, NULL, 90),
+    ('FAB', 'FAAmt', N'Nguyên giá', 100, 1, 1, 1, 'B', 100),
+    ('FAB', 'DepAmt', N'Đã khấu hao', 100, 1, 1, 1, 'B', 110),
+    ('FAB', 'FALife', N'Số kỳ KH', 80, 1, 1, 1, NULL, 120),
+    ('FAB', 'DepLife', N'Số kỳ đã KH', 80, 1, 1, 1, NULL, 130),
+    ('FNFUD', 'Selected', N'Chọn', 40, 1, 0, 4, NULL, 10),
+    ('FNFUD', 'AssetID', N'Mã tài sản', 100, 1, 1, 0, NULL, 20),
+    ('FNFUD', 'AssetName', N'Tên tài sản', 200, 1, 1, 0, NULL, 30),
+    ('FNFUD', 'CardNo', N'Số thẻ', 100, 1, 1, 0, NULL, 40),
+    ('FNFUD', 'InvQty', N'Số lượng', 80, 1, 1, 1, 'Q', 50),
+    ('FNFUD', 'BaseAmtBefVAT', N'Trước thuế', 100, 1, 1, 1, 'B', 60),
+    ('FNFUD', 'BaseAmtVAT', N'Tiền thuế', 100, 1, 1, 1, 'B', 70),
+    ('FNFUD', 'BaseAmtAftVAT', N'Tổng cộng', 100, 1, 1, 1, 'B', 80),
+    ('FCG', 'Selected', N'Chọn', 40, 1, 0, 4, NULL, 10),
+    ('FCG', 'DocumentID', N'Số chứng từ', 100, 1, 1, 0, NULL, 20),
+    ('FCG', 'DocumentDate', N'Ngày chứng từ', 90, 1, 1, 2, NULL, 30),
+    ('FCG', 'BranchID', N'Chi nhánh', 80, 1, 1, 0, NULL, 40),
+    ('FCG', 'AccountID', N'Tài khoản', 80, 1, 1, 0, NULL, 50),
+    ('FCG', 'MemoVN', N'Diễn giải', 200, 1, 1, 0, NULL, 60),
+    ('FCG', 'PreAmt', N'Số tiền', 100, 1, 1, 1, 'B', 70),
+    ('FCG', 'AlloLife', N'Số kỳ phân bổ', 80, 1, 0, 1, NULL, 80),
+    ('FCG', 'ExpAcctID', N'TK chi phí', 80, 1, 0, 0, NULL, 90),
+    ('FMHD', 'RunHour', N'Số giờ chạy', 100, 1, 0, 1, 'Q', 20),
+    ('FMHD', 'Remark', N'Ghi chú', 200, 1, 0, 0, NULL, 30),
+    ('FMRJ', 'JobName', N'Công việc', 200, 1, 0, 0, NULL, 10),
+    ('FMRJ', 'PartID', N'Mã phụ tùng', 100, 1, 0, 5, NULL, 20),
+    ('FMRJ', 'PartName', N'Tên phụ tùng', 200, 1, 0, 0, NULL, 30),
+    ('FMRJ', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 40),
+    ('FMRJ', 'InvQty', N'Số lượng', 80, 1, 0, 1, 'Q', 50),
+    ('FMRJ', 'SpotID', N'Vị trí', 100, 1, 0, 5, NULL, 60),
+    ('FMRJ', 'IsResulted', N'Đã làm', 60, 1, 0, 4, NULL, 70),
+    ('FMRJ', 'Remarks', N'Ghi chú', 200, 1, 0, 0, NULL, 80)
+GO

@@ -2,7 +2,7 @@ Imports Cyvotor.Libs
 Imports System.Data.SqlClient
 
 ' Picks the prepaid costs that are not in the register yet (FA_spPrecostGet_Find) and registers the
-' ticked ones (FA_spPrecostList_Save) with the allocation life typed on their line.
+' ticked ones (FA_spPrecostList_Save) with the allocation life and expense account typed on their line.
 Public Class FA_frmPrecostGet
     Dim _dt As New DataTable
 
@@ -51,6 +51,7 @@ Public Class FA_frmPrecostGet
                     _cmd.CommandType = CommandType.StoredProcedure
                     _cmd.Parameters.AddWithValue("@RowID", _Row("RowID"))
                     _cmd.Parameters.AddWithValue("@AlloLife", JS_fIsNull(_Row("AlloLife"), 0))
+                    _cmd.Parameters.AddWithValue("@ExpAcctID", JS_fIsNull(_Row("ExpAcctID"), ""))
                     _cmd.Parameters.AddWithValue("@CreatorID", JS_UserID)
                     _cmd.ExecuteNonQuery()
                 End Using
