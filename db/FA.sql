@@ -1371,7 +1371,7 @@ BEGIN
     SELECT C.CardID, C.CardNo, C.AssetID, C.AssetName, C.BranchID, C.DepartmentID, C.UserID, C.FAAcctID, C.DepAcctID, C.UsedDate, C.FALife,
         H.PeriodID, H.DocumentDate, H.DocumentID, H.TransID, H.MemoVN, H.FAAmt, H.DepAmt
     INTO #rpt
-    FROM (SELECT D.CardID, G.PeriodID, G.DocumentDate, G.PeriodID AS DocumentID, G.TransID, G.MemoVN, D.FAAmt, D.DepAmt, G.iData
+    FROM (SELECT D.CardID, G.PeriodID, G.DocumentDate, CONVERT(nvarchar(50), G.PeriodID) AS DocumentID, G.TransID, G.MemoVN, D.FAAmt, D.DepAmt, G.iData
         FROM FA_tblFAMasterDetail D INNER JOIN FA_tblFAMaster G ON G.MRowID = D.MRowID
         UNION ALL SELECT D.CardID, G.PeriodID, G.DocumentDate, G.DocumentID, G.TransID, G.MemoVN,
             CASE WHEN G.IsPT = 1 THEN -D.BaseAmtBefVAT ELSE D.BaseAmtBefVAT END, 0, G.iData

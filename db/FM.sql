@@ -548,7 +548,7 @@ AS
     DELETE FROM FM_tblMaintenanceResultDetail WHERE RowID = @RowID
 GO
 -- The jobs and parts of one item of a result (FM_frmMaintenanceResultJob): _Load those saved, _Get those recorded for the
--- same item on the machine's latest other result, as a start.
+-- same item on the machine's latest other result, as a start (the item itself as the one job, the first time).
 CREATE PROCEDURE FM_spMaintenanceResultJob_Load @MRowID nvarchar(50), @PRowID nvarchar(50), @DetailID nvarchar(50)
 AS
     SELECT JobName, PartID, PartName, InvUMID, InvQty, SpotID, IsResulted, Remarks FROM FM_tblMaintenanceResultJob
@@ -556,13 +556,21 @@ AS
 GO
 CREATE PROCEDURE FM_spMaintenanceResultJob_Get @MRowID nvarchar(50), @PRowID nvarchar(50), @DetailID nvarchar(50)
 AS
-    SELECT J.JobName, J.PartID, J.PartName, J.InvUMID, J.InvQty, J.SpotID, CONVERT(BIT, 0) AS IsResulted, J.Remarks
-    FROM FM_tblMaintenanceResultJob J
-    WHERE J.DetailID = @DetailID AND J.MRowID = (SELECT TOP 1 R.MRowID FROM FM_tblMaintenanceResult R
-        WHERE R.MRowID <> @MRowID AND R.AssetID = (SELECT AssetID FROM FM_tblMaintenanceResult WHERE MRowID = @MRowID)
-            AND EXISTS (SELECT 1 FROM FM_tblMaintenanceResultJob X WHERE X.MRowID = R.MRowID AND X.DetailID = @DetailID)
-        ORDER BY R.InputDate DESC)
-    ORDER BY J.RowID
+BEGIN
+    DECLARE @Last nvarchar(50)
+    SELECT TOP 1 @Last = R.MRowID FROM FM_tblMaintenanceResult R
+    WHERE R.MRowID <> @MRowID AND R.AssetID = (SELECT AssetID FROM FM_tblMaintenanceResult WHERE MRowID = @MRowID)
+        AND EXISTS (SELECT 1 FROM FM_tblMaintenanceResultJob X WHERE X.MRowID = R.MRowID AND X.DetailID = @DetailID)
+    ORDER BY R.InputDate DESC
+    IF @Last IS NOT NULL
+        SELECT J.JobName, J.PartID, J.PartName, J.InvUMID, J.InvQty, J.SpotID, CONVERT(BIT, 0) AS IsResulted, J.Remarks
+        FROM FM_tblMaintenanceResultJob J WHERE J.MRowID = @Last AND J.DetailID = @DetailID ORDER BY J.RowID
+    ELSE
+        SELECT CONVERT(nvarchar(250), D.DetailName) AS JobName, CONVERT(nvarchar(50), NULL) AS PartID, CONVERT(nvarchar(250), NULL) AS PartName,
+            CONVERT(nvarchar(50), NULL) AS InvUMID, CONVERT(decimal(28, 4), 0) AS InvQty, CONVERT(nvarchar(50), NULL) AS SpotID,
+            CONVERT(BIT, 0) AS IsResulted, CONVERT(nvarchar(500), NULL) AS Remarks
+        FROM FM_tblDetailList D WHERE D.DetailID = @DetailID
+END
 GO
 CREATE PROCEDURE FM_spMaintenanceResultJob_Del @MRowID nvarchar(50), @PRowID nvarchar(50), @DetailID nvarchar(50)
 AS

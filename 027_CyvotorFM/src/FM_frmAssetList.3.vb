@@ -161,7 +161,7 @@ Partial Public Class FM_frmAssetList
     ' The custody lines edited after btnTranferEdit are saved one by one with the asset.
     Private Function SaveTranfer() As Boolean
         dgvTranfer.EndEdit()
-        Dim _Changes As DataTable = _Tranfer.DataList.GetChanges(DataRowState.Modified)
+        Dim _Changes As DataTable = _Tranfer.DataList.GetChanges(DataRowState.Added Or DataRowState.Modified)
         If _Changes Is Nothing Then Return True
         For Each _Row As DataRow In _Changes.Rows
             With _Tranfer
@@ -206,6 +206,20 @@ Partial Public Class FM_frmAssetList
         JS_ActionBarList.Status = 3
         dgvTranfer.ReadOnly = False
         dgvTranfer.Focus()
+    End Sub
+
+    Private Sub btnTranferAdd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnTranferAdd.Click
+        If _List.BindSource.Count <= 0 Then Exit Sub
+        btnTranferEdit_Click(sender, e)
+        Dim _Row As DataRow = _Tranfer.DataList.NewRow()
+        _Row("RowID") = JS_NewID() : _Row("AssetID") = txtAssetID.Text : _Row("DocumentDate") = Today : _Row("IsLocked") = False
+        _Tranfer.DataList.Rows.Add(_Row)
+    End Sub
+
+    Private Sub btnTranferDel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnTranferDel.Click
+        If dgvTranfer.CurrentRow Is Nothing OrElse Status > 1 Then Exit Sub
+        If Not _Tranfer.DataDel(JS_fIsNull(dgvTranfer.Item("RowID", dgvTranfer.CurrentRow.Index).Value, "")) Then Exit Sub
+        LoadDetail()
     End Sub
 
     Private Sub btnID_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnID.Click
