@@ -83,14 +83,6 @@ Public Class TVNumberCell
 
         End With
     End Sub
-    ''' <summary>
-    ''' The cell's text is its "N" format, with thousands separators, which Mono's grid hands back here when it commits
-    ''' the current cell; it is read as the number it shows.
-    ''' </summary>
-    Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle, ByVal formattedValueTypeConverter As System.ComponentModel.TypeConverter, ByVal valueTypeConverter As System.ComponentModel.TypeConverter) As Object
-        If TypeOf formattedValue Is String Then Return Decimal.Parse(If(CStr(formattedValue) = "", "0", CStr(formattedValue)), Globalization.NumberStyles.Number, cellStyle.FormatProvider)
-        Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
-    End Function
     ' 返回编辑控件的类型
     Public Overrides ReadOnly Property EditType() As Type
         Get
