@@ -7552,3 +7552,70 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('RZU5', 'BasicSalary', N'Lương cơ bản', 120, 1, 1, 1, 'B', 70),
     ('RZU5', 'InsurSalary', N'Lương BH', 120, 1, 1, 1, 'B', 80)
 GO
+-- The asset statuses (FA_tblStatusList, which no screen keeps): '09' is the status of the cards no longer held, which
+-- liquidations and returns give and the pick dialogs leave out (StatusID < '09').
+INSERT INTO FA_tblStatusList (StatusID, StatusName) VALUES
+    ('01', N'Đang sử dụng'), ('02', N'Chưa sử dụng'), ('03', N'Hỏng chờ sửa chữa'), ('09', N'Đã thanh lý, trả lại')
+GO
+-- The pick lists of 018 and 027: the cards to adjust, liquidate or move (FAB), the purchase lines to return (FNFUD), the
+-- prepaid journal lines to allocate (FCG), the running hours' lines (FMHD) and the parts of a maintenance item (FMRJ).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('FAB', 'Selected', N'Chọn', 40, 1, 0, 4, NULL, 10),
+    ('FAB', 'CardID', N'Card ID', 100, 0, 1, 0, NULL, 20),
+    ('FAB', 'CardNo', N'Số thẻ', 100, 1, 1, 0, NULL, 30),
+    ('FAB', 'AssetID', N'Mã tài sản', 100, 1, 1, 0, NULL, 40),
+    ('FAB', 'AssetName', N'Tên tài sản', 200, 1, 1, 0, NULL, 50),
+    ('FAB', 'BranchID', N'Chi nhánh', 80, 1, 1, 0, NULL, 60),
+    ('FAB', 'DepartmentID', N'Bộ phận', 100, 1, 1, 0, NULL, 70),
+    ('FAB', 'UserID', N'Người dùng', 100, 1, 1, 0, NULL, 80),
+    ('FAB', 'StatusID', N'Trạng thái', 80, 1, 1, 0, NULL, 90),
+    ('FAB', 'FAAmt', N'Nguyên giá', 100, 1, 1, 1, 'B', 100),
+    ('FAB', 'DepAmt', N'Đã khấu hao', 100, 1, 1, 1, 'B', 110),
+    ('FAB', 'FALife', N'Số kỳ KH', 80, 1, 1, 1, NULL, 120),
+    ('FAB', 'DepLife', N'Số kỳ đã KH', 80, 1, 1, 1, NULL, 130),
+    ('FNFUD', 'Selected', N'Chọn', 40, 1, 0, 4, NULL, 10),
+    ('FNFUD', 'AssetID', N'Mã tài sản', 100, 1, 1, 0, NULL, 20),
+    ('FNFUD', 'AssetName', N'Tên tài sản', 200, 1, 1, 0, NULL, 30),
+    ('FNFUD', 'CardNo', N'Số thẻ', 100, 1, 1, 0, NULL, 40),
+    ('FNFUD', 'InvQty', N'Số lượng', 80, 1, 1, 1, 'Q', 50),
+    ('FNFUD', 'BaseAmtBefVAT', N'Trước thuế', 100, 1, 1, 1, 'B', 60),
+    ('FNFUD', 'BaseAmtVAT', N'Tiền thuế', 100, 1, 1, 1, 'B', 70),
+    ('FNFUD', 'BaseAmtAftVAT', N'Tổng cộng', 100, 1, 1, 1, 'B', 80),
+    ('FCG', 'Selected', N'Chọn', 40, 1, 0, 4, NULL, 10),
+    ('FCG', 'DocumentID', N'Số chứng từ', 100, 1, 1, 0, NULL, 20),
+    ('FCG', 'DocumentDate', N'Ngày chứng từ', 90, 1, 1, 2, NULL, 30),
+    ('FCG', 'BranchID', N'Chi nhánh', 80, 1, 1, 0, NULL, 40),
+    ('FCG', 'AccountID', N'Tài khoản', 80, 1, 1, 0, NULL, 50),
+    ('FCG', 'MemoVN', N'Diễn giải', 200, 1, 1, 0, NULL, 60),
+    ('FCG', 'PreAmt', N'Số tiền', 100, 1, 1, 1, 'B', 70),
+    ('FCG', 'AlloLife', N'Số kỳ phân bổ', 80, 1, 0, 1, NULL, 80),
+    ('FCG', 'ExpAcctID', N'TK chi phí', 80, 1, 0, 0, NULL, 90),
+    ('FMHD', 'RunHour', N'Số giờ chạy', 100, 1, 0, 1, 'Q', 20),
+    ('FMHD', 'Remark', N'Ghi chú', 200, 1, 0, 0, NULL, 30),
+    ('FMRJ', 'JobName', N'Công việc', 200, 1, 0, 0, NULL, 10),
+    ('FMRJ', 'PartID', N'Mã phụ tùng', 100, 1, 0, 5, NULL, 20),
+    ('FMRJ', 'PartName', N'Tên phụ tùng', 200, 1, 0, 0, NULL, 30),
+    ('FMRJ', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 40),
+    ('FMRJ', 'InvQty', N'Số lượng', 80, 1, 0, 1, 'Q', 50),
+    ('FMRJ', 'SpotID', N'Vị trí', 100, 1, 0, 5, NULL, 60),
+    ('FMRJ', 'IsResulted', N'Đã làm', 60, 1, 0, 4, NULL, 70),
+    ('FMRJ', 'Remarks', N'Ghi chú', 200, 1, 0, 0, NULL, 80)
+GO
+-- The print layout of the FA and FM reports and prints (ReportID as each screen names it: the report menus, the document
+-- prints FN.1, FQ.1, FT.1, FMP.1/.2, FMR, FMH, and the FM list prints): one plain layout listing the rows of its data
+-- sources (CYVOTOR, DT1 and DT2 where the screen gives more queries), kept in the row itself (IsSource) and written to
+-- Report\FA\FA_List.frx when printed.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder) VALUES
+    ('FA.FAY11', 'FAY11', N'Bảng kê khấu hao TSCĐ', 'FA', 'FA_List.frx', 1,
+    0x3C3F786D6C2076657273696F6E3D22312E302220656E636F64696E673D227574662D38223F3E3C5265706F72743E3C44696374696F6E6172793E3C4D7353716C44617461436F6E6E656374696F6E204E616D653D22436F6E6E656374696F6E2220436F6E6E656374696F6E537472696E673D22223E3C5461626C6544617461536F75726365204E616D653D224359564F544F522220416C6961733D224359564F544F52222F3E3C5461626C6544617461536F75726365204E616D653D224454312220416C6961733D22445431222F3E3C5461626C6544617461536F75726365204E616D653D224454322220416C6961733D22445432222F3E3C2F4D7353716C44617461436F6E6E656374696F6E3E3C2F44696374696F6E6172793E3C5265706F727450616765204E616D653D225061676531223E3C5265706F72745469746C6542616E64204E616D653D225265706F72745469746C6531223E3C546578744F626A656374204E616D653D2254657874312220546578743D225B4272616E63684E616D655D222F3E3C546578744F626A656374204E616D653D2254657874322220546578743D225B5265706F72744E616D655D222F3E3C2F5265706F72745469746C6542616E643E3C4461746142616E64204E616D653D224461746131222044617461536F757263653D224359564F544F52222F3E3C4461746142616E64204E616D653D224461746132222044617461536F757263653D22445431222F3E3C4461746142616E64204E616D653D224461746133222044617461536F757263653D22445432222F3E3C2F5265706F7274506167653E3C2F5265706F72743E,
+    0)
+GO
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'FA.' + V.ReportID, V.ReportID, V.ReportName, 'FA', 'FA_List.frx', 1, F.FileSource, 0
+FROM AP_tblFastReportList F INNER JOIN (
+    SELECT MenuID AS ReportID, MenuNameVN AS ReportName FROM AP_tblMenuList WHERE ModuleID IN ('FA', 'FM') AND MenuID IN ('FAY12', 'FAY13',
+        'FAY14', 'FAY15', 'FAY16', 'FAY17', 'FAY51', 'FMY01', 'FMY02', 'FMY03', 'FMY04', 'FMY11', 'FMY12', 'FMY21', 'FMY22', 'FMR', 'FMH', 'FML',
+        'FMG', 'FMM', 'FMD', 'FMS', 'FMC', 'FMO')
+    UNION ALL SELECT 'FN.1', N'Phiếu mua TSCĐ' UNION ALL SELECT 'FQ.1', N'Phiếu thanh lý TSCĐ' UNION ALL SELECT 'FT.1', N'Phiếu điều chuyển TSCĐ'
+    UNION ALL SELECT 'FMP.1', N'Kế hoạch bảo trì' UNION ALL SELECT 'FMP.2', N'Kế hoạch bảo trì đột xuất') V ON F.RowID = 'FA.FAY11'
+GO
