@@ -786,12 +786,3 @@ AS
     SELECT P.TransID, P.DocumentID, P.DocumentDate, P.MemoVN FROM PI_tblPurchasingAllo P
     WHERE P.MRowID IN (SELECT MRowID FROM PI_tblPurchasingAlloDetail WHERE PIMRowID = @MRowID)
 GO
--- The cash and bank requests and vouchers whose lines settle a debt the document @MRowID left (DM_tblDebtList): while
--- there is one, the document is not changed or deleted (021 Func.AP_fLockDebt, which lists them).
-CREATE PROCEDURE GJ_spJournalEntry_Locked @MRowID nvarchar(50)
-AS
-    SELECT G.DocumentID, G.DocumentDate, G.TransID FROM CB_tblPRVoucher G
-    WHERE G.MRowID IN (SELECT D.MRowID FROM CB_tblPRVoucherDetail D INNER JOIN DM_tblDebtList L ON L.DebtID = D.DebtID WHERE L.MRowID = @MRowID)
-    UNION SELECT G.DocumentID, G.DocumentDate, G.TransID FROM CB_tblPRRequest G
-    WHERE G.MRowID IN (SELECT D.MRowID FROM CB_tblPRRequestDetail D INNER JOIN DM_tblDebtList L ON L.DebtID = D.DebtID WHERE L.MRowID = @MRowID)
-GO
