@@ -83,14 +83,6 @@ Public Class TVNumberCell
 
         End With
     End Sub
-    ''' <summary>
-    ''' The text shown (with thousands separators) read back as a number; Mono's grid parses it on every commit, where
-    ''' .NET reads such text as a number too.
-    ''' </summary>
-    Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle, ByVal formattedValueTypeConverter As System.ComponentModel.TypeConverter, ByVal valueTypeConverter As System.ComponentModel.TypeConverter) As Object
-        If TypeOf formattedValue Is String AndAlso CStr(formattedValue) <> "" Then Return Decimal.Parse(CStr(formattedValue), Globalization.NumberStyles.Number, cellStyle.FormatProvider)
-        Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
-    End Function
     ' 返回编辑控件的类型
     Public Overrides ReadOnly Property EditType() As Type
         Get
