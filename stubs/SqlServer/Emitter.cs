@@ -62,6 +62,8 @@ namespace SqlServerStandIn
             string schema = parts.Length > 1 ? parts[parts.Length - 2] : "";
             string key = Session.SysKey(schema, name);
             if (key != null) { alias = name; return S.SysTable(key); }
+            string db = parts.Length > 2 ? parts[parts.Length - 3] : "";
+            if (db != "" && !Eq(db, S.Db.Name)) { alias = name; return S.OtherDbTable(db, name); }
             return name;
         }
 
@@ -482,6 +484,12 @@ namespace SqlServerStandIn
             {
                 var ta = TypeOf(b.A);
                 if (ta != null && ta.IsDate) return "tsql_add(" + a + ", -(" + c + "))";
+            }
+            if (op == "/")
+            {
+                // SQLite keeps whole decimals as integers and would divide them as such; T-SQL's decimal quotient keeps its fraction.
+                var ta = TypeOf(b.A); var tb = TypeOf(b.B);
+                if ((ta != null && !ta.IsInteger && ta.IsNumeric) || (tb != null && !tb.IsInteger && tb.IsNumeric)) return "(CAST(" + a + " AS REAL) / " + c + ")";
             }
             return "(" + a + " " + op + " " + c + ")";
         }
