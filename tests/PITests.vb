@@ -1,4 +1,4 @@
-Imports System.Reflection
+﻿Imports System.Reflection
 Imports Cyvotor.PI
 Imports Cyvotor.Libs
 Imports Xunit
@@ -7,10 +7,12 @@ Imports Xunit
 ''' The line rules of 015_CyvotorPI's entry screens, run on the screens' own grids without opening them: a purchase
 ''' line's amounts go from quantity and cost through discount, excise, import tax and VAT, and a discount typed as an
 ''' amount gives its percentage back; the lines of the other purchasing documents multiply quantity by cost and take
-''' their VAT on the base amount.
+''' their VAT on the base amount. Then the jobs, through the screens' own code: a purchase saved from its screen imports its
+''' stock and owes the vendor; an order takes the open lines of a request and a purchase those of the order, which marks
+''' what is done; the purchases sum report nets a purchase and a return.
 ''' </summary>
 Public Class PITests
-    Implements IClassFixture(Of SqlServerFixture)
+    Implements IClassFixture(Of SqlServerFixture), IDisposable
     Private Const _Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
 
     Public Sub New(ByVal _Fixture As SqlServerFixture)
@@ -23,6 +25,29 @@ Public Class PITests
                                  "IsDenyPIOverPO bit NOT NULL, IsColorPO bit NOT NULL, IsColorPR bit NOT NULL, IsBuyPrice bit NOT NULL)")
         Data.JS_fExecuteNonQuery("DELETE FROM CF_tblVATList WHERE (VATID='PIT10')")
         Data.JS_fExecuteNonQuery("INSERT INTO CF_tblVATList (VATID, VATName, VATPer) VALUES ('PIT10', N'VAT 10', 10)")
+        Common.JS_IsAdmin = True : Common.JS_IsDesignMode = False
+        ' A vendor, a store, stock and payable accounts, the items bought and one profile a kind of document.
+        For Each _Row As String() In {
+            New String() {"CF_tblForgList", "ForgID", "(ForgID, ForgName, ToDayRate, IsMultiply) VALUES ('VND', N'Đồng', 1, 1)"},
+            New String() {"CF_tblStoreList", "StoreID", "(StoreID, StoreName, BranchID) VALUES ('PIK', N'Kho', 'CN01')"},
+            New String() {"CF_tblAccountList", "AccountID", "(AccountID, AccountName, IsInv) VALUES ('152', N'Vật tư', 1)"},
+            New String() {"CF_tblAccountList", "AccountID", "(AccountID, AccountName, IsDebt) VALUES ('331', N'Phải trả', 1)"},
+            New String() {"CF_tblObjectList", "ObjectID", "(ObjectID, ObjectName, IsVendor, DebtPayAcctID) VALUES ('PIV', N'Nhà cung cấp', 1, '331')"},
+            New String() {"CF_tblItemList", "ItemID", "(ItemID, ItemName, InvUMID, VolUMID, StoreID, InvAcctID, InVATID) VALUES ('PIA', N'Vật tư A', 'CAI', 'CAI', 'PIK', '152', 'PIT10')"},
+            New String() {"CF_tblItemList", "ItemID", "(ItemID, ItemName, InvUMID, VolUMID, StoreID, InvAcctID, InVATID) VALUES ('PIB', N'Vật tư B', 'CAI', 'CAI', 'PIK', '152', 'PIT10')"},
+            New String() {"CF_tblItemList", "ItemID", "(ItemID, ItemName, InvUMID, VolUMID, StoreID, InvAcctID, InVATID) VALUES ('PIC', N'Vật tư C', 'CAI', 'CAI', 'PIK', '152', 'PIT10')"}}
+            Data.JS_fExecuteNonQuery("DELETE FROM " & _Row(0) & " WHERE " & _Row(1) & "=" & Split(Split(_Row(2), "(")(2), ",")(0))
+            Data.JS_fExecuteNonQuery("INSERT INTO " & _Row(0) & " " & _Row(2))
+        Next
+        For Each _Trans As String In {"PO", "PI", "PT"}
+            Data.JS_fExecuteNonQuery("DELETE FROM AP_tblProfileList WHERE TransID='" & _Trans & "'")
+            Data.JS_fExecuteNonQuery("INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, AcctID1, StoreID1, StoreID2, ObjectID) " &
+                                     "VALUES ('" & _Trans & "01', N'" & _Trans & "', '" & _Trans & "', '331', '', '', '')")
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Common.JS_IsDesignMode = True
     End Sub
 
     Private Shared Function Run(ByVal _Type As Type, ByVal _Obj As Object, ByVal _Name As String, ParamArray _Args() As Object) As Object
@@ -31,6 +56,41 @@ Public Class PITests
 
     Private Shared Function Member(ByVal _Obj As Object, ByVal _Name As String) As Object
         Return _Obj.GetType().GetProperty(_Name, _Flags).GetValue(_Obj, Nothing)
+    End Function
+
+    ''' <summary>
+    ''' Adds a document on an order, purchase or return screen for vendor PIV: its lines taken by _Pick (LoadPR, LoadPO)
+    ''' from the documents listed under _Session, then the (item, quantity, cost) lines given, each priced by the screen's
+    ''' own rule; saves it and gives its MRowID.
+    ''' </summary>
+    Private Shared Function Entry(ByVal _Form As JS_Form, ByVal _Pick As String, ByVal _Session As String, ParamArray _Lines()() As Object) As String
+        Dim _Type As Type = _Form.GetType()
+        While _Type.GetMethod("Me_Load", _Flags Or BindingFlags.DeclaredOnly) Is Nothing
+            _Type = _Type.BaseType
+        End While
+        Dim _Handle As IntPtr = _Form.Handle
+        Run(_Type, _Form, "Me_Load", _Form, EventArgs.Empty)
+        Run(_Type, _Form, "JS_ActionBar1_AddClick", _Form, EventArgs.Empty)
+        CType(Member(_Form, "cmbVenObjectID"), JS_ComboEx).Text = "PIV"
+        CType(Member(_Form, "cmbInvObjectID"), JS_ComboEx).Text = "PIV"
+        CType(Member(_Form, "cmbOrglID"), JS_ComboEx).Text = "VND"
+        CType(Member(_Form, "nudOrglRate"), JS_NumericUpDown).Value = 1
+        CType(Member(_Form, "txtMemoVN"), JS_TextBox).Text = _Form.TransID
+        If _Pick <> "" Then Run(_Type, _Form, _Pick, _Session)
+        Dim _dt As DataTable = CType(_Type.GetField("_dtD", _Flags).GetValue(_Form), DataTable)
+        For Each _Line As Object() In _Lines
+            Subs.JS_sDataAddRow(_dt)
+            Dim _Row As DataRow = _dt.Rows(_dt.Rows.Count - 1)
+            For Each _Col As String In {"SOMRowID", "PBMRowID", "POMRowID", "PODRowID", "PIMReturnID", "PIDReturnID", "PRMRowID", "PRDRowID"}
+                If _dt.Columns.Contains(_Col) Then _Row(_Col) = ""
+            Next
+            _Row("ItemID") = _Line(0) : _Row("StoreID") = "PIK" : _Row("Factor") = 1D : _Row("InvAcctID") = "152" : _Row("VATID") = "PIT10"
+            _Row("InvQty") = _Line(1) : _Row("InvCost") = _Line(2)
+            Run(_Type, _Form, "QtyCalc", "InvQty", _dt.Rows.Count - 1)
+            Run(_Type, _Form, "AmtCalc", "InvCost", _dt.Rows.Count - 1)
+        Next
+        Run(_Type, _Form, "JS_ActionBar1_SaveClick", _Form, EventArgs.Empty)
+        Return CType(Member(_Form, "lblMRowID"), DevComponents.DotNetBar.LabelItem).Text
     End Function
 
     ''' <summary>A one-row table whose columns are typed Decimal, except the named text columns.</summary>
@@ -91,5 +151,93 @@ Public Class PITests
             Run(GetType(PI_frmEntry), _Form, "AmtCalc", "Remarks", 0)
             Assert.Equal(450D, CDec(_dt.Rows(0)("OrglAmtBefDisc")))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub PurchasingItem_SavedFromItsScreenImportsItsStockAndOwesTheVendor()
+        Dim _MRowID As String
+        Using _Form As New PI_frmPurchasingItem With {.MenuAllow = New JS_MenuAllow("PI")}
+            _MRowID = Entry(_Form, "", "", New Object() {"PIA", 4D, 250D})
+        End Using
+        Dim _Lines As DataTable = Data.JS_fReturnDataTable("PI_spPurchasingItemDetail_Load", {"@MRowID"}, {_MRowID}, True)
+        Assert.Equal(1000D, CDec(_Lines.Rows(0)("BaseAmtBefVAT")))
+        Assert.Equal(100D, CDec(_Lines.Rows(0)("BaseAmtVAT")))
+        Dim _Stock As DataRow = Data.JS_fReturnDataTable("SELECT G.TransID, D.InvQty, D.CostAmt FROM IV_tblIEInventory G JOIN IV_tblIEInventoryDetail D " &
+                                                         "ON D.MRowID = G.MRowID WHERE G.MRowID=@ID", {"@ID"}, {_MRowID}, False).Rows(0)
+        Assert.Equal("II", _Stock("TransID"))
+        Assert.Equal(4D, CDec(_Stock("InvQty")))
+        Assert.Equal(1000D, CDec(_Stock("CostAmt")))
+        Assert.Equal(1100D, CDec(Data.JS_fReturn1Value("SELECT BaseBal FROM DM_tblDebtList WHERE DebtID='" & _MRowID & "' AND ObjectID='PIV'", False)))
+        ' Deleted, it takes its stock and its payable with it.
+        Assert.True(Data.JS_fExecuteNonQuery("PI_spPurchasingItem_Del", {"@MRowID"}, {_MRowID}, True))
+        Assert.Equal(0, CInt(Data.JS_fReturn1Value("SELECT COUNT(*) FROM IV_tblIEInventory WHERE MRowID='" & _MRowID & "'", False)))
+        Assert.Equal(0, CInt(Data.JS_fReturn1Value("SELECT COUNT(*) FROM DM_tblDebtList WHERE DebtID='" & _MRowID & "'", False)))
+    End Sub
+
+    <Fact>
+    Public Sub Order_TakesWhatARequestStillNeedsAndAPurchaseWhatTheOrderStillAwaits()
+        ' A request for 10 of PIB, saved from its staged line.
+        Dim _PR As String = Funs.JS_NewID(), _Session As String = Funs.JS_NewID()
+        Data.JS_fExecuteNonQuery("PI_spPurchasingRequestDetailTmp_Save", {"@SRowID", "@SOMRowID", "@SODRowID", "@PBMRowID", "@PBDRowID", "@ItemID",
+            "@ColorID", "@ItemSize", "@StoreID", "@Date1", "@Date2", "@Factor", "@InvQty", "@VolQty", "@Remarks", "@iRow", "@SessionID"},
+            {"", "", "", "", "", "PIB", "", 0, "PIK", Today, Today, 1D, 10D, 10D, "", 1, _Session}, True)
+        Assert.True(Data.JS_fExecuteNonQuery("PI_spPurchasingRequest_Save", {"@MRowID", "@DocumentID", "@DocumentDate", "@MemoVN", "@MemoEG",
+            "@BuymanID", "@ExecutorID", "@ContractID", "@iPRType", "@ProfileID", "@BranchID", "@TransID", "@iApp", "@iStatus", "@AutomaticText",
+            "@CreatorID", "@iSave", "@SessionID"}, {_PR, "PRT1", Today, "", "", "", "", "", 0, "", "CN01", "PR", 2, 0, "", "ADMIN", 2, _Session}, True))
+        Dim _Status As Func(Of String, String, Integer) = Function(_Table, _ID) CInt(Data.JS_fReturn1Value("SELECT iStatus FROM " & _Table &
+                                                                                                         " WHERE MRowID='" & _ID & "'", False))
+        ' The order picks the request and orders 6 of the 10: the request is ordered in part, 4 are left to pick.
+        Dim _Pick As String = Funs.JS_NewID()
+        Data.JS_fExecuteNonQuery("INSERT INTO AP_tblSessionList (SessionID, CFID, CodeID) VALUES ('" & _Pick & "', 'MRowID', '" & _PR & "')")
+        Dim _PO As String
+        Using _Form As New PI_frmPurchasingOrder With {.MenuAllow = New JS_MenuAllow("PO")}
+            Dim _Handle As IntPtr = _Form.Handle
+            _PO = Entry(_Form, "LoadPR", _Pick)
+        End Using
+        Assert.Equal(10D, CDec(Data.JS_fReturn1Value("SELECT SUM(InvQty) FROM PI_tblPurchasingOrderDetail WHERE MRowID='" & _PO & "'", False)))
+        Assert.Equal(2, _Status("PI_tblPurchasingRequest", _PR))
+        Data.JS_fExecuteNonQuery("UPDATE PI_tblPurchasingOrderDetail SET InvQty = 6 WHERE MRowID='" & _PO & "'")
+        Data.JS_fExecuteNonQuery("PI_spPurchasing_Status", {}, {}, True)
+        Assert.Equal(1, _Status("PI_tblPurchasingRequest", _PR))
+        Assert.Equal(4D, CDec(Data.JS_fReturnDataTable("PI_spPurchasingOrderDetail_PR", {"@SessionID"}, {_Pick}, True).Rows(0)("InvQty")))
+        ' The purchase takes the order's 6 at its cost: the order is received in full and its line locked.
+        Data.JS_fExecuteNonQuery("DELETE FROM AP_tblSessionList WHERE SessionID='" & _Pick & "'")
+        Data.JS_fExecuteNonQuery("INSERT INTO AP_tblSessionList (SessionID, CFID, CodeID) VALUES ('" & _Pick & "', 'MRowID', '" & _PO & "')")
+        Dim _PI As String
+        Using _Form As New PI_frmPurchasingItem With {.MenuAllow = New JS_MenuAllow("PI")}
+            _PI = Entry(_Form, "LoadPO", _Pick)
+        End Using
+        Dim _Line As DataRow = Data.JS_fReturnDataTable("PI_spPurchasingItemDetail_Load", {"@MRowID"}, {_PI}, True).Rows(0)
+        Assert.Equal(6D, CDec(_Line("InvQty")))
+        Assert.Equal(_PO, _Line("POMRowID"))
+        Assert.Equal(2, _Status("PI_tblPurchasingOrder", _PO))
+        Assert.Equal(2, CInt(Data.JS_fReturn1Value("SELECT iLock FROM PI_tblPurchasingOrderDetail WHERE MRowID='" & _PO & "'", False)))
+        Assert.Equal(0, Data.JS_fReturnDataTable("PI_spPurchasingItemDetail_PO", {"@SessionID"}, {_Pick}, True).Rows.Count)
+        ' Deleting the purchase opens the order again.
+        Data.JS_fExecuteNonQuery("PI_spPurchasingItem_Del", {"@MRowID"}, {_PI}, True)
+        Assert.Equal(0, _Status("PI_tblPurchasingOrder", _PO))
+    End Sub
+
+    <Fact>
+    Public Sub PurchasingSum_NetsWhatWasBoughtAndWhatWasReturned()
+        Using _Form As New PI_frmPurchasingItem With {.MenuAllow = New JS_MenuAllow("PI")}
+            Entry(_Form, "", "", New Object() {"PIC", 5D, 100D})
+        End Using
+        Using _Form As New PI_frmPurchasingReturn With {.MenuAllow = New JS_MenuAllow("PT")}
+            Entry(_Form, "", "", New Object() {"PIC", 2D, 100D})
+        End Using
+        Using _Form As New PI_rptPurchasingSum With {.MenuAllow = New JS_MenuAllow("PIY13")}
+            Dim _Handle As IntPtr = _Form.Handle
+            Dim _Run As New JS_MenuRun With {.SessionID = Funs.JS_NewID(), .Date1 = Today, .Date2 = Today, .ObjectID = "%", .EmployeeID = "%",
+                                             .CreatorID = "%", .ItemID = "PIC", .iData = 1}
+            Data.JS_fExecuteNonQuery("INSERT INTO AP_tblSessionList (SessionID, CFID, CodeID) VALUES ('" & _Run.SessionID & "', 'BranchID', 'CN01')")
+            Assert.True(CBool(Run(GetType(PI_rptPurchasing), _Form, "RunSP", _Run)))
+        End Using
+        Dim _Sum As DataRow = Data.JS_fReturnDataTable("SELECT * FROM [z" & Common.JS_OutputName & "_PI_tmpPurchasingSum]", False).Rows(0)
+        Assert.Equal(5D, CDec(_Sum("InvQtyPI")))
+        Assert.Equal(2D, CDec(_Sum("InvQtyPT")))
+        Assert.Equal(3D, CDec(_Sum("InvQty")))
+        Assert.Equal(300D, CDec(_Sum("BaseAmtBefVAT")))
+        Assert.Equal(330D, CDec(_Sum("BaseAmtAftVAT")))
     End Sub
 End Class
