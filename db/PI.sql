@@ -1183,35 +1183,39 @@ BEGIN
     EXEC PI_spPurchasing_Status
 END
 GO
--- The stock document and the payable of the purchase or return @MRowID, made anew from its saved lines.
-CREATE PROCEDURE PI_spPurchasingItem_Post @MRowID nvarchar(50)
+-- The stock documents and the payables of the purchases and returns @MRowID (LIKE: GJ_frmRePost passes '%' with the dates
+-- @Date1..@Date2), made anew from their saved lines; a deleted one's go.
+CREATE PROCEDURE PI_spPurchasingItem_Post @MRowID nvarchar(50) = '%', @Date1 datetime = NULL, @Date2 datetime = NULL, @iPost tinyint = 1
 AS
 BEGIN
-    DELETE FROM IV_tblIEInventoryDetail WHERE MRowID = @MRowID
-    DELETE FROM IV_tblIEInventory WHERE MRowID = @MRowID
-    DELETE FROM DM_tblDebtList WHERE DebtID = @MRowID
+    SELECT MRowID INTO #P FROM PI_tblPurchasingItem
+    WHERE MRowID LIKE @MRowID AND DocumentDate >= ISNULL(@Date1, '1900-01-01') AND DocumentDate < DATEADD(day, 1, ISNULL(@Date2, '9999-12-30'))
+    INSERT INTO #P (MRowID) SELECT @MRowID WHERE NOT EXISTS (SELECT 1 FROM PI_tblPurchasingItem WHERE MRowID = @MRowID)
+    DELETE FROM IV_tblIEInventoryDetail WHERE MRowID IN (SELECT MRowID FROM #P)
+    DELETE FROM IV_tblIEInventory WHERE MRowID IN (SELECT MRowID FROM #P)
+    DELETE FROM DM_tblDebtList WHERE DebtID IN (SELECT MRowID FROM #P)
     INSERT INTO IV_tblIEInventory (MRowID, StampID, IRSMRowID, DocumentID, DocumentDate, PeriodID, TransID, SystemID, MemoVN, MemoEG, OrglID,
         ObjectID, ProfileID, BranchID, TransporterID, DevName, DevAddress, DevShipper, DevReceiver, DevTruck, DevDriver, AutomaticText, iData,
         iApp, iStatus, IsFixedCost, CreatorID)
     SELECT MRowID, StampID, IRSMRowID, DocumentID, DocumentDate, PeriodID, CASE WHEN IsPT = 1 THEN 'IE' ELSE 'II' END,
         CASE WHEN IsPT = 1 THEN 'PT' ELSE 'PI' END, MemoVN, MemoEG, OrglID, ObjectID, ProfileID, BranchID, TransporterID, DevName, DevAddress,
         DevShipper, DevReceiver, DevTruck, DevDriver, AutomaticText, iData, iApp, iStatus, 1, CreatorID
-    FROM PI_tblPurchasingItem WHERE MRowID = @MRowID
+    FROM PI_tblPurchasingItem WHERE MRowID IN (SELECT MRowID FROM #P)
     INSERT INTO IV_tblIEInventoryDetail (RowID, MRowID, SOMRowID, ItemID, ColorID, ItemSize, StoreID, LocationID, Factor, InvQty, VolQty, PkgQty,
         InvCost, VolCost, CostAmt, InvAcctID, OffAcctID, JobID, CostID, ACode1ID, ACode2ID, ACode3ID, ACode4ID, ACode5ID, Remarks, iRow)
     SELECT D.RowID, D.MRowID, D.SOMRowID, D.ItemID, D.ColorID, D.ItemSize, D.StoreID, D.LocationID, D.Factor, D.InvQty, D.VolQty, D.PkgQty,
         CASE WHEN D.InvQty = 0 THEN 0 ELSE D.BaseAmtBefVAT / D.InvQty END, CASE WHEN D.VolQty = 0 THEN 0 ELSE D.BaseAmtBefVAT / D.VolQty END,
         D.BaseAmtBefVAT, D.InvAcctID, P.DebtAcctID, P.JobID, P.CostID, P.ACode1ID, P.ACode2ID, P.ACode3ID, P.ACode4ID, P.ACode5ID, D.Remarks, D.iRow
     FROM PI_tblPurchasingItemDetail D INNER JOIN PI_tblPurchasingItem P ON P.MRowID = D.MRowID
-    WHERE D.MRowID = @MRowID
+    WHERE D.MRowID IN (SELECT MRowID FROM #P)
     INSERT INTO DM_tblDebtList (DebtID, MRowID, TransID, DocumentID, DocumentDate, DueDate, BranchID, ObjectID, DebtAcctID, OrglID, OrglRate,
         OrglAmt, BaseAmt, OrglBal, BaseBal, MemoVN, CreatorID)
     SELECT P.MRowID, P.MRowID, P.TransID, P.DocumentID, P.DocumentDate, P.DebtDate, P.BranchID, P.InvObjectID, P.DebtAcctID, P.OrglID, P.OrglRate,
         S.OrglAmt, S.BaseAmt, S.OrglAmt, S.BaseAmt, P.MemoVN, P.CreatorID
     FROM PI_tblPurchasingItem P INNER JOIN (SELECT MRowID, SUM(OrglAmtAftVAT) AS OrglAmt, SUM(BaseAmtAftVAT) AS BaseAmt
-        FROM PI_tblPurchasingItemDetail WHERE MRowID = @MRowID GROUP BY MRowID) S ON S.MRowID = P.MRowID
+        FROM PI_tblPurchasingItemDetail WHERE MRowID IN (SELECT MRowID FROM #P) GROUP BY MRowID) S ON S.MRowID = P.MRowID
     UPDATE DM_tblDebtList SET OrglAmt = -OrglAmt, BaseAmt = -BaseAmt, OrglBal = -OrglBal, BaseBal = -BaseBal
-    WHERE DebtID = @MRowID AND EXISTS (SELECT 1 FROM PI_tblPurchasingItem WHERE MRowID = @MRowID AND IsPT = 1)
+    WHERE DebtID IN (SELECT MRowID FROM PI_tblPurchasingItem WHERE IsPT = 1 AND MRowID IN (SELECT MRowID FROM #P))
     EXEC PI_spPurchasingItem_Cost
 END
 GO

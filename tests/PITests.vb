@@ -168,6 +168,10 @@ Public Class PITests
         Assert.Equal(4D, CDec(_Stock("InvQty")))
         Assert.Equal(1000D, CDec(_Stock("CostAmt")))
         Assert.Equal(1100D, CDec(Data.JS_fReturn1Value("SELECT BaseBal FROM DM_tblDebtList WHERE DebtID='" & _MRowID & "' AND ObjectID='PIV'", False)))
+        ' The ledger's re-post (GJ_frmRePost) of the day's purchases makes the stock document anew.
+        Data.JS_fExecuteNonQuery("DELETE FROM IV_tblIEInventoryDetail WHERE MRowID='" & _MRowID & "'")
+        Assert.True(Data.JS_fExecuteNonQuery("PI_spPurchasingItem_Post", {"@MRowID", "@Date1", "@Date2"}, {"%", Today, Today}, True))
+        Assert.Equal(1000D, CDec(Data.JS_fReturn1Value("SELECT CostAmt FROM IV_tblIEInventoryDetail WHERE MRowID='" & _MRowID & "'", False)))
         ' Deleted, it takes its stock and its payable with it.
         Assert.True(Data.JS_fExecuteNonQuery("PI_spPurchasingItem_Del", {"@MRowID"}, {_MRowID}, True))
         Assert.Equal(0, CInt(Data.JS_fReturn1Value("SELECT COUNT(*) FROM IV_tblIEInventory WHERE MRowID='" & _MRowID & "'", False)))
