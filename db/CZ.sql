@@ -125,3 +125,227 @@ BEGIN
     EXEC PI_spReportOut @OutputName, '_CZ_tmpPurchasingItem'
 END
 GO
+-- CZ: what the document prints and the shared checks of 021 ALL read.
+
+-- What the accounts of a document's lines (AP_RequireSubAcct: AP_tblSessionList, CFID MRowID) are and call for: cash, debt
+-- and stock accounts; the account list names no required job, cost or analysis code, so none is asked for.
+CREATE PROCEDURE CZ_spRequireSubAcct @SessionID nvarchar(50)
+AS
+    SELECT MAX(CONVERT(int, A.IsCash)) AS IsCash, MAX(CONVERT(int, A.IsDebt)) AS IsDebt, 0 AS IsOpen, MAX(CONVERT(int, A.IsInv)) AS IsInv,
+        0 AS IsJob, 0 AS IsCost, 0 AS IsACode1, 0 AS IsACode2, 0 AS IsACode3, 0 AS IsACode4, 0 AS IsACode5
+    FROM AP_tblSessionList S INNER JOIN CF_tblAccountList A ON A.AccountID = S.CodeID
+    WHERE S.SessionID = @SessionID AND S.CFID = 'MRowID'
+GO
+-- The stock documents picked for printing (AP_tblSessionList 'MRowID' of @SessionID), header and lines, for the voucher
+-- layouts of 014's screens.
+CREATE PROCEDURE CZ_spReportOut @OutputName nvarchar(100), @TempName nvarchar(100)
+AS
+BEGIN
+    DECLARE @Name nvarchar(300)
+    SET @Name = 'z' + @OutputName + @TempName
+    IF OBJECT_ID(@Name) IS NOT NULL EXEC ('DROP TABLE [' + @Name + ']')
+    EXEC ('SELECT * INTO [' + @Name + '] FROM #rpt')
+END
+GO
+CREATE PROCEDURE CZ_rptIEInventory @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, B.BranchName, G.ObjectID, O.ObjectName, G.MemoVN, G.DevName,
+        G.DevAddress, G.DevShipper, G.DevReceiver, G.DevTruck, G.DevDriver, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.StoreID, S.StoreName,
+        D.LocationID, D.InvQty, D.InvCost, D.CostAmt, D.InvAcctID, D.OffAcctID, D.Remarks
+    INTO #rpt
+    FROM IV_tblIEInventory G INNER JOIN IV_tblIEInventoryDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        LEFT JOIN CF_tblStoreList S ON S.StoreID = D.StoreID LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID
+        LEFT JOIN AP_tblBranchList B ON B.BranchID = G.BranchID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpIEInventory'
+END
+GO
+CREATE PROCEDURE CZ_rptTransferItem @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.ITBranchID, G.ObjectID, G.MemoVN, G.DevShipper, G.DevReceiver, G.DevTruck,
+        G.DevDriver, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.StoreID1, S1.StoreName AS StoreName1, D.StoreID2, S2.StoreName AS StoreName2,
+        D.LocationID1, D.LocationID2, D.InvQty, D.InvCost, D.CostAmt, D.Remarks
+    INTO #rpt
+    FROM IV_tblTransferItem G INNER JOIN IV_tblTransferItemDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        LEFT JOIN CF_tblStoreList S1 ON S1.StoreID = D.StoreID1 LEFT JOIN CF_tblStoreList S2 ON S2.StoreID = D.StoreID2
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpTransferItem'
+END
+GO
+CREATE PROCEDURE CZ_rptCombine @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.BranchID, G.ObjectID, G.MemoVN, D.IsImport, D.OffsetID, D.iRow, D.ItemID, I.ItemName, I.InvUMID,
+        D.StoreID, D.InvQty, D.InvCost, D.CostAmt, D.InvAcctID, D.Remarks
+    INTO #rpt
+    FROM IV_tblCombine G INNER JOIN IV_tblCombineDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.IsImport, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpCombine'
+END
+GO
+CREATE PROCEDURE CZ_rptIERequired @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT V.MRowID, V.DocumentID, V.DocumentDate, V.ExpectDate, V.TransID, V.BranchID, V.ObjectID, O.ObjectName, V.MemoVN, V.DevShipper,
+        V.DevReceiver, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.StoreID, D.InvQty, D.Remarks
+    INTO #rpt
+    FROM IV_tblIERequired V INNER JOIN IV_tblIERequiredDetail D ON D.MRowID = V.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = V.ObjectID
+    WHERE V.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY V.DocumentID, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpIERequired'
+END
+GO
+-- The confirmation of the voucher @MRowID, line by line.
+CREATE PROCEDURE CZ_rptIEConfirm @MRowID nvarchar(50), @MenuID nvarchar(50) = '', @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT C.MRowID, C.DocumentID, C.DocumentDate, C.ConfirmDate, C.TransID, C.BranchID, C.ObjectID, C.MemoVN, C.DevNumber, C.DevName, C.DevTruck,
+        C.DevDriver, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.StoreID, D.LocationID, D.ItemLot, D.ItemSeri, D.InvQtyIV, D.InvQty, D.Remarks
+    INTO #rpt
+    FROM IV_tblIEConfirm C INNER JOIN IV_tblIEConfirmDetail D ON D.MRowID = C.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE C.MRowID = @MRowID
+    ORDER BY D.IsImport, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpIEConfirm'
+END
+GO
+-- CZ: the prints of documents (007), filling the z<OutputName>_... table the print layout reads.
+
+-- The sales documents that 032 prints itself: a master plan's lines (SI_frmMasterPlan), a packing list
+-- (SI_frmPackingList) and a sales plan (SI_frmSellingPlan), each header repeated on its lines.
+CREATE PROCEDURE CZ_rptMasterPlan @SOMRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT S.DocumentID AS SOID, S.DocumentDate AS SODate, S.CusObjectID, O.ObjectName, P.DocumentDate, P.MemoVN, P.Remarks, D.ItemID,
+        I.ItemName, I.InvUMID, D.ColorID, D.ItemSize, D.InvQtyRQ, D.InvQtyBA, D.InvQtyPR, D.InvQtyMR, D.InvQtyOR, D.iRow
+    INTO #rpt
+    FROM SI_tblMasterPlanDetail D INNER JOIN SI_tblMasterPlan P ON P.SOMRowID = D.SOMRowID LEFT JOIN SI_tblSellingOrder S ON S.MRowID = P.SOMRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = S.CusObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE P.SOMRowID = @SOMRowID
+    ORDER BY D.iRow
+    EXEC SI_spReportOut @OutputName, '_CZ_tmpMasterPlan'
+END
+GO
+CREATE PROCEDURE CZ_rptPackingList @MRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT P.PackingNo, P.PackingDate, P.InvoiceNo, P.InvoiceDate, P.ShipmentDate, P.ObjectID, O.ObjectName, O.Address, P.Consignee, P.OrderNo,
+        P.Payment, P.LCNo, P.BLNo, P.ContNo, P.SealNo, P.Vessel, P.Port1, P.Port2, P.MemoVN, D.ItemID, D.ItemNo, D.ItemName, D.ColorID, D.ItemSize,
+        D.InvQty, D.InvUnit, D.OrglAmt, D.PcsInBox, D.NumberBox, D.PcsWeight, D.NetWeight, D.GrossWeight, D.Remarks
+    INTO #rpt
+    FROM SI_tblPackingListDetail D INNER JOIN SI_tblPackingList P ON P.MRowID = D.MRowID LEFT JOIN CF_tblObjectList O ON O.ObjectID = P.ObjectID
+    WHERE P.MRowID = @MRowID
+    ORDER BY D.ItemID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpPackingList'
+END
+GO
+CREATE PROCEDURE CZ_rptSellingPlan @MRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT P.PeriodID, P.ObjectID, O.ObjectName, P.SalesmanID, P.MemoVN, D.ItemID, I.ItemName, I.InvUMID, D.InvQty, D.InvUnit, D.BaseAmt, D.Remarks
+    INTO #rpt
+    FROM SI_tblSellingPlanDetail D INNER JOIN SI_tblSellingPlan P ON P.MRowID = D.MRowID LEFT JOIN CF_tblObjectList O ON O.ObjectID = P.ObjectID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE P.MRowID = @MRowID
+    ORDER BY D.iRow, D.ItemID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingPlan'
+END
+GO
+-- The asset documents listed under @SessionID (AP_DocumentList, CFID MRowID), one row per line with the document's header
+-- and its object: purchases and returns (..._CZ_tmpNewAsset), liquidations (..._CZ_tmpLiquidation) and transfers
+-- (..._CZ_tmpAssetTransfer); kept through FA_spReportOut.
+CREATE PROCEDURE CZ_rptNewAsset @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, B.BranchName, G.MemoVN, G.ObjectID, O.ObjectName, O.Address, O.TAXCode,
+        G.InvSeri, G.InvNo, G.InvDate, G.OrglID, G.OrglRate, D.iRow, D.AssetID, A.AssetName, D.CardNo, D.InvQty, D.InvUnit, D.BaseAmtBefDisc,
+        D.BaseAmtDisc, D.ExciseBaseAmt, D.ImpTaxBaseAmt, D.VATID, D.BaseAmtBefVAT, D.BaseAmtVAT, D.BaseAmtAftVAT, D.FAAcctID, D.FALife,
+        D.DepartmentID, D.UsedDate, D.Remarks
+    INTO #rpt
+    FROM FA_tblNewAsset G INNER JOIN FA_tblNewAssetDetail D ON D.MRowID = G.MRowID LEFT JOIN FA_tblAssetList A ON A.AssetID = D.AssetID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID LEFT JOIN AP_tblBranchList B ON B.BranchID = G.BranchID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    EXEC FA_spReportOut @OutputName, '_CZ_tmpNewAsset'
+END
+GO
+CREATE PROCEDURE CZ_rptLiquidation @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, B.BranchName, G.MemoVN, G.ObjectID, O.ObjectName, O.Address, O.TAXCode,
+        G.InvSeri, G.InvNo, G.InvDate, D.iRow, D.CardID, C.CardNo, C.AssetID, C.AssetName, D.FAAmt, D.DepAmt, D.FAAmt - D.DepAmt AS RemainAmt,
+        D.InvQty, D.InvUnit, D.VATID, D.BaseAmtBefVAT, D.BaseAmtVAT, D.BaseAmtAftVAT, D.Remarks
+    INTO #rpt
+    FROM FA_tblLiquidation G INNER JOIN FA_tblLiquidationDetail D ON D.MRowID = G.MRowID LEFT JOIN FA_tblCardList C ON C.CardID = D.CardID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID LEFT JOIN AP_tblBranchList B ON B.BranchID = G.BranchID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    EXEC FA_spReportOut @OutputName, '_CZ_tmpLiquidation'
+END
+GO
+CREATE PROCEDURE CZ_rptAssetTransfer @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, B.BranchName, G.MemoVN, D.iRow, D.CardID, C.CardNo, C.AssetID, C.AssetName,
+        D.DepartmentID1, P1.DepartmentName AS DepartmentName1, D.UserID1, D.DepartmentID2, P2.DepartmentName AS DepartmentName2, D.UserID2,
+        D.Remarks
+    INTO #rpt
+    FROM FA_tblAssetTransfer G INNER JOIN FA_tblAssetTransferDetail D ON D.MRowID = G.MRowID LEFT JOIN FA_tblCardList C ON C.CardID = D.CardID
+        LEFT JOIN AP_tblDepartmentList P1 ON P1.DepartmentID = D.DepartmentID1 LEFT JOIN AP_tblDepartmentList P2 ON P2.DepartmentID = D.DepartmentID2
+        LEFT JOIN AP_tblBranchList B ON B.BranchID = G.BranchID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    EXEC FA_spReportOut @OutputName, '_CZ_tmpAssetTransfer'
+END
+GO
+-- A maintenance plan, result or running-hour sheet @MRowID: its header with the machine (..._CZ_tmpMaintenancePlan1,
+-- ..._CZ_tmpMaintenanceResult1) and its lines with the items' names (...2); the running hours, one row a machine
+-- (..._CZ_tmpRunningHour); kept through FM_spReportOut.
+CREATE PROCEDURE CZ_rptMaintenancePlan @MRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT P.MRowID, P.AssetID, A.AssetName, A.ModelID, M.ModelName, P.PeriodID, P.PlanDate1, P.PlanDate2, P.BranchID, B.BranchName, P.MemoVN,
+        P.IsException
+    INTO #rpt
+    FROM FM_tblMaintenancePlan P LEFT JOIN FM_tblAssetList A ON A.AssetID = P.AssetID LEFT JOIN FM_tblModelList M ON M.ModelID = A.ModelID
+        LEFT JOIN AP_tblBranchList B ON B.BranchID = P.BranchID
+    WHERE P.MRowID = @MRowID
+    EXEC FM_spReportOut @OutputName, '_CZ_tmpMaintenancePlan1'
+    DROP TABLE #rpt
+    SELECT D.MRowID, D.iRow, D.DetailID, L.DetailName, D.PlanDate, D.PlanHour, D.ExecutorID, D.DepartmentID, D.Remarks INTO #rpt
+    FROM FM_tblMaintenancePlanDetail D LEFT JOIN FM_tblDetailList L ON L.DetailID = D.DetailID WHERE D.MRowID = @MRowID ORDER BY D.PlanDate, D.iRow
+    EXEC FM_spReportOut @OutputName, '_CZ_tmpMaintenancePlan2'
+END
+GO
+CREATE PROCEDURE CZ_rptMaintenanceResult @MRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT R.MRowID, R.AssetID, A.AssetName, A.ModelID, M.ModelName, R.InputDate, R.PeriodID, R.BranchID, B.BranchName, R.MemoVN
+    INTO #rpt
+    FROM FM_tblMaintenanceResult R LEFT JOIN FM_tblAssetList A ON A.AssetID = R.AssetID LEFT JOIN FM_tblModelList M ON M.ModelID = A.ModelID
+        LEFT JOIN AP_tblBranchList B ON B.BranchID = R.BranchID
+    WHERE R.MRowID = @MRowID
+    EXEC FM_spReportOut @OutputName, '_CZ_tmpMaintenanceResult1'
+    DROP TABLE #rpt
+    SELECT D.MRowID, D.iRow, D.DetailID, L.DetailName, D.ResultDate, D.ResultHour, D.ExecutorID, D.DepartmentID, D.Remarks INTO #rpt
+    FROM FM_tblMaintenanceResultDetail D LEFT JOIN FM_tblDetailList L ON L.DetailID = D.DetailID WHERE D.MRowID = @MRowID
+    ORDER BY D.ResultDate, D.iRow
+    EXEC FM_spReportOut @OutputName, '_CZ_tmpMaintenanceResult2'
+END
+GO
+CREATE PROCEDURE CZ_rptRunningHour @MRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT H.MRowID, H.RunDate, H.PeriodID, H.BranchID, B.BranchName, H.MemoVN, D.AssetID, A.AssetName, D.RunHour, D.Remark
+    INTO #rpt
+    FROM FM_tblRunningHour H INNER JOIN FM_tblRunningHourDetail D ON D.MRowID = H.MRowID LEFT JOIN FM_tblAssetList A ON A.AssetID = D.AssetID
+        LEFT JOIN AP_tblBranchList B ON B.BranchID = H.BranchID
+    WHERE H.MRowID = @MRowID ORDER BY D.AssetID
+    EXEC FM_spReportOut @OutputName, '_CZ_tmpRunningHour'
+END
+GO

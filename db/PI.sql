@@ -1770,3 +1770,36 @@ BEGIN
     EXEC PI_spReportOut @OutputName, '_PI_tmpPurchasingOrderPlan'
 END
 GO
+-- Posting to the ledger (GJ_frmRePost, GJ_spJournalEntry_Post) of the purchase invoices (VP) dated @Date1..@Date2 (MRowID LIKE
+-- @MRowID): the VAT of the receipts they bill, to those receipts' VAT and debt accounts. Through GJ_spJournalEntry_Write.
+CREATE PROCEDURE PI_spPurchasingInvoice_Post @MRowID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @iPost tinyint = 1
+AS
+BEGIN
+    SELECT MRowID, StampID, DocumentID, DocumentDate, TransID, PeriodID, BranchID, CONVERT(nvarchar(10), 'PI') AS SystemID, CONVERT(nvarchar(50), NULL) AS ProfileID, ObjectID,
+        OrglID, MemoVN, CONVERT(nvarchar(500), NULL) AS MemoEG, AutomaticText, CONVERT(datetime, NULL) AS DueDate, CONVERT(tinyint, 1) AS iData, iApp, CONVERT(tinyint, 0) AS iStatus, IsLocked, CreatorID
+    INTO #H FROM PI_tblPurchasingInvoice
+    WHERE (MRowID LIKE ISNULL(@MRowID, '%')) AND (DocumentDate >= CONVERT(date, @Date1)) AND (DocumentDate < DATEADD(DAY, 1, CONVERT(date, @Date2)))
+    SELECT D.MRowID, D.RowID, P.VATAcctID AS DrAcctID, P.DebtAcctID AS CrAcctID, V.ObjectID, CONVERT(nvarchar(50), NULL) AS DebtID,
+        D.BaseAmtVAT AS BaseAmt, CASE WHEN V.OrglRate = 0 THEN D.BaseAmtVAT ELSE D.BaseAmtVAT / V.OrglRate END AS OrglAmt, V.OrglID, P.JobID,
+        P.CostID, P.ACode1ID, P.ACode2ID, P.ACode3ID, P.ACode4ID, P.ACode5ID, D.Remarks, D.iRow
+    INTO #L FROM PI_tblPurchasingInvoice V INNER JOIN PI_tblPurchasingInvoiceDetail D ON D.MRowID = V.MRowID
+        INNER JOIN PI_tblPurchasingItem P ON P.MRowID = D.PIMRowID
+    WHERE V.MRowID IN (SELECT MRowID FROM #H)
+    EXEC GJ_spJournalEntry_Write
+    IF @iPost = 1 EXEC GJ_spJournalEntry_Post @MRowID, @Date1, @Date2, 0
+END
+GO
+-- The purchase order lines bought for a sales order (032 SO_ContextMenu SPO): lines or orders naming it.
+CREATE PROCEDURE PI_rptPurchasingOrderSPO @SOID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT S.DocumentID AS SOID, P.DocumentID AS POID, P.DocumentDate AS PODate, P.VenObjectID, O.ObjectName, D.ItemID, I.ItemName, I.InvUMID,
+        D.InvQty, D.InvCost, D.BaseAmtAftVAT, D.Date1, D.Date2
+    INTO #rpt
+    FROM PI_tblPurchasingOrderDetail D INNER JOIN PI_tblPurchasingOrder P ON P.MRowID = D.MRowID
+        INNER JOIN SI_tblSellingOrder S ON S.MRowID = D.SOMRowID OR S.DocumentID = P.SOID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = P.VenObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE S.DocumentID = @SOID ORDER BY P.DocumentDate, D.iRow
+    EXEC SI_spReportOut @OutputName, '_PI_tmpPurchasingOrderSPO'
+END
+GO
