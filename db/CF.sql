@@ -1332,22 +1332,12 @@ BEGIN
         EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID
 END
 GO
--- The factor from unit @UMID1 to unit @UMID2 of item @ItemID (quantity in @UMID2 = quantity in @UMID1 x factor; Libs
--- JS_UMFactor): a unit is worth its CF_tblItemFactor factor in the item's stock unit, the stock unit 1; @Value where a
--- unit has no factor.
 -- @Value of an item in unit @UMID1 expressed in unit @UMID2 (Libs JS_UMFactor): through the stock unit, a unit's
 -- CF_tblItemFactor.Factor being the stock units it holds (the item's VolUMID 1/Factor1 when it has none).
 CREATE FUNCTION CF_sfUMFactor (@ItemID nvarchar(50), @UMID1 nvarchar(50), @UMID2 nvarchar(50), @Value decimal(28, 6))
 RETURNS decimal(28, 6)
 AS
 BEGIN
-    DECLARE @InvUMID nvarchar(50), @F1 decimal(28, 6), @F2 decimal(28, 6)
-    IF ISNULL(@UMID1, '') = ISNULL(@UMID2, '') RETURN 1
-    SELECT @InvUMID = InvUMID FROM CF_tblItemList WHERE ItemID = @ItemID
-    SET @F1 = CASE WHEN @UMID1 = @InvUMID THEN 1 ELSE (SELECT Factor FROM CF_tblItemFactor WHERE ItemID = @ItemID AND UMID = @UMID1) END
-    SET @F2 = CASE WHEN @UMID2 = @InvUMID THEN 1 ELSE (SELECT Factor FROM CF_tblItemFactor WHERE ItemID = @ItemID AND UMID = @UMID2) END
-    IF ISNULL(@F1, 0) = 0 OR ISNULL(@F2, 0) = 0 RETURN @Value
-    RETURN @F1 / @F2
     DECLARE @F1 decimal(28, 6), @F2 decimal(28, 6)
     IF ISNULL(@UMID1, '') = ISNULL(@UMID2, '') RETURN @Value
     SELECT @F1 = CASE WHEN @UMID1 = I.InvUMID THEN 1 ELSE ISNULL((SELECT F.Factor FROM CF_tblItemFactor F WHERE F.ItemID = I.ItemID AND F.UMID = @UMID1),

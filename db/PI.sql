@@ -1183,8 +1183,8 @@ BEGIN
     EXEC PI_spPurchasing_Status
 END
 GO
--- The stock documents and the payables of the purchases and returns @MRowID (LIKE: GJ_frmRePost passes '%' with the dates
--- @Date1..@Date2), made anew from their saved lines; a deleted one's go.
+-- The stock documents, journal entries and payables of the purchases and returns @MRowID (LIKE: GJ_frmRePost passes '%'
+-- with the dates @Date1..@Date2), made anew from their saved lines; a deleted one's go.
 CREATE PROCEDURE PI_spPurchasingItem_Post @MRowID nvarchar(50) = '%', @Date1 datetime = NULL, @Date2 datetime = NULL, @iPost tinyint = 1
 AS
 BEGIN
@@ -1208,14 +1208,28 @@ BEGIN
         D.BaseAmtBefVAT, D.InvAcctID, P.DebtAcctID, P.JobID, P.CostID, P.ACode1ID, P.ACode2ID, P.ACode3ID, P.ACode4ID, P.ACode5ID, D.Remarks, D.iRow
     FROM PI_tblPurchasingItemDetail D INNER JOIN PI_tblPurchasingItem P ON P.MRowID = D.MRowID
     WHERE D.MRowID IN (SELECT MRowID FROM #P)
-    INSERT INTO DM_tblDebtList (DebtID, MRowID, TransID, DocumentID, DocumentDate, DueDate, BranchID, ObjectID, DebtAcctID, OrglID, OrglRate,
-        OrglAmt, BaseAmt, OrglBal, BaseBal, MemoVN, CreatorID)
-    SELECT P.MRowID, P.MRowID, P.TransID, P.DocumentID, P.DocumentDate, P.DebtDate, P.BranchID, P.InvObjectID, P.DebtAcctID, P.OrglID, P.OrglRate,
-        S.OrglAmt, S.BaseAmt, S.OrglAmt, S.BaseAmt, P.MemoVN, P.CreatorID
-    FROM PI_tblPurchasingItem P INNER JOIN (SELECT MRowID, SUM(OrglAmtAftVAT) AS OrglAmt, SUM(BaseAmtAftVAT) AS BaseAmt
-        FROM PI_tblPurchasingItemDetail WHERE MRowID IN (SELECT MRowID FROM #P) GROUP BY MRowID) S ON S.MRowID = P.MRowID
-    UPDATE DM_tblDebtList SET OrglAmt = -OrglAmt, BaseAmt = -BaseAmt, OrglBal = -OrglBal, BaseBal = -BaseBal
-    WHERE DebtID IN (SELECT MRowID FROM PI_tblPurchasingItem WHERE IsPT = 1 AND MRowID IN (SELECT MRowID FROM #P))
+    -- Its journal entry: a purchase debits stock and VAT against the vendor's debt (the purchase itself), a return the other way.
+    DELETE FROM GJ_tblJournalEntryDetail WHERE MRowID IN (SELECT MRowID FROM #P)
+    DELETE FROM GJ_tblJournalEntry WHERE MRowID IN (SELECT MRowID FROM #P)
+    SELECT MRowID, StampID, DocumentID, DocumentDate, TransID, PeriodID, BranchID, CONVERT(nvarchar(10), 'PI') AS SystemID, ProfileID,
+        InvObjectID AS ObjectID, OrglID, MemoVN, MemoEG, LEFT(AutomaticText, 50) AS AutomaticText, DebtDate AS DueDate, iData, iApp, iStatus,
+        IsLocked, CreatorID
+    INTO #H FROM PI_tblPurchasingItem WHERE MRowID IN (SELECT MRowID FROM #P)
+    SELECT D.MRowID, D.RowID + '.1' AS RowID, D.InvAcctID AS Acct, P.IsPT, P.DebtAcctID, P.InvObjectID AS ObjectID, P.MRowID AS DebtID,
+        D.BaseAmtBefVAT AS BaseAmt, D.OrglAmtBefVAT AS OrglAmt, P.OrglID, P.JobID, P.CostID, P.ACode1ID, P.ACode2ID, P.ACode3ID, P.ACode4ID,
+        P.ACode5ID, D.Remarks, D.iRow
+    INTO #E FROM PI_tblPurchasingItemDetail D INNER JOIN PI_tblPurchasingItem P ON P.MRowID = D.MRowID WHERE D.MRowID IN (SELECT MRowID FROM #H)
+    INSERT INTO #E SELECT D.MRowID, D.RowID + '.2', P.VATAcctID, P.IsPT, P.DebtAcctID, P.InvObjectID, P.MRowID, D.BaseAmtVAT, D.OrglAmtVAT, P.OrglID,
+        P.JobID, P.CostID, P.ACode1ID, P.ACode2ID, P.ACode3ID, P.ACode4ID, P.ACode5ID, D.Remarks, D.iRow
+    FROM PI_tblPurchasingItemDetail D INNER JOIN PI_tblPurchasingItem P ON P.MRowID = D.MRowID WHERE D.MRowID IN (SELECT MRowID FROM #H)
+    SELECT MRowID, RowID, CASE WHEN IsPT = 1 THEN DebtAcctID ELSE Acct END AS DrAcctID, CASE WHEN IsPT = 1 THEN Acct ELSE DebtAcctID END AS CrAcctID,
+        ObjectID, DebtID, BaseAmt, OrglAmt, OrglID, JobID, CostID, ACode1ID, ACode2ID, ACode3ID, ACode4ID, ACode5ID, Remarks, iRow
+    INTO #L FROM #E WHERE ISNULL(Acct, '') <> '' AND ISNULL(DebtAcctID, '') <> ''
+    EXEC GJ_spJournalEntry_Write
+    -- The payable as the ledger's posting gives it: the purchase's debt, less what the vouchers naming it paid.
+    SET @Date1 = ISNULL(@Date1, '1900-01-01')
+    SET @Date2 = ISNULL(@Date2, '9999-12-30')
+    EXEC GJ_spJournalEntry_Post @MRowID, @Date1, @Date2, 0
     EXEC PI_spPurchasingItem_Cost
 END
 GO
@@ -1408,30 +1422,28 @@ CREATE PROCEDURE PI_spPurchasingCB_Save @TransID nvarchar(50), @SrcID nvarchar(5
     @Amount decimal(28, 4), @iData tinyint, @CreatorID nvarchar(50)
 AS
 BEGIN
-    DECLARE @MRowID nvarchar(50), @DocumentID nvarchar(50)
+    DECLARE @MRowID nvarchar(50), @DocumentID nvarchar(50), @OrglID nvarchar(10), @SessionID nvarchar(50)
     SET @MRowID = CONVERT(nvarchar(50), NEWID())
+    SET @SessionID = CONVERT(nvarchar(50), NEWID())
+    SELECT @OrglID = BaseID FROM AP_tblSetup WHERE IsActive = 1
     SET @DocumentID = @TransID + '-' + @SrcID + '-' + CONVERT(nvarchar(10), 1 + (SELECT COUNT(*) FROM CB_tblPRVoucherDetail WHERE DebtID + RefID = @DebtID + @RefID)
         + (SELECT COUNT(*) FROM CB_tblPRRequestDetail WHERE DebtID + RefID = @DebtID + @RefID))
+    -- Through the cash part's own saves, which post the voucher and leave the debt's balance as the ledger gives it.
     IF @TransID = 'DP'
     BEGIN
-        INSERT INTO CB_tblPRRequest (MRowID, StampID, DocumentID, DocumentDate, RequestDate, PeriodID, TransID, MemoVN, BranchID, ObjectID, OrglID,
-            OrglRate, OrglAmt, BaseAmt, iApp, CreatorID)
-        VALUES (@MRowID, CONVERT(nvarchar(50), NEWID()), @DocumentID, @DocumentDate, @DocumentDate, CONVERT(nvarchar(7), @DocumentDate, 111),
-            @TransID, @MemoVN, @BranchID, @ObjectID, (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1), 1, @Amount, @Amount, 2, @CreatorID)
-        INSERT INTO CB_tblPRRequestDetail (RowID, MRowID, DebtID, RefID, OrglRate, OrglAmt, BaseAmt, OrglAmt2, BaseAmt2, Remarks, iRow)
-        VALUES (CONVERT(nvarchar(50), NEWID()), @MRowID, @DebtID, @RefID, 1, @Amount, @Amount, @Amount, @Amount, @MemoVN, 1)
-        UPDATE DM_tblDebtList SET IsHadDRP = 1 WHERE DebtID = @DebtID
+        EXEC CB_spPRRequestDetailTmp_Save '', @DebtID, @OrglID, 1, '', @Amount, @Amount, 0, 0, '', '', '', '', '', '', '', '', '', NULL, '', '', '',
+            '', '', 0, @MemoVN, 1, @SessionID
+        EXEC CB_spPRRequest_Save @MRowID, @DocumentID, @DocumentDate, @DocumentDate, @MemoVN, '', @OrglID, 1, @ObjectID, '', @BranchID, @TransID,
+            '', '', @Amount, @Amount, '', 2, 0, '', @CreatorID, 2, @SessionID
+        UPDATE CB_tblPRRequestDetail SET RefID = @RefID WHERE MRowID = @MRowID AND @RefID <> ''
     END
     ELSE
     BEGIN
-        INSERT INTO CB_tblPRVoucher (MRowID, StampID, DocumentID, DocumentDate, PeriodID, TransID, MemoVN, BranchID, ObjectID, CashAcctID, OrglID,
-            OrglRate, OrglAmt, BaseAmt, iData, iApp, CreatorID)
-        VALUES (@MRowID, CONVERT(nvarchar(50), NEWID()), @DocumentID, @DocumentDate, CONVERT(nvarchar(7), @DocumentDate, 111), @TransID, @MemoVN,
-            @BranchID, @ObjectID, @CashAcctID, (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1), 1, @Amount, @Amount, @iData, 2, @CreatorID)
-        INSERT INTO CB_tblPRVoucherDetail (RowID, MRowID, OffAcctID1, ObjectID, DebtID, RefID, OrglRate, OrglAmt1, BaseAmt1, OrglAmt, BaseAmt,
-            Remarks, iRow)
-        VALUES (CONVERT(nvarchar(50), NEWID()), @MRowID, @OffAcctID, @ObjectID, @DebtID, @RefID, 1, @Amount, @Amount, @Amount, @Amount, @MemoVN, 1)
-        UPDATE DM_tblDebtList SET OrglBal = OrglBal - @Amount, BaseBal = BaseBal - @Amount WHERE DebtID = @DebtID
+        EXEC CB_spPRVoucherDetailTmp_Save '', '', '', @OffAcctID, @ObjectID, @DebtID, @OrglID, 1, '', '', @Amount, @Amount, 0, 0, @Amount, @Amount,
+            '', '', '', '', '', '', '', '', '', '', '', NULL, '', '', '', '', '', 0, @MemoVN, 1, @SessionID
+        EXEC CB_spPRVoucher_Save @MRowID, @DocumentID, @DocumentDate, @MemoVN, '', @OrglID, 1, @ObjectID, '', @BranchID, @TransID, @CashAcctID, '',
+            '', @Amount, @Amount, '1', '', '', '', @iData, 2, 0, '', @CreatorID, 2, @SessionID
+        UPDATE CB_tblPRVoucherDetail SET RefID = @RefID WHERE MRowID = @MRowID AND @RefID <> ''
     END
 END
 GO

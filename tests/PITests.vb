@@ -32,6 +32,8 @@ Public Class PITests
             New String() {"CF_tblStoreList", "StoreID", "(StoreID, StoreName, BranchID) VALUES ('PIK', N'Kho', 'CN01')"},
             New String() {"CF_tblAccountList", "AccountID", "(AccountID, AccountName, IsInv) VALUES ('152', N'Vật tư', 1)"},
             New String() {"CF_tblAccountList", "AccountID", "(AccountID, AccountName, IsDebt) VALUES ('331', N'Phải trả', 1)"},
+            New String() {"CF_tblAccountList", "AccountID", "(AccountID, AccountName, IsVAT) VALUES ('1331', N'VAT', 1)"},
+            New String() {"CF_tblAccountList", "AccountID", "(AccountID, AccountName, IsCash) VALUES ('1111', N'Tiền mặt', 1)"},
             New String() {"CF_tblObjectList", "ObjectID", "(ObjectID, ObjectName, IsVendor, DebtPayAcctID) VALUES ('PIV', N'Nhà cung cấp', 1, '331')"},
             New String() {"CF_tblItemList", "ItemID", "(ItemID, ItemName, InvUMID, VolUMID, StoreID, InvAcctID, InVATID) VALUES ('PIA', N'Vật tư A', 'CAI', 'CAI', 'PIK', '152', 'PIT10')"},
             New String() {"CF_tblItemList", "ItemID", "(ItemID, ItemName, InvUMID, VolUMID, StoreID, InvAcctID, InVATID) VALUES ('PIB', N'Vật tư B', 'CAI', 'CAI', 'PIK', '152', 'PIT10')"},
@@ -41,8 +43,8 @@ Public Class PITests
         Next
         For Each _Trans As String In {"PO", "PI", "PT"}
             Data.JS_fExecuteNonQuery("DELETE FROM AP_tblProfileList WHERE TransID='" & _Trans & "'")
-            Data.JS_fExecuteNonQuery("INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, AcctID1, StoreID1, StoreID2, ObjectID) " &
-                                     "VALUES ('" & _Trans & "01', N'" & _Trans & "', '" & _Trans & "', '331', '', '', '')")
+            Data.JS_fExecuteNonQuery("INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, StoreID1, StoreID2, ObjectID) " &
+                                     "VALUES ('" & _Trans & "01', N'" & _Trans & "', '" & _Trans & "', '', '', '')")
         Next
     End Sub
 
@@ -76,6 +78,10 @@ Public Class PITests
         CType(Member(_Form, "cmbOrglID"), JS_ComboEx).Text = "VND"
         CType(Member(_Form, "nudOrglRate"), JS_NumericUpDown).Value = 1
         CType(Member(_Form, "txtMemoVN"), JS_TextBox).Text = _Form.TransID
+        ' The debt and VAT accounts a purchase posts to, as its vendor and profile give them on screen.
+        For Each _Acct As String() In {New String() {"cmbDebtAcctID", "331"}, New String() {"cmbVATAcctID", "1331"}}
+            If _Type.GetProperty(_Acct(0), _Flags) IsNot Nothing Then CType(Member(_Form, _Acct(0)), JS_ComboEx).Text = _Acct(1)
+        Next
         If _Pick <> "" Then Run(_Type, _Form, _Pick, _Session)
         Dim _dt As DataTable = CType(_Type.GetField("_dtD", _Flags).GetValue(_Form), DataTable)
         For Each _Line As Object() In _Lines
@@ -168,6 +174,18 @@ Public Class PITests
         Assert.Equal(4D, CDec(_Stock("InvQty")))
         Assert.Equal(1000D, CDec(_Stock("CostAmt")))
         Assert.Equal(1100D, CDec(Data.JS_fReturn1Value("SELECT BaseBal FROM DM_tblDebtList WHERE DebtID='" & _MRowID & "' AND ObjectID='PIV'", False)))
+        ' Its journal entry debits stock and VAT against the vendor's debt, the purchase itself.
+        Dim _Entry As DataTable = Data.JS_fReturnDataTable("SELECT AccountID, Debit, Credit, DebtID FROM GJ_tblJournalEntryDetail WHERE MRowID=@ID",
+                                                           {"@ID"}, {_MRowID}, False)
+        Assert.Equal(1000D, CDec(_Entry.Compute("SUM(Debit)", "AccountID='152'")))
+        Assert.Equal(100D, CDec(_Entry.Compute("SUM(Debit)", "AccountID='1331'")))
+        Assert.Equal(1100D, CDec(_Entry.Compute("SUM(Credit)", "AccountID='331' AND DebtID='" & _MRowID & "'")))
+        ' Paid in part from its screen (btnCB), through a cash payment: the debt keeps what is left, and so after the ledger's posting.
+        Assert.True(Data.JS_fExecuteNonQuery("PI_spPurchasingItemCB_Save", {"@MRowID", "@TransID", "@DocumentDate", "@CashAcctID", "@MemoVN", "@Amount",
+                                                                            "@iData", "@CreatorID"}, {_MRowID, "PI", Today, "1111", "Trả", 400D, 1, "ADMIN"}, True))
+        Assert.Equal(700D, CDec(Data.JS_fReturn1Value("SELECT BaseBal FROM DM_tblDebtList WHERE DebtID='" & _MRowID & "'", False)))
+        Data.JS_fExecuteNonQuery("GJ_spJournalEntry_Post", {"@MRowID", "@Date1", "@Date2", "@iPost"}, {"%", Today, Today, 0}, True)
+        Assert.Equal(700D, CDec(Data.JS_fReturn1Value("SELECT BaseBal FROM DM_tblDebtList WHERE DebtID='" & _MRowID & "'", False)))
         ' The ledger's re-post (GJ_frmRePost) of the day's purchases makes the stock document anew.
         Data.JS_fExecuteNonQuery("DELETE FROM IV_tblIEInventoryDetail WHERE MRowID='" & _MRowID & "'")
         Assert.True(Data.JS_fExecuteNonQuery("PI_spPurchasingItem_Post", {"@MRowID", "@Date1", "@Date2"}, {"%", Today, Today}, True))
@@ -176,6 +194,7 @@ Public Class PITests
         Assert.True(Data.JS_fExecuteNonQuery("PI_spPurchasingItem_Del", {"@MRowID"}, {_MRowID}, True))
         Assert.Equal(0, CInt(Data.JS_fReturn1Value("SELECT COUNT(*) FROM IV_tblIEInventory WHERE MRowID='" & _MRowID & "'", False)))
         Assert.Equal(0, CInt(Data.JS_fReturn1Value("SELECT COUNT(*) FROM DM_tblDebtList WHERE DebtID='" & _MRowID & "'", False)))
+        Assert.Equal(0, CInt(Data.JS_fReturn1Value("SELECT COUNT(*) FROM GJ_tblJournalEntryDetail WHERE MRowID='" & _MRowID & "'", False)))
     End Sub
 
     <Fact>
