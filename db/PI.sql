@@ -1609,7 +1609,7 @@ BEGIN
     EXEC PI_spReportOut @OutputName, '_PI_tmpPurchasingReturn'
 END
 GO
--- PIY15: the last purchase of each item from each vendor, whatever its date.
+-- PIY15: the last purchase of each item from each vendor up to @Date2, however long before.
 CREATE PROCEDURE PI_rptPurchasingNearest @SessionID nvarchar(50), @Date1 datetime = NULL, @Date2 datetime = NULL, @ObjectID nvarchar(50) = '%',
     @BuymanID nvarchar(50) = '%', @CreatorID nvarchar(50) = '%', @ItemID nvarchar(50) = '%', @iData tinyint = 1, @OutputName nvarchar(100)
 AS
@@ -1617,7 +1617,7 @@ BEGIN
     SELECT ItemID, ItemName, InvUMID, ObjectID, ObjectName, DocumentDate, DocumentID, OrglID, InvQty, InvCost
     INTO #rpt
     FROM (SELECT L.*, ROW_NUMBER() OVER (PARTITION BY L.ItemID, L.ObjectID ORDER BY L.DocumentDate DESC, L.DocumentID DESC) AS iLast
-        FROM PI_ftPurchasingLine(@SessionID, '19000101', '99991231', @iData, @ObjectID, @ItemID, '%', '%') L WHERE L.IsPT = 0) A
+        FROM PI_ftPurchasingLine(@SessionID, '19000101', ISNULL(@Date2, '99991230'), @iData, @ObjectID, @ItemID, '%', '%') L WHERE L.IsPT = 0) A
     WHERE iLast = 1
     ORDER BY ItemID, ObjectID
     EXEC PI_spReportOut @OutputName, '_PI_tmpPurchasingNearest'
