@@ -1284,7 +1284,7 @@ GO
 -- id (IV_tblIEInventory IE or II, SystemID the sales TransID, read-only in IV), and its journal entry: debt against
 -- sales, discount and VAT, cost against stock (a return the other way round). The deliveries are those whose MRowID is
 -- LIKE @MRowID and dated @Date1..@Date2 when given (GJ_frmRePost and the ledger's re-post: '%' and the range); @iPost 0
--- takes their postings away.
+-- takes their postings away. The entries then post as GJ_spJournalEntry_Post posts them (debts and their balances).
 CREATE PROCEDURE SI_spSellingItem_Post @MRowID nvarchar(50) = '%', @Date1 datetime = NULL, @Date2 datetime = NULL, @iPost tinyint = 1
 AS
 BEGIN
@@ -1313,27 +1313,29 @@ BEGIN
         LEFT(AutomaticText, 50), iData, iApp, iStatus, CreatorID
     FROM SI_tblSellingItem WHERE MRowID IN (SELECT MRowID FROM #SI) AND ISNULL(DocumentID, '') <> ''
     SELECT D.MRowID, D.iRow, CASE WHEN G.IsST = 1 THEN 0 ELSE 1 END AS F, G.DebtAcctID, G.VATAcctID, D.SaleAcctID, D.DiscAcctID, D.CostAcctID,
-        D.InvAcctID, D.BaseAmtBefDisc, D.BaseAmtDisc, D.BaseAmtVAT, D.AmtCost
+        D.InvAcctID, D.BaseAmtBefDisc, D.BaseAmtDisc, D.BaseAmtVAT, D.AmtCost, D.OrglAmtBefDisc, D.OrglAmtDisc, D.OrglAmtVAT
     INTO #GJ
     FROM SI_tblSellingItemDetail D INNER JOIN SI_tblSellingItem G ON G.MRowID = D.MRowID WHERE D.MRowID IN (SELECT MRowID FROM #SI)
     INSERT INTO GJ_tblJournalEntryDetail (RowID, MRowID, AccountID, OffsetID, ObjectID, Debit, Credit, JobID, CostID, ACode1ID, ACode2ID, ACode3ID,
-        ACode4ID, ACode5ID, MemoVN, iRow)
+        ACode4ID, ACode5ID, MemoVN, iRow, OrglID, OrglDebit, OrglCredit)
     SELECT CONVERT(nvarchar(50), NEWID()), E.MRowID, CASE WHEN E.iSide = 0 THEN E.DrAcctID ELSE E.CrAcctID END,
         CASE WHEN E.iSide = 0 THEN E.CrAcctID ELSE E.DrAcctID END, G.InvObjectID, CASE WHEN E.iSide = 0 THEN E.Amt ELSE 0 END,
-        CASE WHEN E.iSide = 1 THEN E.Amt ELSE 0 END, G.JobID, G.CostID, G.ACode1ID, G.ACode2ID, G.ACode3ID, G.ACode4ID, G.ACode5ID, G.MemoVN, E.iRow
+        CASE WHEN E.iSide = 1 THEN E.Amt ELSE 0 END, G.JobID, G.CostID, G.ACode1ID, G.ACode2ID, G.ACode3ID, G.ACode4ID, G.ACode5ID, G.MemoVN, E.iRow, G.OrglID,
+        CASE WHEN E.iSide = 0 THEN E.OAmt ELSE 0 END, CASE WHEN E.iSide = 1 THEN E.OAmt ELSE 0 END
     FROM (SELECT P.*, S.iSide FROM (
             SELECT MRowID, iRow, CASE WHEN F = 1 THEN DebtAcctID ELSE SaleAcctID END AS DrAcctID,
-                CASE WHEN F = 1 THEN SaleAcctID ELSE DebtAcctID END AS CrAcctID, BaseAmtBefDisc AS Amt FROM #GJ
+                CASE WHEN F = 1 THEN SaleAcctID ELSE DebtAcctID END AS CrAcctID, BaseAmtBefDisc AS Amt, OrglAmtBefDisc AS OAmt FROM #GJ
             UNION ALL SELECT MRowID, iRow, CASE WHEN F = 1 THEN DiscAcctID ELSE DebtAcctID END, CASE WHEN F = 1 THEN DebtAcctID ELSE DiscAcctID END,
-                BaseAmtDisc FROM #GJ
+                BaseAmtDisc, OrglAmtDisc FROM #GJ
             UNION ALL SELECT MRowID, iRow, CASE WHEN F = 1 THEN DebtAcctID ELSE VATAcctID END, CASE WHEN F = 1 THEN VATAcctID ELSE DebtAcctID END,
-                BaseAmtVAT FROM #GJ
+                BaseAmtVAT, OrglAmtVAT FROM #GJ
             UNION ALL SELECT MRowID, iRow, CASE WHEN F = 1 THEN CostAcctID ELSE InvAcctID END, CASE WHEN F = 1 THEN InvAcctID ELSE CostAcctID END,
-                AmtCost FROM #GJ) P
+                AmtCost, AmtCost FROM #GJ) P
         CROSS JOIN (SELECT 0 AS iSide UNION ALL SELECT 1) S) E
         INNER JOIN SI_tblSellingItem G ON G.MRowID = E.MRowID
     WHERE E.Amt <> 0 AND ISNULL(E.DrAcctID, '') <> '' AND ISNULL(E.CrAcctID, '') <> ''
         AND EXISTS (SELECT 1 FROM GJ_tblJournalEntry J WHERE J.MRowID = E.MRowID)
+    EXEC GJ_spJournalEntry_Post @MRowID, @Date1, @Date2, 0
 END
 GO
 -- How far each order is delivered, deliveries less returns: iSODue 0 nothing, 1 in part, 9 in full.
