@@ -7619,3 +7619,7 @@ FROM AP_tblFastReportList F INNER JOIN (
     UNION ALL SELECT 'FN.1', N'Phiếu mua TSCĐ' UNION ALL SELECT 'FQ.1', N'Phiếu thanh lý TSCĐ' UNION ALL SELECT 'FT.1', N'Phiếu điều chuyển TSCĐ'
     UNION ALL SELECT 'FMP.1', N'Kế hoạch bảo trì' UNION ALL SELECT 'FMP.2', N'Kế hoạch bảo trì đột xuất') V ON F.RowID = 'FA.FAY11'
 GO
+-- The salary lines of a labour contract (HR_frmEmployeeContractSub).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('HRECS', 'Contents', N'Nội dung', 500, 1, 0, 0, NULL, 10)
+GO
