@@ -137,3 +137,234 @@ CREATE TABLE QC_tblStandard (
     CreatedDate datetime NOT NULL DEFAULT GETDATE()
 )
 GO
+-- The checks' lines staged under @SessionID by QC_clsCheckingItem and QC_clsCheckingSub, then moved by QC_spChecking_Save.
+CREATE TABLE QC_tblCheckingItemTmp (
+    SessionID nvarchar(50) NOT NULL,
+    RowID nvarchar(50) NULL,
+    ItemID nvarchar(50) NULL,
+    CateID nvarchar(50) NULL,
+    StandardID nvarchar(50) NULL,
+    InvQty decimal(28, 4) NOT NULL DEFAULT 0,
+    InvQtyE decimal(28, 4) NOT NULL DEFAULT 0,
+    Amount decimal(28, 4) NOT NULL DEFAULT 0,
+    Remarks nvarchar(500) NULL,
+    iRow int NOT NULL DEFAULT 0
+)
+GO
+CREATE TABLE QC_tblCheckingSubTmp (
+    SessionID nvarchar(50) NOT NULL,
+    RowID nvarchar(50) NULL,
+    DRowID nvarchar(50) NULL,
+    ErrorID nvarchar(50) NULL,
+    LevelID nvarchar(50) NULL,
+    InvQty decimal(28, 4) NOT NULL DEFAULT 0,
+    Remarks nvarchar(500) NULL,
+    iRow int NOT NULL DEFAULT 0
+)
+GO
+CREATE PROCEDURE QC_spCheckingItemTmp_Save @RowID nvarchar(50), @ItemID nvarchar(50), @CateID nvarchar(50), @StandardID nvarchar(50),
+    @InvQty decimal(28, 4), @InvQtyE decimal(28, 4), @Amount decimal(28, 4), @Remarks nvarchar(500), @iRow int, @SessionID nvarchar(50)
+AS
+    INSERT INTO QC_tblCheckingItemTmp (SessionID, RowID, ItemID, CateID, StandardID, InvQty, InvQtyE, Amount, Remarks, iRow)
+    VALUES (@SessionID, ISNULL(NULLIF(@RowID, ''), NEWID()), @ItemID, @CateID, @StandardID, ISNULL(@InvQty, 0), ISNULL(@InvQtyE, 0), ISNULL(@Amount, 0),
+        @Remarks, ISNULL(@iRow, 0))
+GO
+CREATE PROCEDURE QC_spCheckingSubTmp_Save @RowID nvarchar(50), @DRowID nvarchar(50), @ErrorID nvarchar(50), @LevelID nvarchar(50),
+    @InvQty decimal(28, 4), @Remarks nvarchar(500), @iRow int, @SessionID nvarchar(50)
+AS
+    INSERT INTO QC_tblCheckingSubTmp (SessionID, RowID, DRowID, ErrorID, LevelID, InvQty, Remarks, iRow)
+    VALUES (@SessionID, ISNULL(NULLIF(@RowID, ''), NEWID()), @DRowID, @ErrorID, @LevelID, ISNULL(@InvQty, 0), @Remarks, ISNULL(@iRow, 0))
+GO
+-- A check and its lines: the header inserted (@iSave 2) or updated, its items and errors replaced by the staged rows.
+CREATE PROCEDURE QC_spChecking_Save @MRowID nvarchar(50), @DocumentID nvarchar(50), @DocumentDate datetime, @MemoVN nvarchar(500),
+    @MemoEG nvarchar(500), @ObjectID nvarchar(50), @DebtAcctID nvarchar(50), @BranchID nvarchar(50), @QCTransID nvarchar(50),
+    @AutomaticText nvarchar(500), @CreatorID nvarchar(50), @iSave tinyint, @SessionID nvarchar(50)
+AS
+BEGIN
+    DECLARE @PeriodID nvarchar(7)
+    SELECT TOP 1 @PeriodID = PeriodID FROM AP_tblPeriodList WHERE @DocumentDate BETWEEN Date1 AND Date2
+    IF EXISTS (SELECT 1 FROM QC_tblChecking WHERE MRowID = @MRowID)
+        UPDATE QC_tblChecking SET DocumentID = @DocumentID, DocumentDate = @DocumentDate, PeriodID = @PeriodID, MemoVN = @MemoVN, MemoEG = @MemoEG,
+            ObjectID = @ObjectID, DebtAcctID = @DebtAcctID, BranchID = @BranchID, QCTransID = @QCTransID WHERE MRowID = @MRowID
+    ELSE
+        INSERT INTO QC_tblChecking (MRowID, DocumentID, DocumentDate, PeriodID, TransID, QCTransID, MemoVN, MemoEG, ObjectID, DebtAcctID, BranchID,
+            AutomaticText, CreatorID)
+        VALUES (@MRowID, @DocumentID, @DocumentDate, @PeriodID, 'QCK', @QCTransID, @MemoVN, @MemoEG, @ObjectID, @DebtAcctID, @BranchID,
+            @AutomaticText, @CreatorID)
+    DELETE FROM QC_tblCheckingItem WHERE MRowID = @MRowID
+    DELETE FROM QC_tblCheckingSub WHERE MRowID = @MRowID
+    INSERT INTO QC_tblCheckingItem (RowID, MRowID, ItemID, CateID, StandardID, InvQty, InvQtyE, Amount, Remarks, iRow)
+    SELECT RowID, @MRowID, ItemID, CateID, StandardID, InvQty, InvQtyE, Amount, Remarks, iRow FROM QC_tblCheckingItemTmp
+    WHERE SessionID = @SessionID AND ISNULL(ItemID, '') <> ''
+    INSERT INTO QC_tblCheckingSub (RowID, MRowID, DRowID, ErrorID, LevelID, InvQty, Remarks, iRow)
+    SELECT RowID, @MRowID, DRowID, ErrorID, LevelID, InvQty, Remarks, iRow FROM QC_tblCheckingSubTmp
+    WHERE SessionID = @SessionID AND ISNULL(ErrorID, '') <> ''
+    DELETE FROM QC_tblCheckingItemTmp WHERE SessionID = @SessionID
+    DELETE FROM QC_tblCheckingSubTmp WHERE SessionID = @SessionID
+END
+GO
+CREATE PROCEDURE QC_spChecking_Del @MRowID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM QC_tblCheckingSub WHERE MRowID = @MRowID
+    DELETE FROM QC_tblCheckingItem WHERE MRowID = @MRowID
+    DELETE FROM QC_tblChecking WHERE MRowID = @MRowID
+END
+GO
+-- Charges a check's failed goods to its vendor (@IsPosted 1) or takes the charge back (0); a posted check keeps who posted it.
+CREATE PROCEDURE QC_spChecking_Post @MRowID nvarchar(50), @IsPosted bit, @CreatorID nvarchar(50)
+AS
+    UPDATE QC_tblChecking SET IsPosted = @IsPosted, StampID = CASE WHEN @IsPosted = 1 THEN @CreatorID ELSE NULL END WHERE MRowID = @MRowID
+GO
+-- A check's print: its header with each item line in [z<OutputName>_QC_tmpChecking], the errors found per item in [..._QC_tmpChecking1].
+CREATE PROCEDURE QC_spChecking_Prt @MRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300)
+    SET @T = 'z' + @OutputName + '_QC_tmpChecking'
+    SELECT Q.MRowID, Q.DocumentID, Q.DocumentDate, Q.BranchID, Q.QCTransID, Q.ObjectID, O.ObjectName, O.Address, Q.DebtAcctID, Q.MemoVN, Q.MemoEG,
+        Q.IsPosted, D.RowID, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.CateID, C.CateName1, D.StandardID, D.InvQty, D.InvQtyE, D.Amount, D.Remarks
+    INTO #Checking FROM QC_tblChecking Q LEFT JOIN QC_tblCheckingItem D ON D.MRowID = Q.MRowID LEFT JOIN CF_tblObjectList O ON O.ObjectID = Q.ObjectID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID LEFT JOIN QC_tblCheckingCate C ON C.CateID = D.CateID
+    WHERE Q.MRowID = @MRowID
+    SELECT S.DRowID, D.ItemID, I.ItemName, S.iRow, S.ErrorID, E.ErrorName1, S.LevelID, L.LevelName1, S.InvQty, S.Remarks
+    INTO #CheckingSub FROM QC_tblCheckingSub S LEFT JOIN QC_tblCheckingItem D ON D.RowID = S.DRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        LEFT JOIN QC_tblErrorList E ON E.ErrorID = S.ErrorID LEFT JOIN QC_tblErrorLevel L ON L.LevelID = S.LevelID
+    WHERE S.MRowID = @MRowID
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    EXEC ('DROP TABLE IF EXISTS [' + @T + '1]')
+    EXEC ('SELECT * INTO [' + @T + '] FROM #Checking ORDER BY iRow')
+    EXEC ('SELECT * INTO [' + @T + '1] FROM #CheckingSub ORDER BY DRowID, iRow')
+    DROP TABLE #Checking
+    DROP TABLE #CheckingSub
+END
+GO
+-- The check status of the receipts and issues (QY01) dated @Date1 to @Date2 of the branches and transactions picked under
+-- @SessionID and the objects matching @ObjectID: per branch, transaction, object and item, the quantity moved, the quantity
+-- the checks of that transaction and object took in the same dates, its failed part and what is left unchecked; into
+-- [z<OutputName>_QC_tmpCheckingStatus].
+CREATE PROCEDURE QC_rptCheckingStatus @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50) = '%',
+    @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300)
+    SET @T = 'z' + @OutputName + '_QC_tmpCheckingStatus'
+    SET @ObjectID = ISNULL(NULLIF(@ObjectID, ''), '%')
+    SELECT X.BranchID, X.TransID, X.ObjectID, X.ItemID, SUM(X.InvQty) AS InvQty, SUM(X.CheckQty) AS CheckQty, SUM(X.ErrorQty) AS ErrorQty
+    INTO #Status FROM (
+        SELECT G.BranchID, G.TransID, G.ObjectID, D.ItemID, D.InvQty, 0 AS CheckQty, 0 AS ErrorQty, G.DocumentDate
+        FROM IV_tblIEInventory G INNER JOIN IV_tblIEInventoryDetail D ON D.MRowID = G.MRowID
+        UNION ALL
+        SELECT G.BranchID, G.TransID, G.ObjectID, D.ItemID, D.InvQty, 0, 0, G.DocumentDate
+        FROM PI_tblPurchasingItem G INNER JOIN PI_tblPurchasingItemDetail D ON D.MRowID = G.MRowID
+        UNION ALL
+        SELECT G.BranchID, G.TransID, G.CusObjectID, D.ItemID, D.InvQty, 0, 0, G.DocumentDate
+        FROM SI_tblSellingItem G INNER JOIN SI_tblSellingItemDetail D ON D.MRowID = G.MRowID
+        UNION ALL
+        SELECT Q.BranchID, Q.QCTransID, Q.ObjectID, D.ItemID, 0, D.InvQty, D.InvQtyE, Q.DocumentDate
+        FROM QC_tblChecking Q INNER JOIN QC_tblCheckingItem D ON D.MRowID = Q.MRowID) X
+    WHERE (CONVERT(date, X.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)) AND (ISNULL(X.ObjectID, '') LIKE @ObjectID)
+        AND X.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
+        AND X.TransID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'TransID')
+    GROUP BY X.BranchID, X.TransID, X.ObjectID, X.ItemID
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    EXEC ('SELECT S.BranchID, S.TransID, T.TransNameVN, S.ObjectID, O.ObjectName, S.ItemID, I.ItemName, I.InvUMID, S.InvQty, S.CheckQty, S.ErrorQty, '
+        + 'S.InvQty - S.CheckQty AS UnCheckQty INTO [' + @T + '] FROM #Status S LEFT JOIN AP_tblTransList T ON T.TransID = S.TransID '
+        + 'LEFT JOIN CF_tblObjectList O ON O.ObjectID = S.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = S.ItemID ORDER BY S.BranchID, S.TransID, S.ObjectID, S.ItemID')
+    DROP TABLE #Status
+END
+GO
+-- The check categories, error groups, levels, lists and standards: Find with the caller's @Where, Save as insert or update
+-- on the code, Del on the code.
+CREATE PROCEDURE QC_spCheckingCate_Save @CateID nvarchar(50), @CateName1 nvarchar(250), @CateName2 nvarchar(250), @IsCalcPer bit, @IsDebt bit,
+    @IsLocked bit, @CreatorID nvarchar(50)
+AS
+    IF EXISTS (SELECT 1 FROM QC_tblCheckingCate WHERE CateID = @CateID)
+        UPDATE QC_tblCheckingCate SET CateName1 = @CateName1, CateName2 = @CateName2, IsCalcPer = ISNULL(@IsCalcPer, 0), IsDebt = ISNULL(@IsDebt, 0),
+            IsLocked = ISNULL(@IsLocked, 0) WHERE CateID = @CateID
+    ELSE
+        INSERT INTO QC_tblCheckingCate (CateID, CateName1, CateName2, IsCalcPer, IsDebt, IsLocked, CreatorID)
+        VALUES (@CateID, @CateName1, @CateName2, ISNULL(@IsCalcPer, 0), ISNULL(@IsDebt, 0), ISNULL(@IsLocked, 0), @CreatorID)
+GO
+CREATE PROCEDURE QC_spCheckingCate_Del @CateID nvarchar(50)
+AS
+    DELETE FROM QC_tblCheckingCate WHERE CateID = @CateID
+GO
+CREATE PROCEDURE QC_spErrorGroup_Find @Where nvarchar(max) = ''
+AS
+    EXEC ('SELECT * FROM QC_tblErrorGroup' + ISNULL(@Where, '') + ' ORDER BY GroupID')
+GO
+CREATE PROCEDURE QC_spErrorGroup_Save @GroupID nvarchar(50), @GroupName1 nvarchar(250), @GroupName2 nvarchar(250), @IsLocked bit, @CreatorID nvarchar(50)
+AS
+    IF EXISTS (SELECT 1 FROM QC_tblErrorGroup WHERE GroupID = @GroupID)
+        UPDATE QC_tblErrorGroup SET GroupName1 = @GroupName1, GroupName2 = @GroupName2, IsLocked = ISNULL(@IsLocked, 0) WHERE GroupID = @GroupID
+    ELSE
+        INSERT INTO QC_tblErrorGroup (GroupID, GroupName1, GroupName2, IsLocked, CreatorID) VALUES (@GroupID, @GroupName1, @GroupName2, ISNULL(@IsLocked, 0), @CreatorID)
+GO
+CREATE PROCEDURE QC_spErrorGroup_Del @GroupID nvarchar(50)
+AS
+    DELETE FROM QC_tblErrorGroup WHERE GroupID = @GroupID
+GO
+CREATE PROCEDURE QC_spErrorLevel_Find @Where nvarchar(max) = ''
+AS
+    EXEC ('SELECT * FROM QC_tblErrorLevel' + ISNULL(@Where, '') + ' ORDER BY LevelID')
+GO
+CREATE PROCEDURE QC_spErrorLevel_Save @LevelID nvarchar(50), @LevelName1 nvarchar(250), @LevelName2 nvarchar(250), @IsLocked bit, @CreatorID nvarchar(50)
+AS
+    IF EXISTS (SELECT 1 FROM QC_tblErrorLevel WHERE LevelID = @LevelID)
+        UPDATE QC_tblErrorLevel SET LevelName1 = @LevelName1, LevelName2 = @LevelName2, IsLocked = ISNULL(@IsLocked, 0) WHERE LevelID = @LevelID
+    ELSE
+        INSERT INTO QC_tblErrorLevel (LevelID, LevelName1, LevelName2, IsLocked, CreatorID) VALUES (@LevelID, @LevelName1, @LevelName2, ISNULL(@IsLocked, 0), @CreatorID)
+GO
+CREATE PROCEDURE QC_spErrorLevel_Del @LevelID nvarchar(50)
+AS
+    DELETE FROM QC_tblErrorLevel WHERE LevelID = @LevelID
+GO
+CREATE PROCEDURE QC_spErrorList_Find @Where nvarchar(max) = ''
+AS
+    EXEC ('SELECT * FROM QC_tblErrorList' + ISNULL(@Where, '') + ' ORDER BY ErrorID')
+GO
+CREATE PROCEDURE QC_spErrorList_Save @ErrorID nvarchar(50), @ErrorName1 nvarchar(250), @ErrorName2 nvarchar(250), @GroupID nvarchar(50),
+    @LevelID nvarchar(50), @IsLocked bit, @CreatorID nvarchar(50)
+AS
+    IF EXISTS (SELECT 1 FROM QC_tblErrorList WHERE ErrorID = @ErrorID)
+        UPDATE QC_tblErrorList SET ErrorName1 = @ErrorName1, ErrorName2 = @ErrorName2, GroupID = @GroupID, LevelID = @LevelID,
+            IsLocked = ISNULL(@IsLocked, 0) WHERE ErrorID = @ErrorID
+    ELSE
+        INSERT INTO QC_tblErrorList (ErrorID, ErrorName1, ErrorName2, GroupID, LevelID, IsLocked, CreatorID)
+        VALUES (@ErrorID, @ErrorName1, @ErrorName2, @GroupID, @LevelID, ISNULL(@IsLocked, 0), @CreatorID)
+GO
+CREATE PROCEDURE QC_spErrorList_Del @ErrorID nvarchar(50)
+AS
+    DELETE FROM QC_tblErrorList WHERE ErrorID = @ErrorID
+GO
+CREATE PROCEDURE QC_spStandard_Find @Where nvarchar(max) = ''
+AS
+    EXEC ('SELECT * FROM QC_tblStandard' + ISNULL(@Where, '') + ' ORDER BY StandardID')
+GO
+CREATE PROCEDURE QC_spStandard_Save @StandardID nvarchar(50), @StandardName1 nvarchar(250), @StandardName2 nvarchar(250), @iApp tinyint, @IsLocked bit,
+    @CreatorID nvarchar(50), @iSave tinyint, @SessionID nvarchar(50)
+AS
+    IF EXISTS (SELECT 1 FROM QC_tblStandard WHERE StandardID = @StandardID)
+        UPDATE QC_tblStandard SET StandardName1 = @StandardName1, StandardName2 = @StandardName2, iApp = ISNULL(@iApp, 0), IsLocked = ISNULL(@IsLocked, 0)
+        WHERE StandardID = @StandardID
+    ELSE
+        INSERT INTO QC_tblStandard (StandardID, StandardName1, StandardName2, iApp, IsLocked, CreatorID)
+        VALUES (@StandardID, @StandardName1, @StandardName2, ISNULL(@iApp, 0), ISNULL(@IsLocked, 0), @CreatorID)
+GO
+CREATE PROCEDURE QC_spStandard_Del @StandardID nvarchar(50)
+AS
+    DELETE FROM QC_tblStandard WHERE StandardID = @StandardID
+GO
+-- A standard's print, into [z<OutputName>_QC_tmpStandard].
+CREATE PROCEDURE QC_spStandard_Prt @StandardID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300)
+    SET @T = 'z' + @OutputName + '_QC_tmpStandard'
+    SELECT StandardID, StandardName1, StandardName2, iApp, IsLocked INTO #Standard FROM QC_tblStandard WHERE StandardID = @StandardID
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    EXEC ('SELECT * INTO [' + @T + '] FROM #Standard')
+    DROP TABLE #Standard
+END
+GO

@@ -856,3 +856,33 @@ BEGIN
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
 END
 GO
+-- A retail bill's takings (017 RM_frmSellingItemRV/PV): the bill with what is left to take (OrglBal: its amount less the
+-- receipts, plus the payments, that name it), and the receipt (RV) or payment (PV) written for it: a cash voucher of one
+-- line against the bill's debt account and customer, which names the bill (RefID).
+CREATE PROCEDURE SI_spSellingItem_CBLoad @MRowID nvarchar(50), @iData tinyint = 1
+AS
+    SELECT G.MRowID, G.BranchID, G.DocumentID, G.DocumentDate, G.InvObjectID, G.InvName, G.MemoVN, G.MemoEG, G.DebtAcctID,
+        (SELECT ISNULL(SUM(D.OrglAmtAftVAT), 0) FROM SI_tblSellingItemDetail D WHERE D.MRowID = G.MRowID)
+        - (SELECT ISNULL(SUM(CASE WHEN C.TransID = 'PV' THEN -X.OrglAmt ELSE X.OrglAmt END), 0) FROM CB_tblPRVoucher C
+            INNER JOIN CB_tblPRVoucherDetail X ON X.MRowID = C.MRowID WHERE X.RefID = G.MRowID) AS OrglBal
+    FROM SI_tblSellingItem G WHERE G.MRowID = @MRowID
+GO
+CREATE PROCEDURE SI_spSellingItem_CB @SIMRowID nvarchar(50), @CBMRowID nvarchar(50), @CBID nvarchar(50), @CBDate datetime, @MemoVN nvarchar(500),
+    @MemoEG nvarchar(500), @CashAcctID nvarchar(50), @PRTypeID nvarchar(50), @Payer nvarchar(250), @OrglID nvarchar(10), @OrglRate decimal(28, 4),
+    @OrglAmt decimal(28, 4), @BaseAmt decimal(28, 4), @TransID nvarchar(50), @ShiftID nvarchar(50), @AutomaticText nvarchar(50), @CreatorID nvarchar(50)
+AS
+BEGIN
+    DECLARE @PeriodID nvarchar(7)
+    SELECT TOP 1 @PeriodID = PeriodID FROM AP_tblPeriodList WHERE @CBDate BETWEEN Date1 AND Date2
+    INSERT INTO CB_tblPRVoucher (MRowID, StampID, DocumentID, DocumentDate, PeriodID, TransID, MemoVN, MemoEG, Payer, ProfileID, BranchID, ObjectID, PRTypeID,
+        CashAcctID, ShiftID, OrglID, OrglRate, OrglAmt, BaseAmt, AutomaticText, iData, CreatorID)
+    SELECT @CBMRowID, NEWID(), @CBID, @CBDate, @PeriodID, @TransID, @MemoVN, @MemoEG, @Payer, G.ProfileID, G.BranchID, G.CusObjectID, @PRTypeID,
+        @CashAcctID, @ShiftID, @OrglID, ISNULL(@OrglRate, 1), ISNULL(@OrglAmt, 0), ISNULL(@BaseAmt, 0), @AutomaticText, G.iData, @CreatorID
+    FROM SI_tblSellingItem G WHERE G.MRowID = @SIMRowID
+    INSERT INTO CB_tblPRVoucherDetail (RowID, MRowID, OffAcctID1, ObjectID, RefID, OrglID, OrglRate, OrglAmt1, BaseAmt1, OrglAmt, BaseAmt, JobID,
+        InvNo, InvDate, InvName, Remarks, iRow)
+    SELECT NEWID(), @CBMRowID, G.DebtAcctID, G.CusObjectID, @SIMRowID, @OrglID, ISNULL(@OrglRate, 1), ISNULL(@OrglAmt, 0), ISNULL(@BaseAmt, 0),
+        ISNULL(@OrglAmt, 0), ISNULL(@BaseAmt, 0), G.JobID, G.DocumentID, G.DocumentDate, G.InvName, @MemoVN, 1
+    FROM SI_tblSellingItem G WHERE G.MRowID = @SIMRowID
+END
+GO
