@@ -252,7 +252,8 @@ AS
 BEGIN
     DECLARE @SQL nvarchar(max)
     SET @SQL = 'SELECT * FROM (SELECT O.ObjectID, O.ObjectName, O.Address, O.TAXCode, O.Tel, O.Contact, O.CodeID, O.DepartmentID, O.UserID, '
-        + 'O.PaymentID, O.DebtRecAcctID, O.DebtPayAcctID, O.IsCustomer, O.IsVendor, O.IsEmployee, O.IsLocked, '
+        + 'O.PaymentID, O.DebtRecAcctID, O.DebtPayAcctID, O.Email, O.NationID, O.ACode1ID, O.ACode2ID, O.ACode3ID, O.ACode4ID, O.ACode5ID, '
+        + 'O.InvForm, O.InvCode, O.InvSeri, O.Buyer, O.IsNoneVAT, O.IsOversea, O.IsBorrow, O.IsDenySelling, O.IsCustomer, O.IsVendor, O.IsEmployee, O.IsLocked, '
         + 'CONVERT(BIT, CASE WHEN ISNULL(U.IsAdmin, 0) = 1 THEN 1 ELSE ISNULL(A.R, 1) END) AS IsRead, '
         + 'CONVERT(BIT, CASE WHEN ISNULL(U.IsAdmin, 0) = 1 THEN 1 WHEN A.W IS NOT NULL THEN A.W '
         + 'WHEN ISNULL(O.UserID, '''') IN ('''', @UserID) THEN 1 ELSE 0 END) AS IsWrite '

@@ -477,7 +477,10 @@ AS
         SELECT TOP 1 CONVERT(tinyint, 0) AS iType, CONVERT(nvarchar(50), NEWID()) AS RowID, I.ItemID, I.ItemName, I.InvUMID, I.VolUMID, I.iItem,
             I.IsColor, I.IsSize, I.IsFixedFactor, I.IsSeri, CASE WHEN I.IsSeri = 1 AND I.ItemID <> @ItemSeri AND ISNULL(I.Barcode, '') <> @ItemSeri
             THEN @ItemSeri END AS ItemSeri, CONVERT(nvarchar(50), NULL) AS ColorID, CONVERT(nvarchar(50), '0') AS ItemSize, ISNULL(@InvQty, 1) AS InvQty,
-            CONVERT(decimal(28, 4), 0) AS InvUnit, I.OutVATID AS VATID, I.InvAcctID, CONVERT(nvarchar(50), NULL) AS CostAcctID,
+            CONVERT(decimal(28, 4), 0) AS InvUnit, CONVERT(decimal(28, 4), 0) AS BaseAmtBefDisc, CONVERT(decimal(28, 4), 0) AS DiscPercent,
+            CONVERT(decimal(28, 4), 0) AS BaseAmtDisc, CONVERT(decimal(28, 4), 0) AS BaseAmtBefVAT, CONVERT(decimal(28, 4), 0) AS BaseAmtVAT,
+            CONVERT(decimal(28, 4), 0) AS BaseAmtAftVAT, CONVERT(decimal(28, 4), 0) AS InvCost, CONVERT(decimal(28, 4), 0) AS AmtCost,
+            CONVERT(bit, 0) AS IsBuy, I.OutVATID AS VATID, I.InvAcctID, CONVERT(nvarchar(50), NULL) AS CostAcctID,
             CONVERT(nvarchar(50), NULL) AS SaleAcctID, CONVERT(nvarchar(50), NULL) AS DiscAcctID, CONVERT(nvarchar(50), NULL) AS StoreID
         FROM CF_tblItemList I WHERE (I.Barcode = @ItemSeri OR I.ItemID = @ItemSeri) AND I.IsLocked = 0
 GO
@@ -611,4 +614,10 @@ BEGIN
     EXEC ('SELECT * INTO [' + @T + '] FROM #Barcode ORDER BY ItemID, iLabel')
     DROP TABLE #Barcode
 END
+GO
+-- The bill kinds a bill picks from (ComboRM), each with the walk-in customer @UserID sells to under it.
+CREATE PROCEDURE RM_spRetailList_Load @UserID nvarchar(50)
+AS
+    SELECT L.RetailID, L.RetailName, S.ObjectID FROM RM_tblRetailList L LEFT JOIN RM_tblRetailSetup S ON S.RetailID = L.RetailID AND S.UserID = @UserID
+    WHERE L.IsLocked = 0 ORDER BY L.RetailID
 GO

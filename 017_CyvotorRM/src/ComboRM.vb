@@ -16,7 +16,10 @@ Public Module ComboRM
             .SQLValueMember = "RetailID"
             .SQLException = ""
             .SQLSearchID = "RMR"
-            .SQLSource = RetailSQL
+            .SQLSource = "RM_spRetailList_Load"
+            .IsUseSP = True
+            .ParaName = New String() {"@UserID"}
+            .ParaValue = New Object() {JS_UserID}
             .DataLoad()
         End With
     End Sub
