@@ -252,7 +252,7 @@ BEGIN
     SET @ObjectID = ISNULL(NULLIF(@ObjectID, ''), '%')
     SELECT X.BranchID, X.TransID, X.ObjectID, X.ItemID, SUM(X.InvQty) AS InvQty, SUM(X.CheckQty) AS CheckQty, SUM(X.ErrorQty) AS ErrorQty
     INTO #Status FROM (
-        SELECT G.BranchID, G.TransID, G.ObjectID, D.ItemID, D.InvQty, 0 AS CheckQty, 0 AS ErrorQty, G.DocumentDate
+        SELECT G.BranchID, G.TransID, G.ObjectID, D.ItemID, D.InvQty, CONVERT(decimal(28, 4), 0) AS CheckQty, CONVERT(decimal(28, 4), 0) AS ErrorQty, G.DocumentDate
         FROM IV_tblIEInventory G INNER JOIN IV_tblIEInventoryDetail D ON D.MRowID = G.MRowID
         UNION ALL
         SELECT G.BranchID, G.TransID, G.ObjectID, D.ItemID, D.InvQty, 0, 0, G.DocumentDate

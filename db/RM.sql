@@ -559,7 +559,7 @@ BEGIN
     WHERE (G.TransID IN ('RV', 'PV')) AND (G.iData = @iData) AND (CONVERT(date, G.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2))
         AND (ISNULL(D.ObjectID, '') LIKE ISNULL(NULLIF(@ObjectID, ''), '%'))
         AND G.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
-        AND G.CashAcctID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'AccountID')
+        AND G.CashAcctID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'CashAcctID')
         AND ISNULL(G.ShiftID, '') IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ShiftID')
     EXEC ('DROP TABLE IF EXISTS [' + @T + '1]')
     EXEC ('DROP TABLE IF EXISTS [' + @T + '2]')
