@@ -38,3 +38,54 @@ Public Class MZTests
         End Using
     End Sub
 End Class
+
+''' <summary>
+''' 012_CyvotorMZ's costing runs against the SQL Server stand-in, through MZ_frmCostRun as its menu items open it: the
+''' mixed method spreads a cost centre's period cost over its products and gives their receipts the unit cost; the
+''' checking lists what the run lacks.
+''' </summary>
+Public Class MZCostTests
+    Implements IClassFixture(Of SqlServerFixture)
+
+    Public Sub New(ByVal _Fixture As SqlServerFixture)
+        AppDomain.CurrentDomain.SetData("DataDirectory", _Fixture.StoreDir)
+        Assert.Equal(0, CInt(Data.JS_sConnectString("")))
+        Common.JS_UserID = "ADMIN" : Common.JS_BranchID = "CN01" : Common.JS_IsAdmin = True
+    End Sub
+
+    ''' <summary>The run of @_Form for the period of 15/12/2026 over every branch, as its Thực hiện button starts it.</summary>
+    Private Shared Function Run(ByVal _Form As MZ_frmCostRun) As DataTable
+        Dim _Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        _Form.CreateControl()
+        Dim _Period As Object = GetType(MZ_frmCostRun).GetProperty("AP_PeriodDate1", _Flags).GetValue(_Form, Nothing)
+        _Period.Date1 = #12/15/2026# : _Period.Date2 = #12/15/2026#
+        QCCheckingTests.Picked(_Form.RowID, "BranchID", "%")
+        Return GetType(MZ_frmCostRun).GetMethod("RunSP", _Flags).Invoke(_Form, Nothing)
+    End Function
+
+    <Fact>
+    Public Sub MixedMethod_SpreadsTheCostByFactorAndCostsTheReceipts_AndCheckingNamesTheMissingNorms()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO IV_tblIEInventory (MRowID, DocumentID, DocumentDate, TransID, BranchID) VALUES " &
+            "('E1', 'XK01', '2026-12-05', 'IE', 'CN01'), ('I1', 'NK01', '2026-12-20', 'II', 'CN01'); " &
+            "INSERT INTO IV_tblIEInventoryDetail (RowID, MRowID, ItemID, InvQty, CostAmt, JobID) VALUES ('E1a', 'E1', 'VL1', 100, 1000000, 'X1'), " &
+            "('I1a', 'I1', 'SPA', 10, 0, 'X1'), ('I1b', 'I1', 'SPB', 5, 0, 'X1'); " &
+            "INSERT INTO GJ_tblJournalEntry (MRowID, DocumentID, DocumentDate, TransID, PeriodID, BranchID) VALUES ('G1', 'PK01', '2026-12-31', 'GJ', '2026/12', 'CN01'); " &
+            "INSERT INTO GJ_tblJournalEntryDetail (RowID, MRowID, AccountID, Debit, JobID) VALUES ('G1a', 'G1', '6221', 500000, 'X1'), ('G1b', 'G1', '6271', 200000, 'X1'); " &
+            "INSERT INTO MZ_tblStdFactor (PeriodID, BranchID, ItemID, JobID, Factor) VALUES ('2026/12', 'CN01', 'SPA', 'X1', 1), ('2026/12', 'CN01', 'SPB', 'X1', 2); " &
+            "INSERT INTO MZ_tblUnFinished (PeriodID, BranchID, ItemID, JobID, Amount) VALUES ('2026/12', 'CN01', 'SPA', 'X1', 100000)"))
+        Using _Form As New MZ_frmMixedMethod
+            Assert.Equal(0, Run(_Form).Rows.Count)
+        End Using
+        ' 900,000 of materials (issued less work in progress) and 700,000 of labour and overheads, half each: 10 of A weigh as 5 of B at factor 2.
+        Dim _Cost As DataTable = Data.JS_fReturnDataTable("SELECT ItemID, Amount, UnitCost FROM MZ_tblCost WHERE Method = 'C' ORDER BY ItemID", False)
+        Assert.Equal(800000D, CDec(_Cost.Rows(0)("Amount")))
+        Assert.Equal(80000D, CDec(_Cost.Rows(0)("UnitCost")))
+        Assert.Equal(160000D, CDec(_Cost.Rows(1)("UnitCost")))
+        Assert.Equal(800000D, CDec(Data.JS_fReturnDataTable("SELECT CostAmt FROM IV_tblIEInventoryDetail WHERE RowID = 'I1b'", False).Rows(0)(0)))
+        Using _Form As New MZ_frmChecking
+            Dim _Missing As DataTable = Run(_Form)
+            Assert.Equal(2, _Missing.Rows.Count)
+            Assert.Equal("SPA", _Missing.Rows(0)("ItemID"))
+        End Using
+    End Sub
+End Class

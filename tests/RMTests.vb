@@ -1,0 +1,110 @@
+Imports System.Reflection
+Imports Cyvotor.Libs
+Imports Cyvotor.RM
+Imports Xunit
+
+''' <summary>
+''' 017_CyvotorRM against the SQL Server stand-in, as its screens join it: a gift programme kept with its items and
+''' customers and what its offers gave; retail bills with their lines and takings, read by the keypad, the receipt
+''' dialog and the retail report.
+''' </summary>
+Public Class RMTests
+    Implements IClassFixture(Of SqlServerFixture)
+
+    Public Sub New(ByVal _Fixture As SqlServerFixture)
+        AppDomain.CurrentDomain.SetData("DataDirectory", _Fixture.StoreDir)
+        Assert.Equal(0, CInt(Data.JS_sConnectString("")))
+        Common.JS_UserID = "ADMIN" : Common.JS_BranchID = "CN01" : Common.JS_IsAdmin = True
+    End Sub
+
+    Private Shared Function Rows(ByVal _SQL As String) As DataRowCollection
+        Return Data.JS_fReturnDataTable(_SQL, False).Rows
+    End Function
+
+    <Fact>
+    Public Sub Gift_IsKeptWithItsItemsAndCustomersAndTheOfferMarksWhoGotIt()
+        Dim _Gift As New RM_clsGift With {.MRowID = "G1", .Date1 = #12/1/2026#, .Date2 = #12/31/2026#, .MemoVN = "Tết", .MemoEG = "", .BranchID = "CN01", .iSave = 2}
+        Dim _Item As New RM_clsGiftItem With {.MRowID = "G1", .SessionID = _Gift.SessionID}
+        Dim _Obj As New RM_clsGiftObj With {.MRowID = "G1", .SessionID = _Gift.SessionID}
+        _Item.DataLoad() : _Obj.DataLoad()
+        _Item.DataList.Rows.Add("QUA", Nothing, Nothing, 2D, "")
+        _Obj.DataList.Rows.Add("V1", Nothing, Nothing, "") : _Obj.DataList.Rows.Add("V2", Nothing, Nothing, "")
+        Assert.True(_Item.DataSave() AndAlso _Obj.DataSave() AndAlso _Gift.DataSave())
+        _Item.DataLoad() : _Obj.DataLoad()
+        Assert.Equal(2D, CDec(_Item.DataList.Rows(0)("InvQty")))
+        Assert.Equal(2, _Obj.DataList.Rows.Count)
+
+        Dim _Offer As New RM_clsOffer With {.MRowID = "O1", .GiftID = "G1", .OfferDate = #12/20/2026#, .MemoVN = "", .MemoEG = "", .BranchID = "CN01", .iSave = 2}
+        Dim _Detail As New RM_clsOfferDetail With {.MRowID = "O1", .SessionID = _Offer.SessionID}
+        _Detail.DataLoad()
+        Dim _Row As DataRow = _Detail.DataList.NewRow()
+        _Row("VIPRowID") = "V2" : _Row("ItemID") = "QUA" : _Row("InvQty") = 2D
+        _Detail.DataList.Rows.Add(_Row)
+        Assert.True(_Detail.DataSave() AndAlso _Offer.DataSave())
+        Dim _Given As DataTable = Data.JS_fReturnDataTable("RM_spOfferGift", {"@MRowID", "@IsVIP"}, {"G1", 1}, True)
+        Assert.False(_Given.Select("VIPRowID='V1'")(0).Field(Of Boolean)("IsOffered"))
+        Assert.True(_Given.Select("VIPRowID='V2'")(0).Field(Of Boolean)("IsOffered"))
+        Assert.True(_Gift.DataDel())
+        Assert.Equal(0, Rows("SELECT RowID FROM RM_tblGiftItem").Count)
+    End Sub
+
+    ''' <summary>@_Proc with every parameter of @_Names, the ones @_Values names set and the others empty.</summary>
+    Private Shared Sub Exec(ByVal _Proc As String, ByVal _Names As String, ByVal _Values As Dictionary(Of String, Object))
+        Dim _Params As String() = _Names.Split(" "c)
+        Assert.True(Data.JS_fExecuteNonQuery(_Proc, _Params.Select(Function(_P) "@" & _P).ToArray(),
+                                             _Params.Select(Function(_P) If(_Values.ContainsKey(_P), _Values(_P), DBNull.Value)).ToArray(), True))
+    End Sub
+
+    ''' <summary>A bill of one line staged and saved with the parameters RM_frmSellingItem passes (SaveDetail, then Save).</summary>
+    Private Shared Sub SaveBill(ByVal _MRowID As String, ByVal _ItemID As String, ByVal _Amount As Decimal, ByVal _PayAmt As Decimal)
+        Dim _Session As String = Funs.JS_NewID()
+        Exec("RM_spSellingItemDetailTmp_Save", "SRowID ItemID ColorID ItemSize StoreID LocationID ItemSeri InvQty InvUnit BaseAmtBefDisc DiscPercent " &
+             "BaseAmtDisc VATID BaseAmtBefVAT BaseAmtVAT InvCost AmtCost InvAcctID CostAcctID SaleAcctID DiscAcctID IsBuy Remarks iRow SessionID",
+             New Dictionary(Of String, Object) From {{"ItemID", _ItemID}, {"ItemSize", 0}, {"StoreID", "K01"}, {"InvQty", 1D}, {"InvUnit", _Amount},
+                {"BaseAmtBefDisc", _Amount}, {"VATID", "R10"}, {"BaseAmtBefVAT", _Amount}, {"BaseAmtVAT", _Amount / 10}, {"iRow", 1}, {"SessionID", _Session}})
+        Exec("RM_spSellingItem_Save", "MRowID DocumentID DocumentDate MemoVN MemoEG OrglID OrglRate ObjectID SalesmanID DebtAcctID VATAcctID VATCostAcctID " &
+             "JobID CostID ACode1ID ACode2ID ACode3ID ACode4ID ACode5ID ProfileID BranchID TransID InvForm InvCode InvSeri InvNo InvValue InvDate InvName " &
+             "InvAddress TaxCode InvBuyer InvRemarks InvMode VIPRowID BasePayAmt BaseChangeAmt RetailID ShiftID IsST IsNoneVAT IsVATCost IsFixedCost IsBill " &
+             "iData iApp iStatus AutomaticText CreatorID iSave SessionID",
+             New Dictionary(Of String, Object) From {{"MRowID", _MRowID}, {"DocumentID", _MRowID}, {"DocumentDate", #12/15/2026#}, {"OrglID", "VND"},
+                {"OrglRate", 1D}, {"ObjectID", "KL"}, {"DebtAcctID", "131"}, {"BranchID", "CN01"}, {"TransID", "RI"}, {"BasePayAmt", _PayAmt},
+                {"BaseChangeAmt", _PayAmt - _Amount * 1.1D}, {"RetailID", "01"}, {"ShiftID", "CA1"}, {"IsBill", True}, {"iData", 1}, {"iApp", 2},
+                {"CreatorID", "ADMIN"}, {"iSave", 2}, {"SessionID", _Session}})
+    End Sub
+
+    <Fact>
+    Public Sub RetailBills_AreReportedWithTheirLinesAndTheReceiptTakesWhatIsLeft()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemGrpList (ItemGrpID, ItemGrpName) VALUES ('HH', N'Hàng hóa'); " &
+            "INSERT INTO CF_tblItemList (ItemID, ItemName, ItemGrpID, Barcode, OutVATID) VALUES ('SPA', N'A', 'HH', '893001', 'R10'), ('SPB', N'B', 'HH', NULL, 'R10'); " &
+            "INSERT INTO HC_tblShiftList (ShiftID, ShiftName) VALUES ('CA1', N'Ca 1'); " &
+            "INSERT INTO RM_tblVIPList (VIPRowID, VIPMobile, VIPName) VALUES ('V9', '0909', N'Khách')"))
+        SaveBill("B1", "SPA", 100000D, 200000D)
+        SaveBill("B2", "SPB", 50000D, 0D)
+        SaveBill("B2", "SPB", 60000D, 0D)
+
+        Dim _Keypad As DataTable = Data.JS_fReturnDataTable("RM_spSellingItemDetail_BC", {"@ItemSeri", "@InvQty"}, {"893001", 3D}, True)
+        Assert.Equal("SPA", _Keypad.Rows(0)("ItemID"))
+        Assert.Equal(3D, CDec(_Keypad.Rows(0)("InvQty")))
+        _Keypad = Data.JS_fReturnDataTable("RM_spSellingItemDetail_BC", {"@ItemSeri", "@InvQty"}, {"0909", 1D}, True)
+        Assert.Equal(1, CInt(_Keypad.Rows(0)("iType")))
+        Assert.Equal("V9", _Keypad.Rows(0)("VIPRowID"))
+
+        Exec("SI_spSellingItem_CB", "SIMRowID CBMRowID CBID CBDate MemoVN MemoEG CashAcctID PRTypeID Payer OrglID OrglRate OrglAmt BaseAmt TransID " &
+             "ShiftID AutomaticText CreatorID", New Dictionary(Of String, Object) From {{"SIMRowID", "B1"}, {"CBMRowID", "C1"}, {"CBID", "RV01"},
+                {"CBDate", #12/15/2026#}, {"CashAcctID", "1111"}, {"OrglID", "VND"}, {"OrglRate", 1D}, {"OrglAmt", 100000D}, {"BaseAmt", 100000D},
+                {"TransID", "RV"}, {"ShiftID", "CA1"}, {"CreatorID", "ADMIN"}})
+        Assert.Equal(10000D, CDec(Data.JS_fReturnDataTable("SI_spSellingItem_CBLoad", {"@MRowID", "@iData"}, {"B1", 1}, True).Rows(0)("OrglBal")))
+
+        Dim _FR As New JS_MenuRun With {.SessionID = Funs.JS_NewID(), .Date1 = #12/1/2026#, .Date2 = #12/31/2026#, .ItemID = "%", .CreatorID = "%"}
+        For Each _CFID As String In {"BranchID", "ShiftID", "ItemGrpID"}
+            QCCheckingTests.Picked(_FR.SessionID, _CFID, "%")
+        Next
+        Using _Form As New RM_rptRetailDetail
+            Assert.True(CBool(GetType(RM_rptRetailDetail).GetMethod("RunSP", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(_Form, {_FR})))
+        End Using
+        Dim _Report As DataRowCollection = Rows("SELECT DocumentID, BaseAmtAftVAT FROM [z" & Common.JS_OutputName & "_RM_tmpRetailReport] ORDER BY DocumentID")
+        Assert.Equal(2, _Report.Count)
+        Assert.Equal(110000D, CDec(_Report(0)("BaseAmtAftVAT")))
+        Assert.Equal(66000D, CDec(_Report(1)("BaseAmtAftVAT")))
+    End Sub
+End Class
