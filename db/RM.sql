@@ -391,13 +391,13 @@ BEGIN
 END
 GO
 -- The retail bill (RI): its lines staged under @SessionID, then the bill saved as a sales delivery (SI_tblSellingItem, IsBill)
--- with those lines, in the base currency.
+-- with those lines, in the base currency, and posted as a delivery is (its stock issue and journal).
 CREATE TABLE RM_tblSellingItemDetailTmp (
     SessionID nvarchar(50) NOT NULL,
     RowID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NOT NULL DEFAULT 0,
     StoreID nvarchar(50) NULL,
     LocationID nvarchar(50) NULL,
     ItemSeri nvarchar(50) NULL,
@@ -428,7 +428,7 @@ CREATE PROCEDURE RM_spSellingItemDetailTmp_Save @SRowID nvarchar(50), @ItemID nv
 AS
     INSERT INTO RM_tblSellingItemDetailTmp (SessionID, RowID, ItemID, ColorID, ItemSize, StoreID, LocationID, ItemSeri, InvQty, InvUnit, BaseAmtBefDisc,
         DiscPercent, BaseAmtDisc, VATID, BaseAmtBefVAT, BaseAmtVAT, InvCost, AmtCost, InvAcctID, CostAcctID, SaleAcctID, DiscAcctID, IsBuy, Remarks, iRow)
-    VALUES (@SessionID, ISNULL(NULLIF(@SRowID, ''), NEWID()), @ItemID, @ColorID, CONVERT(nvarchar(50), ISNULL(@ItemSize, 0)), @StoreID, @LocationID,
+    VALUES (@SessionID, ISNULL(NULLIF(@SRowID, ''), NEWID()), @ItemID, @ColorID, ISNULL(@ItemSize, 0), @StoreID, @LocationID,
         @ItemSeri, ISNULL(@InvQty, 0), ISNULL(@InvUnit, 0), ISNULL(@BaseAmtBefDisc, 0), ISNULL(@DiscPercent, 0), ISNULL(@BaseAmtDisc, 0), @VATID,
         ISNULL(@BaseAmtBefVAT, 0), ISNULL(@BaseAmtVAT, 0), ISNULL(@InvCost, 0), ISNULL(@AmtCost, 0), @InvAcctID, @CostAcctID, @SaleAcctID, @DiscAcctID,
         ISNULL(@IsBuy, 0), @Remarks, ISNULL(@iRow, 0))
@@ -465,6 +465,7 @@ BEGIN
         InvCost, AmtCost, InvAcctID, CostAcctID, SaleAcctID, DiscAcctID, IsBuy, Remarks, iRow
     FROM RM_tblSellingItemDetailTmp WHERE SessionID = @SessionID AND ISNULL(ItemID, '') <> ''
     DELETE FROM RM_tblSellingItemDetailTmp WHERE SessionID = @SessionID
+    EXEC SI_spSellingItem_Post @MRowID
 END
 GO
 -- The bill's keypad (a scanned or typed code): a loyal customer's mobile or card number gives that customer (iType 1);
@@ -476,7 +477,7 @@ AS
     ELSE
         SELECT TOP 1 CONVERT(tinyint, 0) AS iType, CONVERT(nvarchar(50), NEWID()) AS RowID, I.ItemID, I.ItemName, I.InvUMID, I.VolUMID, I.iItem,
             I.IsColor, I.IsSize, I.IsFixedFactor, I.IsSeri, CASE WHEN I.IsSeri = 1 AND I.ItemID <> @ItemSeri AND ISNULL(I.Barcode, '') <> @ItemSeri
-            THEN @ItemSeri END AS ItemSeri, CONVERT(nvarchar(50), NULL) AS ColorID, CONVERT(nvarchar(50), '0') AS ItemSize, ISNULL(@InvQty, 1) AS InvQty,
+            THEN @ItemSeri END AS ItemSeri, CONVERT(nvarchar(50), NULL) AS ColorID, 0 AS ItemSize, ISNULL(@InvQty, 1) AS InvQty,
             CONVERT(decimal(28, 4), 0) AS InvUnit, CONVERT(decimal(28, 4), 0) AS BaseAmtBefDisc, CONVERT(decimal(28, 4), 0) AS DiscPercent,
             CONVERT(decimal(28, 4), 0) AS BaseAmtDisc, CONVERT(decimal(28, 4), 0) AS BaseAmtBefVAT, CONVERT(decimal(28, 4), 0) AS BaseAmtVAT,
             CONVERT(decimal(28, 4), 0) AS BaseAmtAftVAT, CONVERT(decimal(28, 4), 0) AS InvCost, CONVERT(decimal(28, 4), 0) AS AmtCost,
