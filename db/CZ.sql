@@ -349,3 +349,21 @@ BEGIN
     EXEC FM_spReportOut @OutputName, '_CZ_tmpRunningHour'
 END
 GO
+-- The retail bills listed under @SessionID (AP_DocumentList, CFID MRowID; 017 RM_frmSellingItem's bill prints), one row
+-- per line with the bill's customer, loyal customer, payment and change.
+CREATE PROCEDURE CZ_rptRetailBill @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300)
+    SET @T = 'z' + @OutputName + '_CZ_tmpRetailBill'
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.BranchID, B.BranchName, B.BranchAddress, G.ShiftID, G.RetailID, G.CreatorID, G.MemoVN,
+        G.CusObjectID, G.InvName, G.InvAddress, G.TaxCode, V.VIPMobile, V.VIPName, G.BasePayAmt, G.BaseChangeAmt, D.iRow, D.ItemID, I.ItemName,
+        I.InvUMID, D.ItemSeri, D.InvQty, D.InvUnit, D.BaseAmtBefDisc, D.DiscPercent, D.BaseAmtDisc, D.VATID, D.BaseAmtBefVAT, D.BaseAmtVAT, D.BaseAmtAftVAT
+    INTO #Bill FROM SI_tblSellingItem G INNER JOIN SI_tblSellingItemDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        LEFT JOIN RM_tblVIPList V ON V.VIPRowID = G.VIPRowID LEFT JOIN AP_tblBranchList B ON B.BranchID = G.BranchID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    EXEC ('SELECT * INTO [' + @T + '] FROM #Bill ORDER BY DocumentID, iRow')
+    DROP TABLE #Bill
+END
+GO
