@@ -451,9 +451,9 @@ CREATE PROCEDURE MZ_rptMixedMethodAnalysis @SessionID nvarchar(50), @PeriodID nv
 AS
 BEGIN
     SELECT C.BranchID, C.JobID, C.ItemID, C.InvQty, C.Amount621, C.Amount622, C.Amount627, C.Amount,
-        CASE WHEN C.Amount = 0 THEN 0 ELSE ROUND(100 * C.Amount621 / C.Amount, 2) END AS Per621,
-        CASE WHEN C.Amount = 0 THEN 0 ELSE ROUND(100 * C.Amount622 / C.Amount, 2) END AS Per622,
-        CASE WHEN C.Amount = 0 THEN 0 ELSE ROUND(100 * C.Amount627 / C.Amount, 2) END AS Per627 INTO #Report
+        CASE WHEN C.Amount = 0 THEN CONVERT(decimal(28, 4), 0) ELSE ROUND(100 * C.Amount621 / C.Amount, 2) END AS Per621,
+        CASE WHEN C.Amount = 0 THEN CONVERT(decimal(28, 4), 0) ELSE ROUND(100 * C.Amount622 / C.Amount, 2) END AS Per622,
+        CASE WHEN C.Amount = 0 THEN CONVERT(decimal(28, 4), 0) ELSE ROUND(100 * C.Amount627 / C.Amount, 2) END AS Per627 INTO #Report
     FROM MZ_tblCost C INNER JOIN CF_tblItemList I ON I.ItemID = C.ItemID
     WHERE C.PeriodID = @PeriodID AND C.iData = @iData AND C.Method = 'C' AND C.ItemID LIKE ISNULL(@ItemID, '%')
         AND C.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
