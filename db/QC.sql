@@ -211,10 +211,10 @@ BEGIN
     DELETE FROM QC_tblChecking WHERE MRowID = @MRowID
 END
 GO
--- Charges a check's failed goods to its vendor (@IsPosted 1) or takes the charge back (0); a posted check keeps who posted it.
+-- Charges a check's failed goods to its vendor (@IsPosted 1) or takes the charge back (0).
 CREATE PROCEDURE QC_spChecking_Post @MRowID nvarchar(50), @IsPosted bit, @CreatorID nvarchar(50)
 AS
-    UPDATE QC_tblChecking SET IsPosted = @IsPosted, StampID = CASE WHEN @IsPosted = 1 THEN @CreatorID ELSE NULL END WHERE MRowID = @MRowID
+    UPDATE QC_tblChecking SET IsPosted = @IsPosted WHERE MRowID = @MRowID
 GO
 -- A check's print: its header with each item line in [z<OutputName>_QC_tmpChecking], the errors found per item in [..._QC_tmpChecking1].
 CREATE PROCEDURE QC_spChecking_Prt @MRowID nvarchar(50), @OutputName nvarchar(100)
