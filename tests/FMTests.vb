@@ -1,4 +1,5 @@
 Imports System.Reflection
+Imports System.Windows.Forms
 Imports Cyvotor.FM
 Imports Cyvotor.Libs
 Imports Xunit
@@ -47,5 +48,75 @@ Public Class FMTests
             Assert.Equal("Ô này bắt buộc nhập.", _Grid.Item("InvQty", 3).ErrorText)
             Assert.Equal("", _Grid.Item("InvQty", 1).ErrorText)
         End Using
+    End Sub
+End Class
+
+''' <summary>
+''' 027_CyvotorFM against the SQL Server stand-in, through its screens' own handlers: maintenance plans and a result
+''' saved, and the plan lines that fall due (FMY04, also on the start page).
+''' </summary>
+Public Class FMDataTests
+    Implements IClassFixture(Of SqlServerFixture), IDisposable
+
+    Public Sub New(ByVal _Fixture As SqlServerFixture)
+        AppDomain.CurrentDomain.SetData("DataDirectory", _Fixture.StoreDir)
+        Assert.Equal(0, CInt(Data.JS_sConnectString("")))
+        Common.JS_UserID = "ADMIN" : Common.JS_BranchID = "CN01" : Common.JS_IsAdmin = True
+        Common.JS_IsDesignMode = False
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Common.JS_IsDesignMode = True
+    End Sub
+
+    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+
+    Private Shared Sub Press(ByVal _Form As Form, ByVal _Handler As String)
+        _Form.GetType().GetMethod(_Handler, Flags).Invoke(_Form, New Object() {Nothing, EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Open(Of T As {JS_Form, New})(ByVal _MenuID As String) As T
+        Dim _Form As New T With {.MenuAllow = New JS_MenuAllow(_MenuID)}
+        _Form.Show()
+        Application.DoEvents()
+        Return _Form
+    End Function
+
+    ''' <summary>Adds a document for machine _AssetID on the screen, its lines (DetailID and the date column), and saves it.</summary>
+    Private Shared Sub AddDocument(ByVal _Form As JS_Form, ByVal _AssetID As String, ByVal _DateCol As String, ByVal ParamArray _Lines As Object())
+        Press(_Form, "JS_ActionBar1_AddClick")
+        _Form.Controls.Find("cmbAssetID", True)(0).Text = _AssetID
+        _Form.Controls.Find("cmbPeriodID", True)(0).Text = "2026/12"
+        Dim _Detail As Object = _Form.GetType().GetField("_Detail", Flags).GetValue(_Form)
+        Dim _dt As DataTable = CType(_Detail.GetType().GetProperty("DataList").GetValue(_Detail, Nothing), DataTable)
+        For i As Integer = 0 To _Lines.Length - 1 Step 2
+            Dim _Row As DataRow = _dt.NewRow()
+            _Row("DetailID") = _Lines(i) : _Row(_DateCol) = _Lines(i + 1)
+            _dt.Rows.Add(_Row)
+        Next
+        Press(_Form, "JS_ActionBar1_SaveClick")
+    End Sub
+
+    <Fact>
+    Public Sub Plans_FallDueUntilAResultDoesTheirLine()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO FM_tblAssetList (AssetID, AssetName) VALUES ('M01', N'Máy 1'), ('M02', N'Máy 2'); " &
+            "INSERT INTO FM_tblDetailList (DetailID, DetailName, CycleDay) VALUES ('DAU', N'Thay dầu', 30), ('CUROA', N'Thay curoa', 90)"))
+        Using _Form As FM_frmMaintenancePlan = Open(Of FM_frmMaintenancePlan)("FMP")
+            AddDocument(_Form, "M01", "PlanDate", "DAU", #12/5/2026#, "CUROA", #12/20/2026#)
+            AddDocument(_Form, "M02", "PlanDate", "DAU", #12/10/2026#)
+        End Using
+        ' M02's oil change done: the result takes the earliest open plan line of that job.
+        Using _Form As FM_frmMaintenanceResult = Open(Of FM_frmMaintenanceResult)("FMR")
+            AddDocument(_Form, "M02", "ResultDate", "DAU", #12/11/2026#)
+        End Using
+
+        Using _Form As FM_rptPlanOverDue = Open(Of FM_rptPlanOverDue)("FMY04")
+            CType(_Form.Controls.Find("AP_PeriodDate1", True)(0), Cyvotor.ALL.AP_PeriodDate).Date2 = #12/15/2026#
+            Press(_Form, "JS_ActionBar1_PrintClick")
+        End Using
+        ' M01's oil change is 10 days late; its belt change is not due yet, and M02's line is done.
+        Assert.Equal({"M01 DAU 10"}, Data.JS_fReturnDataTable("SELECT AssetID, DetailID, OverDays FROM [z" & Common.JS_OutputName &
+            "_FM_tmpPlanOverDue]", False).AsEnumerable().Select(Function(r) String.Join(" ", r.ItemArray)))
     End Sub
 End Class
