@@ -1,3 +1,49 @@
+-- CZ: the print screens of documents (007): each fills the scratch table z<OutputName>_CZ_tmp<Document> its screen
+-- reads, from the documents listed under @SessionID (AP_DocumentList, CFID MRowID).
+
+-- Purchase requests, quotations, purchases and returns: one row a line, with the document's header.
+CREATE PROCEDURE CZ_rptPurchasingRequest @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT P.DocumentID, P.DocumentDate, P.BranchID, B.BranchName, P.BuymanID, E.ObjectName AS BuymanName, P.MemoVN, D.iRow, D.ItemID,
+        I.ItemName, I.InvUMID, D.ColorID, D.ItemSize, D.StoreID, D.InvQty, D.Date1, D.Date2, D.Remarks
+    INTO #rpt
+    FROM PI_tblPurchasingRequestDetail D INNER JOIN PI_tblPurchasingRequest P ON P.MRowID = D.MRowID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID LEFT JOIN CF_tblObjectList E ON E.ObjectID = P.BuymanID
+        LEFT JOIN AP_tblBranchList B ON B.BranchID = P.BranchID
+    WHERE P.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY P.DocumentID, D.iRow
+    EXEC PI_spReportOut @OutputName, '_CZ_tmpPurchasingRequest'
+END
+GO
+CREATE PROCEDURE CZ_rptPurchasingQuotation @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT P.DocumentID, P.DocumentDate, P.ObjectID, O.ObjectName, O.Address, P.OrglID, P.OrglRate, P.MemoVN, D.iRow, D.ItemID, I.ItemName,
+        I.InvUMID, D.ColorID, D.ItemSize, D.InvQty, D.InvCost, D.OrglAmtBefDisc, D.BaseAmtBefDisc, D.VATID, D.BaseAmtVAT, D.Remarks
+    INTO #rpt
+    FROM PI_tblPurchasingQuotationDetail D INNER JOIN PI_tblPurchasingQuotation P ON P.MRowID = D.MRowID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID LEFT JOIN CF_tblObjectList O ON O.ObjectID = P.ObjectID
+    WHERE P.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY P.DocumentID, D.iRow
+    EXEC PI_spReportOut @OutputName, '_CZ_tmpPurchasingQuotation'
+END
+GO
+CREATE PROCEDURE CZ_rptPurchasingItem @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT P.DocumentID, P.DocumentDate, P.TransID, P.ObjectID, O.ObjectName, O.Address, P.InvSeri, P.InvNo, P.InvDate, P.OrglID, P.OrglRate,
+        P.DevShipper, P.DevReceiver, P.MemoVN, P.DebtAcctID, D.iRow, D.POID, D.ItemID, I.ItemName, I.InvUMID, D.ColorID, D.ItemSize, D.StoreID,
+        D.InvAcctID, D.InvQty, D.InvCost, D.OrglAmtBefDisc, D.OrglAmtDisc, D.OrglAmtBefVAT, D.VATID, D.OrglAmtVAT, D.OrglAmtAftVAT,
+        D.BaseAmtBefVAT, D.BaseAmtVAT, D.BaseAmtAftVAT, D.Remarks
+    INTO #rpt
+    FROM PI_tblPurchasingItemDetail D INNER JOIN PI_tblPurchasingItem P ON P.MRowID = D.MRowID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID LEFT JOIN CF_tblObjectList O ON O.ObjectID = P.ObjectID
+    WHERE P.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY P.DocumentID, D.iRow
+    EXEC PI_spReportOut @OutputName, '_CZ_tmpPurchasingItem'
+END
+GO
 -- CZ: the order prints (007 CZ screens, 011 UT_clsAutoMail's mailed orders): each fills scratch tables
 -- [z<OutputName>_CZ_tmp...] from the saved orders, which the report layouts then read.
 
@@ -77,6 +123,137 @@ BEGIN
     EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @MRowID
     SET @SQL = 'SELECT MRowID, DocText INTO [' + @T + 'Text] FROM AP_tblDocumentText WHERE MRowID = @MRowID'
     EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @MRowID
+END
+GO
+-- CZ: what the document prints and the shared checks of 021 ALL read.
+
+-- What the accounts of a document's lines (AP_RequireSubAcct: AP_tblSessionList, CFID MRowID) are and call for: cash, debt
+-- and stock accounts; the account list names no required job, cost or analysis code, so none is asked for.
+CREATE PROCEDURE CZ_spRequireSubAcct @SessionID nvarchar(50)
+AS
+    SELECT MAX(CONVERT(int, A.IsCash)) AS IsCash, MAX(CONVERT(int, A.IsDebt)) AS IsDebt, 0 AS IsOpen, MAX(CONVERT(int, A.IsInv)) AS IsInv,
+        0 AS IsJob, 0 AS IsCost, 0 AS IsACode1, 0 AS IsACode2, 0 AS IsACode3, 0 AS IsACode4, 0 AS IsACode5
+    FROM AP_tblSessionList S INNER JOIN CF_tblAccountList A ON A.AccountID = S.CodeID
+    WHERE S.SessionID = @SessionID AND S.CFID = 'MRowID'
+GO
+-- The stock documents picked for printing (AP_tblSessionList 'MRowID' of @SessionID), header and lines, for the voucher
+-- layouts of 014's screens.
+CREATE PROCEDURE CZ_spReportOut @OutputName nvarchar(100), @TempName nvarchar(100)
+AS
+BEGIN
+    DECLARE @Name nvarchar(300)
+    SET @Name = 'z' + @OutputName + @TempName
+    IF OBJECT_ID(@Name) IS NOT NULL EXEC ('DROP TABLE [' + @Name + ']')
+    EXEC ('SELECT * INTO [' + @Name + '] FROM #rpt')
+END
+GO
+CREATE PROCEDURE CZ_rptIEInventory @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, B.BranchName, G.ObjectID, O.ObjectName, G.MemoVN, G.DevName,
+        G.DevAddress, G.DevShipper, G.DevReceiver, G.DevTruck, G.DevDriver, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.StoreID, S.StoreName,
+        D.LocationID, D.InvQty, D.InvCost, D.CostAmt, D.InvAcctID, D.OffAcctID, D.Remarks
+    INTO #rpt
+    FROM IV_tblIEInventory G INNER JOIN IV_tblIEInventoryDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        LEFT JOIN CF_tblStoreList S ON S.StoreID = D.StoreID LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID
+        LEFT JOIN AP_tblBranchList B ON B.BranchID = G.BranchID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpIEInventory'
+END
+GO
+CREATE PROCEDURE CZ_rptTransferItem @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.ITBranchID, G.ObjectID, G.MemoVN, G.DevShipper, G.DevReceiver, G.DevTruck,
+        G.DevDriver, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.StoreID1, S1.StoreName AS StoreName1, D.StoreID2, S2.StoreName AS StoreName2,
+        D.LocationID1, D.LocationID2, D.InvQty, D.InvCost, D.CostAmt, D.Remarks
+    INTO #rpt
+    FROM IV_tblTransferItem G INNER JOIN IV_tblTransferItemDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        LEFT JOIN CF_tblStoreList S1 ON S1.StoreID = D.StoreID1 LEFT JOIN CF_tblStoreList S2 ON S2.StoreID = D.StoreID2
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpTransferItem'
+END
+GO
+CREATE PROCEDURE CZ_rptCombine @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.BranchID, G.ObjectID, G.MemoVN, D.IsImport, D.OffsetID, D.iRow, D.ItemID, I.ItemName, I.InvUMID,
+        D.StoreID, D.InvQty, D.InvCost, D.CostAmt, D.InvAcctID, D.Remarks
+    INTO #rpt
+    FROM IV_tblCombine G INNER JOIN IV_tblCombineDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.IsImport, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpCombine'
+END
+GO
+CREATE PROCEDURE CZ_rptIERequired @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT V.MRowID, V.DocumentID, V.DocumentDate, V.ExpectDate, V.TransID, V.BranchID, V.ObjectID, O.ObjectName, V.MemoVN, V.DevShipper,
+        V.DevReceiver, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.StoreID, D.InvQty, D.Remarks
+    INTO #rpt
+    FROM IV_tblIERequired V INNER JOIN IV_tblIERequiredDetail D ON D.MRowID = V.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = V.ObjectID
+    WHERE V.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY V.DocumentID, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpIERequired'
+END
+GO
+-- The confirmation of the voucher @MRowID, line by line.
+CREATE PROCEDURE CZ_rptIEConfirm @MRowID nvarchar(50), @MenuID nvarchar(50) = '', @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT C.MRowID, C.DocumentID, C.DocumentDate, C.ConfirmDate, C.TransID, C.BranchID, C.ObjectID, C.MemoVN, C.DevNumber, C.DevName, C.DevTruck,
+        C.DevDriver, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.StoreID, D.LocationID, D.ItemLot, D.ItemSeri, D.InvQtyIV, D.InvQty, D.Remarks
+    INTO #rpt
+    FROM IV_tblIEConfirm C INNER JOIN IV_tblIEConfirmDetail D ON D.MRowID = C.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE C.MRowID = @MRowID
+    ORDER BY D.IsImport, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpIEConfirm'
+END
+GO
+-- CZ: the prints of documents (007), filling the z<OutputName>_... table the print layout reads.
+
+-- The sales documents that 032 prints itself: a master plan's lines (SI_frmMasterPlan), a packing list
+-- (SI_frmPackingList) and a sales plan (SI_frmSellingPlan), each header repeated on its lines.
+CREATE PROCEDURE CZ_rptMasterPlan @SOMRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT S.DocumentID AS SOID, S.DocumentDate AS SODate, S.CusObjectID, O.ObjectName, P.DocumentDate, P.MemoVN, P.Remarks, D.ItemID,
+        I.ItemName, I.InvUMID, D.ColorID, D.ItemSize, D.InvQtyRQ, D.InvQtyBA, D.InvQtyPR, D.InvQtyMR, D.InvQtyOR, D.iRow
+    INTO #rpt
+    FROM SI_tblMasterPlanDetail D INNER JOIN SI_tblMasterPlan P ON P.SOMRowID = D.SOMRowID LEFT JOIN SI_tblSellingOrder S ON S.MRowID = P.SOMRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = S.CusObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE P.SOMRowID = @SOMRowID
+    ORDER BY D.iRow
+    EXEC SI_spReportOut @OutputName, '_CZ_tmpMasterPlan'
+END
+GO
+CREATE PROCEDURE CZ_rptPackingList @MRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT P.PackingNo, P.PackingDate, P.InvoiceNo, P.InvoiceDate, P.ShipmentDate, P.ObjectID, O.ObjectName, O.Address, P.Consignee, P.OrderNo,
+        P.Payment, P.LCNo, P.BLNo, P.ContNo, P.SealNo, P.Vessel, P.Port1, P.Port2, P.MemoVN, D.ItemID, D.ItemNo, D.ItemName, D.ColorID, D.ItemSize,
+        D.InvQty, D.InvUnit, D.OrglAmt, D.PcsInBox, D.NumberBox, D.PcsWeight, D.NetWeight, D.GrossWeight, D.Remarks
+    INTO #rpt
+    FROM SI_tblPackingListDetail D INNER JOIN SI_tblPackingList P ON P.MRowID = D.MRowID LEFT JOIN CF_tblObjectList O ON O.ObjectID = P.ObjectID
+    WHERE P.MRowID = @MRowID
+    ORDER BY D.ItemID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpPackingList'
+END
+GO
+CREATE PROCEDURE CZ_rptSellingPlan @MRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT P.PeriodID, P.ObjectID, O.ObjectName, P.SalesmanID, P.MemoVN, D.ItemID, I.ItemName, I.InvUMID, D.InvQty, D.InvUnit, D.BaseAmt, D.Remarks
+    INTO #rpt
+    FROM SI_tblSellingPlanDetail D INNER JOIN SI_tblSellingPlan P ON P.MRowID = D.MRowID LEFT JOIN CF_tblObjectList O ON O.ObjectID = P.ObjectID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE P.MRowID = @MRowID
+    ORDER BY D.iRow, D.ItemID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingPlan'
 END
 GO
 -- The asset documents listed under @SessionID (AP_DocumentList, CFID MRowID), one row per line with the document's header

@@ -63,7 +63,7 @@ INSERT INTO AP_tblSystemList (FillterID, CodeID, CodeName) VALUES
     ('iApp', '0', N'Chưa duyệt'), ('iApp', '1', N'Chờ duyệt'), ('iApp', '2', N'Đã duyệt'),
     ('iData', '0', N'Sổ quản trị'), ('iData', '1', N'Sổ tài chính'), ('iData', '2', N'Sổ tài chính và quản trị'),
     ('DepStyle', '01', N'Khấu hao đường thẳng'),
-    ('Gender', '0', N'Nữ'), ('Gender', '1', N'Nam'),
+    ('Gender', '0', N'Nam'), ('Gender', '1', N'Nữ'),
     ('QuitID', 'Q01', N'Đang làm việc'), ('QuitID', 'Q02', N'Tạm nghỉ'), ('QuitID', 'Q03', N'Đã nghỉ việc')
 GO
 -- The proverbs the start page scrolls.
@@ -7046,6 +7046,60 @@ INSERT INTO AP_tblSystemList (FillterID, CodeID, CodeName) VALUES
     ('ApplyID', 'B', N'Chi nhánh'), ('ApplyID', 'D', N'Bộ phận'), ('ApplyID', 'E', N'Nhân viên')
 GO
 
+-- The print layout of the purchasing reports (PI menu's PI.2, the order's receipts POI) and documents (PR.1, PQ.1, PO.1,
+-- PI.1/.2, PT.1/.2 of the 007 print screens): one plain layout listing the rows of the report's table (data source
+-- CYVOTOR) under the branch and the report's name, kept in the row itself (IsSource) and written to Report\PI\PI_List.frx.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'PI.' + R.ReportID, R.ReportID, R.ReportName, 'PI', 'PI_List.frx', 1,
+    0x3C3F786D6C2076657273696F6E3D22312E302220656E636F64696E673D227574662D38223F3E3C5265706F72743E3C44696374696F6E6172793E3C4D7353716C44617461436F6E6E656374696F6E204E616D653D22436F6E6E656374696F6E2220436F6E6E656374696F6E537472696E673D22223E3C5461626C6544617461536F75726365204E616D653D224359564F544F522220416C6961733D224359564F544F52222F3E3C2F4D7353716C44617461436F6E6E656374696F6E3E3C2F44696374696F6E6172793E3C5265706F727450616765204E616D653D225061676531223E3C5265706F72745469746C6542616E64204E616D653D225265706F72745469746C6531223E3C546578744F626A656374204E616D653D2254657874312220546578743D225B4272616E63684E616D655D222F3E3C546578744F626A656374204E616D653D2254657874322220546578743D225B5265706F72744E616D655D222F3E3C2F5265706F72745469746C6542616E643E3C4461746142616E64204E616D653D224461746131222044617461536F757263653D224359564F544F52222F3E3C2F5265706F7274506167653E3C2F5265706F72743E,
+    0
+FROM (SELECT MenuID AS ReportID, MenuNameVN AS ReportName FROM AP_tblMenuList WHERE ModuleID = 'PI' AND ParentID = 'PI.2'
+    UNION ALL SELECT 'POI', N'Nhận hàng theo đơn đặt hàng' UNION ALL SELECT 'PR.1', N'Yêu cầu mua hàng'
+    UNION ALL SELECT 'PQ.1', N'Phiếu báo giá' UNION ALL SELECT 'PO.1', N'Đơn đặt hàng - PO' UNION ALL SELECT 'PI.1', N'Phiếu mua hàng'
+    UNION ALL SELECT 'PI.2', N'Phiếu nhập kho' UNION ALL SELECT 'PT.1', N'Phiếu trả hàng' UNION ALL SELECT 'PT.2', N'Phiếu xuất kho') R
+GO
+-- The lines of the pick lists of purchasing: materials of a sales order (SOPR, SOPO), of a master plan (MPPO), of a
+-- production plan (PBPO), purchase lines for invoices and cost allocations (PIVPD).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('SOPR', 'ItemID', N'Thành phẩm', 100, 1, 1, 0, NULL, 10), ('SOPR', 'MItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 20),
+    ('SOPR', 'MItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 30), ('SOPR', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 40),
+    ('SOPR', 'StoreID', N'Kho', 80, 1, 0, 0, NULL, 50), ('SOPR', 'Date2', N'Ngày cần', 90, 1, 0, 2, NULL, 60),
+    ('SOPR', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 70),
+    ('SOPO', 'ItemID', N'Thành phẩm', 100, 1, 1, 0, NULL, 10), ('SOPO', 'MItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 20),
+    ('SOPO', 'MItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 30), ('SOPO', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 40),
+    ('SOPO', 'StoreID', N'Kho', 80, 1, 0, 0, NULL, 50), ('SOPO', 'Date2', N'Ngày cần', 90, 1, 0, 2, NULL, 60),
+    ('SOPO', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 70),
+    ('MPPO', 'ObjectID', N'Nhà cung cấp', 100, 1, 1, 0, NULL, 10), ('MPPO', 'ItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 20),
+    ('MPPO', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 30), ('MPPO', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 40),
+    ('MPPO', 'Date2', N'Ngày cần', 90, 1, 0, 2, NULL, 50), ('MPPO', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 60),
+    ('MPPO', 'InvCost', N'Đơn giá', 100, 1, 1, 1, 'U', 70),
+    ('PBPO', 'MItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 10), ('PBPO', 'MItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 20),
+    ('PBPO', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 30), ('PBPO', 'Date2', N'Ngày cần', 90, 1, 0, 2, NULL, 40),
+    ('PBPO', 'InvQty', N'Kế hoạch', 100, 1, 1, 1, 'Q', 50), ('PBPO', 'InvQtyRM', N'Còn lại', 100, 1, 0, 1, 'Q', 60),
+    ('PIVPD', 'ItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 10), ('PIVPD', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 20),
+    ('PIVPD', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 30), ('PIVPD', 'InvQty', N'Số lượng', 100, 1, 1, 1, 'Q', 40),
+    ('PIVPD', 'InvCost', N'Đơn giá', 100, 1, 1, 1, 'U', 50), ('PIVPD', 'BaseAmtBefVAT', N'Tiền hàng', 100, 1, 1, 1, 'B', 60),
+    ('PIVPD', 'BaseAmtVAT', N'Tiền thuế', 100, 1, 1, 1, 'B', 70)
+GO
+-- The tick column of the purchasing lists, shown where a pick list takes the ticked documents.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('PR', 'Selected', N'Chọn', 30, 0, 0, 4, NULL, 0), ('PQ', 'Selected', N'Chọn', 30, 0, 0, 4, NULL, 0),
+    ('PO', 'Selected', N'Chọn', 30, 0, 0, 4, NULL, 0), ('PI', 'Selected', N'Chọn', 30, 0, 0, 4, NULL, 0)
+GO
+
+-- The codes of the HR and payroll screens: to whom an allowance applies (T01 every employee of its branch, T02 and T04
+-- the employees listed for it, T03 its job titles), how its value counts (a month, a day worked, a percent of the
+-- basic salary), whether it goes by shift, how it prints and counts on the payslip (PC allowance and TG bonus add, BL
+-- deducts), contract kinds and blood groups.
+INSERT INTO AP_tblSystemList (FillterID, CodeID, CodeName) VALUES
+    ('ApplyID', 'T01', N'Tất cả nhân viên'), ('ApplyID', 'T02', N'Theo nhân viên'), ('ApplyID', 'T03', N'Theo chức danh'),
+    ('ApplyID', 'T04', N'Theo nhân viên (thời hạn)'),
+    ('AllowanceValueID', 'V01', N'Số tiền/tháng'), ('AllowanceValueID', 'V02', N'Số tiền/ngày công'), ('AllowanceValueID', 'V03', N'% lương cơ bản'),
+    ('AllowanceShift', 'V09', N'Không theo ca'), ('AllowanceShift', 'V01', N'Theo ca'),
+    ('PrintID', 'PC', N'Phụ cấp'), ('PrintID', 'TG', N'Thưởng'), ('PrintID', 'BL', N'Biệt lệ (khấu trừ)'),
+    ('ContractID', 'HD01', N'Hợp đồng thử việc'), ('ContractID', 'HD02', N'Hợp đồng có thời hạn'), ('ContractID', 'HD03', N'Hợp đồng không thời hạn'),
+    ('Blood', 'A', N'Nhóm A'), ('Blood', 'B', N'Nhóm B'), ('Blood', 'AB', N'Nhóm AB'), ('Blood', 'O', N'Nhóm O')
+GO
 -- The print layout of the master lists (001: each list's Print opens MenuFR.JS_MenuFR with its MenuID as ReportID and the
 -- grid's query as SQL): one plain layout listing the rows (data source CYVOTOR) under the branch and the list's name, kept
 -- in the row itself (IsSource) and written to Report\CF\CF_List.frx when printed.
@@ -7104,6 +7158,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('TPM1EMP', 'DepartmentID', N'Bộ phận', 80, 1, 1, 0, NULL, 50),
     ('TPM1EMP', 'JobTitleID', N'Chức danh', 80, 1, 1, 0, NULL, 60),
     ('TPM1EMP', 'JoinDate', N'Ngày vào làm', 90, 1, 1, 2, NULL, 70)
+GO
 -- The required-fields setup grid (Libs JS_frmControlRequire, SearchID CTRQ); DataType 4 check box.
 INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsReadOnly, DataType, GridColOrder) VALUES
     ('CTRQ', 'ControlName', N'Ô nhập', 200, 1, 0, 1),
@@ -7157,6 +7212,58 @@ INSERT INTO AP_tblDictionary (ColumnID, ColumnNameVN, ColumnNameEG, iDataType) V
     ('StoreID', N'Mã kho', N'Store', 1),
     ('LocationID', N'Mã vị trí', N'Location', 1)
 GO
+-- Where the employee screen finds a salary decision's state (JS_Entry "HRS": approved or locked ones are not deleted).
+INSERT INTO AP_tblAutomaticSetup (RunID, MasterTable, PrimaryID, MRowID, AutomaticText, CodeID) VALUES
+    ('HRS', 'HR_tblEmployeeSalary', 'DecisionNo', 'RowID', 'AutomaticText', 'HRS')
+GO
+-- The print layout of the HR and payroll reports and prints (ReportID as each screen names it): one plain layout listing the
+-- rows of its data sources (CYVOTOR, and DT1-DT3 where the screen gives more queries), kept in the row itself (IsSource)
+-- and written to Report\HR\HR_List.frx when printed.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder) VALUES
+    ('HR.RE1', 'RE1', N'Danh sách nhân viên đang làm', 'HR', 'HR_List.frx', 1,
+    0x3C3F786D6C2076657273696F6E3D22312E302220656E636F64696E673D227574662D38223F3E3C5265706F72743E3C44696374696F6E6172793E3C4D7353716C44617461436F6E6E656374696F6E204E616D653D22436F6E6E656374696F6E2220436F6E6E656374696F6E537472696E673D22223E3C5461626C6544617461536F75726365204E616D653D224359564F544F522220416C6961733D224359564F544F52222F3E3C5461626C6544617461536F75726365204E616D653D224454312220416C6961733D22445431222F3E3C5461626C6544617461536F75726365204E616D653D224454322220416C6961733D22445432222F3E3C5461626C6544617461536F75726365204E616D653D224454332220416C6961733D22445433222F3E3C2F4D7353716C44617461436F6E6E656374696F6E3E3C2F44696374696F6E6172793E3C5265706F727450616765204E616D653D225061676531223E3C5265706F72745469746C6542616E64204E616D653D225265706F72745469746C6531223E3C546578744F626A656374204E616D653D2254657874312220546578743D225B4272616E63684E616D655D222F3E3C546578744F626A656374204E616D653D2254657874322220546578743D225B5265706F72744E616D655D222F3E3C2F5265706F72745469746C6542616E643E3C4461746142616E64204E616D653D224461746131222044617461536F757263653D224359564F544F52222F3E3C4461746142616E64204E616D653D224461746132222044617461536F757263653D22445431222F3E3C4461746142616E64204E616D653D224461746133222044617461536F757263653D22445432222F3E3C4461746142616E64204E616D653D224461746134222044617461536F757263653D22445433222F3E3C2F5265706F7274506167653E3C2F5265706F72743E, 0)
+GO
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'HR.' + V.ReportID, V.ReportID, V.ReportName, 'HR', 'HR_List.frx', 1, F.FileSource, 0
+FROM AP_tblFastReportList F INNER JOIN (
+    SELECT 'RE2.1' AS ReportID, N'Thâm niên (từ ngày vào làm)' AS ReportName
+    UNION ALL SELECT 'RE2.2' AS ReportID, N'Thâm niên (từ ngày chính thức)' AS ReportName
+    UNION ALL SELECT 'RE3.1' AS ReportID, N'Nhân viên tham gia BH' AS ReportName
+    UNION ALL SELECT 'RE3.2' AS ReportID, N'Nhân viên không tham gia BH' AS ReportName
+    UNION ALL SELECT 'RE4.1' AS ReportID, N'Nhân viên bị tính thuế TNCN' AS ReportName
+    UNION ALL SELECT 'RE4.2' AS ReportID, N'Nhân viên không bị tính thuế TNCN' AS ReportName
+    UNION ALL SELECT 'RE5' AS ReportID, N'Nhân viên đến hẹn tăng lương' AS ReportName
+    UNION ALL SELECT 'RE6' AS ReportID, N'Nhân viên hết hạn thử việc' AS ReportName
+    UNION ALL SELECT 'RE7' AS ReportID, N'Nhân viên hết hạn hợp đồng' AS ReportName
+    UNION ALL SELECT 'HRES' AS ReportID, N'Quyết định lương' AS ReportName
+    UNION ALL SELECT 'HREQ' AS ReportID, N'Quyết định thôi việc' AS ReportName
+    UNION ALL SELECT 'RE10' AS ReportID, N'Nhân viên đến ngày sinh nhật' AS ReportName
+    UNION ALL SELECT 'RE11.1' AS ReportID, N'Nhân viên tham gia Công đoàn' AS ReportName
+    UNION ALL SELECT 'RE11.2' AS ReportID, N'Nhân viên không tham gia Công đoàn' AS ReportName
+    UNION ALL SELECT 'HRA' AS ReportID, N'Danh mục phụ cấp' AS ReportName
+    UNION ALL SELECT 'HREC' AS ReportID, N'Hợp đồng lao động' AS ReportName
+    UNION ALL SELECT 'PY21' AS ReportID, N'Bảng lương' AS ReportName
+    UNION ALL SELECT 'PY221' AS ReportID, N'Bảng tính lương thời gian (tổng hợp)' AS ReportName
+    UNION ALL SELECT 'PY222' AS ReportID, N'Bảng tính lương thời gian (chi tiết)' AS ReportName
+    UNION ALL SELECT 'PY231' AS ReportID, N'Bảng tính lương sản phẩm (tổng hợp)' AS ReportName
+    UNION ALL SELECT 'PY232' AS ReportID, N'Bảng tính lương sản phẩm (chi tiết)' AS ReportName
+    UNION ALL SELECT 'PY24' AS ReportID, N'Phiếu thanh toán lương' AS ReportName
+    UNION ALL SELECT 'PY251' AS ReportID, N'Bảng tính lương TG+SP (tổng hợp)' AS ReportName
+    UNION ALL SELECT 'PY252' AS ReportID, N'Bảng tính lương TG+SP (chi tiết)' AS ReportName
+    UNION ALL SELECT 'PY05' AS ReportID, N'Thanh toán lương qua ngân hàng' AS ReportName
+    UNION ALL SELECT 'PY11' AS ReportID, N'Thanh toán lương tiền mặt' AS ReportName
+    UNION ALL SELECT 'PY06' AS ReportID, N'Tạm ứng lương' AS ReportName
+    UNION ALL SELECT 'PY071' AS ReportID, N'Bảng kê phụ cấp (tổng hợp)' AS ReportName
+    UNION ALL SELECT 'PY072' AS ReportID, N'Bảng kê phụ cấp (chi tiết)' AS ReportName
+    UNION ALL SELECT 'PY081' AS ReportID, N'Bảng kê biệt lệ (tổng hợp)' AS ReportName
+    UNION ALL SELECT 'PY082' AS ReportID, N'Bảng kê biệt lệ (chi tiết)' AS ReportName
+    UNION ALL SELECT 'PY10' AS ReportID, N'Lương còn phải trả' AS ReportName
+    UNION ALL SELECT 'PY97.1' AS ReportID, N'Lương thấp hơn lương BH' AS ReportName
+    UNION ALL SELECT 'PY97.2' AS ReportID, N'Lương từ lương BH trở lên' AS ReportName
+    UNION ALL SELECT 'PY98' AS ReportID, N'Phân tích lương' AS ReportName
+    UNION ALL SELECT 'PY99' AS ReportID, N'Bảng lương bình quân' AS ReportName
+    UNION ALL SELECT 'HPA' AS ReportID, N'Điều chỉnh phụ cấp' AS ReportName
+) V ON F.RowID = 'HR.RE1'
 -- The Excel templates of the master lists' imports (JS_frmImport): the sheet becomes z<OutputName>_<SheetName>, which
 -- CF_spCostList_Imp (CostList) and CF_spItemPro_Imp1/_Imp2 (ItemPro) read.
 INSERT INTO AP_tblImport (ImportID, ColumnID, Remarks, ColumnWidth, iType, SheetName, iOrder) VALUES
@@ -7216,6 +7323,234 @@ INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, Repor
 SELECT M.ModuleID + '.' + M.MenuID, M.MenuID, M.MenuNameVN, M.ModuleID, M.ModuleID + '_List.frx', 1, F.FileSource, 0
 FROM AP_tblMenuList M CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'CF.CFS') F
 WHERE M.MenuID IN ('AB', 'AU', 'APF', 'UY01', 'UY02', 'UY11', 'BSG', 'BSI', 'BSP', 'BSRR')
+GO
+-- Grid layouts of 014's dialogs: trucks of a request, counts to book, exports to receive, lots, and the order pickers of
+-- the requests.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('IRT', 'TransporterID', N'Phương tiện', 100, 1, 0, 0, NULL, 10),
+    ('IRT', 'TransporterName', N'Tên phương tiện', 200, 1, 1, 0, NULL, 20),
+    ('IRT', 'Hour1', N'Giờ đến', 60, 1, 0, 1, NULL, 30),
+    ('IRT', 'Minute1', N'Phút đến', 60, 1, 0, 1, NULL, 40),
+    ('IRT', 'Hour2', N'Giờ đi', 60, 1, 0, 1, NULL, 50),
+    ('IRT', 'Minute2', N'Phút đi', 60, 1, 0, 1, NULL, 60),
+    ('IRT', 'Remarks', N'Ghi chú', 200, 1, 0, 0, NULL, 70),
+    ('ISTL', 'Selected', N'Chọn', 50, 1, 0, 4, NULL, 10),
+    ('ISTL', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 20),
+    ('ISTL', 'DocumentID', N'Số chứng từ', 100, 1, 1, 0, NULL, 30),
+    ('ISTL', 'DocumentDate', N'Ngày chứng từ', 90, 1, 1, 2, NULL, 40),
+    ('ISTL', 'StoreID', N'Kho', 100, 1, 1, 0, NULL, 50),
+    ('ISTL', 'StoreName', N'Tên kho', 200, 1, 1, 0, NULL, 60),
+    ('ISTL', 'MemoVN', N'Diễn giải', 200, 1, 1, 0, NULL, 70),
+    ('ISTL', 'InvQtyDiff', N'Chênh lệch', 100, 1, 1, 1, 'Q', 80),
+    ('TETID', 'Selected', N'Chọn', 50, 1, 0, 4, NULL, 10),
+    ('TETID', 'ItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 20),
+    ('TETID', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 30),
+    ('TETID', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 40),
+    ('TETID', 'StoreID1', N'Kho xuất', 100, 1, 1, 0, NULL, 50),
+    ('TETID', 'StoreID2', N'Kho nhập', 100, 1, 1, 0, NULL, 60),
+    ('TETID', 'InvQty', N'SL xuất', 100, 1, 1, 1, 'Q', 70),
+    ('TETID', 'InvQtyRM', N'SL nhận', 100, 1, 0, 1, 'Q', 80),
+    ('TETID', 'Remarks', N'Ghi chú', 200, 1, 1, 0, NULL, 90),
+    ('IMLG', 'LotID', N'LotID', 100, 0, 1, 0, NULL, 10),
+    ('IMLG', 'ItemLot', N'Lô hàng', 100, 1, 1, 0, NULL, 20),
+    ('IMLG', 'ItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 30),
+    ('IMLG', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 40),
+    ('IMLG', 'StoreID', N'Kho', 100, 1, 1, 0, NULL, 50),
+    ('IMLG', 'ImpDate', N'Ngày nhập', 90, 1, 1, 2, NULL, 60),
+    ('IMLG', 'InvQty', N'SL nhập', 100, 1, 1, 1, 'Q', 70),
+    ('IMLG', 'InvQtyBal', N'SL tồn', 100, 1, 1, 1, 'Q', 80),
+    ('IRPO', 'Selected', N'Chọn', 50, 1, 0, 4, NULL, 10),
+    ('IRPO', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 20),
+    ('IRPO', 'DocumentID', N'Số chứng từ', 100, 1, 1, 0, NULL, 30),
+    ('IRPO', 'DocumentDate', N'Ngày chứng từ', 90, 1, 1, 2, NULL, 40),
+    ('IRPO', 'ObjectID', N'Mã đối tượng', 100, 1, 1, 0, NULL, 50),
+    ('IRPO', 'ObjectName', N'Tên đối tượng', 200, 1, 1, 0, NULL, 60),
+    ('IRPO', 'MemoVN', N'Diễn giải', 200, 1, 1, 0, NULL, 70),
+    ('IRSO', 'Selected', N'Chọn', 50, 1, 0, 4, NULL, 10),
+    ('IRSO', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 20),
+    ('IRSO', 'DocumentID', N'Số chứng từ', 100, 1, 1, 0, NULL, 30),
+    ('IRSO', 'DocumentDate', N'Ngày chứng từ', 90, 1, 1, 2, NULL, 40),
+    ('IRSO', 'ObjectID', N'Mã đối tượng', 100, 1, 1, 0, NULL, 50),
+    ('IRSO', 'ObjectName', N'Tên đối tượng', 200, 1, 1, 0, NULL, 60),
+    ('IRSO', 'MemoVN', N'Diễn giải', 200, 1, 1, 0, NULL, 70),
+    ('IRPM', 'Selected', N'Chọn', 50, 1, 0, 4, NULL, 10),
+    ('IRPM', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 20),
+    ('IRPM', 'DocumentID', N'Số chứng từ', 100, 1, 1, 0, NULL, 30),
+    ('IRPM', 'DocumentDate', N'Ngày chứng từ', 90, 1, 1, 2, NULL, 40),
+    ('IRPM', 'ObjectID', N'Mã đối tượng', 100, 1, 1, 0, NULL, 50),
+    ('IRPM', 'ObjectName', N'Tên đối tượng', 200, 1, 1, 0, NULL, 60),
+    ('IRPM', 'FactoryID', N'Xưởng', 100, 1, 1, 0, NULL, 70),
+    ('IRPM', 'MemoVN', N'Diễn giải', 200, 1, 1, 0, NULL, 80),
+    ('IRPOR', 'Selected', N'Chọn', 50, 1, 0, 4, NULL, 10),
+    ('IRPOR', 'PODRowID', N'PODRowID', 100, 0, 1, 0, NULL, 20),
+    ('IRPOR', 'DocumentID', N'Số chứng từ', 100, 1, 1, 0, NULL, 30),
+    ('IRPOR', 'ItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 40),
+    ('IRPOR', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 50),
+    ('IRPOR', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 60),
+    ('IRPOR', 'InvQtyPO', N'SL đặt', 100, 1, 1, 1, 'Q', 70),
+    ('IRPOR', 'InvQty', N'SL yêu cầu', 100, 1, 0, 1, 'Q', 80),
+    ('IRPOS', 'Selected', N'Chọn', 50, 1, 0, 4, NULL, 10),
+    ('IRPOS', 'PODRowID', N'PODRowID', 100, 0, 1, 0, NULL, 20),
+    ('IRPOS', 'DocumentID', N'Số chứng từ', 100, 1, 1, 0, NULL, 30),
+    ('IRPOS', 'ItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 40),
+    ('IRPOS', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 50),
+    ('IRPOS', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 60),
+    ('IRPOS', 'InvQtyPO', N'SL đặt', 100, 1, 1, 1, 'Q', 70),
+    ('IRPOS', 'InvQty', N'SL yêu cầu', 100, 1, 0, 1, 'Q', 80),
+    ('IRSOS', 'Selected', N'Chọn', 50, 1, 0, 4, NULL, 10),
+    ('IRSOS', 'SODRowID', N'SODRowID', 100, 0, 1, 0, NULL, 20),
+    ('IRSOS', 'DocumentID', N'Số chứng từ', 100, 1, 1, 0, NULL, 30),
+    ('IRSOS', 'ItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 40),
+    ('IRSOS', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 50),
+    ('IRSOS', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 60),
+    ('IRSOS', 'InvQtySO', N'SL đặt', 100, 1, 1, 1, 'Q', 70),
+    ('IRSOS', 'InvQty', N'SL yêu cầu', 100, 1, 0, 1, 'Q', 80),
+    ('IRPMRF', 'Selected', N'Chọn', 50, 1, 0, 4, NULL, 10),
+    ('IRPMRF', 'PMFRowID', N'PMFRowID', 100, 0, 1, 0, NULL, 20),
+    ('IRPMRF', 'DocumentID', N'Số chứng từ', 100, 1, 1, 0, NULL, 30),
+    ('IRPMRF', 'ItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 40),
+    ('IRPMRF', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 50),
+    ('IRPMRF', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 60),
+    ('IRPMRF', 'InvQtyPM', N'SL đặt', 100, 1, 1, 1, 'Q', 70),
+    ('IRPMRF', 'InvQty', N'SL yêu cầu', 100, 1, 0, 1, 'Q', 80),
+    ('IRPMSF', 'Selected', N'Chọn', 50, 1, 0, 4, NULL, 10),
+    ('IRPMSF', 'PMFRowID', N'PMFRowID', 100, 0, 1, 0, NULL, 20),
+    ('IRPMSF', 'DocumentID', N'Số chứng từ', 100, 1, 1, 0, NULL, 30),
+    ('IRPMSF', 'ItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 40),
+    ('IRPMSF', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 50),
+    ('IRPMSF', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 60),
+    ('IRPMSF', 'InvQtyPM', N'SL đặt', 100, 1, 1, 1, 'Q', 70),
+    ('IRPMSF', 'InvQty', N'SL yêu cầu', 100, 1, 0, 1, 'Q', 80),
+    ('IRPMSMF', 'Selected', N'Chọn', 50, 1, 0, 4, NULL, 10),
+    ('IRPMSMF', 'PMFRowID', N'PMFRowID', 100, 0, 1, 0, NULL, 20),
+    ('IRPMSMF', 'DocumentID', N'Số chứng từ', 100, 1, 1, 0, NULL, 30),
+    ('IRPMSMF', 'ItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 40),
+    ('IRPMSMF', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 50),
+    ('IRPMSMF', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 60),
+    ('IRPMSMF', 'InvQtyPM', N'SL đặt', 100, 1, 1, 1, 'Q', 70),
+    ('IRPMSMF', 'InvQty', N'SL yêu cầu', 100, 1, 0, 1, 'Q', 80),
+    ('IRPMRM', 'Selected', N'Chọn', 50, 1, 0, 4, NULL, 10),
+    ('IRPMRM', 'PMFRowID', N'PMFRowID', 100, 0, 1, 0, NULL, 20),
+    ('IRPMRM', 'DocumentID', N'Số chứng từ', 100, 1, 1, 0, NULL, 30),
+    ('IRPMRM', 'MItemID', N'Mã NVL', 100, 1, 1, 0, NULL, 40),
+    ('IRPMRM', 'ItemName', N'Tên NVL', 200, 1, 1, 0, NULL, 50),
+    ('IRPMRM', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 60),
+    ('IRPMRM', 'MColorID', N'Màu', 60, 1, 1, 0, NULL, 70),
+    ('IRPMRM', 'MItemSize', N'Size', 60, 1, 1, 0, NULL, 80),
+    ('IRPMRM', 'InvQtyPM', N'SL định mức', 100, 1, 1, 1, 'Q', 90),
+    ('IRPMRM', 'InvQty', N'SL yêu cầu', 100, 1, 0, 1, 'Q', 100),
+    ('IRPMSMM', 'Selected', N'Chọn', 50, 1, 0, 4, NULL, 10),
+    ('IRPMSMM', 'PMFRowID', N'PMFRowID', 100, 0, 1, 0, NULL, 20),
+    ('IRPMSMM', 'DocumentID', N'Số chứng từ', 100, 1, 1, 0, NULL, 30),
+    ('IRPMSMM', 'MItemID', N'Mã NVL', 100, 1, 1, 0, NULL, 40),
+    ('IRPMSMM', 'ItemName', N'Tên NVL', 200, 1, 1, 0, NULL, 50),
+    ('IRPMSMM', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 60),
+    ('IRPMSMM', 'MColorID', N'Màu', 60, 1, 1, 0, NULL, 70),
+    ('IRPMSMM', 'MItemSize', N'Size', 60, 1, 1, 0, NULL, 80),
+    ('IRPMSMM', 'PMFQty', N'SL định mức', 100, 1, 1, 1, 'Q', 90),
+    ('IRPMSMM', 'InvQty', N'SL yêu cầu', 100, 1, 0, 1, 'Q', 100)
+GO
+-- Columns the stock screens' code fills or checks: the combination lines' item name and area, the confirmations'
+-- voucher quantity and their location and serial switches.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('ICD', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 200),
+    ('ICD', 'Acreage', N'Diện tích', 100, 0, 1, 1, NULL, 210),
+    ('IMED', 'InvQtyIV', N'SL phiếu', 100, 1, 1, 1, 'Q', 200),
+    ('IMED', 'IsLocation', N'Theo vị trí', 60, 0, 1, 4, NULL, 210),
+    ('IMED', 'IsSeri', N'Theo seri', 60, 0, 1, 4, NULL, 220),
+    ('IMID', 'InvQtyIV', N'SL phiếu', 100, 1, 1, 1, 'Q', 200),
+    ('IMID', 'IsLocation', N'Theo vị trí', 60, 0, 1, 4, NULL, 210),
+    ('IMID', 'IsSeri', N'Theo seri', 60, 0, 1, 4, NULL, 220)
+GO
+-- The Excel templates of the stock vouchers' line imports (014 IV_frmIEInventory, IV_frmTransferItem): the sheet becomes
+-- z<OutputName>_IEInventory or _TransferItem, which IV_spIEInventoryDetail_Imp and IV_spTransferItemDetail_Imp read.
+INSERT INTO AP_tblImport (ImportID, ColumnID, Remarks, ColumnWidth, iType, SheetName, iOrder)
+SELECT M.MenuID, C.ColumnID, C.Remarks, C.ColumnWidth, C.iType, CASE WHEN M.MenuID = 'IT' THEN 'TransferItem' ELSE 'IEInventory' END, C.iOrder
+FROM (SELECT 'II' AS MenuID UNION ALL SELECT 'IE' UNION ALL SELECT 'IT') M CROSS JOIN (
+    SELECT 'ItemID' AS ColumnID, N'Mã hàng' AS Remarks, 15 AS ColumnWidth, 0 AS iType, 1 AS iOrder, 'II,IE,IT' AS Kinds
+    UNION ALL SELECT 'ColorID', N'Màu', 10, 0, 2, 'II,IE,IT'
+    UNION ALL SELECT 'ItemSize', N'Size', 10, 4, 3, 'II,IE,IT'
+    UNION ALL SELECT 'StoreID', N'Mã kho', 10, 0, 4, 'II,IE'
+    UNION ALL SELECT 'StoreID1', N'Kho xuất', 10, 0, 4, 'IT'
+    UNION ALL SELECT 'StoreID2', N'Kho nhập', 10, 0, 5, 'IT'
+    UNION ALL SELECT 'InvQty', N'Số lượng', 12, 3, 6, 'II,IE,IT'
+    UNION ALL SELECT 'InvCost', N'Đơn giá', 12, 3, 7, 'II,IE'
+    UNION ALL SELECT 'Remarks', N'Ghi chú', 40, 0, 8, 'II,IE,IT') C
+WHERE C.Kinds LIKE '%' + M.MenuID + '%'
+-- The grids of the allowance dialogs: the employees to pick and those picked (with their dates), the job titles, the
+-- value by shift.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('HRAEMP', 'EmpRowID', N'EmpRowID', 100, 0, 1, 0, NULL, 10),
+    ('HRAEMP', 'EmployeeID', N'Mã nhân viên', 100, 1, 1, 0, NULL, 20),
+    ('HRAEMP', 'EmployeeName', N'Tên nhân viên', 200, 1, 1, 0, NULL, 30),
+    ('HRAEMPD', 'EmpRowID', N'EmpRowID', 100, 0, 1, 0, NULL, 10),
+    ('HRAEMPD', 'EmployeeID', N'Mã nhân viên', 100, 1, 1, 0, NULL, 20),
+    ('HRAEMPD', 'EmployeeName', N'Tên nhân viên', 200, 1, 1, 0, NULL, 30),
+    ('HRAEMPD', 'Date1', N'Từ ngày', 90, 1, 0, 2, NULL, 40),
+    ('HRAEMPD', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 50),
+    ('TPM1JOB', 'JobTitleID', N'Chức danh', 100, 1, 1, 0, NULL, 10),
+    ('TPM1JOB', 'JobTitleName', N'Tên chức danh', 200, 1, 1, 0, NULL, 20),
+    ('HRASH', 'ShiftID', N'Ca', 100, 1, 1, 0, NULL, 10),
+    ('HRASH', 'ShiftName', N'Tên ca', 200, 1, 1, 0, NULL, 20),
+    ('HRASH', 'AllowanceValue', N'Mức phụ cấp', 120, 1, 0, 1, 'B', 30)
+GO
+-- The Excel templates of the HR and payroll imports (JS_frmImport): the sheet each screen's _Imp procedure reads.
+INSERT INTO AP_tblImport (ImportID, ColumnID, Remarks, ColumnWidth, iType, SheetName, iOrder) VALUES
+    ('RZU2', 'EmployeeID', N'Mã nhân viên', 15, 0, 'EmployeeJob', 1),
+    ('RZU2', 'DepartmentID', N'Bộ phận', 15, 0, 'EmployeeJob', 2),
+    ('RZU2', 'JobTitleID', N'Chức danh', 15, 0, 'EmployeeJob', 3),
+    ('RZU2', 'DecisionNo', N'Số quyết định', 20, 0, 'EmployeeJob', 4),
+    ('RZU2', 'DecisionDate', N'Ngày quyết định', 12, 2, 'EmployeeJob', 5),
+    ('RZU2', 'BeginDate', N'Ngày hiệu lực', 12, 2, 'EmployeeJob', 6),
+    ('RZU3', 'EmployeeID', N'Mã nhân viên', 15, 0, 'EmployeeSalary', 1),
+    ('RZU3', 'DecisionNo', N'Số quyết định', 20, 0, 'EmployeeSalary', 2),
+    ('RZU3', 'EffectDate', N'Ngày hiệu lực', 12, 2, 'EmployeeSalary', 3),
+    ('RZU3', 'SalaryID', N'Khoản lương', 15, 0, 'EmployeeSalary', 4),
+    ('RZU3', 'OrglID', N'Loại tiền', 10, 0, 'EmployeeSalary', 5),
+    ('RZU3', 'PITID', N'Biểu thuế TNCN', 15, 0, 'EmployeeSalary', 6),
+    ('RZU3', 'DayStd', N'Ngày công chuẩn', 10, 3, 'EmployeeSalary', 7),
+    ('RZU3', 'WorkHour', N'Giờ công/ngày', 10, 3, 'EmployeeSalary', 8),
+    ('RZU3', 'InsurSalary', N'Lương BH', 15, 3, 'EmployeeSalary', 9),
+    ('RZU3', 'BasicSalary', N'Lương cơ bản', 15, 3, 'EmployeeSalary', 10),
+    ('RZU3', 'BonusSalary', N'Lương thưởng', 15, 3, 'EmployeeSalary', 11),
+    ('RZU3', 'SalaryRate', N'Tỷ lệ hưởng (%)', 10, 3, 'EmployeeSalary', 12),
+    ('RZU3', 'IncreaseDue', N'Tháng đến hẹn tăng lương', 10, 4, 'EmployeeSalary', 13),
+    ('RZU3', 'iInsurSocial', N'BHXH (1/0)', 8, 4, 'EmployeeSalary', 14),
+    ('RZU3', 'iInsurHealth', N'BHYT (1/0)', 8, 4, 'EmployeeSalary', 15),
+    ('RZU3', 'iInsurJobless', N'BHTN (1/0)', 8, 4, 'EmployeeSalary', 16),
+    ('RZU3', 'iUnionFee', N'Công đoàn (1/0)', 8, 4, 'EmployeeSalary', 17),
+    ('RZU3', 'iPIT', N'Thuế TNCN (1/0)', 8, 4, 'EmployeeSalary', 18),
+    ('RZU3', 'IsJobTrial', N'Thử việc (1/0)', 8, 4, 'EmployeeSalary', 19),
+    ('RZU4', 'EmployeeID', N'Mã nhân viên', 15, 0, 'EmployeeFamily', 1),
+    ('RZU4', 'RefName', N'Họ tên thân nhân', 30, 0, 'EmployeeFamily', 2),
+    ('RZU4', 'RefRelation', N'Quan hệ', 15, 0, 'EmployeeFamily', 3),
+    ('RZU4', 'BirthDay', N'Ngày sinh', 12, 2, 'EmployeeFamily', 4),
+    ('RZU4', 'RefIDCard', N'Số CMND', 15, 0, 'EmployeeFamily', 5),
+    ('RZU4', 'RefAddress', N'Địa chỉ', 30, 0, 'EmployeeFamily', 6),
+    ('RZU4', 'RefTel', N'Điện thoại', 15, 0, 'EmployeeFamily', 7),
+    ('RZU4', 'RefTaxCode', N'Mã số thuế', 15, 0, 'EmployeeFamily', 8),
+    ('RZU4', 'IsDependent', N'Người phụ thuộc (1/0)', 8, 4, 'EmployeeFamily', 9),
+    ('RZU4', 'PeriodID1', N'Từ kỳ', 10, 0, 'EmployeeFamily', 10),
+    ('RZU4', 'PeriodID2', N'Đến kỳ', 10, 0, 'EmployeeFamily', 11),
+    ('RZU4', 'Remarks', N'Ghi chú', 30, 0, 'EmployeeFamily', 12),
+    ('RZU6', 'EmployeeID', N'Mã nhân viên', 15, 0, 'EmployeeBank', 1),
+    ('RZU6', 'BankID', N'Ngân hàng', 15, 0, 'EmployeeBank', 2),
+    ('RZU6', 'BankNo', N'Số tài khoản', 20, 0, 'EmployeeBank', 3),
+    ('HPA', 'EmployeeID', N'Mã nhân viên', 15, 0, 'AllowanceDetail', 1),
+    ('HPA', 'AllowanceAmt', N'Số tiền', 15, 3, 'AllowanceDetail', 2),
+    ('HPA', 'Remarks', N'Ghi chú', 30, 0, 'AllowanceDetail', 3),
+    ('HPP', 'EmployeeID', N'Mã nhân viên', 15, 0, 'SalaryPayment', 1),
+    ('HPP', 'PaymentAmt', N'Số tiền', 15, 3, 'SalaryPayment', 2),
+    ('HPP', 'Remarks', N'Ghi chú', 30, 0, 'SalaryPayment', 3)
+GO
+-- The salary decisions waiting for approval (RZU5): whose, which and how much.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('RZU5', 'EmployeeID', N'Mã nhân viên', 100, 1, 1, 0, NULL, 30),
+    ('RZU5', 'EmployeeName', N'Tên nhân viên', 200, 1, 1, 0, NULL, 40),
+    ('RZU5', 'DecisionNo', N'Số quyết định', 100, 1, 1, 0, NULL, 50),
+    ('RZU5', 'EffectDate', N'Ngày hiệu lực', 90, 1, 1, 2, NULL, 60),
+    ('RZU5', 'BasicSalary', N'Lương cơ bản', 120, 1, 1, 1, 'B', 70),
+    ('RZU5', 'InsurSalary', N'Lương BH', 120, 1, 1, 1, 'B', 80)
 GO
 -- The asset statuses (FA_tblStatusList, which no screen keeps): '09' is the status of the cards no longer held, which
 -- liquidations and returns give and the pick dialogs leave out (StatusID < '09').
