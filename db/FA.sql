@@ -521,9 +521,10 @@ CREATE PROCEDURE FA_spAssetList_Del @AssetID nvarchar(50)
 AS
     DELETE FROM FA_tblAssetList WHERE AssetID = @AssetID
 GO
--- The journal pairs of a document: each debits AccountID and credits OffsetID by Amt (a negative Amt the other way
--- round). FA_spJournal_Write writes the entry @MRowID anew from them and clears them; pairs without both accounts or
--- without an amount are left out, and an entry left without lines is not written.
+-- The journal pairs of the opening balances, depreciation and cost allocations (the vouchers post through their
+-- FA_sp..._Post): each debits AccountID and credits OffsetID by Amt (a negative Amt the other way round).
+-- FA_spJournal_Write writes the entry @MRowID anew from them and clears them; pairs without both accounts or without an
+-- amount are left out, and an entry left without lines is not written (a document's delete takes its entry and debt away).
 CREATE TABLE FA_tblJournalTmp (
     MRowID nvarchar(50) NOT NULL,
     AccountID nvarchar(50) NULL,
@@ -547,6 +548,7 @@ AS
 BEGIN
     DELETE FROM GJ_tblJournalEntryDetail WHERE MRowID = @MRowID
     DELETE FROM GJ_tblJournalEntry WHERE MRowID = @MRowID
+    DELETE FROM DM_tblDebtList WHERE MRowID = @MRowID
     DELETE FROM FA_tblJournalTmp WHERE MRowID = @MRowID AND (ISNULL(AccountID, '') = '' OR ISNULL(OffsetID, '') = '' OR ISNULL(Amt, 0) = 0)
     IF EXISTS (SELECT 1 FROM FA_tblJournalTmp WHERE MRowID = @MRowID)
     BEGIN
@@ -726,17 +728,7 @@ BEGIN
         FROM FA_tblNewAssetDetail D LEFT JOIN FA_tblAssetList A ON A.AssetID = D.AssetID
         WHERE D.MRowID = @MRowID AND D.CardID NOT IN (SELECT CardID FROM FA_tblCardList)
     END
-    INSERT INTO FA_tblJournalTmp (MRowID, AccountID, OffsetID, Amt, JobID, CostID, ACode1ID, ACode2ID, ACode3ID, ACode4ID, ACode5ID, Remarks, iRow)
-    SELECT @MRowID, D.FAAcctID, CASE K.k WHEN 1 THEN @DebtAcctID WHEN 2 THEN @ExciseAcctID ELSE @TAXImpAcctID END,
-        CASE K.k WHEN 1 THEN D.BaseAmtBefDisc - D.BaseAmtDisc WHEN 2 THEN D.ExciseBaseAmt ELSE D.ImpTaxBaseAmt END * CASE WHEN @IsPT = 1 THEN -1 ELSE 1 END,
-        @JobID, @CostID, @ACode1ID, @ACode2ID, @ACode3ID, @ACode4ID, @ACode5ID, D.Remarks, D.iRow * 4 + K.k
-    FROM FA_tblNewAssetDetail D CROSS JOIN (SELECT 1 AS k UNION ALL SELECT 2 UNION ALL SELECT 3) K WHERE D.MRowID = @MRowID
-    INSERT INTO FA_tblJournalTmp (MRowID, AccountID, OffsetID, Amt, JobID, CostID, ACode1ID, ACode2ID, ACode3ID, ACode4ID, ACode5ID, Remarks, iRow)
-    SELECT @MRowID, @VATAcctID, CASE WHEN @IsImport = 1 THEN @VATImpAcctID ELSE @DebtAcctID END,
-        D.BaseAmtVAT * CASE WHEN @IsPT = 1 THEN -1 ELSE 1 END, @JobID, @CostID, @ACode1ID, @ACode2ID, @ACode3ID, @ACode4ID, @ACode5ID, D.Remarks,
-        D.iRow * 4 + 4
-    FROM FA_tblNewAssetDetail D WHERE D.MRowID = @MRowID
-    EXEC FA_spJournal_Write @MRowID, @DocumentID, @DocumentDate, @TransID, @BranchID, @ObjectID, @MemoVN, @iData, @CreatorID
+    EXEC FA_spNewAsset_Post @MRowID, @DocumentDate, @DocumentDate
 END
 GO
 CREATE PROCEDURE FA_spNewAsset_Del @MRowID nvarchar(50)
@@ -807,13 +799,7 @@ BEGIN
     FROM FA_tblAdjustmentDetailTmp WHERE SessionID = @SessionID AND ISNULL(CardID, '') <> ''
     DELETE FROM FA_tblAdjustmentDetailTmp WHERE SessionID = @SessionID
     EXEC FA_spAdjustmentCard_Apply @MRowID, 1
-    INSERT INTO FA_tblJournalTmp (MRowID, AccountID, OffsetID, Amt, Remarks, iRow)
-    SELECT @MRowID, C.FAAcctID, D.OffFAAcctID, D.FAAmt, D.Remarks, D.iRow * 2 + 1
-    FROM FA_tblAdjustmentDetail D INNER JOIN FA_tblCardList C ON C.CardID = D.CardID WHERE D.MRowID = @MRowID
-    INSERT INTO FA_tblJournalTmp (MRowID, AccountID, OffsetID, Amt, Remarks, iRow)
-    SELECT @MRowID, D.OffDepAcctID, C.DepAcctID, D.DepAmt, D.Remarks, D.iRow * 2 + 2
-    FROM FA_tblAdjustmentDetail D INNER JOIN FA_tblCardList C ON C.CardID = D.CardID WHERE D.MRowID = @MRowID
-    EXEC FA_spJournal_Write @MRowID, @DocumentID, @DocumentDate, @TransID, @BranchID, NULL, @MemoVN, @iData, @CreatorID
+    EXEC FA_spAdjustment_Post @MRowID, @DocumentDate, @DocumentDate
 END
 GO
 CREATE PROCEDURE FA_spAdjustment_Del @MRowID nvarchar(50)
@@ -976,15 +962,7 @@ BEGIN
     FROM FA_tblLiquidationDetailTmp T INNER JOIN FA_tblCardList C ON C.CardID = T.CardID WHERE T.SessionID = @SessionID
     DELETE FROM FA_tblLiquidationDetailTmp WHERE SessionID = @SessionID
     UPDATE FA_tblCardList SET StatusID = '09' WHERE CardID IN (SELECT CardID FROM FA_tblLiquidationDetail WHERE MRowID = @MRowID)
-    INSERT INTO FA_tblJournalTmp (MRowID, AccountID, OffsetID, Amt, JobID, CostID, ACode1ID, ACode2ID, ACode3ID, ACode4ID, ACode5ID, Remarks, iRow)
-    SELECT @MRowID, CASE K.k WHEN 1 THEN C.DepAcctID WHEN 2 THEN D.CostAcctID WHEN 3 THEN @DebtAcctID ELSE @DebtAcctID END,
-        CASE K.k WHEN 1 THEN C.FAAcctID WHEN 2 THEN C.FAAcctID WHEN 3 THEN D.SaleAcctID ELSE @VATAcctID END,
-        CASE K.k WHEN 1 THEN D.DepAmt WHEN 2 THEN D.FAAmt - D.DepAmt WHEN 3 THEN D.BaseAmtBefVAT ELSE D.BaseAmtVAT END,
-        @JobID, @CostID, @ACode1ID, @ACode2ID, @ACode3ID, @ACode4ID, @ACode5ID, D.Remarks, D.iRow * 4 + K.k
-    FROM FA_tblLiquidationDetail D INNER JOIN FA_tblCardList C ON C.CardID = D.CardID
-        CROSS JOIN (SELECT 1 AS k UNION ALL SELECT 2 UNION ALL SELECT 3 UNION ALL SELECT 4) K
-    WHERE D.MRowID = @MRowID
-    EXEC FA_spJournal_Write @MRowID, @DocumentID, @DocumentDate, @TransID, @BranchID, @ObjectID, @MemoVN, @iData, @CreatorID
+    EXEC FA_spLiquidation_Post @MRowID, @DocumentDate, @DocumentDate
 END
 GO
 CREATE PROCEDURE FA_spLiquidation_Del @MRowID nvarchar(50)
@@ -1407,8 +1385,10 @@ BEGIN
     EXEC FA_spReportOut @OutputName, '_FA_tmpPrecostAllo'
 END
 GO
--- Posting to the ledger (GJ_frmRePost, GJ_spJournalEntry_Post), through GJ_spJournalEntry_Write, for the documents dated
--- @Date1..@Date2: a new asset (FN, FU) debits its asset account and the VAT account and credits the debt account; an
+-- Posting to the ledger (GJ_frmRePost, GJ_spJournalEntry_Post, and each save of these documents), through
+-- GJ_spJournalEntry_Write, for the documents dated @Date1..@Date2: a new asset (FN) debits its asset account with the
+-- amount after discount against the debt account, with the excise and import tax against their accounts, and the VAT
+-- account against the debt account (an import's VAT against its own account); a return (FU, IsPT) the other way round; an
 -- adjustment (FA) moves the change of cost and of depreciation between the card's accounts and the lines' other accounts;
 -- a liquidation (FQ) bills the sale to the debt account and writes the asset off against its depreciation and cost account.
 CREATE PROCEDURE FA_spNewAsset_Post @MRowID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @iPost tinyint = 1
@@ -1418,15 +1398,18 @@ BEGIN
         OrglID, MemoVN, MemoEG, AutomaticText, DebtDate AS DueDate, iData, iApp, iStatus, IsLocked, CreatorID
     INTO #H FROM FA_tblNewAsset
     WHERE (MRowID LIKE ISNULL(@MRowID, '%')) AND (DocumentDate >= CONVERT(date, @Date1)) AND (DocumentDate < DATEADD(DAY, 1, CONVERT(date, @Date2)))
-    SELECT D.MRowID, D.RowID + '.1' AS RowID, D.FAAcctID AS DrAcctID, V.DebtAcctID AS CrAcctID, V.ObjectID, CONVERT(nvarchar(50), NULL) AS DebtID,
-        D.BaseAmtBefVAT AS BaseAmt, D.OrglAmtBefVAT AS OrglAmt, V.OrglID, V.JobID, V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID,
-        V.ACode5ID, D.Remarks, D.iRow * 2 - 1 AS iRow
-    INTO #L FROM FA_tblNewAsset V INNER JOIN FA_tblNewAssetDetail D ON D.MRowID = V.MRowID
+    SELECT D.MRowID, D.RowID + '.' + CONVERT(nvarchar(1), K.k) AS RowID, D.FAAcctID AS DrAcctID,
+        CASE K.k WHEN 1 THEN V.DebtAcctID WHEN 2 THEN V.ExciseAcctID ELSE V.TAXImpAcctID END AS CrAcctID, V.ObjectID, CONVERT(nvarchar(50), NULL) AS DebtID,
+        CASE K.k WHEN 1 THEN D.BaseAmtBefDisc - D.BaseAmtDisc WHEN 2 THEN D.ExciseBaseAmt ELSE D.ImpTaxBaseAmt END AS BaseAmt,
+        CASE K.k WHEN 1 THEN D.OrglAmtBefDisc - D.OrglAmtDisc WHEN 2 THEN D.ExciseOrglAmt ELSE D.ImpTaxOrglAmt END AS OrglAmt, V.OrglID, V.JobID,
+        V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID, V.ACode5ID, D.Remarks, D.iRow * 4 + K.k AS iRow
+    INTO #L FROM FA_tblNewAsset V INNER JOIN FA_tblNewAssetDetail D ON D.MRowID = V.MRowID CROSS JOIN (SELECT 1 AS k UNION ALL SELECT 2 UNION ALL SELECT 3) K
     WHERE V.MRowID IN (SELECT MRowID FROM #H)
-    INSERT INTO #L SELECT D.MRowID, D.RowID + '.2', V.VATAcctID, V.DebtAcctID, V.ObjectID, NULL, D.BaseAmtVAT, D.OrglAmtVAT, V.OrglID, V.JobID,
-        V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID, V.ACode5ID, D.Remarks, D.iRow * 2
+    INSERT INTO #L SELECT D.MRowID, D.RowID + '.4', V.VATAcctID, CASE WHEN V.IsImport = 1 THEN V.VATImpAcctID ELSE V.DebtAcctID END, V.ObjectID,
+        NULL, D.BaseAmtVAT, D.OrglAmtVAT, V.OrglID, V.JobID, V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID, V.ACode5ID, D.Remarks, D.iRow * 4 + 4
     FROM FA_tblNewAsset V INNER JOIN FA_tblNewAssetDetail D ON D.MRowID = V.MRowID
     WHERE V.MRowID IN (SELECT MRowID FROM #H) AND V.IsNoneVAT = 0
+    UPDATE #L SET DrAcctID = CrAcctID, CrAcctID = DrAcctID WHERE MRowID IN (SELECT MRowID FROM FA_tblNewAsset WHERE IsPT = 1)
     EXEC GJ_spJournalEntry_Write
     IF @iPost = 1 EXEC GJ_spJournalEntry_Post @MRowID, @Date1, @Date2, 0
 END

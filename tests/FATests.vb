@@ -1,19 +1,99 @@
 Imports System.Reflection
+Imports System.Windows.Forms
+Imports Cyvotor.ALL
 Imports Cyvotor.FA
 Imports Cyvotor.Libs
 Imports Xunit
 
 ''' <summary>
-''' The amount rules of 018_CyvotorFA's asset vouchers, with the setup read from the SQL Server stand-in: a line's
-''' amount, discount, import tax and VAT follow from its quantity and unit price, and the price from the amount.
+''' 018_CyvotorFA against the SQL Server stand-in, through its screens' own handlers: opening cards saved, depreciated
+''' by period and reported; and the amount rules of the asset vouchers: a line's amount, discount, import tax and VAT
+''' follow from its quantity and unit price, and the price from the amount.
 ''' </summary>
 Public Class FATests
-    Implements IClassFixture(Of SqlServerFixture)
+    Implements IClassFixture(Of SqlServerFixture), IDisposable
 
     Public Sub New(ByVal _Fixture As SqlServerFixture)
         AppDomain.CurrentDomain.SetData("DataDirectory", _Fixture.StoreDir)
         Assert.Equal(0, CInt(Data.JS_sConnectString("")))
-        Common.JS_UserID = "ADMIN" : Common.JS_BranchID = "CN01"
+        Common.JS_UserID = "ADMIN" : Common.JS_BranchID = "CN01" : Common.JS_IsAdmin = True
+        Common.JS_IsDesignMode = False
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Common.JS_IsDesignMode = True
+    End Sub
+
+    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+
+    Private Shared Function Ctl(ByVal _Form As Form, ByVal _Name As String) As Control
+        Return _Form.Controls.Find(_Name, True)(0)
+    End Function
+
+    ''' <summary>A handler or a private step of a screen, as its button runs it (also the FM screens').</summary>
+    Friend Shared Sub Press(ByVal _Form As Form, ByVal _Handler As String)
+        Dim _Method As MethodInfo = _Form.GetType().GetMethod(_Handler, Flags)
+        _Method.Invoke(_Form, If(_Method.GetParameters().Length = 0, Nothing, New Object() {Nothing, EventArgs.Empty}))
+        Application.DoEvents()
+    End Sub
+
+    Friend Shared Function Open(Of T As {JS_Form, New})(ByVal _MenuID As String) As T
+        Dim _Form As New T With {.MenuAllow = New JS_MenuAllow(_MenuID)}
+        _Form.Show()
+        Application.DoEvents()
+        Return _Form
+    End Function
+
+    Private Shared Function Rows(ByVal _SQL As String) As String()
+        Return Data.JS_fReturnDataTable(_SQL, False).AsEnumerable().Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) _
+            If(TypeOf v Is Decimal, CDec(v).ToString("0.##"), v.ToString())))).ToArray()
+    End Function
+
+    Private Shared Sub Periods(ByVal _Form As Form)
+        CType(Ctl(_Form, "AP_Period1"), AP_Period).PeriodID1 = "2026/11"
+        CType(Ctl(_Form, "AP_Period1"), AP_Period).PeriodID2 = "2026/12"
+    End Sub
+
+    <Fact>
+    Public Sub OpeningCards_SavedByTheirScreenAreDepreciatedByPeriodAndReported()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblAccountList (AccountID, AccountName) VALUES ('2111', N'Nhà cửa'), " &
+            "('2141', N'Hao mòn'), ('6424', N'Khấu hao'), ('411', N'Vốn'); INSERT INTO FA_tblAssetList (AssetID, AssetName, FAAcctID, " &
+            "DepAcctID, ExpAcctID, FALife) VALUES ('NHA', N'Nhà xưởng', '2111', '2141', '6424', 60)"))
+        ' Two vouchers of opening balances, each with a card: its cost, depreciation so far and periods.
+        Using _Form As FA_frmFAMaster = Open(Of FA_frmFAMaster)("FB")
+            For Each _Card As Object() In {New Object() {"TS1", 600D, 100D, 60, 10}, New Object() {"TS2", 240D, 0D, 12, 0}}
+                Press(_Form, "JS_ActionBar1_AddClick")
+                Ctl(_Form, "cmbPeriodID").Text = "2026/11"
+                CType(Ctl(_Form, "cldDocumentDate"), JS_Date).Value = #11/1/2026#
+                Ctl(_Form, "txtMemoVN").Text = "Số dư " & _Card(0)
+                Ctl(_Form, "cmbOffAcctID").Text = "411"
+                Press(_Form, "DataAddRow")
+                Dim _Line As DataRow = CType(GetType(FA_frmFAMaster).GetField("_dtD", Flags).GetValue(_Form), DataTable).Rows(0)
+                _Line("AssetID") = "NHA" : _Line("CardNo") = _Card(0) : _Line("StatusID") = "01" : _Line("FAAcctID") = "2111"
+                _Line("DepAcctID") = "2141" : _Line("ExpAcctID") = "6424"
+                _Line("FAAmt") = _Card(1) : _Line("DepAmt") = _Card(2) : _Line("FALife") = _Card(3) : _Line("DepLife") = _Card(4)
+                Press(_Form, "JS_ActionBar1_SaveClick")
+            Next
+        End Using
+        Assert.Equal({"TS1 600 100 60 10", "TS2 240 0 12 0"}, Rows("SELECT CardNo, FAAmt, DepAmt, FALife, DepLife FROM FA_tblCardList ORDER BY CardNo"))
+        Assert.Equal({"2111 411 840 0", "411 2141 100 0"}, Rows("SELECT D.AccountID, D.OffsetID, SUM(D.Debit), SUM(D.Credit) FROM " &
+            "GJ_tblJournalEntryDetail D INNER JOIN GJ_tblJournalEntry G ON G.MRowID = D.MRowID WHERE G.TransID = 'FB' AND D.Debit > 0 " &
+            "GROUP BY D.AccountID, D.OffsetID ORDER BY D.AccountID"))
+
+        ' Each period takes what is left over the periods left: TS1 (600 - 100) / 50, TS2 240 / 12.
+        Using _Form As FA_frmDepreciation = Open(Of FA_frmDepreciation)("FZA")
+            Periods(_Form)
+            Press(_Form, "JS_ActionBar1_AddClick")
+        End Using
+        Assert.Equal({"2026/11 6424 2141 30", "2026/12 6424 2141 30"}, Rows("SELECT G.PeriodID, D.AccountID, D.OffsetID, D.Debit FROM " &
+            "GJ_tblJournalEntryDetail D INNER JOIN GJ_tblJournalEntry G ON G.MRowID = D.MRowID WHERE G.TransID = 'FZA' AND D.Debit > 0 ORDER BY G.PeriodID"))
+
+        Using _Form As FA_rptDepreciation = Open(Of FA_rptDepreciation)("FAY11")
+            Periods(_Form)
+            Press(_Form, "JS_ActionBar1_PrintClick")
+        End Using
+        Assert.Equal({"TS1 600 100 20 120 480", "TS2 240 0 40 40 200"}, Rows("SELECT CardNo, FAAmt, DepAmt1, DepAmt, DepAmt2, RemainAmt FROM [z" &
+            Common.JS_OutputName & "_FA_tmpDepreciation] ORDER BY CardNo"))
     End Sub
 
     <Fact>

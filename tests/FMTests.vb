@@ -71,21 +71,9 @@ Public Class FMDataTests
 
     Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
 
-    Private Shared Sub Press(ByVal _Form As Form, ByVal _Handler As String)
-        _Form.GetType().GetMethod(_Handler, Flags).Invoke(_Form, New Object() {Nothing, EventArgs.Empty})
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Function Open(Of T As {JS_Form, New})(ByVal _MenuID As String) As T
-        Dim _Form As New T With {.MenuAllow = New JS_MenuAllow(_MenuID)}
-        _Form.Show()
-        Application.DoEvents()
-        Return _Form
-    End Function
-
     ''' <summary>Adds a document for machine _AssetID on the screen, its lines (DetailID and the date column), and saves it.</summary>
     Private Shared Sub AddDocument(ByVal _Form As JS_Form, ByVal _AssetID As String, ByVal _DateCol As String, ByVal ParamArray _Lines As Object())
-        Press(_Form, "JS_ActionBar1_AddClick")
+        FATests.Press(_Form, "JS_ActionBar1_AddClick")
         _Form.Controls.Find("cmbAssetID", True)(0).Text = _AssetID
         _Form.Controls.Find("cmbPeriodID", True)(0).Text = "2026/12"
         Dim _Detail As Object = _Form.GetType().GetField("_Detail", Flags).GetValue(_Form)
@@ -95,25 +83,25 @@ Public Class FMDataTests
             _Row("DetailID") = _Lines(i) : _Row(_DateCol) = _Lines(i + 1)
             _dt.Rows.Add(_Row)
         Next
-        Press(_Form, "JS_ActionBar1_SaveClick")
+        FATests.Press(_Form, "JS_ActionBar1_SaveClick")
     End Sub
 
     <Fact>
     Public Sub Plans_FallDueUntilAResultDoesTheirLine()
         Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO FM_tblAssetList (AssetID, AssetName) VALUES ('M01', N'Máy 1'), ('M02', N'Máy 2'); " &
             "INSERT INTO FM_tblDetailList (DetailID, DetailName, CycleDay) VALUES ('DAU', N'Thay dầu', 30), ('CUROA', N'Thay curoa', 90)"))
-        Using _Form As FM_frmMaintenancePlan = Open(Of FM_frmMaintenancePlan)("FMP")
+        Using _Form As FM_frmMaintenancePlan = FATests.Open(Of FM_frmMaintenancePlan)("FMP")
             AddDocument(_Form, "M01", "PlanDate", "DAU", #12/5/2026#, "CUROA", #12/20/2026#)
             AddDocument(_Form, "M02", "PlanDate", "DAU", #12/10/2026#)
         End Using
         ' M02's oil change done: the result takes the earliest open plan line of that job.
-        Using _Form As FM_frmMaintenanceResult = Open(Of FM_frmMaintenanceResult)("FMR")
+        Using _Form As FM_frmMaintenanceResult = FATests.Open(Of FM_frmMaintenanceResult)("FMR")
             AddDocument(_Form, "M02", "ResultDate", "DAU", #12/11/2026#)
         End Using
 
-        Using _Form As FM_rptPlanOverDue = Open(Of FM_rptPlanOverDue)("FMY04")
+        Using _Form As FM_rptPlanOverDue = FATests.Open(Of FM_rptPlanOverDue)("FMY04")
             CType(_Form.Controls.Find("AP_PeriodDate1", True)(0), Cyvotor.ALL.AP_PeriodDate).Date2 = #12/15/2026#
-            Press(_Form, "JS_ActionBar1_PrintClick")
+            FATests.Press(_Form, "JS_ActionBar1_PrintClick")
         End Using
         ' M01's oil change is 10 days late; its belt change is not due yet, and M02's line is done.
         Assert.Equal({"M01 DAU 10"}, Data.JS_fReturnDataTable("SELECT AssetID, DetailID, OverDays FROM [z" & Common.JS_OutputName &

@@ -52,6 +52,7 @@ Partial Class FA_frmNewAsset
         lblStampID.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.bds, "StampID", True))
         txtDocumentID.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.bds, "DocumentID", True))
         cldDocumentDate.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.bds, "DocumentDate", True))
+        cldDebtDate.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.bds, "DebtDate", True))
         txtMemoVN.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.bds, "MemoVN", True))
         txtMemoEG.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.bds, "MemoEG", True))
         cmbProfileID.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.bds, "ProfileID", True))
