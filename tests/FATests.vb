@@ -97,6 +97,20 @@ Public Class FATests
     End Sub
 
     <Fact>
+    Public Sub Posting_PutsEachTaxOnItsAccountAndReversesAReturn()
+        ' A purchase with import tax and a return, as their screens save them, posted as the ledger's re-post runs them.
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO FA_tblNewAsset (MRowID, DocumentID, DocumentDate, TransID, BranchID, ObjectID, " &
+            "DebtAcctID, VATAcctID, VATImpAcctID, TAXImpAcctID, IsImport, IsPT) VALUES ('N1', 'FN1', '2026-10-05', 'FN', 'CN01', 'NCC', " &
+            "'331', '1331', '33312', '3333', 1, 0), ('U1', 'FU1', '2026-10-06', 'FU', 'CN01', 'NCC', '331', '1331', '33312', '3333', 0, 1); " &
+            "INSERT INTO FA_tblNewAssetDetail (RowID, MRowID, CardID, FAAcctID, BaseAmtBefDisc, BaseAmtDisc, ImpTaxBaseAmt, BaseAmtBefVAT, " &
+            "BaseAmtVAT) VALUES ('N1.1', 'N1', 'C1', '2112', 1000, 100, 45, 945, 94.5), ('U1.1', 'U1', 'C1', '2112', 1000, 100, 0, 900, 90)"))
+        Assert.True(Data.JS_fExecuteNonQuery("FA_spNewAsset_Post", {"@MRowID", "@Date1", "@Date2"}, {"%", #10/1/2026#, #10/31/2026#}, True))
+        Assert.Equal({"FN1 2112 331 900", "FN1 2112 3333 45", "FN1 1331 33312 94.5", "FU1 331 2112 900", "FU1 331 1331 90"},
+            Rows("SELECT G.DocumentID, D.AccountID, D.OffsetID, D.Debit FROM GJ_tblJournalEntryDetail D INNER JOIN GJ_tblJournalEntry G " &
+            "ON G.MRowID = D.MRowID WHERE G.MRowID IN ('N1', 'U1') AND D.Debit > 0 ORDER BY G.DocumentID, D.iRow"))
+    End Sub
+
+    <Fact>
     Public Sub ReturnAsset_LineAmountsFollowQuantityDiscountAndTaxes()
         Using _Form As New FA_frmReturnAsset
             Dim _Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public

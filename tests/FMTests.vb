@@ -87,6 +87,24 @@ Public Class FMDataTests
     End Sub
 
     <Fact>
+    Public Sub PlanGenerate_PlansEachItemACycleAfterTheMachinesLastPlanResultOrPurchase()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO FM_tblAssetList (AssetID, AssetName, ModelID, BuyDate) VALUES " &
+            "('G01', N'Máy mới', 'GEN', '2026-11-01'), ('G02', N'Máy đã bảo trì', 'GEN', '2026-11-01'); " &
+            "INSERT INTO FM_tblDetailList (DetailID, DetailName, ModelID, CycleDay) VALUES ('LOC', N'Thay lọc', 'GEN', 30); " &
+            "INSERT INTO FM_tblMaintenanceResult (MRowID, AssetID, InputDate, BranchID, PeriodID) VALUES ('R1', 'G02', '2026-12-05', 'CN01', '2026/12'); " &
+            "INSERT INTO FM_tblMaintenanceResultDetail (RowID, MRowID, DetailID, ResultDate) VALUES ('R1.1', 'R1', 'LOC', '2026-12-05')"))
+        Using _Form As FM_frmPlanGenerate = FATests.Open(Of FM_frmPlanGenerate)("FMZ01")
+            CType(_Form.Controls.Find("AP_Period1", True)(0), Cyvotor.ALL.AP_Period).PeriodID1 = "2026/12"
+            CType(_Form.Controls.Find("AP_Period1", True)(0), Cyvotor.ALL.AP_Period).PeriodID2 = "2026/12"
+            FATests.Press(_Form, "JS_ActionBar1_AddClick")
+        End Using
+        ' G01 is due 30 days after its purchase and again 30 days later; G02's next change falls in January.
+        Assert.Equal({"G01 2026/12 LOC 2026-12-01", "G01 2026/12 LOC 2026-12-31"}, Data.JS_fReturnDataTable("SELECT P.AssetID, P.PeriodID, " &
+            "D.DetailID, CONVERT(nvarchar(10), D.PlanDate, 120) FROM FM_tblMaintenancePlanDetail D INNER JOIN FM_tblMaintenancePlan P " &
+            "ON P.MRowID = D.MRowID WHERE P.AssetID IN ('G01', 'G02') ORDER BY D.PlanDate", False).AsEnumerable().Select(Function(r) String.Join(" ", r.ItemArray)))
+    End Sub
+
+    <Fact>
     Public Sub Plans_FallDueUntilAResultDoesTheirLine()
         Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO FM_tblAssetList (AssetID, AssetName) VALUES ('M01', N'Máy 1'), ('M02', N'Máy 2'); " &
             "INSERT INTO FM_tblDetailList (DetailID, DetailName, CycleDay) VALUES ('DAU', N'Thay dầu', 30), ('CUROA', N'Thay curoa', 90)"))
@@ -105,6 +123,6 @@ Public Class FMDataTests
         End Using
         ' M01's oil change is 10 days late; its belt change is not due yet, and M02's line is done.
         Assert.Equal({"M01 DAU 10"}, Data.JS_fReturnDataTable("SELECT AssetID, DetailID, OverDays FROM [z" & Common.JS_OutputName &
-            "_FM_tmpPlanOverDue]", False).AsEnumerable().Select(Function(r) String.Join(" ", r.ItemArray)))
+            "_FM_tmpPlanOverDue] WHERE AssetID LIKE 'M%'", False).AsEnumerable().Select(Function(r) String.Join(" ", r.ItemArray)))
     End Sub
 End Class
