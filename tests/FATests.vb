@@ -111,6 +111,32 @@ Public Class FATests
     End Sub
 
     <Fact>
+    Public Sub AdjustmentAndTransfer_ChangeTheCardAndTheirDeleteTakesItBack()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO FA_tblCardList (CardID, CardNo, BranchID, DepartmentID, StatusID, FAAcctID, DepAcctID, " &
+            "FAAmt, DepAmt, FALife, DepLife) VALUES ('C9', 'TS9', 'CN01', 'A', '01', '2112', '2141', 1000, 100, 10, 1)"))
+        Dim _Save = Sub(_Proc As String, _MRowID As String, _Session As String) Assert.True(Data.JS_fExecuteNonQuery(_Proc, {"@MRowID",
+            "@DocumentID", "@DocumentDate", "@MemoVN", "@MemoEG", "@ProfileID", "@BranchID", "@TransID", "@iData", "@iApp", "@AutomaticText",
+            "@CreatorID", "@iSave", "@SessionID"}, {_MRowID, _MRowID, #12/10/2026#, "", "", "", "CN01", _MRowID.Substring(0, 2), 1, 1, "", "ADMIN", 2, _Session}, True))
+        ' The lines as the screens stage them: more cost and less depreciation over two more periods, and a move to department B.
+        Assert.True(Data.JS_fExecuteNonQuery("FA_spAdjustmentDetailTmp_Save", {"@SRowID", "@CardID", "@FAAmt", "@DepAmt", "@FALife", "@DepLife",
+            "@OffFAAcctID", "@OffDepAcctID", "@Remarks", "@iRow", "@SessionID"}, {"J1", "C9", 200D, -50D, 2, 0, "411", "6424", "", 1, "S1"}, True))
+        _Save("FA_spAdjustment_Save", "FA1", "S1")
+        Assert.True(Data.JS_fExecuteNonQuery("FA_spAssetTransferDetailTmp_Save", {"@CardID", "@DepartmentID1", "@DepartmentID2", "@UserID1",
+            "@UserID2", "@Remarks", "@iRow", "@SessionID"}, {"C9", "A", "B", "", "", "", 1, "S2"}, True))
+        _Save("FA_spAssetTransfer_Save", "FT1", "S2")
+        Assert.Equal({"1200 50 12 B"}, Rows("SELECT FAAmt, DepAmt, FALife, DepartmentID FROM FA_tblCardList WHERE CardID = 'C9'"))
+        Assert.Equal({"2112 411 200", "2141 6424 50"}, Rows("SELECT AccountID, OffsetID, Debit FROM GJ_tblJournalEntryDetail WHERE MRowID = 'FA1' " &
+            "AND Debit > 0 ORDER BY iRow"))
+
+        Assert.True(Data.JS_fExecuteNonQuery("FA_spAdjustment_Del", {"@MRowID"}, {"FA1"}, True))
+        Assert.True(Data.JS_fExecuteNonQuery("FA_spAssetTransfer_Del", {"@MRowID"}, {"FT1"}, True))
+        Assert.Equal({"1000 100 10 A 0"}, Rows("SELECT FAAmt, DepAmt, FALife, DepartmentID, (SELECT COUNT(*) FROM GJ_tblJournalEntry " &
+            "WHERE MRowID = 'FA1') FROM FA_tblCardList WHERE CardID = 'C9'"))
+        ' The card leaves the other tests' depreciation.
+        Assert.True(Data.JS_fExecuteNonQuery("DELETE FROM FA_tblCardList WHERE CardID = 'C9'"))
+    End Sub
+
+    <Fact>
     Public Sub ReturnAsset_LineAmountsFollowQuantityDiscountAndTaxes()
         Using _Form As New FA_frmReturnAsset
             Dim _Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
