@@ -79,3 +79,27 @@ BEGIN
     EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @MRowID
 END
 GO
+-- A machine schedule @MRowID for its print (CZ_frmProductionMP): its header and object ([z<OutputName>_CZ_tmpProductionMP]),
+-- its order lines (...1) and the materials of those lines in the share scheduled (...2).
+CREATE PROCEDURE CZ_rptProductionMP @MRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_CZ_tmpProductionMP'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    EXEC ('DROP TABLE IF EXISTS [' + @T + '1]')
+    EXEC ('DROP TABLE IF EXISTS [' + @T + '2]')
+    SET @SQL = 'SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.BranchID, G.MemoVN, G.ObjectID, O.ObjectName, G.StageID, G.FactoryID, G.MachineID '
+        + 'INTO [' + @T + '] FROM PM_tblProductionMachine G LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID WHERE G.MRowID = @MRowID'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @MRowID
+    SET @SQL = 'SELECT D.MRowID, D.iRow, P.DocumentID AS PMID, D.FItemID, I.ItemName, I.InvUMID, D.FColorID, D.FItemSize, D.InvQty, D.Date1, D.Date2, '
+        + 'D.WorkHour, D.Remarks INTO [' + @T + '1] FROM PM_tblProductionMachineDetail D LEFT JOIN PM_tblProductionOrder P ON P.MRowID = D.PMMRowID '
+        + 'LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID WHERE D.MRowID = @MRowID ORDER BY D.iRow'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @MRowID
+    SET @SQL = 'SELECT D.MRowID, M.MItemID, I.ItemName, I.InvUMID, M.MColorID, M.MItemSize, SUM(M.InvQty * D.InvQty / F.InvQty) AS InvQty '
+        + 'INTO [' + @T + '2] FROM PM_tblProductionMachineDetail D INNER JOIN PM_tblProductionOrderF F ON F.RowID = D.PMFRowID AND F.InvQty <> 0 '
+        + 'INNER JOIN PM_tblProductionOrderM M ON M.PMFRowID = F.RowID LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID WHERE D.MRowID = @MRowID '
+        + 'GROUP BY D.MRowID, M.MItemID, I.ItemName, I.InvUMID, M.MColorID, M.MItemSize'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @MRowID
+END
+GO

@@ -32,3 +32,165 @@ BEGIN
     WHERE IsActive = 1
 END
 GO
+
+CREATE TABLE OM_tblProcessingInvoiceDetailTmp (
+    SessionID nvarchar(50) NULL,
+    RowID nvarchar(50) NULL,
+    MRowID nvarchar(50) NULL,
+    OFMRowID nvarchar(50) NULL,
+    OFDRowID nvarchar(50) NULL,
+    ItemID nvarchar(50) NULL,
+    ColorID nvarchar(50) NULL,
+    ItemSize nvarchar(50) NULL,
+    InvQty decimal(28, 4) NOT NULL DEFAULT 0,
+    InvUnit decimal(28, 4) NOT NULL DEFAULT 0,
+    BaseAmtBefVAT decimal(28, 4) NOT NULL DEFAULT 0,
+    VATID nvarchar(50) NULL,
+    BaseAmtVAT decimal(28, 4) NOT NULL DEFAULT 0,
+    Remarks nvarchar(500) NULL,
+    iRow int NOT NULL DEFAULT 0
+)
+GO
+CREATE PROCEDURE OM_spProcessingInvoiceDetailTmp_Save @SRowID nvarchar(50) = NULL, @OFMRowID nvarchar(50) = NULL,
+    @OFDRowID nvarchar(50) = NULL, @ItemID nvarchar(50) = NULL, @ColorID nvarchar(50) = NULL, @ItemSize nvarchar(50) = NULL,
+    @InvQty decimal(28, 4) = NULL, @InvUnit decimal(28, 4) = NULL, @BaseAmtBefVAT decimal(28, 4) = NULL,
+    @VATID nvarchar(50) = NULL, @BaseAmtVAT decimal(28, 4) = NULL, @Remarks nvarchar(500) = NULL, @iRow int = NULL,
+    @SessionID nvarchar(50)
+AS
+    INSERT INTO OM_tblProcessingInvoiceDetailTmp (SessionID, RowID, OFMRowID, OFDRowID, ItemID, ColorID, ItemSize, InvQty, InvUnit, BaseAmtBefVAT, VATID, BaseAmtVAT, Remarks, iRow)
+    VALUES (@SessionID, ISNULL(NULLIF(@SRowID, ''), NEWID()), @OFMRowID, @OFDRowID, @ItemID, @ColorID, @ItemSize, ISNULL(@InvQty, 0), ISNULL(@InvUnit, 0), ISNULL(@BaseAmtBefVAT, 0), @VATID, ISNULL(@BaseAmtVAT, 0), @Remarks, ISNULL(@iRow, 0))
+GO
+CREATE TABLE OM_tblProcessingPriceDetailTmp (
+    SessionID nvarchar(50) NULL,
+    RowID nvarchar(50) NULL,
+    MRowID nvarchar(50) NULL,
+    ItemID nvarchar(50) NULL,
+    ColorID nvarchar(50) NULL,
+    ItemSize nvarchar(50) NULL,
+    InvQty decimal(28, 4) NOT NULL DEFAULT 0,
+    InvCost decimal(28, 4) NOT NULL DEFAULT 0,
+    VolCost decimal(28, 4) NOT NULL DEFAULT 0,
+    IsVolPrice bit NOT NULL DEFAULT 0,
+    Remarks nvarchar(500) NULL,
+    iRow int NOT NULL DEFAULT 0
+)
+GO
+CREATE PROCEDURE OM_spProcessingPriceDetailTmp_Save @SRowID nvarchar(50) = NULL, @ItemID nvarchar(50) = NULL,
+    @ColorID nvarchar(50) = NULL, @ItemSize nvarchar(50) = NULL, @InvQty decimal(28, 4) = NULL, @InvCost decimal(28, 4) = NULL,
+    @VolCost decimal(28, 4) = NULL, @IsVolPrice bit = NULL, @Remarks nvarchar(500) = NULL, @iRow int = NULL,
+    @SessionID nvarchar(50)
+AS
+    INSERT INTO OM_tblProcessingPriceDetailTmp (SessionID, RowID, ItemID, ColorID, ItemSize, InvQty, InvCost, VolCost, IsVolPrice, Remarks, iRow)
+    VALUES (@SessionID, ISNULL(NULLIF(@SRowID, ''), NEWID()), @ItemID, @ColorID, @ItemSize, ISNULL(@InvQty, 0), ISNULL(@InvCost, 0), ISNULL(@VolCost, 0), ISNULL(@IsVolPrice, 0), @Remarks, ISNULL(@iRow, 0))
+GO
+CREATE PROCEDURE OM_spProcessingInvoice_Save @MRowID nvarchar(50), @DocumentID nvarchar(50) = NULL, @DocumentDate datetime = NULL,
+    @ObjectID nvarchar(50) = NULL, @BranchID nvarchar(50) = NULL, @MemoVN nvarchar(500) = NULL, @TransID nvarchar(50) = NULL,
+    @AutomaticText nvarchar(500) = NULL, @CreatorID nvarchar(50) = NULL, @iSave tinyint = NULL, @SessionID nvarchar(50) = NULL
+AS
+BEGIN
+    IF NOT EXISTS (SELECT 1 FROM OM_tblProcessingInvoice WHERE MRowID = @MRowID)
+        INSERT INTO OM_tblProcessingInvoice (MRowID, CreatorID) VALUES (@MRowID, @CreatorID)
+    UPDATE OM_tblProcessingInvoice SET DocumentID = @DocumentID, DocumentDate = @DocumentDate, ObjectID = @ObjectID,
+        BranchID = @BranchID, MemoVN = @MemoVN, TransID = @TransID, AutomaticText = @AutomaticText,
+        PeriodID = (SELECT TOP 1 PeriodID FROM AP_tblPeriodList WHERE @DocumentDate BETWEEN Date1 AND Date2), StampID = NEWID()
+    WHERE MRowID = @MRowID
+    DELETE FROM OM_tblProcessingInvoiceDetail WHERE MRowID = @MRowID
+    INSERT INTO OM_tblProcessingInvoiceDetail (RowID, MRowID, OFMRowID, OFDRowID, ItemID, ColorID, ItemSize, InvQty, InvUnit, BaseAmtBefVAT, VATID, BaseAmtVAT, Remarks, iRow)
+    SELECT RowID, @MRowID, OFMRowID, OFDRowID, ItemID, ColorID, ItemSize, InvQty, InvUnit, BaseAmtBefVAT, VATID, BaseAmtVAT, Remarks, iRow FROM OM_tblProcessingInvoiceDetailTmp WHERE SessionID = @SessionID
+    DELETE FROM OM_tblProcessingInvoiceDetailTmp WHERE SessionID = @SessionID
+END
+GO
+CREATE PROCEDURE OM_spProcessingInvoice_Del @MRowID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM OM_tblProcessingInvoiceDetail WHERE MRowID = @MRowID
+    DELETE FROM OM_tblProcessingInvoice WHERE MRowID = @MRowID
+END
+GO
+CREATE PROCEDURE OM_spProcessingPrice_Save @MRowID nvarchar(50), @DocumentID nvarchar(50) = NULL, @DocumentDate datetime = NULL,
+    @ObjectID nvarchar(50) = NULL, @BranchID nvarchar(50) = NULL, @MemoVN nvarchar(500) = NULL, @TransID nvarchar(50) = NULL,
+    @AutomaticText nvarchar(500) = NULL, @CreatorID nvarchar(50) = NULL, @iSave tinyint = NULL, @SessionID nvarchar(50) = NULL
+AS
+BEGIN
+    IF NOT EXISTS (SELECT 1 FROM OM_tblProcessingPrice WHERE MRowID = @MRowID)
+        INSERT INTO OM_tblProcessingPrice (MRowID, CreatorID) VALUES (@MRowID, @CreatorID)
+    UPDATE OM_tblProcessingPrice SET DocumentID = @DocumentID, DocumentDate = @DocumentDate, ObjectID = @ObjectID,
+        BranchID = @BranchID, MemoVN = @MemoVN, TransID = @TransID, AutomaticText = @AutomaticText,
+        PeriodID = (SELECT TOP 1 PeriodID FROM AP_tblPeriodList WHERE @DocumentDate BETWEEN Date1 AND Date2), StampID = NEWID()
+    WHERE MRowID = @MRowID
+    DELETE FROM OM_tblProcessingPriceDetail WHERE MRowID = @MRowID
+    INSERT INTO OM_tblProcessingPriceDetail (RowID, MRowID, ItemID, ColorID, ItemSize, InvQty, InvCost, VolCost, IsVolPrice, Remarks, iRow)
+    SELECT RowID, @MRowID, ItemID, ColorID, ItemSize, InvQty, InvCost, VolCost, IsVolPrice, Remarks, iRow FROM OM_tblProcessingPriceDetailTmp WHERE SessionID = @SessionID
+    DELETE FROM OM_tblProcessingPriceDetailTmp WHERE SessionID = @SessionID
+END
+GO
+CREATE PROCEDURE OM_spProcessingPrice_Del @MRowID nvarchar(50)
+AS
+BEGIN
+    DELETE FROM OM_tblProcessingPriceDetail WHERE MRowID = @MRowID
+    DELETE FROM OM_tblProcessingPrice WHERE MRowID = @MRowID
+END
+GO
+-- The price of processing an item for the object at @Date: the newest price list of the object and branch dated on or
+-- before it, its line for the item (colour ZZZ: any) with the largest quantity break not above @InvQty.
+CREATE PROCEDURE OM_spProcessingPrice_Get @Date datetime, @BranchID nvarchar(50) = '', @ObjectID nvarchar(50), @ItemID nvarchar(50),
+    @ColorID nvarchar(50) = 'ZZZ', @ItemSize int = 0, @InvQty decimal(28, 4) = 0
+AS
+    SELECT TOP 1 D.InvCost, D.VolCost, D.IsVolPrice FROM OM_tblProcessingPrice G INNER JOIN OM_tblProcessingPriceDetail D ON D.MRowID = G.MRowID
+    WHERE (G.ObjectID = @ObjectID) AND (ISNULL(@BranchID, '') = '' OR G.BranchID = @BranchID) AND (G.DocumentDate <= @Date) AND (D.ItemID = @ItemID)
+        AND (ISNULL(@ColorID, 'ZZZ') = 'ZZZ' OR ISNULL(D.ColorID, '') IN ('', @ColorID)) AND (D.InvQty <= ISNULL(@InvQty, 0))
+    ORDER BY G.DocumentDate DESC, D.InvQty DESC
+GO
+-- The order's unit prices put on its receipts (OF lines of order @MRowID), with their amounts.
+CREATE PROCEDURE OM_spProcessingFinished_Price @MRowID nvarchar(50)
+AS
+    UPDATE PM_tblProductionFinishedF SET InvUnit = (SELECT F.InvUnit FROM PM_tblProductionOrderF F WHERE F.RowID = PM_tblProductionFinishedF.PMFRowID),
+        BaseAmtBefVAT = InvQty * (SELECT F.InvUnit FROM PM_tblProductionOrderF F WHERE F.RowID = PM_tblProductionFinishedF.PMFRowID)
+    WHERE PMMRowID = @MRowID AND PMFRowID IN (SELECT RowID FROM PM_tblProductionOrderF)
+GO
+-- The object's finished goods received (OF) up to @Date not yet invoiced, as invoice lines.
+CREATE PROCEDURE OM_spProcessingInvoiceDetail_OF @SessionID nvarchar(50) = '', @ObjectID nvarchar(50), @Date datetime
+AS
+    SELECT NEWID() AS RowID, F.MRowID AS OFMRowID, F.RowID AS OFDRowID, F.FItemID AS ItemID, F.FColorID AS ColorID, CONVERT(nvarchar(50), F.FItemSize) AS ItemSize,
+        F.InvQty - ISNULL((SELECT SUM(V.InvQty) FROM OM_tblProcessingInvoiceDetail V WHERE V.OFDRowID = F.RowID), 0) AS InvQty, F.InvUnit,
+        (F.InvQty - ISNULL((SELECT SUM(V.InvQty) FROM OM_tblProcessingInvoiceDetail V WHERE V.OFDRowID = F.RowID), 0)) * F.InvUnit AS BaseAmtBefVAT,
+        F.VATID, CONVERT(decimal(28, 4), 0) AS BaseAmtVAT, F.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.InVATID
+    FROM PM_tblProductionFinished G INNER JOIN PM_tblProductionFinishedF F ON F.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = F.FItemID
+    WHERE (G.TransID = 'OF') AND (G.ObjectID = @ObjectID) AND (G.DocumentDate <= @Date)
+        AND (F.InvQty > ISNULL((SELECT SUM(V.InvQty) FROM OM_tblProcessingInvoiceDetail V WHERE V.OFDRowID = F.RowID), 0))
+    ORDER BY G.DocumentDate, F.iRow
+GO
+-- The order's products received and not yet returned, for a return (OT).
+CREATE PROCEDURE OM_spProcessingReturnF_PMID @PMID nvarchar(50), @TransID nvarchar(50) = 'OM'
+AS
+    EXEC PM_spProductionFinishedF_PMID @PMID, @TransID
+GO
+CREATE PROCEDURE OM_spProcessingReturnM_Calc @MRowID nvarchar(50) = '', @SessionID nvarchar(50)
+AS
+    EXEC PM_spProductionFinishedM_Calc @MRowID, @SessionID
+GO
+-- Products returned (OT, IsOT) over what was received of the order line; materials given back over what was used.
+CREATE PROCEDURE OM_spProcessingReturnF_OverOF @MRowID nvarchar(50), @SessionID nvarchar(50)
+AS
+    SELECT T.FItemID AS ItemID, I.ItemName, SUM(T.InvQty) AS InvQtyOT,
+        ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID
+            WHERE R.PMFRowID = T.PMFRowID AND H.IsOT = 0), 0) AS InvQtyOF
+    FROM PM_tblProductionFinishedFTmp T LEFT JOIN CF_tblItemList I ON I.ItemID = T.FItemID
+    WHERE (T.SessionID = @SessionID)
+    GROUP BY T.PMFRowID, T.FItemID, I.ItemName
+    HAVING SUM(T.InvQty) + ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID
+            WHERE R.PMFRowID = T.PMFRowID AND H.IsOT = 1 AND R.MRowID <> @MRowID), 0)
+        > ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID
+            WHERE R.PMFRowID = T.PMFRowID AND H.IsOT = 0), 0)
+GO
+CREATE PROCEDURE OM_spProcessingReturnM_OverOF @MRowID nvarchar(50), @SessionID nvarchar(50)
+AS
+    SELECT T.MItemID AS ItemID, I.ItemName, SUM(T.InvQty) AS InvQtyOT,
+        ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedM R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID
+            WHERE R.PMMRowID = T.PMMRowID AND R.MItemID = T.MItemID AND H.IsOT = 0), 0) AS InvQtyOF
+    FROM PM_tblProductionFinishedMTmp T LEFT JOIN CF_tblItemList I ON I.ItemID = T.MItemID
+    WHERE (T.SessionID = @SessionID)
+    GROUP BY T.PMMRowID, T.MItemID, I.ItemName
+    HAVING SUM(T.InvQty) > ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedM R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID
+            WHERE R.PMMRowID = T.PMMRowID AND R.MItemID = T.MItemID AND H.IsOT = 0), 0)
+GO
