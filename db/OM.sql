@@ -194,3 +194,147 @@ AS
     HAVING SUM(T.InvQty) > ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedM R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID
             WHERE R.PMMRowID = T.PMMRowID AND R.MItemID = T.MItemID AND H.IsOT = 0), 0)
 GO
+-- Processing orders (OY11, OY13) dated up to @Date2: each product ordered, received before @Date1, from @Date1 to @Date2, to @Date2, and what is left, into [z<OutputName>_OM_tmpProcessingTrial].
+CREATE PROCEDURE OM_rptProcessingTrial @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @ObjectID nvarchar(50) = '', @ItemID nvarchar(50) = '', @iData tinyint = 0, @iDetail tinyint = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_OM_tmpProcessingTrial'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.DocumentID AS PMID, G.DocumentDate AS PMDate, G.TransID, G.ObjectID, O.ObjectName, F.RowID, '
+        + 'F.FItemID AS ItemID, I.ItemName, I.InvUMID, F.FColorID AS ColorID, F.FItemSize AS ItemSize, F.Date1, F.Date2, '
+        + 'F.InvQty AS InvQtyPM, ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN '
+        + 'PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = F.RowID AND H.IsOT = 0 AND '
+        + 'H.DocumentDate < @Date1), 0) AS InvQtyOpen, ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R '
+        + 'INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = F.RowID AND H.IsOT = 0 AND '
+        + 'H.DocumentDate BETWEEN @Date1 AND @Date2), 0) AS InvQtyPF, ISNULL((SELECT SUM(R.InvQty) FROM '
+        + 'PM_tblProductionFinishedF R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = '
+        + 'F.RowID AND H.IsOT = 0 AND H.DocumentDate <= @Date2), 0) AS InvQtyEnd, F.InvQty - ISNULL((SELECT '
+        + 'SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID '
+        + 'WHERE R.PMFRowID = F.RowID AND H.IsOT = 0 AND H.DocumentDate <= @Date2), 0) AS InvQtyBal INTO [' + @T + '] FROM '
+        + 'PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderF F ON F.MRowID = G.MRowID LEFT JOIN CF_tblObjectList '
+        + 'O ON O.ObjectID = G.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = F.FItemID WHERE G.TransID = ''OM'' AND '
+        + 'G.DocumentDate <= @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND (ISNULL(@ItemID, '
+        + ''''') = '''' OR F.FItemID = @ItemID) ORDER BY G.DocumentDate, G.DocumentID, F.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @ItemID nvarchar(50), @iData tinyint, @iDetail tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @ItemID = @ItemID, @iData = @iData, @iDetail = @iDetail
+END
+GO
+-- The same at @Date2 alone (OY12): what each processing order line still waits for.
+CREATE PROCEDURE OM_rptProcessingEnd @SessionID nvarchar(50) = '', @Date2 datetime = NULL, @ObjectID nvarchar(50) = '',
+    @ItemID nvarchar(50) = '', @iData tinyint = 0, @iDetail tinyint = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_OM_tmpProcessingEnd'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.DocumentID AS PMID, G.DocumentDate AS PMDate, G.TransID, G.ObjectID, O.ObjectName, F.RowID, '
+        + 'F.FItemID AS ItemID, I.ItemName, I.InvUMID, F.FColorID AS ColorID, F.FItemSize AS ItemSize, F.Date1, F.Date2, '
+        + 'F.InvQty AS InvQtyPM, ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN '
+        + 'PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = F.RowID AND H.IsOT = 0 AND '
+        + 'H.DocumentDate < @Date2), 0) AS InvQtyOpen, ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R '
+        + 'INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = F.RowID AND H.IsOT = 0 AND '
+        + 'H.DocumentDate BETWEEN @Date2 AND @Date2), 0) AS InvQtyPF, ISNULL((SELECT SUM(R.InvQty) FROM '
+        + 'PM_tblProductionFinishedF R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = '
+        + 'F.RowID AND H.IsOT = 0 AND H.DocumentDate <= @Date2), 0) AS InvQtyEnd, F.InvQty - ISNULL((SELECT '
+        + 'SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID '
+        + 'WHERE R.PMFRowID = F.RowID AND H.IsOT = 0 AND H.DocumentDate <= @Date2), 0) AS InvQtyBal INTO [' + @T + '] FROM '
+        + 'PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderF F ON F.MRowID = G.MRowID LEFT JOIN CF_tblObjectList '
+        + 'O ON O.ObjectID = G.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = F.FItemID WHERE G.TransID = ''OM'' AND '
+        + 'G.DocumentDate <= @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND (ISNULL(@ItemID, '
+        + ''''') = '''' OR F.FItemID = @ItemID) ORDER BY G.DocumentDate, G.DocumentID, F.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date2 datetime, @ObjectID nvarchar(50), @ItemID nvarchar(50), @iData tinyint, @iDetail tinyint', @SessionID = @SessionID, @Date2 = @Date2, @ObjectID = @ObjectID, @ItemID = @ItemID, @iData = @iData, @iDetail = @iDetail
+END
+GO
+-- The products received from processing (and returned, less) from @Date1 to @Date2, line by line (OY15).
+CREATE PROCEDURE OM_rptProcessingDetail @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @ObjectID nvarchar(50) = '', @ItemID nvarchar(50) = '', @iData tinyint = 0, @iDetail tinyint = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_OM_tmpProcessingDetail'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT H.DocumentID, H.DocumentDate, H.TransID, H.ObjectID, O.ObjectName, P.DocumentID AS PMID, R.FItemID AS '
+        + 'ItemID, I.ItemName, I.InvUMID, R.FColorID AS ColorID, R.FItemSize AS ItemSize, CASE WHEN H.IsOT = 1 THEN '
+        + '-R.InvQty ELSE R.InvQty END AS InvQty, R.InvUnit, R.BaseAmtBefVAT INTO [' + @T + '] FROM PM_tblProductionFinished H '
+        + 'INNER JOIN PM_tblProductionFinishedF R ON R.MRowID = H.MRowID INNER JOIN PM_tblProductionOrder P ON P.MRowID '
+        + '= R.PMMRowID LEFT JOIN CF_tblObjectList O ON O.ObjectID = H.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = '
+        + 'R.FItemID WHERE P.TransID = ''OM'' AND H.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@ObjectID, '''') '
+        + '= '''' OR H.ObjectID = @ObjectID) AND (ISNULL(@ItemID, '''') = '''' OR R.FItemID = @ItemID) ORDER BY '
+        + 'H.DocumentDate, H.DocumentID, R.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @ItemID nvarchar(50), @iData tinyint, @iDetail tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @ItemID = @ItemID, @iData = @iData, @iDetail = @iDetail
+END
+GO
+-- Materials held by processors (OY51, OY61, OY81): issued to them (OE) less returned (OI) and used in their receipts (OF, less OT), before @Date1, in the period and at @Date2, by object and item.
+CREATE PROCEDURE OM_rptObjectStoreTrial @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @ObjectID nvarchar(50) = '', @ItemID nvarchar(50) = '', @iData tinyint = 0, @iStore nvarchar(10) = '', @iOption tinyint = 0,
+    @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_OM_tmpObjectStoreTrial'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT V.ObjectID, O.ObjectName, V.ItemID, I.ItemName, I.InvUMID, SUM(CASE WHEN V.DocumentDate < @Date1 THEN '
+        + 'V.InvQtyI - V.InvQtyE ELSE 0 END) AS InvQtyOpen, SUM(CASE WHEN V.DocumentDate >= @Date1 THEN V.InvQtyI ELSE 0 '
+        + 'END) AS InvQtyI, SUM(CASE WHEN V.DocumentDate >= @Date1 THEN V.InvQtyE ELSE 0 END) AS InvQtyE, SUM(V.InvQtyI '
+        + '- V.InvQtyE) AS InvQtyEnd INTO [' + @T + '] FROM (SELECT G.DocumentDate, G.DocumentID, G.TransID, G.ObjectID, '
+        + 'D.ItemID, D.InvQty AS InvQtyI, CONVERT(decimal(28, 4), 0) AS InvQtyE FROM PM_tblProductionMExport G INNER '
+        + 'JOIN PM_tblProductionMExportDetail D ON D.MRowID = G.MRowID WHERE G.TransID = ''OE'' UNION ALL SELECT '
+        + 'G.DocumentDate, G.DocumentID, G.TransID, G.ObjectID, D.ItemID, 0, D.InvQty FROM PM_tblProductionMImport G '
+        + 'INNER JOIN PM_tblProductionMImportDetail D ON D.MRowID = G.MRowID WHERE G.TransID = ''OI'' UNION ALL SELECT '
+        + 'G.DocumentDate, G.DocumentID, G.TransID, G.ObjectID, D.MItemID, 0, CASE WHEN G.IsOT = 1 THEN -D.InvQty ELSE '
+        + 'D.InvQty END FROM PM_tblProductionFinished G INNER JOIN PM_tblProductionFinishedM D ON D.MRowID = G.MRowID '
+        + 'WHERE G.TransID IN (''OF'', ''OT'')) V LEFT JOIN CF_tblObjectList O ON O.ObjectID = V.ObjectID LEFT JOIN '
+        + 'CF_tblItemList I ON I.ItemID = V.ItemID WHERE V.DocumentDate <= @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR '
+        + 'V.ObjectID = @ObjectID) AND (ISNULL(@ItemID, '''') = '''' OR V.ItemID = @ItemID) GROUP BY V.ObjectID, '
+        + 'O.ObjectName, V.ItemID, I.ItemName, I.InvUMID ORDER BY V.ObjectID, V.ItemID'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @ItemID nvarchar(50), @iData tinyint, @iStore nvarchar(10), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @ItemID = @ItemID, @iData = @iData, @iStore = @iStore, @iOption = @iOption
+END
+GO
+-- The materials each processor holds at @Date (OY52, OY62, OY82).
+CREATE PROCEDURE OM_rptObjectStoreEnd @SessionID nvarchar(50) = '', @Date datetime = NULL, @ObjectID nvarchar(50) = '',
+    @ItemID nvarchar(50) = '', @iData tinyint = 0, @iStore nvarchar(10) = '', @iOption tinyint = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_OM_tmpObjectStoreEnd'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT V.ObjectID, O.ObjectName, V.ItemID, I.ItemName, I.InvUMID, SUM(V.InvQtyI - V.InvQtyE) AS InvQty INTO '
+        + '[T] FROM (SELECT G.DocumentDate, G.DocumentID, G.TransID, G.ObjectID, D.ItemID, D.InvQty AS InvQtyI, '
+        + 'CONVERT(decimal(28, 4), 0) AS InvQtyE FROM PM_tblProductionMExport G INNER JOIN PM_tblProductionMExportDetail '
+        + 'D ON D.MRowID = G.MRowID WHERE G.TransID = ''OE'' UNION ALL SELECT G.DocumentDate, G.DocumentID, G.TransID, '
+        + 'G.ObjectID, D.ItemID, 0, D.InvQty FROM PM_tblProductionMImport G INNER JOIN PM_tblProductionMImportDetail D '
+        + 'ON D.MRowID = G.MRowID WHERE G.TransID = ''OI'' UNION ALL SELECT G.DocumentDate, G.DocumentID, G.TransID, '
+        + 'G.ObjectID, D.MItemID, 0, CASE WHEN G.IsOT = 1 THEN -D.InvQty ELSE D.InvQty END FROM PM_tblProductionFinished '
+        + 'G INNER JOIN PM_tblProductionFinishedM D ON D.MRowID = G.MRowID WHERE G.TransID IN (''OF'', ''OT'')) V LEFT '
+        + 'JOIN CF_tblObjectList O ON O.ObjectID = V.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = V.ItemID WHERE '
+        + 'V.DocumentDate <= @Date AND (ISNULL(@ObjectID, '''') = '''' OR V.ObjectID = @ObjectID) AND (ISNULL(@ItemID, '
+        + ''''') = '''' OR V.ItemID = @ItemID) GROUP BY V.ObjectID, O.ObjectName, V.ItemID, I.ItemName, I.InvUMID HAVING '
+        + 'SUM(V.InvQtyI - V.InvQtyE) <> 0 ORDER BY V.ObjectID, V.ItemID'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date datetime, @ObjectID nvarchar(50), @ItemID nvarchar(50), @iData tinyint, @iStore nvarchar(10), @iOption tinyint', @SessionID = @SessionID, @Date = @Date, @ObjectID = @ObjectID, @ItemID = @ItemID, @iData = @iData, @iStore = @iStore, @iOption = @iOption
+END
+GO
+-- Each movement of the materials held by processors from @Date1 to @Date2 (OY55, OY65, OY85).
+CREATE PROCEDURE OM_rptObjectStoreDetail @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @ObjectID nvarchar(50) = '', @ItemID nvarchar(50) = '', @iData tinyint = 0, @iStore nvarchar(10) = '', @iOption tinyint = 0,
+    @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_OM_tmpObjectStoreDetail'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT V.ObjectID, O.ObjectName, V.ItemID, I.ItemName, I.InvUMID, V.DocumentDate, V.DocumentID, V.TransID, '
+        + 'V.InvQtyI, V.InvQtyE INTO [' + @T + '] FROM (SELECT G.DocumentDate, G.DocumentID, G.TransID, G.ObjectID, D.ItemID, '
+        + 'D.InvQty AS InvQtyI, CONVERT(decimal(28, 4), 0) AS InvQtyE FROM PM_tblProductionMExport G INNER JOIN '
+        + 'PM_tblProductionMExportDetail D ON D.MRowID = G.MRowID WHERE G.TransID = ''OE'' UNION ALL SELECT '
+        + 'G.DocumentDate, G.DocumentID, G.TransID, G.ObjectID, D.ItemID, 0, D.InvQty FROM PM_tblProductionMImport G '
+        + 'INNER JOIN PM_tblProductionMImportDetail D ON D.MRowID = G.MRowID WHERE G.TransID = ''OI'' UNION ALL SELECT '
+        + 'G.DocumentDate, G.DocumentID, G.TransID, G.ObjectID, D.MItemID, 0, CASE WHEN G.IsOT = 1 THEN -D.InvQty ELSE '
+        + 'D.InvQty END FROM PM_tblProductionFinished G INNER JOIN PM_tblProductionFinishedM D ON D.MRowID = G.MRowID '
+        + 'WHERE G.TransID IN (''OF'', ''OT'')) V LEFT JOIN CF_tblObjectList O ON O.ObjectID = V.ObjectID LEFT JOIN '
+        + 'CF_tblItemList I ON I.ItemID = V.ItemID WHERE V.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@ObjectID, '
+        + ''''') = '''' OR V.ObjectID = @ObjectID) AND (ISNULL(@ItemID, '''') = '''' OR V.ItemID = @ItemID) ORDER BY '
+        + 'V.ObjectID, V.ItemID, V.DocumentDate, V.DocumentID'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @ItemID nvarchar(50), @iData tinyint, @iStore nvarchar(10), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @ItemID = @ItemID, @iData = @iData, @iStore = @iStore, @iOption = @iOption
+END
+GO

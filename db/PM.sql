@@ -2574,3 +2574,483 @@ AS
         AND (ISNULL(@SOID, '') = '' OR S.DocumentID = @SOID) AND (ISNULL(@PMID, '') = '' OR G.DocumentID = @PMID)
     ORDER BY G.DocumentID, M.iRow
 GO
+-- Products received from production (PF) and processing (OF, less OT) from @Date1 to @Date2, line by line (PMY12, PMY13).
+CREATE PROCEDURE PM_rptProductionReportF @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @ObjectID nvarchar(50) = '', @SOID nvarchar(50) = '', @PMID nvarchar(50) = '', @ItemID nvarchar(50) = '',
+    @StageID nvarchar(50) = '', @IsTP bit = 0, @IsBTP bit = 0, @IsPL bit = 0, @iOption tinyint = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionReportF'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT H.DocumentID, H.DocumentDate, H.TransID, H.ObjectID, P.DocumentID AS PMID, R.StoreID, R.FItemID AS '
+        + 'ItemID, I.ItemName, I.InvUMID, R.FColorID AS ColorID, R.FItemSize AS ItemSize, R.IsScrap, CASE WHEN H.IsOT = '
+        + '1 THEN -R.InvQty ELSE R.InvQty END AS InvQty, R.CostAmt INTO [' + @T + '] FROM PM_tblProductionFinished H INNER JOIN '
+        + 'PM_tblProductionFinishedF R ON R.MRowID = H.MRowID LEFT JOIN PM_tblProductionOrder P ON P.MRowID = R.PMMRowID '
+        + 'LEFT JOIN CF_tblItemList I ON I.ItemID = R.FItemID WHERE H.DocumentDate BETWEEN @Date1 AND @Date2 AND '
+        + '(ISNULL(@ObjectID, '''') = '''' OR H.ObjectID = @ObjectID) AND (ISNULL(@PMID, '''') = '''' OR P.DocumentID = '
+        + '@PMID) AND (ISNULL(@ItemID, '''') = '''' OR R.FItemID = @ItemID) ORDER BY H.DocumentDate, H.DocumentID, R.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @SOID nvarchar(50), @PMID nvarchar(50), @ItemID nvarchar(50), @StageID nvarchar(50), @IsTP bit, @IsBTP bit, @IsPL bit, @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @SOID = @SOID, @PMID = @PMID, @ItemID = @ItemID, @StageID = @StageID, @IsTP = @IsTP, @IsBTP = @IsBTP, @IsPL = @IsPL, @iOption = @iOption
+END
+GO
+-- Materials used by the receipts from @Date1 to @Date2, line by line (PMY11, PMY17).
+CREATE PROCEDURE PM_rptProductionReportM @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @ObjectID nvarchar(50) = '', @SOID nvarchar(50) = '', @PMID nvarchar(50) = '', @ItemID nvarchar(50) = '',
+    @StageID nvarchar(50) = '', @iOption tinyint = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionReportM'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT H.DocumentID, H.DocumentDate, H.TransID, H.ObjectID, P.DocumentID AS PMID, R.StoreID, R.MItemID AS '
+        + 'ItemID, I.ItemName, I.InvUMID, R.MColorID AS ColorID, R.MItemSize AS ItemSize, CASE WHEN H.IsOT = 1 THEN '
+        + '-R.InvQty ELSE R.InvQty END AS InvQty, R.CostAmt INTO [' + @T + '] FROM PM_tblProductionFinished H INNER JOIN '
+        + 'PM_tblProductionFinishedM R ON R.MRowID = H.MRowID LEFT JOIN PM_tblProductionOrder P ON P.MRowID = R.PMMRowID '
+        + 'LEFT JOIN CF_tblItemList I ON I.ItemID = R.MItemID WHERE H.DocumentDate BETWEEN @Date1 AND @Date2 AND '
+        + '(ISNULL(@ObjectID, '''') = '''' OR H.ObjectID = @ObjectID) AND (ISNULL(@PMID, '''') = '''' OR P.DocumentID = '
+        + '@PMID) AND (ISNULL(@ItemID, '''') = '''' OR R.MItemID = @ItemID) ORDER BY H.DocumentDate, H.DocumentID, R.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @SOID nvarchar(50), @PMID nvarchar(50), @ItemID nvarchar(50), @StageID nvarchar(50), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @SOID = @SOID, @PMID = @PMID, @ItemID = @ItemID, @StageID = @StageID, @iOption = @iOption
+END
+GO
+-- Each order's materials (PMY23): required, issued less returned and used by receipts to @Date2.
+CREATE PROCEDURE PM_rptProductionMTrial @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @ObjectID nvarchar(50) = '', @CreatorID nvarchar(50) = '', @SOID nvarchar(50) = '', @PMID nvarchar(50) = '',
+    @iFillter tinyint = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionMTrial'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.DocumentID AS PMID, G.DocumentDate, G.ObjectID, M.MItemID AS ItemID, I.ItemName, I.InvUMID, '
+        + 'SUM(M.InvQty) AS InvQtyPM, ISNULL((SELECT SUM(E.InvQty) FROM PM_tblProductionMExportDetail E INNER JOIN '
+        + 'PM_tblProductionMExport X ON X.MRowID = E.MRowID WHERE E.PMMRowID = G.MRowID AND E.ItemID = M.MItemID AND '
+        + 'X.DocumentDate <= @Date2), 0) - ISNULL((SELECT SUM(E.InvQty) FROM PM_tblProductionMImportDetail E INNER JOIN '
+        + 'PM_tblProductionMImport X ON X.MRowID = E.MRowID WHERE E.PMMRowID = G.MRowID AND E.ItemID = M.MItemID AND '
+        + 'X.DocumentDate <= @Date2), 0) AS InvQtyME, ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedM R '
+        + 'INNER JOIN PM_tblProductionFinished X ON X.MRowID = R.MRowID WHERE R.PMMRowID = G.MRowID AND R.MItemID = '
+        + 'M.MItemID AND X.DocumentDate <= @Date2), 0) AS InvQtyPF INTO [' + @T + '] FROM PM_tblProductionOrder G INNER JOIN '
+        + 'PM_tblProductionOrderM M ON M.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID WHERE '
+        + 'G.DocumentDate <= @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND (ISNULL(@PMID, '
+        + ''''') = '''' OR G.DocumentID = @PMID) AND (ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) GROUP '
+        + 'BY G.MRowID, G.DocumentID, G.DocumentDate, G.ObjectID, M.MItemID, I.ItemName, I.InvUMID ORDER BY '
+        + 'G.DocumentDate, G.DocumentID'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @CreatorID nvarchar(50), @SOID nvarchar(50), @PMID nvarchar(50), @iFillter tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @CreatorID = @CreatorID, @SOID = @SOID, @PMID = @PMID, @iFillter = @iFillter
+END
+GO
+-- The state of each order's products (PMY20): ordered, received before @Date1, in the period, to @Date2, and left.
+CREATE PROCEDURE PM_rptProductionBalance @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @ObjectID nvarchar(50) = '', @CreatorID nvarchar(50) = '', @SOID nvarchar(50) = '', @PMID nvarchar(50) = '',
+    @ItemID nvarchar(50) = '', @iFillter tinyint = 0, @iDetailF tinyint = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionBalance'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.DocumentID AS PMID, G.DocumentDate AS PMDate, G.TransID, G.ObjectID, O.ObjectName, F.RowID, '
+        + 'F.FItemID AS ItemID, I.ItemName, I.InvUMID, F.FColorID AS ColorID, F.FItemSize AS ItemSize, F.Date1, F.Date2, '
+        + 'F.InvQty AS InvQtyPM, ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN '
+        + 'PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = F.RowID AND H.IsOT = 0 AND '
+        + 'H.DocumentDate < @Date1), 0) AS InvQtyOpen, ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R '
+        + 'INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = F.RowID AND H.IsOT = 0 AND '
+        + 'H.DocumentDate BETWEEN @Date1 AND @Date2), 0) AS InvQtyPF, ISNULL((SELECT SUM(R.InvQty) FROM '
+        + 'PM_tblProductionFinishedF R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = '
+        + 'F.RowID AND H.IsOT = 0 AND H.DocumentDate <= @Date2), 0) AS InvQtyEnd, F.InvQty - ISNULL((SELECT '
+        + 'SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID '
+        + 'WHERE R.PMFRowID = F.RowID AND H.IsOT = 0 AND H.DocumentDate <= @Date2), 0) AS InvQtyBal INTO [' + @T + '] FROM '
+        + 'PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderF F ON F.MRowID = G.MRowID LEFT JOIN CF_tblObjectList '
+        + 'O ON O.ObjectID = G.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = F.FItemID WHERE G.TransID IN (''PM'', '
+        + '''OM'') AND G.DocumentDate <= @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND '
+        + '(ISNULL(@PMID, '''') = '''' OR G.DocumentID = @PMID) AND (ISNULL(@ItemID, '''') = '''' OR F.FItemID = '
+        + '@ItemID) ORDER BY G.DocumentDate, G.DocumentID, F.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @CreatorID nvarchar(50), @SOID nvarchar(50), @PMID nvarchar(50), @ItemID nvarchar(50), @iFillter tinyint, @iDetailF tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @CreatorID = @CreatorID, @SOID = @SOID, @PMID = @PMID, @ItemID = @ItemID, @iFillter = @iFillter, @iDetailF = @iDetailF
+END
+GO
+-- Materials issued to orders (ME, OE) and returned (MI, OI) from @Date1 to @Date2 (PMY19).
+CREATE PROCEDURE PM_rptProductionEIMaterial @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @ObjectID nvarchar(50) = '', @ItemID nvarchar(50) = '', @iOption tinyint = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionEIMaterial'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT V.* INTO [' + @T + '] FROM (SELECT G.DocumentID, G.DocumentDate, G.TransID, G.ObjectID, P.DocumentID AS PMID, '
+        + 'D.StoreID, D.ItemID, I.ItemName, I.InvUMID, D.InvQty AS InvQtyE, CONVERT(decimal(28, 4), 0) AS InvQtyI FROM '
+        + 'PM_tblProductionMExport G INNER JOIN PM_tblProductionMExportDetail D ON D.MRowID = G.MRowID LEFT JOIN '
+        + 'PM_tblProductionOrder P ON P.MRowID = D.PMMRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID UNION ALL '
+        + 'SELECT G.DocumentID, G.DocumentDate, G.TransID, G.ObjectID, P.DocumentID, D.StoreID, D.ItemID, I.ItemName, '
+        + 'I.InvUMID, 0, D.InvQty FROM PM_tblProductionMImport G INNER JOIN PM_tblProductionMImportDetail D ON D.MRowID '
+        + '= G.MRowID LEFT JOIN PM_tblProductionOrder P ON P.MRowID = D.PMMRowID LEFT JOIN CF_tblItemList I ON I.ItemID '
+        + '= D.ItemID) V WHERE V.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR '
+        + 'V.ObjectID = @ObjectID) AND (ISNULL(@ItemID, '''') = '''' OR V.ItemID = @ItemID) ORDER BY V.DocumentDate, '
+        + 'V.DocumentID'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @ItemID nvarchar(50), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @ItemID = @ItemID, @iOption = @iOption
+END
+GO
+-- The machines' schedules from @Date1 to @Date2 (PMY27).
+CREATE PROCEDURE PM_rptProductionMachine @SessionID nvarchar(50) = '', @MachineID nvarchar(50) = '', @Date1 datetime = NULL,
+    @Date2 datetime = NULL, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionMachine'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.MachineID, G.StageID, G.DocumentID, G.DocumentDate, P.DocumentID AS PMID, D.FItemID AS ItemID, '
+        + 'I.ItemName, I.InvUMID, D.InvQty, D.Date1, D.Date2, D.WorkHour INTO [' + @T + '] FROM PM_tblProductionMachine G INNER '
+        + 'JOIN PM_tblProductionMachineDetail D ON D.MRowID = G.MRowID LEFT JOIN PM_tblProductionOrder P ON P.MRowID = '
+        + 'D.PMMRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 '
+        + 'AND (ISNULL(@MachineID, '''') = '''' OR G.MachineID = @MachineID) ORDER BY G.MachineID, D.Date1'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @MachineID nvarchar(50), @Date1 datetime, @Date2 datetime', @SessionID = @SessionID, @MachineID = @MachineID, @Date1 = @Date1, @Date2 = @Date2
+END
+GO
+-- Work of each machine on the receipts' labour lines from @Date1 to @Date2 against its productivity (PMY14).
+CREATE PROCEDURE PM_rptProductivityMachine @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @MachineID nvarchar(50) = '', @ItemID nvarchar(50) = '', @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductivityMachine'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT E.MachineID, E.StageID, R.FItemID AS ItemID, I.ItemName, I.InvUMID, SUM(E.InvQty) AS InvQty, '
+        + 'SUM(E.Amount) AS Amount, ISNULL((SELECT SUM(P.InvQty) FROM PM_tblProductivity P WHERE P.ItemID = R.FItemID '
+        + 'AND (P.MachineID = E.MachineID OR P.MachineID IS NULL)), 0) AS InvQtyStd INTO [' + @T + '] FROM '
+        + 'PM_tblProductionFinished H INNER JOIN PM_tblProductionFinishedE E ON E.MRowID = H.MRowID LEFT JOIN '
+        + 'PM_tblProductionFinishedF R ON R.MRowID = H.MRowID AND R.iRow = (SELECT MIN(X.iRow) FROM '
+        + 'PM_tblProductionFinishedF X WHERE X.MRowID = H.MRowID) LEFT JOIN CF_tblItemList I ON I.ItemID = R.FItemID '
+        + 'WHERE H.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@MachineID, '''') = '''' OR E.MachineID = '
+        + '@MachineID) AND (ISNULL(@ItemID, '''') = '''' OR R.FItemID = @ItemID) GROUP BY E.MachineID, E.MachineID, '
+        + 'E.StageID, R.FItemID, I.ItemName, I.InvUMID ORDER BY E.MachineID'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @MachineID nvarchar(50), @ItemID nvarchar(50)', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @MachineID = @MachineID, @ItemID = @ItemID
+END
+GO
+-- Work of each employee on the receipts' labour lines from @Date1 to @Date2 (PMY18).
+CREATE PROCEDURE PM_rptProductivityEmployee @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @EmployeeID nvarchar(50) = '', @ItemID nvarchar(50) = '', @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductivityEmployee'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT E.EmployeeID, E.StageID, R.FItemID AS ItemID, I.ItemName, I.InvUMID, SUM(E.InvQty) AS InvQty, '
+        + 'SUM(E.Amount) AS Amount, ISNULL((SELECT SUM(P.InvQty) FROM PM_tblProductivity P WHERE P.ItemID = R.FItemID '
+        + 'AND (P.MachineID = E.MachineID OR P.MachineID IS NULL)), 0) AS InvQtyStd INTO [' + @T + '] FROM '
+        + 'PM_tblProductionFinished H INNER JOIN PM_tblProductionFinishedE E ON E.MRowID = H.MRowID LEFT JOIN '
+        + 'PM_tblProductionFinishedF R ON R.MRowID = H.MRowID AND R.iRow = (SELECT MIN(X.iRow) FROM '
+        + 'PM_tblProductionFinishedF X WHERE X.MRowID = H.MRowID) LEFT JOIN CF_tblItemList I ON I.ItemID = R.FItemID '
+        + 'WHERE H.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@EmployeeID, '''') = '''' OR E.EmployeeID = '
+        + '@EmployeeID) AND (ISNULL(@ItemID, '''') = '''' OR R.FItemID = @ItemID) GROUP BY E.EmployeeID, E.MachineID, '
+        + 'E.StageID, R.FItemID, I.ItemName, I.InvUMID ORDER BY E.EmployeeID'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @EmployeeID nvarchar(50), @ItemID nvarchar(50)', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @EmployeeID = @EmployeeID, @ItemID = @ItemID
+END
+GO
+-- Order products due from @Date1 to @Date2 with what was received (PMY25).
+CREATE PROCEDURE PM_rptProductionOrderPlanF @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @ObjectID nvarchar(50) = '', @FItemID nvarchar(50) = '', @CreatorID nvarchar(50) = '', @StageID nvarchar(50) = '',
+    @iOption tinyint = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionOrderPlanF'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.DocumentID AS PMID, G.DocumentDate, G.ObjectID, L.FItemID AS ItemID, I.ItemName, I.InvUMID, L.Date1, '
+        + 'L.Date2, L.InvQty, ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionFinishedF X WHERE X.PMFRowID = L.RowID), '
+        + '0) AS InvQtyDone INTO [' + @T + '] FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderF L ON L.MRowID = '
+        + 'G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = L.FItemID WHERE ISNULL(L.Date1, G.DocumentDate) BETWEEN '
+        + '@Date1 AND @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND (ISNULL(@CreatorID, '
+        + ''''') = '''' OR G.CreatorID = @CreatorID) AND (ISNULL(@FItemID, '''') = '''' OR L.FItemID = @FItemID) ORDER '
+        + 'BY L.Date1, G.DocumentID'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @FItemID nvarchar(50), @CreatorID nvarchar(50), @StageID nvarchar(50), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @FItemID = @FItemID, @CreatorID = @CreatorID, @StageID = @StageID, @iOption = @iOption
+END
+GO
+-- Order materials due from @Date1 to @Date2 with what was issued (PMY32).
+CREATE PROCEDURE PM_rptProductionOrderPlanM @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @ObjectID nvarchar(50) = '', @MItemID nvarchar(50) = '', @CreatorID nvarchar(50) = '', @StageID nvarchar(50) = '',
+    @iOption tinyint = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionOrderPlanM'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.DocumentID AS PMID, G.DocumentDate, G.ObjectID, L.MItemID AS ItemID, I.ItemName, I.InvUMID, L.Date1, '
+        + 'L.Date2, L.InvQty, ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionMExportDetail X WHERE X.PMDRowID = '
+        + 'L.RowID), 0) AS InvQtyDone INTO [' + @T + '] FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderM L ON '
+        + 'L.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = L.MItemID WHERE ISNULL(L.Date1, G.DocumentDate) '
+        + 'BETWEEN @Date1 AND @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND '
+        + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND (ISNULL(@MItemID, '''') = '''' OR L.MItemID '
+        + '= @MItemID) ORDER BY L.Date1, G.DocumentID'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @MItemID nvarchar(50), @CreatorID nvarchar(50), @StageID nvarchar(50), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @MItemID = @MItemID, @CreatorID = @CreatorID, @StageID = @StageID, @iOption = @iOption
+END
+GO
+-- Plans' products from @Date1 to @Date2 with what orders took (PMY26).
+CREATE PROCEDURE PM_rptProductionPlanPlan @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @ObjectID nvarchar(50) = '', @FItemID nvarchar(50) = '', @CreatorID nvarchar(50) = '', @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionPlanPlan'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.DocumentID AS PPID, G.DocumentDate, G.ObjectID, L.FItemID AS ItemID, I.ItemName, I.InvUMID, L.Date1, '
+        + 'L.Date2, L.InvQty, ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionOrderF X WHERE X.PPPRowID = L.RowID), 0) '
+        + 'AS InvQtyPM INTO [' + @T + '] FROM PM_tblProductionPlan G INNER JOIN PM_tblProductionPlanF L ON L.MRowID = G.MRowID '
+        + 'LEFT JOIN CF_tblItemList I ON I.ItemID = L.FItemID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND '
+        + '(ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND (ISNULL(@FItemID, '''') = '''' OR L.FItemID = '
+        + '@FItemID) AND (ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) ORDER BY G.DocumentDate, '
+        + 'G.DocumentID, L.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @FItemID nvarchar(50), @CreatorID nvarchar(50)', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @FItemID = @FItemID, @CreatorID = @CreatorID
+END
+GO
+-- Sales order lines from @Date1 to @Date2 with what plans, orders and receipts took of them (PMS03).
+CREATE PROCEDURE PM_rptProductionSOF @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @SOID nvarchar(50) = '', @ObjectID nvarchar(50) = '', @CreatorID nvarchar(50) = '', @ItemID nvarchar(50) = '',
+    @iOption tinyint = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionSOF'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.DocumentID AS SOID, G.DocumentDate, G.CusObjectID AS ObjectID, D.ItemID, I.ItemName, I.InvUMID, '
+        + 'D.InvQty AS InvQtySO, ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionPlanF X WHERE X.SODRowID = D.RowID), '
+        + '0) AS InvQtyPP, ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionOrderF X WHERE X.SODRowID = D.RowID), 0) AS '
+        + 'InvQtyPM, ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN PM_tblProductionOrderF X '
+        + 'ON X.RowID = R.PMFRowID WHERE X.SODRowID = D.RowID), 0) AS InvQtyPF INTO [' + @T + '] FROM SI_tblSellingOrder G INNER '
+        + 'JOIN SI_tblSellingOrderDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID '
+        + 'WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@SOID, '''') = '''' OR G.DocumentID = @SOID) AND '
+        + '(ISNULL(@ObjectID, '''') = '''' OR G.CusObjectID = @ObjectID) AND (ISNULL(@CreatorID, '''') = '''' OR '
+        + 'G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR D.ItemID = @ItemID) ORDER BY G.DocumentDate, '
+        + 'G.DocumentID, D.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @SOID nvarchar(50), @ObjectID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @SOID = @SOID, @ObjectID = @ObjectID, @CreatorID = @CreatorID, @ItemID = @ItemID, @iOption = @iOption
+END
+GO
+-- Sales order lines from @Date1 to @Date2 with what plans, orders and receipts took of them (PMS07).
+CREATE PROCEDURE PM_rptProductionSOP @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @SOID nvarchar(50) = '', @ObjectID nvarchar(50) = '', @CreatorID nvarchar(50) = '', @ItemID nvarchar(50) = '',
+    @iOption tinyint = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionSOP'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.DocumentID AS SOID, G.DocumentDate, G.CusObjectID AS ObjectID, D.ItemID, I.ItemName, I.InvUMID, '
+        + 'D.InvQty AS InvQtySO, ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionPlanF X WHERE X.SODRowID = D.RowID), '
+        + '0) AS InvQtyPP, ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionOrderF X WHERE X.SODRowID = D.RowID), 0) AS '
+        + 'InvQtyPM, ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN PM_tblProductionOrderF X '
+        + 'ON X.RowID = R.PMFRowID WHERE X.SODRowID = D.RowID), 0) AS InvQtyPF INTO [' + @T + '] FROM SI_tblSellingOrder G INNER '
+        + 'JOIN SI_tblSellingOrderDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID '
+        + 'WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@SOID, '''') = '''' OR G.DocumentID = @SOID) AND '
+        + '(ISNULL(@ObjectID, '''') = '''' OR G.CusObjectID = @ObjectID) AND (ISNULL(@CreatorID, '''') = '''' OR '
+        + 'G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR D.ItemID = @ItemID) ORDER BY G.DocumentDate, '
+        + 'G.DocumentID, D.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @SOID nvarchar(50), @ObjectID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @SOID = @SOID, @ObjectID = @ObjectID, @CreatorID = @CreatorID, @ItemID = @ItemID, @iOption = @iOption
+END
+GO
+-- Sales order lines from @Date1 to @Date2 with what plans, orders and receipts took of them (PMS06).
+CREATE PROCEDURE PM_rptProductionSOB @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @SOID nvarchar(50) = '', @ObjectID nvarchar(50) = '', @CreatorID nvarchar(50) = '', @ItemID nvarchar(50) = '',
+    @iOption tinyint = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionSOB'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.DocumentID AS SOID, G.DocumentDate, G.CusObjectID AS ObjectID, D.ItemID, I.ItemName, I.InvUMID, '
+        + 'D.InvQty AS InvQtySO, ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionPlanF X WHERE X.SODRowID = D.RowID), '
+        + '0) AS InvQtyPP, ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionOrderF X WHERE X.SODRowID = D.RowID), 0) AS '
+        + 'InvQtyPM, ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN PM_tblProductionOrderF X '
+        + 'ON X.RowID = R.PMFRowID WHERE X.SODRowID = D.RowID), 0) AS InvQtyPF INTO [' + @T + '] FROM SI_tblSellingOrder G INNER '
+        + 'JOIN SI_tblSellingOrderDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID '
+        + 'WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@SOID, '''') = '''' OR G.DocumentID = @SOID) AND '
+        + '(ISNULL(@ObjectID, '''') = '''' OR G.CusObjectID = @ObjectID) AND (ISNULL(@CreatorID, '''') = '''' OR '
+        + 'G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR D.ItemID = @ItemID) ORDER BY G.DocumentDate, '
+        + 'G.DocumentID, D.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @SOID nvarchar(50), @ObjectID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @SOID = @SOID, @ObjectID = @ObjectID, @CreatorID = @CreatorID, @ItemID = @ItemID, @iOption = @iOption
+END
+GO
+-- Materials the open orders still need: required, issued, and the stock on hand (PMYB9).
+CREATE PROCEDURE PM_rptProductionMaterialReCalc @SessionID nvarchar(50) = '', @ItemID nvarchar(50) = '', @iOption tinyint = 0,
+    @IsChecked bit = 0, @IsDetail bit = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionMaterialReCalc'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT M.MItemID AS ItemID, I.ItemName, I.InvUMID, SUM(M.InvQty) AS InvQtyPM, SUM(ISNULL((SELECT '
+        + 'SUM(E.InvQty) FROM PM_tblProductionMExportDetail E WHERE E.PMDRowID = M.RowID), 0)) AS InvQtyME, '
+        + 'ISNULL((SELECT SUM(V.InvQty) FROM IV_vwInventoryMove V WHERE V.ItemID = M.MItemID), 0) AS InvQtyBal INTO [' + @T + '] '
+        + 'FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderM M ON M.MRowID = G.MRowID LEFT JOIN '
+        + 'CF_tblItemList I ON I.ItemID = M.MItemID WHERE G.IsClosed = 0 AND (ISNULL(@ItemID, '''') = '''' OR M.MItemID '
+        + '= @ItemID) GROUP BY M.MItemID, I.ItemName, I.InvUMID ORDER BY M.MItemID'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @ItemID nvarchar(50), @iOption tinyint, @IsChecked bit, @IsDetail bit', @SessionID = @SessionID, @ItemID = @ItemID, @iOption = @iOption, @IsChecked = @IsChecked, @IsDetail = @IsDetail
+END
+GO
+-- The products of material plans dated @Date1 to @Date2 (EntryID: one document), from the lists' menu.
+CREATE PROCEDURE PM_rptProductionMaterialPBS @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @EntryID nvarchar(50) = '', @ObjectID nvarchar(50) = '', @ExecutorID nvarchar(50) = '', @CreatorID nvarchar(50) = '',
+    @ItemID nvarchar(50) = '', @IsChecked bit = 0, @iOption tinyint = 0, @iDetail int = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionMaterialPBS'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.DocumentID, G.DocumentDate, G.ObjectID, L.FItemID AS ItemID, I.ItemName, I.InvUMID, L.InvQty INTO '
+        + '[T] FROM PM_tblProductionMaterial G INNER JOIN PM_tblProductionMaterialF L ON L.MRowID = G.MRowID LEFT JOIN '
+        + 'CF_tblItemList I ON I.ItemID = L.FItemID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@EntryID, '
+        + ''''') = '''' OR G.DocumentID = @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND '
+        + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR L.FItemID '
+        + '= @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @EntryID nvarchar(50), @ObjectID nvarchar(50), @ExecutorID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @IsChecked bit, @iOption tinyint, @iDetail int', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @EntryID = @EntryID, @ObjectID = @ObjectID, @ExecutorID = @ExecutorID, @CreatorID = @CreatorID, @ItemID = @ItemID, @IsChecked = @IsChecked, @iOption = @iOption, @iDetail = @iDetail
+END
+GO
+-- The materials of material plans (required, on hand, to buy) dated @Date1 to @Date2 (EntryID: one document), from the lists' menu.
+CREATE PROCEDURE PM_rptProductionMaterialPBO @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @EntryID nvarchar(50) = '', @ObjectID nvarchar(50) = '', @ExecutorID nvarchar(50) = '', @CreatorID nvarchar(50) = '',
+    @ItemID nvarchar(50) = '', @IsChecked bit = 0, @iOption tinyint = 0, @iDetail int = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionMaterialPBO'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.DocumentID, G.DocumentDate, G.ObjectID, L.MItemID AS ItemID, I.ItemName, I.InvUMID, L.InvQty, '
+        + 'L.InvQtyDM, L.InvQtyBA INTO [' + @T + '] FROM PM_tblProductionMaterial G INNER JOIN PM_tblProductionMaterialM L ON '
+        + 'L.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = L.MItemID WHERE G.DocumentDate BETWEEN @Date1 '
+        + 'AND @Date2 AND (ISNULL(@EntryID, '''') = '''' OR G.DocumentID = @EntryID) AND (ISNULL(@ObjectID, '''') = '''' '
+        + 'OR G.ObjectID = @ObjectID) AND (ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND '
+        + '(ISNULL(@ItemID, '''') = '''' OR L.MItemID = @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @EntryID nvarchar(50), @ObjectID nvarchar(50), @ExecutorID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @IsChecked bit, @iOption tinyint, @iDetail int', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @EntryID = @EntryID, @ObjectID = @ObjectID, @ExecutorID = @ExecutorID, @CreatorID = @CreatorID, @ItemID = @ItemID, @IsChecked = @IsChecked, @iOption = @iOption, @iDetail = @iDetail
+END
+GO
+-- The products of plans (required, on hand, reserved, to make) dated @Date1 to @Date2 (EntryID: one document), from the lists' menu.
+CREATE PROCEDURE PM_rptProductionPlanPPP @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @EntryID nvarchar(50) = '', @ObjectID nvarchar(50) = '', @ExecutorID nvarchar(50) = '', @CreatorID nvarchar(50) = '',
+    @ItemID nvarchar(50) = '', @IsChecked bit = 0, @iOption tinyint = 0, @iDetail int = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionPlanPPP'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.DocumentID, G.DocumentDate, G.ObjectID, L.FItemID AS ItemID, I.ItemName, I.InvUMID, L.InvQty, '
+        + 'L.InvQtyRQ, L.InvQtyBA, L.InvQtyRS INTO [' + @T + '] FROM PM_tblProductionPlan G INNER JOIN PM_tblProductionPlanP L ON '
+        + 'L.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = L.FItemID WHERE G.DocumentDate BETWEEN @Date1 '
+        + 'AND @Date2 AND (ISNULL(@EntryID, '''') = '''' OR G.DocumentID = @EntryID) AND (ISNULL(@ObjectID, '''') = '''' '
+        + 'OR G.ObjectID = @ObjectID) AND (ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND '
+        + '(ISNULL(@ItemID, '''') = '''' OR L.FItemID = @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @EntryID nvarchar(50), @ObjectID nvarchar(50), @ExecutorID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @IsChecked bit, @iOption tinyint, @iDetail int', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @EntryID = @EntryID, @ObjectID = @ObjectID, @ExecutorID = @ExecutorID, @CreatorID = @CreatorID, @ItemID = @ItemID, @IsChecked = @IsChecked, @iOption = @iOption, @iDetail = @iDetail
+END
+GO
+-- The materials of plans dated @Date1 to @Date2 (EntryID: one document), from the lists' menu.
+CREATE PROCEDURE PM_rptProductionPlanPPM @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @EntryID nvarchar(50) = '', @ObjectID nvarchar(50) = '', @ExecutorID nvarchar(50) = '', @CreatorID nvarchar(50) = '',
+    @ItemID nvarchar(50) = '', @IsChecked bit = 0, @iOption tinyint = 0, @iDetail int = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionPlanPPM'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.DocumentID, G.DocumentDate, G.ObjectID, L.MItemID AS ItemID, I.ItemName, I.InvUMID, L.InvQty INTO '
+        + '[T] FROM PM_tblProductionPlan G INNER JOIN PM_tblProductionPlanM L ON L.MRowID = G.MRowID LEFT JOIN '
+        + 'CF_tblItemList I ON I.ItemID = L.MItemID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@EntryID, '
+        + ''''') = '''' OR G.DocumentID = @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND '
+        + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR L.MItemID '
+        + '= @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @EntryID nvarchar(50), @ObjectID nvarchar(50), @ExecutorID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @IsChecked bit, @iOption tinyint, @iDetail int', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @EntryID = @EntryID, @ObjectID = @ObjectID, @ExecutorID = @ExecutorID, @CreatorID = @CreatorID, @ItemID = @ItemID, @IsChecked = @IsChecked, @iOption = @iOption, @iDetail = @iDetail
+END
+GO
+-- The plans' products with what orders took dated @Date1 to @Date2 (EntryID: one document), from the lists' menu.
+CREATE PROCEDURE PM_rptProductionPlanPPR @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @EntryID nvarchar(50) = '', @ObjectID nvarchar(50) = '', @ExecutorID nvarchar(50) = '', @CreatorID nvarchar(50) = '',
+    @ItemID nvarchar(50) = '', @IsChecked bit = 0, @iOption tinyint = 0, @iDetail int = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionPlanPPR'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.DocumentID, G.DocumentDate, G.ObjectID, L.FItemID AS ItemID, I.ItemName, I.InvUMID, L.InvQty, '
+        + 'ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionOrderF X WHERE X.PPPRowID = L.RowID), 0) AS InvQtyPM INTO '
+        + '[T] FROM PM_tblProductionPlan G INNER JOIN PM_tblProductionPlanF L ON L.MRowID = G.MRowID LEFT JOIN '
+        + 'CF_tblItemList I ON I.ItemID = L.FItemID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@EntryID, '
+        + ''''') = '''' OR G.DocumentID = @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND '
+        + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR L.FItemID '
+        + '= @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @EntryID nvarchar(50), @ObjectID nvarchar(50), @ExecutorID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @IsChecked bit, @iOption tinyint, @iDetail int', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @EntryID = @EntryID, @ObjectID = @ObjectID, @ExecutorID = @ExecutorID, @CreatorID = @CreatorID, @ItemID = @ItemID, @IsChecked = @IsChecked, @iOption = @iOption, @iDetail = @iDetail
+END
+GO
+-- The orders' materials with what was issued dated @Date1 to @Date2 (EntryID: one document), from the lists' menu.
+CREATE PROCEDURE PM_rptProductionOrderPMM @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @EntryID nvarchar(50) = '', @ObjectID nvarchar(50) = '', @ExecutorID nvarchar(50) = '', @CreatorID nvarchar(50) = '',
+    @ItemID nvarchar(50) = '', @IsChecked bit = 0, @iOption tinyint = 0, @iDetail int = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionOrderPMM'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.DocumentID, G.DocumentDate, G.ObjectID, L.MItemID AS ItemID, I.ItemName, I.InvUMID, L.InvQty, '
+        + 'ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionMExportDetail X WHERE X.PMDRowID = L.RowID), 0) AS InvQtyME '
+        + 'INTO [' + @T + '] FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderM L ON L.MRowID = G.MRowID LEFT JOIN '
+        + 'CF_tblItemList I ON I.ItemID = L.MItemID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@EntryID, '
+        + ''''') = '''' OR G.DocumentID = @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND '
+        + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR L.MItemID '
+        + '= @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @EntryID nvarchar(50), @ObjectID nvarchar(50), @ExecutorID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @IsChecked bit, @iOption tinyint, @iDetail int', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @EntryID = @EntryID, @ObjectID = @ObjectID, @ExecutorID = @ExecutorID, @CreatorID = @CreatorID, @ItemID = @ItemID, @IsChecked = @IsChecked, @iOption = @iOption, @iDetail = @iDetail
+END
+GO
+-- The orders' products with what was received dated @Date1 to @Date2 (EntryID: one document), from the lists' menu.
+CREATE PROCEDURE PM_rptProductionOrderPMS @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @EntryID nvarchar(50) = '', @ObjectID nvarchar(50) = '', @ExecutorID nvarchar(50) = '', @CreatorID nvarchar(50) = '',
+    @ItemID nvarchar(50) = '', @IsChecked bit = 0, @iOption tinyint = 0, @iDetail int = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionPMS'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.DocumentID, G.DocumentDate, G.ObjectID, L.FItemID AS ItemID, I.ItemName, I.InvUMID, L.InvQty, '
+        + 'ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionFinishedF X WHERE X.PMFRowID = L.RowID), 0) AS InvQtyPF '
+        + 'INTO [' + @T + '] FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderF L ON L.MRowID = G.MRowID LEFT JOIN '
+        + 'CF_tblItemList I ON I.ItemID = L.FItemID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@EntryID, '
+        + ''''') = '''' OR G.DocumentID = @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND '
+        + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR L.FItemID '
+        + '= @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @EntryID nvarchar(50), @ObjectID nvarchar(50), @ExecutorID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @IsChecked bit, @iOption tinyint, @iDetail int', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @EntryID = @EntryID, @ObjectID = @ObjectID, @ExecutorID = @ExecutorID, @CreatorID = @CreatorID, @ItemID = @ItemID, @IsChecked = @IsChecked, @iOption = @iOption, @iDetail = @iDetail
+END
+GO
+-- The orders' materials still to issue dated @Date1 to @Date2 (EntryID: one document), from the lists' menu.
+CREATE PROCEDURE PM_rptProductionOrderPMR @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @EntryID nvarchar(50) = '', @ObjectID nvarchar(50) = '', @ExecutorID nvarchar(50) = '', @CreatorID nvarchar(50) = '',
+    @ItemID nvarchar(50) = '', @IsChecked bit = 0, @iOption tinyint = 0, @iDetail int = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionOrderPMR'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.DocumentID, G.DocumentDate, G.ObjectID, L.MItemID AS ItemID, I.ItemName, I.InvUMID, L.InvQty, '
+        + 'L.InvQty - ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionMExportDetail X WHERE X.PMDRowID = L.RowID), 0) '
+        + 'AS InvQtyRM INTO [' + @T + '] FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderM L ON L.MRowID = G.MRowID '
+        + 'LEFT JOIN CF_tblItemList I ON I.ItemID = L.MItemID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND '
+        + '(ISNULL(@EntryID, '''') = '''' OR G.DocumentID = @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID '
+        + '= @ObjectID) AND (ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '
+        + ''''' OR L.MItemID = @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @EntryID nvarchar(50), @ObjectID nvarchar(50), @ExecutorID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @IsChecked bit, @iOption tinyint, @iDetail int', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @EntryID = @EntryID, @ObjectID = @ObjectID, @ExecutorID = @ExecutorID, @CreatorID = @CreatorID, @ItemID = @ItemID, @IsChecked = @IsChecked, @iOption = @iOption, @iDetail = @iDetail
+END
+GO
+-- The orders of the comparison with the processor (OY19); their products and materials follow in ...F and ...M.
+CREATE PROCEDURE PM_rptProductionConfront @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
+    @ObjectID nvarchar(50) = '', @iData tinyint = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_PM_tmpProductionConfront'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.MRowID, G.DocumentID AS PMID, G.DocumentDate, G.TransID, G.ObjectID, O.ObjectName INTO [' + @T + '] FROM '
+        + 'PM_tblProductionOrder G LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID WHERE G.DocumentDate <= '
+        + '@Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) ORDER BY G.DocumentDate, G.DocumentID'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @iData tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @iData = @iData
+    EXEC ('DROP TABLE IF EXISTS [' + @T + 'F]')
+    EXEC ('DROP TABLE IF EXISTS [' + @T + 'M]')
+    SET @SQL = 'SELECT F.MRowID, F.FItemID AS ItemID, I.ItemName, I.InvUMID, F.InvQty AS InvQtyPM, ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R '
+        + 'INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = F.RowID AND H.DocumentDate BETWEEN @Date1 AND @Date2), 0) AS InvQtyPF '
+        + 'INTO [' + @T + 'F] FROM PM_tblProductionOrderF F LEFT JOIN CF_tblItemList I ON I.ItemID = F.FItemID WHERE F.MRowID IN (SELECT MRowID FROM [' + @T + '])'
+    EXEC sp_executesql @SQL, N'@Date1 datetime, @Date2 datetime', @Date1 = @Date1, @Date2 = @Date2
+    SET @SQL = 'SELECT M.MRowID, M.MItemID AS ItemID, I.ItemName, I.InvUMID, SUM(M.InvQty) AS InvQtyPM, ISNULL((SELECT SUM(E.InvQty) FROM PM_tblProductionMExportDetail E '
+        + 'WHERE E.PMMRowID = M.MRowID AND E.ItemID = M.MItemID), 0) AS InvQtyME, ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedM R '
+        + 'WHERE R.PMMRowID = M.MRowID AND R.MItemID = M.MItemID), 0) AS InvQtyPF INTO [' + @T + 'M] FROM PM_tblProductionOrderM M '
+        + 'LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID WHERE M.MRowID IN (SELECT MRowID FROM [' + @T + ']) GROUP BY M.MRowID, M.MItemID, I.ItemName, I.InvUMID'
+    EXEC sp_executesql @SQL
+END
+GO
