@@ -299,8 +299,8 @@ BEGIN
     DECLARE @T nvarchar(300), @SQL nvarchar(max)
     SET @T = 'z' + @OutputName + '_OM_tmpObjectStoreEnd'
     EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
-    SET @SQL = 'SELECT V.ObjectID, O.ObjectName, V.ItemID, I.ItemName, I.InvUMID, SUM(V.InvQtyI - V.InvQtyE) AS InvQty INTO '
-        + '[T] FROM (SELECT G.DocumentDate, G.DocumentID, G.TransID, G.ObjectID, D.ItemID, D.InvQty AS InvQtyI, '
+    SET @SQL = 'SELECT V.ObjectID, O.ObjectName, V.ItemID, I.ItemName, I.InvUMID, SUM(V.InvQtyI - V.InvQtyE) AS InvQty INTO [' + @T + '] '
+        + 'FROM (SELECT G.DocumentDate, G.DocumentID, G.TransID, G.ObjectID, D.ItemID, D.InvQty AS InvQtyI, '
         + 'CONVERT(decimal(28, 4), 0) AS InvQtyE FROM PM_tblProductionMExport G INNER JOIN PM_tblProductionMExportDetail '
         + 'D ON D.MRowID = G.MRowID WHERE G.TransID = ''OE'' UNION ALL SELECT G.DocumentDate, G.DocumentID, G.TransID, '
         + 'G.ObjectID, D.ItemID, 0, D.InvQty FROM PM_tblProductionMImport G INNER JOIN PM_tblProductionMImportDetail D '

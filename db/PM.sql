@@ -2890,8 +2890,8 @@ BEGIN
     DECLARE @T nvarchar(300), @SQL nvarchar(max)
     SET @T = 'z' + @OutputName + '_PM_tmpProductionMaterialPBS'
     EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
-    SET @SQL = 'SELECT G.DocumentID, G.DocumentDate, G.ObjectID, L.FItemID AS ItemID, I.ItemName, I.InvUMID, L.InvQty INTO '
-        + '[T] FROM PM_tblProductionMaterial G INNER JOIN PM_tblProductionMaterialF L ON L.MRowID = G.MRowID LEFT JOIN '
+    SET @SQL = 'SELECT G.DocumentID, G.DocumentDate, G.ObjectID, L.FItemID AS ItemID, I.ItemName, I.InvUMID, L.InvQty INTO [' + @T + '] '
+        + 'FROM PM_tblProductionMaterial G INNER JOIN PM_tblProductionMaterialF L ON L.MRowID = G.MRowID LEFT JOIN '
         + 'CF_tblItemList I ON I.ItemID = L.FItemID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@EntryID, '
         + ''''') = '''' OR G.DocumentID = @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND '
         + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR L.FItemID '
@@ -2944,8 +2944,8 @@ BEGIN
     DECLARE @T nvarchar(300), @SQL nvarchar(max)
     SET @T = 'z' + @OutputName + '_PM_tmpProductionPlanPPM'
     EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
-    SET @SQL = 'SELECT G.DocumentID, G.DocumentDate, G.ObjectID, L.MItemID AS ItemID, I.ItemName, I.InvUMID, L.InvQty INTO '
-        + '[T] FROM PM_tblProductionPlan G INNER JOIN PM_tblProductionPlanM L ON L.MRowID = G.MRowID LEFT JOIN '
+    SET @SQL = 'SELECT G.DocumentID, G.DocumentDate, G.ObjectID, L.MItemID AS ItemID, I.ItemName, I.InvUMID, L.InvQty INTO [' + @T + '] '
+        + 'FROM PM_tblProductionPlan G INNER JOIN PM_tblProductionPlanM L ON L.MRowID = G.MRowID LEFT JOIN '
         + 'CF_tblItemList I ON I.ItemID = L.MItemID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@EntryID, '
         + ''''') = '''' OR G.DocumentID = @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND '
         + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR L.MItemID '
@@ -2963,8 +2963,8 @@ BEGIN
     SET @T = 'z' + @OutputName + '_PM_tmpProductionPlanPPR'
     EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
     SET @SQL = 'SELECT G.DocumentID, G.DocumentDate, G.ObjectID, L.FItemID AS ItemID, I.ItemName, I.InvUMID, L.InvQty, '
-        + 'ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionOrderF X WHERE X.PPPRowID = L.RowID), 0) AS InvQtyPM INTO '
-        + '[T] FROM PM_tblProductionPlan G INNER JOIN PM_tblProductionPlanF L ON L.MRowID = G.MRowID LEFT JOIN '
+        + 'ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionOrderF X WHERE X.PPPRowID = L.RowID), 0) AS InvQtyPM INTO [' + @T + '] '
+        + 'FROM PM_tblProductionPlan G INNER JOIN PM_tblProductionPlanF L ON L.MRowID = G.MRowID LEFT JOIN '
         + 'CF_tblItemList I ON I.ItemID = L.FItemID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@EntryID, '
         + ''''') = '''' OR G.DocumentID = @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND '
         + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR L.FItemID '
