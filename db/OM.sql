@@ -151,7 +151,7 @@ GO
 -- The object's finished goods received (OF) up to @Date not yet invoiced, as invoice lines.
 CREATE PROCEDURE OM_spProcessingInvoiceDetail_OF @SessionID nvarchar(50) = '', @ObjectID nvarchar(50), @Date datetime
 AS
-    SELECT NEWID() AS RowID, F.MRowID AS OFMRowID, F.RowID AS OFDRowID, F.FItemID AS ItemID, F.FColorID AS ColorID, CONVERT(nvarchar(50), F.FItemSize) AS ItemSize,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, F.MRowID AS OFMRowID, F.RowID AS OFDRowID, F.FItemID AS ItemID, F.FColorID AS ColorID, CONVERT(nvarchar(50), F.FItemSize) AS ItemSize,
         F.InvQty - ISNULL((SELECT SUM(V.InvQty) FROM OM_tblProcessingInvoiceDetail V WHERE V.OFDRowID = F.RowID), 0) AS InvQty, F.InvUnit,
         (F.InvQty - ISNULL((SELECT SUM(V.InvQty) FROM OM_tblProcessingInvoiceDetail V WHERE V.OFDRowID = F.RowID), 0)) * F.InvUnit AS BaseAmtBefVAT,
         F.VATID, CONVERT(decimal(28, 4), 0) AS BaseAmtVAT, F.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.InVATID

@@ -1978,7 +1978,7 @@ GO
 -- with the item's name, units and switches (orders: from sales orders, plans, requests or the item list).
 CREATE PROCEDURE PM_spProductionOrderF_SO @SessionID nvarchar(50)
 AS
-    SELECT NEWID() AS RowID, T.SOMRowID, T.SODRowID, T.PPMRowID, T.PPPRowID, T.MQMRowID, T.MQDRowID, T.FItemID, T.FColorID, T.FItemSize,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, T.SOMRowID, T.SODRowID, T.PPMRowID, T.PPPRowID, T.MQMRowID, T.MQDRowID, T.FItemID, T.FColorID, T.FItemSize,
         T.StoreID, T.Date1, T.Date2, T.Factor, T.ScrapPer, T.InvQty, T.VolQty, T.InvUnit, T.VolUnit, T.VATID, T.BaseAmtBefVAT, T.BaseAmtVAT,
         T.BaseAmtAftVAT, T.IsScrap, T.IsWrap, T.TransType, T.iGroup1, T.Remarks, T.iRow, 0 AS iLock, I.ItemName, I.InvUMID, I.VolUMID, I.iItem,
         I.IsColor, I.IsSize, I.IsFixedFactor, T.InvQty AS InvQtyRM, T.InvQty AS InvQtyRQ
@@ -1995,7 +1995,7 @@ GO
 -- The items ticked on the item list (AP_tblItemList under @SessionID) as product lines.
 CREATE PROCEDURE PM_spProductionOrderF_CFI @SessionID nvarchar(50)
 AS
-    SELECT NEWID() AS RowID, L.ItemID AS FItemID, L.ColorID AS FColorID, L.ItemSize AS FItemSize, L.StoreID, CONVERT(decimal(28, 6), 1) AS Factor,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, L.ItemID AS FItemID, L.ColorID AS FColorID, L.ItemSize AS FItemSize, L.StoreID, CONVERT(decimal(28, 6), 1) AS Factor,
         L.InvQty, L.VolQty, CONVERT(bit, 0) AS IsScrap, CONVERT(bit, 0) AS IsWrap, 0 AS TransType, 1 AS iGroup1, L.RowID AS iRow, 0 AS iLock,
         I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     FROM AP_tblItemList L LEFT JOIN CF_tblItemList I ON I.ItemID = L.ItemID WHERE (L.SessionID = @SessionID) ORDER BY L.RowID
@@ -2045,7 +2045,7 @@ GO
 -- Every product line of the production plan numbered @PPID, as the order's lines.
 CREATE PROCEDURE PM_spProductionOrderF_PPID @PPID nvarchar(50)
 AS
-    SELECT NEWID() AS RowID, D.SOMRowID, D.SODRowID, D.MRowID AS PPMRowID, D.RowID AS PPPRowID, D.FItemID, D.FColorID, D.FItemSize,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, D.SOMRowID, D.SODRowID, D.MRowID AS PPMRowID, D.RowID AS PPPRowID, D.FItemID, D.FColorID, D.FItemSize,
         D.Date1, D.Date2, D.Factor, CONVERT(decimal(28, 4), 0) AS ScrapPer, D.InvQty, D.VolQty, CONVERT(bit, 0) AS IsScrap, CONVERT(bit, 0) AS IsWrap,
         0 AS TransType, 1 AS iGroup1, D.iRow, 0 AS iLock, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     FROM PM_tblProductionPlan G INNER JOIN PM_tblProductionPlanF D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID
@@ -2066,7 +2066,7 @@ GO
 -- every colour; a norm's quantities are for Factor1 products).
 CREATE PROCEDURE PM_spProductionOrderM_Calc @SessionID nvarchar(50)
 AS
-    SELECT NEWID() AS RowID, T.SOMRowID, T.PPMRowID, T.RowID AS PMFRowID, T.FItemID, M.MItemID, M.MColorID, M.MItemSize, '' AS StoreID,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, T.SOMRowID, T.PPMRowID, T.RowID AS PMFRowID, T.FItemID, M.MItemID, M.MColorID, M.MItemSize, '' AS StoreID,
         T.Date1, T.Date2, M.Factor, CONVERT(decimal(28, 4), 0) AS LossPer, T.InvQty * M.InvQty / N.Factor1 AS InvQty,
         T.InvQty * M.VolQty / N.Factor1 AS VolQty, CONVERT(bit, 0) AS IsWrap, '' AS Remarks, T.iRow * 1000 + M.iRow AS iRow,
         I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, CONVERT(decimal(28, 4), 0) AS InvQtyRM,
@@ -2080,7 +2080,7 @@ GO
 -- The stage costs of the staged product lines by their norm.
 CREATE PROCEDURE PM_spProductionOrderJ_Calc @SessionID nvarchar(50)
 AS
-    SELECT NEWID() AS RowID, C.StageID, S.StageName, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, SUM(T.InvQty * C.InvQty / N.Factor1) AS InvQty,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, C.StageID, S.StageName, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, SUM(T.InvQty * C.InvQty / N.Factor1) AS InvQty,
         C.InvUnit, SUM(T.InvQty * C.Amount / N.Factor1) AS Amount, '' AS Remarks, MIN(C.iRow) AS iRow
     FROM PM_tblProductionOrderFTmp T INNER JOIN PM_tblProductionNorm N ON N.MRowID = (SELECT TOP 1 X.MRowID FROM PM_tblProductionNorm X
             WHERE X.FItemID = T.FItemID AND X.FItemSize = T.FItemSize AND ISNULL(X.FColorID, '') IN ('', ISNULL(T.FColorID, '')) AND X.IsLocked = 0
@@ -2111,13 +2111,13 @@ GO
 -- Requests: lines picked from sales orders (staged as order lines), and the lines of a production plan.
 CREATE PROCEDURE PM_spProductionRequiredF_SO @SessionID nvarchar(50)
 AS
-    SELECT NEWID() AS RowID, T.SOMRowID, T.SODRowID, T.PPMRowID, T.PPPRowID, T.FItemID, T.FColorID, T.FItemSize, T.StoreID, T.Date1, T.Date2,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, T.SOMRowID, T.SODRowID, T.PPMRowID, T.PPPRowID, T.FItemID, T.FColorID, T.FItemSize, T.StoreID, T.Date1, T.Date2,
         T.Factor, T.InvQty, T.VolQty, T.IsScrap, T.Remarks, T.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     FROM PM_tblProductionOrderFTmp T LEFT JOIN CF_tblItemList I ON I.ItemID = T.FItemID WHERE (T.SessionID = @SessionID) ORDER BY T.iRow
 GO
 CREATE PROCEDURE PM_spProductionRequiredF_PPID @PPID nvarchar(50)
 AS
-    SELECT NEWID() AS RowID, D.SOMRowID, D.SODRowID, D.MRowID AS PPMRowID, D.RowID AS PPPRowID, D.FItemID, D.FColorID, D.FItemSize, '' AS StoreID,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, D.SOMRowID, D.SODRowID, D.MRowID AS PPMRowID, D.RowID AS PPPRowID, D.FItemID, D.FColorID, D.FItemSize, '' AS StoreID,
         D.Date1, D.Date2, D.Factor, D.InvQty, D.VolQty, CONVERT(bit, 0) AS IsScrap, D.Remarks, D.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem,
         I.IsColor, I.IsSize, I.IsFixedFactor
     FROM PM_tblProductionPlan G INNER JOIN PM_tblProductionPlanF D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID
@@ -2157,13 +2157,13 @@ AS
 GO
 CREATE PROCEDURE PM_spProductionMaterialF_SO @SessionID nvarchar(50)
 AS
-    SELECT NEWID() AS RowID, T.SOMRowID, T.SODRowID, T.FItemID, T.FColorID, T.FItemSize, T.Date1, T.Date2, T.Factor, T.InvQty, T.VolQty,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, T.SOMRowID, T.SODRowID, T.FItemID, T.FColorID, T.FItemSize, T.Date1, T.Date2, T.Factor, T.InvQty, T.VolQty,
         T.Remarks, T.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     FROM PM_tblProductionOrderFTmp T LEFT JOIN CF_tblItemList I ON I.ItemID = T.FItemID WHERE (T.SessionID = @SessionID) ORDER BY T.iRow
 GO
 CREATE PROCEDURE PM_spProductionMaterialF_SOID @SOID nvarchar(50)
 AS
-    SELECT NEWID() AS RowID, D.MRowID AS SOMRowID, D.RowID AS SODRowID, D.ItemID AS FItemID, D.ColorID AS FColorID, D.ItemSize AS FItemSize,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, D.MRowID AS SOMRowID, D.RowID AS SODRowID, D.ItemID AS FItemID, D.ColorID AS FColorID, D.ItemSize AS FItemSize,
         D.Date1, D.Date2, D.Factor, D.InvQty, D.VolQty, '' AS Remarks, D.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize,
         I.IsFixedFactor
     FROM SI_tblSellingOrder G INNER JOIN SI_tblSellingOrderDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
@@ -2172,7 +2172,7 @@ GO
 -- The products of the staged product lines (F), one line per item, colour and size, with the quantity required.
 CREATE PROCEDURE PM_spProductionPlanP_Calc @SessionID nvarchar(50), @MRowID nvarchar(50) = ''
 AS
-    SELECT NEWID() AS RowID, T.FItemID, T.FColorID, T.FItemSize, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, MAX(T.Factor) AS Factor,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, T.FItemID, T.FColorID, T.FItemSize, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, MAX(T.Factor) AS Factor,
         SUM(T.InvQty) AS InvQtyRQ, SUM(T.VolQty) AS VolQtyRQ, CONVERT(decimal(28, 4), 0) AS InvQtyBA, CONVERT(decimal(28, 4), 0) AS VolQtyBA,
         CONVERT(decimal(28, 4), 0) AS InvQtyRS, CONVERT(decimal(28, 4), 0) AS VolQtyRS, SUM(T.InvQty) AS InvQty, SUM(T.VolQty) AS VolQty,
         MIN(T.iRow) AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
@@ -2182,7 +2182,7 @@ AS
 GO
 CREATE PROCEDURE PM_spProductionMaterialP_Calc @SessionID nvarchar(50), @MRowID nvarchar(50) = ''
 AS
-    SELECT NEWID() AS RowID, T.FItemID, T.FColorID, T.FItemSize, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, MAX(T.Factor) AS Factor,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, T.FItemID, T.FColorID, T.FItemSize, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, MAX(T.Factor) AS Factor,
         SUM(T.InvQty) AS InvQtyRQ, SUM(T.VolQty) AS VolQtyRQ, CONVERT(decimal(28, 4), 0) AS InvQtyBA, CONVERT(decimal(28, 4), 0) AS VolQtyBA,
         CONVERT(decimal(28, 4), 0) AS InvQtyRS, CONVERT(decimal(28, 4), 0) AS VolQtyRS, SUM(T.InvQty) AS InvQty, SUM(T.VolQty) AS VolQty,
         MIN(T.iRow) AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
@@ -2235,7 +2235,7 @@ GO
 -- The materials of the staged product quantities (P: what is still to be made) by the products' norms.
 CREATE PROCEDURE PM_spProductionPlanM_Calc @SessionID nvarchar(50)
 AS
-    SELECT NEWID() AS RowID, M.MItemID, M.MColorID, M.MItemSize, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, MAX(M.Factor) AS Factor,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, M.MItemID, M.MColorID, M.MItemSize, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, MAX(M.Factor) AS Factor,
         SUM(T.InvQty * M.InvQty / N.Factor1) AS InvQty, SUM(T.InvQty * M.VolQty / N.Factor1) AS VolQty, MIN(M.iRow) AS iRow,
         I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     FROM PM_tblProductionPlanPTmp T INNER JOIN PM_tblProductionNorm N ON N.MRowID = (SELECT TOP 1 X.MRowID FROM PM_tblProductionNorm X
@@ -2248,7 +2248,7 @@ AS
 GO
 CREATE PROCEDURE PM_spProductionMaterialM_Calc @SessionID nvarchar(50), @MRowID nvarchar(50) = ''
 AS
-    SELECT NEWID() AS RowID, M.MItemID, M.MColorID, M.MItemSize, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, MAX(M.Factor) AS Factor,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, M.MItemID, M.MColorID, M.MItemSize, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, MAX(M.Factor) AS Factor,
         SUM(T.InvQty * M.InvQty / N.Factor1) AS InvQtyDM, SUM(T.InvQty * M.VolQty / N.Factor1) AS VolQtyDM,
         CONVERT(decimal(28, 4), 0) AS InvQtyBA, CONVERT(decimal(28, 4), 0) AS VolQtyBA,
         SUM(T.InvQty * M.InvQty / N.Factor1) AS InvQty, SUM(T.InvQty * M.VolQty / N.Factor1) AS VolQty, MIN(M.iRow) AS iRow,
@@ -2265,7 +2265,7 @@ GO
 -- own RowID) or from a whole order, what is left to receive of each; the materials they used by the order's materials.
 CREATE PROCEDURE PM_spProductionFinishedF_PM @SessionID nvarchar(50)
 AS
-    SELECT NEWID() AS RowID, F.SOMRowID, F.PPMRowID, F.MRowID AS PMMRowID, F.RowID AS PMFRowID, G.DocumentID AS PMID, F.FItemID, F.FColorID,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, F.SOMRowID, F.PPMRowID, F.MRowID AS PMMRowID, F.RowID AS PMFRowID, G.DocumentID AS PMID, F.FItemID, F.FColorID,
         F.FItemSize, ISNULL(NULLIF(T.StoreID, ''), F.StoreID) AS StoreID, F.Factor, T.InvQty, T.VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty,
         F.InvUnit AS InvCost, F.VolUnit AS VolCost, T.InvQty * F.InvUnit AS CostAmt, F.InvUnit, F.VolUnit, F.VATID,
         T.InvQty * F.InvUnit AS BaseAmtBefVAT, CONVERT(decimal(28, 4), 0) AS BaseAmtVAT, F.IsScrap, F.IsWrap, CONVERT(bit, 0) AS IsCost, F.Remarks,
@@ -2276,7 +2276,7 @@ AS
 GO
 CREATE PROCEDURE PM_spProductionFinishedF_PMID @PMID nvarchar(50), @TransID nvarchar(50) = 'PM'
 AS
-    SELECT NEWID() AS RowID, F.SOMRowID, F.PPMRowID, F.MRowID AS PMMRowID, F.RowID AS PMFRowID, G.DocumentID AS PMID, F.FItemID, F.FColorID,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, F.SOMRowID, F.PPMRowID, F.MRowID AS PMMRowID, F.RowID AS PMFRowID, G.DocumentID AS PMID, F.FItemID, F.FColorID,
         F.FItemSize, F.StoreID, F.Factor,
         F.InvQty - ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R WHERE R.PMFRowID = F.RowID), 0) AS InvQty,
         F.VolQty - ISNULL((SELECT SUM(R.VolQty) FROM PM_tblProductionFinishedF R WHERE R.PMFRowID = F.RowID), 0) AS VolQty,
@@ -2289,7 +2289,7 @@ GO
 -- The lines of the stock request numbered @IRID (IV_tblIERequired) as finished goods lines.
 CREATE PROCEDURE PM_spProductionFinishedF_IRID @IRID nvarchar(50), @TransID nvarchar(50) = '', @ObjectID nvarchar(50) = ''
 AS
-    SELECT NEWID() AS RowID, D.SOMRowID, F.PPMRowID, D.PMMRowID, D.PMFRowID, O.DocumentID AS PMID, D.ItemID AS FItemID, D.ColorID AS FColorID,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, D.SOMRowID, F.PPMRowID, D.PMMRowID, D.PMFRowID, O.DocumentID AS PMID, D.ItemID AS FItemID, D.ColorID AS FColorID,
         CONVERT(int, ISNULL(NULLIF(D.ItemSize, ''), '0')) AS FItemSize, D.StoreID, D.Factor, D.InvQty, D.VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty,
         ISNULL(F.InvUnit, 0) AS InvCost, ISNULL(F.VolUnit, 0) AS VolCost, D.InvQty * ISNULL(F.InvUnit, 0) AS CostAmt, ISNULL(F.InvUnit, 0) AS InvUnit,
         ISNULL(F.VolUnit, 0) AS VolUnit, F.VATID, D.InvQty * ISNULL(F.InvUnit, 0) AS BaseAmtBefVAT, CONVERT(decimal(28, 4), 0) AS BaseAmtVAT,
@@ -2302,7 +2302,7 @@ GO
 -- The materials used by the staged product lines: each order material of the product line in the share received.
 CREATE PROCEDURE PM_spProductionFinishedM_Calc @MRowID nvarchar(50) = '', @SessionID nvarchar(50)
 AS
-    SELECT NEWID() AS RowID, M.SOMRowID, M.PPMRowID, M.MRowID AS PMMRowID, M.PMFRowID, T.RowID AS PFFRowID, M.MItemID, M.MColorID, M.MItemSize,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, M.SOMRowID, M.PPMRowID, M.MRowID AS PMMRowID, M.PMFRowID, T.RowID AS PFFRowID, M.MItemID, M.MColorID, M.MItemSize,
         M.StoreID, CONVERT(nvarchar(50), '') AS LocationID, M.Factor, M.InvQty * T.InvQty / F.InvQty AS InvQty, M.VolQty * T.InvQty / F.InvQty AS VolQty,
         CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost, CONVERT(decimal(28, 4), 0) AS VolCost,
         CONVERT(decimal(28, 4), 0) AS CostAmt, M.IsWrap, M.Remarks, T.iRow * 1000 + M.iRow AS iRow,
@@ -2360,7 +2360,7 @@ AS
 GO
 CREATE PROCEDURE PM_spProductionComparedDetail_Calc @MRowID nvarchar(50) = '', @PMMRowID nvarchar(50), @Date1 datetime = NULL, @Date2 datetime = NULL
 AS
-    SELECT NEWID() AS RowID, @PMMRowID AS PMMRowID, F.FItemID AS ItemID, F.FColorID AS ColorID, CONVERT(nvarchar(50), F.FItemSize) AS ItemSize,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, @PMMRowID AS PMMRowID, F.FItemID AS ItemID, F.FColorID AS ColorID, CONVERT(nvarchar(50), F.FItemSize) AS ItemSize,
         ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID
             WHERE R.PMFRowID = F.RowID AND H.DocumentDate BETWEEN ISNULL(@Date1, H.DocumentDate) AND ISNULL(@Date2, H.DocumentDate)), 0) AS InvQty,
         F.InvUnit, CONVERT(decimal(28, 4), 0) AS BaseAmtBefVAT, F.VATID, CONVERT(decimal(28, 4), 0) AS BaseAmtVAT,
@@ -2371,7 +2371,7 @@ GO
 -- materials under their own RowID), with what is left to issue; transfers (MR, OR): a product line's materials.
 CREATE PROCEDURE PM_spProductionMExportDetail_PM @SessionID nvarchar(50)
 AS
-    SELECT NEWID() AS RowID, M.MRowID AS PMMRowID, M.RowID AS PMDRowID, M.MItemID AS ItemID, M.MColorID AS ColorID,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, M.MRowID AS PMMRowID, M.RowID AS PMDRowID, M.MItemID AS ItemID, M.MColorID AS ColorID,
         CONVERT(nvarchar(50), M.MItemSize) AS ItemSize, ISNULL(NULLIF(T.StoreID, ''), M.StoreID) AS StoreID, T.InvQty, T.VolQty, T.Remarks, T.iRow,
         I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     FROM PM_tblProductionOrderMTmp T INNER JOIN PM_tblProductionOrderM M ON M.RowID = T.RowID LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID
@@ -2383,7 +2383,7 @@ AS
 GO
 CREATE PROCEDURE PM_spProductionTransferDetail_PM @PMMRowID nvarchar(50), @PMFRowID nvarchar(50) = ''
 AS
-    SELECT NEWID() AS RowID, M.MRowID AS PMMRowID, M.PMFRowID, M.MItemID AS ItemID, M.MColorID AS ColorID, CONVERT(nvarchar(50), M.MItemSize) AS ItemSize,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, M.MRowID AS PMMRowID, M.PMFRowID, M.MItemID AS ItemID, M.MColorID AS ColorID, CONVERT(nvarchar(50), M.MItemSize) AS ItemSize,
         M.StoreID, M.InvQty, M.Remarks, M.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     FROM PM_tblProductionOrderM M LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID
     WHERE (M.MRowID = @PMMRowID) AND (ISNULL(@PMFRowID, '') = '' OR M.PMFRowID = @PMFRowID) ORDER BY M.iRow
@@ -2422,7 +2422,7 @@ AS
 GO
 CREATE PROCEDURE PM_spProductionMachineDetail_PM @SessionID nvarchar(50)
 AS
-    SELECT NEWID() AS RowID, F.MRowID AS PMMRowID, F.RowID AS PMFRowID, G.DocumentID AS PMID, F.FItemID, F.FColorID, F.FItemSize, L.InvQty,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, F.MRowID AS PMMRowID, F.RowID AS PMFRowID, G.DocumentID AS PMID, F.FItemID, F.FColorID, F.FItemSize, L.InvQty,
         ISNULL(F.Date1, G.DocumentDate) AS Date1, ISNULL(F.Date2, G.DocumentDate) AS Date2, CONVERT(decimal(28, 4), 0) AS WorkHour, F.Remarks,
         L.RowID AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     FROM AP_tblItemList L INNER JOIN PM_tblProductionOrderF F ON F.RowID = L.ItemID INNER JOIN PM_tblProductionOrder G ON G.MRowID = F.MRowID
@@ -2533,7 +2533,7 @@ END
 GO
 CREATE PROCEDURE PM_spProductionNormMaterial_CFI @SessionID nvarchar(50)
 AS
-    SELECT NEWID() AS RowID, L.ItemID AS MItemID, L.ColorID AS MColorID, L.ItemSize AS MItemSize, CONVERT(decimal(28, 6), 1) AS Factor, L.InvQty,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, L.ItemID AS MItemID, L.ColorID AS MColorID, L.ItemSize AS MItemSize, CONVERT(decimal(28, 6), 1) AS Factor, L.InvQty,
         L.VolQty, CONVERT(decimal(28, 4), 0) AS InvCost, CONVERT(decimal(28, 4), 0) AS VolCost, CONVERT(decimal(28, 4), 0) AS AmtCost, L.RowID AS iRow,
         I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     FROM AP_tblItemList L LEFT JOIN CF_tblItemList I ON I.ItemID = L.ItemID WHERE (L.SessionID = @SessionID) ORDER BY L.RowID
