@@ -71,4 +71,83 @@ Public Class PMTests
         Assert.Equal(New Decimal() {4D, 5D, 3D}, PM_Calc.Allocate(50D, New Decimal() {4D, 5D, 3D}))
         Assert.Equal(New Decimal() {0D, 0D}, PM_Calc.Allocate(0D, New Decimal() {4D, 5D}))
     End Sub
+    Private Shared Function Lines(ByVal _Cols As String, ByVal ParamArray _Rows()() As Object) As DataTable
+        Dim _dt As New DataTable
+        _dt.Columns.Add("RowID", GetType(String)) : _dt.Columns.Add("iRow", GetType(Integer))
+        For Each _Col As String In _Cols.Split(","c)
+            Dim _Name() As String = _Col.Split(":"c)
+            _dt.Columns.Add(_Name(0), If(_Name.Length > 1, GetType(Decimal), GetType(String)))
+        Next
+        For Each _Row() As Object In _Rows
+            Dim _dr As DataRow = _dt.NewRow
+            _dr("RowID") = Funs.JS_NewID()
+            For c As Integer = 0 To _Row.Length - 1
+                _dr(c + 2) = _Row(c)
+            Next
+            _dt.Rows.Add(_dr)
+        Next
+        _dt.AcceptChanges()
+        Return _dt
+    End Function
+
+    Private Shared Sub SaveDoc(ByVal _SP As String, ByVal _MRowID As String, ByVal _SessionID As String, ByVal _Names() As String, ByVal _Values() As Object)
+        Dim _N As New List(Of String)({"@MRowID", "@SessionID", "@CreatorID"}) : _N.AddRange(_Names)
+        Dim _V As New List(Of Object)({_MRowID, _SessionID, "ADMIN"}) : _V.AddRange(_Values)
+        Assert.True(Data.JS_fExecuteNonQuery(_SP, _N.ToArray, _V.ToArray, True))
+    End Sub
+
+    <Fact>
+    Public Sub ProductionOrder_TakesItsMaterialsFromTheNormAndKeepsItsLines()
+        Dim _Norm As String = Funs.JS_NewID(), _Sess As String = Funs.JS_NewID()
+        Assert.True(PM_Calc.SaveTmp(Lines("MItemID,InvQty:d", New Object() {"NVL-A", 4D}, New Object() {"NVL-B", 1D}), "PM_spProductionNormMaterialTmp_Save", New String() {"MItemID", "InvQty"}, _Sess))
+        SaveDoc("PM_spProductionNorm_Save", _Norm, _Sess, New String() {"@FItemID", "@Factor1"}, New Object() {"TP-N1", 2D})
+
+        Dim _Order As String = Funs.JS_NewID()
+        _Sess = Funs.JS_NewID()
+        Assert.True(PM_Calc.SaveTmp(Lines("FItemID,InvQty:d", New Object() {"TP-N1", 10D}), "PM_spProductionOrderFTmp_Save", New String() {"FItemID", "InvQty"}, _Sess))
+        ' Per two products the norm takes 4 of A and 1 of B: ten products take 20 and 5.
+        Dim _M As DataTable = Data.JS_fReturnDataTable("PM_spProductionOrderM_Calc", New String() {"@SessionID"}, New Object() {_Sess}, True)
+        Assert.Equal(New Decimal() {20D, 5D}, _M.AsEnumerable().Select(Function(r) CDec(r("InvQty"))).ToArray())
+        Assert.True(PM_Calc.SaveTmp(_M, "PM_spProductionOrderMTmp_Save", New String() {"PMFRowID", "MItemID", "InvQty"}, _Sess))
+        SaveDoc("PM_spProductionOrder_Save", _Order, _Sess, New String() {"@DocumentID", "@DocumentDate", "@TransID", "@BranchID"}, New Object() {"LSX-T1", Today, "PM", "CN01"})
+        Assert.Equal(1, Data.JS_fReturnDataTable("PM_spProductionOrderF_Load", New String() {"@MRowID"}, New Object() {_Order}, True).Rows.Count)
+        Assert.Equal(2, Data.JS_fReturnDataTable("PM_spProductionOrderM_Load", New String() {"@MRowID"}, New Object() {_Order}, True).Rows.Count)
+
+        ' A deleted order leaves no lines.
+        Assert.True(Data.JS_fExecuteNonQuery("PM_spProductionOrder_Del", New String() {"@MRowID"}, New Object() {_Order}, True))
+        Assert.Equal(0, Data.JS_fReturnDataTable("PM_spProductionOrderM_Load", New String() {"@MRowID"}, New Object() {_Order}, True).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub FinishedGoods_UseNoMoreMaterialThanWasIssuedAndTheReportSumsTheReceipts()
+        Dim _Order As String = Funs.JS_NewID(), _Sess As String = Funs.JS_NewID()
+        Dim _F As DataTable = Lines("FItemID,InvQty:d", New Object() {"TP-F2", 10D})
+        Assert.True(PM_Calc.SaveTmp(_F, "PM_spProductionOrderFTmp_Save", New String() {"FItemID", "InvQty"}, _Sess))
+        SaveDoc("PM_spProductionOrder_Save", _Order, _Sess, New String() {"@DocumentID", "@DocumentDate", "@TransID", "@BranchID"}, New Object() {"LSX-T2", Today, "PM", "CN01"})
+        Dim _PMF As String = CStr(_F.Rows(0)("RowID"))
+
+        ' Five products use 6 of a material of which only 4 were issued to the order.
+        Dim _PF As String = Funs.JS_NewID()
+        _Sess = Funs.JS_NewID()
+        Assert.True(PM_Calc.SaveTmp(Lines("PMMRowID,PMFRowID,FItemID,InvQty:d", New Object() {_Order, _PMF, "TP-F2", 5D}), "PM_spProductionFinishedFTmp_Save", New String() {"PMMRowID", "PMFRowID", "FItemID", "InvQty"}, _Sess))
+        Assert.True(PM_Calc.SaveTmp(Lines("PMMRowID,MItemID,InvQty:d", New Object() {_Order, "NVL-C", 6D}), "PM_spProductionFinishedMTmp_Save", New String() {"PMMRowID", "MItemID", "InvQty"}, _Sess))
+        Dim _ME As String = Funs.JS_NewID(), _MESess As String = Funs.JS_NewID()
+        Assert.True(PM_Calc.SaveTmp(Lines("PMMRowID,ItemID,InvQty:d", New Object() {_Order, "NVL-C", 4D}), "PM_spProductionMExportDetailTmp_Save", New String() {"PMMRowID", "ItemID", "InvQty"}, _MESess))
+        SaveDoc("PM_spProductionMExport_Save", _ME, _MESess, New String() {"@DocumentID", "@DocumentDate", "@TransID", "@BranchID"}, New Object() {"PX-T2", Today, "ME", "CN01"})
+        Dim _Over As DataTable = Data.JS_fReturnDataTable("PM_spProductionFinishedM_OverME", New String() {"@MRowID", "@SessionID"}, New Object() {_PF, _Sess}, True)
+        Assert.Equal("NVL-C", CStr(_Over.Rows.Cast(Of DataRow).Single()("ItemID")))
+        Assert.Equal(0, Data.JS_fReturnDataTable("PM_spProductionFinishedF_OverPM", New String() {"@MRowID", "@SessionID"}, New Object() {_PF, _Sess}, True).Rows.Count)
+        SaveDoc("PM_spProductionFinished_Save", _PF, _Sess, New String() {"@DocumentID", "@DocumentDate", "@TransID", "@BranchID"}, New Object() {"PF-T2a", Today, "PF", "CN01"})
+
+        ' A second receipt of 4: 9 of the 10 received, 1 left; the report has both receipts.
+        Dim _PF2 As String = Funs.JS_NewID()
+        _Sess = Funs.JS_NewID()
+        Assert.True(PM_Calc.SaveTmp(Lines("PMMRowID,PMFRowID,FItemID,InvQty:d", New Object() {_Order, _PMF, "TP-F2", 4D}), "PM_spProductionFinishedFTmp_Save", New String() {"PMMRowID", "PMFRowID", "FItemID", "InvQty"}, _Sess))
+        SaveDoc("PM_spProductionFinished_Save", _PF2, _Sess, New String() {"@DocumentID", "@DocumentDate", "@TransID", "@BranchID"}, New Object() {"PF-T2b", Today, "PF", "CN01"})
+        Assert.True(Data.JS_fExecuteNonQuery("PM_rptProductionBalance", New String() {"@Date1", "@Date2", "@PMID", "@OutputName"}, New Object() {Today, Today, "LSX-T2", "PMT"}, True))
+        Dim _Bal As DataRow = Data.JS_fReturnDataTable("SELECT * FROM [zPMT_PM_tmpProductionBalance]", False).Rows(0)
+        Assert.Equal(9D, CDec(_Bal("InvQtyPF")))
+        Assert.Equal(1D, CDec(_Bal("InvQtyBal")))
+    End Sub
+
 End Class
