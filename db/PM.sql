@@ -2798,28 +2798,6 @@ BEGIN
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @FItemID nvarchar(50), @CreatorID nvarchar(50)', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @FItemID = @FItemID, @CreatorID = @CreatorID
 END
 GO
--- Sales order lines from @Date1 to @Date2 with what plans, orders and receipts took of them (PMS03).
-CREATE PROCEDURE PM_rptProductionSOF @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
-    @SOID nvarchar(50) = '', @ObjectID nvarchar(50) = '', @CreatorID nvarchar(50) = '', @ItemID nvarchar(50) = '',
-    @iOption tinyint = 0, @OutputName nvarchar(100)
-AS
-BEGIN
-    DECLARE @T nvarchar(300), @SQL nvarchar(max)
-    SET @T = 'z' + @OutputName + '_PM_tmpProductionSOF'
-    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
-    SET @SQL = 'SELECT G.DocumentID AS SOID, G.DocumentDate, G.CusObjectID AS ObjectID, D.ItemID, I.ItemName, I.InvUMID, '
-        + 'D.InvQty AS InvQtySO, ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionPlanF X WHERE X.SODRowID = D.RowID), '
-        + '0) AS InvQtyPP, ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionOrderF X WHERE X.SODRowID = D.RowID), 0) AS '
-        + 'InvQtyPM, ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN PM_tblProductionOrderF X '
-        + 'ON X.RowID = R.PMFRowID WHERE X.SODRowID = D.RowID), 0) AS InvQtyPF INTO [' + @T + '] FROM SI_tblSellingOrder G INNER '
-        + 'JOIN SI_tblSellingOrderDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID '
-        + 'WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@SOID, '''') = '''' OR G.DocumentID = @SOID) AND '
-        + '(ISNULL(@ObjectID, '''') = '''' OR G.CusObjectID = @ObjectID) AND (ISNULL(@CreatorID, '''') = '''' OR '
-        + 'G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR D.ItemID = @ItemID) ORDER BY G.DocumentDate, '
-        + 'G.DocumentID, D.iRow'
-    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @SOID nvarchar(50), @ObjectID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @SOID = @SOID, @ObjectID = @ObjectID, @CreatorID = @CreatorID, @ItemID = @ItemID, @iOption = @iOption
-END
-GO
 -- Sales order lines from @Date1 to @Date2 with what plans, orders and receipts took of them (PMS07).
 CREATE PROCEDURE PM_rptProductionSOP @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
     @SOID nvarchar(50) = '', @ObjectID nvarchar(50) = '', @CreatorID nvarchar(50) = '', @ItemID nvarchar(50) = '',
