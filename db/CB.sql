@@ -297,7 +297,8 @@ AS
         @ACode2ID, @ACode3ID, @ACode4ID, @ACode5ID, @InvSeri, @InvNo, @InvDate, @InvName, @InvAddress, @TaxCode, @InvRemarks, @InvMode,
         @IsImpInv, @Remarks, @iRow)
 GO
--- Saves the request (insert or update) with its lines staged under @SessionID; a line's amount is its two parts.
+-- Saves the request (insert or update) with its lines staged under @SessionID; a line's amount is its two parts, and the
+-- empty line the screen keeps last (no debt, no amount) is left out.
 CREATE PROCEDURE CB_spPRRequest_Save @MRowID nvarchar(50), @DocumentID nvarchar(50), @DocumentDate datetime, @RequestDate datetime,
     @MemoVN nvarchar(500), @MemoEG nvarchar(500), @OrglID nvarchar(10), @OrglRate decimal(28, 4), @ObjectID nvarchar(50),
     @ProfileID nvarchar(50), @BranchID nvarchar(50), @TransID nvarchar(50), @PRTypeID nvarchar(50), @Payer nvarchar(250),
@@ -329,7 +330,7 @@ BEGIN
         T.ACode1ID, T.ACode2ID, T.ACode3ID, T.ACode4ID, T.ACode5ID, T.InvSeri, T.InvNo, T.InvDate, T.InvName, T.InvAddress, T.TaxCode,
         T.InvRemarks, T.InvMode, ISNULL(T.IsImpInv, 0), T.Remarks, T.iRow
     FROM CB_tblPRRequestDetailTmp T LEFT JOIN DM_tblDebtList L ON L.DebtID = T.DebtID
-    WHERE T.SessionID = @SessionID
+    WHERE (T.SessionID = @SessionID) AND (ISNULL(T.DebtID, '') <> '' OR ISNULL(T.BaseAmt1, 0) + ISNULL(T.BaseAmt2, 0) <> 0)
     DELETE FROM CB_tblPRRequestDetailTmp WHERE SessionID = @SessionID
     EXEC GJ_spJournalEntry_Post @MRowID, @DocumentDate, @DocumentDate, 0
 END
