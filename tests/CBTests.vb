@@ -95,17 +95,22 @@ Public Class CBTests
         Data.JS_fExecuteNonQuery("DM_spDebtBalList_Save", {"@SessionID", "@DebtID", "@Memo"}, {_Session, "BUY1", "Trả"}, True)
         Dim _Line As DataRow = Data.JS_fReturnDataTable("CB_spPRRequestDetail_DEBT", {"@TransID", "@SessionID"}, {"DP", _Session}, True).Rows(0)
         Assert.Equal(500D, CDec(_Line("BaseAmt1")))
-        Data.JS_fExecuteNonQuery("CB_spPRRequestDetailTmp_Save",
-            {"@SRowID", "@DebtID", "@OrglID", "@OrglRate", "@VATID", "@OrglAmt1", "@BaseAmt1", "@OrglAmt2", "@BaseAmt2", "@JobID", "@CostID", "@ACode1ID",
-             "@ACode2ID", "@ACode3ID", "@ACode4ID", "@ACode5ID", "@InvSeri", "@InvNo", "@InvDate", "@InvName", "@InvAddress", "@TaxCode", "@InvRemarks",
-             "@InvMode", "@IsImpInv", "@Remarks", "@iRow", "@SessionID"},
-            {"DPL1", "BUY1", "VND", 1D, "", 500D, 500D, 0D, 0D, "", "", "", "", "", "", "", "", "", DBNull.Value, "", "", "", "", "", False, "", 1, _Session}, True)
+        ' The screen keeps an empty line last; the save leaves it out.
+        For Each _Staged As Object() In {New Object() {"DPL1", "BUY1", 500D, 1}, New Object() {"DPL2", "", 0D, 2}}
+            Data.JS_fExecuteNonQuery("CB_spPRRequestDetailTmp_Save",
+                {"@SRowID", "@DebtID", "@OrglID", "@OrglRate", "@VATID", "@OrglAmt1", "@BaseAmt1", "@OrglAmt2", "@BaseAmt2", "@JobID", "@CostID", "@ACode1ID",
+                 "@ACode2ID", "@ACode3ID", "@ACode4ID", "@ACode5ID", "@InvSeri", "@InvNo", "@InvDate", "@InvName", "@InvAddress", "@TaxCode", "@InvRemarks",
+                 "@InvMode", "@IsImpInv", "@Remarks", "@iRow", "@SessionID"},
+                {_Staged(0), _Staged(1), "VND", 1D, "", _Staged(2), _Staged(2), 0D, 0D, "", "", "", "", "", "", "", "", "", DBNull.Value, "", "", "", "", "", False, "",
+                 _Staged(3), _Session}, True)
+        Next
         Assert.True(Data.JS_fExecuteNonQuery("CB_spPRRequest_Save",
             {"@MRowID", "@DocumentID", "@DocumentDate", "@RequestDate", "@MemoVN", "@MemoEG", "@OrglID", "@OrglRate", "@ObjectID", "@ProfileID",
              "@BranchID", "@TransID", "@PRTypeID", "@Payer", "@OrglAmt", "@BaseAmt", "@VoucherNumber", "@iApp", "@iStatus", "@AutomaticText",
              "@CreatorID", "@iSave", "@SessionID"},
             {"DP1", "DP1", #12/4/2026#, #12/5/2026#, "Đề nghị", "", "VND", 1D, "NCC1", "", "CN01", "DP", "", "", 500D, 500D, "", 2, 0, "", "ADMIN", 2, _Session}, True))
         Assert.True(CBool(Data.JS_fReturn1Value("SELECT IsHadDRP FROM DM_tblDebtList WHERE DebtID='BUY1'", False)))
+        Assert.Equal("1", Data.JS_fReturn1Value("SELECT COUNT(*) FROM CB_tblPRRequestDetail WHERE MRowID='DP1'", True).ToString)
         ' A first payment of 200 leaves 300 of the request to pay; paying that closes it.
         Voucher("PV1", "PV", #12/6/2026#, "1111", "VND", 1D, "331", "NCC1", "BUY1", 200D, "DP1", "DPL1")
         Dim _Picked As String = Funs.JS_NewID()
