@@ -1566,11 +1566,11 @@ CREATE PROCEDURE AP_spItemDetailBal_Del @SessionID nvarchar(50)
 AS
     EXEC AP_spItemList_Del @SessionID
 GO
--- A receipt's confirmation (014 IM_frmImportConfirm) counts the receipt's own lines.
+-- A receipt's confirmation (014 IM_frmImportConfirm) takes its lines into the store, so it leaves no line short.
 CREATE PROCEDURE AP_spItemDetailBal_BalCheck @SessionID nvarchar(50), @BranchID nvarchar(50) = '', @MRowID nvarchar(50) = '', @iData tinyint = 0
 AS
 BEGIN
-    IF EXISTS (SELECT 1 FROM IV_vwInventoryMove WHERE MRowID = @MRowID AND TransID IN ('II', 'TI')) SET @MRowID = ''
+    IF EXISTS (SELECT 1 FROM IV_vwInventoryMove WHERE MRowID = @MRowID AND TransID IN ('II', 'TI')) SET @SessionID = ''
     EXEC AP_spItemList_BalCheck @SessionID, @BranchID, @MRowID, @iData
 END
 GO

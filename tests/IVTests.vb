@@ -113,4 +113,47 @@ Public Class IVTests
             Assert.NotEqual("", _dgv.Item("Factor", 0).ErrorText)
         End Using
     End Sub
+    ''' <summary>
+    ''' A receipt or issue of one line saved as its screen saves it: the line staged under a session, then the voucher.
+    ''' </summary>
+    Private Shared Sub Voucher(ByVal _TransID As String, ByVal _Date As Date, ByVal _ItemID As String, ByVal _Qty As Decimal, ByVal _Cost As Decimal)
+        Dim _Session As String = JS_NewID()
+        Data.JS_fExecuteNonQuery("IV_spIEInventoryDetailTmp_Save", {"@SRowID", "@SOMRowID", "@PPMRowID", "@PMMRowID", "@PMFRowID", "@ItemID", "@ColorID",
+            "@ItemSize", "@StoreID", "@LocationID", "@Factor", "@InvQty", "@VolQty", "@PkgQty", "@InvCost", "@VolCost", "@CostAmt", "@InvAcctID", "@OffAcctID",
+            "@JobID", "@CostID", "@ACode1ID", "@ACode2ID", "@ACode3ID", "@ACode4ID", "@ACode5ID", "@Remarks", "@iRow", "@SessionID"},
+            {JS_NewID(), "", "", "", "", _ItemID, "", 0, "K25", "", 1D, _Qty, _Qty, 0D, _Cost, _Cost, _Qty * _Cost, "156", "331", "", "", "", "", "", "", "", "", 0, _Session}, True)
+        Data.JS_fExecuteNonQuery("IV_spIEInventory_Save", {"@MRowID", "@DocumentID", "@DocumentDate", "@MemoVN", "@MemoEG", "@OrglID", "@ObjectID", "@ProfileID",
+            "@BranchID", "@TransID", "@TransporterID", "@IRSMRowID", "@DevName", "@DevAddress", "@DevShipper", "@DevReceiver", "@DevTruck", "@DevDriver", "@iData",
+            "@iApp", "@iStatus", "@IsFixedCost", "@AutomaticText", "@SystemID", "@CreatorID", "@iSave", "@SessionID"},
+            {JS_NewID(), _TransID & _ItemID, _Date, _TransID, "", "VND", "", "", "CN01", _TransID, "", "", "", "", "", "", "", "", 1, 2, 0, False, "", "", "ADMIN", 1, _Session}, True)
+    End Sub
+
+    <Fact>
+    Public Sub StockTrial_TotalsTheReceiptAndTheIssueOfTheMonth()
+        Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, StoreID, InvAcctID) VALUES ('T25A', N'Hàng T', 'CAI', 'CAI', 'K25', '156')")
+        Voucher("II", #3/2/2026#, "T25A", 10D, 1000D)
+        Voucher("IE", #3/9/2026#, "T25A", 4D, 1000D)
+        Dim _Session As String = JS_NewID()
+        Data.JS_fExecuteNonQuery("INSERT INTO AP_tblSessionList (SessionID, CFID, CodeID) VALUES (@S, 'BranchID', 'CN01')", {"@S"}, {_Session}, False)
+        Data.JS_fExecuteNonQuery("IV_rptItemStoreTrial", {"@SessionID", "@Date1", "@Date2", "@ItemID", "@iData", "@IsIT", "@iDetail", "@iGroup", "@OutputName"},
+                                 {_Session, #3/1/2026#, #3/31/2026#, "T25A", 1, True, 0, 3, "t25"}, True)
+        Dim _Trial As DataRow = Data.JS_fReturnDataTable("SELECT * FROM [zt25_IV_tmpItemStoreTrial]", False).Rows(0)
+        Assert.Equal(10D, CDec(_Trial("ImpQty")))
+        Assert.Equal(10000D, CDec(_Trial("ImpAmt")))
+        Assert.Equal(4D, CDec(_Trial("ExpQty")))
+        Assert.Equal(6D, CDec(_Trial("EndQty")))
+    End Sub
+
+    <Fact>
+    Public Sub BalanceCheck_RefusesAnIssueBeyondTheStockOfTheStore()
+        Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, StoreID, InvAcctID) VALUES ('T25B', N'Hàng U', 'CAI', 'CAI', 'K25', '156')")
+        Voucher("II", #3/2/2026#, "T25B", 5D, 100D)
+        ' The issue's lines as IV_frmIEInventory's CheckItemBal stages them; 6 are asked of the 5 in store.
+        Dim _Lines As New ALL.AP_ItemList With {.StoreID = "K25", .LocationID = "", .ItemID = "T25B", .ColorID = "", .ItemSize = 0, .InvQty = 6D, .VolQty = 6D}
+        _Lines.RowAdd()
+        _Lines.SessionID = JS_NewID() : _Lines.BranchID = "CN01" : _Lines.MRowID = "" : _Lines.iData = 1
+        _Lines.Save()
+        Dim _Short As DataTable = Data.JS_fReturnDataTable("AP_spItemList_BalCheck", {"@SessionID", "@BranchID", "@MRowID", "@iData"}, {_Lines.SessionID, "CN01", "", 1}, True)
+        Assert.Equal(5D, CDec(_Short.Rows.Cast(Of DataRow)().Single()("BalQty")))
+    End Sub
 End Class

@@ -113,7 +113,7 @@ Friend Class TVNumberEditing
     Protected Overrides Sub OnValueChanged(ByVal eventargs As EventArgs)
         ' Every spin or typed change is pushed straight into the current cell, so this needs a
         ' grid and a current cell to be set.
-        If dataGridViewControl.CurrentCell.Value <> Me.Value Then
+        If Funs.JS_fIsNull(dataGridViewControl.CurrentCell.Value, 0) <> Me.Value Then
             valueIsChanged = True
             dataGridViewControl.CurrentCell.Value = Me.Value
             ' Setting dirty and then clearing it raises the grid's dirty-state notification but
