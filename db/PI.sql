@@ -1426,8 +1426,9 @@ BEGIN
     SET @MRowID = CONVERT(nvarchar(50), NEWID())
     SET @SessionID = CONVERT(nvarchar(50), NEWID())
     SELECT @OrglID = BaseID FROM AP_tblSetup WHERE IsActive = 1
-    SET @DocumentID = @TransID + '-' + @SrcID + '-' + CONVERT(nvarchar(10), 1 + (SELECT COUNT(*) FROM CB_tblPRVoucherDetail WHERE DebtID + RefID = @DebtID + @RefID)
-        + (SELECT COUNT(*) FROM CB_tblPRRequestDetail WHERE DebtID + RefID = @DebtID + @RefID))
+    SET @DocumentID = @TransID + '-' + @SrcID + '-' + CONVERT(nvarchar(10), 1
+        + (SELECT COUNT(*) FROM CB_tblPRVoucherDetail WHERE (@DebtID <> '' AND DebtID = @DebtID) OR (@DebtID = '' AND RefID = @RefID))
+        + (SELECT COUNT(*) FROM CB_tblPRRequestDetail WHERE (@DebtID <> '' AND DebtID = @DebtID) OR (@DebtID = '' AND RefID = @RefID)))
     -- Through the cash part's own saves, which post the voucher and leave the debt's balance as the ledger gives it.
     IF @TransID = 'DP'
     BEGIN
