@@ -1221,3 +1221,16 @@ AS
     WHERE (J.BranchID LIKE @BranchID) AND (ISNULL(J.DepartmentID, '') LIKE @DepartmentID) AND (E.QuitID <> 'Q03')
     ORDER BY E.EmployeeID
 GO
+-- The pregnancy screen's print (HR_clsPregnant.DataPrint): the employee's pregnancy and its check-ups with their alert dates.
+CREATE PROCEDURE HR_spPregnant_Prt @MRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT E.EmployeeID, E.EmployeeName, P.PeriodID, P.FetusDate, P.Memo, D.PregnantID, D.PregnantText, D.AlertStep, D.AlertDate
+    INTO #rpt
+    FROM HR_tblPregnant P INNER JOIN HR_tblEmployeeList E ON E.EmpRowID = P.EmpRowID
+        LEFT JOIN HR_tblPregnantDetail D ON D.MRowID = P.MRowID
+    WHERE P.MRowID = @MRowID
+    ORDER BY D.AlertDate
+    EXEC HR_spReportOut @OutputName, '_HR_tmpPregnant'
+END
+GO

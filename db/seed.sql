@@ -7623,3 +7623,7 @@ GO
 INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
     ('HRECS', 'Contents', N'Nội dung', 500, 1, 0, 0, NULL, 10)
 GO
+-- The pregnancy screen's print (HRP) in the plain layout of the HR reports.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'HR.HRP', 'HRP', N'Quản lý thai sản', 'HR', 'HR_List.frx', 1, FileSource, 0 FROM AP_tblFastReportList WHERE RowID = 'HR.RE1'
+GO

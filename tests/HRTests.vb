@@ -40,8 +40,8 @@ End Class
 
 ''' <summary>
 ''' 020_CyvotorHR's employee records against the SQL Server stand-in, through the screens' own handlers: an employee saved
-''' with the job of its fields' tabs, a salary decision saved and read back by its dialog, and the HR reports'
-''' employees of the session with the decision in force.
+''' with the job of its fields' tabs, a salary decision saved and read back by its dialog, the HR reports'
+''' employees of the session with the decision in force, and pregnancies saved with their check-ups.
 ''' </summary>
 Public Class HREmployeeTests
     Implements IClassFixture(Of SqlServerFixture), IDisposable
@@ -146,5 +146,42 @@ Public Class HREmployeeTests
         Assert.Equal({"R02"}, _Report("HR_rptEmployeeInsur", {"@iOption"}, {2}, "_HR_tmpEmployeeInsur"))
         Assert.Equal({"R01"}, _Report("HR_rptEmployeeDueSalary", {"@DueDate"}, {#1/1/2026#}, "_HR_tmpEmployeeDueSalary"))
         Assert.Empty(_Report("HR_rptEmployeeDueSalary", {"@DueDate"}, {#12/31/2025#}, "_HR_tmpEmployeeDueSalary"))
+    End Sub
+
+    <Fact>
+    Public Sub Pregnancy_IsSavedWithItsCheckUpsAndAnEditKeepsItsOwnDate()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO HC_tblPregnantList (PregnantID, PregnantText, AlertStep) VALUES ('P1', N'Khám lần 1', 30); " &
+            "INSERT INTO HR_tblEmployeeList (EmpRowID, JobRowID, EmployeeID, EmployeeName, Gender, EnterDate) VALUES " &
+            "('W1', 'WJ1', 'W01', N'An', 1, '2020-01-01'), ('W2', 'WJ2', 'W02', N'Bình', 1, '2020-01-01'); " &
+            "INSERT INTO HR_tblEmployeeJob (RowID, EmpRowID, BranchID, DepartmentID, BeginDate) VALUES " &
+            "('WJ1', 'W1', 'CN01', 'D01', '2020-01-01'), ('WJ2', 'W2', 'CN01', 'D01', '2020-01-01')"))
+        Dim _Allow As New JS_MenuAllow("HRP")
+        Assert.True(_Allow.Allow())
+        Using _Form As New HR_frmPregnant With {.MenuAllow = _Allow}
+            _Form.Show()
+            Press(_Form, "Me_Activated")
+            Dim _List As HR_clsPregnant = _Form.GetType().GetField("_List", Flags).GetValue(_Form)
+            ' The fields typed are left before the save, so their bindings write them into the list's row.
+            Dim _Save = Sub()
+                            For Each _Bind As Binding In _Form.BindingContext(_List.BindSource).Bindings : _Bind.WriteValue() : Next
+                            Press(_Form, "JS_ActionBarList_SaveClick")
+                        End Sub
+            For Each _Pregnant In {New With {.EmployeeID = "W01", .FetusDate = #12/5/2026#}, New With {.EmployeeID = "W02", .FetusDate = #12/8/2026#}}
+                Press(_Form, "JS_ActionBar1_AddClick")
+                Ctl(_Form, "cmbEmployeeID").Text = _Pregnant.EmployeeID
+                CType(Ctl(_Form, "cldFetusDate"), JS_Date).Value = _Pregnant.FetusDate
+                Press(_Form, "btnGet_Click")
+                _Save()
+            Next
+            ' The first one, edited, is saved again with its own date, not the one last shown.
+            _List.BindSource.Position = 0
+            Press(_Form, "JS_ActionBar1_EditClick")
+            Ctl(_Form, "txtMemo").Text = "Sinh tháng 8"
+            _Save()
+        End Using
+        Dim _Saved = Rows("SELECT E.EmployeeID, P.FetusDate, P.Memo, D.AlertDate FROM HR_tblPregnant P INNER JOIN HR_tblEmployeeList E ON E.EmpRowID = P.EmpRowID " &
+                          "INNER JOIN HR_tblPregnantDetail D ON D.MRowID = P.MRowID ORDER BY E.EmployeeID").Cast(Of DataRow)().
+                          Select(Function(r) String.Join("|", CStr(r(0)), CDate(r(1)).ToString("yyyy-MM-dd"), CStr(r(2)), CDate(r(3)).ToString("yyyy-MM-dd"))).ToArray()
+        Assert.Equal({"W01|2026-12-05|Sinh tháng 8|2027-01-04", "W02|2026-12-08||2027-01-07"}, _Saved)
     End Sub
 End Class

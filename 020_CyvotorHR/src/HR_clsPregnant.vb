@@ -133,6 +133,16 @@ Public Class HR_clsPregnant
         Return rt
     End Function
     Public Sub DataPrint()
+        ' The pregnancy MRowID with its check-ups, in the layout of the menu's ReportID.
+        If Not JS_fExecuteNonQuery("HR_spPregnant_Prt", New String() {"@MRowID", "@OutputName"}, New Object() {MRowID, JS_OutputName}, True) Then Exit Sub
+        Dim r As New JS_MenuRun
+        With r
+            .ReportID = MenuAllow.MenuID
+            .ModuleID = "HR"
+            .CanPrt = MenuAllow.CanPrt
+            .SQL = "SELECT * FROM [z" & JS_OutputName & "_HR_tmpPregnant]"
+        End With
+        FR.MenuFR.JS_MenuFR(r)
     End Sub
 #End Region
 

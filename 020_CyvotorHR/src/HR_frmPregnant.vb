@@ -43,6 +43,7 @@ Public Class HR_frmPregnant
         lblEmpRowID.DataBindings.Add(New Binding("Text", _List.BindSource, "EmpRowID", True))
         cmbEmployeeID.DataBindings.Add(New Binding("Text", _List.BindSource, "EmployeeID", True))
         txtMemo.DataBindings.Add(New Binding("Text", _List.BindSource, "Memo", True))
+        cldFetusDate.DataBindings.Add(New Binding("Value", _List.BindSource, "FetusDate", True))
     End Sub
     Private Sub LockEdit()
         ' Status is 1 when there are rows and 0 when the list is empty.
