@@ -348,12 +348,12 @@ BEGIN
     DROP TABLE #OfferDetail
 END
 GO
--- The gift picker (RM_frmOfferGift): @IsVIP 1 the programme's customers, IsOffered when an offer of the programme gave
--- them a gift already; 0 its gift items.
+-- The gift picker (RM_frmOfferGift): @IsVIP 1 the programme's customers to tick (Selected), IsOffered when an offer of the
+-- programme gave them a gift already; 0 its gift items.
 CREATE PROCEDURE RM_spOfferGift @MRowID nvarchar(50), @IsVIP bit
 AS
     IF @IsVIP = 1
-        SELECT D.VIPRowID, V.VIPMobile, V.VIPName, V.VIPAddress, CONVERT(bit, CASE WHEN EXISTS (SELECT 1 FROM RM_tblOfferDetail X
+        SELECT CONVERT(bit, 0) AS Selected, D.VIPRowID, V.VIPMobile, V.VIPName, V.VIPAddress, CONVERT(bit, CASE WHEN EXISTS (SELECT 1 FROM RM_tblOfferDetail X
             INNER JOIN RM_tblOffer O ON O.MRowID = X.MRowID WHERE O.GiftID = @MRowID AND X.VIPRowID = D.VIPRowID) THEN 1 ELSE 0 END) AS IsOffered,
             D.Remarks
         FROM RM_tblGiftObj D LEFT JOIN RM_tblVIPList V ON V.VIPRowID = D.VIPRowID WHERE D.MRowID = @MRowID ORDER BY V.VIPName

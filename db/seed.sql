@@ -7619,3 +7619,20 @@ FROM AP_tblFastReportList F INNER JOIN (
     UNION ALL SELECT 'FN.1', N'Phiếu mua TSCĐ' UNION ALL SELECT 'FQ.1', N'Phiếu thanh lý TSCĐ' UNION ALL SELECT 'FT.1', N'Phiếu điều chuyển TSCĐ'
     UNION ALL SELECT 'FMP.1', N'Kế hoạch bảo trì' UNION ALL SELECT 'FMP.2', N'Kế hoạch bảo trì đột xuất') V ON F.RowID = 'FA.FAY11'
 GO
+-- The gifts-given screen's lines (ROFD) and its gift picker's customers (ROFS, 017 RM_frmOfferGift, which adds its own
+-- Selected box).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('ROFD', 'VIPRowID', N'VIPRowID', 100, 0, 1, 0, NULL, 1),
+    ('ROFD', 'VIPMobile', N'Điện thoại', 100, 1, 1, 0, NULL, 2),
+    ('ROFD', 'VIPName', N'Khách hàng', 200, 1, 1, 0, NULL, 3),
+    ('ROFD', 'ItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 4),
+    ('ROFD', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 5),
+    ('ROFD', 'InvUMID', N'ĐVT', 60, 1, 1, 0, NULL, 6),
+    ('ROFD', 'Remarks', N'Ghi chú', 200, 1, 0, 0, NULL, 20),
+    ('ROFS', 'Selected', N'', 30, 1, 0, 4, NULL, 5),
+    ('ROFS', 'VIPRowID', N'VIPRowID', 100, 0, 1, 0, NULL, 10),
+    ('ROFS', 'VIPMobile', N'Điện thoại', 100, 1, 1, 0, NULL, 20),
+    ('ROFS', 'VIPName', N'Khách hàng', 200, 1, 1, 0, NULL, 30),
+    ('ROFS', 'VIPAddress', N'Địa chỉ', 200, 1, 1, 0, NULL, 40),
+    ('ROFS', 'IsOffered', N'Đã tặng', 60, 1, 1, 4, NULL, 50)
+GO
