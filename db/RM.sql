@@ -171,10 +171,10 @@ CREATE PROCEDURE RM_spOfferDetail_Load @MRowID nvarchar(50)
 AS
     SELECT D.VIPRowID, V.VIPMobile, V.VIPName, D.ItemID, I.ItemName, I.InvUMID, D.InvQty, D.Remarks FROM RM_tblOfferDetail D LEFT JOIN RM_tblVIPList V ON V.VIPRowID = D.VIPRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID WHERE (D.MRowID = @MRowID) ORDER BY V.VIPName
 GO
--- Items to print barcodes for (RMC); @Where on the item list.
+-- Items to print barcodes for (RMC); @Where on the item list; iPrint, the labels of each, is typed in.
 CREATE PROCEDURE RM_spBarcode @Where nvarchar(max) = ''
 AS
-    EXEC ('SELECT ItemID, ItemName, Barcode, InvUMID, CONVERT(decimal(28, 4), 1) AS InvQty FROM CF_tblItemList' + ISNULL(@Where, '') + ' ORDER BY ItemID')
+    EXEC ('SELECT ItemID, ItemName, Barcode, InvUMID, CONVERT(decimal(28, 4), 1) AS InvQty, 0 AS iPrint FROM CF_tblItemList' + ISNULL(@Where, '') + ' ORDER BY ItemID')
 GO
 -- Bill kinds (RMB): Save as insert or update on the code; Del also drops the kind's user setup.
 CREATE PROCEDURE RM_spRetailList_Save @RetailID nvarchar(50), @RetailName nvarchar(250), @IsLocked bit
