@@ -555,7 +555,7 @@ BEGIN
     DECLARE @T nvarchar(300)
     SET @T = 'z' + @OutputName + '_RM_tmpJournalPR'
     SELECT G.BranchID, G.MRowID, G.TransID, G.DocumentID, G.DocumentDate, G.ShiftID, G.CashAcctID, G.PRTypeID, G.Payer, G.MemoVN, D.ObjectID, O.ObjectName,
-        D.OffAcctID1, D.RefID, CASE WHEN G.TransID = 'PV' THEN 0 ELSE D.BaseAmt END AS ReceiptAmt, CASE WHEN G.TransID = 'PV' THEN D.BaseAmt ELSE 0 END AS PaymentAmt
+        D.OffAcctID1, D.RefID, CASE WHEN G.TransID = 'PV' THEN CONVERT(decimal(28, 4), 0) ELSE D.BaseAmt END AS ReceiptAmt, CASE WHEN G.TransID = 'PV' THEN D.BaseAmt ELSE 0 END AS PaymentAmt
     INTO #JournalPR FROM CB_tblPRVoucher G INNER JOIN CB_tblPRVoucherDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblObjectList O ON O.ObjectID = D.ObjectID
     WHERE (G.TransID IN ('RV', 'PV')) AND (G.iData = @iData) AND (CONVERT(date, G.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2))
         AND (ISNULL(D.ObjectID, '') LIKE ISNULL(NULLIF(@ObjectID, ''), '%'))
