@@ -37,6 +37,14 @@ Public Class FATests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>A report screen's Print, which fills its table and opens the viewer; the viewer is closed again.</summary>
+    Friend Shared Sub Print(ByVal _Form As Form)
+        Press(_Form, "JS_ActionBar1_PrintClick")
+        For Each _Viewer As Form In Application.OpenForms.OfType(Of Cyvotor.FR.FR_frmFRViewer)().ToList()
+            _Viewer.Close()
+        Next
+    End Sub
+
     Friend Shared Function Open(Of T As {JS_Form, New})(ByVal _MenuID As String) As T
         Dim _Form As New T With {.MenuAllow = New JS_MenuAllow(_MenuID)}
         _Form.Show()
@@ -90,7 +98,7 @@ Public Class FATests
 
         Using _Form As FA_rptDepreciation = Open(Of FA_rptDepreciation)("FAY11")
             Periods(_Form)
-            Press(_Form, "JS_ActionBar1_PrintClick")
+            Print(_Form)
         End Using
         Assert.Equal({"TS1 600 100 20 120 480", "TS2 240 0 40 40 200"}, Rows("SELECT CardNo, FAAmt, DepAmt1, DepAmt, DepAmt2, RemainAmt FROM [z" &
             Common.JS_OutputName & "_FA_tmpDepreciation] ORDER BY CardNo"))

@@ -119,7 +119,7 @@ Public Class FMDataTests
 
         Using _Form As FM_rptPlanOverDue = FATests.Open(Of FM_rptPlanOverDue)("FMY04")
             CType(_Form.Controls.Find("AP_PeriodDate1", True)(0), Cyvotor.ALL.AP_PeriodDate).Date2 = #12/15/2026#
-            FATests.Press(_Form, "JS_ActionBar1_PrintClick")
+            FATests.Print(_Form)
         End Using
         ' M01's oil change is 10 days late; its belt change is not due yet, and M02's line is done.
         Assert.Equal({"M01 DAU 10"}, Data.JS_fReturnDataTable("SELECT AssetID, DetailID, OverDays FROM [z" & Common.JS_OutputName &
