@@ -1,49 +1,3 @@
--- CZ: the print screens of documents (007): each fills the scratch table z<OutputName>_CZ_tmp<Document> its screen
--- reads, from the documents listed under @SessionID (AP_DocumentList, CFID MRowID).
-
--- Purchase requests, quotations, purchases and returns: one row a line, with the document's header.
-CREATE PROCEDURE CZ_rptPurchasingRequest @SessionID nvarchar(50), @OutputName nvarchar(100)
-AS
-BEGIN
-    SELECT P.DocumentID, P.DocumentDate, P.BranchID, B.BranchName, P.BuymanID, E.ObjectName AS BuymanName, P.MemoVN, D.iRow, D.ItemID,
-        I.ItemName, I.InvUMID, D.ColorID, D.ItemSize, D.StoreID, D.InvQty, D.Date1, D.Date2, D.Remarks
-    INTO #rpt
-    FROM PI_tblPurchasingRequestDetail D INNER JOIN PI_tblPurchasingRequest P ON P.MRowID = D.MRowID
-        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID LEFT JOIN CF_tblObjectList E ON E.ObjectID = P.BuymanID
-        LEFT JOIN AP_tblBranchList B ON B.BranchID = P.BranchID
-    WHERE P.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
-    ORDER BY P.DocumentID, D.iRow
-    EXEC PI_spReportOut @OutputName, '_CZ_tmpPurchasingRequest'
-END
-GO
-CREATE PROCEDURE CZ_rptPurchasingQuotation @SessionID nvarchar(50), @OutputName nvarchar(100)
-AS
-BEGIN
-    SELECT P.DocumentID, P.DocumentDate, P.ObjectID, O.ObjectName, O.Address, P.OrglID, P.OrglRate, P.MemoVN, D.iRow, D.ItemID, I.ItemName,
-        I.InvUMID, D.ColorID, D.ItemSize, D.InvQty, D.InvCost, D.OrglAmtBefDisc, D.BaseAmtBefDisc, D.VATID, D.BaseAmtVAT, D.Remarks
-    INTO #rpt
-    FROM PI_tblPurchasingQuotationDetail D INNER JOIN PI_tblPurchasingQuotation P ON P.MRowID = D.MRowID
-        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID LEFT JOIN CF_tblObjectList O ON O.ObjectID = P.ObjectID
-    WHERE P.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
-    ORDER BY P.DocumentID, D.iRow
-    EXEC PI_spReportOut @OutputName, '_CZ_tmpPurchasingQuotation'
-END
-GO
-CREATE PROCEDURE CZ_rptPurchasingItem @SessionID nvarchar(50), @OutputName nvarchar(100)
-AS
-BEGIN
-    SELECT P.DocumentID, P.DocumentDate, P.TransID, P.ObjectID, O.ObjectName, O.Address, P.InvSeri, P.InvNo, P.InvDate, P.OrglID, P.OrglRate,
-        P.DevShipper, P.DevReceiver, P.MemoVN, P.DebtAcctID, D.iRow, D.POID, D.ItemID, I.ItemName, I.InvUMID, D.ColorID, D.ItemSize, D.StoreID,
-        D.InvAcctID, D.InvQty, D.InvCost, D.OrglAmtBefDisc, D.OrglAmtDisc, D.OrglAmtBefVAT, D.VATID, D.OrglAmtVAT, D.OrglAmtAftVAT,
-        D.BaseAmtBefVAT, D.BaseAmtVAT, D.BaseAmtAftVAT, D.Remarks
-    INTO #rpt
-    FROM PI_tblPurchasingItemDetail D INNER JOIN PI_tblPurchasingItem P ON P.MRowID = D.MRowID
-        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID LEFT JOIN CF_tblObjectList O ON O.ObjectID = P.ObjectID
-    WHERE P.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
-    ORDER BY P.DocumentID, D.iRow
-    EXEC PI_spReportOut @OutputName, '_CZ_tmpPurchasingItem'
-END
-GO
 -- CZ: the order prints (007 CZ screens, 011 UT_clsAutoMail's mailed orders): each fills scratch tables
 -- [z<OutputName>_CZ_tmp...] from the saved orders, which the report layouts then read.
 
@@ -123,6 +77,52 @@ BEGIN
     EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @MRowID
     SET @SQL = 'SELECT MRowID, DocText INTO [' + @T + 'Text] FROM AP_tblDocumentText WHERE MRowID = @MRowID'
     EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @MRowID
+END
+GO
+-- CZ: the print screens of documents (007): each fills the scratch table z<OutputName>_CZ_tmp<Document> its screen
+-- reads, from the documents listed under @SessionID (AP_DocumentList, CFID MRowID).
+
+-- Purchase requests, quotations, purchases and returns: one row a line, with the document's header.
+CREATE PROCEDURE CZ_rptPurchasingRequest @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT P.DocumentID, P.DocumentDate, P.BranchID, B.BranchName, P.BuymanID, E.ObjectName AS BuymanName, P.MemoVN, D.iRow, D.ItemID,
+        I.ItemName, I.InvUMID, D.ColorID, D.ItemSize, D.StoreID, D.InvQty, D.Date1, D.Date2, D.Remarks
+    INTO #rpt
+    FROM PI_tblPurchasingRequestDetail D INNER JOIN PI_tblPurchasingRequest P ON P.MRowID = D.MRowID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID LEFT JOIN CF_tblObjectList E ON E.ObjectID = P.BuymanID
+        LEFT JOIN AP_tblBranchList B ON B.BranchID = P.BranchID
+    WHERE P.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY P.DocumentID, D.iRow
+    EXEC PI_spReportOut @OutputName, '_CZ_tmpPurchasingRequest'
+END
+GO
+CREATE PROCEDURE CZ_rptPurchasingQuotation @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT P.DocumentID, P.DocumentDate, P.ObjectID, O.ObjectName, O.Address, P.OrglID, P.OrglRate, P.MemoVN, D.iRow, D.ItemID, I.ItemName,
+        I.InvUMID, D.ColorID, D.ItemSize, D.InvQty, D.InvCost, D.OrglAmtBefDisc, D.BaseAmtBefDisc, D.VATID, D.BaseAmtVAT, D.Remarks
+    INTO #rpt
+    FROM PI_tblPurchasingQuotationDetail D INNER JOIN PI_tblPurchasingQuotation P ON P.MRowID = D.MRowID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID LEFT JOIN CF_tblObjectList O ON O.ObjectID = P.ObjectID
+    WHERE P.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY P.DocumentID, D.iRow
+    EXEC PI_spReportOut @OutputName, '_CZ_tmpPurchasingQuotation'
+END
+GO
+CREATE PROCEDURE CZ_rptPurchasingItem @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT P.DocumentID, P.DocumentDate, P.TransID, P.ObjectID, O.ObjectName, O.Address, P.InvSeri, P.InvNo, P.InvDate, P.OrglID, P.OrglRate,
+        P.DevShipper, P.DevReceiver, P.MemoVN, P.DebtAcctID, D.iRow, D.POID, D.ItemID, I.ItemName, I.InvUMID, D.ColorID, D.ItemSize, D.StoreID,
+        D.InvAcctID, D.InvQty, D.InvCost, D.OrglAmtBefDisc, D.OrglAmtDisc, D.OrglAmtBefVAT, D.VATID, D.OrglAmtVAT, D.OrglAmtAftVAT,
+        D.BaseAmtBefVAT, D.BaseAmtVAT, D.BaseAmtAftVAT, D.Remarks
+    INTO #rpt
+    FROM PI_tblPurchasingItemDetail D INNER JOIN PI_tblPurchasingItem P ON P.MRowID = D.MRowID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID LEFT JOIN CF_tblObjectList O ON O.ObjectID = P.ObjectID
+    WHERE P.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY P.DocumentID, D.iRow
+    EXEC PI_spReportOut @OutputName, '_CZ_tmpPurchasingItem'
 END
 GO
 -- CZ: what the document prints and the shared checks of 021 ALL read.
@@ -347,5 +347,79 @@ BEGIN
         LEFT JOIN AP_tblBranchList B ON B.BranchID = H.BranchID
     WHERE H.MRowID = @MRowID ORDER BY D.AssetID
     EXEC FM_spReportOut @OutputName, '_CZ_tmpRunningHour'
+END
+GO
+-- The journal entries listed under @SessionID (AP_DocumentList, CFID MRowID) for their print (GJ.1): one row a line, with
+-- the entry's header, branch and the names of the line's account and object.
+CREATE PROCEDURE CZ_rptGeneralEntry @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, B.BranchName, G.ObjectID, O.ObjectName, G.MemoVN, G.MemoEG,
+        D.iRow, D.AccountID, A.AccountName, D.OffsetID, D.ObjectID AS DObjectID, P.ObjectName AS DObjectName, D.Debit, D.Credit, D.Remarks
+    INTO #R
+    FROM GJ_tblJournalEntry G INNER JOIN GJ_tblJournalEntryDetail D ON D.MRowID = G.MRowID
+        LEFT JOIN CF_tblAccountList A ON A.AccountID = D.AccountID LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID
+        LEFT JOIN CF_tblObjectList P ON P.ObjectID = D.ObjectID LEFT JOIN AP_tblBranchList B ON B.BranchID = G.BranchID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    EXEC GJ_spReportOut @OutputName, '_CZ_tmpGeneralEntry'
+END
+GO
+-- The receipt and payment vouchers listed under @SessionID for their print (RV.1, BR.1, PV.1, BP.1): one row a line, with
+-- the voucher's header, its object and cash account.
+CREATE PROCEDURE CZ_rptCashVoucher @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT V.MRowID, V.DocumentID, V.DocumentDate, V.TransID, V.BranchID, B.BranchName, V.ObjectID, O.ObjectName, O.Address, V.Payer,
+        V.MemoVN, V.CashAcctID, V.OrglID, V.OrglRate, V.OrglAmt AS DocOrglAmt, V.BaseAmt AS DocBaseAmt, V.VoucherCount, D.iRow, D.OffAcctID1,
+        D.RefID, D.OrglAmt, D.BaseAmt, D.Remarks
+    INTO #R
+    FROM CB_tblPRVoucher V INNER JOIN CB_tblPRVoucherDetail D ON D.MRowID = V.MRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = V.ObjectID LEFT JOIN AP_tblBranchList B ON B.BranchID = V.BranchID
+    WHERE V.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY V.DocumentID, D.iRow
+    EXEC GJ_spReportOut @OutputName, '_CZ_tmpCashVoucher'
+END
+GO
+-- The retail bills listed under @SessionID (AP_DocumentList, CFID MRowID; 017 RM_frmSellingItem's bill prints), one row
+-- per line with the bill's customer, loyal customer, payment and change.
+CREATE PROCEDURE CZ_rptRetailBill @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300)
+    SET @T = 'z' + @OutputName + '_CZ_tmpRetailBill'
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.BranchID, B.BranchName, B.BranchAddress, G.ShiftID, G.RetailID, G.CreatorID, G.MemoVN,
+        G.CusObjectID, G.InvName, G.InvAddress, G.TaxCode, V.VIPMobile, V.VIPName, G.BasePayAmt, G.BaseChangeAmt, D.iRow, D.ItemID, I.ItemName,
+        I.InvUMID, D.ItemSeri, D.InvQty, D.InvUnit, D.BaseAmtBefDisc, D.DiscPercent, D.BaseAmtDisc, D.VATID, D.BaseAmtBefVAT, D.BaseAmtVAT, D.BaseAmtAftVAT
+    INTO #Bill FROM SI_tblSellingItem G INNER JOIN SI_tblSellingItemDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        LEFT JOIN RM_tblVIPList V ON V.VIPRowID = G.VIPRowID LEFT JOIN AP_tblBranchList B ON B.BranchID = G.BranchID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    EXEC ('SELECT * INTO [' + @T + '] FROM #Bill ORDER BY DocumentID, iRow')
+    DROP TABLE #Bill
+END
+GO
+-- A machine schedule @MRowID for its print (CZ_frmProductionMP): its header and object ([z<OutputName>_CZ_tmpProductionMP]),
+-- its order lines (...1) and the materials of those lines in the share scheduled (...2).
+CREATE PROCEDURE CZ_rptProductionMP @MRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_CZ_tmpProductionMP'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    EXEC ('DROP TABLE IF EXISTS [' + @T + '1]')
+    EXEC ('DROP TABLE IF EXISTS [' + @T + '2]')
+    SET @SQL = 'SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.BranchID, G.MemoVN, G.ObjectID, O.ObjectName, G.StageID, G.FactoryID, G.MachineID '
+        + 'INTO [' + @T + '] FROM PM_tblProductionMachine G LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID WHERE G.MRowID = @MRowID'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @MRowID
+    SET @SQL = 'SELECT D.MRowID, D.iRow, P.DocumentID AS PMID, D.FItemID, I.ItemName, I.InvUMID, D.FColorID, D.FItemSize, D.InvQty, D.Date1, D.Date2, '
+        + 'D.WorkHour, D.Remarks INTO [' + @T + '1] FROM PM_tblProductionMachineDetail D LEFT JOIN PM_tblProductionOrder P ON P.MRowID = D.PMMRowID '
+        + 'LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID WHERE D.MRowID = @MRowID ORDER BY D.iRow'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @MRowID
+    SET @SQL = 'SELECT D.MRowID, M.MItemID, I.ItemName, I.InvUMID, M.MColorID, M.MItemSize, SUM(M.InvQty * D.InvQty / F.InvQty) AS InvQty '
+        + 'INTO [' + @T + '2] FROM PM_tblProductionMachineDetail D INNER JOIN PM_tblProductionOrderF F ON F.RowID = D.PMFRowID AND F.InvQty <> 0 '
+        + 'INNER JOIN PM_tblProductionOrderM M ON M.PMFRowID = F.RowID LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID WHERE D.MRowID = @MRowID '
+        + 'GROUP BY D.MRowID, M.MItemID, I.ItemName, I.InvUMID, M.MColorID, M.MItemSize'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @MRowID
 END
 GO

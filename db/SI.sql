@@ -1284,7 +1284,7 @@ GO
 -- id (IV_tblIEInventory IE or II, SystemID the sales TransID, read-only in IV), and its journal entry: debt against
 -- sales, discount and VAT, cost against stock (a return the other way round). The deliveries are those whose MRowID is
 -- LIKE @MRowID and dated @Date1..@Date2 when given (GJ_frmRePost and the ledger's re-post: '%' and the range); @iPost 0
--- takes their postings away.
+-- takes their postings away. The entries then post as GJ_spJournalEntry_Post posts them (debts and their balances).
 CREATE PROCEDURE SI_spSellingItem_Post @MRowID nvarchar(50) = '%', @Date1 datetime = NULL, @Date2 datetime = NULL, @iPost tinyint = 1
 AS
 BEGIN
@@ -1313,27 +1313,29 @@ BEGIN
         LEFT(AutomaticText, 50), iData, iApp, iStatus, CreatorID
     FROM SI_tblSellingItem WHERE MRowID IN (SELECT MRowID FROM #SI) AND ISNULL(DocumentID, '') <> ''
     SELECT D.MRowID, D.iRow, CASE WHEN G.IsST = 1 THEN 0 ELSE 1 END AS F, G.DebtAcctID, G.VATAcctID, D.SaleAcctID, D.DiscAcctID, D.CostAcctID,
-        D.InvAcctID, D.BaseAmtBefDisc, D.BaseAmtDisc, D.BaseAmtVAT, D.AmtCost
+        D.InvAcctID, D.BaseAmtBefDisc, D.BaseAmtDisc, D.BaseAmtVAT, D.AmtCost, D.OrglAmtBefDisc, D.OrglAmtDisc, D.OrglAmtVAT
     INTO #GJ
     FROM SI_tblSellingItemDetail D INNER JOIN SI_tblSellingItem G ON G.MRowID = D.MRowID WHERE D.MRowID IN (SELECT MRowID FROM #SI)
     INSERT INTO GJ_tblJournalEntryDetail (RowID, MRowID, AccountID, OffsetID, ObjectID, Debit, Credit, JobID, CostID, ACode1ID, ACode2ID, ACode3ID,
-        ACode4ID, ACode5ID, MemoVN, iRow)
+        ACode4ID, ACode5ID, MemoVN, iRow, OrglID, OrglDebit, OrglCredit)
     SELECT CONVERT(nvarchar(50), NEWID()), E.MRowID, CASE WHEN E.iSide = 0 THEN E.DrAcctID ELSE E.CrAcctID END,
         CASE WHEN E.iSide = 0 THEN E.CrAcctID ELSE E.DrAcctID END, G.InvObjectID, CASE WHEN E.iSide = 0 THEN E.Amt ELSE 0 END,
-        CASE WHEN E.iSide = 1 THEN E.Amt ELSE 0 END, G.JobID, G.CostID, G.ACode1ID, G.ACode2ID, G.ACode3ID, G.ACode4ID, G.ACode5ID, G.MemoVN, E.iRow
+        CASE WHEN E.iSide = 1 THEN E.Amt ELSE 0 END, G.JobID, G.CostID, G.ACode1ID, G.ACode2ID, G.ACode3ID, G.ACode4ID, G.ACode5ID, G.MemoVN, E.iRow, G.OrglID,
+        CASE WHEN E.iSide = 0 THEN E.OAmt ELSE 0 END, CASE WHEN E.iSide = 1 THEN E.OAmt ELSE 0 END
     FROM (SELECT P.*, S.iSide FROM (
             SELECT MRowID, iRow, CASE WHEN F = 1 THEN DebtAcctID ELSE SaleAcctID END AS DrAcctID,
-                CASE WHEN F = 1 THEN SaleAcctID ELSE DebtAcctID END AS CrAcctID, BaseAmtBefDisc AS Amt FROM #GJ
+                CASE WHEN F = 1 THEN SaleAcctID ELSE DebtAcctID END AS CrAcctID, BaseAmtBefDisc AS Amt, OrglAmtBefDisc AS OAmt FROM #GJ
             UNION ALL SELECT MRowID, iRow, CASE WHEN F = 1 THEN DiscAcctID ELSE DebtAcctID END, CASE WHEN F = 1 THEN DebtAcctID ELSE DiscAcctID END,
-                BaseAmtDisc FROM #GJ
+                BaseAmtDisc, OrglAmtDisc FROM #GJ
             UNION ALL SELECT MRowID, iRow, CASE WHEN F = 1 THEN DebtAcctID ELSE VATAcctID END, CASE WHEN F = 1 THEN VATAcctID ELSE DebtAcctID END,
-                BaseAmtVAT FROM #GJ
+                BaseAmtVAT, OrglAmtVAT FROM #GJ
             UNION ALL SELECT MRowID, iRow, CASE WHEN F = 1 THEN CostAcctID ELSE InvAcctID END, CASE WHEN F = 1 THEN InvAcctID ELSE CostAcctID END,
-                AmtCost FROM #GJ) P
+                AmtCost, AmtCost FROM #GJ) P
         CROSS JOIN (SELECT 0 AS iSide UNION ALL SELECT 1) S) E
         INNER JOIN SI_tblSellingItem G ON G.MRowID = E.MRowID
     WHERE E.Amt <> 0 AND ISNULL(E.DrAcctID, '') <> '' AND ISNULL(E.CrAcctID, '') <> ''
         AND EXISTS (SELECT 1 FROM GJ_tblJournalEntry J WHERE J.MRowID = E.MRowID)
+    EXEC GJ_spJournalEntry_Post @MRowID, @Date1, @Date2, 0
 END
 GO
 -- How far each order is delivered, deliveries less returns: iSODue 0 nothing, 1 in part, 9 in full.
@@ -2685,5 +2687,35 @@ BEGIN
     WHERE V.MRowID IN (SELECT MRowID FROM #H)
     EXEC GJ_spJournalEntry_Write
     IF @iPost = 1 EXEC GJ_spJournalEntry_Post @MRowID, @Date1, @Date2, 0
+END
+GO
+-- A retail bill's takings (017 RM_frmSellingItemRV/PV): the bill with what is left to take (OrglBal: its amount less the
+-- receipts, plus the payments, that name it), and the receipt (RV) or payment (PV) written for it: a cash voucher of one
+-- line against the bill's debt account and customer, which names the bill (RefID).
+CREATE PROCEDURE SI_spSellingItem_CBLoad @MRowID nvarchar(50), @iData tinyint = 1
+AS
+    SELECT G.MRowID, G.BranchID, G.DocumentID, G.DocumentDate, G.InvObjectID, G.InvName, G.MemoVN, G.MemoEG, G.DebtAcctID,
+        (SELECT ISNULL(SUM(D.OrglAmtAftVAT), 0) FROM SI_tblSellingItemDetail D WHERE D.MRowID = G.MRowID)
+        - (SELECT ISNULL(SUM(CASE WHEN C.TransID = 'PV' THEN -X.OrglAmt ELSE X.OrglAmt END), 0) FROM CB_tblPRVoucher C
+            INNER JOIN CB_tblPRVoucherDetail X ON X.MRowID = C.MRowID WHERE X.RefID = G.MRowID) AS OrglBal
+    FROM SI_tblSellingItem G WHERE G.MRowID = @MRowID
+GO
+CREATE PROCEDURE SI_spSellingItem_CB @SIMRowID nvarchar(50), @CBMRowID nvarchar(50), @CBID nvarchar(50), @CBDate datetime, @MemoVN nvarchar(500),
+    @MemoEG nvarchar(500), @CashAcctID nvarchar(50), @PRTypeID nvarchar(50), @Payer nvarchar(250), @OrglID nvarchar(10), @OrglRate decimal(28, 4),
+    @OrglAmt decimal(28, 4), @BaseAmt decimal(28, 4), @TransID nvarchar(50), @ShiftID nvarchar(50), @AutomaticText nvarchar(50), @CreatorID nvarchar(50)
+AS
+BEGIN
+    DECLARE @PeriodID nvarchar(7)
+    SELECT TOP 1 @PeriodID = PeriodID FROM AP_tblPeriodList WHERE @CBDate BETWEEN Date1 AND Date2
+    INSERT INTO CB_tblPRVoucher (MRowID, StampID, DocumentID, DocumentDate, PeriodID, TransID, MemoVN, MemoEG, Payer, ProfileID, BranchID, ObjectID, PRTypeID,
+        CashAcctID, ShiftID, OrglID, OrglRate, OrglAmt, BaseAmt, AutomaticText, iData, CreatorID)
+    SELECT @CBMRowID, NEWID(), @CBID, @CBDate, @PeriodID, @TransID, @MemoVN, @MemoEG, @Payer, G.ProfileID, G.BranchID, G.CusObjectID, @PRTypeID,
+        @CashAcctID, @ShiftID, @OrglID, ISNULL(@OrglRate, 1), ISNULL(@OrglAmt, 0), ISNULL(@BaseAmt, 0), @AutomaticText, G.iData, @CreatorID
+    FROM SI_tblSellingItem G WHERE G.MRowID = @SIMRowID
+    INSERT INTO CB_tblPRVoucherDetail (RowID, MRowID, OffAcctID1, ObjectID, RefID, OrglID, OrglRate, OrglAmt1, BaseAmt1, OrglAmt, BaseAmt, JobID,
+        InvNo, InvDate, InvName, Remarks, iRow)
+    SELECT NEWID(), @CBMRowID, G.DebtAcctID, G.CusObjectID, @SIMRowID, @OrglID, ISNULL(@OrglRate, 1), ISNULL(@OrglAmt, 0), ISNULL(@BaseAmt, 0),
+        ISNULL(@OrglAmt, 0), ISNULL(@BaseAmt, 0), G.JobID, G.DocumentID, G.DocumentDate, G.InvName, @MemoVN, 1
+    FROM SI_tblSellingItem G WHERE G.MRowID = @SIMRowID
 END
 GO
