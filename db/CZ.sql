@@ -373,3 +373,43 @@ BEGIN
     EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @MRowID
 END
 GO
+-- The production (PM) and processing (OM) orders listed under @SessionID (AP_tblSessionList, CFID MRowID) for their
+-- print, one row a product line with its order's header, into [z<OutputName>_CZ_tmpProductionPM] / [..._CZ_tmpProcessingOM];
+-- the finished goods and returns (PF, OF, OT) likewise into [..._CZ_tmpProductionPF].
+CREATE PROCEDURE CZ_rptProductionPM @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_CZ_tmpProductionPM'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.MemoVN, G.ObjectID, O.ObjectName, O.Address, G.FactoryID, '
+        + 'G.ExecutorID, D.iRow, D.FItemID, I.ItemName, I.InvUMID, D.FColorID, D.FItemSize, D.StoreID, D.InvQty, D.VolQty, D.InvUnit, D.BaseAmtBefVAT, '
+        + 'D.Date1, D.Date2, D.Remarks INTO [' + @T + '] FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderF D ON D.MRowID = G.MRowID '
+        + 'LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID '
+        + 'WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''MRowID'') ORDER BY G.DocumentID, D.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
+END
+GO
+CREATE PROCEDURE CZ_rptProcessingOM @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    EXEC CZ_rptProductionPM @SessionID, @OutputName
+    EXEC ('DROP TABLE IF EXISTS [z' + @OutputName + '_CZ_tmpProcessingOM]')
+    EXEC ('SELECT * INTO [z' + @OutputName + '_CZ_tmpProcessingOM] FROM [z' + @OutputName + '_CZ_tmpProductionPM]')
+END
+GO
+CREATE PROCEDURE CZ_rptProductionPF @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_CZ_tmpProductionPF'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.MemoVN, G.ObjectID, O.ObjectName, O.Address, P.DocumentID AS PMID, '
+        + 'D.iRow, D.FItemID, I.ItemName, I.InvUMID, D.FColorID, D.FItemSize, D.StoreID, D.InvQty, D.VolQty, D.InvUnit, D.CostAmt, D.BaseAmtBefVAT, '
+        + 'D.BaseAmtVAT, D.Remarks INTO [' + @T + '] FROM PM_tblProductionFinished G INNER JOIN PM_tblProductionFinishedF D ON D.MRowID = G.MRowID '
+        + 'LEFT JOIN PM_tblProductionOrder P ON P.MRowID = D.PMMRowID LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID '
+        + 'LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID '
+        + 'WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''MRowID'') ORDER BY G.DocumentID, D.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
+END
+GO

@@ -96,7 +96,7 @@ BEGIN
     WHERE MRowID = @MRowID
     DELETE FROM OM_tblProcessingInvoiceDetail WHERE MRowID = @MRowID
     INSERT INTO OM_tblProcessingInvoiceDetail (RowID, MRowID, OFMRowID, OFDRowID, ItemID, ColorID, ItemSize, InvQty, InvUnit, BaseAmtBefVAT, VATID, BaseAmtVAT, Remarks, iRow)
-    SELECT RowID, @MRowID, OFMRowID, OFDRowID, ItemID, ColorID, ItemSize, InvQty, InvUnit, BaseAmtBefVAT, VATID, BaseAmtVAT, Remarks, iRow FROM OM_tblProcessingInvoiceDetailTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, OFMRowID, OFDRowID, ItemID, ColorID, ItemSize, InvQty, InvUnit, BaseAmtBefVAT, VATID, BaseAmtVAT, Remarks, iRow FROM OM_tblProcessingInvoiceDetailTmp WHERE SessionID = @SessionID AND ISNULL(ItemID, '') <> ''
     DELETE FROM OM_tblProcessingInvoiceDetailTmp WHERE SessionID = @SessionID
 END
 GO
@@ -120,7 +120,7 @@ BEGIN
     WHERE MRowID = @MRowID
     DELETE FROM OM_tblProcessingPriceDetail WHERE MRowID = @MRowID
     INSERT INTO OM_tblProcessingPriceDetail (RowID, MRowID, ItemID, ColorID, ItemSize, InvQty, InvCost, VolCost, IsVolPrice, Remarks, iRow)
-    SELECT RowID, @MRowID, ItemID, ColorID, ItemSize, InvQty, InvCost, VolCost, IsVolPrice, Remarks, iRow FROM OM_tblProcessingPriceDetailTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, ItemID, ColorID, ItemSize, InvQty, InvCost, VolCost, IsVolPrice, Remarks, iRow FROM OM_tblProcessingPriceDetailTmp WHERE SessionID = @SessionID AND ISNULL(ItemID, '') <> ''
     DELETE FROM OM_tblProcessingPriceDetailTmp WHERE SessionID = @SessionID
 END
 GO

@@ -1150,6 +1150,7 @@ CREATE TABLE PM_tblProductionOrderFTmp (
     iLock int NOT NULL DEFAULT 0
 )
 GO
+-- A product line is of group 1 (TransType 0), a scrap line (IsScrap) of group 2 (TransType 1), as the order's grids split them.
 CREATE PROCEDURE PM_spProductionOrderFTmp_Save @SRowID nvarchar(50) = NULL, @SOMRowID nvarchar(50) = NULL,
     @SODRowID nvarchar(50) = NULL, @PPMRowID nvarchar(50) = NULL, @PPPRowID nvarchar(50) = NULL, @MQMRowID nvarchar(50) = NULL,
     @MQDRowID nvarchar(50) = NULL, @FItemID nvarchar(50) = NULL, @FColorID nvarchar(50) = NULL, @FItemSize int = NULL,
@@ -1161,7 +1162,7 @@ CREATE PROCEDURE PM_spProductionOrderFTmp_Save @SRowID nvarchar(50) = NULL, @SOM
     @SessionID nvarchar(50)
 AS
     INSERT INTO PM_tblProductionOrderFTmp (SessionID, RowID, SOMRowID, SODRowID, PPMRowID, PPPRowID, MQMRowID, MQDRowID, FItemID, FColorID, FItemSize, StoreID, Date1, Date2, Factor, ScrapPer, InvQty, VolQty, InvUnit, VolUnit, VATID, BaseAmtBefVAT, BaseAmtVAT, BaseAmtAftVAT, IsScrap, IsWrap, TransType, iGroup1, Remarks, iRow, iLock)
-    VALUES (@SessionID, ISNULL(NULLIF(@SRowID, ''), NEWID()), @SOMRowID, @SODRowID, @PPMRowID, @PPPRowID, @MQMRowID, @MQDRowID, @FItemID, @FColorID, ISNULL(@FItemSize, 0), @StoreID, @Date1, @Date2, ISNULL(@Factor, 1), ISNULL(@ScrapPer, 0), ISNULL(@InvQty, 0), ISNULL(@VolQty, 0), ISNULL(@InvUnit, 0), ISNULL(@VolUnit, 0), @VATID, ISNULL(@BaseAmtBefVAT, 0), ISNULL(@BaseAmtVAT, 0), ISNULL(@BaseAmtAftVAT, 0), ISNULL(@IsScrap, 0), ISNULL(@IsWrap, 0), ISNULL(@TransType, 0), ISNULL(@iGroup1, 0), @Remarks, ISNULL(@iRow, 0), ISNULL(@iLock, 0))
+    VALUES (@SessionID, ISNULL(NULLIF(@SRowID, ''), NEWID()), @SOMRowID, @SODRowID, @PPMRowID, @PPPRowID, @MQMRowID, @MQDRowID, @FItemID, @FColorID, ISNULL(@FItemSize, 0), @StoreID, @Date1, @Date2, ISNULL(@Factor, 1), ISNULL(@ScrapPer, 0), ISNULL(@InvQty, 0), ISNULL(@VolQty, 0), ISNULL(@InvUnit, 0), ISNULL(@VolUnit, 0), @VATID, ISNULL(@BaseAmtBefVAT, 0), ISNULL(@BaseAmtVAT, 0), ISNULL(@BaseAmtAftVAT, 0), ISNULL(@IsScrap, 0), ISNULL(@IsWrap, 0), ISNULL(@TransType, CASE WHEN @IsScrap = 1 THEN 1 ELSE 0 END), ISNULL(@iGroup1, CASE WHEN @IsScrap = 1 THEN 2 ELSE 1 END), @Remarks, ISNULL(@iRow, 0), ISNULL(@iLock, 0))
 GO
 CREATE TABLE PM_tblProductionOrderMTmp (
     SessionID nvarchar(50) NULL,
@@ -1665,7 +1666,7 @@ BEGIN
     WHERE MRowID = @MRowID
     DELETE FROM PM_tblProductionRequiredF WHERE MRowID = @MRowID
     INSERT INTO PM_tblProductionRequiredF (RowID, MRowID, SOMRowID, SODRowID, PPMRowID, PPPRowID, FItemID, FColorID, FItemSize, StoreID, Date1, Date2, Factor, InvQty, VolQty, IsScrap, Remarks, iRow)
-    SELECT RowID, @MRowID, SOMRowID, SODRowID, PPMRowID, PPPRowID, FItemID, FColorID, FItemSize, StoreID, Date1, Date2, Factor, InvQty, VolQty, IsScrap, Remarks, iRow FROM PM_tblProductionRequiredFTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, SOMRowID, SODRowID, PPMRowID, PPPRowID, FItemID, FColorID, FItemSize, StoreID, Date1, Date2, Factor, InvQty, VolQty, IsScrap, Remarks, iRow FROM PM_tblProductionRequiredFTmp WHERE SessionID = @SessionID AND ISNULL(FItemID, '') <> ''
     DELETE FROM PM_tblProductionRequiredFTmp WHERE SessionID = @SessionID
 END
 GO
@@ -1696,15 +1697,15 @@ BEGIN
     WHERE MRowID = @MRowID
     DELETE FROM PM_tblProductionOrderF WHERE MRowID = @MRowID
     INSERT INTO PM_tblProductionOrderF (RowID, MRowID, SOMRowID, SODRowID, PPMRowID, PPPRowID, MQMRowID, MQDRowID, FItemID, FColorID, FItemSize, StoreID, Date1, Date2, Factor, ScrapPer, InvQty, VolQty, InvUnit, VolUnit, VATID, BaseAmtBefVAT, BaseAmtVAT, BaseAmtAftVAT, IsScrap, IsWrap, TransType, iGroup1, Remarks, iRow, iLock)
-    SELECT RowID, @MRowID, SOMRowID, SODRowID, PPMRowID, PPPRowID, MQMRowID, MQDRowID, FItemID, FColorID, FItemSize, StoreID, Date1, Date2, Factor, ScrapPer, InvQty, VolQty, InvUnit, VolUnit, VATID, BaseAmtBefVAT, BaseAmtVAT, BaseAmtAftVAT, IsScrap, IsWrap, TransType, iGroup1, Remarks, iRow, iLock FROM PM_tblProductionOrderFTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, SOMRowID, SODRowID, PPMRowID, PPPRowID, MQMRowID, MQDRowID, FItemID, FColorID, FItemSize, StoreID, Date1, Date2, Factor, ScrapPer, InvQty, VolQty, InvUnit, VolUnit, VATID, BaseAmtBefVAT, BaseAmtVAT, BaseAmtAftVAT, IsScrap, IsWrap, TransType, iGroup1, Remarks, iRow, iLock FROM PM_tblProductionOrderFTmp WHERE SessionID = @SessionID AND ISNULL(FItemID, '') <> ''
     DELETE FROM PM_tblProductionOrderFTmp WHERE SessionID = @SessionID
     DELETE FROM PM_tblProductionOrderM WHERE MRowID = @MRowID
     INSERT INTO PM_tblProductionOrderM (RowID, MRowID, SOMRowID, PPMRowID, PMFRowID, FItemID, MItemID, MColorID, MItemSize, StoreID, Date1, Date2, Factor, LossPer, InvQty, VolQty, IsWrap, Remarks, iRow)
-    SELECT RowID, @MRowID, SOMRowID, PPMRowID, PMFRowID, FItemID, MItemID, MColorID, MItemSize, StoreID, Date1, Date2, Factor, LossPer, InvQty, VolQty, IsWrap, Remarks, iRow FROM PM_tblProductionOrderMTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, SOMRowID, PPMRowID, PMFRowID, FItemID, MItemID, MColorID, MItemSize, StoreID, Date1, Date2, Factor, LossPer, InvQty, VolQty, IsWrap, Remarks, iRow FROM PM_tblProductionOrderMTmp WHERE SessionID = @SessionID AND ISNULL(MItemID, '') <> ''
     DELETE FROM PM_tblProductionOrderMTmp WHERE SessionID = @SessionID
     DELETE FROM PM_tblProductionOrderJ WHERE MRowID = @MRowID
     INSERT INTO PM_tblProductionOrderJ (RowID, MRowID, StageID, Date1, Date2, InvQty, InvUnit, Amount, Remarks, iRow)
-    SELECT RowID, @MRowID, StageID, Date1, Date2, InvQty, InvUnit, Amount, Remarks, iRow FROM PM_tblProductionOrderJTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, StageID, Date1, Date2, InvQty, InvUnit, Amount, Remarks, iRow FROM PM_tblProductionOrderJTmp WHERE SessionID = @SessionID AND ISNULL(StageID, '') <> ''
     DELETE FROM PM_tblProductionOrderJTmp WHERE SessionID = @SessionID
 END
 GO
@@ -1746,11 +1747,11 @@ BEGIN
     WHERE MRowID = @MRowID
     DELETE FROM PM_tblProductionFinishedF WHERE MRowID = @MRowID
     INSERT INTO PM_tblProductionFinishedF (RowID, MRowID, SOMRowID, PPMRowID, PMMRowID, PMFRowID, PMID, FItemID, FColorID, FItemSize, StoreID, LocationID, Factor, InvQty, VolQty, PkgQty, InvCost, VolCost, CostAmt, InvUnit, VolUnit, VATID, BaseAmtBefVAT, BaseAmtVAT, BaseAmtAftVAT, ExpAcctID, InvAcctID, OffAcctID, IsScrap, IsWrap, IsCost, Remarks, iRow)
-    SELECT RowID, @MRowID, SOMRowID, PPMRowID, PMMRowID, PMFRowID, PMID, FItemID, FColorID, FItemSize, StoreID, LocationID, Factor, InvQty, VolQty, PkgQty, InvCost, VolCost, CostAmt, InvUnit, VolUnit, VATID, BaseAmtBefVAT, BaseAmtVAT, BaseAmtAftVAT, ExpAcctID, InvAcctID, OffAcctID, IsScrap, IsWrap, IsCost, Remarks, iRow FROM PM_tblProductionFinishedFTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, SOMRowID, PPMRowID, PMMRowID, PMFRowID, PMID, FItemID, FColorID, FItemSize, StoreID, LocationID, Factor, InvQty, VolQty, PkgQty, InvCost, VolCost, CostAmt, InvUnit, VolUnit, VATID, BaseAmtBefVAT, BaseAmtVAT, BaseAmtAftVAT, ExpAcctID, InvAcctID, OffAcctID, IsScrap, IsWrap, IsCost, Remarks, iRow FROM PM_tblProductionFinishedFTmp WHERE SessionID = @SessionID AND ISNULL(FItemID, '') <> ''
     DELETE FROM PM_tblProductionFinishedFTmp WHERE SessionID = @SessionID
     DELETE FROM PM_tblProductionFinishedM WHERE MRowID = @MRowID
     INSERT INTO PM_tblProductionFinishedM (RowID, MRowID, SOMRowID, PPMRowID, PMMRowID, PMFRowID, PFFRowID, MItemID, MColorID, MItemSize, StoreID, LocationID, Factor, InvQty, VolQty, PkgQty, InvCost, VolCost, CostAmt, InvAcctID, OffAcctID, IsWrap, Remarks, iRow)
-    SELECT RowID, @MRowID, SOMRowID, PPMRowID, PMMRowID, PMFRowID, PFFRowID, MItemID, MColorID, MItemSize, StoreID, LocationID, Factor, InvQty, VolQty, PkgQty, InvCost, VolCost, CostAmt, InvAcctID, OffAcctID, IsWrap, Remarks, iRow FROM PM_tblProductionFinishedMTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, SOMRowID, PPMRowID, PMMRowID, PMFRowID, PFFRowID, MItemID, MColorID, MItemSize, StoreID, LocationID, Factor, InvQty, VolQty, PkgQty, InvCost, VolCost, CostAmt, InvAcctID, OffAcctID, IsWrap, Remarks, iRow FROM PM_tblProductionFinishedMTmp WHERE SessionID = @SessionID AND ISNULL(MItemID, '') <> ''
     DELETE FROM PM_tblProductionFinishedMTmp WHERE SessionID = @SessionID
     DELETE FROM PM_tblProductionFinishedE WHERE MRowID = @MRowID
     INSERT INTO PM_tblProductionFinishedE (RowID, MRowID, StageID, EmployeeID, MachineID, InvQty, InvUnit, Amount, Remarks, iRow)
@@ -1782,7 +1783,7 @@ BEGIN
     WHERE MRowID = @MRowID
     DELETE FROM PM_tblProductionComparedDetail WHERE MRowID = @MRowID
     INSERT INTO PM_tblProductionComparedDetail (RowID, MRowID, PMMRowID, ItemID, ColorID, ItemSize, InvQty, InvUnit, BaseAmtBefVAT, VATID, BaseAmtVAT, BaseAmtAftVAT, Remarks, iRow)
-    SELECT RowID, @MRowID, PMMRowID, ItemID, ColorID, ItemSize, InvQty, InvUnit, BaseAmtBefVAT, VATID, BaseAmtVAT, BaseAmtAftVAT, Remarks, iRow FROM PM_tblProductionComparedDetailTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, PMMRowID, ItemID, ColorID, ItemSize, InvQty, InvUnit, BaseAmtBefVAT, VATID, BaseAmtVAT, BaseAmtAftVAT, Remarks, iRow FROM PM_tblProductionComparedDetailTmp WHERE SessionID = @SessionID AND ISNULL(ItemID, '') <> ''
     DELETE FROM PM_tblProductionComparedDetailTmp WHERE SessionID = @SessionID
 END
 GO
@@ -1806,7 +1807,7 @@ BEGIN
     WHERE MRowID = @MRowID
     DELETE FROM PM_tblProductionMExportDetail WHERE MRowID = @MRowID
     INSERT INTO PM_tblProductionMExportDetail (RowID, MRowID, PMMRowID, PMDRowID, ItemID, ColorID, ItemSize, StoreID, InvQty, VolQty, Remarks, iRow)
-    SELECT RowID, @MRowID, PMMRowID, PMDRowID, ItemID, ColorID, ItemSize, StoreID, InvQty, VolQty, Remarks, iRow FROM PM_tblProductionMExportDetailTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, PMMRowID, PMDRowID, ItemID, ColorID, ItemSize, StoreID, InvQty, VolQty, Remarks, iRow FROM PM_tblProductionMExportDetailTmp WHERE SessionID = @SessionID AND ISNULL(ItemID, '') <> ''
     DELETE FROM PM_tblProductionMExportDetailTmp WHERE SessionID = @SessionID
 END
 GO
@@ -1830,7 +1831,7 @@ BEGIN
     WHERE MRowID = @MRowID
     DELETE FROM PM_tblProductionMImportDetail WHERE MRowID = @MRowID
     INSERT INTO PM_tblProductionMImportDetail (RowID, MRowID, PMMRowID, PMDRowID, ItemID, ColorID, ItemSize, StoreID, InvQty, VolQty, Remarks, iRow)
-    SELECT RowID, @MRowID, PMMRowID, PMDRowID, ItemID, ColorID, ItemSize, StoreID, InvQty, VolQty, Remarks, iRow FROM PM_tblProductionMImportDetailTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, PMMRowID, PMDRowID, ItemID, ColorID, ItemSize, StoreID, InvQty, VolQty, Remarks, iRow FROM PM_tblProductionMImportDetailTmp WHERE SessionID = @SessionID AND ISNULL(ItemID, '') <> ''
     DELETE FROM PM_tblProductionMImportDetailTmp WHERE SessionID = @SessionID
 END
 GO
@@ -1854,7 +1855,7 @@ BEGIN
     WHERE MRowID = @MRowID
     DELETE FROM PM_tblProductionTransferDetail WHERE MRowID = @MRowID
     INSERT INTO PM_tblProductionTransferDetail (RowID, MRowID, PMMRowID, PMFRowID, ItemID, ColorID, ItemSize, StoreID, InvQty, Remarks, iRow)
-    SELECT RowID, @MRowID, PMMRowID, PMFRowID, ItemID, ColorID, ItemSize, StoreID, InvQty, Remarks, iRow FROM PM_tblProductionTransferDetailTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, PMMRowID, PMFRowID, ItemID, ColorID, ItemSize, StoreID, InvQty, Remarks, iRow FROM PM_tblProductionTransferDetailTmp WHERE SessionID = @SessionID AND ISNULL(ItemID, '') <> ''
     DELETE FROM PM_tblProductionTransferDetailTmp WHERE SessionID = @SessionID
 END
 GO
@@ -1881,15 +1882,15 @@ BEGIN
     WHERE MRowID = @MRowID
     DELETE FROM PM_tblProductionMaterialF WHERE MRowID = @MRowID
     INSERT INTO PM_tblProductionMaterialF (RowID, MRowID, SOMRowID, SODRowID, FItemID, FColorID, FItemSize, Date1, Date2, Factor, InvQty, VolQty, Remarks, iRow)
-    SELECT RowID, @MRowID, SOMRowID, SODRowID, FItemID, FColorID, FItemSize, Date1, Date2, Factor, InvQty, VolQty, Remarks, iRow FROM PM_tblProductionMaterialFTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, SOMRowID, SODRowID, FItemID, FColorID, FItemSize, Date1, Date2, Factor, InvQty, VolQty, Remarks, iRow FROM PM_tblProductionMaterialFTmp WHERE SessionID = @SessionID AND ISNULL(FItemID, '') <> ''
     DELETE FROM PM_tblProductionMaterialFTmp WHERE SessionID = @SessionID
     DELETE FROM PM_tblProductionMaterialP WHERE MRowID = @MRowID
     INSERT INTO PM_tblProductionMaterialP (RowID, MRowID, FItemID, FColorID, FItemSize, Date1, Date2, Factor, InvQtyRQ, VolQtyRQ, InvQtyBA, VolQtyBA, InvQtyRS, VolQtyRS, InvQty, VolQty, iRow)
-    SELECT RowID, @MRowID, FItemID, FColorID, FItemSize, Date1, Date2, Factor, InvQtyRQ, VolQtyRQ, InvQtyBA, VolQtyBA, InvQtyRS, VolQtyRS, InvQty, VolQty, iRow FROM PM_tblProductionMaterialPTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, FItemID, FColorID, FItemSize, Date1, Date2, Factor, InvQtyRQ, VolQtyRQ, InvQtyBA, VolQtyBA, InvQtyRS, VolQtyRS, InvQty, VolQty, iRow FROM PM_tblProductionMaterialPTmp WHERE SessionID = @SessionID AND ISNULL(FItemID, '') <> ''
     DELETE FROM PM_tblProductionMaterialPTmp WHERE SessionID = @SessionID
     DELETE FROM PM_tblProductionMaterialM WHERE MRowID = @MRowID
     INSERT INTO PM_tblProductionMaterialM (RowID, MRowID, MItemID, MColorID, MItemSize, Date1, Date2, Factor, InvQtyDM, VolQtyDM, InvQtyBA, VolQtyBA, InvQty, VolQty, iRow)
-    SELECT RowID, @MRowID, MItemID, MColorID, MItemSize, Date1, Date2, Factor, InvQtyDM, VolQtyDM, InvQtyBA, VolQtyBA, InvQty, VolQty, iRow FROM PM_tblProductionMaterialMTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, MItemID, MColorID, MItemSize, Date1, Date2, Factor, InvQtyDM, VolQtyDM, InvQtyBA, VolQtyBA, InvQty, VolQty, iRow FROM PM_tblProductionMaterialMTmp WHERE SessionID = @SessionID AND ISNULL(MItemID, '') <> ''
     DELETE FROM PM_tblProductionMaterialMTmp WHERE SessionID = @SessionID
 END
 GO
@@ -1918,15 +1919,15 @@ BEGIN
     WHERE MRowID = @MRowID
     DELETE FROM PM_tblProductionPlanF WHERE MRowID = @MRowID
     INSERT INTO PM_tblProductionPlanF (RowID, MRowID, SOMRowID, SODRowID, FItemID, FColorID, FItemSize, Date1, Date2, Factor, InvQty, VolQty, Remarks, iRow)
-    SELECT RowID, @MRowID, SOMRowID, SODRowID, FItemID, FColorID, FItemSize, Date1, Date2, Factor, InvQty, VolQty, Remarks, iRow FROM PM_tblProductionPlanFTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, SOMRowID, SODRowID, FItemID, FColorID, FItemSize, Date1, Date2, Factor, InvQty, VolQty, Remarks, iRow FROM PM_tblProductionPlanFTmp WHERE SessionID = @SessionID AND ISNULL(FItemID, '') <> ''
     DELETE FROM PM_tblProductionPlanFTmp WHERE SessionID = @SessionID
     DELETE FROM PM_tblProductionPlanP WHERE MRowID = @MRowID
     INSERT INTO PM_tblProductionPlanP (RowID, MRowID, FItemID, FColorID, FItemSize, Date1, Date2, Factor, InvQtyRQ, VolQtyRQ, InvQtyBA, VolQtyBA, InvQtyRS, VolQtyRS, InvQty, VolQty, iRow)
-    SELECT RowID, @MRowID, FItemID, FColorID, FItemSize, Date1, Date2, Factor, InvQtyRQ, VolQtyRQ, InvQtyBA, VolQtyBA, InvQtyRS, VolQtyRS, InvQty, VolQty, iRow FROM PM_tblProductionPlanPTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, FItemID, FColorID, FItemSize, Date1, Date2, Factor, InvQtyRQ, VolQtyRQ, InvQtyBA, VolQtyBA, InvQtyRS, VolQtyRS, InvQty, VolQty, iRow FROM PM_tblProductionPlanPTmp WHERE SessionID = @SessionID AND ISNULL(FItemID, '') <> ''
     DELETE FROM PM_tblProductionPlanPTmp WHERE SessionID = @SessionID
     DELETE FROM PM_tblProductionPlanM WHERE MRowID = @MRowID
     INSERT INTO PM_tblProductionPlanM (RowID, MRowID, MItemID, MColorID, MItemSize, Date1, Date2, Factor, InvQty, VolQty, iRow)
-    SELECT RowID, @MRowID, MItemID, MColorID, MItemSize, Date1, Date2, Factor, InvQty, VolQty, iRow FROM PM_tblProductionPlanMTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, MItemID, MColorID, MItemSize, Date1, Date2, Factor, InvQty, VolQty, iRow FROM PM_tblProductionPlanMTmp WHERE SessionID = @SessionID AND ISNULL(MItemID, '') <> ''
     DELETE FROM PM_tblProductionPlanMTmp WHERE SessionID = @SessionID
 END
 GO
@@ -1953,15 +1954,15 @@ BEGIN
     WHERE MRowID = @MRowID
     DELETE FROM PM_tblProductionNormMaterial WHERE MRowID = @MRowID
     INSERT INTO PM_tblProductionNormMaterial (RowID, MRowID, MItemID, MColorID, MItemSize, Factor, InvQty, VolQty, InvCost, VolCost, AmtCost, iRow)
-    SELECT RowID, @MRowID, MItemID, MColorID, MItemSize, Factor, InvQty, VolQty, InvCost, VolCost, AmtCost, iRow FROM PM_tblProductionNormMaterialTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, MItemID, MColorID, MItemSize, Factor, InvQty, VolQty, InvCost, VolCost, AmtCost, iRow FROM PM_tblProductionNormMaterialTmp WHERE SessionID = @SessionID AND ISNULL(MItemID, '') <> ''
     DELETE FROM PM_tblProductionNormMaterialTmp WHERE SessionID = @SessionID
     DELETE FROM PM_tblProductionNormScrap WHERE MRowID = @MRowID
     INSERT INTO PM_tblProductionNormScrap (RowID, MRowID, FItemID, FColorID, FItemSize, InvQty, iRow)
-    SELECT RowID, @MRowID, FItemID, FColorID, FItemSize, InvQty, iRow FROM PM_tblProductionNormScrapTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, FItemID, FColorID, FItemSize, InvQty, iRow FROM PM_tblProductionNormScrapTmp WHERE SessionID = @SessionID AND ISNULL(FItemID, '') <> ''
     DELETE FROM PM_tblProductionNormScrapTmp WHERE SessionID = @SessionID
     DELETE FROM PM_tblProductionNormCost WHERE MRowID = @MRowID
     INSERT INTO PM_tblProductionNormCost (RowID, MRowID, StageID, InvQty, InvUnit, Amount, iRow)
-    SELECT RowID, @MRowID, StageID, InvQty, InvUnit, Amount, iRow FROM PM_tblProductionNormCostTmp WHERE SessionID = @SessionID
+    SELECT RowID, @MRowID, StageID, InvQty, InvUnit, Amount, iRow FROM PM_tblProductionNormCostTmp WHERE SessionID = @SessionID AND ISNULL(StageID, '') <> ''
     DELETE FROM PM_tblProductionNormCostTmp WHERE SessionID = @SessionID
 END
 GO

@@ -7619,3 +7619,17 @@ FROM AP_tblFastReportList F INNER JOIN (
     UNION ALL SELECT 'FN.1', N'Phiếu mua TSCĐ' UNION ALL SELECT 'FQ.1', N'Phiếu thanh lý TSCĐ' UNION ALL SELECT 'FT.1', N'Phiếu điều chuyển TSCĐ'
     UNION ALL SELECT 'FMP.1', N'Kế hoạch bảo trì' UNION ALL SELECT 'FMP.2', N'Kế hoạch bảo trì đột xuất') V ON F.RowID = 'FA.FAY11'
 GO
+-- The quantity columns the production lines' grids compute on (PM_Calc.QtyCalc: InvQty, VolQty) and save.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('PMF', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 170),
+    ('PMF', 'VolQty', N'SL quy đổi', 100, 1, 0, 1, 'Q', 180),
+    ('PMF', 'ScrapPer', N'% phế phẩm', 100, 1, 0, 1, 'P', 190),
+    ('PMF', 'Remarks', N'Ghi chú', 200, 1, 0, 0, NULL, 200),
+    ('PMM', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 150),
+    ('PMM', 'VolQty', N'SL quy đổi', 100, 1, 0, 1, 'Q', 160),
+    ('PMM', 'LossPer', N'% hao hụt', 100, 1, 0, 1, 'P', 170),
+    ('PMM', 'Remarks', N'Ghi chú', 200, 1, 0, 0, NULL, 180),
+    ('PBF', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 140),
+    ('PBF', 'VolQty', N'SL quy đổi', 100, 1, 0, 1, 'Q', 150),
+    ('PNS', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 70)
+GO

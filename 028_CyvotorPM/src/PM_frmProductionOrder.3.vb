@@ -129,7 +129,7 @@ Partial Public Class PM_frmProductionOrder
             .Item("MQDRowID") = ""
             .Item("FColorID") = ""
             .Item("StoreID") = cmbProfileID.ColValue("StoreID1")
-            .Item("IsScrap") = 0
+            .Item("IsScrap") = 0 : .Item("iGroup1") = 1
         End With
     End Sub
 
@@ -219,7 +219,7 @@ Partial Public Class PM_frmProductionOrder
             .Item("StoreID") = cmbProfileID.ColValue("StoreID1")
             ' Rows added from this grid are marked as scrap. Rows added through DataAddRowF start
             ' as non-scrap.
-            .Item("IsScrap") = 1
+            .Item("IsScrap") = 1 : .Item("iGroup1") = 2
         End With
     End Sub
 
