@@ -7649,3 +7649,7 @@ FROM (SELECT 'GJY15' AS MenuID, 0 AS nOpt UNION ALL SELECT 'GJY16', 0 UNION ALL 
         ON (V.nOpt = 0 AND N.n = 0) OR (N.n BETWEEN 1 AND V.nOpt)
     CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
 GO
+-- The salary lines of a labour contract (HR_frmEmployeeContractSub).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('HRECS', 'Contents', N'Nội dung', 500, 1, 0, 0, NULL, 10)
+GO
