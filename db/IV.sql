@@ -2511,19 +2511,19 @@ GO
 CREATE VIEW IV_vwInventoryMove
 AS
     SELECT G.MRowID, G.TransID, G.DocumentDate, G.BranchID, D.StoreID, D.ItemID, ISNULL(D.ColorID, '') AS ColorID,
-        ISNULL(NULLIF(D.ItemSize, ''), '0') AS ItemSize, CASE WHEN G.TransID = 'II' THEN D.InvQty ELSE -D.InvQty END AS InvQty,
+        CONVERT(nvarchar(50), ISNULL(D.ItemSize, 0)) AS ItemSize, CASE WHEN G.TransID = 'II' THEN D.InvQty ELSE -D.InvQty END AS InvQty,
         CASE WHEN G.TransID = 'II' THEN D.VolQty ELSE -D.VolQty END AS VolQty
     FROM IV_tblIEInventory G INNER JOIN IV_tblIEInventoryDetail D ON D.MRowID = G.MRowID
     UNION ALL
-    SELECT G.MRowID, G.TransID, G.DocumentDate, G.BranchID, D.StoreID1, D.ItemID, ISNULL(D.ColorID, ''), ISNULL(NULLIF(D.ItemSize, ''), '0'),
+    SELECT G.MRowID, G.TransID, G.DocumentDate, G.BranchID, D.StoreID1, D.ItemID, ISNULL(D.ColorID, ''), CONVERT(nvarchar(50), ISNULL(D.ItemSize, 0)),
         -D.InvQty, -D.VolQty
     FROM IV_tblTransferItem G INNER JOIN IV_tblTransferItemDetail D ON D.MRowID = G.MRowID WHERE (ISNULL(D.StoreID1, '') <> '')
     UNION ALL
-    SELECT G.MRowID, G.TransID, G.DocumentDate, G.BranchID, D.StoreID2, D.ItemID, ISNULL(D.ColorID, ''), ISNULL(NULLIF(D.ItemSize, ''), '0'),
+    SELECT G.MRowID, G.TransID, G.DocumentDate, G.BranchID, D.StoreID2, D.ItemID, ISNULL(D.ColorID, ''), CONVERT(nvarchar(50), ISNULL(D.ItemSize, 0)),
         D.InvQty, D.VolQty
     FROM IV_tblTransferItem G INNER JOIN IV_tblTransferItemDetail D ON D.MRowID = G.MRowID WHERE (ISNULL(D.StoreID2, '') <> '')
     UNION ALL
-    SELECT G.MRowID, G.TransID, G.DocumentDate, G.BranchID, D.StoreID, D.ItemID, ISNULL(D.ColorID, ''), ISNULL(NULLIF(D.ItemSize, ''), '0'),
+    SELECT G.MRowID, G.TransID, G.DocumentDate, G.BranchID, D.StoreID, D.ItemID, ISNULL(D.ColorID, ''), CONVERT(nvarchar(50), ISNULL(D.ItemSize, 0)),
         CASE WHEN D.IsImport = 1 THEN D.InvQty ELSE -D.InvQty END, CASE WHEN D.IsImport = 1 THEN D.VolQty ELSE -D.VolQty END
     FROM IV_tblCombine G INNER JOIN IV_tblCombineDetail D ON D.MRowID = G.MRowID
 GO

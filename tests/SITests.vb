@@ -159,4 +159,23 @@ Public Class SITests
         Assert.True(Data.JS_fExecuteNonQuery("SI_spSellingItem_Del", {"@MRowID"}, {"SIP-A"}))
         Assert.Equal(0, _Posted().Rows.Count)
     End Sub
+    ''' <summary>
+    ''' A delivery's lines pass the stock check (SI_frmSellingItem.CheckItemBal) while the store holds them: 10 received, 2 pass
+    ''' and 12 are refused.
+    ''' </summary>
+    <Fact>
+    Public Sub SellingItem_LinesPassTheStockCheckWhileTheStoreHoldsThem()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO IV_tblIEInventory (MRowID, DocumentID, DocumentDate, TransID, BranchID) VALUES " &
+            "('SIB-NK', 'SIB-NK', '2026-12-01', 'II', 'CN01'); INSERT INTO IV_tblIEInventoryDetail (RowID, MRowID, ItemID, ColorID, ItemSize, " &
+            "StoreID, InvQty, VolQty, iRow) VALUES ('SIB-NK.1', 'SIB-NK', 'SIB1', 'ZZZ', 0, 'SIBK', 10, 10, 1)"))
+        For Each _Qty As Decimal In {2D, 12D}
+            Dim _List As New Cyvotor.ALL.AP_ItemList With {.StoreID = "SIBK", .ItemID = "SIB1", .ColorID = "ZZZ", .InvQty = _Qty, .VolQty = _Qty}
+            _List.RowAdd()
+            _List.SessionID = Guid.NewGuid().ToString() : _List.BranchID = "CN01" : _List.MRowID = "SIB-X"
+            _List.Save()
+            ' What BalCheck reads; its refusal is shown in a dialog.
+            Assert.Equal(If(_Qty < 10D, 0, 1), Data.JS_fReturnDataTable("AP_spItemList_BalCheck", {"@SessionID", "@BranchID", "@MRowID", "@iData"},
+                                                                         {_List.SessionID, "CN01", "SIB-X", 0}).Rows.Count)
+        Next
+    End Sub
 End Class
