@@ -171,10 +171,10 @@ CREATE PROCEDURE RM_spOfferDetail_Load @MRowID nvarchar(50)
 AS
     SELECT D.VIPRowID, V.VIPMobile, V.VIPName, D.ItemID, I.ItemName, I.InvUMID, D.InvQty, D.Remarks FROM RM_tblOfferDetail D LEFT JOIN RM_tblVIPList V ON V.VIPRowID = D.VIPRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID WHERE (D.MRowID = @MRowID) ORDER BY V.VIPName
 GO
--- Items to print barcodes for (RMC); @Where on the item list.
+-- Items to print barcodes for (RMC); @Where on the item list; iPrint, the labels of each, is typed in.
 CREATE PROCEDURE RM_spBarcode @Where nvarchar(max) = ''
 AS
-    EXEC ('SELECT ItemID, ItemName, Barcode, InvUMID, CONVERT(decimal(28, 4), 1) AS InvQty FROM CF_tblItemList' + ISNULL(@Where, '') + ' ORDER BY ItemID')
+    EXEC ('SELECT ItemID, ItemName, Barcode, InvUMID, CONVERT(decimal(28, 4), 1) AS InvQty, 0 AS iPrint FROM CF_tblItemList' + ISNULL(@Where, '') + ' ORDER BY ItemID')
 GO
 -- Bill kinds (RMB): Save as insert or update on the code; Del also drops the kind's user setup.
 CREATE PROCEDURE RM_spRetailList_Save @RetailID nvarchar(50), @RetailName nvarchar(250), @IsLocked bit
@@ -348,12 +348,12 @@ BEGIN
     DROP TABLE #OfferDetail
 END
 GO
--- The gift picker (RM_frmOfferGift): @IsVIP 1 the programme's customers, IsOffered when an offer of the programme gave
--- them a gift already; 0 its gift items.
+-- The gift picker (RM_frmOfferGift): @IsVIP 1 the programme's customers to tick (Selected), IsOffered when an offer of the
+-- programme gave them a gift already; 0 its gift items.
 CREATE PROCEDURE RM_spOfferGift @MRowID nvarchar(50), @IsVIP bit
 AS
     IF @IsVIP = 1
-        SELECT D.VIPRowID, V.VIPMobile, V.VIPName, V.VIPAddress, CONVERT(bit, CASE WHEN EXISTS (SELECT 1 FROM RM_tblOfferDetail X
+        SELECT CONVERT(bit, 0) AS Selected, D.VIPRowID, V.VIPMobile, V.VIPName, V.VIPAddress, CONVERT(bit, CASE WHEN EXISTS (SELECT 1 FROM RM_tblOfferDetail X
             INNER JOIN RM_tblOffer O ON O.MRowID = X.MRowID WHERE O.GiftID = @MRowID AND X.VIPRowID = D.VIPRowID) THEN 1 ELSE 0 END) AS IsOffered,
             D.Remarks
         FROM RM_tblGiftObj D LEFT JOIN RM_tblVIPList V ON V.VIPRowID = D.VIPRowID WHERE D.MRowID = @MRowID ORDER BY V.VIPName
@@ -555,7 +555,7 @@ BEGIN
     DECLARE @T nvarchar(300)
     SET @T = 'z' + @OutputName + '_RM_tmpJournalPR'
     SELECT G.BranchID, G.MRowID, G.TransID, G.DocumentID, G.DocumentDate, G.ShiftID, G.CashAcctID, G.PRTypeID, G.Payer, G.MemoVN, D.ObjectID, O.ObjectName,
-        D.OffAcctID1, D.RefID, CASE WHEN G.TransID = 'PV' THEN 0 ELSE D.BaseAmt END AS ReceiptAmt, CASE WHEN G.TransID = 'PV' THEN D.BaseAmt ELSE 0 END AS PaymentAmt
+        D.OffAcctID1, D.RefID, CASE WHEN G.TransID = 'PV' THEN CONVERT(decimal(28, 4), 0) ELSE D.BaseAmt END AS ReceiptAmt, CASE WHEN G.TransID = 'PV' THEN D.BaseAmt ELSE 0 END AS PaymentAmt
     INTO #JournalPR FROM CB_tblPRVoucher G INNER JOIN CB_tblPRVoucherDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblObjectList O ON O.ObjectID = D.ObjectID
     WHERE (G.TransID IN ('RV', 'PV')) AND (G.iData = @iData) AND (CONVERT(date, G.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2))
         AND (ISNULL(D.ObjectID, '') LIKE ISNULL(NULLIF(@ObjectID, ''), '%'))
