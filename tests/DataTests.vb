@@ -58,7 +58,10 @@ Public Class SqlServerFixture
     Public Sub Dispose() Implements IDisposable.Dispose
         Common.JS_IsSVRMode = False
         AppDomain.CurrentDomain.SetData("DataDirectory", BinDir)
+        ' The pooled connections to this server go, and the server is gone, before the next class starts its own.
+        SqlConnection.ClearAllPools()
         If Not _Server.HasExited Then _Server.Kill()
+        _Server.WaitForExit()
         _Server.Dispose()
     End Sub
 End Class
