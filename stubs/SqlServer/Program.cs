@@ -143,7 +143,10 @@ namespace SqlServerStandIn
             var id = new Dictionary<string, List<byte[]>> { { "1.2.840.113549.1.9.21", new List<byte[]> { new byte[] { 1, 0, 0, 0 } } } };
             p12.AddCertificate(new Mono.Security.X509.X509Certificate(b.Sign(rsa)), ToTable(id));
             p12.AddPkcs8ShroudedKeyBag(rsa, ToTable(id));
-            return new X509Certificate2(p12.GetBytes(), "stand-in", X509KeyStorageFlags.Exportable);
+            var cert = new X509Certificate2(p12.GetBytes(), "stand-in", X509KeyStorageFlags.Exportable);
+            // About one key in fifty does not come back from the PKCS#12 round trip, and a certificate without its key
+            // fails every TLS handshake: such a one is made again.
+            return cert.HasPrivateKey ? cert : Certificate();
         }
 
         static System.Collections.IDictionary ToTable(Dictionary<string, List<byte[]>> d)
