@@ -463,3 +463,65 @@ BEGIN
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
 END
 GO
+-- The sales quotations listed under @SessionID (032 SI_frmSellingQuotation's print), one row per line with the header and
+-- its customer.
+CREATE PROCEDURE CZ_rptSellingQuotation @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.MemoVN, G.MemoEG, G.ObjectID, O.ObjectName, O.Address, O.TAXCode,
+        O.Tel, O.Email, G.SalesmanID, G.PaymentID, G.OrglID, G.OrglRate, G.DevName, G.DevAddress, G.DevReceiver, G.DevPayment, D.iRow, D.ItemID,
+        I.ItemName, I.InvUMID, D.ColorID, D.ItemSize, D.InvQty, D.InvUnit, D.OrglAmtBefDisc, D.BaseAmtBefDisc, D.DiscPercent, D.OrglAmtDisc,
+        D.BaseAmtDisc, D.VATID, D.OrglAmtVAT, D.BaseAmtVAT, D.OrglAmtAftVAT, D.BaseAmtAftVAT, D.Date1, D.Date2, D.Remarks
+    INTO #rpt
+    FROM SI_tblSellingQuotation G INNER JOIN SI_tblSellingQuotationDetail D ON D.MRowID = G.MRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpSellingQuotation'
+END
+GO
+-- The deliveries or returns listed under @SessionID (032 SI_frmSellingItem, SI_frmSellingReturn), their lines of the stores
+-- LIKE @StoreID and sizes @ItemSize1..@ItemSize2 with the header and the invoiced customer; [..._CZ_tmpSellingItem1] one row
+-- a document with its totals, [..._CZ_tmpSellingItem2] the quantities and amounts by item (the return's print reads all three).
+CREATE PROCEDURE CZ_rptSellingItem @SessionID nvarchar(50), @StoreID nvarchar(50) = '%', @ItemSize1 int = 0, @ItemSize2 int = 100,
+    @IsSize bit = 0, @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.MemoVN, G.MemoEG, G.ObjectID, G.CusObjectID, G.InvObjectID,
+        O.ObjectName, O.Address, O.TAXCode, O.Tel, G.SalesmanID, G.PaymentID, G.OrglID, G.OrglRate, G.InvSeri, G.InvNo, G.InvDate, G.InvName,
+        G.InvAddress, G.TaxCode, G.DevName, G.DevAddress, G.DevReceiver, G.DevShipper, G.DevTruck, G.DevDriver, D.iRow, D.ItemID, I.ItemName,
+        I.InvUMID, D.ColorID, D.ItemSize, D.StoreID, D.InvQty, D.InvUnit, D.OrglAmtBefDisc, D.BaseAmtBefDisc, D.DiscPercent, D.OrglAmtDisc,
+        D.BaseAmtDisc, D.VATID, D.OrglAmtBefVAT, D.BaseAmtBefVAT, D.OrglAmtVAT, D.BaseAmtVAT, D.OrglAmtAftVAT, D.BaseAmtAftVAT, D.Remarks
+    INTO #rpt
+    FROM SI_tblSellingItem G INNER JOIN SI_tblSellingItemDetail D ON D.MRowID = G.MRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.InvObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+        AND ISNULL(D.StoreID, '') LIKE ISNULL(@StoreID, '%') AND ISNULL(D.ItemSize, 0) BETWEEN @ItemSize1 AND @ItemSize2
+    ORDER BY G.DocumentID, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpSellingItem'
+    DECLARE @T nvarchar(300)
+    SET @T = 'z' + @OutputName + '_CZ_tmpSellingItem'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + '1]; DROP TABLE IF EXISTS [' + @T + '2]')
+    EXEC ('SELECT MRowID, DocumentID, DocumentDate, ObjectName, MemoVN, SUM(InvQty) AS InvQty, SUM(BaseAmtBefVAT) AS BaseAmtBefVAT, '
+        + 'SUM(BaseAmtVAT) AS BaseAmtVAT, SUM(BaseAmtAftVAT) AS BaseAmtAftVAT INTO [' + @T + '1] FROM #rpt '
+        + 'GROUP BY MRowID, DocumentID, DocumentDate, ObjectName, MemoVN')
+    EXEC ('SELECT ItemID, ItemName, InvUMID, SUM(InvQty) AS InvQty, SUM(BaseAmtBefVAT) AS BaseAmtBefVAT, SUM(BaseAmtVAT) AS BaseAmtVAT, '
+        + 'SUM(BaseAmtAftVAT) AS BaseAmtAftVAT INTO [' + @T + '2] FROM #rpt GROUP BY ItemID, ItemName, InvUMID')
+END
+GO
+-- The sales invoices (SV) listed under @SessionID (032 SI_frmSellingInvoice), one row per billed line with the header and
+-- the invoiced customer.
+CREATE PROCEDURE CZ_rptSellingInvoice @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.MemoVN, G.MemoEG, G.ObjectID, G.InvObjectID, O.ObjectName, O.Address,
+        G.OrglID, G.OrglRate, G.InvForm, G.InvCode, G.InvSeri, G.InvNo, G.InvDate, G.InvName, G.InvAddress, G.TaxCode, G.InvBuyer, G.InvRemarks,
+        D.iRow, D.SIMRowID, D.ItemName, D.VATID, D.BaseAmtBefDisc, D.BaseAmtDisc, D.BaseAmtBefVAT, D.BaseAmtVAT, D.BaseAmtAftVAT, D.OrglAmtBefVAT,
+        D.OrglAmtVAT, D.OrglAmtAftVAT, D.Remarks
+    INTO #rpt
+    FROM SI_tblSellingInvoice G INNER JOIN SI_tblSellingInvoiceItem D ON D.MRowID = G.MRowID LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.InvObjectID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpSellingInvoice'
+END
+GO

@@ -1282,8 +1282,8 @@ END
 GO
 -- What a saved delivery or return posts: its goods out of stock (a return's back in) as a stock voucher of the same
 -- id (IV_tblIEInventory IE or II, SystemID the sales TransID, read-only in IV), and its journal entry: debt against
--- sales, discount and VAT, cost against stock (a return the other way round). The deliveries are those whose MRowID is
--- LIKE @MRowID and dated @Date1..@Date2 when given (GJ_frmRePost and the ledger's re-post: '%' and the range); @iPost 0
+-- sales, discount and VAT (none for a delivery without VAT, IsNoneVAT: its invoice SV books that), cost against stock
+-- (a return the other way round). The deliveries are those whose MRowID is LIKE @MRowID and dated @Date1..@Date2 when given (GJ_frmRePost and the ledger's re-post: '%' and the range); @iPost 0
 -- takes their postings away. The entries then post as GJ_spJournalEntry_Post posts them (debts and their balances).
 CREATE PROCEDURE SI_spSellingItem_Post @MRowID nvarchar(50) = '%', @Date1 datetime = NULL, @Date2 datetime = NULL, @iPost tinyint = 1
 AS
@@ -1313,7 +1313,8 @@ BEGIN
         LEFT(AutomaticText, 50), iData, iApp, iStatus, CreatorID
     FROM SI_tblSellingItem WHERE MRowID IN (SELECT MRowID FROM #SI) AND ISNULL(DocumentID, '') <> ''
     SELECT D.MRowID, D.iRow, CASE WHEN G.IsST = 1 THEN 0 ELSE 1 END AS F, G.DebtAcctID, G.VATAcctID, D.SaleAcctID, D.DiscAcctID, D.CostAcctID,
-        D.InvAcctID, D.BaseAmtBefDisc, D.BaseAmtDisc, D.BaseAmtVAT, D.AmtCost, D.OrglAmtBefDisc, D.OrglAmtDisc, D.OrglAmtVAT
+        D.InvAcctID, D.BaseAmtBefDisc, D.BaseAmtDisc, CASE WHEN G.IsNoneVAT = 1 THEN 0 ELSE D.BaseAmtVAT END AS BaseAmtVAT, D.AmtCost,
+        D.OrglAmtBefDisc, D.OrglAmtDisc, CASE WHEN G.IsNoneVAT = 1 THEN 0 ELSE D.OrglAmtVAT END AS OrglAmtVAT
     INTO #GJ
     FROM SI_tblSellingItemDetail D INNER JOIN SI_tblSellingItem G ON G.MRowID = D.MRowID WHERE D.MRowID IN (SELECT MRowID FROM #SI)
     INSERT INTO GJ_tblJournalEntryDetail (RowID, MRowID, AccountID, OffsetID, ObjectID, Debit, Credit, JobID, CostID, ACode1ID, ACode2ID, ACode3ID,
