@@ -488,7 +488,7 @@ CREATE PROCEDURE CZ_rptSellingItem @SessionID nvarchar(50), @StoreID nvarchar(50
 AS
 BEGIN
     SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.MemoVN, G.MemoEG, G.ObjectID, G.CusObjectID, G.InvObjectID,
-        O.ObjectName, O.Address, O.TAXCode, O.Tel, G.SalesmanID, G.PaymentID, G.OrglID, G.OrglRate, G.InvSeri, G.InvNo, G.InvDate, G.InvName,
+        O.ObjectName, O.Address, O.Tel, G.SalesmanID, G.PaymentID, G.OrglID, G.OrglRate, G.InvSeri, G.InvNo, G.InvDate, G.InvName,
         G.InvAddress, G.TaxCode, G.DevName, G.DevAddress, G.DevReceiver, G.DevShipper, G.DevTruck, G.DevDriver, D.iRow, D.ItemID, I.ItemName,
         I.InvUMID, D.ColorID, D.ItemSize, D.StoreID, D.InvQty, D.InvUnit, D.OrglAmtBefDisc, D.BaseAmtBefDisc, D.DiscPercent, D.OrglAmtDisc,
         D.BaseAmtDisc, D.VATID, D.OrglAmtBefVAT, D.BaseAmtBefVAT, D.OrglAmtVAT, D.BaseAmtVAT, D.OrglAmtAftVAT, D.BaseAmtAftVAT, D.Remarks

@@ -381,12 +381,14 @@ CREATE TABLE SI_tblSellingItemDetail (
     iLock tinyint NOT NULL DEFAULT 0
 )
 GO
+-- The deliveries and returns of the caller's @Where, with the tick column the pick lists (invoices, returns) mark.
 CREATE PROCEDURE SI_spSellingItem_Find @SessionID nvarchar(50),
     @Where1 nvarchar(max) = '', @Where2 nvarchar(max) = '', @OutputName nvarchar(100) = ''
 AS
 BEGIN
     DECLARE @SQL nvarchar(max)
-    SET @SQL = 'SELECT G.* FROM SI_tblSellingItem G INNER JOIN SI_tblSellingItem S ON S.MRowID = G.MRowID' + dbo.AP_fWhere(@Where1, @Where2,
+    SET @SQL = 'SELECT CONVERT(bit, 0) AS Selected, G.* FROM SI_tblSellingItem G INNER JOIN SI_tblSellingItem S ON S.MRowID = G.MRowID'
+        + dbo.AP_fWhere(@Where1, @Where2,
         'G.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''BranchID'')')
         + ' ORDER BY G.DocumentDate, G.DocumentID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
@@ -1203,7 +1205,8 @@ AS
     ORDER BY D.iRow
 GO
 -- Deliveries (SI, SIPA) and returns (ST, IsST 1; their lines name the delivery line returned, SIDReturnID). A saved
--- delivery leaves its receivable in DM_tblDebtList (a return a negative one) and marks how far its orders are
+-- delivery leaves its receivable in DM_tblDebtList (a return a negative one; without its VAT when the delivery has none,
+-- IsNoneVAT, which its invoice bills) and marks how far its orders are
 -- delivered (SI_tblSellingOrder.iSODue: 1 in part, 9 in full, closed when the setup closes orders so).
 CREATE PROCEDURE SI_spSellingItemDetailTmp_Save @SRowID nvarchar(50), @SOMRowID nvarchar(50), @SODRowID nvarchar(50), @SIMReturnID nvarchar(50),
     @SIDReturnID nvarchar(50), @ItemID nvarchar(50), @ColorID nvarchar(50), @ItemSize int, @StoreID nvarchar(50),
@@ -1274,8 +1277,9 @@ BEGIN
         OrglAmt, BaseAmt, OrglBal, BaseBal, MemoVN, CreatorID)
     SELECT @MRowID, @MRowID, @TransID, @DocumentID, @DocumentDate, @DebtDate, @BranchID, @InvObjectID, @DebtAcctID, @OrglID, @OrglRate,
         S.OrglAmt, S.BaseAmt, S.OrglAmt, S.BaseAmt, @MemoVN, @CreatorID
-    FROM (SELECT CASE WHEN @IsST = 1 THEN -1 ELSE 1 END * SUM(OrglAmtAftVAT) AS OrglAmt,
-        CASE WHEN @IsST = 1 THEN -1 ELSE 1 END * SUM(BaseAmtAftVAT) AS BaseAmt FROM SI_tblSellingItemDetail WHERE MRowID = @MRowID) S
+    FROM (SELECT CASE WHEN @IsST = 1 THEN -1 ELSE 1 END * SUM(OrglAmtAftVAT - CASE WHEN @IsNoneVAT = 1 THEN OrglAmtVAT ELSE 0 END) AS OrglAmt,
+        CASE WHEN @IsST = 1 THEN -1 ELSE 1 END * SUM(BaseAmtAftVAT - CASE WHEN @IsNoneVAT = 1 THEN BaseAmtVAT ELSE 0 END) AS BaseAmt
+        FROM SI_tblSellingItemDetail WHERE MRowID = @MRowID) S
     EXEC SI_spSellingItem_Post @MRowID
     EXEC SI_spSellingOrder_Status
 END
@@ -1440,7 +1444,8 @@ AS
             UNION ALL SELECT SODRowID, InvQty FROM SI_tblSellingDetailTmp WHERE SessionID = @SessionID) A GROUP BY SODRowID) X ON X.SODRowID = O.RowID
     WHERE X.InvQty > O.InvQty AND O.RowID IN (SELECT SODRowID FROM SI_tblSellingDetailTmp WHERE SessionID = @SessionID)
 GO
--- Invoices (SV) over deliveries made without one (IsNoneVAT): the deliveries invoiced (IsHadSV) and their item lines.
+-- Invoices (SV) over deliveries made without one (IsNoneVAT): the deliveries invoiced (IsHadSV) and their item lines;
+-- a saved invoice posts its VAT (SI_spSellingInvoice_Post), a deleted one takes its entry and debt away.
 CREATE TABLE SI_tblSellingInvoiceDetailTmp (
     SessionID nvarchar(50) NOT NULL,
     RowID nvarchar(50) NULL,
@@ -1526,12 +1531,16 @@ BEGIN
     DELETE FROM SI_tblSellingInvoiceDetailTmp WHERE SessionID = @SessionID
     DELETE FROM SI_tblSellingInvoiceItemTmp WHERE SessionID = @SessionID
     UPDATE SI_tblSellingItem SET IsHadSV = 1 WHERE MRowID IN (SELECT SIMRowID FROM SI_tblSellingInvoiceDetail WHERE MRowID = @MRowID)
+    EXEC SI_spSellingInvoice_Post @MRowID, @DocumentDate, @DocumentDate
 END
 GO
 CREATE PROCEDURE SI_spSellingInvoice_Del @MRowID nvarchar(50)
 AS
 BEGIN
     UPDATE SI_tblSellingItem SET IsHadSV = 0 WHERE MRowID IN (SELECT SIMRowID FROM SI_tblSellingInvoiceDetail WHERE MRowID = @MRowID)
+    DELETE FROM GJ_tblJournalEntryDetail WHERE MRowID = @MRowID
+    DELETE FROM GJ_tblJournalEntry WHERE MRowID = @MRowID
+    DELETE FROM DM_tblDebtList WHERE DebtID = @MRowID
     DELETE FROM SI_tblSellingInvoiceItem WHERE MRowID = @MRowID
     DELETE FROM SI_tblSellingInvoiceDetail WHERE MRowID = @MRowID
     DELETE FROM SI_tblSellingInvoice WHERE MRowID = @MRowID

@@ -7795,3 +7795,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('MPS3', 'StoreID', N'Kho', 100, 1, 1, 0, NULL, 60),
     ('MPS3', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 70)
 GO
+-- The kinds a price list or discount policy applies to (SI_frmSellingDisc, SI_frmSellingPrice: cmbSPMID, required): all
+-- customers, or those listed on it.
+INSERT INTO AP_tblSystemList (FillterID, CodeID, CodeName) VALUES ('SPMID', '1', N'Tất cả khách hàng'), ('SPMID', '2', N'Khách hàng trong danh sách')
+GO

@@ -178,4 +178,49 @@ Public Class SITests
                                                                          {_List.SessionID, "CN01", "SIB-X", 0}).Rows.Count)
         Next
     End Sub
+    ''' <summary>
+    ''' A delivery made without VAT (IsNoneVAT) leaves its VAT to the invoice that bills it: the delivery's entry and debt
+    ''' hold the goods only, the invoice's entry the VAT, so the sale books its VAT once; a deleted invoice takes its VAT away.
+    ''' </summary>
+    <Fact>
+    Public Sub SellingInvoice_BooksTheVATOfADeliveryMadeWithoutIt()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO SI_tblSellingItem (MRowID, DocumentID, DocumentDate, TransID, DebtAcctID, VATAcctID, " &
+            "BranchID, InvObjectID, IsNoneVAT) VALUES ('SIN-D', 'SIN-D', '2026-12-10', 'SI', '131', '3331', 'CN01', 'KHN', 1); " &
+            "INSERT INTO SI_tblSellingItemDetail (RowID, MRowID, ItemID, InvQty, BaseAmtBefDisc, BaseAmtVAT, SaleAcctID, iRow) VALUES " &
+            "('SIN-D.1', 'SIN-D', 'SIN1', 2, 100, 10, '511', 1); INSERT INTO SI_tblSellingInvoice (MRowID, DocumentID, DocumentDate, " &
+            "TransID, DebtAcctID, VATAcctID, BranchID, ObjectID) VALUES ('SIN-V', 'SIN-V', '2026-12-11', 'SV', '131', '3331', 'CN01', 'KHN'); " &
+            "INSERT INTO SI_tblSellingInvoiceItem (RowID, MRowID, SIMRowID, BaseAmtBefVAT, BaseAmtVAT) VALUES ('SIN-V.1', 'SIN-V', 'SIN-D', 100, 10)"))
+        Assert.True(Data.JS_fExecuteNonQuery("SI_spSellingItem_Post", {"@MRowID"}, {"SIN-D"}))
+        Assert.True(Data.JS_fExecuteNonQuery("SI_spSellingInvoice_Post", {"@MRowID", "@Date1", "@Date2"}, {"SIN-V", #12/1/2026#, #12/31/2026#}))
+        Dim _VAT = Function() Data.JS_fReturnDataTable("SELECT D.MRowID, SUM(D.Credit) AS Credit FROM GJ_tblJournalEntryDetail D " &
+            "WHERE D.MRowID LIKE 'SIN-%' AND D.AccountID = '3331' GROUP BY D.MRowID", False)
+        Assert.Equal(1, _VAT().Rows.Count)
+        Assert.Equal("SIN-V", _VAT().Rows(0)("MRowID"))
+        Assert.Equal(10D, CDec(_VAT().Rows(0)("Credit")))
+        Assert.Equal(100D, CDec(Data.JS_fReturnDataTable("SELECT SUM(Debit) FROM GJ_tblJournalEntryDetail WHERE MRowID = 'SIN-D' AND AccountID = '131'", False).Rows(0)(0)))
+        Assert.True(Data.JS_fExecuteNonQuery("SI_spSellingInvoice_Del", {"@MRowID"}, {"SIN-V"}))
+        Assert.Equal(0, _VAT().Rows.Count)
+    End Sub
+    ''' <summary>
+    ''' The price list and discount policy an order or delivery line reads (SellPrice, SellDisc) when the setup says so: the list
+    ''' naming the customer before the one for all customers, the largest quantity break reached, nothing past the lists' dates.
+    ''' </summary>
+    <Fact>
+    Public Sub PriceAndDiscountLists_GiveTheLineItsPriceAndDiscount()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO SI_tblSellingPrice (MRowID, DocumentDate, Date1, Date2, BranchID, OrglID, TransID) VALUES " &
+            "('SPX-A', '2026-12-01', '2026-12-01', '2026-12-31', 'CN01', 'VND', 'SPM'), ('SPX-B', '2026-12-02', '2026-12-01', '2026-12-31', 'CN01', 'VND', 'SPM'); " &
+            "INSERT INTO SI_tblSellingPriceObj (RowID, MRowID, ObjectID) VALUES ('SPX-B.O', 'SPX-B', 'KHP'); INSERT INTO SI_tblSellingPriceDetail " &
+            "(RowID, MRowID, ItemID, ColorID, InvQty, InvUnit) VALUES ('SPX-A.1', 'SPX-A', 'SPX1', 'ZZZ', 0, 90), ('SPX-B.1', 'SPX-B', 'SPX1', 'ZZZ', 0, 80); " &
+            "INSERT INTO SI_tblSellingDisc (MRowID, DocumentDate, Date1, Date2, BranchID) VALUES ('SDX', '2026-12-01', '2026-12-01', '2026-12-31', 'CN01'); " &
+            "INSERT INTO SI_tblSellingDiscDetail (RowID, MRowID, ItemID, ColorID, InvQty, DiscPer) VALUES ('SDX.1', 'SDX', 'SPX1', 'ZZZ', 0, 5), " &
+            "('SDX.2', 'SDX', 'SPX1', 'ZZZ', 10, 8)"))
+        For Each _Case As Object() In {New Object() {"KHP", 2D, #12/15/2026#, 80D, 5D}, New Object() {"KHQ", 12D, #12/15/2026#, 90D, 8D},
+                                       New Object() {"KHQ", 2D, #1/5/2027#, 0D, 0D}}
+            Dim _Price As New SellPrice With {.ObjectID = _Case(0), .BranchID = "CN01", .SellDate = _Case(2), .ItemID = "SPX1", .InvQty = _Case(1)}
+            _Price.Load()
+            Dim _Disc As New SellDisc With {.ObjectID = _Case(0), .BranchID = "CN01", .SellDate = _Case(2), .ItemID = "SPX1", .InvQty = _Case(1)}
+            _Disc.Load()
+            Assert.Equal({CDec(_Case(3)), CDec(_Case(4))}, {_Price.InvUnit, _Disc.DiscPer})
+        Next
+    End Sub
 End Class

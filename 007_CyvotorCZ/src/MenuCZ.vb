@@ -83,7 +83,7 @@ Exi:
             Case "FN" : fForm = New CZ_frmNewAsset
             Case "FQ" : fForm = New CZ_frmLiquidation
             Case "FT" : fForm = New CZ_frmAssetTransfer
-            Case "Inv" : fForm = New CZ_frmSellingInvoice
+            Case "Inv", "SV" : fForm = New CZ_frmSellingInvoice
         End Select
         Application.DoEvents()
         If fForm Is Nothing = True Then GoTo Exi

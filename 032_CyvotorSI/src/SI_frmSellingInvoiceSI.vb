@@ -34,6 +34,8 @@ Public Class SI_frmSellingInvoiceSI
             .IsUseSearchBar = True
             .IsUseSummaryBar = False
             .ReadOnly = False
+            ' The deliveries' own list layout has no tick column, so the pick list adds it.
+            If Not .Columns.Contains("Selected") Then .Columns.Insert(0, New DataGridViewCheckBoxColumn With {.Name = "Selected", .DataPropertyName = "Selected"})
             .Columns("Selected").Visible = True
 
             .CreatePanel()
