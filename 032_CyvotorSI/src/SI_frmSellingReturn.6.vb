@@ -311,7 +311,7 @@ Exitsub:
                 .Parameters.AddWithValue("@CusTruck", txtCusTruck.Text)
 
                 .Parameters.AddWithValue("@IsBill", 0)
-                .Parameters.AddWithValue("@IsST", 0)
+                .Parameters.AddWithValue("@IsST", 1)
                 .Parameters.AddWithValue("@IsNoneVAT", chkIsNoneVAT.Checked)
                 .Parameters.AddWithValue("@IsVATCost", chkIsVATCost.Checked)
                 .Parameters.AddWithValue("@IsFixedCost", chkIsFixedCost.Checked)
