@@ -1869,7 +1869,7 @@ BEGIN
     SELECT ItemID, ItemName, InvUMID, ObjectID, ObjectName, DocumentDate, DocumentID, OrglID, InvQty, InvUnit
     INTO #rpt
     FROM (SELECT L.*, ROW_NUMBER() OVER (PARTITION BY L.ItemID, L.ObjectID ORDER BY L.DocumentDate DESC, L.DocumentID DESC) AS iLast
-        FROM SI_ftSellingLine(@SessionID, '19000101', '99991231', @iData, '%', @ItemID, '%', '%') L WHERE L.IsST = 0) A
+        FROM SI_ftSellingLine(@SessionID, '19000101', '99981231', @iData, '%', @ItemID, '%', '%') L WHERE L.IsST = 0) A
     WHERE iLast = 1
     ORDER BY ItemID, ObjectID
     EXEC SI_spReportOut @OutputName, '_SI_tmpSellingNearest'
@@ -2132,7 +2132,7 @@ BEGIN
     SELECT L.Date1, L.Date2, L.SOID, L.SODate, L.CusObjectID, L.ObjectName, L.ItemID, L.ItemName, L.InvUMID, L.InvQty, L.InvQtySI,
         L.InvQty - L.InvQtySI AS InvQtyBal
     INTO #rpt
-    FROM SI_ftSellingOrderLine(@SessionID, '19000101', '99991231', '', 1, @ObjectID, @ItemID, '%', @CreatorID) L
+    FROM SI_ftSellingOrderLine(@SessionID, '19000101', '99981231', '', 1, @ObjectID, @ItemID, '%', @CreatorID) L
     WHERE L.IsClosed = 0 AND L.InvQty > L.InvQtySI AND L.Date1 < DATEADD(day, 1, @Date2) AND L.Date2 >= @Date1
     ORDER BY L.Date1, L.SOID, L.ItemID
     EXEC SI_spReportOut @OutputName, '_SI_tmpSellingOrderPlan'
