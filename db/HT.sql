@@ -1109,7 +1109,8 @@ AS
 BEGIN
     SET @BranchID = ISNULL(NULLIF(@BranchID, ''), '%')
     SET @DepartmentID = ISNULL(NULLIF(@DepartmentID, ''), '%')
-    SELECT T.BranchID, ISNULL(T.DepartmentID, '') AS DepartmentID, D.EmpRowID, D.WorkDay, D.WorkHour INTO #Work
+    CREATE TABLE #Work (BranchID nvarchar(50), DepartmentID nvarchar(50), EmpRowID nvarchar(50), WorkDay decimal(28, 4), WorkHour decimal(28, 4))
+    INSERT INTO #Work SELECT T.BranchID, ISNULL(T.DepartmentID, ''), D.EmpRowID, D.WorkDay, D.WorkHour
     FROM HT_tblItemTimeT T INNER JOIN HT_tblItemTimeTDetail D ON D.MRowID = T.MRowID WHERE T.PeriodID = @PeriodID
     INSERT INTO #Work SELECT T.BranchID, ISNULL(T.DepartmentID, ''), D.EmpRowID, D.WorkDay, D.WorkHour
     FROM HT_tblItemTimeS T INNER JOIN HT_tblItemTimeSDetail D ON D.MRowID = T.MRowID WHERE T.PeriodID = @PeriodID
@@ -1147,10 +1148,10 @@ BEGIN
     FROM HT_tblItemTimeS T INNER JOIN HT_tblItemTimeSDetail D ON D.MRowID = T.MRowID WHERE T.PeriodID = @PeriodID AND D.WorkDay > 0
     INSERT INTO #Work SELECT T.WorkDate, T.BranchID, ISNULL(T.DepartmentID, ''), D.EmpRowID
     FROM HT_tblItemTimeC T INNER JOIN HT_tblItemTimeCDetail D ON D.MRowID = T.MRowID WHERE T.PeriodID = @PeriodID AND D.WorkDay > 0
-    SELECT @List = STRING_AGG(E.EmployeeID + ' ' + CONVERT(nvarchar(10), W.WorkDate, 103), ', ')
+    SELECT @List = STRING_AGG(X.Work, ', ') FROM (SELECT DISTINCT E.EmployeeID + ' ' + CONVERT(nvarchar(10), W.WorkDate, 103) AS Work
     FROM #Work W INNER JOIN HR_tblEmployeeList E ON E.EmpRowID = W.EmpRowID
     WHERE W.BranchID LIKE ISNULL(NULLIF(@BranchID, ''), '%') AND W.DepartmentID LIKE ISNULL(NULLIF(@DepartmentID, ''), '%')
-        AND EXISTS (SELECT 1 FROM HT_tblTimeDayOffDetail O WHERE O.EmpRowID = W.EmpRowID AND W.WorkDate BETWEEN O.Date1 AND O.Date2)
+        AND EXISTS (SELECT 1 FROM HT_tblTimeDayOffDetail O WHERE O.EmpRowID = W.EmpRowID AND W.WorkDate BETWEEN O.Date1 AND O.Date2)) X
     IF @List IS NOT NULL RAISERROR (N'Có công trong ngày nghỉ: %s', 16, 1, @List)
 END
 GO

@@ -7795,3 +7795,38 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('MPS3', 'StoreID', N'Kho', 100, 1, 1, 0, NULL, 60),
     ('MPS3', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 70)
 GO
+-- 030 HT: the item picker's lists (HT_frmItemSelect, grid Item) and the Excel templates of the time keeping imports
+-- (TZU1 HT_spItemTime_Imp, TZU2 HT_spItemPrivate_Imp, TPM1 HT_spItemGroup_Imp, TPP HT_spItemPriceDetail_Imp).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('Item', 'ItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 10),
+    ('Item', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 20),
+    ('Item', 'InvUMID', N'ĐVT', 80, 1, 1, 0, NULL, 30)
+GO
+INSERT INTO AP_tblImport (ImportID, ColumnID, Remarks, ColumnWidth, iType, SheetName, iOrder) VALUES
+    ('TZU1', 'WorkDate', N'Ngày', 12, 2, 'ItemTime', 1),
+    ('TZU1', 'EmployeeID', N'Mã nhân viên', 15, 0, 'ItemTime', 2),
+    ('TZU1', 'WorkDay', N'Công', 10, 3, 'ItemTime', 3),
+    ('TZU1', 'WorkHour', N'Giờ', 10, 3, 'ItemTime', 4),
+    ('TZU2', 'WorkDate', N'Ngày', 12, 2, 'ItemPrivate', 1),
+    ('TZU2', 'EmployeeID', N'Mã nhân viên', 15, 0, 'ItemPrivate', 2),
+    ('TZU2', 'ItemID', N'Mã hàng', 15, 0, 'ItemPrivate', 3),
+    ('TZU2', 'Quantity', N'Số lượng', 10, 3, 'ItemPrivate', 4),
+    ('TPM1', 'WorkDate', N'Ngày', 12, 2, 'ItemGroup', 1),
+    ('TPM1', 'EmployeeID', N'Mã nhân viên', 15, 0, 'ItemGroup', 2),
+    ('TPM1', 'ItemID', N'Mã hàng', 15, 0, 'ItemGroup', 3),
+    ('TPM1', 'Quantity', N'Số lượng', 10, 3, 'ItemGroup', 4),
+    ('TPP', 'ItemID', N'Mã hàng', 15, 0, 'ItemPrice', 1),
+    ('TPP', 'MachineID', N'Máy', 15, 0, 'ItemPrice', 2),
+    ('TPP', 'StageID', N'Công đoạn', 15, 0, 'ItemPrice', 3),
+    ('TPP', 'AbcID', N'Loại', 10, 0, 'ItemPrice', 4),
+    ('TPP', 'Quantity', N'Số lượng', 10, 3, 'ItemPrice', 5),
+    ('TPP', 'PriceOH', N'Đơn giá', 12, 3, 'ItemPrice', 6),
+    ('TPP', 'PriceOT', N'Đơn giá tăng ca', 12, 3, 'ItemPrice', 7),
+    ('TPP', 'PriceON', N'Đơn giá ca đêm', 12, 3, 'ItemPrice', 8),
+    ('TPP', 'PriceOW', N'Đơn giá ngày nghỉ', 12, 3, 'ItemPrice', 9),
+    ('TPP', 'PriceSN', N'Đơn giá ngày lễ', 12, 3, 'ItemPrice', 10)
+GO
+-- The job title list's tick box, hidden: the seniority copy (HT_frmVacationLicenseSeniority_Copy) shows it as its first column.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('HCJ', 'Selected', N'Chọn', 40, 0, 0, 4, NULL, 5)
+GO

@@ -40,7 +40,7 @@ Public Class HT_frmVacationLicenseSeniority
 
     Private ReadOnly Property JobTitleID As String
         Get
-            If bds.Current Is Nothing Then Return ""
+            If bds.Position < 0 OrElse bds.Position >= bds.Count Then Return ""
             Return Funs.JS_fIsNull(CType(bds.Current, DataRowView)("JobTitleID"), "")
         End Get
     End Property

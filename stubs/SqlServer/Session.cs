@@ -412,11 +412,11 @@ namespace SqlServerStandIn
             {
                 using (var c = new SqliteCommand(sql, Cn))
                 {
-                    var ps = Enumerable.Range(0, n).Select(k => new SqliteParameter("@a" + k)).ToArray();
-                    foreach (var x in ps) c.Parameters.Add(x);
                     foreach (var row in rows)
                     {
-                        for (int k = 0; k < n; k++) ps[k].Value = (types != null ? Val.Store(row[k], types[k]) : Val.Plain(row[k])) ?? DBNull.Value;
+                        // New parameters each row: a reused one keeps the type of its first value (1 binds 0.5 as 0).
+                        c.Parameters.Clear();
+                        for (int k = 0; k < n; k++) c.Parameters.Add(new SqliteParameter("@a" + k, (types != null ? Val.Store(row[k], types[k]) : Val.Plain(row[k])) ?? DBNull.Value));
                         c.ExecuteNonQuery();
                     }
                 }
@@ -839,9 +839,12 @@ namespace SqlServerStandIn
                     {
                         using (var c = new SqliteCommand(sql, Cn))
                         {
-                            var ps = Enumerable.Range(0, cols.Count).Select(k => new SqliteParameter("@a" + k)).ToArray();
-                            foreach (var x in ps) c.Parameters.Add(x);
-                            foreach (var row in rows) { for (int k = 0; k < cols.Count; k++) ps[k].Value = Val.Store(row[k], types[k]) ?? DBNull.Value; c.ExecuteNonQuery(); }
+                            foreach (var row in rows)
+                            {
+                                c.Parameters.Clear();
+                                for (int k = 0; k < cols.Count; k++) c.Parameters.Add(new SqliteParameter("@a" + k, Val.Store(row[k], types[k]) ?? DBNull.Value));
+                                c.ExecuteNonQuery();
+                            }
                         }
                         Sql("RELEASE ins");
                     }
