@@ -1234,3 +1234,13 @@ BEGIN
     EXEC HR_spReportOut @OutputName, '_HR_tmpPregnant'
 END
 GO
+-- The labour of a branch for 008's convalescence request (HI_frmConvalescence): the employees at work, the women among
+-- them (Gender 1) and their insurance salaries in force today.
+CREATE PROCEDURE HR_spEmployeeInfo @BranchID nvarchar(50)
+AS
+    SELECT COUNT(*) AS LaborCount, ISNULL(SUM(CASE WHEN E.Gender = 1 THEN 1 ELSE 0 END), 0) AS LaborFemale,
+        ISNULL(SUM(S.InsurSalary), 0) AS SalaryCalcInsur
+    FROM HR_tblEmployeeList E INNER JOIN HR_tblEmployeeJob J ON J.RowID = E.JobRowID
+        LEFT JOIN HR_ftEmployeeSalary(GETDATE()) S ON S.EmpRowID = E.EmpRowID
+    WHERE J.BranchID = @BranchID AND E.QuitID <= 'Q02'
+GO
