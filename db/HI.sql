@@ -775,9 +775,9 @@ AS
 GO
 CREATE PROCEDURE HI_spInsurChangedDetail_Calc @OutputName nvarchar(100)
 AS
-    EXEC ('SELECT R.RowID, R.MRowID, R.EmpRowID, R.GroupID, ISNULL(R.JobTitleID1, (SELECT TOP 1 J.JobTitleID FROM HR_tblEmployeeJob J
+    EXEC ('SELECT R.RowID, R.MRowID, R.EmpRowID, R.GroupID, ISNULL(NULLIF(R.JobTitleID1, ''''), (SELECT TOP 1 J.JobTitleID FROM HR_tblEmployeeJob J
             WHERE J.EmpRowID = R.EmpRowID AND J.RowID <> ISNULL(E.JobRowID, '''') ORDER BY J.BeginDate DESC)) AS JobTitleID1,
-        ISNULL(R.JobTitleID2, (SELECT J.JobTitleID FROM HR_tblEmployeeJob J WHERE J.RowID = E.JobRowID)) AS JobTitleID2,
+        ISNULL(NULLIF(R.JobTitleID2, ''''), (SELECT J.JobTitleID FROM HR_tblEmployeeJob J WHERE J.RowID = E.JobRowID)) AS JobTitleID2,
         ISNULL((SELECT TOP 1 S.InsurSalary FROM HR_tblEmployeeSalary S WHERE S.EmpRowID = R.EmpRowID AND S.iApp >= 2 AND S.EffectDate <
             (SELECT MAX(X.EffectDate) FROM HR_tblEmployeeSalary X WHERE X.EmpRowID = R.EmpRowID AND X.iApp >= 2) ORDER BY S.EffectDate DESC), 0)
             AS SalaryCalcInsurO, R.AllowanceInsurO1, R.AllowanceInsurO2, R.AllowanceInsurO3, R.AllowanceInsurO9,
@@ -954,7 +954,7 @@ CREATE PROCEDURE HI_spInsurCardSuggestedDetail_Calc @OutputName nvarchar(100)
 AS
     EXEC ('SELECT R.RowID, R.MRowID, R.EmpRowID, ISNULL(NULLIF(R.SIBookNo, ''''), E.InsurSocialNo) AS SIBookNo,
         CONVERT(bit, CASE WHEN ISNULL(E.InsurSocialNo, '''') <> '''' THEN 1 ELSE 0 END) AS IsHadBook, R.HIProvinceID,
-        ISNULL(R.HIHospitalID, C.HIHospitalID) AS HIHospitalID, R.HICode, ISNULL(R.InsurHealthNo, C.InsurHealthNo) AS InsurHealthNo,
+        ISNULL(NULLIF(R.HIHospitalID, ''''), C.HIHospitalID) AS HIHospitalID, R.HICode, ISNULL(NULLIF(R.InsurHealthNo, ''''), C.InsurHealthNo) AS InsurHealthNo,
         ISNULL(R.Date1, C.Date1) AS Date1, ISNULL(R.Date2, C.Date2) AS Date2, R.Remarks, E.EmployeeID, E.EmployeeName
         FROM [z' + @OutputName + '_HI_tmpInsurCardSuggestedDetail] R INNER JOIN HR_tblEmployeeList E ON E.EmpRowID = R.EmpRowID
         LEFT JOIN HR_tblEmployeeInsurCard C ON C.RowID = (SELECT TOP 1 X.RowID FROM HR_tblEmployeeInsurCard X WHERE X.EmpRowID = R.EmpRowID

@@ -7795,3 +7795,19 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('MPS3', 'StoreID', N'Kho', 100, 1, 1, 0, NULL, 60),
     ('MPS3', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 70)
 GO
+-- The kinds of insurance change (008 HI_frmInsurChanged's GroupID offers the ones under a parent).
+INSERT INTO HI_tblInsurChangedGroup (GroupID, GroupName, ParentID) VALUES
+    ('TANG', N'Tăng', ''), ('TM', N'Tăng mới', 'TANG'), ('TL', N'Tăng lương', 'TANG'),
+    ('GIAM', N'Giảm', ''), ('GN', N'Giảm do nghỉ việc', 'GIAM'), ('GL', N'Giảm lương', 'GIAM')
+GO
+-- The health-card numbers given back for a request (008 HI_frmInsurCardSuggestedUpdate, grid IX10U).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('IX10U', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 10),
+    ('IX10U', 'EmployeeID', N'Mã nhân viên', 100, 1, 1, 0, NULL, 20),
+    ('IX10U', 'EmployeeName', N'Họ tên', 200, 1, 1, 0, NULL, 30),
+    ('IX10U', 'SIBookNo', N'Số sổ BHXH', 100, 1, 1, 0, NULL, 40),
+    ('IX10U', 'HIHospitalID', N'Nơi KCB', 100, 1, 1, 0, NULL, 50),
+    ('IX10U', 'InsurHealthNo', N'Số thẻ BHYT', 120, 1, 0, 0, NULL, 60),
+    ('IX10U', 'Date1', N'Từ ngày', 90, 1, 0, 2, NULL, 70),
+    ('IX10U', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 80)
+GO

@@ -152,6 +152,8 @@ Public Class HI_frmInsurancePayment
         _dtList.Rows.Add()
         bds.Position = _dtList.Rows.Count - 1
         lblMRowID.Text = JS_NewID()
+        ' A new payment starts from no opening balance and nothing retained.
+        nudBeginBalAmt.Value = 0 : nudRetainedAmt.Value = 0
         JS_ActionBar1.Status = 2
         ' New payments default both periods to the current HR period.
         cmbPaymentPeriodID.Text = _HR.PeriodID
@@ -183,8 +185,10 @@ Public Class HI_frmInsurancePayment
         Return _Return
     End Function
     Private Sub JS_ActionBar1_EditClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.EditClick
-        JS_ActionBar1.Status = 3
+        ' The lines are loaded before editing starts: their rebinding passes through an empty grid,
+        ' whose total must not be taken as the payable amount.
         LoadDetail(lblMRowID.Text)
+        JS_ActionBar1.Status = 3
         cmbSalaryPeriodID.Focus()
 
     End Sub

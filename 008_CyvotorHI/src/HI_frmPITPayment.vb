@@ -331,7 +331,6 @@ Public Class HI_frmPITPayment
         Sa(1) = New SqlParameter : Sa(1).ParameterName = "@OutputName" : Sa(1).Value = JS_OutputName
         ' The calculated rows replace whatever was picked with btnEmp; those rows have already
         ' gone to the temp table through SaveEmp.
-        _dtEmp.Rows.Clear()
         _dtEmp = JS_fReturnDataTable("HI_spPITPayment_Calc", Sa, True)
         dgvDetail.DataSource = Nothing : dgvDetail.DataSource = _dtEmp
     End Sub
