@@ -462,6 +462,8 @@ Public Class HI_frmConvalescence : Inherits JS_Form
     End Sub
 
     Private Sub dgvDetail_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDetail.CellEndEdit
+        ' Only lines being entered are recalculated, not a grid that is being rebound.
+        If Status <= JS_Enum.JS_eStatus.View Then Exit Sub
         Select Case dgvDetail.Columns(e.ColumnIndex).Name
             ' Only these columns trigger a recalculation, so editing DayOff1 or the text columns
             ' leaves InsurAmt as it is.
