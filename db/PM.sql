@@ -232,9 +232,14 @@ BEGIN
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
 END
 GO
+-- With no @TransID (the pick lists of issues and receipts), each line's quantity still to receive and a Selected tick.
 CREATE PROCEDURE PM_spProductionOrderF_Load @MRowID nvarchar(50), @TransID nvarchar(50) = NULL
 AS
-    SELECT D.*, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, D.InvQty AS InvQtyRM, D.InvQty AS InvQtyRQ FROM PM_tblProductionOrderF D LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID WHERE (D.MRowID = @MRowID) ORDER BY D.iRow
+    SELECT D.*, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, D.InvQty - ISNULL(R.Qty, 0) AS InvQtyRM,
+        D.InvQty - ISNULL(R.Qty, 0) AS InvQtyRQ, CONVERT(bit, 0) AS Selected
+    FROM PM_tblProductionOrderF D LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID
+    LEFT JOIN (SELECT PMFRowID, SUM(InvQty) AS Qty FROM PM_tblProductionFinishedF GROUP BY PMFRowID) R ON ISNULL(@TransID, '') = '' AND R.PMFRowID = D.RowID
+    WHERE (D.MRowID = @MRowID) ORDER BY D.iRow
 GO
 CREATE PROCEDURE PM_spProductionOrderM_Load @MRowID nvarchar(50), @IsBal bit = 0
 AS

@@ -22,7 +22,7 @@ Public Class OM_frmProcessingFinishedOM
 
     Public ReadOnly Property RowSelected() As DataRow
         Get
-            If bds.Current Is Nothing Then Return Nothing
+            If bds.Position < 0 OrElse bds.Current Is Nothing Then Return Nothing
             Return CType(bds.Current, DataRowView).Row
         End Get
     End Property
@@ -93,12 +93,10 @@ Public Class OM_frmProcessingFinishedOM
         If RowSelected IsNot Nothing Then _MRowID = JS_fIsNull(RowSelected("MRowID"), "")
         _dtF = JS_fReturnDataTable("PM_spProductionOrderF_Load", {"@MRowID", "@TransID"}, {_MRowID, ""}, True)
         dgvF.DataSource = _dtF
-        With dgvF
-            For i As Integer = 0 To .RowCount - 1
-                .Item("InvQtyRQ", i).Value = If(.Item("InvQtyRM", i).Value > 0, .Item("InvQtyRM", i).Value, 0)
-                .Item("Selected", i).Value = .Item("InvQtyRQ", i).Value > 0
-            Next
-        End With
+        For Each _Row As DataRow In _dtF.Rows
+            _Row("InvQtyRQ") = If(_Row("InvQtyRM") > 0, _Row("InvQtyRM"), 0)
+            _Row("Selected") = _Row("InvQtyRQ") > 0
+        Next
         _dtF.AcceptChanges()
     End Sub
 
