@@ -1321,7 +1321,7 @@ BEGIN
         SET @Side = CASE @i WHEN 0 THEN '' ELSE CONVERT(nvarchar(1), @i) END
         IF OBJECT_ID(@Table) IS NOT NULL AND COL_LENGTH(@Table, 'StoreID' + @Side) IS NOT NULL AND COL_LENGTH(@Table, 'LocationID' + @Side) IS NOT NULL
             SET @SQL = @SQL + CASE WHEN @SQL = '' THEN '' ELSE ' UNION ALL ' END
-                + 'SELECT D.ItemID, D.StoreID' + @Side + ' AS StoreID, D.LocationID' + @Side + ' AS LocationID FROM [' + @Table + '] D'
+                + 'SELECT D.' + CASE WHEN COL_LENGTH(@Table, 'ItemID') IS NULL THEN 'FItemID' ELSE 'ItemID' END + ' AS ItemID, D.StoreID' + @Side + ' AS StoreID, D.LocationID' + @Side + ' AS LocationID FROM [' + @Table + '] D'
                 + ' INNER JOIN CF_tblStoreList S ON S.StoreID = D.StoreID' + @Side + ' WHERE (D.SessionID = @SessionID) AND (S.IsLocation = 1)'
                 + ' AND NOT EXISTS (SELECT 1 FROM CF_tblLocationList L WHERE L.LocationID = D.LocationID' + @Side + ' AND L.StoreID = S.StoreID)'
         SET @i = @i + 1

@@ -2507,7 +2507,8 @@ BEGIN
 END
 GO
 -- Every stock move of the saved documents, signed: imports (II) in and exports (IE) out of their store, transfers out of
--- StoreID1 and into StoreID2, combinations' lines by IsImport. Colour and size come as text, '' and '0' when none.
+-- StoreID1 and into StoreID2, combinations' lines by IsImport, production's material issues (ME, OE) out, material returns
+-- (MI, OI) and finished goods (PF, OF) in, finished goods returned (OT) out. Colour and size come as text, '' and '0' when none.
 CREATE VIEW IV_vwInventoryMove
 AS
     SELECT G.MRowID, G.TransID, G.DocumentDate, G.BranchID, D.StoreID, D.ItemID, ISNULL(D.ColorID, '') AS ColorID,
@@ -2526,6 +2527,18 @@ AS
     SELECT G.MRowID, G.TransID, G.DocumentDate, G.BranchID, D.StoreID, D.ItemID, ISNULL(D.ColorID, ''), CONVERT(nvarchar(50), ISNULL(D.ItemSize, 0)),
         CASE WHEN D.IsImport = 1 THEN D.InvQty ELSE -D.InvQty END, CASE WHEN D.IsImport = 1 THEN D.VolQty ELSE -D.VolQty END
     FROM IV_tblCombine G INNER JOIN IV_tblCombineDetail D ON D.MRowID = G.MRowID
+    UNION ALL
+    SELECT G.MRowID, G.TransID, G.DocumentDate, G.BranchID, D.StoreID, D.ItemID, ISNULL(D.ColorID, ''), CONVERT(nvarchar(50), ISNULL(D.ItemSize, 0)),
+        -D.InvQty, -D.VolQty
+    FROM PM_tblProductionMExport G INNER JOIN PM_tblProductionMExportDetail D ON D.MRowID = G.MRowID
+    UNION ALL
+    SELECT G.MRowID, G.TransID, G.DocumentDate, G.BranchID, D.StoreID, D.ItemID, ISNULL(D.ColorID, ''), CONVERT(nvarchar(50), ISNULL(D.ItemSize, 0)),
+        D.InvQty, D.VolQty
+    FROM PM_tblProductionMImport G INNER JOIN PM_tblProductionMImportDetail D ON D.MRowID = G.MRowID
+    UNION ALL
+    SELECT G.MRowID, G.TransID, G.DocumentDate, G.BranchID, D.StoreID, D.FItemID, ISNULL(D.FColorID, ''), CONVERT(nvarchar(50), ISNULL(D.FItemSize, 0)),
+        CASE WHEN G.TransID = 'OT' THEN -D.InvQty ELSE D.InvQty END, CASE WHEN G.TransID = 'OT' THEN -D.VolQty ELSE D.VolQty END
+    FROM PM_tblProductionFinished G INNER JOIN PM_tblProductionFinishedF D ON D.MRowID = G.MRowID
 GO
 -- The stock of each store, item, colour and size as the server's IVB step (006) and the cache screen (025 AP_frmCache)
 -- last computed it.

@@ -2316,8 +2316,8 @@ AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, M.SOMRowID, M.PPMRowID, M.MRowID AS PMMRowID, M.PMFRowID, T.RowID AS PFFRowID, M.MItemID, M.MColorID, M.MItemSize,
         M.StoreID, CONVERT(nvarchar(50), '') AS LocationID, M.Factor, M.InvQty * T.InvQty / F.InvQty AS InvQty, M.VolQty * T.InvQty / F.InvQty AS VolQty,
         CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost, CONVERT(decimal(28, 4), 0) AS VolCost,
-        CONVERT(decimal(28, 4), 0) AS CostAmt, M.IsWrap, M.Remarks, T.iRow * 1000 + M.iRow AS iRow,
-        I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
+        CONVERT(decimal(28, 4), 0) AS CostAmt, CONVERT(nvarchar(50), NULL) AS InvAcctID, CONVERT(nvarchar(50), NULL) AS OffAcctID, M.IsWrap, M.Remarks,
+        T.iRow * 1000 + M.iRow AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     FROM PM_tblProductionFinishedFTmp T INNER JOIN PM_tblProductionOrderF F ON F.RowID = T.PMFRowID AND F.InvQty <> 0
         INNER JOIN PM_tblProductionOrderM M ON M.PMFRowID = F.RowID LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID
     WHERE (T.SessionID = @SessionID) ORDER BY T.iRow, M.iRow
