@@ -962,14 +962,18 @@ CREATE TABLE PM_tblProductionNormCost (
     iRow int NOT NULL DEFAULT 0
 )
 GO
+-- Every finished good with its norms (one row a norm; a product with none yet gives one row to add its first from).
 CREATE PROCEDURE PM_spProductionNorm_Find @SessionID nvarchar(50),
     @Where1 nvarchar(max) = '', @Where2 nvarchar(max) = '', @OutputName nvarchar(100) = ''
 AS
 BEGIN
     DECLARE @SQL nvarchar(max)
-    SET @SQL = 'SELECT P.*, I.ItemName, I.InvUMID, I.VolUMID, I.IsFGood, I.IsColor, I.IsSize FROM PM_tblProductionNorm P LEFT JOIN CF_tblItemList I ON I.ItemID = P.FItemID' + dbo.AP_fWhere(@Where1, @Where2,
-        '')
-        + ' ORDER BY P.FItemID'
+    SET @SQL = 'SELECT P.MRowID, P.StampID, I.ItemID AS FItemID, P.FColorID, ISNULL(P.FItemSize, 0) AS FItemSize, ISNULL(P.Factor1, 1) AS Factor1, '
+        + 'ISNULL(P.Factor2, 1) AS Factor2, ISNULL(P.ScrapPer, 0) AS ScrapPer, P.TransID, P.MemoVN, P.MemoEG, P.Remarks, ISNULL(P.iApp, 0) AS iApp, '
+        + 'ISNULL(P.IsLocked, 0) AS IsLocked, ISNULL(P.IsClosed, 0) AS IsClosed, P.CreatorID, I.ItemName, I.InvUMID, I.VolUMID, I.IsFGood, I.IsColor, I.IsSize '
+        + 'FROM CF_tblItemList I LEFT JOIN PM_tblProductionNorm P ON P.FItemID = I.ItemID' + dbo.AP_fWhere(@Where1, @Where2,
+        '(I.IsFGood = 1 OR P.MRowID IS NOT NULL)')
+        + ' ORDER BY I.ItemID, P.FColorID, P.FItemSize'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
 END
 GO

@@ -73,8 +73,8 @@ Partial Public Class PM_frmProductionNorm
         JS_sCFStageList(CType(dgvCost.Columns("StageID"), JS_GridColComboEx), "", True)
         JS_GridBar1.DataGrid = dgvCost
         JS_GridBar1.PKID = "RowID"
-        dgvList.Find()
         Bind()
+        dgvList.Find()
         ButtonStatus()
     End Sub
 
