@@ -2025,8 +2025,8 @@ AS
         D.VolQty - ISNULL((SELECT SUM(F.VolQty) FROM PM_tblProductionOrderF F WHERE F.SODRowID = D.RowID), 0) AS VolQty,
         I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     FROM SI_tblSellingOrder G INNER JOIN SI_tblSellingOrderDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
-    WHERE (G.DocumentID = @SOID) AND (ISNULL(@BranchID, '') = '' OR G.BranchID = @BranchID)
-        AND (ISNULL(@ObjectID, '') = '' OR G.CusObjectID = @ObjectID)
+    WHERE (G.DocumentID = @SOID) AND (ISNULL(@BranchID, '') = '' OR G.BranchID LIKE @BranchID)
+        AND (ISNULL(@ObjectID, '') = '' OR G.CusObjectID LIKE @ObjectID)
     ORDER BY D.iRow
 GO
 -- The products of the production plan numbered @PPID not yet ordered.
@@ -2038,7 +2038,7 @@ AS
         D.VolQty - ISNULL((SELECT SUM(F.VolQty) FROM PM_tblProductionOrderF F WHERE F.PPPRowID = D.RowID), 0) AS VolQty,
         I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     FROM PM_tblProductionPlan G INNER JOIN PM_tblProductionPlanF D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID
-    WHERE (G.DocumentID = @PPID) AND (ISNULL(@BranchID, '') = '' OR G.BranchID = @BranchID)
+    WHERE (G.DocumentID = @PPID) AND (ISNULL(@BranchID, '') = '' OR G.BranchID LIKE @BranchID)
     ORDER BY D.iRow
 GO
 -- The sales order's lines still without a production plan (the master plan's pick list).
@@ -2211,7 +2211,7 @@ CREATE PROCEDURE PM_spProductionPlanP_BA @SessionID nvarchar(50), @BranchID nvar
 AS
     SELECT L.ItemID, ISNULL(L.ColorID, '') AS ColorID, L.ItemSize,
         ISNULL((SELECT SUM(V.InvQty) FROM IV_vwInventoryMove V WHERE V.ItemID = L.ItemID AND V.ColorID = ISNULL(L.ColorID, '')
-            AND V.ItemSize = CONVERT(nvarchar(50), L.ItemSize) AND (ISNULL(@BranchID, '') = '' OR V.BranchID = @BranchID)), 0)
+            AND V.ItemSize = CONVERT(nvarchar(50), L.ItemSize) AND (ISNULL(@BranchID, '') = '' OR V.BranchID LIKE @BranchID)), 0)
         - ISNULL((SELECT SUM(P.InvQtyRS) FROM PM_tblProductionPlanP P INNER JOIN PM_tblProductionPlan G ON G.MRowID = P.MRowID
             WHERE P.FItemID = L.ItemID AND ISNULL(P.FColorID, '') = ISNULL(L.ColorID, '') AND P.FItemSize = L.ItemSize AND G.IsClosed = 0
             AND G.MRowID <> ISNULL(@PPMRowID, '')), 0) AS InvQtyAV
@@ -2221,7 +2221,7 @@ CREATE PROCEDURE PM_spProductionMaterialP_BA @SessionID nvarchar(50), @BranchID 
 AS
     SELECT L.ItemID, ISNULL(L.ColorID, '') AS ColorID, L.ItemSize,
         ISNULL((SELECT SUM(V.InvQty) FROM IV_vwInventoryMove V WHERE V.ItemID = L.ItemID AND V.ColorID = ISNULL(L.ColorID, '')
-            AND V.ItemSize = CONVERT(nvarchar(50), L.ItemSize) AND (ISNULL(@BranchID, '') = '' OR V.BranchID = @BranchID)), 0)
+            AND V.ItemSize = CONVERT(nvarchar(50), L.ItemSize) AND (ISNULL(@BranchID, '') = '' OR V.BranchID LIKE @BranchID)), 0)
         - ISNULL((SELECT SUM(P.InvQtyRS) FROM PM_tblProductionMaterialP P INNER JOIN PM_tblProductionMaterial G ON G.MRowID = P.MRowID
             WHERE P.FItemID = L.ItemID AND ISNULL(P.FColorID, '') = ISNULL(L.ColorID, '') AND P.FItemSize = L.ItemSize AND G.IsClosed = 0
             AND G.MRowID <> ISNULL(@PBMRowID, '')), 0) AS InvQtyAV
@@ -2231,7 +2231,7 @@ CREATE PROCEDURE PM_spProductionMaterialM_BA @SessionID nvarchar(50), @BranchID 
 AS
     SELECT L.ItemID, ISNULL(L.ColorID, '') AS ColorID, L.ItemSize,
         ISNULL((SELECT SUM(V.InvQty) FROM IV_vwInventoryMove V WHERE V.ItemID = L.ItemID AND V.ColorID = ISNULL(L.ColorID, '')
-            AND V.ItemSize = CONVERT(nvarchar(50), L.ItemSize) AND (ISNULL(@BranchID, '') = '' OR V.BranchID = @BranchID)), 0)
+            AND V.ItemSize = CONVERT(nvarchar(50), L.ItemSize) AND (ISNULL(@BranchID, '') = '' OR V.BranchID LIKE @BranchID)), 0)
         - ISNULL((SELECT SUM(M.InvQtyBA) FROM PM_tblProductionMaterialM M INNER JOIN PM_tblProductionMaterial G ON G.MRowID = M.MRowID
             WHERE M.MItemID = L.ItemID AND ISNULL(M.MColorID, '') = ISNULL(L.ColorID, '') AND M.MItemSize = L.ItemSize AND G.IsClosed = 0
             AND G.MRowID <> ISNULL(@PBMRowID, '')), 0) AS InvQtyAV
@@ -2312,7 +2312,7 @@ AS
         I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     FROM IV_tblIERequired G INNER JOIN IV_tblIERequiredDetail D ON D.MRowID = G.MRowID LEFT JOIN PM_tblProductionOrderF F ON F.RowID = D.PMFRowID
         LEFT JOIN PM_tblProductionOrder O ON O.MRowID = D.PMMRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
-    WHERE (G.DocumentID = @IRID) AND (ISNULL(@ObjectID, '') = '' OR G.ObjectID = @ObjectID) ORDER BY D.iRow
+    WHERE (G.DocumentID = @IRID) AND (ISNULL(@ObjectID, '') = '' OR G.ObjectID LIKE @ObjectID) ORDER BY D.iRow
 GO
 -- The materials used by the staged product lines: each order material of the product line in the share received.
 CREATE PROCEDURE PM_spProductionFinishedM_Calc @MRowID nvarchar(50) = '', @SessionID nvarchar(50)
@@ -2410,15 +2410,15 @@ CREATE PROCEDURE PM_spProductionMachinePM_List @BranchID nvarchar(50) = '', @Obj
     @FactoryID nvarchar(50) = '', @TransID nvarchar(50) = 'PM'
 AS
     SELECT CONVERT(bit, 0) AS Selected, G.* FROM PM_tblProductionOrder G
-    WHERE (G.TransID = @TransID) AND (G.IsClosed = 0) AND (ISNULL(@BranchID, '') = '' OR G.BranchID = @BranchID)
-        AND (ISNULL(@ObjectID, '') = '' OR G.ObjectID = @ObjectID) AND (ISNULL(@FactoryID, '') = '' OR G.FactoryID = @FactoryID)
+    WHERE (G.TransID = @TransID) AND (G.IsClosed = 0) AND (ISNULL(@BranchID, '') = '' OR G.BranchID LIKE @BranchID)
+        AND (ISNULL(@ObjectID, '') = '' OR G.ObjectID LIKE @ObjectID) AND (ISNULL(@FactoryID, '') = '' OR G.FactoryID LIKE @FactoryID)
     ORDER BY G.DocumentDate, G.DocumentID
 GO
 CREATE PROCEDURE PM_spProductionMachinePM_F @StageID nvarchar(50) = '', @SessionID nvarchar(50)
 AS
     SELECT CONVERT(bit, 0) AS Selected, F.MRowID AS PMMRowID, F.RowID AS PMFRowID, G.DocumentID AS PMID, F.FItemID, F.FColorID, F.FItemSize,
         F.Date1, F.Date2, F.InvQty, ISNULL((SELECT SUM(D.InvQty) FROM PM_tblProductionMachineDetail D INNER JOIN PM_tblProductionMachine H
-            ON H.MRowID = D.MRowID WHERE D.PMFRowID = F.RowID AND (ISNULL(@StageID, '') = '' OR H.StageID = @StageID)), 0) AS InvQtyMP,
+            ON H.MRowID = D.MRowID WHERE D.PMFRowID = F.RowID AND (ISNULL(@StageID, '') = '' OR H.StageID LIKE @StageID)), 0) AS InvQtyMP,
         I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     FROM PM_tblProductionOrderF F INNER JOIN PM_tblProductionOrder G ON G.MRowID = F.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = F.FItemID
     WHERE F.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
@@ -2571,9 +2571,9 @@ AS
         CASE WHEN F.InvQty = 0 THEN 0 ELSE ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R WHERE R.PMFRowID = F.RowID), 0) / F.InvQty END AS Completed
     FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderF F ON F.MRowID = G.MRowID LEFT JOIN SI_tblSellingOrder S ON S.MRowID = F.SOMRowID
         LEFT JOIN CF_tblItemList I ON I.ItemID = F.FItemID
-    WHERE (G.IsClosed = 0) AND (ISNULL(@BranchID, '') = '' OR G.BranchID = @BranchID) AND (ISNULL(@ObjectID, '') = '' OR G.ObjectID = @ObjectID)
-        AND (ISNULL(@StoreID, '') = '' OR F.StoreID = @StoreID) AND (ISNULL(@CreatorID, '') = '' OR G.CreatorID = @CreatorID)
-        AND (ISNULL(@SOID, '') = '' OR S.DocumentID = @SOID) AND (ISNULL(@PMID, '') = '' OR G.DocumentID = @PMID)
+    WHERE (G.IsClosed = 0) AND (ISNULL(@BranchID, '') = '' OR G.BranchID LIKE @BranchID) AND (ISNULL(@ObjectID, '') = '' OR G.ObjectID LIKE @ObjectID)
+        AND (ISNULL(@StoreID, '') = '' OR F.StoreID LIKE @StoreID) AND (ISNULL(@CreatorID, '') = '' OR G.CreatorID LIKE @CreatorID)
+        AND (ISNULL(@SOID, '') = '' OR S.DocumentID LIKE @SOID) AND (ISNULL(@PMID, '') = '' OR G.DocumentID LIKE @PMID)
     ORDER BY G.DocumentID, F.iRow
 GO
 CREATE PROCEDURE PM_spSchedulePMM @BranchID nvarchar(50) = '', @ObjectID nvarchar(50) = '', @StageID nvarchar(50) = '', @StoreID nvarchar(50) = '',
@@ -2584,9 +2584,9 @@ AS
         CASE WHEN M.InvQty = 0 THEN 0 ELSE ISNULL((SELECT SUM(E.InvQty) FROM PM_tblProductionMExportDetail E WHERE E.PMDRowID = M.RowID), 0) / M.InvQty END AS Completed
     FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderM M ON M.MRowID = G.MRowID LEFT JOIN SI_tblSellingOrder S ON S.MRowID = M.SOMRowID
         LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID
-    WHERE (G.IsClosed = 0) AND (ISNULL(@BranchID, '') = '' OR G.BranchID = @BranchID) AND (ISNULL(@ObjectID, '') = '' OR G.ObjectID = @ObjectID)
-        AND (ISNULL(@StoreID, '') = '' OR M.StoreID = @StoreID) AND (ISNULL(@CreatorID, '') = '' OR G.CreatorID = @CreatorID)
-        AND (ISNULL(@SOID, '') = '' OR S.DocumentID = @SOID) AND (ISNULL(@PMID, '') = '' OR G.DocumentID = @PMID)
+    WHERE (G.IsClosed = 0) AND (ISNULL(@BranchID, '') = '' OR G.BranchID LIKE @BranchID) AND (ISNULL(@ObjectID, '') = '' OR G.ObjectID LIKE @ObjectID)
+        AND (ISNULL(@StoreID, '') = '' OR M.StoreID LIKE @StoreID) AND (ISNULL(@CreatorID, '') = '' OR G.CreatorID LIKE @CreatorID)
+        AND (ISNULL(@SOID, '') = '' OR S.DocumentID LIKE @SOID) AND (ISNULL(@PMID, '') = '' OR G.DocumentID LIKE @PMID)
     ORDER BY G.DocumentID, M.iRow
 GO
 -- Products received from production (PF) and processing (OF, less OT) from @Date1 to @Date2, line by line (PMY12, PMY13).
@@ -2603,8 +2603,8 @@ BEGIN
         + '1 THEN -R.InvQty ELSE R.InvQty END AS InvQty, R.CostAmt INTO [' + @T + '] FROM PM_tblProductionFinished H INNER JOIN '
         + 'PM_tblProductionFinishedF R ON R.MRowID = H.MRowID LEFT JOIN PM_tblProductionOrder P ON P.MRowID = R.PMMRowID '
         + 'LEFT JOIN CF_tblItemList I ON I.ItemID = R.FItemID WHERE H.DocumentDate BETWEEN @Date1 AND @Date2 AND '
-        + '(ISNULL(@ObjectID, '''') = '''' OR H.ObjectID = @ObjectID) AND (ISNULL(@PMID, '''') = '''' OR P.DocumentID = '
-        + '@PMID) AND (ISNULL(@ItemID, '''') = '''' OR R.FItemID = @ItemID) ORDER BY H.DocumentDate, H.DocumentID, R.iRow'
+        + '(ISNULL(@ObjectID, '''') = '''' OR H.ObjectID LIKE @ObjectID) AND (ISNULL(@PMID, '''') = '''' OR P.DocumentID LIKE '
+        + '@PMID) AND (ISNULL(@ItemID, '''') = '''' OR R.FItemID LIKE @ItemID) ORDER BY H.DocumentDate, H.DocumentID, R.iRow'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @SOID nvarchar(50), @PMID nvarchar(50), @ItemID nvarchar(50), @StageID nvarchar(50), @IsTP bit, @IsBTP bit, @IsPL bit, @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @SOID = @SOID, @PMID = @PMID, @ItemID = @ItemID, @StageID = @StageID, @IsTP = @IsTP, @IsBTP = @IsBTP, @IsPL = @IsPL, @iOption = @iOption
 END
 GO
@@ -2622,8 +2622,8 @@ BEGIN
         + '-R.InvQty ELSE R.InvQty END AS InvQty, R.CostAmt INTO [' + @T + '] FROM PM_tblProductionFinished H INNER JOIN '
         + 'PM_tblProductionFinishedM R ON R.MRowID = H.MRowID LEFT JOIN PM_tblProductionOrder P ON P.MRowID = R.PMMRowID '
         + 'LEFT JOIN CF_tblItemList I ON I.ItemID = R.MItemID WHERE H.DocumentDate BETWEEN @Date1 AND @Date2 AND '
-        + '(ISNULL(@ObjectID, '''') = '''' OR H.ObjectID = @ObjectID) AND (ISNULL(@PMID, '''') = '''' OR P.DocumentID = '
-        + '@PMID) AND (ISNULL(@ItemID, '''') = '''' OR R.MItemID = @ItemID) ORDER BY H.DocumentDate, H.DocumentID, R.iRow'
+        + '(ISNULL(@ObjectID, '''') = '''' OR H.ObjectID LIKE @ObjectID) AND (ISNULL(@PMID, '''') = '''' OR P.DocumentID LIKE '
+        + '@PMID) AND (ISNULL(@ItemID, '''') = '''' OR R.MItemID LIKE @ItemID) ORDER BY H.DocumentDate, H.DocumentID, R.iRow'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @SOID nvarchar(50), @PMID nvarchar(50), @ItemID nvarchar(50), @StageID nvarchar(50), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @SOID = @SOID, @PMID = @PMID, @ItemID = @ItemID, @StageID = @StageID, @iOption = @iOption
 END
 GO
@@ -2645,8 +2645,8 @@ BEGIN
         + 'INNER JOIN PM_tblProductionFinished X ON X.MRowID = R.MRowID WHERE R.PMMRowID = G.MRowID AND R.MItemID = '
         + 'M.MItemID AND X.DocumentDate <= @Date2), 0) AS InvQtyPF INTO [' + @T + '] FROM PM_tblProductionOrder G INNER JOIN '
         + 'PM_tblProductionOrderM M ON M.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID WHERE '
-        + 'G.DocumentDate <= @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND (ISNULL(@PMID, '
-        + ''''') = '''' OR G.DocumentID = @PMID) AND (ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) GROUP '
+        + 'G.DocumentDate <= @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID LIKE @ObjectID) AND (ISNULL(@PMID, '
+        + ''''') = '''' OR G.DocumentID LIKE @PMID) AND (ISNULL(@CreatorID, '''') = '''' OR G.CreatorID LIKE @CreatorID) GROUP '
         + 'BY G.MRowID, G.DocumentID, G.DocumentDate, G.ObjectID, M.MItemID, I.ItemName, I.InvUMID ORDER BY '
         + 'G.DocumentDate, G.DocumentID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @CreatorID nvarchar(50), @SOID nvarchar(50), @PMID nvarchar(50), @iFillter tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @CreatorID = @CreatorID, @SOID = @SOID, @PMID = @PMID, @iFillter = @iFillter
@@ -2674,8 +2674,8 @@ BEGIN
         + 'WHERE R.PMFRowID = F.RowID AND H.IsOT = 0 AND H.DocumentDate <= @Date2), 0) AS InvQtyBal INTO [' + @T + '] FROM '
         + 'PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderF F ON F.MRowID = G.MRowID LEFT JOIN CF_tblObjectList '
         + 'O ON O.ObjectID = G.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = F.FItemID WHERE G.TransID IN (''PM'', '
-        + '''OM'') AND G.DocumentDate <= @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND '
-        + '(ISNULL(@PMID, '''') = '''' OR G.DocumentID = @PMID) AND (ISNULL(@ItemID, '''') = '''' OR F.FItemID = '
+        + '''OM'') AND G.DocumentDate <= @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID LIKE @ObjectID) AND '
+        + '(ISNULL(@PMID, '''') = '''' OR G.DocumentID LIKE @PMID) AND (ISNULL(@ItemID, '''') = '''' OR F.FItemID LIKE '
         + '@ItemID) ORDER BY G.DocumentDate, G.DocumentID, F.iRow'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @CreatorID nvarchar(50), @SOID nvarchar(50), @PMID nvarchar(50), @ItemID nvarchar(50), @iFillter tinyint, @iDetailF tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @CreatorID = @CreatorID, @SOID = @SOID, @PMID = @PMID, @ItemID = @ItemID, @iFillter = @iFillter, @iDetailF = @iDetailF
 END
@@ -2696,7 +2696,7 @@ BEGIN
         + 'I.InvUMID, 0, D.InvQty FROM PM_tblProductionMImport G INNER JOIN PM_tblProductionMImportDetail D ON D.MRowID '
         + '= G.MRowID LEFT JOIN PM_tblProductionOrder P ON P.MRowID = D.PMMRowID LEFT JOIN CF_tblItemList I ON I.ItemID '
         + '= D.ItemID) V WHERE V.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR '
-        + 'V.ObjectID = @ObjectID) AND (ISNULL(@ItemID, '''') = '''' OR V.ItemID = @ItemID) ORDER BY V.DocumentDate, '
+        + 'V.ObjectID = @ObjectID) AND (ISNULL(@ItemID, '''') = '''' OR V.ItemID LIKE @ItemID) ORDER BY V.DocumentDate, '
         + 'V.DocumentID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @ItemID nvarchar(50), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @ItemID = @ItemID, @iOption = @iOption
 END
@@ -2713,7 +2713,7 @@ BEGIN
         + 'I.ItemName, I.InvUMID, D.InvQty, D.Date1, D.Date2, D.WorkHour INTO [' + @T + '] FROM PM_tblProductionMachine G INNER '
         + 'JOIN PM_tblProductionMachineDetail D ON D.MRowID = G.MRowID LEFT JOIN PM_tblProductionOrder P ON P.MRowID = '
         + 'D.PMMRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 '
-        + 'AND (ISNULL(@MachineID, '''') = '''' OR G.MachineID = @MachineID) ORDER BY G.MachineID, D.Date1'
+        + 'AND (ISNULL(@MachineID, '''') = '''' OR G.MachineID LIKE @MachineID) ORDER BY G.MachineID, D.Date1'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @MachineID nvarchar(50), @Date1 datetime, @Date2 datetime', @SessionID = @SessionID, @MachineID = @MachineID, @Date1 = @Date1, @Date2 = @Date2
 END
 GO
@@ -2731,8 +2731,8 @@ BEGIN
         + 'PM_tblProductionFinished H INNER JOIN PM_tblProductionFinishedE E ON E.MRowID = H.MRowID LEFT JOIN '
         + 'PM_tblProductionFinishedF R ON R.MRowID = H.MRowID AND R.iRow = (SELECT MIN(X.iRow) FROM '
         + 'PM_tblProductionFinishedF X WHERE X.MRowID = H.MRowID) LEFT JOIN CF_tblItemList I ON I.ItemID = R.FItemID '
-        + 'WHERE H.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@MachineID, '''') = '''' OR E.MachineID = '
-        + '@MachineID) AND (ISNULL(@ItemID, '''') = '''' OR R.FItemID = @ItemID) GROUP BY E.MachineID, E.MachineID, '
+        + 'WHERE H.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@MachineID, '''') = '''' OR E.MachineID LIKE '
+        + '@MachineID) AND (ISNULL(@ItemID, '''') = '''' OR R.FItemID LIKE @ItemID) GROUP BY E.MachineID, E.MachineID, '
         + 'E.StageID, R.FItemID, I.ItemName, I.InvUMID ORDER BY E.MachineID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @MachineID nvarchar(50), @ItemID nvarchar(50)', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @MachineID = @MachineID, @ItemID = @ItemID
 END
@@ -2751,8 +2751,8 @@ BEGIN
         + 'PM_tblProductionFinished H INNER JOIN PM_tblProductionFinishedE E ON E.MRowID = H.MRowID LEFT JOIN '
         + 'PM_tblProductionFinishedF R ON R.MRowID = H.MRowID AND R.iRow = (SELECT MIN(X.iRow) FROM '
         + 'PM_tblProductionFinishedF X WHERE X.MRowID = H.MRowID) LEFT JOIN CF_tblItemList I ON I.ItemID = R.FItemID '
-        + 'WHERE H.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@EmployeeID, '''') = '''' OR E.EmployeeID = '
-        + '@EmployeeID) AND (ISNULL(@ItemID, '''') = '''' OR R.FItemID = @ItemID) GROUP BY E.EmployeeID, E.MachineID, '
+        + 'WHERE H.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@EmployeeID, '''') = '''' OR E.EmployeeID LIKE '
+        + '@EmployeeID) AND (ISNULL(@ItemID, '''') = '''' OR R.FItemID LIKE @ItemID) GROUP BY E.EmployeeID, E.MachineID, '
         + 'E.StageID, R.FItemID, I.ItemName, I.InvUMID ORDER BY E.EmployeeID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @EmployeeID nvarchar(50), @ItemID nvarchar(50)', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @EmployeeID = @EmployeeID, @ItemID = @ItemID
 END
@@ -2770,8 +2770,8 @@ BEGIN
         + 'L.Date2, L.InvQty, ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionFinishedF X WHERE X.PMFRowID = L.RowID), '
         + '0) AS InvQtyDone INTO [' + @T + '] FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderF L ON L.MRowID = '
         + 'G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = L.FItemID WHERE ISNULL(L.Date1, G.DocumentDate) BETWEEN '
-        + '@Date1 AND @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND (ISNULL(@CreatorID, '
-        + ''''') = '''' OR G.CreatorID = @CreatorID) AND (ISNULL(@FItemID, '''') = '''' OR L.FItemID = @FItemID) ORDER '
+        + '@Date1 AND @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID LIKE @ObjectID) AND (ISNULL(@CreatorID, '
+        + ''''') = '''' OR G.CreatorID LIKE @CreatorID) AND (ISNULL(@FItemID, '''') = '''' OR L.FItemID LIKE @FItemID) ORDER '
         + 'BY L.Date1, G.DocumentID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @FItemID nvarchar(50), @CreatorID nvarchar(50), @StageID nvarchar(50), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @FItemID = @FItemID, @CreatorID = @CreatorID, @StageID = @StageID, @iOption = @iOption
 END
@@ -2789,9 +2789,9 @@ BEGIN
         + 'L.Date2, L.InvQty, ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionMExportDetail X WHERE X.PMDRowID = '
         + 'L.RowID), 0) AS InvQtyDone INTO [' + @T + '] FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderM L ON '
         + 'L.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = L.MItemID WHERE ISNULL(L.Date1, G.DocumentDate) '
-        + 'BETWEEN @Date1 AND @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND '
-        + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND (ISNULL(@MItemID, '''') = '''' OR L.MItemID '
-        + '= @MItemID) ORDER BY L.Date1, G.DocumentID'
+        + 'BETWEEN @Date1 AND @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID LIKE @ObjectID) AND '
+        + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID LIKE @CreatorID) AND (ISNULL(@MItemID, '''') = '''' OR L.MItemID '
+        + 'LIKE @MItemID) ORDER BY L.Date1, G.DocumentID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @MItemID nvarchar(50), @CreatorID nvarchar(50), @StageID nvarchar(50), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @MItemID = @MItemID, @CreatorID = @CreatorID, @StageID = @StageID, @iOption = @iOption
 END
 GO
@@ -2807,8 +2807,8 @@ BEGIN
         + 'L.Date2, L.InvQty, ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionOrderF X WHERE X.PPPRowID = L.RowID), 0) '
         + 'AS InvQtyPM INTO [' + @T + '] FROM PM_tblProductionPlan G INNER JOIN PM_tblProductionPlanF L ON L.MRowID = G.MRowID '
         + 'LEFT JOIN CF_tblItemList I ON I.ItemID = L.FItemID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND '
-        + '(ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND (ISNULL(@FItemID, '''') = '''' OR L.FItemID = '
-        + '@FItemID) AND (ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) ORDER BY G.DocumentDate, '
+        + '(ISNULL(@ObjectID, '''') = '''' OR G.ObjectID LIKE @ObjectID) AND (ISNULL(@FItemID, '''') = '''' OR L.FItemID LIKE '
+        + '@FItemID) AND (ISNULL(@CreatorID, '''') = '''' OR G.CreatorID LIKE @CreatorID) ORDER BY G.DocumentDate, '
         + 'G.DocumentID, L.iRow'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @FItemID nvarchar(50), @CreatorID nvarchar(50)', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @FItemID = @FItemID, @CreatorID = @CreatorID
 END
@@ -2828,9 +2828,9 @@ BEGIN
         + 'InvQtyPM, ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN PM_tblProductionOrderF X '
         + 'ON X.RowID = R.PMFRowID WHERE X.SODRowID = D.RowID), 0) AS InvQtyPF INTO [' + @T + '] FROM SI_tblSellingOrder G INNER '
         + 'JOIN SI_tblSellingOrderDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID '
-        + 'WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@SOID, '''') = '''' OR G.DocumentID = @SOID) AND '
-        + '(ISNULL(@ObjectID, '''') = '''' OR G.CusObjectID = @ObjectID) AND (ISNULL(@CreatorID, '''') = '''' OR '
-        + 'G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR D.ItemID = @ItemID) ORDER BY G.DocumentDate, '
+        + 'WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@SOID, '''') = '''' OR G.DocumentID LIKE @SOID) AND '
+        + '(ISNULL(@ObjectID, '''') = '''' OR G.CusObjectID LIKE @ObjectID) AND (ISNULL(@CreatorID, '''') = '''' OR '
+        + 'G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR D.ItemID LIKE @ItemID) ORDER BY G.DocumentDate, '
         + 'G.DocumentID, D.iRow'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @SOID nvarchar(50), @ObjectID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @SOID = @SOID, @ObjectID = @ObjectID, @CreatorID = @CreatorID, @ItemID = @ItemID, @iOption = @iOption
 END
@@ -2850,9 +2850,9 @@ BEGIN
         + 'InvQtyPM, ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN PM_tblProductionOrderF X '
         + 'ON X.RowID = R.PMFRowID WHERE X.SODRowID = D.RowID), 0) AS InvQtyPF INTO [' + @T + '] FROM SI_tblSellingOrder G INNER '
         + 'JOIN SI_tblSellingOrderDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID '
-        + 'WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@SOID, '''') = '''' OR G.DocumentID = @SOID) AND '
-        + '(ISNULL(@ObjectID, '''') = '''' OR G.CusObjectID = @ObjectID) AND (ISNULL(@CreatorID, '''') = '''' OR '
-        + 'G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR D.ItemID = @ItemID) ORDER BY G.DocumentDate, '
+        + 'WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@SOID, '''') = '''' OR G.DocumentID LIKE @SOID) AND '
+        + '(ISNULL(@ObjectID, '''') = '''' OR G.CusObjectID LIKE @ObjectID) AND (ISNULL(@CreatorID, '''') = '''' OR '
+        + 'G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR D.ItemID LIKE @ItemID) ORDER BY G.DocumentDate, '
         + 'G.DocumentID, D.iRow'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @SOID nvarchar(50), @ObjectID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @SOID = @SOID, @ObjectID = @ObjectID, @CreatorID = @CreatorID, @ItemID = @ItemID, @iOption = @iOption
 END
@@ -2870,7 +2870,7 @@ BEGIN
         + 'ISNULL((SELECT SUM(V.InvQty) FROM IV_vwInventoryMove V WHERE V.ItemID = M.MItemID), 0) AS InvQtyBal INTO [' + @T + '] '
         + 'FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderM M ON M.MRowID = G.MRowID LEFT JOIN '
         + 'CF_tblItemList I ON I.ItemID = M.MItemID WHERE G.IsClosed = 0 AND (ISNULL(@ItemID, '''') = '''' OR M.MItemID '
-        + '= @ItemID) GROUP BY M.MItemID, I.ItemName, I.InvUMID ORDER BY M.MItemID'
+        + 'LIKE @ItemID) GROUP BY M.MItemID, I.ItemName, I.InvUMID ORDER BY M.MItemID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @ItemID nvarchar(50), @iOption tinyint, @IsChecked bit, @IsDetail bit', @SessionID = @SessionID, @ItemID = @ItemID, @iOption = @iOption, @IsChecked = @IsChecked, @IsDetail = @IsDetail
 END
 GO
@@ -2886,9 +2886,9 @@ BEGIN
     SET @SQL = 'SELECT G.DocumentID, G.DocumentDate, G.ObjectID, L.FItemID AS ItemID, I.ItemName, I.InvUMID, L.InvQty INTO [' + @T + '] '
         + 'FROM PM_tblProductionMaterial G INNER JOIN PM_tblProductionMaterialF L ON L.MRowID = G.MRowID LEFT JOIN '
         + 'CF_tblItemList I ON I.ItemID = L.FItemID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@EntryID, '
-        + ''''') = '''' OR G.DocumentID = @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND '
-        + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR L.FItemID '
-        + '= @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
+        + ''''') = '''' OR G.DocumentID LIKE @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID LIKE @ObjectID) AND '
+        + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID LIKE @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR L.FItemID '
+        + 'LIKE @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @EntryID nvarchar(50), @ObjectID nvarchar(50), @ExecutorID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @IsChecked bit, @iOption tinyint, @iDetail int', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @EntryID = @EntryID, @ObjectID = @ObjectID, @ExecutorID = @ExecutorID, @CreatorID = @CreatorID, @ItemID = @ItemID, @IsChecked = @IsChecked, @iOption = @iOption, @iDetail = @iDetail
 END
 GO
@@ -2904,9 +2904,9 @@ BEGIN
     SET @SQL = 'SELECT G.DocumentID, G.DocumentDate, G.ObjectID, L.MItemID AS ItemID, I.ItemName, I.InvUMID, L.InvQty, '
         + 'L.InvQtyDM, L.InvQtyBA INTO [' + @T + '] FROM PM_tblProductionMaterial G INNER JOIN PM_tblProductionMaterialM L ON '
         + 'L.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = L.MItemID WHERE G.DocumentDate BETWEEN @Date1 '
-        + 'AND @Date2 AND (ISNULL(@EntryID, '''') = '''' OR G.DocumentID = @EntryID) AND (ISNULL(@ObjectID, '''') = '''' '
-        + 'OR G.ObjectID = @ObjectID) AND (ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND '
-        + '(ISNULL(@ItemID, '''') = '''' OR L.MItemID = @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
+        + 'AND @Date2 AND (ISNULL(@EntryID, '''') = '''' OR G.DocumentID LIKE @EntryID) AND (ISNULL(@ObjectID, '''') = '''' '
+        + 'OR G.ObjectID LIKE @ObjectID) AND (ISNULL(@CreatorID, '''') = '''' OR G.CreatorID LIKE @CreatorID) AND '
+        + '(ISNULL(@ItemID, '''') = '''' OR L.MItemID LIKE @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @EntryID nvarchar(50), @ObjectID nvarchar(50), @ExecutorID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @IsChecked bit, @iOption tinyint, @iDetail int', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @EntryID = @EntryID, @ObjectID = @ObjectID, @ExecutorID = @ExecutorID, @CreatorID = @CreatorID, @ItemID = @ItemID, @IsChecked = @IsChecked, @iOption = @iOption, @iDetail = @iDetail
 END
 GO
@@ -2922,9 +2922,9 @@ BEGIN
     SET @SQL = 'SELECT G.DocumentID, G.DocumentDate, G.ObjectID, L.FItemID AS ItemID, I.ItemName, I.InvUMID, L.InvQty, '
         + 'L.InvQtyRQ, L.InvQtyBA, L.InvQtyRS INTO [' + @T + '] FROM PM_tblProductionPlan G INNER JOIN PM_tblProductionPlanP L ON '
         + 'L.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = L.FItemID WHERE G.DocumentDate BETWEEN @Date1 '
-        + 'AND @Date2 AND (ISNULL(@EntryID, '''') = '''' OR G.DocumentID = @EntryID) AND (ISNULL(@ObjectID, '''') = '''' '
-        + 'OR G.ObjectID = @ObjectID) AND (ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND '
-        + '(ISNULL(@ItemID, '''') = '''' OR L.FItemID = @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
+        + 'AND @Date2 AND (ISNULL(@EntryID, '''') = '''' OR G.DocumentID LIKE @EntryID) AND (ISNULL(@ObjectID, '''') = '''' '
+        + 'OR G.ObjectID LIKE @ObjectID) AND (ISNULL(@CreatorID, '''') = '''' OR G.CreatorID LIKE @CreatorID) AND '
+        + '(ISNULL(@ItemID, '''') = '''' OR L.FItemID LIKE @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @EntryID nvarchar(50), @ObjectID nvarchar(50), @ExecutorID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @IsChecked bit, @iOption tinyint, @iDetail int', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @EntryID = @EntryID, @ObjectID = @ObjectID, @ExecutorID = @ExecutorID, @CreatorID = @CreatorID, @ItemID = @ItemID, @IsChecked = @IsChecked, @iOption = @iOption, @iDetail = @iDetail
 END
 GO
@@ -2940,9 +2940,9 @@ BEGIN
     SET @SQL = 'SELECT G.DocumentID, G.DocumentDate, G.ObjectID, L.MItemID AS ItemID, I.ItemName, I.InvUMID, L.InvQty INTO [' + @T + '] '
         + 'FROM PM_tblProductionPlan G INNER JOIN PM_tblProductionPlanM L ON L.MRowID = G.MRowID LEFT JOIN '
         + 'CF_tblItemList I ON I.ItemID = L.MItemID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@EntryID, '
-        + ''''') = '''' OR G.DocumentID = @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND '
-        + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR L.MItemID '
-        + '= @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
+        + ''''') = '''' OR G.DocumentID LIKE @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID LIKE @ObjectID) AND '
+        + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID LIKE @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR L.MItemID '
+        + 'LIKE @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @EntryID nvarchar(50), @ObjectID nvarchar(50), @ExecutorID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @IsChecked bit, @iOption tinyint, @iDetail int', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @EntryID = @EntryID, @ObjectID = @ObjectID, @ExecutorID = @ExecutorID, @CreatorID = @CreatorID, @ItemID = @ItemID, @IsChecked = @IsChecked, @iOption = @iOption, @iDetail = @iDetail
 END
 GO
@@ -2959,9 +2959,9 @@ BEGIN
         + 'ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionOrderF X WHERE X.PPPRowID = L.RowID), 0) AS InvQtyPM INTO [' + @T + '] '
         + 'FROM PM_tblProductionPlan G INNER JOIN PM_tblProductionPlanF L ON L.MRowID = G.MRowID LEFT JOIN '
         + 'CF_tblItemList I ON I.ItemID = L.FItemID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@EntryID, '
-        + ''''') = '''' OR G.DocumentID = @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND '
-        + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR L.FItemID '
-        + '= @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
+        + ''''') = '''' OR G.DocumentID LIKE @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID LIKE @ObjectID) AND '
+        + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID LIKE @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR L.FItemID '
+        + 'LIKE @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @EntryID nvarchar(50), @ObjectID nvarchar(50), @ExecutorID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @IsChecked bit, @iOption tinyint, @iDetail int', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @EntryID = @EntryID, @ObjectID = @ObjectID, @ExecutorID = @ExecutorID, @CreatorID = @CreatorID, @ItemID = @ItemID, @IsChecked = @IsChecked, @iOption = @iOption, @iDetail = @iDetail
 END
 GO
@@ -2978,9 +2978,9 @@ BEGIN
         + 'ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionMExportDetail X WHERE X.PMDRowID = L.RowID), 0) AS InvQtyME '
         + 'INTO [' + @T + '] FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderM L ON L.MRowID = G.MRowID LEFT JOIN '
         + 'CF_tblItemList I ON I.ItemID = L.MItemID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@EntryID, '
-        + ''''') = '''' OR G.DocumentID = @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND '
-        + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR L.MItemID '
-        + '= @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
+        + ''''') = '''' OR G.DocumentID LIKE @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID LIKE @ObjectID) AND '
+        + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID LIKE @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR L.MItemID '
+        + 'LIKE @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @EntryID nvarchar(50), @ObjectID nvarchar(50), @ExecutorID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @IsChecked bit, @iOption tinyint, @iDetail int', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @EntryID = @EntryID, @ObjectID = @ObjectID, @ExecutorID = @ExecutorID, @CreatorID = @CreatorID, @ItemID = @ItemID, @IsChecked = @IsChecked, @iOption = @iOption, @iDetail = @iDetail
 END
 GO
@@ -2997,9 +2997,9 @@ BEGIN
         + 'ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionFinishedF X WHERE X.PMFRowID = L.RowID), 0) AS InvQtyPF '
         + 'INTO [' + @T + '] FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderF L ON L.MRowID = G.MRowID LEFT JOIN '
         + 'CF_tblItemList I ON I.ItemID = L.FItemID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@EntryID, '
-        + ''''') = '''' OR G.DocumentID = @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND '
-        + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR L.FItemID '
-        + '= @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
+        + ''''') = '''' OR G.DocumentID LIKE @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID LIKE @ObjectID) AND '
+        + '(ISNULL(@CreatorID, '''') = '''' OR G.CreatorID LIKE @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR L.FItemID '
+        + 'LIKE @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @EntryID nvarchar(50), @ObjectID nvarchar(50), @ExecutorID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @IsChecked bit, @iOption tinyint, @iDetail int', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @EntryID = @EntryID, @ObjectID = @ObjectID, @ExecutorID = @ExecutorID, @CreatorID = @CreatorID, @ItemID = @ItemID, @IsChecked = @IsChecked, @iOption = @iOption, @iDetail = @iDetail
 END
 GO
@@ -3016,9 +3016,9 @@ BEGIN
         + 'L.InvQty - ISNULL((SELECT SUM(X.InvQty) FROM PM_tblProductionMExportDetail X WHERE X.PMDRowID = L.RowID), 0) '
         + 'AS InvQtyRM INTO [' + @T + '] FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderM L ON L.MRowID = G.MRowID '
         + 'LEFT JOIN CF_tblItemList I ON I.ItemID = L.MItemID WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND '
-        + '(ISNULL(@EntryID, '''') = '''' OR G.DocumentID = @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID '
-        + '= @ObjectID) AND (ISNULL(@CreatorID, '''') = '''' OR G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '
-        + ''''' OR L.MItemID = @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
+        + '(ISNULL(@EntryID, '''') = '''' OR G.DocumentID LIKE @EntryID) AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID '
+        + 'LIKE @ObjectID) AND (ISNULL(@CreatorID, '''') = '''' OR G.CreatorID LIKE @CreatorID) AND (ISNULL(@ItemID, '''') = '
+        + ''''' OR L.MItemID LIKE @ItemID) ORDER BY G.DocumentDate, G.DocumentID, L.iRow'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @EntryID nvarchar(50), @ObjectID nvarchar(50), @ExecutorID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @IsChecked bit, @iOption tinyint, @iDetail int', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @EntryID = @EntryID, @ObjectID = @ObjectID, @ExecutorID = @ExecutorID, @CreatorID = @CreatorID, @ItemID = @ItemID, @IsChecked = @IsChecked, @iOption = @iOption, @iDetail = @iDetail
 END
 GO
@@ -3032,7 +3032,7 @@ BEGIN
     EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
     SET @SQL = 'SELECT G.MRowID, G.DocumentID AS PMID, G.DocumentDate, G.TransID, G.ObjectID, O.ObjectName INTO [' + @T + '] FROM '
         + 'PM_tblProductionOrder G LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID WHERE G.DocumentDate <= '
-        + '@Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) ORDER BY G.DocumentDate, G.DocumentID'
+        + '@Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID LIKE @ObjectID) ORDER BY G.DocumentDate, G.DocumentID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @iData tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @iData = @iData
     EXEC ('DROP TABLE IF EXISTS [' + @T + 'F]')
     EXEC ('DROP TABLE IF EXISTS [' + @T + 'M]')
