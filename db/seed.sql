@@ -7795,3 +7795,14 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('MPS3', 'StoreID', N'Kho', 100, 1, 1, 0, NULL, 60),
     ('MPS3', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 70)
 GO
+-- The processing order's material grid (OMM) carries the columns its checks read: the product a material is for, the item's
+-- name and kind, whether it is kept by colour and size, and when it is wanted.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('OMM', 'FItemID', N'Thành phẩm', 100, 0, 1, 0, NULL, 55),
+    ('OMM', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 65),
+    ('OMM', 'iItem', N'Loại hàng', 100, 0, 1, 1, NULL, 110),
+    ('OMM', 'IsColor', N'Theo màu', 60, 0, 1, 4, NULL, 120),
+    ('OMM', 'IsSize', N'Theo size', 60, 0, 1, 4, NULL, 130),
+    ('OMM', 'Date1', N'Từ ngày', 90, 1, 0, 2, NULL, 140),
+    ('OMM', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 150)
+GO

@@ -117,9 +117,9 @@ Partial Public Class OM_frmProcessingOrder
                 If Funs.JS_fIsNull(.Item("FItemID", R).Value, "").Equals("") Then Continue For
                 If Funs.JS_fC01(.Item("IsScrap", R).Value) = 1 Then Continue For
                 aRowID = CStr(.Item("RowID", R).Value)
-                ' Material rows belong to a product row through FRowID = product RowID, compared
+                ' Material rows belong to a product row through PMFRowID = product RowID, compared
                 ' as strings.
-                aQuery = From row In _dtM.AsEnumerable() Where row("FRowID").ToString = aRowID Select row
+                aQuery = From row In _dtM.AsEnumerable() Where row("PMFRowID").ToString = aRowID Select row
                 If aQuery.Count <= 0 Then
                     aReturn = True
                     .Rows(R).ErrorText = "Sản phẩm này không có NVL cần để sử dụng. Vui lòng kiểm tra lại định mức và tính lại lượng NVL cần sử dụng."
