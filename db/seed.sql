@@ -7795,6 +7795,57 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('MPS3', 'StoreID', N'Kho', 100, 1, 1, 0, NULL, 60),
     ('MPS3', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 70)
 GO
+-- 030 HT: the item picker's lists (HT_frmItemSelect, grid Item) and the Excel templates of the time keeping imports
+-- (TZU1 HT_spItemTime_Imp, TZU2 HT_spItemPrivate_Imp, TPM1 HT_spItemGroup_Imp, TPP HT_spItemPriceDetail_Imp).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('Item', 'ItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 10),
+    ('Item', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 20),
+    ('Item', 'InvUMID', N'ĐVT', 80, 1, 1, 0, NULL, 30)
+GO
+INSERT INTO AP_tblImport (ImportID, ColumnID, Remarks, ColumnWidth, iType, SheetName, iOrder) VALUES
+    ('TZU1', 'WorkDate', N'Ngày', 12, 2, 'ItemTime', 1),
+    ('TZU1', 'EmployeeID', N'Mã nhân viên', 15, 0, 'ItemTime', 2),
+    ('TZU1', 'WorkDay', N'Công', 10, 3, 'ItemTime', 3),
+    ('TZU1', 'WorkHour', N'Giờ', 10, 3, 'ItemTime', 4),
+    ('TZU2', 'WorkDate', N'Ngày', 12, 2, 'ItemPrivate', 1),
+    ('TZU2', 'EmployeeID', N'Mã nhân viên', 15, 0, 'ItemPrivate', 2),
+    ('TZU2', 'ItemID', N'Mã hàng', 15, 0, 'ItemPrivate', 3),
+    ('TZU2', 'Quantity', N'Số lượng', 10, 3, 'ItemPrivate', 4),
+    ('TPM1', 'WorkDate', N'Ngày', 12, 2, 'ItemGroup', 1),
+    ('TPM1', 'EmployeeID', N'Mã nhân viên', 15, 0, 'ItemGroup', 2),
+    ('TPM1', 'ItemID', N'Mã hàng', 15, 0, 'ItemGroup', 3),
+    ('TPM1', 'Quantity', N'Số lượng', 10, 3, 'ItemGroup', 4),
+    ('TPP', 'ItemID', N'Mã hàng', 15, 0, 'ItemPrice', 1),
+    ('TPP', 'MachineID', N'Máy', 15, 0, 'ItemPrice', 2),
+    ('TPP', 'StageID', N'Công đoạn', 15, 0, 'ItemPrice', 3),
+    ('TPP', 'AbcID', N'Loại', 10, 0, 'ItemPrice', 4),
+    ('TPP', 'Quantity', N'Số lượng', 10, 3, 'ItemPrice', 5),
+    ('TPP', 'PriceOH', N'Đơn giá', 12, 3, 'ItemPrice', 6),
+    ('TPP', 'PriceOT', N'Đơn giá tăng ca', 12, 3, 'ItemPrice', 7),
+    ('TPP', 'PriceON', N'Đơn giá ca đêm', 12, 3, 'ItemPrice', 8),
+    ('TPP', 'PriceOW', N'Đơn giá ngày nghỉ', 12, 3, 'ItemPrice', 9),
+    ('TPP', 'PriceSN', N'Đơn giá ngày lễ', 12, 3, 'ItemPrice', 10)
+GO
+-- The job title list's tick box, hidden: the seniority copy (HT_frmVacationLicenseSeniority_Copy) shows it as its first column.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('HCJ', 'Selected', N'Chọn', 40, 0, 0, 4, NULL, 5)
+GO
+-- The kinds of insurance change (008 HI_frmInsurChanged's GroupID offers the ones under a parent).
+INSERT INTO HI_tblInsurChangedGroup (GroupID, GroupName, ParentID) VALUES
+    ('TANG', N'Tăng', ''), ('TM', N'Tăng mới', 'TANG'), ('TL', N'Tăng lương', 'TANG'),
+    ('GIAM', N'Giảm', ''), ('GN', N'Giảm do nghỉ việc', 'GIAM'), ('GL', N'Giảm lương', 'GIAM')
+GO
+-- The health-card numbers given back for a request (008 HI_frmInsurCardSuggestedUpdate, grid IX10U).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('IX10U', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 10),
+    ('IX10U', 'EmployeeID', N'Mã nhân viên', 100, 1, 1, 0, NULL, 20),
+    ('IX10U', 'EmployeeName', N'Họ tên', 200, 1, 1, 0, NULL, 30),
+    ('IX10U', 'SIBookNo', N'Số sổ BHXH', 100, 1, 1, 0, NULL, 40),
+    ('IX10U', 'HIHospitalID', N'Nơi KCB', 100, 1, 1, 0, NULL, 50),
+    ('IX10U', 'InsurHealthNo', N'Số thẻ BHYT', 120, 1, 0, 0, NULL, 60),
+    ('IX10U', 'Date1', N'Từ ngày', 90, 1, 0, 2, NULL, 70),
+    ('IX10U', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 80)
+GO
 -- The kinds a price list or discount policy applies to (SI_frmSellingDisc, SI_frmSellingPrice: cmbSPMID, required): all
 -- customers, or those listed on it.
 INSERT INTO AP_tblSystemList (FillterID, CodeID, CodeName) VALUES ('SPMID', '1', N'Tất cả khách hàng'), ('SPMID', '2', N'Khách hàng trong danh sách')
@@ -7860,4 +7911,15 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('SDO', 'ObjectID', N'Mã đối tượng', 100, 1, 0, 0, NULL, 30),
     ('SDO', 'iRow', N'STT', 100, 1, 0, 1, NULL, 40),
     ('SDO', 'ObjectName', N'Tên đối tượng', 200, 1, 1, 0, NULL, 50)
+GO
+-- The processing order's material grid (OMM) carries the columns its checks read: the product a material is for, the item's
+-- name and kind, whether it is kept by colour and size, and when it is wanted.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('OMM', 'FItemID', N'Thành phẩm', 100, 0, 1, 0, NULL, 55),
+    ('OMM', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 65),
+    ('OMM', 'iItem', N'Loại hàng', 100, 0, 1, 1, NULL, 110),
+    ('OMM', 'IsColor', N'Theo màu', 60, 0, 1, 4, NULL, 120),
+    ('OMM', 'IsSize', N'Theo size', 60, 0, 1, 4, NULL, 130),
+    ('OMM', 'Date1', N'Từ ngày', 90, 1, 0, 2, NULL, 140),
+    ('OMM', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 150)
 GO
