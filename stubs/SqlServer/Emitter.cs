@@ -312,6 +312,10 @@ namespace SqlServerStandIn
             var cs = e as ECase;
             if (cs != null)
             {
+                // Strings in every branch: the longest of them, as SQL Server types such a CASE ('' or a column).
+                var ts = cs.Whens.Select(w => TypeOf(w[1])).Concat(new[] { cs.Else != null ? TypeOf(cs.Else) : null }).Where(t => t != null).ToList();
+                if (ts.Count > 1 && ts.All(t => t.IsString))
+                    return new SqlType(ts.Any(t => t.IsUnicode) ? TK.NVarChar : TK.VarChar, ts.Any(t => t.Len < 0) ? -1 : ts.Max(t => t.Len));
                 foreach (var w in cs.Whens) { var t = TypeOf(w[1]); if (t != null) return t; }
                 return cs.Else != null ? TypeOf(cs.Else) : null;
             }
