@@ -2480,7 +2480,8 @@ BEGIN
 END
 GO
 -- Closing stock at @DateEnd by branch, store and item (033 IV_rptItemStoreEnd02C): every receipt (purchases, stock
--- receipts, transfers in) less every issue (sales, stock issues, transfers out) dated up to then, for the branches,
+-- receipts, transfers in, sales returns) less every issue (sales, stock issues, transfers out) dated up to then, the
+-- stock vouchers that purchases and sales post not counted again, for the branches,
 -- stores and item groups picked under @SessionID and the items matching @ItemID; into z<OutputName>_IV_tmpItemStoreEnd02C.
 CREATE PROCEDURE IV_rptItemStoreEnd02C @SessionID nvarchar(50), @DateEnd datetime, @ItemID nvarchar(50) = '%', @OutputName nvarchar(100)
 AS
@@ -2491,9 +2492,11 @@ BEGIN
     SET @SQL = 'SELECT X.BranchID, X.StoreID, S.StoreName, X.ItemID, I.ItemName, I.InvUMID, I.ItemGrpID, SUM(X.InvQty) AS EndQty, SUM(X.Amount) AS EndAmt '
         + 'INTO [' + @Name + '] FROM ('
         + 'SELECT M.BranchID, M.DocumentDate, D.StoreID, D.ItemID, D.InvQty, D.BaseAmtBefVAT AS Amount FROM PI_tblPurchasingItem M INNER JOIN PI_tblPurchasingItemDetail D ON D.MRowID = M.MRowID '
-        + 'UNION ALL SELECT M.BranchID, M.DocumentDate, D.StoreID, D.ItemID, -D.InvQty, -D.AmtCost FROM SI_tblSellingItem M INNER JOIN SI_tblSellingItemDetail D ON D.MRowID = M.MRowID '
+        + 'UNION ALL SELECT M.BranchID, M.DocumentDate, D.StoreID, D.ItemID, CASE WHEN M.IsST = 1 THEN D.InvQty ELSE -D.InvQty END, '
+        + 'CASE WHEN M.IsST = 1 THEN D.AmtCost ELSE -D.AmtCost END FROM SI_tblSellingItem M INNER JOIN SI_tblSellingItemDetail D ON D.MRowID = M.MRowID '
         + 'UNION ALL SELECT M.BranchID, M.DocumentDate, D.StoreID, D.ItemID, CASE WHEN M.TransID = ''IE'' THEN -D.InvQty ELSE D.InvQty END, '
         + 'CASE WHEN M.TransID = ''IE'' THEN -D.CostAmt ELSE D.CostAmt END FROM IV_tblIEInventory M INNER JOIN IV_tblIEInventoryDetail D ON D.MRowID = M.MRowID '
+        + 'WHERE M.MRowID NOT IN (SELECT MRowID FROM PI_tblPurchasingItem) AND M.MRowID NOT IN (SELECT MRowID FROM SI_tblSellingItem) '
         + 'UNION ALL SELECT M.BranchID, M.DocumentDate, D.StoreID1, D.ItemID, -D.InvQty, -D.CostAmt FROM IV_tblTransferItem M INNER JOIN IV_tblTransferItemDetail D ON D.MRowID = M.MRowID '
         + 'UNION ALL SELECT M.BranchID, M.DocumentDate, D.StoreID2, D.ItemID, D.InvQty, D.CostAmt FROM IV_tblTransferItem M INNER JOIN IV_tblTransferItemDetail D ON D.MRowID = M.MRowID'
         + ') X INNER JOIN CF_tblItemList I ON I.ItemID = X.ItemID LEFT JOIN CF_tblStoreList S ON S.StoreID = X.StoreID '

@@ -312,10 +312,13 @@ namespace SqlServerStandIn
             var cs = e as ECase;
             if (cs != null)
             {
-                // Strings in every branch: the longest of them, as SQL Server types such a CASE ('' or a column).
-                var ts = cs.Whens.Select(w => TypeOf(w[1])).Concat(new[] { cs.Else != null ? TypeOf(cs.Else) : null }).Where(t => t != null).ToList();
-                if (ts.Count > 1 && ts.All(t => t.IsString))
-                    return new SqlType(ts.Any(t => t.IsUnicode) ? TK.NVarChar : TK.VarChar, ts.Any(t => t.Len < 0) ? -1 : ts.Max(t => t.Len));
+                // Strings in every branch whose type is known: the longest of them, or any length where a branch's is not known
+                // (a function's column), as SQL Server types such a CASE ('' or a column).
+                var ts = cs.Whens.Select(w => TypeOf(w[1])).Concat(cs.Else != null ? new[] { TypeOf(cs.Else) } : new SqlType[0]).ToList();
+                var known = ts.Where(t => t != null).ToList();
+                if (ts.Count > 1 && known.Count > 0 && known.All(t => t.IsString))
+                    return new SqlType(known.Any(t => t.IsUnicode) || known.Count < ts.Count ? TK.NVarChar : TK.VarChar,
+                        known.Count < ts.Count || known.Any(t => t.Len < 0) ? -1 : known.Max(t => t.Len));
                 foreach (var w in cs.Whens) { var t = TypeOf(w[1]); if (t != null) return t; }
                 return cs.Else != null ? TypeOf(cs.Else) : null;
             }
