@@ -265,8 +265,9 @@ Public Class HR_frmEmployeeSelect
         _dtDetail.AcceptChanges()
     End Sub
 
-    Private Sub dgvSelected_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles dgvSelected.RowsAdded
+    Private Sub dgvSelected_RowsAdded(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvSelected.RowsAdded, dgvSelected.SelectionChanged
         ' Confirm stays enabled only while at least one employee is selected.
+        ' Mono adds a bound list's rows without RowsAdded; the selection it then moves is seen here.
         JS_ActionBar1.AddEnable = IIf(Me.dgvSelected.RowCount > 0, True, False)
     End Sub
     Private Sub dgvSelected_RowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles dgvSelected.RowsRemoved

@@ -204,8 +204,9 @@ next_:
     End Sub
 
     '#########################################################
-    Private Sub dgvSelected_RowsAdded(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles dgvSelected.RowsAdded
+    Private Sub dgvSelected_RowsAdded(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgvSelected.RowsAdded, dgvSelected.SelectionChanged
         ' Choosing stays disabled while nothing is selected.
+        ' Mono adds a bound list's rows without RowsAdded; the selection it then moves is seen here.
         JS_ActionBar1.AddEnable = IIf(dgvSelected.RowCount > 0, True, False)
     End Sub
 

@@ -126,8 +126,9 @@ Public Class HT_frmItemPriceAdd
         DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
-    Private Sub dgvSelected_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs) Handles dgvSelected.RowsAdded
+    Private Sub dgvSelected_RowsAdded(sender As Object, e As System.EventArgs) Handles dgvSelected.RowsAdded, dgvSelected.SelectionChanged
         ' Confirm is enabled only while the selected list has rows.
+        ' Mono adds a bound list's rows without RowsAdded; the selection it then moves is seen here.
         JS_ActionBar1.AddEnable = IIf(dgvSelected.RowCount > 0, True, False)
     End Sub
 

@@ -138,8 +138,9 @@ Public Class HT_frmItemSelect
         End If
     End Sub
 
-    Private Sub dgvSelected_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles dgvSelected.RowsAdded
+    Private Sub dgvSelected_RowsAdded(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvSelected.RowsAdded, dgvSelected.SelectionChanged
         ' Confirming stays enabled only while the right grid has rows.
+        ' Mono adds a bound list's rows without RowsAdded; the selection it then moves is seen here.
         JS_ActionBar1.AddEnable = IIf(dgvSelected.RowCount > 0, True, False)
     End Sub
 
