@@ -525,3 +525,27 @@ BEGIN
     EXEC CZ_spReportOut @OutputName, '_CZ_tmpSellingInvoice'
 END
 GO
+-- The glass orders (SOPA, 032 SI_frmSellingOrderCZ) listed under @SessionID: [..._CZ_tmpSellingOrderCZ] one row a line with
+-- its length and width, the header and the customer; [..._CZ_tmpSellingOrderCZ1] one row an order with its totals.
+CREATE PROCEDURE CZ_rptSellingOrderCZ @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.MemoVN, G.MemoEG, G.CusObjectID, O.ObjectName, O.Address,
+        O.TAXCode, O.Tel, G.SalesmanID, G.PaymentID, G.OrglID, G.OrglRate, G.DevName, G.DevAddress, G.DevReceiver, G.DevPONumber,
+        D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.ColorID, D.ItemSize, D.Length, D.Width, D.InvQty, D.InvUnit, D.OrglAmtBefDisc,
+        D.BaseAmtBefDisc, D.DiscPercent, D.OrglAmtDisc, D.BaseAmtDisc, D.VATID, D.OrglAmtBefVAT, D.BaseAmtBefVAT, D.OrglAmtVAT,
+        D.BaseAmtVAT, D.OrglAmtAftVAT, D.BaseAmtAftVAT, D.Date1, D.Date2, D.Remarks
+    INTO #rpt
+    FROM SI_tblSellingOrder G INNER JOIN SI_tblSellingOrderDetail D ON D.MRowID = G.MRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.CusObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpSellingOrderCZ'
+    DECLARE @T nvarchar(300)
+    SET @T = 'z' + @OutputName + '_CZ_tmpSellingOrderCZ1'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    EXEC ('SELECT MRowID, DocumentID, DocumentDate, ObjectName, MemoVN, SUM(InvQty) AS InvQty, SUM(BaseAmtBefVAT) AS BaseAmtBefVAT, '
+        + 'SUM(BaseAmtVAT) AS BaseAmtVAT, SUM(BaseAmtAftVAT) AS BaseAmtAftVAT INTO [' + @T + '] FROM #rpt '
+        + 'GROUP BY MRowID, DocumentID, DocumentDate, ObjectName, MemoVN')
+END
+GO
