@@ -549,3 +549,22 @@ BEGIN
         + 'GROUP BY MRowID, DocumentID, DocumentDate, ObjectName, MemoVN')
 END
 GO
+-- The glass delivery note (SIPA, 007 CZ_frmSellingItemCZ's first option): the sales listed under @SessionID as
+-- CZ_rptSellingItem gives them (its [..._CZ_tmpSellingItem1] and [...2], which the note also reads), and
+-- [..._CZ_tmpSellingItemCZ] one row a line with its length and width.
+CREATE PROCEDURE CZ_rptSellingItemCZ @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    EXEC CZ_rptSellingItem @SessionID = @SessionID, @OutputName = @OutputName
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.MemoVN, G.MemoEG, G.CusObjectID, G.InvObjectID,
+        O.ObjectName, O.Address, O.Tel, G.SalesmanID, G.DevName, G.DevAddress, G.DevReceiver, G.DevShipper, G.DevTruck, G.DevDriver,
+        D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.ColorID, D.ItemSize, D.Length, D.Width, D.StoreID, D.InvQty, D.InvUnit,
+        D.BaseAmtBefVAT, D.BaseAmtVAT, D.BaseAmtAftVAT, D.Remarks
+    INTO #rpt
+    FROM SI_tblSellingItem G INNER JOIN SI_tblSellingItemDetail D ON D.MRowID = G.MRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.InvObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpSellingItemCZ'
+END
+GO
