@@ -1097,14 +1097,15 @@ BEGIN
     INSERT INTO SI_tblSellingOrderDetail (RowID, MRowID, SQMRowID, SQDRowID, SOMRowID, SODRowID, PRowID, SQID, ItemID, ColorID, ItemSize, StoreID,
         Factor, InvQty, VolQty, InvUnit, VolUnit, OrglAmtBefDisc, BaseAmtBefDisc, DiscPercent, OrglAmtDisc, BaseAmtDisc, VATID, OrglAmtBefVAT,
         BaseAmtBefVAT, OrglAmtVAT, BaseAmtVAT, OrglAmtAftVAT, BaseAmtAftVAT, ComUnit, ComOrglAmt, ComBaseAmt, ComboID, PackID, ScopePer, Date1,
-        Date2, Remarks, iRow)
+        Date2, Remarks, iRow, Length, Width)
     SELECT ISNULL(T.RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, T.SQMRowID, T.SQDRowID, T.SOMRowID, T.SODRowID, T.PRowID, Q.DocumentID,
         T.ItemID, T.ColorID, ISNULL(T.ItemSize, 0), T.StoreID, ISNULL(T.Factor, 1), ISNULL(T.InvQty, 0), ISNULL(T.VolQty, 0), ISNULL(T.InvUnit, 0),
         ISNULL(T.VolUnit, 0), ISNULL(T.OrglAmtBefDisc, 0), ISNULL(T.BaseAmtBefDisc, 0), ISNULL(T.DiscPercent, 0), ISNULL(T.OrglAmtDisc, 0),
         ISNULL(T.BaseAmtDisc, 0), T.VATID, ISNULL(T.OrglAmtBefVAT, 0), ISNULL(T.BaseAmtBefVAT, 0), ISNULL(T.OrglAmtVAT, 0), ISNULL(T.BaseAmtVAT, 0),
         ISNULL(T.OrglAmtBefVAT, 0) + ISNULL(T.OrglAmtVAT, 0), ISNULL(T.BaseAmtBefVAT, 0) + ISNULL(T.BaseAmtVAT, 0), ISNULL(T.ComUnit, 0),
-        ISNULL(T.ComOrglAmt, 0), ISNULL(T.ComBaseAmt, 0), T.ComboID, T.PackID, ISNULL(T.ScopePer, 0), T.Date1, T.Date2, T.Remarks, ISNULL(T.iRow, 0)
-    FROM SI_tblSellingDetailTmp T LEFT JOIN SI_tblSellingQuotation Q ON Q.MRowID = T.SQMRowID
+        ISNULL(T.ComOrglAmt, 0), ISNULL(T.ComBaseAmt, 0), T.ComboID, T.PackID, ISNULL(T.ScopePer, 0), T.Date1, T.Date2, T.Remarks, ISNULL(T.iRow, 0),
+        ISNULL(C.Length, 0), ISNULL(C.Width, 0)
+    FROM SI_tblSellingDetailTmp T LEFT JOIN SI_tblSellingQuotation Q ON Q.MRowID = T.SQMRowID LEFT JOIN CF_tblItemColorList C ON C.ColorID = T.ColorID
     WHERE T.SessionID = @SessionID AND ISNULL(T.ItemID, '') <> ''
     DELETE FROM SI_tblSellingDetailTmp WHERE SessionID = @SessionID
     UPDATE SI_tblSellingOrder SET SQID = (SELECT MIN(SQID) FROM SI_tblSellingOrderDetail WHERE MRowID = @MRowID) WHERE MRowID = @MRowID
@@ -1262,14 +1263,16 @@ BEGIN
     INSERT INTO SI_tblSellingItemDetail (RowID, MRowID, SOMRowID, SODRowID, SIMReturnID, SIDReturnID, PRowID, ItemID, ColorID, ItemSize,
         StoreID, LocationID, Factor, InvQty, VolQty, PkgQty, InvUnit, VolUnit, OrglAmtBefDisc, BaseAmtBefDisc, DiscPercent, OrglAmtDisc,
         BaseAmtDisc, VATID, OrglAmtBefVAT, BaseAmtBefVAT, OrglAmtVAT, BaseAmtVAT, OrglAmtAftVAT, BaseAmtAftVAT, ComUnit, ComOrglAmt, ComBaseAmt,
-        InvCost, VolCost, AmtCost, InvAcctID, CostAcctID, SaleAcctID, DiscAcctID, Remarks, iRow)
+        InvCost, VolCost, AmtCost, InvAcctID, CostAcctID, SaleAcctID, DiscAcctID, Remarks, iRow, Length, Width)
     SELECT ISNULL(RowID, CONVERT(nvarchar(50), NEWID())), @MRowID, SOMRowID, SODRowID, SIMReturnID, SIDReturnID, PRowID, ItemID, ColorID,
         ISNULL(ItemSize, 0), StoreID, LocationID, ISNULL(Factor, 1), ISNULL(InvQty, 0), ISNULL(VolQty, 0), ISNULL(PkgQty, 0), ISNULL(InvUnit, 0),
         ISNULL(VolUnit, 0), ISNULL(OrglAmtBefDisc, 0), ISNULL(BaseAmtBefDisc, 0), ISNULL(DiscPercent, 0), ISNULL(OrglAmtDisc, 0),
         ISNULL(BaseAmtDisc, 0), VATID, ISNULL(OrglAmtBefVAT, 0), ISNULL(BaseAmtBefVAT, 0), ISNULL(OrglAmtVAT, 0), ISNULL(BaseAmtVAT, 0),
         ISNULL(OrglAmtBefVAT, 0) + ISNULL(OrglAmtVAT, 0), ISNULL(BaseAmtBefVAT, 0) + ISNULL(BaseAmtVAT, 0), ISNULL(ComUnit, 0),
         ISNULL(ComOrglAmt, 0), ISNULL(ComBaseAmt, 0), ISNULL(InvCost, 0), ISNULL(VolCost, 0), ISNULL(AmtCost, 0), InvAcctID, CostAcctID,
-        SaleAcctID, DiscAcctID, Remarks, ISNULL(iRow, 0)
+        SaleAcctID, DiscAcctID, Remarks, ISNULL(iRow, 0),
+        ISNULL((SELECT C.Length FROM CF_tblItemColorList C WHERE C.ColorID = SI_tblSellingDetailTmp.ColorID), 0),
+        ISNULL((SELECT C.Width FROM CF_tblItemColorList C WHERE C.ColorID = SI_tblSellingDetailTmp.ColorID), 0)
     FROM SI_tblSellingDetailTmp WHERE SessionID = @SessionID AND ISNULL(ItemID, '') <> ''
     DELETE FROM SI_tblSellingDetailTmp WHERE SessionID = @SessionID
     DELETE FROM DM_tblDebtList WHERE DebtID = @MRowID
