@@ -206,6 +206,24 @@ Public Class SITests
     ''' naming the customer before the one for all customers, the largest quantity break reached, nothing past the lists' dates.
     ''' </summary>
     <Fact>
+    Public Sub SellingOrder_GlassLineKeepsTheSizeOfItsDimension()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemColorList (ColorID, ColorName, IsDimension, Length, Width) VALUES ('1200-800', 'D1.200 x R800', 1, 1200, 800)"))
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO SI_tblSellingDetailTmp (SessionID, RowID, ItemID, ColorID, InvQty) VALUES ('SOG', 'SOG.1', 'KG1', '1200-800', 2)"))
+        Dim _Names As String() = Split("@MRowID @DocumentID @DocumentDate @MemoVN @MemoEG @Remarks @OrglID @OrglRate @CusObjectID @InvObjectID @SalesmanID " &
+            "@PaymentID @ContractID @ExecutorID @ProfileID @BranchID @TransID @DevNationID @DevPONumber @DevPODate @DevCountDate @DevName @DevAddress " &
+            "@DevShipper @DevReceiver @DevNotify @DevPort1 @DevPort2 @DevPayment @iSOType @iApp @iStatus @IsParentSO @IsCZ @IsBorrow @BorrowID " &
+            "@BorrowAmt @BorrowDate @BorrowDue @BorrowNotes @AutomaticText @CreatorID @iSave @SessionID")
+        Dim _Given As New Dictionary(Of String, Object) From {{"@MRowID", "SOG"}, {"@DocumentDate", #12/10/2026#}, {"@TransID", "SO"}, {"@OrglRate", 1D},
+            {"@iSOType", 0}, {"@iApp", 2}, {"@iStatus", 0}, {"@IsParentSO", False}, {"@IsCZ", True}, {"@IsBorrow", False}, {"@BorrowAmt", 0D},
+            {"@iSave", 0}, {"@SessionID", "SOG"}}
+        Dim _Values As Object() = Array.ConvertAll(_Names, Function(n) If(_Given.ContainsKey(n), _Given(n), DBNull.Value))
+        Assert.True(Data.JS_fExecuteNonQuery("SI_spSellingOrder_Save", _Names, _Values))
+        Dim _Line As DataRow = Data.JS_fReturnDataTable("SELECT Length, Width FROM SI_tblSellingOrderDetail WHERE MRowID = 'SOG'", False).Rows(0)
+        Assert.Equal(1200D, CDec(_Line("Length")))
+        Assert.Equal(800D, CDec(_Line("Width")))
+    End Sub
+
+    <Fact>
     Public Sub PriceAndDiscountLists_GiveTheLineItsPriceAndDiscount()
         Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO SI_tblSellingPrice (MRowID, DocumentDate, Date1, Date2, BranchID, OrglID, TransID) VALUES " &
             "('SPX-A', '2026-12-01', '2026-12-01', '2026-12-31', 'CN01', 'VND', 'SPM'), ('SPX-B', '2026-12-02', '2026-12-01', '2026-12-31', 'CN01', 'VND', 'SPM'); " &
