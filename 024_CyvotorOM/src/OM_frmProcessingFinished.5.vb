@@ -217,7 +217,7 @@ Partial Public Class OM_frmProcessingFinished
 
 
     ''' <summary>
-    ''' Flags each non-scrap product line that no material line points to through FromRowID. It
+    ''' Flags each non-scrap product line that no material line points to through PFFRowID. It
     ''' returns True if at least one product has no materials.
     ''' </summary>
     Private Function IsNoneMaterial() As Boolean
@@ -232,7 +232,7 @@ Partial Public Class OM_frmProcessingFinished
             For j As Integer = 0 To .RowCount - 1
                 If JS_fC01(.Item("IsScrap", j).Value) = 1 Then Continue For
                 row = .Item("RowID", j).Value
-                Dim query = From p In _dtM Where p("FromRowID") = row
+                Dim query = From p In _dtM Where p("PFFRowID") = row
 
                 If query.Count <= 0 Then
                     bIs = True
