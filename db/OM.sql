@@ -215,8 +215,8 @@ BEGIN
         + 'WHERE R.PMFRowID = F.RowID AND H.IsOT = 0 AND H.DocumentDate <= @Date2), 0) AS InvQtyBal INTO [' + @T + '] FROM '
         + 'PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderF F ON F.MRowID = G.MRowID LEFT JOIN CF_tblObjectList '
         + 'O ON O.ObjectID = G.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = F.FItemID WHERE G.TransID = ''OM'' AND '
-        + 'G.DocumentDate <= @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND (ISNULL(@ItemID, '
-        + ''''') = '''' OR F.FItemID = @ItemID) ORDER BY G.DocumentDate, G.DocumentID, F.iRow'
+        + 'G.DocumentDate <= @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID LIKE @ObjectID) AND (ISNULL(@ItemID, '
+        + ''''') = '''' OR F.FItemID LIKE @ItemID) ORDER BY G.DocumentDate, G.DocumentID, F.iRow'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @ItemID nvarchar(50), @iData tinyint, @iDetail tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @ItemID = @ItemID, @iData = @iData, @iDetail = @iDetail
 END
 GO
@@ -241,8 +241,8 @@ BEGIN
         + 'WHERE R.PMFRowID = F.RowID AND H.IsOT = 0 AND H.DocumentDate <= @Date2), 0) AS InvQtyBal INTO [' + @T + '] FROM '
         + 'PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderF F ON F.MRowID = G.MRowID LEFT JOIN CF_tblObjectList '
         + 'O ON O.ObjectID = G.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = F.FItemID WHERE G.TransID = ''OM'' AND '
-        + 'G.DocumentDate <= @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID = @ObjectID) AND (ISNULL(@ItemID, '
-        + ''''') = '''' OR F.FItemID = @ItemID) ORDER BY G.DocumentDate, G.DocumentID, F.iRow'
+        + 'G.DocumentDate <= @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID LIKE @ObjectID) AND (ISNULL(@ItemID, '
+        + ''''') = '''' OR F.FItemID LIKE @ItemID) ORDER BY G.DocumentDate, G.DocumentID, F.iRow'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date2 datetime, @ObjectID nvarchar(50), @ItemID nvarchar(50), @iData tinyint, @iDetail tinyint', @SessionID = @SessionID, @Date2 = @Date2, @ObjectID = @ObjectID, @ItemID = @ItemID, @iData = @iData, @iDetail = @iDetail
 END
 GO
@@ -260,7 +260,7 @@ BEGIN
         + 'INNER JOIN PM_tblProductionFinishedF R ON R.MRowID = H.MRowID INNER JOIN PM_tblProductionOrder P ON P.MRowID '
         + '= R.PMMRowID LEFT JOIN CF_tblObjectList O ON O.ObjectID = H.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = '
         + 'R.FItemID WHERE P.TransID = ''OM'' AND H.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@ObjectID, '''') '
-        + '= '''' OR H.ObjectID = @ObjectID) AND (ISNULL(@ItemID, '''') = '''' OR R.FItemID = @ItemID) ORDER BY '
+        + '= '''' OR H.ObjectID LIKE @ObjectID) AND (ISNULL(@ItemID, '''') = '''' OR R.FItemID LIKE @ItemID) ORDER BY '
         + 'H.DocumentDate, H.DocumentID, R.iRow'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @ItemID nvarchar(50), @iData tinyint, @iDetail tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @ItemID = @ItemID, @iData = @iData, @iDetail = @iDetail
 END
@@ -286,7 +286,7 @@ BEGIN
         + 'D.InvQty END FROM PM_tblProductionFinished G INNER JOIN PM_tblProductionFinishedM D ON D.MRowID = G.MRowID '
         + 'WHERE G.TransID IN (''OF'', ''OT'')) V LEFT JOIN CF_tblObjectList O ON O.ObjectID = V.ObjectID LEFT JOIN '
         + 'CF_tblItemList I ON I.ItemID = V.ItemID WHERE V.DocumentDate <= @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR '
-        + 'V.ObjectID = @ObjectID) AND (ISNULL(@ItemID, '''') = '''' OR V.ItemID = @ItemID) GROUP BY V.ObjectID, '
+        + 'V.ObjectID LIKE @ObjectID) AND (ISNULL(@ItemID, '''') = '''' OR V.ItemID LIKE @ItemID) GROUP BY V.ObjectID, '
         + 'O.ObjectName, V.ItemID, I.ItemName, I.InvUMID ORDER BY V.ObjectID, V.ItemID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @ItemID nvarchar(50), @iData tinyint, @iStore nvarchar(10), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @ItemID = @ItemID, @iData = @iData, @iStore = @iStore, @iOption = @iOption
 END
@@ -308,8 +308,8 @@ BEGIN
         + 'G.ObjectID, D.MItemID, 0, CASE WHEN G.IsOT = 1 THEN -D.InvQty ELSE D.InvQty END FROM PM_tblProductionFinished '
         + 'G INNER JOIN PM_tblProductionFinishedM D ON D.MRowID = G.MRowID WHERE G.TransID IN (''OF'', ''OT'')) V LEFT '
         + 'JOIN CF_tblObjectList O ON O.ObjectID = V.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = V.ItemID WHERE '
-        + 'V.DocumentDate <= @Date AND (ISNULL(@ObjectID, '''') = '''' OR V.ObjectID = @ObjectID) AND (ISNULL(@ItemID, '
-        + ''''') = '''' OR V.ItemID = @ItemID) GROUP BY V.ObjectID, O.ObjectName, V.ItemID, I.ItemName, I.InvUMID HAVING '
+        + 'V.DocumentDate <= @Date AND (ISNULL(@ObjectID, '''') = '''' OR V.ObjectID LIKE @ObjectID) AND (ISNULL(@ItemID, '
+        + ''''') = '''' OR V.ItemID LIKE @ItemID) GROUP BY V.ObjectID, O.ObjectName, V.ItemID, I.ItemName, I.InvUMID HAVING '
         + 'SUM(V.InvQtyI - V.InvQtyE) <> 0 ORDER BY V.ObjectID, V.ItemID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date datetime, @ObjectID nvarchar(50), @ItemID nvarchar(50), @iData tinyint, @iStore nvarchar(10), @iOption tinyint', @SessionID = @SessionID, @Date = @Date, @ObjectID = @ObjectID, @ItemID = @ItemID, @iData = @iData, @iStore = @iStore, @iOption = @iOption
 END
@@ -333,7 +333,7 @@ BEGIN
         + 'D.InvQty END FROM PM_tblProductionFinished G INNER JOIN PM_tblProductionFinishedM D ON D.MRowID = G.MRowID '
         + 'WHERE G.TransID IN (''OF'', ''OT'')) V LEFT JOIN CF_tblObjectList O ON O.ObjectID = V.ObjectID LEFT JOIN '
         + 'CF_tblItemList I ON I.ItemID = V.ItemID WHERE V.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@ObjectID, '
-        + ''''') = '''' OR V.ObjectID = @ObjectID) AND (ISNULL(@ItemID, '''') = '''' OR V.ItemID = @ItemID) ORDER BY '
+        + ''''') = '''' OR V.ObjectID LIKE @ObjectID) AND (ISNULL(@ItemID, '''') = '''' OR V.ItemID LIKE @ItemID) ORDER BY '
         + 'V.ObjectID, V.ItemID, V.DocumentDate, V.DocumentID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @ItemID nvarchar(50), @iData tinyint, @iStore nvarchar(10), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @ItemID = @ItemID, @iData = @iData, @iStore = @iStore, @iOption = @iOption
 END
