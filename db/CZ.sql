@@ -463,3 +463,18 @@ BEGIN
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
 END
 GO
+-- The norms (PN) listed under @SessionID (AP_DocumentList): each norm's product with its materials, a line each.
+CREATE PROCEDURE CZ_rptProductionNorm @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_CZ_tmpProductionNorm'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.MRowID, G.FItemID, F.ItemName AS FItemName, F.InvUMID AS FInvUMID, G.FColorID, G.FItemSize, G.MemoVN, G.ScrapPer, D.iRow, '
+        + 'D.MItemID, I.ItemName, I.InvUMID, D.MColorID, D.MItemSize, D.InvQty, D.VolQty, D.InvCost, D.AmtCost INTO [' + @T + '] '
+        + 'FROM PM_tblProductionNorm G INNER JOIN PM_tblProductionNormMaterial D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList F ON F.ItemID = G.FItemID '
+        + 'LEFT JOIN CF_tblItemList I ON I.ItemID = D.MItemID '
+        + 'WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''MRowID'') ORDER BY G.FItemID, D.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
+END
+GO

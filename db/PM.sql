@@ -2187,7 +2187,7 @@ GO
 -- The products of the staged product lines (F), one line per item, colour and size, with the quantity required.
 CREATE PROCEDURE PM_spProductionPlanP_Calc @SessionID nvarchar(50), @MRowID nvarchar(50) = ''
 AS
-    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, T.FItemID, T.FColorID, T.FItemSize, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, MAX(T.Factor) AS Factor,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, T.FItemID, ISNULL(T.FColorID, '') AS FColorID, T.FItemSize, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, MAX(T.Factor) AS Factor,
         SUM(T.InvQty) AS InvQtyRQ, SUM(T.VolQty) AS VolQtyRQ, CONVERT(decimal(28, 4), 0) AS InvQtyBA, CONVERT(decimal(28, 4), 0) AS VolQtyBA,
         CONVERT(decimal(28, 4), 0) AS InvQtyRS, CONVERT(decimal(28, 4), 0) AS VolQtyRS, SUM(T.InvQty) AS InvQty, SUM(T.VolQty) AS VolQty,
         MIN(T.iRow) AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
@@ -2197,7 +2197,7 @@ AS
 GO
 CREATE PROCEDURE PM_spProductionMaterialP_Calc @SessionID nvarchar(50), @MRowID nvarchar(50) = ''
 AS
-    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, T.FItemID, T.FColorID, T.FItemSize, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, MAX(T.Factor) AS Factor,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, T.FItemID, ISNULL(T.FColorID, '') AS FColorID, T.FItemSize, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, MAX(T.Factor) AS Factor,
         SUM(T.InvQty) AS InvQtyRQ, SUM(T.VolQty) AS VolQtyRQ, CONVERT(decimal(28, 4), 0) AS InvQtyBA, CONVERT(decimal(28, 4), 0) AS VolQtyBA,
         CONVERT(decimal(28, 4), 0) AS InvQtyRS, CONVERT(decimal(28, 4), 0) AS VolQtyRS, SUM(T.InvQty) AS InvQty, SUM(T.VolQty) AS VolQty,
         MIN(T.iRow) AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor

@@ -7795,3 +7795,17 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('MPS3', 'StoreID', N'Kho', 100, 1, 1, 0, NULL, 60),
     ('MPS3', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 70)
 GO
+
+-- Production plans' products (PPF) and norms' materials (PNM): the item's name, units and kind that picking an item
+-- writes into the line (PM_frmProductionPlan, PM_frmProductionNorm dgv..._CellValueChanged).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('PPF', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 12),
+    ('PPF', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 14),
+    ('PPF', 'VolUMID', N'ĐVT quy đổi', 100, 1, 1, 0, NULL, 16),
+    ('PPF', 'iItem', N'Loại hàng', 100, 0, 1, 1, NULL, 18),
+    ('PNM', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 12),
+    ('PNM', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 14),
+    ('PNM', 'VolUMID', N'ĐVT quy đổi', 100, 1, 1, 0, NULL, 16),
+    ('PNM', 'IsColor', N'Theo màu', 60, 0, 1, 4, NULL, 18),
+    ('PNM', 'IsSize', N'Theo size', 60, 0, 1, 4, NULL, 19)
+GO

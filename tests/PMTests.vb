@@ -132,7 +132,7 @@ Public Class PMTests
         Assert.True(PM_Calc.SaveTmp(Lines("PMMRowID,PMFRowID,FItemID,InvQty:d", New Object() {_Order, _PMF, "TP-F2", 5D}), "PM_spProductionFinishedFTmp_Save", New String() {"PMMRowID", "PMFRowID", "FItemID", "InvQty"}, _Sess))
         Assert.True(PM_Calc.SaveTmp(Lines("PMMRowID,MItemID,InvQty:d", New Object() {_Order, "NVL-C", 6D}), "PM_spProductionFinishedMTmp_Save", New String() {"PMMRowID", "MItemID", "InvQty"}, _Sess))
         Dim _ME As String = Funs.JS_NewID(), _MESess As String = Funs.JS_NewID()
-        Assert.True(PM_Calc.SaveTmp(Lines("PMMRowID,ItemID,InvQty:d", New Object() {_Order, "NVL-C", 4D}), "PM_spProductionMExportDetailTmp_Save", New String() {"PMMRowID", "ItemID", "InvQty"}, _MESess))
+        Assert.True(PM_Calc.SaveTmp(Lines("PMMRowID,ItemID,StoreID,InvQty:d", New Object() {_Order, "NVL-C", "K-T2", 4D}), "PM_spProductionMExportDetailTmp_Save", New String() {"PMMRowID", "ItemID", "StoreID", "InvQty"}, _MESess))
         SaveDoc("PM_spProductionMExport_Save", _ME, _MESess, New String() {"@DocumentID", "@DocumentDate", "@TransID", "@BranchID"}, New Object() {"PX-T2", Today, "ME", "CN01"})
         Dim _Over As DataTable = Data.JS_fReturnDataTable("PM_spProductionFinishedM_OverME", New String() {"@MRowID", "@SessionID"}, New Object() {_PF, _Sess}, True)
         Assert.Equal("NVL-C", CStr(_Over.Rows.Cast(Of DataRow).Single()("ItemID")))
@@ -142,12 +142,20 @@ Public Class PMTests
         ' A second receipt of 4: 9 of the 10 received, 1 left; the report has both receipts.
         Dim _PF2 As String = Funs.JS_NewID()
         _Sess = Funs.JS_NewID()
-        Assert.True(PM_Calc.SaveTmp(Lines("PMMRowID,PMFRowID,FItemID,InvQty:d", New Object() {_Order, _PMF, "TP-F2", 4D}), "PM_spProductionFinishedFTmp_Save", New String() {"PMMRowID", "PMFRowID", "FItemID", "InvQty"}, _Sess))
+        Assert.True(PM_Calc.SaveTmp(Lines("PMMRowID,PMFRowID,FItemID,StoreID,InvQty:d", New Object() {_Order, _PMF, "TP-F2", "K-T2", 4D}), "PM_spProductionFinishedFTmp_Save", New String() {"PMMRowID", "PMFRowID", "FItemID", "StoreID", "InvQty"}, _Sess))
         SaveDoc("PM_spProductionFinished_Save", _PF2, _Sess, New String() {"@DocumentID", "@DocumentDate", "@TransID", "@BranchID"}, New Object() {"PF-T2b", Today, "PF", "CN01"})
         Assert.True(Data.JS_fExecuteNonQuery("PM_rptProductionBalance", New String() {"@Date1", "@Date2", "@PMID", "@OutputName"}, New Object() {Today, Today, "LSX-T2", "PMT"}, True))
         Dim _Bal As DataRow = Data.JS_fReturnDataTable("SELECT * FROM [zPMT_PM_tmpProductionBalance]", False).Rows(0)
         Assert.Equal(9D, CDec(_Bal("InvQtyPF")))
         Assert.Equal(1D, CDec(_Bal("InvQtyBal")))
+
+        ' The pick list of receipts offers what is left of the order line; the screens' '%' filters take every receipt;
+        ' the issue took the material out of the store and the receipt put the product in.
+        Assert.Equal(1D, CDec(Data.JS_fReturnDataTable("PM_spProductionOrderF_Load", New String() {"@MRowID", "@TransID"}, New Object() {_Order, ""}, True).Rows(0)("InvQtyRM")))
+        Assert.True(Data.JS_fExecuteNonQuery("PM_rptProductionReportF", New String() {"@Date1", "@Date2", "@ObjectID", "@PMID", "@ItemID", "@OutputName"}, New Object() {Today, Today, "", "%", "TP-F2", "PMT"}, True))
+        Assert.Equal(9D, Data.JS_fReturnDataTable("SELECT * FROM [zPMT_PM_tmpProductionReportF]", False).AsEnumerable().Sum(Function(r) CDec(r("InvQty"))))
+        Dim _Moves As DataTable = Data.JS_fReturnDataTable("SELECT ItemID, SUM(InvQty) AS Qty FROM IV_vwInventoryMove WHERE StoreID = 'K-T2' GROUP BY ItemID ORDER BY ItemID", False)
+        Assert.Equal(New Decimal() {-4D, 4D}, _Moves.AsEnumerable().Select(Function(r) CDec(r("Qty"))).ToArray())
     End Sub
 
 End Class
