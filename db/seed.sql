@@ -7796,8 +7796,8 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('MPS3', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 70)
 GO
 
--- Production plans' products (PPF) and norms' materials (PNM): the item's name, units and kind that picking an item
--- writes into the line (PM_frmProductionPlan, PM_frmProductionNorm dgv..._CellValueChanged).
+-- Production plans' products (PPF, PPP), materials (PPM) and norms' materials (PNM): the item, its name, units and kind
+-- and the stock used that the plan and norm screens write into their lines (PM_frmProductionPlan, PM_frmProductionNorm).
 INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
     ('PPF', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 12),
     ('PPF', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 14),
@@ -7807,5 +7807,16 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('PNM', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 14),
     ('PNM', 'VolUMID', N'ĐVT quy đổi', 100, 1, 1, 0, NULL, 16),
     ('PNM', 'IsColor', N'Theo màu', 60, 0, 1, 4, NULL, 18),
-    ('PNM', 'IsSize', N'Theo size', 60, 0, 1, 4, NULL, 19)
+    ('PNM', 'IsSize', N'Theo size', 60, 0, 1, 4, NULL, 19),
+    ('PPP', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 12),
+    ('PPP', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 14),
+    ('PPP', 'VolUMID', N'ĐVT quy đổi', 100, 1, 1, 0, NULL, 16),
+    ('PPP', 'InvQtyBA', N'Tồn kho dùng', 100, 1, 1, 1, 'Q', 95),
+    ('PPP', 'VolQtyBA', N'Tồn kho dùng quy đổi', 100, 0, 1, 1, 'Q', 96),
+    ('PPM', 'MItemID', N'Nguyên vật liệu', 100, 1, 1, 5, NULL, 10),
+    ('PPM', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 12),
+    ('PPM', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 14),
+    ('PPM', 'VolUMID', N'ĐVT quy đổi', 100, 1, 1, 0, NULL, 16),
+    ('PPM', 'Date1', N'Từ ngày', 90, 1, 0, 2, NULL, 110),
+    ('PPM', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 120)
 GO
