@@ -874,7 +874,7 @@ namespace SqlServerStandIn
                 n = NonQuery(head + em.Query(s.Q, items, types), em);
             }
             var idc = tcols.FirstOrDefault(c => c.Type != null && c.Type.Identity);
-            if (idc != null && n > 0) Identity = Scalar("SELECT " + Emitter.Q(idc.Name) + " FROM " + Emitter.Q(table) + " WHERE rowid = last_insert_rowid()", null);
+            if (idc != null && n > 0) Identity = Scalar("SELECT " + Emitter.Q(idc.Name) + " FROM " + Emitter.Q(table) + " WHERE _rowid_ = last_insert_rowid()", null);
             RowCount = n;
             Done(true, n);
         }
@@ -1154,7 +1154,7 @@ namespace SqlServerStandIn
             Sql("CREATE " + (temp ? "TEMP " : "") + "TABLE " + Emitter.Q(name) + " (" + string.Join(", ", defs) + ")");
             if (ident != null)
                 Sql("CREATE " + (temp ? "TEMP " : "") + "TRIGGER " + Emitter.Q("__identity_" + name) + " AFTER INSERT ON " + Emitter.Q(name) + " FOR EACH ROW WHEN NEW." + Emitter.Q(ident.Name)
-                    + " IS NULL BEGIN UPDATE " + Emitter.Q(name) + " SET " + Emitter.Q(ident.Name) + " = (SELECT IFNULL(MAX(" + Emitter.Q(ident.Name) + "), 0) + 1 FROM " + Emitter.Q(name) + ") WHERE rowid = NEW.rowid; END");
+                    + " IS NULL BEGIN UPDATE " + Emitter.Q(name) + " SET " + Emitter.Q(ident.Name) + " = (SELECT IFNULL(MAX(" + Emitter.Q(ident.Name) + "), 0) + 1 FROM " + Emitter.Q(name) + ") WHERE _rowid_ = NEW._rowid_; END");
             if (!temp) Db.SchemaChanged();
         }
 
