@@ -7820,3 +7820,131 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('PPM', 'Date1', N'Từ ngày', 90, 1, 0, 2, NULL, 110),
     ('PPM', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 120)
 GO
+-- 030 HT: the item picker's lists (HT_frmItemSelect, grid Item) and the Excel templates of the time keeping imports
+-- (TZU1 HT_spItemTime_Imp, TZU2 HT_spItemPrivate_Imp, TPM1 HT_spItemGroup_Imp, TPP HT_spItemPriceDetail_Imp).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('Item', 'ItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 10),
+    ('Item', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 20),
+    ('Item', 'InvUMID', N'ĐVT', 80, 1, 1, 0, NULL, 30)
+GO
+INSERT INTO AP_tblImport (ImportID, ColumnID, Remarks, ColumnWidth, iType, SheetName, iOrder) VALUES
+    ('TZU1', 'WorkDate', N'Ngày', 12, 2, 'ItemTime', 1),
+    ('TZU1', 'EmployeeID', N'Mã nhân viên', 15, 0, 'ItemTime', 2),
+    ('TZU1', 'WorkDay', N'Công', 10, 3, 'ItemTime', 3),
+    ('TZU1', 'WorkHour', N'Giờ', 10, 3, 'ItemTime', 4),
+    ('TZU2', 'WorkDate', N'Ngày', 12, 2, 'ItemPrivate', 1),
+    ('TZU2', 'EmployeeID', N'Mã nhân viên', 15, 0, 'ItemPrivate', 2),
+    ('TZU2', 'ItemID', N'Mã hàng', 15, 0, 'ItemPrivate', 3),
+    ('TZU2', 'Quantity', N'Số lượng', 10, 3, 'ItemPrivate', 4),
+    ('TPM1', 'WorkDate', N'Ngày', 12, 2, 'ItemGroup', 1),
+    ('TPM1', 'EmployeeID', N'Mã nhân viên', 15, 0, 'ItemGroup', 2),
+    ('TPM1', 'ItemID', N'Mã hàng', 15, 0, 'ItemGroup', 3),
+    ('TPM1', 'Quantity', N'Số lượng', 10, 3, 'ItemGroup', 4),
+    ('TPP', 'ItemID', N'Mã hàng', 15, 0, 'ItemPrice', 1),
+    ('TPP', 'MachineID', N'Máy', 15, 0, 'ItemPrice', 2),
+    ('TPP', 'StageID', N'Công đoạn', 15, 0, 'ItemPrice', 3),
+    ('TPP', 'AbcID', N'Loại', 10, 0, 'ItemPrice', 4),
+    ('TPP', 'Quantity', N'Số lượng', 10, 3, 'ItemPrice', 5),
+    ('TPP', 'PriceOH', N'Đơn giá', 12, 3, 'ItemPrice', 6),
+    ('TPP', 'PriceOT', N'Đơn giá tăng ca', 12, 3, 'ItemPrice', 7),
+    ('TPP', 'PriceON', N'Đơn giá ca đêm', 12, 3, 'ItemPrice', 8),
+    ('TPP', 'PriceOW', N'Đơn giá ngày nghỉ', 12, 3, 'ItemPrice', 9),
+    ('TPP', 'PriceSN', N'Đơn giá ngày lễ', 12, 3, 'ItemPrice', 10)
+GO
+-- The job title list's tick box, hidden: the seniority copy (HT_frmVacationLicenseSeniority_Copy) shows it as its first column.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('HCJ', 'Selected', N'Chọn', 40, 0, 0, 4, NULL, 5)
+GO
+-- The kinds of insurance change (008 HI_frmInsurChanged's GroupID offers the ones under a parent).
+INSERT INTO HI_tblInsurChangedGroup (GroupID, GroupName, ParentID) VALUES
+    ('TANG', N'Tăng', ''), ('TM', N'Tăng mới', 'TANG'), ('TL', N'Tăng lương', 'TANG'),
+    ('GIAM', N'Giảm', ''), ('GN', N'Giảm do nghỉ việc', 'GIAM'), ('GL', N'Giảm lương', 'GIAM')
+GO
+-- The health-card numbers given back for a request (008 HI_frmInsurCardSuggestedUpdate, grid IX10U).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('IX10U', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 10),
+    ('IX10U', 'EmployeeID', N'Mã nhân viên', 100, 1, 1, 0, NULL, 20),
+    ('IX10U', 'EmployeeName', N'Họ tên', 200, 1, 1, 0, NULL, 30),
+    ('IX10U', 'SIBookNo', N'Số sổ BHXH', 100, 1, 1, 0, NULL, 40),
+    ('IX10U', 'HIHospitalID', N'Nơi KCB', 100, 1, 1, 0, NULL, 50),
+    ('IX10U', 'InsurHealthNo', N'Số thẻ BHYT', 120, 1, 0, 0, NULL, 60),
+    ('IX10U', 'Date1', N'Từ ngày', 90, 1, 0, 2, NULL, 70),
+    ('IX10U', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 80)
+GO
+-- The kinds a price list or discount policy applies to (SI_frmSellingDisc, SI_frmSellingPrice: cmbSPMID, required): all
+-- customers, or those listed on it.
+INSERT INTO AP_tblSystemList (FillterID, CodeID, CodeName) VALUES ('SPMID', '1', N'Tất cả khách hàng'), ('SPMID', '2', N'Khách hàng trong danh sách')
+GO
+-- The line grids of the discount policy (SD: items, item groups, customers) and of the price lists (SPM, SPS: items),
+-- without which their lines cannot be entered.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('SDD', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 10),
+    ('SDD', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 20),
+    ('SDD', 'ItemID', N'Mã hàng', 100, 1, 0, 5, NULL, 30),
+    ('SDD', 'ColorID', N'Màu', 100, 1, 0, 0, NULL, 40),
+    ('SDD', 'ItemSize', N'Size', 100, 1, 0, 0, NULL, 50),
+    ('SDD', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 60),
+    ('SDD', 'DiscPer', N'% CK', 100, 1, 0, 1, 'P', 70),
+    ('SDD', 'iRow', N'STT', 100, 1, 0, 1, NULL, 80),
+    ('SDD', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 90),
+    ('SDD', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 100),
+    ('SDD', 'iItem', N'Loại hàng', 100, 0, 1, 1, NULL, 110),
+    ('SDD', 'IsColor', N'Theo màu', 60, 0, 1, 4, NULL, 120),
+    ('SDD', 'IsSize', N'Theo size', 60, 0, 1, 4, NULL, 130),
+    ('SDG', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 10),
+    ('SDG', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 20),
+    ('SDG', 'ItemGrpID', N'Nhóm hàng', 100, 1, 0, 0, NULL, 30),
+    ('SDG', 'ItemGrpName', N'Tên nhóm hàng', 200, 1, 1, 0, NULL, 40),
+    ('SDG', 'DiscPer', N'% CK', 100, 1, 0, 1, 'P', 50),
+    ('SDG', 'iRow', N'STT', 100, 1, 0, 1, NULL, 60),
+    ('SPMD', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 10),
+    ('SPMD', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 20),
+    ('SPMD', 'ItemID', N'Mã hàng', 100, 1, 0, 5, NULL, 30),
+    ('SPMD', 'ColorID', N'Màu', 100, 1, 0, 0, NULL, 40),
+    ('SPMD', 'ItemSize', N'Size', 100, 1, 0, 0, NULL, 50),
+    ('SPMD', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 60),
+    ('SPMD', 'VolQty', N'SL quy đổi', 100, 1, 0, 1, 'Q', 70),
+    ('SPMD', 'InvUnit', N'Đơn giá', 100, 1, 0, 1, 'U', 80),
+    ('SPMD', 'VolUnit', N'Đơn giá quy đổi', 100, 1, 0, 1, 'U', 90),
+    ('SPMD', 'IsVolPrice', N'Is Vol Price', 60, 1, 0, 4, NULL, 100),
+    ('SPMD', 'Remarks', N'Ghi chú', 200, 1, 0, 0, NULL, 110),
+    ('SPMD', 'iRow', N'STT', 100, 1, 0, 1, NULL, 120),
+    ('SPMD', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 130),
+    ('SPMD', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 140),
+    ('SPMD', 'iItem', N'Loại hàng', 100, 0, 1, 1, NULL, 150),
+    ('SPMD', 'IsColor', N'Theo màu', 60, 0, 1, 4, NULL, 160),
+    ('SPMD', 'IsSize', N'Theo size', 60, 0, 1, 4, NULL, 170),
+    ('SPSD', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 10),
+    ('SPSD', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 20),
+    ('SPSD', 'ItemID', N'Mã hàng', 100, 1, 0, 5, NULL, 30),
+    ('SPSD', 'ColorID', N'Màu', 100, 1, 0, 0, NULL, 40),
+    ('SPSD', 'ItemSize', N'Size', 100, 1, 0, 0, NULL, 50),
+    ('SPSD', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 60),
+    ('SPSD', 'VolQty', N'SL quy đổi', 100, 1, 0, 1, 'Q', 70),
+    ('SPSD', 'InvUnit', N'Đơn giá', 100, 1, 0, 1, 'U', 80),
+    ('SPSD', 'VolUnit', N'Đơn giá quy đổi', 100, 1, 0, 1, 'U', 90),
+    ('SPSD', 'IsVolPrice', N'Is Vol Price', 60, 1, 0, 4, NULL, 100),
+    ('SPSD', 'Remarks', N'Ghi chú', 200, 1, 0, 0, NULL, 110),
+    ('SPSD', 'iRow', N'STT', 100, 1, 0, 1, NULL, 120),
+    ('SPSD', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 130),
+    ('SPSD', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 140),
+    ('SPSD', 'iItem', N'Loại hàng', 100, 0, 1, 1, NULL, 150),
+    ('SPSD', 'IsColor', N'Theo màu', 60, 0, 1, 4, NULL, 160),
+    ('SPSD', 'IsSize', N'Theo size', 60, 0, 1, 4, NULL, 170),
+    ('SDO', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 10),
+    ('SDO', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 20),
+    ('SDO', 'ObjectID', N'Mã đối tượng', 100, 1, 0, 0, NULL, 30),
+    ('SDO', 'iRow', N'STT', 100, 1, 0, 1, NULL, 40),
+    ('SDO', 'ObjectName', N'Tên đối tượng', 200, 1, 1, 0, NULL, 50)
+GO
+-- The processing order's material grid (OMM) carries the columns its checks read: the product a material is for, the item's
+-- name and kind, whether it is kept by colour and size, and when it is wanted.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('OMM', 'FItemID', N'Thành phẩm', 100, 0, 1, 0, NULL, 55),
+    ('OMM', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 65),
+    ('OMM', 'iItem', N'Loại hàng', 100, 0, 1, 1, NULL, 110),
+    ('OMM', 'IsColor', N'Theo màu', 60, 0, 1, 4, NULL, 120),
+    ('OMM', 'IsSize', N'Theo size', 60, 0, 1, 4, NULL, 130),
+    ('OMM', 'Date1', N'Từ ngày', 90, 1, 0, 2, NULL, 140),
+    ('OMM', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 150)
+GO
