@@ -2191,7 +2191,7 @@ AS
         SUM(T.InvQty) AS InvQtyRQ, SUM(T.VolQty) AS VolQtyRQ, CONVERT(decimal(28, 4), 0) AS InvQtyBA, CONVERT(decimal(28, 4), 0) AS VolQtyBA,
         CONVERT(decimal(28, 4), 0) AS InvQtyRS, CONVERT(decimal(28, 4), 0) AS VolQtyRS, SUM(T.InvQty) AS InvQty, SUM(T.VolQty) AS VolQty,
         MIN(T.iRow) AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
-    FROM PM_tblProductionPlanFTmp T LEFT JOIN CF_tblItemList I ON I.ItemID = T.FItemID WHERE (T.SessionID = @SessionID)
+    FROM PM_tblProductionPlanFTmp T LEFT JOIN CF_tblItemList I ON I.ItemID = T.FItemID WHERE (T.SessionID = @SessionID) AND (ISNULL(T.FItemID, '') <> '')
     GROUP BY T.FItemID, T.FColorID, T.FItemSize, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     ORDER BY MIN(T.iRow)
 GO
@@ -2201,7 +2201,7 @@ AS
         SUM(T.InvQty) AS InvQtyRQ, SUM(T.VolQty) AS VolQtyRQ, CONVERT(decimal(28, 4), 0) AS InvQtyBA, CONVERT(decimal(28, 4), 0) AS VolQtyBA,
         CONVERT(decimal(28, 4), 0) AS InvQtyRS, CONVERT(decimal(28, 4), 0) AS VolQtyRS, SUM(T.InvQty) AS InvQty, SUM(T.VolQty) AS VolQty,
         MIN(T.iRow) AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
-    FROM PM_tblProductionMaterialFTmp T LEFT JOIN CF_tblItemList I ON I.ItemID = T.FItemID WHERE (T.SessionID = @SessionID)
+    FROM PM_tblProductionMaterialFTmp T LEFT JOIN CF_tblItemList I ON I.ItemID = T.FItemID WHERE (T.SessionID = @SessionID) AND (ISNULL(T.FItemID, '') <> '')
     GROUP BY T.FItemID, T.FColorID, T.FItemSize, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     ORDER BY MIN(T.iRow)
 GO
