@@ -540,3 +540,24 @@ BEGIN
     EXEC CZ_spReportOut @OutputName, '_CZ_tmpSellingInvoice'
 END
 GO
+-- The production plan @PPMRowID (PP) for its print: its products (1), the production and stock allocation per product (2) and
+-- the materials needed (3).
+CREATE PROCEDURE CZ_rptProductionPlan @PPMRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_CZ_tmpProductionPlan'
+    EXEC ('DROP TABLE IF EXISTS [tempdb]..[' + @T + '1]')
+    EXEC ('DROP TABLE IF EXISTS [tempdb]..[' + @T + '2]')
+    EXEC ('DROP TABLE IF EXISTS [tempdb]..[' + @T + '3]')
+    SET @SQL = 'SELECT D.MRowID, D.iRow, D.FItemID, I.ItemName, I.InvUMID, D.FColorID, D.FItemSize, D.InvQty, D.VolQty, D.Date1, D.Date2 INTO [tempdb]..[' + @T + '1] '
+        + 'FROM PM_tblProductionPlanF D LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID WHERE D.MRowID = @MRowID ORDER BY D.iRow'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @PPMRowID
+    SET @SQL = 'SELECT D.MRowID, D.iRow, D.FItemID, I.ItemName, I.InvUMID, D.FColorID, D.FItemSize, D.InvQtyRQ, D.InvQtyBA, D.InvQtyRS, D.InvQty, '
+        + 'D.Date1, D.Date2 INTO [tempdb]..[' + @T + '2] FROM PM_tblProductionPlanP D LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID WHERE D.MRowID = @MRowID ORDER BY D.iRow'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @PPMRowID
+    SET @SQL = 'SELECT D.MRowID, D.iRow, D.MItemID, I.ItemName, I.InvUMID, D.MColorID, D.MItemSize, D.InvQty, D.VolQty, D.Date1, D.Date2 INTO [tempdb]..[' + @T + '3] '
+        + 'FROM PM_tblProductionPlanM D LEFT JOIN CF_tblItemList I ON I.ItemID = D.MItemID WHERE D.MRowID = @MRowID ORDER BY D.iRow'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @PPMRowID
+END
+GO
