@@ -2263,7 +2263,7 @@ AS
 GO
 CREATE PROCEDURE PM_spProductionMaterialM_Calc @SessionID nvarchar(50), @MRowID nvarchar(50) = ''
 AS
-    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, M.MItemID, M.MColorID, M.MItemSize, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, MAX(M.Factor) AS Factor,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, M.MItemID, ISNULL(M.MColorID, '') AS MColorID, M.MItemSize, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, MAX(M.Factor) AS Factor,
         SUM(T.InvQty * M.InvQty / N.Factor1) AS InvQtyDM, SUM(T.InvQty * M.VolQty / N.Factor1) AS VolQtyDM,
         CONVERT(decimal(28, 4), 0) AS InvQtyBA, CONVERT(decimal(28, 4), 0) AS VolQtyBA,
         SUM(T.InvQty * M.InvQty / N.Factor1) AS InvQty, SUM(T.InvQty * M.VolQty / N.Factor1) AS VolQty, MIN(M.iRow) AS iRow,

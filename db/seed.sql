@@ -7948,3 +7948,12 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('OMM', 'Date1', N'Từ ngày', 90, 1, 0, 2, NULL, 140),
     ('OMM', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 150)
 GO
+-- Material plans' products (PBP) and materials (PBM): the item's name and units, and the stock used in the volume
+-- unit that the material plan screen keeps in step with its quantity (PM_frmProductionMaterial).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('PBP', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 112),
+    ('PBP', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 114),
+    ('PBP', 'VolUMID', N'ĐVT quy đổi', 100, 1, 1, 0, NULL, 116),
+    ('PBP', 'VolQtyBA', N'SL QĐ tồn', 100, 0, 1, 1, 'Q', 145),
+    ('PBM', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 132)
+GO
