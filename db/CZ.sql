@@ -561,3 +561,24 @@ BEGIN
     EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @PPMRowID
 END
 GO
+-- The material plan's print (CZ_frmProductionPB, PB): its products (1), the products still to make (2) and the
+-- materials with the stock used (3), written into the tempdb tables the print reads.
+CREATE PROCEDURE CZ_rptProductionPB @PBMRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_CZ_tmpProductionMaterial'
+    EXEC ('DROP TABLE IF EXISTS [tempdb]..[' + @T + '1]')
+    EXEC ('DROP TABLE IF EXISTS [tempdb]..[' + @T + '2]')
+    EXEC ('DROP TABLE IF EXISTS [tempdb]..[' + @T + '3]')
+    SET @SQL = 'SELECT D.MRowID, D.iRow, D.FItemID, I.ItemName, I.InvUMID, D.FColorID, D.FItemSize, D.InvQty, D.VolQty, D.Date1, D.Date2 INTO [tempdb]..[' + @T + '1] '
+        + 'FROM PM_tblProductionMaterialF D LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID WHERE D.MRowID = @MRowID ORDER BY D.iRow'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @PBMRowID
+    SET @SQL = 'SELECT D.MRowID, D.iRow, D.FItemID, I.ItemName, I.InvUMID, D.FColorID, D.FItemSize, D.InvQtyRQ, D.InvQtyBA, D.InvQtyRS, D.InvQty, '
+        + 'D.Date1, D.Date2 INTO [tempdb]..[' + @T + '2] FROM PM_tblProductionMaterialP D LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID WHERE D.MRowID = @MRowID ORDER BY D.iRow'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @PBMRowID
+    SET @SQL = 'SELECT D.MRowID, D.iRow, D.MItemID, I.ItemName, I.InvUMID, D.MColorID, D.MItemSize, D.InvQtyDM, D.InvQtyBA, D.InvQty, D.VolQty, D.Date1, D.Date2 INTO [tempdb]..[' + @T + '3] '
+        + 'FROM PM_tblProductionMaterialM D LEFT JOIN CF_tblItemList I ON I.ItemID = D.MItemID WHERE D.MRowID = @MRowID ORDER BY D.iRow'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @PBMRowID
+END
+GO
