@@ -1067,7 +1067,7 @@ GO
 -- alias N.
 CREATE PROCEDURE PM_spProductionNormEdit_Load @Where nvarchar(max) = ''
 AS
-    EXEC ('SELECT N.* FROM (SELECT M.RowID, M.MRowID, N.FItemID, F.ItemName AS FItemName, N.FColorID, N.FItemSize, M.MItemID, I.ItemName, I.InvUMID, '
+    EXEC ('SELECT N.* FROM (SELECT M.RowID, M.MRowID, N.FItemID, F.ItemName AS FItemName, N.FColorID, N.FItemSize, M.MItemID, I.ItemName, I.InvUMID, I.VolUMID, I.IsColor, I.IsSize, I.IsFixedFactor, '
         + 'M.MColorID, M.MItemSize, M.Factor, M.InvQty, M.VolQty, M.iRow FROM PM_tblProductionNormMaterial M INNER JOIN PM_tblProductionNorm N '
         + 'ON N.MRowID = M.MRowID LEFT JOIN CF_tblItemList F ON F.ItemID = N.FItemID LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID) AS N'
         + ISNULL(@Where, '') + ' ORDER BY N.FItemID, N.iRow')
