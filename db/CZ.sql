@@ -463,6 +463,21 @@ BEGIN
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
 END
 GO
+-- The norms (PN) listed under @SessionID (AP_DocumentList): each norm's product with its materials, a line each.
+CREATE PROCEDURE CZ_rptProductionNorm @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_CZ_tmpProductionNorm'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.MRowID, G.FItemID, F.ItemName AS FItemName, F.InvUMID AS FInvUMID, G.FColorID, G.FItemSize, G.MemoVN, G.ScrapPer, D.iRow, '
+        + 'D.MItemID, I.ItemName, I.InvUMID, D.MColorID, D.MItemSize, D.InvQty, D.VolQty, D.InvCost, D.AmtCost INTO [' + @T + '] '
+        + 'FROM PM_tblProductionNorm G INNER JOIN PM_tblProductionNormMaterial D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList F ON F.ItemID = G.FItemID '
+        + 'LEFT JOIN CF_tblItemList I ON I.ItemID = D.MItemID '
+        + 'WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''MRowID'') ORDER BY G.FItemID, D.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
+END
+GO
 -- The sales quotations listed under @SessionID (032 SI_frmSellingQuotation's print), one row per line with the header and
 -- its customer.
 CREATE PROCEDURE CZ_rptSellingQuotation @SessionID nvarchar(50), @OutputName nvarchar(100)
@@ -523,6 +538,48 @@ BEGIN
     WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
     ORDER BY G.DocumentID, D.iRow
     EXEC CZ_spReportOut @OutputName, '_CZ_tmpSellingInvoice'
+END
+GO
+-- The production plan @PPMRowID (PP) for its print: its products (1), the production and stock allocation per product (2) and
+-- the materials needed (3).
+CREATE PROCEDURE CZ_rptProductionPlan @PPMRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_CZ_tmpProductionPlan'
+    EXEC ('DROP TABLE IF EXISTS [tempdb]..[' + @T + '1]')
+    EXEC ('DROP TABLE IF EXISTS [tempdb]..[' + @T + '2]')
+    EXEC ('DROP TABLE IF EXISTS [tempdb]..[' + @T + '3]')
+    SET @SQL = 'SELECT D.MRowID, D.iRow, D.FItemID, I.ItemName, I.InvUMID, D.FColorID, D.FItemSize, D.InvQty, D.VolQty, D.Date1, D.Date2 INTO [tempdb]..[' + @T + '1] '
+        + 'FROM PM_tblProductionPlanF D LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID WHERE D.MRowID = @MRowID ORDER BY D.iRow'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @PPMRowID
+    SET @SQL = 'SELECT D.MRowID, D.iRow, D.FItemID, I.ItemName, I.InvUMID, D.FColorID, D.FItemSize, D.InvQtyRQ, D.InvQtyBA, D.InvQtyRS, D.InvQty, '
+        + 'D.Date1, D.Date2 INTO [tempdb]..[' + @T + '2] FROM PM_tblProductionPlanP D LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID WHERE D.MRowID = @MRowID ORDER BY D.iRow'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @PPMRowID
+    SET @SQL = 'SELECT D.MRowID, D.iRow, D.MItemID, I.ItemName, I.InvUMID, D.MColorID, D.MItemSize, D.InvQty, D.VolQty, D.Date1, D.Date2 INTO [tempdb]..[' + @T + '3] '
+        + 'FROM PM_tblProductionPlanM D LEFT JOIN CF_tblItemList I ON I.ItemID = D.MItemID WHERE D.MRowID = @MRowID ORDER BY D.iRow'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @PPMRowID
+END
+GO
+-- The material plan's print (CZ_frmProductionPB, PB): its products (1), the products still to make (2) and the
+-- materials with the stock used (3), written into the tempdb tables the print reads.
+CREATE PROCEDURE CZ_rptProductionPB @PBMRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_CZ_tmpProductionMaterial'
+    EXEC ('DROP TABLE IF EXISTS [tempdb]..[' + @T + '1]')
+    EXEC ('DROP TABLE IF EXISTS [tempdb]..[' + @T + '2]')
+    EXEC ('DROP TABLE IF EXISTS [tempdb]..[' + @T + '3]')
+    SET @SQL = 'SELECT D.MRowID, D.iRow, D.FItemID, I.ItemName, I.InvUMID, D.FColorID, D.FItemSize, D.InvQty, D.VolQty, D.Date1, D.Date2 INTO [tempdb]..[' + @T + '1] '
+        + 'FROM PM_tblProductionMaterialF D LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID WHERE D.MRowID = @MRowID ORDER BY D.iRow'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @PBMRowID
+    SET @SQL = 'SELECT D.MRowID, D.iRow, D.FItemID, I.ItemName, I.InvUMID, D.FColorID, D.FItemSize, D.InvQtyRQ, D.InvQtyBA, D.InvQtyRS, D.InvQty, '
+        + 'D.Date1, D.Date2 INTO [tempdb]..[' + @T + '2] FROM PM_tblProductionMaterialP D LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID WHERE D.MRowID = @MRowID ORDER BY D.iRow'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @PBMRowID
+    SET @SQL = 'SELECT D.MRowID, D.iRow, D.MItemID, I.ItemName, I.InvUMID, D.MColorID, D.MItemSize, D.InvQtyDM, D.InvQtyBA, D.InvQty, D.VolQty, D.Date1, D.Date2 INTO [tempdb]..[' + @T + '3] '
+        + 'FROM PM_tblProductionMaterialM D LEFT JOIN CF_tblItemList I ON I.ItemID = D.MItemID WHERE D.MRowID = @MRowID ORDER BY D.iRow'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @PBMRowID
 END
 GO
 -- The glass orders (SOPA, 032 SI_frmSellingOrderCZ) listed under @SessionID: [..._CZ_tmpSellingOrderCZ] one row a line with

@@ -1068,7 +1068,7 @@ GO
 -- alias N.
 CREATE PROCEDURE PM_spProductionNormEdit_Load @Where nvarchar(max) = ''
 AS
-    EXEC ('SELECT N.* FROM (SELECT M.RowID, M.MRowID, N.FItemID, F.ItemName AS FItemName, N.FColorID, N.FItemSize, M.MItemID, I.ItemName, I.InvUMID, '
+    EXEC ('SELECT N.* FROM (SELECT M.RowID, M.MRowID, N.FItemID, F.ItemName AS FItemName, N.FColorID, N.FItemSize, M.MItemID, I.ItemName, I.InvUMID, I.VolUMID, I.IsColor, I.IsSize, I.IsFixedFactor, '
         + 'M.MColorID, M.MItemSize, M.Factor, M.InvQty, M.VolQty, M.iRow FROM PM_tblProductionNormMaterial M INNER JOIN PM_tblProductionNorm N '
         + 'ON N.MRowID = M.MRowID LEFT JOIN CF_tblItemList F ON F.ItemID = N.FItemID LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID) AS N'
         + ISNULL(@Where, '') + ' ORDER BY N.FItemID, N.iRow')
@@ -2188,21 +2188,21 @@ GO
 -- The products of the staged product lines (F), one line per item, colour and size, with the quantity required.
 CREATE PROCEDURE PM_spProductionPlanP_Calc @SessionID nvarchar(50), @MRowID nvarchar(50) = ''
 AS
-    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, T.FItemID, T.FColorID, T.FItemSize, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, MAX(T.Factor) AS Factor,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, T.FItemID, ISNULL(T.FColorID, '') AS FColorID, T.FItemSize, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, MAX(T.Factor) AS Factor,
         SUM(T.InvQty) AS InvQtyRQ, SUM(T.VolQty) AS VolQtyRQ, CONVERT(decimal(28, 4), 0) AS InvQtyBA, CONVERT(decimal(28, 4), 0) AS VolQtyBA,
         CONVERT(decimal(28, 4), 0) AS InvQtyRS, CONVERT(decimal(28, 4), 0) AS VolQtyRS, SUM(T.InvQty) AS InvQty, SUM(T.VolQty) AS VolQty,
         MIN(T.iRow) AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
-    FROM PM_tblProductionPlanFTmp T LEFT JOIN CF_tblItemList I ON I.ItemID = T.FItemID WHERE (T.SessionID = @SessionID)
+    FROM PM_tblProductionPlanFTmp T LEFT JOIN CF_tblItemList I ON I.ItemID = T.FItemID WHERE (T.SessionID = @SessionID) AND (ISNULL(T.FItemID, '') <> '')
     GROUP BY T.FItemID, T.FColorID, T.FItemSize, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     ORDER BY MIN(T.iRow)
 GO
 CREATE PROCEDURE PM_spProductionMaterialP_Calc @SessionID nvarchar(50), @MRowID nvarchar(50) = ''
 AS
-    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, T.FItemID, T.FColorID, T.FItemSize, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, MAX(T.Factor) AS Factor,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, T.FItemID, ISNULL(T.FColorID, '') AS FColorID, T.FItemSize, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, MAX(T.Factor) AS Factor,
         SUM(T.InvQty) AS InvQtyRQ, SUM(T.VolQty) AS VolQtyRQ, CONVERT(decimal(28, 4), 0) AS InvQtyBA, CONVERT(decimal(28, 4), 0) AS VolQtyBA,
         CONVERT(decimal(28, 4), 0) AS InvQtyRS, CONVERT(decimal(28, 4), 0) AS VolQtyRS, SUM(T.InvQty) AS InvQty, SUM(T.VolQty) AS VolQty,
         MIN(T.iRow) AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
-    FROM PM_tblProductionMaterialFTmp T LEFT JOIN CF_tblItemList I ON I.ItemID = T.FItemID WHERE (T.SessionID = @SessionID)
+    FROM PM_tblProductionMaterialFTmp T LEFT JOIN CF_tblItemList I ON I.ItemID = T.FItemID WHERE (T.SessionID = @SessionID) AND (ISNULL(T.FItemID, '') <> '')
     GROUP BY T.FItemID, T.FColorID, T.FItemSize, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     ORDER BY MIN(T.iRow)
 GO
@@ -2264,7 +2264,7 @@ AS
 GO
 CREATE PROCEDURE PM_spProductionMaterialM_Calc @SessionID nvarchar(50), @MRowID nvarchar(50) = ''
 AS
-    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, M.MItemID, M.MColorID, M.MItemSize, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, MAX(M.Factor) AS Factor,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, M.MItemID, ISNULL(M.MColorID, '') AS MColorID, M.MItemSize, MIN(T.Date1) AS Date1, MAX(T.Date2) AS Date2, MAX(M.Factor) AS Factor,
         SUM(T.InvQty * M.InvQty / N.Factor1) AS InvQtyDM, SUM(T.InvQty * M.VolQty / N.Factor1) AS VolQtyDM,
         CONVERT(decimal(28, 4), 0) AS InvQtyBA, CONVERT(decimal(28, 4), 0) AS VolQtyBA,
         SUM(T.InvQty * M.InvQty / N.Factor1) AS InvQty, SUM(T.InvQty * M.VolQty / N.Factor1) AS VolQty, MIN(M.iRow) AS iRow,
@@ -2427,6 +2427,7 @@ AS
 GO
 CREATE PROCEDURE PM_spProductionMachinePM_M @BranchID nvarchar(50) = '', @SessionID nvarchar(50)
 AS
+BEGIN
     SELECT M.MRowID AS PMMRowID, M.PMFRowID, M.MItemID, M.MColorID, M.MItemSize, M.StoreID,
         SUM(CASE WHEN F.InvQty = 0 THEN 0 ELSE M.InvQty * L.InvQty / F.InvQty END) AS InvQty,
         I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
@@ -2435,6 +2436,9 @@ AS
     WHERE (L.SessionID = @SessionID)
     GROUP BY M.MRowID, M.PMFRowID, M.MItemID, M.MColorID, M.MItemSize, M.StoreID, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize,
         I.IsFixedFactor
+    -- The picked lines are read once: the dialog's OK lists the products again under the same session.
+    DELETE FROM AP_tblItemList WHERE SessionID = @SessionID
+END
 GO
 CREATE PROCEDURE PM_spProductionMachineDetail_PM @SessionID nvarchar(50)
 AS

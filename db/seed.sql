@@ -7794,6 +7794,31 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('MPS3', 'StoreID', N'Kho', 100, 1, 1, 0, NULL, 60),
     ('MPS3', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 70)
 GO
+
+-- Production plans' products (PPF, PPP), materials (PPM) and norms' materials (PNM): the item, its name, units and kind
+-- and the stock used that the plan and norm screens write into their lines (PM_frmProductionPlan, PM_frmProductionNorm).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('PPF', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 12),
+    ('PPF', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 14),
+    ('PPF', 'VolUMID', N'ĐVT quy đổi', 100, 1, 1, 0, NULL, 16),
+    ('PPF', 'iItem', N'Loại hàng', 100, 0, 1, 1, NULL, 18),
+    ('PNM', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 12),
+    ('PNM', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 14),
+    ('PNM', 'VolUMID', N'ĐVT quy đổi', 100, 1, 1, 0, NULL, 16),
+    ('PNM', 'IsColor', N'Theo màu', 60, 0, 1, 4, NULL, 18),
+    ('PNM', 'IsSize', N'Theo size', 60, 0, 1, 4, NULL, 19),
+    ('PPP', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 12),
+    ('PPP', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 14),
+    ('PPP', 'VolUMID', N'ĐVT quy đổi', 100, 1, 1, 0, NULL, 16),
+    ('PPP', 'InvQtyBA', N'Tồn kho dùng', 100, 1, 1, 1, 'Q', 95),
+    ('PPP', 'VolQtyBA', N'Tồn kho dùng quy đổi', 100, 0, 1, 1, 'Q', 96),
+    ('PPM', 'MItemID', N'Nguyên vật liệu', 100, 1, 1, 5, NULL, 10),
+    ('PPM', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 12),
+    ('PPM', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 14),
+    ('PPM', 'VolUMID', N'ĐVT quy đổi', 100, 1, 1, 0, NULL, 16),
+    ('PPM', 'Date1', N'Từ ngày', 90, 1, 0, 2, NULL, 110),
+    ('PPM', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 120)
+GO
 -- 030 HT: the item picker's lists (HT_frmItemSelect, grid Item) and the Excel templates of the time keeping imports
 -- (TZU1 HT_spItemTime_Imp, TZU2 HT_spItemPrivate_Imp, TPM1 HT_spItemGroup_Imp, TPP HT_spItemPriceDetail_Imp).
 INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
@@ -7921,4 +7946,13 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('OMM', 'IsSize', N'Theo size', 60, 0, 1, 4, NULL, 130),
     ('OMM', 'Date1', N'Từ ngày', 90, 1, 0, 2, NULL, 140),
     ('OMM', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 150)
+GO
+-- Material plans' products (PBP) and materials (PBM): the item's name and units, and the stock used in the volume
+-- unit that the material plan screen keeps in step with its quantity (PM_frmProductionMaterial).
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('PBP', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 112),
+    ('PBP', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 114),
+    ('PBP', 'VolUMID', N'ĐVT quy đổi', 100, 1, 1, 0, NULL, 116),
+    ('PBP', 'VolQtyBA', N'SL QĐ tồn', 100, 0, 1, 1, 'Q', 145),
+    ('PBM', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 132)
 GO
