@@ -2700,7 +2700,7 @@ BEGIN
         + 'I.InvUMID, 0, D.InvQty FROM PM_tblProductionMImport G INNER JOIN PM_tblProductionMImportDetail D ON D.MRowID '
         + '= G.MRowID LEFT JOIN PM_tblProductionOrder P ON P.MRowID = D.PMMRowID LEFT JOIN CF_tblItemList I ON I.ItemID '
         + '= D.ItemID) V WHERE V.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR '
-        + 'V.ObjectID = @ObjectID) AND (ISNULL(@ItemID, '''') = '''' OR V.ItemID LIKE @ItemID) ORDER BY V.DocumentDate, '
+        + 'V.ObjectID LIKE @ObjectID) AND (ISNULL(@ItemID, '''') = '''' OR V.ItemID LIKE @ItemID) ORDER BY V.DocumentDate, '
         + 'V.DocumentID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @ItemID nvarchar(50), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @ObjectID = @ObjectID, @ItemID = @ItemID, @iOption = @iOption
 END
