@@ -582,3 +582,18 @@ BEGIN
     EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @PBMRowID
 END
 GO
+-- The production or processing request @MRowID (MQ, OQ) for its print: the header with the customer and each product line.
+CREATE PROCEDURE CZ_rptProductionRequired @MRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.MemoVN, G.MemoEG, G.ObjectID, O.ObjectName, O.Address,
+        G.ExecutorID, G.FactoryID, D.iRow, D.FItemID, I.ItemName, I.InvUMID, I.VolUMID, D.FColorID, D.FItemSize, D.StoreID, D.Date1, D.Date2,
+        D.Factor, D.InvQty, D.VolQty, D.IsScrap, D.Remarks
+    INTO #rpt
+    FROM PM_tblProductionRequired G INNER JOIN PM_tblProductionRequiredF D ON D.MRowID = G.MRowID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID
+    WHERE G.MRowID = @MRowID
+    ORDER BY D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpProductionRequired'
+END
+GO

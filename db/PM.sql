@@ -59,7 +59,7 @@ GO
 CREATE TABLE PM_tblProductionRequired (
     MRowID nvarchar(50) NOT NULL PRIMARY KEY,
     StampID nvarchar(50) NULL,
-    SOID nvarchar(50) NULL,
+    PPID nvarchar(50) NULL,
     DocumentID nvarchar(50) NULL,
     DocumentDate datetime NULL,
     PeriodID nvarchar(7) NULL,
