@@ -244,7 +244,8 @@ GO
 CREATE PROCEDURE PM_spProductionOrderM_Load @MRowID nvarchar(50), @IsBal bit = 0
 AS
     SELECT D.*, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, D.InvQty - ISNULL(E.Qty, 0) + ISNULL(R.Qty, 0) AS InvQtyRM,
-        D.InvQty - ISNULL(E.Qty, 0) + ISNULL(R.Qty, 0) AS InvQtyEX, CONVERT(bit, 0) AS Selected
+        D.InvQty - ISNULL(E.Qty, 0) + ISNULL(R.Qty, 0) AS InvQtyEX, ISNULL(E.Qty, 0) - ISNULL(R.Qty, 0) AS InvQtyBA,
+        CONVERT(decimal(28, 4), 0) AS InvQtyMI, CONVERT(bit, 0) AS Selected
     FROM PM_tblProductionOrderM D LEFT JOIN CF_tblItemList I ON I.ItemID = D.MItemID
     LEFT JOIN (SELECT PMDRowID, SUM(InvQty) AS Qty FROM PM_tblProductionMExportDetail GROUP BY PMDRowID) E ON @IsBal = 1 AND E.PMDRowID = D.RowID
     LEFT JOIN (SELECT PMDRowID, SUM(InvQty) AS Qty FROM PM_tblProductionMImportDetail GROUP BY PMDRowID) R ON @IsBal = 1 AND R.PMDRowID = D.RowID
