@@ -7766,6 +7766,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('SOPM', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 110),
     ('SOPM', 'VolQty', N'SL quy đổi', 100, 1, 1, 1, 'Q', 120),
     ('PMMTD2', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 10),
+    ('PMMTD2', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 15),
     ('PMMTD2', 'PMFRowID', N'Dòng LSX', 100, 0, 1, 0, NULL, 20),
     ('PMMTD2', 'FItemID', N'Thành phẩm', 100, 1, 1, 0, NULL, 30),
     ('PMMTD2', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 40),

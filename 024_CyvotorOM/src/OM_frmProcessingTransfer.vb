@@ -20,6 +20,11 @@ Public Class OM_frmProcessingTransfer
             .MenuAllow = MenuAllow
             .ObjectID = cmbObjectID.Text
             .OrderTransID = OrderTransID
+            ' The dialog lists the orders' lines of the material on the current line.
+            If dgvDetail.CurrentRow IsNot Nothing Then
+                .MItemID = Libs.Funs.JS_fIsNull(dgvDetail.Item("ItemID", dgvDetail.CurrentRow.Index).Value, "")
+                .MColorID = Libs.Funs.JS_fIsNull(dgvDetail.Item("ColorID", dgvDetail.CurrentRow.Index).Value, "")
+            End If
             If .ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
             _dtD.Merge(JS_fReturnDataTable(SPName & "Detail_PM", New String() {"@PMMRowID", "@PMFRowID"}, New Object() {.RowID, .PMFRowID}, True), True, MissingSchemaAction.Ignore)
             dgvDetail.DataSource = _dtD
