@@ -59,7 +59,7 @@ GO
 CREATE TABLE PM_tblProductionRequired (
     MRowID nvarchar(50) NOT NULL PRIMARY KEY,
     StampID nvarchar(50) NULL,
-    SOID nvarchar(50) NULL,
+    PPID nvarchar(50) NULL,
     DocumentID nvarchar(50) NULL,
     DocumentDate datetime NULL,
     PeriodID nvarchar(7) NULL,
@@ -245,7 +245,7 @@ CREATE PROCEDURE PM_spProductionOrderM_Load @MRowID nvarchar(50), @IsBal bit = 0
 AS
     SELECT D.*, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, D.InvQty - ISNULL(E.Qty, 0) + ISNULL(R.Qty, 0) AS InvQtyRM,
         D.InvQty - ISNULL(E.Qty, 0) + ISNULL(R.Qty, 0) AS InvQtyEX, ISNULL(E.Qty, 0) - ISNULL(R.Qty, 0) AS InvQtyBA,
-        ISNULL(E.Qty, 0) - ISNULL(R.Qty, 0) AS InvQtyMI, CONVERT(bit, 0) AS Selected
+        CONVERT(decimal(28, 4), 0) AS InvQtyMI, CONVERT(bit, 0) AS Selected
     FROM PM_tblProductionOrderM D LEFT JOIN CF_tblItemList I ON I.ItemID = D.MItemID
     LEFT JOIN (SELECT PMDRowID, SUM(InvQty) AS Qty FROM PM_tblProductionMExportDetail GROUP BY PMDRowID) E ON @IsBal = 1 AND E.PMDRowID = D.RowID
     LEFT JOIN (SELECT PMDRowID, SUM(InvQty) AS Qty FROM PM_tblProductionMImportDetail GROUP BY PMDRowID) R ON @IsBal = 1 AND R.PMDRowID = D.RowID
@@ -2082,7 +2082,7 @@ GO
 -- every colour; a norm's quantities are for Factor1 products).
 CREATE PROCEDURE PM_spProductionOrderM_Calc @SessionID nvarchar(50)
 AS
-    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, T.SOMRowID, T.PPMRowID, T.RowID AS PMFRowID, T.FItemID, M.MItemID, M.MColorID, M.MItemSize, '' AS StoreID,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, T.SOMRowID, T.PPMRowID, T.RowID AS PMFRowID, T.FItemID, M.MItemID, ISNULL(M.MColorID, '') AS MColorID, M.MItemSize, '' AS StoreID,
         T.Date1, T.Date2, M.Factor, CONVERT(decimal(28, 4), 0) AS LossPer, T.InvQty * M.InvQty / N.Factor1 AS InvQty,
         T.InvQty * M.VolQty / N.Factor1 AS VolQty, CONVERT(bit, 0) AS IsWrap, '' AS Remarks, T.iRow * 1000 + M.iRow AS iRow,
         I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, CONVERT(decimal(28, 4), 0) AS InvQtyRM,
