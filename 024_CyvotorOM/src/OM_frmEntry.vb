@@ -30,6 +30,8 @@ Public Class OM_frmEntry
     Protected SelectText As String = ""
     ''' <summary>TransID of the orders the pick lists offer: OM processing orders, PM production orders.</summary>
     Protected OrderTransID As String = "OM"
+    ''' <summary>Lines are typed, the pick list then completing the current one (OR), not adding lines of its own.</summary>
+    Protected IsTyped As Boolean = False
 
 #Region "Initial"
 
@@ -256,7 +258,7 @@ Public Class OM_frmEntry
     End Sub
 
     Private Sub dgvDetail_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDetail.CellValidated
-        If Status <= 1 OrElse SelectText <> "" Then Exit Sub
+        If Status <= 1 OrElse (SelectText <> "" AndAlso Not IsTyped) Then Exit Sub
         With dgvDetail
             If e.RowIndex < .RowCount - 1 OrElse Not .Columns.Contains("ItemID") Then Exit Sub
             If JS_fIsNull(.Item("ItemID", e.RowIndex).Value, "").Equals("") Then Exit Sub
@@ -265,7 +267,7 @@ Public Class OM_frmEntry
     End Sub
 
     Private Sub dgvDetail_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvDetail.Enter, dgvDetail.Click
-        If Status <= 1 OrElse SelectText <> "" OrElse dgvDetail.RowCount >= 1 Then Exit Sub
+        If Status <= 1 OrElse (SelectText <> "" AndAlso Not IsTyped) OrElse dgvDetail.RowCount >= 1 Then Exit Sub
         If Not BefDetail() Then Exit Sub
         DataAddRow()
     End Sub

@@ -125,7 +125,7 @@ Public Class OM_frmProcessingTransferOM2
         ' Only lines matching the caller's MItemID, MColorID and MItemSize stay visible, so set
         ' these before the form is shown. Rows that don't match stay in _dtDetail but are hidden,
         ' and RowCount counts visible rows only.
-        bds2.Filter = "(MItemID='" & MItemID & "') AND (MColorID='" & MColorID & "') AND (MItemSize=" & CStr(MItemSize) & ")"
+        bds2.Filter = "(MItemID='" & MItemID & "') AND (ISNULL(MColorID,'')='" & MColorID & "') AND (MItemSize=" & CStr(MItemSize) & ")"
 
         ' With no matching open line, the choose button is disabled, so nothing can be returned
         ' for this order.
