@@ -625,3 +625,20 @@ BEGIN
     EXEC CZ_spReportOut @OutputName, '_CZ_tmpSellingItemCZ'
 END
 GO
+-- The material transfers (MR, OR) listed under @SessionID (AP_DocumentList) for their print, one row a line with its
+-- document's header and the order that receives it, into [z<OutputName>_CZ_tmpProductionMR].
+CREATE PROCEDURE CZ_rptProductionMR @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_CZ_tmpProductionMR'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.MemoVN, G.ObjectID, O.ObjectName, O.Address, P.DocumentID AS PMID, '
+        + 'D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.ColorID, D.ItemSize, D.StoreID, D.InvQty, D.Remarks INTO [' + @T + '] '
+        + 'FROM PM_tblProductionTransfer G INNER JOIN PM_tblProductionTransferDetail D ON D.MRowID = G.MRowID '
+        + 'LEFT JOIN PM_tblProductionOrder P ON P.MRowID = D.PMMRowID LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID '
+        + 'LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID '
+        + 'WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''MRowID'') ORDER BY G.DocumentID, D.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
+END
+GO
