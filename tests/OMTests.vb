@@ -51,4 +51,15 @@ Public Class OMTests
         Assert.Equal(4D, CDec(_dt.Rows.Cast(Of DataRow).Single()("InvQty")))
     End Sub
 
+    <Fact>
+    Public Sub Transfer_PrintsEachLineWithTheOrderThatReceivesIt()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO PM_tblProductionOrder (MRowID, DocumentID, TransID) VALUES ('PM-T1', 'OM-T1', 'OM')"))
+        SaveEntry("PM_spProductionTransfer", "OR", "GC-T1", Today, New String() {"@PMMRowID", "@ItemID", "@InvQty"}, New Object() {"PM-T1", "NVL-T1", 2.5D})
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblSessionList (SessionID, CFID, CodeID) SELECT 'OMT-P', 'MRowID', MRowID FROM PM_tblProductionTransfer WHERE ObjectID = 'GC-T1'"))
+        Assert.True(Data.JS_fExecuteNonQuery("CZ_rptProductionMR", New String() {"@SessionID", "@OutputName"}, New Object() {"OMT-P", "OMT"}, True))
+        Dim _Row As DataRow = Data.JS_fReturnDataTable("SELECT * FROM [zOMT_CZ_tmpProductionMR]").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("OM-T1", _Row("PMID"))
+        Assert.Equal(2.5D, CDec(_Row("InvQty")))
+    End Sub
+
 End Class
