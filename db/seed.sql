@@ -7960,3 +7960,21 @@ GO
 INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
     ('PMMTD2', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 15)
 GO
+-- Processed goods returned (OT): the products' and materials' grid layouts carry the VAT, cost and unit columns that
+-- the return's calculations write and read, as the receipt's (OFF, OFM) do.
+INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
+    ('OTF', 'BaseAmtVAT', N'Tiền thuế', 100, 1, 0, 1, 'B', 175),
+    ('OTF', 'BaseAmtAftVAT', N'Tổng cộng', 100, 1, 0, 1, 'B', 176),
+    ('OTF', 'VolCost', N'Giá vốn quy đổi', 100, 1, 0, 1, 'U', 177),
+    ('OTF', 'CostAmt', N'Chi phí', 100, 1, 0, 1, 'B', 178),
+    ('OTF', 'InvCost', N'Giá vốn', 100, 1, 0, 1, 'U', 179),
+    ('OTF', 'PMID', N'Số lệnh SX', 100, 1, 0, 0, NULL, 220),
+    ('OTF', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 230),
+    ('OTM', 'FItemID', N'Thành phẩm', 100, 1, 0, 0, NULL, 25),
+    ('OTM', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 65),
+    ('OTM', 'VolUMID', N'ĐVT quy đổi', 100, 1, 1, 0, NULL, 75),
+    ('OTM', 'IsFixedFactor', N'Hệ số cố định', 60, 0, 1, 4, NULL, 85),
+    ('OTM', 'VolCost', N'Giá vốn quy đổi', 100, 1, 0, 1, 'U', 160),
+    ('OTM', 'CostAmt', N'Chi phí', 100, 1, 0, 1, 'B', 170),
+    ('OTM', 'InvCost', N'Giá vốn', 100, 1, 0, 1, 'U', 180)
+GO
