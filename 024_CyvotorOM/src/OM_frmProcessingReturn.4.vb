@@ -214,7 +214,7 @@ Partial Public Class OM_frmProcessingReturn : Inherits Libs.JS_Form
 
     ''' <summary>
     ''' Returns True when there is a problem: at least one non-scrap finished good has no material
-    ''' line whose FRowID matches its RowID. Every such row is marked, not only the first.
+    ''' line whose PFFRowID matches its RowID. Every such row is marked, not only the first.
     ''' </summary>
     Private Function IsNoneMaterial() As Boolean
         _dtF.AcceptChanges()
@@ -225,7 +225,7 @@ Partial Public Class OM_frmProcessingReturn : Inherits Libs.JS_Form
                 If Funs.JS_fC01(.Item("IsScrap", i).Value) = 1 Then Continue For
                 Dim sFGoodsID = CType(.Item("RowID", i).Value, String)
                 Dim dr = From x In _dtM.AsEnumerable _
-                         Where x.Item("FRowID").ToString = sFGoodsID _
+                         Where x.Item("PFFRowID").ToString = sFGoodsID _
                          Select x
                 If dr.Count <= 0 Then
                     b = True
