@@ -7957,10 +7957,6 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('PBP', 'VolQtyBA', N'SL QĐ tồn', 100, 0, 1, 1, 'Q', 145),
     ('PBM', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 132)
 GO
--- Transfers (OR, MR): the order pick list's material lines carry their order (MRowID), which a choice hands back.
-INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
-    ('PMMTD2', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 15)
-GO
 -- Processed goods returned (OT): the products' and materials' grid layouts carry the VAT, cost and unit columns that
 -- the return's calculations write and read, as the receipt's (OFF, OFM) do.
 INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
