@@ -657,3 +657,26 @@ BEGIN
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
 END
 GO
+-- The receipt and payment requests (DR, DP) listed under @SessionID (AP_DocumentList, CFID MRowID) for their print: one row a
+-- request with its object, branch and type in [z<OutputName>_CB_rptPRRequest], its lines in [..._CB_rptPRRequest1].
+CREATE PROCEDURE CZ_rptPRRequest @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT R.MRowID, R.DocumentID, R.DocumentDate, R.RequestDate, R.TransID, R.BranchID, B.BranchName, R.ObjectID, O.ObjectName, O.Address,
+        R.Payer, R.PRTypeID, T.PRTypeName, R.MemoVN, R.MemoEG, R.OrglID, R.OrglRate, R.OrglAmt, R.BaseAmt, R.VoucherNumber, R.CreatorID
+    INTO #R
+    FROM CB_tblPRRequest R LEFT JOIN CF_tblObjectList O ON O.ObjectID = R.ObjectID LEFT JOIN AP_tblBranchList B ON B.BranchID = R.BranchID
+        LEFT JOIN CF_tblPRTypeList T ON T.PRTypeID = R.PRTypeID
+    WHERE R.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY R.DocumentID
+    EXEC GJ_spReportOut @OutputName, '_CB_rptPRRequest'
+    DROP TABLE #R
+    SELECT R.MRowID, R.DocumentID, D.iRow, D.DebtID, D.RefID, D.OrglID, D.OrglRate, D.VATID, D.OrglAmt1, D.BaseAmt1, D.OrglAmt2, D.BaseAmt2,
+        D.OrglAmt, D.BaseAmt, D.InvSeri, D.InvNo, D.InvDate, D.Remarks
+    INTO #R
+    FROM CB_tblPRRequest R INNER JOIN CB_tblPRRequestDetail D ON D.MRowID = R.MRowID
+    WHERE R.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY R.DocumentID, D.iRow
+    EXEC GJ_spReportOut @OutputName, '_CB_rptPRRequest1'
+END
+GO
