@@ -84,7 +84,7 @@ Partial Public Class RM_frmSellingItem
                 Dim j As New JS_MenuRun
                 With j
                     .ModuleID = "RM"
-                    .MenuID = MenuID
+                    .MenuID = If(_PrintID = "GJ", _PrintID, MenuID)
                     .ReportID = _PrintID
                     .SessionID = DocumentList.SessionID
                     .EntryID = lblMRowID.Text
