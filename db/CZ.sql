@@ -670,13 +670,13 @@ BEGIN
     WHERE R.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
     ORDER BY R.DocumentID
     EXEC GJ_spReportOut @OutputName, '_CB_rptPRRequest'
-    DROP TABLE #R
-    SELECT R.MRowID, R.DocumentID, D.iRow, D.DebtID, D.RefID, D.OrglID, D.OrglRate, D.VATID, D.OrglAmt1, D.BaseAmt1, D.OrglAmt2, D.BaseAmt2,
-        D.OrglAmt, D.BaseAmt, D.InvSeri, D.InvNo, D.InvDate, D.Remarks
-    INTO #R
-    FROM CB_tblPRRequest R INNER JOIN CB_tblPRRequestDetail D ON D.MRowID = R.MRowID
-    WHERE R.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
-    ORDER BY R.DocumentID, D.iRow
-    EXEC GJ_spReportOut @OutputName, '_CB_rptPRRequest1'
+    DECLARE @T nvarchar(300), @SQL nvarchar(max)
+    SET @T = 'z' + @OutputName + '_CB_rptPRRequest1'
+    EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
+    SET @SQL = 'SELECT R.MRowID, R.DocumentID, D.iRow, D.DebtID, D.RefID, D.OrglID, D.OrglRate, D.VATID, D.OrglAmt1, D.BaseAmt1, D.OrglAmt2, '
+        + 'D.BaseAmt2, D.OrglAmt, D.BaseAmt, D.InvSeri, D.InvNo, D.InvDate, D.Remarks INTO [' + @T + '] '
+        + 'FROM CB_tblPRRequest R INNER JOIN CB_tblPRRequestDetail D ON D.MRowID = R.MRowID '
+        + 'WHERE R.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''MRowID'') ORDER BY R.DocumentID, D.iRow'
+    EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
 END
 GO
