@@ -657,3 +657,73 @@ BEGIN
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
 END
 GO
+-- The item cards (CF Card layout) of the documents listed under @SessionID (AP_DocumentList), one row a line with its
+-- document's header, into [z<OutputName>_CZ_tmpItemCard]. @TranID names the kind of document: 'PI' the receipts that buy
+-- (purchases, CZ_frmPurchasingItem, and new assets, CZ_frmNewAsset, each asset a card), 'PF' the finished goods received
+-- (PF, OF, OT) and 'II' the stock receipts.
+CREATE PROCEDURE CZ_rptItemCard @SessionID nvarchar(50), @TranID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.ObjectID, O.ObjectName, G.MemoVN, D.iRow, D.ItemID, I.ItemName,
+        I.InvUMID, D.StoreID, S.StoreName, D.InvQty, D.InvCost, D.BaseAmtBefVAT AS CostAmt, D.Remarks
+    INTO #rpt
+    FROM PI_tblPurchasingItem G INNER JOIN PI_tblPurchasingItemDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        LEFT JOIN CF_tblStoreList S ON S.StoreID = D.StoreID LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID
+    WHERE @TranID = 'PI' AND G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    INSERT INTO #rpt SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.ObjectID, O.ObjectName, G.MemoVN, D.iRow, D.AssetID,
+        A.AssetName, NULL, NULL, NULL, D.InvQty, D.InvUnit, D.BaseAmtBefVAT, D.Remarks
+    FROM FA_tblNewAsset G INNER JOIN FA_tblNewAssetDetail D ON D.MRowID = G.MRowID LEFT JOIN FA_tblAssetList A ON A.AssetID = D.AssetID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID
+    WHERE @TranID = 'PI' AND G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    INSERT INTO #rpt SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.ObjectID, O.ObjectName, G.MemoVN, D.iRow, D.FItemID,
+        I.ItemName, I.InvUMID, D.StoreID, S.StoreName, D.InvQty, D.InvCost, D.CostAmt, D.Remarks
+    FROM PM_tblProductionFinished G INNER JOIN PM_tblProductionFinishedF D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID
+        LEFT JOIN CF_tblStoreList S ON S.StoreID = D.StoreID LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID
+    WHERE @TranID = 'PF' AND G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    INSERT INTO #rpt SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.ObjectID, O.ObjectName, G.MemoVN, D.iRow, D.ItemID,
+        I.ItemName, I.InvUMID, D.StoreID, S.StoreName, D.InvQty, D.InvCost, D.CostAmt, D.Remarks
+    FROM IV_tblIEInventory G INNER JOIN IV_tblIEInventoryDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        LEFT JOIN CF_tblStoreList S ON S.StoreID = D.StoreID LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID
+    WHERE @TranID = 'II' AND G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpItemCard'
+END
+GO
+-- The export that is also the internal transport invoice (layout InvIT) of the document @MRowID: a transfer out to another
+-- branch (TE, IV_tblTransferItem) or materials sent to a processor (OE, PM_tblProductionMExport). Its lines go into
+-- [z<OutputName>_CZ_tmpTransferInvDetail]; its header, with the receiving branch or processor and the lines' totals, into
+-- [z<OutputName>_CZ_tmpTransferInv].
+CREATE PROCEDURE CZ_rptTransferInv @MRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT D.MRowID, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.StoreID1 AS StoreID, S.StoreName, D.InvQty, D.InvCost, D.CostAmt, D.Remarks
+    INTO #rpt
+    FROM IV_tblTransferItemDetail D LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID LEFT JOIN CF_tblStoreList S ON S.StoreID = D.StoreID1
+    WHERE D.MRowID = @MRowID
+    ORDER BY D.iRow
+    INSERT INTO #rpt SELECT D.MRowID, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.StoreID, S.StoreName, D.InvQty, 0, 0, D.Remarks
+    FROM PM_tblProductionMExportDetail D LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID LEFT JOIN CF_tblStoreList S ON S.StoreID = D.StoreID
+    WHERE D.MRowID = @MRowID
+    ORDER BY D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpTransferInvDetail'
+    DROP TABLE #rpt
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, B.BranchName, G.ITBranchID, T.BranchName AS ITBranchName,
+        T.BranchAddress AS ITBranchAddress, G.ObjectID, O.ObjectName, O.Address, G.InvForm, G.InvSeri, G.InvNo, G.DevName, G.DevAddress,
+        G.DevShipper, G.DevReceiver, G.DevTruck, G.DevDriver, G.MemoVN,
+        (SELECT SUM(D.InvQty) FROM IV_tblTransferItemDetail D WHERE D.MRowID = G.MRowID) AS InvQty,
+        (SELECT SUM(D.CostAmt) FROM IV_tblTransferItemDetail D WHERE D.MRowID = G.MRowID) AS CostAmt
+    INTO #rpt
+    FROM IV_tblTransferItem G LEFT JOIN AP_tblBranchList B ON B.BranchID = G.BranchID LEFT JOIN AP_tblBranchList T ON T.BranchID = G.ITBranchID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID
+    WHERE G.MRowID = @MRowID
+    INSERT INTO #rpt SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, B.BranchName, NULL, NULL, NULL, G.ObjectID, O.ObjectName,
+        O.Address, NULL, NULL, NULL, O.ObjectName, O.Address, NULL, NULL, NULL, NULL, G.MemoVN,
+        (SELECT SUM(D.InvQty) FROM PM_tblProductionMExportDetail D WHERE D.MRowID = G.MRowID), 0
+    FROM PM_tblProductionMExport G LEFT JOIN AP_tblBranchList B ON B.BranchID = G.BranchID LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID
+    WHERE G.MRowID = @MRowID
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpTransferInv'
+END
+GO
