@@ -7975,3 +7975,13 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('OTM', 'CostAmt', N'Chi phí', 100, 1, 0, 1, 'B', 170),
     ('OTM', 'InvCost', N'Giá vốn', 100, 1, 0, 1, 'U', 180)
 GO
+-- The print layout of the stock vouchers (007 print screens of IC, IE, II, IT, TE, TI, IS, IR, IME, IMI, with the menu as
+-- ReportID), the item card (Card: purchases, new assets, finished goods and stock receipts) and the export that is also the
+-- internal transport invoice (InvIT: TE, OE): the plain layout of the ledger reports, listing the rows of its data sources.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'IV.' + V.ReportID, V.ReportID, V.ReportName, 'IV', 'IV_List.frx', 1, F.FileSource, 0
+FROM (SELECT MenuID AS ReportID, MenuNameVN AS ReportName FROM AP_tblMenuList
+        WHERE MenuID IN ('IC', 'IE', 'II', 'IT', 'TE', 'TI', 'IS', 'IR', 'IME', 'IMI')
+    UNION ALL SELECT 'Card', N'Thẻ vật tư' UNION ALL SELECT 'InvIT', N'Phiếu xuất kho kiêm vận chuyển nội bộ') V
+    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
+GO

@@ -329,7 +329,7 @@ Partial Public Class IV_frmIERequired
         _DL.Save()
         Dim _Run As New JS_MenuRun
         With _Run
-            .MenuID = TransID
+            .MenuID = TransID : .ReportID = TransID
             .SessionID = _DL.SessionID
             .EntryID = lblMRowID.Text
             .CanPrt = CanPrt
