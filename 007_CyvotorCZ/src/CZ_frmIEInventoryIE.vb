@@ -50,7 +50,7 @@ Public Class CZ_frmIEInventoryIE
         ' The viewer opens, and the dialog closes with OK, only if the procedure ran without
         ' error.
         If RunSP(_FR) Then
-            JS_MenuFR(_FR)
+            FR.MenuFR.JS_MenuFR(_FR)
             Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
     End Sub

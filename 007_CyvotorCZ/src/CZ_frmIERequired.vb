@@ -45,7 +45,7 @@ Public Class CZ_frmIERequired
         ' On failure the error was already shown, so the viewer is skipped and DialogResult stays
         ' unset.
         If RunSP(_FR) = True Then
-            JS_MenuFR(_FR)
+            FR.MenuFR.JS_MenuFR(_FR)
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
         End If
     End Sub

@@ -52,7 +52,7 @@ Public Class CZ_frmTransferItemTI
         End With
         ' DialogResult becomes OK only after the procedure succeeded.
         If RunSP(_FR) Then
-            JS_MenuFR(_FR)
+            FR.MenuFR.JS_MenuFR(_FR)
             Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
     End Sub
