@@ -321,7 +321,7 @@ Partial Public Class PI_frmPurchasingOrder
         Print(TransID)
     End Sub
     Private Sub Print(Optional ByVal _PrintID As String = "")
-        Dim SessionID As String = JS_NewID()
+        Dim SessionID As String = RowID
         Dim DocumentList As New AP_DocumentList
         DocumentList.SessionID = SessionID
         If tabList.SelectedTabIndex = 1 Then
