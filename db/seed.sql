@@ -7975,3 +7975,13 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('OTM', 'CostAmt', N'Chi phí', 100, 1, 0, 1, 'B', 170),
     ('OTM', 'InvCost', N'Giá vốn', 100, 1, 0, 1, 'U', 180)
 GO
+-- The print layout of the sales documents' prints (007 CZ screens: the quotation SQ.1, the orders SO.1 and SOPACZ, the
+-- sale SI.1, the glass sale's delivery note SIPA.CZ and its issue slip SI.2, the return's ST.1 and ST.2): the plain layout
+-- listing the rows of its data sources (CYVOTOR, DT1-DT3 where the screen gives more queries).
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'SI.' + V.ReportID, V.ReportID, V.ReportName, 'SI', 'SI_List.frx', 1, F.FileSource, 0
+FROM (SELECT 'SQ.1' AS ReportID, N'Phiếu báo giá' AS ReportName UNION ALL SELECT 'SO.1', N'Đơn hàng - SO'
+    UNION ALL SELECT 'SOPACZ', N'Đơn hàng bán' UNION ALL SELECT 'SI.1', N'Phiếu bán hàng' UNION ALL SELECT 'SIPA.CZ', N'Phiếu giao hàng'
+    UNION ALL SELECT 'SI.2', N'Phiếu xuất kho' UNION ALL SELECT 'ST.1', N'Phiếu nhận trả hàng' UNION ALL SELECT 'ST.2', N'Phiếu nhập kho') V
+    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
+GO
