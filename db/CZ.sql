@@ -173,6 +173,19 @@ BEGIN
         LEFT JOIN CF_tblStoreList S1 ON S1.StoreID = D.StoreID1 LEFT JOIN CF_tblStoreList S2 ON S2.StoreID = D.StoreID2
     WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
     ORDER BY G.DocumentID, D.iRow
+    -- Materials issued to production orders (ME, OE) leave their store; returned ones (MI, OI) come back into it.
+    INSERT INTO #rpt SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, NULL, G.ObjectID, G.MemoVN, NULL, NULL, NULL, NULL,
+        D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.StoreID, S.StoreName, NULL, NULL, NULL, NULL, D.InvQty, 0, 0, D.Remarks
+    FROM PM_tblProductionMExport G INNER JOIN PM_tblProductionMExportDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        LEFT JOIN CF_tblStoreList S ON S.StoreID = D.StoreID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    INSERT INTO #rpt SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, NULL, G.ObjectID, G.MemoVN, NULL, NULL, NULL, NULL,
+        D.iRow, D.ItemID, I.ItemName, I.InvUMID, NULL, NULL, D.StoreID, S.StoreName, NULL, NULL, D.InvQty, 0, 0, D.Remarks
+    FROM PM_tblProductionMImport G INNER JOIN PM_tblProductionMImportDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+        LEFT JOIN CF_tblStoreList S ON S.StoreID = D.StoreID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
     EXEC CZ_spReportOut @OutputName, '_CZ_tmpTransferItem'
 END
 GO
@@ -655,5 +668,22 @@ BEGIN
         + 'LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID '
         + 'WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''MRowID'') ORDER BY G.DocumentID, D.iRow'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
+END
+GO
+-- The comparisons of production and processing orders (PC, OC) listed under @SessionID (AP_DocumentList) for their
+-- print, one row an adjustment line with its document's header and order, into [z<OutputName>_CZ_tmpProductionPC].
+CREATE PROCEDURE CZ_rptProductionPC @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.InvNo, G.Date1, G.Date2, G.MemoVN, P.DocumentID AS PMID,
+        P.DocumentDate AS PMDate, P.ObjectID, O.ObjectName, O.Address, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.ColorID, D.ItemSize, D.InvQty,
+        D.InvUnit, D.BaseAmtBefVAT, D.VATID, D.BaseAmtVAT, D.BaseAmtAftVAT, D.Remarks
+    INTO #rpt
+    FROM PM_tblProductionCompared G INNER JOIN PM_tblProductionComparedDetail D ON D.MRowID = G.MRowID
+        LEFT JOIN PM_tblProductionOrder P ON P.MRowID = G.PMMRowID LEFT JOIN CF_tblObjectList O ON O.ObjectID = P.ObjectID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY G.DocumentID, D.iRow
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpProductionPC'
 END
 GO

@@ -436,7 +436,7 @@ CREATE TABLE PM_tblProductionComparedDetail (
     PMMRowID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NOT NULL DEFAULT 0,
     InvQty decimal(28, 4) NOT NULL DEFAULT 0,
     InvUnit decimal(28, 4) NOT NULL DEFAULT 0,
     BaseAmtBefVAT decimal(28, 4) NOT NULL DEFAULT 0,
@@ -1349,7 +1349,7 @@ CREATE TABLE PM_tblProductionComparedDetailTmp (
     PMMRowID nvarchar(50) NULL,
     ItemID nvarchar(50) NULL,
     ColorID nvarchar(50) NULL,
-    ItemSize nvarchar(50) NULL,
+    ItemSize int NOT NULL DEFAULT 0,
     InvQty decimal(28, 4) NOT NULL DEFAULT 0,
     InvUnit decimal(28, 4) NOT NULL DEFAULT 0,
     BaseAmtBefVAT decimal(28, 4) NOT NULL DEFAULT 0,
@@ -1361,13 +1361,13 @@ CREATE TABLE PM_tblProductionComparedDetailTmp (
 )
 GO
 CREATE PROCEDURE PM_spProductionComparedDetailTmp_Save @SRowID nvarchar(50) = NULL, @PMMRowID nvarchar(50) = NULL,
-    @ItemID nvarchar(50) = NULL, @ColorID nvarchar(50) = NULL, @ItemSize nvarchar(50) = NULL, @InvQty decimal(28, 4) = NULL,
+    @ItemID nvarchar(50) = NULL, @ColorID nvarchar(50) = NULL, @ItemSize int = NULL, @InvQty decimal(28, 4) = NULL,
     @InvUnit decimal(28, 4) = NULL, @BaseAmtBefVAT decimal(28, 4) = NULL, @VATID nvarchar(50) = NULL,
     @BaseAmtVAT decimal(28, 4) = NULL, @BaseAmtAftVAT decimal(28, 4) = NULL, @Remarks nvarchar(500) = NULL, @iRow int = NULL,
     @SessionID nvarchar(50)
 AS
     INSERT INTO PM_tblProductionComparedDetailTmp (SessionID, RowID, PMMRowID, ItemID, ColorID, ItemSize, InvQty, InvUnit, BaseAmtBefVAT, VATID, BaseAmtVAT, BaseAmtAftVAT, Remarks, iRow)
-    VALUES (@SessionID, ISNULL(NULLIF(@SRowID, ''), NEWID()), @PMMRowID, @ItemID, @ColorID, @ItemSize, ISNULL(@InvQty, 0), ISNULL(@InvUnit, 0), ISNULL(@BaseAmtBefVAT, 0), @VATID, ISNULL(@BaseAmtVAT, 0), ISNULL(@BaseAmtAftVAT, 0), @Remarks, ISNULL(@iRow, 0))
+    VALUES (@SessionID, ISNULL(NULLIF(@SRowID, ''), NEWID()), @PMMRowID, @ItemID, @ColorID, ISNULL(@ItemSize, 0), ISNULL(@InvQty, 0), ISNULL(@InvUnit, 0), ISNULL(@BaseAmtBefVAT, 0), @VATID, ISNULL(@BaseAmtVAT, 0), ISNULL(@BaseAmtAftVAT, 0), @Remarks, ISNULL(@iRow, 0))
 GO
 CREATE TABLE PM_tblProductionMExportDetailTmp (
     SessionID nvarchar(50) NULL,
@@ -2376,7 +2376,7 @@ AS
 GO
 CREATE PROCEDURE PM_spProductionComparedDetail_Calc @MRowID nvarchar(50) = '', @PMMRowID nvarchar(50), @Date1 datetime = NULL, @Date2 datetime = NULL
 AS
-    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, @PMMRowID AS PMMRowID, F.FItemID AS ItemID, F.FColorID AS ColorID, CONVERT(nvarchar(50), F.FItemSize) AS ItemSize,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, @PMMRowID AS PMMRowID, F.FItemID AS ItemID, F.FColorID AS ColorID, F.FItemSize AS ItemSize,
         ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID
             WHERE R.PMFRowID = F.RowID AND H.DocumentDate BETWEEN ISNULL(@Date1, H.DocumentDate) AND ISNULL(@Date2, H.DocumentDate)), 0) AS InvQty,
         F.InvUnit, CONVERT(decimal(28, 4), 0) AS BaseAmtBefVAT, F.VATID, CONVERT(decimal(28, 4), 0) AS BaseAmtVAT,

@@ -233,6 +233,7 @@ Partial Public Class OM_frmProcessingCompared
                 .Parameters.Add("@iRow", SqlDbType.Int, 20, "iRow")
                 .Parameters.AddWithValue("@SessionID", _SessionID)
             End With
+            da.UpdateCommand = da.InsertCommand
             Dim _Changed As DataTable = _dtDetail.GetChanges(DataRowState.Added Or DataRowState.Modified)
             If Not _Changed Is Nothing Then da.Update(_Changed)
             bOK = True
