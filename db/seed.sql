@@ -7975,3 +7975,13 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('OTM', 'CostAmt', N'Chi phí', 100, 1, 0, 1, 'B', 170),
     ('OTM', 'InvCost', N'Giá vốn', 100, 1, 0, 1, 'U', 180)
 GO
+-- The print layout of the production vouchers (007 print screens of MP, PB, PP and its material request YCNL, MQ, PM, ME,
+-- MI, PF, PC, MR, PN; the ReportID each one names): the plain layout of the ledger reports, listing the rows of its data
+-- sources.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'PM.' + V.ReportID, V.ReportID, V.ReportName, 'PM', 'PM_List.frx', 1, F.FileSource, 0
+FROM (SELECT MenuID AS ReportID, MenuNameVN AS ReportName FROM AP_tblMenuList WHERE MenuID IN ('MP', 'PB', 'PP', 'MQ', 'ME', 'MI', 'PF', 'MR')
+    UNION ALL SELECT 'YCNL', N'Yêu cầu nguyên liệu' UNION ALL SELECT 'PM.1', N'Lệnh sản xuất' UNION ALL SELECT 'PC.1', N'Đối chiếu lệnh sản xuất'
+    UNION ALL SELECT 'PN.1', N'Định mức sản xuất') V
+    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
+GO
