@@ -7995,3 +7995,13 @@ FROM (SELECT 'SQ.1' AS ReportID, N'Phiếu báo giá' AS ReportName UNION ALL SE
     UNION ALL SELECT 'SI.2', N'Phiếu xuất kho' UNION ALL SELECT 'ST.1', N'Phiếu nhận trả hàng' UNION ALL SELECT 'ST.2', N'Phiếu nhập kho') V
     CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
 GO
+-- The print layout of the production vouchers (007 print screens of MP, PB, PP and its material request YCNL, MQ, PM, ME,
+-- MI, PF, PC, MR, PN; the ReportID each one names): the plain layout of the ledger reports, listing the rows of its data
+-- sources.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'PM.' + V.ReportID, V.ReportID, V.ReportName, 'PM', 'PM_List.frx', 1, F.FileSource, 0
+FROM (SELECT MenuID AS ReportID, MenuNameVN AS ReportName FROM AP_tblMenuList WHERE MenuID IN ('MP', 'PB', 'PP', 'MQ', 'ME', 'MI', 'PF', 'MR')
+    UNION ALL SELECT 'YCNL', N'Yêu cầu nguyên liệu' UNION ALL SELECT 'PM.1', N'Lệnh sản xuất' UNION ALL SELECT 'PC.1', N'Đối chiếu lệnh sản xuất'
+    UNION ALL SELECT 'PN.1', N'Định mức sản xuất') V
+    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
+GO
