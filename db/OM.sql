@@ -357,3 +357,14 @@ BEGIN
     IF @iPost = 1 EXEC GJ_spJournalEntry_Post @MRowID, @Date1, @Date2, 0
 END
 GO
+-- The finished goods of order @MRowID that the return picker (OM_frmProcessingReturnOM) offers: InvQtyRM is what was
+-- received (OF) less what was returned (OT).
+CREATE PROCEDURE OM_spProcessingReturnF_Load @MRowID nvarchar(50), @TransID nvarchar(50) = NULL
+AS
+    SELECT D.*, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, ISNULL(R.Qty, 0) AS InvQtyRM,
+        ISNULL(R.Qty, 0) AS InvQtyRQ, CONVERT(bit, 0) AS Selected
+    FROM PM_tblProductionOrderF D LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID
+    LEFT JOIN (SELECT F.PMFRowID, SUM(CASE WHEN H.IsOT = 1 THEN -F.InvQty ELSE F.InvQty END) AS Qty FROM PM_tblProductionFinishedF F
+        INNER JOIN PM_tblProductionFinished H ON H.MRowID = F.MRowID GROUP BY F.PMFRowID) R ON R.PMFRowID = D.RowID
+    WHERE (D.MRowID = @MRowID) ORDER BY D.iRow
+GO

@@ -1,4 +1,4 @@
-Imports System.Data.SqlClient
+﻿Imports System.Data.SqlClient
 Imports Cyvotor.Libs
 Imports Cyvotor.Libs.Data
 Imports Cyvotor.Libs.Subs
@@ -91,7 +91,7 @@ Public Class OM_frmProcessingFinishedOM
     Private Sub LoadDetailF()
         Dim _MRowID As String = ""
         If RowSelected IsNot Nothing Then _MRowID = JS_fIsNull(RowSelected("MRowID"), "")
-        _dtF = JS_fReturnDataTable("PM_spProductionOrderF_Load", {"@MRowID", "@TransID"}, {_MRowID, ""}, True)
+        _dtF = JS_fReturnDataTable(DetailFName(), {"@MRowID", "@TransID"}, {_MRowID, ""}, True)
         dgvF.DataSource = _dtF
         For Each _Row As DataRow In _dtF.Rows
             _Row("InvQtyRQ") = If(_Row("InvQtyRM") > 0, _Row("InvQtyRM"), 0)
@@ -99,6 +99,13 @@ Public Class OM_frmProcessingFinishedOM
         Next
         _dtF.AcceptChanges()
     End Sub
+
+    ''' <summary>
+    ''' The procedure that reads the order's finished goods with what is left in InvQtyRM.
+    ''' </summary>
+    Protected Overridable Function DetailFName() As String
+        Return "PM_spProductionOrderF_Load"
+    End Function
 
     Private Sub chkSelected_Click(ByVal sender As Object, ByVal e As EventArgs) Handles chkSelected.Click
         With dgvF
