@@ -62,4 +62,49 @@ Public Class OMTests
         Assert.Equal(2.5D, CDec(_Row("InvQty")))
     End Sub
 
+    ''' <summary>An order PM-R1 of 10 TP-R1 for GC-R1 using 5 NVL-R1 and 1 NVL-R2 (no colour), as the calculation stores it.</summary>
+    Private Shared Sub SaveOrder()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO PM_tblProductionOrder (MRowID, DocumentID, TransID, ObjectID) VALUES ('PM-R1', 'OM-R1', 'OM', 'GC-R1')"))
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO PM_tblProductionOrderF (RowID, MRowID, FItemID, InvQty) VALUES ('PMF-R1', 'PM-R1', 'TP-R1', 10)"))
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO PM_tblProductionOrderM (RowID, MRowID, PMFRowID, MItemID, InvQty, iRow) VALUES ('PMM-R1', 'PM-R1', 'PMF-R1', 'NVL-R1', 5, 1), ('PMM-R2', 'PM-R1', 'PMF-R1', 'NVL-R2', 1, 2)"))
+    End Sub
+
+    ''' <summary>Stages a line of TP-R1 from order line PMF-R1 and returns the session.</summary>
+    Private Shared Function StageF(ByVal _RowID As String, ByVal _Qty As Decimal) As String
+        Dim _Sess As String = Funs.JS_NewID()
+        Assert.True(Data.JS_fExecuteNonQuery("PM_spProductionFinishedFTmp_Save", New String() {"@SRowID", "@PMMRowID", "@PMFRowID", "@FItemID", "@InvQty", "@SessionID"},
+                                             New Object() {_RowID, "PM-R1", "PMF-R1", "TP-R1", _Qty, _Sess}, True))
+        Return _Sess
+    End Function
+
+    <Fact>
+    Public Sub Return_OffersWhatWasReceivedLessReturnedAndTakesBackItsMaterialsByProductLine()
+        SaveOrder()
+        For Each _Doc In {New Object() {"OF", 0, 6D}, New Object() {"OT", 1, 2D}}
+            Assert.True(Data.JS_fExecuteNonQuery("PM_spProductionFinished_Save", New String() {"@MRowID", "@DocumentID", "@DocumentDate", "@ObjectID", "@TransID", "@IsOT", "@SessionID"},
+                                                 New Object() {Funs.JS_NewID(), _Doc(0) & "-R1", Today, "GC-R1", _Doc(0), _Doc(1), StageF(Funs.JS_NewID(), _Doc(2))}, True))
+        Next
+        ' The return's picker proposes the 6 received less the 2 returned.
+        Dim _Pick As New OM_frmProcessingReturnOM
+        Dim _SP As String = _Pick.GetType().GetMethod("DetailFName", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(_Pick, Nothing)
+        Assert.Equal(4D, CDec(Data.JS_fReturnDataTable(_SP, New String() {"@MRowID", "@TransID"}, New Object() {"PM-R1", ""}, True).Rows(0)("InvQtyRM")))
+        ' Returning 5 more is over what was received; 4 is not.
+        Assert.Equal(1, Data.JS_fReturnDataTable("OM_spProcessingReturnF_OverOF", New String() {"@MRowID", "@SessionID"}, New Object() {"", StageF("OTF-R5", 5D)}, True).Rows.Count)
+        Dim _Sess As String = StageF("OTF-R4", 4D)
+        Assert.Equal(0, Data.JS_fReturnDataTable("OM_spProcessingReturnF_OverOF", New String() {"@MRowID", "@SessionID"}, New Object() {"", _Sess}, True).Rows.Count)
+        ' Each material comes back under the product line it belongs to (PFFRowID), in the product's share.
+        Dim _M As DataRow = Data.JS_fReturnDataTable("OM_spProcessingReturnM_Calc", New String() {"@MRowID", "@SessionID"}, New Object() {"", _Sess}, True).Select("MItemID = 'NVL-R1'").Single()
+        Assert.Equal("OTF-R4", _M("PFFRowID"))
+        Assert.Equal(2D, CDec(_M("InvQty")))
+    End Sub
+
+    <Fact>
+    Public Sub TransferPick_ListsTheOrdersLinesOfTheTransferredMaterialOnly()
+        If Data.JS_fReturnDataTable("SELECT MRowID FROM PM_tblProductionOrder WHERE MRowID = 'PM-R1'", False).Rows.Count = 0 Then SaveOrder()
+        Dim _Pick As New OM_frmProcessingTransferOM2 With {.MItemID = "NVL-R2", .MColorID = "", .MItemSize = 0}
+        _Pick.GetType().GetMethod("LoadDetail", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(_Pick, New Object() {"PM-R1"})
+        Dim _Lines As BindingSource = _Pick.GetType().GetField("bds2", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(_Pick)
+        Assert.Equal("PMM-R2", CType(_Lines.Cast(Of DataRowView).Single()("RowID"), String))
+    End Sub
+
 End Class
