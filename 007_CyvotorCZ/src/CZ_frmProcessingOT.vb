@@ -51,7 +51,7 @@ Public Class CZ_frmProcessingOT
         End With
         ' The viewer opens only after the procedure succeeds. On failure the error is shown and
         ' the dialog stays open; setting DialogResult closes it when it is shown modally.
-        If RunSP(_FR) Then JS_MenuFR(_FR) : Me.DialogResult = Windows.Forms.DialogResult.OK
+        If RunSP(_FR) Then FR.MenuFR.JS_MenuFR(_FR) : Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Function RunSP3(ByVal _FR As JS_MenuRun) As Boolean
@@ -91,7 +91,7 @@ Public Class CZ_frmProcessingOT
             .SessionID = [MenuRun].SessionID
             .SQL = "SELECT * FROM [z" & JS_OutputName.Replace("]", "]]") & "_CZ_tmpItemCard]"
         End With
-        If RunSP3(_FR) Then JS_MenuFR(_FR) : Me.DialogResult = Windows.Forms.DialogResult.OK
+        If RunSP3(_FR) Then FR.MenuFR.JS_MenuFR(_FR) : Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub opt1_Click(sender As System.Object, e As System.EventArgs) Handles opt1.Click, opt3.Click
