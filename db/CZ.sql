@@ -173,19 +173,6 @@ BEGIN
         LEFT JOIN CF_tblStoreList S1 ON S1.StoreID = D.StoreID1 LEFT JOIN CF_tblStoreList S2 ON S2.StoreID = D.StoreID2
     WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
     ORDER BY G.DocumentID, D.iRow
-    -- Materials issued to production or a processor (ME, OE) go out of the line's store; returned ones (MI, OI) come into it.
-    INSERT INTO #rpt SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, NULL, G.ObjectID, G.MemoVN, NULL, NULL, NULL, NULL, D.iRow,
-        D.ItemID, I.ItemName, I.InvUMID, D.StoreID, S.StoreName, NULL, NULL, NULL, NULL, D.InvQty, 0, 0, D.Remarks
-    FROM PM_tblProductionMExport G INNER JOIN PM_tblProductionMExportDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
-        LEFT JOIN CF_tblStoreList S ON S.StoreID = D.StoreID
-    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
-    ORDER BY G.DocumentID, D.iRow
-    INSERT INTO #rpt SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, NULL, G.ObjectID, G.MemoVN, NULL, NULL, NULL, NULL, D.iRow,
-        D.ItemID, I.ItemName, I.InvUMID, NULL, NULL, D.StoreID, S.StoreName, NULL, NULL, D.InvQty, 0, 0, D.Remarks
-    FROM PM_tblProductionMImport G INNER JOIN PM_tblProductionMImportDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
-        LEFT JOIN CF_tblStoreList S ON S.StoreID = D.StoreID
-    WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
-    ORDER BY G.DocumentID, D.iRow
     EXEC CZ_spReportOut @OutputName, '_CZ_tmpTransferItem'
 END
 GO
