@@ -238,7 +238,8 @@ AS
     SELECT D.*, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, D.InvQty - ISNULL(R.Qty, 0) AS InvQtyRM,
         D.InvQty - ISNULL(R.Qty, 0) AS InvQtyRQ, CONVERT(bit, 0) AS Selected
     FROM PM_tblProductionOrderF D LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID
-    LEFT JOIN (SELECT PMFRowID, SUM(InvQty) AS Qty FROM PM_tblProductionFinishedF GROUP BY PMFRowID) R ON ISNULL(@TransID, '') = '' AND R.PMFRowID = D.RowID
+    LEFT JOIN (SELECT F.PMFRowID, SUM(CASE WHEN H.IsOT = 1 THEN -F.InvQty ELSE F.InvQty END) AS Qty FROM PM_tblProductionFinishedF F
+        INNER JOIN PM_tblProductionFinished H ON H.MRowID = F.MRowID GROUP BY F.PMFRowID) R ON ISNULL(@TransID, '') = '' AND R.PMFRowID = D.RowID
     WHERE (D.MRowID = @MRowID) ORDER BY D.iRow
 GO
 CREATE PROCEDURE PM_spProductionOrderM_Load @MRowID nvarchar(50), @IsBal bit = 0
@@ -2341,12 +2342,14 @@ GO
 CREATE PROCEDURE PM_spProductionFinishedF_OverPM @MRowID nvarchar(50), @SessionID nvarchar(50)
 AS
     SELECT F.FItemID AS ItemID, I.ItemName, F.InvQty AS InvQtyPM,
-        SUM(T.InvQty) + ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R WHERE R.PMFRowID = F.RowID AND R.MRowID <> @MRowID), 0) AS InvQtyPF
+        SUM(T.InvQty) + ISNULL((SELECT SUM(CASE WHEN H.IsOT = 1 THEN -R.InvQty ELSE R.InvQty END) FROM PM_tblProductionFinishedF R
+            INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = F.RowID AND R.MRowID <> @MRowID), 0) AS InvQtyPF
     FROM PM_tblProductionFinishedFTmp T INNER JOIN PM_tblProductionOrderF F ON F.RowID = T.PMFRowID INNER JOIN PM_tblProductionOrder G ON G.MRowID = F.MRowID
         LEFT JOIN CF_tblItemList I ON I.ItemID = F.FItemID
     WHERE (T.SessionID = @SessionID)
     GROUP BY F.RowID, F.FItemID, I.ItemName, F.InvQty, G.TransID
-    HAVING SUM(T.InvQty) + ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R WHERE R.PMFRowID = F.RowID AND R.MRowID <> @MRowID), 0)
+    HAVING SUM(T.InvQty) + ISNULL((SELECT SUM(CASE WHEN H.IsOT = 1 THEN -R.InvQty ELSE R.InvQty END) FROM PM_tblProductionFinishedF R
+        INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = F.RowID AND R.MRowID <> @MRowID), 0)
         > F.InvQty * (1 + CASE WHEN G.TransID = 'OM' THEN (SELECT TOP 1 IsDenyOFOverOM FROM OM_tblSetup WHERE IsActive = 1)
             ELSE (SELECT TOP 1 IsDenyPFOverPM FROM PM_tblSetup WHERE IsActive = 1) END / 100)
 GO
@@ -2357,13 +2360,15 @@ AS
     SELECT T.PMMRowID, T.MItemID AS ItemID, I.ItemName,
         ISNULL((SELECT SUM(E.InvQty) FROM PM_tblProductionMExportDetail E WHERE E.PMMRowID = T.PMMRowID AND E.ItemID = T.MItemID), 0)
         - ISNULL((SELECT SUM(E.InvQty) FROM PM_tblProductionMImportDetail E WHERE E.PMMRowID = T.PMMRowID AND E.ItemID = T.MItemID), 0) AS InvQtyME,
-        SUM(T.InvQty) + ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedM R WHERE R.PMMRowID = T.PMMRowID AND R.MItemID = T.MItemID
+        SUM(T.InvQty) + ISNULL((SELECT SUM(CASE WHEN H.IsOT = 1 THEN -R.InvQty ELSE R.InvQty END) FROM PM_tblProductionFinishedM R
+            INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMMRowID = T.PMMRowID AND R.MItemID = T.MItemID
             AND R.MRowID <> @MRowID), 0) AS InvQtyPF
     FROM PM_tblProductionFinishedMTmp T LEFT JOIN CF_tblItemList I ON I.ItemID = T.MItemID
     WHERE (T.SessionID = @SessionID) AND (ISNULL(T.PMMRowID, '') <> '')
         AND NOT EXISTS (SELECT 1 FROM PM_tblSetup WHERE IsActive = 1 AND IsNoneCheckMI = 1)
     GROUP BY T.PMMRowID, T.MItemID, I.ItemName
-    HAVING SUM(T.InvQty) + ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedM R WHERE R.PMMRowID = T.PMMRowID AND R.MItemID = T.MItemID
+    HAVING SUM(T.InvQty) + ISNULL((SELECT SUM(CASE WHEN H.IsOT = 1 THEN -R.InvQty ELSE R.InvQty END) FROM PM_tblProductionFinishedM R
+            INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMMRowID = T.PMMRowID AND R.MItemID = T.MItemID
             AND R.MRowID <> @MRowID), 0)
         > ISNULL((SELECT SUM(E.InvQty) FROM PM_tblProductionMExportDetail E WHERE E.PMMRowID = T.PMMRowID AND E.ItemID = T.MItemID), 0)
         - ISNULL((SELECT SUM(E.InvQty) FROM PM_tblProductionMImportDetail E WHERE E.PMMRowID = T.PMMRowID AND E.ItemID = T.MItemID), 0)

@@ -78,7 +78,7 @@ Public Class OMTests
     End Function
 
     <Fact>
-    Public Sub Return_OffersWhatWasReceivedLessReturnedAndTakesBackItsMaterialsByProductLine()
+    Public Sub Return_OffersWhatWasReceivedLessReturnedReopensItAndTakesBackItsMaterialsByProductLine()
         SaveOrder()
         For Each _Doc In {New Object() {"OF", 0, 6D}, New Object() {"OT", 1, 2D}}
             Assert.True(Data.JS_fExecuteNonQuery("PM_spProductionFinished_Save", New String() {"@MRowID", "@DocumentID", "@DocumentDate", "@ObjectID", "@TransID", "@IsOT", "@SessionID"},
@@ -88,6 +88,8 @@ Public Class OMTests
         Dim _Pick As New OM_frmProcessingReturnOM
         Dim _SP As String = _Pick.GetType().GetMethod("DetailFName", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(_Pick, Nothing)
         Assert.Equal(4D, CDec(Data.JS_fReturnDataTable(_SP, New String() {"@MRowID", "@TransID"}, New Object() {"PM-R1", ""}, True).Rows(0)("InvQtyRM")))
+        ' The order's receipt picker counts the returned goods as still to receive: 10 - 6 + 2.
+        Assert.Equal(6D, CDec(Data.JS_fReturnDataTable("PM_spProductionOrderF_Load", New String() {"@MRowID", "@TransID"}, New Object() {"PM-R1", ""}, True).Rows(0)("InvQtyRM")))
         ' Returning 5 more is over what was received; 4 is not.
         Assert.Equal(1, Data.JS_fReturnDataTable("OM_spProcessingReturnF_OverOF", New String() {"@MRowID", "@SessionID"}, New Object() {"", StageF("OTF-R5", 5D)}, True).Rows.Count)
         Dim _Sess As String = StageF("OTF-R4", 4D)
