@@ -2382,7 +2382,7 @@ GO
 CREATE PROCEDURE PM_spProductionComparedDetail_Calc @MRowID nvarchar(50) = '', @PMMRowID nvarchar(50), @Date1 datetime = NULL, @Date2 datetime = NULL
 AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, @PMMRowID AS PMMRowID, F.FItemID AS ItemID, F.FColorID AS ColorID, F.FItemSize AS ItemSize,
-        ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID
+        ISNULL((SELECT SUM(CASE WHEN H.IsOT = 1 THEN -R.InvQty ELSE R.InvQty END) FROM PM_tblProductionFinishedF R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID
             WHERE R.PMFRowID = F.RowID AND H.DocumentDate BETWEEN ISNULL(@Date1, H.DocumentDate) AND ISNULL(@Date2, H.DocumentDate)), 0) AS InvQty,
         F.InvUnit, CONVERT(decimal(28, 4), 0) AS BaseAmtBefVAT, F.VATID, CONVERT(decimal(28, 4), 0) AS BaseAmtVAT,
         CONVERT(decimal(28, 4), 0) AS BaseAmtAftVAT, F.Remarks, F.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor

@@ -511,7 +511,7 @@ Public Class OM_frmEntry
         DocumentList.Save()
         Dim Menu As New JS_MenuRun
         With Menu
-            .MenuID = TransID : .SessionID = DocumentList.SessionID : .CanPrt = CanPrt : .iPri = iPri
+            .MenuID = TransID : .SessionID = DocumentList.SessionID : .EntryID = lblMRowID.Text : .CanPrt = CanPrt : .iPri = iPri
         End With
         CZ.MenuCZ.JS_PrintCZ(Menu)
         DocumentList.Del()
