@@ -205,10 +205,13 @@ Partial Public Class OM_frmProcessingCompared
         Dim da As New SqlDataAdapter
         Try
             dgvDetail.CommitEdit(DataGridViewDataErrorContexts.Commit)
-            JS_sDelNone(_dtDetail, "ItemID")
+            ' The empty lines are dropped from a copy: deleting them under the bound grid leaves its current cell on a
+            ' row that is gone, and the grid fails when the saved lines are bound again.
+            Dim _dt As DataTable = _dtDetail.Copy()
+            JS_sDelNone(_dt, "ItemID")
             Dim dr As DataRow
-            For i As Integer = 0 To _dtDetail.Rows.Count - 1
-                dr = _dtDetail.Rows(i)
+            For i As Integer = 0 To _dt.Rows.Count - 1
+                dr = _dt.Rows(i)
                 If dr.RowState = DataRowState.Deleted Then Continue For
                 If dr.RowState = DataRowState.Unchanged Then dr.SetAdded()
                 dr("iRow") = i : dr.EndEdit()
@@ -234,7 +237,7 @@ Partial Public Class OM_frmProcessingCompared
                 .Parameters.AddWithValue("@SessionID", _SessionID)
             End With
             da.UpdateCommand = da.InsertCommand
-            Dim _Changed As DataTable = _dtDetail.GetChanges(DataRowState.Added Or DataRowState.Modified)
+            Dim _Changed As DataTable = _dt.GetChanges(DataRowState.Added Or DataRowState.Modified)
             If Not _Changed Is Nothing Then da.Update(_Changed)
             bOK = True
         Catch ex As Exception
