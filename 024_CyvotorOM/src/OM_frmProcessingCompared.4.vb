@@ -232,6 +232,7 @@ Partial Public Class OM_frmProcessingCompared
                 .Parameters.Add("@BaseAmtBefVAT", SqlDbType.Decimal, 20, "BaseAmtBefVAT")
                 .Parameters.Add("@VATID", SqlDbType.VarChar, 30, "VATID")
                 .Parameters.Add("@BaseAmtVAT", SqlDbType.Decimal, 20, "BaseAmtVAT")
+                .Parameters.Add("@BaseAmtAftVAT", SqlDbType.Decimal, 20, "BaseAmtAftVAT")
                 .Parameters.Add("@Remarks", SqlDbType.NVarChar, 250, "Remarks")
                 .Parameters.Add("@iRow", SqlDbType.Int, 20, "iRow")
                 .Parameters.AddWithValue("@SessionID", _SessionID)
