@@ -422,6 +422,7 @@ BEGIN
     EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
     EXEC ('DROP TABLE IF EXISTS [' + @T + '1]')
     EXEC ('DROP TABLE IF EXISTS [' + @T + '2]')
+    EXEC ('DROP TABLE IF EXISTS [' + @T + '3]')
     SET @SQL = 'SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.BranchID, G.MemoVN, G.ObjectID, O.ObjectName, G.StageID, G.FactoryID, G.MachineID '
         + 'INTO [' + @T + '] FROM PM_tblProductionMachine G LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID WHERE G.MRowID = @MRowID'
     EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @MRowID
@@ -433,6 +434,10 @@ BEGIN
         + 'INTO [' + @T + '2] FROM PM_tblProductionMachineDetail D INNER JOIN PM_tblProductionOrderF F ON F.RowID = D.PMFRowID AND F.InvQty <> 0 '
         + 'INNER JOIN PM_tblProductionOrderM M ON M.PMFRowID = F.RowID LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID WHERE D.MRowID = @MRowID '
         + 'GROUP BY D.MRowID, M.MItemID, I.ItemName, I.InvUMID, M.MColorID, M.MItemSize'
+    EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @MRowID
+    -- The orders scheduled (...3), which the machine schedule screen's own print (PM_clsProductionMachine) also reads.
+    SET @SQL = 'SELECT DISTINCT D.MRowID, P.DocumentID AS PMID, P.DocumentDate AS PMDate, P.ObjectID, P.MemoVN INTO [' + @T + '3] '
+        + 'FROM PM_tblProductionMachineDetail D INNER JOIN PM_tblProductionOrder P ON P.MRowID = D.PMMRowID WHERE D.MRowID = @MRowID'
     EXEC sp_executesql @SQL, N'@MRowID nvarchar(50)', @MRowID = @MRowID
 END
 GO

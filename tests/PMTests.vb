@@ -158,4 +158,89 @@ Public Class PMTests
         Assert.Equal(New Decimal() {-4D, 4D}, _Moves.AsEnumerable().Select(Function(r) CDec(r("Qty"))).ToArray())
     End Sub
 
+    ''' <summary>Saves a production order of one product line and returns the line's table (its RowID is the order line).</summary>
+    Private Shared Function Order(ByVal _Order As String, ByVal _DocumentID As String, ByVal _FItemID As String, ByVal _InvQty As Decimal) As DataTable
+        Dim _Sess As String = Funs.JS_NewID()
+        Dim _F As DataTable = Lines("FItemID,InvQty:d,InvUnit:d", New Object() {_FItemID, _InvQty, 50D})
+        Assert.True(PM_Calc.SaveTmp(_F, "PM_spProductionOrderFTmp_Save", New String() {"FItemID", "InvQty", "InvUnit"}, _Sess))
+        SaveDoc("PM_spProductionOrder_Save", _Order, _Sess, New String() {"@DocumentID", "@DocumentDate", "@TransID", "@BranchID"}, New Object() {_DocumentID, Today, "PM", "CN01"})
+        Return _F
+    End Function
+
+    ''' <summary>The documents a voucher print takes, listed under a session as the screens' print does (AP_DocumentList).</summary>
+    Private Shared Function Listed(ByVal ParamArray _MRowIDs() As String) As String
+        Common.JS_IsDesignMode = False : Common.JS_UserID = "ADMIN"
+        Try
+            Dim _List As New ALL.AP_DocumentList With {.SessionID = Funs.JS_NewID()}
+            For Each _MRowID As String In _MRowIDs
+                _List.RowAdd(_MRowID)
+            Next
+            Assert.True(_List.Save())
+            Return _List.SessionID
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub Comparison_StagesTheCalculatedLinesAsTheScreenTypesThemAndPrintsThem()
+        Dim _Order As String = Funs.JS_NewID()
+        Dim _PMF As String = CStr(Order(_Order, "LSX-T3", "TP-C3", 10D).Rows(0)("RowID"))
+        Dim _PF As String = Funs.JS_NewID(), _Sess As String = Funs.JS_NewID()
+        Assert.True(PM_Calc.SaveTmp(Lines("PMMRowID,PMFRowID,FItemID,InvQty:d", New Object() {_Order, _PMF, "TP-C3", 6D}), "PM_spProductionFinishedFTmp_Save", New String() {"PMMRowID", "PMFRowID", "FItemID", "InvQty"}, _Sess))
+        SaveDoc("PM_spProductionFinished_Save", _PF, _Sess, New String() {"@DocumentID", "@DocumentDate", "@TransID", "@BranchID"}, New Object() {"PF-T3", Today, "PF", "CN01"})
+
+        ' The calculation gives what was received at the order's price, its size a number as the screen stages it (SqlDbType.Int).
+        Dim _PC As String = Funs.JS_NewID()
+        Dim _D As DataTable = Data.JS_fReturnDataTable("PM_spProductionComparedDetail_Calc", New String() {"@MRowID", "@PMMRowID", "@Date1", "@Date2"}, New Object() {_PC, _Order, Today, Today}, True)
+        Assert.Equal(GetType(Integer), _D.Columns("ItemSize").DataType)
+        Assert.Equal(6D, CDec(_D.Rows(0)("InvQty")))
+        _D.Rows(0)("BaseAmtBefVAT") = 300D
+        _Sess = Funs.JS_NewID()
+        Assert.True(PM_Calc.SaveTmp(_D, "PM_spProductionComparedDetailTmp_Save", New String() {"PMMRowID", "ItemID", "ItemSize", "InvQty", "InvUnit", "BaseAmtBefVAT"}, _Sess))
+        SaveDoc("PM_spProductionCompared_Save", _PC, _Sess, New String() {"@DocumentID", "@DocumentDate", "@PMMRowID", "@TransID", "@BranchID"}, New Object() {"QT-T3", Today, _Order, "PC", "CN01"})
+
+        Assert.True(Data.JS_fExecuteNonQuery("CZ_rptProductionPC", New String() {"@SessionID", "@OutputName"}, New Object() {Listed(_PC), "PMT"}, True))
+        Dim _Print As DataRow = Data.JS_fReturnDataTable("SELECT * FROM [zPMT_CZ_tmpProductionPC]", False).Rows.Cast(Of DataRow).Single()
+        Assert.Equal("LSX-T3", CStr(_Print("PMID")))
+        Assert.Equal(New Decimal() {6D, 50D, 300D}, New Decimal() {CDec(_Print("InvQty")), CDec(_Print("InvUnit")), CDec(_Print("BaseAmtBefVAT"))})
+    End Sub
+
+    <Fact>
+    Public Sub IssuesAndReturns_LeaveTheBalanceToReturnAndThePrintsListThem()
+        Dim _Order As String = Funs.JS_NewID()
+        Order(_Order, "LSX-T4", "TP-C4", 2D)
+        Dim _Sess As String = Funs.JS_NewID()
+        Dim _M As DataTable = Lines("MItemID,InvQty:d", New Object() {"NVL-D", 5D})
+        Assert.True(PM_Calc.SaveTmp(_M, "PM_spProductionOrderMTmp_Save", New String() {"MItemID", "InvQty"}, _Sess))
+        SaveDoc("PM_spProductionOrder_Save", _Order, _Sess, New String() {"@DocumentID", "@DocumentDate", "@TransID", "@BranchID"}, New Object() {"LSX-T4", Today, "PM", "CN01"})
+        Dim _PMD As String = CStr(_M.Rows(0)("RowID"))
+
+        ' 4 issued and 1 returned: 3 can still come back, 2 are left to issue.
+        Dim _ME As String = Funs.JS_NewID(), _MI As String = Funs.JS_NewID()
+        For Each _Doc As String() In New String()() {New String() {"PM_spProductionMExport", _ME, "4", "ME"}, New String() {"PM_spProductionMImport", _MI, "1", "MI"}}
+            _Sess = Funs.JS_NewID()
+            Assert.True(PM_Calc.SaveTmp(Lines("PMMRowID,PMDRowID,ItemID,StoreID,InvQty:d", New Object() {_Order, _PMD, "NVL-D", "K-T4", CDec(_Doc(2))}), _Doc(0) & "DetailTmp_Save", New String() {"PMMRowID", "PMDRowID", "ItemID", "StoreID", "InvQty"}, _Sess))
+            SaveDoc(_Doc(0) & "_Save", _Doc(1), _Sess, New String() {"@DocumentID", "@DocumentDate", "@TransID", "@BranchID"}, New Object() {_Doc(3) & "-T4", Today, _Doc(3), "CN01"})
+        Next
+        Dim _Bal As DataRow = Data.JS_fReturnDataTable("PM_spProductionOrderM_Load", New String() {"@MRowID", "@IsBal"}, New Object() {_Order, 1}, True).Rows(0)
+        Assert.Equal(New Decimal() {3D, 2D}, New Decimal() {CDec(_Bal("InvQtyBA")), CDec(_Bal("InvQtyRM"))})
+
+        ' The voucher print of both: the issue leaves its store, the return comes back into it.
+        Assert.True(Data.JS_fExecuteNonQuery("CZ_rptTransferItem", New String() {"@SessionID", "@OutputName"}, New Object() {Listed(_ME, _MI), "PMT"}, True))
+        Dim _Print As DataTable = Data.JS_fReturnDataTable("SELECT DocumentID, StoreID1, StoreID2, InvQty FROM [zPMT_CZ_tmpTransferItem] ORDER BY DocumentID", False)
+        Assert.Equal("ME-T4 K-T4  4|MI-T4  K-T4 1", String.Join("|", _Print.AsEnumerable().Select(Function(r) String.Format("{0} {1} {2} {3:0}", r(0), Funs.JS_fIsNull(r(1), ""), Funs.JS_fIsNull(r(2), ""), r(3)))))
+    End Sub
+
+    <Fact>
+    Public Sub PlanPrint_IsReadBackFromTempdbWhereItsProcedureWritesIt()
+        Dim _Plan As String = Funs.JS_NewID(), _Sess As String = Funs.JS_NewID()
+        Assert.True(PM_Calc.SaveTmp(Lines("FItemID,InvQty:d", New Object() {"TP-P5", 20D}, New Object() {"TP-Q5", 8D}), "PM_spProductionPlanFTmp_Save", New String() {"FItemID", "InvQty"}, _Sess))
+        SaveDoc("PM_spProductionPlan_Save", _Plan, _Sess, New String() {"@DocumentID", "@DocumentDate", "@TransID", "@BranchID"}, New Object() {"KH-T5", Today, "PP", "CN01"})
+        Assert.True(Data.JS_fExecuteNonQuery("CZ_rptProductionPlan", New String() {"@PPMRowID", "@OutputName"}, New Object() {_Plan, "PMT"}, True))
+        ' CZ_frmProductionPP reads its lines as [tempdb]..[z<OutputName>_CZ_tmpProductionPlan1].
+        Dim _Lines As DataTable = Data.JS_fReturnDataTable("SELECT FItemID, InvQty FROM [tempdb]..[zPMT_CZ_tmpProductionPlan1] ORDER BY iRow", False)
+        Assert.Equal(New Decimal() {20D, 8D}, _Lines.AsEnumerable().Select(Function(r) CDec(r("InvQty"))).ToArray())
+    End Sub
+
 End Class

@@ -39,7 +39,7 @@ Public Class CZ_frmProductionPP
             .SQL3 = "SELECT * FROM [tempdb]..[z" & JS_OutputName & "_CZ_tmpProductionPlan3]"
         End With
         ' The report opens only if the procedure succeeded; on failure DialogResult stays unset.
-        If RunSP(_FR) Then JS_MenuFR(_FR) : DialogResult = DialogResult.OK
+        If RunSP(_FR) Then FR.MenuFR.JS_MenuFR(_FR) : DialogResult = DialogResult.OK
     End Sub
     '---------------------------------------------------------------------------------------------------------------------------------
     Private Sub Me_Load(sender As Object, e As EventArgs) Handles Me.Load

@@ -63,7 +63,8 @@ namespace SqlServerStandIn
             string key = Session.SysKey(schema, name);
             if (key != null) { alias = name; return S.SysTable(key); }
             string db = parts.Length > 2 ? parts[parts.Length - 3] : "";
-            if (db != "" && !Eq(db, S.Db.Name)) { alias = name; return S.OtherDbTable(db, name); }
+            // tempdb's tables are kept in the connection's own database, where SELECT ... INTO [tempdb]..[t] writes them.
+            if (db != "" && !Eq(db, S.Db.Name) && !Eq(db, "tempdb")) { alias = name; return S.OtherDbTable(db, name); }
             return name;
         }
 
