@@ -2835,7 +2835,7 @@ BEGIN
         + 'JOIN SI_tblSellingOrderDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID '
         + 'WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@SOID, '''') = '''' OR G.DocumentID LIKE @SOID) AND '
         + '(ISNULL(@ObjectID, '''') = '''' OR G.CusObjectID LIKE @ObjectID) AND (ISNULL(@CreatorID, '''') = '''' OR '
-        + 'G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR D.ItemID LIKE @ItemID) ORDER BY G.DocumentDate, '
+        + 'G.CreatorID LIKE @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR D.ItemID LIKE @ItemID) ORDER BY G.DocumentDate, '
         + 'G.DocumentID, D.iRow'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @SOID nvarchar(50), @ObjectID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @SOID = @SOID, @ObjectID = @ObjectID, @CreatorID = @CreatorID, @ItemID = @ItemID, @iOption = @iOption
 END
@@ -2857,7 +2857,7 @@ BEGIN
         + 'JOIN SI_tblSellingOrderDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID '
         + 'WHERE G.DocumentDate BETWEEN @Date1 AND @Date2 AND (ISNULL(@SOID, '''') = '''' OR G.DocumentID LIKE @SOID) AND '
         + '(ISNULL(@ObjectID, '''') = '''' OR G.CusObjectID LIKE @ObjectID) AND (ISNULL(@CreatorID, '''') = '''' OR '
-        + 'G.CreatorID = @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR D.ItemID LIKE @ItemID) ORDER BY G.DocumentDate, '
+        + 'G.CreatorID LIKE @CreatorID) AND (ISNULL(@ItemID, '''') = '''' OR D.ItemID LIKE @ItemID) ORDER BY G.DocumentDate, '
         + 'G.DocumentID, D.iRow'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @SOID nvarchar(50), @ObjectID nvarchar(50), @CreatorID nvarchar(50), @ItemID nvarchar(50), @iOption tinyint', @SessionID = @SessionID, @Date1 = @Date1, @Date2 = @Date2, @SOID = @SOID, @ObjectID = @ObjectID, @CreatorID = @CreatorID, @ItemID = @ItemID, @iOption = @iOption
 END
