@@ -7975,3 +7975,11 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('OTM', 'CostAmt', N'Chi phí', 100, 1, 0, 1, 'B', 170),
     ('OTM', 'InvCost', N'Giá vốn', 100, 1, 0, 1, 'U', 180)
 GO
+-- The print layout of the retail bill (RI.1), the sales invoice (SV.1, and Inv.1 for its VAT invoice) and the asset purchase's
+-- second option (FN.2), as their 007 print screens name them: the plain layout listing the rows of its data source.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'CZ.' + V.ReportID, V.ReportID, V.ReportName, 'CZ', 'CZ_List.frx', 1, F.FileSource, 0
+FROM (SELECT 'RI.1' AS ReportID, N'Hóa đơn bán lẻ' AS ReportName UNION ALL SELECT 'SV.1', N'Hóa đơn bán hàng'
+    UNION ALL SELECT 'Inv.1', N'Hóa đơn GTGT' UNION ALL SELECT 'FN.2', N'Phiếu mua TSCĐ') V
+    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
+GO
