@@ -7983,3 +7983,33 @@ FROM (SELECT 'RI.1' AS ReportID, N'Hóa đơn bán lẻ' AS ReportName UNION ALL
     UNION ALL SELECT 'Inv.1', N'Hóa đơn GTGT' UNION ALL SELECT 'FN.2', N'Phiếu mua TSCĐ') V
     CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
 GO
+-- The print layout of the stock vouchers (007 print screens of IC, IE, II, IT, TE, TI, IS, IR, IME, IMI, with the menu as
+-- ReportID), the item card (Card: purchases, new assets, finished goods and stock receipts) and the export that is also the
+-- internal transport invoice (InvIT: TE, OE): the plain layout of the ledger reports, listing the rows of its data sources.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'IV.' + V.ReportID, V.ReportID, V.ReportName, 'IV', 'IV_List.frx', 1, F.FileSource, 0
+FROM (SELECT MenuID AS ReportID, MenuNameVN AS ReportName FROM AP_tblMenuList
+        WHERE MenuID IN ('IC', 'IE', 'II', 'IT', 'TE', 'TI', 'IS', 'IR', 'IME', 'IMI')
+    UNION ALL SELECT 'Card', N'Thẻ vật tư' UNION ALL SELECT 'InvIT', N'Phiếu xuất kho kiêm vận chuyển nội bộ') V
+    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
+GO
+-- The print layout of the sales documents' prints (007 CZ screens: the quotation SQ.1, the orders SO.1 and SOPACZ, the
+-- sale SI.1, the glass sale's delivery note SIPA.CZ and its issue slip SI.2, the return's ST.1 and ST.2): the plain layout
+-- listing the rows of its data sources (CYVOTOR, DT1-DT3 where the screen gives more queries).
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'SI.' + V.ReportID, V.ReportID, V.ReportName, 'SI', 'SI_List.frx', 1, F.FileSource, 0
+FROM (SELECT 'SQ.1' AS ReportID, N'Phiếu báo giá' AS ReportName UNION ALL SELECT 'SO.1', N'Đơn hàng - SO'
+    UNION ALL SELECT 'SOPACZ', N'Đơn hàng bán' UNION ALL SELECT 'SI.1', N'Phiếu bán hàng' UNION ALL SELECT 'SIPA.CZ', N'Phiếu giao hàng'
+    UNION ALL SELECT 'SI.2', N'Phiếu xuất kho' UNION ALL SELECT 'ST.1', N'Phiếu nhận trả hàng' UNION ALL SELECT 'ST.2', N'Phiếu nhập kho') V
+    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
+GO
+-- The print layout of the production vouchers (007 print screens of MP, PB, PP and its material request YCNL, MQ, PM, ME,
+-- MI, PF, PC, MR, PN; the ReportID each one names): the plain layout of the ledger reports, listing the rows of its data
+-- sources.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'PM.' + V.ReportID, V.ReportID, V.ReportName, 'PM', 'PM_List.frx', 1, F.FileSource, 0
+FROM (SELECT MenuID AS ReportID, MenuNameVN AS ReportName FROM AP_tblMenuList WHERE MenuID IN ('MP', 'PB', 'PP', 'MQ', 'ME', 'MI', 'PF', 'MR')
+    UNION ALL SELECT 'YCNL', N'Yêu cầu nguyên liệu' UNION ALL SELECT 'PM.1', N'Lệnh sản xuất' UNION ALL SELECT 'PC.1', N'Đối chiếu lệnh sản xuất'
+    UNION ALL SELECT 'PN.1', N'Định mức sản xuất') V
+    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
+GO
