@@ -538,8 +538,8 @@ BEGIN
 END
 GO
 -- The sales invoices (SV) listed under @SessionID (032 SI_frmSellingInvoice), one row per billed line with the header and
--- the invoiced customer.
-CREATE PROCEDURE CZ_rptSellingInvoice @SessionID nvarchar(50), @OutputName nvarchar(100)
+-- the invoiced customer; and the VAT invoice (Inv) of the one delivery, return or retail bill @EntryID, from its own Inv* fields.
+CREATE PROCEDURE CZ_rptSellingInvoice @SessionID nvarchar(50), @OutputName nvarchar(100), @EntryID nvarchar(50) = NULL
 AS
 BEGIN
     SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.MemoVN, G.MemoEG, G.ObjectID, G.InvObjectID, O.ObjectName, O.Address,
@@ -550,6 +550,14 @@ BEGIN
     FROM SI_tblSellingInvoice G INNER JOIN SI_tblSellingInvoiceItem D ON D.MRowID = G.MRowID LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.InvObjectID
     WHERE G.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
     ORDER BY G.DocumentID, D.iRow
+    INSERT INTO #rpt SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, G.MemoVN, G.MemoEG, G.ObjectID, G.InvObjectID, O.ObjectName,
+        O.Address, G.OrglID, G.OrglRate, G.InvForm, G.InvCode, G.InvSeri, G.InvNo, G.InvDate, G.InvName, G.InvAddress, G.TaxCode, G.InvBuyer,
+        G.InvRemarks, D.iRow, G.MRowID, I.ItemName, D.VATID, D.BaseAmtBefDisc, D.BaseAmtDisc, D.BaseAmtBefVAT, D.BaseAmtVAT, D.BaseAmtAftVAT,
+        D.OrglAmtBefVAT, D.OrglAmtVAT, D.OrglAmtAftVAT, D.Remarks
+    FROM SI_tblSellingItem G INNER JOIN SI_tblSellingItemDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.InvObjectID
+        LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE G.MRowID = @EntryID
+    ORDER BY D.iRow
     EXEC CZ_spReportOut @OutputName, '_CZ_tmpSellingInvoice'
 END
 GO

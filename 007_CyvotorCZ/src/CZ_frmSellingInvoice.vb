@@ -20,6 +20,7 @@ Public Class CZ_frmSellingInvoice
                 .CommandText = "CZ_rptSellingInvoice"
                 .Parameters.AddWithValue("@SessionID", _FR.SessionID)
                 .Parameters.AddWithValue("@OutputName", JS_OutputName)
+                .Parameters.AddWithValue("@EntryID", _FR.EntryID)
                 .ExecuteNonQuery()
             End With
             bRunSP = True
@@ -39,6 +40,7 @@ Public Class CZ_frmSellingInvoice
             .ModuleID = "CZ"
             .ReportID = MenuID & "." & JS_Panel1.Value.ToString
             .SessionID = MenuRun.SessionID
+            .EntryID = MenuRun.EntryID
             .EmailList = MenuRun.EmailList
             .iOption = JS_Panel1.Value
             .CanPrt = MenuRun.CanPrt

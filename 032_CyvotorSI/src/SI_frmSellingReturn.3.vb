@@ -195,6 +195,7 @@ Partial Public Class SI_frmSellingReturn
         ' Setting Attribute for Control
         JS_ActionBar1.SubMenuAdd("Add", "Sao chép", "Copy", DevComponents.DotNetBar.eShortcut.CtrlS)
         JS_ActionBar1.SubMenuAdd("Print", "Phiếu hạch toán", "GJ", DevComponents.DotNetBar.eShortcut.CtrlG)
+        JS_ActionBar1.SubMenuAdd("Print", "Hóa đơn GTGT", "Inv", DevComponents.DotNetBar.eShortcut.CtrlH)
 
         ' Setting Only Entry Data All Grid Data must be Define
         nudiData.Minimum = 0

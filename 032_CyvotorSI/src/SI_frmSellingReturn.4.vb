@@ -184,6 +184,8 @@ Partial Public Class SI_frmSellingReturn
 
             Case "GJ"
                 Print("GJ")
+            Case "Inv"
+                Print("Inv")
         End Select
 
     End Sub
