@@ -73,6 +73,9 @@ Partial Public Class OM_frmProcessingCompared
                 AmtCalcD("InvUnit", i)
                 _IsCalculating = False
             Next
+            ' The current cell's editor was opened on the value read before the calculation; it takes the calculated one, so
+            ' the commit at save does not write the old one back.
+            .RefreshEdit()
         End With
         SuperTabControl3.SelectedTabIndex = 1
     End Sub
