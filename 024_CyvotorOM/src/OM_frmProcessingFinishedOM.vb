@@ -1,4 +1,4 @@
-﻿Imports System.Data.SqlClient
+Imports System.Data.SqlClient
 Imports Cyvotor.Libs
 Imports Cyvotor.Libs.Data
 Imports Cyvotor.Libs.Subs
