@@ -2389,7 +2389,7 @@ AS
     FROM PM_tblProductionOrderF F LEFT JOIN CF_tblItemList I ON I.ItemID = F.FItemID WHERE (F.MRowID = @PMMRowID) ORDER BY F.iRow
 GO
 -- Issues (ME, OE) and returns (MI, OI) of materials: the order's materials picked on the dialog (staged as order
--- materials under their own RowID), with what is left to issue; transfers (MR, OR): a product line's materials.
+-- materials under their own RowID), with what is left to issue.
 CREATE PROCEDURE PM_spProductionMExportDetail_PM @SessionID nvarchar(50)
 AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, M.MRowID AS PMMRowID, M.RowID AS PMDRowID, M.MItemID AS ItemID, M.MColorID AS ColorID,
@@ -2401,13 +2401,6 @@ GO
 CREATE PROCEDURE PM_spProductionMImportDetail_PM @SessionID nvarchar(50)
 AS
     EXEC PM_spProductionMExportDetail_PM @SessionID
-GO
-CREATE PROCEDURE PM_spProductionTransferDetail_PM @PMMRowID nvarchar(50), @PMFRowID nvarchar(50) = ''
-AS
-    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, M.MRowID AS PMMRowID, M.PMFRowID, M.MItemID AS ItemID, M.MColorID AS ColorID, CONVERT(nvarchar(50), M.MItemSize) AS ItemSize,
-        M.StoreID, M.InvQty, M.Remarks, M.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
-    FROM PM_tblProductionOrderM M LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID
-    WHERE (M.MRowID = @PMMRowID) AND (ISNULL(@PMFRowID, '') = '' OR M.PMFRowID = @PMFRowID) ORDER BY M.iRow
 GO
 -- Machine schedules (MP): open orders of the branch, object, stage and factory; the product lines of the orders ticked
 -- (AP_tblSessionList, CFID MRowID) with what other schedules already put on machines; the materials of the product

@@ -7975,41 +7975,25 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('OTM', 'CostAmt', N'Chi phí', 100, 1, 0, 1, 'B', 170),
     ('OTM', 'InvCost', N'Giá vốn', 100, 1, 0, 1, 'U', 180)
 GO
--- The print layout of the retail bill (RI.1), the sales invoice (SV.1, and Inv.1 for its VAT invoice) and the asset purchase's
--- second option (FN.2), as their 007 print screens name them: the plain layout listing the rows of its data source.
+-- The print layouts that the 007 print screens name (ReportID), each on the plain layout of the ledger reports, listing the
+-- rows of its data sources (CYVOTOR, DT1-DT3 where the screen gives more queries), in the folder of its module:
+-- CZ: the retail bill (RI.1), the sales invoice (SV.1, and Inv.1 for its VAT invoice), the asset purchase's second option (FN.2);
+-- IV: the stock vouchers (IC, IE, II, IT, TE, TI, IS, IR, IME, IMI, with the menu as ReportID), the item card (Card: purchases,
+--     new assets, finished goods and stock receipts) and the export that is also the internal transport invoice (InvIT: TE, OE);
+-- SI: the quotation SQ.1, the orders SO.1 and SOPACZ, the sale SI.1, the glass sale's delivery note SIPA.CZ and its issue
+--     slip SI.2, the return's ST.1 and ST.2;
+-- PM: the production vouchers MP, PB, PP and its material request YCNL, MQ, PM.1, ME, MI, PF, PC.1, MR, PN.1.
 INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
-SELECT 'CZ.' + V.ReportID, V.ReportID, V.ReportName, 'CZ', 'CZ_List.frx', 1, F.FileSource, 0
-FROM (SELECT 'RI.1' AS ReportID, N'Hóa đơn bán lẻ' AS ReportName UNION ALL SELECT 'SV.1', N'Hóa đơn bán hàng'
-    UNION ALL SELECT 'Inv.1', N'Hóa đơn GTGT' UNION ALL SELECT 'FN.2', N'Phiếu mua TSCĐ') V
-    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
-GO
--- The print layout of the stock vouchers (007 print screens of IC, IE, II, IT, TE, TI, IS, IR, IME, IMI, with the menu as
--- ReportID), the item card (Card: purchases, new assets, finished goods and stock receipts) and the export that is also the
--- internal transport invoice (InvIT: TE, OE): the plain layout of the ledger reports, listing the rows of its data sources.
-INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
-SELECT 'IV.' + V.ReportID, V.ReportID, V.ReportName, 'IV', 'IV_List.frx', 1, F.FileSource, 0
-FROM (SELECT MenuID AS ReportID, MenuNameVN AS ReportName FROM AP_tblMenuList
-        WHERE MenuID IN ('IC', 'IE', 'II', 'IT', 'TE', 'TI', 'IS', 'IR', 'IME', 'IMI')
-    UNION ALL SELECT 'Card', N'Thẻ vật tư' UNION ALL SELECT 'InvIT', N'Phiếu xuất kho kiêm vận chuyển nội bộ') V
-    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
-GO
--- The print layout of the sales documents' prints (007 CZ screens: the quotation SQ.1, the orders SO.1 and SOPACZ, the
--- sale SI.1, the glass sale's delivery note SIPA.CZ and its issue slip SI.2, the return's ST.1 and ST.2): the plain layout
--- listing the rows of its data sources (CYVOTOR, DT1-DT3 where the screen gives more queries).
-INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
-SELECT 'SI.' + V.ReportID, V.ReportID, V.ReportName, 'SI', 'SI_List.frx', 1, F.FileSource, 0
-FROM (SELECT 'SQ.1' AS ReportID, N'Phiếu báo giá' AS ReportName UNION ALL SELECT 'SO.1', N'Đơn hàng - SO'
-    UNION ALL SELECT 'SOPACZ', N'Đơn hàng bán' UNION ALL SELECT 'SI.1', N'Phiếu bán hàng' UNION ALL SELECT 'SIPA.CZ', N'Phiếu giao hàng'
-    UNION ALL SELECT 'SI.2', N'Phiếu xuất kho' UNION ALL SELECT 'ST.1', N'Phiếu nhận trả hàng' UNION ALL SELECT 'ST.2', N'Phiếu nhập kho') V
-    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
-GO
--- The print layout of the production vouchers (007 print screens of MP, PB, PP and its material request YCNL, MQ, PM, ME,
--- MI, PF, PC, MR, PN; the ReportID each one names): the plain layout of the ledger reports, listing the rows of its data
--- sources.
-INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
-SELECT 'PM.' + V.ReportID, V.ReportID, V.ReportName, 'PM', 'PM_List.frx', 1, F.FileSource, 0
-FROM (SELECT MenuID AS ReportID, MenuNameVN AS ReportName FROM AP_tblMenuList WHERE MenuID IN ('MP', 'PB', 'PP', 'MQ', 'ME', 'MI', 'PF', 'MR')
-    UNION ALL SELECT 'YCNL', N'Yêu cầu nguyên liệu' UNION ALL SELECT 'PM.1', N'Lệnh sản xuất' UNION ALL SELECT 'PC.1', N'Đối chiếu lệnh sản xuất'
-    UNION ALL SELECT 'PN.1', N'Định mức sản xuất') V
+SELECT V.FolderName + '.' + V.ReportID, V.ReportID, V.ReportName, V.FolderName, V.FolderName + '_List.frx', 1, F.FileSource, 0
+FROM (SELECT 'CZ' AS FolderName, 'RI.1' AS ReportID, N'Hóa đơn bán lẻ' AS ReportName UNION ALL SELECT 'CZ', 'SV.1', N'Hóa đơn bán hàng'
+    UNION ALL SELECT 'CZ', 'Inv.1', N'Hóa đơn GTGT' UNION ALL SELECT 'CZ', 'FN.2', N'Phiếu mua TSCĐ'
+    UNION ALL SELECT 'IV', MenuID, MenuNameVN FROM AP_tblMenuList WHERE MenuID IN ('IC', 'IE', 'II', 'IT', 'TE', 'TI', 'IS', 'IR', 'IME', 'IMI')
+    UNION ALL SELECT 'IV', 'Card', N'Thẻ vật tư' UNION ALL SELECT 'IV', 'InvIT', N'Phiếu xuất kho kiêm vận chuyển nội bộ'
+    UNION ALL SELECT 'SI', 'SQ.1', N'Phiếu báo giá' UNION ALL SELECT 'SI', 'SO.1', N'Đơn hàng - SO'
+    UNION ALL SELECT 'SI', 'SOPACZ', N'Đơn hàng bán' UNION ALL SELECT 'SI', 'SI.1', N'Phiếu bán hàng' UNION ALL SELECT 'SI', 'SIPA.CZ', N'Phiếu giao hàng'
+    UNION ALL SELECT 'SI', 'SI.2', N'Phiếu xuất kho' UNION ALL SELECT 'SI', 'ST.1', N'Phiếu nhận trả hàng' UNION ALL SELECT 'SI', 'ST.2', N'Phiếu nhập kho'
+    UNION ALL SELECT 'PM', MenuID, MenuNameVN FROM AP_tblMenuList WHERE MenuID IN ('MP', 'PB', 'PP', 'MQ', 'ME', 'MI', 'PF', 'MR')
+    UNION ALL SELECT 'PM', 'YCNL', N'Yêu cầu nguyên liệu' UNION ALL SELECT 'PM', 'PM.1', N'Lệnh sản xuất' UNION ALL SELECT 'PM', 'PC.1', N'Đối chiếu lệnh sản xuất'
+    UNION ALL SELECT 'PM', 'PN.1', N'Định mức sản xuất') V
     CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
 GO
