@@ -356,6 +356,7 @@ Public Class JS_ComboEx
         AddHandler dropGrid.Resize, AddressOf dropGrid_Resize
     End Sub
     Private Sub dropGrid_Resize(ByVal sender As Object, ByVal e As EventArgs)
+        hostCtrl.Size = dropGrid.Size
         dropDownlist.Height = dropGrid.Height
         dropDownlist.Width = dropGrid.Width
     End Sub
@@ -478,7 +479,7 @@ Public Class JS_ComboEx
     ''' </summary>
     Protected Overrides Sub OnLostFocus(ByVal e As EventArgs)
         MyBase.OnLostFocus(e)
-        If Not btnDropdown.Focused AndAlso Not dropDownlist.Focused AndAlso Not dropGrid.Focused AndAlso Not Me.Focused Then dropDownlist.Close()
+        If Not btnDropdown.Focused AndAlso Not dropDownlist.ContainsFocus AndAlso Not dropGrid.Focused AndAlso Not Me.Focused Then dropDownlist.Close()
     End Sub
     Protected Overrides Sub OnValidated(ByVal e As EventArgs)
         MyBase.OnValidated(e)
@@ -657,8 +658,10 @@ Public Class JS_ComboEx
         hostCtrl.Control.Dock = DockStyle.Fill
 
         ' Shown directly below the box. The size is applied after Show, and then the grid is moved
-        ' to the selected row.
-        dropDownlist.Show(Me, 0, Me.Height)
+        ' to the selected row. It is shown by Visible, not Show, which under Mono hands the drop-down every key
+        ' of the program, AutoClose off or not, until a click elsewhere.
+        dropDownlist.Location = PointToScreen(New Point(0, Me.Height))
+        dropDownlist.Visible = True
         '//assign
         dropDownlist.Size = hostCtrl.Size
         ' AutoClose stays off so the list remains open when focus returns to the text box. Closing
@@ -686,6 +689,8 @@ Public Class JS_ComboEx
     End Sub
     Private Sub dropDownlist_Closed(ByVal sender As Object, ByVal e As EventArgs) Handles dropDownlist.Closed
         IsShowDrop = False
+        ' A pick or Escape in the list leaves the focus in the hidden list under Mono: it goes back to the box.
+        If dropGrid.Focused Then Me.Focus()
     End Sub
 
     Private Sub dropDownlist_Opened(ByVal sender As Object, ByVal e As EventArgs) Handles dropDownlist.Opened
