@@ -35,6 +35,15 @@ Public Class JS_NumericUpDown
         If e.Value Is DBNull.Value Then e.Value = Value
     End Sub
 
+    ''' <summary>
+    ''' The framework ends every text set with ChangingText off; Mono leaves it on when the shown text did not change, so the
+    ''' next typed number was taken for the program's own and Value kept the old one.
+    ''' </summary>
+    Protected Overrides Sub UpdateEditText()
+        MyBase.UpdateEditText()
+        ChangingText = False
+    End Sub
+
     <Category("Welvotro")> _
     Public Property BorderColor() As Color
         Get

@@ -126,6 +126,12 @@ Friend Class TVNumberEditing
         End If
     End Sub
 
+    ' A typed number reaches Value, as in JS_NumericUpDown.
+    Protected Overrides Sub UpdateEditText()
+        MyBase.UpdateEditText()
+        ChangingText = False
+    End Sub
+
     Protected Overrides Sub OnLeave(ByVal e As System.EventArgs)
         MyBase.OnLeave(e)
     End Sub
