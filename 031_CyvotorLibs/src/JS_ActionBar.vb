@@ -794,10 +794,11 @@ L0:
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        ' The form is taken before WaitShow, whose DoEvents can run a second click that closes it and takes the bar off it.
+        Dim Frm As Object = Me.ParentForm
         Me.WaitShow()
         RaiseEvent CloseClick(btnClose, e)
 
-        Dim Frm As Object = Me.ParentForm
         Frm.DialogResult = DialogResult.No
         ' On a modal form, setting DialogResult already ends ShowDialog, so only non-modal forms
         ' need Close. The form is used late-bound, so it must expose DialogResult, Modal, Close
