@@ -475,11 +475,12 @@ Public Class JS_ComboEx
         End If
     End Sub
     ''' <summary>
-    ''' The list closes only when focus has left the button, the list, the grid and the box itself.
+    ''' The list closes only when focus has left the button, the list, the grid and the box itself. The button and the list
+    ''' are asked whether they hold it: under Mono the control taking the focus is not yet Focused when this one loses it.
     ''' </summary>
     Protected Overrides Sub OnLostFocus(ByVal e As EventArgs)
         MyBase.OnLostFocus(e)
-        If Not btnDropdown.Focused AndAlso Not dropDownlist.ContainsFocus AndAlso Not dropGrid.Focused AndAlso Not Me.Focused Then dropDownlist.Close()
+        If Not btnDropdown.ContainsFocus AndAlso Not dropDownlist.ContainsFocus AndAlso Not dropGrid.Focused AndAlso Not Me.Focused Then dropDownlist.Close()
     End Sub
     Protected Overrides Sub OnValidated(ByVal e As EventArgs)
         MyBase.OnValidated(e)

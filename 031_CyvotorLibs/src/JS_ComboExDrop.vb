@@ -104,9 +104,8 @@ Public Class JS_ComboExDrop
         End With
     End Sub
     Public Sub AutoReSize()
-        ' The grid is undocked while this control changes size and docked again at the end so it
-        ' fills the new size.
-        dgvList.Dock = DockStyle.None
+        ' The grid stays docked while this control changes size, so it fills the new size: under Mono, undocked, it took
+        ' back its designed size, and docking it again left it there while this control's size did not change.
         ' Columns from index ColumnShow onward are hidden, so the default of 2 leaves only the
         ' first two.
         If dgvList.Columns.Count > ColumnShow Then
