@@ -22,6 +22,9 @@ Public Class JS_NumericUpDown
         Me.Maximum = 999999999999999999D
         Me.Minimum = -999999999999999999D
         AddHandler DataBindings.CollectionChanged, AddressOf DataBindings_CollectionChanged
+        ' Mono docks the text box over the whole box, under the arrows, which hid the right-aligned digits; brought to the
+        ' front, it docks last, beside them.
+        Controls.OfType(Of TextBox)().First().BringToFront()
     End Sub
 
     ''' <summary>
