@@ -31,6 +31,15 @@ namespace DevComponents.DotNetBar
         public bool CanUndock { get; set; }
         public bool SaveLayoutChanges { get; set; }
 
+        /// <summary>A mnemonic (Alt and the underlined letter) clicks its item, as on a DotNetBar bar. The strip's own
+        /// way also left Mono's strip every key of the program, until a click elsewhere and past the form's disposal.</summary>
+        protected override bool ProcessMnemonic(char charCode)
+        {
+            foreach (ToolStripItem view in base.Items)
+                if (view.Enabled && view.Visible && IsMnemonic(charCode, view.Text)) { view.PerformClick(); return true; }
+            return false;
+        }
+
         Control IItemHost.HostControl => this;
         void IItemHost.ItemsChanged() { ItemStrip.Fill(base.Items, Items, false); }
         void IItemHost.ItemClicked(BaseItem item) { }
