@@ -7635,6 +7635,32 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('ROFS', 'VIPAddress', N'Địa chỉ', 200, 1, 1, 0, NULL, 40),
     ('ROFS', 'IsOffered', N'Đã tặng', 60, 1, 1, 4, NULL, 50)
 GO
+-- The production, costing, processing, QC and gate reports and the processing documents' prints in the same plain layout
+-- (ReportID as each screen names it: the report menu, with ".n" for its print option n; the 007 print screens of OQ, OM,
+-- OE, OI, OR, OF, OT and OC), written to Report\<module>\<module>_List.frx.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT M.ModuleID + '.' + V.MenuID + CASE WHEN N.n = 0 THEN '' ELSE '.' + CONVERT(nvarchar(2), N.n) END,
+    V.MenuID + CASE WHEN N.n = 0 THEN '' ELSE '.' + CONVERT(nvarchar(2), N.n) END, M.MenuNameVN, M.ModuleID, M.ModuleID + '_List.frx', 1,
+    F.FileSource, 0
+FROM (SELECT MenuID, 0 AS nOpt FROM AP_tblMenuList WHERE MenuID IN ('PMY11', 'PMY12', 'PMY13', 'PMY14', 'PMY15', 'PMY16', 'PMY17',
+        'PMY18', 'PMY19', 'PMY21', 'PMY22', 'PMY23', 'PMY25', 'PMY26', 'PMY27', 'PMY28', 'PMY29', 'PMY32', 'PMS03', 'PMS06', 'PMS07',
+        'PMYB1', 'PMYB2', 'MY01', 'MY02', 'MY03', 'MY04', 'MY05', 'MY08', 'MY09', 'OY19', 'OY85', 'QCK', 'QCC', 'QY01', 'SC01', 'SC02')
+    UNION ALL SELECT 'PMY20', 2 UNION ALL SELECT 'PMYB9', 2 UNION ALL SELECT 'OY11', 4 UNION ALL SELECT 'OY12', 4
+    UNION ALL SELECT 'OY13', 4 UNION ALL SELECT 'OY15', 4 UNION ALL SELECT 'OY51', 2 UNION ALL SELECT 'OY52', 2 UNION ALL SELECT 'OY55', 2
+    UNION ALL SELECT 'OY61', 2 UNION ALL SELECT 'OY62', 2 UNION ALL SELECT 'OY65', 2 UNION ALL SELECT 'OY81', 2 UNION ALL SELECT 'OY82', 2) V
+    INNER JOIN AP_tblMenuList M ON M.MenuID = V.MenuID
+    INNER JOIN (SELECT 0 AS n UNION ALL SELECT 1 UNION ALL SELECT 2 UNION ALL SELECT 3 UNION ALL SELECT 4) N
+        ON (V.nOpt = 0 AND N.n = 0) OR (N.n BETWEEN 1 AND V.nOpt)
+    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'HR.RE1') F
+GO
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'OM.' + V.ReportID, V.ReportID, V.ReportName, 'OM', 'OM_List.frx', 1, F.FileSource, 0
+FROM (SELECT 'OQ' AS ReportID, N'Yêu cầu gia công' AS ReportName UNION ALL SELECT 'OM.1', N'Lệnh gia công'
+    UNION ALL SELECT 'OE', N'Xuất NVL gia công' UNION ALL SELECT 'OI', N'Nhập lại NVL gia công'
+    UNION ALL SELECT 'OR', N'Điều chuyển NVL theo LSX/LGC' UNION ALL SELECT 'OF.1', N'Phiếu nhận sp gia công'
+    UNION ALL SELECT 'OF.2', N'Phiếu nhập kho' UNION ALL SELECT 'OT', N'Trả lại hàng gia công' UNION ALL SELECT 'OC.1', N'Thanh lý/Đối chiếu') V
+    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'HR.RE1') F
+GO
 -- The quantity columns the production lines' grids compute on (PM_Calc.QtyCalc: InvQty, VolQty) and save.
 INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
     ('PMF', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 170),
@@ -7686,6 +7712,19 @@ GO
 -- The pregnancy screen's print (HRP) in the plain layout of the HR reports.
 INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
 SELECT 'HR.HRP', 'HRP', N'Quản lý thai sản', 'HR', 'HR_List.frx', 1, FileSource, 0 FROM AP_tblFastReportList WHERE RowID = 'HR.RE1'
+GO
+-- The insurance, income tax and time reports and prints in the plain layout of the HR reports (ReportID as each screen
+-- names it: the report menu, with ".n" for its print option n; TY02's ".dn" for its detail option d and its filter; the
+-- HI update screens' and the piece-rate table's (TPP) prints), written to Report\<module>\<module>_List.frx.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT M.ModuleID + '.' + V.ReportID, V.ReportID, M.MenuNameVN, M.ModuleID, M.ModuleID + '_List.frx', 1, F.FileSource, 0
+FROM (SELECT MenuID AS ReportID, MenuID FROM AP_tblMenuList WHERE MenuID IN ('IY01', 'IY02', 'IY04', 'IY05', 'IY06', 'IY07', 'IY19',
+        'IAI', 'IAT', 'IIP', 'IPP', 'IX05', 'IX06', 'IX07', 'IX10', 'TY01', 'TY06', 'TY07', 'TPP')
+    UNION ALL SELECT 'TY02.11', 'TY02' UNION ALL SELECT 'TY02.12', 'TY02' UNION ALL SELECT 'TY02.21', 'TY02' UNION ALL SELECT 'TY02.22', 'TY02'
+    UNION ALL SELECT 'TY03.1', 'TY03' UNION ALL SELECT 'TY03.2', 'TY03' UNION ALL SELECT 'TY03.3', 'TY03' UNION ALL SELECT 'TY05.1', 'TY05'
+    UNION ALL SELECT 'TY05.2', 'TY05' UNION ALL SELECT 'TY09.1', 'TY09' UNION ALL SELECT 'TY09.2', 'TY09') V
+    INNER JOIN AP_tblMenuList M ON M.MenuID = V.MenuID
+    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'HR.RE1') F
 GO
 -- The pick lists' grids of the production and processing screens (orders, issues, returns, transfers, receipts, machines).
 INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
