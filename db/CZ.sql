@@ -138,13 +138,13 @@ AS
 GO
 -- The stock documents picked for printing (AP_tblSessionList 'MRowID' of @SessionID), header and lines, for the voucher
 -- layouts of 014's screens.
-CREATE PROCEDURE CZ_spReportOut @OutputName nvarchar(100), @TempName nvarchar(100)
+CREATE PROCEDURE CZ_spReportOut @OutputName nvarchar(100), @TempName nvarchar(100), @Source nvarchar(50) = '#rpt'
 AS
 BEGIN
     DECLARE @Name nvarchar(300)
     SET @Name = 'z' + @OutputName + @TempName
     IF OBJECT_ID(@Name) IS NOT NULL EXEC ('DROP TABLE [' + @Name + ']')
-    EXEC ('SELECT * INTO [' + @Name + '] FROM #rpt')
+    EXEC ('SELECT * INTO [' + @Name + '] FROM ' + @Source)
 END
 GO
 CREATE PROCEDURE CZ_rptIEInventory @SessionID nvarchar(50), @OutputName nvarchar(100)
@@ -329,10 +329,9 @@ BEGIN
         LEFT JOIN AP_tblBranchList B ON B.BranchID = P.BranchID
     WHERE P.MRowID = @MRowID
     EXEC FM_spReportOut @OutputName, '_CZ_tmpMaintenancePlan1'
-    DROP TABLE #rpt
-    SELECT D.MRowID, D.iRow, D.DetailID, L.DetailName, D.PlanDate, D.PlanHour, D.ExecutorID, D.DepartmentID, D.Remarks INTO #rpt
+    SELECT D.MRowID, D.iRow, D.DetailID, L.DetailName, D.PlanDate, D.PlanHour, D.ExecutorID, D.DepartmentID, D.Remarks INTO #rpt2
     FROM FM_tblMaintenancePlanDetail D LEFT JOIN FM_tblDetailList L ON L.DetailID = D.DetailID WHERE D.MRowID = @MRowID ORDER BY D.PlanDate, D.iRow
-    EXEC FM_spReportOut @OutputName, '_CZ_tmpMaintenancePlan2'
+    EXEC FM_spReportOut @OutputName, '_CZ_tmpMaintenancePlan2', '#rpt2'
 END
 GO
 CREATE PROCEDURE CZ_rptMaintenanceResult @MRowID nvarchar(50), @OutputName nvarchar(100)
@@ -344,11 +343,10 @@ BEGIN
         LEFT JOIN AP_tblBranchList B ON B.BranchID = R.BranchID
     WHERE R.MRowID = @MRowID
     EXEC FM_spReportOut @OutputName, '_CZ_tmpMaintenanceResult1'
-    DROP TABLE #rpt
-    SELECT D.MRowID, D.iRow, D.DetailID, L.DetailName, D.ResultDate, D.ResultHour, D.ExecutorID, D.DepartmentID, D.Remarks INTO #rpt
+    SELECT D.MRowID, D.iRow, D.DetailID, L.DetailName, D.ResultDate, D.ResultHour, D.ExecutorID, D.DepartmentID, D.Remarks INTO #rpt2
     FROM FM_tblMaintenanceResultDetail D LEFT JOIN FM_tblDetailList L ON L.DetailID = D.DetailID WHERE D.MRowID = @MRowID
     ORDER BY D.ResultDate, D.iRow
-    EXEC FM_spReportOut @OutputName, '_CZ_tmpMaintenanceResult2'
+    EXEC FM_spReportOut @OutputName, '_CZ_tmpMaintenanceResult2', '#rpt2'
 END
 GO
 CREATE PROCEDURE CZ_rptRunningHour @MRowID nvarchar(50), @OutputName nvarchar(100)
@@ -775,21 +773,20 @@ BEGIN
     WHERE D.MRowID = @MRowID
     ORDER BY D.iRow
     EXEC CZ_spReportOut @OutputName, '_CZ_tmpTransferInvDetail'
-    DROP TABLE #rpt
     SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, B.BranchName, G.ITBranchID, T.BranchName AS ITBranchName,
         T.BranchAddress AS ITBranchAddress, G.ObjectID, O.ObjectName, O.Address, G.InvForm, G.InvSeri, G.InvNo, G.DevName, G.DevAddress,
         G.DevShipper, G.DevReceiver, G.DevTruck, G.DevDriver, G.MemoVN,
         (SELECT SUM(D.InvQty) FROM IV_tblTransferItemDetail D WHERE D.MRowID = G.MRowID) AS InvQty,
         (SELECT SUM(D.CostAmt) FROM IV_tblTransferItemDetail D WHERE D.MRowID = G.MRowID) AS CostAmt
-    INTO #rpt
+    INTO #rpt2
     FROM IV_tblTransferItem G LEFT JOIN AP_tblBranchList B ON B.BranchID = G.BranchID LEFT JOIN AP_tblBranchList T ON T.BranchID = G.ITBranchID
         LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID
     WHERE G.MRowID = @MRowID
-    INSERT INTO #rpt SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, B.BranchName, NULL, NULL, NULL, G.ObjectID, O.ObjectName,
+    INSERT INTO #rpt2 SELECT G.MRowID, G.DocumentID, G.DocumentDate, G.TransID, G.BranchID, B.BranchName, NULL, NULL, NULL, G.ObjectID, O.ObjectName,
         O.Address, NULL, NULL, NULL, O.ObjectName, O.Address, NULL, NULL, NULL, NULL, G.MemoVN,
         (SELECT SUM(D.InvQty) FROM PM_tblProductionMExportDetail D WHERE D.MRowID = G.MRowID), 0
     FROM PM_tblProductionMExport G LEFT JOIN AP_tblBranchList B ON B.BranchID = G.BranchID LEFT JOIN CF_tblObjectList O ON O.ObjectID = G.ObjectID
     WHERE G.MRowID = @MRowID
-    EXEC CZ_spReportOut @OutputName, '_CZ_tmpTransferInv'
+    EXEC CZ_spReportOut @OutputName, '_CZ_tmpTransferInv', '#rpt2'
 END
 GO

@@ -379,14 +379,13 @@ BEGIN
     WHERE O.OpenBal <> 0 OR D.MRowID IS NOT NULL
     ORDER BY O.ObjectID, D.DocumentDate, D.DocumentID, D.RowKey
     EXEC GJ_spReportOut @OutputName, @Name
-    DROP TABLE #R
     SELECT O.ObjectID, C.ObjectName, O.OpenBal, ISNULL(SUM(D.Debit), 0) AS Debit, ISNULL(SUM(D.Credit), 0) AS Credit,
         O.OpenBal + ISNULL(SUM(D.Debit - D.Credit), 0) AS CloseBal
-    INTO #R FROM #O O LEFT JOIN #D D ON D.ObjectID = O.ObjectID LEFT JOIN CF_tblObjectList C ON C.ObjectID = O.ObjectID
+    INTO #R1 FROM #O O LEFT JOIN #D D ON D.ObjectID = O.ObjectID LEFT JOIN CF_tblObjectList C ON C.ObjectID = O.ObjectID
     GROUP BY O.ObjectID, C.ObjectName, O.OpenBal
     ORDER BY O.ObjectID
     SET @Name = @Name + N'1'
-    EXEC GJ_spReportOut @OutputName, @Name
+    EXEC GJ_spReportOut @OutputName, @Name, '#R1'
 END
 GO
 CREATE PROCEDURE DM_rptObjectLedgerO @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @iData tinyint,

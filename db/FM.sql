@@ -691,13 +691,13 @@ GO
 -- AP_tblSessionList 'BranchID': where the machine now is, or the plan's or result's branch) and hands it to
 -- FM_spReportOut, which keeps it as [z<OutputName>_FM_tmp...] for the screen to read.
 ------------------------------------------------------------------------------------------------------------------------
-CREATE PROCEDURE FM_spReportOut @OutputName nvarchar(100), @TempName nvarchar(100)
+CREATE PROCEDURE FM_spReportOut @OutputName nvarchar(100), @TempName nvarchar(100), @Source nvarchar(50) = '#rpt'
 AS
 BEGIN
     DECLARE @Name nvarchar(300)
     SET @Name = 'z' + @OutputName + @TempName
     IF OBJECT_ID(@Name) IS NOT NULL EXEC ('DROP TABLE [' + @Name + ']')
-    EXEC ('SELECT * INTO [' + @Name + '] FROM #rpt')
+    EXEC ('SELECT * INTO [' + @Name + '] FROM ' + @Source)
 END
 GO
 -- The machines with their group, model, place and status now.
@@ -719,16 +719,14 @@ AS
 BEGIN
     SELECT * INTO #rpt FROM dbo.FM_ftAssetList(@SessionID, @AssetGrpID, @ModelID, @AssetID) ORDER BY AssetID
     EXEC FM_spReportOut @OutputName, '_FM_tmpAssetList'
-    DROP TABLE #rpt
-    SELECT A.AssetID, A.AssetName, D.DetailID, D.DetailName, D.CycleDay, D.CycleHour, D.AlertValue INTO #rpt
+    SELECT A.AssetID, A.AssetName, D.DetailID, D.DetailName, D.CycleDay, D.CycleHour, D.AlertValue INTO #rpt1
     FROM dbo.FM_ftAssetList(@SessionID, @AssetGrpID, @ModelID, @AssetID) A INNER JOIN FM_tblDetailList D ON D.ModelID = A.ModelID
     ORDER BY A.AssetID, D.DetailID
-    EXEC FM_spReportOut @OutputName, '_FM_tmpAssetList1'
-    DROP TABLE #rpt
-    SELECT A.AssetID, A.AssetName, T.DocumentID, T.DocumentDate, T.BranchID, T.DepartmentID, T.ManagerID, T.StatusID, T.Remarks INTO #rpt
+    EXEC FM_spReportOut @OutputName, '_FM_tmpAssetList1', '#rpt1'
+    SELECT A.AssetID, A.AssetName, T.DocumentID, T.DocumentDate, T.BranchID, T.DepartmentID, T.ManagerID, T.StatusID, T.Remarks INTO #rpt2
     FROM dbo.FM_ftAssetList(@SessionID, @AssetGrpID, @ModelID, @AssetID) A INNER JOIN FM_tblAssetTranfer T ON T.AssetID = A.AssetID
     ORDER BY A.AssetID, T.DocumentDate
-    EXEC FM_spReportOut @OutputName, '_FM_tmpAssetList2'
+    EXEC FM_spReportOut @OutputName, '_FM_tmpAssetList2', '#rpt2'
 END
 GO
 -- The machines whose status now matches @StatusID.
@@ -782,13 +780,11 @@ BEGIN
     SELECT DISTINCT MRowID, AssetID, AssetName, ModelID, AssetGrpID, PeriodID, PlanDate1, PlanDate2, BranchID, MemoVN, IsException, iApp, IsClosed
     INTO #rpt FROM #lines ORDER BY PeriodID, AssetID
     EXEC FM_spReportOut @OutputName, '_FM_tmpMaintenancePlan'
-    DROP TABLE #rpt
-    SELECT * INTO #rpt FROM #lines ORDER BY AssetID, PlanDate
-    EXEC FM_spReportOut @OutputName, '_FM_tmpMaintenancePlan1'
-    DROP TABLE #rpt
+    SELECT * INTO #rpt1 FROM #lines ORDER BY AssetID, PlanDate
+    EXEC FM_spReportOut @OutputName, '_FM_tmpMaintenancePlan1', '#rpt1'
     SELECT AssetID, AssetName, DetailID, DetailName, COUNT(*) AS PlanCount, COUNT(ResultDate) AS DoneCount, COUNT(*) - COUNT(ResultDate) AS OpenCount
-    INTO #rpt FROM #lines GROUP BY AssetID, AssetName, DetailID, DetailName ORDER BY AssetID, DetailID
-    EXEC FM_spReportOut @OutputName, '_FM_tmpMaintenancePlan2'
+    INTO #rpt2 FROM #lines GROUP BY AssetID, AssetName, DetailID, DetailName ORDER BY AssetID, DetailID
+    EXEC FM_spReportOut @OutputName, '_FM_tmpMaintenancePlan2', '#rpt2'
 END
 GO
 -- The results of @Date1..@Date2 (..._FM_tmpMaintenanceResult), their items (...1) and the jobs and parts of them (...2).
@@ -804,20 +800,18 @@ BEGIN
     ORDER BY R.InputDate, R.AssetID
     SELECT MRowID INTO #doc FROM #rpt
     EXEC FM_spReportOut @OutputName, '_FM_tmpMaintenanceResult'
-    DROP TABLE #rpt
     SELECT R.AssetID, D.MRowID, D.RowID, D.PlanRowID, D.DetailID, L.DetailName, D.ResultDate, D.ResultHour, D.ExecutorID, D.DepartmentID, D.Remarks,
         P.PlanDate
-    INTO #rpt
+    INTO #rpt1
     FROM FM_tblMaintenanceResultDetail D INNER JOIN FM_tblMaintenanceResult R ON R.MRowID = D.MRowID
         LEFT JOIN FM_tblDetailList L ON L.DetailID = D.DetailID LEFT JOIN FM_tblMaintenancePlanDetail P ON P.RowID = D.PlanRowID
     WHERE D.MRowID IN (SELECT MRowID FROM #doc) ORDER BY R.AssetID, D.ResultDate
-    EXEC FM_spReportOut @OutputName, '_FM_tmpMaintenanceResult1'
-    DROP TABLE #rpt
+    EXEC FM_spReportOut @OutputName, '_FM_tmpMaintenanceResult1', '#rpt1'
     SELECT R.AssetID, J.MRowID, J.DetailID, J.JobName, J.PartID, J.PartName, J.InvUMID, J.InvQty, J.SpotID, J.IsResulted, J.Remarks
-    INTO #rpt
+    INTO #rpt2
     FROM FM_tblMaintenanceResultJob J INNER JOIN FM_tblMaintenanceResult R ON R.MRowID = J.MRowID
     WHERE J.MRowID IN (SELECT MRowID FROM #doc) ORDER BY R.AssetID, J.DetailID, J.RowID
-    EXEC FM_spReportOut @OutputName, '_FM_tmpMaintenanceResult2'
+    EXEC FM_spReportOut @OutputName, '_FM_tmpMaintenanceResult2', '#rpt2'
 END
 GO
 -- The parts used on the machines by the results of @Date1..@Date2.
@@ -856,15 +850,14 @@ BEGIN
     GROUP BY D.ItemID, I.ItemName, I.InvUMID, D.StoreID
     ORDER BY D.ItemID, D.StoreID
     EXEC FM_spReportOut @OutputName, '_FM_tmpPartBalance1'
-    DROP TABLE #rpt
     SELECT J.PartID, J.PartName, J.InvUMID, R.AssetID, A.AssetName, SUM(J.InvQty) AS InvQty, MAX(R.InputDate) AS LastDate
-    INTO #rpt
+    INTO #rpt2
     FROM FM_tblMaintenanceResultJob J INNER JOIN FM_tblMaintenanceResult R ON R.MRowID = J.MRowID
         INNER JOIN dbo.FM_ftAssetList(@SessionID, @AssetGrpID, @ModelID, @AssetID) A ON A.AssetID = R.AssetID
     WHERE ISNULL(J.PartID, '') <> '' AND J.PartID LIKE ISNULL(@PartID, '%') AND R.InputDate <= @Date2
     GROUP BY J.PartID, J.PartName, J.InvUMID, R.AssetID, A.AssetName
     ORDER BY J.PartID, R.AssetID
-    EXEC FM_spReportOut @OutputName, '_FM_tmpPartBalance2'
+    EXEC FM_spReportOut @OutputName, '_FM_tmpPartBalance2', '#rpt2'
 END
 GO
 -- The list print of the maintenance items (FM_frmDetailList): the models with their group (..._FM_tmpDetailList1) and
@@ -875,9 +868,8 @@ BEGIN
     SELECT M.ModelID, M.ModelName, M.AssetGrpID, G.AssetGrpName INTO #rpt
     FROM FM_tblModelList M LEFT JOIN FM_tblAssetGrpList G ON G.AssetGrpID = M.AssetGrpID ORDER BY M.ModelID
     EXEC FM_spReportOut @OutputName, '_FM_tmpDetailList1'
-    DROP TABLE #rpt
-    SELECT D.ModelID, D.DetailID, D.DetailName, D.CycleDay, D.CycleHour, D.AlertValue, D.IsLocked INTO #rpt
+    SELECT D.ModelID, D.DetailID, D.DetailName, D.CycleDay, D.CycleHour, D.AlertValue, D.IsLocked INTO #rpt2
     FROM FM_tblDetailList D ORDER BY D.ModelID, D.DetailID
-    EXEC FM_spReportOut @OutputName, '_FM_tmpDetailList2'
+    EXEC FM_spReportOut @OutputName, '_FM_tmpDetailList2', '#rpt2'
 END
 GO

@@ -286,14 +286,15 @@ RETURN (
         AND (@iData = 1 OR G.iData = 2 OR G.iData = @iData / 2)
 )
 GO
--- A report's result: the caller's #R becomes the scratch table z<OutputName><Name> that its screen reads.
-CREATE PROCEDURE GJ_spReportOut @OutputName nvarchar(100), @Name nvarchar(200)
+-- A report's result: the caller's #R, or the table @Source names, becomes the scratch table z<OutputName><Name> that its
+-- screen reads.
+CREATE PROCEDURE GJ_spReportOut @OutputName nvarchar(100), @Name nvarchar(200), @Source nvarchar(50) = '#R'
 AS
 BEGIN
     DECLARE @T nvarchar(300)
     SET @T = 'z' + @OutputName + @Name
     IF OBJECT_ID(@T) IS NOT NULL EXEC ('DROP TABLE [' + @T + ']')
-    EXEC ('SELECT * INTO [' + @T + '] FROM #R')
+    EXEC ('SELECT * INTO [' + @T + '] FROM ' + @Source)
 END
 GO
 -- Writes the entries of the documents a module posts (XX_sp..._Post): the caller's #H holds their headers (the columns of

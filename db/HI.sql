@@ -825,15 +825,14 @@ BEGIN
         (SELECT COUNT(*) FROM HI_tblInsurChangedDetail D WHERE D.MRowID = P.RowID) AS EmpCount
     INTO #rpt FROM HI_tblInsurChanged P LEFT JOIN AP_tblBranchList B ON B.BranchID = P.BranchID WHERE P.RowID = @MRowID
     EXEC HR_spReportOut @OutputName, '_HI_tmpInsurChanged1'
-    DROP TABLE #rpt
     SELECT D.GroupID, G.GroupName, E.EmployeeID, E.EmployeeName, E.InsurSocialNo, D.JobTitleID1, D.JobTitleID2,
         D.SalaryCalcInsurO + D.AllowanceInsurO1 + D.AllowanceInsurO2 + D.AllowanceInsurO3 + D.AllowanceInsurO9 AS SalaryInsurO,
         D.SalaryCalcInsurN + D.AllowanceInsurN1 + D.AllowanceInsurN2 + D.AllowanceInsurN3 + D.AllowanceInsurN9 AS SalaryInsurN,
         D.PeriodID1, D.PeriodID2, D.Ratio, D.IsNoReturnHICard, D.Remarks
-    INTO #rpt FROM HI_tblInsurChangedDetail D INNER JOIN HR_tblEmployeeList E ON E.EmpRowID = D.EmpRowID
+    INTO #rpt2 FROM HI_tblInsurChangedDetail D INNER JOIN HR_tblEmployeeList E ON E.EmpRowID = D.EmpRowID
         LEFT JOIN HI_tblInsurChangedGroup G ON G.GroupID = D.GroupID
     WHERE D.MRowID = @MRowID ORDER BY D.GroupID, E.EmployeeID
-    EXEC HR_spReportOut @OutputName, '_HI_tmpInsurChanged2'
+    EXEC HR_spReportOut @OutputName, '_HI_tmpInsurChanged2', '#rpt2'
 END
 GO
 -- Sickness and maternity allowances (IX06).

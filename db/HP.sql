@@ -139,13 +139,12 @@ BEGIN
     FROM HP_tblAllowance A LEFT JOIN AP_tblBranchList B ON B.BranchID = A.BranchID LEFT JOIN HR_tblAllowanceList L ON L.AllowanceID = A.AllowanceID
     WHERE A.MRowID = @MRowID
     EXEC HR_spReportOut @OutputName, '_HP_rptAllowance1'
-    DROP TABLE #rpt
     SELECT E.EmployeeID, E.EmployeeName, D.AllowanceAmt, D.iYear, D.iDay, D.RefDate, D.Remarks
-    INTO #rpt
+    INTO #rpt2
     FROM HP_tblAllowanceDetail D INNER JOIN HR_tblEmployeeList E ON E.EmpRowID = D.EmpRowID
     WHERE D.MRowID = @MRowID
     ORDER BY E.EmployeeID
-    EXEC HR_spReportOut @OutputName, '_HP_rptAllowance2'
+    EXEC HR_spReportOut @OutputName, '_HP_rptAllowance2', '#rpt2'
 END
 GO
 -- Allowance calculation (PZ02): for each branch saved under @SessionID, the system document of @AllowanceID for
@@ -394,7 +393,7 @@ BEGIN
         SELECT M.DepartmentID, M.DepartmentName, M.EmployeeID, M.EmployeeName, T.WorkDate, D.WorkDay, D.WorkHour, D.OTHour,
             ROUND(M.BasicSalary * M.SalaryRate / 100 / M.DayStd * D.WorkDay, 0) AS SalaryOH,
             ROUND(M.BasicSalary * M.SalaryRate / 100 / M.DayStd / M.WorkHour * D.OTHour * 1.5, 0) AS SalaryOT
-        INTO #rpt
+        INTO #rpt2
         FROM HP_ftSalaryMaster(@SessionID, @PeriodID, @PeriodID, @EmployeeID) M INNER JOIN HT_tblTimeSheetDetail D ON D.EmpRowID = M.EmpRowID
             INNER JOIN HT_tblTimeSheet T ON T.MRowID = D.MRowID AND T.PeriodID = @PeriodID
         WHERE M.DayStd > 0 AND M.WorkHour > 0
@@ -405,7 +404,8 @@ BEGIN
         INTO #rpt
         FROM HP_ftSalaryMaster(@SessionID, @PeriodID, @PeriodID, @EmployeeID)
         ORDER BY DepartmentID, EmployeeID
-    EXEC HR_spReportOut @OutputName, '_HP_tmpItemTime'
+    IF @iOption = 2 EXEC HR_spReportOut @OutputName, '_HP_tmpItemTime', '#rpt2'
+    ELSE EXEC HR_spReportOut @OutputName, '_HP_tmpItemTime'
 END
 GO
 -- PY23: piece-rate salary, by employee (@iOption 1) or by employee and item (2), at the approved prices of the branch.
@@ -423,11 +423,12 @@ BEGIN
     GROUP BY M.DepartmentID, M.DepartmentName, M.EmployeeID, M.EmployeeName, M.BranchID, D.ItemID, I.ItemName
     IF @iOption = 2
         SELECT DepartmentID, DepartmentName, EmployeeID, EmployeeName, ItemID, ItemName, Quantity, Price, ROUND(Quantity * Price, 0) AS Amount
-        INTO #rpt FROM #Item ORDER BY DepartmentID, EmployeeID, ItemID
+        INTO #rpt2 FROM #Item ORDER BY DepartmentID, EmployeeID, ItemID
     ELSE
         SELECT DepartmentID, DepartmentName, EmployeeID, EmployeeName, SUM(Quantity) AS Quantity, SUM(ROUND(Quantity * Price, 0)) AS Amount
         INTO #rpt FROM #Item GROUP BY DepartmentID, DepartmentName, EmployeeID, EmployeeName ORDER BY DepartmentID, EmployeeID
-    EXEC HR_spReportOut @OutputName, '_HP_tmpItemPrivate'
+    IF @iOption = 2 EXEC HR_spReportOut @OutputName, '_HP_tmpItemPrivate', '#rpt2'
+    ELSE EXEC HR_spReportOut @OutputName, '_HP_tmpItemPrivate'
 END
 GO
 -- PY25: time and piece-rate salary, by department (@iOption 1) or by employee (2).
@@ -438,13 +439,14 @@ BEGIN
     IF @iOption = 2
         SELECT DepartmentID, DepartmentName, EmployeeID, EmployeeName, WorkDay, SalaryOH + SalaryOT + SalaryBonus AS SalaryTime, SalaryPrivate,
             AllowanceAmt, IncomeGross
-        INTO #rpt FROM HP_ftSalaryMaster(@SessionID, @PeriodID, @PeriodID, @EmployeeID) ORDER BY DepartmentID, EmployeeID
+        INTO #rpt2 FROM HP_ftSalaryMaster(@SessionID, @PeriodID, @PeriodID, @EmployeeID) ORDER BY DepartmentID, EmployeeID
     ELSE
         SELECT DepartmentID, DepartmentName, COUNT(*) AS iEmployee, SUM(WorkDay) AS WorkDay, SUM(SalaryOH + SalaryOT + SalaryBonus) AS SalaryTime,
             SUM(SalaryPrivate) AS SalaryPrivate, SUM(AllowanceAmt) AS AllowanceAmt, SUM(IncomeGross) AS IncomeGross
         INTO #rpt FROM HP_ftSalaryMaster(@SessionID, @PeriodID, @PeriodID, @EmployeeID)
         GROUP BY DepartmentID, DepartmentName ORDER BY DepartmentID
-    EXEC HR_spReportOut @OutputName, '_HP_tmpSalaryCalc'
+    IF @iOption = 2 EXEC HR_spReportOut @OutputName, '_HP_tmpSalaryCalc', '#rpt2'
+    ELSE EXEC HR_spReportOut @OutputName, '_HP_tmpSalaryCalc'
 END
 GO
 -- PY24: payslips: the pay (..._HP_tmpItemPayslip), the allowances (A), the deductions (X) and the payments (P).
@@ -458,28 +460,25 @@ BEGIN
     FROM HP_ftSalaryMaster(@SessionID, @PeriodID, @PeriodID, @EmployeeID)
     SELECT * INTO #rpt FROM #Slip ORDER BY DepartmentID, EmployeeID
     EXEC HR_spReportOut @OutputName, '_HP_tmpItemPayslip'
-    DROP TABLE #rpt
     SELECT S.EmployeeID, A.AllowanceID, L.AllowanceName, L.PrintID, SUM(D.AllowanceAmt) AS AllowanceAmt
-    INTO #rpt
+    INTO #rptA
     FROM #Slip S INNER JOIN HP_tblAllowanceDetail D ON D.EmpRowID = S.EmpRowID INNER JOIN HP_tblAllowance A ON A.MRowID = D.MRowID AND A.PeriodID = @PeriodID
         INNER JOIN HR_tblAllowanceList L ON L.AllowanceID = A.AllowanceID
     WHERE ISNULL(L.PrintID, '') <> 'BL'
     GROUP BY S.EmployeeID, A.AllowanceID, L.AllowanceName, L.PrintID ORDER BY S.EmployeeID, A.AllowanceID
-    EXEC HR_spReportOut @OutputName, '_HP_tmpItemPayslipA'
-    DROP TABLE #rpt
+    EXEC HR_spReportOut @OutputName, '_HP_tmpItemPayslipA', '#rptA'
     SELECT S.EmployeeID, A.AllowanceID, L.AllowanceName, SUM(D.AllowanceAmt) AS AllowanceAmt
-    INTO #rpt
+    INTO #rptX
     FROM #Slip S INNER JOIN HP_tblAllowanceDetail D ON D.EmpRowID = S.EmpRowID INNER JOIN HP_tblAllowance A ON A.MRowID = D.MRowID AND A.PeriodID = @PeriodID
         INNER JOIN HR_tblAllowanceList L ON L.AllowanceID = A.AllowanceID
     WHERE L.PrintID = 'BL'
     GROUP BY S.EmployeeID, A.AllowanceID, L.AllowanceName ORDER BY S.EmployeeID, A.AllowanceID
-    EXEC HR_spReportOut @OutputName, '_HP_tmpItemPayslipX'
-    DROP TABLE #rpt
+    EXEC HR_spReportOut @OutputName, '_HP_tmpItemPayslipX', '#rptX'
     SELECT S.EmployeeID, P.PaymentID, P.PaymentDate, P.IsAdvance, D.PaymentAmt
-    INTO #rpt
+    INTO #rptP
     FROM #Slip S INNER JOIN HP_tblSalaryPaymentDetail D ON D.EmpRowID = S.EmpRowID INNER JOIN HP_tblSalaryPayment P ON P.MRowID = D.MRowID AND P.PeriodID = @PeriodID
     ORDER BY S.EmployeeID, P.PaymentDate
-    EXEC HR_spReportOut @OutputName, '_HP_tmpItemPayslipP'
+    EXEC HR_spReportOut @OutputName, '_HP_tmpItemPayslipP', '#rptP'
 END
 GO
 -- The payment lines of @PeriodID, advances (@IsAdvance 1) or the month's pay, of the session's branches and departments.
@@ -527,14 +526,15 @@ BEGIN
     WHERE A.PeriodID BETWEEN @PeriodID1 AND @PeriodID2 AND L.PrintID = @PrintID AND A.AllowanceID LIKE ISNULL(@AllowanceID, '%')
         AND J.EmployeeID LIKE ISNULL(@EmployeeID, '%')
     IF @iOption = 2
-        SELECT * INTO #rpt FROM #Line ORDER BY PeriodID, DepartmentID, EmployeeID, AllowanceID
+        SELECT * INTO #rpt2 FROM #Line ORDER BY PeriodID, DepartmentID, EmployeeID, AllowanceID
     ELSE
         SELECT PeriodID, DepartmentID, DepartmentName, EmployeeID, EmployeeName, AllowanceID, AllowanceName, SUM(AllowanceAmt) AS AllowanceAmt
         INTO #rpt FROM #Line GROUP BY PeriodID, DepartmentID, DepartmentName, EmployeeID, EmployeeName, AllowanceID, AllowanceName
         ORDER BY PeriodID, DepartmentID, EmployeeID, AllowanceID
     DECLARE @TempName nvarchar(100)
     SET @TempName = '_HP_rptAllowance' + CONVERT(nvarchar(3), @iOption)
-    EXEC HR_spReportOut @OutputName, @TempName
+    IF @iOption = 2 EXEC HR_spReportOut @OutputName, @TempName, '#rpt2'
+    ELSE EXEC HR_spReportOut @OutputName, @TempName
 END
 GO
 -- PY10: what each employee is still owed for @PeriodID: the net pay less every payment of the period.

@@ -1022,13 +1022,13 @@ GO
 -- departments the screen saved under @SessionID (and its job titles, where it saved some) and hands it to
 -- HR_spReportOut, which keeps it as the workstation's scratch table z<OutputName><TempName>. HP's reports use it too.
 ------------------------------------------------------------------------------------------------------------------------
-CREATE PROCEDURE HR_spReportOut @OutputName nvarchar(100), @TempName nvarchar(100)
+CREATE PROCEDURE HR_spReportOut @OutputName nvarchar(100), @TempName nvarchar(100), @Source nvarchar(50) = '#rpt'
 AS
 BEGIN
     DECLARE @Name nvarchar(300)
     SET @Name = 'z' + @OutputName + @TempName
     IF OBJECT_ID(@Name) IS NOT NULL EXEC ('DROP TABLE [' + @Name + ']')
-    EXEC ('SELECT * INTO [' + @Name + '] FROM #rpt')
+    EXEC ('SELECT * INTO [' + @Name + '] FROM ' + @Source)
 END
 GO
 -- The employees whose job at the end of @PeriodID (NULL: today) is in the session's branches, departments and job titles.

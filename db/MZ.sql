@@ -517,13 +517,13 @@ BEGIN
         WHERE N.IsLocked = 0 AND N.FItemID LIKE ISNULL(@ItemID, '%')
             AND F.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID')
     ELSE
-        SELECT C.BranchID, C.ItemID, I.ItemName, I.InvUMID, C.InvQty, C.Amount621, C.Amount627, C.UnitCost, C.Amount INTO #Bom
+        SELECT C.BranchID, C.ItemID, I.ItemName, I.InvUMID, C.InvQty, C.Amount621, C.Amount627, C.UnitCost, C.Amount INTO #Cost
         FROM MZ_tblCost C INNER JOIN CF_tblItemList I ON I.ItemID = C.ItemID
         WHERE C.PeriodID = @PeriodID AND C.iData = @iData AND C.Method = 'B' AND C.ItemID LIKE ISNULL(@ItemID, '%')
             AND C.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
             AND I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID')
-    EXEC ('SELECT * INTO [' + @T + '] FROM #Bom ORDER BY ItemID')
-    DROP TABLE #Bom
+    IF @IsBOM = 1 EXEC ('SELECT * INTO [' + @T + '] FROM #Bom ORDER BY ItemID')
+    ELSE EXEC ('SELECT * INTO [' + @T + '] FROM #Cost ORDER BY ItemID')
     DROP TABLE #MaterialCost
 END
 GO
