@@ -2425,7 +2425,6 @@ AS
 GO
 CREATE PROCEDURE PM_spProductionMachinePM_M @BranchID nvarchar(50) = '', @SessionID nvarchar(50)
 AS
-BEGIN
     SELECT M.MRowID AS PMMRowID, M.PMFRowID, M.MItemID, M.MColorID, M.MItemSize, M.StoreID,
         SUM(CASE WHEN F.InvQty = 0 THEN 0 ELSE M.InvQty * L.InvQty / F.InvQty END) AS InvQty,
         I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
@@ -2434,9 +2433,6 @@ BEGIN
     WHERE (L.SessionID = @SessionID)
     GROUP BY M.MRowID, M.PMFRowID, M.MItemID, M.MColorID, M.MItemSize, M.StoreID, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize,
         I.IsFixedFactor
-    -- The picked lines are read once: the dialog's OK lists the products again under the same session.
-    DELETE FROM AP_tblItemList WHERE SessionID = @SessionID
-END
 GO
 CREATE PROCEDURE PM_spProductionMachineDetail_PM @SessionID nvarchar(50)
 AS

@@ -61,6 +61,19 @@ Public Class ALLTests
     End Sub
 
     <Fact>
+    Public Sub ItemList_ASecondSaveOfTheSessionReplacesItsLines()
+        ' The material plan (PB) stages its products' needs, then under the same session the stock each takes, and
+        ' reserves what the session holds (PM_spProductionMaterialP_RS).
+        For Each _Qty As Decimal In {10D, 4D}
+            Dim _Lines As New AP_ItemList With {.SessionID = "S-ITEM", .iData = 1, .ItemID = "TP-RS", .InvQty = _Qty}
+            _Lines.RowAdd()
+            Assert.True(_Lines.Save())
+        Next
+        Dim _Reserved As DataTable = Data.JS_fReturnDataTable("PM_spProductionMaterialP_RS", {"@SessionID"}, {"S-ITEM"}, True)
+        Assert.Equal(4D, CDec(_Reserved.Rows.Cast(Of DataRow)().Single()("InvQtyRS")))
+    End Sub
+
+    <Fact>
     Public Sub PeriodPickers_TakeTheDatesOfThePeriodAndThePeriodsOfTheDates()
         Dim _Period As New AP_PeriodDate
         _Period.Data("")

@@ -50,9 +50,11 @@ Public Class AP_ItemList
     End Sub
 
     ''' <summary>
-    ''' Writes every line with the session, branch, document and iData; False after showing the error.
+    ''' Writes every line with the session, branch, document and iData, in place of the lines saved before under the
+    ''' session; False after showing the error.
     ''' </summary>
     Public Function Save() As Boolean
+        Del()
         Dim _Cnn As New SqlConnection(Common.AP_Code.CNN)
         Dim _Cmd As New SqlCommand(_Proc & "_Save", _Cnn)
         Try
