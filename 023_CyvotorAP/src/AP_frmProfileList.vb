@@ -66,6 +66,8 @@ Public Class AP_frmProfileList
         bds.Position = _dt.Rows.Count - 1
         JS_ActionBar1.Status = 2
         chkIsLocked.Checked = False
+        ' A new profile keeps its documents in data book 1, the one the reports read by default.
+        nudiData.Value = 1
         txtProfileID.Focus()
     End Sub
     Private Sub JS_ActionBar1_DeleteClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.DeleteClick
