@@ -243,6 +243,8 @@ Partial Public Class CF_frmItemList
             OrElse Funs.JS_fErrorPro(cmbInvUMID, Status, "") Then
             Return False
         End If
+        ' An item kept in one unit has it as its second unit too, which the documents' lines compare.
+        If cmbVolUMID.Text = "" Then cmbVolUMID.Text = cmbInvUMID.Text
         If Status = 2 AndAlso Data.JS_fExistID(txtID.Text, "CF_tblItemList", "ItemID") Then
             AP_Err.SetError(txtID, "Mã danh mục này đã tồn tại. Vui lòng kiểm tra lại.")
             txtID.Focus()
