@@ -153,7 +153,11 @@ Partial Class HC_frmEthnicList
         DataGridViewCellStyle1.BackColor = System.Drawing.Color.White
         Me.dgvList.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
         Me.dgvList.AutoColumnsName = True
+        DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Window
         DataGridViewCellStyle2.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.ControlText
         Me.dgvList.DefaultCellStyle = DataGridViewCellStyle2
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.EnterMode = Cyvotor.Libs.JS_Grid.EnterModeValue.MoveNext
