@@ -391,8 +391,12 @@ Public Class JS_GridX
         Me.RowHeadersWidthSizeMode = DataGridViewRowHeadersWidthSizeMode.EnableResizing
 
         Dim parent As Control = Me.Parent
+        ' The panel takes the grid's place in its parent's order, so the parent docks it where the
+        ' designer docked the grid, after the bars beside it rather than under them.
+        Dim index As Integer = parent.Controls.GetChildIndex(Me)
         parent.Controls.Remove(Me)
         parent.Controls.Add(pnl)
+        parent.Controls.SetChildIndex(pnl, index)
         ' This grid is added before the two bars, so docking places the top and bottom panels
         ' first and the filled grid takes the space left between them.
         pnl.Controls.Add(Me)
