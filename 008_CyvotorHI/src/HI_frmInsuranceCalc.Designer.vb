@@ -36,6 +36,7 @@ Partial Class HI_frmInsuranceCalc
         'JS_Panel1
         '
         Me.JS_Panel1.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.JS_Panel1.AutoSize = True
         Me.JS_Panel1.BorderColor = System.Drawing.Color.SteelBlue
         Me.JS_Panel1.BorderStyle = System.Windows.Forms.ButtonBorderStyle.Solid
         Me.JS_Panel1.Controls.Add(Me.AP_DepartmentSelect1)
@@ -52,6 +53,7 @@ Partial Class HI_frmInsuranceCalc
         '
         'chkIsNew
         '
+        Me.chkIsNew.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.chkIsNew.AutoSize = True
         Me.chkIsNew.Location = New System.Drawing.Point(151, 208)
         Me.chkIsNew.LockedEdit = False

@@ -35,6 +35,7 @@ Partial Class HI_frmPITCalc
         'JS_Panel1
         '
         Me.JS_Panel1.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.JS_Panel1.AutoSize = True
         Me.JS_Panel1.BorderColor = System.Drawing.Color.SteelBlue
         Me.JS_Panel1.BorderStyle = System.Windows.Forms.ButtonBorderStyle.Solid
         Me.JS_Panel1.Controls.Add(Me.AP_DepartmentSelect1)

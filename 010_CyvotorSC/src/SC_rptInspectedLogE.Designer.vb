@@ -36,7 +36,7 @@ Partial Class SC_rptInspectedLogE
         Me.Panel1.Controls.Add(Me.AP_PeriodDate1)
         Me.Panel1.Location = New System.Drawing.Point(59, 10)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(500, 137)
+        Me.Panel1.Size = New System.Drawing.Size(500, 392)
         Me.Panel1.TabIndex = 0
         '
         'JS_ActionBar1

@@ -93,6 +93,7 @@ Partial Class HT_frmTimeMaster
         'Panel1
         '
         Me.Panel1.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Panel1.AutoSize = True
         Me.Panel1.Controls.Add(Me.AP_DepartmentList1)
         Me.Panel1.Controls.Add(Me.AP_BranchList1)
         Me.Panel1.Controls.Add(Me.JS_ActionBar1)
