@@ -53,7 +53,7 @@ End Class
 
 ''' <summary>
 ''' 027_CyvotorFM against the SQL Server stand-in, through its screens' own handlers: maintenance plans and a result
-''' saved, and the plan lines that fall due (FMY04, also on the start page).
+''' saved, the plan lines that fall due (FMY04, also on the start page), and the first machine of the machine list saved.
 ''' </summary>
 Public Class FMDataTests
     Implements IClassFixture(Of SqlServerFixture), IDisposable
@@ -124,5 +124,20 @@ Public Class FMDataTests
         ' M01's oil change is 10 days late; its belt change is not due yet, and M02's line is done.
         Assert.Equal({"M01 DAU 10"}, Data.JS_fReturnDataTable("SELECT AssetID, DetailID, OverDays FROM [z" & Common.JS_OutputName &
             "_FM_tmpPlanOverDue] WHERE AssetID LIKE 'M%'", False).AsEnumerable().Select(Function(r) String.Join(" ", r.ItemArray)))
+    End Sub
+
+    <Fact>
+    Public Sub AssetList_TheFirstMachineSavedLeavesEntry()
+        ' The list holds no machine when the screen opens, as on a new database.
+        Assert.True(Data.JS_fExecuteNonQuery("DELETE FROM FM_tblAssetList; INSERT INTO FM_tblModelList (ModelID, ModelName) VALUES ('TM', N'Model 1')"))
+        Using _Form As FM_frmAssetList = FATests.Open(Of FM_frmAssetList)("FML")
+            FATests.Press(_Form, "JS_ActionBarList_AddClick")
+            _Form.Controls.Find("txtAssetID", True)(0).Text = "TS01"
+            _Form.Controls.Find("txtAssetName", True)(0).Text = "Máy 1"
+            _Form.Controls.Find("cmbModelID", True)(0).Text = "TM"
+            FATests.Press(_Form, "JS_ActionBarList_SaveClick")
+            Assert.Equal(1, CInt(CType(_Form.Controls.Find("JS_ActionBarList", True)(0), JS_ActionBar).Status))
+        End Using
+        Assert.Equal("Máy 1", Data.JS_fReturnDataTable("SELECT AssetName FROM FM_tblAssetList WHERE AssetID = 'TS01'", False).Rows(0)(0))
     End Sub
 End Class

@@ -161,7 +161,7 @@ Partial Public Class FM_frmAssetList
     ' The custody lines edited after btnTranferEdit are saved one by one with the asset.
     Private Function SaveTranfer() As Boolean
         dgvTranfer.EndEdit()
-        Dim _Changes As DataTable = _Tranfer.DataList.GetChanges(DataRowState.Added Or DataRowState.Modified)
+        Dim _Changes As DataTable = _Tranfer.DataList?.GetChanges(DataRowState.Added Or DataRowState.Modified)
         If _Changes Is Nothing Then Return True
         For Each _Row As DataRow In _Changes.Rows
             With _Tranfer
