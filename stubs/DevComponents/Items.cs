@@ -9,6 +9,7 @@ using System.Collections.Generic;
 using System.Collections.ObjectModel;
 using System.ComponentModel;
 using System.Drawing;
+using System.Text.RegularExpressions;
 using System.Windows.Forms;
 
 namespace DevComponents.DotNetBar
@@ -51,11 +52,14 @@ namespace DevComponents.DotNetBar
                 value = value ?? "";
                 if (text == value) return;
                 text = value;
-                if (view != null) view.Text = value;
+                if (view != null) view.Text = ShownText;
                 TextChanged?.Invoke(this, EventArgs.Empty);
             }
         }
         public event EventHandler TextChanged;
+
+        /// <summary>The text as the view shows it: DotNetBar draws a text's markup (&lt;u&gt;B&lt;/u&gt;. ...) as styling, so its tags are left out.</summary>
+        internal virtual string ShownText => Regex.Replace(text, "</?[A-Za-z][^<>]*>", "");
 
         public bool Enabled
         {
@@ -133,7 +137,7 @@ namespace DevComponents.DotNetBar
         internal virtual void SyncView()
         {
             view.Name = Name;
-            view.Text = text;
+            view.Text = ShownText;
             view.Enabled = enabled;
             view.Available = visible;
             view.Image = image;
@@ -365,6 +369,8 @@ namespace DevComponents.DotNetBar
         public Color WatermarkColor { get; set; }
         public HorizontalAlignment TextAlign { get { return textAlign; } set { textAlign = value; if (view is ToolStripTextBox t) t.TextBox.TextAlign = value; } }
         public event EventHandler LostFocus;
+        /// <summary>What is typed is shown as it is.</summary>
+        internal override string ShownText => Text;
 
         internal override ToolStripItem CreateView(bool inMenu)
         {
