@@ -44,7 +44,7 @@ GO
 CREATE PROCEDURE DM_spDebtBalList_Load @TransID nvarchar(50), @BranchID nvarchar(50), @ObjectID nvarchar(50), @DebtAcctID nvarchar(50),
     @CBDate datetime, @iData tinyint
 AS
-    SELECT L.DebtID, L.DocumentID, L.DocumentDate, L.DueDate, L.DebtAcctID, L.OrglID, ABS(L.OrglAmt) AS OrglAmt, ABS(L.BaseAmt) AS BaseAmt,
+    SELECT L.DebtID, L.DocumentID, L.DocumentDate, L.DueDate, L.DebtAcctID, L.OrglID, L.OrglRate, ABS(L.OrglAmt) AS OrglAmt, ABS(L.BaseAmt) AS BaseAmt,
         ABS(B.OrglBal) AS OrglBal, ABS(B.BaseBal) AS BaseBal, L.MemoVN
     FROM DM_tblDebtList L INNER JOIN (
         SELECT D.DebtID, SUM(D.OrglDebit - D.OrglCredit) AS OrglBal, SUM(D.Debit - D.Credit) AS BaseBal

@@ -47,6 +47,10 @@ Public Class DMTests
         Dim _Keys As String() = {"@TransID", "@BranchID", "@ObjectID", "@DebtAcctID", "@CBDate", "@iData"}
         Dim _Receipt As DataTable = Data.JS_fReturnDataTable("DM_spDebtBalList_Load", _Keys, {"RV", "CN01", "KH2", "%", #8/31/2026#, 1}, True)
         Assert.Equal("E1", _Receipt.Rows.Cast(Of DataRow).Single()("DebtID"))
+        ' What the receipt, payment and request screens copy from the debt picked.
+        For Each _Col As String In {"DocumentID", "OrglID", "OrglRate", "OrglBal", "BaseBal"}
+            Assert.True(_Receipt.Columns.Contains(_Col), _Col)
+        Next
         ' The unallocated 90 received is owed back: it is what a payment lists.
         Assert.Equal("E2", Data.JS_fReturnDataTable("DM_spDebtBalList_Load", _Keys, {"PV", "CN01", "KH2", "%", #8/31/2026#, 1}, True).Rows(0)("DebtID"))
         Dim _Session As String = Funs.JS_NewID()
