@@ -97,6 +97,40 @@ Public Class PMTests
     End Sub
 
     <Fact>
+    Public Sub Norm_OfAProductListedWithoutOne_IsSavedUnderAKeyOfItsOwn()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemList (ItemID, ItemName, IsFGood) VALUES ('TP-K', 'TP-K', 1), ('VL-K', 'VL-K', 0)"))
+        Dim _Flags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public
+        Dim _Norm As String = ""
+        Common.JS_IsDesignMode = False : Common.JS_UserID = "ADMIN" : Common.JS_IsAdmin = True
+        Try
+            Dim _Allow As New JS_MenuAllow("PN")
+            Assert.True(_Allow.Allow())
+            Using _Form As New PM_frmProductionNorm With {.MenuAllow = _Allow}
+                _Form.Show() : Application.DoEvents()
+                Dim _Field = Function(_Name As String) GetType(PM_frmProductionNorm).GetField(_Name, _Flags).GetValue(_Form)
+                Dim _Press = Sub(_Handler As String) GetType(PM_frmProductionNorm).GetMethod(_Handler, _Flags).Invoke(_Form, {_Form, EventArgs.Empty})
+                CType(GetType(PM_frmProductionNorm).GetProperty("bds", _Flags).GetValue(_Form), BindingSource).Position = Data.JS_fFindInTable(CType(_Field("_dtList"), DataTable), "FItemID", "TP-K")
+                ' Its detail page opened, as a double click on the row opens it.
+                Dim _Tabs As Object = GetType(PM_frmProductionNorm).GetProperty("sptList", _Flags).GetValue(_Form)
+                _Tabs.SelectedTabIndex = 0 : _Tabs.SelectedTabIndex = 1
+                _Press("JS_ActionBar1_EditClick")
+                _Form.Controls.Find("txtMemoVN", True)(0).Text = "TP-K"
+                Dim _M As DataTable = _Field("_dtMaterial")
+                Subs.JS_sDataAddRow(_M)
+                _M.Rows(0)("MItemID") = "VL-K" : _M.Rows(0)("InvQty") = 2D
+                _Press("JS_ActionBar1_SaveClick")
+                _Norm = CStr(CType(_Field("_dtList"), DataTable).Select("FItemID = 'TP-K'")(0)("MRowID"))
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+        ' The list's row keeps the key the norm was saved under.
+        Assert.NotEqual("", _Norm)
+        Assert.Equal(_Norm, CStr(Data.JS_fReturn1Value("SELECT MRowID FROM PM_tblProductionNorm WHERE FItemID = 'TP-K'", False)))
+        Assert.Equal(1, Data.JS_fReturnDataTable("PM_spProductionNormMaterial_Load", {"@MRowID"}, {_Norm}, True).Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub ProductionOrder_TakesItsMaterialsFromTheNormAndKeepsItsLines()
         Dim _Norm As String = Funs.JS_NewID(), _Sess As String = Funs.JS_NewID()
         Assert.True(PM_Calc.SaveTmp(Lines("MItemID,InvQty:d", New Object() {"NVL-A", 4D}, New Object() {"NVL-B", 1D}), "PM_spProductionNormMaterialTmp_Save", New String() {"MItemID", "InvQty"}, _Sess))

@@ -375,6 +375,8 @@ Partial Public Class PM_frmProductionNorm
         LockEntry()
         If Not JS_ActionBar1.EditEnable Then Exit Sub
         JS_ActionBar1.Status = 3
+        ' A product listed without a norm takes its first under a key of its own.
+        If lblMRowID.Text.Equals("") Then lblMRowID.Text = JS_NewID()
         cmbiApp.SelectedValue = IIf(_Trans.IsApp, 1, 2)
         txtMemoVN.Focus()
     End Sub
@@ -428,6 +430,7 @@ Partial Public Class PM_frmProductionNorm
                 .ExecuteNonQuery()
             End With
             tran.Commit()
+            CType(bds.Current, DataRowView)("MRowID") = lblMRowID.Text
             bds.EndEdit()
             Return True
         Catch ex As Exception
