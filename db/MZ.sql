@@ -180,10 +180,50 @@ CREATE TABLE MZ_tblCost (
     CreatedDate datetime NOT NULL DEFAULT GETDATE()
 )
 GO
--- The period's cost and output for the runs, into the caller's #JobCost and #Output: materials are the stock issues (IE) to a
--- cost centre, labour and overheads the journal lines on 622 and 627 by cost centre (the transfer MZT aside), work in
--- progress the period data (MZ_tblUnFinished) of the period before and of this one, output the stock receipts (II) from a
--- cost centre; for the branches picked under @SessionID.
+-- The unit cost of each material at @Date2 (MZ_spMaterialCost; the production issues of MZ_ftProductionLine).
+CREATE FUNCTION MZ_ftMaterialCost (@Date2 datetime, @iData tinyint)
+RETURNS TABLE
+AS
+RETURN (
+    SELECT ItemID, CASE WHEN SUM(InvQty) = 0 THEN 0 ELSE ROUND(SUM(Amount) / SUM(InvQty), 4) END AS InvCost FROM (
+        SELECT D.ItemID, D.InvQty, D.CostAmt AS Amount FROM IV_tblIEInventory G INNER JOIN IV_tblIEInventoryDetail D ON D.MRowID = G.MRowID
+        WHERE G.TransID = 'II' AND G.iData = @iData AND CONVERT(date, G.DocumentDate) <= CONVERT(date, @Date2)
+        UNION ALL
+        SELECT D.ItemID, D.InvQty, D.BaseAmtBefVAT FROM PI_tblPurchasingItem G INNER JOIN PI_tblPurchasingItemDetail D ON D.MRowID = G.MRowID
+        WHERE CONVERT(date, G.DocumentDate) <= CONVERT(date, @Date2)) X
+    GROUP BY ItemID
+)
+GO
+-- The period's production documents as the costing takes them: the finished goods received (PF) as receipts (II) in the cost
+-- centre their receipt names, else their product's; the materials issued to the orders (ME), less those returned (MI), as
+-- issues (IE) at their unit cost, in the cost centre of the order's receipts, else of its products.
+CREATE FUNCTION MZ_ftProductionLine (@Date1 datetime, @Date2 datetime, @iData tinyint)
+RETURNS TABLE
+AS
+RETURN (
+    SELECT 'II' AS TransID, G.BranchID, ISNULL(NULLIF(G.JobID, ''), I.JobID) AS JobID, G.DocumentID, G.DocumentDate, D.RowID, D.FItemID AS ItemID,
+        D.StoreID, D.InvQty, D.InvCost, D.CostAmt
+    FROM PM_tblProductionFinished G INNER JOIN PM_tblProductionFinishedF D ON D.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.FItemID
+    WHERE G.TransID = 'PF' AND G.iData = @iData AND CONVERT(date, G.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
+    UNION ALL
+    SELECT 'IE', M.BranchID, ISNULL((SELECT MAX(ISNULL(NULLIF(P.JobID, ''), I.JobID)) FROM PM_tblProductionFinishedF F
+            INNER JOIN PM_tblProductionFinished P ON P.MRowID = F.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = F.FItemID
+            WHERE F.PMMRowID = M.PMMRowID AND P.TransID = 'PF'),
+        (SELECT MAX(I.JobID) FROM PM_tblProductionOrderF F INNER JOIN CF_tblItemList I ON I.ItemID = F.FItemID WHERE F.MRowID = M.PMMRowID)),
+        M.DocumentID, M.DocumentDate, M.RowID, M.ItemID, M.StoreID, M.InvQty, ISNULL(C.InvCost, 0), ROUND(M.InvQty * ISNULL(C.InvCost, 0), 4)
+    FROM (SELECT G.BranchID, G.DocumentID, G.DocumentDate, D.RowID, D.PMMRowID, D.ItemID, D.StoreID, D.InvQty
+        FROM PM_tblProductionMExport G INNER JOIN PM_tblProductionMExportDetail D ON D.MRowID = G.MRowID WHERE G.TransID = 'ME'
+        UNION ALL
+        SELECT G.BranchID, G.DocumentID, G.DocumentDate, D.RowID, D.PMMRowID, D.ItemID, D.StoreID, -D.InvQty
+        FROM PM_tblProductionMImport G INNER JOIN PM_tblProductionMImportDetail D ON D.MRowID = G.MRowID WHERE G.TransID = 'MI') M
+        LEFT JOIN dbo.MZ_ftMaterialCost(@Date2, @iData) C ON C.ItemID = M.ItemID
+    WHERE CONVERT(date, M.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
+)
+GO
+-- The period's cost and output for the runs, into the caller's #JobCost and #Output: materials are the stock issues (IE) and
+-- the production issues to a cost centre, labour and overheads the journal lines on 622 and 627 by cost centre (the transfer
+-- MZT aside), work in progress the period data (MZ_tblUnFinished) of the period before and of this one, output the stock
+-- receipts (II) and the finished goods received from a cost centre; for the branches picked under @SessionID.
 CREATE PROCEDURE MZ_spCostBase @SessionID nvarchar(50), @PeriodID nvarchar(7), @iData tinyint
 AS
 BEGIN
@@ -202,21 +242,26 @@ BEGIN
         WHERE G.TransID <> 'MZT' AND G.iData = @iData AND (D.AccountID LIKE '622%' OR D.AccountID LIKE '627%')
             AND CONVERT(date, G.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
         UNION ALL
+        SELECT BranchID, JobID, 0, CostAmt, 0, 0, 0 FROM dbo.MZ_ftProductionLine(@Date1, @Date2, @iData) WHERE TransID = 'IE'
+        UNION ALL
         SELECT BranchID, JobID, Amount, 0, 0, 0, 0 FROM MZ_tblUnFinished WHERE PeriodID = @PrevID
         UNION ALL
         SELECT BranchID, JobID, 0, 0, 0, 0, Amount FROM MZ_tblUnFinished WHERE PeriodID = @PeriodID) X
     WHERE ISNULL(JobID, '') <> '' AND BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
     GROUP BY BranchID, JobID
     INSERT INTO #Output (BranchID, JobID, ItemID, InvQty)
-    SELECT G.BranchID, D.JobID, D.ItemID, SUM(D.InvQty) FROM IV_tblIEInventory G INNER JOIN IV_tblIEInventoryDetail D ON D.MRowID = G.MRowID
-    WHERE G.TransID = 'II' AND G.iData = @iData AND ISNULL(D.JobID, '') <> '' AND CONVERT(date, G.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
-        AND G.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
-    GROUP BY G.BranchID, D.JobID, D.ItemID
+    SELECT BranchID, JobID, ItemID, SUM(InvQty) FROM (
+        SELECT G.BranchID, D.JobID, D.ItemID, D.InvQty FROM IV_tblIEInventory G INNER JOIN IV_tblIEInventoryDetail D ON D.MRowID = G.MRowID
+        WHERE G.TransID = 'II' AND G.iData = @iData AND CONVERT(date, G.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
+        UNION ALL
+        SELECT BranchID, JobID, ItemID, InvQty FROM dbo.MZ_ftProductionLine(@Date1, @Date2, @iData) WHERE TransID = 'II') X
+    WHERE ISNULL(JobID, '') <> '' AND BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
+    GROUP BY BranchID, JobID, ItemID
 END
 GO
 -- Spreads each cost centre's cost (work in progress at the start, plus the period's, less the end's on materials) over its
--- products by the weights in #Output (Weight), keeps it as @Method, and gives the period's receipts from the centre that
--- unit cost.
+-- products by the weights in #Output (Weight), keeps it as @Method, and gives the period's receipts and finished goods
+-- received from the centre that unit cost.
 CREATE PROCEDURE MZ_spCostSpread @SessionID nvarchar(50), @PeriodID nvarchar(7), @iData tinyint, @Method nvarchar(1), @CreatorID nvarchar(50)
 AS
 BEGIN
@@ -252,6 +297,12 @@ BEGIN
             AND CONVERT(date, DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
             AND BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID'))
         AND ISNULL(JobID, '') <> ''
+    SELECT L.RowID, C.UnitCost INTO #PF FROM MZ_tblCost C INNER JOIN dbo.MZ_ftProductionLine(@Date1, @Date2, @iData) L ON L.BranchID = C.BranchID
+        AND L.JobID = C.JobID AND L.ItemID = C.ItemID
+    WHERE L.TransID = 'II' AND C.PeriodID = @PeriodID AND C.iData = @iData AND C.Method = @Method
+    UPDATE PM_tblProductionFinishedF SET InvCost = (SELECT UnitCost FROM #PF WHERE #PF.RowID = PM_tblProductionFinishedF.RowID),
+        CostAmt = ROUND(InvQty * (SELECT UnitCost FROM #PF WHERE #PF.RowID = PM_tblProductionFinishedF.RowID), 4)
+    WHERE RowID IN (SELECT RowID FROM #PF)
 END
 GO
 -- Mixed method (MZC): each product weighs its output by its standard factor (MXS, 1 when none) and its planned cost (MXR,
@@ -295,14 +346,7 @@ AS
 BEGIN
     DECLARE @Date2 datetime
     SELECT @Date2 = Date2 FROM AP_tblPeriodList WHERE PeriodID = @PeriodID
-    INSERT INTO #MaterialCost (ItemID, InvCost)
-    SELECT ItemID, CASE WHEN SUM(InvQty) = 0 THEN 0 ELSE ROUND(SUM(Amount) / SUM(InvQty), 4) END FROM (
-        SELECT D.ItemID, D.InvQty, D.CostAmt AS Amount FROM IV_tblIEInventory G INNER JOIN IV_tblIEInventoryDetail D ON D.MRowID = G.MRowID
-        WHERE G.TransID = 'II' AND G.iData = @iData AND CONVERT(date, G.DocumentDate) <= CONVERT(date, @Date2)
-        UNION ALL
-        SELECT D.ItemID, D.InvQty, D.BaseAmtBefVAT FROM PI_tblPurchasingItem G INNER JOIN PI_tblPurchasingItemDetail D ON D.MRowID = G.MRowID
-        WHERE CONVERT(date, G.DocumentDate) <= CONVERT(date, @Date2)) X
-    GROUP BY ItemID
+    INSERT INTO #MaterialCost (ItemID, InvCost) SELECT ItemID, InvCost FROM dbo.MZ_ftMaterialCost(@Date2, @iData)
 END
 GO
 -- Standard cost (MZN): each product of the period's output (and each product with a bill of materials) costed from its bill:
@@ -462,7 +506,8 @@ BEGIN
     DROP TABLE #Report
 END
 GO
--- Finished products (MY05) and materials used (MY04): the period's stock receipts (II) and issues (IE) of a cost centre.
+-- Finished products (MY05) and materials used (MY04): the period's stock and production receipts (II) and issues (IE) of a
+-- cost centre.
 CREATE PROCEDURE MZ_spCostMove @SessionID nvarchar(50), @PeriodID nvarchar(7), @ItemID nvarchar(50), @iData tinyint, @TransID nvarchar(50)
 AS
 BEGIN
@@ -474,6 +519,12 @@ BEGIN
     WHERE G.TransID = @TransID AND G.iData = @iData AND ISNULL(D.JobID, '') <> '' AND D.ItemID LIKE ISNULL(@ItemID, '%')
         AND CONVERT(date, G.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
         AND G.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
+        AND I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID')
+    UNION ALL
+    SELECT L.BranchID, L.JobID, L.DocumentID, L.DocumentDate, L.ItemID, L.StoreID, L.InvQty, L.InvCost, L.CostAmt
+    FROM dbo.MZ_ftProductionLine(@Date1, @Date2, @iData) L INNER JOIN CF_tblItemList I ON I.ItemID = L.ItemID
+    WHERE L.TransID = @TransID AND ISNULL(L.JobID, '') <> '' AND L.ItemID LIKE ISNULL(@ItemID, '%')
+        AND L.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
         AND I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID')
 END
 GO

@@ -53,12 +53,12 @@ Public Class MZCostTests
         Common.JS_UserID = "ADMIN" : Common.JS_BranchID = "CN01" : Common.JS_IsAdmin = True
     End Sub
 
-    ''' <summary>The run of @_Form for the period of 15/12/2026 over every branch, as its Thực hiện button starts it.</summary>
-    Private Shared Function Run(ByVal _Form As MZ_frmCostRun) As DataTable
+    ''' <summary>The run of @_Form for the period of _Date (15/12/2026) over every branch, as its Thực hiện button starts it.</summary>
+    Private Shared Function Run(ByVal _Form As MZ_frmCostRun, Optional ByVal _Date As Date = #12/15/2026#) As DataTable
         Dim _Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
         _Form.CreateControl()
         Dim _Period As Object = GetType(MZ_frmCostRun).GetProperty("AP_PeriodDate1", _Flags).GetValue(_Form, Nothing)
-        _Period.Date1 = #12/15/2026# : _Period.Date2 = #12/15/2026#
+        _Period.Date1 = _Date : _Period.Date2 = _Date
         QCCheckingTests.Picked(_Form.RowID, "BranchID", "%")
         Return GetType(MZ_frmCostRun).GetMethod("RunSP", _Flags).Invoke(_Form, Nothing)
     End Function
@@ -87,5 +87,30 @@ Public Class MZCostTests
             Assert.Equal(2, _Missing.Rows.Count)
             Assert.Equal("SPA", _Missing.Rows(0)("ItemID"))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub MixedMethod_CostsAnOrdersFinishedGoodsFromItsIssuesLessReturns_AndMY05ListsThem()
+        ' VL-P bought at 50,000; the order LSX-P issued 4 (ME) and took 1 back (MI); 5 of TP-P received (PF) in cost centre XP.
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO IV_tblIEInventory (MRowID, DocumentID, DocumentDate, TransID, BranchID) VALUES ('P0', 'NK-P0', '2026-11-02', 'II', 'CN01'); " &
+            "INSERT INTO IV_tblIEInventoryDetail (RowID, MRowID, ItemID, InvQty, CostAmt) VALUES ('P0a', 'P0', 'VL-P', 10, 500000); " &
+            "INSERT INTO PM_tblProductionMExport (MRowID, DocumentID, DocumentDate, TransID, BranchID) VALUES ('P1', 'PX-P1', '2026-11-05', 'ME', 'CN01'); " &
+            "INSERT INTO PM_tblProductionMExportDetail (RowID, MRowID, PMMRowID, ItemID, InvQty) VALUES ('P1a', 'P1', 'LSX-P', 'VL-P', 4); " &
+            "INSERT INTO PM_tblProductionMImport (MRowID, DocumentID, DocumentDate, TransID, BranchID) VALUES ('P2', 'PN-P2', '2026-11-06', 'MI', 'CN01'); " &
+            "INSERT INTO PM_tblProductionMImportDetail (RowID, MRowID, PMMRowID, ItemID, InvQty) VALUES ('P2a', 'P2', 'LSX-P', 'VL-P', 1); " &
+            "INSERT INTO PM_tblProductionFinished (MRowID, DocumentID, DocumentDate, TransID, BranchID, JobID) VALUES ('P3', 'PF-P3', '2026-11-20', 'PF', 'CN01', 'XP'); " &
+            "INSERT INTO PM_tblProductionFinishedF (RowID, MRowID, PMMRowID, FItemID, InvQty) VALUES ('P3a', 'P3', 'LSX-P', 'TP-P', 5); " &
+            "INSERT INTO CF_tblItemGrpList (ItemGrpID, ItemGrpName) VALUES ('TP', 'TP'); INSERT INTO CF_tblItemList (ItemID, ItemName, ItemGrpID) VALUES ('TP-P', 'TP-P', 'TP')"))
+        Using _Form As New MZ_frmMixedMethod
+            Assert.Equal(0, Run(_Form, #11/15/2026#).Rows.Count)
+        End Using
+        ' The 3 used at 50,000 make the 5 received cost 150,000, 30,000 each.
+        Dim _PF As DataRow = Data.JS_fReturnDataTable("SELECT InvCost, CostAmt FROM PM_tblProductionFinishedF WHERE RowID = 'P3a'", False).Rows(0)
+        Assert.Equal(New Decimal() {30000D, 150000D}, New Decimal() {CDec(_PF("InvCost")), CDec(_PF("CostAmt"))})
+        Dim _Session As String = Funs.JS_NewID()
+        QCCheckingTests.Picked(_Session, "BranchID", "%") : QCCheckingTests.Picked(_Session, "ItemGrpID", "%")
+        Assert.True(Data.JS_fExecuteNonQuery("MZ_rptFinished", {"@SessionID", "@PeriodID", "@OutputName"}, {_Session, "2026/11", "MZT"}, True))
+        Dim _MY05 As DataRow = Data.JS_fReturnDataTable("SELECT * FROM [zMZT_MZ_tmpFinished]", False).Rows.Cast(Of DataRow).Single()
+        Assert.Equal("PF-P3 XP 150000", String.Format("{0} {1} {2:0}", _MY05("DocumentID"), _MY05("JobID"), _MY05("CostAmt")))
     End Sub
 End Class
