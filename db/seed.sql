@@ -7323,6 +7323,13 @@ SELECT M.ModuleID + '.' + M.MenuID, M.MenuID, M.MenuNameVN, M.ModuleID, M.Module
 FROM AP_tblMenuList M CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'CF.CFS') F
 WHERE M.MenuID IN ('AB', 'AU', 'APF', 'UY01', 'UY02', 'UY11', 'BSG', 'BSI', 'BSP', 'BSRR')
 GO
+-- The same layout for the department list (AD, printed through AP_clsDepartmentList), the audit log (ALG) and the
+-- numbering list (AN).
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'AP.' + M.MenuID, M.MenuID, M.MenuNameVN, 'AP', 'AP_List.frx', 1, F.FileSource, 0
+FROM AP_tblMenuList M CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'CF.CFS') F
+WHERE M.MenuID IN ('AD', 'ALG', 'AN')
+GO
 -- Grid layouts of 014's dialogs: trucks of a request, counts to book, exports to receive, lots, and the order pickers of
 -- the requests.
 INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
@@ -8013,6 +8020,53 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('OTM', 'VolCost', N'Giá vốn quy đổi', 100, 1, 0, 1, 'U', 160),
     ('OTM', 'CostAmt', N'Chi phí', 100, 1, 0, 1, 'B', 170),
     ('OTM', 'InvCost', N'Giá vốn', 100, 1, 0, 1, 'U', 180)
+GO
+-- The print layout of the stock reports (IV.2; ReportID as each report screen builds it: the menu, then one digit for
+-- each of its options in turn, n1 to n4 the highest, e.g. IVX11.<grouping><units>, IVX15.<kind><store><item><value>;
+-- the drill-downs IVC and IVD give IVX14 and IVX13 with the grouping of the report they start from) and of the
+-- instant stock dialog (021 AP_frmIVB, IVB), on the plain layout of the ledger reports, written to Report\IV\IV_List.frx.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'IV.' + R.ReportID, R.ReportID, R.ReportName, 'IV', 'IV_List.frx', 1, F.FileSource, 0
+FROM (SELECT V.MenuID + CASE WHEN V.n1 = 0 THEN '' ELSE '.' + CONVERT(nvarchar(1), D1.n) END
+        + CASE WHEN V.n2 = 0 THEN '' ELSE CONVERT(nvarchar(1), D2.n) END + CASE WHEN V.n3 = 0 THEN '' ELSE CONVERT(nvarchar(1), D3.n) END
+        + CASE WHEN V.n4 = 0 THEN '' ELSE CONVERT(nvarchar(1), D4.n) END AS ReportID, M.MenuNameVN AS ReportName
+    FROM (SELECT 'IRSP' AS MenuID, 0 AS n1, 0 AS n2, 0 AS n3, 0 AS n4 UNION ALL SELECT 'IRSV', 0, 0, 0, 0
+        UNION ALL SELECT 'IVX20', 0, 0, 0, 0 UNION ALL SELECT 'IVX11', 4, 4, 0, 0 UNION ALL SELECT 'IVX12', 4, 4, 0, 0
+        UNION ALL SELECT 'IVX17', 4, 4, 0, 0 UNION ALL SELECT 'IVX18', 4, 4, 0, 0 UNION ALL SELECT 'IVX19', 4, 4, 0, 0
+        UNION ALL SELECT 'IVX22', 4, 4, 0, 0 UNION ALL SELECT 'IVX31', 4, 4, 0, 0 UNION ALL SELECT 'IVX52', 4, 4, 0, 0
+        UNION ALL SELECT 'IVX54', 4, 4, 0, 0 UNION ALL SELECT 'IVX55', 4, 4, 0, 0 UNION ALL SELECT 'IVX82', 4, 4, 0, 0
+        UNION ALL SELECT 'IVX13', 4, 2, 0, 0 UNION ALL SELECT 'IVX14', 4, 2, 0, 0 UNION ALL SELECT 'IVX15', 4, 2, 2, 2
+        UNION ALL SELECT 'IVX16', 4, 0, 0, 0 UNION ALL SELECT 'IVX21', 2, 0, 0, 0 UNION ALL SELECT 'IVX23', 2, 0, 0, 0
+        UNION ALL SELECT 'IVX24', 2, 0, 0, 0 UNION ALL SELECT 'IVX25', 2, 0, 0, 0 UNION ALL SELECT 'IVX49', 3, 2, 0, 0
+        UNION ALL SELECT 'IVX51', 3, 4, 4, 0 UNION ALL SELECT 'IVX53', 3, 4, 4, 0 UNION ALL SELECT 'IVX81', 4, 4, 2, 0
+        UNION ALL SELECT 'IVX83', 4, 2, 2, 0) V
+        INNER JOIN AP_tblMenuList M ON M.MenuID = V.MenuID
+        INNER JOIN (SELECT 1 AS n UNION ALL SELECT 2 UNION ALL SELECT 3 UNION ALL SELECT 4) D1 ON D1.n <= V.n1 OR (V.n1 = 0 AND D1.n = 1)
+        INNER JOIN (SELECT 1 AS n UNION ALL SELECT 2 UNION ALL SELECT 3 UNION ALL SELECT 4) D2 ON D2.n <= V.n2 OR (V.n2 = 0 AND D2.n = 1)
+        INNER JOIN (SELECT 1 AS n UNION ALL SELECT 2 UNION ALL SELECT 3 UNION ALL SELECT 4) D3 ON D3.n <= V.n3 OR (V.n3 = 0 AND D3.n = 1)
+        INNER JOIN (SELECT 1 AS n UNION ALL SELECT 2 UNION ALL SELECT 3 UNION ALL SELECT 4) D4 ON D4.n <= V.n4 OR (V.n4 = 0 AND D4.n = 1)
+    UNION ALL SELECT 'IVB', N'Tồn kho tức thời') R
+    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
+GO
+-- The same for the sales reports (SI.2; the order status SIY52 by its option .1/.2, which the order's drill-down also
+-- gives, as it does for SIY53), the lists of the plans and packing lists (SMP, SP, SPI), and the order's and quotation's
+-- drill-downs (SOM ... SIL, SOBOM for its bill of materials), written to Report\SI\SI_List.frx.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'SI.' + R.ReportID, R.ReportID, R.ReportName, 'SI', 'SI_List.frx', 1, F.FileSource, 0
+FROM (SELECT M.MenuID + S.Suffix AS ReportID, M.MenuNameVN AS ReportName
+    FROM AP_tblMenuList M INNER JOIN (SELECT '' AS Suffix UNION ALL SELECT '.1' UNION ALL SELECT '.2') S
+        ON (S.Suffix = '' AND M.MenuID <> 'SIY52') OR (S.Suffix <> '' AND M.MenuID IN ('SIY52', 'SIY53'))
+    WHERE M.ModuleID = 'SI' AND (M.ParentID = 'SI.2' OR M.MenuID IN ('SMP', 'SP', 'SPI'))
+    UNION ALL SELECT CASE WHEN RunID = 'BOM' THEN 'SOBOM' ELSE RunID END, RunNameVN FROM AP_tblMenuContext
+    WHERE ModuleID = 'SI' AND MenuID = 'SO' AND RunID IN ('SOM', 'SME', 'SMF', 'SMO', 'SPO', 'SWS', 'SOC', 'SOR', 'SIL', 'BOM')) R
+    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
+GO
+-- The same for the retail reports (RM.2) and the retail screens' prints: the bills list (RMB), the VIP list (RMV), the
+-- barcodes (RMC), the offers (ROF) and the gifts (RGIF), written to Report\RM\RM_List.frx.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'RM.' + M.MenuID, M.MenuID, M.MenuNameVN, 'RM', 'RM_List.frx', 1, F.FileSource, 0
+FROM AP_tblMenuList M CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
+WHERE M.ModuleID = 'RM' AND (M.ParentID = 'RM.2' OR M.MenuID IN ('RMB', 'RMV', 'RMC', 'ROF', 'RGIF'))
 GO
 -- The print layouts that the 007 print screens name (ReportID), each on the plain layout of the ledger reports, listing the
 -- rows of its data sources (CYVOTOR, DT1-DT3 where the screen gives more queries), in the folder of its module:
