@@ -4568,6 +4568,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('PMJ', 'Amount', N'Số tiền', 100, 1, 0, 1, 'B', 40),
     ('PMJ', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 50),
     ('PMJ', 'InvUnit', N'Đơn giá', 100, 1, 0, 1, 'U', 60),
+    ('PMJ', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999),
     ('PMM', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 10),
     ('PMM', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 20),
     ('PMM', 'VolUMID', N'ĐVT quy đổi', 100, 1, 1, 0, NULL, 30),
@@ -4614,6 +4615,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('PNC', 'Amount', N'Số tiền', 100, 1, 0, 1, 'B', 30),
     ('PNC', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 40),
     ('PNC', 'InvUnit', N'Đơn giá', 100, 1, 0, 1, 'U', 50),
+    ('PNC', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999),
     ('PNE', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 10),
     ('PNE', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 20),
     ('PNE', 'FItemID', N'Thành phẩm', 100, 1, 0, 0, NULL, 30),
@@ -4748,6 +4750,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('POD', 'Date1', N'Từ ngày', 90, 1, 0, 2, NULL, 370),
     ('POD', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 380),
     ('POD', 'iLock', N'Khóa dòng', 100, 0, 1, 1, NULL, 390),
+    ('POD', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999),
     ('PP', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 10),
     ('PP', 'StampID', N'Đóng dấu', 100, 0, 1, 0, NULL, 20),
     ('PP', 'SOID', N'Số đơn hàng', 100, 1, 0, 0, NULL, 30),
@@ -4872,6 +4875,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('PRD', 'VolQty', N'SL quy đổi', 100, 1, 0, 1, 'Q', 130),
     ('PRD', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 140),
     ('PRD', 'IsFixedFactor', N'Hệ số cố định', 60, 0, 1, 4, NULL, 150),
+    ('PRD', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999),
     ('PRO', 'ObjectID', N'Mã đối tượng', 100, 1, 0, 5, NULL, 10),
     ('PT', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 10),
     ('PT', 'StampID', N'Đóng dấu', 100, 0, 1, 0, NULL, 20),
@@ -5883,6 +5887,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('SMPD', 'VolQtyOR', N'Vol Qty OR', 100, 1, 0, 1, 'Q', 230),
     ('SMPD', 'InvQtyRSum', N'Inv Qty RSum', 100, 1, 0, 1, 'Q', 240),
     ('SMPD', 'VolQtyRSum', N'Vol Qty RSum', 100, 1, 0, 1, 'Q', 250),
+    ('SMPD', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999),
     ('SMPMR', 'SODRowID', N'SODRowID', 100, 0, 1, 0, NULL, 10),
     ('SMPMR', 'MachineID', N'Máy', 100, 1, 0, 0, NULL, 20),
     ('SMPMR', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 30),
@@ -5995,6 +6000,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('SOD', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 350),
     ('SOD', 'iItem', N'Loại hàng', 100, 0, 1, 1, NULL, 360),
     ('SOD', 'iLock', N'Khóa dòng', 100, 0, 1, 1, NULL, 370),
+    ('SOD', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999),
     ('SOPAD', 'ItemID', N'Mã hàng', 100, 1, 0, 5, NULL, 10),
     ('SOPAD', 'StoreID', N'Kho', 100, 1, 0, 5, NULL, 20),
     ('SOPAD', 'VATID', N'Thuế GTGT', 100, 1, 0, 5, NULL, 30),
@@ -7598,7 +7604,8 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('FMRJ', 'InvQty', N'Số lượng', 80, 1, 0, 1, 'Q', 50),
     ('FMRJ', 'SpotID', N'Vị trí', 100, 1, 0, 5, NULL, 60),
     ('FMRJ', 'IsResulted', N'Đã làm', 60, 1, 0, 4, NULL, 70),
-    ('FMRJ', 'Remarks', N'Ghi chú', 200, 1, 0, 0, NULL, 80)
+    ('FMRJ', 'Remarks', N'Ghi chú', 200, 1, 0, 0, NULL, 80),
+    ('FMRJ', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999)
 GO
 -- The print layout of the FA and FM reports and prints (ReportID as each screen names it: the report menus, the document
 -- prints FN.1, FQ.1, FT.1, FMP.1/.2, FMR, FMH, and the FM list prints): one plain layout listing the rows of its data
@@ -7641,10 +7648,12 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('PMF', 'VolQty', N'SL quy đổi', 100, 1, 0, 1, 'Q', 180),
     ('PMF', 'ScrapPer', N'% phế phẩm', 100, 1, 0, 1, 'P', 190),
     ('PMF', 'Remarks', N'Ghi chú', 200, 1, 0, 0, NULL, 200),
+    ('PMF', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999),
     ('PMM', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 150),
     ('PMM', 'VolQty', N'SL quy đổi', 100, 1, 0, 1, 'Q', 160),
     ('PMM', 'LossPer', N'% hao hụt', 100, 1, 0, 1, 'P', 170),
     ('PMM', 'Remarks', N'Ghi chú', 200, 1, 0, 0, NULL, 180),
+    ('PMM', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999),
     ('PBF', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 140),
     ('PBF', 'VolQty', N'SL quy đổi', 100, 1, 0, 1, 'Q', 150),
     ('PNS', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 70)
@@ -7803,6 +7812,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('PPF', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 14),
     ('PPF', 'VolUMID', N'ĐVT quy đổi', 100, 1, 1, 0, NULL, 16),
     ('PPF', 'iItem', N'Loại hàng', 100, 0, 1, 1, NULL, 18),
+    ('PPF', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999),
     ('PNM', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 12),
     ('PNM', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 14),
     ('PNM', 'VolUMID', N'ĐVT quy đổi', 100, 1, 1, 0, NULL, 16),
@@ -7946,7 +7956,8 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('OMM', 'IsColor', N'Theo màu', 60, 0, 1, 4, NULL, 120),
     ('OMM', 'IsSize', N'Theo size', 60, 0, 1, 4, NULL, 130),
     ('OMM', 'Date1', N'Từ ngày', 90, 1, 0, 2, NULL, 140),
-    ('OMM', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 150)
+    ('OMM', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 150),
+    ('OMM', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999)
 GO
 -- Material plans' products (PBP) and materials (PBM): the item's name and units, and the stock used in the volume
 -- unit that the material plan screen keeps in step with its quantity (PM_frmProductionMaterial).
@@ -7955,7 +7966,8 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('PBP', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 114),
     ('PBP', 'VolUMID', N'ĐVT quy đổi', 100, 1, 1, 0, NULL, 116),
     ('PBP', 'VolQtyBA', N'SL QĐ tồn', 100, 0, 1, 1, 'Q', 145),
-    ('PBM', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 132)
+    ('PBM', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 132),
+    ('PBM', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999)
 GO
 -- Processed goods returned (OT): the products' and materials' grid layouts carry the VAT, cost and unit columns that
 -- the return's calculations write and read, as the receipt's (OFF, OFM) do.
