@@ -40,8 +40,9 @@ End Class
 
 ''' <summary>
 ''' 020_CyvotorHR's employee records against the SQL Server stand-in, through the screens' own handlers: an employee saved
-''' with the job of its fields' tabs, a salary decision saved and read back by its dialog, the HR reports'
-''' employees of the session with the decision in force, and pregnancies saved with their check-ups.
+''' with the job of its fields' tabs and edited, a department's branch handed to its employee, a salary decision saved and
+''' read back by its dialog, the HR reports' employees of the session with the decision in force, and pregnancies saved
+''' with their check-ups.
 ''' </summary>
 Public Class HREmployeeTests
     Implements IClassFixture(Of SqlServerFixture), IDisposable
@@ -76,18 +77,34 @@ Public Class HREmployeeTests
         Return Data.JS_fReturnDataTable(_SQL, False).Rows
     End Function
 
-    <Fact>
-    Public Sub EmployeeList_SavesTheEmployeeWithTheJobOfItsTabsAndRefusesAnEmptyName()
+    ''' <summary>The employee screen as the menu (HRE) opens it.</summary>
+    Private Shared Function Employees() As HR_frmEmployeeList
         Dim _Allow As New JS_MenuAllow("HRE")
         Assert.True(_Allow.Allow())
-        Using _Form As New HR_frmEmployeeList With {.MenuAllow = _Allow}
-            _Form.Show()
-            Press(_Form, "Me_Activated")
-            Press(_Form, "JS_ActionBarEmp_AddClick")
-            Ctl(_Form, "txtEmployeeID").Text = "NV01"
-            Ctl(_Form, "txtEmployeeName").Text = "Nguyễn Văn An"
-            CType(Ctl(_Form, "cmbDepartmentID"), JS_ComboEx).Text = "D01"
-            CType(Ctl(_Form, "cmbJobTitleID"), JS_ComboEx).Text = "NV"
+        Dim _Form As New HR_frmEmployeeList With {.MenuAllow = _Allow}
+        _Form.Show()
+        Press(_Form, "Me_Activated")
+        Return _Form
+    End Function
+
+    ''' <summary>An employee added on the screen in department _Dept as an NV, and saved.</summary>
+    Private Shared Sub AddEmployee(ByVal _Form As HR_frmEmployeeList, ByVal _ID As String, ByVal _Name As String, ByVal _Dept As String)
+        Press(_Form, "JS_ActionBarEmp_AddClick")
+        Ctl(_Form, "txtEmployeeID").Text = _ID
+        Ctl(_Form, "txtEmployeeName").Text = _Name
+        CType(Ctl(_Form, "cmbDepartmentID"), JS_ComboEx).Text = _Dept
+        CType(Ctl(_Form, "cmbJobTitleID"), JS_ComboEx).Text = "NV"
+        Press(_Form, "JS_ActionBarEmp_SaveClick")
+    End Sub
+
+    <Fact>
+    Public Sub EmployeeList_SavesTheEmployeeWithTheJobOfItsTabsAndRefusesAnEmptyName()
+        Using _Form As HR_frmEmployeeList = Employees()
+            AddEmployee(_Form, "NV01", "Nguyễn Văn An", "D01")
+            Assert.Equal(CByte(1), _Form.Status)
+            ' Edited in the session it was added in, the employee keeps its job row.
+            Press(_Form, "JS_ActionBarEmp_EditClick")
+            Ctl(_Form, "txtEmployeeName").Text = "Nguyễn Văn Anh"
             Press(_Form, "JS_ActionBarEmp_SaveClick")
             Assert.Equal(CByte(1), _Form.Status)
 
@@ -101,6 +118,27 @@ Public Class HREmployeeTests
                                                 "INNER JOIN HR_tblEmployeeJob J ON J.RowID = E.JobRowID WHERE E.EmployeeID LIKE 'NV%'")
         Assert.Equal(1, _Saved.Count)
         Assert.Equal({"NV01", "CN01", "D01", "NV"}, _Saved(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
+        Assert.Equal(1, CInt(Rows("SELECT COUNT(*) FROM HR_tblEmployeeJob J INNER JOIN HR_tblEmployeeList E ON E.EmpRowID = J.EmpRowID " &
+                                  "WHERE E.EmployeeID = 'NV01'")(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub Department_AddedOnItsScreenIsInTheSignedInBranchSoItsEmployeeIsInTheBranchsReport()
+        Using _Dept As New Cyvotor.AP.AP_frmDepartmentList With {.MenuAllow = New JS_MenuAllow("AD")}
+            _Dept.Show()
+            Application.DoEvents()
+            Press(_Dept, "JS_ActionBar1_AddClick")
+            Ctl(_Dept, "txtDepartmentID").Text = "D02"
+            Ctl(_Dept, "txtDepartmentName").Text = "Kinh doanh"
+            Press(_Dept, "JS_ActionBar1_SaveClick")
+        End Using
+        Using _Form As HR_frmEmployeeList = Employees()
+            AddEmployee(_Form, "KD01", "Trần Bình", "D02")
+        End Using
+        ' The employee list (RE1) of the branch and department the session holds.
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblSessionList (SessionID, CFID, CodeID) VALUES ('DS', 'BranchID', 'CN01'), ('DS', 'DepartmentID', 'D02')"))
+        Assert.True(Data.JS_fExecuteNonQuery("HR_rptEmployeeList", {"@SessionID", "@Date2", "@OutputName"}, {"DS", Today, "D"}, True))
+        Assert.Equal({"KD01"}, Rows("SELECT EmployeeID FROM [zD_HR_tmpEmployeeList]").Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
     End Sub
 
     <Fact>

@@ -278,6 +278,8 @@ Partial Public Class HR_frmEmployeeList
                 .ExecuteNonQuery()
             End With
             tran.Commit()
+            ' The list row keeps its job row, so a later edit of an employee added here updates it.
+            CType(bds.Current, DataRowView)("JobRowID") = _JobRowID
             bds.EndEdit()
             Save = True
         Catch ex As Exception

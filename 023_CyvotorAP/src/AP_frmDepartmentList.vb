@@ -84,6 +84,8 @@ Public Class AP_frmDepartmentList
         _Dept.DataList.Rows.Add()
         _Dept.BindSource.Position = _Dept.DataList.Rows.Count - 1
         JS_ActionBar1.Status = 2
+        ' A new department starts in the signed-in branch, which its employees then take.
+        cmbBranchID.Text = Common.JS_BranchID
         chkIsLocked.Checked = False
         txtDepartmentID.Focus()
     End Sub
