@@ -37,15 +37,14 @@ Public Class HITests
 
     ''' <summary>Two employees of branch CN01 in department _Prefix & "D" with their jobs and approved salary
     ''' decisions (insurance salaries _Insur1 and 8,000,000, both paying SI, JL and PIT, the second HI by flag
-    ''' _iHI2) and, for the first, a dependent from 2026/12; the insurance salaries are capped at 36,000,000.</summary>
+    ''' _iHI2) and, for the first, a dependent from 2026/12; the HR setup is the new database's.</summary>
     Private Shared Sub Employees(ByVal _Prefix As String, ByVal _Insur1 As Decimal, ByVal _iHI2 As Integer)
         Assert.True(Data.JS_fExecuteNonQuery(String.Format("INSERT INTO AP_tblDepartmentList (DepartmentID, DepartmentName, BranchID) VALUES ('{0}D', N'P', 'CN01'); " &
             "INSERT INTO HR_tblEmployeeList (EmpRowID, JobRowID, EmployeeID, EmployeeName) VALUES ('{0}1', '{0}J1', '{0}01', N'An'), ('{0}2', '{0}J2', '{0}02', N'Bình'); " &
             "INSERT INTO HR_tblEmployeeJob (RowID, EmpRowID, BranchID, DepartmentID, BeginDate) VALUES ('{0}J1', '{0}1', 'CN01', '{0}D', '2026-01-01'), ('{0}J2', '{0}2', 'CN01', '{0}D', '2026-01-01'); " &
             "INSERT INTO HR_tblEmployeeSalary (RowID, EmpRowID, EffectDate, DayStd, InsurSalary, BasicSalary, SalaryRate, iInsurSocial, iInsurHealth, iInsurJobless, iPIT, iApp) VALUES " &
             "('{0}S1', '{0}1', '2026-01-01', 26, {1}, 20000000, 100, 1, 1, 1, 1, 2), ('{0}S2', '{0}2', '2026-01-01', 26, 8000000, 12000000, 100, 1, {2}, 1, 1, 2); " &
-            "INSERT INTO HR_tblEmployeeFamily (RowID, EmpRowID, RefName, IsDependent, PeriodID1) VALUES ('{0}F', '{0}1', N'Con', 1, '2026/12'); " &
-            "UPDATE HR_tblSetup SET MaxSalarySI=36000000, MaxSalaryHI=36000000, MaxSalaryJL=36000000", _Prefix, _Insur1, _iHI2)))
+            "INSERT INTO HR_tblEmployeeFamily (RowID, EmpRowID, RefName, IsDependent, PeriodID1) VALUES ('{0}F', '{0}1', N'Con', 1, '2026/12')", _Prefix, _Insur1, _iHI2)))
     End Sub
 
     ''' <summary>Opens a calculation screen of the menu for the period 2026/12 and runs its calculation for branch
@@ -71,8 +70,8 @@ Public Class HITests
     Public Sub InsuranceCalc_TakesEachShareOfTheInsuranceSalaryInForceAtTheSetupsRates()
         Employees("IC", 10000000D, 1)
         Calculate(Of HI_frmInsuranceCalc)("IZ01", "IC", True)
-        ' 8% and 17.5% social, 1.5% and 3% health, 1% and 1% jobless insurance of 10,000,000 and 8,000,000 for the standard 26 days.
-        Assert.Equal("IC1,26,800000,1750000,150000,300000,100000,100000;IC2,26,640000,1400000,120000,240000,80000,80000",
+        ' 8% and 18% social, 1.5% and 3% health, 1% and 1% jobless insurance of 10,000,000 and 8,000,000 for the standard 26 days.
+        Assert.Equal("IC1,26,800000,1800000,150000,300000,100000,100000;IC2,26,640000,1440000,120000,240000,80000,80000",
                      Rows("SELECT EmpRowID, WorkDay, SIAmtEmp, SIAmtCom, HIAmtEmp, HIAmtCom, JLAmtEmp, JLAmtCom FROM HI_tblInsuranceDetail WHERE EmpRowID LIKE 'IC%' ORDER BY EmpRowID"))
     End Sub
 
@@ -82,12 +81,13 @@ Public Class HITests
         Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO HT_tblTimeSheet (MRowID, PeriodID, BranchID) VALUES ('IRT', '2026/12', 'CN01'); " &
             "INSERT INTO HT_tblTimeSheetDetail (RowID, MRowID, EmpRowID, WorkDay) VALUES ('IRT1', 'IRT', 'IR1', 20), ('IRT2', 'IRT', 'IR2', 20)"))
         Calculate(Of HI_frmInsuranceCalc)("IZ01", "IR")
-        ' The first is capped at 36,000,000; the second's health insurance (flag 2) is all the company's: 4.5% of 8,000,000.
-        Assert.Equal("IR1,20,36000000,2880000,1620000;IR2,20,8000000,640000,360000",
-                     Rows("SELECT EmpRowID, WorkDay, SalaryCalcSI, SIAmtEmp, HIAmtEmp + HIAmtCom FROM HI_tblInsuranceDetail WHERE EmpRowID LIKE 'IR%' ORDER BY EmpRowID"))
+        ' The first's social and health insurance are capped at 23,000,000, its jobless at 62,000,000; the second's health
+        ' insurance (flag 2) is all the company's: 4.5% of 8,000,000.
+        Assert.Equal("IR1,20,23000000,50000000,1840000,1035000;IR2,20,8000000,8000000,640000,360000",
+                     Rows("SELECT EmpRowID, WorkDay, SalaryCalcSI, SalaryCalcJL, SIAmtEmp, HIAmtEmp + HIAmtCom FROM HI_tblInsuranceDetail WHERE EmpRowID LIKE 'IR%' ORDER BY EmpRowID"))
         Assert.True(Data.JS_fExecuteNonQuery("UPDATE HT_tblTimeSheetDetail SET WorkDay = 10 WHERE RowID = 'IRT2'"))
         Calculate(Of HI_frmInsuranceCalc)("IZ01", "IR")
-        ' 10 days are under the setup's minimum of 14: nothing is due.
+        ' 10 days are under the setup's minimum of 11: nothing is due.
         Assert.Equal("0,0,0", Rows("SELECT SIAmtEmp + SIAmtCom, HIAmtEmp + HIAmtCom, JLAmtEmp + JLAmtCom FROM HI_tblInsuranceDetail WHERE EmpRowID = 'IR2'"))
     End Sub
 
