@@ -5,7 +5,8 @@ Imports Xunit
 
 ''' <summary>
 ''' 023_CyvotorAP's screens as the menu opens them, against the SQL Server stand-in: the HRM setup [ARS], the branch
-''' list kept by its buttons, the rights copied to another user and the approvers of a document type.
+''' list kept by its buttons, the rights copied to another user, the approvers of a document type and a layout's description
+''' changed in the report manager [RPT].
 ''' </summary>
 Public Class APTests
     Implements IClassFixture(Of SqlServerFixture), IDisposable
@@ -132,5 +133,25 @@ Public Class APTests
         Assert.Equal(1, _List.DataList.Rows.Count)
         Assert.Equal("Quản trị hệ thống", _List.DataList.Rows(0)("UserName"))
         Assert.Equal(7000000D, CDec(_List.DataList.Rows(0)("MaxAmount")))
+    End Sub
+
+    <Fact>
+    Public Sub ReportManager_SavesAnEditedDescriptionWithoutANewFileAndKeepsTheLayoutsFile()
+        Dim _RowID, _File As String
+        Using _Form As New AP_frmReportManager With {.MenuAllow = New JS_MenuAllow("RPT")}
+            _Form.Show()
+            Application.DoEvents()
+            _RowID = CType(Member(_Form, "txtRowID"), JS_TextBox).Text
+            _File = CType(Member(_Form, "txtReportFile"), JS_TextBox).Text
+            Press(_Form, "JS_ActionBar1_EditClick")
+            CType(Member(_Form, "txtRemarks"), JS_TextBox).Text = "Mẫu in danh sách"
+            Press(_Form, "JS_ActionBar1_SaveClick")
+            Assert.Equal(CByte(1), _Form.Status)
+        End Using
+        Dim _Saved As DataRow = Data.JS_fReturnDataTable("SELECT Remarks, ReportFile, FileSource FROM AP_tblFastReportList WHERE RowID=@RowID",
+                                                         {"@RowID"}, {_RowID}, False).Rows(0)
+        Assert.Equal("Mẫu in danh sách", _Saved("Remarks"))
+        Assert.Equal(_File, _Saved("ReportFile"))
+        Assert.False(IsDBNull(_Saved("FileSource")))
     End Sub
 End Class

@@ -173,9 +173,9 @@ Public Class AP_frmReportManager
                 .Parameters.AddWithValue("@ReportName", txtReportName.Text)
                 .Parameters.AddWithValue("@FolderName", _FolderName)
                 .Parameters.AddWithValue("@CZID", txtCZID.Text)
-                ' _ReportFile holds only the file name picked in btnBrowse_Click, e.g.
-                ' "Sales.frx". It stays unset until a file is browsed.
-                .Parameters.AddWithValue("@ReportFile", _ReportFile)
+                ' The file's name without its folder, e.g. "Sales.frx": the browsed file's, or the
+                ' name the row already holds when no file was browsed.
+                .Parameters.AddWithValue("@ReportFile", IO.Path.GetFileName(txtReportFile.Text))
                 .Parameters.AddWithValue("@IsSource", chkIsSource.Checked)
                 ' IIf returns Object, so SqlBinary.Null reaches the parameter as a database null
                 ' rather than an empty array.
