@@ -391,8 +391,12 @@ Public Class JS_GridX
         Me.RowHeadersWidthSizeMode = DataGridViewRowHeadersWidthSizeMode.EnableResizing
 
         Dim parent As Control = Me.Parent
+        Dim _Index As Integer = parent.Controls.GetChildIndex(Me)
         parent.Controls.Remove(Me)
         parent.Controls.Add(pnl)
+        ' The panel takes the grid's place among its siblings, so it docks where the grid did and no
+        ' bar of the form covers it.
+        parent.Controls.SetChildIndex(pnl, _Index)
         ' This grid is added before the two bars, so docking places the top and bottom panels
         ' first and the filled grid takes the space left between them.
         pnl.Controls.Add(Me)
