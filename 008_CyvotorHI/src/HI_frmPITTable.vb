@@ -176,6 +176,8 @@ Public Class HI_frmPITTable
     Private Sub JS_ActionBar1_StatusChanged(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.StatusChanged
         dgvList.Enabled = Me.CloseButton
         JS_GridBar1.Enabled = Not Me.CloseButton
+        ' The brackets take new lines while adding or editing, the first one too.
+        dgvDetail.AllowUserToAddRows = Not Me.CloseButton
         If Me.Status = 3 Then txtPITID.Enabled = False
     End Sub
 End Class
