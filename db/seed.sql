@@ -1266,6 +1266,8 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('CFI', 'IsLocked', N'Khóa', 60, 1, 0, 4, NULL, 480),
     ('CFI', 'CreatorID', N'Người tạo', 100, 1, 1, 0, NULL, 490),
     ('CFI', 'CreatedDate', N'Ngày tạo', 90, 0, 1, 2, NULL, 500),
+    ('ItemID', 'ItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 10),
+    ('ItemID', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 20),
     ('CFIG', 'ItemGrpID', N'Nhóm hàng', 100, 1, 0, 0, NULL, 10),
     ('CFIG', 'ItemGrpName', N'Tên nhóm hàng', 200, 1, 1, 0, NULL, 20),
     ('CFIG', 'ParentID', N'Thuộc nhóm', 100, 1, 0, 0, NULL, 30),
