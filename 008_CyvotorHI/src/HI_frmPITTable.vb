@@ -83,6 +83,8 @@ Public Class HI_frmPITTable
         JS_ActionBar1.Status = 2
         chkIsLocked.Checked = False
         LoadDetail("")
+        ' A new table starts with one bracket; the bar's Tách dòng copies it into the next ones.
+        _dtD.Rows.Add(Funs.JS_NewID(), 0, 0, 0)
         txtPITID.Focus()
     End Sub
 
@@ -176,8 +178,6 @@ Public Class HI_frmPITTable
     Private Sub JS_ActionBar1_StatusChanged(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.StatusChanged
         dgvList.Enabled = Me.CloseButton
         JS_GridBar1.Enabled = Not Me.CloseButton
-        ' The brackets take new lines while adding or editing, the first one too.
-        dgvDetail.AllowUserToAddRows = Not Me.CloseButton
         If Me.Status = 3 Then txtPITID.Enabled = False
     End Sub
 End Class
