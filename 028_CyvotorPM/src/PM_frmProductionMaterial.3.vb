@@ -357,6 +357,9 @@ Finish:
             QtyCalcP("InvQtyRS", i)
             Me._IsCalculating = False
         Next
+        ' The current cell's editor, opened when the calculation bound the lines, takes the calculated value, so leaving
+        ' the cell does not write the value read before the calculation back.
+        dgvP.RefreshEdit()
         dgvP.Summary()
 Finish:
         JS_ActionBar1.Wait(False)

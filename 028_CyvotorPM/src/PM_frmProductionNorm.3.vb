@@ -345,7 +345,7 @@ Partial Public Class PM_frmProductionNorm
         If bds.Current Is Nothing Then Exit Sub
         Dim _From As DataRow = CType(bds.Current, DataRowView).Row
         Dim _New As DataRow = _dtList.NewRow
-        For Each _Name As String In New String() {"FItemID", "ItemName", "InvUMID", "VolUMID", "IsFGood", "IsColor", "IsSize"}
+        For Each _Name As String In New String() {"FItemID", "ItemName", "InvUMID", "VolUMID", "Factor1", "Factor2", "IsFGood", "IsColor", "IsSize"}
             If _dtList.Columns.Contains(_Name) Then _New(_Name) = _From(_Name)
         Next
         _dtList.Rows.Add(_New)
