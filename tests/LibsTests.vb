@@ -69,6 +69,19 @@ Public Class LibsTests
         Assert.Equal(DialogResult.OK, Funs.JS_fMsgBox("Thông báo", MsgBoxStyle.OkOnly, JS_MsgImage.Information, JS_MsgButton.OKOnly))
     End Sub
     <Fact>
+    Public Sub ListSearch_FindsByTheColumnTypedUnder()
+        Using _Form As New Form, _List As New JS_GridX
+            _Form.Controls.Add(_List)
+            _List.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "MRowID", .DataPropertyName = "MRowID", .Visible = False})
+            _List.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "DocumentID", .DataPropertyName = "DocumentID"})
+            _List.CreatePanel()
+            _List.SQLNoRow = "(G.DocumentID='')" : _List.SQLException = "(G.TransID='PV')"
+            _List.Find(New JS_SearchBarValue("DocumentID", "PV"))
+            Assert.Equal(" WHERE (DocumentID LIKE N'%PV%') AND (G.TransID='PV')", _List.SQLWhere)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub GridExport_WritesAWorkbookThroughExcel()
         Dim _Grid As New JS_Grid With {.Name = "dgvExport"}
         _Grid.Columns.Add("ItemID", "Mã hàng")
