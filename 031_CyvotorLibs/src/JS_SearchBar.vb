@@ -52,8 +52,6 @@ Public Class JS_SearchBar
         AllowUserToDeleteRows = False
         RowHeadersVisible = True
         EnterMode = EnterModeValue.Selected
-        ' Its columns keep the master's names, which its unbound columns' empty fields would replace.
-        AutoColumnsName = False
     End Sub
 
     <Browsable(False)> _
