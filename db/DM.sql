@@ -44,7 +44,7 @@ GO
 CREATE PROCEDURE DM_spDebtBalList_Load @TransID nvarchar(50), @BranchID nvarchar(50), @ObjectID nvarchar(50), @DebtAcctID nvarchar(50),
     @CBDate datetime, @iData tinyint
 AS
-    SELECT L.DebtID, L.DocumentID, L.DocumentDate, L.DueDate, L.DebtAcctID, L.OrglID, ABS(L.OrglAmt) AS OrglAmt, ABS(L.BaseAmt) AS BaseAmt,
+    SELECT L.DebtID, L.DocumentID, L.DocumentDate, L.DueDate, L.DebtAcctID, L.OrglID, L.OrglRate, ABS(L.OrglAmt) AS OrglAmt, ABS(L.BaseAmt) AS BaseAmt,
         ABS(B.OrglBal) AS OrglBal, ABS(B.BaseBal) AS BaseBal, L.MemoVN
     FROM DM_tblDebtList L INNER JOIN (
         SELECT D.DebtID, SUM(D.OrglDebit - D.OrglCredit) AS OrglBal, SUM(D.Debit - D.Credit) AS BaseBal
@@ -379,14 +379,13 @@ BEGIN
     WHERE O.OpenBal <> 0 OR D.MRowID IS NOT NULL
     ORDER BY O.ObjectID, D.DocumentDate, D.DocumentID, D.RowKey
     EXEC GJ_spReportOut @OutputName, @Name
-    DROP TABLE #R
     SELECT O.ObjectID, C.ObjectName, O.OpenBal, ISNULL(SUM(D.Debit), 0) AS Debit, ISNULL(SUM(D.Credit), 0) AS Credit,
         O.OpenBal + ISNULL(SUM(D.Debit - D.Credit), 0) AS CloseBal
-    INTO #R FROM #O O LEFT JOIN #D D ON D.ObjectID = O.ObjectID LEFT JOIN CF_tblObjectList C ON C.ObjectID = O.ObjectID
+    INTO #R1 FROM #O O LEFT JOIN #D D ON D.ObjectID = O.ObjectID LEFT JOIN CF_tblObjectList C ON C.ObjectID = O.ObjectID
     GROUP BY O.ObjectID, C.ObjectName, O.OpenBal
     ORDER BY O.ObjectID
     SET @Name = @Name + N'1'
-    EXEC GJ_spReportOut @OutputName, @Name
+    EXEC GJ_spReportOut @OutputName, @Name, '#R1'
 END
 GO
 CREATE PROCEDURE DM_rptObjectLedgerO @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50), @iData tinyint,

@@ -1,6 +1,7 @@
 -- HR: the payroll and personnel setup that Libs JS_HRSetup loads at start (HR programs read it through HR_spSetup_Get),
 -- the employees with their jobs, salaries, family, degrees, contracts and cards, allowances and pregnancies (020).
 
+-- A new setup row holds the values Libs JS_HRSetup starts with.
 CREATE TABLE HR_tblSetup (
     IsActive bit NOT NULL DEFAULT 1,
     WorkHour decimal(28, 4) NOT NULL DEFAULT 8,
@@ -8,19 +9,19 @@ CREATE TABLE HR_tblSetup (
     DecHour tinyint NOT NULL DEFAULT 2,
     DecDay tinyint NOT NULL DEFAULT 2,
     iDayOff tinyint NOT NULL DEFAULT 0,
-    MinInsurDay decimal(28, 4) NOT NULL DEFAULT 14,
-    MinSalarySI decimal(28, 4) NOT NULL DEFAULT 0,
-    MaxSalarySI decimal(28, 4) NOT NULL DEFAULT 0,
+    MinInsurDay decimal(28, 4) NOT NULL DEFAULT 11,
+    MinSalarySI decimal(28, 4) NOT NULL DEFAULT 1150000,
+    MaxSalarySI decimal(28, 4) NOT NULL DEFAULT 23000000,
     InsurSocialE decimal(28, 4) NOT NULL DEFAULT 8,
-    InsurSocialC decimal(28, 4) NOT NULL DEFAULT 17.5,
-    MaxSalaryHI decimal(28, 4) NOT NULL DEFAULT 0,
+    InsurSocialC decimal(28, 4) NOT NULL DEFAULT 18,
+    MaxSalaryHI decimal(28, 4) NOT NULL DEFAULT 23000000,
     InsurHealthE decimal(28, 4) NOT NULL DEFAULT 1.5,
     InsurHealthC decimal(28, 4) NOT NULL DEFAULT 3,
-    MaxSalaryJL decimal(28, 4) NOT NULL DEFAULT 0,
+    MaxSalaryJL decimal(28, 4) NOT NULL DEFAULT 62000000,
     InsurJoblessE decimal(28, 4) NOT NULL DEFAULT 1,
     InsurJoblessC decimal(28, 4) NOT NULL DEFAULT 1,
     iUF tinyint NOT NULL DEFAULT 0,
-    MaxSalaryUF decimal(28, 4) NOT NULL DEFAULT 0,
+    MaxSalaryUF decimal(28, 4) NOT NULL DEFAULT 11500000,
     RatioUFE decimal(28, 4) NOT NULL DEFAULT 1,
     RatioUFC decimal(28, 4) NOT NULL DEFAULT 2,
     AmtUFE decimal(28, 4) NOT NULL DEFAULT 0,
@@ -1022,13 +1023,13 @@ GO
 -- departments the screen saved under @SessionID (and its job titles, where it saved some) and hands it to
 -- HR_spReportOut, which keeps it as the workstation's scratch table z<OutputName><TempName>. HP's reports use it too.
 ------------------------------------------------------------------------------------------------------------------------
-CREATE PROCEDURE HR_spReportOut @OutputName nvarchar(100), @TempName nvarchar(100)
+CREATE PROCEDURE HR_spReportOut @OutputName nvarchar(100), @TempName nvarchar(100), @Source nvarchar(50) = '#rpt'
 AS
 BEGIN
     DECLARE @Name nvarchar(300)
     SET @Name = 'z' + @OutputName + @TempName
     IF OBJECT_ID(@Name) IS NOT NULL EXEC ('DROP TABLE [' + @Name + ']')
-    EXEC ('SELECT * INTO [' + @Name + '] FROM #rpt')
+    EXEC ('SELECT * INTO [' + @Name + '] FROM ' + @Source)
 END
 GO
 -- The employees whose job at the end of @PeriodID (NULL: today) is in the session's branches, departments and job titles.

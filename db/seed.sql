@@ -1266,6 +1266,8 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('CFI', 'IsLocked', N'Khóa', 60, 1, 0, 4, NULL, 480),
     ('CFI', 'CreatorID', N'Người tạo', 100, 1, 1, 0, NULL, 490),
     ('CFI', 'CreatedDate', N'Ngày tạo', 90, 0, 1, 2, NULL, 500),
+    ('ItemID', 'ItemID', N'Mã hàng', 100, 1, 1, 0, NULL, 10),
+    ('ItemID', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 20),
     ('CFIG', 'ItemGrpID', N'Nhóm hàng', 100, 1, 0, 0, NULL, 10),
     ('CFIG', 'ItemGrpName', N'Tên nhóm hàng', 200, 1, 1, 0, NULL, 20),
     ('CFIG', 'ParentID', N'Thuộc nhóm', 100, 1, 0, 0, NULL, 30),
@@ -4568,6 +4570,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('PMJ', 'Amount', N'Số tiền', 100, 1, 0, 1, 'B', 40),
     ('PMJ', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 50),
     ('PMJ', 'InvUnit', N'Đơn giá', 100, 1, 0, 1, 'U', 60),
+    ('PMJ', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999),
     ('PMM', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 10),
     ('PMM', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 20),
     ('PMM', 'VolUMID', N'ĐVT quy đổi', 100, 1, 1, 0, NULL, 30),
@@ -4614,6 +4617,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('PNC', 'Amount', N'Số tiền', 100, 1, 0, 1, 'B', 30),
     ('PNC', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 40),
     ('PNC', 'InvUnit', N'Đơn giá', 100, 1, 0, 1, 'U', 50),
+    ('PNC', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999),
     ('PNE', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 10),
     ('PNE', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 20),
     ('PNE', 'FItemID', N'Thành phẩm', 100, 1, 0, 0, NULL, 30),
@@ -4748,6 +4752,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('POD', 'Date1', N'Từ ngày', 90, 1, 0, 2, NULL, 370),
     ('POD', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 380),
     ('POD', 'iLock', N'Khóa dòng', 100, 0, 1, 1, NULL, 390),
+    ('POD', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999),
     ('PP', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 10),
     ('PP', 'StampID', N'Đóng dấu', 100, 0, 1, 0, NULL, 20),
     ('PP', 'SOID', N'Số đơn hàng', 100, 1, 0, 0, NULL, 30),
@@ -4872,6 +4877,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('PRD', 'VolQty', N'SL quy đổi', 100, 1, 0, 1, 'Q', 130),
     ('PRD', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 140),
     ('PRD', 'IsFixedFactor', N'Hệ số cố định', 60, 0, 1, 4, NULL, 150),
+    ('PRD', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999),
     ('PRO', 'ObjectID', N'Mã đối tượng', 100, 1, 0, 5, NULL, 10),
     ('PT', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 10),
     ('PT', 'StampID', N'Đóng dấu', 100, 0, 1, 0, NULL, 20),
@@ -5883,6 +5889,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('SMPD', 'VolQtyOR', N'Vol Qty OR', 100, 1, 0, 1, 'Q', 230),
     ('SMPD', 'InvQtyRSum', N'Inv Qty RSum', 100, 1, 0, 1, 'Q', 240),
     ('SMPD', 'VolQtyRSum', N'Vol Qty RSum', 100, 1, 0, 1, 'Q', 250),
+    ('SMPD', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999),
     ('SMPMR', 'SODRowID', N'SODRowID', 100, 0, 1, 0, NULL, 10),
     ('SMPMR', 'MachineID', N'Máy', 100, 1, 0, 0, NULL, 20),
     ('SMPMR', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 30),
@@ -5995,6 +6002,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('SOD', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 350),
     ('SOD', 'iItem', N'Loại hàng', 100, 0, 1, 1, NULL, 360),
     ('SOD', 'iLock', N'Khóa dòng', 100, 0, 1, 1, NULL, 370),
+    ('SOD', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999),
     ('SOPAD', 'ItemID', N'Mã hàng', 100, 1, 0, 5, NULL, 10),
     ('SOPAD', 'StoreID', N'Kho', 100, 1, 0, 5, NULL, 20),
     ('SOPAD', 'VATID', N'Thuế GTGT', 100, 1, 0, 5, NULL, 30),
@@ -7323,6 +7331,13 @@ SELECT M.ModuleID + '.' + M.MenuID, M.MenuID, M.MenuNameVN, M.ModuleID, M.Module
 FROM AP_tblMenuList M CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'CF.CFS') F
 WHERE M.MenuID IN ('AB', 'AU', 'APF', 'UY01', 'UY02', 'UY11', 'BSG', 'BSI', 'BSP', 'BSRR')
 GO
+-- The same layout for the department list (AD, printed through AP_clsDepartmentList), the audit log (ALG) and the
+-- numbering list (AN).
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'AP.' + M.MenuID, M.MenuID, M.MenuNameVN, 'AP', 'AP_List.frx', 1, F.FileSource, 0
+FROM AP_tblMenuList M CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'CF.CFS') F
+WHERE M.MenuID IN ('AD', 'ALG', 'AN')
+GO
 -- Grid layouts of 014's dialogs: trucks of a request, counts to book, exports to receive, lots, and the order pickers of
 -- the requests.
 INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
@@ -7598,7 +7613,8 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('FMRJ', 'InvQty', N'Số lượng', 80, 1, 0, 1, 'Q', 50),
     ('FMRJ', 'SpotID', N'Vị trí', 100, 1, 0, 5, NULL, 60),
     ('FMRJ', 'IsResulted', N'Đã làm', 60, 1, 0, 4, NULL, 70),
-    ('FMRJ', 'Remarks', N'Ghi chú', 200, 1, 0, 0, NULL, 80)
+    ('FMRJ', 'Remarks', N'Ghi chú', 200, 1, 0, 0, NULL, 80),
+    ('FMRJ', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999)
 GO
 -- The print layout of the FA and FM reports and prints (ReportID as each screen names it: the report menus, the document
 -- prints FN.1, FQ.1, FT.1, FMP.1/.2, FMR, FMH, and the FM list prints): one plain layout listing the rows of its data
@@ -7635,16 +7651,44 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('ROFS', 'VIPAddress', N'Địa chỉ', 200, 1, 1, 0, NULL, 40),
     ('ROFS', 'IsOffered', N'Đã tặng', 60, 1, 1, 4, NULL, 50)
 GO
+-- The production, costing, processing, QC and gate reports and the processing documents' prints in the same plain layout
+-- (ReportID as each screen names it: the report menu, with ".n" for its print option n; the 007 print screens of OQ, OM,
+-- OE, OI, OR, OF, OT and OC), written to Report\<module>\<module>_List.frx.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT M.ModuleID + '.' + V.MenuID + CASE WHEN N.n = 0 THEN '' ELSE '.' + CONVERT(nvarchar(2), N.n) END,
+    V.MenuID + CASE WHEN N.n = 0 THEN '' ELSE '.' + CONVERT(nvarchar(2), N.n) END, M.MenuNameVN, M.ModuleID, M.ModuleID + '_List.frx', 1,
+    F.FileSource, 0
+FROM (SELECT MenuID, 0 AS nOpt FROM AP_tblMenuList WHERE MenuID IN ('PMY11', 'PMY12', 'PMY13', 'PMY14', 'PMY15', 'PMY16', 'PMY17',
+        'PMY18', 'PMY19', 'PMY21', 'PMY22', 'PMY23', 'PMY25', 'PMY26', 'PMY27', 'PMY28', 'PMY29', 'PMY32', 'PMS03', 'PMS06', 'PMS07',
+        'PMYB1', 'PMYB2', 'MY01', 'MY02', 'MY03', 'MY04', 'MY05', 'MY08', 'MY09', 'OY19', 'OY85', 'QCK', 'QCC', 'QY01', 'SC01', 'SC02')
+    UNION ALL SELECT 'PMY20', 2 UNION ALL SELECT 'PMYB9', 2 UNION ALL SELECT 'OY11', 4 UNION ALL SELECT 'OY12', 4
+    UNION ALL SELECT 'OY13', 4 UNION ALL SELECT 'OY15', 4 UNION ALL SELECT 'OY51', 2 UNION ALL SELECT 'OY52', 2 UNION ALL SELECT 'OY55', 2
+    UNION ALL SELECT 'OY61', 2 UNION ALL SELECT 'OY62', 2 UNION ALL SELECT 'OY65', 2 UNION ALL SELECT 'OY81', 2 UNION ALL SELECT 'OY82', 2) V
+    INNER JOIN AP_tblMenuList M ON M.MenuID = V.MenuID
+    INNER JOIN (SELECT 0 AS n UNION ALL SELECT 1 UNION ALL SELECT 2 UNION ALL SELECT 3 UNION ALL SELECT 4) N
+        ON (V.nOpt = 0 AND N.n = 0) OR (N.n BETWEEN 1 AND V.nOpt)
+    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'HR.RE1') F
+GO
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'OM.' + V.ReportID, V.ReportID, V.ReportName, 'OM', 'OM_List.frx', 1, F.FileSource, 0
+FROM (SELECT 'OQ' AS ReportID, N'Yêu cầu gia công' AS ReportName UNION ALL SELECT 'OM.1', N'Lệnh gia công'
+    UNION ALL SELECT 'OE', N'Xuất NVL gia công' UNION ALL SELECT 'OI', N'Nhập lại NVL gia công'
+    UNION ALL SELECT 'OR', N'Điều chuyển NVL theo LSX/LGC' UNION ALL SELECT 'OF.1', N'Phiếu nhận sp gia công'
+    UNION ALL SELECT 'OF.2', N'Phiếu nhập kho' UNION ALL SELECT 'OT', N'Trả lại hàng gia công' UNION ALL SELECT 'OC.1', N'Thanh lý/Đối chiếu') V
+    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'HR.RE1') F
+GO
 -- The quantity columns the production lines' grids compute on (PM_Calc.QtyCalc: InvQty, VolQty) and save.
 INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
     ('PMF', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 170),
     ('PMF', 'VolQty', N'SL quy đổi', 100, 1, 0, 1, 'Q', 180),
     ('PMF', 'ScrapPer', N'% phế phẩm', 100, 1, 0, 1, 'P', 190),
     ('PMF', 'Remarks', N'Ghi chú', 200, 1, 0, 0, NULL, 200),
+    ('PMF', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999),
     ('PMM', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 150),
     ('PMM', 'VolQty', N'SL quy đổi', 100, 1, 0, 1, 'Q', 160),
     ('PMM', 'LossPer', N'% hao hụt', 100, 1, 0, 1, 'P', 170),
     ('PMM', 'Remarks', N'Ghi chú', 200, 1, 0, 0, NULL, 180),
+    ('PMM', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999),
     ('PBF', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 140),
     ('PBF', 'VolQty', N'SL quy đổi', 100, 1, 0, 1, 'Q', 150),
     ('PNS', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 70)
@@ -7686,6 +7730,19 @@ GO
 -- The pregnancy screen's print (HRP) in the plain layout of the HR reports.
 INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
 SELECT 'HR.HRP', 'HRP', N'Quản lý thai sản', 'HR', 'HR_List.frx', 1, FileSource, 0 FROM AP_tblFastReportList WHERE RowID = 'HR.RE1'
+GO
+-- The insurance, income tax and time reports and prints in the plain layout of the HR reports (ReportID as each screen
+-- names it: the report menu, with ".n" for its print option n; TY02's ".dn" for its detail option d and its filter; the
+-- HI update screens' and the piece-rate table's (TPP) prints), written to Report\<module>\<module>_List.frx.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT M.ModuleID + '.' + V.ReportID, V.ReportID, M.MenuNameVN, M.ModuleID, M.ModuleID + '_List.frx', 1, F.FileSource, 0
+FROM (SELECT MenuID AS ReportID, MenuID FROM AP_tblMenuList WHERE MenuID IN ('IY01', 'IY02', 'IY04', 'IY05', 'IY06', 'IY07', 'IY19',
+        'IAI', 'IAT', 'IIP', 'IPP', 'IX05', 'IX06', 'IX07', 'IX10', 'TY01', 'TY06', 'TY07', 'TPP')
+    UNION ALL SELECT 'TY02.11', 'TY02' UNION ALL SELECT 'TY02.12', 'TY02' UNION ALL SELECT 'TY02.21', 'TY02' UNION ALL SELECT 'TY02.22', 'TY02'
+    UNION ALL SELECT 'TY03.1', 'TY03' UNION ALL SELECT 'TY03.2', 'TY03' UNION ALL SELECT 'TY03.3', 'TY03' UNION ALL SELECT 'TY05.1', 'TY05'
+    UNION ALL SELECT 'TY05.2', 'TY05' UNION ALL SELECT 'TY09.1', 'TY09' UNION ALL SELECT 'TY09.2', 'TY09') V
+    INNER JOIN AP_tblMenuList M ON M.MenuID = V.MenuID
+    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'HR.RE1') F
 GO
 -- The pick lists' grids of the production and processing screens (orders, issues, returns, transfers, receipts, machines).
 INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
@@ -7803,6 +7860,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('PPF', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 14),
     ('PPF', 'VolUMID', N'ĐVT quy đổi', 100, 1, 1, 0, NULL, 16),
     ('PPF', 'iItem', N'Loại hàng', 100, 0, 1, 1, NULL, 18),
+    ('PPF', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999),
     ('PNM', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 12),
     ('PNM', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 14),
     ('PNM', 'VolUMID', N'ĐVT quy đổi', 100, 1, 1, 0, NULL, 16),
@@ -7946,7 +8004,8 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('OMM', 'IsColor', N'Theo màu', 60, 0, 1, 4, NULL, 120),
     ('OMM', 'IsSize', N'Theo size', 60, 0, 1, 4, NULL, 130),
     ('OMM', 'Date1', N'Từ ngày', 90, 1, 0, 2, NULL, 140),
-    ('OMM', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 150)
+    ('OMM', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 150),
+    ('OMM', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999)
 GO
 -- Material plans' products (PBP) and materials (PBM): the item's name and units, and the stock used in the volume
 -- unit that the material plan screen keeps in step with its quantity (PM_frmProductionMaterial).
@@ -7955,7 +8014,8 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('PBP', 'InvUMID', N'ĐVT', 100, 1, 1, 0, NULL, 114),
     ('PBP', 'VolUMID', N'ĐVT quy đổi', 100, 1, 1, 0, NULL, 116),
     ('PBP', 'VolQtyBA', N'SL QĐ tồn', 100, 0, 1, 1, 'Q', 145),
-    ('PBM', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 132)
+    ('PBM', 'ItemName', N'Tên hàng', 200, 1, 1, 0, NULL, 132),
+    ('PBM', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 999)
 GO
 -- Processed goods returned (OT): the products' and materials' grid layouts carry the VAT, cost and unit columns that
 -- the return's calculations write and read, as the receipt's (OFF, OFM) do.
@@ -7974,6 +8034,53 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('OTM', 'VolCost', N'Giá vốn quy đổi', 100, 1, 0, 1, 'U', 160),
     ('OTM', 'CostAmt', N'Chi phí', 100, 1, 0, 1, 'B', 170),
     ('OTM', 'InvCost', N'Giá vốn', 100, 1, 0, 1, 'U', 180)
+GO
+-- The print layout of the stock reports (IV.2; ReportID as each report screen builds it: the menu, then one digit for
+-- each of its options in turn, n1 to n4 the highest, e.g. IVX11.<grouping><units>, IVX15.<kind><store><item><value>;
+-- the drill-downs IVC and IVD give IVX14 and IVX13 with the grouping of the report they start from) and of the
+-- instant stock dialog (021 AP_frmIVB, IVB), on the plain layout of the ledger reports, written to Report\IV\IV_List.frx.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'IV.' + R.ReportID, R.ReportID, R.ReportName, 'IV', 'IV_List.frx', 1, F.FileSource, 0
+FROM (SELECT V.MenuID + CASE WHEN V.n1 = 0 THEN '' ELSE '.' + CONVERT(nvarchar(1), D1.n) END
+        + CASE WHEN V.n2 = 0 THEN '' ELSE CONVERT(nvarchar(1), D2.n) END + CASE WHEN V.n3 = 0 THEN '' ELSE CONVERT(nvarchar(1), D3.n) END
+        + CASE WHEN V.n4 = 0 THEN '' ELSE CONVERT(nvarchar(1), D4.n) END AS ReportID, M.MenuNameVN AS ReportName
+    FROM (SELECT 'IRSP' AS MenuID, 0 AS n1, 0 AS n2, 0 AS n3, 0 AS n4 UNION ALL SELECT 'IRSV', 0, 0, 0, 0
+        UNION ALL SELECT 'IVX20', 0, 0, 0, 0 UNION ALL SELECT 'IVX11', 4, 4, 0, 0 UNION ALL SELECT 'IVX12', 4, 4, 0, 0
+        UNION ALL SELECT 'IVX17', 4, 4, 0, 0 UNION ALL SELECT 'IVX18', 4, 4, 0, 0 UNION ALL SELECT 'IVX19', 4, 4, 0, 0
+        UNION ALL SELECT 'IVX22', 4, 4, 0, 0 UNION ALL SELECT 'IVX31', 4, 4, 0, 0 UNION ALL SELECT 'IVX52', 4, 4, 0, 0
+        UNION ALL SELECT 'IVX54', 4, 4, 0, 0 UNION ALL SELECT 'IVX55', 4, 4, 0, 0 UNION ALL SELECT 'IVX82', 4, 4, 0, 0
+        UNION ALL SELECT 'IVX13', 4, 2, 0, 0 UNION ALL SELECT 'IVX14', 4, 2, 0, 0 UNION ALL SELECT 'IVX15', 4, 2, 2, 2
+        UNION ALL SELECT 'IVX16', 4, 0, 0, 0 UNION ALL SELECT 'IVX21', 2, 0, 0, 0 UNION ALL SELECT 'IVX23', 2, 0, 0, 0
+        UNION ALL SELECT 'IVX24', 2, 0, 0, 0 UNION ALL SELECT 'IVX25', 2, 0, 0, 0 UNION ALL SELECT 'IVX49', 3, 2, 0, 0
+        UNION ALL SELECT 'IVX51', 3, 4, 4, 0 UNION ALL SELECT 'IVX53', 3, 4, 4, 0 UNION ALL SELECT 'IVX81', 4, 4, 2, 0
+        UNION ALL SELECT 'IVX83', 4, 2, 2, 0) V
+        INNER JOIN AP_tblMenuList M ON M.MenuID = V.MenuID
+        INNER JOIN (SELECT 1 AS n UNION ALL SELECT 2 UNION ALL SELECT 3 UNION ALL SELECT 4) D1 ON D1.n <= V.n1 OR (V.n1 = 0 AND D1.n = 1)
+        INNER JOIN (SELECT 1 AS n UNION ALL SELECT 2 UNION ALL SELECT 3 UNION ALL SELECT 4) D2 ON D2.n <= V.n2 OR (V.n2 = 0 AND D2.n = 1)
+        INNER JOIN (SELECT 1 AS n UNION ALL SELECT 2 UNION ALL SELECT 3 UNION ALL SELECT 4) D3 ON D3.n <= V.n3 OR (V.n3 = 0 AND D3.n = 1)
+        INNER JOIN (SELECT 1 AS n UNION ALL SELECT 2 UNION ALL SELECT 3 UNION ALL SELECT 4) D4 ON D4.n <= V.n4 OR (V.n4 = 0 AND D4.n = 1)
+    UNION ALL SELECT 'IVB', N'Tồn kho tức thời') R
+    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
+GO
+-- The same for the sales reports (SI.2; the order status SIY52 by its option .1/.2, which the order's drill-down also
+-- gives, as it does for SIY53), the lists of the plans and packing lists (SMP, SP, SPI), and the order's and quotation's
+-- drill-downs (SOM ... SIL, SOBOM for its bill of materials), written to Report\SI\SI_List.frx.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'SI.' + R.ReportID, R.ReportID, R.ReportName, 'SI', 'SI_List.frx', 1, F.FileSource, 0
+FROM (SELECT M.MenuID + S.Suffix AS ReportID, M.MenuNameVN AS ReportName
+    FROM AP_tblMenuList M INNER JOIN (SELECT '' AS Suffix UNION ALL SELECT '.1' UNION ALL SELECT '.2') S
+        ON (S.Suffix = '' AND M.MenuID <> 'SIY52') OR (S.Suffix <> '' AND M.MenuID IN ('SIY52', 'SIY53'))
+    WHERE M.ModuleID = 'SI' AND (M.ParentID = 'SI.2' OR M.MenuID IN ('SMP', 'SP', 'SPI'))
+    UNION ALL SELECT CASE WHEN RunID = 'BOM' THEN 'SOBOM' ELSE RunID END, RunNameVN FROM AP_tblMenuContext
+    WHERE ModuleID = 'SI' AND MenuID = 'SO' AND RunID IN ('SOM', 'SME', 'SMF', 'SMO', 'SPO', 'SWS', 'SOC', 'SOR', 'SIL', 'BOM')) R
+    CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
+GO
+-- The same for the retail reports (RM.2) and the retail screens' prints: the bills list (RMB), the VIP list (RMV), the
+-- barcodes (RMC), the offers (ROF) and the gifts (RGIF), written to Report\RM\RM_List.frx.
+INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
+SELECT 'RM.' + M.MenuID, M.MenuID, M.MenuNameVN, 'RM', 'RM_List.frx', 1, F.FileSource, 0
+FROM AP_tblMenuList M CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
+WHERE M.ModuleID = 'RM' AND (M.ParentID = 'RM.2' OR M.MenuID IN ('RMB', 'RMV', 'RMC', 'ROF', 'RGIF'))
 GO
 -- The print layouts that the 007 print screens name (ReportID), each on the plain layout of the ledger reports, listing the
 -- rows of its data sources (CYVOTOR, DT1-DT3 where the screen gives more queries), in the folder of its module:

@@ -83,6 +83,8 @@ Public Class HI_frmPITTable
         JS_ActionBar1.Status = 2
         chkIsLocked.Checked = False
         LoadDetail("")
+        ' A new table starts with one bracket; the bar's Tách dòng copies it into the next ones.
+        _dtD.Rows.Add(Funs.JS_NewID(), 0, 0, 0)
         txtPITID.Focus()
     End Sub
 

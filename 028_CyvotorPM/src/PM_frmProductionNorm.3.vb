@@ -345,7 +345,7 @@ Partial Public Class PM_frmProductionNorm
         If bds.Current Is Nothing Then Exit Sub
         Dim _From As DataRow = CType(bds.Current, DataRowView).Row
         Dim _New As DataRow = _dtList.NewRow
-        For Each _Name As String In New String() {"FItemID", "ItemName", "InvUMID", "VolUMID", "IsFGood", "IsColor", "IsSize"}
+        For Each _Name As String In New String() {"FItemID", "ItemName", "InvUMID", "VolUMID", "Factor1", "Factor2", "IsFGood", "IsColor", "IsSize"}
             If _dtList.Columns.Contains(_Name) Then _New(_Name) = _From(_Name)
         Next
         _dtList.Rows.Add(_New)
@@ -375,6 +375,8 @@ Partial Public Class PM_frmProductionNorm
         LockEntry()
         If Not JS_ActionBar1.EditEnable Then Exit Sub
         JS_ActionBar1.Status = 3
+        ' A product listed without a norm takes its first under a key of its own.
+        If lblMRowID.Text.Equals("") Then lblMRowID.Text = JS_NewID()
         cmbiApp.SelectedValue = IIf(_Trans.IsApp, 1, 2)
         txtMemoVN.Focus()
     End Sub
@@ -428,6 +430,7 @@ Partial Public Class PM_frmProductionNorm
                 .ExecuteNonQuery()
             End With
             tran.Commit()
+            CType(bds.Current, DataRowView)("MRowID") = lblMRowID.Text
             bds.EndEdit()
             Return True
         Catch ex As Exception
