@@ -1167,10 +1167,11 @@ BEGIN
     INSERT INTO AP_tblDateLocked (UserID, iLocked, iDate1, iDate2) VALUES (@UserID, @iLocked, @iDate1, @iDate2)
 END
 GO
+-- Each branch's signers; a branch with none yet comes with an empty row, whose save gives it a RowID.
 CREATE PROCEDURE AP_spSigner_Load
 AS
-    SELECT RowID, BranchID, Director, Chief, Cashier, Payer, Payee, Stockman, QC, Shipper, Receiver, Creator, DevAddress
-    FROM AP_tblSigner ORDER BY BranchID
+    SELECT S.RowID, B.BranchID, S.Director, S.Chief, S.Cashier, S.Payer, S.Payee, S.Stockman, S.QC, S.Shipper, S.Receiver, S.Creator, S.DevAddress
+    FROM AP_tblBranchList B LEFT JOIN AP_tblSigner S ON S.BranchID = B.BranchID ORDER BY B.BranchID
 GO
 CREATE PROCEDURE AP_spSigner_Save @RowID nvarchar(50), @BranchID nvarchar(50), @Director nvarchar(100), @Chief nvarchar(100),
     @Cashier nvarchar(100), @Payer nvarchar(100), @Payee nvarchar(100), @Stockman nvarchar(100), @QC nvarchar(100), @Shipper nvarchar(100),

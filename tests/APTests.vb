@@ -5,7 +5,7 @@ Imports Xunit
 
 ''' <summary>
 ''' 023_CyvotorAP's screens as the menu opens them, against the SQL Server stand-in: the HRM setup [ARS], the branch
-''' list kept by its buttons, the rights copied to another user, the approvers of a document type and a layout's description
+''' list kept by its buttons, each branch's signers [ASG], the rights copied to another user, the approvers of a document type and a layout's description
 ''' changed in the report manager [RPT].
 ''' </summary>
 Public Class APTests
@@ -91,6 +91,23 @@ Public Class APTests
         Assert.Equal(1, _Saved.Count)
         Assert.Equal("Chi nhánh CN02", _Saved(0)("BranchName"))
         Assert.Equal("ADMIN", _Saved(0)("CreatorID"))
+    End Sub
+
+    <Fact>
+    Public Sub Signers_EachBranchHasARowWhoseNamesAreSavedOnce()
+        For _Time As Integer = 1 To 2
+            Using _Form As New AP_frmSigner With {.MenuAllow = New JS_MenuAllow("ASG")}
+                _Form.Show()
+                Application.DoEvents()
+                Dim _Branch As DataRow = CType(GetType(AP_frmSigner).GetField("_dt", Flags).GetValue(_Form), DataTable).Select("BranchID='CN01'")(0)
+                Press(_Form, "JS_ActionBar1_EditClick")
+                _Branch("Director") = "Giám đốc " & _Time
+                Press(_Form, "JS_ActionBar1_SaveClick")
+            End Using
+        Next
+        Dim _Saved As DataRowCollection = Rows("SELECT Director FROM AP_tblSigner WHERE BranchID='CN01'")
+        Assert.Equal(1, _Saved.Count)
+        Assert.Equal("Giám đốc 2", _Saved(0)("Director"))
     End Sub
 
     <Fact>
