@@ -642,10 +642,12 @@ END
 GO
 -- Journal of the imports and exports dated @Date1..@Date2 (MRowID LIKE @MRowID): each line debits the inventory account
 -- and credits the offset account for an import (II), the other way round for an export; @iPost 0 only takes them out.
+-- The vouchers a purchase, return or delivery keeps under its own id (SystemID naming it) are posted by that document.
 CREATE PROCEDURE IV_spIEInventory_Post @MRowID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @iPost tinyint = 1
 AS
 BEGIN
     SELECT MRowID INTO #doc FROM IV_tblIEInventory WHERE (MRowID LIKE ISNULL(@MRowID, '%')) AND (DocumentDate BETWEEN @Date1 AND @Date2)
+        AND ISNULL(SystemID, '') IN ('', 'AVG')
     DELETE FROM GJ_tblJournalEntryDetail WHERE MRowID IN (SELECT MRowID FROM #doc)
     DELETE FROM GJ_tblJournalEntry WHERE MRowID IN (SELECT MRowID FROM #doc)
     IF ISNULL(@iPost, 1) = 0 RETURN
@@ -1742,8 +1744,8 @@ BEGIN
     EXEC IV_spReportOut @OutputName, '_IV_tmpItemStoreEnd'
 END
 GO
--- IVX13 (and IVX14 through @TempName): each item's opening balance, then its lines of the period in date order with the
--- running balance.
+-- IVX13 (and IVX14 through @TempName): each item's opening balance, then its lines of the period in date order, a day's
+-- receipts before its issues, with the running balance.
 CREATE PROCEDURE IV_rptItemStoreDetail @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ItemID nvarchar(50) = '%', @iData tinyint = 1,
     @iDetail tinyint = 0, @iGroup tinyint = 3, @OutputName nvarchar(100), @TempName nvarchar(100) = '_IV_tmpItemStoreDetail'
 AS
@@ -1757,14 +1759,14 @@ BEGIN
         X.ExpAmt, X.Qty, X.Amt
     FROM (SELECT GroupID, ItemID, ItemName, InvUMID, NULL AS DocumentDate, '' AS DocumentID, '' AS TransID, '' AS ObjectID,
             N'Số dư đầu kỳ' AS MemoVN, 0 AS ImpQty, 0 AS ImpAmt, 0 AS ExpQty, 0 AS ExpAmt, SUM(CASE WHEN DocumentDate < @Date1 THEN Qty ELSE 0 END) AS Qty,
-            SUM(CASE WHEN DocumentDate < @Date1 THEN Amt ELSE 0 END) AS Amt, 0 AS iRow, '' AS RowID
+            SUM(CASE WHEN DocumentDate < @Date1 THEN Amt ELSE 0 END) AS Amt, 0 AS iRow, '' AS RowID, 1 AS IsImport
         FROM #l GROUP BY GroupID, ItemID, ItemName, InvUMID
         UNION ALL
         SELECT GroupID, ItemID, ItemName, InvUMID, DocumentDate, DocumentID, TransID, ObjectID, MemoVN, CASE WHEN IsImport = 1 THEN Qty ELSE 0 END,
             CASE WHEN IsImport = 1 THEN Amt ELSE 0 END, CASE WHEN IsImport = 0 THEN -Qty ELSE 0 END, CASE WHEN IsImport = 0 THEN -Amt ELSE 0 END, Qty, Amt,
-            iRow, RowID
+            iRow, RowID, IsImport
         FROM #l WHERE DocumentDate >= @Date1) X
-    ORDER BY X.GroupID, X.ItemID, X.DocumentDate, X.DocumentID, X.iRow, X.RowID
+    ORDER BY X.GroupID, X.ItemID, X.DocumentDate, X.IsImport DESC, X.DocumentID, X.iRow, X.RowID
     SELECT D.GroupID, dbo.IV_fGroupName(@iGroup, D.GroupID) AS GroupName, D.ItemID, D.ItemName, D.InvUMID, D.DocumentDate, D.DocumentID, D.TransID,
         D.ObjectID, D.MemoVN, D.ImpQty, D.ImpAmt, D.ExpQty, D.ExpAmt,
         (SELECT SUM(E.Qty) FROM #d E WHERE E.GroupID = D.GroupID AND E.ItemID = D.ItemID AND E.iSeq <= D.iSeq) AS BalQty,
@@ -2326,8 +2328,9 @@ BEGIN
 END
 GO
 -- One pass of the average for the branches @BranchID1 ('%': all together) over @Date1..@Date2. Receipts priced are the
--- purchases (imports of SystemID 'PI'), the transfers in when a branch stands alone, and with @iOption the internal imports
--- (1: those not offset against work in progress 154, 2: all); an issue of a voucher marked IsFixedCost keeps its cost.
+-- purchases (imports of SystemID 'PI'), the transfers in when a branch stands alone, and the internal imports; @iOption
+-- (the screen's "Áp giá cho phiếu nhập nội bộ") has the internal imports take the average instead (1: all, 2: those not
+-- offset against work in progress 154); an issue or import of a voucher marked IsFixedCost keeps its cost.
 CREATE PROCEDURE IV_spInventoryAVG_Save @Date1 datetime, @Date2 datetime, @BranchID1 nvarchar(50) = '%', @BranchID2 nvarchar(50) = '',
     @iDelEmpty tinyint = 0, @iOption tinyint = 0, @iData tinyint = 1, @IsDelEmpty bit = 0, @IsAcct bit = 0, @OutputName nvarchar(100) = ''
 AS
@@ -2336,7 +2339,7 @@ BEGIN
     SELECT @DecBase = DecBase, @DecPrice = DecPrice FROM AP_tblSetup WHERE IsActive = 1
     SELECT L.*, CASE WHEN @IsAcct = 1 THEN ISNULL(L.InvAcctID, '') ELSE '' END AS AcctKey,
         CASE WHEN L.IsImport = 1 AND L.DocumentDate >= @Date1 AND (L.SystemID = 'PI' OR (L.TransID = 'TI' AND @BranchID1 <> '%')
-            OR (L.TransID = 'II' AND L.SystemID = '' AND (@iOption = 2 OR (@iOption = 1 AND NOT EXISTS (SELECT 1 FROM IV_tblIEInventoryDetail X
+            OR (L.TransID = 'II' AND L.SystemID = '' AND (@iOption = 0 OR (@iOption = 2 AND EXISTS (SELECT 1 FROM IV_tblIEInventoryDetail X
                 WHERE X.RowID = L.RowID AND ISNULL(X.OffAcctID, '') LIKE '154%'))))) THEN 1 ELSE 0 END AS IsPriced
     INTO #l
     FROM IV_ftItemLine('1900-01-01', @Date2) L WHERE L.BranchID LIKE ISNULL(NULLIF(@BranchID1, ''), '%') AND (ISNULL(@iData, 0) = 0 OR L.iData = @iData)
@@ -2355,10 +2358,11 @@ BEGIN
     SELECT L.RowID, L.TransID, L.InvQty, A.InvCost INTO #c
     FROM #l L INNER JOIN IV_tblInventoryAVG A ON A.ItemID = L.ItemID AND A.InvAcctID = L.AcctKey AND A.Date1 = @Date1 AND A.Date2 = @Date2
         AND A.BranchID = ISNULL(NULLIF(@BranchID1, ''), '%') AND A.iData = @iData
-    WHERE L.DocumentDate >= @Date1 AND L.IsImport = 0 AND L.TransID IN ('IE', 'IT', 'TE', 'IC')
+    WHERE L.DocumentDate >= @Date1 AND ((L.IsImport = 0 AND L.TransID IN ('IE', 'IT', 'TE', 'IC'))
+        OR (L.IsImport = 1 AND L.TransID = 'II' AND L.SystemID = '' AND L.IsPriced = 0))
     UPDATE IV_tblIEInventoryDetail SET InvCost = (SELECT InvCost FROM #c WHERE #c.RowID = IV_tblIEInventoryDetail.RowID),
         CostAmt = ROUND(InvQty * (SELECT InvCost FROM #c WHERE #c.RowID = IV_tblIEInventoryDetail.RowID), @DecBase)
-    WHERE RowID IN (SELECT RowID FROM #c WHERE TransID = 'IE')
+    WHERE RowID IN (SELECT RowID FROM #c WHERE TransID IN ('IE', 'II'))
         AND MRowID IN (SELECT MRowID FROM IV_tblIEInventory WHERE IsFixedCost = 0)
     UPDATE IV_tblTransferItemDetail SET InvCost = (SELECT InvCost FROM #c WHERE #c.RowID = IV_tblTransferItemDetail.RowID),
         CostAmt = ROUND(InvQty * (SELECT InvCost FROM #c WHERE #c.RowID = IV_tblTransferItemDetail.RowID), @DecBase)
