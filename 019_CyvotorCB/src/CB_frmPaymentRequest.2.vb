@@ -202,7 +202,7 @@ Partial Public Class CB_frmPaymentRequest
     Private Sub dgvList_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles dgvList.RowPostPaint
         With dgvList
             If .RowCount <= 0 Then Exit Sub
-            Select Case .Item("iDRDue", e.RowIndex).Value
+            Select Case JS_fIsNull(.Item("iDRDue", e.RowIndex).Value, 0)
                 Case 1 : .Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.LightGreen
                 Case 2 : .Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.LightPink
                 Case 3 : .Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.White

@@ -232,7 +232,7 @@ Partial Public Class CB_frmReceiptRequest
         With dgvList
             If .RowCount <= 0 Then Exit Sub
             ' Values 6, 7, null and anything else fall to the Case Else white, the same as 3.
-            Select Case .Item("iDRDue", e.RowIndex).Value
+            Select Case JS_fIsNull(.Item("iDRDue", e.RowIndex).Value, 0)
                 Case 1 : .Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.LightGreen
                 Case 2 : .Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.LightPink
                 Case 3 : .Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.White
