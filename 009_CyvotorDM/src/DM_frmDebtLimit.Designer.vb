@@ -70,7 +70,7 @@ Partial Class DM_frmDebtLimit
         Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.Near
         Me.JS_ActionBar1.iPri = CType(0, Byte)
         Me.JS_ActionBar1.IsLockControl = True
-        Me.JS_ActionBar1.IsPrintBar = True
+        Me.JS_ActionBar1.IsPrintBar = False
         Me.JS_ActionBar1.Location = New System.Drawing.Point(3, 329)
         Me.JS_ActionBar1.Name = "JS_ActionBar1"
         Me.JS_ActionBar1.Padding = New System.Windows.Forms.Padding(1)
