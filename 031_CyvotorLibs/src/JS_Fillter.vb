@@ -35,9 +35,15 @@ Public Class JS_Fillter
         If IsFindAuto AndAlso e.RowIndex >= 0 Then Find()
     End Sub
 
+    Private _IsFinding As Boolean
+
     Public Overrides Sub Find()
-        If BindSource Is Nothing Then Exit Sub
+        ' ValueGet's EndEdit commits the typed value, which raises OnCellValueChanged again while the
+        ' cell is still being edited under Mono; that second Find would start the commit over, for ever.
+        If BindSource Is Nothing OrElse _IsFinding Then Exit Sub
+        _IsFinding = True
         ValueGet()
+        _IsFinding = False
         Dim _Filter As New List(Of String)
         For Each _Value As JS_SearchBarValue In Value
             Dim _Col As DataGridViewColumn = DataGrid.Columns(_Value.ColumnName)
