@@ -50,7 +50,7 @@ Public Class MZ_rptBomCost
         End If
 
         ' The report opens only if the procedure finished without an error.
-        If RunSP(_FR) Then JS_MenuFR(_FR)
+        If RunSP(_FR) Then MenuFR.JS_MenuFR(_FR)
 BOStop:
     End Sub
 
