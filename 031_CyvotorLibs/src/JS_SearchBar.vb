@@ -46,8 +46,6 @@ Public Class JS_SearchBar
 
     Public Sub New()
         IsMenu = False
-        ' The bar's columns are unbound: they keep the master columns' names, which ValueGet reads.
-        AutoColumnsName = False
         AllowUserToAddRows = False
         AllowUserToDeleteRows = False
         RowHeadersVisible = True
