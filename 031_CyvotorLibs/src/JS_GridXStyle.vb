@@ -182,7 +182,20 @@ Public Class JS_GridXBotttom
         ' Skipping when the offsets already match stops the two grids from setting each other's
         ' offset back and forth.
         If _MasterGrid.HorizontalScrollingOffset = Me.HorizontalScrollingOffset Then Exit Sub
-        Me.HorizontalScrollingOffset = _MasterGrid.HorizontalScrollingOffset
+        ScrollTo(Me, _MasterGrid.HorizontalScrollingOffset)
+    End Sub
+
+    ''' <summary>
+    ''' Scrolls _Grid's columns to _Offset. Mono's grid only keeps a HorizontalScrollingOffset set by the program and moves
+    ''' its columns when its horizontal scroll bar reports a scroll, so the bar reports one.
+    ''' </summary>
+    Private Shared Sub ScrollTo(ByVal _Grid As DataGridView, ByVal _Offset As Integer)
+        _Grid.HorizontalScrollingOffset = _Offset
+        Dim _Bar As HScrollBar = _Grid.Controls.OfType(Of HScrollBar)().First()
+        _Bar.Value = Math.Min(_Offset, _Bar.Maximum)
+        GetType(ScrollBar).GetMethod("OnScroll", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(
+            _Bar, {New ScrollEventArgs(ScrollEventType.ThumbPosition, _Offset)})
+        _Grid.Refresh()
     End Sub
 
     Private Sub MGSelectionChanged(sender As Object, e As EventArgs)
@@ -244,7 +257,7 @@ Public Class JS_GridXBotttom
         If Not IsUseSummaryBar Then Exit Sub
         If Me.Columns.Count <= 0 Then Exit Sub
         If _MasterGrid.HorizontalScrollingOffset = Me.HorizontalScrollingOffset Then Exit Sub
-        _MasterGrid.HorizontalScrollingOffset = Me.HorizontalScrollingOffset
+        ScrollTo(_MasterGrid, Me.HorizontalScrollingOffset)
     End Sub
 
     Protected Overrides Sub OnColumnWidthChanged(e As System.Windows.Forms.DataGridViewColumnEventArgs)
