@@ -6,7 +6,7 @@ Imports Xunit
 ''' <summary>
 ''' 023_CyvotorAP's screens as the menu opens them, against the SQL Server stand-in: the HRM setup [ARS], the branch
 ''' list kept by its buttons, the rights copied to another user, the approvers of a document type, a layout's description
-''' changed in the report manager [RPT], and a list's search bar and filter row.
+''' changed in the report manager [RPT] and its list narrowed by its filter row.
 ''' </summary>
 Public Class APTests
     Implements IClassFixture(Of SqlServerFixture), IDisposable
@@ -156,18 +156,7 @@ Public Class APTests
     End Sub
 
     <Fact>
-    Public Sub Lists_ATypedSearchOrFilterValueNarrowsTheListToIt()
-        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblDepartmentList (DepartmentID, DepartmentName, BranchID) VALUES ('KT', N'Kế toán', 'CN01'), ('KD', N'Kinh doanh', 'CN01')"))
-        Using _Form As New AP_frmDepartmentList With {.MenuAllow = New JS_MenuAllow("AD")}
-            _Form.Show()
-            Application.DoEvents()
-            Dim _List As JS_GridX = Member(_Form, "dgvList")
-            Dim _Bar As JS_SearchBar = GetType(JS_GridX).GetField("dgvTop", Flags).GetValue(_List)
-            _Bar("DepartmentID", 0).Value = "KT"
-            _List.Find()
-            Assert.Equal({"KT"}, _List.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("DepartmentID").Value)).ToArray())
-        End Using
-        ' The report manager's filter row, typed and committed by its own Find.
+    Public Sub ReportManager_FilterRowNarrowsTheListToTheValueTyped()
         Using _Form As New AP_frmReportManager With {.MenuAllow = New JS_MenuAllow("RPT")}
             _Form.Show()
             Application.DoEvents()

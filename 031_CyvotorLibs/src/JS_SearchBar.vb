@@ -90,8 +90,8 @@ Public Class JS_SearchBar
             Dim _Bar As New DataGridViewTextBoxColumn
             With _Bar
                 .Name = _Col.Name
-                ' The bar is bound to nothing; its field name keeps the column's name when the grid names
-                ' its columns after their fields (AutoColumnsName), which left them all without one.
+                ' A filter row whose screen turns AutoColumnsName back on names its columns after their
+                ' fields; the bar is bound to nothing, so its field is the column's name.
                 .DataPropertyName = _Col.Name
                 .Width = _Col.Width
                 .Visible = _Col.Visible
