@@ -89,7 +89,7 @@ Public Class JS_SearchBar
             With _Bar
                 .Name = _Col.Name
                 ' The bar is bound to nothing; its field name keeps the column's name when the grid names
-                ' its columns after their fields (AutoColumnsName), which left them all without one.
+                ' its columns after their fields (AutoColumnsName), as the designers set it.
                 .DataPropertyName = _Col.Name
                 .Width = _Col.Width
                 .Visible = _Col.Visible
