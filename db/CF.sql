@@ -151,8 +151,9 @@ CREATE TABLE CF_tblItemGrpList (
     CreatedDate datetime NOT NULL DEFAULT GETDATE()
 )
 GO
+-- IsCash and IsDebt are numbers: the cash screens copy them from the picked account into the line and test IsDebt > 0.
 CREATE TABLE CF_tblAccountList (AccountID nvarchar(50) NOT NULL PRIMARY KEY, AccountName nvarchar(250) NOT NULL, ParentID nvarchar(50) NULL,
-    OrglID nvarchar(10) NULL, IsParent bit NOT NULL DEFAULT 0, IsCash bit NOT NULL DEFAULT 0, IsDebt bit NOT NULL DEFAULT 0,
+    OrglID nvarchar(10) NULL, IsParent bit NOT NULL DEFAULT 0, IsCash tinyint NOT NULL DEFAULT 0, IsDebt tinyint NOT NULL DEFAULT 0,
     IsInv bit NOT NULL DEFAULT 0, IsVAT bit NOT NULL DEFAULT 0, IsLocked bit NOT NULL DEFAULT 0)
 GO
 CREATE TABLE CF_tblJobList (JobID nvarchar(50) NOT NULL PRIMARY KEY, JobName nvarchar(250) NOT NULL, ParentID nvarchar(50) NULL,
