@@ -58,9 +58,12 @@ GO
 INSERT INTO AP_tblSystemList (FillterID, CodeID, CodeName) VALUES ('TodoID', '1', N'Công việc'), ('TodoID', '2', N'Cuộc hẹn'), ('TodoID', '3', N'Nhắc nhở')
 GO
 -- The codes the screens name in their lists: approval (iApp: 2 approved), data book (iData), depreciation method,
--- gender, whether an employee is working (QuitID up to Q02).
+-- gender, whether an employee is working (QuitID up to Q02), the system setup's ledger by branch (iBranch 1) and the
+-- list a document screen opens with (OpenListID: today's, the period's, none).
 INSERT INTO AP_tblSystemList (FillterID, CodeID, CodeName) VALUES
     ('iApp', '0', N'Chưa duyệt'), ('iApp', '1', N'Chờ duyệt'), ('iApp', '2', N'Đã duyệt'),
+    ('iBranch', '0', N'Hạch toán tập trung'), ('iBranch', '1', N'Hạch toán theo chi nhánh'),
+    ('OpenListID', '01', N'Chứng từ trong ngày'), ('OpenListID', '02', N'Chứng từ trong kỳ'), ('OpenListID', '09', N'Không nạp'),
     ('iData', '0', N'Sổ quản trị'), ('iData', '1', N'Sổ tài chính'), ('iData', '2', N'Sổ tài chính và quản trị'),
     ('DepStyle', '01', N'Khấu hao đường thẳng'),
     ('Gender', '0', N'Nam'), ('Gender', '1', N'Nữ'),
