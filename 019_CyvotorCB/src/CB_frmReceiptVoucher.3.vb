@@ -192,8 +192,9 @@ Partial Public Class CB_frmReceiptVoucher
         GridVAT()
 
         dgvList.Find()
-        Bind()
+        ' The status button first: binding the list's current row sets lblMRowID, whose LockEntry sets its items.
         ButtonStatus()
+        Bind()
 
         JS_ActionBar1.SubMenuAdd("Add", "Sao chép", "Copy", Keys.Control Or Keys.S)
         JS_ActionBar1.SubMenuAdd("Print", "Phiếu hạch toán", "GJ", Keys.Control Or Keys.G)
