@@ -87,6 +87,29 @@ Public Class CBTests
         End Using
     End Sub
 
+    ''' <summary>The payment screen set to open on the period's list, with a voucher in it; a debt account then typed in a line.</summary>
+    <Fact>
+    Public Sub PaymentVoucher_OpensOnThePeriodsListAndADebtAccountAsksForItsDebt()
+        Voucher("PVL", "PV", #12/8/2026#, "1111", "VND", 1D, "642", "", "", 100D)
+        Data.JS_fExecuteNonQuery("UPDATE AP_tblSetup SET OpenListID='02'")
+        Try
+            Using _Form As New CB_frmPaymentVoucher With {.MenuAllow = New JS_MenuAllow("PV")}
+                Dim _Handle As IntPtr = _Form.Handle
+                _Form.GetType().GetMethod("Me_Load", _Flags).Invoke(_Form, {_Form, EventArgs.Empty})
+                Assert.NotEqual("", CType(Member(_Form, "lblMRowID"), DevComponents.DotNetBar.LabelItem).Text)
+                _Form.Status = JS_eStatus.AddNew
+                _Form.GetType().GetMethod("LoadDetail", _Flags).Invoke(_Form, {""})
+                Subs.JS_sDataAddRow(CType(_Form.GetType().GetField("_detailTable", _Flags).GetValue(_Form), DataTable))
+                Dim _Grid As JS_GridX = Member(_Form, "dgvDetail")
+                _Grid.CurrentCell = _Grid("OffAcctID1", 0)
+                _Grid("OffAcctID1", 0).Value = "331"
+                Assert.True(_Grid("IsDebt", 0).Value > 0)
+            End Using
+        Finally
+            Data.JS_fExecuteNonQuery("UPDATE AP_tblSetup SET OpenListID='09'")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Payment_FromARequestPaysWhatIsOpenAndClosesItOncePaid()
         Data.JS_fExecuteNonQuery("UPDATE CB_tblSetup SET IsDPAutoClose = 1")

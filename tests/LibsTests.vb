@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports System.IO.Compression
 Imports System.Windows.Forms
 Imports Cyvotor.Libs
@@ -79,6 +80,61 @@ Public Class LibsTests
             _List.Find(New JS_SearchBarValue("DocumentID", "PV"))
             Assert.Equal(" WHERE (DocumentID LIKE N'%PV%') AND (G.TransID='PV')", _List.SQLWhere)
         End Using
+    End Sub
+
+    ''' <summary>A number typed in a grid's number cell and in a number box, each after the program has set their text.</summary>
+    <Fact>
+    Public Sub TypedNumber_ReachesTheCellAndTheBox()
+        Using _Form As New Form, _Grid As New DataGridView With {.AutoGenerateColumns = False}, _Box As New JS_NumericUpDown
+            _Form.Controls.AddRange({_Grid, _Box})
+            _Grid.Columns.Add(New JS_GridColNumber With {.Name = "InvQty", .DataPropertyName = "InvQty"})
+            Dim _dt As New DataTable
+            _dt.Columns.Add("InvQty", GetType(Decimal)).DefaultValue = 10D
+            _dt.Rows.Add(_dt.NewRow())
+            _Grid.DataSource = _dt
+            _Box.Value = 10
+            _Form.Show()
+            _Grid.CurrentCell = _Grid(0, 0)
+            _Grid.BeginEdit(True)
+            _Grid.EditingControl.Controls.OfType(Of TextBox)().First().Text = "3"
+            _Grid.EndEdit()
+            Assert.Equal(3D, _dt.Rows(0)("InvQty"))
+            _Box.DecimalPlaces = 0
+            _Box.Controls.OfType(Of TextBox)().First().Text = "7"
+            Assert.Equal(7D, _Box.Value)
+        End Using
+    End Sub
+
+    ''' <summary>A picker's list opens whole under its box, with its scroll bar, and so again when opened a second time.</summary>
+    <Fact>
+    Public Sub Picker_ListOpensWholeUnderTheBox()
+        Common.JS_IsDesignMode = False
+        Try
+            Using _Form As New Form, _Box As New JS_ComboEx With {.SQLValueMember = "ItemID", .FillterVisible = False}
+                _Form.Controls.Add(_Box)
+                Dim _dt As New DataTable
+                _dt.Columns.Add("ItemID") : _dt.Columns.Add("ItemName")
+                For i As Integer = 1 To 12
+                    _dt.Rows.Add("VT" & i.ToString("00"), "Vật tư " & i)
+                Next
+                _Box.DataLoad(_dt)
+                _Form.Show()
+                Dim _Drop As ToolStripDropDown = GetType(JS_ComboEx).GetField("_dropDownlist", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(_Box)
+                Dim _List As Control = _Drop.Items.OfType(Of ToolStripControlHost)().First().Control
+                Dim _Grid As DataGridView = _List.Controls.OfType(Of DataGridView)().First(Function(g) g.Dock = DockStyle.Fill)
+                For i As Integer = 1 To 2
+                    _Box.Dropdown(True)
+                    Application.DoEvents()
+                    If i = 1 Then _Box.Dropdown(False)
+                Next
+                Assert.Equal(Point.Empty, _List.Location)
+                Assert.Equal(_List.Size, _Drop.Size)
+                Assert.True(_Grid.Right < _List.Width)
+                Assert.True(_Grid.Controls.OfType(Of VScrollBar)().First().Visible)
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
     End Sub
 
     <Fact>
