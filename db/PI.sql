@@ -388,7 +388,7 @@ CREATE PROCEDURE PI_spPurchasingItem_Find @SessionID nvarchar(50),
 AS
 BEGIN
     DECLARE @SQL nvarchar(max)
-    SET @SQL = 'SELECT CONVERT(BIT, 0) AS Selected, G.* FROM PI_tblPurchasingItem G INNER JOIN PI_tblPurchasingItem P ON P.MRowID = G.MRowID' + dbo.AP_fWhere(@Where1, @Where2,
+    SET @SQL = 'SELECT CONVERT(BIT, 0) AS Selected, G.* FROM PI_tblPurchasingItem G INNER JOIN (SELECT MRowID AS PMRowID, IsPT FROM PI_tblPurchasingItem) P ON P.PMRowID = G.MRowID' + dbo.AP_fWhere(@Where1, @Where2,
         'G.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''BranchID'')')
         + ' ORDER BY G.DocumentDate, G.DocumentID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
