@@ -78,8 +78,29 @@ Public Class LibsTests
             _List.SQLNoRow = "(G.DocumentID='')" : _List.SQLException = "(G.TransID='PV')"
             _List.Find(New JS_SearchBarValue("DocumentID", "PV"))
             Assert.Equal(" WHERE (DocumentID LIKE N'%PV%') AND (G.TransID='PV')", _List.SQLWhere)
+            ' Enter in the bar, the second row selected: the screen's find lists one row, which is picked.
+            Dim _bds As New BindingSource With {.DataSource = Documents("PV2612-00001", "PV2612-00002")}
+            Dim _Label As New Label
+            _Form.Controls.Add(_Label)
+            _Label.DataBindings.Add("Text", _bds, "DocumentID", True)
+            _List.DataSource = _bds
+            _Form.Show()
+            _bds.Position = 1
+            AddHandler _List.FindClick, Sub(sender As Object, e As EventArgs) _bds.DataSource = Documents("PV2612-00001")
+            _List.OnFindClick(_List, EventArgs.Empty)
+            _List.CurrentCell = _List("DocumentID", 0)
+            Assert.Equal("PV2612-00001", _Label.Text)
         End Using
     End Sub
+
+    Private Shared Function Documents(ParamArray _IDs() As String) As DataTable
+        Dim _Table As New DataTable
+        _Table.Columns.Add("MRowID") : _Table.Columns.Add("DocumentID")
+        For Each _ID As String In _IDs
+            _Table.Rows.Add(_ID, _ID)
+        Next
+        Return _Table
+    End Function
 
     <Fact>
     Public Sub GridExport_WritesAWorkbookThroughExcel()
