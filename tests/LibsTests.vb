@@ -69,6 +69,16 @@ Public Class LibsTests
         Assert.Equal(DialogResult.OK, Funs.JS_fMsgBox("Thông báo", MsgBoxStyle.OkOnly, JS_MsgImage.Information, JS_MsgButton.OKOnly))
     End Sub
     <Fact>
+    Public Sub Dialog_IsActivatedOnceWhenShown()
+        Using _Dialog As New JS_Form
+            Dim _Activated As Integer = 0
+            AddHandler _Dialog.Activated, Sub() _Activated += 1
+            AddHandler _Dialog.Shown, Sub() _Dialog.Close()
+            _Dialog.ShowDialog()
+            Assert.Equal(1, _Activated)
+        End Using
+    End Sub
+    <Fact>
     Public Sub ListSearch_FindsByTheColumnTypedUnder()
         Using _Form As New Form, _List As New JS_GridX
             _Form.Controls.Add(_List)

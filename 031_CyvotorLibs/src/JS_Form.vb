@@ -204,6 +204,19 @@ Public Class JS_Form
         MyBase.OnLoad(e)
         BindDBNull(Me)
     End Sub
+    Private _IsActivatedOnce As Boolean
+    ''' <summary>
+    ''' Mono raises Activated for a window of its own (a dialog) only when a window manager activates it; with none
+    ''' the first Activated, where screens such as the order pickers fill their list and bind, comes with Shown.
+    ''' </summary>
+    Protected Overrides Sub OnActivated(ByVal e As System.EventArgs)
+        _IsActivatedOnce = True
+        MyBase.OnActivated(e)
+    End Sub
+    Protected Overrides Sub OnShown(ByVal e As System.EventArgs)
+        If Not _IsActivatedOnce Then OnActivated(e)
+        MyBase.OnShown(e)
+    End Sub
     Private Shared Sub BindDBNull(ByVal _Parent As Control)
         For Each _Control As Control In _Parent.Controls
             For Each _Binding As Binding In _Control.DataBindings
