@@ -7754,7 +7754,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('PMPFD', 'FColorID', N'Màu', 100, 1, 1, 0, NULL, 60),
     ('PMPFD', 'FItemSize', N'Size', 100, 1, 1, 0, NULL, 70),
     ('PMPFD', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 80),
-    ('PMPFD', 'InvQtyRQ', N'SL yêu cầu', 100, 1, 1, 1, 'Q', 90),
+    ('PMPFD', 'InvQtyRQ', N'SL yêu cầu', 100, 1, 0, 1, 'Q', 90),
     ('PMMED', 'Selected', N'Chọn', 30, 1, 0, 4, NULL, 10),
     ('PMMED', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 20),
     ('PMMED', 'PMFRowID', N'Dòng LSX', 100, 0, 1, 0, NULL, 30),
