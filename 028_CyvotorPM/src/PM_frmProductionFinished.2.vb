@@ -604,7 +604,7 @@ Partial Public Class PM_frmProductionFinished
 
     Private Function SaveF() As Boolean
         dgvF.CommitEdit(DataGridViewDataErrorContexts.Commit) : dgvS.CommitEdit(DataGridViewDataErrorContexts.Commit)
-        Return SaveTmp(_dtF, "PM_spProductionFinishedFTmp_Save", New String() {"SOMRowID", "PPMRowID", "PMMRowID", "PMFRowID", "FItemID", "FColorID", "FItemSize", _
+        Return SaveTmp(_dtF, "PM_spProductionFinishedFTmp_Save", New String() {"SOMRowID", "PPMRowID", "PMMRowID", "PMFRowID", "PMID", "FItemID", "FColorID", "FItemSize", _
             "StoreID", "LocationID", "Factor", "InvQty", "VolQty", "PkgQty", "InvCost", "VolCost", "CostAmt", "ExpAcctID", "InvAcctID", "OffAcctID", _
             "IsScrap", "IsWrap", "Remarks"}, RowID)
     End Function
