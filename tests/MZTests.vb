@@ -1,4 +1,6 @@
 Imports System.Reflection
+Imports System.Windows.Forms
+Imports Cyvotor.FR
 Imports Cyvotor.Libs
 Imports Cyvotor.MZ
 Imports Xunit
@@ -112,5 +114,20 @@ Public Class MZCostTests
         Assert.True(Data.JS_fExecuteNonQuery("MZ_rptFinished", {"@SessionID", "@PeriodID", "@OutputName"}, {_Session, "2026/11", "MZT"}, True))
         Dim _MY05 As DataRow = Data.JS_fReturnDataTable("SELECT * FROM [zMZT_MZ_tmpFinished]", False).Rows.Cast(Of DataRow).Single()
         Assert.Equal("PF-P3 XP 150000", String.Format("{0} {1} {2:0}", _MY05("DocumentID"), _MY05("JobID"), _MY05("CostAmt")))
+    End Sub
+
+    <Fact>
+    Public Sub StandardCostReport_PrintOpensThePreviewOfMY08()
+        Common.JS_IsDesignMode = False
+        Try
+            Using _Form As MZ_rptBomCost = FATests.Open(Of MZ_rptBomCost)("MY08")
+                FATests.Press(_Form, "JS_ActionBar1_PrintClick")
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+        Dim _Viewers As List(Of FR_frmFRViewer) = Application.OpenForms.OfType(Of FR_frmFRViewer)().ToList()
+        _Viewers.ForEach(Sub(v) v.Close())
+        Assert.Equal("MY08", _Viewers.Single().FR_Info.ReportID)
     End Sub
 End Class
