@@ -547,13 +547,16 @@ END
 GO
 -- The receipts and payments (RY04) dated @Date1 to @Date2, of kind @iData, of the branches, cash accounts and shifts picked
 -- under @SessionID and the objects matching @ObjectID: each voucher line in [z<OutputName>_RM_tmpJournalPR1], each cash
--- account's receipts, payments and their difference in [..2].
+-- account's receipts, payments and their difference in [..2]. Every shift picked (the selector's "all") takes the vouchers of
+-- no shift as well, as the cash screens make them.
 CREATE PROCEDURE RM_rptJournalPR @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ObjectID nvarchar(50) = '%', @iData tinyint = 1,
     @OutputName nvarchar(100)
 AS
 BEGIN
-    DECLARE @T nvarchar(300)
+    DECLARE @T nvarchar(300), @IsShift bit
     SET @T = 'z' + @OutputName + '_RM_tmpJournalPR'
+    SET @IsShift = CASE WHEN (SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ShiftID')
+        IN (0, (SELECT COUNT(*) FROM HC_tblShiftList)) THEN 0 ELSE 1 END
     SELECT G.BranchID, G.MRowID, G.TransID, G.DocumentID, G.DocumentDate, G.ShiftID, G.CashAcctID, G.PRTypeID, G.Payer, G.MemoVN, D.ObjectID, O.ObjectName,
         D.OffAcctID1, D.RefID, CASE WHEN G.TransID = 'PV' THEN CONVERT(decimal(28, 4), 0) ELSE D.BaseAmt END AS ReceiptAmt, CASE WHEN G.TransID = 'PV' THEN D.BaseAmt ELSE 0 END AS PaymentAmt
     INTO #JournalPR FROM CB_tblPRVoucher G INNER JOIN CB_tblPRVoucherDetail D ON D.MRowID = G.MRowID LEFT JOIN CF_tblObjectList O ON O.ObjectID = D.ObjectID
@@ -561,7 +564,7 @@ BEGIN
         AND (ISNULL(D.ObjectID, '') LIKE ISNULL(NULLIF(@ObjectID, ''), '%'))
         AND G.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
         AND G.CashAcctID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'CashAcctID')
-        AND ISNULL(G.ShiftID, '') IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ShiftID')
+        AND (@IsShift = 0 OR ISNULL(G.ShiftID, '') IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ShiftID'))
     EXEC ('DROP TABLE IF EXISTS [' + @T + '1]')
     EXEC ('DROP TABLE IF EXISTS [' + @T + '2]')
     EXEC ('SELECT * INTO [' + @T + '1] FROM #JournalPR ORDER BY BranchID, DocumentDate, TransID, DocumentID')

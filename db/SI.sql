@@ -2124,7 +2124,7 @@ BEGIN
             OR (@iOption = 2 AND S.IsBorrow = 1 AND S.BorrowDue >= @Date1 AND S.BorrowDue < DATEADD(day, 1, @Date2))
             OR (@iOption = 3 AND S.IsBorrow = 0 AND S.DocumentDate >= @Date1 AND S.DocumentDate < DATEADD(day, 1, @Date2)))
     ORDER BY S.DocumentDate, S.DocumentID
-    EXEC SI_spReportOut @OutputName, '_SI_tmpBorrowSO'
+    EXEC SI_spReportOut @OutputName, '_SI_rptBorrowSO'
 END
 GO
 -- SIY60: the delivery schedule: open order lines whose delivery days (Date1..Date2) meet the period.
@@ -2187,7 +2187,7 @@ BEGIN
 END
 GO
 -- The materials the order's products need by their production norms (PM_tblProductionNorm): order quantity times
--- the norm's quantity for one product.
+-- the norm's quantity for one product, a line each product's material (BOMF) and each material's total (BOMM).
 CREATE PROCEDURE SI_rptSellingOrderBOM @SOID nvarchar(50), @OutputName nvarchar(100)
 AS
 BEGIN
@@ -2200,6 +2200,8 @@ BEGIN
     WHERE S.DocumentID = @SOID
     ORDER BY D.iRow, M.iRow
     EXEC SI_spReportOut @OutputName, '_SI_tmpSellingOrderBOMF'
+    SELECT SOID, MItemID, MItemName, InvUMID, SUM(InvQty) AS InvQty INTO #rpt2 FROM #rpt GROUP BY SOID, MItemID, MItemName, InvUMID ORDER BY MItemID
+    EXEC SI_spReportOut @OutputName, '_SI_tmpSellingOrderBOMM', '#rpt2'
 END
 GO
 -- SIY91: the quotations and how far each line is ordered; SIY92: the orders made from them. @iOption 1: dated in the

@@ -107,4 +107,52 @@ Public Class RMTests
         Assert.Equal(110000D, CDec(_Report(0)("BaseAmtAftVAT")))
         Assert.Equal(66000D, CDec(_Report(1)("BaseAmtAftVAT")))
     End Sub
+
+    ''' <summary>
+    ''' The retail summary, takings and receipts and payments reports (RY02, RY03, RY04) open the report viewer from their
+    ''' print, which the retail module's drill-down of the same name, empty, had taken.
+    ''' </summary>
+    <Fact>
+    Public Sub RetailReports_PrintOpensThePreview()
+        Dim _Before As List(Of Cyvotor.FR.FR_frmFRViewer) = Windows.Forms.Application.OpenForms.OfType(Of Cyvotor.FR.FR_frmFRViewer)().ToList()
+        Common.JS_IsDesignMode = False
+        Try
+            Using _Form As RM_rptRetailSum = FATests.Open(Of RM_rptRetailSum)("RY02")
+                FATests.Press(_Form, "JS_ActionBar1_PrintClick")
+            End Using
+            Using _Form As RM_rptRetailReceipt = FATests.Open(Of RM_rptRetailReceipt)("RY03")
+                FATests.Press(_Form, "JS_ActionBar1_PrintClick")
+            End Using
+            Using _Form As RM_rptJournalPR = FATests.Open(Of RM_rptJournalPR)("RY04")
+                FATests.Press(_Form, "JS_ActionBar1_PrintClick")
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+        Dim _Viewers As List(Of Cyvotor.FR.FR_frmFRViewer) = Windows.Forms.Application.OpenForms.OfType(Of Cyvotor.FR.FR_frmFRViewer)().Except(_Before).ToList()
+        _Viewers.ForEach(Sub(v) v.Close())
+        Assert.Equal({"RY02", "RY03", "RY04"}, _Viewers.Select(Function(v) v.FR_Info.ReportID).OrderBy(Function(r) r).ToArray())
+    End Sub
+
+    ''' <summary>
+    ''' The receipts and payments report (RY04) with every shift picked lists a payment made on the cash screen, which has no
+    ''' shift; with one shift picked it lists only that shift's vouchers.
+    ''' </summary>
+    <Fact>
+    Public Sub CashJournal_EveryShiftTakesTheVouchersOfNoShift()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblAccountList (AccountID, AccountName, IsCash) VALUES ('RJC', N'Quỹ', 1); " &
+            "INSERT INTO HC_tblShiftList (ShiftID, ShiftName) VALUES ('RJ1', N'Ca'), ('RJ2', N'Ca'); " &
+            "INSERT INTO CB_tblPRVoucher (MRowID, DocumentID, DocumentDate, TransID, BranchID, CashAcctID, iData) VALUES ('RJP', 'RJP', '2026-12-15', 'PV', 'CN01', 'RJC', 1); " &
+            "INSERT INTO CB_tblPRVoucherDetail (RowID, MRowID, BaseAmt) VALUES ('RJP.1', 'RJP', 30000)"))
+        For Each _Shift As String In {"%", "RJ2"}
+            Dim _FR As New JS_MenuRun With {.SessionID = Funs.JS_NewID(), .Date1 = #12/1/2026#, .Date2 = #12/31/2026#, .ObjectID = "%", .iData = 1}
+            QCCheckingTests.Picked(_FR.SessionID, "BranchID", "%")
+            QCCheckingTests.Picked(_FR.SessionID, "CashAcctID", "RJC")
+            QCCheckingTests.Picked(_FR.SessionID, "ShiftID", _Shift)
+            Using _Form As New RM_rptJournalPR
+                Assert.True(CBool(GetType(RM_rptJournalPR).GetMethod("RunSP", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(_Form, {_FR})))
+            End Using
+            Assert.Equal(If(_Shift = "%", 1, 0), Rows("SELECT DocumentID FROM [z" & Common.JS_OutputName & "_RM_tmpJournalPR1] WHERE DocumentID = 'RJP'").Count)
+        Next
+    End Sub
 End Class

@@ -223,6 +223,33 @@ Public Class SITests
         Assert.Equal(800D, CDec(_Line("Width")))
     End Sub
 
+    ''' <summary>
+    ''' The tables the reports' screens hand to the preview: an order's bill of materials (the order's drill-down BOM) gives
+    ''' each product's materials and each material's total, and the loan contracts report (SIY59) fills the table its screen reads.
+    ''' </summary>
+    <Fact>
+    Public Sub Reports_FillTheTablesTheirScreensRead()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO SI_tblSellingOrder (MRowID, DocumentID, DocumentDate, TransID, BranchID) VALUES " &
+            "('SOB', 'SOB', '2026-12-10', 'SO', 'CN01'); INSERT INTO SI_tblSellingOrderDetail (RowID, MRowID, ItemID, InvQty, iRow) VALUES " &
+            "('SOB.1', 'SOB', 'SOBF1', 2, 1), ('SOB.2', 'SOB', 'SOBF2', 3, 2); INSERT INTO PM_tblProductionNorm (MRowID, FItemID) VALUES " &
+            "('PNB1', 'SOBF1'), ('PNB2', 'SOBF2'); INSERT INTO PM_tblProductionNormMaterial (RowID, MRowID, MItemID, InvQty, iRow) VALUES " &
+            "('PNB1.1', 'PNB1', 'SOBM', 4, 1), ('PNB2.1', 'PNB2', 'SOBM', 5, 1)"))
+        Common.JS_IsSVRMode = True
+        Try
+            Dim _FR As New JS_MenuRun With {.EntryID = "SOB"}
+            Assert.True(New SO_ContextMenu().RunBOM(_FR))
+            Assert.Equal(2, Data.JS_fReturnDataTable(_FR.SQL, False).Rows.Count)
+            Dim _Total As DataTable = Data.JS_fReturnDataTable(_FR.SQL1, False)
+            Assert.Equal(23D, CDec(_Total.Rows(0)("InvQty")))
+            Using _Form As New SI_rptBorrowSO
+                Assert.True(_Form.RunSP(New JS_MenuRun With {.SessionID = "SOB", .Date1 = #12/1/2026#, .Date2 = #12/31/2026#, .ObjectID = "%", .iOption = 3}))
+            End Using
+            Assert.NotNull(Data.JS_fReturnDataTable("SELECT * FROM [z" & Common.JS_OutputName & "_SI_rptBorrowSO]", False))
+        Finally
+            Common.JS_IsSVRMode = False
+        End Try
+    End Sub
+
     <Fact>
     Public Sub PriceAndDiscountLists_GiveTheLineItsPriceAndDiscount()
         Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO SI_tblSellingPrice (MRowID, DocumentDate, Date1, Date2, BranchID, OrglID, TransID) VALUES " &

@@ -39,7 +39,7 @@ Public Class RM_rptJournalPR
         If Not AP_BranchSelect1.Save(_FR.SessionID) Then Exit Sub
         If Not CF_AccountSelect1.Save(_FR.SessionID) Then Exit Sub
         If Not HC_ShiftSelect1.Save(_FR.SessionID) Then Exit Sub
-        If RunSP(_FR) = True Then JS_MenuFR(_FR)
+        If RunSP(_FR) = True Then Cyvotor.FR.MenuFR.JS_MenuFR(_FR)
     End Sub
 
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean

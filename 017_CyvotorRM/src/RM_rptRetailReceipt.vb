@@ -37,7 +37,7 @@ Public Class RM_rptRetailReceipt
         ' under that session first; a failed save stops before the procedure runs.
         If AP_BranchSelect1.Save(FR.SessionID) = False Then Exit Sub
         If HC_ShiftSelect1.Save(FR.SessionID) = False Then Exit Sub
-        If RunSP(FR) = True Then JS_MenuFR(FR)
+        If RunSP(FR) = True Then Cyvotor.FR.MenuFR.JS_MenuFR(FR)
     End Sub
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         Dim CMD As New SqlCommand

@@ -53,7 +53,7 @@ Public Class RM_rptRetailSum
 
         ' The report opens only when the procedure succeeded.
         If RunSP(_FR) Then
-            JS_MenuFR(_FR)
+            Cyvotor.FR.MenuFR.JS_MenuFR(_FR)
         End If
 
     End Sub
