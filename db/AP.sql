@@ -1532,17 +1532,18 @@ CREATE PROCEDURE AP_spItemList_Del @SessionID nvarchar(50)
 AS
     DELETE FROM AP_tblItemList WHERE SessionID = @SessionID
 GO
--- The session's lines that want more than the store holds, the document @MRowID's own moves left out (when it is edited).
+-- The session's lines that want more than the store holds, the document @MRowID's own moves left out (when it is edited);
+-- a line of colour ZZZ (the retail bill's: any colour) counts the item's stock of every colour.
 CREATE PROCEDURE AP_spItemList_BalCheck @SessionID nvarchar(50), @BranchID nvarchar(50) = '', @MRowID nvarchar(50) = '', @iData tinyint = 0
 AS
     SELECT L.StoreID, L.ItemID, I.ItemName, I.InvUMID, L.ColorID, L.ItemSize, SUM(L.InvQty) AS InvQty,
-        ISNULL((SELECT SUM(V.InvQty) FROM IV_vwInventoryMove V WHERE V.StoreID = L.StoreID AND V.ItemID = L.ItemID AND V.ColorID = ISNULL(L.ColorID, '')
+        ISNULL((SELECT SUM(V.InvQty) FROM IV_vwInventoryMove V WHERE V.StoreID = L.StoreID AND V.ItemID = L.ItemID AND (V.ColorID = ISNULL(L.ColorID, '') OR L.ColorID = 'ZZZ')
             AND V.ItemSize = CONVERT(nvarchar(50), L.ItemSize) AND V.MRowID <> ISNULL(@MRowID, '')), 0) AS BalQty
     FROM AP_tblItemList L LEFT JOIN CF_tblItemList I ON I.ItemID = L.ItemID
     WHERE (L.SessionID = @SessionID)
     GROUP BY L.StoreID, L.ItemID, I.ItemName, I.InvUMID, L.ColorID, L.ItemSize
     HAVING SUM(L.InvQty) > ISNULL((SELECT SUM(V.InvQty) FROM IV_vwInventoryMove V WHERE V.StoreID = L.StoreID AND V.ItemID = L.ItemID
-        AND V.ColorID = ISNULL(L.ColorID, '') AND V.ItemSize = CONVERT(nvarchar(50), L.ItemSize) AND V.MRowID <> ISNULL(@MRowID, '')), 0)
+        AND (V.ColorID = ISNULL(L.ColorID, '') OR L.ColorID = 'ZZZ') AND V.ItemSize = CONVERT(nvarchar(50), L.ItemSize) AND V.MRowID <> ISNULL(@MRowID, '')), 0)
 GO
 -- The session's lines whose store, once they are taken out, is at or below the item's safety stock there.
 CREATE PROCEDURE AP_spItemList_Alert @SessionID nvarchar(50), @BranchID nvarchar(50) = '', @MRowID nvarchar(50) = '', @iData tinyint = 0

@@ -64,14 +64,15 @@ AS
     SELECT U.UserID, U.UserName, S.ObjectID FROM AP_tblUserList U LEFT JOIN RM_tblRetailSetup S ON S.UserID = U.UserID AND S.RetailID = @RetailID
     WHERE (U.IsGroup = 0) ORDER BY U.UserID
 GO
--- Retail bills (RI) are sales deliveries with IsBill; aliases G and S both name the bill.
+-- Retail bills (RI) are sales deliveries with IsBill; aliases G and S both name the bill, S in a subquery so that the
+-- search bar's unqualified columns are its own.
 CREATE PROCEDURE RM_spSellingItem_Find @SessionID nvarchar(50), @Where nvarchar(max) = '', @OutputName nvarchar(100) = ''
 AS
 BEGIN
     DECLARE @SQL nvarchar(max)
-    SET @SQL = 'SELECT G.* FROM SI_tblSellingItem G INNER JOIN SI_tblSellingItem S ON S.MRowID = G.MRowID' + dbo.AP_fWhere(@Where, '',
+    SET @SQL = 'SELECT G.* FROM SI_tblSellingItem G WHERE EXISTS (SELECT 1 FROM SI_tblSellingItem S' + dbo.AP_fWhere(@Where, '',
         'G.IsBill = 1 AND G.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''BranchID'')')
-        + ' ORDER BY G.DocumentDate, G.DocumentID'
+        + ' AND S.MRowID = G.MRowID) ORDER BY G.DocumentDate, G.DocumentID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
 END
 GO
@@ -494,8 +495,8 @@ AS
     WHERE D.ItemSeri LIKE @ItemSeri ORDER BY G.DocumentDate, G.DocumentID
 GO
 -- The retail lines (RY01 detail, RY02 summary; the layouts group them) of the bills dated @Date1 to @Date2 of the branches,
--- shifts and item groups picked under @SessionID, the items matching @ItemID and the cashiers matching @CreatorID; into
--- [z<OutputName>_RM_tmpRetailReport].
+-- shifts and item groups picked under @SessionID (none or every group picked: items of no group too), the items matching
+-- @ItemID and the cashiers matching @CreatorID; into [z<OutputName>_RM_tmpRetailReport].
 CREATE PROCEDURE RM_rptRetailReport @SessionID nvarchar(50), @Date1 datetime, @Date2 datetime, @ItemID nvarchar(50) = '%', @CreatorID nvarchar(50) = '%',
     @OutputName nvarchar(100)
 AS
@@ -511,7 +512,8 @@ BEGIN
         AND (ISNULL(G.CreatorID, '') LIKE ISNULL(@CreatorID, '%'))
         AND G.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
         AND G.ShiftID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ShiftID')
-        AND I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID')
+        AND ((SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID') IN (0, (SELECT COUNT(*) FROM CF_tblItemGrpList))
+            OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
     EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
     EXEC ('SELECT * INTO [' + @T + '] FROM #Retail ORDER BY BranchID, DocumentDate, DocumentID, iRow')
     DROP TABLE #Retail

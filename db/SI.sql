@@ -381,16 +381,17 @@ CREATE TABLE SI_tblSellingItemDetail (
     iLock tinyint NOT NULL DEFAULT 0
 )
 GO
--- The deliveries and returns of the caller's @Where, with the tick column the pick lists (invoices, returns) mark.
+-- The deliveries and returns of the caller's @Where, with the tick column the pick lists (invoices, returns) mark; G and S
+-- both name the delivery, S in a subquery so that the search bar's unqualified columns are its own.
 CREATE PROCEDURE SI_spSellingItem_Find @SessionID nvarchar(50),
     @Where1 nvarchar(max) = '', @Where2 nvarchar(max) = '', @OutputName nvarchar(100) = ''
 AS
 BEGIN
     DECLARE @SQL nvarchar(max)
-    SET @SQL = 'SELECT CONVERT(bit, 0) AS Selected, G.* FROM SI_tblSellingItem G INNER JOIN SI_tblSellingItem S ON S.MRowID = G.MRowID'
+    SET @SQL = 'SELECT CONVERT(bit, 0) AS Selected, G.* FROM SI_tblSellingItem G WHERE EXISTS (SELECT 1 FROM SI_tblSellingItem S'
         + dbo.AP_fWhere(@Where1, @Where2,
         'G.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''BranchID'')')
-        + ' ORDER BY G.DocumentDate, G.DocumentID'
+        + ' AND S.MRowID = G.MRowID) ORDER BY G.DocumentDate, G.DocumentID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
 END
 GO

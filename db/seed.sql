@@ -58,13 +58,15 @@ GO
 INSERT INTO AP_tblSystemList (FillterID, CodeID, CodeName) VALUES ('TodoID', '1', N'Công việc'), ('TodoID', '2', N'Cuộc hẹn'), ('TodoID', '3', N'Nhắc nhở')
 GO
 -- The codes the screens name in their lists: approval (iApp: 2 approved), data book (iData), depreciation method,
--- gender, whether an employee is working (QuitID up to Q02).
+-- gender, whether an employee is working (QuitID up to Q02), the card kind of a retail member (VIPTypeID, which the retail
+-- bill and the member list require).
 INSERT INTO AP_tblSystemList (FillterID, CodeID, CodeName) VALUES
     ('iApp', '0', N'Chưa duyệt'), ('iApp', '1', N'Chờ duyệt'), ('iApp', '2', N'Đã duyệt'),
     ('iData', '0', N'Sổ quản trị'), ('iData', '1', N'Sổ tài chính'), ('iData', '2', N'Sổ tài chính và quản trị'),
     ('DepStyle', '01', N'Khấu hao đường thẳng'),
     ('Gender', '0', N'Nam'), ('Gender', '1', N'Nữ'),
-    ('QuitID', 'Q01', N'Đang làm việc'), ('QuitID', 'Q02', N'Tạm nghỉ'), ('QuitID', 'Q03', N'Đã nghỉ việc')
+    ('QuitID', 'Q01', N'Đang làm việc'), ('QuitID', 'Q02', N'Tạm nghỉ'), ('QuitID', 'Q03', N'Đã nghỉ việc'),
+    ('VIPTypeID', '01', N'Thẻ thường'), ('VIPTypeID', '02', N'Thẻ VIP')
 GO
 -- The proverbs the start page scrolls.
 INSERT INTO UT_tblProverb (RowID, MarqueeText, CreatorID) VALUES
@@ -5313,6 +5315,9 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('RMF', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 10),
     ('RMF', 'TransID', N'Loại chứng từ', 100, 1, 0, 0, NULL, 20),
     ('RMF', 'IsImport', N'Is Import', 60, 1, 0, 4, NULL, 30),
+    ('RMRS', 'UserID', N'Người dùng', 100, 1, 1, 0, NULL, 10),
+    ('RMRS', 'UserName', N'Tên người dùng', 200, 1, 1, 0, NULL, 20),
+    ('RMRS', 'ObjectID', N'Mã đối tượng', 100, 1, 0, 5, NULL, 30),
     ('RMS', 'UserID', N'Người dùng', 100, 1, 0, 0, NULL, 10),
     ('RMS', 'UserName', N'Tên người dùng', 200, 1, 1, 0, NULL, 20),
     ('RMS', 'RetailID', N'Retail ID', 100, 1, 0, 5, NULL, 30),

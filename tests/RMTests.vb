@@ -5,8 +5,8 @@ Imports Xunit
 
 ''' <summary>
 ''' 017_CyvotorRM against the SQL Server stand-in, as its screens join it: a gift programme kept with its items and
-''' customers and what its offers gave; retail bills with their lines and takings, read by the keypad, the receipt
-''' dialog and the retail report.
+''' customers and what its offers gave; retail bills with their lines and takings, found by the list's search, read by the
+''' keypad, the receipt dialog and the retail report.
 ''' </summary>
 Public Class RMTests
     Implements IClassFixture(Of SqlServerFixture)
@@ -75,12 +75,20 @@ Public Class RMTests
     <Fact>
     Public Sub RetailBills_AreReportedWithTheirLinesAndTheReceiptTakesWhatIsLeft()
         Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemGrpList (ItemGrpID, ItemGrpName) VALUES ('HH', N'Hàng hóa'); " &
-            "INSERT INTO CF_tblItemList (ItemID, ItemName, ItemGrpID, Barcode, OutVATID) VALUES ('SPA', N'A', 'HH', '893001', 'R10'), ('SPB', N'B', 'HH', NULL, 'R10'); " &
+            "INSERT INTO CF_tblItemList (ItemID, ItemName, ItemGrpID, Barcode, OutVATID) VALUES ('SPA', N'A', 'HH', '893001', 'R10'), ('SPB', N'B', 'HH', NULL, 'R10'), " &
+            "('SPC', N'C', NULL, NULL, 'R10'); " &
             "INSERT INTO HC_tblShiftList (ShiftID, ShiftName) VALUES ('CA1', N'Ca 1'); " &
             "INSERT INTO RM_tblVIPList (VIPRowID, VIPMobile, VIPName) VALUES ('V9', '0909', N'Khách')"))
         SaveBill("B1", "SPA", 100000D, 200000D)
         SaveBill("B2", "SPB", 50000D, 0D)
         SaveBill("B2", "SPB", 60000D, 0D)
+        SaveBill("B3", "SPC", 40000D, 44000D)
+        ' The bill list's search (RM_frmSellingItem): a typed number with the list's own conditions on the bill (G, S).
+        Dim _List As String = Funs.JS_NewID()
+        QCCheckingTests.Picked(_List, "BranchID", "%")
+        Dim _Found As DataTable = Data.JS_fReturnDataTable("RM_spSellingItem_Find", {"@SessionID", "@Where", "@OutputName"},
+            {_List, " WHERE (DocumentID LIKE N'%B3%') AND (S.IsST=0) AND (G.TransID='RI')", ""}, True)
+        Assert.Equal("B3", _Found.Rows.Cast(Of DataRow)().Single()("DocumentID"))
 
         Dim _Keypad As DataTable = Data.JS_fReturnDataTable("RM_spSellingItemDetail_BC", {"@ItemSeri", "@InvQty"}, {"893001", 3D}, True)
         Assert.Equal("SPA", _Keypad.Rows(0)("ItemID"))
@@ -102,9 +110,11 @@ Public Class RMTests
         Using _Form As New RM_rptRetailDetail
             Assert.True(CBool(GetType(RM_rptRetailDetail).GetMethod("RunSP", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(_Form, {_FR})))
         End Using
+        ' Every item group picked ("Tất cả Nhóm hàng"): the item of no group is reported too.
         Dim _Report As DataRowCollection = Rows("SELECT DocumentID, BaseAmtAftVAT FROM [z" & Common.JS_OutputName & "_RM_tmpRetailReport] ORDER BY DocumentID")
-        Assert.Equal(2, _Report.Count)
+        Assert.Equal(3, _Report.Count)
         Assert.Equal(110000D, CDec(_Report(0)("BaseAmtAftVAT")))
         Assert.Equal(66000D, CDec(_Report(1)("BaseAmtAftVAT")))
+        Assert.Equal(44000D, CDec(_Report(2)("BaseAmtAftVAT")))
     End Sub
 End Class

@@ -136,7 +136,7 @@ Public Class SITests
     ''' posts each delivery of the range, @iPost 0 takes the postings of its range away, and a delete takes its own.
     ''' </summary>
     <Fact>
-    Public Sub SellingItem_PostWritesStockAndEntryForEachDeliveryOfTheRange()
+    Public Sub SellingItem_PostWritesStockAndEntryForEachDeliveryOfTheRangeAndItsListFindsIt()
         Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemList (ItemID, ItemName, iItem) VALUES ('SIP1', 'Hang', 1)"))
         For Each _Doc As String() In {New String() {"SIP-A", "2026-12-10", "100"}, New String() {"SIP-B", "2026-12-20", "200"}}
             Assert.True(Data.JS_fExecuteNonQuery(String.Format("INSERT INTO SI_tblSellingItem (MRowID, DocumentID, DocumentDate, TransID, " &
@@ -156,6 +156,12 @@ Public Class SITests
         Assert.True(Data.JS_fExecuteNonQuery("SI_spSellingItem_Post", {"@MRowID", "@Date1", "@Date2", "@iPost"}, {"%", #12/15/2026#, #12/31/2026#, 0}))
         Assert.Equal("SIP-A", _Posted().Rows(0)("MRowID"))
         Assert.Equal(1, _Posted().Rows.Count)
+        ' The delivery list's search (SI_frmSellingItem): a typed number with the list's own conditions on the delivery (G, S).
+        Dim _List As String = Funs.JS_NewID()
+        QCCheckingTests.Picked(_List, "BranchID", "%")
+        Dim _Found As DataTable = Data.JS_fReturnDataTable("SI_spSellingItem_Find", {"@SessionID", "@Where1", "@Where2", "@OutputName"},
+            {_List, " WHERE (DocumentID LIKE N'%SIP-B%') AND (S.IsST=0) AND (G.TransID='SI')", "", ""}, True)
+        Assert.Equal("SIP-B", _Found.Rows.Cast(Of DataRow)().Single()("DocumentID"))
         Assert.True(Data.JS_fExecuteNonQuery("SI_spSellingItem_Del", {"@MRowID"}, {"SIP-A"}))
         Assert.Equal(0, _Posted().Rows.Count)
     End Sub
