@@ -5,7 +5,7 @@ Imports Xunit
 
 ''' <summary>
 ''' 023_CyvotorAP's screens as the menu opens them, against the SQL Server stand-in: the HRM setup [ARS], the branch
-''' list kept by its buttons, each branch's signers [ASG], the rights copied to another user, the approvers of a document type, a
+''' list kept by its buttons, a new profile's data book [APF], each branch's signers [ASG], the rights copied to another user, the approvers of a document type, a
 ''' layout's description changed in the report manager [RPT] and its list narrowed by its filter row.
 ''' </summary>
 Public Class APTests
@@ -91,6 +91,21 @@ Public Class APTests
         Assert.Equal(1, _Saved.Count)
         Assert.Equal("Chi nhánh CN02", _Saved(0)("BranchName"))
         Assert.Equal("ADMIN", _Saved(0)("CreatorID"))
+    End Sub
+
+    <Fact>
+    Public Sub ProfileList_ANewProfileKeepsItsDocumentsInTheBookTheReportsRead()
+        Using _Form As New AP_frmProfileList With {.MenuAllow = New JS_MenuAllow("APF")}
+            _Form.Show()
+            Application.DoEvents()
+            Press(_Form, "JS_ActionBar1_AddClick")
+            CType(Member(_Form, "txtProfileID"), JS_TextBox).Text = "IE09"
+            CType(Member(_Form, "txtProfileName"), JS_TextBox).Text = "Xuất kho"
+            CType(Member(_Form, "cmbTransID"), JS_ComboEx).Text = "IE"
+            Press(_Form, "JS_ActionBar1_SaveClick")
+            Assert.Equal(CByte(1), _Form.Status)
+        End Using
+        Assert.Equal(1, CInt(Rows("SELECT iData FROM AP_tblProfileList WHERE ProfileID='IE09'")(0)(0)))
     End Sub
 
     <Fact>

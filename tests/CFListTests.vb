@@ -96,7 +96,7 @@ Public Class CFListTests
     End Sub
 
     <Fact>
-    Public Sub ItemList_TakesItsGroupMakesTheNextCodeKeepsBothFactorsAndRefusesATakenCode()
+    Public Sub ItemList_TakesItsGroupMakesTheNextCodeKeepsBothFactorsOrOneUnitAndRefusesATakenCode()
         Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblUMList (UMID, UMName) VALUES ('CHAI', N'Chai'), ('THUNG', N'Thùng'); " &
             "INSERT INTO CF_tblItemGrpList (ItemGrpID, ItemGrpName, InvUMID, VolUMID, iItem, iLength, DashText, IsUseGrpID, IsAutoByGrpID, IsUseGrpName) " &
             "VALUES ('BIA', N'Bia', 'CHAI', 'THUNG', 2, 7, '-', 1, 1, 1); INSERT INTO CF_tblItemList (ItemID, ItemName, ItemGrpID) VALUES ('BIA-004', N'Bia cũ', 'BIA')"))
@@ -113,12 +113,16 @@ Public Class CFListTests
             Press(_Form, "JS_ActionBar1_SaveClick")
             Assert.Equal(CByte(1), _Form.Status)
 
-            Press(_Form, "JS_ActionBar1_AddClick")
-            Ctl(_Form, "txtID").Text = "BIA-005"
-            Ctl(_Form, "txtItemName").Text = "trùng mã"
-            CType(Ctl(_Form, "cmbInvUMID"), JS_ComboEx).Text = "CHAI"
-            Press(_Form, "JS_ActionBar1_SaveClick")
-            Assert.Equal(CByte(2), _Form.Status)
+            ' Items of one unit only: the first saved with it as its second unit, which the documents' lines compare; the
+            ' second refused for its taken code.
+            For Each _New As String() In {New String() {"LE-1", "Chai lẻ", "1"}, New String() {"BIA-005", "trùng mã", "2"}}
+                Press(_Form, "JS_ActionBar1_AddClick")
+                Ctl(_Form, "txtID").Text = _New(0)
+                Ctl(_Form, "txtItemName").Text = _New(1)
+                CType(Ctl(_Form, "cmbInvUMID"), JS_ComboEx).Text = "CHAI"
+                Press(_Form, "JS_ActionBar1_SaveClick")
+                Assert.Equal(CByte(_New(2)), _Form.Status)
+            Next
             Assert.Equal("Mã danh mục này đã tồn tại. Vui lòng kiểm tra lại.", Common.AP_Err.GetError(Ctl(_Form, "txtID")))
         End Using
         Dim _Item As DataRow = Rows("SELECT * FROM CF_tblItemList WHERE ItemID='BIA-005'")(0)
@@ -126,6 +130,9 @@ Public Class CFListTests
         Assert.Equal(2, CInt(_Item("iItem")))
         Assert.Equal(0.041667D, CDec(_Item("Factor1")))
         Assert.Equal(24D, CDec(_Item("Factor2")))
+        _Item = Rows("SELECT * FROM CF_tblItemList WHERE ItemID='LE-1'")(0)
+        Assert.Equal("CHAI", _Item("VolUMID"))
+        Assert.Equal(1D, CDec(_Item("Factor1")))
     End Sub
 
     <Fact>

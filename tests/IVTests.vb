@@ -6,7 +6,9 @@ Imports Xunit
 ''' <summary>
 ''' The rules of 014_CyvotorIV's stock documents on their lines, run on the screens' own grids
 ''' without opening them: issued and received lines of a combine voucher pair up, costs follow the
-''' edited column, and a transfer cannot leave and enter the same place.
+''' edited column, and a transfer cannot leave and enter the same place; then the stock reports and the stock check of the
+''' vouchers saved: the month's trial, the item ledger with a day's receipts before its issues, an issue refused beyond the
+''' store's stock while a retail bill's line of any colour passes.
 ''' </summary>
 Public Class IVTests
     Implements IClassFixture(Of SqlServerFixture)
@@ -116,12 +118,13 @@ Public Class IVTests
     ''' <summary>
     ''' A receipt or issue of one line saved as its screen saves it: the line staged under a session, then the voucher.
     ''' </summary>
-    Private Shared Sub Voucher(ByVal _TransID As String, ByVal _Date As Date, ByVal _ItemID As String, ByVal _Qty As Decimal, ByVal _Cost As Decimal)
+    Friend Shared Sub Voucher(ByVal _TransID As String, ByVal _Date As Date, ByVal _ItemID As String, ByVal _Qty As Decimal, ByVal _Cost As Decimal,
+                              Optional ByVal _StoreID As String = "K25")
         Dim _Session As String = JS_NewID()
         Data.JS_fExecuteNonQuery("IV_spIEInventoryDetailTmp_Save", {"@SRowID", "@SOMRowID", "@PPMRowID", "@PMMRowID", "@PMFRowID", "@ItemID", "@ColorID",
             "@ItemSize", "@StoreID", "@LocationID", "@Factor", "@InvQty", "@VolQty", "@PkgQty", "@InvCost", "@VolCost", "@CostAmt", "@InvAcctID", "@OffAcctID",
             "@JobID", "@CostID", "@ACode1ID", "@ACode2ID", "@ACode3ID", "@ACode4ID", "@ACode5ID", "@Remarks", "@iRow", "@SessionID"},
-            {JS_NewID(), "", "", "", "", _ItemID, "", 0, "K25", "", 1D, _Qty, _Qty, 0D, _Cost, _Cost, _Qty * _Cost, "156", "331", "", "", "", "", "", "", "", "", 0, _Session}, True)
+            {JS_NewID(), "", "", "", "", _ItemID, "", 0, _StoreID, "", 1D, _Qty, _Qty, 0D, _Cost, _Cost, _Qty * _Cost, "156", "331", "", "", "", "", "", "", "", "", 0, _Session}, True)
         Data.JS_fExecuteNonQuery("IV_spIEInventory_Save", {"@MRowID", "@DocumentID", "@DocumentDate", "@MemoVN", "@MemoEG", "@OrglID", "@ObjectID", "@ProfileID",
             "@BranchID", "@TransID", "@TransporterID", "@IRSMRowID", "@DevName", "@DevAddress", "@DevShipper", "@DevReceiver", "@DevTruck", "@DevDriver", "@iData",
             "@iApp", "@iStatus", "@IsFixedCost", "@AutomaticText", "@SystemID", "@CreatorID", "@iSave", "@SessionID"},
@@ -145,6 +148,21 @@ Public Class IVTests
     End Sub
 
     <Fact>
+    Public Sub ItemLedger_TakesADaysReceiptsBeforeItsIssues()
+        Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, StoreID, InvAcctID) VALUES ('T25C', N'Hàng V', 'CAI', 'CAI', 'K25', '156')")
+        ' The issue's number (IET25C) comes before the receipt's (IIT25C), both of the same day.
+        Voucher("IE", #4/9/2026#, "T25C", 3D, 100D)
+        Voucher("II", #4/9/2026#, "T25C", 5D, 100D)
+        Dim _Session As String = JS_NewID()
+        Data.JS_fExecuteNonQuery("INSERT INTO AP_tblSessionList (SessionID, CFID, CodeID) VALUES (@S, 'BranchID', 'CN01')", {"@S"}, {_Session}, False)
+        Data.JS_fExecuteNonQuery("IV_rptItemStoreDetail", {"@SessionID", "@Date1", "@Date2", "@ItemID", "@iData", "@iDetail", "@iGroup", "@OutputName"},
+                                 {_Session, #4/1/2026#, #4/30/2026#, "T25C", 1, 0, 3, "t25"}, True)
+        Dim _Lines As DataRowCollection = Data.JS_fReturnDataTable("SELECT TransID, BalQty FROM [zt25_IV_tmpItemStoreDetail] ORDER BY iRow", False).Rows
+        Assert.Equal({"", "II", "IE"}, _Lines.Cast(Of DataRow)().Select(Function(_Row) CStr(_Row("TransID"))).ToArray())
+        Assert.Equal({0D, 5D, 2D}, _Lines.Cast(Of DataRow)().Select(Function(_Row) CDec(_Row("BalQty"))).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub BalanceCheck_RefusesAnIssueBeyondTheStockOfTheStore()
         Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, StoreID, InvAcctID) VALUES ('T25B', N'Hàng U', 'CAI', 'CAI', 'K25', '156')")
         Voucher("II", #3/2/2026#, "T25B", 5D, 100D)
@@ -155,5 +173,10 @@ Public Class IVTests
         _Lines.Save()
         Dim _Short As DataTable = Data.JS_fReturnDataTable("AP_spItemList_BalCheck", {"@SessionID", "@BranchID", "@MRowID", "@iData"}, {_Lines.SessionID, "CN01", "", 1}, True)
         Assert.Equal(5D, CDec(_Short.Rows.Cast(Of DataRow)().Single()("BalQty")))
+        ' A retail bill's line (RM_frmSellingItem: colour ZZZ, any) counts the item's stock whatever its colour: 5 are there.
+        Dim _Bill As New ALL.AP_ItemDetailBal With {.SessionID = JS_NewID(), .BranchID = "CN01", .MRowID = "", .iData = 1}
+        _Bill.RowAdd("T25B", "ZZZ", 0, "K25", "", "", "", 5D, 5D)
+        _Bill.Save()
+        Assert.Equal(0, Data.JS_fReturnDataTable("AP_spItemDetailBal_BalCheck", {"@SessionID", "@BranchID", "@MRowID", "@iData"}, {_Bill.SessionID, "CN01", "", 1}, True).Rows.Count)
     End Sub
 End Class

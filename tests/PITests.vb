@@ -9,7 +9,8 @@ Imports Xunit
 ''' amount gives its percentage back; the lines of the other purchasing documents multiply quantity by cost and take
 ''' their VAT on the base amount. Then the jobs, through the screens' own code: a purchase saved from its screen imports its
 ''' stock and owes the vendor; an order takes the open lines of a request and a purchase those of the order, which marks
-''' what is done; the purchases sum report nets a purchase and a return.
+''' what is done; the purchases sum report nets a purchase and a return; the stock cost run averages a purchase and a typed receipt
+''' and leaves the purchase's journal entry as it is.
 ''' </summary>
 Public Class PITests
     Implements IClassFixture(Of SqlServerFixture), IDisposable
@@ -239,6 +240,39 @@ Public Class PITests
         ' Deleting the purchase opens the order again.
         Data.JS_fExecuteNonQuery("PI_spPurchasingItem_Del", {"@MRowID"}, {_PI}, True)
         Assert.Equal(0, _Status("PI_tblPurchasingOrder", _PO))
+    End Sub
+
+    <Fact>
+    Public Sub CostRun_KeepsThePurchasesVATAndAveragesTypedReceiptsUnlessTheyAreToTakeTheAverage()
+        Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, StoreID, InvAcctID, InVATID) VALUES ('PID', N'Vật tư D', 'CAI', 'CAI', 'PIK', '152', 'PIT10')")
+        Dim _PI As String
+        Using _Form As New PI_frmPurchasingItem With {.MenuAllow = New JS_MenuAllow("PI")}
+            _PI = Entry(_Form, "", "", New Object() {"PID", 5D, 100000D})
+        End Using
+        IVTests.Voucher("II", Today, "PID", 2D, 110000D, "PIK")
+        IVTests.Voucher("IE", Today, "PID", 3D, 0D, "PIK")
+        Dim _Month As New Date(Today.Year, Today.Month, 1)
+        Dim _Cost As Func(Of String, Decimal) = Function(_DocumentID) CDec(Data.JS_fReturn1Value("SELECT D.CostAmt FROM IV_tblIEInventoryDetail D " &
+            "JOIN IV_tblIEInventory G ON G.MRowID = D.MRowID WHERE G.DocumentID='" & _DocumentID & "'", False))
+        Using _Form As New IV.IV_frmInventoryAVG
+            Dim _Handle As IntPtr = _Form.Handle
+            ' Run and then post, as Thực hiện does, with "Áp giá cho phiếu nhập nội bộ" unticked (0) and then ticked (1).
+            For Each _Option As Integer In {0, 1}
+                Dim _Run As New JS_MenuRun With {.Date1 = _Month, .Date2 = _Month.AddMonths(1).AddDays(-1), .BranchID = "%", .EntryID = "CN01", .Year1 = 1,
+                                                 .iOption = _Option, .iData = 1}
+                For Each _Step As String In {"Run", "RunPost"}
+                    Assert.True(CBool(GetType(IV.IV_frmInventoryAVG).GetMethod(_Step, _Flags, Nothing, {GetType(JS_MenuRun)}, Nothing).Invoke(_Form, {_Run})))
+                Next
+                ' Unticked, the receipt typed at 110,000 counts: (500,000 + 220,000) / 7 = 102,857.14 a unit issued; ticked, it takes the
+                ' purchase's 100,000 itself.
+                Assert.Equal(If(_Option = 0, 308571D, 300000D), _Cost("IEPID"))
+                Assert.Equal(If(_Option = 0, 220000D, 200000D), _Cost("IIPID"))
+                ' The purchase keeps its own journal entry, VAT line included.
+                Dim _Entry As DataTable = Data.JS_fReturnDataTable("SELECT AccountID, Debit FROM GJ_tblJournalEntryDetail WHERE MRowID=@ID", {"@ID"}, {_PI}, False)
+                Assert.Equal(50000D, CDec(_Entry.Compute("SUM(Debit)", "AccountID='1331'")))
+                Assert.Equal(500000D, CDec(_Entry.Compute("SUM(Debit)", "AccountID='152'")))
+            Next
+        End Using
     End Sub
 
     <Fact>
