@@ -58,10 +58,13 @@ GO
 INSERT INTO AP_tblSystemList (FillterID, CodeID, CodeName) VALUES ('TodoID', '1', N'Công việc'), ('TodoID', '2', N'Cuộc hẹn'), ('TodoID', '3', N'Nhắc nhở')
 GO
 -- The codes the screens name in their lists: approval (iApp: 2 approved), data book (iData), depreciation method,
--- gender, whether an employee is working (QuitID up to Q02), the card kind of a retail member (VIPTypeID, which the retail
--- bill and the member list require).
+-- gender, whether an employee is working (QuitID up to Q02), the system setup's ledger by branch (iBranch 1), the
+-- list a document screen opens with (OpenListID: today's, the period's, none) and the card kind of a retail member
+-- (VIPTypeID, which the retail bill and the member list require).
 INSERT INTO AP_tblSystemList (FillterID, CodeID, CodeName) VALUES
     ('iApp', '0', N'Chưa duyệt'), ('iApp', '1', N'Chờ duyệt'), ('iApp', '2', N'Đã duyệt'),
+    ('iBranch', '0', N'Hạch toán tập trung'), ('iBranch', '1', N'Hạch toán theo chi nhánh'),
+    ('OpenListID', '01', N'Chứng từ trong ngày'), ('OpenListID', '02', N'Chứng từ trong kỳ'), ('OpenListID', '09', N'Không nạp'),
     ('iData', '0', N'Sổ quản trị'), ('iData', '1', N'Sổ tài chính'), ('iData', '2', N'Sổ tài chính và quản trị'),
     ('DepStyle', '01', N'Khấu hao đường thẳng'),
     ('Gender', '0', N'Nam'), ('Gender', '1', N'Nữ'),
@@ -7759,7 +7762,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('PMPFD', 'FColorID', N'Màu', 100, 1, 1, 0, NULL, 60),
     ('PMPFD', 'FItemSize', N'Size', 100, 1, 1, 0, NULL, 70),
     ('PMPFD', 'InvQty', N'Số lượng', 100, 1, 0, 1, 'Q', 80),
-    ('PMPFD', 'InvQtyRQ', N'SL yêu cầu', 100, 1, 1, 1, 'Q', 90),
+    ('PMPFD', 'InvQtyRQ', N'SL yêu cầu', 100, 1, 0, 1, 'Q', 90),
     ('PMMED', 'Selected', N'Chọn', 30, 1, 0, 4, NULL, 10),
     ('PMMED', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 20),
     ('PMMED', 'PMFRowID', N'Dòng LSX', 100, 0, 1, 0, NULL, 30),
