@@ -118,6 +118,7 @@ Public Class MZCostTests
 
     <Fact>
     Public Sub StandardCostReport_PrintOpensThePreviewOfMY08()
+        Dim _Before As List(Of FR_frmFRViewer) = Application.OpenForms.OfType(Of FR_frmFRViewer)().ToList()
         Common.JS_IsDesignMode = False
         Try
             Using _Form As MZ_rptBomCost = FATests.Open(Of MZ_rptBomCost)("MY08")
@@ -126,7 +127,7 @@ Public Class MZCostTests
         Finally
             Common.JS_IsDesignMode = True
         End Try
-        Dim _Viewers As List(Of FR_frmFRViewer) = Application.OpenForms.OfType(Of FR_frmFRViewer)().ToList()
+        Dim _Viewers As List(Of FR_frmFRViewer) = Application.OpenForms.OfType(Of FR_frmFRViewer)().Except(_Before).ToList()
         _Viewers.ForEach(Sub(v) v.Close())
         Assert.Equal("MY08", _Viewers.Single().FR_Info.ReportID)
     End Sub
