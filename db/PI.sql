@@ -1201,9 +1201,11 @@ BEGIN
         CASE WHEN IsPT = 1 THEN 'PT' ELSE 'PI' END, MemoVN, MemoEG, OrglID, ObjectID, ProfileID, BranchID, TransporterID, DevName, DevAddress,
         DevShipper, DevReceiver, DevTruck, DevDriver, AutomaticText, iData, iApp, iStatus, 1, CreatorID
     FROM PI_tblPurchasingItem WHERE MRowID IN (SELECT MRowID FROM #P)
+    -- Its lines' colour ZZZ (none, as the item picker and the order give it) goes into stock as the stock screens keep it, empty.
     INSERT INTO IV_tblIEInventoryDetail (RowID, MRowID, SOMRowID, ItemID, ColorID, ItemSize, StoreID, LocationID, Factor, InvQty, VolQty, PkgQty,
         InvCost, VolCost, CostAmt, InvAcctID, OffAcctID, JobID, CostID, ACode1ID, ACode2ID, ACode3ID, ACode4ID, ACode5ID, Remarks, iRow)
-    SELECT D.RowID, D.MRowID, D.SOMRowID, D.ItemID, D.ColorID, D.ItemSize, D.StoreID, D.LocationID, D.Factor, D.InvQty, D.VolQty, D.PkgQty,
+    SELECT D.RowID, D.MRowID, D.SOMRowID, D.ItemID, CASE WHEN D.ColorID = 'ZZZ' THEN '' ELSE D.ColorID END, D.ItemSize, D.StoreID, D.LocationID,
+        D.Factor, D.InvQty, D.VolQty, D.PkgQty,
         CASE WHEN D.InvQty = 0 THEN 0 ELSE D.BaseAmtBefVAT / D.InvQty END, CASE WHEN D.VolQty = 0 THEN 0 ELSE D.BaseAmtBefVAT / D.VolQty END,
         D.BaseAmtBefVAT, D.InvAcctID, P.DebtAcctID, P.JobID, P.CostID, P.ACode1ID, P.ACode2ID, P.ACode3ID, P.ACode4ID, P.ACode5ID, D.Remarks, D.iRow
     FROM PI_tblPurchasingItemDetail D INNER JOIN PI_tblPurchasingItem P ON P.MRowID = D.MRowID

@@ -91,6 +91,8 @@ Public Class PITests
             For Each _Col As String In {"SOMRowID", "PBMRowID", "POMRowID", "PODRowID", "PIMReturnID", "PIDReturnID", "PRMRowID", "PRDRowID"}
                 If _dt.Columns.Contains(_Col) Then _Row(_Col) = ""
             Next
+            ' Colour ZZZ (none), as the item picker (AL_frmItemSelected) and an order's lines give it.
+            If _dt.Columns.Contains("ColorID") Then _Row("ColorID") = "ZZZ"
             _Row("ItemID") = _Line(0) : _Row("StoreID") = "PIK" : _Row("Factor") = 1D : _Row("InvAcctID") = "152" : _Row("VATID") = "PIT10"
             _Row("InvQty") = _Line(1) : _Row("InvCost") = _Line(2)
             Run(_Type, _Form, "QtyCalc", "InvQty", _dt.Rows.Count - 1)
@@ -169,9 +171,11 @@ Public Class PITests
         Dim _Lines As DataTable = Data.JS_fReturnDataTable("PI_spPurchasingItemDetail_Load", {"@MRowID"}, {_MRowID}, True)
         Assert.Equal(1000D, CDec(_Lines.Rows(0)("BaseAmtBefVAT")))
         Assert.Equal(100D, CDec(_Lines.Rows(0)("BaseAmtVAT")))
-        Dim _Stock As DataRow = Data.JS_fReturnDataTable("SELECT G.TransID, D.InvQty, D.CostAmt FROM IV_tblIEInventory G JOIN IV_tblIEInventoryDetail D " &
+        Dim _Stock As DataRow = Data.JS_fReturnDataTable("SELECT G.TransID, D.ColorID, D.InvQty, D.CostAmt FROM IV_tblIEInventory G JOIN IV_tblIEInventoryDetail D " &
                                                          "ON D.MRowID = G.MRowID WHERE G.MRowID=@ID", {"@ID"}, {_MRowID}, False).Rows(0)
         Assert.Equal("II", _Stock("TransID"))
+        ' In stock without a colour, as the stock screens keep it, so their stock check and cost run count it.
+        Assert.Equal("", _Stock("ColorID"))
         Assert.Equal(4D, CDec(_Stock("InvQty")))
         Assert.Equal(1000D, CDec(_Stock("CostAmt")))
         Assert.Equal(1100D, CDec(Data.JS_fReturn1Value("SELECT BaseBal FROM DM_tblDebtList WHERE DebtID='" & _MRowID & "' AND ObjectID='PIV'", False)))
