@@ -62,7 +62,7 @@ Public Class FA_frmAssetTransferFM
         Try
             ' Pushes a pending checkbox edit into the row, so a tick still being edited counts as
             ' Selected.
-            dgvList.CommitEdit(DataGridViewDataErrorContexts.Commit)
+            dgvList.EndEdit()
             _dt.AcceptChanges()
             For i As Integer = 0 To _dt.Rows.Count - 1
                 ' AcceptChanges first leaves every row Unchanged, which SetAdded and SetModified
