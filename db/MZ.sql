@@ -452,7 +452,8 @@ BEGIN
     INNER JOIN CF_tblItemList I ON I.ItemID = C.ItemID
     WHERE C.PeriodID = @PeriodID AND C.iData = @iData AND C.Method = 'C' AND C.ItemID LIKE ISNULL(@ItemID, '%')
         AND C.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
-        AND I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID')
+        AND ((SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID') IN (0, (SELECT COUNT(*) FROM CF_tblItemGrpList))
+            OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
     EXEC MZ_spCostReport 'MixedMethodTrial', @OutputName
     DROP TABLE #Report
 END
@@ -467,7 +468,8 @@ BEGIN
         AND J.JobID = C.JobID INNER JOIN CF_tblItemList I ON I.ItemID = C.ItemID
     WHERE C.PeriodID = @PeriodID AND C.iData = @iData AND C.Method = 'C' AND C.ItemID LIKE ISNULL(@ItemID, '%')
         AND C.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
-        AND I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID')
+        AND ((SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID') IN (0, (SELECT COUNT(*) FROM CF_tblItemGrpList))
+            OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
     EXEC MZ_spCostReport 'MixedMethodCard', @OutputName
     DROP TABLE #Report
 END
@@ -484,7 +486,8 @@ BEGIN
         LEFT JOIN MZ_tblUnitNorm N ON N.PeriodID = C.PeriodID AND N.BranchID = C.BranchID AND N.ItemID = C.ItemID
     WHERE C.PeriodID = @PeriodID AND C.iData = @iData AND C.Method = 'C' AND C.ItemID LIKE ISNULL(@ItemID, '%')
         AND C.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
-        AND I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID')
+        AND ((SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID') IN (0, (SELECT COUNT(*) FROM CF_tblItemGrpList))
+            OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
     EXEC MZ_spCostReport 'MixedMethodCompared', @OutputName
     DROP TABLE #Report
 END
@@ -501,7 +504,8 @@ BEGIN
     FROM MZ_tblCost C INNER JOIN CF_tblItemList I ON I.ItemID = C.ItemID
     WHERE C.PeriodID = @PeriodID AND C.iData = @iData AND C.Method = 'C' AND C.ItemID LIKE ISNULL(@ItemID, '%')
         AND C.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
-        AND I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID')
+        AND ((SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID') IN (0, (SELECT COUNT(*) FROM CF_tblItemGrpList))
+            OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
     EXEC MZ_spCostReport 'MixedMethodAnalysis', @OutputName
     DROP TABLE #Report
 END
@@ -519,13 +523,15 @@ BEGIN
     WHERE G.TransID = @TransID AND G.iData = @iData AND ISNULL(D.JobID, '') <> '' AND D.ItemID LIKE ISNULL(@ItemID, '%')
         AND CONVERT(date, G.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
         AND G.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
-        AND I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID')
+        AND ((SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID') IN (0, (SELECT COUNT(*) FROM CF_tblItemGrpList))
+            OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
     UNION ALL
     SELECT L.BranchID, L.JobID, L.DocumentID, L.DocumentDate, L.ItemID, L.StoreID, L.InvQty, L.InvCost, L.CostAmt
     FROM dbo.MZ_ftProductionLine(@Date1, @Date2, @iData) L INNER JOIN CF_tblItemList I ON I.ItemID = L.ItemID
     WHERE L.TransID = @TransID AND ISNULL(L.JobID, '') <> '' AND L.ItemID LIKE ISNULL(@ItemID, '%')
         AND L.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
-        AND I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID')
+        AND ((SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID') IN (0, (SELECT COUNT(*) FROM CF_tblItemGrpList))
+            OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
 END
 GO
 CREATE PROCEDURE MZ_rptFinished @SessionID nvarchar(50), @PeriodID nvarchar(7), @ItemID nvarchar(50) = '%', @iData tinyint = 1, @OutputName nvarchar(100)
@@ -566,13 +572,15 @@ BEGIN
         FROM PM_tblProductionNorm N INNER JOIN PM_tblProductionNormMaterial M ON M.MRowID = N.MRowID INNER JOIN CF_tblItemList F ON F.ItemID = N.FItemID
             LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID LEFT JOIN #MaterialCost C ON C.ItemID = M.MItemID
         WHERE N.IsLocked = 0 AND N.FItemID LIKE ISNULL(@ItemID, '%')
-            AND F.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID')
+            AND ((SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID') IN (0, (SELECT COUNT(*) FROM CF_tblItemGrpList))
+                OR F.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
     ELSE
         SELECT C.BranchID, C.ItemID, I.ItemName, I.InvUMID, C.InvQty, C.Amount621, C.Amount627, C.UnitCost, C.Amount INTO #Cost
         FROM MZ_tblCost C INNER JOIN CF_tblItemList I ON I.ItemID = C.ItemID
         WHERE C.PeriodID = @PeriodID AND C.iData = @iData AND C.Method = 'B' AND C.ItemID LIKE ISNULL(@ItemID, '%')
             AND C.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
-            AND I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID')
+            AND ((SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID') IN (0, (SELECT COUNT(*) FROM CF_tblItemGrpList))
+                OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
     IF @IsBOM = 1 EXEC ('SELECT * INTO [' + @T + '] FROM #Bom ORDER BY ItemID')
     ELSE EXEC ('SELECT * INTO [' + @T + '] FROM #Cost ORDER BY ItemID')
     DROP TABLE #MaterialCost

@@ -2083,7 +2083,7 @@ GO
 -- every colour; a norm's quantities are for Factor1 products).
 CREATE PROCEDURE PM_spProductionOrderM_Calc @SessionID nvarchar(50)
 AS
-    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, T.SOMRowID, T.PPMRowID, T.RowID AS PMFRowID, T.FItemID, M.MItemID, ISNULL(M.MColorID, '') AS MColorID, M.MItemSize, '' AS StoreID,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, T.SOMRowID, T.PPMRowID, T.RowID AS PMFRowID, T.FItemID, M.MItemID, ISNULL(M.MColorID, '') AS MColorID, M.MItemSize, ISNULL(I.StoreID, '') AS StoreID,
         T.Date1, T.Date2, M.Factor, CONVERT(decimal(28, 4), 0) AS LossPer, T.InvQty * M.InvQty / N.Factor1 AS InvQty,
         T.InvQty * M.VolQty / N.Factor1 AS VolQty, CONVERT(bit, 0) AS IsWrap, '' AS Remarks, T.iRow * 1000 + M.iRow AS iRow,
         I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, CONVERT(decimal(28, 4), 0) AS InvQtyRM,

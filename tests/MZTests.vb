@@ -117,6 +117,18 @@ Public Class MZCostTests
     End Sub
 
     <Fact>
+    Public Sub CostReports_ListTheProductsOfNoItemGroupWhenEveryGroupIsPicked()
+        ' TP-G has no item group; 'Tất cả Nhóm hàng' picks every group (none in a new database), and MY01 still lists it.
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemList (ItemID, ItemName) VALUES ('TP-G', 'TP-G'); " &
+            "INSERT INTO MZ_tblCost (PeriodID, BranchID, iData, Method, JobID, ItemID, InvQty, Amount, UnitCost) VALUES ('2026/10', 'CN01', 1, 'C', 'XG', 'TP-G', 10, 350000, 35000)"))
+        Dim _Session As String = Funs.JS_NewID()
+        QCCheckingTests.Picked(_Session, "BranchID", "%") : QCCheckingTests.Picked(_Session, "ItemGrpID", "%")
+        Assert.True(Data.JS_fExecuteNonQuery("MZ_rptMixedMethodTrial", {"@SessionID", "@PeriodID", "@OutputName"}, {_Session, "2026/10", "MZG"}, True))
+        Dim _MY01 As DataRow = Data.JS_fReturnDataTable("SELECT * FROM [zMZG_MZ_tmpMixedMethodTrial]", False).Rows.Cast(Of DataRow).Single()
+        Assert.Equal("TP-G 35000", String.Format("{0} {1:0}", _MY01("ItemID"), _MY01("UnitCost")))
+    End Sub
+
+    <Fact>
     Public Sub StandardCostReport_PrintOpensThePreviewOfMY08()
         Dim _Before As List(Of FR_frmFRViewer) = Application.OpenForms.OfType(Of FR_frmFRViewer)().ToList()
         Common.JS_IsDesignMode = False

@@ -138,10 +138,12 @@ Public Class PMTests
 
         Dim _Order As String = Funs.JS_NewID()
         _Sess = Funs.JS_NewID()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemList (ItemID, ItemName, StoreID) VALUES ('NVL-A', 'NVL-A', 'K-A')"))
         Assert.True(PM_Calc.SaveTmp(Lines("FItemID,InvQty:d", New Object() {"TP-N1", 10D}), "PM_spProductionOrderFTmp_Save", New String() {"FItemID", "InvQty"}, _Sess))
-        ' Per two products the norm takes 4 of A and 1 of B: ten products take 20 and 5.
+        ' Per two products the norm takes 4 of A and 1 of B: ten products take 20 and 5, A from its own store.
         Dim _M As DataTable = Data.JS_fReturnDataTable("PM_spProductionOrderM_Calc", New String() {"@SessionID"}, New Object() {_Sess}, True)
         Assert.Equal(New Decimal() {20D, 5D}, _M.AsEnumerable().Select(Function(r) CDec(r("InvQty"))).ToArray())
+        Assert.Equal("K-A", _M.Rows(0)("StoreID"))
         Assert.True(PM_Calc.SaveTmp(_M, "PM_spProductionOrderMTmp_Save", New String() {"PMFRowID", "MItemID", "InvQty"}, _Sess))
         SaveDoc("PM_spProductionOrder_Save", _Order, _Sess, New String() {"@DocumentID", "@DocumentDate", "@TransID", "@BranchID"}, New Object() {"LSX-T1", Today, "PM", "CN01"})
         Assert.Equal(1, Data.JS_fReturnDataTable("PM_spProductionOrderF_Load", New String() {"@MRowID"}, New Object() {_Order}, True).Rows.Count)
