@@ -34,6 +34,7 @@ Partial Class IV_rptItemStoreEnd02C
         '
         'Panel1
         '
+        Me.Panel1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom), System.Windows.Forms.AnchorStyles)
         Me.Panel1.Controls.Add(Me.JS_ActionBar1)
         Me.Panel1.Controls.Add(Me.CF_ItemList1)
         Me.Panel1.Controls.Add(Me.CF_ItemGrpSelect1)
@@ -42,7 +43,7 @@ Partial Class IV_rptItemStoreEnd02C
         Me.Panel1.Controls.Add(Me.AP_PeriodDate1)
         Me.Panel1.Location = New System.Drawing.Point(59, 10)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(500, 362)
+        Me.Panel1.Size = New System.Drawing.Size(500, 392)
         Me.Panel1.TabIndex = 0
         '
         'JS_ActionBar1
