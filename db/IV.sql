@@ -2164,13 +2164,14 @@ BEGIN
     INSERT INTO #d (GroupID, ItemID, ItemName, InvUMID, DetailID, DocumentDate, DocumentID, TransID, ObjectID, MemoVN, ImpQty, ExpQty, Qty)
     SELECT X.GroupID, X.ItemID, X.ItemName, X.InvUMID, X.DetailID, X.DocumentDate, X.DocumentID, X.TransID, X.ObjectID, X.MemoVN, X.ImpQty, X.ExpQty, X.Qty
     FROM (SELECT GroupID, ItemID, ItemName, InvUMID, DetailID, NULL AS DocumentDate, '' AS DocumentID, '' AS TransID, '' AS ObjectID,
-            N'Số dư đầu kỳ' AS MemoVN, 0 AS ImpQty, 0 AS ExpQty, SUM(CASE WHEN DocumentDate < @Date1 THEN Qty ELSE 0 END) AS Qty, 0 AS iRow, '' AS RowID
+            N'Số dư đầu kỳ' AS MemoVN, 0 AS ImpQty, 0 AS ExpQty, SUM(CASE WHEN DocumentDate < @Date1 THEN Qty ELSE 0 END) AS Qty, 0 AS iRow, '' AS RowID,
+            1 AS IsImport
         FROM #l GROUP BY GroupID, ItemID, ItemName, InvUMID, DetailID
         UNION ALL
         SELECT GroupID, ItemID, ItemName, InvUMID, DetailID, DocumentDate, DocumentID, TransID, ObjectID, MemoVN,
-            CASE WHEN IsImport = 1 THEN Qty ELSE 0 END, CASE WHEN IsImport = 0 THEN -Qty ELSE 0 END, Qty, iRow, RowID
+            CASE WHEN IsImport = 1 THEN Qty ELSE 0 END, CASE WHEN IsImport = 0 THEN -Qty ELSE 0 END, Qty, iRow, RowID, IsImport
         FROM #l WHERE DocumentDate >= @Date1) X
-    ORDER BY X.GroupID, X.ItemID, X.DetailID, X.DocumentDate, X.DocumentID, X.iRow, X.RowID
+    ORDER BY X.GroupID, X.ItemID, X.DetailID, X.DocumentDate, X.IsImport DESC, X.DocumentID, X.iRow, X.RowID
     SELECT D.GroupID, D.ItemID, D.ItemName, D.InvUMID, D.DetailID, D.DocumentDate, D.DocumentID, D.TransID, D.ObjectID, D.MemoVN, D.ImpQty, D.ExpQty,
         (SELECT SUM(E.Qty) FROM #d E WHERE E.GroupID = D.GroupID AND E.ItemID = D.ItemID AND E.DetailID = D.DetailID AND E.iSeq <= D.iSeq) AS BalQty,
         D.iSeq AS iRow
@@ -2285,13 +2286,13 @@ BEGIN
     INSERT INTO #d (ItemID, ItemName, InvUMID, ItemLot, DocumentDate, DocumentID, TransID, ImpQty, ExpQty, Qty)
     SELECT X.ItemID, X.ItemName, X.InvUMID, X.ItemLot, X.DocumentDate, X.DocumentID, X.TransID, X.ImpQty, X.ExpQty, X.Qty
     FROM (SELECT ItemID, ItemName, InvUMID, ItemLot, NULL AS DocumentDate, N'Số dư đầu kỳ' AS DocumentID, '' AS TransID, 0 AS ImpQty, 0 AS ExpQty,
-            SUM(CASE WHEN DocumentDate < @Date1 THEN Qty ELSE 0 END) AS Qty, 0 AS iRow, '' AS RowID
+            SUM(CASE WHEN DocumentDate < @Date1 THEN Qty ELSE 0 END) AS Qty, 0 AS iRow, '' AS RowID, 1 AS IsImport
         FROM #l GROUP BY ItemID, ItemName, InvUMID, ItemLot
         UNION ALL
         SELECT ItemID, ItemName, InvUMID, ItemLot, DocumentDate, DocumentID, TransID, CASE WHEN IsImport = 1 THEN Qty ELSE 0 END,
-            CASE WHEN IsImport = 0 THEN -Qty ELSE 0 END, Qty, iRow, RowID
+            CASE WHEN IsImport = 0 THEN -Qty ELSE 0 END, Qty, iRow, RowID, IsImport
         FROM #l WHERE DocumentDate >= @Date1) X
-    ORDER BY X.ItemID, X.ItemLot, X.DocumentDate, X.DocumentID, X.iRow, X.RowID
+    ORDER BY X.ItemID, X.ItemLot, X.DocumentDate, X.IsImport DESC, X.DocumentID, X.iRow, X.RowID
     SELECT D.ItemID, D.ItemName, D.InvUMID, D.ItemLot, D.DocumentDate, D.DocumentID, D.TransID, D.ImpQty, D.ExpQty,
         (SELECT SUM(E.Qty) FROM #d E WHERE E.ItemID = D.ItemID AND E.ItemLot = D.ItemLot AND E.iSeq <= D.iSeq) AS BalQty, D.iSeq AS iRow
     INTO #rpt

@@ -160,6 +160,11 @@ Public Class IVTests
         Dim _Lines As DataRowCollection = Data.JS_fReturnDataTable("SELECT TransID, BalQty FROM [zt25_IV_tmpItemStoreDetail] ORDER BY iRow", False).Rows
         Assert.Equal({"", "II", "IE"}, _Lines.Cast(Of DataRow)().Select(Function(_Row) CStr(_Row("TransID"))).ToArray())
         Assert.Equal({0D, 5D, 2D}, _Lines.Cast(Of DataRow)().Select(Function(_Row) CDec(_Row("BalQty"))).ToArray())
+        ' The stock card by colour and size (IVX83) runs its balance in the same order.
+        Data.JS_fExecuteNonQuery("IV_rptColorSizeCard", {"@SessionID", "@Date1", "@Date2", "@ItemID", "@ColorID", "@IsSize", "@ItemSize1", "@ItemSize2",
+            "@iDetail", "@iGroup", "@iData", "@OutputName"}, {_Session, #4/1/2026#, #4/30/2026#, "T25C", "%", False, 0, 0, 1, 3, 1, "t25"}, True)
+        _Lines = Data.JS_fReturnDataTable("SELECT BalQty FROM [zt25_IV_tmpColorSizeCard] ORDER BY iRow", False).Rows
+        Assert.Equal({0D, 5D, 2D}, _Lines.Cast(Of DataRow)().Select(Function(_Row) CDec(_Row("BalQty"))).ToArray())
     End Sub
 
     <Fact>
