@@ -202,6 +202,8 @@ Partial Public Class RM_frmSellingItem
 
         'Requied grid
         Subs.JS_sDelNull(_dtD, "ItemID")
+        ' Mono rebinds the grid when the empty lines go and leaves its totals bar at no rows: the totals are taken anew.
+        Summary()
         ' Saving is blocked when there is at most one grid row and the VAT-inclusive total is
         ' zero.
         If dgvDetail.RowCount <= 1 AndAlso dgvDetail.SummaryGet("BaseAmtAftVAT") = 0 Then
