@@ -2707,7 +2707,8 @@ END
 GO
 -- A retail bill's takings (017 RM_frmSellingItemRV/PV): the bill with what is left to take (OrglBal: its amount less the
 -- receipts, plus the payments, that name it), and the receipt (RV) or payment (PV) written for it: a cash voucher of one
--- line against the bill's debt account and customer, which names the bill (RefID).
+-- line against the bill's debt account and customer, which names the bill (RefID) and settles its debt (DebtID), posted as the
+-- cash screens post theirs.
 CREATE PROCEDURE SI_spSellingItem_CBLoad @MRowID nvarchar(50), @iData tinyint = 1
 AS
     SELECT G.MRowID, G.BranchID, G.DocumentID, G.DocumentDate, G.InvObjectID, G.InvName, G.MemoVN, G.MemoEG, G.DebtAcctID,
@@ -2728,10 +2729,11 @@ BEGIN
     SELECT @CBMRowID, NEWID(), @CBID, @CBDate, @PeriodID, @TransID, @MemoVN, @MemoEG, @Payer, G.ProfileID, G.BranchID, G.CusObjectID, @PRTypeID,
         @CashAcctID, @ShiftID, @OrglID, ISNULL(@OrglRate, 1), ISNULL(@OrglAmt, 0), ISNULL(@BaseAmt, 0), @AutomaticText, G.iData, @CreatorID
     FROM SI_tblSellingItem G WHERE G.MRowID = @SIMRowID
-    INSERT INTO CB_tblPRVoucherDetail (RowID, MRowID, OffAcctID1, ObjectID, RefID, OrglID, OrglRate, OrglAmt1, BaseAmt1, OrglAmt, BaseAmt, JobID,
+    INSERT INTO CB_tblPRVoucherDetail (RowID, MRowID, OffAcctID1, ObjectID, DebtID, RefID, OrglID, OrglRate, OrglAmt1, BaseAmt1, OrglAmt, BaseAmt, JobID,
         InvNo, InvDate, InvName, Remarks, iRow)
-    SELECT NEWID(), @CBMRowID, G.DebtAcctID, G.CusObjectID, @SIMRowID, @OrglID, ISNULL(@OrglRate, 1), ISNULL(@OrglAmt, 0), ISNULL(@BaseAmt, 0),
+    SELECT NEWID(), @CBMRowID, G.DebtAcctID, G.CusObjectID, @SIMRowID, @SIMRowID, @OrglID, ISNULL(@OrglRate, 1), ISNULL(@OrglAmt, 0), ISNULL(@BaseAmt, 0),
         ISNULL(@OrglAmt, 0), ISNULL(@BaseAmt, 0), G.JobID, G.DocumentID, G.DocumentDate, G.InvName, @MemoVN, 1
     FROM SI_tblSellingItem G WHERE G.MRowID = @SIMRowID
+    EXEC CB_spPRVoucher_Post @CBMRowID, @CBDate, @CBDate
 END
 GO

@@ -74,6 +74,7 @@ Public Class RMTests
 
     <Fact>
     Public Sub RetailBills_AreReportedWithTheirLinesAndTheReceiptTakesWhatIsLeft()
+        Ledger.Master()
         Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemGrpList (ItemGrpID, ItemGrpName) VALUES ('HH', N'Hàng hóa'); " &
             "INSERT INTO CF_tblItemList (ItemID, ItemName, ItemGrpID, Barcode, OutVATID) VALUES ('SPA', N'A', 'HH', '893001', 'R10'), ('SPB', N'B', 'HH', NULL, 'R10'), " &
             "('SPC', N'C', NULL, NULL, 'R10'); " &
@@ -102,6 +103,12 @@ Public Class RMTests
                 {"CBDate", #12/15/2026#}, {"CashAcctID", "1111"}, {"OrglID", "VND"}, {"OrglRate", 1D}, {"OrglAmt", 100000D}, {"BaseAmt", 100000D},
                 {"TransID", "RV"}, {"ShiftID", "CA1"}, {"CreatorID", "ADMIN"}})
         Assert.Equal(10000D, CDec(Data.JS_fReturnDataTable("SI_spSellingItem_CBLoad", {"@MRowID", "@iData"}, {"B1", 1}, True).Rows(0)("OrglBal")))
+        ' The receipt is posted: cash against the bill's debt, which it settles.
+        Dim _Entry As DataTable = Data.JS_fReturnDataTable("SELECT AccountID, Debit, Credit, DebtID FROM GJ_tblJournalEntryDetail WHERE MRowID = 'C1' " &
+            "ORDER BY Debit DESC", False)
+        Assert.Equal({"1111", "131"}, _Entry.Rows.Cast(Of DataRow)().Select(Function(_R) CStr(_R("AccountID"))).ToArray())
+        Assert.Equal({100000D, 100000D}, {CDec(_Entry.Rows(0)("Debit")), CDec(_Entry.Rows(1)("Credit"))})
+        Assert.Equal("B1", _Entry.Rows(1)("DebtID"))
 
         Dim _FR As New JS_MenuRun With {.SessionID = Funs.JS_NewID(), .Date1 = #12/1/2026#, .Date2 = #12/31/2026#, .ItemID = "%", .CreatorID = "%"}
         For Each _CFID As String In {"BranchID", "ShiftID", "ItemGrpID"}
