@@ -424,6 +424,7 @@ CREATE TABLE PM_tblProductionCompared (
     MemoEG nvarchar(500) NULL,
     BranchID nvarchar(50) NULL,
     PMMRowID nvarchar(50) NULL,
+    AutomaticText nvarchar(128) NULL,
     iApp tinyint NOT NULL DEFAULT 0,
     IsLocked bit NOT NULL DEFAULT 0,
     IsClosed bit NOT NULL DEFAULT 0,
@@ -1794,7 +1795,7 @@ BEGIN
         INSERT INTO PM_tblProductionCompared (MRowID, CreatorID) VALUES (@MRowID, @CreatorID)
     UPDATE PM_tblProductionCompared SET DocumentID = @DocumentID, DocumentDate = @DocumentDate, InvNo = @InvNo, Date1 = @Date1,
         Date2 = @Date2, MemoVN = @MemoVN, MemoEG = @MemoEG, BranchID = @BranchID, PMMRowID = @PMMRowID, TransID = @TransID,
-        iApp = ISNULL(@iApp, 0),
+        AutomaticText = LEFT(@DocumentID, CHARINDEX('-', @DocumentID)), iApp = ISNULL(@iApp, 0),
         PeriodID = (SELECT TOP 1 PeriodID FROM AP_tblPeriodList WHERE @DocumentDate BETWEEN Date1 AND Date2), StampID = NEWID()
     WHERE MRowID = @MRowID
     DELETE FROM PM_tblProductionComparedDetail WHERE MRowID = @MRowID

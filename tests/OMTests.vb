@@ -24,6 +24,18 @@ Public Class OMTests
     End Sub
 
     <Fact>
+    Public Sub Comparison_TakesTheNumberAfterTheLastSavedOne()
+        Common.JS_UserID = "ADMIN" : Common.JS_BranchID = "CN01"
+        Dim _Auto As New JS_Automatic With {.BranchID = "CN01", .TransID = "OC", .TransDate = New Date(2026, 11, 5)}
+        Assert.True(_Auto.CreateID())
+        Assert.True(Data.JS_fExecuteNonQuery("PM_spProductionCompared_Save", {"@MRowID", "@DocumentID", "@DocumentDate", "@TransID", "@BranchID", "@SessionID"},
+                                             {Funs.JS_NewID(), _Auto.DocumentID, New Date(2026, 11, 5), "OC", "CN01", Funs.JS_NewID()}, True))
+        Dim _Next As New JS_Automatic With {.BranchID = "CN01", .TransID = "OC", .TransDate = New Date(2026, 11, 5)}
+        Assert.True(_Next.CreateID())
+        Assert.Equal("OC2611-00001 OC2611-00002", _Auto.DocumentID & " " & _Next.DocumentID)
+    End Sub
+
+    <Fact>
     Public Sub ProcessingPrice_IsTheNewestListsLargestBreakNotAboveTheQuantity()
         Dim _Line() As String = {"@ItemID", "@InvQty", "@InvCost"}
         SaveEntry("OM_spProcessingPrice", "OPM", "GC-P1", New Date(2026, 1, 1), _Line, New Object() {"TP-P1", 0D, 9D})
