@@ -78,6 +78,21 @@ CREATE PROCEDURE QC_spCheckingItem_Load @MRowID nvarchar(50)
 AS
     SELECT D.*, I.ItemName FROM QC_tblCheckingItem D LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID WHERE (D.MRowID = @MRowID) ORDER BY D.iRow
 GO
+-- The lines of the receipt or issue @DocumentID of @TransID (stock, purchase and sale documents, as QY01 counts them) that a
+-- check reads with "Đọc Chứng từ": the document's object and each line's item and quantity.
+CREATE PROCEDURE QC_spCheckingItem_Doc @TransID nvarchar(50), @DocumentID nvarchar(50)
+AS
+    SELECT X.ObjectID, X.ItemID, I.ItemName, X.InvQty FROM (
+        SELECT G.ObjectID, D.ItemID, D.InvQty, D.iRow FROM IV_tblIEInventory G INNER JOIN IV_tblIEInventoryDetail D ON D.MRowID = G.MRowID
+        WHERE G.TransID = @TransID AND G.DocumentID = @DocumentID
+        UNION ALL
+        SELECT G.ObjectID, D.ItemID, D.InvQty, D.iRow FROM PI_tblPurchasingItem G INNER JOIN PI_tblPurchasingItemDetail D ON D.MRowID = G.MRowID
+        WHERE G.TransID = @TransID AND G.DocumentID = @DocumentID
+        UNION ALL
+        SELECT G.CusObjectID, D.ItemID, D.InvQty, D.iRow FROM SI_tblSellingItem G INNER JOIN SI_tblSellingItemDetail D ON D.MRowID = G.MRowID
+        WHERE G.TransID = @TransID AND G.DocumentID = @DocumentID) X
+    LEFT JOIN CF_tblItemList I ON I.ItemID = X.ItemID ORDER BY X.iRow
+GO
 CREATE PROCEDURE QC_spCheckingSub_Load @MRowID nvarchar(50)
 AS
     SELECT * FROM QC_tblCheckingSub WHERE (MRowID = @MRowID) ORDER BY iRow

@@ -104,6 +104,16 @@ Public Class QCCheckingTests
     End Sub
 
     <Fact>
+    Public Sub Checking_ReadsTheLinesOfTheDocumentOfTheCheckedTransaction()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO IV_tblIEInventory (MRowID, DocumentID, DocumentDate, TransID, BranchID, ObjectID) VALUES " &
+            "('R3', 'NK03', '2026-12-07', 'II', 'CN01', 'NCC3'); INSERT INTO IV_tblIEInventoryDetail (RowID, MRowID, ItemID, InvQty, iRow) VALUES " &
+            "('R3a', 'R3', 'SPC', 5, 0), ('R3b', 'R3', 'SPD', 7, 1)"))
+        Dim _Lines As DataTable = Data.JS_fReturnDataTable("QC_spCheckingItem_Doc", {"@TransID", "@DocumentID"}, {"II", "NK03"}, True)
+        Assert.Equal("NCC3 SPC 5, NCC3 SPD 7", String.Join(", ", _Lines.AsEnumerable().Select(Function(r) String.Format("{0} {1} {2:0}", r("ObjectID"), r("ItemID"), r("InvQty")))))
+        Assert.Equal(0, Data.JS_fReturnDataTable("QC_spCheckingItem_Doc", {"@TransID", "@DocumentID"}, {"IE", "NK03"}, True).Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub CheckingStatus_SetsEachReceivedItemAgainstWhatTheChecksTook()
         Save("Q2", "SPB", 4D, 1D)
         Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO IV_tblIEInventory (MRowID, DocumentID, DocumentDate, TransID, BranchID, ObjectID) VALUES " &

@@ -190,6 +190,48 @@ Partial Public Class QC_frmChecking
     Private Sub dgvItem_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvItem.CurrentCellChanged
         SubFilter()
     End Sub
+    ''' <summary>
+    ''' Rows are added as on the other document screens: the first when the empty grid is entered, the next once the last
+    ''' row has its code; an error row belongs to the current item.
+    ''' </summary>
+    Private Sub dgvItem_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvItem.Enter, dgvItem.Click
+        If Status > 1 AndAlso dgvItem.RowCount = 0 Then JS_sDataAddRow(_Detail.DataList)
+    End Sub
+    Private Sub dgvItem_CellValidated(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvItem.CellValidated
+        If Status <= 1 OrElse e.RowIndex < dgvItem.RowCount - 1 Then Exit Sub
+        If Not JS_fIsNull(dgvItem.Item("ItemID", e.RowIndex).Value, "").Equals("") Then JS_sDataAddRow(_Detail.DataList)
+    End Sub
+    Private Sub dgvSub_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvSub.Enter, dgvSub.Click
+        If Status > 1 AndAlso dgvSub.RowCount = 0 AndAlso dgvItem.CurrentRow IsNot Nothing Then AddSub()
+    End Sub
+    Private Sub dgvSub_CellValidated(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvSub.CellValidated
+        If Status <= 1 OrElse e.RowIndex < dgvSub.RowCount - 1 Then Exit Sub
+        If Not JS_fIsNull(dgvSub.Item("ErrorID", e.RowIndex).Value, "").Equals("") Then AddSub()
+    End Sub
+    Private Sub AddSub()
+        JS_sDataAddRow(_Sub.DataList)
+        _Sub.DataList.Rows(_Sub.DataList.Rows.Count - 1)("DRowID") = _Sub.DataList.Columns("DRowID").DefaultValue
+    End Sub
+    ''' <summary>
+    ''' "Đọc Chứng từ": the lines of the receipt or issue of the checked transaction whose number is typed become the items to
+    ''' check, and its object the check's when none is chosen.
+    ''' </summary>
+    Private Sub btnDocID_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDocID.Click
+        If Status <= 1 OrElse JS_fErrorPro(cmbQCTransID, Status, "") Then Exit Sub
+        With New ALL.JS_frmBarcodeRead
+            .TransID = cmbQCTransID.Text
+            If .ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
+            Dim _dt As DataTable = JS_fReturnDataTable("QC_spCheckingItem_Doc", {"@TransID", "@DocumentID"}, {cmbQCTransID.Text, .EntryID}, True)
+            JS_sDelNone(_Detail.DataList, "ItemID")
+            For Each _r As DataRow In _dt.Rows
+                JS_sDataAddRow(_Detail.DataList)
+                With _Detail.DataList.Rows(_Detail.DataList.Rows.Count - 1)
+                    .Item("ItemID") = _r("ItemID") : .Item("ItemName") = _r("ItemName") : .Item("InvQty") = _r("InvQty")
+                End With
+            Next
+            If _dt.Rows.Count > 0 AndAlso cmbObjectID.Text.Equals("") Then cmbObjectID.Text = JS_fIsNull(_dt.Rows(0)("ObjectID"), "")
+        End With
+    End Sub
     Private Sub cmbObjectID_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbObjectID.SelectedIndexChanged
         If Status <= 1 Then Exit Sub
         txtObjectName.Text = cmbObjectID.ColValue("ObjectName")
@@ -277,7 +319,6 @@ Partial Public Class QC_frmChecking
         dgvList.Enabled = CloseButton
         For Each _Grid As JS_GridX In New JS_GridX() {dgvItem, dgvSub}
             _Grid.ReadOnly = Status <= 1
-            _Grid.AllowUserToAddRows = Status > 1
             _Grid.AllowUserToDeleteRows = Status > 1
         Next
         ' Debt is posted or cancelled on a saved check only, and only where QC updates debt.
