@@ -7227,9 +7227,11 @@ INSERT INTO AP_tblDictionary (ColumnID, ColumnNameVN, ColumnNameEG, iDataType) V
     ('StoreID', N'Mã kho', N'Store', 1),
     ('LocationID', N'Mã vị trí', N'Location', 1)
 GO
--- Where the employee screen finds a salary decision's state (JS_Entry "HRS": approved or locked ones are not deleted).
+-- Where the employee screen finds a salary decision's state (JS_Entry "HRS": approved or locked ones are not deleted), and
+-- where its "#" numbers a job decision (HREJ).
 INSERT INTO AP_tblAutomaticSetup (RunID, MasterTable, PrimaryID, MRowID, AutomaticText, CodeID) VALUES
-    ('HRS', 'HR_tblEmployeeSalary', 'DecisionNo', 'RowID', 'AutomaticText', 'HRS')
+    ('HRS', 'HR_tblEmployeeSalary', 'DecisionNo', 'RowID', 'AutomaticText', 'HRS'),
+    ('HREJ', 'HR_tblEmployeeJob', 'DecisionNo', 'RowID', 'AutomaticText', 'HREJ')
 GO
 -- The print layout of the HR and payroll reports and prints (ReportID as each screen names it): one plain layout listing the
 -- rows of its data sources (CYVOTOR, and DT1-DT3 where the screen gives more queries), kept in the row itself (IsSource)
