@@ -2427,13 +2427,19 @@ CREATE PROCEDURE IV_spInventoryAVG_Scale @MRowID nvarchar(50), @DocumentID nvarc
 AS
     EXEC IV_spInventoryLOT_Clean @MRowID, @DocumentID, @Date2, @MemoVN, @OrglID, NULL, @BranchID, @IsBranch, @IsAcct, @iData, @CreatorID
 GO
--- The vouchers of the period posted again with their new costs.
+-- The vouchers of the period posted again with their new costs; a delivery's or retail bill's issue hands its cost to the
+-- document's lines, whose own posting (SI_spSellingItem_Post) books it with the sale.
 CREATE PROCEDURE IV_spInventoryAVG_Post @Date1 datetime, @Date2 datetime, @iPost tinyint = 1
 AS
 BEGIN
     EXEC IV_spIEInventory_Post '%', @Date1, @Date2, @iPost
     EXEC IV_spTransferItem_Post '%', @Date1, @Date2, @iPost
     EXEC IV_spCombine_Post '%', @Date1, @Date2, @iPost
+    IF ISNULL(@iPost, 1) = 0 RETURN
+    UPDATE SI_tblSellingItemDetail SET InvCost = X.InvCost, AmtCost = X.CostAmt
+    FROM IV_tblIEInventoryDetail X INNER JOIN IV_tblIEInventory M ON M.MRowID = X.MRowID
+    WHERE X.RowID = SI_tblSellingItemDetail.RowID AND M.DocumentDate BETWEEN @Date1 AND @Date2
+    EXEC SI_spSellingItem_Post '%', @Date1, @Date2, 1
 END
 GO
 -- Issues confirmed from a lot (IVZ03) or with a serial (IVZ04) cost what the receipts confirmed into that lot, or with that

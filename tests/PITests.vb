@@ -255,6 +255,11 @@ Public Class PITests
         End Using
         IVTests.Voucher("II", Today, "PID", 2D, 110000D, "PIK")
         IVTests.Voucher("IE", Today, "PID", 3D, 0D, "PIK")
+        ' A delivery of one, its cost unknown when saved.
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO SI_tblSellingItem (MRowID, DocumentID, DocumentDate, TransID, DebtAcctID, BranchID, iData) " &
+            "VALUES ('SIPID', 'SIPID', @D, 'SI', '131', 'CN01', 1); INSERT INTO SI_tblSellingItemDetail (RowID, MRowID, ItemID, StoreID, InvQty, " &
+            "BaseAmtBefDisc, InvAcctID, CostAcctID, SaleAcctID, iRow) VALUES ('SIPID.1', 'SIPID', 'PID', 'PIK', 1, 150000, '152', '632', '511', 1)", {"@D"}, {Today}, False))
+        Assert.True(Data.JS_fExecuteNonQuery("SI_spSellingItem_Post", {"@MRowID"}, {"SIPID"}))
         Dim _Month As New Date(Today.Year, Today.Month, 1)
         Dim _Cost As Func(Of String, Decimal) = Function(_DocumentID) CDec(Data.JS_fReturn1Value("SELECT D.CostAmt FROM IV_tblIEInventoryDetail D " &
             "JOIN IV_tblIEInventory G ON G.MRowID = D.MRowID WHERE G.DocumentID='" & _DocumentID & "'", False))
@@ -275,6 +280,10 @@ Public Class PITests
                 Dim _Entry As DataTable = Data.JS_fReturnDataTable("SELECT AccountID, Debit FROM GJ_tblJournalEntryDetail WHERE MRowID=@ID", {"@ID"}, {_PI}, False)
                 Assert.Equal(50000D, CDec(_Entry.Compute("SUM(Debit)", "AccountID='1331'")))
                 Assert.Equal(500000D, CDec(_Entry.Compute("SUM(Debit)", "AccountID='152'")))
+                ' The delivery books the average as its cost, beside its sale.
+                _Entry = Data.JS_fReturnDataTable("SELECT AccountID, Debit FROM GJ_tblJournalEntryDetail WHERE MRowID='SIPID'", False)
+                Assert.Equal(If(_Option = 0, 102857D, 100000D), CDec(_Entry.Compute("SUM(Debit)", "AccountID='632'")))
+                Assert.Equal(150000D, CDec(_Entry.Compute("SUM(Debit)", "AccountID='131'")))
             Next
         End Using
     End Sub
