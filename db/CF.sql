@@ -151,6 +151,16 @@ CREATE TABLE CF_tblItemGrpList (
     CreatedDate datetime NOT NULL DEFAULT GETDATE()
 )
 GO
+-- Whether the item groups picked under @SessionID narrow a report: none picked, or every group (the selector's "all"),
+-- narrows nothing, so that the items of no group are taken as well.
+CREATE FUNCTION CF_fIsItemGrpPicked (@SessionID nvarchar(50))
+RETURNS bit
+AS
+BEGIN
+    RETURN CASE WHEN (SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID')
+        IN (0, (SELECT COUNT(*) FROM CF_tblItemGrpList)) THEN 0 ELSE 1 END
+END
+GO
 -- IsCash and IsDebt are numbers: the cash screens copy them from the picked account into the line and test IsDebt > 0.
 CREATE TABLE CF_tblAccountList (AccountID nvarchar(50) NOT NULL PRIMARY KEY, AccountName nvarchar(250) NOT NULL, ParentID nvarchar(50) NULL,
     OrglID nvarchar(10) NULL, IsParent bit NOT NULL DEFAULT 0, IsCash tinyint NOT NULL DEFAULT 0, IsDebt tinyint NOT NULL DEFAULT 0,

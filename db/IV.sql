@@ -1678,9 +1678,7 @@ BEGIN
     DECLARE @IsStore bit, @IsAcct bit, @IsGrp bit
     SET @IsStore = CASE WHEN EXISTS (SELECT 1 FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'StoreID') THEN 1 ELSE 0 END
     SET @IsAcct = CASE WHEN EXISTS (SELECT 1 FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'AccountID') THEN 1 ELSE 0 END
-    -- Every group picked (the selector's "all") takes the items of no group as well.
-    SET @IsGrp = CASE WHEN (SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID')
-        IN (0, (SELECT COUNT(*) FROM CF_tblItemGrpList)) THEN 0 ELSE 1 END
+    SET @IsGrp = dbo.CF_fIsItemGrpPicked(@SessionID)
     INSERT INTO @Line
     SELECT L.MRowID, L.RowID, L.TransID, L.DocumentID, L.DocumentDate, L.BranchID, L.ObjectID, L.StoreID, ISNULL(L.LocationID, ''), L.ItemID,
         ISNULL(L.ColorID, ''), ISNULL(L.ItemSize, '0'), L.InvAcctID, L.IsImport, CASE WHEN L.IsImport = 1 THEN L.InvQty ELSE -L.InvQty END,

@@ -448,12 +448,13 @@ GO
 CREATE PROCEDURE MZ_rptMixedMethodTrial @SessionID nvarchar(50), @PeriodID nvarchar(7), @ItemID nvarchar(50) = '%', @iData tinyint = 1, @OutputName nvarchar(100)
 AS
 BEGIN
+    DECLARE @IsGrp bit
+    SET @IsGrp = dbo.CF_fIsItemGrpPicked(@SessionID)
     SELECT C.BranchID, C.JobID, C.ItemID, C.InvQty, C.Amount621, C.Amount622, C.Amount627, C.Amount, C.UnitCost INTO #Report FROM MZ_tblCost C
     INNER JOIN CF_tblItemList I ON I.ItemID = C.ItemID
     WHERE C.PeriodID = @PeriodID AND C.iData = @iData AND C.Method = 'C' AND C.ItemID LIKE ISNULL(@ItemID, '%')
         AND C.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
-        AND ((SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID') IN (0, (SELECT COUNT(*) FROM CF_tblItemGrpList))
-            OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
+        AND (@IsGrp = 0 OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
     EXEC MZ_spCostReport 'MixedMethodTrial', @OutputName
     DROP TABLE #Report
 END
@@ -462,14 +463,15 @@ GO
 CREATE PROCEDURE MZ_rptMixedMethodCard @SessionID nvarchar(50), @PeriodID nvarchar(7), @ItemID nvarchar(50) = '%', @iData tinyint = 1, @OutputName nvarchar(100)
 AS
 BEGIN
+    DECLARE @IsGrp bit
+    SET @IsGrp = dbo.CF_fIsItemGrpPicked(@SessionID)
     SELECT C.BranchID, C.JobID, J.WIPBegin, J.Amount621 AS JobAmount621, J.Amount622 AS JobAmount622, J.Amount627 AS JobAmount627, J.WIPEnd,
         C.ItemID, C.InvQty, C.Amount621, C.Amount622, C.Amount627, C.Amount, C.UnitCost INTO #Report
     FROM MZ_tblCost C INNER JOIN MZ_tblCostJob J ON J.PeriodID = C.PeriodID AND J.BranchID = C.BranchID AND J.iData = C.iData AND J.Method = C.Method
         AND J.JobID = C.JobID INNER JOIN CF_tblItemList I ON I.ItemID = C.ItemID
     WHERE C.PeriodID = @PeriodID AND C.iData = @iData AND C.Method = 'C' AND C.ItemID LIKE ISNULL(@ItemID, '%')
         AND C.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
-        AND ((SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID') IN (0, (SELECT COUNT(*) FROM CF_tblItemGrpList))
-            OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
+        AND (@IsGrp = 0 OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
     EXEC MZ_spCostReport 'MixedMethodCard', @OutputName
     DROP TABLE #Report
 END
@@ -479,6 +481,8 @@ CREATE PROCEDURE MZ_rptMixedMethodCompared @SessionID nvarchar(50), @PeriodID nv
     @OutputName nvarchar(100)
 AS
 BEGIN
+    DECLARE @IsGrp bit
+    SET @IsGrp = dbo.CF_fIsItemGrpPicked(@SessionID)
     SELECT C.BranchID, C.JobID, C.ItemID, C.InvQty, C.UnitCost, ISNULL(N.Amount621 + N.Amount622 + N.Amount627, 0) AS NormCost,
         C.UnitCost - ISNULL(N.Amount621 + N.Amount622 + N.Amount627, 0) AS DiffCost, C.Amount,
         C.InvQty * ISNULL(N.Amount621 + N.Amount622 + N.Amount627, 0) AS NormAmount INTO #Report
@@ -486,8 +490,7 @@ BEGIN
         LEFT JOIN MZ_tblUnitNorm N ON N.PeriodID = C.PeriodID AND N.BranchID = C.BranchID AND N.ItemID = C.ItemID
     WHERE C.PeriodID = @PeriodID AND C.iData = @iData AND C.Method = 'C' AND C.ItemID LIKE ISNULL(@ItemID, '%')
         AND C.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
-        AND ((SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID') IN (0, (SELECT COUNT(*) FROM CF_tblItemGrpList))
-            OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
+        AND (@IsGrp = 0 OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
     EXEC MZ_spCostReport 'MixedMethodCompared', @OutputName
     DROP TABLE #Report
 END
@@ -497,6 +500,8 @@ CREATE PROCEDURE MZ_rptMixedMethodAnalysis @SessionID nvarchar(50), @PeriodID nv
     @OutputName nvarchar(100)
 AS
 BEGIN
+    DECLARE @IsGrp bit
+    SET @IsGrp = dbo.CF_fIsItemGrpPicked(@SessionID)
     SELECT C.BranchID, C.JobID, C.ItemID, C.InvQty, C.Amount621, C.Amount622, C.Amount627, C.Amount,
         CASE WHEN C.Amount = 0 THEN CONVERT(decimal(28, 4), 0) ELSE ROUND(100 * C.Amount621 / C.Amount, 2) END AS Per621,
         CASE WHEN C.Amount = 0 THEN CONVERT(decimal(28, 4), 0) ELSE ROUND(100 * C.Amount622 / C.Amount, 2) END AS Per622,
@@ -504,8 +509,7 @@ BEGIN
     FROM MZ_tblCost C INNER JOIN CF_tblItemList I ON I.ItemID = C.ItemID
     WHERE C.PeriodID = @PeriodID AND C.iData = @iData AND C.Method = 'C' AND C.ItemID LIKE ISNULL(@ItemID, '%')
         AND C.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
-        AND ((SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID') IN (0, (SELECT COUNT(*) FROM CF_tblItemGrpList))
-            OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
+        AND (@IsGrp = 0 OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
     EXEC MZ_spCostReport 'MixedMethodAnalysis', @OutputName
     DROP TABLE #Report
 END
@@ -515,6 +519,8 @@ GO
 CREATE PROCEDURE MZ_spCostMove @SessionID nvarchar(50), @PeriodID nvarchar(7), @ItemID nvarchar(50), @iData tinyint, @TransID nvarchar(50)
 AS
 BEGIN
+    DECLARE @IsGrp bit
+    SET @IsGrp = dbo.CF_fIsItemGrpPicked(@SessionID)
     DECLARE @Date1 datetime, @Date2 datetime
     SELECT @Date1 = Date1, @Date2 = Date2 FROM AP_tblPeriodList WHERE PeriodID = @PeriodID
     INSERT INTO #Report (BranchID, JobID, DocumentID, DocumentDate, ItemID, StoreID, InvQty, InvCost, CostAmt)
@@ -523,15 +529,13 @@ BEGIN
     WHERE G.TransID = @TransID AND G.iData = @iData AND ISNULL(D.JobID, '') <> '' AND D.ItemID LIKE ISNULL(@ItemID, '%')
         AND CONVERT(date, G.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
         AND G.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
-        AND ((SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID') IN (0, (SELECT COUNT(*) FROM CF_tblItemGrpList))
-            OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
+        AND (@IsGrp = 0 OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
     UNION ALL
     SELECT L.BranchID, L.JobID, L.DocumentID, L.DocumentDate, L.ItemID, L.StoreID, L.InvQty, L.InvCost, L.CostAmt
     FROM dbo.MZ_ftProductionLine(@Date1, @Date2, @iData) L INNER JOIN CF_tblItemList I ON I.ItemID = L.ItemID
     WHERE L.TransID = @TransID AND ISNULL(L.JobID, '') <> '' AND L.ItemID LIKE ISNULL(@ItemID, '%')
         AND L.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
-        AND ((SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID') IN (0, (SELECT COUNT(*) FROM CF_tblItemGrpList))
-            OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
+        AND (@IsGrp = 0 OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
 END
 GO
 CREATE PROCEDURE MZ_rptFinished @SessionID nvarchar(50), @PeriodID nvarchar(7), @ItemID nvarchar(50) = '%', @iData tinyint = 1, @OutputName nvarchar(100)
@@ -561,8 +565,9 @@ CREATE PROCEDURE MZ_rptBomCost @SessionID nvarchar(50), @PeriodID nvarchar(7), @
     @IsBOM bit = 0, @OutputName nvarchar(100)
 AS
 BEGIN
-    DECLARE @T nvarchar(300)
+    DECLARE @T nvarchar(300), @IsGrp bit
     SET @T = 'z' + @OutputName + '_MZ_tmpBomCost'
+    SET @IsGrp = dbo.CF_fIsItemGrpPicked(@SessionID)
     CREATE TABLE #MaterialCost (ItemID nvarchar(50), InvCost decimal(28, 4))
     EXEC MZ_spMaterialCost @PeriodID, @iData
     EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
@@ -572,15 +577,13 @@ BEGIN
         FROM PM_tblProductionNorm N INNER JOIN PM_tblProductionNormMaterial M ON M.MRowID = N.MRowID INNER JOIN CF_tblItemList F ON F.ItemID = N.FItemID
             LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID LEFT JOIN #MaterialCost C ON C.ItemID = M.MItemID
         WHERE N.IsLocked = 0 AND N.FItemID LIKE ISNULL(@ItemID, '%')
-            AND ((SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID') IN (0, (SELECT COUNT(*) FROM CF_tblItemGrpList))
-                OR F.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
+            AND (@IsGrp = 0 OR F.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
     ELSE
         SELECT C.BranchID, C.ItemID, I.ItemName, I.InvUMID, C.InvQty, C.Amount621, C.Amount627, C.UnitCost, C.Amount INTO #Cost
         FROM MZ_tblCost C INNER JOIN CF_tblItemList I ON I.ItemID = C.ItemID
         WHERE C.PeriodID = @PeriodID AND C.iData = @iData AND C.Method = 'B' AND C.ItemID LIKE ISNULL(@ItemID, '%')
             AND C.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
-            AND ((SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID') IN (0, (SELECT COUNT(*) FROM CF_tblItemGrpList))
-                OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
+            AND (@IsGrp = 0 OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
     IF @IsBOM = 1 EXEC ('SELECT * INTO [' + @T + '] FROM #Bom ORDER BY ItemID')
     ELSE EXEC ('SELECT * INTO [' + @T + '] FROM #Cost ORDER BY ItemID')
     DROP TABLE #MaterialCost

@@ -501,8 +501,9 @@ CREATE PROCEDURE RM_rptRetailReport @SessionID nvarchar(50), @Date1 datetime, @D
     @OutputName nvarchar(100)
 AS
 BEGIN
-    DECLARE @T nvarchar(300)
+    DECLARE @T nvarchar(300), @IsGrp bit
     SET @T = 'z' + @OutputName + '_RM_tmpRetailReport'
+    SET @IsGrp = dbo.CF_fIsItemGrpPicked(@SessionID)
     SELECT G.BranchID, G.MRowID, G.DocumentID, G.DocumentDate, G.ShiftID, G.RetailID, G.CreatorID, G.CusObjectID AS ObjectID, G.InvName, V.VIPName,
         V.VIPMobile, D.iRow, D.ItemID, I.ItemName, I.InvUMID, I.ItemGrpID, D.StoreID, D.ItemSeri, D.InvQty, D.InvUnit, D.BaseAmtBefDisc, D.DiscPercent,
         D.BaseAmtDisc, D.BaseAmtBefVAT, D.BaseAmtVAT, D.BaseAmtAftVAT, D.AmtCost
@@ -512,8 +513,7 @@ BEGIN
         AND (ISNULL(G.CreatorID, '') LIKE ISNULL(@CreatorID, '%'))
         AND G.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'BranchID')
         AND G.ShiftID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ShiftID')
-        AND ((SELECT COUNT(*) FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID') IN (0, (SELECT COUNT(*) FROM CF_tblItemGrpList))
-            OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
+        AND (@IsGrp = 0 OR I.ItemGrpID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'ItemGrpID'))
     EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
     EXEC ('SELECT * INTO [' + @T + '] FROM #Retail ORDER BY BranchID, DocumentDate, DocumentID, iRow')
     DROP TABLE #Retail
