@@ -53,7 +53,8 @@ End Class
 
 ''' <summary>
 ''' 027_CyvotorFM against the SQL Server stand-in, through its screens' own handlers: maintenance plans and a result
-''' saved, the plan lines that fall due (FMY04, also on the start page), and the first machine of the machine list saved.
+''' saved, the document lines their grids add, the plan lines that fall due (FMY04, also on the start page), and the first
+''' machine of the machine list saved.
 ''' </summary>
 Public Class FMDataTests
     Implements IClassFixture(Of SqlServerFixture), IDisposable
@@ -102,6 +103,44 @@ Public Class FMDataTests
         Assert.Equal({"G01 2026/12 LOC 2026-12-01", "G01 2026/12 LOC 2026-12-31"}, Data.JS_fReturnDataTable("SELECT P.AssetID, P.PeriodID, " &
             "D.DetailID, CONVERT(nvarchar(10), D.PlanDate, 120) FROM FM_tblMaintenancePlanDetail D INNER JOIN FM_tblMaintenancePlan P " &
             "ON P.MRowID = D.MRowID WHERE P.AssetID IN ('G01', 'G02') ORDER BY D.PlanDate", False).AsEnumerable().Select(Function(r) String.Join(" ", r.ItemArray)))
+    End Sub
+
+    <Fact>
+    Public Sub DocumentLines_AreAddedOnEnteringTheGridAndOnceTheLastHasItsCode()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO FM_tblAssetList (AssetID, AssetName) VALUES ('L01', N'Máy L'); " &
+            "INSERT INTO FM_tblDetailList (DetailID, DetailName, CycleDay) VALUES ('LOC2', N'Thay lọc', 30)"))
+        ' Each screen, its code column and the table its lines are saved in; a second document follows the first saved.
+        For Each _Case As Object() In {New Object() {FATests.Open(Of FM_frmMaintenancePlan)("FMP"), "DetailID", "LOC2", "FM_tblMaintenancePlanDetail"},
+                                       New Object() {FATests.Open(Of FM_frmMaintenanceResult)("FMR"), "DetailID", "LOC2", "FM_tblMaintenanceResultDetail"},
+                                       New Object() {FATests.Open(Of FM_frmRunningHour)("FMH"), "AssetID", "L01", "FM_tblRunningHourDetail"}}
+            Using _Form As JS_Form = _Case(0)
+                Dim _Grid As JS_Grid = _Form.Controls.Find("dgvDetail", True)(0)
+                Dim _Validated As MethodInfo = _Form.GetType().GetMethod("dgvDetail_CellValidated", Flags)
+                FATests.Press(_Form, "JS_ActionBar1_AddClick")
+                Assert.False(_Grid.AllowUserToAddRows)
+                FATests.Press(_Form, "dgvDetail_Enter") : FATests.Press(_Form, "dgvDetail_Enter")
+                Assert.Equal(1, _Grid.RowCount)
+                _Validated.Invoke(_Form, {Nothing, New DataGridViewCellEventArgs(0, 0)})
+                Assert.Equal(1, _Grid.RowCount)
+                _Grid.Item(_Case(1), 0).Value = _Case(2)
+                _Validated.Invoke(_Form, {Nothing, New DataGridViewCellEventArgs(0, 0)})
+                Assert.Equal(2, _Grid.RowCount)
+                ' A result's line typed names no plan line, so its save takes the machine's earliest open one.
+                If TypeOf _Form Is FM_frmMaintenanceResult Then Assert.Equal("", _Grid.Item("PlanRowID", 1).Value)
+                For Each _Name As String In {"cmbAssetID", "cmbPeriodID", "cldRunDate"}
+                    Dim _Found As Control() = _Form.Controls.Find(_Name, True)
+                    If _Found.Length = 0 Then Continue For
+                    If TypeOf _Found(0) Is JS_Date Then CType(_Found(0), JS_Date).Value = #12/3/2026# Else _Found(0).Text = If(_Name = "cmbAssetID", "L01", "2026/12")
+                Next
+                FATests.Press(_Form, "JS_ActionBar1_SaveClick")
+                ' The trailing empty line is not saved.
+                Dim _MRowID As Object = _Form.GetType().GetProperty("lblMRowID", Flags).GetValue(_Form, Nothing)
+                Assert.Equal(1, CInt(Data.JS_fReturnDataTable("SELECT COUNT(*) FROM " & _Case(3) & " WHERE MRowID = '" & _MRowID.Text & "'", False).Rows(0)(0)))
+                FATests.Press(_Form, "JS_ActionBar1_AddClick")
+                FATests.Press(_Form, "dgvDetail_Enter")
+                Assert.Equal(1, _Grid.RowCount)
+            End Using
+        Next
     End Sub
 
     <Fact>

@@ -26,6 +26,7 @@ Public Class FM_frmMaintenancePlan
     Private Sub GridDetail()
         Dim Col As New JS_GridCol(MenuID & "D", dgvDetail)
         dgvDetail.AutoGenerateColumns = False
+        dgvDetail.AllowUserToAddRows = False
         FM_List.FM_sDetailList(dgvDetail.Columns("DetailID"), "", True)
         ComboAP.JS_sAPUserList(dgvDetail.Columns("ExecutorID"), "(IsGroup=0)", True)
         ComboAP.JS_sAPDepartmentList(dgvDetail.Columns("DepartmentID"), "", False, True, True)
@@ -165,6 +166,25 @@ Public Class FM_frmMaintenancePlan
         LoadDetail()
     End Sub
 
+    ' Lines are added as on the other document screens (FMR and FMH too): the first when the empty grid is entered
+    ' (_RowIndex -1), the next once the last line has its code; the grid itself adds none, which on Mono added a blank
+    ' line at each click and ended the client when a code was typed into it.
+    Friend Shared Function AddLine(ByVal _Grid As DataGridView, ByVal _dt As DataTable, ByVal _Status As Byte, ByVal _CodeCol As String,
+                                   ByVal _RowIndex As Integer) As Boolean
+        If _Status <= 1 OrElse _RowIndex < _Grid.RowCount - 1 Then Return False
+        If _RowIndex >= 0 AndAlso JS_fIsNull(_Grid.Item(_CodeCol, _RowIndex).Value, "").Equals("") Then Return False
+        JS_sDataAddRow(_dt)
+        Return True
+    End Function
+
+    Private Sub dgvDetail_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles dgvDetail.Enter, dgvDetail.Click
+        AddLine(dgvDetail, _Detail.DataList, Status, "DetailID", -1)
+    End Sub
+
+    Private Sub dgvDetail_CellValidated(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvDetail.CellValidated
+        AddLine(dgvDetail, _Detail.DataList, Status, "DetailID", e.RowIndex)
+    End Sub
+
     ' Lines typed in the grid get their RowID here; the ones loaded keep theirs.
     Friend Shared Sub NewRowID(ByVal _dt As DataTable)
         For Each _Row As DataRow In _dt.Rows
@@ -181,7 +201,6 @@ Public Class FM_frmMaintenancePlan
         _AP = New JS_APSetup
         dgvList.Enabled = CloseButton
         dgvDetail.ReadOnly = Status <= 1
-        dgvDetail.AllowUserToAddRows = Status > 1
         dgvDetail.AllowUserToDeleteRows = Status > 1
         If Status = 3 Then cmbAssetID.Enabled = False : cmbPeriodID.Enabled = False
     End Sub

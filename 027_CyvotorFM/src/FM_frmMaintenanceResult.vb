@@ -27,6 +27,7 @@ Public Class FM_frmMaintenanceResult
     Private Sub GridDetail()
         Dim Col As New JS_GridCol(MenuID & "D", dgvDetail)
         dgvDetail.AutoGenerateColumns = False
+        dgvDetail.AllowUserToAddRows = False
         FM_List.FM_sDetailList(dgvDetail.Columns("DetailID"), "", True)
         ComboAP.JS_sAPUserList(dgvDetail.Columns("ExecutorID"), "(IsGroup=0)", True)
         ComboAP.JS_sAPDepartmentList(dgvDetail.Columns("DepartmentID"), "", False, True, True)
@@ -166,6 +167,20 @@ Public Class FM_frmMaintenanceResult
         End With
     End Sub
 
+    Private Sub dgvDetail_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles dgvDetail.Enter, dgvDetail.Click
+        AddLine(-1)
+    End Sub
+
+    Private Sub dgvDetail_CellValidated(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvDetail.CellValidated
+        AddLine(e.RowIndex)
+    End Sub
+
+    ' A line typed names no plan line: the save takes the machine's earliest open one of its item.
+    Private Sub AddLine(ByVal _RowIndex As Integer)
+        If FM_frmMaintenancePlan.AddLine(dgvDetail, _Detail.DataList, Status, "DetailID", _RowIndex) Then _
+            _Detail.DataList.Rows(_Detail.DataList.Rows.Count - 1)("PlanRowID") = ""
+    End Sub
+
     Private Sub JS_ActionBar1_UndoClick(ByVal Sender As Object, ByVal e As EventArgs) Handles JS_ActionBar1.UndoClick
         dgvList.Find()
         LoadDetail()
@@ -175,7 +190,6 @@ Public Class FM_frmMaintenanceResult
         _AP = New JS_APSetup
         dgvList.Enabled = CloseButton
         dgvDetail.ReadOnly = Status <= 1
-        dgvDetail.AllowUserToAddRows = Status > 1
         dgvDetail.AllowUserToDeleteRows = Status > 1
         If Status = 3 Then cmbAssetID.Enabled = False : cmbPeriodID.Enabled = False
     End Sub

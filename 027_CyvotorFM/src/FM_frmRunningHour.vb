@@ -26,6 +26,7 @@ Public Class FM_frmRunningHour
     Private Sub GridDetail()
         Dim Col As New JS_GridCol(MenuID & "D", dgvDetail)
         dgvDetail.AutoGenerateColumns = False
+        dgvDetail.AllowUserToAddRows = False
         With CType(dgvDetail.Columns("AssetID"), JS_GridColComboEx)
             .ColumnShow = cbxColShow.Name
             .SQLValueMember = "AssetID"
@@ -157,6 +158,14 @@ Public Class FM_frmRunningHour
         LoadDetail()
     End Sub
 
+    Private Sub dgvDetail_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles dgvDetail.Enter, dgvDetail.Click
+        FM_frmMaintenancePlan.AddLine(dgvDetail, _Detail.DataList, Status, "AssetID", -1)
+    End Sub
+
+    Private Sub dgvDetail_CellValidated(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvDetail.CellValidated
+        FM_frmMaintenancePlan.AddLine(dgvDetail, _Detail.DataList, Status, "AssetID", e.RowIndex)
+    End Sub
+
     Private Sub JS_ActionBar1_UndoClick(ByVal Sender As Object, ByVal e As EventArgs) Handles JS_ActionBar1.UndoClick
         dgvList.Find()
         LoadDetail()
@@ -166,7 +175,6 @@ Public Class FM_frmRunningHour
         _AP = New JS_APSetup
         dgvList.Enabled = CloseButton
         dgvDetail.ReadOnly = Status <= 1
-        dgvDetail.AllowUserToAddRows = Status > 1
         dgvDetail.AllowUserToDeleteRows = Status > 1
         If Status = 3 Then cldRunDate.Enabled = False
     End Sub
