@@ -631,12 +631,13 @@ GO
 -- The plans of @PeriodID1..@PeriodID2: for each machine in use and each item of its model kept every CycleDay days, the
 -- dates falling in the period, counted on from the item's last plan or result on the machine (else from the machine's
 -- purchase, else from the period's start), go on the machine's plan of the period (made when missing, in the branch of
--- its latest move, else of @CreatorID).
+-- its latest move, else of @CreatorID). It returns the number of plan lines made (iCount).
 CREATE PROCEDURE FM_spPlanGenerate_Calc @PeriodID1 nvarchar(7), @PeriodID2 nvarchar(7), @CreatorID nvarchar(50)
 AS
 BEGIN
     DECLARE @PeriodID nvarchar(7), @Date1 datetime, @Date2 datetime, @P nvarchar(7), @i int, @n int, @AssetID nvarchar(50),
-        @DetailID nvarchar(50), @CycleDay int, @Last datetime, @Next datetime, @MRowID nvarchar(50), @BranchID nvarchar(50)
+        @DetailID nvarchar(50), @CycleDay int, @Last datetime, @Next datetime, @MRowID nvarchar(50), @BranchID nvarchar(50), @Made int
+    SET @Made = 0
     SELECT A.AssetID, A.BuyDate, D.DetailID, CONVERT(int, D.CycleDay) AS CycleDay, ROW_NUMBER() OVER (ORDER BY A.AssetID, D.DetailID) AS n
     INTO #pair
     FROM FM_tblAssetList A INNER JOIN FM_tblDetailList D ON D.ModelID = A.ModelID WHERE A.IsLocked = 0 AND D.IsLocked = 0 AND D.CycleDay >= 1
@@ -673,6 +674,7 @@ BEGIN
                     INSERT INTO FM_tblMaintenancePlanDetail (RowID, MRowID, DetailID, PlanDate, iRow)
                     VALUES (CONVERT(nvarchar(50), NEWID()), @MRowID, @DetailID, @Next,
                         (SELECT COUNT(*) + 1 FROM FM_tblMaintenancePlanDetail WHERE MRowID = @MRowID))
+                    SET @Made = @Made + 1
                 END
                 SET @Next = DATEADD(DAY, @CycleDay, @Next)
             END
@@ -683,6 +685,7 @@ BEGIN
         ORDER BY PeriodID
         SET @PeriodID = @P
     END
+    SELECT @Made AS iCount
 END
 GO
 

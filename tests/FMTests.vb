@@ -53,8 +53,8 @@ End Class
 
 ''' <summary>
 ''' 027_CyvotorFM against the SQL Server stand-in, through its screens' own handlers: maintenance plans and a result
-''' saved, the document lines their grids add, the plan lines that fall due (FMY04, also on the start page), and the first
-''' machine of the machine list saved.
+''' saved, the document lines their grids add, the plan lines that fall due (FMY04, also on the start page), the plans
+''' the items' cycles give (FMZ01), and the first machine of the machine list saved.
 ''' </summary>
 Public Class FMDataTests
     Implements IClassFixture(Of SqlServerFixture), IDisposable
@@ -97,13 +97,28 @@ Public Class FMDataTests
         Using _Form As FM_frmPlanGenerate = FATests.Open(Of FM_frmPlanGenerate)("FMZ01")
             CType(_Form.Controls.Find("AP_Period1", True)(0), Cyvotor.ALL.AP_Period).PeriodID1 = "2026/12"
             CType(_Form.Controls.Find("AP_Period1", True)(0), Cyvotor.ALL.AP_Period).PeriodID2 = "2026/12"
-            FATests.Press(_Form, "JS_ActionBar1_AddClick")
+            ' It says what it made; run again, it finds nothing more due and says so.
+            Assert.Equal("Đã thực hiện xong: 2 dòng kế hoạch bảo trì.", Generate(_Form))
+            Assert.StartsWith("Không có hạng mục nào đến hạn trong kỳ", Generate(_Form))
         End Using
         ' G01 is due 30 days after its purchase and again 30 days later; G02's next change falls in January.
         Assert.Equal({"G01 2026/12 LOC 2026-12-01", "G01 2026/12 LOC 2026-12-31"}, Data.JS_fReturnDataTable("SELECT P.AssetID, P.PeriodID, " &
             "D.DetailID, CONVERT(nvarchar(10), D.PlanDate, 120) FROM FM_tblMaintenancePlanDetail D INNER JOIN FM_tblMaintenancePlan P " &
             "ON P.MRowID = D.MRowID WHERE P.AssetID IN ('G01', 'G02') ORDER BY D.PlanDate", False).AsEnumerable().Select(Function(r) String.Join(" ", r.ItemArray)))
     End Sub
+
+    ''' <summary>Runs the plan generation and hands back the alert it showed.</summary>
+    Private Shared Function Generate(ByVal _Form As FM_frmPlanGenerate) As String
+        ' The alert stands in a corner of the main form's screen.
+        Using _Main As New Form
+            Common.AP_MainForm = _Main
+            FATests.Press(_Form, "JS_ActionBar1_AddClick")
+            Common.AP_MainForm = Nothing
+        End Using
+        Dim _Alert As JS_frmAlert = Application.OpenForms.OfType(Of JS_frmAlert)().Last()
+        Generate = _Alert.Msg
+        _Alert.Close()
+    End Function
 
     <Fact>
     Public Sub DocumentLines_AreAddedOnEnteringTheGridAndOnceTheLastHasItsCode()

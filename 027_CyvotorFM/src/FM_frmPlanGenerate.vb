@@ -2,7 +2,8 @@ Imports Cyvotor.Libs
 Imports Cyvotor.Libs.Common
 
 ' Plan generation (FMZ01): runs FM_spPlanGenerate_Calc, which writes the maintenance plans that the
-' cycles of the maintenance items (FM_tblDetailList) call for, for the periods PeriodID1..PeriodID2.
+' cycles of the maintenance items (FM_tblDetailList) call for, for the periods PeriodID1..PeriodID2, and says how many
+' plan lines it made.
 Public Class FM_frmPlanGenerate
 
     Private Sub Me_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
@@ -17,11 +18,14 @@ Public Class FM_frmPlanGenerate
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As EventArgs) Handles JS_ActionBar1.AddClick
         JS_ActionBar1.Msg("Đang thực hiện . . .")
         Application.DoEvents()
-        If Data.JS_fExecuteNonQuery("FM_spPlanGenerate_Calc", New String() {"@PeriodID1", "@PeriodID2", "@CreatorID"}, New Object() {AP_Period1.PeriodID1, AP_Period1.PeriodID2, JS_UserID}, True) Then
-            JS_sAuditLog(MenuID, "Exec", AP_Period1.PeriodID1 & " - " & AP_Period1.PeriodID2, 0)
-            JS_ActionBar1.Msg("Đã thực hiện xong")
+        Dim _dt As DataTable = Data.JS_fReturnDataTable("FM_spPlanGenerate_Calc", New String() {"@PeriodID1", "@PeriodID2", "@CreatorID"}, New Object() {AP_Period1.PeriodID1, AP_Period1.PeriodID2, JS_UserID}, True)
+        If _dt Is Nothing OrElse _dt.Rows.Count = 0 Then Exit Sub
+        JS_sAuditLog(MenuID, "Exec", AP_Period1.PeriodID1 & " - " & AP_Period1.PeriodID2, 0)
+        ' The action bar clears its message once this click ends, so the outcome shows as an alert.
+        If CInt(_dt.Rows(0)("iCount")) > 0 Then
+            Subs.JS_sShowAlert("Đã thực hiện xong: " & _dt.Rows(0)("iCount").ToString & " dòng kế hoạch bảo trì.", Text)
         Else
-            JS_ActionBar1.Msg("")
+            Subs.JS_sShowAlert("Không có hạng mục nào đến hạn trong kỳ: chu kỳ tính từ kế hoạch hay kết quả bảo trì cuối của máy, hoặc từ ngày mua.", Text)
         End If
     End Sub
 End Class
