@@ -1022,14 +1022,25 @@ AS
     FROM AP_tblProfileList WHERE (TransID = @TransID) AND (IsLocked = 0) ORDER BY ProfileID
 GO
 CREATE PROCEDURE AP_spProfileList_Save @ProfileID nvarchar(50), @ProfileName nvarchar(250), @TransID nvarchar(50), @CodeID nvarchar(10),
-    @OrglID nvarchar(10), @iData tinyint, @SO_iSOType tinyint, @IsLocked bit, @CreatorID nvarchar(50)
+    @OrglID nvarchar(10), @iData tinyint, @SO_iSOType tinyint, @iType tinyint, @AcctID1 nvarchar(50), @AcctID2 nvarchar(50),
+    @AcctID3 nvarchar(50), @AcctID4 nvarchar(50), @VATAcctID nvarchar(50), @ObjectID nvarchar(50), @StoreID1 nvarchar(50),
+    @StoreID2 nvarchar(50), @JobID nvarchar(50), @CostID nvarchar(50), @ACode1ID nvarchar(50), @ACode2ID nvarchar(50),
+    @ACode3ID nvarchar(50), @ACode4ID nvarchar(50), @ACode5ID nvarchar(50), @IsNoneVAT bit, @IsCheck1 bit, @IsLocked bit,
+    @CreatorID nvarchar(50)
 AS
     IF EXISTS (SELECT 1 FROM AP_tblProfileList WHERE ProfileID = @ProfileID)
         UPDATE AP_tblProfileList SET ProfileName = @ProfileName, TransID = @TransID, CodeID = @CodeID, OrglID = @OrglID, iData = @iData,
-            SO_iSOType = @SO_iSOType, IsLocked = @IsLocked WHERE ProfileID = @ProfileID
+            SO_iSOType = @SO_iSOType, iType = @iType, AcctID1 = @AcctID1, AcctID2 = @AcctID2, AcctID3 = @AcctID3, AcctID4 = @AcctID4,
+            VATAcctID = @VATAcctID, ObjectID = @ObjectID, StoreID1 = @StoreID1, StoreID2 = @StoreID2, JobID = @JobID, CostID = @CostID,
+            ACode1ID = @ACode1ID, ACode2ID = @ACode2ID, ACode3ID = @ACode3ID, ACode4ID = @ACode4ID, ACode5ID = @ACode5ID,
+            IsNoneVAT = @IsNoneVAT, IsCheck1 = @IsCheck1, IsLocked = @IsLocked WHERE ProfileID = @ProfileID
     ELSE
-        INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, CodeID, OrglID, iData, SO_iSOType, IsLocked, CreatorID)
-        VALUES (@ProfileID, @ProfileName, @TransID, @CodeID, @OrglID, @iData, @SO_iSOType, @IsLocked, @CreatorID)
+        INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, CodeID, OrglID, iData, SO_iSOType, iType, AcctID1, AcctID2, AcctID3,
+            AcctID4, VATAcctID, ObjectID, StoreID1, StoreID2, JobID, CostID, ACode1ID, ACode2ID, ACode3ID, ACode4ID, ACode5ID, IsNoneVAT,
+            IsCheck1, IsLocked, CreatorID)
+        VALUES (@ProfileID, @ProfileName, @TransID, @CodeID, @OrglID, @iData, @SO_iSOType, @iType, @AcctID1, @AcctID2, @AcctID3,
+            @AcctID4, @VATAcctID, @ObjectID, @StoreID1, @StoreID2, @JobID, @CostID, @ACode1ID, @ACode2ID, @ACode3ID, @ACode4ID, @ACode5ID,
+            @IsNoneVAT, @IsCheck1, @IsLocked, @CreatorID)
 GO
 CREATE PROCEDURE AP_spProfileList_Del @ProfileID nvarchar(50)
 AS

@@ -5,7 +5,7 @@ Imports Xunit
 
 ''' <summary>
 ''' 023_CyvotorAP's screens as the menu opens them, against the SQL Server stand-in: the HRM setup [ARS], the branch
-''' list kept by its buttons, a new profile's data book [APF], each branch's signers [ASG], the rights copied to another user, the approvers of a document type, a
+''' list kept by its buttons, a new profile's data book, its accounts and store a purchase takes [APF], each branch's signers [ASG], the rights copied to another user, the approvers of a document type, a
 ''' layout's description changed in the report manager [RPT] and its list narrowed by its filter row.
 ''' </summary>
 Public Class APTests
@@ -106,6 +106,38 @@ Public Class APTests
             Assert.Equal(CByte(1), _Form.Status)
         End Using
         Assert.Equal(1, CInt(Rows("SELECT iData FROM AP_tblProfileList WHERE ProfileID='IE09'")(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub ProfileList_RefusesOneWithNoTransactionAndSavesTheAccountsAndStoreAPurchaseTakes()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblAccountList (AccountID, AccountName, IsVAT) VALUES ('1331', N'Thuế vào', 1), " &
+                                             "('3333', N'Thuế nhập khẩu', 0); INSERT INTO CF_tblStoreList (StoreID, StoreName, BranchID) VALUES ('KP', N'Kho', 'CN01')"))
+        Using _Form As New AP_frmProfileList With {.MenuAllow = New JS_MenuAllow("APF")}
+            _Form.Show()
+            Application.DoEvents()
+            Press(_Form, "JS_ActionBar1_AddClick")
+            CType(Member(_Form, "txtProfileID"), JS_TextBox).Text = "PI09"
+            CType(Member(_Form, "txtProfileName"), JS_TextBox).Text = "Mua hàng"
+            CType(Member(_Form, "cmbVATAcctID"), JS_ComboEx).Text = "1331"
+            CType(Member(_Form, "cmbAcctID1"), JS_ComboEx).Text = "3333"
+            CType(Member(_Form, "cmbStoreID1"), JS_ComboEx).Text = "KP"
+            Press(_Form, "JS_ActionBar1_SaveClick")
+            Assert.Equal(CByte(2), _Form.Status)
+            Assert.Equal("Dữ liệu này bắt buộc nhập.", Common.AP_Err.GetError(CType(Member(_Form, "cmbTransID"), JS_ComboEx)))
+            CType(Member(_Form, "cmbTransID"), JS_ComboEx).Text = "PI"
+            Press(_Form, "JS_ActionBar1_SaveClick")
+            Assert.Equal(CByte(1), _Form.Status)
+        End Using
+        ' The purchase's header takes the profile's VAT and import tax accounts when the profile is picked.
+        Using _Form As New PI.PI_frmPurchasingItem With {.MenuAllow = New JS_MenuAllow("PI")}
+            _Form.Show()
+            Application.DoEvents()
+            Press(_Form, "JS_ActionBar1_AddClick")
+            CType(Member(_Form, "cmbProfileID"), JS_ComboEx).Text = "PI09"
+            Assert.Equal("1331", CType(Member(_Form, "cmbVATAcctID"), JS_ComboEx).Text)
+            Assert.Equal("3333", CType(Member(_Form, "cmbTAXImpAcctID"), JS_ComboEx).Text)
+        End Using
+        Assert.Equal("KP", Rows("SELECT StoreID1 FROM AP_tblProfileList WHERE ProfileID='PI09'")(0)(0))
     End Sub
 
     <Fact>

@@ -39,11 +39,46 @@ Partial Class AP_frmProfileList
         Me.nudiData = New Cyvotor.Libs.JS_NumericUpDown()
         Me.JS_Label7 = New Cyvotor.Libs.JS_Label()
         Me.nudSO_iSOType = New Cyvotor.Libs.JS_NumericUpDown()
+        Me.JS_Label8 = New Cyvotor.Libs.JS_Label()
+        Me.nudiType = New Cyvotor.Libs.JS_NumericUpDown()
+        Me.JS_Label9 = New Cyvotor.Libs.JS_Label()
+        Me.cmbAcctID1 = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label10 = New Cyvotor.Libs.JS_Label()
+        Me.cmbAcctID2 = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label11 = New Cyvotor.Libs.JS_Label()
+        Me.cmbAcctID3 = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label12 = New Cyvotor.Libs.JS_Label()
+        Me.cmbAcctID4 = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label13 = New Cyvotor.Libs.JS_Label()
+        Me.cmbVATAcctID = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label14 = New Cyvotor.Libs.JS_Label()
+        Me.cmbObjectID = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label15 = New Cyvotor.Libs.JS_Label()
+        Me.cmbStoreID1 = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label16 = New Cyvotor.Libs.JS_Label()
+        Me.cmbStoreID2 = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label17 = New Cyvotor.Libs.JS_Label()
+        Me.cmbJobID = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label18 = New Cyvotor.Libs.JS_Label()
+        Me.cmbCostID = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label19 = New Cyvotor.Libs.JS_Label()
+        Me.cmbACode1ID = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label20 = New Cyvotor.Libs.JS_Label()
+        Me.cmbACode2ID = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label21 = New Cyvotor.Libs.JS_Label()
+        Me.cmbACode3ID = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label22 = New Cyvotor.Libs.JS_Label()
+        Me.cmbACode4ID = New Cyvotor.Libs.JS_ComboEx()
+        Me.JS_Label23 = New Cyvotor.Libs.JS_Label()
+        Me.cmbACode5ID = New Cyvotor.Libs.JS_ComboEx()
+        Me.chkIsNoneVAT = New Cyvotor.Libs.JS_CheckBox()
+        Me.chkIsCheck1 = New Cyvotor.Libs.JS_CheckBox()
         Me.JS_ActionBar1 = New Cyvotor.Libs.JS_ActionBar()
         Me.JS_Panel1.SuspendLayout()
         CType(Me.dgvList, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.nudiData, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.nudSO_iSOType, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudiType, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'dgvList
@@ -53,11 +88,11 @@ Partial Class AP_frmProfileList
         Me.dgvList.AutoColumnsName = True
         Me.dgvList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvList.IsMenu = True
-        Me.dgvList.Location = New System.Drawing.Point(0, 132)
+        Me.dgvList.Location = New System.Drawing.Point(0, 324)
         Me.dgvList.LockedEdit = False
         Me.dgvList.Name = "dgvList"
         Me.dgvList.ShowRowNumber = True
-        Me.dgvList.Size = New System.Drawing.Size(800, 402)
+        Me.dgvList.Size = New System.Drawing.Size(800, 350)
         Me.dgvList.TabIndex = 0
         '
         'JS_Panel1
@@ -77,10 +112,44 @@ Partial Class AP_frmProfileList
         Me.JS_Panel1.Controls.Add(Me.nudiData)
         Me.JS_Panel1.Controls.Add(Me.JS_Label7)
         Me.JS_Panel1.Controls.Add(Me.nudSO_iSOType)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label8)
+        Me.JS_Panel1.Controls.Add(Me.nudiType)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label9)
+        Me.JS_Panel1.Controls.Add(Me.cmbAcctID1)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label10)
+        Me.JS_Panel1.Controls.Add(Me.cmbAcctID2)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label11)
+        Me.JS_Panel1.Controls.Add(Me.cmbAcctID3)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label12)
+        Me.JS_Panel1.Controls.Add(Me.cmbAcctID4)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label13)
+        Me.JS_Panel1.Controls.Add(Me.cmbVATAcctID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label14)
+        Me.JS_Panel1.Controls.Add(Me.cmbObjectID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label15)
+        Me.JS_Panel1.Controls.Add(Me.cmbStoreID1)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label16)
+        Me.JS_Panel1.Controls.Add(Me.cmbStoreID2)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label17)
+        Me.JS_Panel1.Controls.Add(Me.cmbJobID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label18)
+        Me.JS_Panel1.Controls.Add(Me.cmbCostID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label19)
+        Me.JS_Panel1.Controls.Add(Me.cmbACode1ID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label20)
+        Me.JS_Panel1.Controls.Add(Me.cmbACode2ID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label21)
+        Me.JS_Panel1.Controls.Add(Me.cmbACode3ID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label22)
+        Me.JS_Panel1.Controls.Add(Me.cmbACode4ID)
+        Me.JS_Panel1.Controls.Add(Me.JS_Label23)
+        Me.JS_Panel1.Controls.Add(Me.cmbACode5ID)
+        Me.JS_Panel1.Controls.Add(Me.chkIsNoneVAT)
+        Me.JS_Panel1.Controls.Add(Me.chkIsCheck1)
         Me.JS_Panel1.Dock = System.Windows.Forms.DockStyle.Top
         Me.JS_Panel1.Location = New System.Drawing.Point(0, 0)
         Me.JS_Panel1.Name = "JS_Panel1"
-        Me.JS_Panel1.Size = New System.Drawing.Size(800, 132)
+        Me.JS_Panel1.Size = New System.Drawing.Size(800, 324)
         Me.JS_Panel1.TabIndex = 1
         '
         'JS_Label1
@@ -224,6 +293,318 @@ Partial Class AP_frmProfileList
         Me.nudSO_iSOType.Size = New System.Drawing.Size(200, 20)
         Me.nudSO_iSOType.TabIndex = 14
         '
+        'JS_Label8
+        '
+        Me.JS_Label8.AutoSize = True
+        Me.JS_Label8.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label8.Location = New System.Drawing.Point(368, 107)
+        Me.JS_Label8.Name = "JS_Label8"
+        Me.JS_Label8.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label8.TabIndex = 15
+        Me.JS_Label8.Text = "Loại chứng từ:"
+        '
+        'nudiType
+        '
+        Me.nudiType.Maximum = New Decimal(New Integer() {9, 0, 0, 0})
+        Me.nudiType.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.nudiType.Location = New System.Drawing.Point(488, 104)
+        Me.nudiType.LockedEdit = True
+        Me.nudiType.Name = "nudiType"
+        Me.nudiType.Size = New System.Drawing.Size(200, 20)
+        Me.nudiType.TabIndex = 16
+        '
+        'JS_Label9
+        '
+        Me.JS_Label9.AutoSize = True
+        Me.JS_Label9.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label9.Location = New System.Drawing.Point(8, 131)
+        Me.JS_Label9.Name = "JS_Label9"
+        Me.JS_Label9.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label9.TabIndex = 17
+        Me.JS_Label9.Text = "Tài khoản 1:"
+        '
+        'cmbAcctID1
+        '
+        Me.cmbAcctID1.Location = New System.Drawing.Point(128, 128)
+        Me.cmbAcctID1.LockedEdit = True
+        Me.cmbAcctID1.Name = "cmbAcctID1"
+        Me.cmbAcctID1.Size = New System.Drawing.Size(200, 20)
+        Me.cmbAcctID1.TabIndex = 18
+        '
+        'JS_Label10
+        '
+        Me.JS_Label10.AutoSize = True
+        Me.JS_Label10.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label10.Location = New System.Drawing.Point(368, 131)
+        Me.JS_Label10.Name = "JS_Label10"
+        Me.JS_Label10.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label10.TabIndex = 19
+        Me.JS_Label10.Text = "Tài khoản 2:"
+        '
+        'cmbAcctID2
+        '
+        Me.cmbAcctID2.Location = New System.Drawing.Point(488, 128)
+        Me.cmbAcctID2.LockedEdit = True
+        Me.cmbAcctID2.Name = "cmbAcctID2"
+        Me.cmbAcctID2.Size = New System.Drawing.Size(200, 20)
+        Me.cmbAcctID2.TabIndex = 20
+        '
+        'JS_Label11
+        '
+        Me.JS_Label11.AutoSize = True
+        Me.JS_Label11.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label11.Location = New System.Drawing.Point(8, 155)
+        Me.JS_Label11.Name = "JS_Label11"
+        Me.JS_Label11.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label11.TabIndex = 21
+        Me.JS_Label11.Text = "Tài khoản 3:"
+        '
+        'cmbAcctID3
+        '
+        Me.cmbAcctID3.Location = New System.Drawing.Point(128, 152)
+        Me.cmbAcctID3.LockedEdit = True
+        Me.cmbAcctID3.Name = "cmbAcctID3"
+        Me.cmbAcctID3.Size = New System.Drawing.Size(200, 20)
+        Me.cmbAcctID3.TabIndex = 22
+        '
+        'JS_Label12
+        '
+        Me.JS_Label12.AutoSize = True
+        Me.JS_Label12.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label12.Location = New System.Drawing.Point(368, 155)
+        Me.JS_Label12.Name = "JS_Label12"
+        Me.JS_Label12.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label12.TabIndex = 23
+        Me.JS_Label12.Text = "Tài khoản 4:"
+        '
+        'cmbAcctID4
+        '
+        Me.cmbAcctID4.Location = New System.Drawing.Point(488, 152)
+        Me.cmbAcctID4.LockedEdit = True
+        Me.cmbAcctID4.Name = "cmbAcctID4"
+        Me.cmbAcctID4.Size = New System.Drawing.Size(200, 20)
+        Me.cmbAcctID4.TabIndex = 24
+        '
+        'JS_Label13
+        '
+        Me.JS_Label13.AutoSize = True
+        Me.JS_Label13.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label13.Location = New System.Drawing.Point(8, 179)
+        Me.JS_Label13.Name = "JS_Label13"
+        Me.JS_Label13.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label13.TabIndex = 25
+        Me.JS_Label13.Text = "Tài khoản thuế:"
+        '
+        'cmbVATAcctID
+        '
+        Me.cmbVATAcctID.Location = New System.Drawing.Point(128, 176)
+        Me.cmbVATAcctID.LockedEdit = True
+        Me.cmbVATAcctID.Name = "cmbVATAcctID"
+        Me.cmbVATAcctID.Size = New System.Drawing.Size(200, 20)
+        Me.cmbVATAcctID.TabIndex = 26
+        '
+        'JS_Label14
+        '
+        Me.JS_Label14.AutoSize = True
+        Me.JS_Label14.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label14.Location = New System.Drawing.Point(368, 179)
+        Me.JS_Label14.Name = "JS_Label14"
+        Me.JS_Label14.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label14.TabIndex = 27
+        Me.JS_Label14.Text = "Mã đối tượng:"
+        '
+        'cmbObjectID
+        '
+        Me.cmbObjectID.Location = New System.Drawing.Point(488, 176)
+        Me.cmbObjectID.LockedEdit = True
+        Me.cmbObjectID.Name = "cmbObjectID"
+        Me.cmbObjectID.Size = New System.Drawing.Size(200, 20)
+        Me.cmbObjectID.TabIndex = 28
+        '
+        'JS_Label15
+        '
+        Me.JS_Label15.AutoSize = True
+        Me.JS_Label15.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label15.Location = New System.Drawing.Point(8, 203)
+        Me.JS_Label15.Name = "JS_Label15"
+        Me.JS_Label15.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label15.TabIndex = 29
+        Me.JS_Label15.Text = "Kho 1:"
+        '
+        'cmbStoreID1
+        '
+        Me.cmbStoreID1.Location = New System.Drawing.Point(128, 200)
+        Me.cmbStoreID1.LockedEdit = True
+        Me.cmbStoreID1.Name = "cmbStoreID1"
+        Me.cmbStoreID1.Size = New System.Drawing.Size(200, 20)
+        Me.cmbStoreID1.TabIndex = 30
+        '
+        'JS_Label16
+        '
+        Me.JS_Label16.AutoSize = True
+        Me.JS_Label16.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label16.Location = New System.Drawing.Point(368, 203)
+        Me.JS_Label16.Name = "JS_Label16"
+        Me.JS_Label16.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label16.TabIndex = 31
+        Me.JS_Label16.Text = "Kho 2:"
+        '
+        'cmbStoreID2
+        '
+        Me.cmbStoreID2.Location = New System.Drawing.Point(488, 200)
+        Me.cmbStoreID2.LockedEdit = True
+        Me.cmbStoreID2.Name = "cmbStoreID2"
+        Me.cmbStoreID2.Size = New System.Drawing.Size(200, 20)
+        Me.cmbStoreID2.TabIndex = 32
+        '
+        'JS_Label17
+        '
+        Me.JS_Label17.AutoSize = True
+        Me.JS_Label17.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label17.Location = New System.Drawing.Point(8, 227)
+        Me.JS_Label17.Name = "JS_Label17"
+        Me.JS_Label17.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label17.TabIndex = 33
+        Me.JS_Label17.Text = "Trung tâm chi phí:"
+        '
+        'cmbJobID
+        '
+        Me.cmbJobID.Location = New System.Drawing.Point(128, 224)
+        Me.cmbJobID.LockedEdit = True
+        Me.cmbJobID.Name = "cmbJobID"
+        Me.cmbJobID.Size = New System.Drawing.Size(200, 20)
+        Me.cmbJobID.TabIndex = 34
+        '
+        'JS_Label18
+        '
+        Me.JS_Label18.AutoSize = True
+        Me.JS_Label18.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label18.Location = New System.Drawing.Point(368, 227)
+        Me.JS_Label18.Name = "JS_Label18"
+        Me.JS_Label18.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label18.TabIndex = 35
+        Me.JS_Label18.Text = "Khoản mục phí:"
+        '
+        'cmbCostID
+        '
+        Me.cmbCostID.Location = New System.Drawing.Point(488, 224)
+        Me.cmbCostID.LockedEdit = True
+        Me.cmbCostID.Name = "cmbCostID"
+        Me.cmbCostID.Size = New System.Drawing.Size(200, 20)
+        Me.cmbCostID.TabIndex = 36
+        '
+        'JS_Label19
+        '
+        Me.JS_Label19.AutoSize = True
+        Me.JS_Label19.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label19.Location = New System.Drawing.Point(8, 251)
+        Me.JS_Label19.Name = "JS_Label19"
+        Me.JS_Label19.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label19.TabIndex = 37
+        Me.JS_Label19.Text = "Mã phân tích 1:"
+        '
+        'cmbACode1ID
+        '
+        Me.cmbACode1ID.Location = New System.Drawing.Point(128, 248)
+        Me.cmbACode1ID.LockedEdit = True
+        Me.cmbACode1ID.Name = "cmbACode1ID"
+        Me.cmbACode1ID.Size = New System.Drawing.Size(200, 20)
+        Me.cmbACode1ID.TabIndex = 38
+        '
+        'JS_Label20
+        '
+        Me.JS_Label20.AutoSize = True
+        Me.JS_Label20.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label20.Location = New System.Drawing.Point(368, 251)
+        Me.JS_Label20.Name = "JS_Label20"
+        Me.JS_Label20.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label20.TabIndex = 39
+        Me.JS_Label20.Text = "Mã phân tích 2:"
+        '
+        'cmbACode2ID
+        '
+        Me.cmbACode2ID.Location = New System.Drawing.Point(488, 248)
+        Me.cmbACode2ID.LockedEdit = True
+        Me.cmbACode2ID.Name = "cmbACode2ID"
+        Me.cmbACode2ID.Size = New System.Drawing.Size(200, 20)
+        Me.cmbACode2ID.TabIndex = 40
+        '
+        'JS_Label21
+        '
+        Me.JS_Label21.AutoSize = True
+        Me.JS_Label21.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label21.Location = New System.Drawing.Point(8, 275)
+        Me.JS_Label21.Name = "JS_Label21"
+        Me.JS_Label21.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label21.TabIndex = 41
+        Me.JS_Label21.Text = "Mã phân tích 3:"
+        '
+        'cmbACode3ID
+        '
+        Me.cmbACode3ID.Location = New System.Drawing.Point(128, 272)
+        Me.cmbACode3ID.LockedEdit = True
+        Me.cmbACode3ID.Name = "cmbACode3ID"
+        Me.cmbACode3ID.Size = New System.Drawing.Size(200, 20)
+        Me.cmbACode3ID.TabIndex = 42
+        '
+        'JS_Label22
+        '
+        Me.JS_Label22.AutoSize = True
+        Me.JS_Label22.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label22.Location = New System.Drawing.Point(368, 275)
+        Me.JS_Label22.Name = "JS_Label22"
+        Me.JS_Label22.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label22.TabIndex = 43
+        Me.JS_Label22.Text = "Mã phân tích 4:"
+        '
+        'cmbACode4ID
+        '
+        Me.cmbACode4ID.Location = New System.Drawing.Point(488, 272)
+        Me.cmbACode4ID.LockedEdit = True
+        Me.cmbACode4ID.Name = "cmbACode4ID"
+        Me.cmbACode4ID.Size = New System.Drawing.Size(200, 20)
+        Me.cmbACode4ID.TabIndex = 44
+        '
+        'JS_Label23
+        '
+        Me.JS_Label23.AutoSize = True
+        Me.JS_Label23.BackColor = System.Drawing.Color.Transparent
+        Me.JS_Label23.Location = New System.Drawing.Point(8, 299)
+        Me.JS_Label23.Name = "JS_Label23"
+        Me.JS_Label23.Size = New System.Drawing.Size(116, 14)
+        Me.JS_Label23.TabIndex = 45
+        Me.JS_Label23.Text = "Mã phân tích 5:"
+        '
+        'cmbACode5ID
+        '
+        Me.cmbACode5ID.Location = New System.Drawing.Point(128, 296)
+        Me.cmbACode5ID.LockedEdit = True
+        Me.cmbACode5ID.Name = "cmbACode5ID"
+        Me.cmbACode5ID.Size = New System.Drawing.Size(200, 20)
+        Me.cmbACode5ID.TabIndex = 46
+        '
+        'chkIsNoneVAT
+        '
+        Me.chkIsNoneVAT.AutoSize = True
+        Me.chkIsNoneVAT.Location = New System.Drawing.Point(368, 296)
+        Me.chkIsNoneVAT.LockedEdit = True
+        Me.chkIsNoneVAT.Name = "chkIsNoneVAT"
+        Me.chkIsNoneVAT.Size = New System.Drawing.Size(180, 18)
+        Me.chkIsNoneVAT.TabIndex = 47
+        Me.chkIsNoneVAT.Text = "Không hạch toán thuế GTGT"
+        Me.chkIsNoneVAT.UseVisualStyleBackColor = True
+        '
+        'chkIsCheck1
+        '
+        Me.chkIsCheck1.AutoSize = True
+        Me.chkIsCheck1.Location = New System.Drawing.Point(560, 296)
+        Me.chkIsCheck1.LockedEdit = True
+        Me.chkIsCheck1.Name = "chkIsCheck1"
+        Me.chkIsCheck1.Size = New System.Drawing.Size(128, 18)
+        Me.chkIsCheck1.TabIndex = 48
+        Me.chkIsCheck1.Text = "Tùy chọn 1"
+        Me.chkIsCheck1.UseVisualStyleBackColor = True
+        '
         'JS_ActionBar1
         '
         Me.JS_ActionBar1.BackColor = System.Drawing.Color.Transparent
@@ -257,7 +638,7 @@ Partial Class AP_frmProfileList
         Me.JS_ActionBar1.Group2Alignment = Cyvotor.Libs.JS_eItemAlignment.Far
         Me.JS_ActionBar1.IsLockControl = True
         Me.JS_ActionBar1.IsPrintBar = False
-        Me.JS_ActionBar1.Location = New System.Drawing.Point(0, 534)
+        Me.JS_ActionBar1.Location = New System.Drawing.Point(0, 674)
         Me.JS_ActionBar1.Name = "JS_ActionBar1"
         Me.JS_ActionBar1.Padding = New System.Windows.Forms.Padding(1)
         Me.JS_ActionBar1.Size = New System.Drawing.Size(800, 26)
@@ -267,7 +648,7 @@ Partial Class AP_frmProfileList
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(800, 560)
+        Me.ClientSize = New System.Drawing.Size(800, 700)
         Me.Controls.Add(Me.dgvList)
         Me.Controls.Add(Me.JS_Panel1)
         Me.Controls.Add(Me.JS_ActionBar1)
@@ -278,6 +659,7 @@ Partial Class AP_frmProfileList
         CType(Me.dgvList, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.nudiData, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.nudSO_iSOType, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudiType, System.ComponentModel.ISupportInitialize).EndInit()
         Me.JS_Panel1.ResumeLayout(False)
         Me.JS_Panel1.PerformLayout()
         Me.ResumeLayout(False)
@@ -300,5 +682,39 @@ Partial Class AP_frmProfileList
     Friend WithEvents nudiData As Cyvotor.Libs.JS_NumericUpDown
     Friend WithEvents JS_Label7 As Cyvotor.Libs.JS_Label
     Friend WithEvents nudSO_iSOType As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label8 As Cyvotor.Libs.JS_Label
+    Friend WithEvents nudiType As Cyvotor.Libs.JS_NumericUpDown
+    Friend WithEvents JS_Label9 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbAcctID1 As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label10 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbAcctID2 As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label11 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbAcctID3 As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label12 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbAcctID4 As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label13 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbVATAcctID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label14 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbObjectID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label15 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbStoreID1 As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label16 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbStoreID2 As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label17 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbJobID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label18 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbCostID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label19 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbACode1ID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label20 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbACode2ID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label21 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbACode3ID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label22 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbACode4ID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents JS_Label23 As Cyvotor.Libs.JS_Label
+    Friend WithEvents cmbACode5ID As Cyvotor.Libs.JS_ComboEx
+    Friend WithEvents chkIsNoneVAT As Cyvotor.Libs.JS_CheckBox
+    Friend WithEvents chkIsCheck1 As Cyvotor.Libs.JS_CheckBox
     Friend WithEvents JS_ActionBar1 As Cyvotor.Libs.JS_ActionBar
 End Class
