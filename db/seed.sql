@@ -30,6 +30,12 @@ GO
 INSERT INTO AP_tblSetup (IsActive, CZID, PeriodID, PeriodID0, PeriodID1, PeriodID2, BaseID, ForgID, iApp, CreatorID)
 VALUES (1, '', '2026/12', '2025/12', '2026/01', '2026/12', 'VND', 'USD', 0, 'ADMIN')
 GO
+-- The setup's opening period (PeriodID0) and its base currency (BaseID) at the rate 1, which the setup and document screens pick.
+INSERT INTO AP_tblPeriodList (PeriodID, QuarterID, YearID, Date1, Date2, HRDate1, HRDate2) VALUES
+    ('2025/12', 'Q2025/04', 2025, '2025-12-01', '2025-12-31', '2025-12-01', '2025-12-31')
+GO
+INSERT INTO CF_tblForgList (ForgID, ForgName, ToDayRate, IsMultiply) VALUES ('VND', N'Việt Nam Đồng', 1, 1)
+GO
 -- VLYearBal: the year whose leave balance is carried (the setup screen accepts 2010..2050).
 INSERT INTO HR_tblSetup (IsActive, VLYearBal, CreatorID) VALUES (1, 2026, 'ADMIN')
 GO

@@ -5,7 +5,8 @@ Imports Xunit
 
 ''' <summary>
 ''' 023_CyvotorAP's screens as the menu opens them, against the SQL Server stand-in: the HRM setup [ARS], the branch
-''' list kept by its buttons, a new profile's data book, its accounts and store a purchase takes [APF], each branch's signers [ASG], the rights copied to another user, the approvers of a document type, a
+''' list kept by its buttons, a new profile's data book, its accounts and store a purchase takes [APF], the setup saved with the
+''' seed's base currency and opening period [AS], each branch's signers [ASG], the rights copied to another user, the approvers of a document type, a
 ''' layout's description changed in the report manager [RPT] and its list narrowed by its filter row.
 ''' </summary>
 Public Class APTests
@@ -138,6 +139,23 @@ Public Class APTests
             Assert.Equal("3333", CType(Member(_Form, "cmbTAXImpAcctID"), JS_ComboEx).Text)
         End Using
         Assert.Equal("KP", Rows("SELECT StoreID1 FROM AP_tblProfileList WHERE ProfileID='PI09'")(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub Setup_SavesWithTheSeedsBaseCurrencyAndOpeningPeriod()
+        Using _Form As New AP_frmSetup With {.MenuAllow = New JS_MenuAllow("AS")}
+            _Form.Show()
+            Application.DoEvents()
+            Press(_Form, "JS_ActionBar1_EditClick")
+            CType(Member(_Form, "nudDecQty"), JS_NumericUpDown).Value = 3
+            Press(_Form, "JS_ActionBar1_SaveClick")
+            Assert.Equal("", Common.AP_Err.GetError(CType(Member(_Form, "cmbBaseID"), JS_ComboEx)))
+            Assert.Equal("", Common.AP_Err.GetError(CType(Member(_Form, "cmbPeriodID0"), JS_ComboEx)))
+        End Using
+        Dim _Setup As DataRow = Rows("SELECT BaseID, PeriodID0, DecQty FROM AP_tblSetup WHERE (IsActive=1)")(0)
+        Assert.Equal("VND", _Setup("BaseID"))
+        Assert.Equal("2025/12", _Setup("PeriodID0"))
+        Assert.Equal(3, CInt(_Setup("DecQty")))
     End Sub
 
     <Fact>

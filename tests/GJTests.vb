@@ -17,7 +17,7 @@ Public Module Ledger
             "('515', N'Lãi tỷ giá', 0, 0), ('642', N'Chi phí', 0, 0), ('711', N'Thu khác', 0, 0), ('911', N'Kết quả', 0, 0); " &
             "UPDATE CF_tblAccountList SET IsVAT = 1 WHERE AccountID IN ('1331', '33311'); " &
             "INSERT INTO CF_tblObjectList (ObjectID, ObjectName) VALUES ('KH1', N'Khách 1'), ('KH2', N'Khách 2'), ('NCC1', N'Nhà cung cấp'); " &
-            "INSERT INTO CF_tblForgList (ForgID, ForgName, ToDayRate) VALUES ('VND', N'Đồng', 1), ('USD', N'Đô la', 25000); " &
+            "INSERT INTO CF_tblForgList (ForgID, ForgName, ToDayRate) VALUES ('USD', N'Đô la', 25000); " &
             "INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, OrglID) VALUES ('GJ01', N'Bút toán', 'GJ', 'VND'), ('RV01', N'Thu', 'RV', 'VND')")
     End Sub
 
