@@ -75,10 +75,12 @@ Public Class CFListTests
             Press(_Form, "JS_ActionBar1_UndoClick")
             Assert.Equal(CByte(1), _Form.Status)
         End Using
-        Dim _Saved As DataRowCollection = Rows("SELECT StoreID, iStore FROM CF_tblStoreList")
+        Dim _Saved As DataRowCollection = Rows("SELECT StoreID, iStore, BranchID FROM CF_tblStoreList")
         Assert.Equal(1, _Saved.Count)
         Assert.Equal("K01", _Saved(0)("StoreID"))
         Assert.Equal(2, CInt(_Saved(0)("iStore")))
+        ' A new store starts in the signed-in branch.
+        Assert.Equal("CN01", _Saved(0)("BranchID"))
     End Sub
 
     <Fact>

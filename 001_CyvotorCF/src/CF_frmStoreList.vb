@@ -56,6 +56,7 @@ Public Class CF_frmStoreList
         _dt.Rows.Add()
         bds.Position = _dt.Rows.Count - 1
         JS_ActionBar1.Status = 2
+        cmbBranchID.Text = JS_BranchID
         nudiStore.Value = 0
         chkIsLocked.Checked = False
         txtStoreID.Focus()
