@@ -1278,9 +1278,9 @@ BEGIN
     DELETE FROM SI_tblSellingDetailTmp WHERE SessionID = @SessionID
     DELETE FROM DM_tblDebtList WHERE DebtID = @MRowID
     INSERT INTO DM_tblDebtList (DebtID, MRowID, TransID, DocumentID, DocumentDate, DueDate, BranchID, ObjectID, DebtAcctID, OrglID, OrglRate,
-        OrglAmt, BaseAmt, OrglBal, BaseBal, MemoVN, CreatorID)
+        OrglAmt, BaseAmt, OrglBal, BaseBal, MemoVN, InvNo, InvDate, CreatorID)
     SELECT @MRowID, @MRowID, @TransID, @DocumentID, @DocumentDate, @DebtDate, @BranchID, @InvObjectID, @DebtAcctID, @OrglID, @OrglRate,
-        S.OrglAmt, S.BaseAmt, S.OrglAmt, S.BaseAmt, @MemoVN, @CreatorID
+        S.OrglAmt, S.BaseAmt, S.OrglAmt, S.BaseAmt, @MemoVN, NULLIF(@InvNo, ''), @InvDate, @CreatorID
     FROM (SELECT CASE WHEN @IsST = 1 THEN -1 ELSE 1 END * SUM(OrglAmtAftVAT - CASE WHEN @IsNoneVAT = 1 THEN OrglAmtVAT ELSE 0 END) AS OrglAmt,
         CASE WHEN @IsST = 1 THEN -1 ELSE 1 END * SUM(BaseAmtAftVAT - CASE WHEN @IsNoneVAT = 1 THEN BaseAmtVAT ELSE 0 END) AS BaseAmt
         FROM SI_tblSellingItemDetail WHERE MRowID = @MRowID) S

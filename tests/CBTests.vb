@@ -53,24 +53,29 @@ Public Class CBTests
         Return CDec(Data.JS_fReturn1Value("SELECT BaseBal FROM DM_tblDebtList WHERE DebtID='" & _DebtID & "'", True))
     End Function
 
+    ''' <summary>The receipt screen loaded and in Add on _Date, cash 1111 in VND at 1, with the description and no line yet.</summary>
+    Private Shared Function NewReceipt(ByVal _MRowID As String, ByVal _Date As Date, ByVal _Memo As String) As CB_frmReceiptVoucher
+        NewReceipt = New CB_frmReceiptVoucher With {.MenuAllow = New JS_MenuAllow("RV")}
+        Dim _Handle As IntPtr = NewReceipt.Handle
+        NewReceipt.GetType().GetMethod("Me_Load", _Flags).Invoke(NewReceipt, {NewReceipt, EventArgs.Empty})
+        NewReceipt.Status = JS_eStatus.AddNew
+        CType(Member(NewReceipt, "lblMRowID"), DevComponents.DotNetBar.LabelItem).Text = _MRowID
+        CType(Member(NewReceipt, "cldDocumentDate"), JS_Date).Value = _Date
+        CType(Member(NewReceipt, "cmbBranchID"), JS_ComboEx).Text = "CN01"
+        CType(Member(NewReceipt, "txtMemoVN"), JS_TextBox).Text = _Memo
+        CType(Member(NewReceipt, "cmbProfileID"), JS_ComboEx).Text = "RV01"
+        CType(Member(NewReceipt, "cmbCashAcctID"), JS_ComboEx).Text = "1111"
+        CType(Member(NewReceipt, "cmbOrglID"), JS_ComboEx).Text = "VND"
+        CType(Member(NewReceipt, "nudOrglRate"), JS_NumericUpDown).Value = 1
+        NewReceipt.GetType().GetMethod("LoadDetail", _Flags).Invoke(NewReceipt, {""})
+    End Function
+
     <Fact>
     Public Sub ReceiptVoucher_SavedFromItsScreenDebitsCashAndPaysTheDebt()
         Ledger.Entry("SALE1", #12/2/2026#, 1, New Object() {"131", "511", "KH1", 900D, 0D}, New Object() {"511", "131", "", 0D, 900D})
-        Using _Form As New CB_frmReceiptVoucher With {.MenuAllow = New JS_MenuAllow("RV")}
-            Dim _Handle As IntPtr = _Form.Handle
-            _Form.GetType().GetMethod("Me_Load", _Flags).Invoke(_Form, {_Form, EventArgs.Empty})
-            _Form.Status = JS_eStatus.AddNew
-            Dim _MRowID As String = Funs.JS_NewID()
-            CType(Member(_Form, "lblMRowID"), DevComponents.DotNetBar.LabelItem).Text = _MRowID
-            CType(Member(_Form, "cldDocumentDate"), JS_Date).Value = #12/12/2026#
-            CType(Member(_Form, "cmbBranchID"), JS_ComboEx).Text = "CN01"
-            CType(Member(_Form, "txtMemoVN"), JS_TextBox).Text = "Thu KH1"
-            CType(Member(_Form, "cmbProfileID"), JS_ComboEx).Text = "RV01"
-            CType(Member(_Form, "cmbCashAcctID"), JS_ComboEx).Text = "1111"
-            CType(Member(_Form, "cmbOrglID"), JS_ComboEx).Text = "VND"
-            CType(Member(_Form, "nudOrglRate"), JS_NumericUpDown).Value = 1
+        Dim _MRowID As String = Funs.JS_NewID()
+        Using _Form As CB_frmReceiptVoucher = NewReceipt(_MRowID, #12/12/2026#, "Thu KH1")
             CType(Member(_Form, "nudOrglAmt"), JS_NumericUpDown).Value = 600
-            _Form.GetType().GetMethod("LoadDetail", _Flags).Invoke(_Form, {""})
             Dim _dt As DataTable = CType(_Form.GetType().GetField("_detailTable", _Flags).GetValue(_Form), DataTable)
             Subs.JS_sDataAddRow(_dt)
             With _dt.Rows(0)
@@ -84,6 +89,28 @@ Public Class CBTests
             Assert.Equal(600D, Ledger.Amount(_Lines, "AccountID='1111'", "Debit"))
             Assert.Equal("SALE1", _Lines.Select("AccountID='131'")(0)("DebtID"))
             Assert.Equal(300D, Bal("SALE1"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptVoucher_TakesALineForEachDebtTickedOnItsDebtTab()
+        Ledger.Entry("SALE7A", #12/14/2026#, 1, New Object() {"131", "511", "KH2", 700D, 0D}, New Object() {"511", "131", "", 0D, 700D})
+        Ledger.Entry("SALE7B", #12/15/2026#, 1, New Object() {"131", "511", "KH2", 400D, 0D}, New Object() {"511", "131", "", 0D, 400D})
+        ' Chọn with nothing ticked takes nothing.
+        Using _None As ALL.AL_frmDebtBalList = Ledger.PickDebts("RV", "KH2", #12/20/2026#)
+            Assert.Equal("0", Data.JS_fReturn1Value("SELECT COUNT(*) FROM DM_tblDebtBalListTmp WHERE SessionID='" & _None.RowID & "'", True).ToString)
+        End Using
+        Using _Form As CB_frmReceiptVoucher = NewReceipt(Funs.JS_NewID(), #12/20/2026#, "Thu KH2"),
+              _List As ALL.AL_frmDebtBalList = Ledger.PickDebts("RV", "KH2", #12/20/2026#, "SALE7A", "SALE7B")
+            Assert.Equal(DialogResult.OK, _List.DialogResult)
+            _Form.GetType().GetMethod("LoadDebt", _Flags).Invoke(_Form, {_List.RowID})
+            Dim _dt As DataTable = CType(_Form.GetType().GetField("_detailTable", _Flags).GetValue(_Form), DataTable)
+            Assert.Equal(700D, Ledger.Amount(_dt, "DebtID='SALE7A'", "BaseAmt"))
+            Assert.Equal(400D, Ledger.Amount(_dt, "DebtID='SALE7B'", "BaseAmt"))
+            Assert.Equal(1100D, CType(Member(_Form, "nudOrglAmt"), JS_NumericUpDown).Value)
+            _Form.GetType().GetMethod("JS_ActionBar1_SaveClick", _Flags).Invoke(_Form, {_Form, EventArgs.Empty})
+            Assert.Equal(0D, Bal("SALE7A"))
+            Assert.Equal(0D, Bal("SALE7B"))
         End Using
     End Sub
 

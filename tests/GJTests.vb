@@ -36,6 +36,24 @@ Public Module Ledger
             {_MRowID, _MRowID, _Date, _MRowID, "", "", "GJ01", "CN01", "GJ", "", _iData, 2, 0, "", "ADMIN", 2, _Session}, True))
     End Sub
 
+    ''' <summary>The open debts of _Object on _Date as tab 7 of a voucher of kind _TransID opens them (AL_frmDebtBalList), _Ticked ticked as
+    ''' a click on their box does, then Chọn.</summary>
+    Public Function PickDebts(ByVal _TransID As String, ByVal _Object As String, ByVal _Date As Date, ByVal ParamArray _Ticked() As String) As ALL.AL_frmDebtBalList
+        PickDebts = New ALL.AL_frmDebtBalList With {.TransID = _TransID, .MenuAllow = New JS_MenuAllow(_TransID), .BranchID = "CN01", .ObjectID = _Object,
+                                                   .CBDate = _Date, .iData = 1, .Memo = "Công nợ " & _Object}
+        PickDebts.Show()
+        Application.DoEvents()
+        Dim _Grid As JS_Grid = PickDebts.GetType().GetProperty("dgvList", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(PickDebts, Nothing)
+        For i As Integer = 0 To _Grid.RowCount - 1
+            If Not _Ticked.Contains(CStr(_Grid("DebtID", i).Value)) Then Continue For
+            _Grid.CurrentCell = _Grid("Selected", i)
+            _Grid.BeginEdit(True)
+            CType(_Grid.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
+            _Grid.NotifyCurrentCellDirty(True)
+        Next
+        PickDebts.GetType().GetMethod("JS_ActionBar1_EditClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(PickDebts, {PickDebts, EventArgs.Empty})
+    End Function
+
     ''' <summary>The session's picks: every branch and the accounts matching _Fillter under CFID _CFID.</summary>
     Public Function Session(ByVal _CFID As String, ByVal _Fillter As String) As String
         Session = Funs.JS_NewID()
@@ -128,6 +146,45 @@ Public Class GJTests
         Using _Form As GJ_frmJournalEntry = NewEntry("Lệch", New Object() {"642", "", 500D, 0D}, New Object() {"1111", "", 0D, 400D})
             Assert.False(CBool(Run(_Form, "BefSave")))
             Assert.NotEqual("", CType(Member(_Form, "dgvDetail"), JS_GridX).GridBottom.Item("Debit", 0).ErrorText)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub JournalEntry_OffsetsADebtOfACustomerAgainstOneOfAVendorPickedOnItsDebtTab()
+        Ledger.Entry("OFS1", #1/5/2026#, 1, New Object() {"131", "511", "KH1", 600D, 0D}, New Object() {"511", "131", "", 0D, 600D})
+        Ledger.Entry("OFS2", #1/6/2026#, 1, New Object() {"156", "331", "", 400D, 0D}, New Object() {"331", "156", "NCC1", 0D, 400D})
+        Using _Form As GJ_frmJournalEntry = NewEntry("Bù trừ KH1 - NCC1")
+            ' Each object's one open debt, ticked where its list opens.
+            For Each _Debt As String() In {New String() {"KH1", "OFS1"}, New String() {"NCC1", "OFS2"}}
+                Using _List As ALL.AL_frmDebtBalList = Ledger.PickDebts("GJ", _Debt(0), #1/31/2026#, _Debt(1))
+                    Run(_Form, "LoadDebt", _List.RowID)
+                End Using
+            Next
+            Dim _dt As DataTable = CType(_Form.GetType().GetField("_dtDetail", _Flags).GetValue(_Form), DataTable)
+            Assert.Equal(600D, Ledger.Amount(_dt, "DebtID='OFS1'", "Credit"))
+            Assert.Equal(400D, Ledger.Amount(_dt, "DebtID='OFS2'", "Debit"))
+            _dt.Select("DebtID='OFS1'")(0)("Credit") = 400D
+            Run(_Form, "JS_ActionBar1_SaveClick", _Form, EventArgs.Empty)
+        End Using
+        Assert.Equal(200D, CDec(Data.JS_fReturn1Value("SELECT BaseBal FROM DM_tblDebtList WHERE DebtID='OFS1'", False)))
+        Assert.Equal(0D, CDec(Data.JS_fReturn1Value("SELECT BaseBal FROM DM_tblDebtList WHERE DebtID='OFS2'", False)))
+    End Sub
+
+    <Fact>
+    Public Sub JournalEntry_OpenOnItsLastEntryShowsTheEntryADrillDownBringsItBackFor()
+        Ledger.Entry("T1", #12/1/2026#, 1, New Object() {"642", "1111", "", 10D, 0D}, New Object() {"1111", "642", "", 0D, 10D})
+        Ledger.Entry("T2", #12/2/2026#, 1, New Object() {"642", "1111", "", 20D, 0D}, New Object() {"1111", "642", "", 0D, 20D})
+        Using _Form As New GJ_frmJournalEntry With {.MenuAllow = New JS_MenuAllow("GJ")}
+            _Form.Show()
+            Application.DoEvents()
+            Dim _Grid As JS_GridX = Member(_Form, "dgvList")
+            ' Its list holds every entry, the last one current.
+            Run(_Form, "Find", "", "")
+            _Grid.CurrentCell = _Grid(_Grid.CurrentCell.ColumnIndex, _Grid.RowCount - 1)
+            ' A report's drill-down hands the open screen the entry and brings it to the front (JS_FormLoaded).
+            _Form.MenuRun = New JS_MenuRun With {.MenuID = "GJ", .RowID = "T1", .IsThrilldown = True}
+            Run(_Form, "Me_Activated", _Form, EventArgs.Empty)
+            Assert.Equal("T1", CType(Member(_Form, "lblMRowID"), DevComponents.DotNetBar.LabelItem).Text)
         End Using
     End Sub
 

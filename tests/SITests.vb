@@ -207,6 +207,36 @@ Public Class SITests
         Assert.True(Data.JS_fExecuteNonQuery("SI_spSellingInvoice_Del", {"@MRowID"}, {"SIN-V"}))
         Assert.Equal(0, _VAT().Rows.Count)
     End Sub
+    <Fact>
+    Public Sub SellingItem_SavedFromItsScreenGivesItsDebtTheInvoiceNumber()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemList (ItemID, ItemName, iItem) VALUES ('SINV1', 'Hang', 1)"))
+        Using _Form As New SI_frmSellingItem With {.MenuAllow = New JS_MenuAllow("SI")}
+            Dim _Handle As IntPtr = _Form.Handle
+            Run(_Form, "Me_Load", _Form, EventArgs.Empty)
+            _Form.Status = JS_eStatus.AddNew
+            _Form.RowID = Funs.JS_NewID()
+            CType(Member(_Form, "lblMRowID"), DevComponents.DotNetBar.LabelItem).Text = "SINV-A"
+            CType(Member(_Form, "txtDocumentID"), JS_TextBox).Text = "SI2612-00001"
+            CType(Member(_Form, "cldDocumentDate"), JS_Date).Value = #12/12/2026#
+            CType(Member(_Form, "cmbBranchID"), JS_ComboEx).Text = "CN01"
+            CType(Member(_Form, "cmbInvObjectID"), JS_ComboEx).Text = "KHI"
+            CType(Member(_Form, "cmbDebtAcctID"), JS_ComboEx).Text = "131"
+            CType(Member(_Form, "txtInvNo"), JS_TextBox).Text = "0000123"
+            CType(Member(_Form, "cldInvDate"), JS_Date).Value = #12/12/2026#
+            Run(_Form, "LoadDetail", "")
+            Dim _dt As DataTable = Field(_Form, "_dtD")
+            Subs.JS_sDataAddRow(_dt)
+            With _dt.Rows(0)
+                .Item("ItemID") = "SINV1" : .Item("InvQty") = 1D : .Item("OrglAmtBefVAT") = 500D : .Item("BaseAmtBefVAT") = 500D
+                .Item("OrglAmtAftVAT") = 500D : .Item("BaseAmtAftVAT") = 500D : .Item("SaleAcctID") = "511"
+            End With
+            Assert.True(CBool(Run(_Form, "SaveDetail")))
+            Assert.True(CBool(Run(_Form, "Save")))
+        End Using
+        Dim _Debt As DataRow = Data.JS_fReturnDataTable("SELECT ObjectID, InvNo, BaseBal FROM DM_tblDebtList WHERE DebtID='SINV-A'", False).Rows(0)
+        Assert.Equal("0000123", _Debt("InvNo"))
+        Assert.Equal(500D, CDec(_Debt("BaseBal")))
+    End Sub
     ''' <summary>
     ''' The price list and discount policy an order or delivery line reads (SellPrice, SellDisc) when the setup says so: the list
     ''' naming the customer before the one for all customers, the largest quantity break reached, nothing past the lists' dates.

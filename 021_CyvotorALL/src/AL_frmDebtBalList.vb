@@ -47,6 +47,9 @@ Public Class AL_frmDebtBalList
     Private Sub JS_ActionBar1_EditClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.EditClick
         If IsView Then Exit Sub
         dgvList.EndEdit()
+        ' Under Mono a tick on the row the list opens on stays in that row's edit until another row is entered, where
+        ' Select does not see it; the list's edit is ended too.
+        Me.BindingContext(_dtList).EndCurrentEdit()
         If Is1Row Then
             If dgvList.CurrentRow Is Nothing Then Exit Sub
             _RowSelected = CType(dgvList.CurrentRow.DataBoundItem, DataRowView).Row
