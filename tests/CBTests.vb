@@ -5,8 +5,8 @@ Imports Cyvotor.Libs
 Imports Xunit
 
 ''' <summary>
-''' 019_CyvotorCB: a receipt saved through its screen posts cash against the debt it pays; a payment picked from a
-''' request pays what is still open and closes it; the cash reports total two vouchers; the revaluation of a currency's
+''' 019_CyvotorCB: a receipt saved through its screen posts cash against the debt it pays, and takes a line for each
+''' debt ticked on its debt tab; a payment picked from a request pays what is still open and closes it; the cash reports total two vouchers; the revaluation of a currency's
 ''' cash books its difference.
 ''' </summary>
 Public Class CBTests

@@ -46,13 +46,18 @@ Public Module Ledger
         Dim _Grid As JS_Grid = PickDebts.GetType().GetProperty("dgvList", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(PickDebts, Nothing)
         For i As Integer = 0 To _Grid.RowCount - 1
             If Not _Ticked.Contains(CStr(_Grid("DebtID", i).Value)) Then Continue For
-            _Grid.CurrentCell = _Grid("Selected", i)
-            _Grid.BeginEdit(True)
-            CType(_Grid.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
-            _Grid.NotifyCurrentCellDirty(True)
+            Tick(_Grid, i)
         Next
         PickDebts.GetType().GetMethod("JS_ActionBar1_EditClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(PickDebts, {PickDebts, EventArgs.Empty})
     End Function
+
+    ''' <summary>Ticks the box of row _Row of a picker's Selected column as a click on it does, leaving the cell in its edit.</summary>
+    Public Sub Tick(ByVal _Grid As DataGridView, ByVal _Row As Integer)
+        _Grid.CurrentCell = _Grid("Selected", _Row)
+        _Grid.BeginEdit(True)
+        CType(_Grid.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
+        _Grid.NotifyCurrentCellDirty(True)
+    End Sub
 
     ''' <summary>The session's picks: every branch and the accounts matching _Fillter under CFID _CFID.</summary>
     Public Function Session(ByVal _CFID As String, ByVal _Fillter As String) As String
@@ -76,7 +81,8 @@ End Module
 
 ''' <summary>
 ''' 005_CyvotorGJ: a journal entry saved through its screen posts its lines and raises the debts of its debt lines; an
-''' unbalanced entry is refused; the account reports total what was posted, the closing carries the period's income and
+''' unbalanced entry is refused; its debt tab offsets a customer's debt against a vendor's; a drill-down brings an entry
+''' back; the ledger of one account picked holds it alone; the account reports total what was posted, the closing carries the period's income and
 ''' expenses into the profit, and a report reads the entries of its data book.
 ''' </summary>
 Public Class GJTests
@@ -186,6 +192,34 @@ Public Class GJTests
             Run(_Form, "Me_Activated", _Form, EventArgs.Empty)
             Assert.Equal("T1", CType(Member(_Form, "lblMRowID"), DevComponents.DotNetBar.LabelItem).Text)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub AccountLedger_OfTheOneAccountPickedInItsListHoldsThatAccountAlone()
+        Ledger.Entry("L1", Today, 1, New Object() {"131", "511", "KH2", 250D, 0D}, New Object() {"511", "131", "", 0D, 250D})
+        Using _Form As New GJ_rptAccountLedger With {.MenuAllow = New JS_MenuAllow("GJY14")}
+            _Form.Show()
+            Application.DoEvents()
+            Dim _Accounts As ALL.CF_AccountSelect = Member(_Form, "CF_AccountSelect1")
+            _Accounts.Value = 3
+            ' The list the box's button opens: read, 131 ticked, Chọn.
+            Dim _Picker As New Timer With {.Interval = 200}
+            AddHandler _Picker.Tick, Sub()
+                                         Dim _List As ALL.JS_frmListSelect = Application.OpenForms.OfType(Of ALL.JS_frmListSelect)().FirstOrDefault()
+                                         If _List Is Nothing Then Exit Sub
+                                         _Picker.Stop()
+                                         Run(_List, "JS_ActionBar1_AddClick", _List, EventArgs.Empty)
+                                         Dim _Grid As JS_Grid = Member(_List, "dgvList")
+                                         Ledger.Tick(_Grid, _Grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("AccountID").Value) = "131").Index)
+                                         Run(_List, "JS_ActionBar1_EditClick", _List, EventArgs.Empty)
+                                     End Sub
+            _Picker.Start()
+            Run(_Accounts, "txtList_ButtonCustomClick", _Accounts, EventArgs.Empty)
+            FATests.Print(_Form)
+        End Using
+        Dim _Book As DataTable = Data.JS_fReturnDataTable("SELECT * FROM [z" & Common.JS_OutputName & "_GJ_tmpAccountLedger]", False)
+        Assert.Contains(_Book.Rows.Cast(Of DataRow)(), Function(r) CStr(r("MRowID")) = "L1")
+        Assert.All(_Book.Rows.Cast(Of DataRow)(), Sub(r) Assert.Equal("131", r("AccountID")))
     End Sub
 
     <Fact>

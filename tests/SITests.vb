@@ -6,7 +6,8 @@ Imports Xunit
 ''' <summary>
 ''' The rules of 032_CyvotorSI's planning screens on their lines, run on the screens' own grids without opening
 ''' them: a master plan makes or buys the rest of a requirement, its parts add up to the requirement and it splits
-''' into purchase, production and processing lines; a sales plan line keeps quantities, prices and amount together.
+''' into purchase, production and processing lines; a sales plan line keeps quantities, prices and amount together; a
+''' delivery's debt carries its invoice number.
 ''' </summary>
 Public Class SITests
     Implements IClassFixture(Of SqlServerFixture)
