@@ -36,6 +36,29 @@ Public Module Ledger
             {_MRowID, _MRowID, _Date, _MRowID, "", "", "GJ01", "CN01", "GJ", "", _iData, 2, 0, "", "ADMIN", 2, _Session}, True))
     End Sub
 
+    ''' <summary>The open debts of _Object on _Date as tab 7 of a voucher of kind _TransID opens them (AL_frmDebtBalList), _Ticked ticked as
+    ''' a click on their box does, then Chọn.</summary>
+    Public Function PickDebts(ByVal _TransID As String, ByVal _Object As String, ByVal _Date As Date, ByVal ParamArray _Ticked() As String) As ALL.AL_frmDebtBalList
+        PickDebts = New ALL.AL_frmDebtBalList With {.TransID = _TransID, .MenuAllow = New JS_MenuAllow(_TransID), .BranchID = "CN01", .ObjectID = _Object,
+                                                   .CBDate = _Date, .iData = 1, .Memo = "Công nợ " & _Object}
+        PickDebts.Show()
+        Application.DoEvents()
+        Dim _Grid As JS_Grid = PickDebts.GetType().GetProperty("dgvList", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(PickDebts, Nothing)
+        For i As Integer = 0 To _Grid.RowCount - 1
+            If Not _Ticked.Contains(CStr(_Grid("DebtID", i).Value)) Then Continue For
+            Tick(_Grid, i)
+        Next
+        PickDebts.GetType().GetMethod("JS_ActionBar1_EditClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(PickDebts, {PickDebts, EventArgs.Empty})
+    End Function
+
+    ''' <summary>Ticks the box of row _Row of a picker's Selected column as a click on it does, leaving the cell in its edit.</summary>
+    Public Sub Tick(ByVal _Grid As DataGridView, ByVal _Row As Integer)
+        _Grid.CurrentCell = _Grid("Selected", _Row)
+        _Grid.BeginEdit(True)
+        CType(_Grid.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
+        _Grid.NotifyCurrentCellDirty(True)
+    End Sub
+
     ''' <summary>The session's picks: every branch and the accounts matching _Fillter under CFID _CFID.</summary>
     Public Function Session(ByVal _CFID As String, ByVal _Fillter As String) As String
         Session = Funs.JS_NewID()
@@ -58,7 +81,8 @@ End Module
 
 ''' <summary>
 ''' 005_CyvotorGJ: a journal entry saved through its screen posts its lines and raises the debts of its debt lines; an
-''' unbalanced entry is refused; the account reports total what was posted, the closing carries the period's income and
+''' unbalanced entry is refused; its debt tab offsets a customer's debt against a vendor's; a drill-down brings an entry
+''' back; the ledger of one account picked holds it alone; the account reports total what was posted, the closing carries the period's income and
 ''' expenses into the profit, and a report reads the entries of its data book.
 ''' </summary>
 Public Class GJTests
@@ -129,6 +153,73 @@ Public Class GJTests
             Assert.False(CBool(Run(_Form, "BefSave")))
             Assert.NotEqual("", CType(Member(_Form, "dgvDetail"), JS_GridX).GridBottom.Item("Debit", 0).ErrorText)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub JournalEntry_OffsetsADebtOfACustomerAgainstOneOfAVendorPickedOnItsDebtTab()
+        Ledger.Entry("OFS1", #1/5/2026#, 1, New Object() {"131", "511", "KH1", 600D, 0D}, New Object() {"511", "131", "", 0D, 600D})
+        Ledger.Entry("OFS2", #1/6/2026#, 1, New Object() {"156", "331", "", 400D, 0D}, New Object() {"331", "156", "NCC1", 0D, 400D})
+        Using _Form As GJ_frmJournalEntry = NewEntry("Bù trừ KH1 - NCC1")
+            ' Each object's one open debt, ticked where its list opens.
+            For Each _Debt As String() In {New String() {"KH1", "OFS1"}, New String() {"NCC1", "OFS2"}}
+                Using _List As ALL.AL_frmDebtBalList = Ledger.PickDebts("GJ", _Debt(0), #1/31/2026#, _Debt(1))
+                    Run(_Form, "LoadDebt", _List.RowID)
+                End Using
+            Next
+            Dim _dt As DataTable = CType(_Form.GetType().GetField("_dtDetail", _Flags).GetValue(_Form), DataTable)
+            Assert.Equal(600D, Ledger.Amount(_dt, "DebtID='OFS1'", "Credit"))
+            Assert.Equal(400D, Ledger.Amount(_dt, "DebtID='OFS2'", "Debit"))
+            _dt.Select("DebtID='OFS1'")(0)("Credit") = 400D
+            Run(_Form, "JS_ActionBar1_SaveClick", _Form, EventArgs.Empty)
+        End Using
+        Assert.Equal(200D, CDec(Data.JS_fReturn1Value("SELECT BaseBal FROM DM_tblDebtList WHERE DebtID='OFS1'", False)))
+        Assert.Equal(0D, CDec(Data.JS_fReturn1Value("SELECT BaseBal FROM DM_tblDebtList WHERE DebtID='OFS2'", False)))
+    End Sub
+
+    <Fact>
+    Public Sub JournalEntry_OpenOnItsLastEntryShowsTheEntryADrillDownBringsItBackFor()
+        Ledger.Entry("T1", #12/1/2026#, 1, New Object() {"642", "1111", "", 10D, 0D}, New Object() {"1111", "642", "", 0D, 10D})
+        Ledger.Entry("T2", #12/2/2026#, 1, New Object() {"642", "1111", "", 20D, 0D}, New Object() {"1111", "642", "", 0D, 20D})
+        Using _Form As New GJ_frmJournalEntry With {.MenuAllow = New JS_MenuAllow("GJ")}
+            _Form.Show()
+            Application.DoEvents()
+            Dim _Grid As JS_GridX = Member(_Form, "dgvList")
+            ' Its list holds every entry, the last one current.
+            Run(_Form, "Find", "", "")
+            _Grid.CurrentCell = _Grid(_Grid.CurrentCell.ColumnIndex, _Grid.RowCount - 1)
+            ' A report's drill-down hands the open screen the entry and brings it to the front (JS_FormLoaded).
+            _Form.MenuRun = New JS_MenuRun With {.MenuID = "GJ", .RowID = "T1", .IsThrilldown = True}
+            Run(_Form, "Me_Activated", _Form, EventArgs.Empty)
+            Assert.Equal("T1", CType(Member(_Form, "lblMRowID"), DevComponents.DotNetBar.LabelItem).Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AccountLedger_OfTheOneAccountPickedInItsListHoldsThatAccountAlone()
+        Ledger.Entry("L1", Today, 1, New Object() {"131", "511", "KH2", 250D, 0D}, New Object() {"511", "131", "", 0D, 250D})
+        Using _Form As New GJ_rptAccountLedger With {.MenuAllow = New JS_MenuAllow("GJY14")}
+            _Form.Show()
+            Application.DoEvents()
+            Dim _Accounts As ALL.CF_AccountSelect = Member(_Form, "CF_AccountSelect1")
+            _Accounts.Value = 3
+            ' The list the box's button opens: read, 131 ticked, Chọn.
+            Dim _Picker As New Timer With {.Interval = 200}
+            AddHandler _Picker.Tick, Sub()
+                                         Dim _List As ALL.JS_frmListSelect = Application.OpenForms.OfType(Of ALL.JS_frmListSelect)().FirstOrDefault()
+                                         If _List Is Nothing Then Exit Sub
+                                         _Picker.Stop()
+                                         Run(_List, "JS_ActionBar1_AddClick", _List, EventArgs.Empty)
+                                         Dim _Grid As JS_Grid = Member(_List, "dgvList")
+                                         Ledger.Tick(_Grid, _Grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("AccountID").Value) = "131").Index)
+                                         Run(_List, "JS_ActionBar1_EditClick", _List, EventArgs.Empty)
+                                     End Sub
+            _Picker.Start()
+            Run(_Accounts, "txtList_ButtonCustomClick", _Accounts, EventArgs.Empty)
+            FATests.Print(_Form)
+        End Using
+        Dim _Book As DataTable = Data.JS_fReturnDataTable("SELECT * FROM [z" & Common.JS_OutputName & "_GJ_tmpAccountLedger]", False)
+        Assert.Contains(_Book.Rows.Cast(Of DataRow)(), Function(r) CStr(r("MRowID")) = "L1")
+        Assert.All(_Book.Rows.Cast(Of DataRow)(), Sub(r) Assert.Equal("131", r("AccountID")))
     End Sub
 
     <Fact>
