@@ -187,4 +187,34 @@ Public Class CBTests
         Assert.Equal(100D, CDec(_Cash.Rows(0)("OrglBal")))
         Assert.Equal(2600000D, CDec(_Cash.Rows(0)("BaseBal")))
     End Sub
+
+    ''' <summary>
+    ''' A receipt request (DR) typed on its screen: VND picked takes its rate 1, so 500 is 500 in VND; its print lists that request
+    ''' alone, not a payment request (DP) beside it.
+    ''' </summary>
+    <Fact>
+    Public Sub ReceiptRequest_InVNDTakesRate1AndPrintsItselfAlone()
+        Data.JS_fExecuteNonQuery("INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, OrglID) VALUES ('DR01', N'Đề xuất thu', 'DR', 'VND'); " &
+            "INSERT INTO CB_tblPRRequest (MRowID, DocumentID, DocumentDate, TransID, BranchID) VALUES ('DPX', 'DPX', '2026-12-09', 'DP', 'CN01')")
+        Dim _MRowID As String
+        Using _Form As CB_frmReceiptRequest = FATests.Open(Of CB_frmReceiptRequest)("DR")
+            FATests.Press(_Form, "JS_ActionBar1_AddClick")
+            _MRowID = CType(Member(_Form, "lblMRowID"), DevComponents.DotNetBar.LabelItem).Text
+            CType(Member(_Form, "cmbOrglID"), JS_ComboEx).Text = "VND"
+            Assert.Equal(1D, CType(Member(_Form, "nudOrglRate"), JS_NumericUpDown).Value)
+            CType(Member(_Form, "txtMemoVN"), JS_TextBox).Text = "Thu KH1"
+            CType(Member(_Form, "cmbProfileID"), JS_ComboEx).Text = "DR01"
+            CType(Member(_Form, "nudOrglAmt"), JS_NumericUpDown).Value = 500
+            FATests.Press(_Form, "DataAddRow")
+            FATests.Press(_Form, "JS_ActionBar1_SaveClick")
+            Assert.Equal("1 500", Data.JS_fReturnDataTable("SELECT OrglRate, BaseAmt FROM CB_tblPRRequest WHERE MRowID=@ID", {"@ID"}, {_MRowID}, False) _
+                .AsEnumerable().Select(Function(r) CDec(r(0)).ToString("0") & " " & CDec(r(1)).ToString("0")).Single())
+            FATests.Press(_Form, "JS_ActionBar1_PrintClick")
+        End Using
+        For Each _Viewer As Windows.Forms.Form In Windows.Forms.Application.OpenForms.OfType(Of Cyvotor.FR.FR_frmFRViewer)().ToList()
+            _Viewer.Close()
+        Next
+        Dim _Printed As DataTable = Data.JS_fReturnDataTable("SELECT MRowID FROM [z" & Common.JS_OutputName & "_CB_rptPRRequest]", False)
+        Assert.Equal(_MRowID, _Printed.Rows.Cast(Of DataRow)().Single()("MRowID"))
+    End Sub
 End Class

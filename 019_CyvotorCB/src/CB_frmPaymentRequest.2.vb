@@ -540,8 +540,13 @@ Partial Public Class CB_frmPaymentRequest
             .ModuleID = "CB"
             .SQL = "SELECT * FROM CB_tblPRRequest"
             .CanPrt = CanPrt
+            .MenuID = TransID : .SessionID = JS_NewID()
         End With
-        FR.MenuFR.JS_MenuFR(frm)
+        ' The request on screen (the list's current row) goes to its print screen, which reads it under the session.
+        Dim _DocList As New ALL.AP_DocumentList With {.SessionID = frm.SessionID}
+        _DocList.RowAdd(lblMRowID.Text) : _DocList.Save()
+        CZ.MenuCZ.JS_PrintCZ(frm)
+        _DocList.Del()
     End Sub
     Private Function SaveDetail() As Boolean
         SaveDetail = False
@@ -803,6 +808,14 @@ Partial Public Class CB_frmPaymentRequest
     Private Sub cmbObjectID_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbObjectID.SelectedIndexChanged
         If Status <> 2 Then Exit Sub
         txtPayer.Text = cmbObjectID.ColValue(1)
+    End Sub
+
+    Private Sub cmbOrglID_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbOrglID.SelectedIndexChanged
+        ' A picked currency brings its rate of the day (CFF), the base currency its fixed rate 1, as on the cash vouchers.
+        If Status <= 1 Then Exit Sub
+        nudOrglRate.Value = JS_fIsNull(cmbOrglID.ColValue("ToDayRate"), 0)
+        If cmbOrglID.Text.Equals(_apSetup.BaseID) Then nudOrglRate.Value = 1
+        nudOrglRate.Enabled = Not cmbOrglID.Text.Equals(_apSetup.BaseID)
     End Sub
 
     Private Sub nudOrglRate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudOrglRate.ValueChanged, nudOrglAmt.ValueChanged

@@ -217,8 +217,13 @@ Partial Public Class CB_frmReceiptRequest
             .ModuleID = "CB"
             .SQL = "SELECT * FROM CB_tblPRRequest"
             .CanPrt = CanPrt
+            .MenuID = TransID : .SessionID = JS_NewID()
         End With
-        FR.MenuFR.JS_MenuFR(frm)
+        ' The request on screen (the list's current row) goes to its print screen, which reads it under the session.
+        Dim _DocList As New ALL.AP_DocumentList With {.SessionID = frm.SessionID}
+        _DocList.RowAdd(lblMRowID.Text) : _DocList.Save()
+        CZ.MenuCZ.JS_PrintCZ(frm)
+        _DocList.Del()
     End Sub
     Private Function SaveDetail() As Boolean
         SaveDetail = False

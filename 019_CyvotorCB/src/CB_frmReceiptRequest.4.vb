@@ -102,6 +102,14 @@ Partial Public Class CB_frmReceiptRequest
         txtPayer.Text = cmbObjectID.ColValue(1)
     End Sub
 
+    Private Sub cmbOrglID_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbOrglID.SelectedIndexChanged
+        ' A picked currency brings its rate of the day (CFF), the base currency its fixed rate 1, as on the cash vouchers.
+        If Status <= 1 Then Exit Sub
+        nudOrglRate.Value = JS_fIsNull(cmbOrglID.ColValue("ToDayRate"), 0)
+        If cmbOrglID.Text.Equals(_apSetup.BaseID) Then nudOrglRate.Value = 1
+        nudOrglRate.Enabled = Not cmbOrglID.Text.Equals(_apSetup.BaseID)
+    End Sub
+
     Private Sub nudOrglRate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudOrglRate.ValueChanged, nudOrglAmt.ValueChanged
         If Status <= 1 Then Exit Sub
         nudBaseAmt.Value = JS_fOrgl2Base(cmbOrglID.Text, nudOrglAmt.Value, nudOrglRate.Value)
