@@ -1782,6 +1782,37 @@ CREATE PROCEDURE SI_spSellingPrice_Get1 @Date datetime, @BranchID nvarchar(50), 
 AS
     EXEC SI_spSellingPrice_Get2 @Date, @BranchID, @OrglID, @ObjectID, '', @ItemID, @ColorID, @ItemSize, @InvQty
 GO
+-- The print of the discount policies (SD) and price lists (SPM, SPS) listed under @SessionID (AP_DocumentList, CFID MRowID): one row
+-- a line with its document, in [z<OutputName>_SI_rptSellingDisc] (the item lines, then the item groups') and [..._SI_rptSellingPrice].
+CREATE PROCEDURE SI_rptSellingDisc @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT S.MRowID, S.DocumentID, S.DocumentDate, S.Date1, S.Date2, S.MemoVN, S.SPMID, S.BranchID, S.TransID, D.ItemID, I.ItemName, I.InvUMID,
+        CONVERT(nvarchar(50), NULL) AS ItemGrpID, D.ColorID, D.ItemSize, D.InvQty, D.DiscPer, D.iRow
+    INTO #rpt
+    FROM SI_tblSellingDisc S INNER JOIN SI_tblSellingDiscDetail D ON D.MRowID = S.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE S.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY S.DocumentID, D.iRow
+    INSERT INTO #rpt SELECT S.MRowID, S.DocumentID, S.DocumentDate, S.Date1, S.Date2, S.MemoVN, S.SPMID, S.BranchID, S.TransID, NULL, G.ItemGrpName,
+        NULL, D.ItemGrpID, NULL, 0, 0, D.DiscPer, D.iRow
+    FROM SI_tblSellingDisc S INNER JOIN SI_tblSellingDiscGrp D ON D.MRowID = S.MRowID LEFT JOIN CF_tblItemGrpList G ON G.ItemGrpID = D.ItemGrpID
+    WHERE S.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY S.DocumentID, D.iRow
+    EXEC SI_spReportOut @OutputName, '_SI_rptSellingDisc'
+END
+GO
+CREATE PROCEDURE SI_rptSellingPrice @SessionID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT S.MRowID, S.DocumentID, S.DocumentDate, S.Date1, S.Date2, S.MemoVN, S.OrglID, S.SPMID, S.BranchID, S.TransID, D.ItemID, I.ItemName,
+        I.InvUMID, D.ColorID, D.ItemSize, D.InvQty, D.InvUnit, D.VolUnit, D.IsVolPrice, D.Remarks, D.iRow
+    INTO #rpt
+    FROM SI_tblSellingPrice S INNER JOIN SI_tblSellingPriceDetail D ON D.MRowID = S.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE S.MRowID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = 'MRowID')
+    ORDER BY S.DocumentID, D.iRow
+    EXEC SI_spReportOut @OutputName, '_SI_rptSellingPrice'
+END
+GO
 -- Delivery and return lines with their document, customer and item, for the reports: quantities and amounts signed
 -- (a return takes off what was sold, iSign -1). A report's branches are those saved under its session.
 CREATE VIEW SI_vwSellingLine

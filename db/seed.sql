@@ -5535,6 +5535,19 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('SCLOG', 'CreatorID', N'Người tạo', 100, 1, 1, 0, NULL, 60),
     ('SCLOG', 'CreatedDate', N'Ngày tạo', 90, 0, 1, 2, NULL, 70),
     ('SD', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 10),
+    ('SD', 'DocumentID', N'Số chứng từ', 100, 1, 0, 0, NULL, 20),
+    ('SD', 'DocumentDate', N'Ngày chứng từ', 90, 1, 0, 2, NULL, 30),
+    ('SD', 'Date1', N'Từ ngày', 90, 1, 0, 2, NULL, 40),
+    ('SD', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 50),
+    ('SD', 'MemoVN', N'Diễn giải', 200, 1, 0, 0, NULL, 60),
+    ('SD', 'MemoEG', N'Diễn giải (EG)', 200, 1, 0, 0, NULL, 70),
+    ('SD', 'SPMID', N'SPMID', 100, 1, 0, 0, NULL, 90),
+    ('SD', 'BranchID', N'Chi nhánh', 100, 1, 0, 0, NULL, 100),
+    ('SD', 'TransID', N'Loại chứng từ', 100, 1, 0, 0, NULL, 110),
+    ('SD', 'iApp', N'Duyệt', 100, 1, 0, 1, NULL, 120),
+    ('SD', 'IsLocked', N'Khóa', 60, 1, 0, 4, NULL, 130),
+    ('SD', 'CreatorID', N'Người tạo', 100, 1, 1, 0, NULL, 140),
+    ('SD', 'CreatedDate', N'Ngày tạo', 90, 0, 1, 2, NULL, 150),
     ('SI', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 10),
     ('SI', 'StampID', N'Đóng dấu', 100, 0, 1, 0, NULL, 20),
     ('SI', 'SOID', N'Số đơn hàng', 100, 1, 0, 0, NULL, 30),
@@ -6146,6 +6159,20 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('SPMO', 'iRow', N'STT', 100, 1, 0, 1, NULL, 40),
     ('SPMO', 'ObjectName', N'Tên đối tượng', 200, 1, 1, 0, NULL, 50),
     ('SPS', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 10),
+    ('SPS', 'DocumentID', N'Số chứng từ', 100, 1, 0, 0, NULL, 20),
+    ('SPS', 'DocumentDate', N'Ngày chứng từ', 90, 1, 0, 2, NULL, 30),
+    ('SPS', 'Date1', N'Từ ngày', 90, 1, 0, 2, NULL, 40),
+    ('SPS', 'Date2', N'Đến ngày', 90, 1, 0, 2, NULL, 50),
+    ('SPS', 'MemoVN', N'Diễn giải', 200, 1, 0, 0, NULL, 60),
+    ('SPS', 'MemoEG', N'Diễn giải (EG)', 200, 1, 0, 0, NULL, 70),
+    ('SPS', 'OrglID', N'Loại tiền', 100, 1, 0, 0, NULL, 80),
+    ('SPS', 'SPMID', N'SPMID', 100, 1, 0, 0, NULL, 90),
+    ('SPS', 'BranchID', N'Chi nhánh', 100, 1, 0, 0, NULL, 100),
+    ('SPS', 'TransID', N'Loại chứng từ', 100, 1, 0, 0, NULL, 110),
+    ('SPS', 'iApp', N'Duyệt', 100, 1, 0, 1, NULL, 120),
+    ('SPS', 'IsLocked', N'Khóa', 60, 1, 0, 4, NULL, 130),
+    ('SPS', 'CreatorID', N'Người tạo', 100, 1, 1, 0, NULL, 140),
+    ('SPS', 'CreatedDate', N'Ngày tạo', 90, 0, 1, 2, NULL, 150),
     ('SQ', 'MRowID', N'MRowID', 100, 0, 1, 0, NULL, 10),
     ('SQ', 'StampID', N'Đóng dấu', 100, 0, 1, 0, NULL, 20),
     ('SQ', 'DocumentID', N'Số chứng từ', 100, 1, 0, 0, NULL, 30),
@@ -8073,14 +8100,14 @@ FROM (SELECT V.MenuID + CASE WHEN V.n1 = 0 THEN '' ELSE '.' + CONVERT(nvarchar(1
     CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F
 GO
 -- The same for the sales reports (SI.2; the order status SIY52 by its option .1/.2, which the order's drill-down also
--- gives, as it does for SIY53), the lists of the plans and packing lists (SMP, SP, SPI), and the order's and quotation's
+-- gives, as it does for SIY53), the lists of the plans and packing lists (SMP, SP, SPI), the discount policies and price lists (SD, SPM, SPS), and the order's and quotation's
 -- drill-downs (SOM ... SIL, SOBOM for its bill of materials), written to Report\SI\SI_List.frx.
 INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, iOrder)
 SELECT 'SI.' + R.ReportID, R.ReportID, R.ReportName, 'SI', 'SI_List.frx', 1, F.FileSource, 0
 FROM (SELECT M.MenuID + S.Suffix AS ReportID, M.MenuNameVN AS ReportName
     FROM AP_tblMenuList M INNER JOIN (SELECT '' AS Suffix UNION ALL SELECT '.1' UNION ALL SELECT '.2') S
         ON (S.Suffix = '' AND M.MenuID <> 'SIY52') OR (S.Suffix <> '' AND M.MenuID IN ('SIY52', 'SIY53'))
-    WHERE M.ModuleID = 'SI' AND (M.ParentID = 'SI.2' OR M.MenuID IN ('SMP', 'SP', 'SPI'))
+    WHERE M.ModuleID = 'SI' AND (M.ParentID = 'SI.2' OR M.MenuID IN ('SMP', 'SP', 'SPI', 'SD', 'SPM', 'SPS'))
     UNION ALL SELECT CASE WHEN RunID = 'BOM' THEN 'SOBOM' ELSE RunID END, RunNameVN FROM AP_tblMenuContext
     WHERE ModuleID = 'SI' AND MenuID = 'SO' AND RunID IN ('SOM', 'SME', 'SMF', 'SMO', 'SPO', 'SWS', 'SOC', 'SOR', 'SIL', 'BOM')) R
     CROSS JOIN (SELECT FileSource FROM AP_tblFastReportList WHERE RowID = 'GJ.GJY11') F

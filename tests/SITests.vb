@@ -274,4 +274,45 @@ Public Class SITests
             Assert.Equal({CDec(_Case(3)), CDec(_Case(4))}, {_Price.InvUnit, _Disc.DiscPer})
         Next
     End Sub
+
+    ''' <summary>
+    ''' The discount policy (SD) and the price lists (SPM, SPS), each saved from its screen with two item lines, print those lines in
+    ''' the preview of its own menu; their print had gone to a print screen that none of them has, and nothing opened. Their lists
+    ''' show the documents' numbers.
+    ''' </summary>
+    <Fact>
+    Public Sub PriceListsAndDiscounts_SavedWithTwoLinesPrintThem()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemList (ItemID, ItemName) VALUES ('SLP1', N'Một'), ('SLP2', N'Hai')"))
+        Dim _Before As List(Of Cyvotor.FR.FR_frmFRViewer) = Windows.Forms.Application.OpenForms.OfType(Of Cyvotor.FR.FR_frmFRViewer)().ToList()
+        Dim _Base As Type = GetType(SI_frmSellingDisc)
+        Common.JS_IsDesignMode = False
+        Try
+            For Each _Screen As SI_frmSellingDisc In {FATests.Open(Of SI_frmSellingDisc)("SD"), FATests.Open(Of SI_frmSellingPrice)("SPM"),
+                                                      FATests.Open(Of SI_frmSellingPriceStd)("SPS")}
+                Using _Screen
+                    _Base.GetMethod("JS_ActionBar1_AddClick", _Flags).Invoke(_Screen, {Nothing, EventArgs.Empty})
+                    CType(Member(_Screen, "txtDocumentID"), JS_TextBox).Text = _Screen.TransID & "-P1"
+                    CType(Member(_Screen, "cmbSPMID"), JS_ComboEx).Text = "1"
+                    Dim _Lines As DataTable = _Base.GetField("_dtDetail", _Flags).GetValue(_Screen)
+                    For Each _Item As String In {"SLP1", "SLP2"}
+                        Dim _Row As DataRow = _Lines.NewRow()
+                        _Row("ItemID") = _Item : _Row(If(_Screen.TransID = "SD", "DiscPer", "InvUnit")) = 5D
+                        _Lines.Rows.Add(_Row)
+                    Next
+                    _Base.GetMethod("JS_ActionBar1_SaveClick", _Flags).Invoke(_Screen, {Nothing, EventArgs.Empty})
+                    _Base.GetMethod("JS_ActionBar1_PrintClick", _Flags).Invoke(_Screen, {Nothing, EventArgs.Empty})
+                    Dim _Printed As DataTable = Data.JS_fReturnDataTable("SELECT DocumentID, ItemID FROM [z" & Common.JS_OutputName & "_SI_rpt" &
+                        If(_Screen.TransID = "SD", "SellingDisc", "SellingPrice") & "] ORDER BY iRow", False)
+                    Assert.Equal({_Screen.TransID & "-P1 SLP1", _Screen.TransID & "-P1 SLP2"}, _Printed.AsEnumerable().Select(Function(r) r(0) & " " & r(1)).ToArray())
+                    ' The list shows its documents' numbers.
+                    Assert.True(CType(Member(_Screen, "dgvList"), Windows.Forms.DataGridView).Columns("DocumentID").Visible)
+                End Using
+            Next
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+        Dim _Viewers As List(Of Cyvotor.FR.FR_frmFRViewer) = Windows.Forms.Application.OpenForms.OfType(Of Cyvotor.FR.FR_frmFRViewer)().Except(_Before).ToList()
+        _Viewers.ForEach(Sub(v) v.Close())
+        Assert.Equal({"SD", "SPM", "SPS"}, _Viewers.Select(Function(v) v.FR_Info.ReportID).OrderBy(Function(r) r).ToArray())
+    End Sub
 End Class

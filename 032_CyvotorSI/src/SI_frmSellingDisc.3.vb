@@ -340,11 +340,14 @@ Partial Public Class SI_frmSellingDisc
             Next
         End If
         _DocList.Save()
+        ' The print procedure of the screen's documents (SI_rptSellingDisc, SI_rptSellingPrice) lays their lines out for the viewer.
+        Dim _Rpt As String = _SP.Replace("_sp", "_rpt")
         Dim _Prt As New JS_MenuRun
         With _Prt
-            .ModuleID = "SI" : .MenuID = TransID : .SessionID = RowID : .CanPrt = CanPrt
+            .ModuleID = "SI" : .ReportID = TransID : .MenuID = TransID : .SessionID = RowID : .CanPrt = CanPrt
+            .SQL = "SELECT * FROM [z" & Replace(JS_OutputName, "]", "]]") & "_" & _Rpt & "]"
         End With
-        CZ.MenuCZ.JS_PrintCZ(_Prt)
+        If JS_fExecuteNonQuery(_Rpt, New String() {"@SessionID", "@OutputName"}, New Object() {RowID, JS_OutputName}, True) Then FR.MenuFR.JS_MenuFR(_Prt)
         _DocList.Del()
     End Sub
 #End Region
