@@ -467,6 +467,8 @@ BEGIN
     FROM RM_tblSellingItemDetailTmp WHERE SessionID = @SessionID AND ISNULL(ItemID, '') <> ''
     DELETE FROM RM_tblSellingItemDetailTmp WHERE SessionID = @SessionID
     EXEC SI_spSellingItem_Post @MRowID
+    -- The bill's debt, as its date's postings list them (DM_tblDebtList), for its receipt to settle.
+    EXEC GJ_spJournalEntry_Post @MRowID, @DocumentDate, @DocumentDate, 0
 END
 GO
 -- The bill's keypad (a scanned or typed code): a loyal customer's mobile or card number gives that customer (iType 1);

@@ -5264,22 +5264,22 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('RID', 'PkgQty', N'SL đóng gói', 100, 1, 0, 1, 'Q', 160),
     ('RID', 'InvUnit', N'Đơn giá', 100, 1, 0, 1, 'U', 170),
     ('RID', 'VolUnit', N'Đơn giá quy đổi', 100, 1, 0, 1, 'U', 180),
-    ('RID', 'OrglAmtBefDisc', N'Tiền hàng (NT)', 100, 1, 0, 1, 'O', 190),
+    ('RID', 'OrglAmtBefDisc', N'Tiền hàng (NT)', 100, 0, 1, 1, 'O', 190),
     ('RID', 'BaseAmtBefDisc', N'Tiền hàng', 100, 1, 0, 1, 'B', 200),
     ('RID', 'DiscPercent', N'% CK', 100, 1, 0, 1, 'P', 210),
-    ('RID', 'OrglAmtDisc', N'Chiết khấu (NT)', 100, 1, 0, 1, 'O', 220),
+    ('RID', 'OrglAmtDisc', N'Chiết khấu (NT)', 100, 0, 1, 1, 'O', 220),
     ('RID', 'BaseAmtDisc', N'Chiết khấu', 100, 1, 0, 1, 'B', 230),
     ('RID', 'VATID', N'Thuế GTGT', 100, 1, 0, 5, NULL, 240),
-    ('RID', 'OrglAmtBefVAT', N'Trước thuế (NT)', 100, 1, 0, 1, 'O', 250),
+    ('RID', 'OrglAmtBefVAT', N'Trước thuế (NT)', 100, 0, 1, 1, 'O', 250),
     ('RID', 'BaseAmtBefVAT', N'Trước thuế', 100, 1, 0, 1, 'B', 260),
-    ('RID', 'OrglAmtVAT', N'Tiền thuế (NT)', 100, 1, 0, 1, 'O', 270),
+    ('RID', 'OrglAmtVAT', N'Tiền thuế (NT)', 100, 0, 1, 1, 'O', 270),
     ('RID', 'BaseAmtVAT', N'Tiền thuế', 100, 1, 0, 1, 'B', 280),
-    ('RID', 'OrglAmtAftVAT', N'Tổng cộng (NT)', 100, 1, 0, 1, 'O', 290)
+    ('RID', 'OrglAmtAftVAT', N'Tổng cộng (NT)', 100, 0, 1, 1, 'O', 290)
 GO
 INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES
     ('RID', 'BaseAmtAftVAT', N'Tổng cộng', 100, 1, 0, 1, 'B', 300),
     ('RID', 'ComUnit', N'Hoa hồng/ĐV', 100, 1, 0, 1, 'U', 310),
-    ('RID', 'ComOrglAmt', N'Hoa hồng (NT)', 100, 1, 0, 1, 'O', 320),
+    ('RID', 'ComOrglAmt', N'Hoa hồng (NT)', 100, 0, 1, 1, 'O', 320),
     ('RID', 'ComBaseAmt', N'Hoa hồng', 100, 1, 0, 1, 'B', 330),
     ('RID', 'InvCost', N'Giá vốn', 100, 1, 0, 1, 'U', 340),
     ('RID', 'VolCost', N'Giá vốn quy đổi', 100, 1, 0, 1, 'U', 350),

@@ -172,4 +172,59 @@ Public Class RMTests
             Assert.Equal(If(_Shift = "%", 1, 0), Rows("SELECT DocumentID FROM [z" & Common.JS_OutputName & "_RM_tmpJournalPR1] WHERE DocumentID = 'RJP'").Count)
         Next
     End Sub
+
+    ''' <summary>
+    ''' A retail bill (RI) typed on its screen with the keypad: 2 and "Số lượng", then item RIA, then item RIB, each priced from the price
+    ''' list and put in the user's retail store (RMS); saved, it posts its debt (DM) as well as its journal, and deleted it takes both.
+    ''' </summary>
+    <Fact>
+    Public Sub RetailBill_TypedOnTheKeypadIsPricedSavedWithItsDebtAndDeleted()
+        Ledger.Master()
+        Dim _Day As Date = Today
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblVATList (VATID, VATName, VATPer, IsOutput) VALUES ('RV10', N'10%', 10, 1); " &
+            "INSERT INTO CF_tblStoreList (StoreID, StoreName, BranchID) VALUES ('KR1', N'Kho', 'CN01'); " &
+            "INSERT INTO CF_tblItemList (ItemID, ItemName, OutVATID) VALUES ('RIA', N'A', 'RV10'), ('RIB', N'B', 'RV10'); " &
+            "INSERT INTO CF_tblObjectList (ObjectID, ObjectName, IsCustomer, IsEmployee) VALUES ('KLR', N'Khách lẻ', 1, 0), ('NVR', N'Nhân viên', 0, 1); " &
+            "INSERT INTO HC_tblShiftList (ShiftID, ShiftName) VALUES ('CAR', N'Ca'); INSERT INTO RM_tblRetailList (RetailID, RetailName) VALUES ('RT2', N'Nợ'); " &
+            "INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, OrglID, AcctID3) VALUES ('RI01', N'Bán lẻ', 'RI', 'VND', '511'); " &
+            "UPDATE RM_tblSetup SET RetailID = 'RT2', ObjectID = 'KLR', SalemanID = 'NVR', StoreID = 'KR1', IsPriceMatrix = 1, IsAllowLessZero = 1 " &
+            "WHERE UserID = 'ADMIN'; " &
+            "INSERT INTO SI_tblSellingPrice (MRowID, DocumentID, Date1, Date2, BranchID, TransID) VALUES ('RIP', 'RIP', @D1, @D2, 'CN01', 'SPS'); " &
+            "INSERT INTO SI_tblSellingPriceDetail (RowID, MRowID, ItemID, InvUnit) VALUES ('RIP1', 'RIP', 'RIA', 100000), ('RIP2', 'RIP', 'RIB', 50000)",
+            {"@D1", "@D2"}, {_Day.AddDays(-1), _Day.AddDays(1)}, False))
+        ' The pickers' customers and salesmen are read from the object cache, which the program refreshes (AP_frmCache).
+        DataLoad.WelvotroCache("CFO")
+        Dim _MRowID As String
+        Common.JS_IsDesignMode = False
+        Try
+            Using _Form As RM_frmSellingItem = FATests.Open(Of RM_frmSellingItem)("RI")
+                Dim _Ctl As Func(Of String, Object) = Function(_Name) GetType(RM_frmSellingItem).GetProperty(_Name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(_Form, Nothing)
+                FATests.Press(_Form, "JS_ActionBar1_AddClick")
+                _MRowID = CType(_Ctl("lblMRowID"), DevComponents.DotNetBar.LabelItem).Text
+                CType(_Ctl("txtVIPMobile"), JS_TextBox).Text = "0909123" : FATests.Press(_Form, "txtVIPMobile_Validated")
+                CType(_Ctl("txtVIPName"), JS_TextBox).Text = "Khách"
+                CType(_Ctl("cmbVIPTypeID"), JS_ComboEx).Text = "01"
+                CType(_Ctl("txtMemoVN"), JS_TextBox).Text = "Bán lẻ"
+                CType(_Ctl("cmbProfileID"), JS_ComboEx).Text = "RI01"
+                CType(_Ctl("cmbShiftID"), JS_ComboEx).Text = "CAR"
+                CType(_Ctl("cmbDebtAcctID"), JS_ComboEx).Text = "131"
+                CType(_Ctl("cmbVATAcctID"), JS_ComboEx).Text = "33311"
+                Dim _Keypad As JS_TextBox = _Ctl("txtItemSeri")
+                _Keypad.Text = "2" : FATests.Press(_Form, "btnMultiply_Click")
+                _Keypad.Text = "RIA" : FATests.Press(_Form, "btnOK_Click")
+                _Keypad.Text = "RIB" : FATests.Press(_Form, "btnOK_Click")
+                FATests.Press(_Form, "JS_ActionBar1_SaveClick")
+                Dim _Lines As String() = Data.JS_fReturnDataTable("SELECT ItemID, InvQty, InvUnit, StoreID, OrglAmtAftVAT FROM SI_tblSellingItemDetail WHERE MRowID=@ID ORDER BY iRow",
+                    {"@ID"}, {_MRowID}, False).AsEnumerable().Select(Function(r) String.Format("{0} {1:0} {2:0} {3} {4:0}", r(0), r(1), r(2), r(3), r(4))).ToArray()
+                Assert.Equal({"RIA 2 100000 KR1 220000", "RIB 1 50000 KR1 55000"}, _Lines)
+                Assert.Equal(275000D, CDec(Data.JS_fReturn1Value("SELECT BaseBal FROM DM_tblDebtList WHERE DebtID='" & _MRowID & "'", False)))
+                FATests.Press(_Form, "JS_ActionBar1_DeleteClick")
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+            Data.JS_fExecuteNonQuery("UPDATE RM_tblSetup SET RetailID = NULL, ObjectID = NULL, SalemanID = NULL, StoreID = NULL, IsPriceMatrix = 0, IsAllowLessZero = 0")
+        End Try
+        Assert.Equal(0, Rows("SELECT DebtID FROM DM_tblDebtList WHERE DebtID='" & _MRowID & "' UNION ALL SELECT MRowID FROM GJ_tblJournalEntryDetail " &
+            "WHERE MRowID='" & _MRowID & "' UNION ALL SELECT MRowID FROM SI_tblSellingItem WHERE MRowID='" & _MRowID & "'").Count)
+    End Sub
 End Class
