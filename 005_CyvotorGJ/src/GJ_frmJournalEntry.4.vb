@@ -136,8 +136,6 @@ Partial Public Class GJ_frmJournalEntry
         Dim s As String = dgvList.SQLException
         Dim sRowID As String = CStr(MenuRun.RowID).Replace("'", "''")
         If s.Equals("") Then s = " WHERE (G.MRowID='" & sRowID & "')" Else s = " WHERE " & s & " AND (G.MRowID='" & sRowID & "')"
-        ' Mono's grid seeks the old position in the one-entry list and fails where that row is gone, so the list goes to its top first.
-        If bds.Count > 0 Then bds.Position = 0
         Find(s, "")
         SuperTabControl1.SelectedTabIndex = 1
     End Sub

@@ -129,13 +129,15 @@ Public Class JS_GridX
     End Sub
     ''' <summary>
     ''' The screens then replace the list behind their BindingSource; Mono's grid moves to the old
-    ''' position in the new list and fails when that row is gone (a row added and not saved, or a find
-    ''' typed in the search bar that lists fewer rows), so the position goes back to the top first.
+    ''' position in the new list and fails when that row is gone (a row added and not saved, a find
+    ''' typed in the search bar that lists fewer rows, or a drill-down narrowing the list to one
+    ''' document), so the position goes back to the top first.
     ''' </summary>
     Private Sub PositionTop()
         If TypeOf DataSource Is BindingSource AndAlso CType(DataSource, BindingSource).Count > 0 Then CType(DataSource, BindingSource).Position = 0
     End Sub
     Public Sub FindClear()
+        PositionTop()
         If IsUseSearchBar = False Then Exit Sub
         dgvTop.Clear()
     End Sub
