@@ -52,6 +52,9 @@ Public Class JS_frmImport
         IniList()
         JS_ActionBar1.Status = JS_Enum.JSStatus.Edit
         JS_ActionBar1.EditEnable = True
+        ' Edit locks Close and the form's close (and Esc) as for a document; the dialog can be left before its import.
+        JS_ActionBar1.CloseEnable = True
+        CloseButton = True
         tab1.Visible = True
         tab2.Visible = False
     End Sub

@@ -74,7 +74,8 @@ namespace DevComponents.DotNetBar
             {
                 if (visible == value) return;
                 visible = value;
-                if (view != null) view.Available = value;
+                // Mono lays its strip out again only for an item it shows already, so a shown item asks for it.
+                if (view != null) { view.Available = value; view.Owner?.PerformLayout(); }
                 VisibleChanged?.Invoke(this, EventArgs.Empty);
             }
         }

@@ -1,7 +1,8 @@
 // Stand-in for the DevComponents DotNetBar library (which cannot be had here): the tab control. Its
 // strip (a ToolStrip on top) shows the tabs and any other items put into Tabs (buttons, labels);
 // each SuperTabItem is linked both ways to the SuperTabControlPanel it shows, and selecting a tab,
-// by SelectedTabIndex or by a click, shows that panel alone and raises SelectedTabChanged.
+// by SelectedTabIndex or by a click, shows that panel alone and raises SelectedTabChanged; a hidden tab gives
+// up the selection.
 using System;
 using System.ComponentModel;
 using System.Drawing;
@@ -96,6 +97,22 @@ namespace DevComponents.DotNetBar
                 SelectedTabChanged?.Invoke(this, new SuperTabStripSelectedTabChangedEventArgs());
         }
 
+        /// <summary>
+        /// A hidden tab can no longer be selected: hiding the selected one selects the next visible tab (else the one
+        /// before it), and a tab shown while no visible tab is selected becomes the selected one.
+        /// </summary>
+        internal void TabVisibleChanged(SuperTabItem tab)
+        {
+            if (initializing) return;
+            if (tab.Visible && (selected == null || !selected.Visible)) SelectedTabIndex = Tabs.IndexOf(tab);
+            if (tab.Visible || tab != selected) return;
+            int at = Tabs.IndexOf(tab);
+            for (int i = at + 1; i < Tabs.Count; i++)
+                if (Tabs[i] is SuperTabItem t && t.Visible) { SelectedTabIndex = i; return; }
+            for (int i = at - 1; i >= 0; i--)
+                if (Tabs[i] is SuperTabItem t && t.Visible) { SelectedTabIndex = i; return; }
+        }
+
         protected override void OnControlAdded(ControlEventArgs e)
         {
             base.OnControlAdded(e);
@@ -110,7 +127,7 @@ namespace DevComponents.DotNetBar
     public class SuperTabItem : BaseItem
     {
         Control attached;
-        public SuperTabItem() { }
+        public SuperTabItem() { VisibleChanged += delegate { (Host as SuperTabControl)?.TabVisibleChanged(this); }; }
 
         /// <summary>The panel this tab shows; the panel's TabItem points back here.</summary>
         public Control AttachedControl

@@ -27,9 +27,10 @@ namespace Cyvotor.Dock
         public bool CloseButton { get; set; } = true;
         public DockAreas DockAreas { get; set; } = DockAreas.Document;
         public DockPanel DockPanel { get; set; }
+        /// <summary>Without a window manager Mono names no active form: a dialog is the active one while it holds the focus.</summary>
         public bool IsActivated
         {
-            get { return MdiParent != null ? MdiParent.ActiveMdiChild == this : ActiveForm == this; }
+            get { return MdiParent != null ? MdiParent.ActiveMdiChild == this : ActiveForm == this || ContainsFocus; }
         }
 
         public string TabText
