@@ -198,8 +198,8 @@ BEGIN
     -- iStatusTI: what the imports received of an export, 0 nothing, 1 part, 2 all (IV_frmTransferImportTE).
     SET @SQL = 'SELECT G.* FROM (SELECT T.*, CASE WHEN R.InvQty IS NULL THEN 0 WHEN R.InvQty < E.InvQty THEN 1 ELSE 2 END AS iStatusTI '
         + 'FROM IV_tblTransferItem T LEFT JOIN (SELECT MRowID, SUM(InvQty) AS InvQty FROM IV_tblTransferItemDetail GROUP BY MRowID) E ON E.MRowID = T.MRowID '
-        + 'LEFT JOIN (SELECT ITMRowID, SUM(InvQty) AS InvQty FROM IV_tblTransferItemDetail GROUP BY ITMRowID) R ON R.ITMRowID = T.MRowID) G '
-        + 'INNER JOIN IV_tblTransferItem V ON V.MRowID = G.MRowID' + dbo.AP_fWhere(@Where1, @Where2,
+        + 'LEFT JOIN (SELECT ITMRowID, SUM(InvQty) AS InvQty FROM IV_tblTransferItemDetail GROUP BY ITMRowID) R ON R.ITMRowID = T.MRowID) G'
+        + dbo.AP_fWhere(@Where1, @Where2,
         'G.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''BranchID'')')
         + ' ORDER BY G.DocumentDate, G.DocumentID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
