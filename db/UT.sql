@@ -508,17 +508,20 @@ BEGIN
 END
 GO
 -- The staged documents dated in Date1..Date2 become purchases (the profile gives their type, currency, supplier, store
--- and accounts where the sheet leaves them out); amounts in the base currency at rate 1, VAT at the line's VAT rate.
+-- and accounts where the sheet leaves them out, the supplier its payable account as on the screen); amounts in the base
+-- currency at rate 1, VAT at the line's VAT rate. The purchases of Date1..Date2 are then posted, as the screen's save and
+-- the re-posting do: their stock receipts, journal entries and payables.
 CREATE PROCEDURE UT_spImportPI_Save @Date1 datetime, @Date2 datetime, @iData tinyint, @ProfileID nvarchar(50), @CreatorID nvarchar(50),
     @OutputName nvarchar(100)
 AS
 BEGIN
-    INSERT INTO PI_tblPurchasingItem (MRowID, DocumentID, DocumentDate, DebtDate, PeriodID, TransID, MemoVN, ProfileID, BranchID, ObjectID,
-        OrglID, OrglRate, DebtAcctID, VATAcctID, iData, IsImport, CreatorID)
-    SELECT T.MRowID, T.DocumentID, T.DocumentDate, T.DocumentDate, CONVERT(nvarchar(7), T.DocumentDate, 111), P.TransID, T.MemoVN, P.ProfileID,
-        dbo.UT_fImportBranch(@CreatorID), ISNULL(T.ObjectID, P.ObjectID), ISNULL(P.OrglID, (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), 1,
-        P.AcctID1, P.VATAcctID, @iData, 1, @CreatorID
+    INSERT INTO PI_tblPurchasingItem (MRowID, StampID, DocumentID, DocumentDate, DebtDate, PeriodID, TransID, MemoVN, ProfileID, BranchID, ObjectID,
+        InvObjectID, OrglID, OrglRate, DebtAcctID, VATAcctID, iData, IsImport, CreatorID)
+    SELECT T.MRowID, CONVERT(nvarchar(50), NEWID()), T.DocumentID, T.DocumentDate, T.DocumentDate, CONVERT(nvarchar(7), T.DocumentDate, 111), P.TransID, T.MemoVN, P.ProfileID,
+        dbo.UT_fImportBranch(@CreatorID), ISNULL(T.ObjectID, P.ObjectID), ISNULL(T.ObjectID, P.ObjectID),
+        ISNULL(P.OrglID, (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), 1, ISNULL(O.DebtPayAcctID, P.AcctID1), P.VATAcctID, @iData, 1, @CreatorID
     FROM UT_tblImportTmp T INNER JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = ISNULL(T.ObjectID, P.ObjectID)
     WHERE T.OutputName = @OutputName AND T.RowID = T.MRowID AND CONVERT(date, T.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
     INSERT INTO PI_tblPurchasingItemDetail (RowID, MRowID, ItemID, StoreID, InvQty, InvCost, OrglAmtBefDisc, BaseAmtBefDisc, VATID,
         OrglAmtBefVAT, BaseAmtBefVAT, OrglAmtVAT, BaseAmtVAT, OrglAmtAftVAT, BaseAmtAftVAT, InvAcctID, iRow)
@@ -530,19 +533,21 @@ BEGIN
         LEFT JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID LEFT JOIN CF_tblItemList I ON I.ItemID = T.ItemID
     WHERE T.OutputName = @OutputName
     DELETE FROM UT_tblImportTmp WHERE OutputName = @OutputName
+    EXEC PI_spPurchasingItem_Post '%', @Date1, @Date2
 END
 GO
--- The same for sales, at the selling price InvUnit.
+-- The same for sales, at the selling price InvUnit, the customer's receivable account.
 CREATE PROCEDURE UT_spImportSI_Save @Date1 datetime, @Date2 datetime, @iData tinyint, @ProfileID nvarchar(50), @CreatorID nvarchar(50),
     @OutputName nvarchar(100)
 AS
 BEGIN
-    INSERT INTO SI_tblSellingItem (MRowID, DocumentID, DocumentDate, DebtDate, PeriodID, TransID, MemoVN, ProfileID, BranchID, ObjectID,
-        OrglID, OrglRate, DebtAcctID, VATAcctID, iData, CreatorID)
-    SELECT T.MRowID, T.DocumentID, T.DocumentDate, T.DocumentDate, CONVERT(nvarchar(7), T.DocumentDate, 111), P.TransID, T.MemoVN, P.ProfileID,
-        dbo.UT_fImportBranch(@CreatorID), ISNULL(T.ObjectID, P.ObjectID), ISNULL(P.OrglID, (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), 1,
-        P.AcctID1, P.VATAcctID, @iData, @CreatorID
+    INSERT INTO SI_tblSellingItem (MRowID, StampID, DocumentID, DocumentDate, DebtDate, PeriodID, TransID, MemoVN, ProfileID, BranchID, ObjectID,
+        InvObjectID, OrglID, OrglRate, DebtAcctID, VATAcctID, iData, CreatorID)
+    SELECT T.MRowID, CONVERT(nvarchar(50), NEWID()), T.DocumentID, T.DocumentDate, T.DocumentDate, CONVERT(nvarchar(7), T.DocumentDate, 111), P.TransID, T.MemoVN, P.ProfileID,
+        dbo.UT_fImportBranch(@CreatorID), ISNULL(T.ObjectID, P.ObjectID), ISNULL(T.ObjectID, P.ObjectID),
+        ISNULL(P.OrglID, (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), 1, ISNULL(O.DebtRecAcctID, P.AcctID1), P.VATAcctID, @iData, @CreatorID
     FROM UT_tblImportTmp T INNER JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID
+        LEFT JOIN CF_tblObjectList O ON O.ObjectID = ISNULL(T.ObjectID, P.ObjectID)
     WHERE T.OutputName = @OutputName AND T.RowID = T.MRowID AND CONVERT(date, T.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
     INSERT INTO SI_tblSellingItemDetail (RowID, MRowID, ItemID, StoreID, InvQty, InvUnit, OrglAmtBefDisc, BaseAmtBefDisc, VATID,
         OrglAmtBefVAT, BaseAmtBefVAT, OrglAmtVAT, BaseAmtVAT, OrglAmtAftVAT, BaseAmtAftVAT, InvAcctID, iRow)
@@ -554,15 +559,16 @@ BEGIN
         LEFT JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID LEFT JOIN CF_tblItemList I ON I.ItemID = T.ItemID
     WHERE T.OutputName = @OutputName
     DELETE FROM UT_tblImportTmp WHERE OutputName = @OutputName
+    EXEC SI_spSellingItem_Post '%', @Date1, @Date2
 END
 GO
--- Stock receipts (II) and issues (IE) at the sheet's unit cost.
+-- Stock receipts (II) and issues (IE) at the sheet's unit cost, posted as above.
 CREATE PROCEDURE UT_spImport_IEInventory @Date1 datetime, @Date2 datetime, @iData tinyint, @ProfileID nvarchar(50), @CreatorID nvarchar(50),
     @OutputName nvarchar(100)
 AS
 BEGIN
-    INSERT INTO IV_tblIEInventory (MRowID, DocumentID, DocumentDate, PeriodID, TransID, MemoVN, OrglID, ObjectID, ProfileID, BranchID, iData, CreatorID)
-    SELECT T.MRowID, T.DocumentID, T.DocumentDate, CONVERT(nvarchar(7), T.DocumentDate, 111), P.TransID, T.MemoVN,
+    INSERT INTO IV_tblIEInventory (MRowID, StampID, DocumentID, DocumentDate, PeriodID, TransID, MemoVN, OrglID, ObjectID, ProfileID, BranchID, iData, CreatorID)
+    SELECT T.MRowID, CONVERT(nvarchar(50), NEWID()), T.DocumentID, T.DocumentDate, CONVERT(nvarchar(7), T.DocumentDate, 111), P.TransID, T.MemoVN,
         ISNULL(P.OrglID, (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), ISNULL(T.ObjectID, P.ObjectID), P.ProfileID,
         dbo.UT_fImportBranch(@CreatorID), @iData, @CreatorID
     FROM UT_tblImportTmp T INNER JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID
@@ -573,6 +579,7 @@ BEGIN
         LEFT JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID LEFT JOIN CF_tblItemList I ON I.ItemID = T.ItemID
     WHERE T.OutputName = @OutputName
     DELETE FROM UT_tblImportTmp WHERE OutputName = @OutputName
+    EXEC IV_spIEInventory_Post '%', @Date1, @Date2
 END
 GO
 CREATE PROCEDURE UT_spImportII_Save @Date1 datetime, @Date2 datetime, @iData tinyint, @ProfileID nvarchar(50), @CreatorID nvarchar(50),
@@ -585,13 +592,13 @@ CREATE PROCEDURE UT_spImportIE_Save @Date1 datetime, @Date2 datetime, @iData tin
 AS
     EXEC UT_spImport_IEInventory @Date1, @Date2, @iData, @ProfileID, @CreatorID, @OutputName
 GO
--- Transfers from StoreID1 to StoreID2 within the user's branch.
+-- Transfers from StoreID1 to StoreID2 within the user's branch, posted as above.
 CREATE PROCEDURE UT_spImportIT_Save @Date1 datetime, @Date2 datetime, @iData tinyint, @ProfileID nvarchar(50), @CreatorID nvarchar(50),
     @OutputName nvarchar(100)
 AS
 BEGIN
-    INSERT INTO IV_tblTransferItem (MRowID, DocumentID, DocumentDate, PeriodID, TransID, MemoVN, OrglID, ProfileID, BranchID, iData, CreatorID)
-    SELECT T.MRowID, T.DocumentID, T.DocumentDate, CONVERT(nvarchar(7), T.DocumentDate, 111), P.TransID, T.MemoVN,
+    INSERT INTO IV_tblTransferItem (MRowID, StampID, DocumentID, DocumentDate, PeriodID, TransID, MemoVN, OrglID, ProfileID, BranchID, iData, CreatorID)
+    SELECT T.MRowID, CONVERT(nvarchar(50), NEWID()), T.DocumentID, T.DocumentDate, CONVERT(nvarchar(7), T.DocumentDate, 111), P.TransID, T.MemoVN,
         ISNULL(P.OrglID, (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), P.ProfileID, dbo.UT_fImportBranch(@CreatorID), @iData, @CreatorID
     FROM UT_tblImportTmp T INNER JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID
     WHERE T.OutputName = @OutputName AND T.RowID = T.MRowID AND CONVERT(date, T.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
@@ -601,6 +608,7 @@ BEGIN
         LEFT JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID LEFT JOIN CF_tblItemList I ON I.ItemID = T.ItemID
     WHERE T.OutputName = @OutputName
     DELETE FROM UT_tblImportTmp WHERE OutputName = @OutputName
+    EXEC IV_spTransferItem_Post '%', @Date1, @Date2
 END
 GO
 -- Production norms: a finished item (FItemID) and the quantity of each material (MItemID) it takes; they carry no date.
@@ -608,8 +616,8 @@ CREATE PROCEDURE UT_spImportPN_Save @Date1 datetime, @Date2 datetime, @iData tin
     @OutputName nvarchar(100)
 AS
 BEGIN
-    INSERT INTO PM_tblProductionNorm (MRowID, FItemID, TransID, MemoVN, CreatorID)
-    SELECT T.MRowID, T.DocumentID, P.TransID, T.MemoVN, @CreatorID
+    INSERT INTO PM_tblProductionNorm (MRowID, StampID, FItemID, TransID, MemoVN, CreatorID)
+    SELECT T.MRowID, CONVERT(nvarchar(50), NEWID()), T.DocumentID, P.TransID, T.MemoVN, @CreatorID
     FROM UT_tblImportTmp T INNER JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID
     WHERE T.OutputName = @OutputName AND T.RowID = T.MRowID
     INSERT INTO PM_tblProductionNormMaterial (RowID, MRowID, MItemID, InvQty, iRow)

@@ -7,7 +7,8 @@ Imports Xunit
 ''' <summary>
 ''' 033_CyvotorUT against the SQL Server stand-in, through its screens' own code: purchases and sales imported from
 ''' workbooks (written through the Excel stand-in, read through the OLE DB one as JS_frmImport reads a ticked sheet),
-''' the closing stock they leave, and the audit and alert logs.
+''' the closing stock they leave, a stock receipt through the import dialog itself, issues, transfers and production
+''' norms, and the audit and alert logs.
 ''' </summary>
 Public Class UTTests
     Implements IClassFixture(Of SqlServerFixture), IDisposable
@@ -29,8 +30,13 @@ Public Class UTTests
 
     Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
 
+    ''' <summary>A handler of the form, or of the screen it is made from (UT_frmImportIE, IT and PN are UT_frmImportII's).</summary>
     Private Shared Sub Invoke(ByVal _Form As Object, ByVal _Name As String, ByVal ParamArray _Args() As Object)
-        _Form.GetType().GetMethod(_Name, Flags).Invoke(_Form, If(_Args.Length = 0, Nothing, _Args))
+        Dim _Type As Type = _Form.GetType()
+        While _Type.GetMethod(_Name, Flags) Is Nothing
+            _Type = _Type.BaseType
+        End While
+        _Type.GetMethod(_Name, Flags).Invoke(_Form, If(_Args.Length = 0, Nothing, _Args))
         Application.DoEvents()
     End Sub
 
@@ -57,6 +63,10 @@ Public Class UTTests
     ''' <summary>The import screen as its Add leaves it after the sheet is read, then saved with the profile.</summary>
     Private Shared Sub Import(Of T As {JS_Form, New})(ByVal _MenuID As String, ByVal _Workbook As String, ByVal _ProfileID As String)
         Assert.True(IELib.JS_sDataImportFromExcel(_Workbook, _MenuID & "$", _MenuID))
+        Save(Of T)(_MenuID, _ProfileID)
+    End Sub
+
+    Private Shared Sub Save(Of T As {JS_Form, New})(ByVal _MenuID As String, ByVal _ProfileID As String)
         Using _Form As New T With {.MenuAllow = New JS_MenuAllow(_MenuID)}
             _Form.Show()
             Application.DoEvents()
@@ -69,17 +79,20 @@ Public Class UTTests
     <Fact>
     Public Sub PurchaseAndSaleImports_StoreTheDocumentsOfThePeriodAndLeaveTheirDifferenceInStock()
         Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemGrpList (ItemGrpID, ItemGrpName) VALUES ('NVL', N'Vật liệu'); " &
-            "INSERT INTO CF_tblItemList (ItemID, ItemName, ItemGrpID, InvUMID) VALUES ('VT01', N'Vật tư', 'NVL', 'KG'); " &
+            "INSERT INTO CF_tblItemList (ItemID, ItemName, ItemGrpID, InvUMID, InvAcctID) VALUES ('VT01', N'Vật tư', 'NVL', 'KG', '152'); " &
             "INSERT INTO CF_tblStoreList (StoreID, StoreName, BranchID) VALUES ('K01', N'Kho', 'CN01'); " &
             "INSERT INTO CF_tblVATList (VATID, VATName, VATPer) VALUES ('10', '10%', 10); " &
-            "INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, AcctID1) VALUES ('PI01', N'Mua', 'PI', '331'), ('SI01', N'Bán', 'SI', '131')"))
+            "INSERT INTO CF_tblObjectList (ObjectID, ObjectName, DebtPayAcctID) VALUES ('NCC', N'Nhà cung cấp', '331'); " &
+            "INSERT INTO CF_tblAccountList (AccountID, AccountName, IsDebt) VALUES ('331', N'Phải trả', 1); " &
+            "INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, AcctID1, VATAcctID) VALUES ('PI01', N'Mua', 'PI', NULL, '1331'), ('SI01', N'Bán', 'SI', '131', NULL)"))
         Dim _Header() As String = {"DocumentID", "DocumentDate", "ObjectID", "MemoVN", "ItemID", "StoreID", "InvQty", "InvCost", "VATID"}
         Import(Of UT_frmImportPI)("UPI", Workbook("UPI", _Header, New Object() {"PN01", Today, "NCC", "Mua", "VT01", "K01", 10, 1500, "10"},
                                                       New Object() {"PN02", Today.AddYears(-1), "NCC", "Năm trước", "VT01", "K01", 99, 1, Nothing}), "PI01")
         _Header(7) = "InvUnit"
         Import(Of UT_frmImportSI)("USI", Workbook("USI", _Header, New Object() {"BH01", Today, "KH", "Bán", "VT01", "K01", 3, 2500, "10"}), "SI01")
 
-        ' Only the documents dated in the screen's period (this month) are taken, each with its lines' amounts and VAT.
+        ' Only the documents dated in the screen's period (this month) are taken, each with its lines' amounts and VAT, the
+        ' supplier's payable account, and posted as the purchase screen posts: its stock receipt and its payable with the VAT.
         Dim _Bought As DataRowCollection = Rows("SELECT M.DocumentID, M.TransID, M.DebtAcctID, D.BaseAmtBefVAT, D.BaseAmtVAT FROM PI_tblPurchasingItem M " &
                                                 "INNER JOIN PI_tblPurchasingItemDetail D ON D.MRowID = M.MRowID")
         Assert.Equal(1, _Bought.Count)
@@ -87,6 +100,9 @@ Public Class UTTests
         Assert.Equal("331", _Bought(0)("DebtAcctID"))
         Assert.Equal(15000D, CDec(_Bought(0)("BaseAmtBefVAT")))
         Assert.Equal(1500D, CDec(_Bought(0)("BaseAmtVAT")))
+        Assert.Equal(15000D, CDec(Rows("SELECT SUM(D.CostAmt) FROM IV_tblIEInventory M INNER JOIN IV_tblIEInventoryDetail D ON D.MRowID = M.MRowID " &
+                                      "WHERE M.DocumentID = 'PN01' AND M.SystemID = 'PI'")(0)(0)))
+        Assert.Equal(16500D, CDec(Rows("SELECT BaseAmt FROM DM_tblDebtList WHERE DocumentID = 'PN01' AND DebtAcctID = '331'")(0)(0)))
         Assert.Equal(7500D, CDec(Rows("SELECT D.BaseAmtBefVAT FROM SI_tblSellingItemDetail D")(0)(0)))
         ' The sheet read again names the stored document as a duplicate.
         _Header(7) = "InvCost"
@@ -107,6 +123,96 @@ Public Class UTTests
         Dim _Stock As DataRow = Rows("SELECT StoreID, EndQty, EndAmt FROM [z" & Common.JS_OutputName & "_IV_tmpItemStoreEnd02C]")(0)
         Assert.Equal("K01", _Stock("StoreID"))
         Assert.Equal(7D, CDec(_Stock("EndQty")))
+    End Sub
+
+    ''' <summary>Clicks a button of the form's action bar as the user does: a greyed one does nothing.</summary>
+    Private Shared Sub Press(ByVal _Form As Form, ByVal _Text As String)
+        Dim _Bar As ToolStrip = _Form.Controls.Find("JS_ActionBar1", True)(0).Controls.OfType(Of ToolStrip)().First()
+        _Bar.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = _Text).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The document screen of the menu, its list searched for the number as typed in its search row.</summary>
+    Private Shared Function Found(ByVal _Screen As JS_Form, ByVal _MenuID As String, ByVal _DocumentID As String) As JS_GridX
+        _Screen.MenuAllow = New JS_MenuAllow(_MenuID)
+        _Screen.Show()
+        Application.DoEvents()
+        Dim _List As JS_GridX = CType(_Screen.Controls.Find("dgvList", True)(0), JS_GridX)
+        _List.Find(New JS_SearchBarValue("DocumentID", _DocumentID))
+        Return _List
+    End Function
+
+    <Fact>
+    Public Sub ReceiptImport_ThroughTheDialog_StoresTheTickedSheetsReceiptThatOpensOnII()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, InvAcctID) VALUES ('NK1', N'Vật tư 1', 'KG', '152'), " &
+            "('NK2', N'Vật tư 2', 'KG', '152'); INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, AcctID1) VALUES ('II01', N'Nhập', 'II', '331')"))
+        Dim _Header() As String = {"DocumentID", "DocumentDate", "ObjectID", "MemoVN", "ItemID", "StoreID", "InvQty", "InvCost"}
+        Dim _Book As String = Workbook("UII", _Header, New Object() {"NK001", Today, "NCC01", "Nhập", "NK1", "K01", 10, 50000},
+                                       New Object() {"NK001", Today, "NCC01", "Nhập", "NK2", "K01", 5, 120000})
+        ' Đóng leaves the dialog before any import.
+        Dim _Dialog As New JS_frmImport("UII")
+        _Dialog.Show()
+        Application.DoEvents()
+        Press(_Dialog, "Đó&ng")
+        Assert.True(_Dialog.IsDisposed)
+        ' The first OK lists the workbook's sheets on the second page, the second imports the one ticked there.
+        Using _Import As New JS_frmImport("UII")
+            _Import.Show()
+            Application.DoEvents()
+            _Import.Controls.Find("txtPath", True)(0).Text = _Book
+            Press(_Import, "&OK")
+            Dim _Sheets As DataGridView = CType(_Import.Controls.Find("dgvList", True)(0), DataGridView)
+            Assert.True(_Sheets.Visible)
+            Assert.Equal("UII$", _Sheets(1, 0).Value)
+            _Sheets(0, 0).Value = True
+            Press(_Import, "&OK")
+            Assert.Equal(DialogResult.OK, _Import.DialogResult)
+        End Using
+        Save(Of UT_frmImportII)("UII", "II01")
+        Dim _Lines As DataRowCollection = Rows("SELECT D.ItemID, D.CostAmt, D.OffAcctID FROM IV_tblIEInventory M INNER JOIN IV_tblIEInventoryDetail D " &
+                                               "ON D.MRowID = M.MRowID WHERE M.DocumentID = 'NK001' AND M.TransID = 'II' ORDER BY D.iRow")
+        Assert.Equal({"NK1", "NK2"}, _Lines.Cast(Of DataRow)().Select(Function(r) r("ItemID")))
+        Assert.Equal(600000D, CDec(_Lines(1)("CostAmt")))
+        Assert.Equal(1100000D, CDec(Rows("SELECT SUM(D.Debit) FROM GJ_tblJournalEntryDetail D INNER JOIN GJ_tblJournalEntry M ON M.MRowID = D.MRowID " &
+                                         "WHERE M.DocumentID = 'NK001' AND D.AccountID = '152'")(0)(0)))
+        ' II finds it and opens its lines.
+        Using _II As New IV.IV_frmIEInventory
+            Assert.Equal(1, Found(_II, "II", "NK001").RowCount)
+            CType(_II.Controls.Find("SuperTabControl1", True)(0), DevComponents.DotNetBar.SuperTabControl).SelectedTabIndex = 1
+            Assert.Equal(2, CType(_II.Controls.Find("dgvDetail", True)(0), DataGridView).RowCount)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub IssueAndTransferImports_TakeTheSheetsItemsOutOfAndBetweenTheStores()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, InvAcctID) VALUES ('XK1', N'Vật tư', 'KG', '152'); " &
+            "INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, AcctID1) VALUES ('IE01', N'Xuất', 'IE', '621'), ('IT01', N'Chuyển', 'IT', NULL)"))
+        Import(Of UT_frmImportIE)("UIE", Workbook("UIE", {"DocumentID", "DocumentDate", "ObjectID", "MemoVN", "ItemID", "StoreID", "InvQty", "InvCost"},
+                                                  New Object() {"XK001", Today, "", "Xuất", "XK1", "K01", 3, 50000}), "IE01")
+        ' The issue is posted as its screen posts it: the offset account debited with its cost.
+        Assert.Equal(150000D, CDec(Rows("SELECT D.Debit FROM GJ_tblJournalEntryDetail D INNER JOIN GJ_tblJournalEntry M ON M.MRowID = D.MRowID " &
+                                        "WHERE M.DocumentID = 'XK001' AND M.TransID = 'IE' AND D.AccountID = '621'")(0)(0)))
+        Import(Of UT_frmImportIT)("UIT", Workbook("UIT", {"DocumentID", "DocumentDate", "MemoVN", "ItemID", "StoreID1", "StoreID2", "InvQty"},
+                                                  New Object() {"CK001", Today, "Chuyển", "XK1", "K01", "K02", 2}), "IT01")
+        Dim _Line As DataRow = Rows("SELECT D.StoreID1, D.StoreID2, D.InvQty FROM IV_tblTransferItem M INNER JOIN IV_tblTransferItemDetail D ON D.MRowID = M.MRowID " &
+                                    "WHERE M.DocumentID = 'CK001'")(0)
+        Assert.Equal({"K01", "K02"}, {_Line("StoreID1"), _Line("StoreID2")})
+        Assert.Equal(2D, CDec(_Line("InvQty")))
+        ' IT finds it by the number typed in its list's search row.
+        Using _IT As New IV.IV_frmTransferItem
+            Assert.Equal(1, Found(_IT, "IT", "CK0").RowCount)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NormImport_GivesTheFinishedItemEachMaterialOfTheSheet()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID) VALUES ('PN01', N'Định mức', 'PN')"))
+        Dim _Header() As String = {"FItemID", "MemoVN", "MItemID", "InvQty"}
+        Import(Of UT_frmImportPN)("UPN", Workbook("UPN", _Header, New Object() {"TP01", "Định mức", "NL1", 2}, New Object() {"TP01", "Định mức", "NL2", 1.5}), "PN01")
+        Dim _Norm As DataRowCollection = Rows("SELECT M.MItemID, M.InvQty FROM PM_tblProductionNorm N INNER JOIN PM_tblProductionNormMaterial M " &
+                                              "ON M.MRowID = N.MRowID WHERE N.FItemID = 'TP01' AND N.StampID IS NOT NULL ORDER BY M.iRow")
+        Assert.Equal({"NL1", "NL2"}, _Norm.Cast(Of DataRow)().Select(Function(r) r("MItemID")))
+        Assert.Equal(1.5D, CDec(_Norm(1)("InvQty")))
     End Sub
 
     <Fact>
