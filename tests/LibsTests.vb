@@ -104,6 +104,29 @@ Public Class LibsTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A list narrower than its columns: its totals bar shows a scroll bar and keeps the height its panel gives it, which
+    ''' under Mono it fought for ever when it set one of its own (a screen stayed on 'Đang thực hiện. . .').
+    ''' </summary>
+    <Fact>
+    Public Sub SummaryBar_OfAListNarrowerThanItsColumns_KeepsItsPanelsHeight()
+        Using _Form As New Form With {.Width = 300, .Height = 300}, _List As New JS_GridX With {.Dock = DockStyle.Fill, .IsUseSummaryBar = True, .AutoGenerateColumns = False}
+            _Form.Controls.Add(_List)
+            For Each _Name As String In {"MRowID", "DocumentID", "MemoVN", "ObjectID", "ObjectName"}
+                _List.Columns.Add(New DataGridViewTextBoxColumn With {.Name = _Name, .DataPropertyName = _Name, .Width = 100})
+            Next
+            _List.CreatePanel()
+            _Form.Show()
+            _List.DataSource = Documents("PV2612-00001")
+            _Form.Width += 20
+            For i As Integer = 1 To 20
+                Application.DoEvents() : Threading.Thread.Sleep(20)
+            Next
+            Assert.True(_List.GridBottom.HorizontalBarVisible)
+            Assert.Equal(_List.GridBottom.Parent.ClientSize.Height, _List.GridBottom.Height)
+        End Using
+    End Sub
+
     Private Shared Function Documents(ParamArray _IDs() As String) As DataTable
         Dim _Table As New DataTable
         _Table.Columns.Add("MRowID") : _Table.Columns.Add("DocumentID")

@@ -227,6 +227,9 @@ Public Class JS_GridXBotttom
         ' When the bar is off, this returns before the base call, so no Resize event is raised.
         If Not IsUseSummaryBar Then Exit Sub
         MyBase.OnResize(e)
+        ' Filling its panel (JS_GridX), the bar takes the panel's height (22, or 40 with its scroll bar): under Mono a
+        ' height of its own set here was given back by the docking at once, and the two sizes took turns for ever.
+        If Dock = DockStyle.Fill Then Exit Sub
         If Me.RowCount <= 0 Then
             If Me.HorizontalScrollBar.Visible = False Then
                 Me.Height = 0
