@@ -104,6 +104,30 @@ Public Class QCCheckingTests
     End Sub
 
     <Fact>
+    Public Sub CheckingScreen_OpensOnThePeriodsChecksWithTheCurrentChecksItems()
+        Save("Q4", "SPE", 3D, 1D)
+        Common.JS_IsDesignMode = False
+        ' What the screen's Load throws reaches the program's handler, which ends the client.
+        Dim _Errors As New List(Of Exception)
+        Dim _Handler As Threading.ThreadExceptionEventHandler = Sub(o, e) _Errors.Add(e.Exception)
+        AddHandler Application.ThreadException, _Handler
+        Try
+            Using _Form As New QC_frmChecking With {.MenuRun = New JS_MenuRun With {.MenuID = "QCK"}, .MenuAllow = New JS_MenuAllow("QCK")}
+                _Form.Show()
+                Assert.Empty(_Errors)
+                Const _Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+                Dim _MRowID As String = CType(GetType(QC_frmChecking).GetProperty("lblMRowID", _Flags).GetValue(_Form, Nothing), Object).Text
+                Dim _Items As DataTable = CType(GetType(QC_frmChecking).GetProperty("dgvItem", _Flags).GetValue(_Form, Nothing), JS_GridX).DataSource
+                Assert.NotEqual("", _MRowID)
+                Assert.True(_Items.Rows.Count > 0 AndAlso _Items.AsEnumerable().All(Function(r) CStr(r("MRowID")) = _MRowID))
+            End Using
+        Finally
+            RemoveHandler Application.ThreadException, _Handler
+            Common.JS_IsDesignMode = True
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Checking_ReadsTheLinesOfTheDocumentOfTheCheckedTransaction()
         Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO IV_tblIEInventory (MRowID, DocumentID, DocumentDate, TransID, BranchID, ObjectID) VALUES " &
             "('R3', 'NK03', '2026-12-07', 'II', 'CN01', 'NCC3'); INSERT INTO IV_tblIEInventoryDetail (RowID, MRowID, ItemID, InvQty, iRow) VALUES " &

@@ -87,6 +87,7 @@ Partial Public Class QC_frmChecking
         If TypeOf dgvItem.Columns("ItemID") Is JS_GridColComboEx Then DataLoad.JS_sItemList(dgvItem.Columns("ItemID"), 0)
     End Sub
     Private Sub GridSub()
+        dgvSub.Dock = DockStyle.Fill
         Dim aFld As New JS_GridCol(MenuID & "S", dgvSub)
         With dgvSub
             .AutoGenerateColumns = False
@@ -135,9 +136,10 @@ Partial Public Class QC_frmChecking
     Private Sub LoadDetail()
         _Detail.MRowID = lblMRowID.Text : _Detail.DataLoad()
         _Sub.MRowID = lblMRowID.Text : _Sub.DataLoad()
-        dgvItem.DataSource = _Detail.DataList
+        ' The error grid's view is set first: the item grid's new rows move its current cell, which filters that view.
         dgvSub.DataSource = New DataView(_Sub.DataList)
         JS_GridBarS.Data = _Sub.DataList
+        dgvItem.DataSource = _Detail.DataList
         SubFilter()
     End Sub
     Private Sub SubFilter()
