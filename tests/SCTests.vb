@@ -32,7 +32,31 @@ Public Class SCTests
             _Form.Show()
             GetType(SC_rptInspectedLogE).GetMethod("JS_ActionBar1_PrintClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(_Form, New Object() {Nothing, EventArgs.Empty})
         End Using
-        Dim _Rows As DataTable = Data.JS_fReturnDataTable("SELECT DocumentID, Remarks, IsInSpected FROM [z" & Common.JS_OutputName & "_SC_tmpInspectedLogE] ORDER BY DocumentID", False)
+        Dim _Rows As DataTable = Data.JS_fReturnDataTable("SELECT DocumentID, Remarks, IsInSpected FROM [z" & Common.JS_OutputName & "_SC_tmpInspectedLogE] WHERE DocumentID NOT LIKE 'ME%' ORDER BY DocumentID", False)
         Assert.Equal("XK1,Đủ hàng,True;XK2,Thiếu,False", String.Join(";", _Rows.AsEnumerable().Select(Function(r) String.Join(",", r.ItemArray))))
+    End Sub
+
+    <Fact>
+    Public Sub GateOut_LoadsAProductionIssueByItsNumberAndConfirmsItsExit()
+        Assert.True(Data.JS_fExecuteNonQuery(
+            "INSERT INTO PM_tblProductionMExport (MRowID, DocumentID, DocumentDate, TransID, BranchID, ObjectID) VALUES ('ME1', 'ME-T1', GETDATE(), 'ME', 'CN01', 'XSX'); " &
+            "INSERT INTO PM_tblProductionMExportDetail (RowID, MRowID, ItemID, StoreID, InvQty, iRow) VALUES ('ME1a', 'ME1', 'VL-A', 'K01', 20, 0), ('ME1b', 'ME1', 'VL-B', 'K01', 30, 1)"))
+        Const _Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        Using _Form As New SC_frmExportInspected
+            Common.AP_MainForm = _Form
+            _Form.Show()
+            CType(GetType(SC_frmExportInspected).GetProperty("txtBacode", _Flags).GetValue(_Form, Nothing), JS_TextBox).Text = "ME-T1"
+            GetType(SC_frmExportInspected).GetMethod("txtBacode_Validated", _Flags).Invoke(_Form, New Object() {Nothing, EventArgs.Empty})
+            Dim _Items As DataTable = CType(GetType(SC_frmExportInspected).GetProperty("dgvItem", _Flags).GetValue(_Form, Nothing), JS_GridX).DataSource
+            Assert.Equal("VL-A 20, VL-B 30", String.Join(", ", _Items.AsEnumerable().Select(Function(r) String.Format("{0} {1:0}", r("ItemID"), r("InvQty")))))
+            GetType(SC_frmExportInspected).GetMethod("btnOK_Click", _Flags).Invoke(_Form, New Object() {Nothing, EventArgs.Empty})
+            Assert.Equal("ĐÃ XÁC NHẬN", CType(GetType(SC_frmExportInspected).GetProperty("lblInspected", _Flags).GetValue(_Form, Nothing), Control).Text)
+            Common.AP_MainForm = Nothing
+        End Using
+        Using _Form As New SC_rptInspectedLogE With {.MenuID = "SC01"}
+            _Form.Show()
+            GetType(SC_rptInspectedLogE).GetMethod("JS_ActionBar1_PrintClick", _Flags).Invoke(_Form, New Object() {Nothing, EventArgs.Empty})
+        End Using
+        Assert.Equal(1, Data.JS_fReturnDataTable("SELECT * FROM [z" & Common.JS_OutputName & "_SC_tmpInspectedLogE] WHERE DocumentID = 'ME-T1' AND IsInSpected = 1", False).Rows.Count)
     End Sub
 End Class
