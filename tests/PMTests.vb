@@ -194,6 +194,26 @@ Public Class PMTests
         Assert.Equal(New Decimal() {-4D, 4D}, _Moves.AsEnumerable().Select(Function(r) CDec(r("Qty"))).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub FinishedGoods_CalculatedMaterialsComeWithNoStoreOfTheOrderAndAreSavedFromAProductionStore()
+        Dim _Order As String = Funs.JS_NewID(), _Sess As String = Funs.JS_NewID()
+        Dim _F As DataTable = Lines("FItemID,InvQty:d", New Object() {"TP-P3", 10D})
+        Assert.True(PM_Calc.SaveTmp(_F, "PM_spProductionOrderFTmp_Save", New String() {"FItemID", "InvQty"}, _Sess))
+        Assert.True(PM_Calc.SaveTmp(Lines("PMFRowID,MItemID,StoreID,InvQty:d", New Object() {_F.Rows(0)("RowID"), "NVL-P3", "K-P3", 20D}), "PM_spProductionOrderMTmp_Save", New String() {"PMFRowID", "MItemID", "StoreID", "InvQty"}, _Sess))
+        SaveDoc("PM_spProductionOrder_Save", _Order, _Sess, New String() {"@DocumentID", "@DocumentDate", "@TransID", "@BranchID"}, New Object() {"LSX-T3", Today, "PM", "CN01"})
+
+        ' Five of the ten products use 10 of the material, to be used from a production store: not the order's K-P3.
+        Dim _PF As String = Funs.JS_NewID()
+        _Sess = Funs.JS_NewID()
+        Assert.True(PM_Calc.SaveTmp(Lines("PMMRowID,PMFRowID,FItemID,InvQty:d", New Object() {_Order, _F.Rows(0)("RowID"), "TP-P3", 5D}), "PM_spProductionFinishedFTmp_Save", New String() {"PMMRowID", "PMFRowID", "FItemID", "InvQty"}, _Sess))
+        Dim _M As DataTable = Data.JS_fReturnDataTable("PM_spProductionFinishedM_Calc", New String() {"@MRowID", "@SessionID"}, New Object() {_PF, _Sess}, True)
+        Assert.Equal("NVL-P3 10 ''", String.Join(";", _M.AsEnumerable().Select(Function(r) String.Format("{0} {1:0} '{2}'", r("MItemID"), r("InvQty"), r("StoreID")))))
+        _M.Rows(0)("StoreID") = "K-P2"
+        Assert.True(PM_Calc.SaveTmp(_M, "PM_spProductionFinishedMTmp_Save", New String() {"PMMRowID", "PMFRowID", "MItemID", "StoreID", "InvQty"}, _Sess))
+        SaveDoc("PM_spProductionFinished_Save", _PF, _Sess, New String() {"@DocumentID", "@DocumentDate", "@TransID", "@BranchID"}, New Object() {"PF-T3", Today, "PF", "CN01"})
+        Assert.Equal("K-P2", CStr(Data.JS_fReturn1Value("SELECT StoreID FROM PM_tblProductionFinishedM WHERE MRowID = '" & _PF & "' AND MItemID = 'NVL-P3'", False)))
+    End Sub
+
     ''' <summary>Saves a production order of one product line and returns the line's table (its RowID is the order line).</summary>
     Private Shared Function Order(ByVal _Order As String, ByVal _DocumentID As String, ByVal _FItemID As String, ByVal _InvQty As Decimal) As DataTable
         Dim _Sess As String = Funs.JS_NewID()
