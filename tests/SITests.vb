@@ -256,6 +256,48 @@ Public Class SITests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A return (SI_frmSellingReturn) opened with Thêm and given the lines of a delivery (_ID) of two _ID1 at 24,000 each and
+    ''' one _ID2, as its button 9 hands on the delivery picked (LoadLines).
+    ''' </summary>
+    Private Shared Function ReturnOf(ByVal _Form As SI_frmSellingReturn, ByVal _ID As String) As DataTable
+        Assert.True(Data.JS_fExecuteNonQuery(String.Format("INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, iItem) VALUES " &
+            "('{0}1', 'Hang 1', 'CAI', 'CAI', 1), ('{0}2', 'Hang 2', 'CAI', 'CAI', 1); INSERT INTO SI_tblSellingItem (MRowID, DocumentID, " &
+            "DocumentDate, TransID, BranchID) VALUES ('{0}', '{0}', '2026-12-10', 'SI', 'CN01'); INSERT INTO SI_tblSellingItemDetail (RowID, " &
+            "MRowID, ItemID, StoreID, Factor, InvQty, VolQty, InvUnit, OrglAmtBefDisc, BaseAmtBefDisc, VATID, InvCost, AmtCost, InvAcctID, " &
+            "CostAcctID, SaleAcctID, DiscAcctID, iRow) VALUES ('{0}.1', '{0}', '{0}1', 'K01', 1, 2, 2, 35000, 70000, 70000, 'V10', 24000, 48000, " &
+            "'156', '632', '511', '5211', 1), ('{0}.2', '{0}', '{0}2', 'K01', 1, 1, 1, 20000, 20000, 20000, 'V10', 10000, 10000, '156', '632', " &
+            "'511', '5211', 2)", _ID)))
+        Dim _Pick As String = Funs.JS_NewID()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblSessionList (SessionID, CFID, CodeID) VALUES ('" & _Pick & "', 'MRowID', '" & _ID & "')"))
+        Dim _Handle As IntPtr = _Form.Handle
+        Run(_Form, "Me_Load", _Form, EventArgs.Empty)
+        Run(_Form, "JS_ActionBar1_AddClick", _Form, EventArgs.Empty)
+        ' Thêm's unlocking of the header and lines (JS_ActionBar.EditLock), which the bar skips while the tests run as in a designer.
+        Subs.JS_sEditLock(_Form, False)
+        Run(_Form, "LoadLines", Data.JS_fReturnDataTable("SI_spSellingItemDetail_SI", {"@SessionID"}, {_Pick}, True), True)
+        Return CType(Field(_Form, "_dtD"), DataTable)
+    End Function
+    ''' <summary>
+    ''' A line taken off the return with its grid's menu (Xóa dòng đang chọn), while a cell of it is being edited, is not
+    ''' among the lines the return stages for its save (SaveDetail): STB1 is returned alone.
+    ''' </summary>
+    <Fact>
+    Public Sub SellingReturn_ALineTakenOffWithTheGridMenuIsNotSaved()
+        Using _Form As New SI_frmSellingReturn With {.MenuAllow = New JS_MenuAllow("ST")}
+            ReturnOf(_Form, "STB")
+            Dim _dgv As JS_GridX = Member(_Form, "dgvDetail")
+            _dgv.CurrentCell = _dgv("InvQty", 1)
+            _dgv.BeginEdit(True)
+            Dim _Menu As ContextMenuStrip = GetType(JS_Grid).GetField("mnuDefault", _Flags).GetValue(_dgv)
+            GetType(JS_Grid).GetMethod("mnu_Click", _Flags).Invoke(_dgv, {_Menu.Items("mnuDel1"), EventArgs.Empty})
+            Assert.Equal(1, _dgv.RowCount)
+            Dim _Session As String = Funs.JS_NewID()
+            Assert.True(CBool(Run(_Form, "SaveDetail", _Session)))
+            Dim _Staged As DataTable = Data.JS_fReturnDataTable("SELECT ItemID FROM SI_tblSellingDetailTmp WHERE SessionID=@S", {"@S"}, {_Session}, False)
+            Assert.Equal({"STB1"}, _Staged.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("ItemID"))).ToArray())
+        End Using
+    End Sub
     <Fact>
     Public Sub PriceAndDiscountLists_GiveTheLineItsPriceAndDiscount()
         Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO SI_tblSellingPrice (MRowID, DocumentDate, Date1, Date2, BranchID, OrglID, TransID) VALUES " &

@@ -801,6 +801,16 @@ SumNull:
         RaiseEvent CheckAllChanged(chk, New System.EventArgs)
     End Sub
 
+    ''' <summary>
+    ''' A bound row is taken off through its list, so it leaves the table too: Mono's Rows.RemoveAt takes off the grid's
+    ''' row alone, and the line then came back on the next bind and was saved. The cell being edited is ended first, or
+    ''' Mono leaves its editor on the removed row ('Object reference not set ...').
+    ''' </summary>
+    Private Sub RowRemove(ByVal _Index As Integer)
+        If Me.DataSource Is Nothing Then Me.Rows.RemoveAt(_Index) : Exit Sub
+        Me.EndEdit()
+        Me.BindingContext(Me.DataSource, Me.DataMember).RemoveAt(_Index)
+    End Sub
     Private Sub mnu_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Items without a Tag do nothing.
         If JS_fIsNull(sender.Tag, "").Equals("") Then Exit Sub
@@ -822,7 +832,7 @@ SumNull:
                 ' removed.
                 Me.OnUserDeletingRow(e_Delete)
                 If e_Delete.Cancel Then Exit Sub
-                Me.Rows.RemoveAt(Me.CurrentRow.Index)
+                RowRemove(Me.CurrentRow.Index)
                 Me.EndEdit()
                 Me.OnUserDeletedRow(e_Deleted)
             Case "mnuDel2"
@@ -846,7 +856,7 @@ SumNull:
                     Dim e_Deleted As New System.Windows.Forms.DataGridViewRowEventArgs(Me.Rows(0))
                     Me.OnUserDeletingRow(e_DeletingRow)
                     If e_DeletingRow.Cancel Then Exit Sub
-                    Me.Rows.RemoveAt(0)
+                    RowRemove(0)
                     Me.EndEdit()
                     Me.OnUserDeletedRow(e_Deleted)
                 End While
