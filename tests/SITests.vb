@@ -279,6 +279,20 @@ Public Class SITests
         Return CType(Field(_Form, "_dtD"), DataTable)
     End Function
     ''' <summary>
+    ''' One of the two units returned comes back into stock at the cost of one (24,000), not of the delivered line (48,000).
+    ''' </summary>
+    <Fact>
+    Public Sub SellingReturn_PartOfADeliveryLineComesBackAtTheCostOfWhatIsReturned()
+        Using _Form As New SI_frmSellingReturn With {.MenuAllow = New JS_MenuAllow("ST")}
+            Dim _dt As DataTable = ReturnOf(_Form, "STA")
+            Assert.Equal(48000D, CDec(_dt.Rows(0)("AmtCost")))
+            _dt.Rows(0)("InvQty") = 1D
+            Run(_Form, "QtyCalc", "InvQty", 0)
+            Assert.Equal(24000D, CDec(_dt.Rows(0)("AmtCost")))
+            Assert.Equal(24000D, CDec(_dt.Rows(0)("VolCost")))
+        End Using
+    End Sub
+    ''' <summary>
     ''' A line taken off the return with its grid's menu (Xóa dòng đang chọn), while a cell of it is being edited, is not
     ''' among the lines the return stages for its save (SaveDetail): STB1 is returned alone.
     ''' </summary>

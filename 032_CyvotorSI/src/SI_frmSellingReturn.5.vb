@@ -210,9 +210,10 @@ Partial Public Class SI_frmSellingReturn
             End Select
         End With
         ' A quantity change reprices from the inventory unit price, which also runs the discount,
-        ' VAT and commission steps.
+        ' VAT and commission steps, and recosts from the unit cost: one of two delivered units
+        ' returned comes back at the cost of one.
         AmtCalc("InvUnit", _iRow)
-        CostCalc("UnitCost", _iRow)
+        CostCalc("InvCost", _iRow)
     End Sub
     Private Sub UnitCalc(ByVal _ColName As String, ByVal _iRow As Integer)
         With dgvDetail
