@@ -806,7 +806,7 @@ SumNull:
     ''' row alone, and the line then came back on the next bind and was saved. The cell being edited is ended first, or
     ''' Mono leaves its editor on the removed row ('Object reference not set ...').
     ''' </summary>
-    Private Sub RowRemove(ByVal _Index As Integer)
+    Friend Sub RowRemove(ByVal _Index As Integer)
         If Me.DataSource Is Nothing Then Me.Rows.RemoveAt(_Index) : Exit Sub
         Me.EndEdit()
         Me.BindingContext(Me.DataSource, Me.DataMember).RemoveAt(_Index)

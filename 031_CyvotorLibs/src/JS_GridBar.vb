@@ -229,7 +229,7 @@ Public Class JS_GridBar
         End If
         Dim cea As New DataGridViewRowCancelEventArgs(Me.DataGrid.CurrentRow)
         If cea.Cancel Then Exit Sub
-        Me.DataGrid.Rows.RemoveAt(DataGrid.CurrentRow.Index)
+        Me.DataGrid.RowRemove(DataGrid.CurrentRow.Index)
         Me.DataGrid.EndEdit()
         RaiseEvent AftRemoveClick(btnRemove, e)
     End Sub
