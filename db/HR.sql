@@ -165,6 +165,7 @@ CREATE TABLE HR_tblEmployeeList (
     QuitedDate datetime NULL,
     QuitedNo nvarchar(50) NULL,
     QuitedText nvarchar(500) NULL,
+    QuitedAutomaticText nvarchar(128) NULL,
     CreatorID nvarchar(50) NULL,
     CreatedDate datetime NOT NULL DEFAULT GETDATE()
 )
@@ -593,7 +594,8 @@ GO
 CREATE PROCEDURE HR_spEmployeeList_QSave @EmpRowID nvarchar(50), @QuitID nvarchar(10), @QuitDate datetime, @QuitedDate datetime,
     @QuitedNo nvarchar(50), @QuitedText nvarchar(500), @CreatorID nvarchar(50) = NULL
 AS
-    UPDATE HR_tblEmployeeList SET QuitID = @QuitID, QuitDate = @QuitDate, QuitedDate = @QuitedDate, QuitedNo = @QuitedNo, QuitedText = @QuitedText
+    UPDATE HR_tblEmployeeList SET QuitID = @QuitID, QuitDate = @QuitDate, QuitedDate = @QuitedDate, QuitedNo = @QuitedNo, QuitedText = @QuitedText,
+        QuitedAutomaticText = LEFT(@QuitedNo, CHARINDEX('-', @QuitedNo))
     WHERE EmpRowID = @EmpRowID
 GO
 CREATE PROCEDURE HR_spEmployeePic_Save @EmpRowID nvarchar(50), @Picture varbinary(max)

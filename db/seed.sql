@@ -7228,10 +7228,12 @@ INSERT INTO AP_tblDictionary (ColumnID, ColumnNameVN, ColumnNameEG, iDataType) V
     ('LocationID', N'Mã vị trí', N'Location', 1)
 GO
 -- Where the employee screen finds a salary decision's state (JS_Entry "HRS": approved or locked ones are not deleted), and
--- where its "#" numbers a job decision (HREJ).
+-- where its "#" numbers a job (HREJ), salary (HRES) and quit (HREQ) decision.
 INSERT INTO AP_tblAutomaticSetup (RunID, MasterTable, PrimaryID, MRowID, AutomaticText, CodeID) VALUES
     ('HRS', 'HR_tblEmployeeSalary', 'DecisionNo', 'RowID', 'AutomaticText', 'HRS'),
-    ('HREJ', 'HR_tblEmployeeJob', 'DecisionNo', 'RowID', 'AutomaticText', 'HREJ')
+    ('HREJ', 'HR_tblEmployeeJob', 'DecisionNo', 'RowID', 'AutomaticText', 'HREJ'),
+    ('HRES', 'HR_tblEmployeeSalary', 'DecisionNo', 'RowID', 'AutomaticText', 'HRES'),
+    ('HREQ', 'HR_tblEmployeeList', 'QuitedNo', 'EmpRowID', 'QuitedAutomaticText', 'HREQ')
 GO
 -- The print layout of the HR and payroll reports and prints (ReportID as each screen names it): one plain layout listing the
 -- rows of its data sources (CYVOTOR, and DT1-DT3 where the screen gives more queries), kept in the row itself (IsSource)

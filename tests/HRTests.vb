@@ -165,6 +165,36 @@ Public Class HREmployeeTests
     End Sub
 
     <Fact>
+    Public Sub SalaryAndQuitDecisions_TakeTheNumberAfterTheLastSavedOne()
+        Dim _Allow As New JS_MenuAllow("HRE")
+        Assert.True(_Allow.Allow())
+        Dim _Nos As New List(Of String)
+        For Each _Row As String In {"N1", "N2"}
+            Using _Form As New HR_frmEmployeeSalary With {.MenuID = "HRES", .MenuAllow = _Allow, .RowID = _Row, .EmpRowID = "E1", .Status = 2}
+                _Form.Show()
+                Application.DoEvents()
+                CType(Ctl(_Form, "cldDecisionDate"), JS_Date).Value = New Date(2026, 11, 5)
+                Press(_Form, "btnID_Click")
+                _Nos.Add(Ctl(_Form, "txtDecisionNo").Text)
+                CType(Ctl(_Form, "cmbSalaryID"), JS_ComboEx).Text = "L01"
+                CType(Ctl(_Form, "cmbOrglID"), JS_ComboEx).Text = "VND"
+                Press(_Form, "JS_ActionBar1_SaveClick")
+            End Using
+        Next
+        Using _Form As HR_frmEmployeeList = Employees()
+            For Each _ID As String In {"QV01", "QV02"}
+                AddEmployee(_Form, _ID, "Lê Văn " & _ID, "D01")
+                Press(_Form, "btnQEdit_Click")
+                CType(Ctl(_Form, "cldQuitedDate"), JS_Date).Value = New Date(2026, 11, 5)
+                Press(_Form, "btnQuitID_Click")
+                _Nos.Add(Ctl(_Form, "txtQuitedNo").Text)
+                Press(_Form, "btnQSave_Click")
+            Next
+        End Using
+        Assert.Equal("HRES2611-001 HRES2611-002 HREQ2611-001 HREQ2611-002", String.Join(" ", _Nos))
+    End Sub
+
+    <Fact>
     Public Sub Reports_TakeTheSessionsEmployeesWithTheApprovedDecisionInForce()
         Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblDepartmentList (DepartmentID, DepartmentName, BranchID) VALUES ('D09', N'Kho', 'CN01'); " &
             "INSERT INTO HR_tblEmployeeList (EmpRowID, JobRowID, EmployeeID, EmployeeName, EnterDate) VALUES " &
