@@ -1402,6 +1402,19 @@ BEGIN
     DELETE FROM IV_tblStockTakingDetailTmp WHERE SessionID = @SessionID
 END
 GO
+-- The print of the count @MRowID (IST), line by line.
+CREATE PROCEDURE IV_spStockTaking_Prt @MRowID nvarchar(50), @OutputName nvarchar(100)
+AS
+BEGIN
+    SELECT V.DocumentID, V.DocumentDate, V.BranchID, V.StoreID, V.MemoVN, D.iRow, D.ItemID, I.ItemName, I.InvUMID, D.InvQtyBal, D.InvQty,
+        D.InvQty - D.InvQtyBal AS InvQtyDiff, D.Remarks
+    INTO #rpt
+    FROM IV_tblStockTaking V INNER JOIN IV_tblStockTakingDetail D ON D.MRowID = V.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
+    WHERE V.MRowID = @MRowID
+    ORDER BY D.iRow
+    EXEC CZ_spReportOut @OutputName, '_IV_tmpStockTakingDoc'
+END
+GO
 CREATE PROCEDURE IV_spStockTaking_Del @MRowID nvarchar(50)
 AS
 BEGIN

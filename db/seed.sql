@@ -8097,7 +8097,7 @@ GO
 -- The print layouts that the 007 print screens name (ReportID), each on the plain layout of the ledger reports, listing the
 -- rows of its data sources (CYVOTOR, DT1-DT3 where the screen gives more queries), in the folder of its module:
 -- CZ: the retail bill (RI.1), the sales invoice (SV.1, and Inv.1 for its VAT invoice), the asset purchase's second option (FN.2);
--- IV: the stock vouchers (IC, IE, II, IT, TE, TI, IS, IR, IME, IMI, with the menu as ReportID), the item card (Card: purchases,
+-- IV: the stock vouchers (IC, IE, II, IT, TE, TI, IS, IR, IME, IMI, and the count IST, with the menu as ReportID), the item card (Card: purchases,
 --     new assets, finished goods and stock receipts) and the export that is also the internal transport invoice (InvIT: TE, OE);
 -- SI: the quotation SQ.1, the orders SO.1 and SOPACZ, the sale SI.1, the glass sale's delivery note SIPA.CZ and its issue
 --     slip SI.2, the return's ST.1 and ST.2;
@@ -8106,7 +8106,7 @@ INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, Repor
 SELECT V.FolderName + '.' + V.ReportID, V.ReportID, V.ReportName, V.FolderName, V.FolderName + '_List.frx', 1, F.FileSource, 0
 FROM (SELECT 'CZ' AS FolderName, 'RI.1' AS ReportID, N'Hóa đơn bán lẻ' AS ReportName UNION ALL SELECT 'CZ', 'SV.1', N'Hóa đơn bán hàng'
     UNION ALL SELECT 'CZ', 'Inv.1', N'Hóa đơn GTGT' UNION ALL SELECT 'CZ', 'FN.2', N'Phiếu mua TSCĐ'
-    UNION ALL SELECT 'IV', MenuID, MenuNameVN FROM AP_tblMenuList WHERE MenuID IN ('IC', 'IE', 'II', 'IT', 'TE', 'TI', 'IS', 'IR', 'IME', 'IMI')
+    UNION ALL SELECT 'IV', MenuID, MenuNameVN FROM AP_tblMenuList WHERE MenuID IN ('IC', 'IE', 'II', 'IT', 'TE', 'TI', 'IS', 'IR', 'IME', 'IMI', 'IST')
     UNION ALL SELECT 'IV', 'Card', N'Thẻ vật tư' UNION ALL SELECT 'IV', 'InvIT', N'Phiếu xuất kho kiêm vận chuyển nội bộ'
     UNION ALL SELECT 'SI', 'SQ.1', N'Phiếu báo giá' UNION ALL SELECT 'SI', 'SO.1', N'Đơn hàng - SO'
     UNION ALL SELECT 'SI', 'SOPACZ', N'Đơn hàng bán' UNION ALL SELECT 'SI', 'SI.1', N'Phiếu bán hàng' UNION ALL SELECT 'SI', 'SIPA.CZ', N'Phiếu giao hàng'

@@ -184,4 +184,50 @@ Public Class IVTests
         _Bill.Save()
         Assert.Equal(0, Data.JS_fReturnDataTable("AP_spItemDetailBal_BalCheck", {"@SessionID", "@BranchID", "@MRowID", "@iData"}, {_Bill.SessionID, "CN01", "", 1}, True).Rows.Count)
     End Sub
+
+    ''' <summary>
+    ''' A stock count (IST) saved on its screen with two lines is found by its number on the screen opened again, shows its
+    ''' lines and prints them.
+    ''' </summary>
+    <Fact>
+    Public Sub StockTaking_IsFoundOnTheReopenedScreenWithItsLinesAndPrintsThem()
+        Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, StoreID, InvAcctID) VALUES " &
+                                 "('T25K', N'Hàng K', 'CAI', 'CAI', 'K26', '156'), ('T25L', N'Hàng L', 'CAI', 'CAI', 'K26', '156'); " &
+                                 "INSERT INTO CF_tblStoreList (StoreID, StoreName, BranchID) VALUES ('K26', N'Kho K', 'CN01')")
+        Common.JS_IsDesignMode = False
+        Try
+            StockTakingSavedAndFound()
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+        Assert.Equal({"T25K 5", "T25L 3"}, Data.JS_fReturnDataTable("SELECT ItemID, InvQty FROM [z" & Common.JS_OutputName & "_IV_tmpStockTakingDoc] ORDER BY iRow", False) _
+                     .AsEnumerable().Select(Function(r) r(0) & " " & CDec(r(1)).ToString("0")).ToArray())
+    End Sub
+
+    Private Shared Sub StockTakingSavedAndFound()
+        Using _Form As IV_frmStockTaking = FATests.Open(Of IV_frmStockTaking)("IST")
+            FATests.Press(_Form, "JS_ActionBar1_AddClick")
+            CType(Member(_Form, "txtDocumentID"), Control).Text = "KK25"
+            CType(Member(_Form, "cmbStoreID"), Control).Text = "K26"
+            Dim _dgv As JS_GridX = Member(_Form, "dgvDetail")
+            FATests.Press(_Form, "dgvDetail_Enter")
+            For Each _Line As Object() In {New Object() {"T25K", 5D}, New Object() {"T25L", 3D}}
+                Dim _Row As Integer = _dgv.RowCount - 1
+                _dgv.Item("ItemID", _Row).Value = _Line(0) : _dgv.Item("InvQty", _Row).Value = _Line(1)
+                Run(_Form, "dgvDetail_CellValidated", _dgv, New DataGridViewCellEventArgs(_dgv.Columns("ItemID").Index, _Row))
+            Next
+            Assert.Equal(3, _dgv.RowCount)
+            FATests.Press(_Form, "JS_ActionBar1_SaveClick")
+            Assert.Equal(CByte(1), _Form.Status)
+        End Using
+        Using _Form As IV_frmStockTaking = FATests.Open(Of IV_frmStockTaking)("IST")
+            Dim _List As JS_GridX = Member(_Form, "dgvList")
+            _List.Find(New JS_SearchBarValue("DocumentID", "KK25"))
+            Assert.Equal(1, _List.RowCount)
+            CType(Member(_Form, "SuperTabControl1"), DevComponents.DotNetBar.SuperTabControl).SelectedTabIndex = 1
+            Application.DoEvents()
+            Assert.Equal(2, CType(Member(_Form, "dgvDetail"), JS_GridX).RowCount)
+            FATests.Print(_Form)
+        End Using
+    End Sub
 End Class

@@ -149,7 +149,7 @@ Public Class IV_frmStockTaking
     Private Sub JS_ActionBar1_StatusChanged(ByVal Sender As Object, ByVal e As EventArgs) Handles JS_ActionBar1.StatusChanged
         If Status > 1 Then SuperTabControl1.SelectedTabIndex = 1
         dgvList.Enabled = CloseButton
-        dgvDetail.AllowUserToAddRows = Status > 1
+        dgvDetail.AllowUserToAddRows = False
         btnBal.Enabled = Status > 1
         txtDocumentID.Enabled = Status = 2
     End Sub
@@ -231,20 +231,17 @@ Public Class IV_frmStockTaking
         JS_sAuditLog(MenuID, IIf(_Status = 2, "Add", "Edit"), txtDocumentID.Text, 0)
     End Sub
 
+    ''' <summary>
+    ''' The count prints its lines on the layout of its menu (IST).
+    ''' </summary>
     Private Sub JS_ActionBar1_PrintClick(ByVal Sender As Object, ByVal e As EventArgs) Handles JS_ActionBar1.PrintClick
-        Dim _DL As New ALL.AP_DocumentList
-        _DL.SessionID = RowID
-        _DL.RowAdd(lblMRowID.Text)
-        _DL.Save()
-        Dim _Run As New JS_MenuRun
-        With _Run
-            .MenuID = TransID
-            .SessionID = _DL.SessionID
-            .EntryID = lblMRowID.Text
-            .CanPrt = CanPrt
+        Dim _FR As New JS_MenuRun
+        With _FR
+            .ModuleID = "IV" : .ReportID = TransID : .MenuID = TransID
+            .EntryID = lblMRowID.Text : .CanPrt = CanPrt
+            .SQL = "SELECT * FROM [z" & JS_OutputName & "_IV_tmpStockTakingDoc]"
         End With
-        CZ.MenuCZ.JS_PrintCZ(_Run)
-        _DL.Del()
+        If Data.JS_fExecuteNonQuery("IV_spStockTaking_Prt", {"@MRowID", "@OutputName"}, {lblMRowID.Text, JS_OutputName}, True) Then FR.MenuFR.JS_MenuFR(_FR)
     End Sub
 #End Region
 
@@ -257,6 +254,19 @@ Public Class IV_frmStockTaking
         If JS_fErrorPro(cmbBranchID, Status, "") Or JS_fErrorPro(cmbStoreID, Status, "") Then Exit Sub
         _dtD = JS_fReturnDataTable("IV_spStockTakingDetail_Bal", {"@BranchID", "@StoreID", "@DateBal"}, {cmbBranchID.Text, cmbStoreID.Text, cldDocumentDate.Value}, True)
         dgvDetail.DataSource = _dtD
+    End Sub
+
+    ''' <summary>
+    ''' Rows are added as on the other document screens: the first when the empty grid is entered, the next once the last
+    ''' row has its item.
+    ''' </summary>
+    Private Sub dgvDetail_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles dgvDetail.Enter, dgvDetail.Click
+        If Status > 1 AndAlso dgvDetail.RowCount = 0 Then JS_sDataAddRow(_dtD)
+    End Sub
+
+    Private Sub dgvDetail_CellValidated(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvDetail.CellValidated
+        If Status <= 1 OrElse e.RowIndex < dgvDetail.RowCount - 1 Then Exit Sub
+        If Not JS_fIsNull(dgvDetail.Item("ItemID", e.RowIndex).Value, "").Equals("") Then JS_sDataAddRow(_dtD)
     End Sub
 
     Private Sub dgvDetail_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvDetail.CellValueChanged
