@@ -1068,11 +1068,11 @@ BEGIN
 END
 GO
 
--- Depreciation (FZA): for each period of @PeriodID1..@PeriodID2 in turn, the cards still held ('09' and over are not),
--- in use by the period's end and not yet written down take their straight-line share of what is left, (FAAmt - DepAmt)
--- / (FALife - DepLife), rounded, the last period taking the rest; a period calculated again first takes its own rows
--- back off the cards. Each row keeps the card's figures at the time; the journal, one entry a period and branch, puts
--- the expense account against the depreciation account.
+-- Depreciation (FZA): for each period of @PeriodID1..@PeriodID2 in turn, the cards still held ('09' and over are not)
+-- or liquidated (FQ) in that period or later, in use by the period's end and not yet written down take their
+-- straight-line share of what is left, (FAAmt - DepAmt) / (FALife - DepLife), rounded, the last period taking the rest;
+-- a period calculated again first takes its own rows back off the cards. Each row keeps the card's figures at the time;
+-- the journal, one entry a period and branch, puts the expense account against the depreciation account.
 CREATE TABLE FA_tblDepreciation (
     RowID nvarchar(50) NOT NULL PRIMARY KEY,
     CardID nvarchar(50) NOT NULL,
@@ -1106,7 +1106,8 @@ BEGIN
         SELECT CONVERT(nvarchar(50), NEWID()), CardID, @PeriodID, BranchID, DepartmentID, FAAcctID, DepAcctID, ExpAcctID, FAAmt, DepAmt,
             CASE WHEN FALife - DepLife = 1 THEN FAAmt - DepAmt ELSE ROUND((FAAmt - DepAmt) / (FALife - DepLife), 0) END, FALife, DepLife + 1, @CreatorID
         FROM FA_tblCardList
-        WHERE StatusID < '09' AND ISNULL(UsedDate, '1900-01-01') <= @Date2 AND FALife > DepLife AND FAAmt > DepAmt
+        WHERE (StatusID < '09' OR CardID IN (SELECT D.CardID FROM FA_tblLiquidationDetail D INNER JOIN FA_tblLiquidation L ON L.MRowID = D.MRowID
+            WHERE L.PeriodID >= @PeriodID)) AND ISNULL(UsedDate, '1900-01-01') <= @Date2 AND FALife > DepLife AND FAAmt > DepAmt
         UPDATE FA_tblCardList SET DepAmt = FA_tblCardList.DepAmt + D.DepAmt, DepLife = FA_tblCardList.DepLife + 1
         FROM FA_tblDepreciation D WHERE D.PeriodID = @PeriodID AND D.CardID = FA_tblCardList.CardID
         DELETE FROM GJ_tblJournalEntryDetail WHERE MRowID IN (SELECT MRowID FROM GJ_tblJournalEntry WHERE TransID = 'FZA' AND PeriodID = @PeriodID)

@@ -104,6 +104,58 @@ Public Class FATests
             Common.JS_OutputName & "_FA_tmpDepreciation] ORDER BY CardNo"))
     End Sub
 
+    ''' <summary>
+    ''' A liquidation (FQ) of one of two cards, picked by its '9.Chọn TSCĐ', is refused while its invoice has no number and
+    ''' saved once it has; the period's depreciation (FZA), run before it and again after it, keeps the liquidated card's share.
+    ''' </summary>
+    <Fact>
+    Public Sub Liquidation_OfAPickedCardKeepsItsShareWhenThePeriodIsDepreciatedAgain()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblAccountList (AccountID, AccountName, IsDebt, IsVAT) VALUES ('131', N'Phải thu', 1, 0), " &
+            "('3331', N'Thuế GTGT', 0, 1), ('811', N'Chi phí khác', 0, 0), ('711', N'Thu nhập khác', 0, 0); INSERT INTO CF_tblForgList (ForgID, " &
+            "ForgName, ToDayRate, IsMultiply) VALUES ('VND', N'Đồng', 1, 1); INSERT INTO CF_tblVATList (VATID, VATName, VATPer, IsOutput) VALUES " &
+            "('R10', N'10%', 10, 1); INSERT INTO CF_tblObjectList (ObjectID, ObjectName, IsCustomer, DebtRecAcctID) VALUES ('KH', N'Khách', 1, '131'); " &
+            "INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, OrglID, AcctID1, AcctID2) VALUES ('TL', N'Thanh lý', 'FQ', 'VND', '811', '711'); " &
+            "INSERT INTO FA_tblAssetList (AssetID, AssetName, VATID, FAAcctID, DepAcctID, ExpAcctID, FALife) VALUES ('MAY', N'Máy', 'R10', '2112', '2141', " &
+            "'6424', 12); INSERT INTO FA_tblCardList (CardID, CardNo, AssetID, BranchID, StatusID, FAAcctID, DepAcctID, ExpAcctID, FAAmt, FALife, UsedDate) " &
+            "VALUES ('L1', 'TL1', 'MAY', 'CN01', '01', '2112', '2141', '6424', 1200, 12, '2026-10-01'), ('L2', 'TL2', 'MAY', 'CN01', '01', '2112', " &
+            "'2141', '6424', 2400, 12, '2026-10-01')"))
+        ' As a list screen's save does, the lists the screens keep in memory are read again.
+        DataLoad.WelvotroCache("")
+        Dim _Depreciate = Sub() Assert.True(Data.JS_fExecuteNonQuery("FA_spDepreciation_Calc", {"@PeriodID1", "@PeriodID2", "@CreatorID"},
+                                                                      {"2026/10", "2026/10", "ADMIN"}, True))
+        _Depreciate()
+        Using _Form As FA_frmLiquidation = Open(Of FA_frmLiquidation)("FQ")
+            Press(_Form, "JS_ActionBar1_AddClick")
+            CType(Ctl(_Form, "cldDocumentDate"), JS_Date).Value = #10/20/2026#
+            For Each _Combo As String In {"cmbObjectID", "cmbInvObjectID"}
+                Ctl(_Form, _Combo).Text = "KH"
+            Next
+            Ctl(_Form, "cmbDebtAcctID").Text = "131" : Ctl(_Form, "cmbVATAcctID").Text = "3331" : Ctl(_Form, "txtMemoVN").Text = "Thanh lý TL1"
+            Press(_Form, "btnID_Click")
+            Using _Pick As New FA_frmLiquidationFAB With {.BranchID = "CN01", .MenuAllow = _Form.MenuAllow}
+                _Pick.Show()
+                Application.DoEvents()
+                CType(GetType(FA_frmLiquidationFAB).GetField("_dt", Flags).GetValue(_Pick), DataTable).Select("CardNo = 'TL1'")(0)("Selected") = True
+                Press(_Pick, "JS_ActionBar1_AddClick")
+                GetType(FA_frmLiquidation).GetMethod("LoadFAB", Flags).Invoke(_Form, {_Pick.RowID})
+            End Using
+            Dim _Line As DataRow = CType(GetType(FA_frmLiquidation).GetField("_dtD", Flags).GetValue(_Form), DataTable).Rows(0)
+            _Line("InvUnit") = 500D : _Line("OrglAmtBefVAT") = 500D : _Line("BaseAmtBefVAT") = 500D
+            Press(_Form, "JS_ActionBar1_SaveClick")
+            Assert.Equal(CByte(2), _Form.Status)
+            Ctl(_Form, "txtInvSeri").Text = "AA/26E" : CType(Ctl(_Form, "nudInvValue"), JS_NumericUpDown).Value = 1 : Ctl(_Form, "txtTaxCode").Text = "0101"
+            Press(_Form, "JS_ActionBar1_SaveClick")
+            Assert.Equal(CByte(1), _Form.Status)
+        End Using
+        Assert.Equal({"TL1 09 100", "TL2 01 200"}, Rows("SELECT CardNo, StatusID, DepAmt FROM FA_tblCardList WHERE CardID LIKE 'L_' ORDER BY CardNo"))
+        _Depreciate()
+        Assert.Equal({"TL1 09 100", "TL2 01 200"}, Rows("SELECT CardNo, StatusID, DepAmt FROM FA_tblCardList WHERE CardID LIKE 'L_' ORDER BY CardNo"))
+        Assert.Equal({"1200 100 500"}, Rows("SELECT FAAmt, DepAmt, BaseAmtBefVAT FROM FA_tblLiquidationDetail WHERE CardID = 'L1'"))
+        ' The cards and their period leave the other tests' depreciation.
+        Assert.True(Data.JS_fExecuteNonQuery("DELETE FROM FA_tblCardList WHERE CardID LIKE 'L_'"))
+        _Depreciate()
+    End Sub
+
     <Fact>
     Public Sub Posting_PutsEachTaxOnItsAccountAndReversesAReturn()
         ' A purchase with import tax and a return, as their screens save them, posted as the ledger's re-post runs them.
