@@ -8,7 +8,8 @@ Imports Xunit
 ''' without opening them: issued and received lines of a combine voucher pair up, costs follow the
 ''' edited column, and a transfer cannot leave and enter the same place; then the stock reports and the stock check of the
 ''' vouchers saved: the month's trial, the item ledger with a day's receipts before its issues, an issue refused beyond the
-''' store's stock while a retail bill's line of any colour passes.
+''' store's stock while a retail bill's line of any colour passes; and, on their screens, a stock count found again and printed,
+''' and the confirmations of a saved receipt and issue.
 ''' </summary>
 Public Class IVTests
     Implements IClassFixture(Of SqlServerFixture)
@@ -194,12 +195,7 @@ Public Class IVTests
         Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, StoreID, InvAcctID) VALUES " &
                                  "('T25K', N'Hàng K', 'CAI', 'CAI', 'K26', '156'), ('T25L', N'Hàng L', 'CAI', 'CAI', 'K26', '156'); " &
                                  "INSERT INTO CF_tblStoreList (StoreID, StoreName, BranchID) VALUES ('K26', N'Kho K', 'CN01')")
-        Common.JS_IsDesignMode = False
-        Try
-            StockTakingSavedAndFound()
-        Finally
-            Common.JS_IsDesignMode = True
-        End Try
+        Running(AddressOf StockTakingSavedAndFound)
         Assert.Equal({"T25K 5", "T25L 3"}, Data.JS_fReturnDataTable("SELECT ItemID, InvQty FROM [z" & Common.JS_OutputName & "_IV_tmpStockTakingDoc] ORDER BY iRow", False) _
                      .AsEnumerable().Select(Function(r) r(0) & " " & CDec(r(1)).ToString("0")).ToArray())
     End Sub
@@ -229,5 +225,44 @@ Public Class IVTests
             Assert.Equal(2, CType(Member(_Form, "dgvDetail"), JS_GridX).RowCount)
             FATests.Print(_Form)
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' The confirmations that a saved receipt (IMI) and issue (IME) open from their Tiện ích read the voucher's lines and keep them.
+    ''' </summary>
+    <Fact>
+    Public Sub Confirmations_OfASavedReceiptAndIssueKeepTheirLines()
+        Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, StoreID, InvAcctID) VALUES ('T25M', N'Hàng M', 'CAI', 'CAI', 'K25', '156')")
+        Voucher("II", #5/2/2026#, "T25M", 10D, 100D)
+        Voucher("IE", #5/9/2026#, "T25M", 4D, 100D)
+        Running(Sub()
+                    For Each _Confirm As Form In New Form() {New IM_frmImportConfirm, New IM_frmExportConfirm}
+                        Dim _Menu As String = If(TypeOf _Confirm Is IM_frmImportConfirm, "IMI", "IME")
+                        Dim _MRowID As String = Data.JS_fReturnDataTable("SELECT MRowID FROM IV_tblIEInventory WHERE DocumentID = @D", {"@D"},
+                                                                         {If(_Menu = "IMI", "II", "IE") & "T25M"}, False).Rows(0)(0)
+                        Using _Form As JS_Form = _Confirm
+                            _Form.MenuAllow = New JS_MenuAllow(_Menu)
+                            _Form.MenuRun = New JS_MenuRun With {.IsThrilldown = True, .ModuleID = "IV", .MenuID = _Menu, .RowID = _MRowID, .EntryID = _MRowID}
+                            _Form.Show()
+                            For Each _Step As String In {"Me_Activated", "JS_ActionBar1_EditClick", "btnBC_Click", "JS_ActionBar1_SaveClick"}
+                                FATests.Press(_Form, _Step)
+                            Next
+                            Assert.Equal(CByte(1), _Form.Status)
+                        End Using
+                    Next
+                End Sub)
+        Assert.Equal({"IME T25M 4", "IMI T25M 10"}, Data.JS_fReturnDataTable("SELECT C.MenuID, D.ItemID, D.InvQty FROM IV_tblIEConfirm C INNER JOIN " &
+            "IV_tblIEConfirmDetail D ON D.MRowID = C.MRowID ORDER BY C.MenuID", False).AsEnumerable().Select(Function(r) r(0) & " " & r(1) & " " &
+            CDec(r(2)).ToString("0")).ToArray())
+    End Sub
+
+    ''' <summary>A job run as the program runs it, its action bars working (not in design mode).</summary>
+    Private Shared Sub Running(ByVal _Job As Action)
+        Common.JS_IsDesignMode = False
+        Try
+            _Job()
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
     End Sub
 End Class
