@@ -2010,11 +2010,15 @@ CREATE PROCEDURE PM_spProductionOrderF_MQ @SessionID nvarchar(50)
 AS
     EXEC PM_spProductionOrderF_SO @SessionID
 GO
--- The items ticked on the item list (AP_tblItemList under @SessionID) as product lines.
+-- The items ticked on the item list (AP_tblItemList under @SessionID) as product lines, with what a typed line starts with:
+-- no source order, today's dates, no price, amount or VAT, and no colour where the picker gives ZZZ (none).
 CREATE PROCEDURE PM_spProductionOrderF_CFI @SessionID nvarchar(50)
 AS
-    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, L.ItemID AS FItemID, L.ColorID AS FColorID, L.ItemSize AS FItemSize, L.StoreID, CONVERT(decimal(28, 6), 1) AS Factor,
-        L.InvQty, L.VolQty, CONVERT(bit, 0) AS IsScrap, CONVERT(bit, 0) AS IsWrap, 0 AS TransType, 1 AS iGroup1, L.RowID AS iRow, 0 AS iLock,
+    SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, '' AS SOMRowID, '' AS SODRowID, '' AS PPMRowID, '' AS PPPRowID, '' AS MQMRowID, '' AS MQDRowID,
+        L.ItemID AS FItemID, CASE WHEN L.ColorID = 'ZZZ' THEN '' ELSE L.ColorID END AS FColorID, L.ItemSize AS FItemSize, L.StoreID,
+        CONVERT(datetime, CONVERT(date, GETDATE())) AS Date1, CONVERT(datetime, CONVERT(date, GETDATE())) AS Date2, CONVERT(decimal(28, 6), 1) AS Factor,
+        CONVERT(decimal(28, 4), 0) AS ScrapPer, L.InvQty, L.VolQty, CONVERT(decimal(28, 4), 0) AS InvUnit, CONVERT(decimal(28, 4), 0) AS VolUnit, '' AS VATID,
+        CONVERT(decimal(28, 4), 0) AS BaseAmtBefVAT, CONVERT(decimal(28, 4), 0) AS BaseAmtVAT, CONVERT(decimal(28, 4), 0) AS BaseAmtAftVAT, '' AS Remarks, CONVERT(bit, 0) AS IsScrap, CONVERT(bit, 0) AS IsWrap, 0 AS TransType, 1 AS iGroup1, L.RowID AS iRow, 0 AS iLock,
         I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     FROM AP_tblItemList L LEFT JOIN CF_tblItemList I ON I.ItemID = L.ItemID WHERE (L.SessionID = @SessionID) ORDER BY L.RowID
 GO

@@ -1,10 +1,13 @@
+Imports System.Windows.Forms
+Imports Cyvotor.ALL
 Imports Cyvotor.Libs
 Imports Cyvotor.OM
 Imports Xunit
 
 ''' <summary>
 ''' 024_CyvotorOM against the SQL Server stand-in: the processing price a line takes (OMPrice) from the price
-''' lists saved, and the materials a processor holds after an issue and a receipt that used some of them.
+''' lists saved, and the materials a processor holds after an issue and a receipt that used some of them; through
+''' their screens, an order of products taken by quick entry saved, and a return of its received goods.
 ''' </summary>
 Public Class OMTests
     Implements IClassFixture(Of SqlServerFixture)
@@ -119,6 +122,87 @@ Public Class OMTests
         _Pick.GetType().GetMethod("LoadDetail", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(_Pick, New Object() {"PM-R1"})
         Dim _Lines As BindingSource = _Pick.GetType().GetField("bds2", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(_Pick)
         Assert.Equal("PMM-R2", CType(_Lines.Cast(Of DataRowView).Single()("RowID"), String))
+    End Sub
+
+    ''' <summary>Runs a screen's step with the error boxes it shows closed, and gives their texts.</summary>
+    Private Shared Function Boxes(ByVal _Step As Action) As String
+        Dim _Texts As New List(Of String)
+        Dim _Timer As New Timer With {.Interval = 300}
+        AddHandler _Timer.Tick, Sub()
+                                    For Each _Box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) TypeOf f Is JS_frmErrShow OrElse TypeOf f Is JS_frmErrorList).ToList()
+                                        _Texts.Add(If(TypeOf _Box Is JS_frmErrShow, CType(_Box, JS_frmErrShow).Msg, _Box.Name)) : _Box.Close()
+                                    Next
+                                End Sub
+        _Timer.Start()
+        Try
+            _Step()
+        Finally
+            _Timer.Stop()
+        End Try
+        Return String.Join(" | ", _Texts)
+    End Function
+
+    Private Shared Function Grid(ByVal _Form As Form, ByVal _Name As String) As DataGridView
+        Return CType(_Form.Controls.Find(_Name, True)(0), DataGridView)
+    End Function
+
+    ''' <summary>A cell typed as the user types it: made current, given its value, and its change handed to the screen as the grid hands a typed one.</summary>
+    Private Shared Sub Type(ByVal _Grid As DataGridView, ByVal _Row As Integer, ByVal _Col As String, ByVal _Value As Object)
+        _Grid.CurrentCell = _Grid.Item(_Col, _Row) : _Grid.EndEdit()
+        _Grid.Item(_Col, _Row).Value = _Value
+        _Grid.FindForm().GetType().GetMethod(_Grid.Name & "_CellValueChanged", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+            Invoke(_Grid.FindForm(), {_Grid, New DataGridViewCellEventArgs(_Grid.Columns(_Col).Index, _Row)})
+    End Sub
+
+    ''' <summary>A new document on its screen with its header boxes filled, the objects and items read again as their screens' Lưu has them read.</summary>
+    Private Shared Function NewDoc(Of T As {JS_Form, New})(ByVal _MenuID As String, ByVal ParamArray _Boxes As String()) As T
+        DataLoad.WelvotroCache("")
+        Common.JS_UserID = "ADMIN" : Common.JS_BranchID = "CN01" : Common.JS_IsAdmin = True : Common.JS_IsDesignMode = False
+        Dim _Form As T = FATests.Open(Of T)(_MenuID)
+        FATests.Press(_Form, "JS_ActionBar1_AddClick")
+        For i As Integer = 0 To _Boxes.Length - 1 Step 2
+            _Form.Controls.Find(_Boxes(i), True)(0).Text = _Boxes(i + 1)
+        Next
+        Return _Form
+    End Function
+
+    <Fact>
+    Public Sub Order_OfItemsTakenByQuickEntry_IsDatedAndPricedAsATypedOneAndSaved()
+        Assert.True(Data.JS_fExecuteNonQuery("UPDATE OM_tblSetup SET IsOMNonePP = 1; INSERT INTO CF_tblUMList (UMID, UMName) VALUES ('C', 'C'), ('K', 'K'); " &
+            "INSERT INTO CF_tblObjectList (ObjectID, ObjectName, IsVendor) VALUES ('GC-Q', 'GC-Q', 1); " &
+            "INSERT INTO CF_tblStoreList (StoreID, StoreName) VALUES ('K-Q', 'K-Q'); INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID) VALUES ('OM-Q', 'OM-Q', 'OM'); " &
+            "INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, IsFGood) VALUES ('TP-Q1', 'TP-Q1', 'C', 'C', 1), ('TP-Q2', 'TP-Q2', 'C', 'C', 1), ('NVL-Q', 'NVL-Q', 'K', 'K', 0); " &
+            "INSERT INTO PM_tblProductionNorm (MRowID, FItemID, iApp) VALUES ('PN-Q1', 'TP-Q1', 2), ('PN-Q2', 'TP-Q2', 2); " &
+            "INSERT INTO PM_tblProductionNormMaterial (RowID, MRowID, MItemID, InvQty) VALUES ('PNM-Q1', 'PN-Q1', 'NVL-Q', 2), ('PNM-Q2', 'PN-Q2', 'NVL-Q', 1)"))
+        Try
+            Using _Form As OM_frmProcessingOrder = NewDoc(Of OM_frmProcessingOrder)("OM", "cmbProfileID", "OM-Q", "cmbObjectID", "GC-Q", "txtMemoVN", "LGC-Q")
+                ' Tiện ích > Nhập nhanh mặt hàng: the item picker stages the two products as its Chọn does (colour ZZZ, none).
+                Dim _Pick As New AP_ItemList With {.SessionID = Funs.JS_NewID(), .BranchID = "CN01", .iData = 1, .ColorID = "ZZZ"}
+                For Each _Item As String In {"TP-Q1", "TP-Q2"}
+                    _Pick.ItemID = _Item : _Pick.RowAdd()
+                Next
+                Assert.True(_Pick.Save())
+                _Form.GetType().GetMethod("CFILoad", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(_Form, {_Pick.SessionID})
+                ' Each line starts dated today, as a typed line does; its store, quantity and price are typed and give its amount.
+                Dim _F As DataGridView = Grid(_Form, "dgvF")
+                For Each _Line As Object() In {New Object() {0, 10D, 5000D}, New Object() {1, 20D, 3000D}}
+                    Assert.Equal(Today, CDate(_F.Item("Date1", _Line(0)).Value))
+                    Type(_F, _Line(0), "StoreID", "K-Q") : Type(_F, _Line(0), "InvQty", _Line(1)) : Type(_F, _Line(0), "InvUnit", _Line(2))
+                Next
+                Assert.Equal("", Boxes(Sub()
+                                           FATests.Press(_Form, "btnCalcM_Click")
+                                           FATests.Press(_Form, "JS_ActionBar1_SaveClick")
+                                       End Sub))
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+        Dim _Saved As String() = Data.JS_fReturnDataTable("SELECT F.FItemID, F.FColorID, F.Date1, F.BaseAmtBefVAT FROM PM_tblProductionOrder G " &
+            "INNER JOIN PM_tblProductionOrderF F ON F.MRowID = G.MRowID WHERE G.ObjectID = 'GC-Q' ORDER BY F.iRow", False).AsEnumerable().
+            Select(Function(r) CStr(r("FItemID") & "/" & r("FColorID") & "/" & (CDate(r("Date1")) = Today) & "/" & CDec(r("BaseAmtBefVAT")).ToString("0"))).ToArray()
+        Assert.Equal({"TP-Q1//True/50000", "TP-Q2//True/60000"}, _Saved)
+        ' Their materials from the norms: 2 x 10 and 1 x 20.
+        Assert.Equal(40D, CDec(Data.JS_fReturn1Value("SELECT SUM(M.InvQty) FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderM M ON M.MRowID = G.MRowID WHERE G.ObjectID = 'GC-Q'", False)))
     End Sub
 
 End Class
