@@ -205,4 +205,55 @@ Public Class OMTests
         Assert.Equal(40D, CDec(Data.JS_fReturn1Value("SELECT SUM(M.InvQty) FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderM M ON M.MRowID = G.MRowID WHERE G.ObjectID = 'GC-Q'", False)))
     End Sub
 
+    <Fact>
+    Public Sub Return_OfAnOrdersReceivedGoods_ShowsItsMaterialsWhereOneLacksAStoreAndIsSaved()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblObjectList (ObjectID, ObjectName, IsVendor) VALUES ('GC-T', 'GC-T', 1); " &
+            "INSERT INTO CF_tblStoreList (StoreID, StoreName, iStore) VALUES ('K-T', 'K-T', 0), ('KGC-T', 'KGC-T', 2); " &
+            "INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID) VALUES ('OT-T', 'OT-T', 'OT'); " &
+            "INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, IsFGood) VALUES ('TP-T', 'TP-T', 'C', 'C', 1), ('NVL-T', 'NVL-T', 'K', 'K', 0); " &
+            "INSERT INTO CF_tblAccountList (AccountID, AccountName, IsDebt, IsInv, IsVAT) VALUES ('331T', '331T', 1, 0, 0), ('1331T', '1331T', 0, 0, 1), " &
+            "('155T', '155T', 0, 1, 0), ('152T', '152T', 0, 1, 0), ('154T', '154T', 0, 0, 0), ('627T', '627T', 0, 0, 0), ('621T', '621T', 0, 0, 0); " &
+            "INSERT INTO PM_tblProductionOrder (MRowID, DocumentID, TransID, ObjectID) VALUES ('PM-T', 'OM-T', 'OM', 'GC-T'); " &
+            "INSERT INTO PM_tblProductionOrderF (RowID, MRowID, FItemID, InvQty, VolQty) VALUES ('PMF-T', 'PM-T', 'TP-T', 10, 10); " &
+            "INSERT INTO PM_tblProductionOrderM (RowID, MRowID, PMFRowID, MItemID, InvQty, iRow) VALUES ('PMM-T', 'PM-T', 'PMF-T', 'NVL-T', 5, 1)"))
+        ' 6 of the 10 received (OF), using 3 of the material.
+        Dim _Sess As String = Funs.JS_NewID()
+        Assert.True(Data.JS_fExecuteNonQuery("PM_spProductionFinishedFTmp_Save", New String() {"@PMMRowID", "@PMFRowID", "@FItemID", "@InvQty", "@VolQty", "@SessionID"},
+                                             New Object() {"PM-T", "PMF-T", "TP-T", 6D, 6D, _Sess}, True))
+        Assert.True(Data.JS_fExecuteNonQuery("PM_spProductionFinishedMTmp_Save", New String() {"@PMMRowID", "@PMFRowID", "@MItemID", "@InvQty", "@VolQty", "@SessionID"},
+                                             New Object() {"PM-T", "PMF-T", "NVL-T", 3D, 3D, _Sess}, True))
+        Assert.True(Data.JS_fExecuteNonQuery("PM_spProductionFinished_Save", New String() {"@MRowID", "@DocumentID", "@DocumentDate", "@ObjectID", "@TransID", "@SessionID"},
+                                             New Object() {Funs.JS_NewID(), "OF-T", Today, "GC-T", "OF", _Sess}, True))
+        Try
+            Using _Form As OM_frmProcessingReturn = NewDoc(Of OM_frmProcessingReturn)("OT", "cmbProfileID", "OT-T", "cmbObjectID", "GC-T", "txtMemoVN", "Trả TP-T",
+                                                                                  "cmbDebtAcctID", "331T", "cmbVATAcctID", "1331T")
+                CType(_Form.Controls.Find("chkIsNoneVAT", True)(0), CheckBox).Checked = True
+                ' 9.Chọn LSX: 2 of the 6 received picked to go back, staged as the pick's Chọn stages them.
+                Dim _Pick As String = Funs.JS_NewID()
+                Assert.True(Data.JS_fExecuteNonQuery("PM_spProductionOrderFTmp_Save", New String() {"@SRowID", "@FItemID", "@InvQty", "@VolQty", "@SessionID"}, New Object() {"PMF-T", "TP-T", 2D, 2D, _Pick}, True))
+                _Form.GetType().GetMethod("LoadPM", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(_Form, {_Pick})
+                Dim _F As DataGridView = Grid(_Form, "dgvF")
+                Type(_F, 0, "StoreID", "K-T")
+                Type(_F, 0, "InvAcctID", "155T") : Type(_F, 0, "OffAcctID", "154T") : Type(_F, 0, "ExpAcctID", "627T")
+                Assert.Equal("", Boxes(Sub() FATests.Press(_Form, "btnCalcM_Click")))
+                Dim _M As DataGridView = Grid(_Form, "dgvM")
+                Type(_M, 0, "InvAcctID", "152T") : Type(_M, 0, "OffAcctID", "621T")
+                ' Its material without a store: Lưu shows the materials page (7.Nguyên liệu), where the store is marked.
+                Dim _Pages As Object = _Form.GetType().GetProperty("sptDetail", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(_Form)
+                _Pages.SelectedTabIndex = 0
+                Assert.Equal("", Boxes(Sub() FATests.Press(_Form, "JS_ActionBar1_SaveClick")))
+                Assert.Equal(1, CInt(_Pages.SelectedTabIndex))
+                Assert.NotEqual("", _M.Item("StoreID", 0).ErrorText)
+                Type(_M, 0, "StoreID", "KGC-T")
+                Assert.Equal("", Boxes(Sub() FATests.Press(_Form, "JS_ActionBar1_SaveClick")))
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+        Dim _OT As DataRow = Data.JS_fReturnDataTable("SELECT H.IsOT, H.IsNoneVAT, F.InvQty, M.InvQty AS MQty FROM PM_tblProductionFinished H INNER JOIN PM_tblProductionFinishedF F ON F.MRowID = H.MRowID " &
+            "INNER JOIN PM_tblProductionFinishedM M ON M.MRowID = H.MRowID WHERE H.TransID = 'OT' AND H.ObjectID = 'GC-T'", False).Rows(0)
+        ' Returned 2 of TP-T and the 1 NVL-T of theirs (5 for 10).
+        Assert.Equal("True True 2 1", CBool(_OT("IsOT")) & " " & CBool(_OT("IsNoneVAT")) & " " & CDec(_OT("InvQty")).ToString("0") & " " & CDec(_OT("MQty")).ToString("0"))
+    End Sub
+
 End Class

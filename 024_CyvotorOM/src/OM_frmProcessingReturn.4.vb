@@ -208,7 +208,7 @@ Partial Public Class OM_frmProcessingReturn : Inherits Libs.JS_Form
                 End If
             Next
         End With
-        If Not b Then sptDetail.SelectedTabIndex = 2
+        If Not b Then sptDetail.SelectedTabIndex = 1
         Return b
     End Function
 
