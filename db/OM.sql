@@ -194,7 +194,7 @@ AS
     HAVING SUM(T.InvQty) > ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedM R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID
             WHERE R.PMMRowID = T.PMMRowID AND R.MItemID = T.MItemID AND H.IsOT = 0), 0)
 GO
--- Processing orders (OY11, OY13) dated up to @Date2: each product ordered, received before @Date1, from @Date1 to @Date2, to @Date2, and what is left, into [z<OutputName>_OM_tmpProcessingTrial].
+-- Processing orders (OY11, OY13) dated up to @Date2: each product ordered, received less returned (OT) before @Date1, from @Date1 to @Date2, to @Date2, and what is left, into [z<OutputName>_OM_tmpProcessingTrial].
 CREATE PROCEDURE OM_rptProcessingTrial @SessionID nvarchar(50) = '', @Date1 datetime = NULL, @Date2 datetime = NULL,
     @ObjectID nvarchar(50) = '', @ItemID nvarchar(50) = '', @iData tinyint = 0, @iDetail tinyint = 0, @OutputName nvarchar(100)
 AS
@@ -204,15 +204,15 @@ BEGIN
     EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
     SET @SQL = 'SELECT G.DocumentID AS PMID, G.DocumentDate AS PMDate, G.TransID, G.ObjectID, O.ObjectName, F.RowID, '
         + 'F.FItemID AS ItemID, I.ItemName, I.InvUMID, F.FColorID AS ColorID, F.FItemSize AS ItemSize, F.Date1, F.Date2, '
-        + 'F.InvQty AS InvQtyPM, ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN '
-        + 'PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = F.RowID AND H.IsOT = 0 AND '
-        + 'H.DocumentDate < @Date1), 0) AS InvQtyOpen, ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R '
-        + 'INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = F.RowID AND H.IsOT = 0 AND '
-        + 'H.DocumentDate BETWEEN @Date1 AND @Date2), 0) AS InvQtyPF, ISNULL((SELECT SUM(R.InvQty) FROM '
+        + 'F.InvQty AS InvQtyPM, ISNULL((SELECT SUM(CASE WHEN H.IsOT = 1 THEN -R.InvQty ELSE R.InvQty END) FROM PM_tblProductionFinishedF R INNER JOIN '
+        + 'PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = F.RowID AND '
+        + 'H.DocumentDate < @Date1), 0) AS InvQtyOpen, ISNULL((SELECT SUM(CASE WHEN H.IsOT = 1 THEN -R.InvQty ELSE R.InvQty END) FROM PM_tblProductionFinishedF R '
+        + 'INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = F.RowID AND '
+        + 'H.DocumentDate BETWEEN @Date1 AND @Date2), 0) AS InvQtyPF, ISNULL((SELECT SUM(CASE WHEN H.IsOT = 1 THEN -R.InvQty ELSE R.InvQty END) FROM '
         + 'PM_tblProductionFinishedF R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = '
-        + 'F.RowID AND H.IsOT = 0 AND H.DocumentDate <= @Date2), 0) AS InvQtyEnd, F.InvQty - ISNULL((SELECT '
-        + 'SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID '
-        + 'WHERE R.PMFRowID = F.RowID AND H.IsOT = 0 AND H.DocumentDate <= @Date2), 0) AS InvQtyBal INTO [' + @T + '] FROM '
+        + 'F.RowID AND H.DocumentDate <= @Date2), 0) AS InvQtyEnd, F.InvQty - ISNULL((SELECT '
+        + 'SUM(CASE WHEN H.IsOT = 1 THEN -R.InvQty ELSE R.InvQty END) FROM PM_tblProductionFinishedF R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID '
+        + 'WHERE R.PMFRowID = F.RowID AND H.DocumentDate <= @Date2), 0) AS InvQtyBal INTO [' + @T + '] FROM '
         + 'PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderF F ON F.MRowID = G.MRowID LEFT JOIN CF_tblObjectList '
         + 'O ON O.ObjectID = G.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = F.FItemID WHERE G.TransID = ''OM'' AND '
         + 'G.DocumentDate <= @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID LIKE @ObjectID) AND (ISNULL(@ItemID, '
@@ -230,15 +230,15 @@ BEGIN
     EXEC ('DROP TABLE IF EXISTS [' + @T + ']')
     SET @SQL = 'SELECT G.DocumentID AS PMID, G.DocumentDate AS PMDate, G.TransID, G.ObjectID, O.ObjectName, F.RowID, '
         + 'F.FItemID AS ItemID, I.ItemName, I.InvUMID, F.FColorID AS ColorID, F.FItemSize AS ItemSize, F.Date1, F.Date2, '
-        + 'F.InvQty AS InvQtyPM, ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN '
-        + 'PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = F.RowID AND H.IsOT = 0 AND '
-        + 'H.DocumentDate < @Date2), 0) AS InvQtyOpen, ISNULL((SELECT SUM(R.InvQty) FROM PM_tblProductionFinishedF R '
-        + 'INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = F.RowID AND H.IsOT = 0 AND '
-        + 'H.DocumentDate BETWEEN @Date2 AND @Date2), 0) AS InvQtyPF, ISNULL((SELECT SUM(R.InvQty) FROM '
+        + 'F.InvQty AS InvQtyPM, ISNULL((SELECT SUM(CASE WHEN H.IsOT = 1 THEN -R.InvQty ELSE R.InvQty END) FROM PM_tblProductionFinishedF R INNER JOIN '
+        + 'PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = F.RowID AND '
+        + 'H.DocumentDate < @Date2), 0) AS InvQtyOpen, ISNULL((SELECT SUM(CASE WHEN H.IsOT = 1 THEN -R.InvQty ELSE R.InvQty END) FROM PM_tblProductionFinishedF R '
+        + 'INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = F.RowID AND '
+        + 'H.DocumentDate BETWEEN @Date2 AND @Date2), 0) AS InvQtyPF, ISNULL((SELECT SUM(CASE WHEN H.IsOT = 1 THEN -R.InvQty ELSE R.InvQty END) FROM '
         + 'PM_tblProductionFinishedF R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID WHERE R.PMFRowID = '
-        + 'F.RowID AND H.IsOT = 0 AND H.DocumentDate <= @Date2), 0) AS InvQtyEnd, F.InvQty - ISNULL((SELECT '
-        + 'SUM(R.InvQty) FROM PM_tblProductionFinishedF R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID '
-        + 'WHERE R.PMFRowID = F.RowID AND H.IsOT = 0 AND H.DocumentDate <= @Date2), 0) AS InvQtyBal INTO [' + @T + '] FROM '
+        + 'F.RowID AND H.DocumentDate <= @Date2), 0) AS InvQtyEnd, F.InvQty - ISNULL((SELECT '
+        + 'SUM(CASE WHEN H.IsOT = 1 THEN -R.InvQty ELSE R.InvQty END) FROM PM_tblProductionFinishedF R INNER JOIN PM_tblProductionFinished H ON H.MRowID = R.MRowID '
+        + 'WHERE R.PMFRowID = F.RowID AND H.DocumentDate <= @Date2), 0) AS InvQtyBal INTO [' + @T + '] FROM '
         + 'PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderF F ON F.MRowID = G.MRowID LEFT JOIN CF_tblObjectList '
         + 'O ON O.ObjectID = G.ObjectID LEFT JOIN CF_tblItemList I ON I.ItemID = F.FItemID WHERE G.TransID = ''OM'' AND '
         + 'G.DocumentDate <= @Date2 AND (ISNULL(@ObjectID, '''') = '''' OR G.ObjectID LIKE @ObjectID) AND (ISNULL(@ItemID, '

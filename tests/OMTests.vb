@@ -105,6 +105,11 @@ Public Class OMTests
         Assert.Equal(4D, CDec(Data.JS_fReturnDataTable(_SP, New String() {"@MRowID", "@TransID"}, New Object() {"PM-R1", ""}, True).Rows(0)("InvQtyRM")))
         ' The order's receipt picker counts the returned goods as still to receive: 10 - 6 + 2.
         Assert.Equal(6D, CDec(Data.JS_fReturnDataTable("PM_spProductionOrderF_Load", New String() {"@MRowID", "@TransID"}, New Object() {"PM-R1", ""}, True).Rows(0)("InvQtyRM")))
+        ' So does the processing report (OY11): 4 received net, 6 still to come.
+        Assert.True(Data.JS_fExecuteNonQuery("UPDATE PM_tblProductionOrder SET DocumentDate = @D WHERE MRowID = 'PM-R1'", New String() {"@D"}, New Object() {Today}, False))
+        Assert.True(Data.JS_fExecuteNonQuery("OM_rptProcessingTrial", New String() {"@Date1", "@Date2", "@OutputName"}, New Object() {Today, Today, "OMT"}, True))
+        Dim _OY11 As DataRow = Data.JS_fReturnDataTable("SELECT * FROM [zOMT_OM_tmpProcessingTrial] WHERE PMID = 'OM-R1'", False).Rows(0)
+        Assert.Equal("4 6", CDec(_OY11("InvQtyEnd")).ToString("0") & " " & CDec(_OY11("InvQtyBal")).ToString("0"))
         ' Returning 5 more is over what was received; 4 is not.
         Assert.Equal(1, Data.JS_fReturnDataTable("OM_spProcessingReturnF_OverOF", New String() {"@MRowID", "@SessionID"}, New Object() {"", StageF("OTF-R5", 5D)}, True).Rows.Count)
         Dim _Sess As String = StageF("OTF-R4", 4D)
