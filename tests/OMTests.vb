@@ -1,10 +1,13 @@
+Imports System.Windows.Forms
+Imports Cyvotor.ALL
 Imports Cyvotor.Libs
 Imports Cyvotor.OM
 Imports Xunit
 
 ''' <summary>
 ''' 024_CyvotorOM against the SQL Server stand-in: the processing price a line takes (OMPrice) from the price
-''' lists saved, and the materials a processor holds after an issue and a receipt that used some of them.
+''' lists saved, and the materials a processor holds after an issue and a receipt that used some of them; through
+''' their screens, an order of products taken by quick entry saved, and a return of its received goods.
 ''' </summary>
 Public Class OMTests
     Implements IClassFixture(Of SqlServerFixture)
@@ -102,6 +105,11 @@ Public Class OMTests
         Assert.Equal(4D, CDec(Data.JS_fReturnDataTable(_SP, New String() {"@MRowID", "@TransID"}, New Object() {"PM-R1", ""}, True).Rows(0)("InvQtyRM")))
         ' The order's receipt picker counts the returned goods as still to receive: 10 - 6 + 2.
         Assert.Equal(6D, CDec(Data.JS_fReturnDataTable("PM_spProductionOrderF_Load", New String() {"@MRowID", "@TransID"}, New Object() {"PM-R1", ""}, True).Rows(0)("InvQtyRM")))
+        ' So does the processing report (OY11): 4 received net, 6 still to come.
+        Assert.True(Data.JS_fExecuteNonQuery("UPDATE PM_tblProductionOrder SET DocumentDate = @D WHERE MRowID = 'PM-R1'", New String() {"@D"}, New Object() {Today}, False))
+        Assert.True(Data.JS_fExecuteNonQuery("OM_rptProcessingTrial", New String() {"@Date1", "@Date2", "@OutputName"}, New Object() {Today, Today, "OMT"}, True))
+        Dim _OY11 As DataRow = Data.JS_fReturnDataTable("SELECT * FROM [zOMT_OM_tmpProcessingTrial] WHERE PMID = 'OM-R1'", False).Rows(0)
+        Assert.Equal("4 6", CDec(_OY11("InvQtyEnd")).ToString("0") & " " & CDec(_OY11("InvQtyBal")).ToString("0"))
         ' Returning 5 more is over what was received; 4 is not.
         Assert.Equal(1, Data.JS_fReturnDataTable("OM_spProcessingReturnF_OverOF", New String() {"@MRowID", "@SessionID"}, New Object() {"", StageF("OTF-R5", 5D)}, True).Rows.Count)
         Dim _Sess As String = StageF("OTF-R4", 4D)
@@ -119,6 +127,138 @@ Public Class OMTests
         _Pick.GetType().GetMethod("LoadDetail", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(_Pick, New Object() {"PM-R1"})
         Dim _Lines As BindingSource = _Pick.GetType().GetField("bds2", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(_Pick)
         Assert.Equal("PMM-R2", CType(_Lines.Cast(Of DataRowView).Single()("RowID"), String))
+    End Sub
+
+    ''' <summary>Runs a screen's step with the error boxes it shows closed, and gives their texts.</summary>
+    Private Shared Function Boxes(ByVal _Step As Action) As String
+        Dim _Texts As New List(Of String)
+        Dim _Timer As New Timer With {.Interval = 300}
+        AddHandler _Timer.Tick, Sub()
+                                    For Each _Box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) TypeOf f Is JS_frmErrShow OrElse TypeOf f Is JS_frmErrorList).ToList()
+                                        _Texts.Add(If(TypeOf _Box Is JS_frmErrShow, CType(_Box, JS_frmErrShow).Msg, _Box.Name)) : _Box.Close()
+                                    Next
+                                End Sub
+        _Timer.Start()
+        Try
+            _Step()
+        Finally
+            _Timer.Stop()
+        End Try
+        Return String.Join(" | ", _Texts)
+    End Function
+
+    Private Shared Function Grid(ByVal _Form As Form, ByVal _Name As String) As DataGridView
+        Return CType(_Form.Controls.Find(_Name, True)(0), DataGridView)
+    End Function
+
+    ''' <summary>A cell typed as the user types it: made current, given its value, and its change handed to the screen as the grid hands a typed one.</summary>
+    Private Shared Sub Type(ByVal _Grid As DataGridView, ByVal _Row As Integer, ByVal _Col As String, ByVal _Value As Object)
+        _Grid.CurrentCell = _Grid.Item(_Col, _Row) : _Grid.EndEdit()
+        _Grid.Item(_Col, _Row).Value = _Value
+        _Grid.FindForm().GetType().GetMethod(_Grid.Name & "_CellValueChanged", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+            Invoke(_Grid.FindForm(), {_Grid, New DataGridViewCellEventArgs(_Grid.Columns(_Col).Index, _Row)})
+    End Sub
+
+    ''' <summary>A new document on its screen with its header boxes filled, the objects and items read again as their screens' Lưu has them read.</summary>
+    Private Shared Function NewDoc(Of T As {JS_Form, New})(ByVal _MenuID As String, ByVal ParamArray _Boxes As String()) As T
+        DataLoad.WelvotroCache("")
+        Common.JS_UserID = "ADMIN" : Common.JS_BranchID = "CN01" : Common.JS_IsAdmin = True : Common.JS_IsDesignMode = False
+        Dim _Form As T = FATests.Open(Of T)(_MenuID)
+        FATests.Press(_Form, "JS_ActionBar1_AddClick")
+        For i As Integer = 0 To _Boxes.Length - 1 Step 2
+            _Form.Controls.Find(_Boxes(i), True)(0).Text = _Boxes(i + 1)
+        Next
+        Return _Form
+    End Function
+
+    <Fact>
+    Public Sub Order_OfItemsTakenByQuickEntry_IsDatedAndPricedAsATypedOneAndSaved()
+        Assert.True(Data.JS_fExecuteNonQuery("UPDATE OM_tblSetup SET IsOMNonePP = 1; INSERT INTO CF_tblUMList (UMID, UMName) VALUES ('C', 'C'), ('K', 'K'); " &
+            "INSERT INTO CF_tblObjectList (ObjectID, ObjectName, IsVendor) VALUES ('GC-Q', 'GC-Q', 1); " &
+            "INSERT INTO CF_tblStoreList (StoreID, StoreName) VALUES ('K-Q', 'K-Q'); INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID) VALUES ('OM-Q', 'OM-Q', 'OM'); " &
+            "INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, IsFGood) VALUES ('TP-Q1', 'TP-Q1', 'C', 'C', 1), ('TP-Q2', 'TP-Q2', 'C', 'C', 1), ('NVL-Q', 'NVL-Q', 'K', 'K', 0); " &
+            "INSERT INTO PM_tblProductionNorm (MRowID, FItemID, iApp) VALUES ('PN-Q1', 'TP-Q1', 2), ('PN-Q2', 'TP-Q2', 2); " &
+            "INSERT INTO PM_tblProductionNormMaterial (RowID, MRowID, MItemID, InvQty) VALUES ('PNM-Q1', 'PN-Q1', 'NVL-Q', 2), ('PNM-Q2', 'PN-Q2', 'NVL-Q', 1)"))
+        Try
+            Using _Form As OM_frmProcessingOrder = NewDoc(Of OM_frmProcessingOrder)("OM", "cmbProfileID", "OM-Q", "cmbObjectID", "GC-Q", "txtMemoVN", "LGC-Q")
+                ' Tiện ích > Nhập nhanh mặt hàng: the item picker stages the two products as its Chọn does (colour ZZZ, none).
+                Dim _Pick As New AP_ItemList With {.SessionID = Funs.JS_NewID(), .BranchID = "CN01", .iData = 1, .ColorID = "ZZZ"}
+                For Each _Item As String In {"TP-Q1", "TP-Q2"}
+                    _Pick.ItemID = _Item : _Pick.RowAdd()
+                Next
+                Assert.True(_Pick.Save())
+                _Form.GetType().GetMethod("CFILoad", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(_Form, {_Pick.SessionID})
+                ' Each line starts dated today, as a typed line does; its store, quantity and price are typed and give its amount.
+                Dim _F As DataGridView = Grid(_Form, "dgvF")
+                For Each _Line As Object() In {New Object() {0, 10D, 5000D}, New Object() {1, 20D, 3000D}}
+                    Assert.Equal(Today, CDate(_F.Item("Date1", _Line(0)).Value))
+                    Type(_F, _Line(0), "StoreID", "K-Q") : Type(_F, _Line(0), "InvQty", _Line(1)) : Type(_F, _Line(0), "InvUnit", _Line(2))
+                Next
+                Assert.Equal("", Boxes(Sub()
+                                           FATests.Press(_Form, "btnCalcM_Click")
+                                           FATests.Press(_Form, "JS_ActionBar1_SaveClick")
+                                       End Sub))
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+        Dim _Saved As String() = Data.JS_fReturnDataTable("SELECT F.FItemID, F.FColorID, F.Date1, F.BaseAmtBefVAT FROM PM_tblProductionOrder G " &
+            "INNER JOIN PM_tblProductionOrderF F ON F.MRowID = G.MRowID WHERE G.ObjectID = 'GC-Q' ORDER BY F.iRow", False).AsEnumerable().
+            Select(Function(r) CStr(r("FItemID") & "/" & r("FColorID") & "/" & (CDate(r("Date1")) = Today) & "/" & CDec(r("BaseAmtBefVAT")).ToString("0"))).ToArray()
+        Assert.Equal({"TP-Q1//True/50000", "TP-Q2//True/60000"}, _Saved)
+        ' Their materials from the norms: 2 x 10 and 1 x 20.
+        Assert.Equal(40D, CDec(Data.JS_fReturn1Value("SELECT SUM(M.InvQty) FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderM M ON M.MRowID = G.MRowID WHERE G.ObjectID = 'GC-Q'", False)))
+    End Sub
+
+    <Fact>
+    Public Sub Return_OfAnOrdersReceivedGoods_ShowsItsMaterialsWhereOneLacksAStoreAndIsSaved()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblObjectList (ObjectID, ObjectName, IsVendor) VALUES ('GC-T', 'GC-T', 1); " &
+            "INSERT INTO CF_tblStoreList (StoreID, StoreName, iStore) VALUES ('K-T', 'K-T', 0), ('KGC-T', 'KGC-T', 2); " &
+            "INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID) VALUES ('OT-T', 'OT-T', 'OT'); " &
+            "INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, IsFGood) VALUES ('TP-T', 'TP-T', 'C', 'C', 1), ('NVL-T', 'NVL-T', 'K', 'K', 0); " &
+            "INSERT INTO CF_tblAccountList (AccountID, AccountName, IsDebt, IsInv, IsVAT) VALUES ('331T', '331T', 1, 0, 0), ('1331T', '1331T', 0, 0, 1), " &
+            "('155T', '155T', 0, 1, 0), ('152T', '152T', 0, 1, 0), ('154T', '154T', 0, 0, 0), ('627T', '627T', 0, 0, 0), ('621T', '621T', 0, 0, 0); " &
+            "INSERT INTO PM_tblProductionOrder (MRowID, DocumentID, TransID, ObjectID) VALUES ('PM-T', 'OM-T', 'OM', 'GC-T'); " &
+            "INSERT INTO PM_tblProductionOrderF (RowID, MRowID, FItemID, InvQty, VolQty) VALUES ('PMF-T', 'PM-T', 'TP-T', 10, 10); " &
+            "INSERT INTO PM_tblProductionOrderM (RowID, MRowID, PMFRowID, MItemID, InvQty, iRow) VALUES ('PMM-T', 'PM-T', 'PMF-T', 'NVL-T', 5, 1)"))
+        ' 6 of the 10 received (OF), using 3 of the material.
+        Dim _Sess As String = Funs.JS_NewID()
+        Assert.True(Data.JS_fExecuteNonQuery("PM_spProductionFinishedFTmp_Save", New String() {"@PMMRowID", "@PMFRowID", "@FItemID", "@InvQty", "@VolQty", "@SessionID"},
+                                             New Object() {"PM-T", "PMF-T", "TP-T", 6D, 6D, _Sess}, True))
+        Assert.True(Data.JS_fExecuteNonQuery("PM_spProductionFinishedMTmp_Save", New String() {"@PMMRowID", "@PMFRowID", "@MItemID", "@InvQty", "@VolQty", "@SessionID"},
+                                             New Object() {"PM-T", "PMF-T", "NVL-T", 3D, 3D, _Sess}, True))
+        Assert.True(Data.JS_fExecuteNonQuery("PM_spProductionFinished_Save", New String() {"@MRowID", "@DocumentID", "@DocumentDate", "@ObjectID", "@TransID", "@SessionID"},
+                                             New Object() {Funs.JS_NewID(), "OF-T", Today, "GC-T", "OF", _Sess}, True))
+        Try
+            Using _Form As OM_frmProcessingReturn = NewDoc(Of OM_frmProcessingReturn)("OT", "cmbProfileID", "OT-T", "cmbObjectID", "GC-T", "txtMemoVN", "Trả TP-T",
+                                                                                  "cmbDebtAcctID", "331T", "cmbVATAcctID", "1331T")
+                CType(_Form.Controls.Find("chkIsNoneVAT", True)(0), CheckBox).Checked = True
+                ' 9.Chọn LSX: 2 of the 6 received picked to go back, staged as the pick's Chọn stages them.
+                Dim _Pick As String = Funs.JS_NewID()
+                Assert.True(Data.JS_fExecuteNonQuery("PM_spProductionOrderFTmp_Save", New String() {"@SRowID", "@FItemID", "@InvQty", "@VolQty", "@SessionID"}, New Object() {"PMF-T", "TP-T", 2D, 2D, _Pick}, True))
+                _Form.GetType().GetMethod("LoadPM", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(_Form, {_Pick})
+                Dim _F As DataGridView = Grid(_Form, "dgvF")
+                Type(_F, 0, "StoreID", "K-T")
+                Type(_F, 0, "InvAcctID", "155T") : Type(_F, 0, "OffAcctID", "154T") : Type(_F, 0, "ExpAcctID", "627T")
+                Assert.Equal("", Boxes(Sub() FATests.Press(_Form, "btnCalcM_Click")))
+                Dim _M As DataGridView = Grid(_Form, "dgvM")
+                Type(_M, 0, "InvAcctID", "152T") : Type(_M, 0, "OffAcctID", "621T")
+                ' Its material without a store: Lưu shows the materials page (7.Nguyên liệu), where the store is marked.
+                Dim _Pages As Object = _Form.GetType().GetProperty("sptDetail", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(_Form)
+                _Pages.SelectedTabIndex = 0
+                Assert.Equal("", Boxes(Sub() FATests.Press(_Form, "JS_ActionBar1_SaveClick")))
+                Assert.Equal(1, CInt(_Pages.SelectedTabIndex))
+                Assert.NotEqual("", _M.Item("StoreID", 0).ErrorText)
+                Type(_M, 0, "StoreID", "KGC-T")
+                Assert.Equal("", Boxes(Sub() FATests.Press(_Form, "JS_ActionBar1_SaveClick")))
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+        Dim _OT As DataRow = Data.JS_fReturnDataTable("SELECT H.IsOT, H.IsNoneVAT, F.InvQty, M.InvQty AS MQty FROM PM_tblProductionFinished H INNER JOIN PM_tblProductionFinishedF F ON F.MRowID = H.MRowID " &
+            "INNER JOIN PM_tblProductionFinishedM M ON M.MRowID = H.MRowID WHERE H.TransID = 'OT' AND H.ObjectID = 'GC-T'", False).Rows(0)
+        ' Returned 2 of TP-T and the 1 NVL-T of theirs (5 for 10).
+        Assert.Equal("True True 2 1", CBool(_OT("IsOT")) & " " & CBool(_OT("IsNoneVAT")) & " " & CDec(_OT("InvQty")).ToString("0") & " " & CDec(_OT("MQty")).ToString("0"))
     End Sub
 
 End Class
