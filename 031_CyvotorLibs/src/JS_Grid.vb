@@ -803,12 +803,13 @@ SumNull:
 
     ''' <summary>
     ''' A bound row is taken off through its list, so it leaves the table too: Mono's Rows.RemoveAt takes off the grid's
-    ''' row alone, and the line then came back on the next bind and was saved. The cell being edited is ended first, or
-    ''' Mono leaves its editor on the removed row ('Object reference not set ...').
+    ''' row alone, and the line then came back on the next bind and was saved. The grid first lets go of its current cell,
+    ''' which ends its edit: Mono left its editor on the removed row ('Object reference not set ...'), or moved it onto the
+    ''' next line during the removal, whose quantity then took 0.
     ''' </summary>
     Friend Sub RowRemove(ByVal _Index As Integer)
         If Me.DataSource Is Nothing Then Me.Rows.RemoveAt(_Index) : Exit Sub
-        Me.EndEdit()
+        Me.CurrentCell = Nothing
         Me.BindingContext(Me.DataSource, Me.DataMember).RemoveAt(_Index)
     End Sub
     Private Sub mnu_Click(ByVal sender As Object, ByVal e As System.EventArgs)
