@@ -9,8 +9,9 @@ Imports Xunit
 ''' amount gives its percentage back; the lines of the other purchasing documents multiply quantity by cost and take
 ''' their VAT on the base amount. Then the jobs, through the screens' own code: a purchase saved from its screen imports its
 ''' stock and owes the vendor; an order takes the open lines of a request and a purchase those of the order, which marks
-''' what is done; the purchases sum report nets a purchase and a return; the stock cost run averages a purchase and a typed receipt
-''' and leaves the purchase's journal entry as it is.
+''' what is done; a line taken off an order with the grid bar is not saved, and the next line keeps its quantity; the
+''' purchases sum report nets a purchase and a return; the stock cost run averages a purchase and a typed receipt and
+''' leaves the purchase's journal entry as it is.
 ''' </summary>
 Public Class PITests
     Implements IClassFixture(Of SqlServerFixture), IDisposable
@@ -61,12 +62,18 @@ Public Class PITests
         Return _Obj.GetType().GetProperty(_Name, _Flags).GetValue(_Obj, Nothing)
     End Function
 
+    ''' <summary>Adds a document with Fill, saves it and gives its MRowID.</summary>
+    Private Shared Function Entry(ByVal _Form As JS_Form, ByVal _Pick As String, ByVal _Session As String, ParamArray _Lines()() As Object) As String
+        Run(Fill(_Form, _Pick, _Session, _Lines), _Form, "JS_ActionBar1_SaveClick", _Form, EventArgs.Empty)
+        Return CType(Member(_Form, "lblMRowID"), DevComponents.DotNetBar.LabelItem).Text
+    End Function
+
     ''' <summary>
     ''' Adds a document on an order, purchase or return screen for vendor PIV: its lines taken by _Pick (LoadPR, LoadPO)
     ''' from the documents listed under _Session, then the (item, quantity, cost) lines given, each priced by the screen's
-    ''' own rule; saves it and gives its MRowID.
+    ''' own rule; gives the screen's type that holds them.
     ''' </summary>
-    Private Shared Function Entry(ByVal _Form As JS_Form, ByVal _Pick As String, ByVal _Session As String, ParamArray _Lines()() As Object) As String
+    Private Shared Function Fill(ByVal _Form As JS_Form, ByVal _Pick As String, ByVal _Session As String, ParamArray _Lines()() As Object) As Type
         Dim _Type As Type = _Form.GetType()
         While _Type.GetMethod("Me_Load", _Flags Or BindingFlags.DeclaredOnly) Is Nothing
             _Type = _Type.BaseType
@@ -93,13 +100,13 @@ Public Class PITests
             Next
             ' Colour ZZZ (none), as the item picker (AL_frmItemSelected) and an order's lines give it.
             If _dt.Columns.Contains("ColorID") Then _Row("ColorID") = "ZZZ"
-            _Row("ItemID") = _Line(0) : _Row("StoreID") = "PIK" : _Row("Factor") = 1D : _Row("InvAcctID") = "152" : _Row("VATID") = "PIT10"
+            _Row("ItemID") = _Line(0) : _Row("StoreID") = "PIK" : _Row("Factor") = 1D : _Row("VATID") = "PIT10"
+            If _dt.Columns.Contains("InvAcctID") Then _Row("InvAcctID") = "152"
             _Row("InvQty") = _Line(1) : _Row("InvCost") = _Line(2)
             Run(_Type, _Form, "QtyCalc", "InvQty", _dt.Rows.Count - 1)
             Run(_Type, _Form, "AmtCalc", "InvCost", _dt.Rows.Count - 1)
         Next
-        Run(_Type, _Form, "JS_ActionBar1_SaveClick", _Form, EventArgs.Empty)
-        Return CType(Member(_Form, "lblMRowID"), DevComponents.DotNetBar.LabelItem).Text
+        Return _Type
     End Function
 
     ''' <summary>A one-row table whose columns are typed Decimal, except the named text columns.</summary>
@@ -204,11 +211,11 @@ Public Class PITests
 
     <Fact>
     Public Sub Order_TakesWhatARequestStillNeedsAndAPurchaseWhatTheOrderStillAwaits()
-        ' A request for 10 of PIB, saved from its staged line.
+        ' A request for 10 of PIB, saved from its staged line (with its own RowID, as the screen gives it).
         Dim _PR As String = Funs.JS_NewID(), _Session As String = Funs.JS_NewID()
         Data.JS_fExecuteNonQuery("PI_spPurchasingRequestDetailTmp_Save", {"@SRowID", "@SOMRowID", "@SODRowID", "@PBMRowID", "@PBDRowID", "@ItemID",
             "@ColorID", "@ItemSize", "@StoreID", "@Date1", "@Date2", "@Factor", "@InvQty", "@VolQty", "@Remarks", "@iRow", "@SessionID"},
-            {"", "", "", "", "", "PIB", "", 0, "PIK", Today, Today, 1D, 10D, 10D, "", 1, _Session}, True)
+            {Funs.JS_NewID(), "", "", "", "", "PIB", "", 0, "PIK", Today, Today, 1D, 10D, 10D, "", 1, _Session}, True)
         Assert.True(Data.JS_fExecuteNonQuery("PI_spPurchasingRequest_Save", {"@MRowID", "@DocumentID", "@DocumentDate", "@MemoVN", "@MemoEG",
             "@BuymanID", "@ExecutorID", "@ContractID", "@iPRType", "@ProfileID", "@BranchID", "@TransID", "@iApp", "@iStatus", "@AutomaticText",
             "@CreatorID", "@iSave", "@SessionID"}, {_PR, "PRT1", Today, "", "", "", "", "", 0, "", "CN01", "PR", 2, 0, "", "ADMIN", 2, _Session}, True))
@@ -244,6 +251,25 @@ Public Class PITests
         ' Deleting the purchase opens the order again.
         Data.JS_fExecuteNonQuery("PI_spPurchasingItem_Del", {"@MRowID"}, {_PI}, True)
         Assert.Equal(0, _Status("PI_tblPurchasingOrder", _PO))
+    End Sub
+
+    <Fact>
+    Public Sub Order_ALineTakenOffWithTheGridBarIsNotSaved()
+        ' Three lines; the middle one is taken off with the grid bar while its quantity is being edited.
+        Using _Form As New PI_frmPurchasingOrder With {.MenuAllow = New JS_MenuAllow("PO")}
+            ' The action bar joins its form when it loads, as shown; then adding unlocks the lines for the grid bar.
+            CType(Member(_Form, "JS_ActionBar1"), JS_ActionBar).SetAllow(_Form)
+            Dim _Type As Type = Fill(_Form, "", "", New Object() {"PIA", 2D, 10000D}, New Object() {"PIB", 3D, 20000D}, New Object() {"PIC", 4D, 30000D})
+            Dim _dgv As JS_GridX = Member(_Form, "dgvDetail")
+            _dgv.CurrentCell = _dgv("InvQty", 1)
+            _dgv.BeginEdit(True)
+            Dim _Bar As JS_GridBar = Member(_Form, "JS_GridBar1")
+            Run(GetType(JS_GridBar), _Bar, "btnRemove_Click", _Bar, EventArgs.Empty)
+            Run(_Type, _Form, "JS_ActionBar1_SaveClick", _Form, EventArgs.Empty)
+            Dim _Saved As DataTable = Data.JS_fReturnDataTable("SELECT ItemID, InvQty, BaseAmtBefVAT FROM PI_tblPurchasingOrderDetail WHERE MRowID=@M ORDER BY iRow",
+                                                               {"@M"}, {CType(Member(_Form, "lblMRowID"), DevComponents.DotNetBar.LabelItem).Text}, False)
+            Assert.Equal({"PIA 2 20000", "PIC 4 120000"}, _Saved.Rows.Cast(Of DataRow)().Select(Function(r) String.Format("{0} {1:0} {2:0}", r(0), r(1), r(2))).ToArray())
+        End Using
     End Sub
 
     <Fact>
