@@ -111,8 +111,8 @@ Public Class FATests
     <Fact>
     Public Sub Liquidation_OfAPickedCardKeepsItsShareWhenThePeriodIsDepreciatedAgain()
         Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblAccountList (AccountID, AccountName, IsDebt, IsVAT) VALUES ('131', N'Phải thu', 1, 0), " &
-            "('3331', N'Thuế GTGT', 0, 1), ('811', N'Chi phí khác', 0, 0), ('711', N'Thu nhập khác', 0, 0); INSERT INTO CF_tblForgList (ForgID, " &
-            "ForgName, ToDayRate, IsMultiply) VALUES ('VND', N'Đồng', 1, 1); INSERT INTO CF_tblVATList (VATID, VATName, VATPer, IsOutput) VALUES " &
+            "('3331', N'Thuế GTGT', 0, 1), ('811', N'Chi phí khác', 0, 0), ('711', N'Thu nhập khác', 0, 0); " &
+            "INSERT INTO CF_tblVATList (VATID, VATName, VATPer, IsOutput) VALUES " &
             "('R10', N'10%', 10, 1); INSERT INTO CF_tblObjectList (ObjectID, ObjectName, IsCustomer, DebtRecAcctID) VALUES ('KH', N'Khách', 1, '131'); " &
             "INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, OrglID, AcctID1, AcctID2) VALUES ('TL', N'Thanh lý', 'FQ', 'VND', '811', '711'); " &
             "INSERT INTO FA_tblAssetList (AssetID, AssetName, VATID, FAAcctID, DepAcctID, ExpAcctID, FALife) VALUES ('MAY', N'Máy', 'R10', '2112', '2141', " &

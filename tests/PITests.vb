@@ -48,6 +48,8 @@ Public Class PITests
             Data.JS_fExecuteNonQuery("INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, StoreID1, StoreID2, ObjectID) " &
                                      "VALUES ('" & _Trans & "01', N'" & _Trans & "', '" & _Trans & "', '', '', '')")
         Next
+        ' As a list screen's save does, the lists the screens keep in memory are read again.
+        DataLoad.WelvotroCache("")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
