@@ -127,6 +127,32 @@ Public Class LibsTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A list wider than its panel, holding hidden columns as every layout does (its keys), scrolled to the end of its totals
+    ''' bar's scroll bar shows its last column, which under Mono stayed out of reach by the hidden columns' widths.
+    ''' </summary>
+    <Fact>
+    Public Sub SummaryBar_ScrolledToItsEnd_ShowsTheLastColumn()
+        Using _Form As New Form With {.Width = 600, .Height = 300}, _List As New JS_GridX With {.Dock = DockStyle.Fill, .IsUseSummaryBar = True, .AutoGenerateColumns = False}
+            _Form.Controls.Add(_List)
+            For i As Integer = 0 To 19
+                _List.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "C" & i, .Width = 100, .Visible = i Mod 3 <> 0})
+            Next
+            _List.CreatePanel()
+            _Form.Show()
+            _List.DataSource = Documents("PV2612-00001")
+            For i As Integer = 1 To 10
+                Application.DoEvents()
+            Next
+            Dim _Bar As HScrollBar = _List.GridBottom.Controls.OfType(Of HScrollBar)().First()
+            _Bar.Value = _Bar.Maximum - _Bar.LargeChange + 1
+            GetType(ScrollBar).GetMethod("OnScroll", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(
+                _Bar, {New ScrollEventArgs(ScrollEventType.ThumbPosition, _Bar.Value)})
+            Application.DoEvents()
+            Assert.InRange(_List.GetColumnDisplayRectangle(19, False).Right, 1, _List.ClientSize.Width)
+        End Using
+    End Sub
+
     Private Shared Function Documents(ParamArray _IDs() As String) As DataTable
         Dim _Table As New DataTable
         _Table.Columns.Add("MRowID") : _Table.Columns.Add("DocumentID")

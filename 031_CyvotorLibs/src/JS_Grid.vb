@@ -788,6 +788,27 @@ SumNull:
         chk.Left = Me.RowHeadersWidth
     End Sub
 
+    Private Shared ReadOnly FirstColIndex As Reflection.FieldInfo = GetType(DataGridView).GetField("first_col_index", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+    ''' <summary>
+    ''' Mono's grid finds the first column to show at a horizontal offset by adding up every column's width, the hidden
+    ''' ones too, while its scroll bar spans the shown columns alone, so a grid holding hidden columns never showed its
+    ''' last ones; the first column is taken here from the shown columns' widths. Mono gives its vertical scrolls here as
+    ''' horizontal ones, so the offset is the grid's own.
+    ''' </summary>
+    Protected Overrides Sub OnScroll(ByVal e As ScrollEventArgs)
+        If FirstColIndex IsNot Nothing Then
+            Dim _Left As Integer = 0
+            For Each _Col As DataGridViewColumn In Me.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex)
+                If Me.HorizontalScrollingOffset < _Left + _Col.Width Then
+                    FirstColIndex.SetValue(Me, _Col.DisplayIndex)
+                    Exit For
+                End If
+                _Left += _Col.Width
+            Next
+        End If
+        MyBase.OnScroll(e)
+    End Sub
+
     Private Sub chk_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         If Me.ReadOnly Then Exit Sub
         If Me.Columns.Item(sender.Tag).ReadOnly Then Exit Sub
