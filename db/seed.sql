@@ -66,8 +66,13 @@ GO
 -- The codes the screens name in their lists: approval (iApp: 2 approved), data book (iData), depreciation method,
 -- gender, whether an employee is working (QuitID up to Q02), the system setup's ledger by branch (iBranch 1), the
 -- list a document screen opens with (OpenListID: today's, the period's, none) and the card kind of a retail member
--- (VIPTypeID, which the retail bill and the member list require).
+-- (VIPTypeID, which the retail bill and the member list require); the status of a journal entry (iGJStatus: 1 once its
+-- stock is confirmed), of a cash request (iDPRStatus) and of a production order (iPMStatus: 0 to 2 as its receipts come
+-- in, 9 closed), and the costing method of an item (InvMetd: the weighted average the stock reports compute).
 INSERT INTO AP_tblSystemList (FillterID, CodeID, CodeName) VALUES
+    ('iGJStatus', '0', N'Chưa xác nhận'), ('iGJStatus', '1', N'Đã xác nhận'), ('iDPRStatus', '0', N'Chưa thực hiện'),
+    ('iPMStatus', '0', N'Chưa thực hiện'), ('iPMStatus', '1', N'Đang thực hiện'), ('iPMStatus', '2', N'Hoàn thành'), ('iPMStatus', '9', N'Đã đóng'),
+    ('InvMetd', 'BQ', N'Bình quân gia quyền'),
     ('iApp', '0', N'Chưa duyệt'), ('iApp', '1', N'Chờ duyệt'), ('iApp', '2', N'Đã duyệt'),
     ('iBranch', '0', N'Hạch toán tập trung'), ('iBranch', '1', N'Hạch toán theo chi nhánh'),
     ('OpenListID', '01', N'Chứng từ trong ngày'), ('OpenListID', '02', N'Chứng từ trong kỳ'), ('OpenListID', '09', N'Không nạp'),

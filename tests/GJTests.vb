@@ -148,6 +148,27 @@ Public Class GJTests
     End Sub
 
     <Fact>
+    Public Sub JournalEntry_SavedInTheSessionCloses()
+        Dim _Form As New GJ_frmJournalEntry With {.MenuAllow = New JS_MenuAllow("GJ")}
+        _Form.Show()
+        Application.DoEvents()
+        Run(_Form, "JS_ActionBar1_AddClick", _Form, EventArgs.Empty)
+        CType(Member(_Form, "txtMemoVN"), JS_TextBox).Text = "Đóng"
+        CType(Member(_Form, "cmbProfileID"), JS_ComboEx).Text = "GJ01"
+        Dim _dt As DataTable = CType(_Form.GetType().GetField("_dtDetail", _Flags).GetValue(_Form), DataTable)
+        For Each _Line As Object() In {New Object() {"642", 50D, 0D}, New Object() {"1111", 0D, 50D}}
+            Subs.JS_sDataAddRow(_dt)
+            With _dt.Rows(_dt.Rows.Count - 1)
+                .Item("AccountID") = _Line(0) : .Item("Debit") = _Line(1) : .Item("Credit") = _Line(2)
+            End With
+        Next
+        Run(_Form, "JS_ActionBar1_SaveClick", _Form, EventArgs.Empty)
+        Assert.Equal("0", CType(Member(_Form, "cmbiStatus"), JS_ComboEx).Text)
+        _Form.Close()
+        Assert.True(_Form.IsDisposed)
+    End Sub
+
+    <Fact>
     Public Sub JournalEntry_RefusesDebitsThatDoNotTotalTheCredits()
         Using _Form As GJ_frmJournalEntry = NewEntry("Lệch", New Object() {"642", "", 500D, 0D}, New Object() {"1111", "", 0D, 400D})
             Assert.False(CBool(Run(_Form, "BefSave")))
