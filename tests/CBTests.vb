@@ -93,6 +93,29 @@ Public Class CBTests
     End Sub
 
     <Fact>
+    Public Sub ReceiptVoucher_SavedInTheSessionCloses()
+        Dim _Form As New CB_frmReceiptVoucher With {.MenuAllow = New JS_MenuAllow("RV")}
+        _Form.Show()
+        Application.DoEvents()
+        _Form.GetType().GetMethod("JS_ActionBar1_AddClick", _Flags).Invoke(_Form, {_Form, EventArgs.Empty})
+        CType(Member(_Form, "txtMemoVN"), JS_TextBox).Text = "Thu khác"
+        CType(Member(_Form, "cmbProfileID"), JS_ComboEx).Text = "RV01"
+        CType(Member(_Form, "cmbCashAcctID"), JS_ComboEx).Text = "1111"
+        CType(Member(_Form, "cmbOrglID"), JS_ComboEx).Text = "VND"
+        CType(Member(_Form, "nudOrglRate"), JS_NumericUpDown).Value = 1
+        CType(Member(_Form, "nudOrglAmt"), JS_NumericUpDown).Value = 50
+        Dim _dt As DataTable = CType(_Form.GetType().GetField("_detailTable", _Flags).GetValue(_Form), DataTable)
+        Subs.JS_sDataAddRow(_dt)
+        With _dt.Rows(0)
+            .Item("OffAcctID1") = "711" : .Item("OrglID") = "VND" : .Item("OrglRate") = 1D : .Item("OrglAmt1") = 50D : .Item("BaseAmt1") = 50D
+            .Item("OrglAmt") = 50D : .Item("BaseAmt") = 50D
+        End With
+        _Form.GetType().GetMethod("JS_ActionBar1_SaveClick", _Flags).Invoke(_Form, {_Form, EventArgs.Empty})
+        _Form.Close()
+        Assert.True(_Form.IsDisposed)
+    End Sub
+
+    <Fact>
     Public Sub ReceiptVoucher_TakesALineForEachDebtTickedOnItsDebtTab()
         Ledger.Entry("SALE7A", #12/14/2026#, 1, New Object() {"131", "511", "KH2", 700D, 0D}, New Object() {"511", "131", "", 0D, 700D})
         Ledger.Entry("SALE7B", #12/15/2026#, 1, New Object() {"131", "511", "KH2", 400D, 0D}, New Object() {"511", "131", "", 0D, 400D})

@@ -198,7 +198,8 @@ Public Class JS_Form
     ''' <summary>
     ''' After the screen's own Load has bound its controls: Mono's Binding hands the DBNull of a new list row to a
     ''' value-type property as it is and fails where .NET gives the property its default, so each binding formats DBNull
-    ''' to that default (a JS_Date then shows today).
+    ''' to that default (a JS_Date then shows today); and it cannot parse an empty box into a number field, where .NET
+    ''' stores DBNull, so a screen could not be closed with such a box blank (a receipt's number of attached documents).
     ''' </summary>
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
         MyBase.OnLoad(e)
@@ -221,12 +222,16 @@ Public Class JS_Form
         For Each _Control As Control In _Parent.Controls
             For Each _Binding As Binding In _Control.DataBindings
                 AddHandler _Binding.Format, AddressOf DBNullFormat
+                AddHandler _Binding.Parse, AddressOf DBNullParse
             Next
             BindDBNull(_Control)
         Next
     End Sub
     Private Shared Sub DBNullFormat(ByVal sender As Object, ByVal e As ConvertEventArgs)
         If e.Value Is DBNull.Value AndAlso e.DesiredType IsNot Nothing AndAlso e.DesiredType.IsValueType Then e.Value = Activator.CreateInstance(e.DesiredType)
+    End Sub
+    Private Shared Sub DBNullParse(ByVal sender As Object, ByVal e As ConvertEventArgs)
+        If "".Equals(e.Value) AndAlso e.DesiredType IsNot Nothing AndAlso e.DesiredType.IsValueType Then e.Value = DBNull.Value
     End Sub
     Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.TabText = Me.Text
