@@ -87,6 +87,16 @@ Public Class DataTests
         Try
             Assert.True(_Down.SetActive() AndAlso _Down.Save(2))
             Assert.Equal(2, CInt(Data.JS_sConnectString("")))
+            ' The start then offers the stored profiles (AP_frmDataList), and the one picked becomes the one tried.
+            Using _List As New AP_frmDataList
+                _List.Show()
+                Dim _Grid As DataGridView = CType(_List.Controls.Find("dgvList", True)(0), DataGridView)
+                Dim _Row As Integer = _Grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("RowID").Value) = "TEST").Index
+                _Grid.CurrentCell = _Grid(0, _Row)
+                GetType(AP_frmDataList).GetMethod("dgvList_CellDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(
+                    _List, {_Grid, New DataGridViewCellEventArgs(0, _Row)})
+                Assert.Equal(Windows.Forms.DialogResult.OK, _List.DialogResult)
+            End Using
         Finally
             _Down.Del("DOWN")
         End Try

@@ -33,7 +33,7 @@ Public Class AP_frmDataList
         With colRowID
             .HeaderText = "RowID"
             .DataPropertyName = "RowID"
-            .Width = 0
+            .Name = "RowID"
             .Visible = False
         End With
 
