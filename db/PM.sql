@@ -2323,13 +2323,13 @@ AS
 GO
 -- The materials used by the staged product lines: each order material of the product line in the share received. They are
 -- used from a production store (iStore 2, the only kind the receipts' material column takes), the profile's StoreID2 or
--- the user's, not from the store the order issues them from, so they come with none.
+-- the user's, not from the store the order issues them from, so they come with none; their stock account is the item's.
 CREATE PROCEDURE PM_spProductionFinishedM_Calc @MRowID nvarchar(50) = '', @SessionID nvarchar(50)
 AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, M.SOMRowID, M.PPMRowID, M.MRowID AS PMMRowID, M.PMFRowID, T.RowID AS PFFRowID, M.MItemID, M.MColorID, M.MItemSize,
         CONVERT(nvarchar(50), '') AS StoreID, CONVERT(nvarchar(50), '') AS LocationID, M.Factor, M.InvQty * T.InvQty / F.InvQty AS InvQty, M.VolQty * T.InvQty / F.InvQty AS VolQty,
         CONVERT(decimal(28, 4), 0) AS PkgQty, CONVERT(decimal(28, 4), 0) AS InvCost, CONVERT(decimal(28, 4), 0) AS VolCost,
-        CONVERT(decimal(28, 4), 0) AS CostAmt, CONVERT(nvarchar(50), NULL) AS InvAcctID, CONVERT(nvarchar(50), NULL) AS OffAcctID, M.IsWrap, M.Remarks,
+        CONVERT(decimal(28, 4), 0) AS CostAmt, I.InvAcctID, CONVERT(nvarchar(50), NULL) AS OffAcctID, M.IsWrap, M.Remarks,
         T.iRow * 1000 + M.iRow AS iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
     FROM PM_tblProductionFinishedFTmp T INNER JOIN PM_tblProductionOrderF F ON F.RowID = T.PMFRowID AND F.InvQty <> 0
         INNER JOIN PM_tblProductionOrderM M ON M.PMFRowID = F.RowID LEFT JOIN CF_tblItemList I ON I.ItemID = M.MItemID
