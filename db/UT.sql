@@ -536,7 +536,8 @@ BEGIN
     EXEC PI_spPurchasingItem_Post '%', @Date1, @Date2
 END
 GO
--- The same for sales, at the selling price InvUnit, the customer's receivable account.
+-- The same for sales, at the selling price InvUnit, the customer's receivable account, the profile's cost (AcctID2) and revenue
+-- (AcctID3) accounts as on the screen.
 CREATE PROCEDURE UT_spImportSI_Save @Date1 datetime, @Date2 datetime, @iData tinyint, @ProfileID nvarchar(50), @CreatorID nvarchar(50),
     @OutputName nvarchar(100)
 AS
@@ -550,9 +551,9 @@ BEGIN
         LEFT JOIN CF_tblObjectList O ON O.ObjectID = ISNULL(T.ObjectID, P.ObjectID)
     WHERE T.OutputName = @OutputName AND T.RowID = T.MRowID AND CONVERT(date, T.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
     INSERT INTO SI_tblSellingItemDetail (RowID, MRowID, ItemID, StoreID, InvQty, InvUnit, OrglAmtBefDisc, BaseAmtBefDisc, VATID,
-        OrglAmtBefVAT, BaseAmtBefVAT, OrglAmtVAT, BaseAmtVAT, OrglAmtAftVAT, BaseAmtAftVAT, InvAcctID, iRow)
+        OrglAmtBefVAT, BaseAmtBefVAT, OrglAmtVAT, BaseAmtVAT, OrglAmtAftVAT, BaseAmtAftVAT, InvAcctID, CostAcctID, SaleAcctID, iRow)
     SELECT T.RowID, T.MRowID, T.ItemID, ISNULL(T.StoreID, P.StoreID1), T.InvQty, T.Price, A.Amt, A.Amt, T.VATID, A.Amt, A.Amt, A.VAT, A.VAT,
-        A.Amt + A.VAT, A.Amt + A.VAT, I.InvAcctID, T.iRow
+        A.Amt + A.VAT, A.Amt + A.VAT, I.InvAcctID, P.AcctID2, P.AcctID3, T.iRow
     FROM UT_tblImportTmp T INNER JOIN SI_tblSellingItem M ON M.MRowID = T.MRowID
         INNER JOIN (SELECT X.RowID, ROUND(X.InvQty * X.Price, 0) AS Amt, ROUND(ROUND(X.InvQty * X.Price, 0) * ISNULL(V.VATPer, 0) / 100, 0) AS VAT
             FROM UT_tblImportTmp X LEFT JOIN CF_tblVATList V ON V.VATID = X.VATID WHERE X.OutputName = @OutputName) A ON A.RowID = T.RowID

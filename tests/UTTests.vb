@@ -84,7 +84,8 @@ Public Class UTTests
             "INSERT INTO CF_tblVATList (VATID, VATName, VATPer) VALUES ('10', '10%', 10); " &
             "INSERT INTO CF_tblObjectList (ObjectID, ObjectName, DebtPayAcctID) VALUES ('NCC', N'Nhà cung cấp', '331'); " &
             "INSERT INTO CF_tblAccountList (AccountID, AccountName, IsDebt) VALUES ('331', N'Phải trả', 1); " &
-            "INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, AcctID1, VATAcctID) VALUES ('PI01', N'Mua', 'PI', NULL, '1331'), ('SI01', N'Bán', 'SI', '131', NULL)"))
+            "INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, AcctID1, VATAcctID) VALUES ('PI01', N'Mua', 'PI', NULL, '1331'), ('SI01', N'Bán', 'SI', '131', NULL); " &
+            "UPDATE AP_tblProfileList SET AcctID2 = '632', AcctID3 = '511' WHERE ProfileID = 'SI01'"))
         Dim _Header() As String = {"DocumentID", "DocumentDate", "ObjectID", "MemoVN", "ItemID", "StoreID", "InvQty", "InvCost", "VATID"}
         Import(Of UT_frmImportPI)("UPI", Workbook("UPI", _Header, New Object() {"PN01", Today, "NCC", "Mua", "VT01", "K01", 10, 1500, "10"},
                                                       New Object() {"PN02", Today.AddYears(-1), "NCC", "Năm trước", "VT01", "K01", 99, 1, Nothing}), "PI01")
@@ -104,6 +105,9 @@ Public Class UTTests
                                       "WHERE M.DocumentID = 'PN01' AND M.SystemID = 'PI'")(0)(0)))
         Assert.Equal(16500D, CDec(Rows("SELECT BaseAmt FROM DM_tblDebtList WHERE DocumentID = 'PN01' AND DebtAcctID = '331'")(0)(0)))
         Assert.Equal(7500D, CDec(Rows("SELECT D.BaseAmtBefVAT FROM SI_tblSellingItemDetail D")(0)(0)))
+        ' The sale books its revenue on the profile's account, as a sale saved on its screen does.
+        Assert.Equal(7500D, CDec(Rows("SELECT SUM(D.Credit) FROM GJ_tblJournalEntry G INNER JOIN GJ_tblJournalEntryDetail D ON D.MRowID = G.MRowID " &
+                                      "WHERE G.DocumentID = 'BH01' AND D.AccountID = '511' AND D.OffsetID = '131'")(0)(0)))
         ' The sheet read again names the stored document as a duplicate.
         _Header(7) = "InvCost"
         Assert.True(IELib.JS_sDataImportFromExcel(Workbook("UPI", _Header, New Object() {"PN01", Today, "NCC", "", "VT01", "K01", 1, 1, ""}), "UPI", "UPI"))
