@@ -252,4 +252,32 @@ Public Class APTests
             Assert.All(_Filter.BindSource.Cast(Of DataRowView)(), Sub(r) Assert.Contains("IY06", CStr(r("ReportID"))))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ReportManager_DeletingTheSecondTemplateKeepsTheFirstListed()
+        Using _Form As New AP_frmReportManager With {.MenuAllow = New JS_MenuAllow("RPT")}
+            _Form.Show()
+            Application.DoEvents()
+            Dim _First As String = CType(Member(_Form, "txtRowID"), JS_TextBox).Text
+            Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, ReportFile, iOrder) " &
+                "SELECT 'RPT-2', ReportID, ReportName, ReportFile, 2 FROM AP_tblFastReportList WHERE RowID = @RowID", {"@RowID"}, {_First}, False))
+            Press(_Form, "JS_ActionBar1_UndoClick")
+            Dim _Detail As DataGridView = Member(_Form, "dgvDetail")
+            _Detail.CurrentCell = _Detail.Rows(1).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+            ' Both confirmations answered Đồng ý.
+            Dim _Timer As New Timer With {.Interval = 300}
+            AddHandler _Timer.Tick, Sub()
+                                        Dim _Box As Form = Application.OpenForms.OfType(Of JS_frmMsgShow)().FirstOrDefault()
+                                        If _Box IsNot Nothing Then CType(_Box.Controls.Find("btnOK", True)(0), IButtonControl).PerformClick()
+                                    End Sub
+            _Timer.Start()
+            Try
+                Press(_Form, "JS_ActionBar1_DeleteClick")
+            Finally
+                _Timer.Stop()
+            End Try
+            Assert.Equal(1, _Detail.RowCount)
+            Assert.Equal(_First, CType(Member(_Form, "txtRowID"), JS_TextBox).Text)
+        End Using
+    End Sub
 End Class

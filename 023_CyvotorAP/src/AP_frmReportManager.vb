@@ -27,6 +27,8 @@ Public Class AP_frmReportManager
         _SQL = "SELECT RowID, ReportID, ReportName, FolderName, CZID, ReportFile, IsSource, iOrder, Remarks, Sql, CreatorID, CreatedDate, ModifiedDate " & _
             "FROM AP_tblFastReportList WHERE (ReportID=@ReportID) ORDER BY iOrder"
         _dtDetail = Libs.Data.JS_fReturnDataTable(_SQL, New String() {"@ReportID"}, New Object() {_ReportID}, False)
+        ' Mono's grid and boxes stay on the old position in the new list: back to the top first (a template deleted).
+        _bdsDetail.Position = 0
         _bdsDetail.DataSource = _dtDetail
         ' Clearing DataSource first forces the grid to rebuild its columns for the new table.
         dgvDetail.DataSource = Nothing
