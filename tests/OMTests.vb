@@ -130,7 +130,7 @@ Public Class OMTests
     End Sub
 
     ''' <summary>Runs a screen's step with the error boxes it shows closed, and gives their texts.</summary>
-    Private Shared Function Boxes(ByVal _Step As Action) As String
+    Friend Shared Function Boxes(ByVal _Step As Action) As String
         Dim _Texts As New List(Of String)
         Dim _Timer As New Timer With {.Interval = 300}
         AddHandler _Timer.Tick, Sub()
@@ -147,7 +147,7 @@ Public Class OMTests
         Return String.Join(" | ", _Texts)
     End Function
 
-    Private Shared Function Grid(ByVal _Form As Form, ByVal _Name As String) As DataGridView
+    Friend Shared Function Grid(ByVal _Form As Form, ByVal _Name As String) As DataGridView
         Return CType(_Form.Controls.Find(_Name, True)(0), DataGridView)
     End Function
 
@@ -160,7 +160,7 @@ Public Class OMTests
     End Sub
 
     ''' <summary>A new document on its screen with its header boxes filled, the objects and items read again as their screens' Lưu has them read.</summary>
-    Private Shared Function NewDoc(Of T As {JS_Form, New})(ByVal _MenuID As String, ByVal ParamArray _Boxes As String()) As T
+    Friend Shared Function NewDoc(Of T As {JS_Form, New})(ByVal _MenuID As String, ByVal ParamArray _Boxes As String()) As T
         DataLoad.WelvotroCache("")
         Common.JS_UserID = "ADMIN" : Common.JS_BranchID = "CN01" : Common.JS_IsAdmin = True : Common.JS_IsDesignMode = False
         Dim _Form As T = FATests.Open(Of T)(_MenuID)

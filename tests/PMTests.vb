@@ -214,6 +214,46 @@ Public Class PMTests
         Assert.Equal("K-P2", CStr(Data.JS_fReturn1Value("SELECT StoreID FROM PM_tblProductionFinishedM WHERE MRowID = '" & _PF & "' AND MItemID = 'NVL-P3'", False)))
     End Sub
 
+    <Fact>
+    Public Sub FinishedGoods_MaterialLeftWithoutAStoreIsMarkedAndTheReceiptSavedWithTheItemsStockAccount()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblObjectList (ObjectID, ObjectName, IsVendor) VALUES ('PX-S', 'PX-S', 1); " &
+            "INSERT INTO CF_tblStoreList (StoreID, StoreName, iStore) VALUES ('K-S', 'K-S', 0), ('KSX-S', 'KSX-S', 2); " &
+            "INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, AcctID1, AcctID2, StoreID1) VALUES ('PF-S', 'PF-S', 'PF', '154S', '621S', 'K-S'); " &
+            "INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, IsFGood) VALUES ('TP-S', 'TP-S', 'C', 'C', 1), ('NVL-S', 'NVL-S', 'K', 'K', 0); " &
+            "UPDATE CF_tblItemList SET InvAcctID = '152S' WHERE ItemID = 'NVL-S'; " &
+            "INSERT INTO PM_tblProductionOrder (MRowID, DocumentID, TransID, ObjectID) VALUES ('PM-S', 'LSX-S', 'PM', 'PX-S'); " &
+            "INSERT INTO PM_tblProductionOrderF (RowID, MRowID, FItemID, InvQty, VolQty) VALUES ('PMF-S', 'PM-S', 'TP-S', 10, 10); " &
+            "INSERT INTO PM_tblProductionOrderM (RowID, MRowID, PMFRowID, MItemID, InvQty, iRow) VALUES ('PMM-S', 'PM-S', 'PMF-S', 'NVL-S', 20, 1); " &
+            "INSERT INTO PM_tblProductionMExportDetail (RowID, MRowID, PMMRowID, ItemID, InvQty) VALUES ('ME-S', 'ME-S', 'PM-S', 'NVL-S', 20)"))
+        Try
+            Using _Form As PM_frmProductionFinished = OMTests.NewDoc(Of PM_frmProductionFinished)("PF", "cmbProfileID", "PF-S", "cmbObjectID", "PX-S", "txtMemoVN", "Nhập TP-S")
+                ' 9.Tìm LSX: 4 of the 10 picked, taken on as its Chọn hands them to the receipt.
+                Dim _Pick As String = Funs.JS_NewID()
+                Assert.True(Data.JS_fExecuteNonQuery("PM_spProductionOrderFTmp_Save", New String() {"@SRowID", "@FItemID", "@InvQty", "@VolQty", "@SessionID"}, New Object() {"PMF-S", "TP-S", 4D, 4D, _Pick}, True))
+                CType(GetType(PM_frmProductionFinished).GetField("_dtF", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(_Form), DataTable).Merge(
+                    Data.JS_fReturnDataTable("PM_spProductionFinishedF_PM", New String() {"@SessionID"}, New Object() {_Pick}, True), True, MissingSchemaAction.Ignore)
+                FATests.Press(_Form, "LoadDetailF") : FATests.Press(_Form, "ProfileLines")
+                ' 8.Tính NVL: 8 of the material, with its item's stock account and, the profile having no Kho 2, no store.
+                Assert.Equal("", OMTests.Boxes(Sub() FATests.Press(_Form, "btnCalcM_Click")))
+                Dim _M As DataGridView = OMTests.Grid(_Form, "dgvM")
+                Assert.Equal("NVL-S 8 152S 621S ''", String.Format("{0} {1:0} {2} {3} '{4}'", _M.Item("MItemID", 0).Value, _M.Item("InvQty", 0).Value, _M.Item("InvAcctID", 0).Value, _M.Item("OffAcctID", 0).Value, _M.Item("StoreID", 0).Value))
+                ' Lưu from the products: the materials' page is shown with the store marked, and nothing is saved.
+                Dim _Pages As Object = GetType(PM_frmProductionFinished).GetProperty("sptDetail", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(_Form)
+                _Pages.SelectedTabIndex = 0
+                Assert.Equal("", OMTests.Boxes(Sub() FATests.Press(_Form, "JS_ActionBar1_SaveClick")))
+                Assert.Equal(1, CInt(_Pages.SelectedTabIndex))
+                Assert.NotEqual("", _M.Item("StoreID", 0).ErrorText)
+                Assert.Equal(0, CInt(Data.JS_fReturn1Value("SELECT COUNT(*) FROM PM_tblProductionFinished WHERE ObjectID = 'PX-S'", False)))
+                _M.Item("StoreID", 0).Value = "KSX-S"
+                Assert.Equal("", OMTests.Boxes(Sub() FATests.Press(_Form, "JS_ActionBar1_SaveClick")))
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+        Assert.Equal("NVL-S KSX-S 152S 8", String.Join(";", Data.JS_fReturnDataTable("SELECT M.MItemID, M.StoreID, M.InvAcctID, M.InvQty FROM PM_tblProductionFinished H " &
+            "INNER JOIN PM_tblProductionFinishedM M ON M.MRowID = H.MRowID WHERE H.ObjectID = 'PX-S'", False).AsEnumerable().Select(Function(r) String.Format("{0} {1} {2} {3:0}", r(0), r(1), r(2), r(3)))))
+    End Sub
+
     ''' <summary>Saves a production order of one product line and returns the line's table (its RowID is the order line).</summary>
     Private Shared Function Order(ByVal _Order As String, ByVal _DocumentID As String, ByVal _FItemID As String, ByVal _InvQty As Decimal) As DataTable
         Dim _Sess As String = Funs.JS_NewID()

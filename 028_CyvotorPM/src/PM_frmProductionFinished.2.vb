@@ -512,9 +512,23 @@ Partial Public Class PM_frmProductionFinished
             sptDetail.SelectedTabIndex = 1 : Return False
         End If
         If Not JS_fCheckStoreAllow(dgvF, "StoreID") Then Return False
+        If Not RequiredStoreM() Then sptDetail.SelectedTabIndex = 1 : Return False
         If Not JS_fCheckStoreAllow(dgvM, "StoreID") Then Return False
         If Status = 3 AndAlso IsStampChanged(_Stamp, lblMRowID.Text, lblStampID.Text) Then Return False
         Return True
+    End Function
+
+    ''' <summary>
+    ''' The materials come from 8.Tính NVL with no store unless the profile has a Kho 2 (StoreID2): each line left
+    ''' without one is marked, as the processing receipt's materials are (OM_frmProcessingFinished.RequiredCellM).
+    ''' </summary>
+    Private Function RequiredStoreM() As Boolean
+        Dim _Flag As Boolean = True
+        dgvM.ErrorClear()
+        For i As Integer = 0 To dgvM.RowCount - 1
+            If JS_fIsNull(dgvM.Item("StoreID", i).Value, "").Equals("") Then dgvM.Item("StoreID", i).ErrorText = "Ô này bắt buộc nhập." : _Flag = False
+        Next
+        Return _Flag
     End Function
 
     ''' <summary>
