@@ -2291,7 +2291,7 @@ AS
         F.FItemSize, ISNULL(NULLIF(T.StoreID, ''), F.StoreID) AS StoreID, F.Factor, T.InvQty, T.VolQty, CONVERT(decimal(28, 4), 0) AS PkgQty,
         F.InvUnit AS InvCost, F.VolUnit AS VolCost, T.InvQty * F.InvUnit AS CostAmt, F.InvUnit, F.VolUnit, F.VATID,
         T.InvQty * F.InvUnit AS BaseAmtBefVAT, CONVERT(decimal(28, 4), 0) AS BaseAmtVAT, F.IsScrap, F.IsWrap, CONVERT(bit, 0) AS IsCost, F.Remarks,
-        T.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
+        T.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.InvAcctID
     FROM PM_tblProductionOrderFTmp T INNER JOIN PM_tblProductionOrderF F ON F.RowID = T.RowID INNER JOIN PM_tblProductionOrder G ON G.MRowID = F.MRowID
         LEFT JOIN CF_tblItemList I ON I.ItemID = F.FItemID
     WHERE (T.SessionID = @SessionID) ORDER BY T.iRow
@@ -2304,7 +2304,7 @@ AS
         F.VolQty - ISNULL((SELECT SUM(R.VolQty) FROM PM_tblProductionFinishedF R WHERE R.PMFRowID = F.RowID), 0) AS VolQty,
         CONVERT(decimal(28, 4), 0) AS PkgQty, F.InvUnit AS InvCost, F.VolUnit AS VolCost, CONVERT(decimal(28, 4), 0) AS CostAmt, F.InvUnit, F.VolUnit,
         F.VATID, CONVERT(decimal(28, 4), 0) AS BaseAmtBefVAT, CONVERT(decimal(28, 4), 0) AS BaseAmtVAT, F.IsScrap, F.IsWrap, CONVERT(bit, 0) AS IsCost,
-        F.Remarks, F.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
+        F.Remarks, F.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.InvAcctID
     FROM PM_tblProductionOrder G INNER JOIN PM_tblProductionOrderF F ON F.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = F.FItemID
     WHERE (G.DocumentID = @PMID) AND (G.TransID = ISNULL(@TransID, G.TransID)) AND (G.IsClosed = 0) ORDER BY F.iRow
 GO
@@ -2316,7 +2316,7 @@ AS
         ISNULL(F.InvUnit, 0) AS InvCost, ISNULL(F.VolUnit, 0) AS VolCost, D.InvQty * ISNULL(F.InvUnit, 0) AS CostAmt, ISNULL(F.InvUnit, 0) AS InvUnit,
         ISNULL(F.VolUnit, 0) AS VolUnit, F.VATID, D.InvQty * ISNULL(F.InvUnit, 0) AS BaseAmtBefVAT, CONVERT(decimal(28, 4), 0) AS BaseAmtVAT,
         CONVERT(bit, 0) AS IsScrap, CONVERT(bit, 0) AS IsWrap, CONVERT(bit, 0) AS IsCost, D.Remarks, D.iRow, G.MRowID AS IRSMRowID,
-        I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor
+        I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.InvAcctID
     FROM IV_tblIERequired G INNER JOIN IV_tblIERequiredDetail D ON D.MRowID = G.MRowID LEFT JOIN PM_tblProductionOrderF F ON F.RowID = D.PMFRowID
         LEFT JOIN PM_tblProductionOrder O ON O.MRowID = D.PMMRowID LEFT JOIN CF_tblItemList I ON I.ItemID = D.ItemID
     WHERE (G.DocumentID = @IRID) AND (ISNULL(@ObjectID, '') = '' OR G.ObjectID LIKE @ObjectID) ORDER BY D.iRow

@@ -216,7 +216,7 @@ Public Class OMTests
             "INSERT INTO CF_tblStoreList (StoreID, StoreName, iStore) VALUES ('K-T', 'K-T', 0), ('KGC-T', 'KGC-T', 2); " &
             "INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID) VALUES ('OT-T', 'OT-T', 'OT'); " &
             "INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, IsFGood) VALUES ('TP-T', 'TP-T', 'C', 'C', 1), ('NVL-T', 'NVL-T', 'K', 'K', 0); " &
-            "UPDATE CF_tblItemList SET InvAcctID = '152T' WHERE ItemID = 'NVL-T'; " &
+            "UPDATE CF_tblItemList SET InvAcctID = '152T' WHERE ItemID = 'NVL-T'; UPDATE CF_tblItemList SET InvAcctID = '155T' WHERE ItemID = 'TP-T'; " &
             "INSERT INTO CF_tblAccountList (AccountID, AccountName, IsDebt, IsInv, IsVAT) VALUES ('331T', '331T', 1, 0, 0), ('1331T', '1331T', 0, 0, 1), " &
             "('155T', '155T', 0, 1, 0), ('152T', '152T', 0, 1, 0), ('154T', '154T', 0, 0, 0), ('627T', '627T', 0, 0, 0), ('621T', '621T', 0, 0, 0); " &
             "INSERT INTO PM_tblProductionOrder (MRowID, DocumentID, TransID, ObjectID) VALUES ('PM-T', 'OM-T', 'OM', 'GC-T'); " &
@@ -239,11 +239,11 @@ Public Class OMTests
                 Assert.True(Data.JS_fExecuteNonQuery("PM_spProductionOrderFTmp_Save", New String() {"@SRowID", "@FItemID", "@InvQty", "@VolQty", "@SessionID"}, New Object() {"PMF-T", "TP-T", 2D, 2D, _Pick}, True))
                 _Form.GetType().GetMethod("LoadPM", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(_Form, {_Pick})
                 Dim _F As DataGridView = Grid(_Form, "dgvF")
+                ' The product, as its material below, comes with its item's stock account.
                 Type(_F, 0, "StoreID", "K-T")
-                Type(_F, 0, "InvAcctID", "155T") : Type(_F, 0, "OffAcctID", "154T") : Type(_F, 0, "ExpAcctID", "627T")
+                Type(_F, 0, "OffAcctID", "154T") : Type(_F, 0, "ExpAcctID", "627T")
                 Assert.Equal("", Boxes(Sub() FATests.Press(_Form, "btnCalcM_Click")))
                 Dim _M As DataGridView = Grid(_Form, "dgvM")
-                ' The material comes with its item's stock account.
                 Type(_M, 0, "OffAcctID", "621T")
                 ' Its material without a store: Lưu shows the materials page (7.Nguyên liệu), where the store is marked.
                 Dim _Pages As Object = _Form.GetType().GetProperty("sptDetail", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(_Form)
@@ -257,10 +257,10 @@ Public Class OMTests
         Finally
             Common.JS_IsDesignMode = True
         End Try
-        Dim _OT As DataRow = Data.JS_fReturnDataTable("SELECT H.IsOT, H.IsNoneVAT, F.InvQty, M.InvQty AS MQty, M.InvAcctID FROM PM_tblProductionFinished H INNER JOIN PM_tblProductionFinishedF F ON F.MRowID = H.MRowID " &
+        Dim _OT As DataRow = Data.JS_fReturnDataTable("SELECT H.IsOT, H.IsNoneVAT, F.InvQty, M.InvQty AS MQty, F.InvAcctID, M.InvAcctID AS MAcctID FROM PM_tblProductionFinished H INNER JOIN PM_tblProductionFinishedF F ON F.MRowID = H.MRowID " &
             "INNER JOIN PM_tblProductionFinishedM M ON M.MRowID = H.MRowID WHERE H.TransID = 'OT' AND H.ObjectID = 'GC-T'", False).Rows(0)
         ' Returned 2 of TP-T and the 1 NVL-T of theirs (5 for 10).
-        Assert.Equal("True True 2 1 152T", CBool(_OT("IsOT")) & " " & CBool(_OT("IsNoneVAT")) & " " & CDec(_OT("InvQty")).ToString("0") & " " & CDec(_OT("MQty")).ToString("0") & " " & _OT("InvAcctID"))
+        Assert.Equal("True True 2 1 155T 152T", CBool(_OT("IsOT")) & " " & CBool(_OT("IsNoneVAT")) & " " & CDec(_OT("InvQty")).ToString("0") & " " & CDec(_OT("MQty")).ToString("0") & " " & _OT("InvAcctID") & " " & _OT("MAcctID"))
     End Sub
 
 End Class
