@@ -49,6 +49,30 @@ Public Class CFListTests
     End Function
 
     <Fact>
+    Public Sub ObjectList_KeepsWhatWasTypedBeforeTheBarsSaveOnScreenAndInTheNextSave()
+        Using _Form As CF_frmObjectList = Open(Of CF_frmObjectList)("CFO")
+            ' The bar's own Lưu: the boxes typed into are not validated into the row, as a click on the bar leaves them.
+            Dim _Bar As JS_ActionBar = Ctl(_Form, "JS_ActionBar1")
+            Dim _Save As Action = Sub()
+                                      _Bar.GetType().GetMethod("btnSave_Click", Flags).Invoke(_Bar, New Object() {Nothing, EventArgs.Empty})
+                                      Application.DoEvents()
+                                  End Sub
+            Press(_Form, "JS_ActionBar1_AddClick")
+            Ctl(_Form, "txtObjectID").Text = "KH-B"
+            Ctl(_Form, "txtObjectName").Text = "Khach B"
+            Ctl(_Form, "txtAddress").Text = "Q3"
+            _Save()
+            Assert.Equal(CByte(1), _Form.Status)
+            Assert.Equal("Q3", Ctl(_Form, "txtAddress").Text)
+            Press(_Form, "JS_ActionBar1_EditClick")
+            Ctl(_Form, "txtObjectName").Text = "Khach BB"
+            _Save()
+        End Using
+        Dim _Saved As DataRow = Rows("SELECT ObjectName, Address FROM CF_tblObjectList WHERE ObjectID='KH-B'")(0)
+        Assert.Equal("Khach BB Q3", _Saved("ObjectName") & " " & _Saved("Address"))
+    End Sub
+
+    <Fact>
     Public Sub StoreList_AddsEditsDeletesAndRefusesAnEmptyCode()
         Using _Form As CF_frmStoreList = Open(Of CF_frmStoreList)("CFS")
             For Each _ID As String In {"K01", "K02"}

@@ -776,9 +776,11 @@ Public Class JS_ActionBar
         ' WaitShow pumps messages with DoEvents. Disabling the main form keeps the user from
         ' clicking elsewhere while the save runs.
         If Not Common.AP_MainForm Is Nothing Then Common.AP_MainForm.Enabled = False
-        RaiseEvent SaveClick(btnSave, e)
         ' Mono's BindingSource.EndEdit leaves the controls' values out of the current row, where .NET
-        ' writes them; a saved document's values are written into its row of the list here.
+        ' writes them; they are written into the row before the save (whose AcceptChanges reads the row back into
+        ' the controls) and a saved document's values into its row of the list after it.
+        If Status > 1 Then BindingWrite(FindForm())
+        RaiseEvent SaveClick(btnSave, e)
         If Status = 1 Then BindingWrite(FindForm())
 L0:
         Me.WaitHide()

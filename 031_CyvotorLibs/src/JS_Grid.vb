@@ -436,6 +436,17 @@ Err:
         End If
     End Sub
 
+    Protected Overrides Sub OnCellPainting(ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs)
+        MyBase.OnCellPainting(e)
+        ' Mono ticks a check box cell for a Boolean only; a number (the accounts' IsCash and IsDebt) is ticked when not 0, as .NET does.
+        If e.Handled OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not TypeOf Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn _
+            OrElse Not TypeOf e.Value Is Byte Then Exit Sub
+        e.Paint(e.CellBounds, e.PaintParts And Not DataGridViewPaintParts.ContentForeground)
+        CheckBoxRenderer.DrawCheckBox(e.Graphics, New Point(e.CellBounds.X + (e.CellBounds.Width - 13) \ 2, e.CellBounds.Y + (e.CellBounds.Height - 13) \ 2),
+                                      If(CByte(e.Value) = 0, VisualStyles.CheckBoxState.UncheckedNormal, VisualStyles.CheckBoxState.CheckedNormal))
+        e.Handled = True
+    End Sub
+
     Protected Overrides Sub OnDefaultValuesNeeded(ByVal e As System.Windows.Forms.DataGridViewRowEventArgs)
         MyBase.OnDefaultValuesNeeded(e)
         On Error Resume Next
