@@ -3055,7 +3055,7 @@ END
 GO
 -- Posting to the ledger (GJ_frmRePost, GJ_spJournalEntry_Post) of the processed goods received (OF) dated @Date1..@Date2:
 -- their cost from the lines' other account to the stock account, the processing fee (to ExpAcctID, else the stock account)
--- and its VAT billed to the debt account. Through GJ_spJournalEntry_Write.
+-- and its VAT billed to the debt account; a return (OT, IsOT) the other way round. Through GJ_spJournalEntry_Write.
 CREATE PROCEDURE PM_spProductionFinished_Post @MRowID nvarchar(50) = '%', @Date1 datetime, @Date2 datetime, @iPost tinyint = 1
 AS
 BEGIN
@@ -3077,6 +3077,7 @@ BEGIN
         V.CostID, V.ACode1ID, V.ACode2ID, V.ACode3ID, V.ACode4ID, V.ACode5ID, D.Remarks, D.iRow * 3
     FROM PM_tblProductionFinished V INNER JOIN PM_tblProductionFinishedF D ON D.MRowID = V.MRowID
     WHERE V.MRowID IN (SELECT MRowID FROM #H) AND V.IsNoneVAT = 0
+    UPDATE #L SET DrAcctID = CrAcctID, CrAcctID = DrAcctID WHERE MRowID IN (SELECT MRowID FROM PM_tblProductionFinished WHERE IsOT = 1)
     EXEC GJ_spJournalEntry_Write
     IF @iPost = 1 EXEC GJ_spJournalEntry_Post @MRowID, @Date1, @Date2, 0
 END

@@ -263,4 +263,18 @@ Public Class OMTests
         Assert.Equal("True True 2 1 155T 152T", CBool(_OT("IsOT")) & " " & CBool(_OT("IsNoneVAT")) & " " & CDec(_OT("InvQty")).ToString("0") & " " & CDec(_OT("MQty")).ToString("0") & " " & _OT("InvAcctID") & " " & _OT("MAcctID"))
     End Sub
 
+    <Fact>
+    Public Sub Posting_OfAReturn_IsTheReceiptTheOtherWayRound()
+        ' A receipt (OF) and a return (OT) of the same product, fee and VAT, posted as the ledger's re-post (GZP) runs them.
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO PM_tblProductionFinished (MRowID, DocumentID, DocumentDate, TransID, BranchID, ObjectID, DebtAcctID, " &
+            "VATAcctID, IsOT) VALUES ('OFP-1', 'OFP1', @D, 'OF', 'CN01', 'GC-P', '331', '1331', 0), ('OFP-2', 'OTP2', @D, 'OT', 'CN01', 'GC-P', '331', '1331', 1); " &
+            "INSERT INTO PM_tblProductionFinishedF (RowID, MRowID, FItemID, CostAmt, BaseAmtBefVAT, BaseAmtVAT, InvAcctID, OffAcctID, ExpAcctID, iRow) VALUES " &
+            "('OFP-1F', 'OFP-1', 'TP-P', 100, 50, 5, '155', '154', '154', 1), ('OFP-2F', 'OFP-2', 'TP-P', 20, 10, 1, '155', '154', '154', 1)", {"@D"}, {Today}, False))
+        Assert.True(Data.JS_fExecuteNonQuery("PM_spProductionFinished_Post", {"@MRowID", "@Date1", "@Date2"}, {"OFP-%", Today, Today}, True))
+        Assert.Equal({"OFP1 155 154 100", "OFP1 154 331 50", "OFP1 1331 331 5", "OTP2 154 155 20", "OTP2 331 154 10", "OTP2 331 1331 1"},
+            Data.JS_fReturnDataTable("SELECT G.DocumentID, D.AccountID, D.OffsetID, D.Debit FROM GJ_tblJournalEntryDetail D INNER JOIN GJ_tblJournalEntry G " &
+            "ON G.MRowID = D.MRowID WHERE G.MRowID LIKE 'OFP-%' AND D.Debit > 0 ORDER BY G.DocumentID, D.iRow", False).AsEnumerable().
+            Select(Function(r) r("DocumentID") & " " & r("AccountID") & " " & r("OffsetID") & " " & CDec(r("Debit")).ToString("0")).ToArray())
+    End Sub
+
 End Class
