@@ -519,7 +519,7 @@ BEGIN
         InvObjectID, OrglID, OrglRate, DebtAcctID, VATAcctID, iData, IsImport, CreatorID)
     SELECT T.MRowID, CONVERT(nvarchar(50), NEWID()), T.DocumentID, T.DocumentDate, T.DocumentDate, CONVERT(nvarchar(7), T.DocumentDate, 111), P.TransID, T.MemoVN, P.ProfileID,
         dbo.UT_fImportBranch(@CreatorID), ISNULL(T.ObjectID, P.ObjectID), ISNULL(T.ObjectID, P.ObjectID),
-        ISNULL(P.OrglID, (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), 1, ISNULL(O.DebtPayAcctID, P.AcctID1), P.VATAcctID, @iData, 1, @CreatorID
+        ISNULL(NULLIF(P.OrglID, ''), (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), 1, ISNULL(O.DebtPayAcctID, P.AcctID1), P.VATAcctID, @iData, 1, @CreatorID
     FROM UT_tblImportTmp T INNER JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID
         LEFT JOIN CF_tblObjectList O ON O.ObjectID = ISNULL(T.ObjectID, P.ObjectID)
     WHERE T.OutputName = @OutputName AND T.RowID = T.MRowID AND CONVERT(date, T.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
@@ -537,22 +537,22 @@ BEGIN
 END
 GO
 -- The same for sales, at the selling price InvUnit, the customer's receivable account, the profile's cost (AcctID2) and revenue
--- (AcctID3) accounts as on the screen.
+-- (AcctID3) accounts, the invoice dated as the sale and lines of no colour ('') as on the screen.
 CREATE PROCEDURE UT_spImportSI_Save @Date1 datetime, @Date2 datetime, @iData tinyint, @ProfileID nvarchar(50), @CreatorID nvarchar(50),
     @OutputName nvarchar(100)
 AS
 BEGIN
-    INSERT INTO SI_tblSellingItem (MRowID, StampID, DocumentID, DocumentDate, DebtDate, PeriodID, TransID, MemoVN, ProfileID, BranchID, ObjectID,
+    INSERT INTO SI_tblSellingItem (MRowID, StampID, DocumentID, DocumentDate, DebtDate, InvDate, PeriodID, TransID, MemoVN, ProfileID, BranchID, ObjectID,
         InvObjectID, OrglID, OrglRate, DebtAcctID, VATAcctID, iData, CreatorID)
-    SELECT T.MRowID, CONVERT(nvarchar(50), NEWID()), T.DocumentID, T.DocumentDate, T.DocumentDate, CONVERT(nvarchar(7), T.DocumentDate, 111), P.TransID, T.MemoVN, P.ProfileID,
+    SELECT T.MRowID, CONVERT(nvarchar(50), NEWID()), T.DocumentID, T.DocumentDate, T.DocumentDate, T.DocumentDate, CONVERT(nvarchar(7), T.DocumentDate, 111), P.TransID, T.MemoVN, P.ProfileID,
         dbo.UT_fImportBranch(@CreatorID), ISNULL(T.ObjectID, P.ObjectID), ISNULL(T.ObjectID, P.ObjectID),
-        ISNULL(P.OrglID, (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), 1, ISNULL(O.DebtRecAcctID, P.AcctID1), P.VATAcctID, @iData, @CreatorID
+        ISNULL(NULLIF(P.OrglID, ''), (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), 1, ISNULL(O.DebtRecAcctID, P.AcctID1), P.VATAcctID, @iData, @CreatorID
     FROM UT_tblImportTmp T INNER JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID
         LEFT JOIN CF_tblObjectList O ON O.ObjectID = ISNULL(T.ObjectID, P.ObjectID)
     WHERE T.OutputName = @OutputName AND T.RowID = T.MRowID AND CONVERT(date, T.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
-    INSERT INTO SI_tblSellingItemDetail (RowID, MRowID, ItemID, StoreID, InvQty, InvUnit, OrglAmtBefDisc, BaseAmtBefDisc, VATID,
+    INSERT INTO SI_tblSellingItemDetail (RowID, MRowID, ItemID, ColorID, StoreID, InvQty, InvUnit, OrglAmtBefDisc, BaseAmtBefDisc, VATID,
         OrglAmtBefVAT, BaseAmtBefVAT, OrglAmtVAT, BaseAmtVAT, OrglAmtAftVAT, BaseAmtAftVAT, InvAcctID, CostAcctID, SaleAcctID, iRow)
-    SELECT T.RowID, T.MRowID, T.ItemID, ISNULL(T.StoreID, P.StoreID1), T.InvQty, T.Price, A.Amt, A.Amt, T.VATID, A.Amt, A.Amt, A.VAT, A.VAT,
+    SELECT T.RowID, T.MRowID, T.ItemID, '', ISNULL(T.StoreID, P.StoreID1), T.InvQty, T.Price, A.Amt, A.Amt, T.VATID, A.Amt, A.Amt, A.VAT, A.VAT,
         A.Amt + A.VAT, A.Amt + A.VAT, I.InvAcctID, P.AcctID2, P.AcctID3, T.iRow
     FROM UT_tblImportTmp T INNER JOIN SI_tblSellingItem M ON M.MRowID = T.MRowID
         INNER JOIN (SELECT X.RowID, ROUND(X.InvQty * X.Price, 0) AS Amt, ROUND(ROUND(X.InvQty * X.Price, 0) * ISNULL(V.VATPer, 0) / 100, 0) AS VAT
@@ -570,7 +570,7 @@ AS
 BEGIN
     INSERT INTO IV_tblIEInventory (MRowID, StampID, DocumentID, DocumentDate, PeriodID, TransID, MemoVN, OrglID, ObjectID, ProfileID, BranchID, iData, CreatorID)
     SELECT T.MRowID, CONVERT(nvarchar(50), NEWID()), T.DocumentID, T.DocumentDate, CONVERT(nvarchar(7), T.DocumentDate, 111), P.TransID, T.MemoVN,
-        ISNULL(P.OrglID, (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), ISNULL(T.ObjectID, P.ObjectID), P.ProfileID,
+        ISNULL(NULLIF(P.OrglID, ''), (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), ISNULL(T.ObjectID, P.ObjectID), P.ProfileID,
         dbo.UT_fImportBranch(@CreatorID), @iData, @CreatorID
     FROM UT_tblImportTmp T INNER JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID
     WHERE T.OutputName = @OutputName AND T.RowID = T.MRowID AND CONVERT(date, T.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
@@ -600,7 +600,7 @@ AS
 BEGIN
     INSERT INTO IV_tblTransferItem (MRowID, StampID, DocumentID, DocumentDate, PeriodID, TransID, MemoVN, OrglID, ProfileID, BranchID, iData, CreatorID)
     SELECT T.MRowID, CONVERT(nvarchar(50), NEWID()), T.DocumentID, T.DocumentDate, CONVERT(nvarchar(7), T.DocumentDate, 111), P.TransID, T.MemoVN,
-        ISNULL(P.OrglID, (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), P.ProfileID, dbo.UT_fImportBranch(@CreatorID), @iData, @CreatorID
+        ISNULL(NULLIF(P.OrglID, ''), (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), P.ProfileID, dbo.UT_fImportBranch(@CreatorID), @iData, @CreatorID
     FROM UT_tblImportTmp T INNER JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID
     WHERE T.OutputName = @OutputName AND T.RowID = T.MRowID AND CONVERT(date, T.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
     INSERT INTO IV_tblTransferItemDetail (RowID, MRowID, ItemID, StoreID1, StoreID2, InvQty, InvAcctID1, InvAcctID2, iRow)

@@ -104,7 +104,8 @@ Public Class UTTests
         Assert.Equal(15000D, CDec(Rows("SELECT SUM(D.CostAmt) FROM IV_tblIEInventory M INNER JOIN IV_tblIEInventoryDetail D ON D.MRowID = M.MRowID " &
                                       "WHERE M.DocumentID = 'PN01' AND M.SystemID = 'PI'")(0)(0)))
         Assert.Equal(16500D, CDec(Rows("SELECT BaseAmt FROM DM_tblDebtList WHERE DocumentID = 'PN01' AND DebtAcctID = '331'")(0)(0)))
-        Assert.Equal(7500D, CDec(Rows("SELECT D.BaseAmtBefVAT FROM SI_tblSellingItemDetail D")(0)(0)))
+        Assert.Equal(7500D, CDec(Rows("SELECT D.BaseAmtBefVAT FROM SI_tblSellingItemDetail D INNER JOIN SI_tblSellingItem M ON M.MRowID = D.MRowID " &
+                                      "WHERE M.DocumentID = 'BH01'")(0)(0)))
         ' The sale books its revenue on the profile's account, as a sale saved on its screen does.
         Assert.Equal(7500D, CDec(Rows("SELECT SUM(D.Credit) FROM GJ_tblJournalEntry G INNER JOIN GJ_tblJournalEntryDetail D ON D.MRowID = G.MRowID " &
                                       "WHERE G.DocumentID = 'BH01' AND D.AccountID = '511' AND D.OffsetID = '131'")(0)(0)))
@@ -127,6 +128,35 @@ Public Class UTTests
         Dim _Stock As DataRow = Rows("SELECT StoreID, EndQty, EndAmt FROM [z" & Common.JS_OutputName & "_IV_tmpItemStoreEnd02C]")(0)
         Assert.Equal("K01", _Stock("StoreID"))
         Assert.Equal(7D, CDec(_Stock("EndQty")))
+    End Sub
+
+    <Fact>
+    Public Sub SaleImport_WithAProfileWithoutCurrency_TakesTheBaseCurrencyAtRateOneAndItsDateAsInvoiceDate()
+        ' A profile saved on APF without a Nguyên tệ holds '', which SI refuses to save a document with.
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, OrglID) VALUES ('SI08', N'Bán', 'SI', '')"))
+        Import(Of UT_frmImportSI)("USI", Workbook("USI", {"DocumentID", "DocumentDate", "ObjectID", "MemoVN", "ItemID", "StoreID", "InvQty", "InvUnit", "VATID"},
+                                                  New Object() {"BH08", Today, "KH", "Bán", "VT08", "K08", 1, 1000, ""}), "SI08")
+        Dim _Sale As DataRow = Rows("SELECT OrglID, OrglRate, InvDate FROM SI_tblSellingItem WHERE DocumentID = 'BH08'")(0)
+        Assert.Equal("VND", _Sale("OrglID"))
+        Assert.Equal(1D, CDec(_Sale("OrglRate")))
+        ' SI shows and saves the invoice date as it is stored.
+        Assert.Equal(Today, CDate(_Sale("InvDate")).Date)
+    End Sub
+
+    <Fact>
+    Public Sub SaleImport_LinesPassTheStockCheckOfSIsSave()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID) VALUES ('SI09', N'Bán', 'SI'); " &
+            "INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, InvAcctID) VALUES ('VT09', N'Hàng', 'CAI', 'CAI', '156'); " &
+            "INSERT INTO IV_tblIEInventory (MRowID, DocumentID, DocumentDate, TransID, BranchID) VALUES ('UT-NK9', 'UT-NK9', '2026-12-01', 'II', 'CN01'); " &
+            "INSERT INTO IV_tblIEInventoryDetail (RowID, MRowID, ItemID, ColorID, ItemSize, StoreID, InvQty, iRow) VALUES ('UT-NK9.1', 'UT-NK9', 'VT09', '', 0, 'K09', 5, 1)"))
+        Import(Of UT_frmImportSI)("USI", Workbook("USI", {"DocumentID", "DocumentDate", "ObjectID", "MemoVN", "ItemID", "StoreID", "InvQty", "InvUnit", "VATID"},
+                                                  New Object() {"BH09", Today, "KH", "Bán", "VT09", "K09", 4, 1000, ""}), "SI09")
+        ' BH09 opened on SI: the check Lưu makes of its lines reads each line's colour as text, as the lines SI adds carry it.
+        Using _SI As New SI.SI_frmSellingItem
+            Assert.Equal(1, Found(_SI, "SI", "BH09").RowCount)
+            CType(_SI.Controls.Find("SuperTabControl1", True)(0), DevComponents.DotNetBar.SuperTabControl).SelectedTabIndex = 1
+            Assert.True(CBool(GetType(SI.SI_frmSellingItem).GetMethod("CheckItemBal", Flags).Invoke(_SI, Nothing)))
+        End Using
     End Sub
 
     ''' <summary>Clicks a button of the form's action bar as the user does: a greyed one does nothing.</summary>
