@@ -212,6 +212,35 @@ Public Class PITests
     End Sub
 
     <Fact>
+    Public Sub PurchasingItem_SavedByTheBarKeepsWhatWasSavedThroughAnAddUndone()
+        Dim _DocumentID As String
+        Using _Form As New PI_frmPurchasingItem With {.MenuAllow = New JS_MenuAllow("PI")}
+            _DocumentID = Data.JS_fReturn1Value("SELECT DocumentID FROM PI_tblPurchasingItem WHERE MRowID='" &
+                                                Entry(_Form, "", "", New Object() {"PIA", 1D, 100D}) & "'", False)
+        End Using
+        Dim _Allow As New JS_MenuAllow("PI")
+        Assert.True(_Allow.Allow())
+        ' Sửa checks the period lock the program reads at sign-in.
+        Common.AP_DateLocked = New JS_DateLocked
+        Using _Form As New PI_frmPurchasingItem With {.MenuAllow = _Allow}
+            _Form.Show()
+            Application.DoEvents()
+            CType(Member(_Form, "dgvList"), JS_GridX).Find(New JS_SearchBarValue("DocumentID", _DocumentID))
+            Run(GetType(PI_frmPurchasingItem), _Form, "JS_ActionBar1_EditClick", _Form, EventArgs.Empty)
+            Assert.Equal(CByte(3), _Form.Status)
+            CType(Member(_Form, "txtMemoVN"), JS_TextBox).Text = "Sửa"
+            ' Lưu through the bar's own button, then Thêm and Khôi phục.
+            Run(GetType(JS_ActionBar), Member(_Form, "JS_ActionBar1"), "btnSave_Click", Nothing, EventArgs.Empty)
+            For Each _Handler As String In {"JS_ActionBar1_AddClick", "JS_ActionBar1_UndoClick"}
+                Run(GetType(PI_frmPurchasingItem), _Form, _Handler, _Form, EventArgs.Empty)
+            Next
+            Application.DoEvents()
+            Assert.Equal("Sửa", CType(Member(_Form, "txtMemoVN"), JS_TextBox).Text)
+        End Using
+        Assert.Equal("Sửa", Data.JS_fReturn1Value("SELECT MemoVN FROM PI_tblPurchasingItem WHERE DocumentID='" & _DocumentID & "'", False))
+    End Sub
+
+    <Fact>
     Public Sub Order_TakesWhatARequestStillNeedsAndAPurchaseWhatTheOrderStillAwaits()
         ' A request for 10 of PIB, saved from its staged line (with its own RowID, as the screen gives it).
         Dim _PR As String = Funs.JS_NewID(), _Session As String = Funs.JS_NewID()

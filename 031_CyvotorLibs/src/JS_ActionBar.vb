@@ -778,10 +778,14 @@ Public Class JS_ActionBar
         If Not Common.AP_MainForm Is Nothing Then Common.AP_MainForm.Enabled = False
         ' Mono's BindingSource.EndEdit leaves the controls' values out of the current row, where .NET
         ' writes them; they are written into the row before the save (whose AcceptChanges reads the row back into
-        ' the controls) and a saved document's values into its row of the list after it.
+        ' the controls) and a saved document's values into its row of the list after it, which then keeps them as
+        ' its own, so that the RejectChanges of a later Khôi phục takes it back to them, not to those it was read with.
         If Status > 1 Then BindingWrite(FindForm())
         RaiseEvent SaveClick(btnSave, e)
-        If Status = 1 Then BindingWrite(FindForm())
+        If Status = 1 Then
+            BindingWrite(FindForm())
+            If TypeOf _bds.Current Is DataRowView Then CType(_bds.Current, DataRowView).Row.AcceptChanges()
+        End If
 L0:
         Me.WaitHide()
         If Not Common.AP_MainForm Is Nothing Then Common.AP_MainForm.Enabled = True
