@@ -256,6 +256,40 @@ Public Class IVTests
             CDec(r(2)).ToString("0")).ToArray())
     End Sub
 
+    ''' <summary>
+    ''' A saved receipt (II) edited on its screen, its new quantity still being typed in the cell when the bar's Lưu is
+    ''' pressed: the save goes through with the new quantity and amount.
+    ''' </summary>
+    <Fact>
+    Public Sub Receipt_SavedWithItsQuantityStillInEditKeepsTheNewQuantity()
+        Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, StoreID, InvAcctID) VALUES ('T64A', N'Hàng Q', 'CAI', 'CAI', 'K64', '156'); " &
+                                 "INSERT INTO CF_tblStoreList (StoreID, StoreName, BranchID) VALUES ('K64', N'Kho Q', 'CN01'); " &
+                                 "INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, OrglID) VALUES ('II64', N'Nhập kho', 'II', 'VND')")
+        Voucher("II", #6/2/2026#, "T64A", 10D, 40000D, "K64")
+        Common.JS_IsAdmin = True
+        Dim _Allow As New JS_MenuAllow("II")
+        Assert.True(_Allow.Allow())
+        Common.AP_DateLocked = New JS_DateLocked
+        Running(Sub()
+                    Using _Form As New IV_frmIEInventory With {.MenuAllow = _Allow}
+                        _Form.Show()
+                        Application.DoEvents()
+                        CType(Member(_Form, "dgvList"), JS_GridX).Find(New JS_SearchBarValue("DocumentID", "IIT64A"))
+                        FATests.Press(_Form, "JS_ActionBar1_EditClick")
+                        CType(Member(_Form, "cmbProfileID"), JS_ComboEx).Text = "II64"
+                        Dim _dgv As JS_GridX = Member(_Form, "dgvDetail")
+                        _dgv.CurrentCell = _dgv.Item("InvQty", 0)
+                        _dgv.BeginEdit(True)
+                        _dgv.EditingControl.Text = "12"
+                        Run(Member(_Form, "JS_ActionBar1"), "btnSave_Click", Nothing, EventArgs.Empty)
+                        Application.DoEvents()
+                        Assert.Equal(CByte(1), _Form.Status)
+                    End Using
+                End Sub)
+        Assert.Equal({"12 480000"}, Data.JS_fReturnDataTable("SELECT D.InvQty, D.CostAmt FROM IV_tblIEInventoryDetail D INNER JOIN IV_tblIEInventory M ON " &
+            "M.MRowID = D.MRowID WHERE M.DocumentID = 'IIT64A'", False).AsEnumerable().Select(Function(r) CDec(r(0)).ToString("0") & " " & CDec(r(1)).ToString("0")).ToArray())
+    End Sub
+
     ''' <summary>A job run as the program runs it, its action bars working (not in design mode).</summary>
     Private Shared Sub Running(ByVal _Job As Action)
         Common.JS_IsDesignMode = False

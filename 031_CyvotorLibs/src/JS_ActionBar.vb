@@ -756,6 +756,9 @@ Public Class JS_ActionBar
             ' Labels kept among a tab strip's items carry their own bindings.
             If TypeOf _Control Is DevComponents.DotNetBar.SuperTabControl Then _Bound.AddRange(CType(_Control, DevComponents.DotNetBar.SuperTabControl).Tabs.OfType(Of IBindableComponent))
             BindingWrite(_Control)
+            ' A cell still being typed in is ended as Return ends it: the screens' saves AcceptChanges their lines, which
+            ' under Mono leaves a grid still in edit out of step with its table.
+            If TypeOf _Control Is DataGridView Then CType(_Control, DataGridView).EndEdit()
         Next
         For Each _Component As IBindableComponent In _Bound
             For Each _Binding As Binding In _Component.DataBindings
