@@ -508,8 +508,9 @@ BEGIN
 END
 GO
 -- The staged documents dated in Date1..Date2 become purchases (the profile gives their type, currency, supplier, store
--- and accounts where the sheet leaves them out, the supplier its payable account as on the screen); amounts in the base
--- currency at rate 1, VAT at the line's VAT rate. The purchases of Date1..Date2 are then posted, as the screen's save and
+-- and accounts where the sheet leaves them out, the supplier its payable account as on the screen); amounts in that currency
+-- at its current rate (the base currency's 1), VAT at the line's VAT rate, each line's stock quantity and cost by the item's
+-- factor as the screen's lines. The purchases of Date1..Date2 are then posted, as the screen's save and
 -- the re-posting do: their stock receipts, journal entries and payables.
 CREATE PROCEDURE UT_spImportPI_Save @Date1 datetime, @Date2 datetime, @iData tinyint, @ProfileID nvarchar(50), @CreatorID nvarchar(50),
     @OutputName nvarchar(100)
@@ -519,17 +520,20 @@ BEGIN
         InvObjectID, OrglID, OrglRate, DebtAcctID, VATAcctID, iData, IsImport, CreatorID)
     SELECT T.MRowID, CONVERT(nvarchar(50), NEWID()), T.DocumentID, T.DocumentDate, T.DocumentDate, CONVERT(nvarchar(7), T.DocumentDate, 111), P.TransID, T.MemoVN, P.ProfileID,
         dbo.UT_fImportBranch(@CreatorID), ISNULL(T.ObjectID, P.ObjectID), ISNULL(T.ObjectID, P.ObjectID),
-        ISNULL(NULLIF(P.OrglID, ''), (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), 1, ISNULL(O.DebtPayAcctID, P.AcctID1), P.VATAcctID, @iData, 1, @CreatorID
-    FROM UT_tblImportTmp T INNER JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID
+        ISNULL(NULLIF(P.OrglID, ''), (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), ISNULL(F.ToDayRate, 1), ISNULL(O.DebtPayAcctID, P.AcctID1), P.VATAcctID, @iData, 1, @CreatorID
+    FROM UT_tblImportTmp T INNER JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID LEFT JOIN CF_tblForgList F ON F.ForgID = P.OrglID
         LEFT JOIN CF_tblObjectList O ON O.ObjectID = ISNULL(T.ObjectID, P.ObjectID)
     WHERE T.OutputName = @OutputName AND T.RowID = T.MRowID AND CONVERT(date, T.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
-    INSERT INTO PI_tblPurchasingItemDetail (RowID, MRowID, ItemID, StoreID, InvQty, InvCost, OrglAmtBefDisc, BaseAmtBefDisc, VATID,
+    INSERT INTO PI_tblPurchasingItemDetail (RowID, MRowID, ItemID, StoreID, Factor, InvQty, VolQty, InvCost, VolCost, OrglAmtBefDisc, BaseAmtBefDisc, VATID,
         OrglAmtBefVAT, BaseAmtBefVAT, OrglAmtVAT, BaseAmtVAT, OrglAmtAftVAT, BaseAmtAftVAT, InvAcctID, iRow)
-    SELECT T.RowID, T.MRowID, T.ItemID, ISNULL(T.StoreID, P.StoreID1), T.InvQty, T.Price, A.Amt, A.Amt, T.VATID, A.Amt, A.Amt, A.VAT, A.VAT,
-        A.Amt + A.VAT, A.Amt + A.VAT, I.InvAcctID, T.iRow
+    SELECT T.RowID, T.MRowID, T.ItemID, ISNULL(T.StoreID, P.StoreID1), ISNULL(I.Factor1, 1), T.InvQty, T.InvQty * ISNULL(I.Factor1, 1), T.Price,
+        CASE WHEN I.Factor1 = 0 THEN 0 ELSE T.Price / ISNULL(I.Factor1, 1) END, A.Amt, A.Base, T.VATID, A.Amt, A.Base, A.VAT, A.BaseVAT,
+        A.Amt + A.VAT, A.Base + A.BaseVAT, I.InvAcctID, T.iRow
     FROM UT_tblImportTmp T INNER JOIN PI_tblPurchasingItem M ON M.MRowID = T.MRowID
-        INNER JOIN (SELECT X.RowID, ROUND(X.InvQty * X.Price, 0) AS Amt, ROUND(ROUND(X.InvQty * X.Price, 0) * ISNULL(V.VATPer, 0) / 100, 0) AS VAT
-            FROM UT_tblImportTmp X LEFT JOIN CF_tblVATList V ON V.VATID = X.VATID WHERE X.OutputName = @OutputName) A ON A.RowID = T.RowID
+        INNER JOIN (SELECT X.RowID, ROUND(X.InvQty * X.Price, 0) AS Amt, ROUND(ROUND(X.InvQty * X.Price, 0) * ISNULL(V.VATPer, 0) / 100, 0) AS VAT,
+            ROUND(X.InvQty * X.Price * H.OrglRate, 0) AS Base, ROUND(ROUND(X.InvQty * X.Price * H.OrglRate, 0) * ISNULL(V.VATPer, 0) / 100, 0) AS BaseVAT
+            FROM UT_tblImportTmp X INNER JOIN PI_tblPurchasingItem H ON H.MRowID = X.MRowID LEFT JOIN CF_tblVATList V ON V.VATID = X.VATID
+            WHERE X.OutputName = @OutputName) A ON A.RowID = T.RowID
         LEFT JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID LEFT JOIN CF_tblItemList I ON I.ItemID = T.ItemID
     WHERE T.OutputName = @OutputName
     DELETE FROM UT_tblImportTmp WHERE OutputName = @OutputName
@@ -546,17 +550,20 @@ BEGIN
         InvObjectID, OrglID, OrglRate, DebtAcctID, VATAcctID, iData, CreatorID)
     SELECT T.MRowID, CONVERT(nvarchar(50), NEWID()), T.DocumentID, T.DocumentDate, T.DocumentDate, T.DocumentDate, CONVERT(nvarchar(7), T.DocumentDate, 111), P.TransID, T.MemoVN, P.ProfileID,
         dbo.UT_fImportBranch(@CreatorID), ISNULL(T.ObjectID, P.ObjectID), ISNULL(T.ObjectID, P.ObjectID),
-        ISNULL(NULLIF(P.OrglID, ''), (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), 1, ISNULL(O.DebtRecAcctID, P.AcctID1), P.VATAcctID, @iData, @CreatorID
-    FROM UT_tblImportTmp T INNER JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID
+        ISNULL(NULLIF(P.OrglID, ''), (SELECT BaseID FROM AP_tblSetup WHERE IsActive = 1)), ISNULL(F.ToDayRate, 1), ISNULL(O.DebtRecAcctID, P.AcctID1), P.VATAcctID, @iData, @CreatorID
+    FROM UT_tblImportTmp T INNER JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID LEFT JOIN CF_tblForgList F ON F.ForgID = P.OrglID
         LEFT JOIN CF_tblObjectList O ON O.ObjectID = ISNULL(T.ObjectID, P.ObjectID)
     WHERE T.OutputName = @OutputName AND T.RowID = T.MRowID AND CONVERT(date, T.DocumentDate) BETWEEN CONVERT(date, @Date1) AND CONVERT(date, @Date2)
-    INSERT INTO SI_tblSellingItemDetail (RowID, MRowID, ItemID, ColorID, StoreID, InvQty, InvUnit, OrglAmtBefDisc, BaseAmtBefDisc, VATID,
+    INSERT INTO SI_tblSellingItemDetail (RowID, MRowID, ItemID, ColorID, StoreID, Factor, InvQty, VolQty, InvUnit, VolUnit, OrglAmtBefDisc, BaseAmtBefDisc, VATID,
         OrglAmtBefVAT, BaseAmtBefVAT, OrglAmtVAT, BaseAmtVAT, OrglAmtAftVAT, BaseAmtAftVAT, InvAcctID, CostAcctID, SaleAcctID, iRow)
-    SELECT T.RowID, T.MRowID, T.ItemID, '', ISNULL(T.StoreID, P.StoreID1), T.InvQty, T.Price, A.Amt, A.Amt, T.VATID, A.Amt, A.Amt, A.VAT, A.VAT,
-        A.Amt + A.VAT, A.Amt + A.VAT, I.InvAcctID, P.AcctID2, P.AcctID3, T.iRow
+    SELECT T.RowID, T.MRowID, T.ItemID, '', ISNULL(T.StoreID, P.StoreID1), ISNULL(I.Factor1, 1), T.InvQty, T.InvQty * ISNULL(I.Factor1, 1), T.Price,
+        CASE WHEN I.Factor1 = 0 THEN 0 ELSE T.Price / ISNULL(I.Factor1, 1) END, A.Amt, A.Base, T.VATID, A.Amt, A.Base, A.VAT, A.BaseVAT,
+        A.Amt + A.VAT, A.Base + A.BaseVAT, I.InvAcctID, P.AcctID2, P.AcctID3, T.iRow
     FROM UT_tblImportTmp T INNER JOIN SI_tblSellingItem M ON M.MRowID = T.MRowID
-        INNER JOIN (SELECT X.RowID, ROUND(X.InvQty * X.Price, 0) AS Amt, ROUND(ROUND(X.InvQty * X.Price, 0) * ISNULL(V.VATPer, 0) / 100, 0) AS VAT
-            FROM UT_tblImportTmp X LEFT JOIN CF_tblVATList V ON V.VATID = X.VATID WHERE X.OutputName = @OutputName) A ON A.RowID = T.RowID
+        INNER JOIN (SELECT X.RowID, ROUND(X.InvQty * X.Price, 0) AS Amt, ROUND(ROUND(X.InvQty * X.Price, 0) * ISNULL(V.VATPer, 0) / 100, 0) AS VAT,
+            ROUND(X.InvQty * X.Price * H.OrglRate, 0) AS Base, ROUND(ROUND(X.InvQty * X.Price * H.OrglRate, 0) * ISNULL(V.VATPer, 0) / 100, 0) AS BaseVAT
+            FROM UT_tblImportTmp X INNER JOIN SI_tblSellingItem H ON H.MRowID = X.MRowID LEFT JOIN CF_tblVATList V ON V.VATID = X.VATID
+            WHERE X.OutputName = @OutputName) A ON A.RowID = T.RowID
         LEFT JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID LEFT JOIN CF_tblItemList I ON I.ItemID = T.ItemID
     WHERE T.OutputName = @OutputName
     DELETE FROM UT_tblImportTmp WHERE OutputName = @OutputName

@@ -159,6 +159,27 @@ Public Class UTTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub SaleImport_WithAProfileInAForeignCurrency_TakesItsRateAndKeepsItsPricesWhenSIChangesTheRate()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblForgList (ForgID, ForgName, ToDayRate) VALUES ('USD', N'Đô la Mỹ', 25000); " &
+            "INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, OrglID) VALUES ('SI07', N'Bán', 'SI', 'USD'); " &
+            "INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, InvAcctID) VALUES ('VT07', N'Hàng', 'CAI', 'CAI', '156')"))
+        Import(Of UT_frmImportSI)("USI", Workbook("USI", {"DocumentID", "DocumentDate", "ObjectID", "MemoVN", "ItemID", "StoreID", "InvQty", "InvUnit", "VATID"},
+                                                  New Object() {"BH07", Today, "KH", "Bán", "VT07", "K07", 2, 10, ""}), "SI07")
+        Assert.Equal(500000D, CDec(Rows("SELECT D.BaseAmtBefVAT FROM SI_tblSellingItemDetail D INNER JOIN SI_tblSellingItem M ON M.MRowID = D.MRowID " &
+                                        "WHERE M.DocumentID = 'BH07'")(0)(0)))
+        ' BH07 on SI, Sửa and a new rate: the line keeps its price in dollars and its amount follows the rate.
+        Common.AP_DateLocked = New JS_DateLocked
+        Using _SI As New SI.SI_frmSellingItem
+            Found(_SI, "SI", "BH07")
+            Invoke(_SI, "JS_ActionBar1_EditClick", _SI, EventArgs.Empty)
+            CType(_SI.Controls.Find("nudOrglRate", True)(0), JS_NumericUpDown).Value = 24000
+            Dim _Lines As DataGridView = CType(_SI.Controls.Find("dgvDetail", True)(0), DataGridView)
+            Assert.Equal(10D, CDec(_Lines("InvUnit", 0).Value))
+            Assert.Equal(480000D, CDec(_Lines("BaseAmtBefDisc", 0).Value))
+        End Using
+    End Sub
+
     ''' <summary>Clicks a button of the form's action bar as the user does: a greyed one does nothing.</summary>
     Private Shared Sub Press(ByVal _Form As Form, ByVal _Text As String)
         Dim _Bar As ToolStrip = _Form.Controls.Find("JS_ActionBar1", True)(0).Controls.OfType(Of ToolStrip)().First()
@@ -169,6 +190,8 @@ Public Class UTTests
     ''' <summary>The document screen of the menu, its list searched for the number as typed in its search row.</summary>
     Private Shared Function Found(ByVal _Screen As JS_Form, ByVal _MenuID As String, ByVal _DocumentID As String) As JS_GridX
         _Screen.MenuAllow = New JS_MenuAllow(_MenuID)
+        ' The rights the administrator signs in with, so that the bar's Sửa answers.
+        _Screen.MenuAllow.Allow()
         _Screen.Show()
         Application.DoEvents()
         Dim _List As JS_GridX = CType(_Screen.Controls.Find("dgvList", True)(0), JS_GridX)
