@@ -105,6 +105,9 @@ AS
 BEGIN
     DELETE FROM OM_tblProcessingInvoiceDetail WHERE MRowID = @MRowID
     DELETE FROM OM_tblProcessingInvoice WHERE MRowID = @MRowID
+    DELETE FROM GJ_tblJournalEntryDetail WHERE MRowID = @MRowID
+    DELETE FROM GJ_tblJournalEntry WHERE MRowID = @MRowID
+    DELETE FROM DM_tblDebtList WHERE MRowID = @MRowID
 END
 GO
 CREATE PROCEDURE OM_spProcessingPrice_Save @MRowID nvarchar(50), @DocumentID nvarchar(50) = NULL, @DocumentDate datetime = NULL,

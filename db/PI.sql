@@ -1342,6 +1342,9 @@ CREATE PROCEDURE PI_spPurchasingInvoice_Del @MRowID nvarchar(50)
 AS
 BEGIN
     EXEC PI_spPurchasingEntry_Del 'PI_tblPurchasingInvoice', @MRowID
+    DELETE FROM GJ_tblJournalEntryDetail WHERE MRowID = @MRowID
+    DELETE FROM GJ_tblJournalEntry WHERE MRowID = @MRowID
+    DELETE FROM DM_tblDebtList WHERE MRowID = @MRowID
     UPDATE PI_tblPurchasingItem SET IsHadVP = CASE WHEN EXISTS (SELECT 1 FROM PI_tblPurchasingInvoiceDetail D
         WHERE D.PIMRowID = PI_tblPurchasingItem.MRowID) THEN 1 ELSE 0 END
 END

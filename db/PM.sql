@@ -1783,6 +1783,9 @@ BEGIN
     DELETE FROM PM_tblProductionFinishedM WHERE MRowID = @MRowID
     DELETE FROM PM_tblProductionFinishedE WHERE MRowID = @MRowID
     DELETE FROM PM_tblProductionFinished WHERE MRowID = @MRowID
+    DELETE FROM GJ_tblJournalEntryDetail WHERE MRowID = @MRowID
+    DELETE FROM GJ_tblJournalEntry WHERE MRowID = @MRowID
+    DELETE FROM DM_tblDebtList WHERE MRowID = @MRowID
 END
 GO
 CREATE PROCEDURE PM_spProductionCompared_Save @MRowID nvarchar(50), @DocumentID nvarchar(50) = NULL, @DocumentDate datetime = NULL,

@@ -277,4 +277,27 @@ Public Class OMTests
             Select(Function(r) r("DocumentID") & " " & r("AccountID") & " " & r("OffsetID") & " " & CDec(r("Debit")).ToString("0")).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub Deleting_AReturnOrAnInvoiceTheRePostBooked_TakesItsJournalAndItsDebtAway()
+        ' A receipt (OF) with its return (OT) and processing invoice (OV), and a purchase invoice (VP), posted by the re-post (GZP).
+        Ledger.Master()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO PM_tblProductionFinished (MRowID, DocumentID, DocumentDate, TransID, BranchID, ObjectID, DebtAcctID, " &
+            "VATAcctID, IsOT) VALUES ('OFD-1', 'OFD1', @D, 'OF', 'CN01', 'GC-D', '331', '1331', 0), ('OFD-2', 'OTD2', @D, 'OT', 'CN01', 'GC-D', '331', '1331', 1); " &
+            "INSERT INTO PM_tblProductionFinishedF (RowID, MRowID, FItemID, CostAmt, BaseAmtBefVAT, InvAcctID, OffAcctID, iRow) VALUES " &
+            "('OFD-1F', 'OFD-1', 'TP-D', 100, 50, '155', '154', 1), ('OFD-2F', 'OFD-2', 'TP-D', 20, 10, '155', '154', 1); " &
+            "INSERT INTO OM_tblProcessingInvoice (MRowID, DocumentID, DocumentDate, TransID, BranchID, ObjectID) VALUES ('OFD-3', 'OVD3', @D, 'OV', 'CN01', 'GC-D'); " &
+            "INSERT INTO OM_tblProcessingInvoiceDetail (RowID, MRowID, OFMRowID, BaseAmtVAT) VALUES ('OFD-3V', 'OFD-3', 'OFD-1', 5); " &
+            "INSERT INTO PI_tblPurchasingItem (MRowID, DocumentID, TransID, ObjectID, DebtAcctID, VATAcctID) VALUES ('OFD-P', 'PID', 'PI', 'NCC1', '331', '1331'); " &
+            "INSERT INTO PI_tblPurchasingInvoice (MRowID, DocumentID, DocumentDate, TransID, BranchID, ObjectID) VALUES ('OFD-4', 'VPD4', @D, 'VP', 'CN01', 'NCC1'); " &
+            "INSERT INTO PI_tblPurchasingInvoiceDetail (RowID, MRowID, PIMRowID, BaseAmtVAT) VALUES ('OFD-4V', 'OFD-4', 'OFD-P', 7)", {"@D"}, {Today}, False))
+        Assert.True(Data.JS_fExecuteNonQuery("GJ_spJournalEntry_Post", {"@MRowID", "@Date1", "@Date2"}, {"OFD-%", Today, Today}, True))
+        ' Deleted as their screens' Xóa does, they leave only the receipt's entry, lines and debt.
+        For Each _Del In {"PM_spProductionFinished_Del OFD-2", "OM_spProcessingInvoice_Del OFD-3", "PI_spPurchasingInvoice_Del OFD-4"}
+            Assert.True(Data.JS_fExecuteNonQuery(_Del.Split(" "c)(0), {"@MRowID"}, {_Del.Split(" "c)(1)}, True))
+        Next
+        Assert.Equal({"D OFD-1", "E OFD-1", "L OFD-1"}, Data.JS_fReturnDataTable("SELECT 'E ' + MRowID AS K FROM GJ_tblJournalEntry WHERE MRowID LIKE 'OFD-%' " &
+            "UNION SELECT 'L ' + MRowID FROM GJ_tblJournalEntryDetail WHERE MRowID LIKE 'OFD-%' UNION SELECT 'D ' + MRowID FROM DM_tblDebtList " &
+            "WHERE MRowID LIKE 'OFD-%' ORDER BY 1", False).AsEnumerable().Select(Function(r) CStr(r(0))).ToArray())
+    End Sub
+
 End Class
