@@ -241,6 +241,19 @@ Public Class PITests
     End Sub
 
     <Fact>
+    Public Sub InvoicePick_OffersThePurchasesBoughtWithoutInvoiceOfItsVendor()
+        Data.JS_fExecuteNonQuery("DELETE FROM PI_tblPurchasingItem WHERE MRowID LIKE 'PIVP%'")
+        Data.JS_fExecuteNonQuery("INSERT INTO PI_tblPurchasingItem (MRowID, DocumentID, DocumentDate, TransID, BranchID, ObjectID, InvObjectID, OrglID, iApp, iData, IsNoneVAT, IsHadVP, IsImport) " &
+                                 "VALUES ('PIVP1', 'PIVP1', GETDATE(), 'PI', 'CN01', 'PIV', 'PIV', 'VND', 1, 1, 1, 0, 0), ('PIVP2', 'PIVP2', GETDATE(), 'PI', 'CN01', 'PIV', 'PIV', 'VND', 1, 1, 0, 0, 0)")
+        Using _Form As New PI_frmPurchasingInvoicePI With {.MenuAllow = New JS_MenuAllow("VP"), .VenObjectID = "PIV", .InvObjectID = "PIV", .OrglID = "VND", .PIList = New Cyvotor.ALL.AP_DocumentList}
+            _Form.Show()
+            Application.DoEvents()
+            Dim _List As DataTable = GetType(PI_frmPurchasingInvoicePI).GetField("_dtList", _Flags).GetValue(_Form)
+            Assert.Equal({"PIVP1"}, _List.AsEnumerable().Select(Function(r) CStr(r("MRowID"))).Where(Function(x) x.StartsWith("PIVP")).ToArray())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Order_TakesWhatARequestStillNeedsAndAPurchaseWhatTheOrderStillAwaits()
         ' A request for 10 of PIB, saved from its staged line (with its own RowID, as the screen gives it).
         Dim _PR As String = Funs.JS_NewID(), _Session As String = Funs.JS_NewID()
