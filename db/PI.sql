@@ -388,7 +388,7 @@ CREATE PROCEDURE PI_spPurchasingItem_Find @SessionID nvarchar(50),
 AS
 BEGIN
     DECLARE @SQL nvarchar(max)
-    SET @SQL = 'SELECT CONVERT(BIT, 0) AS Selected, G.* FROM PI_tblPurchasingItem G INNER JOIN (SELECT MRowID AS PMRowID, IsPT FROM PI_tblPurchasingItem) P ON P.PMRowID = G.MRowID' + dbo.AP_fWhere(@Where1, @Where2,
+    SET @SQL = 'SELECT CONVERT(BIT, 0) AS Selected, G.* FROM PI_tblPurchasingItem G INNER JOIN (SELECT MRowID AS PMRowID, IsPT, IsHadVP, IsNoneVAT, IsImport, InvObjectID FROM PI_tblPurchasingItem) P ON P.PMRowID = G.MRowID' + dbo.AP_fWhere(@Where1, @Where2,
         'G.BranchID IN (SELECT CodeID FROM AP_tblSessionList WHERE SessionID = @SessionID AND CFID = ''BranchID'')')
         + ' ORDER BY G.DocumentDate, G.DocumentID'
     EXEC sp_executesql @SQL, N'@SessionID nvarchar(50)', @SessionID = @SessionID
@@ -1210,7 +1210,8 @@ BEGIN
         D.BaseAmtBefVAT, D.InvAcctID, P.DebtAcctID, P.JobID, P.CostID, P.ACode1ID, P.ACode2ID, P.ACode3ID, P.ACode4ID, P.ACode5ID, D.Remarks, D.iRow
     FROM PI_tblPurchasingItemDetail D INNER JOIN PI_tblPurchasingItem P ON P.MRowID = D.MRowID
     WHERE D.MRowID IN (SELECT MRowID FROM #P)
-    -- Its journal entry: a purchase debits stock and VAT against the vendor's debt (the purchase itself), a return the other way.
+    -- Its journal entry: a purchase debits stock and VAT against the vendor's debt (the purchase itself), a return the other way;
+    -- one taken without its invoice (IsNoneVAT) leaves its VAT to the invoice (VP).
     DELETE FROM GJ_tblJournalEntryDetail WHERE MRowID IN (SELECT MRowID FROM #P)
     DELETE FROM GJ_tblJournalEntry WHERE MRowID IN (SELECT MRowID FROM #P)
     SELECT MRowID, StampID, DocumentID, DocumentDate, TransID, PeriodID, BranchID, CONVERT(nvarchar(10), 'PI') AS SystemID, ProfileID,
@@ -1223,7 +1224,7 @@ BEGIN
     INTO #E FROM PI_tblPurchasingItemDetail D INNER JOIN PI_tblPurchasingItem P ON P.MRowID = D.MRowID WHERE D.MRowID IN (SELECT MRowID FROM #H)
     INSERT INTO #E SELECT D.MRowID, D.RowID + '.2', P.VATAcctID, P.IsPT, P.DebtAcctID, P.InvObjectID, P.MRowID, D.BaseAmtVAT, D.OrglAmtVAT, P.OrglID,
         P.JobID, P.CostID, P.ACode1ID, P.ACode2ID, P.ACode3ID, P.ACode4ID, P.ACode5ID, D.Remarks, D.iRow
-    FROM PI_tblPurchasingItemDetail D INNER JOIN PI_tblPurchasingItem P ON P.MRowID = D.MRowID WHERE D.MRowID IN (SELECT MRowID FROM #H)
+    FROM PI_tblPurchasingItemDetail D INNER JOIN PI_tblPurchasingItem P ON P.MRowID = D.MRowID WHERE D.MRowID IN (SELECT MRowID FROM #H) AND P.IsNoneVAT = 0
     SELECT MRowID, RowID, CASE WHEN IsPT = 1 THEN DebtAcctID ELSE Acct END AS DrAcctID, CASE WHEN IsPT = 1 THEN Acct ELSE DebtAcctID END AS CrAcctID,
         ObjectID, DebtID, BaseAmt, OrglAmt, OrglID, JobID, CostID, ACode1ID, ACode2ID, ACode3ID, ACode4ID, ACode5ID, Remarks, iRow
     INTO #L FROM #E WHERE ISNULL(Acct, '') <> '' AND ISNULL(DebtAcctID, '') <> ''

@@ -254,6 +254,39 @@ Public Class PITests
     End Sub
 
     <Fact>
+    Public Sub PurchaseWithoutItsInvoice_OwesNoVATUntilItsInvoiceBooksItOnceOnTheRePost()
+        ' 10 x 100 of PIB bought ticked 'Chưa nhận hóa đơn', saved from its screen: stock against the vendor, no VAT yet.
+        Dim _PI As String, _VP As String, _Pick As String = Funs.JS_NewID()
+        Using _Form As New PI_frmPurchasingItem With {.MenuAllow = New JS_MenuAllow("PI")}
+            Dim _Type As Type = Fill(_Form, "", "", New Object() {"PIB", 10D, 100D})
+            CType(Member(_Form, "chkIsNoneVAT"), JS_CheckBox).Checked = True
+            Run(_Type, _Form, "JS_ActionBar1_SaveClick", _Form, EventArgs.Empty)
+            _PI = CType(Member(_Form, "lblMRowID"), DevComponents.DotNetBar.LabelItem).Text
+        End Using
+        Dim _VAT As Func(Of String, Decimal) = Function(_IDs) CDec(Data.JS_fReturn1Value("SELECT ISNULL(SUM(Debit), 0) FROM GJ_tblJournalEntryDetail " &
+            "WHERE AccountID='1331' AND MRowID IN (" & _IDs & ")", False))
+        Dim _Debt As Func(Of String, Decimal) = Function(_IDs) CDec(Data.JS_fReturn1Value("SELECT ISNULL(SUM(BaseBal), 0) FROM DM_tblDebtList " &
+            "WHERE MRowID IN (" & _IDs & ")", False))
+        Assert.Equal(0D, _VAT("'" & _PI & "'"))
+        Assert.Equal(1000D, _Debt("'" & _PI & "'"))
+        ' Its invoice (VP) takes its line from the pick; the re-post (GZP) of the day books the VAT, once.
+        Data.JS_fExecuteNonQuery("INSERT INTO AP_tblSessionList (SessionID, CFID, CodeID) VALUES ('" & _Pick & "', 'MRowID', '" & _PI & "')")
+        Using _Form As New PI_frmPurchasingInvoice With {.MenuAllow = New JS_MenuAllow("VP")}
+            Dim _Handle As IntPtr = _Form.Handle
+            Run(GetType(PI_frmEntry), _Form, "Me_Load", _Form, EventArgs.Empty)
+            Run(GetType(PI_frmEntry), _Form, "JS_ActionBar1_AddClick", _Form, EventArgs.Empty)
+            CType(Member(_Form, "cmbObjectID"), JS_ComboEx).Text = "PIV"
+            CType(Member(_Form, "cmbOrglID"), JS_ComboEx).Text = "VND"
+            Run(GetType(PI_frmEntry), _Form, "LoadLines", "PI_spPurchasingInvoiceDetail_PI", _Pick, New String() {}, New Object() {})
+            Run(GetType(PI_frmEntry), _Form, "JS_ActionBar1_SaveClick", _Form, EventArgs.Empty)
+            _VP = CType(Member(_Form, "lblMRowID"), DevComponents.DotNetBar.LabelItem).Text
+        End Using
+        Assert.True(Data.JS_fExecuteNonQuery("GJ_spJournalEntry_Post", {"@MRowID", "@Date1", "@Date2"}, {"%", Today, Today}, True))
+        Assert.Equal(100D, _VAT("'" & _PI & "', '" & _VP & "'"))
+        Assert.Equal(1100D, _Debt("'" & _PI & "', '" & _VP & "'"))
+    End Sub
+
+    <Fact>
     Public Sub Order_TakesWhatARequestStillNeedsAndAPurchaseWhatTheOrderStillAwaits()
         ' A request for 10 of PIB, saved from its staged line (with its own RowID, as the screen gives it).
         Dim _PR As String = Funs.JS_NewID(), _Session As String = Funs.JS_NewID()

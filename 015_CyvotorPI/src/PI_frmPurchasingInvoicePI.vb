@@ -57,11 +57,11 @@ Public Class PI_frmPurchasingInvoicePI
             .CreateCheck("Selected")
 
             ' Single quotes are doubled so each value stays inside its SQL string literal.
-            .SQLException = "(G.iApp>=1) AND (G.IsHadVP=0) AND (G.IsNoneVAT=1) AND (G.iData>0)" & _
-                " AND (G.IsImport=" & JS_fC01(IsImport) & ")" & _
+            .SQLException = "(G.iApp>=1) AND (P.IsHadVP=0) AND (P.IsNoneVAT=1) AND (G.iData>0)" & _
+                " AND (P.IsImport=" & JS_fC01(IsImport) & ")" & _
                 " AND (G.ObjectID='" & Replace(VenObjectID, "'", "''") & "')" & _
                 " AND (G.OrglID='" & Replace(OrglID, "'", "''") & "')" & _
-                " AND (G.InvObjectID='" & Replace(InvObjectID, "'", "''") & "')"
+                " AND (P.InvObjectID='" & Replace(InvObjectID, "'", "''") & "')"
         End With
     End Sub
 
