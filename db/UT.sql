@@ -509,7 +509,8 @@ END
 GO
 -- The staged documents dated in Date1..Date2 become purchases (the profile gives their type, currency, supplier, store
 -- and accounts where the sheet leaves them out, the supplier its payable account as on the screen); amounts in that currency
--- at its current rate (the base currency's 1), VAT at the line's VAT rate, each line's stock quantity and cost by the item's
+-- at its current rate (the base currency's 1), into the base currency as the screens' Orgl2Base: divided by the rate where the
+-- currency's IsMultiply is 0, else times it; VAT at the line's VAT rate, each line's stock quantity and cost by the item's
 -- factor as the screen's lines. The purchases of Date1..Date2 are then posted, as the screen's save and
 -- the re-posting do: their stock receipts, journal entries and payables.
 CREATE PROCEDURE UT_spImportPI_Save @Date1 datetime, @Date2 datetime, @iData tinyint, @ProfileID nvarchar(50), @CreatorID nvarchar(50),
@@ -531,8 +532,11 @@ BEGIN
         A.Amt + A.VAT, A.Base + A.BaseVAT, I.InvAcctID, T.iRow
     FROM UT_tblImportTmp T INNER JOIN PI_tblPurchasingItem M ON M.MRowID = T.MRowID
         INNER JOIN (SELECT X.RowID, ROUND(X.InvQty * X.Price, 0) AS Amt, ROUND(ROUND(X.InvQty * X.Price, 0) * ISNULL(V.VATPer, 0) / 100, 0) AS VAT,
-            ROUND(X.InvQty * X.Price * H.OrglRate, 0) AS Base, ROUND(ROUND(X.InvQty * X.Price * H.OrglRate, 0) * ISNULL(V.VATPer, 0) / 100, 0) AS BaseVAT
+            ROUND(CASE WHEN F.IsMultiply = 0 THEN ISNULL(X.InvQty * X.Price / NULLIF(H.OrglRate, 0), 0) ELSE X.InvQty * X.Price * H.OrglRate END, 0) AS Base,
+            ROUND(ROUND(CASE WHEN F.IsMultiply = 0 THEN ISNULL(X.InvQty * X.Price / NULLIF(H.OrglRate, 0), 0) ELSE X.InvQty * X.Price * H.OrglRate END, 0)
+                * ISNULL(V.VATPer, 0) / 100, 0) AS BaseVAT
             FROM UT_tblImportTmp X INNER JOIN PI_tblPurchasingItem H ON H.MRowID = X.MRowID LEFT JOIN CF_tblVATList V ON V.VATID = X.VATID
+                LEFT JOIN CF_tblForgList F ON F.ForgID = H.OrglID
             WHERE X.OutputName = @OutputName) A ON A.RowID = T.RowID
         LEFT JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID LEFT JOIN CF_tblItemList I ON I.ItemID = T.ItemID
     WHERE T.OutputName = @OutputName
@@ -561,8 +565,11 @@ BEGIN
         A.Amt + A.VAT, A.Base + A.BaseVAT, I.InvAcctID, P.AcctID2, P.AcctID3, T.iRow
     FROM UT_tblImportTmp T INNER JOIN SI_tblSellingItem M ON M.MRowID = T.MRowID
         INNER JOIN (SELECT X.RowID, ROUND(X.InvQty * X.Price, 0) AS Amt, ROUND(ROUND(X.InvQty * X.Price, 0) * ISNULL(V.VATPer, 0) / 100, 0) AS VAT,
-            ROUND(X.InvQty * X.Price * H.OrglRate, 0) AS Base, ROUND(ROUND(X.InvQty * X.Price * H.OrglRate, 0) * ISNULL(V.VATPer, 0) / 100, 0) AS BaseVAT
+            ROUND(CASE WHEN F.IsMultiply = 0 THEN ISNULL(X.InvQty * X.Price / NULLIF(H.OrglRate, 0), 0) ELSE X.InvQty * X.Price * H.OrglRate END, 0) AS Base,
+            ROUND(ROUND(CASE WHEN F.IsMultiply = 0 THEN ISNULL(X.InvQty * X.Price / NULLIF(H.OrglRate, 0), 0) ELSE X.InvQty * X.Price * H.OrglRate END, 0)
+                * ISNULL(V.VATPer, 0) / 100, 0) AS BaseVAT
             FROM UT_tblImportTmp X INNER JOIN SI_tblSellingItem H ON H.MRowID = X.MRowID LEFT JOIN CF_tblVATList V ON V.VATID = X.VATID
+                LEFT JOIN CF_tblForgList F ON F.ForgID = H.OrglID
             WHERE X.OutputName = @OutputName) A ON A.RowID = T.RowID
         LEFT JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID LEFT JOIN CF_tblItemList I ON I.ItemID = T.ItemID
     WHERE T.OutputName = @OutputName

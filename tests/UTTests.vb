@@ -180,6 +180,19 @@ Public Class UTTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub SaleImport_InACurrencyWhoseRateIsNotMultiplied_BooksTheAmountsDividedByTheRateAsSIDoes()
+        ' CFF with 'Nhân tỷ giá' unticked: SI's Orgl2Base divides by the rate.
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblForgList (ForgID, ForgName, ToDayRate, IsMultiply) VALUES ('EUR', N'Euro', 4, 0); " &
+            "INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, OrglID) VALUES ('SI06', N'Bán', 'SI', 'EUR'); " &
+            "INSERT INTO CF_tblVATList (VATID, VATName, VATPer) VALUES ('UT10', '10%', 10)"))
+        Import(Of UT_frmImportSI)("USI", Workbook("USI", {"DocumentID", "DocumentDate", "ObjectID", "MemoVN", "ItemID", "StoreID", "InvQty", "InvUnit", "VATID"},
+                                                  New Object() {"BH06", Today, "KH", "Bán", "VT06", "K06", 2, 1000, "UT10"}), "SI06")
+        Dim _Line As DataRow = Rows("SELECT D.BaseAmtBefVAT, D.BaseAmtVAT FROM SI_tblSellingItemDetail D INNER JOIN SI_tblSellingItem M ON M.MRowID = D.MRowID " &
+                                    "WHERE M.DocumentID = 'BH06'")(0)
+        Assert.Equal({500D, 50D}, {CDec(_Line("BaseAmtBefVAT")), CDec(_Line("BaseAmtVAT"))})
+    End Sub
+
     ''' <summary>Clicks a button of the form's action bar as the user does: a greyed one does nothing.</summary>
     Private Shared Sub Press(ByVal _Form As Form, ByVal _Text As String)
         Dim _Bar As ToolStrip = _Form.Controls.Find("JS_ActionBar1", True)(0).Controls.OfType(Of ToolStrip)().First()
