@@ -98,6 +98,8 @@ BEGIN
     INSERT INTO OM_tblProcessingInvoiceDetail (RowID, MRowID, OFMRowID, OFDRowID, ItemID, ColorID, ItemSize, InvQty, InvUnit, BaseAmtBefVAT, VATID, BaseAmtVAT, Remarks, iRow)
     SELECT RowID, @MRowID, OFMRowID, OFDRowID, ItemID, ColorID, ItemSize, InvQty, InvUnit, BaseAmtBefVAT, VATID, BaseAmtVAT, Remarks, iRow FROM OM_tblProcessingInvoiceDetailTmp WHERE SessionID = @SessionID AND ISNULL(ItemID, '') <> ''
     DELETE FROM OM_tblProcessingInvoiceDetailTmp WHERE SessionID = @SessionID
+    UPDATE PM_tblProductionFinished SET IsHadOV = CASE WHEN EXISTS (SELECT 1 FROM OM_tblProcessingInvoiceDetail D
+        WHERE D.OFMRowID = PM_tblProductionFinished.MRowID) THEN 1 ELSE 0 END
 END
 GO
 CREATE PROCEDURE OM_spProcessingInvoice_Del @MRowID nvarchar(50)
@@ -108,6 +110,8 @@ BEGIN
     DELETE FROM GJ_tblJournalEntryDetail WHERE MRowID = @MRowID
     DELETE FROM GJ_tblJournalEntry WHERE MRowID = @MRowID
     DELETE FROM DM_tblDebtList WHERE MRowID = @MRowID
+    UPDATE PM_tblProductionFinished SET IsHadOV = CASE WHEN EXISTS (SELECT 1 FROM OM_tblProcessingInvoiceDetail D
+        WHERE D.OFMRowID = PM_tblProductionFinished.MRowID) THEN 1 ELSE 0 END
 END
 GO
 CREATE PROCEDURE OM_spProcessingPrice_Save @MRowID nvarchar(50), @DocumentID nvarchar(50) = NULL, @DocumentDate datetime = NULL,
@@ -151,7 +155,7 @@ AS
         BaseAmtBefVAT = InvQty * (SELECT F.InvUnit FROM PM_tblProductionOrderF F WHERE F.RowID = PM_tblProductionFinishedF.PMFRowID)
     WHERE PMMRowID = @MRowID AND PMFRowID IN (SELECT RowID FROM PM_tblProductionOrderF)
 GO
--- The object's finished goods received (OF) up to @Date not yet invoiced, as invoice lines.
+-- The object's finished goods received (OF) up to @Date booked without VAT (IsNoneVAT) and not yet invoiced, as invoice lines.
 CREATE PROCEDURE OM_spProcessingInvoiceDetail_OF @SessionID nvarchar(50) = '', @ObjectID nvarchar(50), @Date datetime
 AS
     SELECT CONVERT(nvarchar(50), NEWID()) AS RowID, F.MRowID AS OFMRowID, F.RowID AS OFDRowID, F.FItemID AS ItemID, F.FColorID AS ColorID, CONVERT(nvarchar(50), F.FItemSize) AS ItemSize,
@@ -159,7 +163,7 @@ AS
         (F.InvQty - ISNULL((SELECT SUM(V.InvQty) FROM OM_tblProcessingInvoiceDetail V WHERE V.OFDRowID = F.RowID), 0)) * F.InvUnit AS BaseAmtBefVAT,
         F.VATID, CONVERT(decimal(28, 4), 0) AS BaseAmtVAT, F.iRow, I.ItemName, I.InvUMID, I.VolUMID, I.iItem, I.IsColor, I.IsSize, I.IsFixedFactor, I.InVATID
     FROM PM_tblProductionFinished G INNER JOIN PM_tblProductionFinishedF F ON F.MRowID = G.MRowID LEFT JOIN CF_tblItemList I ON I.ItemID = F.FItemID
-    WHERE (G.TransID = 'OF') AND (G.ObjectID = @ObjectID) AND (G.DocumentDate <= @Date)
+    WHERE (G.TransID = 'OF') AND (G.ObjectID = @ObjectID) AND (G.DocumentDate <= @Date) AND (G.IsNoneVAT = 1)
         AND (F.InvQty > ISNULL((SELECT SUM(V.InvQty) FROM OM_tblProcessingInvoiceDetail V WHERE V.OFDRowID = F.RowID), 0))
     ORDER BY G.DocumentDate, F.iRow
 GO

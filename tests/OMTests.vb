@@ -300,4 +300,29 @@ Public Class OMTests
             "WHERE MRowID LIKE 'OFD-%' ORDER BY 1", False).AsEnumerable().Select(Function(r) CStr(r(0))).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub ProcessingInvoice_TakesTheReceiptsBookedWithoutVATOnceAndMarksThemInvoiced()
+        ' Two receipts (OF) of GC-V: OFV1 booked with its VAT 5, OFV2 'Không hạch toán thuế GTGT' (IsNoneVAT), its VAT 3 left to the invoice (OV).
+        Ledger.Master()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO PM_tblProductionFinished (MRowID, DocumentID, DocumentDate, TransID, BranchID, ObjectID, DebtAcctID, " &
+            "VATAcctID, IsNoneVAT) VALUES ('OFV-1', 'OFV1', @D, 'OF', 'CN01', 'GC-V', '331', '1331', 0), ('OFV-2', 'OFV2', @D, 'OF', 'CN01', 'GC-V', '331', '1331', 1); " &
+            "INSERT INTO PM_tblProductionFinishedF (RowID, MRowID, FItemID, InvQty, InvUnit, BaseAmtBefVAT, BaseAmtVAT, InvAcctID, OffAcctID, iRow) VALUES " &
+            "('OFV-1F', 'OFV-1', 'TP-V', 5, 10, 50, 5, '155', '154', 1), ('OFV-2F', 'OFV-2', 'TP-V', 3, 10, 30, 3, '155', '154', 1)", {"@D"}, {Today}, False))
+        ' The OV's 'Chọn phiếu nhận thành phẩm' (OM_spProcessingInvoiceDetail_OF), its lines' VAT at 10%, saved; then the re-post (GZP).
+        Dim _Sess As String = Funs.JS_NewID()
+        For Each _Line As DataRow In Data.JS_fReturnDataTable("OM_spProcessingInvoiceDetail_OF", {"@ObjectID", "@Date"}, {"GC-V", Today}, True).Rows
+            Assert.True(Data.JS_fExecuteNonQuery("OM_spProcessingInvoiceDetailTmp_Save", {"@OFMRowID", "@OFDRowID", "@ItemID", "@InvQty", "@BaseAmtBefVAT", "@BaseAmtVAT", "@SessionID"},
+                {_Line("OFMRowID"), _Line("OFDRowID"), _Line("ItemID"), _Line("InvQty"), _Line("BaseAmtBefVAT"), CDec(_Line("BaseAmtBefVAT")) / 10, _Sess}, True))
+        Next
+        Assert.True(Data.JS_fExecuteNonQuery("OM_spProcessingInvoice_Save", {"@MRowID", "@DocumentID", "@DocumentDate", "@ObjectID", "@BranchID", "@TransID", "@SessionID"},
+                                             {"OFV-3", "OVV3", Today, "GC-V", "CN01", "OV", _Sess}, True))
+        Assert.True(Data.JS_fExecuteNonQuery("GJ_spJournalEntry_Post", {"@MRowID", "@Date1", "@Date2"}, {"OFV-%", Today, Today}, True))
+        Dim _State As Func(Of String) = Function() CDec(Data.JS_fReturn1Value("SELECT SUM(Debit) FROM GJ_tblJournalEntryDetail WHERE MRowID LIKE 'OFV-%' AND AccountID = '1331'", False)).ToString("0") &
+            " " & String.Join(" ", Data.JS_fReturnDataTable("SELECT IsHadOV FROM PM_tblProductionFinished WHERE MRowID LIKE 'OFV-%' ORDER BY MRowID", False).AsEnumerable().Select(Function(r) CBool(r(0))))
+        ' The VAT once each (5 + 3), and OFV2 shows 'Đã có hóa đơn GTGT'; the OV deleted, OFV2 is free again.
+        Assert.Equal("8 False True", _State())
+        Assert.True(Data.JS_fExecuteNonQuery("OM_spProcessingInvoice_Del", {"@MRowID"}, {"OFV-3"}, True))
+        Assert.Equal("5 False False", _State())
+    End Sub
+
 End Class

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Processing invoices received (OV): OM_frmEntry over OM_spProcessingInvoice; its lines are the finished
-''' goods received from the object up to the invoice date and not yet invoiced (OM_spProcessingInvoiceDetail_OF).
-''' OM_spProcessingInvoice_Post posts them (GJ_frmRePost).
+''' goods received from the object up to the invoice date booked without VAT (IsNoneVAT) and not yet invoiced
+''' (OM_spProcessingInvoiceDetail_OF), which it marks IsHadOV. OM_spProcessingInvoice_Post posts them (GJ_frmRePost).
 ''' </summary>
 Public Class OM_frmProcessingInvoice
     Inherits OM_frmEntry
