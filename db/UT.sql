@@ -531,13 +531,12 @@ BEGIN
         CASE WHEN I.Factor1 = 0 THEN 0 ELSE T.Price / ISNULL(I.Factor1, 1) END, A.Amt, A.Base, T.VATID, A.Amt, A.Base, A.VAT, A.BaseVAT,
         A.Amt + A.VAT, A.Base + A.BaseVAT, I.InvAcctID, T.iRow
     FROM UT_tblImportTmp T INNER JOIN PI_tblPurchasingItem M ON M.MRowID = T.MRowID
-        INNER JOIN (SELECT X.RowID, ROUND(X.InvQty * X.Price, 0) AS Amt, ROUND(ROUND(X.InvQty * X.Price, 0) * ISNULL(V.VATPer, 0) / 100, 0) AS VAT,
-            ROUND(CASE WHEN F.IsMultiply = 0 THEN ISNULL(X.InvQty * X.Price / NULLIF(H.OrglRate, 0), 0) ELSE X.InvQty * X.Price * H.OrglRate END, 0) AS Base,
-            ROUND(ROUND(CASE WHEN F.IsMultiply = 0 THEN ISNULL(X.InvQty * X.Price / NULLIF(H.OrglRate, 0), 0) ELSE X.InvQty * X.Price * H.OrglRate END, 0)
-                * ISNULL(V.VATPer, 0) / 100, 0) AS BaseVAT
-            FROM UT_tblImportTmp X INNER JOIN PI_tblPurchasingItem H ON H.MRowID = X.MRowID LEFT JOIN CF_tblVATList V ON V.VATID = X.VATID
-                LEFT JOIN CF_tblForgList F ON F.ForgID = H.OrglID
-            WHERE X.OutputName = @OutputName) A ON A.RowID = T.RowID
+        INNER JOIN (SELECT RowID, Amt, ROUND(Amt * VATPer / 100, 0) AS VAT, Base, ROUND(Base * VATPer / 100, 0) AS BaseVAT
+            FROM (SELECT X.RowID, ROUND(X.InvQty * X.Price, 0) AS Amt, ISNULL(V.VATPer, 0) AS VATPer,
+                ROUND(CASE WHEN F.IsMultiply = 0 THEN ISNULL(X.InvQty * X.Price / NULLIF(H.OrglRate, 0), 0) ELSE X.InvQty * X.Price * H.OrglRate END, 0) AS Base
+                FROM UT_tblImportTmp X INNER JOIN PI_tblPurchasingItem H ON H.MRowID = X.MRowID LEFT JOIN CF_tblVATList V ON V.VATID = X.VATID
+                    LEFT JOIN CF_tblForgList F ON F.ForgID = H.OrglID
+                WHERE X.OutputName = @OutputName) B) A ON A.RowID = T.RowID
         LEFT JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID LEFT JOIN CF_tblItemList I ON I.ItemID = T.ItemID
     WHERE T.OutputName = @OutputName
     DELETE FROM UT_tblImportTmp WHERE OutputName = @OutputName
@@ -564,13 +563,12 @@ BEGIN
         CASE WHEN I.Factor1 = 0 THEN 0 ELSE T.Price / ISNULL(I.Factor1, 1) END, A.Amt, A.Base, T.VATID, A.Amt, A.Base, A.VAT, A.BaseVAT,
         A.Amt + A.VAT, A.Base + A.BaseVAT, I.InvAcctID, P.AcctID2, P.AcctID3, T.iRow
     FROM UT_tblImportTmp T INNER JOIN SI_tblSellingItem M ON M.MRowID = T.MRowID
-        INNER JOIN (SELECT X.RowID, ROUND(X.InvQty * X.Price, 0) AS Amt, ROUND(ROUND(X.InvQty * X.Price, 0) * ISNULL(V.VATPer, 0) / 100, 0) AS VAT,
-            ROUND(CASE WHEN F.IsMultiply = 0 THEN ISNULL(X.InvQty * X.Price / NULLIF(H.OrglRate, 0), 0) ELSE X.InvQty * X.Price * H.OrglRate END, 0) AS Base,
-            ROUND(ROUND(CASE WHEN F.IsMultiply = 0 THEN ISNULL(X.InvQty * X.Price / NULLIF(H.OrglRate, 0), 0) ELSE X.InvQty * X.Price * H.OrglRate END, 0)
-                * ISNULL(V.VATPer, 0) / 100, 0) AS BaseVAT
-            FROM UT_tblImportTmp X INNER JOIN SI_tblSellingItem H ON H.MRowID = X.MRowID LEFT JOIN CF_tblVATList V ON V.VATID = X.VATID
-                LEFT JOIN CF_tblForgList F ON F.ForgID = H.OrglID
-            WHERE X.OutputName = @OutputName) A ON A.RowID = T.RowID
+        INNER JOIN (SELECT RowID, Amt, ROUND(Amt * VATPer / 100, 0) AS VAT, Base, ROUND(Base * VATPer / 100, 0) AS BaseVAT
+            FROM (SELECT X.RowID, ROUND(X.InvQty * X.Price, 0) AS Amt, ISNULL(V.VATPer, 0) AS VATPer,
+                ROUND(CASE WHEN F.IsMultiply = 0 THEN ISNULL(X.InvQty * X.Price / NULLIF(H.OrglRate, 0), 0) ELSE X.InvQty * X.Price * H.OrglRate END, 0) AS Base
+                FROM UT_tblImportTmp X INNER JOIN SI_tblSellingItem H ON H.MRowID = X.MRowID LEFT JOIN CF_tblVATList V ON V.VATID = X.VATID
+                    LEFT JOIN CF_tblForgList F ON F.ForgID = H.OrglID
+                WHERE X.OutputName = @OutputName) B) A ON A.RowID = T.RowID
         LEFT JOIN AP_tblProfileList P ON P.ProfileID = @ProfileID LEFT JOIN CF_tblItemList I ON I.ItemID = T.ItemID
     WHERE T.OutputName = @OutputName
     DELETE FROM UT_tblImportTmp WHERE OutputName = @OutputName
