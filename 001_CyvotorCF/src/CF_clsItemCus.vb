@@ -87,7 +87,7 @@ Public Class CF_clsItemCus
             ' On any error the message is shown and False is returned.
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-
+            _SaveCnn.Dispose()
         End Try
 
     End Function
