@@ -72,14 +72,14 @@ Public Class CF_frmACode1List
         If Sender.Tag = "Copy" Then
             If _dt.Rows.Count <= 0 Then Exit Sub
             ' Reading the values of a deleted row throws, so copying from one is skipped.
-            If _dt.Rows(bds.Position).RowState = DataRowState.Deleted Then Exit Sub
+            If bds.Current Is Nothing OrElse CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
             Dim drNew As DataRow
             drNew = _dt.NewRow()
             Dim Idx As Integer
             ' Every column is copied, including ACode1ID. The duplicate-ID check in BefSave then
             ' blocks saving until the code is changed.
             For Idx = 0 To _dt.Columns.Count - 1
-                drNew.Item(Idx) = _dt.Rows(bds.Position).Item(Idx)
+                drNew.Item(Idx) = CType(bds.Current, DataRowView).Row.Item(Idx)
             Next
             _dt.Rows.Add(drNew)
             bds.Position = _dt.Rows.Count - 1
@@ -105,6 +105,7 @@ Public Class CF_frmACode1List
             ' The grid row is removed only after the stored procedure reports success.
             bds.RemoveAt(iRow)
             LockEdit()
+            LoadParent()
             ' Reselect after removal. Removing the last of 5 rows (index 4) moves to index 3;
             ' removing index 2 stays at 2, which now holds the next row.
             If iRow = bds.Count Then
@@ -172,6 +173,7 @@ Public Class CF_frmACode1List
             ' is logged as Add or Edit by the status held during the save.
             Libs.Subs.JS_sAuditLog(MenuID, IIf(Status = 2, "Add", "Edit"), txtACode1ID.Text, 0)
             LockEdit()
+            LoadParent()
         Catch ex As Exception
             ' A failure in Rollback is ignored so that the original error message is still shown.
             Try
@@ -218,6 +220,8 @@ Public Class CF_frmACode1List
     Private Sub dgvList_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvList.RowPrePaint
         If Libs.Funs.JS_fC01(dgvList("IsParent", e.RowIndex).Value) = 1 Then
             dgvList.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.MistyRose
+        Else
+            dgvList.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Empty
         End If
 
     End Sub
@@ -234,7 +238,7 @@ Public Class CF_frmACode1List
         ' A null ParentID also compares equal to "" in Visual Basic, so such rows become roots
         ' too. A row whose ParentID matches no loaded code is never shown.
         Dim dr = From row In _dt _
-        Where row.Field(Of String)("ParentID") = "" _
+        Where row.RowState <> DataRowState.Deleted AndAlso row.Field(Of String)("ParentID") = "" _
         Select row
 
         dv = dr.AsDataView
@@ -267,7 +271,7 @@ Public Class CF_frmACode1List
     Private Sub LoadChild(ByVal pNode As DevComponents.AdvTree.Node)
         Dim dv As New DataView
         Dim dr = From row In _dt _
-        Where row.Field(Of String)("ParentID") = pNode.Name _
+        Where row.RowState <> DataRowState.Deleted AndAlso row.Field(Of String)("ParentID") = pNode.Name _
         Select row
 
         dv = dr.AsDataView
@@ -310,9 +314,8 @@ Public Class CF_frmACode1List
 
     Private Sub tvTree_NodeDoubleClick(ByVal sender As Object, ByVal e As DevComponents.AdvTree.TreeNodeMouseEventArgs) Handles tvTree.NodeDoubleClick
         Dim Idx As Integer = -1
-        ' The table row index is used as the binding position, so this relies on bds listing _dt
-        ' rows in the same order.
-        Idx = Libs.Data.JS_fFindInTable(_dt, "ACode1ID", e.Node.Name)
+        ' The position is looked up in bds itself, so it follows the grid's current order.
+        Idx = bds.Find("ACode1ID", e.Node.Name)
 
         If Idx >= 0 Then
             bds.Position = Idx
