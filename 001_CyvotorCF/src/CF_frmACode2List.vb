@@ -81,13 +81,14 @@ Public Class CF_frmACode2List
         ' This tag matches the "Copy" sub-item added to the Add button in the Load handler.
         If Sender.Tag = "Copy" Then
             If _dt.Rows.Count <= 0 Then Exit Sub
-            If _dt.Rows(bds.Position).RowState = DataRowState.Deleted Then Exit Sub
+            If bds.Current Is Nothing Then Exit Sub
+            Dim _Src As DataRow = CType(bds.Current, DataRowView).Row
 
             Dim _Row = _dt.NewRow
             For i = 0 To _dt.Columns.Count - 1
                 ' Every column is copied, including ACode2ID. In add mode BefSave rejects an ID
                 ' that already exists, so the copied ID has to be changed before saving.
-                _Row(i) = _dt.Rows(bds.Position)(i)
+                _Row(i) = _Src(i)
             Next
             _dt.Rows.Add(_Row)
 
