@@ -256,4 +256,27 @@ Public Class CFListTests
             Assert.Equal({"ACB", "VCB"}, CType(_Grid.DataSource, DataTable).AsEnumerable().Select(Function(r) r("BankID")))
         End Using
     End Sub
+
+    ' Issue 71, mend of CF_frmCostList.vb: after a delete the table still holds the deleted row, so table indexes are no binding positions.
+    <Fact>
+    Public Sub CostList_AfterADeleteTheTreeAndCopyTakeTheChosenCode()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblCostList (CostID, CostName) VALUES ('A1', N'Phí 1'), ('A2', N'Phí 2'), ('A3', N'Phí 3')"))
+        Using _Form As CF_frmCostList = Open(Of CF_frmCostList)("CFC")
+            Dim _Bds As BindingSource = _Form.GetType().GetProperty("bds", Flags).GetValue(_Form)
+            _Bds.Position = _Bds.Find("CostID", "A1")
+            Press(_Form, "JS_ActionBar1_DeleteClick")
+            ' A double click on the tree's node moves to its code.
+            Dim _Node As DevComponents.AdvTree.Node = CType(_Form.GetType().GetProperty("nodHome", Flags).GetValue(_Form), DevComponents.AdvTree.Node) _
+                .Nodes.Cast(Of DevComponents.AdvTree.Node)().Single(Function(n) n.Name = "A3")
+            _Form.GetType().GetMethod("tvTree_NodeDoubleClick", Flags).Invoke(_Form, New Object() {Nothing, New DevComponents.AdvTree.TreeNodeMouseEventArgs(_Node)})
+            Assert.Equal("A3", Ctl(_Form, "txtCostID").Text)
+            ' Copy takes the code on screen.
+            Dim _Item As New DevComponents.DotNetBar.ButtonItem With {.Tag = "Copy"}
+            _Form.GetType().GetMethod("JS_ActionBar1_SubItemClick", Flags).Invoke(_Form, New Object() {_Item, EventArgs.Empty})
+            Assert.Equal(CByte(2), _Form.Status)
+            Assert.Equal("A3 Phí 3", Ctl(_Form, "txtCostID").Text & " " & Ctl(_Form, "txtCostName").Text)
+        End Using
+        ' The import's test reads the whole list.
+        Assert.True(Data.JS_fExecuteNonQuery("DELETE FROM CF_tblCostList WHERE CostID IN ('A2', 'A3')"))
+    End Sub
 End Class

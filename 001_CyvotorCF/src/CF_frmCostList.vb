@@ -38,6 +38,13 @@ Public Class CF_frmCostList
         Else : JS_ActionBar1.Status = 0
         End If
     End Sub
+    'Vị trí của dòng trong bds
+    Private Function ViewIndex(ByVal row As DataRow) As Integer
+        For i As Integer = 0 To bds.Count - 1
+            If CType(bds(i), DataRowView).Row Is row Then Return i
+        Next
+        Return -1
+    End Function
 
 #Region "Commands"
     'Thực hiện Form Load
@@ -68,10 +75,10 @@ Public Class CF_frmCostList
     End Sub
     'Add new
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
-        _dt.Rows.Add()
-        ' The blank row is appended last, so the position moves to the final index to show it in
-        ' the bound controls.
-        bds.Position = _dt.Rows.Count - 1
+        Dim newRow As DataRow = _dt.Rows.Add()
+        ' The position moves to the blank row's place in the view to show it in the bound
+        ' controls.
+        bds.Position = ViewIndex(newRow)
         JS_ActionBar1.Status = 2
         ' A new item always starts unlocked.
         chkIsLocked.Checked = False
@@ -81,17 +88,18 @@ Public Class CF_frmCostList
     Private Sub JS_ActionBar1_SubItemClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.SubItemClick
         Select Case Sender.Tag
             Case "Copy"
-                If _dt.Rows.Count <= 0 Then Return
+                If _dt.Rows.Count <= 0 OrElse bds.Current Is Nothing Then Return
+                Dim srcRow As DataRow = CType(bds.Current, DataRowView).Row
                 ' A deleted row's fields cannot be read, so there is nothing to copy from it.
-                If _dt.Rows(bds.Position).RowState = DataRowState.Deleted Then Return
+                If srcRow.RowState = DataRowState.Deleted Then Return
                 Dim myRow As DataRow = _dt.NewRow
                 For i As Integer = 0 To _dt.Columns.Count - 1
                     ' Every column is copied, CostID included, so the copy starts with a duplicate
                     ' code that BefSave rejects until the user changes it.
-                    myRow(i) = _dt.Rows(bds.Position)(i)
+                    myRow(i) = srcRow(i)
                 Next
                 _dt.Rows.Add(myRow)
-                bds.Position = _dt.Rows.Count - 1
+                bds.Position = ViewIndex(myRow)
                 JS_ActionBar1.Status = 2
                 ' A copy always starts unlocked, whatever the source row held.
                 chkIsLocked.Checked = False
@@ -324,7 +332,7 @@ Public Class CF_frmCostList
     'Chuyển đến record thích hợp trong _dt khi Double Click 
     Private Sub tvTree_NodeDoubleClick(sender As Object, e As DevComponents.AdvTree.TreeNodeMouseEventArgs) Handles tvTree.NodeDoubleClick
         Dim jNo As Integer = -1
-        jNo = JS_fFindInTable(_dt, "CostID", e.Node.Name)
+        jNo = bds.Find("CostID", e.Node.Name)
         ' A negative result leaves the current position unchanged.
         If jNo >= 0 Then bds.Position = jNo
     End Sub
