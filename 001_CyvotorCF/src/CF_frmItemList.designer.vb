@@ -566,7 +566,7 @@ Partial Class CF_frmItemList
         Me.nudiFGood.Location = New System.Drawing.Point(488, 166)
         Me.nudiFGood.LockedEdit = True
         Me.nudiFGood.Maximum = New Decimal(New Integer() {3, 0, 0, 0})
-        Me.nudiFGood.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
+        Me.nudiFGood.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.nudiFGood.Name = "nudiFGood"
         Me.nudiFGood.Size = New System.Drawing.Size(38, 20)
         Me.nudiFGood.TabIndex = 36
