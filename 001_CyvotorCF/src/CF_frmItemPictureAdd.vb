@@ -14,6 +14,10 @@ Public Class CF_frmItemPictureAdd
         JS_ActionBar1.AddEnable = True : JS_ActionBar1.SaveEnable = False
     End Sub
 
+    Private Sub Me_Disposed(sender As Object, e As System.EventArgs) Handles Me.Disposed
+        If picImage.Image IsNot Nothing Then picImage.Image.Dispose()
+    End Sub
+
 #Region "Grid Button"
 
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
@@ -22,8 +26,10 @@ Public Class CF_frmItemPictureAdd
             .Title = "Chọn file Image"
             .Filter = "Image file: *.jpg, *.png, *.bmp, *.gif |*.jpg; *.png; *.bmp; *.gif"
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
-                ' The file stays open while this image is held.
-                picImage.Image = Image.FromFile(.FileName)
+                ' The file is read into memory, so it is not held open while this image is held.
+                Dim OldImage As Image = picImage.Image
+                picImage.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(.FileName)))
+                If OldImage IsNot Nothing Then OldImage.Dispose()
             End If
         End With
         ' A cancelled dialog keeps the earlier picture, so Save stays enabled if one was already
