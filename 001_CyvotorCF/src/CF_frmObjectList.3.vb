@@ -164,6 +164,8 @@ Partial Public Class CF_frmObjectList
         ' Needs an IsLocked column in the grid. Locked rows are painted light grey.
         If JS_fC01(dgvList("IsLocked", e.RowIndex).Value) = 1 Then
             dgvList.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.LightGray
+        Else
+            dgvList.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Empty
         End If
     End Sub
     ''' <summary>
