@@ -29,7 +29,7 @@ Public Class HP_ItemPayslip : Inherits ContextMenuStrip
             .Load(MenuRun.ReportID)
             .ReportID = "PY24"
             .ModuleID = "HP"
-            .RowID = oHT.SessionID
+            .SessionID = oHT.SessionID
             .EmployeeID = EmployeeID
             .OptionText = "Nhân viên: " & EmployeeID
         End With
