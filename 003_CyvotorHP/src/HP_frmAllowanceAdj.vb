@@ -393,6 +393,9 @@ Public Class HP_frmAllowanceAdj
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            cnn.Close()
+            cnn.Dispose()
+            cmd.Dispose()
         End Try
         Return Kq
 
