@@ -131,17 +131,17 @@ Public Class HP_rptItemPayslip
         Dim _name As String
         Dim _email As String
         Dim _employeeID As String
-        ' Any failure ends the run at that employee; earlier emails are already sent, and only the
-        ' status text is cleared.
+        ' Any failure ends the run at that employee; earlier emails are already sent, and the
+        ' error is shown with the employee where the run stopped.
         On Error GoTo ErrorHandle
         JS_ActionBar1.Msg("Đang gửi Email phiếu lương. Vui lòng chờ trong giây lát...")
         ' Lets the status message paint before the long loop starts.
         Application.DoEvents()
 
         For i As Integer = 0 To _dt.Rows.Count - 1
-            _rptDoc = Export(_dt.Rows(i).Item("EmployeeID"))
-
             _employeeID = _dt.Rows(i).Item("EmployeeID")
+
+            _rptDoc = Export(_dt.Rows(i).Item("EmployeeID"))
             _name = _dt.Rows(i).Item("EmployeeName")
             ' A null name or address fails the string conversion and ends the run through the
             ' error handler.
@@ -170,6 +170,7 @@ Public Class HP_rptItemPayslip
         Exit Sub
 
 ErrorHandle:
+        JS_sErrShow("Lỗi khi gửi Email phiếu lương cho nhân viên " & _employeeID & ". Các nhân viên sau đó chưa được gửi." & vbCrLf & Err.Description, "Thông báo lỗi ...")
         JS_ActionBar1.Msg("")
         Exit Sub
     End Sub
