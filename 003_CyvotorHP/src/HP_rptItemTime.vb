@@ -49,8 +49,8 @@ Public Class HP_rptItemTime
         Dim kq As Boolean = False
         Dim CMD As New SqlCommand
         Dim CNN As New SqlConnection(AP_Code.CNN)
-        CNN.Open()
         Try
+            CNN.Open()
             With CMD
                 .Connection = CNN
                 ' Zero means no timeout, so a long procedure run blocks until it finishes.
