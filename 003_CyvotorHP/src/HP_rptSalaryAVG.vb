@@ -53,9 +53,9 @@ Public Class HP_rptSalaryAVG
         RunSP = False
         Dim _Cmd As New SqlCommand
         Dim _Cnn As New SqlConnection(AP_Code.CNN())
-        _Cnn.Open()
 
         Try
+            _Cnn.Open()
             With _Cmd
                 ' A timeout of 0 lets the procedure run with no time limit.
                 .Connection = _Cnn : .CommandTimeout = 0 : .Parameters.Clear()
