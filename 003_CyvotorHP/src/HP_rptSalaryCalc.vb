@@ -47,8 +47,8 @@ Public Class HP_rptSalaryCalc
         RunSP = False
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN)
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means the call never times out.
