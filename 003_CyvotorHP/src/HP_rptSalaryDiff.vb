@@ -43,8 +43,8 @@ Public Class HP_rptSalaryDiff
         RunSP = False
         Dim comm As New SqlClient.SqlCommand
         Dim oCnn As New SqlClient.SqlConnection(Common.AP_Code.CNN)
-        oCnn.Open()
         Try
+            oCnn.Open()
             With comm
                 .Connection = oCnn
                 ' Zero means the call waits with no time limit.
