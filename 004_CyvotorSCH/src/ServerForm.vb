@@ -27,6 +27,8 @@ Public Class ServerForm
         _IsRunning = True : Dim ii As New CyvotorSVR : ii.Main()
         Exit Sub
 Exit_:
+        System.Diagnostics.Trace.TraceError("Server job failed: " & Err.Number & " " & Err.Description)
+        Environment.ExitCode = 1
         Application.Exit()
     End Sub
     ''' <summary>
