@@ -38,8 +38,8 @@ Public Class GJ_rptCostAnalysis
         Dim SQLComm As New SqlClient.SqlCommand
         Dim SQLConn As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN)
         RunSP = False
-        SQLConn.Open()
         Try
+            SQLConn.Open()
             With SQLComm
                 .Connection = SQLConn
                 ' A timeout of 0 makes the call wait until the procedure finishes, however long it
