@@ -58,8 +58,8 @@ Public Class GJ_ContextMenu
 
         Dim SQLcmd As New SqlCommand
         Dim Connection As New SqlConnection(AP_Code.CNN)
-        Connection.Open()
         Try
+            Connection.Open()
             With SQLcmd
                 .Connection = Connection
                 ' Zero removes the time limit for a long ledger run.
@@ -186,6 +186,7 @@ Exit_:
         Subs.JS_sAuditLog(_MenuRun.MenuID, "Run", "", 0)
 
 Err_:
+        If _frm IsNot Nothing Then CType(_frm, Form).Dispose()
         _frm = Nothing
         System.Windows.Forms.Application.DoEvents()
         System.Windows.Forms.Application.UseWaitCursor = False
