@@ -161,6 +161,7 @@ Partial Public Class GJ_frmJournalEntry
             .Is1Row = False
             If .ShowDialog(Me) = DialogResult.OK Then LoadDebt(.RowID)
         End With
+        _frm.Dispose()
         _FormLoading = False
     End Sub
     Private Sub LoadDebt(ByVal _SessionID As String)
