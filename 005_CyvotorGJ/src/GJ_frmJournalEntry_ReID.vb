@@ -132,7 +132,10 @@ Public Class GJ_frmJournalEntry_ReID
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-
+            da.Dispose()
+            SQLCmd.Dispose()
+            SQLComm.Dispose()
+            CNN.Dispose()
         End Try
     End Function
 #End Region
