@@ -3,6 +3,7 @@ Imports Cyvotor.Libs.Common
 
 Public Class GJ_frmReBal
     Private WithEvents bwk As New System.ComponentModel.BackgroundWorker
+    Private _IsOk As Boolean
 
     Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim APSetup As New JS_APSetup
@@ -41,19 +42,22 @@ Public Class GJ_frmReBal
 
         If _IsLock Then
             JS_ActionBar1.Msg("Đang thực hiện . . .")
-        Else
+        ElseIf _IsOk Then
             JS_ActionBar1.Msg("Đã tính lại số dư thành công")
+        Else
+            JS_ActionBar1.Msg("Tính lại số dư không thành công")
         End If
     End Sub
     
     Private Sub Calc()
 
+        _IsOk = False
         On Error GoTo L0
 
-        Run()
+        _IsOk = Run()
 
+        ' bwk_RunWorkerCompleted unlocks the form on the UI thread.
         L0:
-            LockControl(False)
     End Sub
 
     Private Function Run() As Boolean
@@ -67,7 +71,7 @@ Public Class GJ_frmReBal
 
         If chkIV.Checked Then
             _ME0.EntryID = "IV_spViewBalance_Calc2"
-            Run(_ME0)
+            Run = Run(_ME0)
         End If
         
     End Function
@@ -82,9 +86,8 @@ Public Class GJ_frmReBal
         Dim ConnStr As New SqlClient.SqlConnection(AP_Code.CNN())
         Dim Comm As New SqlClient.SqlCommand
 
-        ConnStr.Open()
-
         Try
+            ConnStr.Open()
             With Comm
                 .Connection = ConnStr
                 ' A timeout of 0 means no limit, so recalculating a long range of periods is never
