@@ -292,4 +292,28 @@ Public Class GJTests
         Assert.Equal(5D, Ledger.Amount(Ledger.Report("GJ_rptAccountTrial", "_GJ_tmpAccountTrial", _Keys, {_Session, #4/1/2026#, #4/30/2026#, 2}), "", "Debit"))
         Assert.Equal(75D, Ledger.Amount(Ledger.Report("GJ_rptAccountTrial", "_GJ_tmpAccountTrial", _Keys, {_Session, #4/1/2026#, #4/30/2026#, 1}), "", "Debit"))
     End Sub
+
+    ' Issue 71, mend of GJ_frmRePost.vb: None leaves None ticked, and a run from the screen is logged once.
+    <Fact>
+    Public Sub RePost_NoneTicksNoneAndARunFromTheScreenIsLoggedOnce()
+        Dim _Logged = Function() CInt(Data.JS_fReturnDataTable("SELECT COUNT(*) FROM UT_tblAuditLog WHERE MenuID='GZP' AND ActionID='Exec'", False).Rows(0)(0))
+        Dim _Before As Integer = _Logged()
+        Using _Form As New GJ_frmRePost With {.MenuAllow = New JS_MenuAllow("GZP")}
+            _Form.Show()
+            Application.DoEvents()
+            Run(_Form, "chkNone_Click", _Form, EventArgs.Empty)
+            Assert.True(CType(Member(_Form, "chkNone"), CheckBox).Checked)
+            Assert.False(CType(Member(_Form, "chkAll"), CheckBox).Checked)
+            Run(_Form, "JS_ActionBar1_AddClick", _Form, EventArgs.Empty)
+            Dim _Worker As ComponentModel.BackgroundWorker = Member(_Form, "bwk")
+            Dim _Until As Date = Now.AddSeconds(60)
+            Do While _Worker.IsBusy AndAlso Now < _Until
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            Loop
+            Application.DoEvents()
+            Assert.False(_Worker.IsBusy)
+        End Using
+        Assert.Equal(_Before + 1, _Logged())
+    End Sub
 End Class

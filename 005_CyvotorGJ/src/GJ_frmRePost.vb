@@ -33,8 +33,8 @@ Public Class GJ_frmRePost
             If Not TypeOf (p) Is Cyvotor.Libs.JS_CheckBox Then Continue For
             p.Checked = False
         Next
-        chkAll.Checked = True
-        chkNone.Checked = False
+        chkAll.Checked = False
+        chkNone.Checked = True
     End Sub
 #End Region
 
@@ -44,6 +44,10 @@ Public Class GJ_frmRePost
     End Sub
     Private Sub bwk_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwk.RunWorkerCompleted
         LockControl(False)
+        If e.Error IsNot Nothing Then
+            ProgressBarX1.Text = e.Error.Message
+            JS_sErrShow(e.Error.Message, "Thông báo lỗi ...")
+        End If
     End Sub
     Private Sub LockControl(ByVal _IsLock As Boolean)
         Me.CloseButton = Not _IsLock
@@ -65,11 +69,11 @@ Public Class GJ_frmRePost
     End Sub
     Private Sub Calc()
        On Error GoTo Loi
-        ' Execution falls through into Loi, so the unlock step runs whether Run succeeds or
-        ' raises.
+        ' Errors are passed on to RunWorkerCompleted, which unlocks the form on the UI thread.
         Run()
+        Exit Sub
 Loi:
-        LockControl(False)
+        Throw Err.GetException()
     End Sub
 #End Region
 
