@@ -43,8 +43,8 @@ Public Class GJ_rptAccountOffset
         RunSP = False
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(Common.AP_Code.CNN())
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means no timeout, so a long report is never cut off.
