@@ -84,9 +84,10 @@ Public Class GJ_rptFinancialReportCF
         RunSP = False
         ''Gọi thủ tục 
         Dim _Cmd As New SqlCommand
-        Dim _Cnn As New SqlConnection(AP_Code.CNN)
-        _Cnn.Open()
+        Dim _Cnn As SqlConnection = Nothing
         Try
+            _Cnn = New SqlConnection(AP_Code.CNN)
+            _Cnn.Open()
             With _Cmd
                 .Connection = _Cnn
                 ' 0 means no time limit, so a long build is never cut off.
@@ -112,8 +113,10 @@ Public Class GJ_rptFinancialReportCF
             ' The error is shown and False is returned, so no report is opened.
             Call JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-            _Cnn.Close()
-            _Cnn.Dispose()
+            If _Cnn IsNot Nothing Then
+                _Cnn.Close()
+                _Cnn.Dispose()
+            End If
             _Cmd.Dispose()
         End Try
     End Function
