@@ -55,8 +55,8 @@ Public Class GJ_rptFinancialReportPL
         RunSP = False
         Dim Cmd As New SqlClient.SqlCommand
         Dim Cnn As New SqlClient.SqlConnection(AP_Code.CNN)
-        Cnn.Open()
         Try
+            Cnn.Open()
             With Cmd
                 .Connection = Cnn
                 ' Zero means no time limit.
