@@ -41,9 +41,10 @@ Public Class GJ_rptJournalLedger
     Private Function RunSP(ByVal _FR As Libs.JS_MenuRun) As Boolean
         Dim _return As Boolean = False
         Dim sp As New SqlClient.SqlCommand
-        Dim cn As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN())
-        cn.Open()
+        Dim cn As SqlClient.SqlConnection = Nothing
         Try
+            cn = New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN())
+            cn.Open()
             With sp
                 .Connection = cn
                 ' Zero means no time limit for long periods.
@@ -63,8 +64,10 @@ Public Class GJ_rptJournalLedger
         Catch ex As Exception
             Libs.Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-            cn.Close()
-            cn.Dispose()
+            If cn IsNot Nothing Then
+                cn.Close()
+                cn.Dispose()
+            End If
             sp.Dispose()
         End Try
         Return _return
