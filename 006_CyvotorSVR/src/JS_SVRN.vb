@@ -18,7 +18,7 @@ Public Class JS_SVRN
         Dim objData = New DataTable
         objData = Cyvotor.Libs.Data.JS_fReturnDataTable("AP_spCyvotorSVRNext_Get", {"@MRowID"}, {_MRowID}, True)
         ' True is returned once the steps ran, whatever their own results.
-        If objData.Rows.Count > 0 Then
+        If objData IsNot Nothing AndAlso objData.Rows.Count > 0 Then
             Dim objD = New JS_SVRD
             With objD
                 .MRowID = _MRowID
