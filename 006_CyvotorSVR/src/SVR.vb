@@ -10,7 +10,10 @@ Public Class SVR
     Protected Overrides Sub OnStart(ByVal args() As String)
         Common.JS_IsSVRMode = True
         Data.JS_sConnectString("")
-        If Not Data.JS_fConnectTest(Common.AP_Code.CNN) Then Me.Stop()
+        If Not Data.JS_fConnectTest(Common.AP_Code.CNN) Then
+            Me.Stop()
+            Return
+        End If
         bgw = New System.ComponentModel.BackgroundWorker
         AddHandler bgw.DoWork, AddressOf bgw_DoWork
         AddHandler bgw.RunWorkerCompleted, AddressOf bgw_RunWorkerCompleted
@@ -20,7 +23,7 @@ Public Class SVR
     End Sub
 
     Protected Overrides Sub OnStop()
-        _Timer.Dispose()
+        If _Timer IsNot Nothing Then _Timer.Dispose()
     End Sub
 
     Private Sub Timer_Tick()
