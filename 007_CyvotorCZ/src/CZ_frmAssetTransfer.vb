@@ -14,8 +14,8 @@ Public Class CZ_frmAssetTransfer
         RunSP = False
         Dim cnn As New SqlConnection(AP_Code.CNN)
         Dim cmd As New SqlCommand
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 .CommandTimeout = 0
