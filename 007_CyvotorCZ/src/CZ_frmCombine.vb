@@ -10,8 +10,8 @@ Public Class CZ_frmCombine
         Dim _Return As Boolean = False
         Dim conn As New SqlConnection(AP_Code.CNN())
         Dim cmd As New SqlCommand
-        conn.Open()
         Try
+            conn.Open()
             With cmd
                 ' A timeout of 0 lets the procedure run with no time limit.
                 .Connection = conn : .CommandTimeout = 0
