@@ -6,8 +6,8 @@ Public Class CZ_frmIEConfirm
         RunSP = False
         Dim cmd As New SqlClient.SqlCommand
         Dim cnn As New SqlClient.SqlConnection(AP_Code.CNN)
-        cnn.Open()
         Try
+            cnn.Open()
 
             With cmd
                 ' A timeout of 0 lets the procedure run without a time limit.
