@@ -14,8 +14,8 @@ Public Class CZ_frmPRRequest
         RunSP = False
         Dim cnn As New SqlConnection(AP_Code.CNN)
         Dim cmd As New SqlCommand
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means no timeout, so a slow procedure keeps this form waiting until it
