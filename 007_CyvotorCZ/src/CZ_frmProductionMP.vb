@@ -5,9 +5,9 @@ Public Class CZ_frmProductionMP
 
         Dim cnCMD As New SqlClient.SqlCommand
         Dim cnDMF As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN())
-        cnDMF.Open()
 
         Try
+            cnDMF.Open()
             With cnCMD
                 .Connection = cnDMF
                 ' Zero means no time limit for the report build.
@@ -61,7 +61,7 @@ Public Class CZ_frmProductionMP
 
     Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Print()
-        ' On a modal dialog this closes it right after loading, even when no report opened.
-        Me.DialogResult = Windows.Forms.DialogResult.OK
+        ' On a modal dialog this closes it right after loading; Cancel when no report opened.
+        If Me.DialogResult <> Windows.Forms.DialogResult.OK Then Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 End Class
