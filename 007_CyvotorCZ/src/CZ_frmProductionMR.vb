@@ -13,8 +13,8 @@ Public Class CZ_frmProductionMR
       Dim bReturn As Boolean = False
       Dim Comm As New SqlCommand()
       Dim Conn As New SqlConnection(AP_Code.CNN())
-      Conn.Open()
       Try
+         Conn.Open()
          With Comm
             .Connection = Conn
             ' Zero disables the timeout, so a long-running procedure is waited for indefinitely.
@@ -60,6 +60,5 @@ Public Class CZ_frmProductionMR
 
     Private Sub JS_ActionBar1_PrintClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.PrintClick
         Print()
-        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 End Class
