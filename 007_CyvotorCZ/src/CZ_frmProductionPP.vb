@@ -6,8 +6,8 @@ Imports Cyvotor.FR
 Public Class CZ_frmProductionPP
     Private Function RunSP(_FR As JS_MenuRun) As Boolean
         Dim _Result As Boolean = False, _Cmd As New SqlCommand, _Cnn As New SqlConnection(AP_Code.CNN)
-        _Cnn.Open()
         Try
+            _Cnn.Open()
             With _Cmd
                 ' A timeout of 0 lets the procedure run without a time limit.
                 .Connection = _Cnn : .CommandTimeout = 0 : .Parameters.Clear()
