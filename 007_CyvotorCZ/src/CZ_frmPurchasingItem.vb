@@ -11,9 +11,9 @@ Public Class CZ_frmPurchasingItem
         ' --- Load report data ---
         Dim _cmd As New SqlCommand
         Dim _cnn As New SqlConnection(AP_Code.CNN())
-        _cnn.Open()
 
         Try
+            _cnn.Open()
             With _cmd
                 .Connection = _cnn
                 ' Zero means no timeout, so a slow procedure blocks the dialog until it finishes.
@@ -41,9 +41,9 @@ Public Class CZ_frmPurchasingItem
         ' --- Load report data ---
         Dim _cmd As New SqlCommand
         Dim _cnn As New SqlConnection(AP_Code.CNN())
-        _cnn.Open()
 
         Try
+            _cnn.Open()
             With _cmd
                 .Connection = _cnn
                 .CommandTimeout = 0
