@@ -17,8 +17,8 @@ Public Class CZ_frmSellingItemCZ
         RunSP2 = False
         Dim SQL As New SqlCommand
         Dim CNN As New SqlConnection(AP_Code.CNN)
-        CNN.Open()
         Try
+            CNN.Open()
             With SQL
                 .Connection = CNN
                 ' Zero means no time limit, so a slow procedure blocks the dialog until it
@@ -49,8 +49,8 @@ Public Class CZ_frmSellingItemCZ
         RunSP1 = False
         Dim SQL As New SqlCommand
         Dim CNN As New SqlConnection(AP_Code.CNN)
-        CNN.Open()
         Try
+            CNN.Open()
             With SQL
                 .Connection = CNN
                 .CommandTimeout = 0
