@@ -13,9 +13,10 @@ Public Class CZ_frmTransferItemTI
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         Dim bRes As Boolean = False
         Dim cmdTmp As New SqlCommand
-        Dim cnTmp As New SqlConnection(AP_Code.CNN())
-        cnTmp.Open()
+        Dim cnTmp As New SqlConnection()
         Try
+            cnTmp.ConnectionString = AP_Code.CNN()
+            cnTmp.Open()
             With cmdTmp
                 .Connection = cnTmp
                 ' Zero means no timeout, so the report procedure may run as long as it needs.
