@@ -94,6 +94,7 @@ Exi:
         End With
         JS_sAuditLog(_MenuRun.MenuID, "Print", "", 0D)
 Exi:
+        If fForm IsNot Nothing Then fForm.Dispose()
         fForm = Nothing : Application.DoEvents() : Application.UseWaitCursor = False
     End Sub
     Public Sub JS_MenuFR(ByVal _FR As JS_MenuRun)
