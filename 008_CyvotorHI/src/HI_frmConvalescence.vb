@@ -410,7 +410,9 @@ Public Class HI_frmConvalescence : Inherits JS_Form
         If Not BefDetail() Then Exit Sub
         ' The dialog gets the same DataTable instance the grid is bound to, so its changes appear
         ' in dgvDetail directly.
-        With New ALL.HR_frmEmployeeSelect : .MenuAllow = MenuAllow : .Data = _dtEmp : .ShowDialog(Me) : End With
+        Using oFrm As New ALL.HR_frmEmployeeSelect
+            With oFrm : .MenuAllow = MenuAllow : .Data = _dtEmp : .ShowDialog(Me) : End With
+        End Using
     End Sub
 
     Private Sub cldDocumentDate_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cldDocumentDate.Validated
