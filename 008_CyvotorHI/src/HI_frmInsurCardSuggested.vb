@@ -431,7 +431,8 @@ Public Class HI_frmInsurCardSuggested
         Catch ex As Exception
             Libs.Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...") : Exit Function
         Finally
-
+            cnn.Close() : cnn.Dispose()
+            cmdU.Dispose() : cmd.Dispose() : da.Dispose()
         End Try
     End Function
     Private Sub lblRowID_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblRowID.TextChanged
