@@ -440,6 +440,11 @@ Public Class HI_frmInsurChanged
         Catch ex As Exception
             Subs.JS_sErrShow(ex.Message)
         Finally
+            _Cnn.Close()
+            _Cnn.Dispose()
+            cmdInsert.Dispose()
+            cmdSave.Dispose()
+            _DA.Dispose()
         End Try
     End Function
     Private Sub lblRowID_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblRowID.TextChanged
