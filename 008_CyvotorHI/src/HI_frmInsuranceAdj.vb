@@ -406,7 +406,7 @@ Public Class HI_frmInsuranceAdj
         Dim oFrmCall As New Cyvotor.ALL.HR_frmEmployeeSelect
         With oFrmCall
             .MenuAllow = Me.MenuAllow : .Data = _dtEmp
-            .ShowDialog(Me)
+            .ShowDialog(Me) : .Dispose()
         End With
     End Sub
 
