@@ -119,4 +119,28 @@ Public Class HITests
         Assert.Equal(2375000D, Cyvotor.ALL.HRFuns.JS_fPITFree("B0", 4750000D))
         Assert.True(Data.JS_fExecuteNonQuery("UPDATE HR_tblSetup SET iPITFree = 0"))
     End Sub
+
+    ' Issue 71, mend of HI_frmInsurancePayment.vb.
+    ''' <summary>A new insurance payment (IIP) with a retained amount above its opening balance and lines: the amount payable
+    ''' stays at the box's minimum of 0 when the retained amount is typed and when the period's lines, none, are read.</summary>
+    <Fact>
+    Public Sub InsurancePayment_RetainedAboveWhatIsDueLeavesNothingPayable()
+        Common.JS_IsDesignMode = False
+        Try
+            Using _Form As HI_frmInsurancePayment = FATests.Open(Of HI_frmInsurancePayment)("IIP")
+                FATests.Press(_Form, "JS_ActionBar1_AddClick")
+                For Each _Name As String In {"cmbSalaryPeriodID", "cmbPaymentPeriodID"}
+                    _Form.Controls.Find(_Name, True)(0).Text = "2026/01"
+                Next
+                _Form.Controls.Find("cmbBranchID", True)(0).Text = "CN01"
+                Dim _Payable As NumericUpDown = CType(_Form.Controls.Find("nudPayableAmt", True)(0), NumericUpDown)
+                CType(_Form.Controls.Find("nudRetainedAmt", True)(0), NumericUpDown).Value = 200000D
+                Assert.Equal(0D, _Payable.Value)
+                FATests.Press(_Form, "btnData_Click")
+                Assert.Equal(0D, _Payable.Value)
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+    End Sub
 End Class

@@ -348,6 +348,11 @@ Public Class HI_frmInsurancePayment
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            _Cnn.Close()
+            _Cnn.Dispose()
+            _Adp.Dispose()
+            _ComIns.Dispose()
+            _ComUpd.Dispose()
         End Try
         Return _Return
     End Function
@@ -384,7 +389,7 @@ Public Class HI_frmInsurancePayment
         ' PaymentAmt values.
         SumCol()
         If Status <= 1 Then Exit Sub
-        nudPayableAmt.Value = nudBeginBalAmt.Value + dgvDetail.SummaryGet("PaymentAmt") - nudRetainedAmt.Value
+        nudPayableAmt.Value = Math.Max(nudPayableAmt.Minimum, CDec(nudBeginBalAmt.Value + dgvDetail.SummaryGet("PaymentAmt") - nudRetainedAmt.Value))
     End Sub
     Private Sub SumCol()
         For ii As Integer = 0 To dgvDetail.RowCount - 1
@@ -416,7 +421,7 @@ Public Class HI_frmInsurancePayment
         ' The amount payable is the opening balance plus the detail total minus the retained
         ' amount. For example, 1,000 + 5,000 - 200 = 5,800. It is only recomputed while adding or
         ' editing, and the result must not drop below the zero Minimum set in Me_Load.
-        nudPayableAmt.Value = nudBeginBalAmt.Value + dgvDetail.SummaryGet("PaymentAmt") - nudRetainedAmt.Value
+        nudPayableAmt.Value = Math.Max(nudPayableAmt.Minimum, CDec(nudBeginBalAmt.Value + dgvDetail.SummaryGet("PaymentAmt") - nudRetainedAmt.Value))
     End Sub
 
     Private Sub btnCalc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalc.Click
