@@ -393,6 +393,8 @@ Public Class HI_frmPITAdj
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            xCnn.Close()
+            xCnn.Dispose()
         End Try
         Return rs
     End Function
