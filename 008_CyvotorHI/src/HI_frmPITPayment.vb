@@ -296,6 +296,7 @@ Public Class HI_frmPITPayment
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            _SqlConn.Close() : _SqlConn.Dispose() : _SqlDA.Dispose() : _SqlCmd.Dispose() : _SqlCmd1.Dispose()
         End Try
         Return _Result
     End Function
@@ -319,7 +320,7 @@ Public Class HI_frmPITPayment
     Private Sub btnEmp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEmp.Click
         If Not BefDetail() Then Exit Sub
         With New HR_frmEmployeeSelect
-            .MenuAllow = MenuAllow : .Data = _dtEmp : .ShowDialog(Me)
+            .MenuAllow = MenuAllow : .Data = _dtEmp : .ShowDialog(Me) : .Dispose()
         End With
     End Sub
 
