@@ -43,8 +43,8 @@ Public Class HI_rptInsurance
         Dim SQLCnn As New SqlClient.SqlConnection(Cyvotor.Libs.Common.AP_Code.CNN)
         Dim SQLCmd As New SqlClient.SqlCommand
 
-        SQLCnn.Open()
         Try
+            SQLCnn.Open()
             With SQLCmd
                 .Connection = SQLCnn
                 ' Zero means no time limit.
