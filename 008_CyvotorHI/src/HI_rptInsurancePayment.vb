@@ -36,8 +36,8 @@ Public Class HI_rptInsurancePayment
         Dim Result As Boolean = False
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN)
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means no timeout, so a long calculation is never cut off.
