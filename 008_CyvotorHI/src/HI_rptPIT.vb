@@ -41,8 +41,8 @@ Public Class HI_rptPIT
         RunSP = False
         Dim SQLcmd As New SqlCommand
         Dim SQLconnect As New SqlConnection(Common.AP_Code.CNN)
-        SQLconnect.Open()
         Try
+            SQLconnect.Open()
             With SQLcmd
                 .Connection = SQLconnect
                 ' Zero means no time limit for the procedure.
