@@ -50,9 +50,9 @@ Public Class HI_rptPITDebt
         'Thuc hien lenh sql
         Dim _sql As New SqlClient.SqlCommand
         Dim _SQLConnection As New SqlClient.SqlConnection(AP_Code.CNN)
-        _SQLConnection.Open()
 
         Try
+            _SQLConnection.Open()
             With _sql
                 .Connection = _SQLConnection
                 .CommandTimeout = 0         ' ko gioi han thoi gian thuc hien 
