@@ -43,8 +43,8 @@ Public Class HI_rptPITYearly
         Dim oSqlCmd As New SqlCommand
         Dim CNNString As String = AP_Code.CNN
         Dim SqlCnn As New SqlConnection(CNNString)
-        SqlCnn.Open()
         Try
+            SqlCnn.Open()
             With oSqlCmd
                 .Connection = SqlCnn
                 ' Zero means no timeout, since a full year can run long.
