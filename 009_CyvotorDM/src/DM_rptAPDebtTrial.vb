@@ -38,11 +38,11 @@ Public Class DM_rptAPDebtTrial
             pnlOpt.Tag = ""
         End If
 
-        ' A single document or invoice filter replaces the chosen period with the fixed range
-        ' 2010-01-01 to 2020-12-31.
+        ' A single document or invoice filter replaces the chosen period with the range
+        ' 2010-01-01 to today.
         If pnlOpt.Value > 0 Then
             AP_PeriodDate1.Date1 = New Date(2010, 1, 1)
-            AP_PeriodDate1.Date2 = New Date(2020, 12, 31)
+            AP_PeriodDate1.Date2 = Today
         End If
 
         Dim _FR As JS_MenuRun = New JS_MenuRun()
@@ -83,8 +83,8 @@ Public Class DM_rptAPDebtTrial
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN)
 
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means the command never times out.
