@@ -73,9 +73,9 @@ Public Class DM_rptAPInvoiceAged
         Dim bRunSP As Boolean = False
         Dim SQLComm As New SqlCommand
         Dim SQLConn = New SqlConnection(Cyvotor.Libs.Common.AP_Code.CNN())
-        SQLConn.Open()
 
         Try
+            SQLConn.Open()
             With SQLComm
                 .Connection = SQLConn
                 ' Zero means no timeout, so a long aging run is never cut off.
