@@ -39,12 +39,12 @@ Public Class DM_rptARDebtTrial
             End If
 
         End If
-        ' When a debt or invoice number is given, the chosen period is overwritten with this fixed
-        ' span so the number is matched across all those years. The form's date fields keep these
-        ' values afterwards.
+        ' When a debt or invoice number is given, the chosen period is overwritten with the span
+        ' from 2010 to today so the number is matched across all those years. The form's date
+        ' fields keep these values afterwards.
         If pnlOpt.Value > 0 Then
             AP_PeriodDate1.Date1 = #1/1/2010#
-            AP_PeriodDate1.Date2 = #12/31/2020#
+            AP_PeriodDate1.Date2 = Today
         End If
 
         Dim _FR As JS_MenuRun = New JS_MenuRun
@@ -80,8 +80,8 @@ Public Class DM_rptARDebtTrial
         RunSP = False
         Dim zCmd As SqlClient.SqlCommand = New SqlClient.SqlCommand
         Dim zCnN As SqlClient.SqlConnection = New SqlClient.SqlConnection(AP_Code.CNN)
-        zCnN.Open()
         Try
+            zCnN.Open()
             With zCmd
                 .Connection = zCnN
                 ' Zero means no timeout, so a long report is never cut off.
