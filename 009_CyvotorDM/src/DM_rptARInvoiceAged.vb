@@ -59,8 +59,8 @@ Public Class DM_rptARInvoiceAged
 
         Dim ado As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN)
-        cnn.Open()
         Try
+            cnn.Open()
             With ado
                 .Connection = cnn
                 ' 0 means no time limit for the procedure.
