@@ -56,8 +56,8 @@ Public Class DM_rptARInvoiceTrial
     Private Function RunSP(ByVal _FR As Libs.JS_MenuRun) As Boolean
         Dim oCommand As New SqlClient.SqlCommand
         Dim oConnect As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN())
-        oConnect.Open()
         Try
+            oConnect.Open()
             With oCommand
                 .Connection = oConnect
                 ' Zero means no timeout; the form waits however long the procedure runs.
