@@ -49,8 +49,8 @@ Public Class DM_rptARObjectCompared
         '@ObjectID nvarchar(50),@IsInv bit,@iData tinyint,@OutputName nvarchar(20)
         Dim Cmd As New SqlCommand
         Dim oCNN As New SqlConnection(AP_Code.CNN())
-        oCNN.Open()
         Try
+            oCNN.Open()
             With Cmd
                 .Connection = oCNN
                 ' Zero means no time limit on the procedure.
