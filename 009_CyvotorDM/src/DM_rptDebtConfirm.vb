@@ -61,8 +61,8 @@ Public Class DM_rptDebtConfirm
         RunSP = False
         ' Create Connection and Command Objects
         Dim _Cmd As New SqlCommand, _Cnn As New SqlConnection(AP_Code.CNN)
-        _Cnn.Open()
         Try
+            _Cnn.Open()
             With _Cmd  ' Create storeProcedure command
                 .Connection = _Cnn
                 ' Zero disables the timeout, so a long run is never cut off.
