@@ -43,4 +43,27 @@ Public Class FRTests
         Dim _Rows As DataTable = Data.JS_fReturnDataTable("SELECT DocumentID, ItemID, InvQty FROM [z" & Common.JS_OutputName & "_CZ_tmpSellingOrder]", False)
         Assert.Equal("DH1,H01,10.0000;DH1,H02,4.0000", String.Join(";", _Rows.AsEnumerable().Select(Function(r) String.Join(",", r.ItemArray))))
     End Sub
+
+    ' Issue 71, mend of AP_Menu.vb: the query a layout row stores for DT1 fills DT1 when the menu names none.
+    <Fact>
+    Public Sub Print_FillsDT1FromTheQueryItsLayoutRowStores()
+        Dim _Layout As Byte() = Text.Encoding.UTF8.GetBytes("<?xml version=""1.0""?><Report><Dictionary><MsSqlDataConnection Name=""C"" ConnectionString="""">" &
+            "<TableDataSource Name=""CYVOTOR""/><TableDataSource Name=""DT1""/></MsSqlDataConnection></Dictionary><ReportPage Name=""P""><TextObject Name=""T"" Text=""SỔ""/></ReportPage></Report>")
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, FolderName, ReportFile, IsSource, FileSource, SQL1) " &
+            "VALUES ('RDT1', 'FRDT1', N'Sổ', 'TestDT1', 'DT1.frx', 1, @File, N'SELECT ReportName FROM AP_tblFastReportList WHERE RowID=''RDT1''')", {"@File"}, {_Layout}, False))
+        Dim _Folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Report", "TestDT1")
+        Try
+            Using _Viewer As New FR_frmFRViewer With {.FR_Info = New JS_MenuRun With {.ReportID = "FRDT1", .ModuleID = "FR",
+                                                                                   .SQL = "SELECT RowID FROM AP_tblFastReportList WHERE RowID='RDT1'"}}
+                _Viewer.Show()
+                Application.DoEvents()
+                Dim _Grid As DataGridView = _Viewer.Controls.Find("PreviewControl1", True)(0).Controls.OfType(Of TabControl)().Single() _
+                    .TabPages.Cast(Of TabPage)().Single(Function(p) p.Text = "DT1").Controls.OfType(Of DataGridView)().Single()
+                Assert.Equal("Sổ", CType(_Grid.DataSource, DataTable).Rows(0)("ReportName"))
+            End Using
+        Finally
+            If Directory.Exists(_Folder) Then Directory.Delete(_Folder, True)
+            If Directory.GetFileSystemEntries(Path.GetDirectoryName(_Folder)).Length = 0 Then Directory.Delete(Path.GetDirectoryName(_Folder))
+        End Try
+    End Sub
 End Class

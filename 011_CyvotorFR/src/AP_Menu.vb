@@ -52,6 +52,7 @@ Public Module MenuFR
                     .RowID = DT.Rows(0).Item("RowID")
                     .ExportPdf()
                 End With
+                XFR.Dispose()
                 Return oFR.ExportFile
 
             Else
@@ -67,6 +68,7 @@ Public Module MenuFR
                 .RowID = _FR.ReportRowID
                 .ExportPdf()
             End With
+            xFR.Dispose()
             Return oFR.ExportFile
         End If
 
@@ -84,6 +86,7 @@ Public Class PrintFR
 
 
     Dim _AP As New Cyvotor.Libs.JS_APSetup
+    Dim _Prepared As Boolean
     Public Property FR As JS_MenuRun
     Public Property ReportFR As FastReport.Report
     Public Property Preview As FastReport.Preview.PreviewControl
@@ -196,6 +199,7 @@ Public Class PrintFR
     Private Sub Prepare()
 
 
+        _Prepared = False
         If _ReportFR.IsRunning Then Exit Sub
 
         Try
@@ -241,25 +245,25 @@ Public Class PrintFR
                     .RegisterData(dt0, "CYVOTOR")
                 End If
 
-                If Not .Dictionary.FindByAlias("DT1") Is Nothing AndAlso _FR.SQL1 <> "" Then
+                If Not .Dictionary.FindByAlias("DT1") Is Nothing AndAlso SQL1 <> "" Then
                     Dim dt1 As New DataTable
                     dt1 = JS_fReturnDataTable(SQL1, False)
                     .RegisterData(dt1, "DT1")
                 End If
 
-                If Not .Dictionary.FindByAlias("DT2") Is Nothing AndAlso _FR.SQL2 <> "" Then
+                If Not .Dictionary.FindByAlias("DT2") Is Nothing AndAlso SQL2 <> "" Then
                     Dim dt2 As New DataTable
                     dt2 = JS_fReturnDataTable(SQL2, False)
                     .RegisterData(dt2, "DT2")
                 End If
 
-                If Not .Dictionary.FindByAlias("DT3") Is Nothing AndAlso _FR.SQL3 <> "" Then
+                If Not .Dictionary.FindByAlias("DT3") Is Nothing AndAlso SQL3 <> "" Then
                     Dim dt3 As New DataTable
                     dt3 = JS_fReturnDataTable(SQL3, False)
                     .RegisterData(dt3, "DT3")
                 End If
 
-                .Prepare()
+                _Prepared = .Prepare()
             End With
 
         Catch ex As Exception
@@ -285,6 +289,11 @@ Public Class PrintFR
     Public Sub ExportPdf()
         Prepare()
 
+        If Not _Prepared Then
+            ExportFile = ""
+            Exit Sub
+        End If
+
         If _FR.ExportName = "" Then
             ExportFile = Environ("temp") & "\" & Replace(ReportName, ".frx", "") & ".pdf"
         Else
@@ -295,6 +304,7 @@ Public Class PrintFR
         Dim pdf As New PDFExport
 
         ReportFR.Export(pdf, ExportFile)
+        pdf.Dispose()
 
 
     End Sub

@@ -14,7 +14,7 @@ using PdfSharp.Pdf;
 
 namespace FastReport.Export
 {
-    public abstract class ExportBase
+    public abstract class ExportBase : Base
     {
         internal abstract void Write(PreparedReport report, Stream stream);
     }

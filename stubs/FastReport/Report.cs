@@ -27,7 +27,7 @@ namespace FastReport
     }
 
     /// <summary>A named object of the report layout, holding its child objects.</summary>
-    public class Base
+    public class Base : System.ComponentModel.Component
     {
         internal readonly List<Base> Children = new List<Base>();
         internal string ElementName;
