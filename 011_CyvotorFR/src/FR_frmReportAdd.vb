@@ -59,15 +59,15 @@ Public Class FR_frmReportAdd
         Dim tr As SqlTransaction = conn.BeginTransaction("A")
         Dim FileSource As Byte() = Nothing
         Dim isUpdate As Boolean
-        ' In edit mode the box holds the stored file name until Browse is used. If no file exists
-        ' at that text, no bytes are sent and @IsUpdate is False.
-        If Libs.Funs.JS_fFileExists(txtReportFile.Text) Then
-            FileSource = Libs.Funs.JS_sFile2Byte(txtReportFile.Text)
-            isUpdate = True
-        Else
-            FileSource = Nothing : isUpdate = False
-        End If
         Try
+            ' In edit mode the box holds the stored file name until Browse is used. If no file exists
+            ' at that text, no bytes are sent and @IsUpdate is False.
+            If Libs.Funs.JS_fFileExists(txtReportFile.Text) Then
+                FileSource = Libs.Funs.JS_sFile2Byte(txtReportFile.Text)
+                isUpdate = True
+            Else
+                FileSource = Nothing : isUpdate = False
+            End If
             With cmd
                 .Connection = conn
                 ' Zero means no time limit, since the command may carry a large file.
