@@ -100,6 +100,7 @@ Public Class LangFR
                 End If
             End If
         Next
+        newFR.Dispose()
     End Sub
     '====================================================
     ' Load Language
@@ -288,7 +289,7 @@ Public Class LangFR
 
                     If Not _MS Is Nothing Then
                         _Logo.Image = Image.FromStream(_MS)
-                        If Not _Logo2 Is Nothing Then _Logo2.Image = Image.FromStream(_MS)
+                        If Not _Logo2 Is Nothing Then _Logo2.Image = Image.FromStream(Libs.Funs.JS_Byte2Stream(_B))
                     End If
 
                     ' Company texts start right of the logo; without picLogo or with other iPanel
