@@ -115,7 +115,7 @@ Public Class UT_clsAutoMail
             sMail.Send()
             blnTemp = True
         Catch ex As Exception
-
+            JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         End Try
         Return blnTemp
     End Function
