@@ -49,8 +49,8 @@ Public Class MZ_ContextMenu
 
         Dim cmd As New SqlClient.SqlCommand
         Dim cnn As New SqlClient.SqlConnection(Common.AP_Code.CNN)
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means no timeout, so a long ledger run waits until it finishes.
