@@ -49,6 +49,7 @@ Public Class MZ_clsJobMap
         Dim SqlCon As New SqlConnection(Libs.Common.AP_Code.CNN)
         Dim SqlComIns As New SqlCommand
         Dim MyDta As New SqlDataAdapter
+        Dim SqlTran As SqlTransaction = Nothing
 
         Try
             'Khong lay dong da bi xoa
@@ -58,19 +59,21 @@ Public Class MZ_clsJobMap
                 ' SetAdded only works on Unchanged rows.
                 If DataList.Rows(MyR).RowState = DataRowState.Deleted Then Continue For
                 ' Unchanged rows are marked Added so every remaining row is written again, because
-                ' DataDel first clears the whole stored mapping for JobIDP; otherwise untouched
+                ' the save first clears the whole stored mapping for JobIDP; otherwise untouched
                 ' sub-jobs would vanish.
                 If DataList.Rows(MyR).RowState = DataRowState.Unchanged Then DataList.Rows(MyR).SetAdded()
                 DataList.Rows(MyR).EndEdit()
             Next
 
             If SqlCon.State <> ConnectionState.Open Then SqlCon.Open()
+            SqlTran = SqlCon.BeginTransaction()
 
 
             MyDta.InsertCommand = SqlCom
             'Lenh thuc thi cho table detail
             With MyDta.InsertCommand
                 .Connection = SqlCon
+                .Transaction = SqlTran
                 ' Zero means no timeout.
                 .CommandTimeout = 0
                 .CommandType = CommandType.StoredProcedure
@@ -90,15 +93,26 @@ Public Class MZ_clsJobMap
 
             'Danh dau de thuc hien ghi du lieu
             Dim dtChanges As DataTable = DataList.GetChanges(DataRowState.Added Or DataRowState.Modified)
-            ' The delete commits on its own connection and transaction before any row is written;
-            ' rows are written only if it succeeds.
-            If DataDel() Then
-                If dtChanges IsNot Nothing Then MyDta.Update(dtChanges)
-
-                blResult = True
-            End If
+            ' The delete and the row writes share one connection and transaction, so they are
+            ' committed together or not at all.
+            With SqlComIns
+                .Connection = SqlCon
+                .Transaction = SqlTran
+                .CommandTimeout = 0
+                .CommandType = CommandType.StoredProcedure
+                .CommandText = "MZ_spJobMap_Del"
+                .Parameters.AddWithValue("@JobIDP", JobIDP)
+                .ExecuteNonQuery()
+            End With
+            If dtChanges IsNot Nothing Then MyDta.Update(dtChanges)
+            SqlTran.Commit()
+            blResult = True
 
         Catch ex As Exception
+            Try
+                If SqlTran IsNot Nothing Then SqlTran.Rollback()
+            Catch ex2 As Exception
+            End Try
             Libs.Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
             SqlCon.Close()
