@@ -65,7 +65,7 @@ Public Class MZ_frmJobMap
                 End If
 
                 ' A ratio of zero counts as missing.
-                If .Item("Ratio", i).Value = 0 Then
+                If Cyvotor.Libs.Funs.JS_fIsNull(.Item("Ratio", i).Value, 0) = 0 Then
                     .Item("Ratio", i).ErrorText = "Ô này bắt buộc nhập."
                     BefSave = False
                 End If
