@@ -64,7 +64,7 @@ Finish:
     End Sub
     Private Sub JS_MenuDlg(ByVal _MenuRun As Libs.JS_MenuRun, ByVal _MenuAllow As JS_MenuAllow)
         ' Any error, including one raised from the dialog, skips the audit entry and goes to
-        ' cleanup without a message.
+        ' cleanup, where its message is shown.
         On Error GoTo Cancel
         Application.UseWaitCursor = False
         Application.DoEvents()
@@ -90,6 +90,7 @@ Finish:
         Libs.Subs.JS_sAuditLog(_MenuRun.MenuID, "Run", "", 0)
 
 Cancel:
+        If Err.Number <> 0 Then Libs.Subs.JS_sErrShow(Err.Description)
         frm = Nothing
         Application.DoEvents()
         Application.UseWaitCursor = False
