@@ -167,6 +167,14 @@ Public Class TodoList
             _dtFrom = New DateTime(.Year, .Month, 1)
             _dtTo = New DateTime(.Year, .Month, Date.DaysInMonth(.Year, .Month))
         End With
+        ' Bells are cleared on every day shown before the current reminder dates are marked again.
+        For d As Integer = -7 To (_dtTo - _dtFrom).Days + 14
+            Dim _clearDay As DevComponents.Editors.DateTimeAdv.DayLabel = MonthCalendarAdv1.GetDay(_dtFrom.AddDays(d))
+            If Not _clearDay Is Nothing Then
+                _clearDay.Image = Nothing
+                _clearDay.Tooltip = ""
+            End If
+        Next
         ' Every reminder date of the user is fetched, not just this month's; only dates with a day
         ' label on the calendar get the bell, and the Nothing check skips the rest.
         Dim _strSQL As String = "SELECT DISTINCT ToDoDate " & _
