@@ -199,9 +199,9 @@ Partial Public Class IM_frmExportConfirm
             End If
 
             If Libs.JS_fC01(_Grid.Item("IsLot", R).Value) = 1 Then
-                If Libs.JS_fIsNull(_Grid.Item("ItemLot", R).Value, "").Equals("") Then
-                    _Grid.Item("ItemLot", R).ErrorText = "Ô này bắt buộc nhập."
-                    _Grid.Columns("ItemLot").Visible = True
+                If Libs.JS_fIsNull(_Grid.Item("LotID", R).Value, "").Equals("") Then
+                    _Grid.Item("LotID", R).ErrorText = "Ô này bắt buộc nhập."
+                    _Grid.Columns("LotID").Visible = True
                     RequiredCell = False
                 End If
             End If
