@@ -299,4 +299,26 @@ Public Class IVTests
             Common.JS_IsDesignMode = True
         End Try
     End Sub
+
+    ' Issue 71, mends of IM_frmExportConfirm.3.vb and IV_frmIERequiredPOS.vb.
+    ''' <summary>
+    ''' On the issue's confirmation, a quantity cleared while the factor is edited makes the calculation fail; the quantity
+    ''' typed next still gives its converted quantity.
+    ''' </summary>
+    <Fact>
+    Public Sub ExportConfirm_AQuantityTypedAfterAFailedCalculationIsStillConverted()
+        Using _Form As New IM_frmExportConfirm
+            Dim _Handle As IntPtr = _Form.Handle
+            Dim _dt As DataTable = Lines(_Form, "dgvDetail", {"ItemID", "InvUMID", "VolUMID", "IsFixedFactor", "Factor", "InvQty", "VolQty"},
+                                         New Object() {"T71A", "CAI", "CAI", False, 1D, 2D, 2D})
+            _Form.Status = 3
+            Dim _dgv As JS_GridX = Member(_Form, "dgvDetail")
+            _dgv.CurrentCell = _dgv.Item("InvQty", 0)
+            _dt.Rows(0)("InvQty") = DBNull.Value
+            Record.Exception(Sub() Run(_Form, "dgvDetail_CellValueChanged", _dgv, New DataGridViewCellEventArgs(_dgv.Columns("Factor").Index, 0)))
+            _dt.Rows(0)("InvQty") = 4D
+            Run(_Form, "dgvDetail_CellValueChanged", _dgv, New DataGridViewCellEventArgs(_dgv.Columns("InvQty").Index, 0))
+            Assert.Equal(4D, CDec(_dt.Rows(0)("VolQty")))
+        End Using
+    End Sub
 End Class

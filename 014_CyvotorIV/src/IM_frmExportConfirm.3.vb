@@ -63,6 +63,8 @@ Partial Public Class IM_frmExportConfirm
             Return True
         Catch ex As Exception
             Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
+        Finally
+            cnn.Dispose()
         End Try
     End Function
 
@@ -114,7 +116,8 @@ Partial Public Class IM_frmExportConfirm
                     ' The flag is set while the lot dialog is open, so CellClick exits at once for
                     ' any click raised in the meantime.
                     _FormLoading = True
-                    With New IM_frmItemLotGet
+                    Using _frmLot As New IM_frmItemLotGet
+                    With _frmLot
                         .ObjectID = cmbObjectID.Text
                         .ImpDate = cldDocumentDate.Value
                         .ItemID = dgvDetail.Item("ItemID", e.RowIndex).Value
@@ -129,6 +132,7 @@ Partial Public Class IM_frmExportConfirm
                             dgvDetail.Item("ItemLot", e.RowIndex).Value = _drG.Item("ItemLot")
                         End If
                     End With
+                    End Using
                     _FormLoading = False
             End Select
         End With
@@ -161,11 +165,14 @@ Partial Public Class IM_frmExportConfirm
                     ' flag stops that nested call from recalculating.
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    Select Case _KeyCol
-                        Case "Factor", "InvQty", "VolQty"
-                            QtyCalc(_KeyCol, e.RowIndex)
-                    End Select
-                    _IsCalculating = False
+                    Try
+                        Select Case _KeyCol
+                            Case "Factor", "InvQty", "VolQty"
+                                QtyCalc(_KeyCol, e.RowIndex)
+                        End Select
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
