@@ -237,6 +237,7 @@ ExitSub:
 
 
 ErrExit:
+        If _Dlg IsNot Nothing Then _Dlg.Dispose()
         _Dlg = Nothing
         Application.DoEvents()
         Application.UseWaitCursor = False
