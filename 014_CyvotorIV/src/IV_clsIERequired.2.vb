@@ -91,7 +91,10 @@ Public Class IV_clsIERequiredDetail
         Catch ex As System.Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-
+            olCnn.Close()
+            olCnn.Dispose()
+            olCmd.Dispose()
+            olDA.Dispose()
         End Try
         Return isTrue
     End Function
@@ -249,7 +252,10 @@ Public Class IV_clsIERequiredTruck
         Catch ex As System.Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-
+            olCnn.Close()
+            olCnn.Dispose()
+            olCmd.Dispose()
+            olDA.Dispose()
         End Try
         Return isTrue
     End Function
