@@ -65,9 +65,10 @@ Public Class IV_clsIERequired
         ' MRowID is pasted into SQL text, so single quotes are doubled; for example, A'B becomes
         ' 'A''B'.
         Dim _Where As String = " WHERE (V.MRowID='" & Replace(MRowID, "'", "''") & "')"
+        DataList = Nothing
         DataLoad(_Where)
         ' When no row matches, only MRowID changes; the other properties keep their old values.
-        If (DataList.Rows.Count > 0) Then
+        If (DataList IsNot Nothing AndAlso DataList.Rows.Count > 0) Then
             With DataList.Rows(0)
                 ' Columns read without JS_fIsNull must not be DBNull, or the assignment throws.
                 MRowID = .Item("MRowID")
