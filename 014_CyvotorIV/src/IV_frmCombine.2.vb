@@ -387,10 +387,10 @@ Partial Public Class IV_frmCombine
             Case "DocumentID", "ObjectID"
                 Dim MN As New JS_MenuRun
                 With MN
-                    .RowID = lblMRowID.Text
-                    .EntryID = dgvList("DocumentID", e.RowIndex).Value
-                    .Date1 = cldDocumentDate.Value
-                    .Date2 = cldDocumentDate.Value
+                    .RowID = CType(dgvList.Rows(e.RowIndex).DataBoundItem, DataRowView)("MRowID").ToString
+                    .EntryID = dgvList(colName, e.RowIndex).Value
+                    .Date1 = CType(dgvList.Rows(e.RowIndex).DataBoundItem, DataRowView)("DocumentDate")
+                    .Date2 = CType(dgvList.Rows(e.RowIndex).DataBoundItem, DataRowView)("DocumentDate")
                     .CanPrt = CanPrt
                     .Position = MousePosition
                 End With
@@ -403,10 +403,6 @@ Partial Public Class IV_frmCombine
     End Sub
 
     Private Sub Find(ByVal _Where1 As String, ByVal _Where2 As String)
-        ' lblMRowID is cleared first, so the first bound record after the reload always raises
-        ' TextChanged, even when it has the same MRowID.
-        lblMRowID.Text = ""
-
         Dim JS_Session As New JS_Session
         With JS_Session
             .CFID = "BranchID"
@@ -417,6 +413,10 @@ Partial Public Class IV_frmCombine
             ' saving fails, the list keeps its old rows.
             If Not .Save12 Then Exit Sub
         End With
+
+        ' lblMRowID is cleared before the reload, so the first bound record after the reload always raises
+        ' TextChanged, even when it has the same MRowID.
+        lblMRowID.Text = ""
 
         ' _Where1 and _Where2 are SQL condition fragments passed to IV_spCombine_Find. _Where2
         ' holds the extra conditions from advanced search, or is empty.
