@@ -55,7 +55,7 @@ Partial Public Class IV_frmCombine
         Next
         With dgvI
             For i As Integer = 0 To .RowCount - 1
-                If Not (.Item("ItemID", i).Value IsNot DBNull.Value AndAlso Not .Item("ItemID", i).Value.Equals("")) Then Continue For
+                If JS_fIsNull(.Item("ItemID", i).Value, "").Equals("") Then Continue For
                 Dim Offset As Integer = .Item("OffsetID", i).Value
 
                 Dim dtEditI = From row In _dtE Where row.Field(Of Integer)("OffsetID") = Offset Select row
@@ -330,6 +330,9 @@ Partial Public Class IV_frmCombine
             SaveE = True
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...") : Exit Function
+        Finally
+            cn.Close()
+            cn.Dispose()
         End Try
     End Function
 End Class
