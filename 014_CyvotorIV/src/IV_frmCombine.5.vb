@@ -107,6 +107,7 @@ Partial Public Class IV_frmCombine
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            _Cnn.Dispose()
         End Try
         Return _rEff
     End Function
