@@ -6,11 +6,11 @@ Partial Public Class IV_frmCombine
     Inherits Cyvotor.Libs.JS_Form
 #Region " 载入 拆分 调拨单 明细 "
     Private Sub btnCFI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCFI.Click
-        Dim f As New AL_frmItemSelected
-        If f.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-            CFILoad(f.RowID)
-        End If
-        f = Nothing
+        Using f As New AL_frmItemSelected
+            If f.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+                CFILoad(f.RowID)
+            End If
+        End Using
     End Sub
     Private Sub CFILoad(ByVal _SessionID As String)
         Dim dt As New DataTable
