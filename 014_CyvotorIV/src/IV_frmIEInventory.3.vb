@@ -246,6 +246,7 @@ Partial Public Class IV_frmIEInventory
                 f.EntryID = lblMRowID.Text
                 f.EntryName = txtDocumentID.Text
                 f.ShowDialog(Me)
+                f.Dispose()
             Case "MSG"
                 SuperTabControl1.SelectedTabIndex = 1
                 Dim f As New Cyvotor.ALL.UT_frmMessage
@@ -256,6 +257,7 @@ Partial Public Class IV_frmIEInventory
                 f.DocID = txtDocumentID.Text
                 f.Subject = txtMemoVN.Text
                 f.ShowDialog(Me)
+                f.Dispose()
         End Select
         ' Recomputes the Edit and Delete buttons from the record's new state after any action.
         LockEntry()
@@ -275,6 +277,7 @@ Partial Public Class IV_frmIEInventory
             f.Amount = 0
             f.ShowDialog()
             nudiApp.Value = CInt(f.iAppStatus)
+            f.Dispose()
         Else
             If _Entry.Update(1, _iApp) Then nudiApp.Value = _iApp
         End If
@@ -308,6 +311,7 @@ Partial Public Class IV_frmIEInventory
         Dim f As New Cyvotor.ALL.JS_frmAdvFind
         f.SearchID = MenuID
         If (f.ShowDialog(Me) = Windows.Forms.DialogResult.OK) Then Find(dgvList.SQLWhere, f.SQLWhere)
+        f.Dispose()
     End Sub
 
     Private Sub dgvList_FindClick(sender As Object, e As EventArgs) Handles dgvList.FindClick
