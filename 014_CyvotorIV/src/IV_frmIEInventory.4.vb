@@ -322,7 +322,7 @@ Partial Public Class IV_frmIEInventory
                     .Columns("StoreID").Visible = True
                     _Result = False
                 End If
-                If .Rows(i).Cells("Factor").Value < 0 Then
+                If .Rows(i).Cells("Factor").Value <= 0 Then
                     .Rows(i).Cells("Factor").ErrorText = "Ô này bắt buộc nhập."
                     .Columns("Factor").Visible = True : _Result = False
                 End If
