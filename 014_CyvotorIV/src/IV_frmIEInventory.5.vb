@@ -249,6 +249,7 @@ Partial Public Class IV_frmIEInventory
         Catch ex As Exception
             Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            cnnDetail.Close() : cnnDetail.Dispose() : cmdDetail.Dispose() : daDetail.Dispose()
         End Try
         Return bIsOK
     End Function
