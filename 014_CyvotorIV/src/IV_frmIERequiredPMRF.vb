@@ -169,6 +169,7 @@ Public Class IV_frmIERequiredPMRF
             .MenuAllow = MenuAllow
             .Data = _dtF
             .ShowDialog(Me)
+            .Dispose()
         End With
     End Sub
 
