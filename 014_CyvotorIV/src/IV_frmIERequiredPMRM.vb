@@ -174,11 +174,13 @@ Public Class IV_frmIERequiredPMRM
 
         _dtF.AcceptChanges()
 
-        With New IV_frmIERequiredPMRMS
-            .MenuAllow = MenuAllow
-            .Data = _dtF
-            .ShowDialog(Me)
-        End With
+        Using _frmS As New IV_frmIERequiredPMRMS
+            With _frmS
+                .MenuAllow = MenuAllow
+                .Data = _dtF
+                .ShowDialog(Me)
+            End With
+        End Using
 
     End Sub
 End Class
