@@ -136,12 +136,13 @@ Public Class IV_frmIERequiredPMSF
             Exit Sub
         End If
         _dtF.AcceptChanges()
-        Dim frmSum As New IV_frmIERequiredPMRFS
-        With frmSum
-            .MenuAllow = MenuAllow
-            .Data = _dtF
-            .ShowDialog(Me)
-        End With
+        Using frmSum As New IV_frmIERequiredPMRFS
+            With frmSum
+                .MenuAllow = MenuAllow
+                .Data = _dtF
+                .ShowDialog(Me)
+            End With
+        End Using
     End Sub
 #End Region
 End Class
