@@ -219,21 +219,25 @@ Public Class IV_frmIERequiredPMSM
         ' Commits pending edits and clears row states before the same table instance goes to the
         ' totals dialog.
         _dtF.AcceptChanges()
-        With New IV_frmIERequiredPMSMFS()
-            .MenuAllow = MenuAllow
-            .Data = _dtF
-            .ShowDialog(Me)
-        End With
+        Using frmF As New IV_frmIERequiredPMSMFS()
+            With frmF
+                .MenuAllow = MenuAllow
+                .Data = _dtF
+                .ShowDialog(Me)
+            End With
+        End Using
     End Sub
 
     Private Sub btnSumM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSumM.Click
         If _dtM Is Nothing Then Exit Sub
         If _dtM.Rows.Count <= 0 Then Exit Sub
         _dtM.AcceptChanges()
-        With New IV_frmIERequiredPMSMMS()
-            .MenuAllow = MenuAllow
-            .Data = _dtM
-            .ShowDialog(Me)
-        End With
+        Using frmM As New IV_frmIERequiredPMSMMS()
+            With frmM
+                .MenuAllow = MenuAllow
+                .Data = _dtM
+                .ShowDialog(Me)
+            End With
+        End Using
     End Sub
 End Class
