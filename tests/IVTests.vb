@@ -321,4 +321,26 @@ Public Class IVTests
             Assert.Equal(4D, CDec(_dt.Rows(0)("VolQty")))
         End Using
     End Sub
+
+    ''' <summary>
+    ''' The order list of the request's order picker read again: the items of the orders picked before are no longer
+    ''' offered, so OK saves none of them.
+    ''' </summary>
+    <Fact>
+    Public Sub RequestOrderPicker_ReadingTheOrdersAgainClearsTheirEarlierItems()
+        Using _Form As New IV_frmIERequiredPOS With {.IVTransID = "IE", .BranchID = "CN01"}
+            Dim _Handle As IntPtr = _Form.Handle
+            Run(_Form, "Me_Load", Nothing, EventArgs.Empty)
+            Dim _Items As New DataTable
+            _Items.Columns.Add("Selected", GetType(Boolean)) : _Items.Columns.Add("PODRowID") : _Items.Columns.Add("InvQty", GetType(Decimal))
+            _Items.Rows.Add(True, "T71P", 3D)
+            Dim _Detail As BindingSource = _Form.GetType().GetField("bdsDetail", _Flags).GetValue(_Form)
+            _Detail.DataSource = _Items
+            Dim _dgv As JS_GridX = Member(_Form, "dgvDetail")
+            _dgv.DataSource = _Detail
+            Assert.Equal(1, _dgv.RowCount)
+            Run(_Form, "btnList_Click", Nothing, EventArgs.Empty)
+            Assert.Equal(0, _dgv.RowCount)
+        End Using
+    End Sub
 End Class

@@ -67,8 +67,9 @@ Public Class IV_frmIERequiredPOS
         bdsList.DataSource = dt
         dgvList.DataSource = bdsList
         btnList.Checked = True
-        ' Step two is marked pending, but the detail grid keeps its earlier rows.
+        ' Step two is marked pending and the detail grid is cleared of its earlier rows.
         btnItem.Checked = False
+        bdsDetail.DataSource = Nothing
 
     End Sub
     Private Sub btnItem_Click(sender As System.Object, e As System.EventArgs) Handles btnItem.Click
