@@ -43,7 +43,7 @@ Public Class IV_frmIERequiredTruck_Detail
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
     Private Sub btnSum_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSum.Click
-        Dim _Frm As New ALL.AP_frmItemSum
+        Using _Frm As New ALL.AP_frmItemSum
         With _Frm
             .MenuAllow = MenuAllow
             ' These are column names in DetailList, passed as strings; renaming a column there
@@ -57,5 +57,6 @@ Public Class IV_frmIERequiredTruck_Detail
             If .ShowDialog(Me) = DialogResult.OK Then
             End If
         End With
+        End Using
     End Sub
 End Class
