@@ -112,6 +112,10 @@ Public Class IV_frmInventoryAVG
         Calc()
     End Sub
     Private Sub backgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles backgroundWorker1.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            _AlertString = e.Error.Message
+            JS_sShowAlert(_AlertString, "Thông báo")
+        End If
         LockControl(False)
     End Sub
 #End Region
@@ -267,6 +271,7 @@ Public Class IV_frmInventoryAVG
             End With
             _Flag = True
         Catch ex As Exception
+            _AlertString = ex.Message
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
             _CNN.Close()
@@ -314,7 +319,10 @@ Public Class IV_frmInventoryAVG
         Dim _DocumentID As String = AutoID(_FR)
         ' Without a document number the procedure is not called, and the caller stops the
         ' remaining branches.
-        If _DocumentID.Equals("") Then Return False
+        If _DocumentID.Equals("") Then
+            _AlertString = "Không tạo được số chứng từ cho chi nhánh " & _FR.BranchID
+            Return False
+        End If
         Dim _Flag As Boolean = False
         Dim _Cmd As New SqlCommand
         Dim _CNN As New SqlConnection(AP_Code.CNN)
