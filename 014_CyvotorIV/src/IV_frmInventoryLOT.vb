@@ -92,6 +92,10 @@ Public Class IV_frmInventoryLOT
 
     Private Sub backgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) _
       Handles backgroundWorker1.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            _AlertString = e.Error.Message
+            JS_sShowAlert(_AlertString, "Thông báo")
+        End If
         LockControl(False)
     End Sub
 #End Region
@@ -229,7 +233,11 @@ Public Class IV_frmInventoryLOT
         ' Each voucher takes a new "IE" document number dated at the period end. An empty number
         ' ends cleaning for this branch and all branches after it.
         Dim _DocumentID As String = AutoID(_FR)
-        If _DocumentID.Equals("") Then Return False
+        If _DocumentID.Equals("") Then
+            _AlertString = "Không tạo được số chứng từ"
+            JS_sShowAlert(_AlertString, "Thông báo")
+            Return False
+        End If
 
         RunClean = False
         Dim _CommandSQL As New SqlClient.SqlCommand
