@@ -85,11 +85,12 @@ Partial Public Class IV_frmTransferExport
             Case "DocumentID", "ObjectID"
 
                 Dim TagMenu As New JS_MenuRun
+                Dim _Row As DataRowView = CType(Me.dgvList.Rows(e.RowIndex).DataBoundItem, DataRowView)
                 With TagMenu
-                    .RowID = Me.lblMRowID.Text                    'Truong MasterRowID
-                    .EntryID = CStr(Me.dgvList.Item("DocumentID", e.RowIndex).Value)         'Essential field, you must provide and reserve
-                    .Date1 = Me.cldDocumentDate.Value
-                    .Date2 = Me.cldDocumentDate.Value
+                    .RowID = _Row("MRowID").ToString                    'Truong MasterRowID
+                    .EntryID = CStr(Me.dgvList.Item(sName, e.RowIndex).Value)         'Essential field, you must provide and reserve
+                    .Date1 = CDate(_Row("DocumentDate"))
+                    .Date2 = CDate(_Row("DocumentDate"))
                     .CanPrt = Me.CanPrt
                     .Position = MousePosition
                 End With
@@ -112,9 +113,6 @@ Partial Public Class IV_frmTransferExport
 #Region "Finding"
 
     Private Sub Find(ByVal _Where1 As String, ByVal _Where2 As String)
-        ' Clear the current ID before the reload so no old document stays selected.
-        lblMRowID.Text = ""
-
         'Load session cho Liet Ke trong SQL
         Dim FS As New Cyvotor.Libs.JS_Session
         With FS
@@ -125,6 +123,9 @@ Partial Public Class IV_frmTransferExport
             ' If the session cannot be saved, the search stops and the grid keeps its old data.
             If Not .Save12() Then Return
         End With
+
+        ' Clear the current ID before the reload so no old document stays selected.
+        lblMRowID.Text = ""
 
         Dim sSQLName() As String = New String() {"@SessionID", "@Where1", "@Where2", "@OutputName"}
         Dim sValue() As Object = New Object() {RowID, _Where1, _Where2, JS_OutputName}
@@ -240,14 +241,17 @@ Partial Public Class IV_frmTransferExport
 
                 If _dt.Rows.Count <= 0 Then Return
                 ' A deleted row cannot be read, so copying stops there.
-                If _dt.Rows(bds.Position).RowState = DataRowState.Deleted Then Return
+                If CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Return
 
                 Dim dr As DataRow = _dt.NewRow
                 For i As Integer = 0 To _dt.Columns.Count - 1
-                    dr(i) = _dt.Rows(bds.Position)(i)
+                    dr(i) = CType(bds.Current, DataRowView).Row(i)
                 Next
                 _dt.Rows.Add(dr)
-                bds.Position = _dt.Rows.Count - 1
+                ' The list may be sorted, so the copy is found by its row, not by its place in the table.
+                For i As Integer = 0 To bds.Count - 1
+                    If CType(bds(i), DataRowView).Row Is dr Then bds.Position = i
+                Next
                 JS_ActionBar1.Status = 2
                 ' The copy gets a new ID and a reset status, and it drops the receipt link so it
                 ' opens as a new, editable document.
