@@ -296,10 +296,11 @@ Partial Public Class IV_frmTransferImport
         Select Case Name
             Case "DocumentID", "ObjectID"
                 Dim _MenuRun As New Libs.JS_MenuRun
+                Dim _Row As System.Data.DataRowView = CType(dgvList.Rows(e.RowIndex).DataBoundItem, System.Data.DataRowView)
                 With _MenuRun
-                    .RowID = lblMRowID.Text
-                    .EntryID = dgvList.Item("DocumentID", e.RowIndex).Value
-                    .Date1 = cldDocumentDate.Value : .Date2 = cldDocumentDate.Value
+                    .RowID = _Row("MRowID").ToString
+                    .EntryID = dgvList.Item(Name, e.RowIndex).Value
+                    .Date1 = CDate(_Row("DocumentDate")) : .Date2 = CDate(_Row("DocumentDate"))
                     .CanPrt = Me.CanPrt
                     .Position = MousePosition
                 End With
