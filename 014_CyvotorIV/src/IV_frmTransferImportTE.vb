@@ -49,7 +49,7 @@ Partial Public Class IV_frmTransferImportTE
 
     Public ReadOnly Property RowSelected() As DataRow
         Get
-            If Me._dtList.Rows.Count < 0 Then
+            If Me._dtList.Rows.Count <= 0 Then
                 Return Nothing
             End If
             If dgvList.CurrentCell Is Nothing Then
