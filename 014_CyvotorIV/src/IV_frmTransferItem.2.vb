@@ -385,13 +385,14 @@ Partial Public Class IV_frmTransferItem
     Select Case _Col
       Case "DocumentID", "ObjectID"
         Dim _Frm As New JS_MenuRun
+        Dim _Row As DataRowView = CType(dgvList.Rows(e.RowIndex).DataBoundItem, DataRowView)
 
         With _Frm
-          .RowID = lblMRowID.Text
-          .EntryID = CStr(dgvList.Item("DocumentID", e.RowIndex).Value)
+          .RowID = _Row("MRowID").ToString
+          .EntryID = CStr(dgvList.Item(_Col, e.RowIndex).Value)
           ' Both dates are the document date, so the target menu opens on a one-day range.
-          .Date1 = cldDocumentDate.Value
-          .Date2 = cldDocumentDate.Value
+          .Date1 = CDate(_Row("DocumentDate"))
+          .Date2 = CDate(_Row("DocumentDate"))
           .CanPrt = CanPrt
           .Position = MousePosition
         End With
