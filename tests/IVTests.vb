@@ -343,4 +343,32 @@ Public Class IVTests
             Assert.Equal(0, _dgv.RowCount)
         End Using
     End Sub
+
+    ' Issue 71, mends of IV_frmTransferItem.3.vb and IV_frmTransferItem.5.vb.
+    ''' <summary>
+    ''' Two transfers listed, the list sorted on its number's header newest first, the later one chosen and Sao chép
+    ''' pressed: the screen shows the copy of that one, and the listed transfers keep their own rows.
+    ''' </summary>
+    <Fact>
+    Public Sub TransferItem_CopyOfADocumentChosenInASortedListIsThatDocument()
+        Data.JS_fExecuteNonQuery("INSERT INTO IV_tblTransferItem (MRowID, StampID, DocumentID, DocumentDate, PeriodID, TransID, BranchID, ITBranchID, MemoVN, CreatorID) " &
+            "VALUES ('TC71A', 'S71A', 'TC71A', '2026-07-01', '2026/07', 'IT', 'CN01', 'CN01', N'Chuyển A', 'ADMIN'), " &
+            "('TC71B', 'S71B', 'TC71B', '2026-07-02', '2026/07', 'IT', 'CN01', 'CN01', N'Chuyển B', 'ADMIN')")
+        Running(Sub()
+                    Using _Form As IV_frmTransferItem = FATests.Open(Of IV_frmTransferItem)("IT")
+                        Dim _List As JS_GridX = Member(_Form, "dgvList")
+                        _List.Find(New JS_SearchBarValue("DocumentID", "TC71"))
+                        _List.Sort(_List.Columns("DocumentID"), System.ComponentModel.ListSortDirection.Descending)
+                        _List.CurrentCell = _List.Item("DocumentID", 0)
+                        Assert.Equal("TC71B", CStr(_List.Item("DocumentID", 0).Value))
+                        Dim _Add As DevComponents.DotNetBar.BaseItem = Member(Member(_Form, "JS_ActionBar1"), "btnAdd")
+                        Run(_Add.SubItems.Cast(Of DevComponents.DotNetBar.BaseItem)().Single(Function(_Item) "Copy".Equals(_Item.Tag)), "OnClick")
+                        Assert.Equal("TC71B", CType(Member(_Form, "txtDocumentID"), Control).Text)
+                        Dim _bds As BindingSource = Member(_Form, "bds")
+                        Assert.Equal(DataRowState.Added, CType(_bds.Current, DataRowView).Row.RowState)
+                        Assert.Equal({"TC71A", "TC71B"}, _bds.Cast(Of DataRowView)().Where(Function(_Row) _Row.Row.RowState <> DataRowState.Added) _
+                                     .Select(Function(_Row) CStr(_Row("MRowID"))).OrderBy(Function(_ID) _ID).ToArray())
+                    End Using
+                End Sub)
+    End Sub
 End Class

@@ -138,16 +138,20 @@ Partial Public Class IV_frmTransferItem
             If _dt.Rows.Count <= 0 Then Exit Sub
             ' Copying is skipped when there are no records or when the current row is already
             ' deleted.
-            If _dt.Rows(bds.Position).RowState = DataRowState.Deleted Then Exit Sub
+            Dim drSrc As DataRow = CType(bds.Current, DataRowView).Row
+            If drSrc.RowState = DataRowState.Deleted Then Exit Sub
             Dim dr As DataRow = _dt.NewRow
             'copy from source to clone
             For _i As Integer = 0 To _dt.Columns.Count - 1
                 ' Every column is copied, including the key, which is replaced with a new ID
                 ' below.
-                dr.Item(_i) = _dt.Rows(bds.Position).Item(_i)
+                dr.Item(_i) = drSrc.Item(_i)
             Next
             _dt.Rows.Add(dr)
-            bds.Position = _dt.Rows.Count - 1
+            ' The list may be sorted, so the copy is found by its row, not by its place in the table.
+            For _i As Integer = 0 To bds.Count - 1
+                If CType(bds(_i), DataRowView).Row Is dr Then bds.Position = _i
+            Next
             JS_ActionBar1.Status = 2
 
             lblMRowID.Text = JS_NewID()
