@@ -338,6 +338,8 @@ Partial Public Class IV_frmTransferItem
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            _sqlCnn.Close()
+            _sqlCnn.Dispose()
         End Try
         Return _flag
     End Function
