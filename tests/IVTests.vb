@@ -371,4 +371,24 @@ Public Class IVTests
                     End Using
                 End Sub)
     End Sub
+
+    ''' <summary>
+    ''' A transfer's line whose quantity is cleared cannot be worked out; typed again, 3 of them, the line is: 6 in the
+    ''' second unit (factor 2) and 30 in amount (cost 10).
+    ''' </summary>
+    <Fact>
+    Public Sub TransferItem_LineIsWorkedOutAgainAfterItsQuantityWasCleared()
+        Using _Form As New IV_frmTransferItem
+            Dim _Handle As IntPtr = _Form.Handle
+            Dim _dt As DataTable = Lines(_Form, "dgvDetail", {"ItemID", "IsDimension", "InvUMID", "VolUMID", "Factor", "InvQty", "VolQty", "InvCost", "VolCost", "CostAmt"},
+                                         New Object() {"A", True, "CAI", "CAI", 2D, 1D, 2D, 10D, 5D, 10D})
+            Dim _dgv As JS_GridX = Member(_Form, "dgvDetail")
+            _Form.Status = 2
+            _dgv.CurrentCell = _dgv.Item("InvQty", 0)
+            Assert.ThrowsAny(Of Exception)(Sub() _dgv.Item("InvQty", 0).Value = DBNull.Value)
+            _dgv.Item("InvQty", 0).Value = 3D
+            Assert.Equal(6D, CDec(_dt.Rows(0)("VolQty")))
+            Assert.Equal(30D, CDec(_dt.Rows(0)("CostAmt")))
+        End Using
+    End Sub
 End Class

@@ -230,6 +230,7 @@ Partial Public Class IV_frmTransferItem
                 ' stops those nested events from recalculating the row a second time.
                 If _IsCalculating Then Exit Sub
                 _IsCalculating = True
+                Try
 
                 Select Case _iColumnName
                     Case "Factor", "InvQty", "VolQty"
@@ -239,7 +240,9 @@ Partial Public Class IV_frmTransferItem
                         AmtCalc(_iColumnName, e.RowIndex)
 
                 End Select
-                _IsCalculating = False
+                Finally
+                    _IsCalculating = False
+                End Try
             End If
         End With
 
