@@ -98,8 +98,8 @@ Public Class IV_rptColorSizeTrial
         Dim _mySqlCommand As New SqlCommand
         With _mySqlCommand
             Dim _myConnectionCommand As New SqlConnection(AP_Code.CNN)
-            _myConnectionCommand.Open()
             Try
+                _myConnectionCommand.Open()
                 With _mySqlCommand
                     .Connection = _myConnectionCommand
                     ' Zero means no timeout.
