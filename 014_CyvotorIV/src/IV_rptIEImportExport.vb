@@ -54,8 +54,8 @@ Public Class IV_rptIEImportExport
         Dim result As Boolean = False
         Dim Comm As New SqlClient.SqlCommand
         Dim Conn As New SqlConnection(Common.AP_Code.CNN)
-        Conn.Open()
         Try
+            Conn.Open()
             With Comm
                 .Connection = Conn
                 ' Zero means no time limit, so a long preparation is never cut off.
