@@ -54,9 +54,9 @@ Public Class IV_rptIERequired
 
         Dim sysCmd As New SqlCommand
         Dim sysCnn As New SqlConnection(Common.AP_Code.CNN)
-        sysCnn.Open()
 
         Try
+            sysCnn.Open()
             With sysCmd
                 .Connection = sysCnn
                 ' Zero means no limit, so a long-running procedure is never cut off.
