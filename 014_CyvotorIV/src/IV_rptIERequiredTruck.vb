@@ -57,8 +57,8 @@ Public Class IV_rptIERequiredTruck
         RunSP = False
         Dim _myCommand As New SqlCommand
         Dim _mycnn As New SqlConnection(AP_Code.CNN)
-        _mycnn.Open()
         Try
+            _mycnn.Open()
             With _myCommand
 
                 .Connection = _mycnn
