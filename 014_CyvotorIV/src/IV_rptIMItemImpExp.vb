@@ -83,7 +83,7 @@ Public Class IV_rptIMItemImpExp
     Private Sub opt_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles opt2.Click, opt1.Click
         grb.Value = sender.Value
         sender.Checked = True
-        txtDetailID.Enabled = sender.Checked
+        txtDetailID.Enabled = opt2.Checked
     End Sub
 
     Private Sub optDetail_ValueChanged(ByVal Sender As Object, ByVal e As System.EventArgs) Handles optDetail.ValueChanged
@@ -106,8 +106,8 @@ Public Class IV_rptIMItemImpExp
         RunSP = False
         Dim cmd As New SqlClient.SqlCommand
         Dim cnn As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN())
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means no time limit, because the report may run long.
