@@ -122,8 +122,8 @@ Public Class IV_rptIMItemTrial
         Dim _success As Boolean
         Dim Comm As New SqlCommand
         Dim Conn As New SqlConnection(AP_Code.CNN)
-        Conn.Open()
         Try
+            Conn.Open()
             With Comm
                 .Connection = Conn
                 ' Zero removes the command timeout, so a long report run is not cut off.
