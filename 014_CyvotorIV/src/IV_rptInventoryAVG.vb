@@ -56,8 +56,8 @@ Public Class IV_rptInventoryAVG
         'Run table 
         RunSP = False
         Dim nnn As New SqlCommand, CNN As New SqlConnection(AP_Code.CNN)
-        CNN.Open()
         Try
+            CNN.Open()
             With nnn
                 .Connection = CNN
                 ' Zero means wait with no time limit.
