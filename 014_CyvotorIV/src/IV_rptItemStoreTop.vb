@@ -55,8 +55,8 @@ Public Class IV_rptItemStoreTop
     Private Function RunSP(ByVal _FR As Libs.JS_MenuRun) As Boolean
         RunSP = False
         Dim oCMD As New SqlClient.SqlCommand, oCNN As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN)
-        oCNN.Open()
         Try
+            oCNN.Open()
             With oCMD
                 .Connection = oCNN
                 ' Zero means no time limit.
