@@ -78,9 +78,9 @@ Public Class IV_rptSafetyStock
         Dim _Return As Boolean = False
         Dim mCommand As New SqlCommand
         Dim mConnect As New SqlConnection(AP_Code.CNN)
-        mConnect.Open()
 
         Try
+            mConnect.Open()
             With mCommand
                 .Connection = mConnect
                 ' Zero means no time limit.
