@@ -54,9 +54,9 @@ Public Class IV_rptTransferCheck
 
         Dim _Cmd As New SqlClient.SqlCommand
         Dim _Cnn As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN())
-        _Cnn.Open()
 
         Try
+            _Cnn.Open()
             With _Cmd
                 .Connection = _Cnn
                 ' Zero removes the time limit, so the call waits for the procedure however long it
