@@ -53,8 +53,8 @@ Partial Public Class IV_rptTransporter
         RunSP = False
         Dim Comm As New SqlClient.SqlCommand
         Dim Conn As New SqlClient.SqlConnection(AP_Code.CNN())
-        Conn.Open()
         Try
+            Conn.Open()
             With Comm
                 .Connection = Conn
                 ' Zero means no timeout, so a long run waits indefinitely.
