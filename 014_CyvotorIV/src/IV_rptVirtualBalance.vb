@@ -84,8 +84,8 @@ Public Class IV_rptVirtualBalance
         Dim bRunSP As Boolean = False
         Dim Cmd As New SqlCommand
         Dim CNN As New SqlConnection(AP_Code.CNN)
-        CNN.Open()
         Try
+            CNN.Open()
             With Cmd
                 .Connection = CNN
                 ' Zero means no time limit.
