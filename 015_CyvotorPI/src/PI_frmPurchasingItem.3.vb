@@ -289,7 +289,7 @@ Partial Public Class PI_frmPurchasingItem
                 Case "ImpTaxPercent"
                     ' The import duty base includes excise on top of the net amount. For example,
                     ' (900 + 90) at 5% gives 49.5.
-                    .Item("ImpTaxBaseAmt", _iRow).Value = Math.Round(CDec((.Item("BaseAmtBefDisc", _iRow).Value - .Item("BaseAmtDisc", _iRow).Value + .Item("ExciseBaseAmt", _iRow).Value) * .Item("ImpTaxPercent", _iRow).Value / 100), _AP.DecOrgl)
+                    .Item("ImpTaxBaseAmt", _iRow).Value = Math.Round(CDec((.Item("BaseAmtBefDisc", _iRow).Value - .Item("BaseAmtDisc", _iRow).Value + .Item("ExciseBaseAmt", _iRow).Value) * .Item("ImpTaxPercent", _iRow).Value / 100), _AP.DecBase)
                     .Item("ImpTaxOrglAmt", _iRow).Value = JS_fBase2Orgl(Me.cmbOrglID.Text, .Item("ImpTaxBaseAmt", _iRow).Value, Me.nudOrglRate.Value)
                 Case "ImpTaxOrglAmt"
                     If .Item("OrglAmtBefDisc", _iRow).Value <> 0 Then
