@@ -69,9 +69,14 @@ Partial Public Class PI_frmPurchasingItem
         Dim _i As Integer
         ' Each line is recalculated from InvCost, so cost stays fixed and the foreign amounts
         ' follow the new rate.
-        For _i = 0 To dgvDetail.RowCount - 1
-            AmtCalc("InvCost", _i) '使用成本計算
-        Next
+        _IsCalculating = True
+        Try
+            For _i = 0 To dgvDetail.RowCount - 1
+                AmtCalc("InvCost", _i) '使用成本計算
+            Next
+        Finally
+            _IsCalculating = False
+        End Try
         dgvDetail.Summary()
     End Sub
 #Region "Grid"
