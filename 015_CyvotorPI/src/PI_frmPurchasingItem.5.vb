@@ -192,7 +192,7 @@ Partial Public Class PI_frmPurchasingItem
                 txtDevAddress.Text = Funs.JS_fIsNull(.Item("DevAddress"), "")
                 txtDevReceiver.Text = Funs.JS_fIsNull(.Item("DevReceiver"), "")
                 txtDevShipper.Text = Funs.JS_fIsNull(.Item("DevShipper"), "")
-                txtMemoVN.Text = .Item("MemoVN")
+                txtMemoVN.Text = Funs.JS_fIsNull(.Item("MemoVN"), "")
             End With
         End If
     End Sub
