@@ -135,8 +135,10 @@ Partial Public Class PI_frmPurchasingOrder : Inherits JS_Form
     Private Sub ButtonStatus(ByVal _btnID As String)
         Select Case _btnID
             Case "AP" ''#Duyệt TA:
+                tabList.SelectedTabIndex = 1
                 MultiApproval(2)
             Case "RL" ''#Duyệt:
+                tabList.SelectedTabIndex = 1
                 MultiApproval(1)
 
             Case "CL" ''#Hoàn thành/Đóng:
