@@ -176,6 +176,7 @@ Partial Public Class PI_frmPurchasingOrder
             ' are not rolled back by this code.
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            _With.Dispose()
         End Try
         Return _Save
     End Function
