@@ -45,7 +45,7 @@ Partial Public Class PI_frmPurchasingOrder
                     ' The import duty base includes excise. For example, with 1000 before
                     ' discount, a 100 discount and 10% excise (90), 5% duty is (900 + 90) × 5% =
                     ' 49.5.
-                    .Item("ImpTaxBaseAmt", _iRow).Value = Decimal.Round((.Item("BaseAmtBefDisc", _iRow).Value - .Item("BaseAmtDisc", _iRow).Value + .Item("ExciseBaseAmt", _iRow).Value) * .Item("ImpTaxPercent", _iRow).Value / 100, _AP.DecOrgl)
+                    .Item("ImpTaxBaseAmt", _iRow).Value = Decimal.Round((.Item("BaseAmtBefDisc", _iRow).Value - .Item("BaseAmtDisc", _iRow).Value + .Item("ExciseBaseAmt", _iRow).Value) * .Item("ImpTaxPercent", _iRow).Value / 100, _AP.DecBase)
                     .Item("ImpTaxOrglAmt", _iRow).Value = Funs.JS_fBase2Orgl(cmbOrglID.Text, .Item("ImpTaxBaseAmt", _iRow).Value, nudOrglRate.Value)
                 Case "ImpTaxOrglAmt"
                     If .Item("OrglAmtBefDisc", _iRow).Value <> 0 Then
