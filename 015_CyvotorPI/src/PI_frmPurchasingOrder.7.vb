@@ -227,7 +227,7 @@ KetThuc: _IsCalculating = False
                 row = .RowSelected
                 If row IsNot Nothing Then cmbPaymentID.Text = JS_fIsNull(row("PaymentID"), "")
                 LoadPQ(.RowID)
-                lblPRID.Text = row("PRID")
+                If row IsNot Nothing Then lblPRID.Text = row("PRID")
             End If
         End With
     End Sub
@@ -266,7 +266,7 @@ KetThuc: _IsCalculating = False
                     cmbExecutorID.Text = JS_fIsNull(row("ExecutorID"), "")
                 End If
                 LoadPR(.RowID)
-                lblPRID.Text = row("DocumentID")
+                If row IsNot Nothing Then lblPRID.Text = row("DocumentID")
             End If
         End With
     End Sub
