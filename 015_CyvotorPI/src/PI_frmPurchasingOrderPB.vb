@@ -156,6 +156,7 @@ Public Class PI_frmPurchasingOrderPB
         Catch ex As Exception
             Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            _CNN.Dispose()
         End Try
         Return _s
     End Function
