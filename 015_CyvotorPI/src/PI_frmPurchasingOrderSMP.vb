@@ -185,6 +185,7 @@ Public Class PI_frmPurchasingOrderSMP
                 Libs.Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
 
             Finally
+                _sqlConnection.Dispose()
 
             End Try
 
