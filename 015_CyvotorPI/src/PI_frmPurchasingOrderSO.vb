@@ -214,8 +214,11 @@ Public Class PI_frmPurchasingOrderSO
             Select Case cName
                 Case "BakPer", "InvQty", "VolQty"
                     _IsCalculating = True
-                    Calc(cName, e.RowIndex)
-                    _IsCalculating = False
+                    Try
+                        Calc(cName, e.RowIndex)
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
