@@ -113,6 +113,7 @@ Public Class PI_frmPurchasingRequestSMP
         Catch ex As Exception
             JS_sErrShow(ex.Message(), "Thông báo lỗi ...")
         Finally
+            CNN.Close()
         End Try
         Return _IsSuccess
     End Function
@@ -162,8 +163,11 @@ Public Class PI_frmPurchasingRequestSMP
             Select Case _ColName
                 Case "BakPer", "InvQty", "VolQty"
                     _IsCalculating = True
-                    Calc(_ColName, e.RowIndex)
-                    _IsCalculating = False
+                    Try
+                        Calc(_ColName, e.RowIndex)
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
