@@ -67,7 +67,8 @@ Public Class PI_frmSetup
 	End Sub
 
 	Private Sub JS_ActionBar1_UndoClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.UndoClick
-		' After a failed save, _PI already holds the entered values, so Undo shows those.
+		' Reload the stored settings so Undo discards any values that were not saved.
+		_PI = New JS_PISetup
 		DataLoad()
 	End Sub
 
