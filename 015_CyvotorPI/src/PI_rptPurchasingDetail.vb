@@ -83,9 +83,9 @@ Public Class PI_rptPurchasingDetail
         Dim SQLcnn As New SqlConnection(AP_Code.CNN)
 
         RunSP = False
-        SQLcnn.Open()
 
         Try
+            SQLcnn.Open()
             With SQLcmd
                 .Connection = SQLcnn
                 ' Zero removes the time limit, so a long report is never cut off, but the form
