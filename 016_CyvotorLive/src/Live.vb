@@ -29,11 +29,10 @@ Public Class Live
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
-        KillABC()
-
         If txtPath.Text = "" Then
 
         Else
+            KillABC()
 
             ProgressBar1.Visible = True
             txtPath.Visible = False
@@ -51,7 +50,14 @@ Public Class Live
                 btnCancel.Enabled = False
 
             Else
-                CopyFiles(sFromFolder)
+                Try
+                    CopyFiles(sFromFolder)
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                    txtPath.Visible = True
+                    ProgressBar1.Visible = False
+                    Exit Sub
+                End Try
 
                 txtPath.Visible = True
                 ProgressBar1.Visible = False
@@ -83,7 +89,7 @@ Public Class Live
         Dim arrFI() As IO.FileInfo
         Try
             arrFI = dir.GetFiles()
-        Catch : Exit Sub
+        Catch : Throw
         End Try
 
         For Each fi As IO.FileInfo In arrFI
@@ -119,13 +125,14 @@ Public Class Live
             AddHandler proc.DownloadFileCompleted, AddressOf OnDownloadCompleted
             proc.DownloadFileAsync(New Uri(txtPath.Text), sDownToFile)
         Catch ex As Exception
+            MsgBox(ex.Message)
             Application.Exit()
         End Try
     End Sub
 
     Private Sub Me_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If e.CloseReason = CloseReason.UserClosing Then
-            e.Cancel = IsUrl
+            e.Cancel = IsUrl AndAlso Not btnOK.Enabled
         End If
     End Sub
 
@@ -142,11 +149,20 @@ Public Class Live
     End Sub
 
     Private Sub OnDownloadProgressChangedEventHandler(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs)
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New DownloadProgressChangedEventHandler(AddressOf OnDownloadProgressChangedEventHandler), sender, e)
+            Return
+        End If
         ProgressBar1.Value = e.ProgressPercentage
         Me.Text = "Downloaded " & e.ProgressPercentage.ToString & "%"
     End Sub
 
     Private Sub OnDownloadCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+        If e.Error IsNot Nothing Then MsgBox(e.Error.Message)
+        If e.Error IsNot Nothing OrElse e.Cancelled Then
+            Application.Exit()
+            Exit Sub
+        End If
         Threading.Thread.Sleep(500)
 
         Dim proc As New Process
