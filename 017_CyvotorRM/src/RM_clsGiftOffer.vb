@@ -74,7 +74,7 @@ Public Class RM_clsGiftOffer
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-
+            _Connection.Dispose()
         End Try
     End Function
 
