@@ -69,7 +69,7 @@ Public Class RM_clsOfferDetail
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-
+            _Connection.Dispose()
         End Try
     End Function
 End Class
