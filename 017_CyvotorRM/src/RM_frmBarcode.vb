@@ -95,8 +95,8 @@ Public Class RM_frmBarcode
         RunSP = False
         Dim Cmd As SqlClient.SqlCommand = New SqlClient.SqlCommand
         Dim CNN As SqlClient.SqlConnection = New SqlClient.SqlConnection(AP_Code.CNN)
-        CNN.Open()
         Try
+            CNN.Open()
             With Cmd
                 .Connection = CNN
                 ' Zero removes the time limit, so a slow procedure blocks the screen until it
