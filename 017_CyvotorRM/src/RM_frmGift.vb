@@ -412,5 +412,6 @@ L1:
                 dgvObj.DataSource = _Obj.DataList
             End If
         End With
+        frmChild.Dispose()
     End Sub
 End Class
