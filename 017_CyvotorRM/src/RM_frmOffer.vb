@@ -198,6 +198,7 @@ Public Class RM_frmOffer
         ' The position is taken before removal. With 5 rows, deleting index 4 leaves 4 rows and
         ' moves to index 3; deleting index 2 keeps index 2, the row that followed.
         Dim iPos As Integer = _List.BindSource.Position
+        Dim sRowID As String = lblMRowID.Text
 
         _List.MRowID = lblMRowID.Text
 
@@ -210,7 +211,7 @@ Public Class RM_frmOffer
             ElseIf iPos > 0 Then
                 _List.BindSource.Position = iPos
             End If
-            Subs.JS_sAuditLog(MenuID, "Delete", lblMRowID.Text, 0)
+            Subs.JS_sAuditLog(MenuID, "Delete", sRowID, 0)
         End If
     End Sub
 
@@ -301,7 +302,7 @@ Public Class RM_frmOffer
 #End Region
 
     Private Sub btnVIP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVIP.Click
-        Dim A As New RM_frmOfferGift
+        Using A As New RM_frmOfferGift
         With A
             .DataDetail = _Detail.DataList
             .OfferDate = cldOfferDate.Value
@@ -315,5 +316,6 @@ Public Class RM_frmOffer
                 dgvDetail.DataSource = _Detail.DataList
             End If
         End With
+        End Using
     End Sub
 End Class
