@@ -72,12 +72,14 @@ Public Class RM_frmRetailList
             If _dt.Rows.Count <= 0 Then Exit Sub
             ' A deleted row throws when its values are read, so copying stops here instead of
             ' failing in the loop.
-            If _dt.Rows(bds.Position).RowState = DataRowState.Deleted Then Exit Sub
+            If bds.Current Is Nothing Then Exit Sub
+            Dim drSrc As D.DataRow = CType(bds.Current, D.DataRowView).Row
+            If drSrc.RowState = DataRowState.Deleted Then Exit Sub
             Dim dr As D.DataRow = _dt.NewRow
             ' Every column is copied, including RetailID, so the copy starts with the source key
             ' and the duplicate check in BefSave rejects it until the key is changed.
             For i As Integer = 0 To _dt.Columns.Count - 1
-                dr(i) = _dt.Rows(bds.Position)(i)
+                dr(i) = drSrc(i)
             Next
             _dt.Rows.Add(dr)
             bds.Position = _dt.Rows.Count - 1
@@ -105,7 +107,7 @@ Public Class RM_frmRetailList
             ' With 5 rows, deleting index 4 leaves Count 4, so the position moves back to 3;
             ' deleting index 2 keeps position 2, which now shows the next row.
             If iPos = bds.Count Then bds.Position = iPos - 1 Else If iPos > 0 Then bds.Position = iPos
-            Subs.JS_sAuditLog(MenuID, "Delete", txtRetailID.Text, 0D)
+            Subs.JS_sAuditLog(MenuID, "Delete", CStr(prm(0).Value), 0D)
         End If
 
     End Sub
