@@ -81,7 +81,7 @@ Partial Public Class RM_frmSellingItem
         Catch ex As Exception
             Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-
+            cnn.Dispose()
         End Try
     End Function
     Private Function AutoID() As Boolean
@@ -372,8 +372,11 @@ Partial Public Class RM_frmSellingItem
                 End With
             Next i
 
+            Dim iFirst As Integer = If(dgvDetail.NewRowIndex >= 0, dgvDetail.NewRowIndex, dgvDetail.RowCount)
             _dtD.Merge(dt, True)
-            SellPrice(dgvDetail.RowCount - 1)
+            For j As Integer = iFirst To iFirst + dt.Rows.Count - 1
+                SellPrice(j)
+            Next j
             ' The quantity box goes back to 1 only after items have been added.
             nudInvQty.Value = 1
         End If
