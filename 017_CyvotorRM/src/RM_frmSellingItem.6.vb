@@ -135,11 +135,12 @@ Partial Public Class RM_frmSellingItem
         SaveVIP = False
         Dim cmd As New SqlCommand
         Dim conn As New SqlConnection(AP_Code.CNN())
-        conn.Open()
         ' The insert runs in its own transaction. A rollback error is swallowed so the user sees
         ' the original message.
-        Dim tran As SqlTransaction = conn.BeginTransaction("A")
+        Dim tran As SqlTransaction = Nothing
         Try
+            conn.Open()
+            tran = conn.BeginTransaction("A")
             With cmd
                 .Connection = conn
                 ' A timeout of 0 lets the command wait without limit.
