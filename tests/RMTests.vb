@@ -227,4 +227,57 @@ Public Class RMTests
         Assert.Equal(0, Rows("SELECT DebtID FROM DM_tblDebtList WHERE DebtID='" & _MRowID & "' UNION ALL SELECT MRowID FROM GJ_tblJournalEntryDetail " &
             "WHERE MRowID='" & _MRowID & "' UNION ALL SELECT MRowID FROM SI_tblSellingItem WHERE MRowID='" & _MRowID & "'").Count)
     End Sub
+
+    ' Issue 71, mends of RM_frmRetailList.vb and RM_frmSeriFind.vb.
+    ''' <summary>
+    ''' The retail list (RMB): RLB deleted from RLA, RLB, RLC is the one the audit log names, and a copy then takes RLC, the
+    ''' entry shown.
+    ''' </summary>
+    <Fact>
+    Public Sub RetailList_DeleteLogsTheDeletedEntryAndACopyTakesTheEntryShown()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO RM_tblRetailList (RetailID, RetailName) VALUES ('RLA', N'A'), ('RLB', N'B'), ('RLC', N'C')"))
+        Dim _Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Common.JS_IsDesignMode = False
+        Try
+            Using _Form As RM_frmRetailList = FATests.Open(Of RM_frmRetailList)("RMB")
+                Dim _Bds As Windows.Forms.BindingSource = GetType(RM_frmRetailList).GetProperty("bds", _Flags).GetValue(_Form, Nothing)
+                _Bds.Position = _Bds.Find("RetailID", "RLB")
+                FATests.Press(_Form, "JS_ActionBar1_DeleteClick")
+                Assert.Equal("RLB", Data.JS_fReturn1Value("SELECT EntryID FROM UT_tblAuditLog WHERE MenuID = 'RMB' AND ActionID = 'Delete'", False))
+                Assert.Equal("RLC", CType(_Bds.Current, DataRowView)("RetailID"))
+                GetType(RM_frmRetailList).GetMethod("JS_ActionBar1_SubItemClick", _Flags).Invoke(_Form,
+                    New Object() {New Windows.Forms.ToolStripMenuItem With {.Tag = "Copy"}, EventArgs.Empty})
+                Dim _Table As DataTable = GetType(RM_frmRetailList).GetField("_dt", _Flags).GetValue(_Form)
+                Assert.Equal(2, _Table.Select("RetailID = 'RLC'").Length)
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+    End Sub
+
+    ''' <summary>The serial search (RMF): a bill found by its line's serial and double-clicked opens once.</summary>
+    <Fact>
+    Public Sub SeriFind_ADoubleClickedBillOpensOnce()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO SI_tblSellingItem (MRowID, TransID, DocumentID, DocumentDate, BranchID) VALUES ('RSF', 'RI', 'RSF', '2026-12-15', 'CN01'); " &
+            "INSERT INTO SI_tblSellingItemDetail (RowID, MRowID, ItemID, ItemSeri, InvQty) VALUES ('RSF1', 'RSF', 'RSI', 'SER-RSF', 1); " &
+            "INSERT INTO GJ_tblJournalEntry (MRowID, DocumentID, DocumentDate, TransID) VALUES ('RSF', 'RSF', '2026-12-15', 'RI')"))
+        Dim _Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim _Opened As New List(Of String)
+        Dim _Run As Action(Of JS_MenuRun) = Cyvotor.ALL.MenuAll.MenuERPRun
+        Cyvotor.ALL.MenuAll.MenuERPRun = Sub(_FR) _Opened.Add(_FR.MenuID & " " & _FR.RowID)
+        Common.JS_IsDesignMode = False
+        Try
+            Using _Form As RM_frmSeriFind = FATests.Open(Of RM_frmSeriFind)("RMF")
+                Dim _Serial As JS_TextBox = GetType(RM_frmSeriFind).GetProperty("txtItemSeri", _Flags).GetValue(_Form, Nothing)
+                _Serial.Text = "SER-RSF"
+                GetType(RM_frmSeriFind).GetMethod("txtItemSeri_KeyDown", _Flags).Invoke(_Form, New Object() {_Serial, New Windows.Forms.KeyEventArgs(Windows.Forms.Keys.Enter)})
+                Windows.Forms.Application.DoEvents()
+                GetType(RM_frmSeriFind).GetMethod("dgvList_CellDoubleClick", _Flags).Invoke(_Form, New Object() {Nothing, New Windows.Forms.DataGridViewCellEventArgs(0, 0)})
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+            Cyvotor.ALL.MenuAll.MenuERPRun = _Run
+        End Try
+        Assert.Equal({"RI RSF"}, _Opened)
+    End Sub
 End Class

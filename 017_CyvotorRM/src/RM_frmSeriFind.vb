@@ -64,7 +64,6 @@ Public Class RM_frmSeriFind
                 .EntryID = CStr(dgvList.Item("MRowID", e.RowIndex).Value)
                 .RowID = CStr(dgvList.Item("MRowID", e.RowIndex).Value)
             End With
-            MenuAll.JS_TransOpen(menuRun)
 
             ' Goods receipts ("RI") open in module RM; every other row opens an IV import or
             ' export voucher chosen by IsImport.
