@@ -179,6 +179,7 @@ Public Class RM_frmSetup
             ' The error is shown instead of thrown; the function then returns False.
             JS_sErrShow(ex.Message(), "Thông báo lỗi ...")
         Finally
+            objCnn.Dispose()
 
         End Try
         '
