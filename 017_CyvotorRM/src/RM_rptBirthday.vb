@@ -36,8 +36,8 @@ Public Class RM_rptBirthday
         RunSP = False
         Dim Comm As New SqlClient.SqlCommand
         Dim Conn As New SqlClient.SqlConnection(AP_Code.CNN)
-        Conn.Open()
         Try
+            Conn.Open()
             With Comm
                 .Connection = Conn
                 ' Zero removes the command time limit, so a long run is never cut off.
