@@ -47,8 +47,8 @@ Public Class RM_rptJournalPR
         RunSP = False
         Dim _Cmd As New SqlCommand
         Dim _Cnn As New SqlConnection(AP_Code.CNN)
-        _Cnn.Open()
         Try
+            _Cnn.Open()
             With _Cmd
                 .Connection = _Cnn
                 ' Zero means no time limit, so a long report run is never cut off.
