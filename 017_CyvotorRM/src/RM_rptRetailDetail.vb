@@ -40,10 +40,11 @@ Public Class RM_rptRetailDetail
     ''' </summary>
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         RunSP = False
-        Dim CNN As New SqlConnection(AP_Code.CNN)
+        Dim CNN As SqlConnection = Nothing
         Dim CMD As New SqlCommand
-        CNN.Open()
         Try
+            CNN = New SqlConnection(AP_Code.CNN)
+            CNN.Open()
             With CMD
                 ' A timeout of 0 lets the procedure run with no time limit.
                 .Connection = CNN : .CommandTimeout = 0 : .Parameters.Clear() : .CommandType = CommandType.StoredProcedure
@@ -60,7 +61,8 @@ Public Class RM_rptRetailDetail
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-            CNN.Close() : CNN.Dispose() : CMD.Dispose()
+            If CNN IsNot Nothing Then CNN.Close() : CNN.Dispose()
+            CMD.Dispose()
         End Try
     End Function
 End Class
