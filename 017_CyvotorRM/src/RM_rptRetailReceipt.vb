@@ -43,8 +43,8 @@ Public Class RM_rptRetailReceipt
         Dim CMD As New SqlCommand
         Dim CNN As New SqlConnection(AP_Code.CNN)
         RunSP = False
-        CNN.Open()
         Try
+            CNN.Open()
             With CMD
                 'Khai bao CNN
                 .Connection = CNN
