@@ -254,6 +254,8 @@ Public Class RM_clsGiftItem
         Catch ex As Exception
             Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            cnSave.Close()
+            cnSave.Dispose()
         End Try
         Return iRecordAffer
     End Function
@@ -312,6 +314,11 @@ Public Class RM_clsGiftObj
         Catch ex As Exception
             Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            cnSave.Close()
+            cnSave.Dispose()
+            cmSave.Dispose()
+            cmdSave.Dispose()
+            daSave.Dispose()
         End Try
         Return iRecordAffer
     End Function
