@@ -107,7 +107,8 @@ Public Class FA_frmAssetTransferFM
             ' On error the function returns False, so the dialog stays open.
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-
+            _cnn.Close()
+            _cnn.Dispose()
         End Try
     End Function
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
