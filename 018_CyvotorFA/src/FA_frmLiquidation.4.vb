@@ -322,6 +322,11 @@ Partial Public Class FA_frmLiquidation
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            cnn.Close()
+            cnn.Dispose()
+            cmd.Dispose()
+            cmd1.Dispose()
+            da.Dispose()
         End Try
         Return ReturnValue
     End Function
