@@ -68,7 +68,7 @@ Partial Public Class FA_frmLiquidation
                     _IsCalculating = True
                     Select Case _ColName
                         ' Only names that also pass the outer filter reach here.
-                        Case "InvUnit", "VolUnit", "OrglAmtBefDisc"
+                        Case "InvQty", "InvUnit", "VolUnit", "OrglAmtBefDisc"
                             AmtCalc(_ColName, e.RowIndex)
                         Case "DiscPercent", "OrglAmtDisc"
                             DiscCalc(_ColName, e.RowIndex)
