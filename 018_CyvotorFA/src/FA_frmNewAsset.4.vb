@@ -314,6 +314,7 @@ Partial Class FA_frmNewAsset
                     .EntryName = txtDocumentID.Text
                     .ShowDialog(Me)
                 End With
+                frm.Dispose()
             Case "MSG"
                 SuperTabControl1.SelectedTabIndex = 1
                 Dim frmSub2 As New ALL.UT_frmMessage
@@ -326,6 +327,7 @@ Partial Class FA_frmNewAsset
                     .Subject = txtMemoVN.Text
                     .ShowDialog(Me)
                 End With
+                frmSub2.Dispose()
         End Select
 
         ' Runs after every action, including unknown tags, so Delete and Edit reflect the entry
@@ -370,6 +372,7 @@ Partial Class FA_frmNewAsset
                 Find(dgvList.SQLWhere, .SQLWhere)
             End If
         End With
+        frm.Dispose()
 
     End Sub
 
@@ -392,9 +395,8 @@ Partial Class FA_frmNewAsset
             Case "DocumentID", "VenObjectID"
                 Dim cls As New Libs.JS_MenuRun
                 With cls
-                    ' RowID comes from the current record, while EntryID comes from the clicked
-                    ' row, which can be a different row.
-                    .RowID = lblMRowID.Text
+                    ' RowID and EntryID both come from the clicked row.
+                    .RowID = CType(dgvList.Rows(e.RowIndex).DataBoundItem, System.Data.DataRowView)("MRowID").ToString()
                     .EntryID = dgvList.Item("DocumentID", e.RowIndex).Value
                     ' Both dates are the document date, giving a one-day range.
                     .Date1 = cldDocumentDate.Value
