@@ -272,7 +272,8 @@ Partial Public Class FA_frmNewAsset
                         RequiredCell = False
                     End If
                     '-------------------------------------------------------
-                    If .Item("FALife", RowIndex).Value <= 0 Then
+                    If .Item("FALife", RowIndex).Value Is DBNull.Value _
+                        OrElse .Item("FALife", RowIndex).Value <= 0 Then
                         .Item("FALife", RowIndex).ErrorText = "Ô này bắt buộc nhập."
                         .Columns("FALife").Visible = True
                         RequiredCell = False
