@@ -235,4 +235,49 @@ Public Class FATests
             Assert.Equal(0D, _Grid.Item("InvUnit", 0).Value)
         End Using
     End Sub
+
+    ' Issue 71, mend FA_frmNewAsset.7.vb: the excise percent of a fully discounted line, and import tax in base decimals.
+    Private Shared Function NewAssetLine(ByVal _Form As FA_frmNewAsset, ByVal _Qty As Decimal, ByVal _Unit As Decimal, ByVal _Disc As Decimal) As JS_GridX
+        Dim _Lines As New DataTable
+        For Each _Col As String In {"InvQty", "InvUnit", "OrglAmtBefDisc", "BaseAmtBefDisc", "DiscPercent", "OrglAmtDisc", "BaseAmtDisc",
+                "ExcisePercent", "ExciseOrglAmt", "ExciseBaseAmt", "ImpTaxPercent", "ImpTaxOrglAmt", "ImpTaxBaseAmt",
+                "OrglAmtBefVAT", "BaseAmtBefVAT", "OrglAmtVAT", "BaseAmtVAT", "OrglAmtAftVAT", "BaseAmtAftVAT"}
+            _Lines.Columns.Add(_Col, GetType(Decimal)).DefaultValue = 0D
+        Next
+        _Lines.Columns.Add("VATID", GetType(String)).DefaultValue = ""
+        Dim _Row As DataRow = _Lines.Rows.Add()
+        _Row("InvQty") = _Qty : _Row("InvUnit") = _Unit : _Row("DiscPercent") = _Disc
+        Dim _Grid As JS_GridX = GetType(FA_frmNewAsset).GetProperty("dgvDetail", Flags).GetValue(_Form, Nothing)
+        _Grid.BindingContext = New BindingContext
+        _Grid.DataSource = _Lines
+        CType(GetType(FA_frmNewAsset).GetProperty("nudOrglRate", Flags).GetValue(_Form, Nothing), JS_NumericUpDown).Value = 1
+        GetType(FA_frmNewAsset).GetMethod("AmtCalc", Flags).Invoke(_Form, New Object() {"InvQty", 0})
+        Return _Grid
+    End Function
+
+    <Fact>
+    Public Sub NewAsset_ExciseTypedOnAFullyDiscountedLineLeavesThePercentAtZero()
+        Using _Form As New FA_frmNewAsset
+            Dim _Grid As JS_GridX = NewAssetLine(_Form, 1D, 1000D, 100D)
+            Assert.Equal(1000D, _Grid.Item("OrglAmtDisc", 0).Value)
+            ' Nothing is left after the discount, so no percent can be worked out; the typed excise still carries on.
+            _Grid.Item("ExciseOrglAmt", 0).Value = 50D
+            GetType(FA_frmNewAsset).GetMethod("ExciseCalc", Flags).Invoke(_Form, New Object() {"ExciseOrglAmt", 0})
+            Assert.Equal(0D, _Grid.Item("ExcisePercent", 0).Value)
+            Assert.Equal(50D, _Grid.Item("ExciseBaseAmt", 0).Value)
+            Assert.Equal(50D, _Grid.Item("BaseAmtBefVAT", 0).Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewAsset_ImportTaxIsRoundedToTheBaseCurrencyDecimals()
+        Using _Form As New FA_frmNewAsset
+            ' 4 x 249 = 996; import tax 5% = 49.8, which the base currency (no decimals) holds as 50.
+            Dim _Grid As JS_GridX = NewAssetLine(_Form, 4D, 249D, 0D)
+            _Grid.Item("ImpTaxPercent", 0).Value = 5D
+            GetType(FA_frmNewAsset).GetMethod("ImpTaxCalc", Flags).Invoke(_Form, New Object() {"ImpTaxPercent", 0})
+            Assert.Equal(50D, _Grid.Item("ImpTaxBaseAmt", 0).Value)
+            Assert.Equal(1046D, _Grid.Item("BaseAmtBefVAT", 0).Value)
+        End Using
+    End Sub
 End Class

@@ -13,9 +13,9 @@ Partial Public Class FA_frmNewAsset
                     .Item("ExciseOrglAmt", _iRow).Value = Funs.JS_fBase2Orgl(cmbOrglID.Text, .Item("ExciseBaseAmt", _iRow).Value, nudOrglRate.Value)
 
                 Case "ExciseOrglAmt"
-                    ' This guard checks only the amount before discount. It leaves the percent at
+                    ' This guard checks the amount after discount. It leaves the percent at
                     ' 0 when no foreign amount has been entered.
-                    If .Item("OrglAmtBefDisc", _iRow).Value <> 0 Then
+                    If .Item("OrglAmtBefDisc", _iRow).Value - .Item("OrglAmtDisc", _iRow).Value <> 0 Then
                         ' The percent is worked out from the foreign-currency amounts. The local
                         ' amount is then converted from the foreign one.
                         .Item("ExcisePercent", _iRow).Value = .Item("ExciseOrglAmt", _iRow).Value / (.Item("OrglAmtBefDisc", _iRow).Value - .Item("OrglAmtDisc", _iRow).Value) * 100
@@ -46,7 +46,7 @@ Partial Public Class FA_frmNewAsset
                 Case "ImpTaxPercent"
                     ' The import tax base includes excise, so this is tax on tax. Continuing the
                     ' example, 900 + 90 = 990, and at 5% that gives 49.5.
-                    .Item("ImpTaxBaseAmt", _iRow).Value = Decimal.Round((.Item("BaseAmtBefDisc", _iRow).Value - .Item("BaseAmtDisc", _iRow).Value + .Item("ExciseBaseAmt", _iRow).Value) * .Item("ImpTaxPercent", _iRow).Value / 100, _AP.DecOrgl)
+                    .Item("ImpTaxBaseAmt", _iRow).Value = Decimal.Round((.Item("BaseAmtBefDisc", _iRow).Value - .Item("BaseAmtDisc", _iRow).Value + .Item("ExciseBaseAmt", _iRow).Value) * .Item("ImpTaxPercent", _iRow).Value / 100, _AP.DecBase)
                     .Item("ImpTaxOrglAmt", _iRow).Value = Funs.JS_fBase2Orgl(cmbOrglID.Text, .Item("ImpTaxBaseAmt", _iRow).Value, nudOrglRate.Value)
 
                 Case "ImpTaxOrglAmt"
@@ -141,7 +141,7 @@ Partial Public Class FA_frmNewAsset
                     End If
                 Case "InvQty", "InvUnit", "OrglAmtBefDisc", "DiscPercent", "OrglAmtDisc", _
                     "ExcisePercent", "ExciseOrglAmt", "ExciseBaseAmt", _
-                    "ImpTaxPercent", "ImpTaxOrglAmt", "ImpTaxBaseAmt", "VATID", "OrglAmtVAT"
+                    "ImpTaxPercent", "ImpTaxOrglAmt", "ImpTaxBaseAmt", "VATID", "BaseAmtVAT", "OrglAmtVAT"
 
                     ' The calculations write to other cells, and each write raises this event
                     ' again. The flag stops those nested calls so only the edited column drives
