@@ -60,7 +60,7 @@ CDec(.Item("ExciseBaseAmt", _iRow).Value), nudOrglRate.Value)
                     .Item("ImpTaxBaseAmt", _iRow).Value = Decimal.Round(
 CDec((.Item("BaseAmtBefDisc", _iRow).Value - .Item("BaseAmtDisc", _iRow).Value + _
      .Item("ExciseBaseAmt", _iRow).Value) * .Item("ImpTaxPercent", _iRow).Value / 100),
-_AP.DecOrgl)
+_AP.DecBase)
                     .Item("ImpTaxOrglAmt", _iRow).Value = Funs.JS_fBase2Orgl(cmbOrglID.Text, 
 CDec(.Item("ImpTaxBaseAmt", _iRow).Value), nudOrglRate.Value)
 
@@ -114,6 +114,12 @@ CDec(.Item("ImpTaxBaseAmt", _iRow).Value), nudOrglRate.Value)
                     .Item("BaseAmtAftVAT", _iRow).Value = .Item("BaseAmtBefVAT", _iRow).Value + _
                         .Item("BaseAmtVAT", _iRow).Value
 
+                Case "OrglAmtVAT"
+                    .Item("BaseAmtVAT", _iRow).Value = Funs.JS_fOrgl2Base(cmbOrglID.Text,
+CDec(.Item("OrglAmtVAT", _iRow).Value), nudOrglRate.Value)
+                    .Item("BaseAmtAftVAT", _iRow).Value = .Item("BaseAmtBefVAT", _iRow).Value + _
+                        .Item("BaseAmtVAT", _iRow).Value
+
             End Select
 
             ' Original-currency VAT amounts are always rebuilt from the base-currency ones,
@@ -161,7 +167,7 @@ ByVal e As System.EventArgs) Handles nudOrglRate.ValueChanged
                 "DiscPercent", "OrglAmtDisc",
                 "ExcisePercent", "ExciseOrglAmt", "ExciseBaseAmt",
                 "ImpTaxPercent", "ImpTaxOrglAmt", "ImpTaxBaseAmt",
-                "VATID", "OrglAmtVAT"
+                "VATID", "BaseAmtVAT", "OrglAmtVAT"
 
                     ' The calculations write other cells in the same grid, which raises this event
                     ' again. The flag stops those writes from starting a second, nested
@@ -292,7 +298,7 @@ ByVal e As System.EventArgs) Handles nudOrglRate.ValueChanged
     Private Sub btnFAB_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFAB.Click
         ' Asset selection only opens when BefDetail returns True.
         If Not BefDetail() Then Return
-        Dim Form As New FA_frmReturnAssetFAB
+        Using Form As New FA_frmReturnAssetFAB
         With Form
             .ObjectID = cmbVenObjectID.Text
             .MenuAllow = MenuAllow
@@ -302,6 +308,7 @@ ByVal e As System.EventArgs) Handles nudOrglRate.ValueChanged
                 LoadFAB(.RowID)
             End If
         End With
+        End Using
     End Sub
 
 #End Region ' Asset
