@@ -243,6 +243,8 @@ Public Class FA_frmReturnAssetFAB
             ' and does not report OK.
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            cnn.Close()
+            cnn.Dispose()
         End Try
         Return bRet
     End Function
