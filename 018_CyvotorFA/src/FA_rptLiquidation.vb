@@ -59,9 +59,9 @@ Public Class FA_rptLiquidation
         Dim IsResult As Boolean = False
         Dim cmd As SqlCommand = New SqlCommand
         Dim cnn As SqlConnection = New SqlConnection(AP_Code.CNN)
-        cnn.Open()
 
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means no timeout, so a long report waits instead of failing.
