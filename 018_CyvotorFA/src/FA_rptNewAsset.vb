@@ -45,8 +45,8 @@ Public Class FA_rptNewAsset
         Dim ret As Boolean = False
         Dim sq As New SqlCommand
         Dim cnn As New SqlConnection(Common.AP_Code.CNN)
-        cnn.Open()
         Try
+            cnn.Open()
             With sq
                 .Connection = cnn
                 ' Zero means no time limit, so long report builds are not cut off.
