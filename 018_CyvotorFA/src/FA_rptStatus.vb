@@ -40,10 +40,11 @@ Partial Public Class FA_rptStatus
     Private Function RunSP(ByVal _FR As Libs.JS_MenuRun) As Boolean
         Dim _Return As Boolean = False
         Dim CMD As New SqlClient.SqlCommand
-        Dim CNN As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN)
-        CNN.Open()
+        Dim CNN As New SqlClient.SqlConnection()
 
         Try
+            CNN.ConnectionString = Libs.Common.AP_Code.CNN
+            CNN.Open()
             With CMD
                 .Connection = CNN
                 ' Zero means no time limit, so a long build waits instead of failing.
