@@ -83,8 +83,8 @@ Public Class HP_Bonus
         RunSP = False
         Dim Cnn As New SqlConnection(AP_Code.CNN())
         Dim Cmd As New SqlCommand
-        Cnn.Open()
         Try
+            Cnn.Open()
             With Cmd
                 .Connection = Cnn
                 ' Zero disables the timeout, so the call waits until the procedure finishes.
