@@ -71,8 +71,8 @@ Public Class HP_ItemPayslip : Inherits ContextMenuStrip
         RunSP = False
         Dim cnn As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN)
         Dim cmd As New SqlClient.SqlCommand
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means no time limit.
