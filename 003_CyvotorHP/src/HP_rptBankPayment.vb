@@ -42,8 +42,8 @@ Public Class HP_rptBankPayment
         Dim cmd As New SqlCommand
         Dim cnn As SqlConnection = New SqlConnection(AP_Code.CNN)
         Dim bResult As Boolean = False
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means no time limit.
