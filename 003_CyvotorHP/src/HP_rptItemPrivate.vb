@@ -41,8 +41,8 @@ Public Class HP_rptItemPrivate
         Dim bReturn As Boolean = False
         Dim CMD As New SqlClient.SqlCommand
         Dim CNN As New SqlClient.SqlConnection(AP_Code.CNN)
-        CNN.Open()
         Try
+            CNN.Open()
             With CMD
                 .Connection = CNN
                 ' Zero means no time limit, so the wage build can run as long as it needs.
