@@ -37,8 +37,8 @@ Public Class HP_rptSalaryDebt
         RunSP = False
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(Common.AP_Code.CNN)
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 .CommandTimeout = 0
