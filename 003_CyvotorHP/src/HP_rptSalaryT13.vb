@@ -59,8 +59,8 @@ Public Class HP_rptSalaryT13
         Dim _Boolean As Boolean = False
         Dim s As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN())
-        cnn.Open()
         Try
+            cnn.Open()
             With s
                 .Connection = cnn
                 ' Zero means no timeout, so a long run blocks the form until it finishes.
