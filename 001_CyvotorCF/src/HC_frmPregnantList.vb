@@ -55,10 +55,10 @@ Public Class HC_frmPregnantList
         Select Case Sender.Tag
             Case "Copy"
                 If _List.DataList.Rows.Count <= 0 Then Exit Sub
-                If _List.DataList.Rows(_List.BindSource.Position).RowState = DataRowState.Deleted Then Exit Sub
+                If _List.BindSource.Current Is Nothing OrElse CType(_List.BindSource.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
                 Dim _Row As DataRow = _List.DataList.NewRow
                 For i As Integer = 0 To _List.DataList.Columns.Count - 1
-                    _Row(i) = _List.DataList.Rows(_List.BindSource.Position)(i)
+                    _Row(i) = CType(_List.BindSource.Current, DataRowView).Row(i)
                 Next
                 _List.DataList.Rows.Add(_Row)
                 _List.BindSource.Position = _List.DataList.Rows.Count - 1
