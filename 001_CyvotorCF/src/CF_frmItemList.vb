@@ -368,8 +368,11 @@ Partial Public Class CF_frmItemList
         FR.MenuFR.JS_MenuFR(mMenuRun)
     End Sub
     Private Sub dgvList_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles dgvList.RowPrePaint
-        If Funs.JS_fC01(dgvList("IsLocked", e.RowIndex).Value) = 1 Then _
+        If Funs.JS_fC01(dgvList("IsLocked", e.RowIndex).Value) = 1 Then
             dgvList.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.LightGray
+        Else
+            dgvList.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Empty
+        End If
     End Sub
     Private Sub bwk_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwk.DoWork
         ' Runs on a worker thread, so it must not touch any control.
