@@ -193,8 +193,11 @@ Public Class CF_frmJobList
         FR.MenuFR.JS_MenuFR(mMenuRun)
     End Sub
     Private Sub dgvList_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles dgvList.RowPrePaint
-        If Cyvotor.Libs.JS_fC01(dgvList("IsParent", e.RowIndex).Value) = 1 Then _
+        If Cyvotor.Libs.JS_fC01(dgvList("IsParent", e.RowIndex).Value) = 1 Then
             dgvList.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.MistyRose
+        Else
+            dgvList.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Empty
+        End If
     End Sub
     Private Sub cmbParentID_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbParentID.SelectedIndexChanged
         txtParentName.Text = cmbParentID.ColValue(1)
