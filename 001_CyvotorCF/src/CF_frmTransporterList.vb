@@ -147,6 +147,8 @@ Public Class CF_frmTransporterList
     Private Sub dgvList_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvList.RowPrePaint
         If JS_fC01(dgvList("IsLocked", e.RowIndex).Value) = 1 Then
             dgvList.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.LightGray
+        Else
+            dgvList.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Empty
         End If
     End Sub
     Private Sub cmbObjectID_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbObjectID.SelectedIndexChanged
