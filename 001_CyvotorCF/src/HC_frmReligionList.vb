@@ -168,7 +168,10 @@ Public Class HC_frmReligionList
         FR.MenuFR.JS_MenuFR(mMenuRun)
     End Sub
     Private Sub dgvList_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles dgvList.RowPrePaint
-        If JS_fC01(dgvList("IsLocked", e.RowIndex).Value) = 1 Then _
+        If JS_fC01(dgvList("IsLocked", e.RowIndex).Value) = 1 Then
             dgvList.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.LightGray
+        Else
+            dgvList.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Empty
+        End If
     End Sub
 End Class
