@@ -295,8 +295,11 @@ Partial Public Class HC_frmShiftList
         MenuFR.JS_MenuFR(mMenuRun)
     End Sub
     Private Sub dgvList_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles dgvList.RowPrePaint
-        If Funs.JS_fC01(dgvList("IsLocked", e.RowIndex).Value) = 1 Then _
+        If Funs.JS_fC01(dgvList("IsLocked", e.RowIndex).Value) = 1 Then
             dgvList.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.LightGray
+        Else
+            dgvList.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Empty
+        End If
     End Sub
     ''' <summary>
     ''' A shift that carries no salary has no salary ratios.
