@@ -91,6 +91,7 @@ Finish:
 
 Cancel:
         If Err.Number <> 0 Then Libs.Subs.JS_sErrShow(Err.Description)
+        If frm IsNot Nothing Then frm.Dispose()
         frm = Nothing
         Application.DoEvents()
         Application.UseWaitCursor = False
