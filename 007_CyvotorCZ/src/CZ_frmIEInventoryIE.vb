@@ -12,8 +12,8 @@ Public Class CZ_frmIEInventoryIE
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         Dim bOk As Boolean = False
         Dim oCmd As New SqlCommand, oCnn As New SqlConnection(AP_Code.CNN())
-        oCnn.Open()
         Try
+            oCnn.Open()
             With oCmd
                 .Connection = oCnn
                 ' Zero means no timeout, so the procedure may run as long as it needs.
