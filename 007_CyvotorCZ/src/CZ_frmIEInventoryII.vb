@@ -9,8 +9,8 @@ Public Class CZ_frmIEInventoryII
         Dim suc As Boolean = False
         Dim cmd As New SqlClient.SqlCommand
         Dim cnn As New SqlClient.SqlConnection(Common.AP_Code.CNN())
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero removes the command timeout, so long data preparation waits instead of
@@ -59,8 +59,8 @@ Public Class CZ_frmIEInventoryII
         Dim suc As Boolean = False
         Dim cmd As New SqlClient.SqlCommand
         Dim cnn As New SqlClient.SqlConnection(Common.AP_Code.CNN())
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 .CommandTimeout = 0
