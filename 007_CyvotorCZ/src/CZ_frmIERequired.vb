@@ -8,8 +8,8 @@ Public Class CZ_frmIERequired
         Dim f As Boolean = False
         Dim c As New SqlCommand
         Dim n As New SqlConnection(AP_Code.CNN())
-        n.Open()
         Try
+            n.Open()
             With c
                 .Connection = n
                 ' Zero means no time limit, so a long report build waits instead of failing.
