@@ -9,9 +9,9 @@ Public Class CZ_frmNewAsset
 
         Dim oConnect As New SqlConnection(AP_Code.CNN)
         Dim oCommand As New SqlCommand
-        oConnect.Open()
 
         Try
+            oConnect.Open()
             With oCommand
                 .Connection = oConnect
                 ' A timeout of 0 lets the procedure run with no time limit.
@@ -40,9 +40,9 @@ Public Class CZ_frmNewAsset
 
         Dim oConnect As New SqlConnection(AP_Code.CNN)
         Dim oCommand As New SqlCommand
-        oConnect.Open()
 
         Try
+            oConnect.Open()
             With oCommand
                 .Connection = oConnect
                 .CommandTimeout = 0
