@@ -10,9 +10,9 @@ Public Class CZ_frmProcessingOF
         RunSP = False
         Dim SqlCmd As New SqlClient.SqlCommand
         Dim SqlCnn As New SqlClient.SqlConnection(AP_Code.CNN)
-        SqlCnn.Open()
 
         Try
+            SqlCnn.Open()
             With SqlCmd
                 .Connection = SqlCnn
                 ' Zero means no time limit, so a slow procedure is never cut off.
@@ -57,9 +57,9 @@ Public Class CZ_frmProcessingOF
         RunSP3 = False
         Dim SqlCmd As New SqlClient.SqlCommand
         Dim SqlCnn As New SqlClient.SqlConnection(AP_Code.CNN)
-        SqlCnn.Open()
 
         Try
+            SqlCnn.Open()
             With SqlCmd
                 .Connection = SqlCnn
                 .CommandTimeout = 0
