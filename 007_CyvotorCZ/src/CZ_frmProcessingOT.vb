@@ -10,10 +10,8 @@ Public Class CZ_frmProcessingOT
         Dim bRunSP As Boolean = False
         Dim SQLcmd As New SqlCommand
         Dim SQLConnect As New SqlConnection(AP_Code.CNN)
-        ' Open is outside the Try, so a failure to connect is raised to the caller and not shown
-        ' by JS_sErrShow.
-        SQLConnect.Open()
         Try
+            SQLConnect.Open()
             With SQLcmd
                 .Connection = SQLConnect
                 ' Zero means no time limit, so a slow procedure is never cut off.
@@ -58,8 +56,8 @@ Public Class CZ_frmProcessingOT
         Dim bRunSP As Boolean = False
         Dim SQLcmd As New SqlCommand
         Dim SQLConnect As New SqlConnection(AP_Code.CNN)
-        SQLConnect.Open()
         Try
+            SQLConnect.Open()
             With SQLcmd
                 .Connection = SQLConnect
                 .CommandTimeout = 0
