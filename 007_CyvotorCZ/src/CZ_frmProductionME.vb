@@ -10,11 +10,8 @@ Public Class CZ_frmProductionME
         Dim SQLCmd As New SqlClient.SqlCommand
         Dim SQLCnn As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN())
 
-        ' Open sits outside the Try, so a failed connection is not shown in the error box here and
-        ' propagates to the caller.
-        SQLCnn.Open()
-
         Try
+            SQLCnn.Open()
             With SQLCmd
                 .Connection = SQLCnn
                 ' Zero means no timeout: the call waits as long as the procedure runs.
@@ -84,9 +81,8 @@ Public Class CZ_frmProductionME
         Dim SQLCmd As New SqlClient.SqlCommand
         Dim SQLCnn As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN())
 
-        SQLCnn.Open()
-
         Try
+            SQLCnn.Open()
             With SQLCmd
                 .Connection = SQLCnn
                 .CommandTimeout = 0
