@@ -7,9 +7,9 @@ Public Class CZ_frmProductionMI
         Dim bRunSP As Boolean = False
         Dim SQLcmd As New SqlCommand
         Dim SQLcnn As New SqlConnection(Libs.Common.AP_Code.CNN)
-        SQLcnn.Open()
 
         Try
+            SQLcnn.Open()
             With SQLcmd
                 .Connection = SQLcnn
                 ' Zero means no time limit, so a long report build is never cut off.
