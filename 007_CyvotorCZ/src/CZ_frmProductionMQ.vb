@@ -7,8 +7,8 @@ Public Class CZ_frmProductionMQ
         Dim bRunSP As Boolean = False
         Dim _sqlComm As New SqlClient.SqlCommand
         Dim _sqlConn As New SqlClient.SqlConnection(Common.AP_Code.CNN())
-        _sqlConn.Open()
         Try
+            _sqlConn.Open()
             With _sqlComm
                 .Connection = _sqlConn
                 ' Zero means no timeout, so a long build is never cut off.
