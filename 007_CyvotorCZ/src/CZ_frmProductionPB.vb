@@ -9,8 +9,8 @@ Public Class CZ_frmProductionPB
         Dim J As Boolean = False
         Dim SqlCom As New SqlCommand
         Dim SqlCon As New SqlConnection(AP_Code.CNN())
-        SqlCon.Open()
         Try
+            SqlCon.Open()
             With SqlCom
                 .Connection = SqlCon
                 ' Zero means no time limit, so a long procedure run holds this dialog until it
