@@ -10,9 +10,8 @@ Public Class CZ_frmProductionPF
         Dim cmdSQL As SqlClient.SqlCommand = New SqlClient.SqlCommand
         Dim cnnSQL As SqlClient.SqlConnection = New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN)
 
-        cnnSQL.Open()
-
         Try
+            cnnSQL.Open()
             With cmdSQL
                 .Connection = cnnSQL
                 ' Zero means no time limit, so a long report procedure waits instead of failing.
@@ -73,9 +72,8 @@ Public Class CZ_frmProductionPF
         Dim cmdSQL As SqlClient.SqlCommand = New SqlClient.SqlCommand
         Dim cnnSQL As SqlClient.SqlConnection = New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN)
 
-        cnnSQL.Open()
-
         Try
+            cnnSQL.Open()
             With cmdSQL
                 .Connection = cnnSQL
                 .CommandTimeout = 0
