@@ -15,8 +15,8 @@ Public Class CZ_frmPurchasingQuotation
         Dim bOK As Boolean = False
         Dim cmd As New SqlCommand
         Dim sqlConn As New SqlConnection(AP_Code.CNN())
-        sqlConn.Open()
         Try
+            sqlConn.Open()
             With cmd
                 .Connection = sqlConn
                 ' Zero disables the timeout, so a slow report procedure waits instead of failing.
