@@ -13,8 +13,8 @@ Public Class CZ_frmPurchasingRequest
         bRunSP = False
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN)
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero removes the time limit, so the form waits as long as the procedure runs.
