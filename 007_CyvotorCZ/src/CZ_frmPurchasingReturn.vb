@@ -3,8 +3,8 @@ Public Class CZ_frmPurchasingReturn
         RunSP = False
         Dim cmd As New SqlClient.SqlCommand
         Dim cnn As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN)
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means no time limit.
