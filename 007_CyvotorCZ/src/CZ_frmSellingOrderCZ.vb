@@ -26,8 +26,8 @@ Public Class CZ_frmSellingOrderCZ
         Dim _bResult As Boolean = False
         Dim cmd As New SqlCommand
         Dim Cnn As New SqlConnection(Libs.Common.AP_Code.CNN())
-        Cnn.Open()
         Try
+            Cnn.Open()
             With cmd
                 .Connection = Cnn
                 ' Zero means no timeout, so the procedure can run as long as it needs.
