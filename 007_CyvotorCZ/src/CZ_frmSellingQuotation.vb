@@ -7,10 +7,8 @@ Public Class CZ_frmSellingQuotation
         Dim bRunSP As Boolean = False
         Dim Sql As New SqlCommand
         Dim cnSql As New SqlConnection(AP_Code.CNN())
-        ' Open is outside the Try, so a connection failure reaches the caller without the error
-        ' box.
-        cnSql.Open()
         Try
+            cnSql.Open()
             With Sql
                 .Connection = cnSql
                 ' Zero means no timeout.
