@@ -12,8 +12,8 @@ Public Class CZ_frmSellingReturn
         Dim objCmd As New SqlClient.SqlCommand
         Dim objCnn As New SqlClient.SqlConnection(AP_Code.CNN)
 
-        objCnn.Open()
         Try
+            objCnn.Open()
             With objCmd
 
                 .Connection = objCnn
