@@ -11,8 +11,8 @@ Public Class CZ_frmTransferItemIT
         RunSP = False
         Dim CMD As New SqlCommand
         Dim mCNN As New SqlConnection(AP_Code.CNN)
-        mCNN.Open()
         Try
+            mCNN.Open()
             With CMD
                 .Connection = mCNN
                 ' Zero removes the time limit, so a slow procedure blocks until it ends.
