@@ -5,15 +5,14 @@ Public Class CZ_frmTransferItemTE
 
     ''' <summary>
     ''' Returns True only if the procedure finishes. Errors are shown in a dialog and give False, so
-    ''' the caller never opens the report on stale data. A failure in Open is outside the Try and
-    ''' reaches the caller instead.
+    ''' the caller never opens the report on stale data.
     ''' </summary>
     Private Function RunSP1(ByVal _FR As Libs.JS_MenuRun) As Boolean
         Dim aRet As Boolean = False
         Dim oCommand As New SqlClient.SqlCommand
         Dim oConnect As New SqlClient.SqlConnection(AP_Code.CNN)
-        oConnect.Open()
         Try
+            oConnect.Open()
             With oCommand
                 .Connection = oConnect
                 ' Zero means no time limit, so a slow report build is never cut off.
@@ -37,8 +36,8 @@ Public Class CZ_frmTransferItemTE
         Dim aRet As Boolean = False
         Dim oCommand As New SqlClient.SqlCommand
         Dim oConnect As New SqlClient.SqlConnection(AP_Code.CNN)
-        oConnect.Open()
         Try
+            oConnect.Open()
             With oCommand
                 .Connection = oConnect
                 .CommandTimeout = 0
