@@ -32,8 +32,8 @@ Public Class MZ_frmCostRun
     Private Function RunSP() As DataTable
         Dim Cmm As New SqlCommand
         Dim Cnn As New SqlConnection(AP_Code.CNN())
-        Cnn.Open()
         Try
+            Cnn.Open()
             With Cmm
                 .Connection = Cnn
                 .CommandTimeout = 0
