@@ -58,8 +58,8 @@ BOStop:
         RunSP = False
         Dim Cmm As New SqlCommand
         Dim Cnn As New SqlConnection(AP_Code.CNN())
-        Cnn.Open()
         Try
+            Cnn.Open()
             With Cmm
                 .Connection = Cnn
                 ' Zero removes the timeout, so a long cost build is never cut off.
