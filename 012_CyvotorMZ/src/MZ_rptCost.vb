@@ -54,8 +54,8 @@ Public Class MZ_rptCost
         RunSP = False
         Dim Cmm As New SqlCommand
         Dim Cnn As New SqlConnection(AP_Code.CNN())
-        Cnn.Open()
         Try
+            Cnn.Open()
             With Cmm
                 .Connection = Cnn
                 .CommandTimeout = 0
