@@ -92,12 +92,10 @@ Public Class CZ_frmSellingItemCZ
                 .SQL = "SELECT * FROM [z" & Replace(JS_OutputName, "]", "]]") & "_CZ_tmpSellingItemCZ]"
             End With
             ' The report opens only if the procedure succeeded.
-            If RunSP1(_FR) Then FR.MenuFR.JS_MenuFR(_FR)
+            If RunSP1(_FR) Then FR.MenuFR.JS_MenuFR(_FR) : DialogResult = Windows.Forms.DialogResult.OK
         Else
-            If RunSP2(_FR) Then FR.MenuFR.JS_MenuFR(_FR)
+            If RunSP2(_FR) Then FR.MenuFR.JS_MenuFR(_FR) : DialogResult = Windows.Forms.DialogResult.OK
         End If
-        ' This is set whether or not the procedure succeeded.
-        DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub opt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles opt1.Click, opt2.Click
