@@ -17,9 +17,8 @@ Public Class CZ_frmSellingOrderCZ
         ' On failure the error is already shown and the report is not opened.
         If RunSP1(_fr) Then
             FR.MenuFR.JS_MenuFR(_fr)
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
-        ' Set even when the procedure failed; on a modal dialog this closes the form.
-        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Function RunSP1(ByVal _FR As Libs.JS_MenuRun) As Boolean
