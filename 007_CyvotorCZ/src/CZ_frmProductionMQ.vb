@@ -56,9 +56,8 @@ Public Class CZ_frmProductionMQ
 
     Private Sub me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Print()
-        ' The dialog closes here even when the procedure failed, because its error has already
-        ' been shown.
-        DialogResult = Windows.Forms.DialogResult.OK
+        ' The dialog closes here; Cancel when the procedure failed and no report opened.
+        If DialogResult <> Windows.Forms.DialogResult.OK Then DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
 #End Region
