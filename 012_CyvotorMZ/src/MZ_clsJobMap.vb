@@ -124,9 +124,10 @@ Public Class MZ_clsJobMap
         Dim blResult As Boolean = False
         Dim SqlCon As New SqlConnection(Libs.Common.AP_Code.CNN)
         Dim SqlCom As New SqlCommand
-        SqlCon.Open()
-        Dim SqlTran As SqlTransaction = SqlCon.BeginTransaction("A")
+        Dim SqlTran As SqlTransaction = Nothing
         Try
+            SqlCon.Open()
+            SqlTran = SqlCon.BeginTransaction("A")
             With SqlCom
                 .Connection = SqlCon
                 .CommandTimeout = 0
