@@ -332,14 +332,13 @@ Partial Public Class IV_frmIEInventory
             Case "DocumentID", "ObjectID"
                 Dim _cls As New Libs.JS_MenuRun
                 With _cls
-                    ' RowID comes from the bound current record, while EntryID comes from the
-                    ' clicked row.
-                    .RowID = lblMRowID.Text
-                    .EntryID = dgvList.Item("DocumentID", e.RowIndex).Value
+                    ' RowID, EntryID and the dates come from the clicked row.
+                    .RowID = CType(dgvList.Rows(e.RowIndex).DataBoundItem, DataRowView)("MRowID").ToString
+                    .EntryID = dgvList.Item(_name, e.RowIndex).Value
                     ' Date1 and Date2 both take the document date, so the related view covers that
                     ' single day.
-                    .Date1 = cldDocumentDate.Value
-                    .Date2 = cldDocumentDate.Value
+                    .Date1 = CType(dgvList.Rows(e.RowIndex).DataBoundItem, DataRowView)("DocumentDate")
+                    .Date2 = CType(dgvList.Rows(e.RowIndex).DataBoundItem, DataRowView)("DocumentDate")
                     .CanPrt = CanPrt
                     .Position = MousePosition
                 End With
