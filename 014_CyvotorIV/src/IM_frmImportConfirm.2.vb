@@ -182,9 +182,9 @@ Partial Public Class IM_frmImportConfirm
             End If
 
             If Libs.JS_fC01(_Grid.Item("IsLot", R).Value) = 1 Then
-                If Libs.JS_fIsNull(_Grid.Item("ItemLot", R).Value, "").Equals("") Then
-                    _Grid.Item("ItemLot", R).ErrorText = "Ô này bắt buộc nhập."
-                    _Grid.Columns("ItemLot").Visible = True
+                If Libs.JS_fIsNull(_Grid.Item("LotID", R).Value, "").Equals("") Then
+                    _Grid.Item("LotID", R).ErrorText = "Ô này bắt buộc nhập."
+                    _Grid.Columns("LotID").Visible = True
                     RequiredCell = False
                 End If
             End If
@@ -463,7 +463,8 @@ Partial Public Class IM_frmImportConfirm
                 Case "ItemLot"
                     If .Item("IsLot", e.RowIndex).Value = 0 Then Exit Select
                     _FormLoading = True
-                    With New IM_frmItemLotGet
+                    Using _frmLot As New IM_frmItemLotGet
+                    With _frmLot
                         .ObjectID = cmbObjectID.Text
                         .ImpDate = cldDocumentDate.Value
                         .ItemID = dgvDetail.Item("ItemID", e.RowIndex).Value
@@ -477,6 +478,7 @@ Partial Public Class IM_frmImportConfirm
                             dgvDetail.Item("ItemLot", e.RowIndex).Value = _drG.Item("ItemLot")
                         End If
                     End With
+                    End Using
                     _FormLoading = False
             End Select
         End With
@@ -504,11 +506,14 @@ Partial Public Class IM_frmImportConfirm
                 Case "Factor", "InvQty", "VolQty"
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    Select Case _KeyCol
-                        Case "Factor", "InvQty", "VolQty"
-                            QtyCalc(_KeyCol, e.RowIndex)
-                    End Select
-                    _IsCalculating = False
+                    Try
+                        Select Case _KeyCol
+                            Case "Factor", "InvQty", "VolQty"
+                                QtyCalc(_KeyCol, e.RowIndex)
+                        End Select
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
