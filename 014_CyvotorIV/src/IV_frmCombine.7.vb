@@ -71,12 +71,15 @@ Partial Public Class IV_frmCombine
                 Case "Factor", "InvQty", "VolQty", "InvCost", "VolCost", "CostAmt"
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    If _ColName.EndsWith("Cost") OrElse _ColName = "CostAmt" Then
-                        If _IsE Then AmtCalcE(_ColName, e.RowIndex) Else AmtCalcI(_ColName, e.RowIndex)
-                    Else
-                        If _IsE Then QtyCalcE(_ColName, e.RowIndex) Else QtyCalcI(_ColName, e.RowIndex)
-                    End If
-                    _IsCalculating = False
+                    Try
+                        If _ColName.EndsWith("Cost") OrElse _ColName = "CostAmt" Then
+                            If _IsE Then AmtCalcE(_ColName, e.RowIndex) Else AmtCalcI(_ColName, e.RowIndex)
+                        Else
+                            If _IsE Then QtyCalcE(_ColName, e.RowIndex) Else QtyCalcI(_ColName, e.RowIndex)
+                        End If
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
