@@ -469,8 +469,11 @@ Partial Public Class IV_frmIERequired
                 Case "Factor", "InvQty", "VolQty"
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    QtyCalc(_ColName, e.RowIndex)
-                    _IsCalculating = False
+                    Try
+                        QtyCalc(_ColName, e.RowIndex)
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
