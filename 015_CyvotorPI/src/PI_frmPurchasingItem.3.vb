@@ -258,8 +258,8 @@ Partial Public Class PI_frmPurchasingItem
 
                 Case "ExciseOrglAmt"
                     ' The percentage is worked out against the net amount. It becomes 0 when the
-                    ' pre-discount amount is zero.
-                    If .Item("OrglAmtBefDisc", _iRow).Value <> 0 Then
+                    ' net amount is zero.
+                    If .Item("OrglAmtBefDisc", _iRow).Value - .Item("OrglAmtDisc", _iRow).Value <> 0 Then
                         .Item("ExcisePercent", _iRow).Value = .Item("ExciseOrglAmt", _iRow).Value / (.Item("OrglAmtBefDisc", _iRow).Value - .Item("OrglAmtDisc", _iRow).Value) * 100
                     Else
                         .Item("ExcisePercent", _iRow).Value = 0
@@ -269,7 +269,7 @@ Partial Public Class PI_frmPurchasingItem
 
                 Case "ExciseBaseAmt"
                     .Item("ExciseOrglAmt", _iRow).Value = JS_fBase2Orgl(Me.cmbOrglID.Text, .Item("ExciseBaseAmt", _iRow).Value, Me.nudOrglRate.Value)
-                    If .Item("OrglAmtBefDisc", _iRow).Value <> 0 Then
+                    If .Item("OrglAmtBefDisc", _iRow).Value - .Item("OrglAmtDisc", _iRow).Value <> 0 Then
                         .Item("ExcisePercent", _iRow).Value = .Item("ExciseOrglAmt", _iRow).Value / (.Item("OrglAmtBefDisc", _iRow).Value - .Item("OrglAmtDisc", _iRow).Value) * 100
                     Else
                         .Item("ExcisePercent", _iRow).Value = 0
