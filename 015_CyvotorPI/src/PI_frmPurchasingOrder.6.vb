@@ -14,9 +14,9 @@ Partial Public Class PI_frmPurchasingOrder
                     .Item("ExciseBaseAmt", _iRow).Value = Decimal.Round((.Item("BaseAmtBefDisc", _iRow).Value - .Item("BaseAmtDisc", _iRow).Value) * .Item("ExcisePercent", _iRow).Value / 100, _AP.DecBase)
                     .Item("ExciseOrglAmt", _iRow).Value = Funs.JS_fBase2Orgl(cmbOrglID.Text, .Item("ExciseBaseAmt", _iRow).Value, nudOrglRate.Value)
                 Case "ExciseOrglAmt"
-                    ' When the foreign amount before discount is zero, the percent is set to 0. It
+                    ' When the foreign amount after discount is zero, the percent is set to 0. It
                     ' is not derived.
-                    If .Item("OrglAmtBefDisc", _iRow).Value <> 0 Then
+                    If .Item("OrglAmtBefDisc", _iRow).Value - .Item("OrglAmtDisc", _iRow).Value <> 0 Then
                         .Item("ExcisePercent", _iRow).Value = .Item("ExciseOrglAmt", _iRow).Value / (.Item("OrglAmtBefDisc", _iRow).Value - .Item("OrglAmtDisc", _iRow).Value) * 100
                     Else
                         .Item("ExcisePercent", _iRow).Value = 0
@@ -24,7 +24,7 @@ Partial Public Class PI_frmPurchasingOrder
                     .Item("ExciseBaseAmt", _iRow).Value = Funs.JS_fOrgl2Base(cmbOrglID.Text, .Item("ExciseOrglAmt", _iRow).Value, nudOrglRate.Value)
                 Case "ExciseBaseAmt"
                     .Item("ExciseOrglAmt", _iRow).Value = Funs.JS_fBase2Orgl(cmbOrglID.Text, .Item("ExciseBaseAmt", _iRow).Value, nudOrglRate.Value)
-                    If .Item("OrglAmtBefDisc", _iRow).Value <> 0 Then
+                    If .Item("OrglAmtBefDisc", _iRow).Value - .Item("OrglAmtDisc", _iRow).Value <> 0 Then
                         .Item("ExcisePercent", _iRow).Value = .Item("ExciseOrglAmt", _iRow).Value / (.Item("OrglAmtBefDisc", _iRow).Value - .Item("OrglAmtDisc", _iRow).Value) * 100
                     Else
                         .Item("ExcisePercent", _iRow).Value = 0
@@ -106,9 +106,14 @@ Partial Public Class PI_frmPurchasingOrder
     Private Sub nudOrglRate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudOrglRate.ValueChanged
         ' Outside edit mode a rate change leaves the stored line amounts as they are.
         If Status <= 1 Then Exit Sub '非编辑状态
-        For r As Integer = 0 To dgvDetail.RowCount - 1
-            AmtCalc("InvCost", r)
-        Next
+        _IsCalculating = True
+        Try
+            For r As Integer = 0 To dgvDetail.RowCount - 1
+                AmtCalc("InvCost", r)
+            Next
+        Finally
+            _IsCalculating = False
+        End Try
         ' Totals are refreshed once, after every row is recalculated.
         dgvDetail.Summary()
     End Sub
