@@ -26,7 +26,7 @@ Partial Public Class FA_frmNewAsset
 
                 Case "ExciseBaseAmt"
                     .Item("ExciseOrglAmt", _iRow).Value = Funs.JS_fBase2Orgl(cmbOrglID.Text, .Item("ExciseBaseAmt", _iRow).Value, nudOrglRate.Value)
-                    If .Item("OrglAmtBefDisc", _iRow).Value <> 0 Then
+                    If .Item("OrglAmtBefDisc", _iRow).Value - .Item("OrglAmtDisc", _iRow).Value <> 0 Then
                         .Item("ExcisePercent", _iRow).Value = .Item("ExciseOrglAmt", _iRow).Value / (.Item("OrglAmtBefDisc", _iRow).Value - .Item("OrglAmtDisc", _iRow).Value) * 100
                     Else
                         .Item("ExcisePercent", _iRow).Value = 0
@@ -106,11 +106,16 @@ Partial Public Class FA_frmNewAsset
                                          ByVal e As System.EventArgs) Handles nudOrglRate.ValueChanged
         If Me.Status <= 1 Then Return
         With dgvDetail
-            For i As Integer = 0 To .RowCount - 1
-                ' Every row is recalculated from InvUnit so that all amounts reflect the new rate.
-                ' Summary then refreshes the totals.
-                AmtCalc("InvUnit", i)
-            Next
+            _IsCalculating = True
+            Try
+                For i As Integer = 0 To .RowCount - 1
+                    ' Every row is recalculated from InvUnit so that all amounts reflect the new rate.
+                    ' Summary then refreshes the totals.
+                    AmtCalc("InvUnit", i)
+                Next
+            Finally
+                _IsCalculating = False
+            End Try
             .Summary()
         End With
     End Sub
