@@ -23,9 +23,9 @@ CDec(.Item("ExciseBaseAmt", _iRow).Value), nudOrglRate.Value)
 
                 Case "ExciseOrglAmt"
                     ' Percent is derived from the original-currency amounts. For example, excise
-                    ' 45 on 500 less 50 discount gives 10. With a zero pre-discount amount, the
+                    ' 45 on 500 less 50 discount gives 10. With a zero amount after discount, the
                     ' percent is set to 0.
-                    If .Item("OrglAmtBefDisc", _iRow).Value <> 0 Then
+                    If .Item("OrglAmtBefDisc", _iRow).Value - .Item("OrglAmtDisc", _iRow).Value <> 0 Then
                         .Item("ExcisePercent", _iRow).Value = .Item("ExciseOrglAmt", _iRow).Value / _
                             (.Item("OrglAmtBefDisc", _iRow).Value - .Item("OrglAmtDisc", _iRow).Value) * 100
                     Else
@@ -37,7 +37,7 @@ CDec(.Item("ExciseOrglAmt", _iRow).Value), nudOrglRate.Value)
                 Case "ExciseBaseAmt"
                     .Item("ExciseOrglAmt", _iRow).Value = Funs.JS_fBase2Orgl(cmbOrglID.Text,
 CDec(.Item("ExciseBaseAmt", _iRow).Value), nudOrglRate.Value)
-                    If .Item("OrglAmtBefDisc", _iRow).Value <> 0 Then
+                    If .Item("OrglAmtBefDisc", _iRow).Value - .Item("OrglAmtDisc", _iRow).Value <> 0 Then
                         .Item("ExcisePercent", _iRow).Value = .Item("ExciseOrglAmt", _iRow).Value / _
                             (.Item("OrglAmtBefDisc", _iRow).Value - .Item("OrglAmtDisc", _iRow).Value) * 100
                     Else
@@ -142,9 +142,14 @@ ByVal e As System.EventArgs) Handles nudOrglRate.ValueChanged
         ' A rate change re-runs the amount calculation for every row, then refreshes the totals.
         If Status <= 1 Then Return
         With dgvDetail
-            For I As Integer = 0 To .RowCount - 1
-                AmtCalc("InvUnit", I)
-            Next
+            _IsCalculating = True
+            Try
+                For I As Integer = 0 To .RowCount - 1
+                    AmtCalc("InvUnit", I)
+                Next
+            Finally
+                _IsCalculating = False
+            End Try
             .Summary()
         End With
     End Sub
