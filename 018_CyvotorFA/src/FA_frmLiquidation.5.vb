@@ -42,9 +42,14 @@ Partial Public Class FA_frmLiquidation
         ' The same Status check runs in the handlers below. Name boxes still refresh at Status 1
         ' or lower, but recalculation and copied defaults wait until Status is above 1.
         If Status <= 1 Then Exit Sub
-        For i As Integer = 0 To dgvDetail.RowCount - 1
-            AmtCalc("InvUnit", i)
-        Next
+        _IsCalculating = True
+        Try
+            For i As Integer = 0 To dgvDetail.RowCount - 1
+                AmtCalc("InvUnit", i)
+            Next
+        Finally
+            _IsCalculating = False
+        End Try
         ' Footer totals are refreshed once, after every row has been recalculated.
         dgvDetail.Summary()
     End Sub
