@@ -63,7 +63,7 @@ Partial Public Class PI_frmPurchasingOrder
                     BuyPrice(e.RowIndex, False)
                 Case "Factor", "InvQty", "VolQty", "InvCost", "VolCost", "OrglAmtBefDisc", _
                         "DiscPercent", "OrglAmtDisc", "ExcisePercent", "ExciseOrglAmt", "ExciseBaseAmt", _
-                        "ImpTaxPercent", "ImpTaxOrglAmt", "ImpTaxBaseAmt", "VATID", "OrglAmtVAT"
+                        "ImpTaxPercent", "ImpTaxOrglAmt", "ImpTaxBaseAmt", "VATID", "BaseAmtVAT", "OrglAmtVAT"
                     ' The calc routines write into other columns in this list, which raises
                     ' CellValueChanged again; this flag stops that nested pass so one edit is
                     ' worked through only once.
@@ -80,7 +80,7 @@ Partial Public Class PI_frmPurchasingOrder
                             ExciseCalc(ColName, e.RowIndex)
                         Case "ImpTaxPercent", "ImpTaxOrglAmt", "ImpTaxBaseAmt"
                             ImpTaxCalc(ColName, e.RowIndex)
-                        Case "VATID", "OrglAmtVAT"
+                        Case "VATID", "BaseAmtVAT", "OrglAmtVAT"
                             VATCalc(ColName, e.RowIndex)
                     End Select
                     _IsCalculating = False
