@@ -366,7 +366,7 @@ Partial Public Class PI_frmPurchasingItem
             Case "ObjectID", "InvObjectID"
                 Dim aFR As New JS_MenuRun
                 With aFR
-                    .RowID = lblMRowID.Text
+                    .RowID = CType(dgvList.Rows(e.RowIndex).DataBoundItem, System.Data.DataRowView)("MRowID").ToString()
                     .EntryID = dgvList.Item(aColumn, e.RowIndex).Value
                     .Date1 = cldDocumentDate.Value : .Date2 = cldDocumentDate.Value
                     .CanPrt = CanPrt
