@@ -323,7 +323,7 @@ Partial Public Class PI_frmPurchasingRequest
         If Not dgvList.Columns(e.ColumnIndex).Name.Equals("DocumentID") Then Exit Sub
         Dim aFR As New JS_MenuRun
         With aFR
-            .RowID = lblMRowID.Text
+            .RowID = CType(dgvList.Rows(e.RowIndex).DataBoundItem, System.Data.DataRowView)("MRowID").ToString()
             .EntryID = dgvList.Item("DocumentID", e.RowIndex).Value
             .Date1 = cldDocumentDate.Value : .Date2 = cldDocumentDate.Value
             .CanPrt = CanPrt
