@@ -285,7 +285,7 @@ Partial Public Class FA_frmReturnAsset
             Case "DocumentID", "VenObjectID"
                 Dim MI As New JS_MenuRun
                 With MI
-                    .RowID = lblMRowID.Text
+                    .RowID = CType(dgvList.Rows(e.RowIndex).DataBoundItem, System.Data.DataRowView)("MRowID").ToString()
                     .EntryID = dgvList.Item("DocumentID", e.RowIndex).Value
                     .Date1 = cldDocumentDate.Value
                     .Date2 = cldDocumentDate.Value
