@@ -29,11 +29,10 @@ Partial Public Class PI_frmPurchasingOrder
         If _Result.Rows.Count > 0 Then
             _r = _Result.Rows(0)
 
-            ' BuymanID and ExecutorID fall back to an empty string when null. MemoVN is assigned
-            ' as it stands.
+            ' BuymanID, ExecutorID and MemoVN fall back to an empty string when null.
             cmbBuymanID.Text = JS_fIsNull(_r.Item("BuymanID"), "")
             cmbExecutorID.Text = JS_fIsNull(_r.Item("ExecutorID"), "")
-            txtMemoVN.Text = _r.Item("MemoVN")
+            txtMemoVN.Text = JS_fIsNull(_r.Item("MemoVN"), "")
             _r = Nothing
         End If
     End Sub
@@ -366,8 +365,8 @@ Partial Public Class PI_frmPurchasingOrder
             txtDevReceiver.Text = JS_fIsNull(_r.Item("DevReceiver"), "")
             txtDevShipper.Text = JS_fIsNull(_r.Item("DevShipper"), "")
 
-            txtMemoVN.Text = _r.Item("MemoVN")
-            txtMemoEG.Text = _r.Item("MemoEG")
+            txtMemoVN.Text = JS_fIsNull(_r.Item("MemoVN"), "")
+            txtMemoEG.Text = JS_fIsNull(_r.Item("MemoEG"), "")
             lblPOID.Text = _POID
             _r = Nothing
         End If
