@@ -52,8 +52,8 @@ Public Class PI_rptPurchasing
         Dim SQLcmd As New SqlCommand
         Dim SQLcnn As New SqlConnection(AP_Code.CNN)
         RunSP = False
-        SQLcnn.Open()
         Try
+            SQLcnn.Open()
             With SQLcmd
                 .Connection = SQLcnn
                 .CommandTimeout = 0
