@@ -58,10 +58,8 @@ Public Class PO_ContextMenu
         Dim _Cnn As New SqlConnection(AP_Code.CNN())
         Dim _Cmd As New SqlCommand
 
-        ' Open runs before the Try, so a failure to connect is not shown by JS_sErrShow here
-        ' and goes up to the caller instead.
-        _Cnn.Open()
         Try
+            _Cnn.Open()
             With _Cmd
                 .Connection = _Cnn
                 ' Zero means no time limit, so a long report build blocks until the procedure
@@ -102,8 +100,8 @@ Public Class PO_ContextMenu
         Dim _Cnn As New SqlConnection(AP_Code.CNN())
         Dim _Cmd As New SqlCommand
 
-        _Cnn.Open()
         Try
+            _Cnn.Open()
             With _Cmd
                 .Connection = _Cnn
                 .CommandTimeout = 0
