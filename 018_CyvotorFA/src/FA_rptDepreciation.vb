@@ -50,9 +50,8 @@ Public Class FA_rptDepreciation
         Dim bReturn As Boolean = False
         Dim PCM As New SqlCommand
         Dim PCN As New SqlConnection(AP_Code.CNN)
-        ' This is opened outside Try, so an open failure is not caught here.
-        PCN.Open()
         Try
+            PCN.Open()
             With PCM
                 .Connection = PCN
                 ' Zero removes the command timeout, so a long run waits until the procedure ends.
