@@ -51,8 +51,8 @@ Public Class FA_rptDepreciationLess
         RunSP = False
         Dim cmd As New SqlCommand()
         Dim cnn As New SqlConnection(AP_Code.CNN())
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means the call waits without a time limit.
