@@ -55,10 +55,8 @@ Public Class FA_rptHistory
         RunSP = False
         Dim _sp As New SqlCommand
         Dim _cnn As New SqlConnection(AP_Code.CNN)
-        ' Open sits outside the Try, so a connection failure propagates instead of showing the
-        ' message and returning False.
-        _cnn.Open()
         Try
+            _cnn.Open()
             With _sp
                 .Connection = _cnn
                 ' Zero removes the time limit, so a long report never times out.
