@@ -51,9 +51,8 @@ Public Class FA_rptPrecostAllo
 
         Dim _SqlCommand As New SqlCommand
         Dim _SqlConnection As New SqlConnection(AP_Code.CNN)
-        ' A failed Open is outside the Try and is not shown here.
-        _SqlConnection.Open()
         Try
+            _SqlConnection.Open()
             With _SqlCommand
                 .Connection = _SqlConnection
                 ' Zero means no time limit, so long allocation runs are never cut off.
