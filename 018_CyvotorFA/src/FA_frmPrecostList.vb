@@ -135,8 +135,8 @@ Public Class FA_ContextMenu
     Dim Bol As Boolean = False
     Dim Cmd As New SqlCommand
     Dim cnn As New SqlConnection(AP_Code.CNN)
-    cnn.Open()
     Try
+      cnn.Open()
       With Cmd
         .Connection = cnn
         ' A timeout of 0 lets the report procedure run without a time limit.
