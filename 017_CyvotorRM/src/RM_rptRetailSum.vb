@@ -62,9 +62,8 @@ Public Class RM_rptRetailSum
         RunSP = False
         Dim cmd As SqlCommand = New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN)
-        ' Open is outside the Try, so a connection failure is not caught below.
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means no time limit.
