@@ -67,13 +67,11 @@ Public Class RM_clsOffer
         DataSave = False
         Dim _Connection As New SqlConnection(Common.AP_Code.CNN)
         Dim sqlCommand As New SqlCommand
-        ' The connection is opened before Try, so a failed open reaches the caller instead of the
-        ' error message, and no False is returned.
-        _Connection.Open()
 
         Dim sqlTran As SqlTransaction
-        sqlTran = _Connection.BeginTransaction("A")
         Try
+            _Connection.Open()
+            sqlTran = _Connection.BeginTransaction("A")
             With sqlCommand
                 .Connection = _Connection
                 ' A timeout of 0 lets the procedure run with no time limit.
@@ -118,11 +116,11 @@ Public Class RM_clsOffer
         DataDel = False
         Dim _Connection As New SqlConnection(Common.AP_Code.CNN)
         Dim sqlCommand As New SqlCommand
-        _Connection.Open()
 
         Dim sqlTran As SqlTransaction
-        sqlTran = _Connection.BeginTransaction("A")
         Try
+            _Connection.Open()
+            sqlTran = _Connection.BeginTransaction("A")
             With sqlCommand
                 .Connection = _Connection
                 .CommandTimeout = 0
@@ -170,11 +168,11 @@ Public Class RM_clsOffer
         Print = False
         Dim _Connection As New SqlConnection(Common.AP_Code.CNN)
         Dim sqlCommand As New SqlCommand
-        _Connection.Open()
 
         Dim sqlTran As SqlTransaction
-        sqlTran = _Connection.BeginTransaction("A")
         Try
+            _Connection.Open()
+            sqlTran = _Connection.BeginTransaction("A")
             With sqlCommand
                 .Connection = _Connection
                 .CommandTimeout = 0
