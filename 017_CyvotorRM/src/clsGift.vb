@@ -63,9 +63,10 @@ Public Class RM_clsGift
         Dim iRecordAffer As Boolean = False
         Dim cnSave As New SqlClient.SqlConnection(Common.AP_Code.CNN)
         Dim cmSave As New SqlClient.SqlCommand
-        cnSave.Open()
-        Dim trSave As SqlClient.SqlTransaction = cnSave.BeginTransaction("A")
+        Dim trSave As SqlClient.SqlTransaction = Nothing
         Try
+            cnSave.Open()
+            trSave = cnSave.BeginTransaction("A")
             With cmSave
                 .Connection = cnSave
                 ' Zero disables the command timeout, so a long save waits instead of failing.
@@ -110,9 +111,10 @@ Public Class RM_clsGift
         Dim iRecordAffer As Boolean = False
         Dim cnSave As New SqlClient.SqlConnection(Common.AP_Code.CNN)
         Dim cmSave As New SqlClient.SqlCommand
-        cnSave.Open()
-        Dim trSave As SqlClient.SqlTransaction = cnSave.BeginTransaction("A")
+        Dim trSave As SqlClient.SqlTransaction = Nothing
         Try
+            cnSave.Open()
+            trSave = cnSave.BeginTransaction("A")
             With cmSave
                 .Connection = cnSave
                 .CommandTimeout = 0
@@ -161,9 +163,10 @@ Public Class RM_clsGift
         Dim iRecordAffer As Boolean = False
         Dim cnSave As New SqlClient.SqlConnection(Common.AP_Code.CNN)
         Dim cmSave As New SqlClient.SqlCommand
-        cnSave.Open()
-        Dim trSave As SqlClient.SqlTransaction = cnSave.BeginTransaction("A")
+        Dim trSave As SqlClient.SqlTransaction = Nothing
         Try
+            cnSave.Open()
+            trSave = cnSave.BeginTransaction("A")
             With cmSave
                 .Connection = cnSave
                 .CommandTimeout = 0
