@@ -131,9 +131,10 @@ Public Class RM_frmRetailList
     Private Sub JS_ActionBar1_SaveClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.SaveClick
         If BefSave() = False Then Exit Sub
         Dim cmd As New SqlCommand, cnn As New SqlConnection(Common.AP_Code.CNN)
-        cnn.Open()
-        Dim trans As SqlTransaction = cnn.BeginTransaction("A")
+        Dim trans As SqlTransaction = Nothing
         Try
+            cnn.Open()
+            trans = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 ' A timeout of 0 lets the procedure run without a time limit.
