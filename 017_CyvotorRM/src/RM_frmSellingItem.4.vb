@@ -287,8 +287,9 @@ Partial Public Class RM_frmSellingItem
     Private Function Save() As Boolean
         Save = False
         Dim Cmd As New SqlCommand, CNN As New SqlConnection(AP_Code.CNN())
-        CNN.Open() : Dim Trans As SqlTransaction = CNN.BeginTransaction("A")
+        Dim Trans As SqlTransaction = Nothing
         Try
+            CNN.Open() : Trans = CNN.BeginTransaction("A")
             With Cmd
                 ' A CommandTimeout of 0 lets the procedure run without a time limit.
                 .Connection = CNN : .CommandTimeout = 0 : .Transaction = Trans
