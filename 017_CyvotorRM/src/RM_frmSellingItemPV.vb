@@ -130,13 +130,13 @@ Public Class RM_frmSellingItemPV
         Save = False
         Dim cmd As New SqlClient.SqlCommand
         Dim cnn As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN)
-        cnn.Open()
 
         Dim sqlTran As SqlClient.SqlTransaction
         ' The procedure call runs in its own transaction, so a failure leaves no partial voucher
         ' behind.
-        sqlTran = cnn.BeginTransaction("A")
         Try
+            cnn.Open()
+            sqlTran = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 ' Zero removes the command timeout, so the call waits until the procedure
