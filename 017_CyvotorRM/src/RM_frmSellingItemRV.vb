@@ -194,10 +194,11 @@ Public Class RM_frmSellingItemRV
         Dim cmd As New SqlCommand
         Dim _cnn As New SqlConnection(AP_Code.CNN())
         '**************************************************************************
-        _cnn.Open()
-        Dim tr As SqlTransaction = _cnn.BeginTransaction("A")
+        Dim tr As SqlTransaction = Nothing
         '**************************************************************************
         Try
+            _cnn.Open()
+            tr = _cnn.BeginTransaction("A")
             '******************************************************************
             With cmd
                 '**************************************************************
