@@ -166,11 +166,12 @@ Public Class RM_frmVIPList
         Save = False
         Dim Com As New SqlCommand
         Dim Cnn As New SqlConnection(AP_Code.CNN)
-        Cnn.Open()
 
-        Dim Tran As SqlTransaction = Cnn.BeginTransaction("A")
+        Dim Tran As SqlTransaction = Nothing
 
         Try
+            Cnn.Open()
+            Tran = Cnn.BeginTransaction("A")
             With Com
                 .Connection = Cnn
                 ' A timeout of 0 lets the stored procedure run without a time limit.
