@@ -99,7 +99,7 @@ Public Class RM_frmVIPList
         ' Every column is copied from the current row, including VIPRowID, which is then replaced
         ' by a new ID.
         For i As Integer = 0 To _dt.Columns.Count - 1
-            Row.Item(i) = _dt.Rows(bds.Position).Item(i)
+            Row.Item(i) = CType(bds.Current, DataRowView).Row.Item(i)
         Next
 
         _dt.Rows.Add(Row)
@@ -113,6 +113,7 @@ Public Class RM_frmVIPList
 #Region " 4.2 Delete "
     Private Sub JS_ActionBar1_DeleteClick(ByVal Sender As Object, ByVal e As EventArgs) Handles JS_ActionBar1.DeleteClick
         Dim i As Integer = bds.Position
+        Dim sVIPMobile As String = txtVIPMobile.Text
 
         If (JS_fExecuteNonQuery("RM_spVIPList_Del", New String() {"@VIPRowID"}, New Object() {txtVIPRowID.Text}, True)) Then
             bds.RemoveAt(i)
@@ -126,7 +127,7 @@ Public Class RM_frmVIPList
                 bds.Position = i
             End If
             LockEdit()  ' Khóa sửa
-            JS_sAuditLog(MenuID, "Delete", txtVIPMobile.Text, 0D) ' AuditLog
+            JS_sAuditLog(MenuID, "Delete", sVIPMobile, 0D) ' AuditLog
         End If
     End Sub
 #End Region
