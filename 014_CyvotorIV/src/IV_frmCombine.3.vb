@@ -90,14 +90,18 @@ Partial Public Class IV_frmCombine
                 SuperTabControl1.SelectedTabIndex = 1
                 If _dt.Rows.Count <= 0 Then Exit Sub
                 ' A Deleted row's values cannot be read, so copying from one is skipped.
-                If _dt.Rows(bds.Position).RowState = DataRowState.Deleted Then Exit Sub
+                ' The list may be sorted, so the shown row is read through the binding, not by its place in the table.
+                Dim drSrc As DataRow = CType(bds.Current, DataRowView).Row
+                If drSrc.RowState = DataRowState.Deleted Then Exit Sub
 
                 Dim dr As DataRow = _dt.NewRow
                 For iC As Integer = 0 To _dt.Columns.Count - 1
-                    dr(iC) = _dt.Rows(bds.Position).Item(iC)
+                    dr(iC) = drSrc.Item(iC)
                 Next
                 _dt.Rows.Add(dr)
-                bds.Position = _dt.Rows.Count - 1
+                For iC As Integer = 0 To bds.Count - 1
+                    If CType(bds(iC), DataRowView).Row Is dr Then bds.Position = iC
+                Next
 
                 JS_ActionBar1.Status = JS_eStatus.AddNew
                 lblMRowID.Text = JS_NewID
