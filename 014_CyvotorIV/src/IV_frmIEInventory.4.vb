@@ -77,16 +77,19 @@ Partial Public Class IV_frmIEInventory
                 SuperTabControl1.SelectedTabIndex = 1
                 If _dt.Rows.Count <= 0 Then Exit Sub
                 ' A deleted row's values cannot be read, so copying it would throw.
-                If _dt.Rows(bds.Position).RowState = DataRowState.Deleted Then Exit Sub
+                Dim _sRow As DataRow = CType(bds.Current, DataRowView).Row
+                If _sRow.RowState = DataRowState.Deleted Then Exit Sub
 
                 'Tạo một DataRow mới, lưu ý không sử dụng NewRow mà dùng bảng nguồn
                 'để sau nãy có sự thay đổi cấu trúc bảng nguồn sẽ KHÔNG ảnh hưởng đến code
                 Dim _nRow As DataRow = _dt.NewRow
                 For i As Integer = 0 To _dt.Columns.Count - 1
-                    _nRow.Item(i) = _dt.Rows(bds.Position).Item(i)
+                    _nRow.Item(i) = _sRow.Item(i)
                 Next i
                 _dt.Rows.Add(_nRow)
-                bds.Position = _dt.Rows.Count - 1
+                For i As Integer = 0 To bds.Count - 1
+                    If CType(bds(i), DataRowView).Row Is _nRow Then bds.Position = i
+                Next i
 
                 JS_ActionBar1.Status = 2
 
