@@ -37,8 +37,8 @@ Public Class GJ_rptAccountTrial
         RunSP = False
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN())
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 .CommandTimeout = 0
