@@ -53,10 +53,10 @@ Public Class GJ_rptCostDetail
 
         Dim sqlComm As New SqlCommand
         Dim sqlConn As New SqlConnection(Common.AP_Code.CNN())
-        'Mở kết nối
-        sqlConn.Open()
 
         Try
+            'Mở kết nối
+            sqlConn.Open()
             With sqlComm
                 .Connection = sqlConn
                 ' Zero means no timeout, so a long report run waits until it finishes.
