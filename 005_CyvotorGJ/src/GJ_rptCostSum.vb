@@ -55,9 +55,8 @@ Public Class GJ_rptCostSum
         RunSP = False
         Dim oCmd As New SqlClient.SqlCommand
         Dim oCnn As New SqlClient.SqlConnection(Cyvotor.Libs.Common.AP_Code.CNN())
-        ' Opened outside Try, so a connection failure reaches the caller instead of the error box.
-        oCnn.Open()
         Try
+            oCnn.Open()
             With oCmd
                 .Connection = oCnn
                 ' Zero removes the time limit, so a long summary is never cut off.
