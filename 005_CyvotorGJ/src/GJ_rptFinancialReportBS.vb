@@ -93,8 +93,8 @@ Public Class GJ_rptFinancialReportBS
         RunSP = False
         Dim _Com As New SqlCommand
         Dim _Con As New SqlConnection(AP_Code.CNN)
-        _Con.Open()
         Try
+            _Con.Open()
             With _Com
                 .Connection = _Con
                 ' A timeout of 0 means no limit, so the screen waits until the calculation ends.
