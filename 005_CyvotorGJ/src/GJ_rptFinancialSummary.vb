@@ -69,8 +69,8 @@ Public Class GJ_rptFinancialSummary
         RunSP = False
         Dim _Com As New SqlCommand
         Dim _Con As New SqlConnection(AP_Code.CNN)
-        _Con.Open()
         Try
+            _Con.Open()
             With _Com
                 .Connection = _Con
                 .CommandTimeout = 0
