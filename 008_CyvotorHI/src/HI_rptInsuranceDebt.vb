@@ -56,10 +56,8 @@ Partial Public Class HI_rptInsuranceDebt
 
         Dim oCommand As New SqlCommand
         Dim oConnect As New SqlConnection(Common.AP_Code.CNN())
-        ' Open is outside the Try, so a connection failure goes to the caller instead of
-        ' JS_sErrShow.
-        oConnect.Open()
         Try
+            oConnect.Open()
             With oCommand
                 .Connection = oConnect
                 ' Zero means no time limit for the procedure.
