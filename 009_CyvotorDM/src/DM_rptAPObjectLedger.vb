@@ -59,11 +59,9 @@ Public Class DM_rptAPObjectLedger
         SQLCommand1 = New SqlCommand
 
         CNN1 = New SqlConnection(AP_Code.CNN)
-        ' The connection opens outside the Try, so a failure here goes to the caller instead of
-        ' the error message.
-        CNN1.Open()
 
         Try
+            CNN1.Open()
             With SQLCommand1
                 .Connection = CNN1
                 ' A timeout of 0 means no limit.
