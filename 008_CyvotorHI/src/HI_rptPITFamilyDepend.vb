@@ -43,8 +43,8 @@ Public Class HI_rptPITFamilyDepend
         Dim Result As Boolean = False
         Dim Cmd As New SqlCommand
         Dim CN As New SqlConnection(AP_Code.CNN)
-        CN.Open()
         Try
+            CN.Open()
             With Cmd
                 .Connection = CN
                 ' Zero removes the time limit.
