@@ -58,8 +58,8 @@ Public Class DM_ContextMenu : Inherits JS_ContextMenu
         RunSP = False
         Dim sqlCom As New SqlCommand
         Dim sqlConn As New SqlConnection(Common.AP_Code.CNN)
-        sqlConn.Open()
         Try
+            sqlConn.Open()
             With sqlCom
                 .Connection = sqlConn
                 .CommandTimeout = 0
