@@ -56,8 +56,8 @@ Public Class DM_rptAPInvoiceTrial
         Dim AP_Command As New SqlClient.SqlCommand
         With AP_Code
             Dim AP_Connection As New SqlClient.SqlConnection(.CNN)
-            AP_Connection.Open()
             Try
+                AP_Connection.Open()
                 '  ---	Cấu hình thông số cho thủ tục lưu
                 With AP_Command
                     .Connection = AP_Connection
