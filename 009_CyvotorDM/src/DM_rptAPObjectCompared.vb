@@ -61,8 +61,8 @@ Public Class DM_rptAPObjectCompared
 
         Dim cm As New SqlClient.SqlCommand
         Dim Cnn As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN)
-        Cnn.Open()
         Try
+            Cnn.Open()
             With cm
                 .Connection = Cnn
                 ' Zero means no time limit.
