@@ -48,8 +48,8 @@ Public Class DM_rptAPObjectTrialWithDue
         Dim _Return As Boolean = False
         Dim CMD As New SqlCommand
         Dim cnn As New SqlConnection(Common.AP_Code.CNN)
-        cnn.Open()
         Try
+            cnn.Open()
             With CMD
                 .Connection = cnn
                 ' Zero removes the command time limit.
