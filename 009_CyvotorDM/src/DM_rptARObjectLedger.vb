@@ -48,8 +48,8 @@ Public Class DM_rptARObjectLedger
     Private Function RunSP(ByVal _FR As Cyvotor.Libs.JS_MenuRun) As Boolean
         Dim sp As New SqlCommand
         Dim cn As SqlConnection = New SqlConnection(Common.AP_Code.CNN)
-        cn.Open()
         Try
+            cn.Open()
             With sp
                 .Connection = cn
                 ' Zero means no timeout, so a long ledger can wait indefinitely.
