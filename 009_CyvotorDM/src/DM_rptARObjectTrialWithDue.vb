@@ -61,8 +61,8 @@ Public Class DM_rptARObjectTrialWithDue
         Dim sSQLPrn As Boolean = False
         Dim oCmd As New SqlCommand
         Dim oCNN As New SqlConnection(AP_Code.CNN)
-        oCNN.Open()
         Try
+            oCNN.Open()
             With oCmd
                 .Connection = oCNN
                 ' Zero means no time limit, so a long report is never cut off.
