@@ -50,9 +50,9 @@ Public Class DM_rptARSalesmanDue
         Dim mSqlCmd As New SqlCommand
         Dim mSqlConnection As New SqlConnection(AP_Code.CNN)
 
-        mSqlConnection.Open()
 
         Try
+            mSqlConnection.Open()
             With mSqlCmd
                 .Connection = mSqlConnection
                 ' A timeout of 0 means the call waits until the procedure finishes.
