@@ -51,8 +51,8 @@ Public Class DM_rptDebtSchedule
         RunSP = False
         Dim _Tmp As New SqlCommand
         Dim _Cnn As New SqlConnection(AP_Code.CNN)
-        _Cnn.Open()
         Try
+            _Cnn.Open()
             With _Tmp
                 .Connection = _Cnn
                 ' Zero means no timeout, so the call waits until the procedure finishes.
