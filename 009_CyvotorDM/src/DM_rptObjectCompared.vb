@@ -38,8 +38,8 @@ Public Class DM_rptObjectCompared
         RunSP = False
         Dim Cmd As New SqlCommand
         Dim oCNN As New SqlConnection(AP_Code.CNN())
-        oCNN.Open()
         Try
+            oCNN.Open()
             With Cmd
                 .Connection = oCNN
                 .CommandTimeout = 0
