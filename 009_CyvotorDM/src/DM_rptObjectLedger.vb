@@ -43,8 +43,8 @@ Public Class DM_rptObjectLedger
     Private Function RunSP(ByVal _FR As Cyvotor.Libs.JS_MenuRun) As Boolean
         Dim sp As New SqlCommand
         Dim cn As SqlConnection = New SqlConnection(Common.AP_Code.CNN)
-        cn.Open()
         Try
+            cn.Open()
             With sp
                 .Connection = cn
                 .CommandTimeout = 0
