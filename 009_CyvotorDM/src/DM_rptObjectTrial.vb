@@ -40,8 +40,8 @@ Public Class DM_rptObjectTrial
         RunSP = False
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN())
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 .CommandTimeout = 0
