@@ -461,7 +461,7 @@ Public Class HI_frmInsurCardSuggested
         With New Cyvotor.ALL.HR_frmEmployeeSelect
             ' The picker is given _dtEmp, the table that dgvDetail shows and SaveEmp reads.
             .MenuAllow = MenuAllow : .Data = _dtEmp
-            .ShowDialog(Me)
+            .ShowDialog(Me) : .Dispose()
         End With
     End Sub
     Private Sub btnLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoad.Click
