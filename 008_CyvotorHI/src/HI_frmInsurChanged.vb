@@ -469,7 +469,7 @@ Public Class HI_frmInsurChanged
         With New ALL.HR_frmEmployeeSelect
             .MenuAllow = MenuAllow
             .Data = _dtEmp
-            .ShowDialog(Me)
+            .ShowDialog(Me) : .Dispose()
         End With
     End Sub
     Private Sub btnLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoad.Click
