@@ -244,7 +244,7 @@ Public Class HI_frmSicknessMaternity : Inherits JS_Form
 
     Private Sub btnEmp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEmp.Click
         If Not BefDetail() Then Exit Sub
-        With New ALL.HR_frmEmployeeSelect : .MenuAllow = MenuAllow : .Data = _dtEmp : .ShowDialog(Me) : End With
+        With New ALL.HR_frmEmployeeSelect : .MenuAllow = MenuAllow : .Data = _dtEmp : .ShowDialog(Me) : .Dispose() : End With
     End Sub
 
     Private Sub cldDocumentDate_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cldDocumentDate.Validated
