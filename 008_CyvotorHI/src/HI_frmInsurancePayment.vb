@@ -379,7 +379,7 @@ Public Class HI_frmInsurancePayment
             .MenuAllow = MenuAllow
             ' The dialog receives the detail table, and row totals are recomputed after it closes.
             .Data = _dtEmp
-            .ShowDialog(Me)
+            .ShowDialog(Me) : .Dispose()
         End With
         SumCol()
     End Sub
