@@ -428,7 +428,7 @@ Public Class HI_frmPITAdj
         Dim HR_frmEmployeeSelect1 As New ALL.HR_frmEmployeeSelect
         With HR_frmEmployeeSelect1
             .MenuAllow = MenuAllow
-            .Data = _dtEmp : .ShowDialog(Me)
+            .Data = _dtEmp : .ShowDialog(Me) : .Dispose()
         End With
     End Sub
 
