@@ -279,4 +279,18 @@ Public Class CFListTests
         ' The import's test reads the whole list.
         Assert.True(Data.JS_fExecuteNonQuery("DELETE FROM CF_tblCostList WHERE CostID IN ('A2', 'A3')"))
     End Sub
+    ' Issue 71, CF_frmCostList.vb's Add and the list screens' Add and Copy (Libs.JS_fViewIndex): on a list sorted by its
+    ' code the new blank row sorts first, not last.
+    <Fact>
+    Public Sub CostList_AddOnAListSortedByCodeShowsTheNewBlankCode()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblCostList (CostID, CostName) VALUES ('B1', N'Phí 1'), ('B2', N'Phí 2')"))
+        Using _Form As CF_frmCostList = Open(Of CF_frmCostList)("CFC")
+            Dim _Bds As BindingSource = _Form.GetType().GetProperty("bds", Flags).GetValue(_Form)
+            _Bds.Sort = "CostID"
+            Press(_Form, "JS_ActionBar1_AddClick")
+            Assert.Equal(DataRowState.Added, CType(_Bds.Current, DataRowView).Row.RowState)
+            Assert.Equal("", Ctl(_Form, "txtCostID").Text)
+        End Using
+        Assert.True(Data.JS_fExecuteNonQuery("DELETE FROM CF_tblCostList WHERE CostID IN ('B1', 'B2')"))
+    End Sub
 End Class

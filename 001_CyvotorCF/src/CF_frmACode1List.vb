@@ -63,7 +63,7 @@ Public Class CF_frmACode1List
 
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         chkIsLocked.Checked = False
         txtACode1ID.Focus()
@@ -82,7 +82,7 @@ Public Class CF_frmACode1List
                 drNew.Item(Idx) = CType(bds.Current, DataRowView).Row.Item(Idx)
             Next
             _dt.Rows.Add(drNew)
-            bds.Position = _dt.Rows.Count - 1
+            bds.Position = Libs.JS_fViewIndex(bds, drNew)
             JS_ActionBar1.Status = 2
             chkIsLocked.Checked = False
             txtACode1ID.Focus()

@@ -70,7 +70,7 @@ Public Class CF_frmACode2List
 
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         ' New and copied codes always start unlocked.
         chkIsLocked.Checked = False
@@ -92,7 +92,7 @@ Public Class CF_frmACode2List
             Next
             _dt.Rows.Add(_Row)
 
-            bds.Position = _dt.Rows.Count - 1
+            bds.Position = Libs.JS_fViewIndex(bds, _Row)
             JS_ActionBar1.Status = 2
             chkIsLocked.Checked = False
             txtACode2ID.Focus()
@@ -117,6 +117,7 @@ Public Class CF_frmACode2List
         If JS_fExecuteNonQuery(sSQLDelete, _Para, True) = True Then
             bds.RemoveAt(index)
             LockEdit()
+            LoadParent()
             '****************************************************************************************   
             If index = bds.Count Then
                 bds.Position = index - 1
@@ -180,6 +181,7 @@ Public Class CF_frmACode2List
             ' This is logged before LockEdit resets the action bar status.
             JS_sAuditLog(MenuID, IIf(Status = 2, "Add", "Edit"), txtACode2ID.Text, 0D)
             LockEdit()
+            LoadParent()
         Catch ex As Exception
             Try
                 ' A failed rollback is ignored so that the original error is the one shown.
@@ -236,7 +238,7 @@ Public Class CF_frmACode2List
         ' In VB, a null string compares equal to "", so rows with a null ParentID are also treated
         ' as top-level codes.
         Dim nparent = From row In _dt
-                  Where (row.Field(Of String)("ParentID") = "")
+                  Where (row.RowState <> DataRowState.Deleted AndAlso row.Field(Of String)("ParentID") = "")
                   Select row
         dvdt = nparent.AsDataView
         Dim dtpa As New DataTable
@@ -271,7 +273,7 @@ Public Class CF_frmACode2List
         Dim n_pNode = pNode
         Dim dvdt As New DataView
         Dim nparent = From row In _dt
-                  Where (row.Field(Of String)("ParentID") = n_pNode.Name)
+                  Where (row.RowState <> DataRowState.Deleted AndAlso row.Field(Of String)("ParentID") = n_pNode.Name)
                   Select row
         dvdt = nparent.AsDataView
         Dim dtpa As New DataTable
@@ -309,7 +311,7 @@ Public Class CF_frmACode2List
 
     Private Sub tvTree_NodeDoubleClick(ByVal sender As Object, ByVal e As DevComponents.AdvTree.TreeNodeMouseEventArgs) Handles tvTree.NodeDoubleClick
         Dim r As Integer = -1
-        r = JS_fFindInTable(_dt, "ACode2ID", e.Node.Name)
+        r = bds.Find("ACode2ID", e.Node.Name)
         If r < 0 Then Exit Sub
         bds.Position = r
     End Sub

@@ -63,7 +63,7 @@ Public Class CF_frmACode3List
 
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         chkIsLocked.Checked = False
         txtACode3ID.Focus()
@@ -80,7 +80,7 @@ Public Class CF_frmACode3List
             Next
             _dt.Rows.Add(_Row)
 
-            bds.Position = _dt.Rows.Count - 1
+            bds.Position = Libs.JS_fViewIndex(bds, _Row)
             JS_ActionBar1.Status = 2
             chkIsLocked.Checked = False
             txtACode3ID.Focus()
@@ -101,6 +101,7 @@ Public Class CF_frmACode3List
         If JS_fExecuteNonQuery(sSQLDelete, _Para, True) = True Then
             bds.RemoveAt(index)
             LockEdit()
+            LoadParent()
             If index = bds.Count Then
                 bds.Position = index - 1
 
@@ -154,6 +155,7 @@ Public Class CF_frmACode3List
             bds.EndEdit()
             JS_sAuditLog(MenuID, IIf(Status = 2, "Add", "Edit"), txtACode3ID.Text, 0D)
             LockEdit()
+            LoadParent()
         Catch ex As Exception
             Try
                 _tran.Rollback()
@@ -205,7 +207,7 @@ Public Class CF_frmACode3List
     Private Sub LoadParent()
         Dim dvdt As New DataView
         Dim nparent = From row In _dt
-                  Where (row.Field(Of String)("ParentID") = "")
+                  Where (row.RowState <> DataRowState.Deleted AndAlso row.Field(Of String)("ParentID") = "")
                   Select row
         dvdt = nparent.AsDataView
         Dim dtpa As New DataTable
@@ -233,7 +235,7 @@ Public Class CF_frmACode3List
         Dim n_pNode = pNode
         Dim dvdt As New DataView
         Dim nparent = From row In _dt
-                  Where (row.Field(Of String)("ParentID") = n_pNode.Name)
+                  Where (row.RowState <> DataRowState.Deleted AndAlso row.Field(Of String)("ParentID") = n_pNode.Name)
                   Select row
         dvdt = nparent.AsDataView
         Dim dtpa As New DataTable
@@ -269,7 +271,7 @@ Public Class CF_frmACode3List
 
     Private Sub tvTree_NodeDoubleClick(ByVal sender As Object, ByVal e As DevComponents.AdvTree.TreeNodeMouseEventArgs) Handles tvTree.NodeDoubleClick
         Dim r As Integer = -1
-        r = JS_fFindInTable(_dt, "ACode3ID", e.Node.Name)
+        r = bds.Find("ACode3ID", e.Node.Name)
         If r < 0 Then Exit Sub
         bds.Position = r
     End Sub

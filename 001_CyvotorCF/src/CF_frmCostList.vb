@@ -38,13 +38,6 @@ Public Class CF_frmCostList
         Else : JS_ActionBar1.Status = 0
         End If
     End Sub
-    'Vị trí của dòng trong bds
-    Private Function ViewIndex(ByVal row As DataRow) As Integer
-        For i As Integer = 0 To bds.Count - 1
-            If CType(bds(i), DataRowView).Row Is row Then Return i
-        Next
-        Return -1
-    End Function
 
 #Region "Commands"
     'Thực hiện Form Load
@@ -78,7 +71,7 @@ Public Class CF_frmCostList
         Dim newRow As DataRow = _dt.Rows.Add()
         ' The position moves to the blank row's place in the view to show it in the bound
         ' controls.
-        bds.Position = ViewIndex(newRow)
+        bds.Position = Libs.JS_fViewIndex(bds, newRow)
         JS_ActionBar1.Status = 2
         ' A new item always starts unlocked.
         chkIsLocked.Checked = False
@@ -99,7 +92,7 @@ Public Class CF_frmCostList
                     myRow(i) = srcRow(i)
                 Next
                 _dt.Rows.Add(myRow)
-                bds.Position = ViewIndex(myRow)
+                bds.Position = Libs.JS_fViewIndex(bds, myRow)
                 JS_ActionBar1.Status = 2
                 ' A copy always starts unlocked, whatever the source row held.
                 chkIsLocked.Checked = False
@@ -133,6 +126,7 @@ Public Class CF_frmCostList
         If JS_fExecuteNonQuery(mSQL, mParameter, True) Then
             bds.RemoveAt(pos)
             Call LockEdit()
+            Call LoadParent()
             ' If the last row was removed, step back one: 5 rows, delete index 4, the new position
             ' is 3. Otherwise the same index now shows the next row.
             If pos = bds.Count Then
@@ -170,6 +164,7 @@ Public Class CF_frmCostList
         ' The Add or Edit label is chosen from Status before LockEdit runs.
         Call JS_sAuditLog(Me.MenuID, IIf(Status = 2, "Add", "Edit"), txtCostID.Text, 0)
         Call LockEdit()
+        Call LoadParent()
     End Sub
     'Save
     Private Function Save() As Boolean
@@ -271,7 +266,7 @@ Public Class CF_frmCostList
         ' ParentID is read as String, and in Visual Basic a null compares equal to "", so rows
         ' with a null or empty ParentID both become top-level folders.
         Dim vFolder = From row In _dt _
-                     Where row.Field(Of String)("ParentID") = "" _
+                     Where row.RowState <> DataRowState.Deleted AndAlso row.Field(Of String)("ParentID") = "" _
                      Select row
         dvFolder = vFolder.AsDataView
         Dim dtFolder As New DataTable
@@ -299,7 +294,7 @@ Public Class CF_frmCostList
         ' Recursion follows ParentID down from each folder, so ParentID values must not form a
         ' cycle (including an item naming itself), or this never returns.
         Dim vFolder = From row In _dt _
-                      Where row.Field(Of String)("ParentID") = pNode.Name _
+                      Where row.RowState <> DataRowState.Deleted AndAlso row.Field(Of String)("ParentID") = pNode.Name _
                       Select row
         pvFolder = vFolder.AsDataView
         Dim pdtFolder As New DataTable

@@ -47,7 +47,7 @@ Public Class CF_frmItemBagList
     End Sub
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _List.DataList.Rows.Add()
-        _List.BindSource.Position = _List.DataList.Rows.Count - 1
+        _List.BindSource.Position = Libs.JS_fViewIndex(_List.BindSource, _List.DataList.Rows(_List.DataList.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         nudBagStd.Value = 0
         nudBinQty.Value = 0
@@ -64,7 +64,7 @@ Public Class CF_frmItemBagList
                     _Row(i) = CType(_List.BindSource.Current, DataRowView).Row(i)
                 Next
                 _List.DataList.Rows.Add(_Row)
-                _List.BindSource.Position = _List.DataList.Rows.Count - 1
+                _List.BindSource.Position = Libs.JS_fViewIndex(_List.BindSource, _Row)
                 JS_ActionBar1.Status = 2
                 chkIsLocked.Checked = False
                 txtBagID.Focus()

@@ -57,7 +57,7 @@ Public Class CF_frmItemFactor
     End Sub
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         nudFactor.Value = 1
         cmbItemID.Focus()
@@ -72,7 +72,7 @@ Public Class CF_frmItemFactor
                     myRow(i) = CType(bds.Current, DataRowView).Row(i)
                 Next
                 _dt.Rows.Add(myRow)
-                bds.Position = _dt.Rows.Count - 1
+                bds.Position = Libs.JS_fViewIndex(bds, myRow)
                 JS_ActionBar1.Status = 2
                 cmbItemID.Focus()
         End Select

@@ -189,7 +189,7 @@ Partial Public Class CF_frmItemList
 #Region "Commands"
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         chkIsBuy.Checked = True : chkIsSell.Checked = True : chkIsFGood.Checked = False
         chkIsERP.Checked = True : chkIsHRM.Checked = False : chkIsFixedFactor.Checked = False
@@ -208,7 +208,7 @@ Partial Public Class CF_frmItemList
                     myRow(i) = CType(bds.Current, DataRowView).Row(i)
                 Next
                 _dt.Rows.Add(myRow)
-                bds.Position = _dt.Rows.Count - 1
+                bds.Position = Libs.JS_fViewIndex(bds, myRow)
                 JS_ActionBar1.Status = 2
                 chkIsLocked.Checked = False
                 txtID.Focus()

@@ -56,7 +56,7 @@ Public Class CF_frmJobList
     End Sub
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         chkIsLocked.Checked = False
         txtJobID.Focus()
@@ -71,7 +71,7 @@ Public Class CF_frmJobList
                     myRow(i) = CType(bds.Current, DataRowView).Row(i)
                 Next
                 _dt.Rows.Add(myRow)
-                bds.Position = _dt.Rows.Count - 1
+                bds.Position = Libs.JS_fViewIndex(bds, myRow)
                 JS_ActionBar1.Status = 2
                 chkIsLocked.Checked = False
                 txtJobID.Focus()
@@ -89,6 +89,7 @@ Public Class CF_frmJobList
         If JS_fExecuteNonQuery(mSQL, mParameter, True) Then
             bds.RemoveAt(pos)
             Call LockEdit()
+            Call LoadParent()
             If pos = bds.Count Then
                 bds.Position = pos - 1
             ElseIf pos > 0 Then
@@ -121,6 +122,7 @@ Public Class CF_frmJobList
         If Save() = False Then Return
         Call JS_sAuditLog(Me.MenuID, IIf(Status = 2, "Add", "Edit"), txtJobID.Text, 0)
         Call LockEdit()
+        Call LoadParent()
     End Sub
     'Save
     Private Function Save() As Boolean
@@ -205,7 +207,7 @@ Public Class CF_frmJobList
     Private Sub LoadParent()
         Dim dvFolder As New DataView()
         Dim vFolder = From row In _dt _
-                     Where row.Field(Of String)("ParentID") = "" _
+                     Where row.RowState <> DataRowState.Deleted AndAlso row.Field(Of String)("ParentID") = "" _
                      Select row
         dvFolder = vFolder.AsDataView
         Dim dtFolder As New DataTable
@@ -228,7 +230,7 @@ Public Class CF_frmJobList
     Private Sub LoadChild(ByVal pNode As DevComponents.AdvTree.Node)
         Dim pvFolder As New DataView()
         Dim vFolder = From row In _dt _
-                      Where row.Field(Of String)("ParentID") = pNode.Name _
+                      Where row.RowState <> DataRowState.Deleted AndAlso row.Field(Of String)("ParentID") = pNode.Name _
                       Select row
         pvFolder = vFolder.AsDataView
         Dim pdtFolder As New DataTable
@@ -262,7 +264,7 @@ Public Class CF_frmJobList
 
     Private Sub tvTree_NodeDoubleClick(sender As Object, e As DevComponents.AdvTree.TreeNodeMouseEventArgs) Handles tvTree.NodeDoubleClick
         Dim jNo As Integer = -1
-        jNo = JS_fFindInTable(_dt, "JobID", e.Node.Name)
+        jNo = bds.Find("JobID", e.Node.Name)
         If jNo >= 0 Then bds.Position = jNo
     End Sub
 

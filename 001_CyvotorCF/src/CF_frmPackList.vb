@@ -49,7 +49,7 @@ Public Class CF_frmPackList
     End Sub
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _List.DataList.Rows.Add()
-        _List.BindSource.Position = _List.DataList.Rows.Count - 1
+        _List.BindSource.Position = Libs.JS_fViewIndex(_List.BindSource, _List.DataList.Rows(_List.DataList.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         nudiPack.Value = 0
         chkIsLocked.Checked = False
@@ -65,7 +65,7 @@ Public Class CF_frmPackList
                     _Row(i) = CType(_List.BindSource.Current, DataRowView).Row(i)
                 Next
                 _List.DataList.Rows.Add(_Row)
-                _List.BindSource.Position = _List.DataList.Rows.Count - 1
+                _List.BindSource.Position = Libs.JS_fViewIndex(_List.BindSource, _Row)
                 JS_ActionBar1.Status = 2
                 chkIsLocked.Checked = False
                 txtPackID.Focus()

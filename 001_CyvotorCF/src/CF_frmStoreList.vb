@@ -54,7 +54,7 @@ Public Class CF_frmStoreList
     End Sub
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         cmbBranchID.Text = JS_BranchID
         nudiStore.Value = 0
@@ -71,7 +71,7 @@ Public Class CF_frmStoreList
                     myRow(i) = CType(bds.Current, DataRowView).Row(i)
                 Next
                 _dt.Rows.Add(myRow)
-                bds.Position = _dt.Rows.Count - 1
+                bds.Position = Libs.JS_fViewIndex(bds, myRow)
                 JS_ActionBar1.Status = 2
                 chkIsLocked.Checked = False
                 txtStoreID.Focus()

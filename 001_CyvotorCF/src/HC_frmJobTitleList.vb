@@ -51,7 +51,7 @@ Public Class HC_frmJobTitleList
     End Sub
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         chkIsLocked.Checked = False
         txtJobTitleID.Focus()
@@ -66,7 +66,7 @@ Public Class HC_frmJobTitleList
                     myRow(i) = CType(bds.Current, DataRowView).Row(i)
                 Next
                 _dt.Rows.Add(myRow)
-                bds.Position = _dt.Rows.Count - 1
+                bds.Position = Libs.JS_fViewIndex(bds, myRow)
                 JS_ActionBar1.Status = 2
                 chkIsLocked.Checked = False
                 txtJobTitleID.Focus()

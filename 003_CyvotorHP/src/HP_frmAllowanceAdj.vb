@@ -134,7 +134,7 @@ Public Class HP_frmAllowanceAdj
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         ' A blank row is appended and made current so the bound header controls write into it.
         _dtList.Rows.Add()
-        bds.Position = _dtList.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
         lblMRowID.Text = funs.JS_NewID
         JS_ActionBar1.Status = 2
         cmbBranchID.Text = Common.JS_BranchID

@@ -142,7 +142,7 @@ Public Class HP_frmSalaryPayment
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dtList.Rows.Add()
         ' The new row is selected before the ID is set, so the bound controls write into it.
-        bds.Position = _dtList.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
         lblMRowID.Text = JS_NewID()
         JS_ActionBar1.Status = JS_eStatus.AddNew
         cmbBranchID.Text = JS_BranchID

@@ -292,7 +292,7 @@ Partial Public Class GJ_frmJournalEntry
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         SuperTabControl1.SelectedTabIndex = 1
         _dtList.Rows.Add()
-        bds.Position = _dtList.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
         JS_ActionBar1.Status = JS_eStatus.AddNew
         lblMRowID.Text = JS_NewID()
         cldDocumentDate.Value = Today

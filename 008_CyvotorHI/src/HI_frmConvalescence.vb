@@ -131,7 +131,7 @@ Public Class HI_frmConvalescence : Inherits JS_Form
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         ' The blank row is appended and made current so the bound controls show it. The new ID
         ' goes into lblRowID, which is bound to RowID.
-        _dtList.Rows.Add() : bds.Position = _dtList.Rows.Count - 1
+        _dtList.Rows.Add() : bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
         lblRowID.Text = Funs.JS_NewID : JS_ActionBar1.Status = JS_Enum.JS_eStatus.AddNew
         ' The period comes from the HR setup. Afterwards it follows the document date via
         ' cldDocumentDate_Validated.

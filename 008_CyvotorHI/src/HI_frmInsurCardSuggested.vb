@@ -166,7 +166,7 @@ Public Class HI_frmInsurCardSuggested
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         ' Show data detail
         _dtList.Rows.Add()
-        bds.Position = _dtList.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
 
         lblRowID.Text = Libs.Funs.JS_NewID()
         ' Status is set after lblRowID changes, so the TextChanged handler still sees the old

@@ -144,7 +144,7 @@ Public Class HI_frmInsurChanged
     End Sub
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dtList.Rows.Add()
-        bds.Position = _dtList.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
         ' Setting the label raises lblRowID_TextChanged while Status is still below 2, so the
         ' detail may load once there and again below.
         lblRowID.Text = Funs.JS_NewID()

@@ -154,7 +154,7 @@ Public Class HI_frmInsuranceAdj
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         ' A blank row is appended and made current so that the bound controls below write into it.
         _dtList.Rows.Add()
-        bds.Position = _dtList.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
         ' Status must be set before the fields are filled. StatusChanged then moves to the detail
         ' tab, and the load handlers skip reloading while Status > 1.
         JS_ActionBar1.Status = 2

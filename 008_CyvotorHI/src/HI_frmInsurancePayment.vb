@@ -150,7 +150,7 @@ Public Class HI_frmInsurancePayment
     End Sub
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dtList.Rows.Add()
-        bds.Position = _dtList.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
         lblMRowID.Text = JS_NewID()
         ' A new payment starts from no opening balance and nothing retained.
         nudBeginBalAmt.Value = 0 : nudRetainedAmt.Value = 0

@@ -164,7 +164,7 @@ Public Class HI_frmPITAdj
         _dtList.Rows.Add()
         ' Move to the new row first, so the new ID set next is written into that row through the
         ' binding.
-        bds.Position = _dtList.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
         lblRowID.Text = JS_NewID()
 
         JS_ActionBar1.Status = 2

@@ -132,7 +132,7 @@ Public Class HI_frmPITPayment
 
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dtList.Rows.Add()
-        bds.Position = _dtList.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
         ' The RowID is created on the client before the first save. Status 2 marks add mode, and
         ' any Status above 1 counts as editing.
         lblRowID.Text = JS_NewID() : JS_ActionBar1.Status = 2 : cmbPeriodID.Text = _HR.PeriodID

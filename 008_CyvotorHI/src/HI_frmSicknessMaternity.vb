@@ -83,7 +83,7 @@ Public Class HI_frmSicknessMaternity : Inherits JS_Form
     End Sub
 
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
-        _dtList.Rows.Add() : bds.Position = _dtList.Rows.Count - 1
+        _dtList.Rows.Add() : bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
         lblRowID.Text = Funs.JS_NewID : JS_ActionBar1.Status = JS_Enum.JS_eStatus.AddNew
         cldDocumentDate.Value = Today
         cmbPeriodID.Text = _HR.PeriodID

@@ -64,7 +64,7 @@ Partial Public Class IV_frmCombine
 #Region "ActionBar"
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
 
         JS_ActionBar1.Status = JS_eStatus.AddNew
         lblMRowID.Text = JS_NewID
@@ -99,9 +99,7 @@ Partial Public Class IV_frmCombine
                     dr(iC) = drSrc.Item(iC)
                 Next
                 _dt.Rows.Add(dr)
-                For iC As Integer = 0 To bds.Count - 1
-                    If CType(bds(iC), DataRowView).Row Is dr Then bds.Position = iC
-                Next
+                bds.Position = Libs.JS_fViewIndex(bds, dr)
 
                 JS_ActionBar1.Status = JS_eStatus.AddNew
                 lblMRowID.Text = JS_NewID

@@ -45,7 +45,7 @@ Partial Public Class IV_frmIEInventory
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dt.Rows.Add()
         ' The new row is added last, so the binding moves to it.
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
 
         lblMRowID.Text = JS_NewID()
@@ -87,9 +87,7 @@ Partial Public Class IV_frmIEInventory
                     _nRow.Item(i) = _sRow.Item(i)
                 Next i
                 _dt.Rows.Add(_nRow)
-                For i As Integer = 0 To bds.Count - 1
-                    If CType(bds(i), DataRowView).Row Is _nRow Then bds.Position = i
-                Next i
+                bds.Position = Libs.JS_fViewIndex(bds, _nRow)
 
                 JS_ActionBar1.Status = 2
 

@@ -116,7 +116,7 @@ Public Class IV_frmStockTaking
 #Region "ActionBar"
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As EventArgs) Handles JS_ActionBar1.AddClick
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         lblMRowID.Text = JS_NewID()
         cldDocumentDate.Value = Today

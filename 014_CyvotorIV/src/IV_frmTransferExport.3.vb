@@ -210,7 +210,7 @@ Partial Public Class IV_frmTransferExport
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dt.Rows.Add()
         ' Move to the new row so the bound controls edit it and not the previous record.
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         lblMRowID.Text = JS_NewID()
         lblIRSMRowID.Text = ""
@@ -249,9 +249,7 @@ Partial Public Class IV_frmTransferExport
                 Next
                 _dt.Rows.Add(dr)
                 ' The list may be sorted, so the copy is found by its row, not by its place in the table.
-                For i As Integer = 0 To bds.Count - 1
-                    If CType(bds(i), DataRowView).Row Is dr Then bds.Position = i
-                Next
+                bds.Position = Libs.JS_fViewIndex(bds, dr)
                 JS_ActionBar1.Status = 2
                 ' The copy gets a new ID and a reset status, and it drops the receipt link so it
                 ' opens as a new, editable document.

@@ -58,7 +58,7 @@ Partial Public Class IV_frmTransferImport
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         ' The new row is made current so the bound controls write into it.
         _dt.Rows.Add()
-        BDS.Position = _dt.Rows.Count - 1
+        BDS.Position = Libs.JS_fViewIndex(BDS, _dt.Rows(_dt.Rows.Count - 1))
 
         JS_ActionBar1.Status = 2
 

@@ -103,7 +103,7 @@ Partial Public Class IV_frmTransferItem
         ' The new row is added and selected before the fields are set, so the bound controls write
         ' into it.
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
 
         lblMRowID.Text = JS_NewID()
@@ -149,9 +149,7 @@ Partial Public Class IV_frmTransferItem
             Next
             _dt.Rows.Add(dr)
             ' The list may be sorted, so the copy is found by its row, not by its place in the table.
-            For _i As Integer = 0 To bds.Count - 1
-                If CType(bds(_i), DataRowView).Row Is dr Then bds.Position = _i
-            Next
+            bds.Position = Libs.JS_fViewIndex(bds, dr)
             JS_ActionBar1.Status = 2
 
             lblMRowID.Text = JS_NewID()

@@ -433,7 +433,7 @@ Partial Public Class PI_frmPurchasingItem
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         sptList.SelectedTabIndex = 1
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         lblMRowID.Text = JS_NewID()
         lblPOID.Text = "" : lblIRSMRowID.Text = ""
@@ -464,13 +464,13 @@ Partial Public Class PI_frmPurchasingItem
         Select Case Sender.Tag
             Case "Copy"
                 sptList.SelectedTabIndex = 1
-                If _dt.Rows.Count <= 0 OrElse _dt.Rows(bds.Position).RowState = DataRowState.Deleted Then Exit Sub
+                If _dt.Rows.Count <= 0 OrElse CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
                 Dim aCopy As DataRow = _dt.NewRow
                 For i As Integer = 0 To _dt.Columns.Count - 1
-                    aCopy(i) = _dt.Rows(bds.Position)(i)
+                    aCopy(i) = CType(bds.Current, DataRowView).Row(i)
                 Next
                 _dt.Rows.Add(aCopy)
-                bds.Position = _dt.Rows.Count - 1
+                bds.Position = Libs.JS_fViewIndex(bds, aCopy)
                 JS_ActionBar1.Status = 2
                 cldDocumentDate.Value = Today
                 cldDebtDate.Value = Today

@@ -388,7 +388,7 @@ Partial Public Class PI_frmPurchasingOrder : Inherits JS_Form
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         ' A blank row is appended and made current so the bound controls show it.
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         lblMRowID.Text = Funs.JS_NewID()
         lblSOID.Text = "" : lblPRID.Text = ""
@@ -419,15 +419,15 @@ Partial Public Class PI_frmPurchasingOrder : Inherits JS_Form
             Case "Copy"
                 tabList.SelectedTabIndex = 1
                 ' Copying needs a current row that is not deleted.
-                If _dt.Rows.Count <= 0 OrElse _dt.Rows(bds.Position).RowState = DataRowState.Deleted Then Exit Sub
+                If _dt.Rows.Count <= 0 OrElse CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
                 Dim aCopy As DataRow = _dt.NewRow
                 For i As Integer = 0 To _dt.Columns.Count - 1
                     ' Every column is copied, including the key. The new ID below replaces it
                     ' in the label.
-                    aCopy(i) = _dt.Rows(bds.Position)(i)
+                    aCopy(i) = CType(bds.Current, DataRowView).Row(i)
                 Next
                 _dt.Rows.Add(aCopy)
-                bds.Position = _dt.Rows.Count - 1
+                bds.Position = Libs.JS_fViewIndex(bds, aCopy)
                 JS_ActionBar1.Status = 2
                 ' The copy starts at status 0 whatever the source's status was.
                 nudiStatus.Value = 0

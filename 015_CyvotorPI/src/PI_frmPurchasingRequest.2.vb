@@ -381,7 +381,7 @@ Partial Public Class PI_frmPurchasingRequest
 
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dtList.Rows.Add()
-        bds.Position = _dtList.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         lblMRowID.Text = JS_NewID()
         lblSOID.Text = "" : lblPBID.Text = ""
@@ -405,13 +405,13 @@ Partial Public Class PI_frmPurchasingRequest
         Select Case Sender.Tag
             Case "Copy"
                 SuperTabControl1.SelectedTabIndex = 1
-                If _dtList.Rows.Count <= 0 OrElse _dtList.Rows(bds.Position).RowState = DataRowState.Deleted Then Exit Sub
+                If _dtList.Rows.Count <= 0 OrElse CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
                 Dim aCopy As DataRow = _dtList.NewRow
                 For i As Integer = 0 To _dtList.Columns.Count - 1
-                    aCopy(i) = _dtList.Rows(bds.Position)(i)
+                    aCopy(i) = CType(bds.Current, DataRowView).Row(i)
                 Next
                 _dtList.Rows.Add(aCopy)
-                bds.Position = _dtList.Rows.Count - 1
+                bds.Position = Libs.JS_fViewIndex(bds, aCopy)
                 JS_ActionBar1.Status = 2
                 nudiStatus.Value = 0
                 txtDocumentID.Focus()

@@ -207,7 +207,7 @@ Public Class RM_frmGift
 
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _List.DataList.Rows.Add()
-        _List.BindSource.Position = _List.DataList.Rows.Count - 1
+        _List.BindSource.Position = Libs.JS_fViewIndex(_List.BindSource, _List.DataList.Rows(_List.DataList.Rows.Count - 1))
 
         ' Status is set before the label gets the new ID, so lblMRowID_TextChanged exits and
         ' DetailLoad runs once, just below.

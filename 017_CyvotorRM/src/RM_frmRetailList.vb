@@ -60,7 +60,7 @@ Public Class RM_frmRetailList
 
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         chkIsLocked.Checked = False
         txtRetailID.Focus()
@@ -82,7 +82,7 @@ Public Class RM_frmRetailList
                 dr(i) = drSrc(i)
             Next
             _dt.Rows.Add(dr)
-            bds.Position = _dt.Rows.Count - 1
+            bds.Position = Libs.JS_fViewIndex(bds, dr)
             JS_ActionBar1.Status = 2
             ' The copy always starts unlocked, whatever the source row had.
             chkIsLocked.Checked = False

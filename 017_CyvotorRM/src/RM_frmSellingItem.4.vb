@@ -134,7 +134,7 @@ Partial Public Class RM_frmSellingItem
     Private Sub AddNew()
         sptList.SelectedTabIndex = 1
         ' Moves the binding source onto the new row so the header controls bind to it.
-        _dt.Rows.Add() : bds.Position = _dt.Rows.Count - 1
+        _dt.Rows.Add() : bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = JS_eStatus.AddNew
         lblMRowID.Text = JS_NewID()
         cldDocumentDate.Value = Today

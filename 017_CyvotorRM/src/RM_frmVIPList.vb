@@ -82,9 +82,7 @@ Public Class RM_frmVIPList
 
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As EventArgs) Handles JS_ActionBar1.AddClick
         _dt.Rows.Add()
-        ' This index is the new row only while bds shows the rows of _dt in their own order,
-        ' unsorted and unfiltered.
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = JS_eStatus.AddNew
         ' New records start with the first customer type and today as the birthday.
         Me.cmbVIPTypeID.SelectedIndex = 0
@@ -103,7 +101,7 @@ Public Class RM_frmVIPList
         Next
 
         _dt.Rows.Add(Row)
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, Row)
         JS_ActionBar1.Status = JS_eStatus.AddNew
         Me.txtVIPRowID.Text = JS_NewID()
         Me.txtVIPMobile.Focus()

@@ -279,7 +279,7 @@ Partial Public Class FA_frmAdjustment
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As EventArgs) Handles JS_ActionBar1.AddClick
         SuperTabControl1.SelectedTabIndex = 1
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = JS_eStatus.AddNew
         lblMRowID.Text = JS_NewID()
         cldDocumentDate.Value = Today

@@ -163,7 +163,7 @@ Partial Public Class FA_frmLiquidation
         SuperTabControl1.SelectedTabIndex = 1
         _dt.Rows.Add()
         ' Moves to the new row so the bound controls fill it and not the previous voucher.
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         '-----Gan gia tri thong qua JS_ActionBar1.Status ---
         lblMRowID.Text = JS_NewID()

@@ -23,7 +23,7 @@ Partial Public Class FA_frmNewAsset
         ' Moving the binding position to the new row puts the bound controls on it before the
         ' defaults are filled in.
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = JS_eStatus.AddNew
         lblMRowID.Text = JS_NewID()
         cldDocumentDate.Value = Today

@@ -15,8 +15,8 @@ Public Class FA_frmReturnAssetFAB
     Public ReadOnly Property RowSelected() As DataRow
         Get
             ' This is only valid while at least one document is listed. On an empty list
-            ' bds.Position is -1 and the row lookup fails.
-            Return _dtList.Rows(bds.Position)
+            ' there is no current row and the row lookup fails.
+            Return CType(bds.Current, DataRowView).Row
         End Get
     End Property
 #End Region

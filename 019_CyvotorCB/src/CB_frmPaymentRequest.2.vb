@@ -270,7 +270,7 @@ Partial Public Class CB_frmPaymentRequest
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         SuperTabControl1.SelectedTabIndex = 1
         _dataTable.Rows.Add()
-        DataBindings.Position = _dataTable.Rows.Count - 1
+        DataBindings.Position = Libs.JS_fViewIndex(DataBindings, _dataTable.Rows(_dataTable.Rows.Count - 1))
         JS_ActionBar1.Status = JS_eStatus.AddNew
 
         lblMRowID.Text = JS_NewID()
@@ -294,14 +294,14 @@ Partial Public Class CB_frmPaymentRequest
             Case "Copy"
                 SuperTabControl1.SelectedTabIndex = 1
                 If _dataTable.Rows.Count <= 0 Then Exit Sub
-                If _dataTable.Rows(DataBindings.Position).RowState = DataRowState.Deleted Then Exit Sub
+                If CType(DataBindings.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
 
                 Dim dr As DataRow = _dataTable.NewRow
                 For i = 0 To _dataTable.Columns.Count - 1
-                    dr(i) = _dataTable.Rows(DataBindings.Position).Item(i)
+                    dr(i) = CType(DataBindings.Current, DataRowView).Row.Item(i)
                 Next
                 _dataTable.Rows.Add(dr)
-                DataBindings.Position = _dataTable.Rows.Count - 1
+                DataBindings.Position = Libs.JS_fViewIndex(DataBindings, dr)
                 JS_ActionBar1.Status = JS_eStatus.AddNew
                 txtDocumentID.Focus()
 

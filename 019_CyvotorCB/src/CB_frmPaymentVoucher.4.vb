@@ -470,7 +470,7 @@ Partial Public Class CB_frmPaymentVoucher
 
         SuperTabControl1.SelectedTabIndex = 1
         _dataTable.Rows.Add()
-        Bindings.Position = _dataTable.Rows.Count - 1
+        Bindings.Position = Libs.JS_fViewIndex(Bindings, _dataTable.Rows(_dataTable.Rows.Count - 1))
         JS_ActionBar1.Status = 2
 
         lblMRowID.Text = JS_NewID()
@@ -502,15 +502,15 @@ Partial Public Class CB_frmPaymentVoucher
             Case "Copy"
                 SuperTabControl1.SelectedTabIndex = 1
                 If _dataTable.Rows.Count <= 0 Then Exit Sub
-                If _dataTable.Rows(Bindings.Position).RowState = DataRowState.Deleted Then Exit Sub
+                If CType(Bindings.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
 
                 Dim drOld As DataRow = _dataTable.NewRow()
                 For i As Integer = 0 To _dataTable.Columns.Count - 1
-                    drOld(i) = _dataTable.Rows(Bindings.Position)(i)
+                    drOld(i) = CType(Bindings.Current, DataRowView).Row(i)
                 Next
                 _dataTable.Rows.Add(drOld)
 
-                Bindings.Position = _dataTable.Rows.Count - 1
+                Bindings.Position = Libs.JS_fViewIndex(Bindings, drOld)
 
                 JS_ActionBar1.Status = 2
                 txtDocumentID.Focus()

@@ -319,7 +319,7 @@ Partial Public Class CB_frmReceiptRequest
         SuperTabControl1.SelectedTabIndex = 1
         ' The new row is appended and made current first, so the values set below land in it.
         _dataTable.Rows.Add()
-        Bindings.Position = _dataTable.Rows.Count - 1
+        Bindings.Position = Libs.JS_fViewIndex(Bindings, _dataTable.Rows(_dataTable.Rows.Count - 1))
         JS_ActionBar1.Status = JS_eStatus.AddNew
 
         lblMRowID.Text = JS_NewID()
@@ -346,14 +346,14 @@ Partial Public Class CB_frmReceiptRequest
                 SuperTabControl1.SelectedTabIndex = 1
                 If _dataTable.Rows.Count <= 0 Then Exit Sub
                 ' A row already deleted but not yet accepted cannot be copied.
-                If _dataTable.Rows(Bindings.Position).RowState = DataRowState.Deleted Then Exit Sub
+                If CType(Bindings.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
 
                 Dim dr As DataRow = _dataTable.NewRow
                 For i = 0 To _dataTable.Columns.Count - 1
-                    dr(i) = _dataTable.Rows(Bindings.Position).Item(i)
+                    dr(i) = CType(Bindings.Current, DataRowView).Row.Item(i)
                 Next
                 _dataTable.Rows.Add(dr)
-                Bindings.Position = _dataTable.Rows.Count - 1
+                Bindings.Position = Libs.JS_fViewIndex(Bindings, dr)
                 JS_ActionBar1.Status = JS_eStatus.AddNew
                 txtDocumentID.Focus()
 

@@ -52,7 +52,7 @@ Partial Public Class CB_frmReceiptVoucher
 
     SuperTabControl1.SelectedTabIndex = 1
     _masterTable.Rows.Add()
-    Bindings.Position = _masterTable.Rows.Count - 1
+    Bindings.Position = Libs.JS_fViewIndex(Bindings, _masterTable.Rows(_masterTable.Rows.Count - 1))
     JS_ActionBar1.Status = 2
 
     lblMRowID.Text = JS_NewID()
@@ -88,17 +88,17 @@ Partial Public Class CB_frmReceiptVoucher
         SuperTabControl1.SelectedTabIndex = 1
         If _masterTable.Rows.Count <= 0 Then Exit Sub
         ' A deleted row's values cannot be read, so it cannot be copied.
-        If _masterTable.Rows(Bindings.Position).RowState = DataRowState.Deleted Then Exit Sub
+        If CType(Bindings.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
 
         ' Create dataRow from the old DataRow.
         Dim drOld As DataRow = _masterTable.NewRow()
         For i As Integer = 0 To _masterTable.Columns.Count - 1
-          drOld(i) = _masterTable.Rows(Bindings.Position)(i)
+          drOld(i) = CType(Bindings.Current, DataRowView).Row(i)
         Next
         ' Add the row to the table.
         _masterTable.Rows.Add(drOld)
 
-        Bindings.Position = _masterTable.Rows.Count - 1
+        Bindings.Position = Libs.JS_fViewIndex(Bindings, drOld)
 
 
         JS_ActionBar1.Status = 2

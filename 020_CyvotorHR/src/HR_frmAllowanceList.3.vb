@@ -7,7 +7,7 @@ Partial Public Class HR_frmAllowanceList
 
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
 
         chkIsLocked.Checked = False
@@ -39,17 +39,17 @@ Partial Public Class HR_frmAllowanceList
             Case "Copy"
                 If _dt.Rows.Count <= 0 Then Exit Sub
                 ' Reading the fields of a Deleted row throws, so a deleted row is never copied.
-                If _dt.Rows(bds.Position).RowState = DataRowState.Deleted Then Exit Sub
+                If CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
 
                 Row = _dt.NewRow
                 ' Every column is copied, including AllowanceID, so the copy is rejected by the
                 ' duplicate check in BefSave until the ID is changed.
                 For i = 0 To _dt.Columns.Count - 1
-                    Row.Item(i) = _dt.Rows(bds.Position).Item(i)
+                    Row.Item(i) = CType(bds.Current, DataRowView).Row.Item(i)
                 Next
                 _dt.Rows.Add(Row)
 
-                bds.Position = _dt.Rows.Count - 1
+                bds.Position = Libs.JS_fViewIndex(bds, Row)
 
                 JS_ActionBar1.Status = 2
                 ' The copy does not inherit the source's lock or approval state; it starts as a

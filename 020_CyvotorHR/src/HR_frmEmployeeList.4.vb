@@ -407,7 +407,7 @@ Partial Public Class HR_frmEmployeeList
 
     Private Sub JS_ActionBarEmp_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBarEmp.AddClick
         _dtList.Rows.Add()
-        bds.Position = _dtList.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
         ' Status 2 comes before the new row ID, so txtEmpRowID_TextChanged loads no tab for it.
         JS_ActionBarEmp.Status = 2
         SuperTabControl1.SelectedTabIndex = 1
@@ -428,12 +428,12 @@ Partial Public Class HR_frmEmployeeList
         Select Case Sender.Tag
             Case "Copy"
                 If _dtList.Rows.Count <= 0 Then Exit Sub
-                If _dtList.Rows(bds.Position).RowState = DataRowState.Deleted Then Exit Sub
+                If CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
                 Dim Row As DataRow = _dtList.NewRow
                 ' Every column is copied, EmployeeID too, so the duplicate check stops the save until it is changed.
-                Row.ItemArray = _dtList.Rows(bds.Position).ItemArray
+                Row.ItemArray = CType(bds.Current, DataRowView).Row.ItemArray
                 _dtList.Rows.Add(Row)
-                bds.Position = _dtList.Rows.Count - 1
+                bds.Position = Libs.JS_fViewIndex(bds, Row)
                 JS_ActionBarEmp.Status = 2
                 SuperTabControl1.SelectedTabIndex = 1
                 txtEmpRowID.Text = JS_NewID()

@@ -140,7 +140,7 @@ Public Class HR_frmPregnant
     End Sub
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _List.DataList.Rows.Add()
-        _List.BindSource.Position = _List.DataList.Rows.Count - 1
+        _List.BindSource.Position = Libs.JS_fViewIndex(_List.BindSource, _List.DataList.Rows(_List.DataList.Rows.Count - 1))
         DetailLoad()
         ' Status must become 2 before the new MRowID is assigned, so that lblMRowID_TextChanged
         ' does not reload the detail grid.

@@ -82,7 +82,7 @@ Public Class AP_frmDepartmentList
 
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _Dept.DataList.Rows.Add()
-        _Dept.BindSource.Position = _Dept.DataList.Rows.Count - 1
+        _Dept.BindSource.Position = Libs.JS_fViewIndex(_Dept.BindSource, _Dept.DataList.Rows(_Dept.DataList.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         ' A new department starts in the signed-in branch, which its employees then take.
         cmbBranchID.Text = Common.JS_BranchID

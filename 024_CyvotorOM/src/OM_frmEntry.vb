@@ -279,7 +279,7 @@ Public Class OM_frmEntry
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         SuperTabControl1.SelectedTabIndex = 1
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         lblMRowID.Text = JS_NewID()
         cldDocumentDate.Value = Today
@@ -291,11 +291,11 @@ Public Class OM_frmEntry
     Private Sub JS_ActionBar1_SubItemClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.SubItemClick
         If CStr(Sender.Tag) <> "Copy" Then Exit Sub
         SuperTabControl1.SelectedTabIndex = 1
-        If _dt.Rows.Count <= 0 OrElse _dt.Rows(bds.Position).RowState = DataRowState.Deleted Then Exit Sub
+        If _dt.Rows.Count <= 0 OrElse CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
         Dim aCopy As DataRow = _dt.NewRow
-        aCopy.ItemArray = _dt.Rows(bds.Position).ItemArray
+        aCopy.ItemArray = CType(bds.Current, DataRowView).Row.ItemArray
         _dt.Rows.Add(aCopy)
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, aCopy)
         JS_ActionBar1.Status = 2
         cldDocumentDate.Value = Today
         lblMRowID.Text = JS_NewID()

@@ -326,7 +326,7 @@ Partial Public Class OM_frmProcessingCompared
     Private Sub JS_ActionBar1_AddClick(Sender As Object, e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dtList.Rows.Add()
         ' The empty row is appended last; moving to it makes the bound controls edit it.
-        bds.Position = _dtList.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
         JS_ActionBar1.Status = JS_eStatus.AddNew
         ' Status is already InAdd, so the TextChanged handler skips loading; LoadDetail below is
         ' called directly for the new ID.

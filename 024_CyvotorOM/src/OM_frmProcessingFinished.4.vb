@@ -100,7 +100,7 @@ Partial Public Class OM_frmProcessingFinished
         _dtList.Rows.Add()
         ' Move to the new row first so the bound controls show it before the defaults below are
         ' set.
-        bds.Position = _dtList.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
         lblMRowID.Text = JS_NewID()
         lblIRSMRowID.Text = ""
 

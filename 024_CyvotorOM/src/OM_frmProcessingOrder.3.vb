@@ -378,7 +378,7 @@ Partial Public Class OM_frmProcessingOrder
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         With New JS_Signer
             _dtList.Rows.Add()
-            bds.Position = _dtList.Rows.Count - 1
+            bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
             JS_ActionBar1.Status = JS_eStatus.AddNew
             lblMRowID.Text = JS_NewID()
             lblSOID.Text = ""

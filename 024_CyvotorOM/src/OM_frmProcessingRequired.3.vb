@@ -263,8 +263,8 @@ Partial Public Class OM_frmProcessingRequired
 #Region "4. DataBar ..."
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dtList.Rows.Add()
-        ' The new row is added last, so the binding moves to the last index to show it.
-        bds.Position = _dtList.Rows.Count - 1
+        ' The binding moves to the new row to show it.
+        bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         lblMRowID.Text = Funs.JS_NewID()
         cldDocumentDate.Value = Today

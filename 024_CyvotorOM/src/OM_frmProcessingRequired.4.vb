@@ -203,16 +203,16 @@ Partial Public Class OM_frmProcessingRequired
                 Me.SuperTabControl1.SelectedTabIndex = 1
                 If Me._dtList.Rows.Count <= 0 Then Exit Sub
                 ' A deleted row's values cannot be read, so there is nothing to copy.
-                If Me._dtList.Rows(bds.Position).RowState = DataRowState.Deleted Then Exit Sub
+                If CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
 
                 Dim dr As DataRow = Me._dtList.NewRow
                 Dim i As Integer
 
                 For i = 0 To Me._dtList.Columns.Count - 1
-                    dr(i) = Me._dtList.Rows(bds.Position)(i)
+                    dr(i) = CType(bds.Current, DataRowView).Row(i)
                 Next i
                 Me._dtList.Rows.Add(dr)
-                Me.bds.Position = _dtList.Rows.Count - 1
+                Me.bds.Position = Libs.JS_fViewIndex(Me.bds, dr)
                 JS_ActionBar1.Status = 2
 
                 Me.cldDocumentDate.Value = Today

@@ -182,7 +182,7 @@ Partial Public Class OM_frmProcessingReturn
 #Region "JS_ActionBar1--------------------------------------------------------------------------------------"
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         ' The new row becomes current and gets a fresh ID before the fields are filled.
-        _dtList.Rows.Add() : bds.Position = _dtList.Rows.Count - 1 : lblMRowID.Text = JS_NewID() : lblIRSMRowID.Text = ""
+        _dtList.Rows.Add() : bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1)) : lblMRowID.Text = JS_NewID() : lblIRSMRowID.Text = ""
         cldDocumentDate.Value = Today : cldInvDate.Value = Today : nudInvValue.Value = 0
         cmbBranchID.Text = JS_BranchID
         nudiData.Value = 1 : nudiStatus.Value = 0

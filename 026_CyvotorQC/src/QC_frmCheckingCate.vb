@@ -65,7 +65,7 @@ Public Class QC_frmCheckingCate
         _List.DataList.Rows.Add()
         ' The new row is made current before the defaults are set, so the bound checkboxes write
         ' into the new row.
-        _List.BindSource.Position = _List.DataList.Rows.Count - 1
+        _List.BindSource.Position = Libs.JS_fViewIndex(_List.BindSource, _List.DataList.Rows(_List.DataList.Rows.Count - 1))
         JS_ActionBar1.Status = 2
 
         chkIsCalcPer.Checked = True
@@ -81,15 +81,15 @@ Public Class QC_frmCheckingCate
             Case "Copy"
                 If _List.DataList.Rows.Count <= 0 Then Exit Sub
                 ' The values of a deleted row cannot be read, so it cannot be copied.
-                If _List.DataList.Rows(_List.BindSource.Position).RowState = DataRowState.Deleted Then Exit Sub
+                If CType(_List.BindSource.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
                 Dim _Row As DataRow = _List.DataList.NewRow
                 ' Every column is copied, CateID included, so saving the copy fails the duplicate
                 ' check in BefSave until the code is changed.
                 For i As Integer = 0 To _List.DataList.Columns.Count - 1
-                    _Row(i) = _List.DataList.Rows(_List.BindSource.Position)(i)
+                    _Row(i) = CType(_List.BindSource.Current, DataRowView).Row(i)
                 Next
                 _List.DataList.Rows.Add(_Row)
-                _List.BindSource.Position = _List.DataList.Rows.Count - 1
+                _List.BindSource.Position = Libs.JS_fViewIndex(_List.BindSource, _Row)
                 JS_ActionBar1.Status = 2
 
                 ' A copy always starts unlocked, whatever the source row had.

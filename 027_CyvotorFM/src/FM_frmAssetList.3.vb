@@ -94,7 +94,7 @@ Partial Public Class FM_frmAssetList
     Private Sub JS_ActionBarList_AddClick(ByVal Sender As Object, ByVal e As EventArgs) Handles JS_ActionBarList.AddClick
         sptList.SelectedTabIndex = 1
         _List.DataList.Rows.Add()
-        _List.BindSource.Position = _List.DataList.Rows.Count - 1
+        _List.BindSource.Position = Libs.JS_fViewIndex(_List.BindSource, _List.DataList.Rows(_List.DataList.Rows.Count - 1))
         JS_ActionBarList.Status = 2
         chkIsLocked.Checked = False
         cldBuyDate.Value = Today

@@ -151,7 +151,7 @@ Public Class PM_frmProductionMachine
 
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _Cls.DataList.Rows.Add()
-        _Cls.BindSource.Position = _Cls.DataList.Rows.Count - 1
+        _Cls.BindSource.Position = Libs.JS_fViewIndex(_Cls.BindSource, _Cls.DataList.Rows(_Cls.DataList.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         lblMRowID.Text = JS_NewID()
         _Cls.SessionID = JS_NewID()

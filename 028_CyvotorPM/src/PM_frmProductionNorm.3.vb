@@ -349,7 +349,7 @@ Partial Public Class PM_frmProductionNorm
             If _dtList.Columns.Contains(_Name) Then _New(_Name) = _From(_Name)
         Next
         _dtList.Rows.Add(_New)
-        bds.Position = _dtList.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _New)
         JS_ActionBar1.Status = 2
         lblMRowID.Text = JS_NewID()
         cmbiApp.SelectedValue = IIf(_Trans.IsApp, 1, 2)

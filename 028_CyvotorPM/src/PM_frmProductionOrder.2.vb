@@ -355,7 +355,7 @@ Partial Public Class PM_frmProductionOrder
         ' The blank row is added and selected before the fields are set, so the bound controls
         ' fill the new row.
         _dtList.Rows.Add()
-        bds.Position = _dtList.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
 
         JS_ActionBar1.Status = 2
         lblMRowID.Text = JS_NewID()

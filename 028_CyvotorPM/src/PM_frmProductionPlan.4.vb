@@ -266,7 +266,7 @@ Partial Public Class PM_frmProductionPlan
 #Region "Action bar"
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dtList.Rows.Add()
-        bds.Position = _dtList.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         lblMRowID.Text = JS_NewID()
         lblSOID.Text = ""

@@ -56,7 +56,7 @@ Public Class BS_frmGroupList
 
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _Group.DataList.Rows.Add()
-        _Group.BindSource.Position = _Group.DataList.Rows.Count - 1
+        _Group.BindSource.Position = Libs.JS_fViewIndex(_Group.BindSource, _Group.DataList.Rows(_Group.DataList.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         chkIsLocked.Checked = False
         txtGroupID.Focus()

@@ -66,7 +66,7 @@ Public Class BS_frmKPIList
 
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _KPI.DataList.Rows.Add()
-        _KPI.BindSource.Position = _KPI.DataList.Rows.Count - 1
+        _KPI.BindSource.Position = Libs.JS_fViewIndex(_KPI.BindSource, _KPI.DataList.Rows(_KPI.DataList.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         chkIsLocked.Checked = False
         txtKPIID.Focus()

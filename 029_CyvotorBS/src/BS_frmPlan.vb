@@ -104,7 +104,7 @@ Public Class BS_frmPlan
         _Row("IsLocked") = False
         _Row("IsClosed") = False
         _Plan.DataList.Rows.Add(_Row)
-        _Plan.BindSource.Position = _Plan.DataList.Rows.Count - 1
+        _Plan.BindSource.Position = Libs.JS_fViewIndex(_Plan.BindSource, _Row)
         ' The new plan has no lines yet, so its empty lists are loaded before editing starts.
         DetailLoad()
         JS_ActionBar1.Status = 2

@@ -103,7 +103,7 @@ Public Class BS_frmResultRatio
         _Row("PeriodID") = Common.JS_PeriodID
         _Row("BranchID") = Common.JS_BranchID
         _Result.DataList.Rows.Add(_Row)
-        _Result.BindSource.Position = _Result.DataList.Rows.Count - 1
+        _Result.BindSource.Position = Libs.JS_fViewIndex(_Result.BindSource, _Row)
         DetailLoad()
         JS_ActionBar1.Status = 2
         cmbPeriodID.Focus()

@@ -211,7 +211,7 @@ Public Class HT_frmItemPrice
 
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
 
         lblMRowID.Text = JS_NewID()
@@ -240,16 +240,14 @@ Public Class HT_frmItemPrice
         Select Case Sender.Tag
             Case "Copy"
                 If _dt.Rows.Count <= 0 Then Exit Sub
-                ' bds.Position is used as an index into _dt.Rows. The two agree only while the
-                ' binding source is not sorted or filtered.
-                If _dt.Rows(bds.Position).RowState = DataRowState.Deleted Then Exit Sub
+                If CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
 
                 Dim CopyRow As DataRow = _dt.NewRow
                 For i As Integer = 0 To _dt.Columns.Count - 1
-                    CopyRow.Item(i) = _dt.Rows(bds.Position).Item(i)
+                    CopyRow.Item(i) = CType(bds.Current, DataRowView).Row.Item(i)
                 Next
                 _dt.Rows.Add(CopyRow)
-                bds.Position = _dt.Rows.Count - 1
+                bds.Position = Libs.JS_fViewIndex(bds, CopyRow)
                 JS_ActionBar1.Status = 2
 
                 ' LoadDetail is not called. The detail grid keeps the source list's rows, and they

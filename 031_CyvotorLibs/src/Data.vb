@@ -497,6 +497,15 @@ InfoSQLServer_end:
         Return iRet
     End Function
 #End Region
+    ''' <summary>
+    ''' VỊ TRÍ CỦA DÒNG TRONG BINDINGSOURCE (theo thứ tự đang hiển thị, khi lưới đã sắp xếp hay có dòng đã xóa)
+    ''' </summary>
+    Public Function JS_fViewIndex(ByVal _bds As BindingSource, ByVal _Row As DataRow) As Integer
+        For i As Integer = 0 To _bds.Count - 1
+            If CType(_bds(i), DataRowView).Row Is _Row Then Return i
+        Next
+        Return -1
+    End Function
 
 #Region " Nối chuỗi "
     ''' <summary>

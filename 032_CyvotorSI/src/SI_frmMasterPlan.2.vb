@@ -255,7 +255,7 @@ Partial Public Class SI_frmMasterPlan
 #Region "Action"
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _List.DataList.Rows.Add()
-        _List.BindSource.Position = _List.DataList.Rows.Count - 1
+        _List.BindSource.Position = Libs.JS_fViewIndex(_List.BindSource, _List.DataList.Rows(_List.DataList.Rows.Count - 1))
         ' Status must become DataNew before the label is cleared, so lblSOMRowID_TextChanged
         ' returns early instead of reloading. The explicit loads below then show an empty plan for
         ' the blank order.

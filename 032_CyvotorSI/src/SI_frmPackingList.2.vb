@@ -187,7 +187,7 @@ Partial Public Class SI_frmPackingList
     Private Sub JS_ActionBar1_AddClick(Sender As Object, e As EventArgs) Handles JS_ActionBar1.AddClick
         ' The new row is appended and made current so the bound controls write into it.
         _List.DataList.Rows.Add()
-        _List.BindSource.Position = _List.DataList.Rows.Count - 1
+        _List.BindSource.Position = Libs.JS_fViewIndex(_List.BindSource, _List.DataList.Rows(_List.DataList.Rows.Count - 1))
         JS_ActionBar1.Status = 2
 
         ' A fresh ID for the new header makes DetailLoad return that header's detail rows, none

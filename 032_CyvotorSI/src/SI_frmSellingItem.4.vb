@@ -123,7 +123,7 @@ Partial Public Class SI_frmSellingItem
         SuperTabControl1.SelectedTabIndex = 1
         _dt.Rows.Add()
         ' The new row becomes current before its fields are filled.
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         lblMRowID.Text = JS_NewID()
         lblIRSMRowID.Text = ""
@@ -163,15 +163,15 @@ Partial Public Class SI_frmSellingItem
                 SuperTabControl1.SelectedTabIndex = 1
                 If _dt.Rows.Count <= 0 Then Exit Sub
                 ' A Deleted row's values can't be read, so it can't be copied.
-                If _dt.Rows(bds.Position).RowState = DataRowState.Deleted Then Exit Sub
+                If CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
                 Dim _NewRow As DataRow
                 _NewRow = _dt.NewRow()
                 ' Every column is copied, including keys. MRowID is replaced below.
                 For _i As Integer = 0 To _dt.Columns.Count - 1
-                    _NewRow(_i) = _dt.Rows(bds.Position).Item(_i)
+                    _NewRow(_i) = CType(bds.Current, DataRowView).Row.Item(_i)
                 Next
                 _dt.Rows.Add(_NewRow)
-                bds.Position = _dt.Rows.Count - 1
+                bds.Position = Libs.JS_fViewIndex(bds, _NewRow)
                 JS_ActionBar1.Status = 2
                 cldDocumentDate.Value = Today
                 cldDebtDate.Value = Today

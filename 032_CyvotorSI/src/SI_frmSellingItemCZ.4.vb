@@ -108,7 +108,7 @@ Partial Public Class SI_frmSellingItemCZ
         sptList.SelectedTabIndex = 1
 
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
 
         ' The new id is set before LoadDetail at the end, so the detail grid loads for this
@@ -164,14 +164,14 @@ Partial Public Class SI_frmSellingItemCZ
 
                 If _dt.Rows.Count <= 0 Then Exit Sub
                 ' A row already marked deleted cannot be copied.
-                If _dt.Rows(bds.Position).RowState = DataRowState.Deleted Then Exit Sub
+                If CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
 
                 Dim _row As DataRow = _dt.NewRow
                 For _i = 0 To _dt.Columns.Count - 1
-                    _row(_i) = _dt.Rows(bds.Position)(_i)
+                    _row(_i) = CType(bds.Current, DataRowView).Row(_i)
                 Next
                 _dt.Rows.Add(_row)
-                bds.Position = _dt.Rows.Count - 1
+                bds.Position = Libs.JS_fViewIndex(bds, _row)
 
                 JS_ActionBar1.Status = 2
 

@@ -217,7 +217,7 @@ Partial Public Class SI_frmSellingOrder
 #Region "Event Action"
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         lblMRowID.Text = Libs.Funs.JS_NewID
         cldDocumentDate.Value = Today
@@ -256,16 +256,16 @@ Partial Public Class SI_frmSellingOrder
                 SuperTabControl1.SelectedTabIndex = 1
                 If _dt.Rows.Count <= 0 Then Exit Sub
                 ' A row already marked Deleted cannot be copied.
-                If _dt.Rows(bds.Position).RowState = DataRowState.Deleted Then Exit Sub
+                If CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
                 Dim _Row As DataRow = _dt.NewRow
                 ' Every column of the current row is copied, then the ID, dates, branch, status,
                 ' approval and borrow fields are reset. Unlike Add, nudiSOType and chkIsParentSO
                 ' are not reset here.
                 For i As Integer = 0 To _dt.Columns.Count - 1
-                    _Row.Item(i) = _dt.Rows(bds.Position).Item(i)
+                    _Row.Item(i) = CType(bds.Current, DataRowView).Row.Item(i)
                 Next
                 _dt.Rows.Add(_Row)
-                bds.Position = _dt.Rows.Count - 1
+                bds.Position = Libs.JS_fViewIndex(bds, _Row)
                 JS_ActionBar1.Status = 2
                 lblMRowID.Text = Libs.Funs.JS_NewID
                 cldDocumentDate.Value = Today

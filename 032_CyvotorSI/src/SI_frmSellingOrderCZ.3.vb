@@ -415,7 +415,7 @@ Partial Public Class SI_frmSellingOrderCZ
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         ' The new row is made current so the bound controls below write into it.
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
 
         JS_ActionBar1.Status = 2
         lblMRowID.Text = JS_NewID()

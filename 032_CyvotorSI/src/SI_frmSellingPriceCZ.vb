@@ -360,7 +360,7 @@ Public Class SI_frmSellingPriceCZ
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dtList.Rows.Add()
         ' Moving to the new last row makes the bound header controls write into it.
-        bds.Position = _dtList.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
         JS_ActionBar1.Status = 2
 
         lblMRowID.Text = JS_NewID()
@@ -386,14 +386,14 @@ Public Class SI_frmSellingPriceCZ
             Case "Copy"
                 sptList.SelectedTabIndex = 1
                 If _dtList.Rows.Count <= 0 Then Exit Sub
-                If _dtList.Rows(bds.Position).RowState = DataRowState.Deleted Then Exit Sub
+                If CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
 
                 Dim drN As DataRow = _dtList.NewRow
                 For i As Integer = 0 To _dtList.Columns.Count - 1
-                    drN(i) = _dtList.Rows(bds.Position)(i)
+                    drN(i) = CType(bds.Current, DataRowView).Row(i)
                 Next
                 _dtList.Rows.Add(drN)
-                bds.Position = _dtList.Rows.Count - 1
+                bds.Position = Libs.JS_fViewIndex(bds, drN)
 
                 JS_ActionBar1.Status = 2
                 lbliApp.Text = 2

@@ -46,7 +46,7 @@ Partial Public Class SI_frmSellingQuotation
 
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         lblMRowID.Text = JS_NewID()
         cldDocumentDate.Value = Today
@@ -78,14 +78,14 @@ Partial Public Class SI_frmSellingQuotation
                 ' Đối với thông tin chung
                 If _dt.Rows.Count <= 0 Then Exit Sub
                 ' A row marked as deleted cannot be read, so copying stops.
-                If _dt.Rows(bds.Position).RowState = DataRowState.Deleted Then Exit Sub
+                If CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
                 opt = _dt.NewRow()
                 For i = 0 To _dt.Columns.Count - 1
-                    opt(i) = _dt.Rows(bds.Position)(i)
+                    opt(i) = CType(bds.Current, DataRowView).Row(i)
 
                 Next
                 _dt.Rows.Add(opt)
-                bds.Position = _dt.Rows.Count - 1
+                bds.Position = Libs.JS_fViewIndex(bds, opt)
                 JS_ActionBar1.Status = 2
                 txtDocumentID.Focus()
                 ' The copy gets a new ID so saving it cannot overwrite the source quotation.

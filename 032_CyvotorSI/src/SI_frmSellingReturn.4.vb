@@ -112,7 +112,7 @@ Partial Public Class SI_frmSellingReturn
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         SuperTabControl1.SelectedTabIndex = 1
         _dt.Rows.Add()
-        bds.Position = _dt.Rows.Count - 1
+        bds.Position = Libs.JS_fViewIndex(bds, _dt.Rows(_dt.Rows.Count - 1))
         JS_ActionBar1.Status = 2
         lblMRowID.Text = JS_NewID()
         lblIRSMRowID.Text = ""
@@ -161,13 +161,13 @@ Partial Public Class SI_frmSellingReturn
                 ' Copy does nothing on an empty list or when the current row is already deleted.
                 If _dt.Rows.Count <= 0 Then Exit Sub
 
-                If _dt.Rows(bds.Position).RowState = DataRowState.Deleted Then Exit Sub
+                If CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
                 Dim _newr As DataRow = _dt.NewRow
                 For i As Integer = 0 To _dt.Columns.Count - 1
-                    _newr(i) = _dt.Rows(bds.Position)(i)
+                    _newr(i) = CType(bds.Current, DataRowView).Row(i)
                 Next
                 _dt.Rows.Add(_newr)
-                bds.Position = _dt.Rows.Count - 1
+                bds.Position = Libs.JS_fViewIndex(bds, _newr)
                 JS_ActionBar1.Status = 2
                 lblIRSMRowID.Text = ""
                 cldDocumentDate.Value = Today
