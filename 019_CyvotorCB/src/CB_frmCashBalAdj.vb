@@ -304,7 +304,7 @@ Public Class CB_frmCashBalAdj
                 .Parameters.AddWithValue("@ACode4ID", cmbACode4ID.Text)
                 .Parameters.AddWithValue("@ACode5ID", cmbACode5ID.Text)
 
-                .Parameters.Add("@Remarks", SqlDbType.VarChar, 50, "Remarks")
+                .Parameters.Add("@Remarks", SqlDbType.NVarChar, 0, "Remarks")
                 .Parameters.Add("@AutomaticText", SqlDbType.VarChar, 50, "AutomaticText")
 
                 .Parameters.AddWithValue("@SessionID", _SessionID)
