@@ -107,7 +107,7 @@ Partial Public Class CB_frmPaymentVoucher
 
                 ' This blocks further click handling while the modal debt list is open.
                 _FormLoading = True
-                Dim _frmDebtBalList As New AL_frmDebtBalList
+                Using _frmDebtBalList As New AL_frmDebtBalList
                 _frmDebtBalList.TransID = TransID
                 _frmDebtBalList.MenuAllow = MenuAllow
                 _frmDebtBalList.BranchID = cmbBranchID.Text
@@ -136,10 +136,12 @@ Partial Public Class CB_frmPaymentVoucher
                         dgvDetail.Item("OrglAmt1", e.RowIndex).Value = Math.Abs(_r.Item("OrglBal"))
                         dgvDetail.Item("BaseAmt1", e.RowIndex).Value = Math.Abs(_r.Item("BaseBal"))
                         dgvDetail.Item("BaseAmt", e.RowIndex).Value = Math.Abs(_r.Item("BaseBal"))
+                        If JS_fIsNull(dgvDetail.Item("VATID", e.RowIndex).Value, "").Equals("") = False Then VATCalc("VATID", e.RowIndex)
                     End If
                     AmtCalc("BaseAmt", e.RowIndex)
                     _IsCalculating = False
                 End If
+                End Using
                 _FormLoading = False
         End Select
     End Sub
@@ -173,10 +175,12 @@ Partial Public Class CB_frmPaymentVoucher
                             dgvDetail.Item("RefID", e.RowIndex).Value = ""
                             ' A new payee resets the line to base currency, so the foreign amounts
                             ' mirror the local ones.
+                            _IsCalculating = True
                             dgvDetail.Item("OrglID", e.RowIndex).Value = _apSetup.BaseID
                             dgvDetail.Item("OrglRate", e.RowIndex).Value = 1
                             dgvDetail.Item("OrglAmt1", e.RowIndex).Value = dgvDetail.Item("BaseAmt1", e.RowIndex).Value
                             dgvDetail.Item("OrglAmt2", e.RowIndex).Value = dgvDetail.Item("BaseAmt2", e.RowIndex).Value
+                            _IsCalculating = False
                             If _Col.SelectedIndex < 0 Then Exit Sub
                             ' VatGrid rows are addressed by the same index as dgvDetail rows.
                             With VatGrid
