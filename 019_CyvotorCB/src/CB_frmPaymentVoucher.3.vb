@@ -122,10 +122,11 @@ Partial Public Class CB_frmPaymentVoucher
             .Memo = txtMemoVN.Text
             .Is1Row = False
 
-            If .ShowDialog(Me) Then
+            If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 LoadDebt(.RowID)
             End If
         End With
+        _frm.Dispose()
         _FormLoading = False
     End Sub
 
@@ -165,6 +166,7 @@ Partial Public Class CB_frmPaymentVoucher
     Private Sub btnBal_Click(sender As System.Object, e As System.EventArgs) Handles btnBal.Click
         Dim _frm As New CB_frmCashBal
         _frm.ShowDialog()
+        _frm.Dispose()
     End Sub
 #End Region
 
@@ -190,6 +192,7 @@ Partial Public Class CB_frmPaymentVoucher
                 LoadDP(.RowID)
             End If
         End With
+        _frm.Dispose()
     End Sub
 
     Private Sub LoadDP(ByVal _SessionID As String)
@@ -225,6 +228,7 @@ Partial Public Class CB_frmPaymentVoucher
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then _
                 LoadBC(_Frm.EntryID)
         End With
+        _Frm.Dispose()
     End Sub
 
     Private Sub LoadBC(ByVal _DPRID As String)
