@@ -165,8 +165,9 @@ Partial Public Class CB_frmReceiptVoucher
     ' The document number is read before Del runs, because Del moves the binding position and the
     ' text box would then show another voucher.
     Dim OldData As Object = txtDocumentID.Text
+    Dim OldAmt As Object = nudBaseAmt.Value
     If Del() Then
-      JS_sAuditLog(Me.MenuID, "Delete", OldData, nudBaseAmt.Value)
+      JS_sAuditLog(Me.MenuID, "Delete", OldData, OldAmt)
     End If
   End Sub
 
@@ -264,6 +265,7 @@ Partial Public Class CB_frmReceiptVoucher
   Private Function BefSave() As Boolean
     dgvDetail.GridBottom.ErrorClear()
     dgvList.CommitEdit(DataGridViewDataErrorContexts.Commit)
+    dgvDetail.CommitEdit(DataGridViewDataErrorContexts.Commit)
     If Not BefDetail() Then Return False
 
     ' A shift is required only when the cash setup uses shifts.
