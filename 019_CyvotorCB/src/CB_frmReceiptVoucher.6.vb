@@ -137,7 +137,10 @@ Partial Public Class CB_frmReceiptVoucher
                     iForm.Is1Row = True
                     If iForm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                         Dim iRow As DataRow = iForm.RowSelected
-                        If iRow Is Nothing Then Exit Sub
+                        If iRow Is Nothing Then
+                            _FormLoading = False
+                            Exit Sub
+                        End If
                         .Item("DebtID", e.RowIndex).Value = iRow("DebtID")
                         .Item("RefID", e.RowIndex).Value = iRow("DocumentID")
                         .Item("OrglID", e.RowIndex).Value = iRow("OrglID")
@@ -156,6 +159,7 @@ Partial Public Class CB_frmReceiptVoucher
                         AmtCalc("BaseAmt", e.RowIndex)
                         _IsCalculating = False
                     End If
+                    iForm.Dispose()
                     _FormLoading = False
             End Select
         End With
@@ -196,9 +200,12 @@ Partial Public Class CB_frmReceiptVoucher
                         ' A new object drops any foreign debt. The foreign amounts are copied from
                         ' the base amounts, which matches rate 1.
                         .Item("OrglID", e.RowIndex).Value = _apSetup.BaseID
+                        Dim bCalc As Boolean = _IsCalculating
+                        _IsCalculating = True
                         .Item("OrglRate", e.RowIndex).Value = 1
                         .Item("OrglAmt1", e.RowIndex).Value = .Item("BaseAmt1", e.RowIndex).Value
                         .Item("OrglAmt2", e.RowIndex).Value = .Item("BaseAmt2", e.RowIndex).Value
+                        _IsCalculating = bCalc
                         If objCol.SelectedIndex < 0 Then Exit Sub
 
                         ' VatGrid rows are addressed by the detail row index, so both grids must
