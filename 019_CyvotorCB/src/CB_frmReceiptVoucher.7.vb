@@ -77,7 +77,7 @@ Partial Public Class CB_frmReceiptVoucher
             .Memo = txtMemoVN.Text
             .Is1Row = False
 
-            If .ShowDialog(Me) Then LoadDebt(.RowID)
+            If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then LoadDebt(.RowID)
         End With
         _FormLoading = False
 
