@@ -41,6 +41,7 @@ Public Class CB_frmSetup
     End Sub
 
     Private Sub JS_ActionBar1_UndoClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.UndoClick
+        _CB = New JS_CBSetup
         DataLoad()
     End Sub
 #End Region
