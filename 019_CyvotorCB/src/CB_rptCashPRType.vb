@@ -50,9 +50,9 @@ Public Class CB_rptCashPRType
   ''' </summary>
   Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
     Dim Cnn As New SqlConnection(AP_Code.CNN())
-    Cnn.Open()
     Dim Sql As New SqlCommand
     Try
+      Cnn.Open()
       With Sql
         .Connection = Cnn
         ' Zero means no time limit, so a long period is not cut off.
