@@ -66,8 +66,8 @@ Public Class CB_rptJournalReceipt
         Dim oSQLCommand As New SqlCommand
         Dim oSQLConnect As New SqlConnection(AP_Code.CNN())
 
-        oSQLConnect.Open()
         Try
+            oSQLConnect.Open()
             With oSQLCommand
                 .Connection = oSQLConnect
                 ' Zero means no timeout, so a long build is never cut off.
