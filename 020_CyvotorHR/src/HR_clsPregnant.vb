@@ -62,10 +62,11 @@ Public Class HR_clsPregnant
         MRowID = _ID
         ' Single quotes are doubled so the ID stays inside the SQL literal: O'1 becomes 'O''1'.
         Dim _Where As String = " WHERE (MRowID='" & Replace(MRowID, "'", "''") & "')"
+        Dim _OldList As DataTable = DataList
         DataLoad(_Where)
         ' With no matching row, only MRowID changes and the other fields keep their previous
         ' values.
-        If DataList.Rows.Count > 0 Then
+        If DataList IsNot Nothing AndAlso DataList IsNot _OldList AndAlso DataList.Rows.Count > 0 Then
             MRowID = DataList.Rows(0)("MRowID")
             EmpRowID = DataList.Rows(0)("EmpRowID")
             FetusDate = DataList.Rows(0)("FetusDate")
