@@ -102,11 +102,12 @@ Public Class HR_frmAllowanceFixed
 
         Dim cnn As New SqlClient.SqlConnection(AP_Code.CNN)
         Dim cmd As New SqlClient.SqlCommand
-        cnn.Open()
-        ' The transaction is opened only after the connection is, so the command and the commit
-        ' share one connection.
-        Dim Tran As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
+        Dim Tran As SqlClient.SqlTransaction = Nothing
         Try
+            cnn.Open()
+            ' The transaction is opened only after the connection is, so the command and the commit
+            ' share one connection.
+            Tran = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 ' Zero means no timeout, so the stored procedure is waited on indefinitely.
