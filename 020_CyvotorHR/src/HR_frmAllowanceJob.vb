@@ -31,6 +31,7 @@ Public Class HR_frmAllowanceJob
         ' the grid row order. The DataRowView gives the row's real position in _dtList.
         Dim dtNguon As DataTable = bds.DataSource
         Dim _RowIndex As Integer = dtNguon.Rows.IndexOf(CType(dgvList.Rows(_Row).DataBoundItem, DataRowView).Row)
+        If JS_fFindInTable(_dtDetail, "JobTitleID", _dtList.Rows(_RowIndex)("JobTitleID").ToString) >= 0 Then Exit Sub
         Dim rNew As DataRow = _dtDetail.NewRow
         ' Columns are copied by position, so _dtDetail must keep the same column order as _dtList
         ' (JobTitleID, JobTitleName).
@@ -253,6 +254,10 @@ Public Class HR_frmAllowanceJob
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            _Cnn.Close()
+            _Cnn.Dispose()
+            _Cmd.Dispose()
+            _DA.Dispose()
         End Try
     End Function
 #End Region
