@@ -68,6 +68,7 @@ Partial Public Class HR_frmAllowanceList
 
     Private Sub JS_ActionBar1_DeleteClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.DeleteClick
         Dim _Index As Integer
+        Dim _ID As String = txtAllowanceID.Text
 
         ' Capture the position before RemoveAt changes it.
         _Index = bds.Position
@@ -88,7 +89,7 @@ Partial Public Class HR_frmAllowanceList
                 bds.Position = _Index
             End If
 
-            JS_sAuditLog(MenuID, "Delete", txtAllowanceID.Text, 0)
+            JS_sAuditLog(MenuID, "Delete", _ID, 0)
         End If
     End Sub
 
