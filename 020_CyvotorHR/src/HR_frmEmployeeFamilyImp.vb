@@ -137,6 +137,7 @@ Public Class HR_frmEmployeeFamilyImp : Inherits Libs.JS_Form
         Catch ex As Exception
             Libs.Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            cn.Dispose()
         End Try
     End Function
 End Class
