@@ -30,13 +30,14 @@ Public Class HR_frmEmployeeJobImp
 
 
     Private Sub JS_ActionBar1_EditClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.EditClick
-        Dim dlg As New JS_frmImport(Me.MenuID)
+        Using dlg As New JS_frmImport(Me.MenuID)
         If dlg.ShowDialog(Common.AP_MainForm) = Windows.Forms.DialogResult.OK Then
             _dt = Data.JS_fReturnDataTable("HR_spEmployeeJobHistory_Imp", New String() {"@OutputName"}, New Object() {Common.JS_OutputName}, True)
             dgvList.DataSource = Nothing
             dgvList.DataSource = _dt
             If dgvList.RowCount > 0 Then JS_ActionBar1.SaveEnable = True
         End If
+        End Using
     End Sub
 
     Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -67,7 +68,7 @@ Public Class HR_frmEmployeeJobImp
 
                 ' Makes one database query per row. Grid rows are not compared with each other
                 ' here.
-                If IsCheckDup(.Item("EmpRowID", i).Value, .Item("BeginDate", i).Value) = True Then
+                If Not Funs.JS_fIsNull(.Item("EmpRowID", i).Value, "").Equals("") AndAlso Not Funs.JS_fIsNull(.Item("BeginDate", i).Value, "").Equals("") AndAlso IsCheckDup(.Item("EmpRowID", i).Value, .Item("BeginDate", i).Value) = True Then
                     .Item("BeginDate", i).ErrorText = "Quyết định công tác ngày này bị trùng."
                     bOK = False
                 End If
@@ -160,7 +161,7 @@ Public Class HR_frmEmployeeJobImp
             ' disabling of Save are skipped.
             Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-
+            sqlCNN.Dispose()
         End Try
         Return bOK
     End Function
