@@ -64,12 +64,13 @@ Public Class HR_frmEmployeeSalaryImp
                     BefSave = False
                 End If
                 ' A rate of zero counts as not entered.
-                If .Item("SalaryRate", _R).Value = 0 Then
+                If IsDBNull(.Item("SalaryRate", _R).Value) OrElse .Item("SalaryRate", _R).Value = 0 Then
                     .Item("SalaryRate", _R).ErrorText = "Ô này bắt buộc nhập."
                     BefSave = False
                 End If
                 ''Kiểm tra nếu trùng ngày quyết định của cùng 1 nhân viên     
-                If IsCheckDup(CStr(.Item("EmpRowID", _R).Value), CDate(.Item("EffectDate", _R).Value)) Then
+                If Not IsDBNull(.Item("EmpRowID", _R).Value) AndAlso Not IsDBNull(.Item("EffectDate", _R).Value) _
+                    AndAlso IsCheckDup(CStr(.Item("EmpRowID", _R).Value), CDate(.Item("EffectDate", _R).Value)) Then
                     .Item("EffectDate", _R).ErrorText = "Quyết định lương ngày này bị trùng."
                     ' Copies the message to the row as well, so the row header also shows it.
                     .Rows.Item(_R).ErrorText = .Item("EffectDate", _R).ErrorText
@@ -185,6 +186,7 @@ Public Class HR_frmEmployeeSalaryImp
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            Cnn.Dispose()
 
         End Try
     End Function
