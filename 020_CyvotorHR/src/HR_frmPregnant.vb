@@ -151,6 +151,7 @@ Public Class HR_frmPregnant
     End Sub
     Private Sub JS_ActionBar1_DeleteClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.DeleteClick
         Dim _Position As Integer = _List.BindSource.Position
+        Dim _EmployeeText As String = cmbEmployeeID.Text
         _List.MRowID = lblMRowID.Text
         If _List.DataDel() Then
             _List.BindSource.RemoveAt(_Position)
@@ -163,7 +164,7 @@ Public Class HR_frmPregnant
             ElseIf _Position > 0 Then
                 _List.BindSource.Position = _Position
             End If
-            JS_sAuditLog(MenuID, "Delete", cmbEmployeeID.Text, 0)
+            JS_sAuditLog(MenuID, "Delete", _EmployeeText, 0)
         End If
     End Sub
     Private Sub JS_ActionBar1_EditClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.EditClick
@@ -228,6 +229,7 @@ Public Class HR_frmPregnant
                 ' AlertDate is the fetus date plus AlertStep days, for example 18/07/2013 + 30
                 ' gives 17/08/2013. The PregnantID case writes AlertStep, which raises this event
                 ' again and fills AlertDate.
+                If JS_fIsNull(_Grid("AlertStep", e.RowIndex).Value, "").Equals("") Then Exit Select
                 _Grid("AlertDate", e.RowIndex).Value = CDate(cldFetusDate.Value).AddDays(_Grid("AlertStep", e.RowIndex).Value)
         End Select
 
