@@ -21,7 +21,7 @@ Public Class HR_rptEmployeeDueSalary
             .DepartmentID = AP_DepartmentSelect1.Text
             .Date1 = Today
             .Date2 = cldDueDate.Value
-            .OptionText = AP_DepartmentSelect1.TextSelected & AP_DepartmentSelect1.TextSelected
+            .OptionText = AP_BranchSelect1.TextSelected & AP_DepartmentSelect1.TextSelected
             .CanPrt = Me.CanPrt
         End With
         ' Both selectors must save their choice under the report's RowID before printing; if
