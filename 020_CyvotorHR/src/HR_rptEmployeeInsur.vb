@@ -38,8 +38,8 @@ Public Class HR_rptEmployeeInsur
         RunSP = False
         Dim Cmd As New SqlCommand
         Dim Cnn As New SqlConnection(AP_Code.CNN)
-        Cnn.Open()
         Try
+            Cnn.Open()
             With Cmd
                 .Connection = Cnn
                 ' Zero means no time limit.
