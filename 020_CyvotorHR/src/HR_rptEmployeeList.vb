@@ -51,9 +51,9 @@ Public Class HR_rptEmployeeList
         Dim bRunSP As Boolean = False
         Dim SQLCommand As New SqlCommand
         Dim SQLConnect As New SqlConnection(AP_Code.CNN())
-        SQLConnect.Open()
 
         Try
+            SQLConnect.Open()
             With SQLCommand
                 .Connection = SQLConnect
                 ' Zero means no timeout; the call waits until the procedure ends.
