@@ -48,8 +48,8 @@ Public Class HR_rptEmployeePIT
         RunSP = False
         Dim cmd As New SqlClient.SqlCommand
         Dim CNN As New SqlClient.SqlConnection(AP_Code.CNN)
-        CNN.Open()
         Try
+            CNN.Open()
             With cmd
                 .Connection = CNN
                 ' Zero means no timeout, so a long report run is not cut off.
