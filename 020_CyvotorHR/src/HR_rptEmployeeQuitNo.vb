@@ -42,9 +42,9 @@ Public Class HR_rptEmployeeQuitNo
         Dim result As Boolean = False
         Dim cmd As New SqlClient.SqlCommand
         Dim cnn As New SqlClient.SqlConnection(AP_Code.CNN())
-        cnn.Open()
 
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means no time limit, so a long run is not cut off.
