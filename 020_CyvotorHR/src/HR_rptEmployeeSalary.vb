@@ -39,9 +39,10 @@ Public Class HR_rptEmployeeSalary
    Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
       Dim Result As Boolean = False
       Dim Cmd As New SqlCommand
-      Dim Cnn As SqlConnection = New SqlConnection(Common.AP_Code.CNN)
-      Cnn.Open()
+      Dim Cnn As SqlConnection = Nothing
       Try
+         Cnn = New SqlConnection(Common.AP_Code.CNN)
+         Cnn.Open()
          With Cmd
             .Connection = Cnn
             ' Zero means no timeout.
@@ -61,7 +62,8 @@ Public Class HR_rptEmployeeSalary
       Catch ex As Exception
          JS_sErrShow(ex.Message, "Thông báo lỗi ...")
       Finally
-         Cnn.Close() : Cnn.Dispose() : Cmd.Dispose()
+         If Cnn IsNot Nothing Then Cnn.Close() : Cnn.Dispose()
+         Cmd.Dispose()
       End Try
       Return Result
    End Function
