@@ -51,8 +51,8 @@ Public Class HR_rptEmployeeSeniority
 
         Dim cmCommand As New SqlCommand
         Dim cnConnect As New SqlConnection(Common.AP_Code.CNN)
-        cnConnect.Open()
         Try
+            cnConnect.Open()
             With cmCommand
                 .Connection = cnConnect
                 ' Zero lets the procedure run with no time limit.
