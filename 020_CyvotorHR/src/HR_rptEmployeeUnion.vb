@@ -18,7 +18,7 @@ Public Class HR_rptEmployeeUnion
             .RowID = RowID
             .BranchID = AP_BranchSelect1.Text
             .DepartmentID = AP_DepartmentSelect1.Text
-            .OptionText = AP_DepartmentSelect1.TextSelected & AP_DepartmentSelect1.TextSelected
+            .OptionText = AP_BranchSelect1.TextSelected & AP_DepartmentSelect1.TextSelected
             .iOption = JS_Option21.Value
             .CanPrt = CanPrt
             ' This table name must match the one the procedure builds from @OutputName.
