@@ -97,6 +97,7 @@ Public Class AL_frmItemSelected
         ' Grid row numbers differ from table row numbers once the grid is sorted or searched, so
         ' the source row is found through the bound DataRowView.
         Dim _index As Integer = _dtList.Rows.IndexOf(DirectCast(dgvList.Rows.Item(_Row).DataBoundItem, DataRowView).Row)
+        If JS_fFindInTable(_dtDetail, "ItemID", _dtList.Rows(_index).Item("ItemID")) >= 0 Then Exit Sub
         Dim _newRow As DataRow = _dtDetail.NewRow
         ' Columns are copied by name from the selection table's schema, so the master query must
         ' return every one of those columns.
@@ -144,9 +145,8 @@ Public Class AL_frmItemSelected
         With dgvSelected
             lst = New Collections.ObjectModel.Collection(Of String)     '' Tạo biến string chuyên dụng để gắn giá trị xóa
             For i As Integer = 0 To .SelectedCells.Count - 1            '' Gắn tất cả các row được chọn vào biến xóa
-                ' Values from every selected cell are collected; a value that matches no ItemID
-                ' finds no row and is skipped.
-                lst.Add(.SelectedCells.Item(i).Value.ToString)
+                ' Every selected cell gives the ItemID of its row.
+                lst.Add(.Item("ItemID", .SelectedCells.Item(i).RowIndex).Value.ToString)
             Next
 
             For i As Integer = 0 To lst.Count - 1
@@ -161,10 +161,12 @@ Public Class AL_frmItemSelected
         _dtDetail.AcceptChanges()
     End Sub
     Private Sub dgvList_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvList.CellContentDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         AddRow(e.RowIndex)
     End Sub
 
     Private Sub dgvSelected_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSelected.CellContentDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         ' The row is found by ItemID because the grid order can differ from the table order.
         Dim _index As Integer = JS_fFindInTable(_dtDetail, "ItemID", dgvSelected.Item("ItemID", e.RowIndex).Value)
         If _index >= 0 Then
