@@ -84,6 +84,7 @@ Public Class AL_frmObjectSelected
         ' Sorting or searching can change grid order, so the grid row is mapped back to its
         ' _dtList row through DataBoundItem.
         Dim _R As Integer = _dtList.Rows.IndexOf(CType(Me.dgvList.Rows(_Row).DataBoundItem, DataRowView).Row)
+        If Data.JS_fFindInTable(_dtDetail, "ObjectID", _dtList.Rows(_R)("ObjectID")) >= 0 Then Exit Sub
         _drN = _dtDetail.NewRow
         For iC As Integer = 0 To _dtDetail.Columns.Count - 1
             ' Values are copied by _dtDetail column name, so _dtList must hold every column
@@ -129,7 +130,7 @@ Public Class AL_frmObjectSelected
         Dim iRow As Integer = -1
         Dim ListKey As New Collections.ObjectModel.Collection(Of String)
         For i As Integer = 0 To Me.dgvSelected.SelectedCells.Count - 1
-            ListKey.Add(Me.dgvSelected.SelectedCells(i).Value.ToString())
+            ListKey.Add(Me.dgvSelected("ObjectID", Me.dgvSelected.SelectedCells(i).RowIndex).Value.ToString())
         Next
         For i As Integer = 0 To ListKey.Count - 1
             iRow = Data.JS_fFindInTable(_dtDetail, "ObjectID", ListKey(i))
@@ -141,10 +142,12 @@ Public Class AL_frmObjectSelected
     End Sub
 
     Private Sub dgvList_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvList.CellContentDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         AddRow(e.RowIndex)
     End Sub
 
     Private Sub dgvSelected_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSelected.CellContentDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         Dim iRow As Integer = Data.JS_fFindInTable(_dtDetail, "ObjectID", Me.dgvSelected("ObjectID", e.RowIndex).Value)
         If iRow >= 0 Then
             _dtDetail.Rows.RemoveAt(iRow)
