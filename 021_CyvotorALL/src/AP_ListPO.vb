@@ -124,10 +124,11 @@ Public Class AP_ListPO
     End Function
 
     Private Sub txtID_ButtonCustomClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtID.ButtonCustomClick
-        Dim f As New ALL.PO_Find
+        Using f As New ALL.PO_Find
         ' The number is filled in only when the dialog is confirmed with OK.
         If f.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             txtID.Text = f.POID
         End If
+        End Using
     End Sub
 End Class
