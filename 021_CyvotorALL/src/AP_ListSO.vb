@@ -127,9 +127,10 @@ Partial Public Class AP_ListSO
 #End Region
 
     Private Sub txtID_ButtonCustomClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtID.ButtonCustomClick
-        Dim fr As New SO_Find
-        If fr.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-            Me.txtID.Text = fr.SOID
-        End If
+        Using fr As New SO_Find
+            If fr.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+                Me.txtID.Text = fr.SOID
+            End If
+        End Using
     End Sub
 End Class
