@@ -169,7 +169,7 @@ Public Class AP_TransSelect
     End Sub
 
     Private Sub txtList_ButtonCustomClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtList.ButtonCustomClick
-        Dim dlg As New JS_frmListSelect
+        Using dlg As New JS_frmListSelect
         With dlg
             .DataList = _DataList
             .CFID = "TransID"
@@ -191,6 +191,7 @@ Public Class AP_TransSelect
                 _DataList.RejectChanges()
             End If
         End With
+        End Using
     End Sub
 
     ''' <summary>
