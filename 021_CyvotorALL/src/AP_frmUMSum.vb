@@ -31,9 +31,9 @@ Public Class AP_frmUMSum
         For Each row As DataRow In ItemData.Rows
             ' When both units are KG, the inventory side wins, as in Allo.
             If row("InvUMID").ToString.ToUpper.Equals("KG") Then
-                QtyKG += row(InvQty)
+                QtyKG += row.Field(Of Decimal?)(InvQty).GetValueOrDefault()
             ElseIf row("VolUMID").ToString.ToUpper.Equals("KG") Then
-                QtyKG += row(VolQty)
+                QtyKG += row.Field(Of Decimal?)(VolQty).GetValueOrDefault()
             End If
         Next
         nudQtyKG.Value = QtyKG
@@ -48,8 +48,8 @@ Public Class AP_frmUMSum
             Dim Ratio = nudQtyKG.Value / QtyKGS
             Dim query = From row In ItemData _
             Let RowID = JS_fIsNull(row.Field(Of String)("RowID"), "") _
-            Let InvUMID = JS_fIsNull(row.Field(Of String)("InvUMID"), "") _
-            Let VolUMID = JS_fIsNull(row.Field(Of String)("VolUMID"), "") _
+            Let InvUMID = JS_fIsNull(row.Field(Of String)("InvUMID"), "").ToString.ToUpper _
+            Let VolUMID = JS_fIsNull(row.Field(Of String)("VolUMID"), "").ToString.ToUpper _
             Let InvQtyR = JS_fIsNull(row.Field(Of Decimal?)(InvQty), 0) _
             Let VolQtyR = JS_fIsNull(row.Field(Of Decimal?)(VolQty), 0) _
             Let Factor = JS_fIsNull(row.Field(Of Decimal?)("Factor"), 0) _
