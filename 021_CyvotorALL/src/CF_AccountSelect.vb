@@ -206,6 +206,7 @@ Public Class CF_AccountSelect : Inherits Libs.JS_UserControl
             Else
                 _DataList.RejectChanges()
             End If
+            .Dispose()
         End With
     End Sub
 
@@ -247,7 +248,7 @@ Public Class CF_AccountSelect : Inherits Libs.JS_UserControl
             ' AccountID is saved as EntryID whatever radio button is checked.
             .EntryID = AccountID
             .iAllow = 1
-            .Save4()
+            Return .Save4()
         End With
     End Function
     Public Function Save2(ByVal _Session As String) As Boolean
@@ -259,7 +260,7 @@ Public Class CF_AccountSelect : Inherits Libs.JS_UserControl
             ' AccountID becomes a prefix pattern, so "111" becomes "111%".
             .CodeID = AccountID & "%"
             .iAllow = 1
-            .Save12()
+            Return .Save12()
         End With
     End Function
 
