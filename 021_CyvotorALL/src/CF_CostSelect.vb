@@ -231,6 +231,7 @@ Public Class CF_CostSelect
                 ' AcceptChanges, so the earlier selection comes back.
                 _DataList.RejectChanges()
             End If
+            .Dispose()
         End With
 
     End Sub
@@ -283,7 +284,7 @@ Public Class CF_CostSelect
             ' list.
             .EntryID = ItemGrpID
             .iAllow = 1
-            .Save4()
+            Return .Save4()
         End With
 
     End Function
