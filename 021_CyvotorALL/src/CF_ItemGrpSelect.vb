@@ -146,6 +146,7 @@ Public Class CF_ItemGrpSelect
             Else
                 _DataList.RejectChanges()
             End If
+            .Dispose()
         End With
     End Sub
     Public Function BefSave() As Boolean
@@ -169,7 +170,7 @@ Public Class CF_ItemGrpSelect
         SessionID = _Session
         If BefSave() = False Then Return False
         With _JS_Session
-            .CFID = _CFID : .SessionID = SessionID : .EntryID = ItemGrpID : .iAllow = 1 : .Save4()
+            .CFID = _CFID : .SessionID = SessionID : .EntryID = ItemGrpID : .iAllow = 1 : Return .Save4()
         End With
     End Function
     Public Sub Del()
