@@ -81,6 +81,7 @@ Public Class CF_JobSelect
                 _DataList.RejectChanges()
             End If
         End With
+        frm.Dispose()
     End Sub
     
 
@@ -130,7 +131,7 @@ Public Class CF_JobSelect
             .SessionID = SessionID
             .EntryID = ItemGrpID
             .iAllow = 1
-            .Save4()
+            Return .Save4()
         End With
     End Function
 
