@@ -234,6 +234,7 @@ Public Class CF_StoreSelect
                 ' the earlier selection stays as it was.
                 _DataList.RejectChanges()
             End If
+            .Dispose()
         End With
     End Sub
 
@@ -285,7 +286,7 @@ Public Class CF_StoreSelect
             .SessionID = SessionID
             .EntryID = StoreID
             .iAllow = 1
-            .Save4()
+            Return .Save4()
         End With
     End Function
 
