@@ -179,7 +179,8 @@ Public Class HC_ShiftSelect
         txtList.Enabled = opt3.Checked
     End Sub
     Private Sub txtList_ButtonCustomClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtList.ButtonCustomClick
-        With New JS_frmListSelect
+        Using dlg As New JS_frmListSelect
+        With dlg
             .DataList = _DataList
             .CFID = _CFID
             .SQLFillter = SQLFillter
@@ -201,6 +202,7 @@ Public Class HC_ShiftSelect
                 _DataList.RejectChanges()
             End If
         End With
+        End Using
     End Sub
     ''' <summary>
     ''' Needs a pattern when option 2 is chosen and a list when option 3 is chosen. Option 1 always
@@ -231,7 +233,7 @@ Public Class HC_ShiftSelect
         If BefSave() = False Then Return False
         With _JS_Session
             .CFID = _CFID : .SessionID = SessionID : .EntryID = ShiftID : .iAllow = 1
-            .Save4()
+            Return .Save4()
         End With
     End Function
     Public Sub Del()
