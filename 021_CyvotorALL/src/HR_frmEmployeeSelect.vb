@@ -203,6 +203,7 @@ Public Class HR_frmEmployeeSelect
         ' Grid row indexes follow the filtered and sorted view, so the grid row is mapped back to
         ' its position in the underlying table through DataBoundItem before copying.
         Dim rClick As Int32 = dt.Rows.IndexOf(CType(CType(dgvList.Rows(_Row).DataBoundItem, DataRowView).Row, DataRow))
+        If JSD.JS_fFindInTable(_dtDetail, "EmployeeID", _dtList.Rows(rClick).Item("EmployeeID")) >= 0 Then Exit Sub
         Dim dr As DataRow = _dtDetail.NewRow
         ' Values are copied by column position, which requires _dtDetail to keep the same column
         ' order as _dtList.
@@ -251,10 +252,10 @@ Public Class HR_frmEmployeeSelect
         Dim idx As Int32 = -1
         Dim lsID As Collections.ObjectModel.Collection(Of String) = New Collections.ObjectModel.Collection(Of String)()
         ' The values are collected before any row is removed, because removing rows changes
-        ' SelectedCells. Any selected cell can supply a value, and each value is looked up as an
-        ' EmployeeID.
+        ' SelectedCells. Any selected cell supplies the EmployeeID of its row, and each value is
+        ' looked up as an EmployeeID.
         For k As Int32 = 0 To Me.dgvSelected.SelectedCells.Count - 1
-            lsID.Add(Me.dgvSelected.SelectedCells(k).Value.ToString())
+            lsID.Add(CType(Me.dgvSelected.Rows(Me.dgvSelected.SelectedCells(k).RowIndex).DataBoundItem, DataRowView).Row.Item("EmployeeID").ToString())
         Next
         For k As Int32 = 0 To lsID.Count - 1
             idx = JSD.JS_fFindInTable(_dtDetail, "EmployeeID", lsID(k))
