@@ -57,6 +57,7 @@ Public Class JS_frmAdvFind
                             jlstrNew = "(" & key1 & " " & key2 & " " & key4 & ")"
                         Case 3
                             If Not IsNumeric(key4) Then GoTo nextLoop
+                            key4 = CDbl(key4).ToString("R", System.Globalization.CultureInfo.InvariantCulture)
                             jlstrNew = "(" & key1 & " " & key2 & " " & key4 & ")"
                         Case 4
                             jlstrNew = "(" & key1 & " " & key2 & " N'" & Replace(key4, "'", "''") & "')"
