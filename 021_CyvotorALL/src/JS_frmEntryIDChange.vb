@@ -119,17 +119,16 @@ Public Class JS_frmEntryIDChange
     Private Function Save() As Boolean
         Dim blnNotErr As Boolean = False
         Dim objCMD As New SqlCommand
-        ' Open runs before the Try, so a connection failure goes to the caller and is not shown by
-        ' JS_sErrShow.
+        ' Open runs inside the Try, so a connection failure is shown by JS_sErrShow.
         Dim objConn As New SqlConnection(AP_Code.CNN())
-        '//OPEN CONNECTION
-        Call objConn.Open()
-        '//INIT TRANSACTION
-        Dim objMyTrans As SqlTransaction
-        ' The stored procedure's changes run in one transaction, so they commit or roll back
-        ' together.
-        objMyTrans = objConn.BeginTransaction("A")
+        Dim objMyTrans As SqlTransaction = Nothing
         Try
+            '//OPEN CONNECTION
+            Call objConn.Open()
+            '//INIT TRANSACTION
+            ' The stored procedure's changes run in one transaction, so they commit or roll back
+            ' together.
+            objMyTrans = objConn.BeginTransaction("A")
             '// Run SQL
             With objCMD
                 .Connection = objConn
