@@ -37,8 +37,6 @@ Public Class JS_frmFileEmbed1
         Dim b As Boolean = False
         Dim cmd As SqlClient.SqlCommand = New SqlClient.SqlCommand
         Dim cnn As SqlClient.SqlConnection = New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN)
-        cnn.Open()
-        Dim tran As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
         Dim sFileData As Byte()
         Dim FileCadres As Decimal
         sFileData = Nothing
@@ -47,6 +45,8 @@ Public Class JS_frmFileEmbed1
         ' Size in megabytes as a Decimal. For example, 3,145,728 bytes / 1,048,576 = 3, which is
         ' rejected below.
         FileCadres = fi.Length / 1048576
+        cnn.Open()
+        Dim tran As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
         ' Only sizes above 2 pass this check as too large, so a file of exactly 2,097,152 bytes is
         ' still saved.
         If FileCadres > 2 Then
