@@ -70,6 +70,7 @@ Public Class JS_frmFileEmbed2
     End Sub
     Private Function GetExt(ByVal _FileName As String) As String
         ' "C:\Docs\Report.PDF" gives "pdf"; a name with no dot gives an empty string.
+        _FileName = Path.GetFileName(_FileName)
         Dim _Pos As Integer = _FileName.LastIndexOf(".")
         If _Pos < 0 Then Return ""
         Dim _Ext As String = _FileName.Substring(_Pos)
@@ -124,7 +125,7 @@ Public Class JS_frmFileEmbed2
         For intRow As Integer = 0 To dgvFile.RowCount - 1
             Dim _FileName As String = dgvFile.Item("FileName", intRow).Value
             Dim _FileExt As String = dgvFile.Item("FileExt", intRow).Value
-            Dim _Remarks As String = dgvFile.Item("Remarks", intRow).Value
+            Dim _Remarks As String = Convert.ToString(dgvFile.Item("Remarks", intRow).Value)
             Dim _FileSource As Byte() = JS_sFile2Byte(dgvFile.Item("FilePath", intRow).Value)
             Dim _Info As New IO.FileInfo(dgvFile.Item("FilePath", intRow).Value)
             ' Bytes to megabytes as a fraction, e.g. 3,145,728 / 1,048,576 = 3 and 524,288 bytes
