@@ -47,7 +47,8 @@ Public Class JS_frmFileEmbedList
 #End Region
 #Region "Addnew Click"
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
-        With New JS_frmFileEmbed2
+        Using _frm As New JS_frmFileEmbed2
+        With _frm
             .MenuID = MenuAllow.MenuID
             .MenuAllow = MenuAllow
             .RowID = JS_NewID()
@@ -59,6 +60,7 @@ Public Class JS_frmFileEmbedList
                 File()
             End If
         End With
+        End Using
     End Sub
 #End Region
 #Region "Delete Click"
