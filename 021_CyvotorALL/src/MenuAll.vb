@@ -38,6 +38,7 @@ Public Module MenuAll
         End If
 ErrProc:
         JS_sWait(False, "")
+        If Err.Number <> 0 Then JS_sErrShow(Err.Description, "Thông báo lỗi ...")
     End Sub
     Sub JS_OpenPN(ByVal _FR As JS_MenuRun)
         Dim _sKeys As String() = {"@MRowID", "@FItemID", "@FColorID", "@FItemSize"}
