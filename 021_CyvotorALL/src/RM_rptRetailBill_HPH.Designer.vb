@@ -443,7 +443,7 @@ Partial Class RM_rptRetailBill_HPH
     Me.BaseAmtAftVATH.Border.RightStyle = DataDynamics.ActiveReports.BorderLineStyle.None
     Me.BaseAmtAftVATH.Border.TopColor = System.Drawing.Color.Black
     Me.BaseAmtAftVATH.Border.TopStyle = DataDynamics.ActiveReports.BorderLineStyle.Solid
-    Me.BaseAmtAftVATH.DataField = "BaseAmtAftVAT"
+    Me.BaseAmtAftVATH.DataField = "BillAmt"
     Me.BaseAmtAftVATH.Height = 0.2!
     Me.BaseAmtAftVATH.Left = 1.45!
     Me.BaseAmtAftVATH.Name = "BaseAmtAftVATH"
