@@ -83,6 +83,7 @@ Public Class UT_frmAutoMail
 
         ' Commits a tick still being edited so it counts among the changes.
         dgvList.CommitEdit(DataGridViewDataErrorContexts.Commit)
+        dgvList.BindingContext(_dtList).EndCurrentEdit()
 
         Try
             If iConnect.State <> ConnectionState.Open Then iConnect.Open()
@@ -103,6 +104,9 @@ Public Class UT_frmAutoMail
 
                 ' Changed rows call the same procedure as added rows.
                 .UpdateCommand = .InsertCommand
+                For Each row As DataRow In _dtList.Rows
+                    If row.RowState = DataRowState.Unchanged AndAlso row.Field(Of Boolean)("IsAuto") Then row.SetModified()
+                Next
                 Dim RowChange As DataTable = _dtList.GetChanges(DataRowState.Added Or DataRowState.Modified)
                 ' GetChanges returns Nothing when no row changed; nothing is sent and the result
                 ' stays True.
@@ -112,7 +116,7 @@ Public Class UT_frmAutoMail
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-
+            iConnect.Dispose()
         End Try
         Return bResult
     End Function
