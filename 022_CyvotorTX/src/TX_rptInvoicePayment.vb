@@ -58,6 +58,7 @@ Public Class TX_rptInvoicePayment
     End Function
 
     Private Sub Run()
+        Me.Invoke(New MethodInvoker(Sub()
         With _FR
             .ReportID = MenuID
             .ModuleID = "TX"
@@ -75,11 +76,12 @@ Public Class TX_rptInvoicePayment
             ' the procedure as @OutputName, so both must stay in step.
             .SQL = "SELECT * FROM [z" & JS_OutputName & "_TX_tmpInvoicePayment]"
         End With
+                                    End Sub))
 
         ' The procedure gets only @SessionID, not the branch list, so the branches must be saved
         ' under that SessionID before it runs.
-        If AP_BranchSelect1.Save(_FR.SessionID) = False Then Exit Sub ' Lưu danh sách chi nhánh xữ lý
         _Return = False
+        If AP_BranchSelect1.Save(_FR.SessionID) = False Then Exit Sub ' Lưu danh sách chi nhánh xữ lý
         If RunSP(_FR) = True Then _Return = True
     End Sub
 
@@ -89,6 +91,10 @@ Public Class TX_rptInvoicePayment
 
     Private Sub backgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles backgroundWorker1.RunWorkerCompleted
         LockControl(False)
+        If e.Error IsNot Nothing Then
+            JS_sErrShow(e.Error.Message, "Thông báo lỗi ...")
+            Exit Sub
+        End If
         ' The viewer opens only after the procedure succeeded; the controls are unlocked either
         ' way.
         If _Return = True Then MenuFR.JS_MenuFR(_FR)
