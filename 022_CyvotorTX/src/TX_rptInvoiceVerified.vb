@@ -57,8 +57,8 @@ Public Class TX_rptInvoiceVerified
         RunSP = False
         Dim dbCommand As New SqlCommand
         Dim dbConnection As New SqlConnection(AP_Code.CNN)
-        dbConnection.Open()
         Try
+            dbConnection.Open()
             With dbCommand
                 .Connection = dbConnection
                 ' 0 removes the time limit, so a long run is not cut off.
