@@ -60,8 +60,8 @@ Public Class TX_rptOFIsNoneVAT
         Dim mySqlCmd As New SqlClient.SqlCommand
         Dim myConnection As New SqlClient.SqlConnection(AP_Code.CNN())
 
-        myConnection.Open()
         Try
+            myConnection.Open()
             With mySqlCmd
                 .Connection = myConnection
                 ' Zero means no timeout, so a slow run holds this screen until the server returns.
