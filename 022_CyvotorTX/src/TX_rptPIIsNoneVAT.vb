@@ -51,9 +51,9 @@ Public Class TX_rptPIIsNoneVAT
         Dim _Sql As New SqlClient.SqlCommand
         Dim _OpenConn As New SqlClient.SqlConnection(Libs.AP_Code.CNN)
 
-        _OpenConn.Open()
-
         Try
+            _OpenConn.Open()
+
             With _Sql
                 .Connection = _OpenConn
                 ' Zero removes the time limit, so long periods do not time out.
