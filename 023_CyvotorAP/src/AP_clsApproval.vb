@@ -31,15 +31,13 @@ Public Class AP_clsApproval
     ''' </summary>
     Public Function SaveDetail() As Boolean
         Dim b_save As Boolean = False
-        'Xoa du lieu
-        If DataDel() = False Then
-            Return False
-        End If
+        If (Me.DataList Is Nothing) Then Me.DataList = New DataTable
 
         Dim cmdinsert As New SqlCommand
         Dim conn As SqlConnection = New SqlConnection(AP_Code.CNN())
         Dim cmd As New SqlCommand
         Dim da As New SqlDataAdapter
+        Dim tran As SqlTransaction = Nothing
 
         'Kiem tra bang du lieu
         Try
@@ -54,10 +52,23 @@ Public Class AP_clsApproval
                 End If
             Next
             If conn.State <> ConnectionState.Open Then conn.Open()
+            tran = conn.BeginTransaction()
+
+            'Xoa du lieu
+            With cmd
+                .Connection = conn
+                .Transaction = tran
+                .CommandType = CommandType.StoredProcedure
+                .CommandText = "AP_spApproval_Del"
+                .Parameters.AddWithValue("@BranchID", BranchID)
+                .Parameters.AddWithValue("@TransID", TransID)
+                .ExecuteNonQuery()
+            End With
 
             da.InsertCommand = cmdinsert
             With da.InsertCommand
                 .Connection = conn
+                .Transaction = tran
                 ' Zero means the command never times out.
                 .CommandTimeout = 0
                 .CommandType = CommandType.StoredProcedure
@@ -82,9 +93,16 @@ Public Class AP_clsApproval
             If dtC IsNot Nothing Then
                 da.Update(dtC)
             End If
+            tran.Commit()
 
             b_save = True
         Catch ex As Exception
+            If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then
+                Try
+                    tran.Rollback()
+                Catch
+                End Try
+            End If
             ' The error is shown rather than thrown, so the function returns False.
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
