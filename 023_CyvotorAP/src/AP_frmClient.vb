@@ -89,6 +89,7 @@ Public Class AP_frmClient : Inherits Libs.JS_Form
     Catch ex As Exception
       Libs.Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
     Finally
+      conn.Dispose()
     End Try
     Return Result
   End Function
@@ -120,6 +121,7 @@ Public Class AP_frmClient : Inherits Libs.JS_Form
       ' The new lock state is the opposite of the row's current IsLocked value.
       _Client.Locked(.Item("ClientID", .CurrentCell.RowIndex).Value, Not .Item("IsLocked", .CurrentCell.RowIndex).Value)
     End With
+    DataLoad()
   End Sub
 
 #End Region
