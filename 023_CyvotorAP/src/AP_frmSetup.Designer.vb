@@ -267,7 +267,7 @@ Partial Class AP_frmSetup
         Me.txtFontName.IsASCII = True
         Me.txtFontName.Location = New System.Drawing.Point(374, 102)
         Me.txtFontName.LockedEdit = True
-        Me.txtFontName.MaxLength = 3
+        Me.txtFontName.MaxLength = 32767
         Me.txtFontName.Name = "txtFontName"
         Me.txtFontName.PreventEnterBeep = True
         Me.txtFontName.Size = New System.Drawing.Size(71, 20)
