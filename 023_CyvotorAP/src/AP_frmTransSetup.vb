@@ -173,13 +173,14 @@ Public Class AP_frmTransSetup
             Dim Colname As String = .Columns(e.ColumnIndex).Name
             Select Case Colname
                 Case "TransID"
-                    Dim frm As New AP_frmApproval
-                    With frm
-                        .MenuAllow = MenuAllow
-                        .TransID = dgvList.Item("TransID", e.RowIndex).Value
-                        .TransName = dgvList.Item("TransName", e.RowIndex).Value
-                        .ShowDialog()
-                    End With
+                    Using frm As New AP_frmApproval
+                        With frm
+                            .MenuAllow = MenuAllow
+                            .TransID = dgvList.Item("TransID", e.RowIndex).Value
+                            .TransName = dgvList.Item("TransName", e.RowIndex).Value
+                            .ShowDialog()
+                        End With
+                    End Using
 
             End Select
         End With
