@@ -145,6 +145,7 @@ Public Class HR_frmPeriodLocked
         Catch ex As Exception
             Call JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            mySqlConnection.Dispose()
         End Try
 
         Return _reval
