@@ -149,6 +149,8 @@ About:
         End With
         Call JS_sAuditLog(_MenuRun.MenuID, "Run", "", 0)
 About:
+        If Err.Number <> 0 Then JS_sErrShow(Err.Description, "Thông báo lỗi ...")
+        If Frm IsNot Nothing Then Frm.Dispose()
         Frm = Nothing
         Application.DoEvents()
         Application.UseWaitCursor = False
