@@ -384,7 +384,6 @@ Partial Public Class OM_frmProcessingFinished
     Private Sub Find(ByVal _Where1 As String, ByVal _Where2 As String)
         ' Clearing the label first means the rebind below always changes its text. Details
         ' therefore reload even when the new first row has the same MRowID.
-        lblMRowID.Text = ""
         Dim _Session As New JS_Session
         With _Session
             .CFID = "BranchID"
@@ -399,6 +398,7 @@ Partial Public Class OM_frmProcessingFinished
                 Exit Sub
             End If
         End With
+        lblMRowID.Text = ""
 
         Dim _Parameter() As String = {"@SessionID", "@Where1", "@Where2", "@OutputName"}
         Dim _Values() As Object = {RowID, _Where1, _Where2, Common.JS_OutputName}
