@@ -114,6 +114,7 @@ Partial Public Class OM_frmProcessingFinished
             ' Any error is shown to the user, and the function returns False.
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            cnnSave.Dispose()
         End Try
 
     End Function
