@@ -34,7 +34,7 @@ Public Class OM_frmProcessingMExportOM
     End Property
     Public ReadOnly Property RowSelected() As DataRow
         Get
-            If _dtList.Rows.Count < 0 Then Return Nothing
+            If _dtList.Rows.Count = 0 Then Return Nothing
             If dgvList.CurrentCell Is Nothing Then dgvList.CurrentCell = dgvList.Item(0, 0)
             ' The row is looked up by the bound MRowID rather than by grid position. The result is
             ' Nothing when no row matches.
@@ -278,6 +278,7 @@ Public Class OM_frmProcessingMExportOM
             Catch ex As Exception
                 JS_sErrShow(ex.Message, "Thông báo lỗi ...")
             Finally
+                cnn.Dispose()
             End Try
         End With
         Return bRes
