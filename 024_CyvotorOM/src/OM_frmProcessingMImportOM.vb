@@ -262,6 +262,7 @@ Public Class OM_frmProcessingMImportOM
 
         Catch ex As Exception : JS_sErrShow(ex.Message, "Thông báo lỗi ...") : Finally
 
+            _Cnn.Dispose()
         End Try
     End Function
     Private Sub JS_ActionBar1_EditClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.EditClick
