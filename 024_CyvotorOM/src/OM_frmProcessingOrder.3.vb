@@ -162,7 +162,7 @@ Partial Public Class OM_frmProcessingOrder
                 Dim aMenuRun As New JS_MenuRun
                 With aMenuRun
                     .RowID = lblMRowID.Text
-                    .EntryID = dgvList.Item("DocumentID", e.RowIndex).Value
+                    .EntryID = dgvList.Item(_name, e.RowIndex).Value
                     .Date1 = cldDocumentDate.Value
                     .Date2 = cldDocumentDate.Value
                     .CanPrt = Me.CanPrt
