@@ -140,7 +140,8 @@ Partial Public Class OM_frmProcessingOrder
         ' runs.
         With dgvM : .ErrorClear()
             For R As Integer = 0 To .RowCount - 1
-                ' Two blank IDs compare equal, so a row with neither ID is flagged too.
+                ' A row with no material ID is skipped, so two blank IDs are never flagged.
+                If Funs.JS_fIsNull(.Item("MItemID", R).Value, "").Equals("") Then Continue For
                 If Funs.JS_fIsNull(.Item("FItemID", R).Value, "").Equals(Funs.JS_fIsNull(.Item("MItemID", R).Value, "")) Then
                     .Item("FItemID", R).ErrorText = "Một sản phẩm không thể là NVL của chính nó được."
                     .Item("MItemID", R).ErrorText = "Một sản phẩm không thể là NVL của chính nó được."
