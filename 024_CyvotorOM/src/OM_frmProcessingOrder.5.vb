@@ -271,7 +271,7 @@ Partial Public Class OM_frmProcessingOrder
 
             bOK = True
         Catch ex As Exception
-            Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...") : Finally : End Try
+            Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...") : Finally : cnn.Close() : cnn.Dispose() : End Try
         Return bOK
     End Function
     Private Function SaveM() As Boolean
@@ -328,6 +328,7 @@ Partial Public Class OM_frmProcessingOrder
         Catch ex As Exception
             Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
             Finally
+            cnn.Close() : cnn.Dispose()
         End Try
         Return bOK
     End Function
