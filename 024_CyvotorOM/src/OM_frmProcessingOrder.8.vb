@@ -68,6 +68,7 @@ Partial Public Class OM_frmProcessingOrder
                     .Check()
                 End With
             Case "PNO"
+                If dgvF.CurrentCell Is Nothing Then Exit Sub
                 Dim moudle As New JS_MenuRun
                 With moudle
                     .ModuleID = "PM"
@@ -150,6 +151,7 @@ Partial Public Class OM_frmProcessingOrder
         ' This is the row count before the merge. The loop below recalculates only rows from this
         ' index on, so rows already on screen keep their quantities.
         Dim m As Integer = dgvF.RowCount
+        Dim mS As Integer = dgvS.RowCount
         Dim dt As New DataTable
         dt = Data.JS_fReturnDataTable("PM_spProductionOrderF_PP", New String() {"@SessionID"}, New Object() {_SessionID}, True)
         ' Merging keeps rows already entered, and columns the procedure returns that the table
@@ -165,7 +167,7 @@ Partial Public Class OM_frmProcessingOrder
             QtyCalcF("InvQty", i)
             _IsCalculating = False
         Next i
-        For i As Integer = m To dgvS.RowCount - 1
+        For i As Integer = mS To dgvS.RowCount - 1
             _IsCalculating = True
             QtyCalcS("InvQty", i)
             _IsCalculating = False
