@@ -192,8 +192,11 @@ Public Class OM_frmProcessingOrderBOM
                     ' flag keeps it to one pass.
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    QtyCalcM(S, e.RowIndex)
-                    _IsCalculating = False
+                    Try
+                        QtyCalcM(S, e.RowIndex)
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
@@ -241,11 +244,12 @@ Public Class OM_frmProcessingOrderBOM
 
     Private Sub btnCFI_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCFI.Click
         If txtFItemID.Text.Equals("") Then Exit Sub
-        Dim f As New AL_frmItemSelected
-        With f
-            If .ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
-            CFILoad(.RowID)
-        End With
+        Using f As New AL_frmItemSelected
+            With f
+                If .ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
+                CFILoad(.RowID)
+            End With
+        End Using
     End Sub
     Private Sub CFILoad(ByVal _SessionID As String)
         Dim dt As New DataTable
@@ -256,8 +260,8 @@ Public Class OM_frmProcessingOrderBOM
         _DataM.Merge(dt, False, MissingSchemaAction.Ignore)
         dgvM.EnterMode = Libs.JS_Grid.EnterModeValue.None
         Libs.Subs.JS_sDelNone(_DataM, "MItemID")
-        DataLoadM(lblPMFRowID.Text)
         ReRowID()
+        DataLoadM(lblPMFRowID.Text)
     End Sub
     Private Sub ReRowID()
         For i As Integer = 0 To DataM.Rows.Count - 1
