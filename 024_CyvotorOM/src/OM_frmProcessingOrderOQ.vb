@@ -168,7 +168,7 @@ Public Class OM_frmProcessingOrderOQ
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
             Exit Function
         Finally
-
+            sqlCnn.Dispose()
         End Try
     End Function
 
