@@ -34,6 +34,8 @@ Partial Public Class OM_frmProcessingRequired
                     ' An item whose iFGood is 3 marks the line as scrap.
                     If _ColItemID.ColValue("iFGood") = 3 Then
                         .Item("IsScrap", e.RowIndex).Value = 1
+                    Else
+                        .Item("IsScrap", e.RowIndex).Value = 0
                     End If
                     .Item("Factor", e.RowIndex).Value = _ColItemID.ColValue("Factor")
                     '16/05/2013
@@ -269,7 +271,9 @@ Partial Public Class OM_frmProcessingRequired
         dgvF.DataSource = Nothing
         dgvF.DataSource = _dtF
         For i As Integer = 0 To dgvF.RowCount - 1
+            _IsCalculating = True
             QtyCalcF("InvQty", i)
+            _IsCalculating = False
         Next
         LockCell()
         sptDetail.SelectedTabIndex = 0
@@ -297,7 +301,9 @@ Partial Public Class OM_frmProcessingRequired
         _dtF.Merge(Dt, True, MissingSchemaAction.Ignore)
         dgvF.DataSource = _dtF
         For i As Integer = 0 To dgvF.RowCount - 1
+            _IsCalculating = True
             QtyCalcF("InvQty", i)
+            _IsCalculating = False
         Next
         LockCell()
         sptDetail.SelectedTabIndex = 0
