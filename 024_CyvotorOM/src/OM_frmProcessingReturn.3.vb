@@ -111,7 +111,7 @@ Partial Public Class OM_frmProcessingReturn
                 Dim _MenuRun As New JS_MenuRun
                 ' RowID comes from the current row, while EntryID comes from the row that was
                 ' right-clicked.
-                With _MenuRun : .RowID = lblMRowID.Text : .EntryID = dgvList("DocumentID", e.RowIndex).Value
+                With _MenuRun : .RowID = lblMRowID.Text : .EntryID = dgvList(_ColName, e.RowIndex).Value
                     .Date1 = cldDocumentDate.Value : .Date2 = cldDocumentDate.Value : .CanPrt = CanPrt : .Position = MousePosition : End With
                 Select Case _ColName
                     Case "DocumentID" : With _MenuRun : .ModuleID = "PM" : .MenuID = "PF" : End With
