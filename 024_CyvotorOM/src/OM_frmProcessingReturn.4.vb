@@ -13,7 +13,7 @@ Partial Public Class OM_frmProcessingReturn : Inherits Libs.JS_Form
                       , Off = CType(x.Item("OffAcctID"), String) Into g = Group Select New With {.InvAcctID = Inv, .OffAcctID = Off})
 
         Dim lstOff = (From x In _dtM.AsEnumerable _
-                      Where Funs.JS_fIsNull(x.Item("InvAcctID"), "") <> "" _
+                      Where x.RowState <> DataRowState.Deleted AndAlso Funs.JS_fIsNull(x.Item("InvAcctID"), "") <> "" _
                       Group By Inv = CType(x.Item("InvAcctID"), String) _
                       , Off = CType(x.Item("OffAcctID"), String) Into g = Group Select New With {.InvAcctID = Inv, .OffAcctID = Off})
 
