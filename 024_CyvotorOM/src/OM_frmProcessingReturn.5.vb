@@ -253,6 +253,7 @@ Partial Public Class OM_frmProcessingReturn
         Catch ex As Exception
             Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            _mCnn.Dispose()
 
         End Try
     End Function
@@ -336,6 +337,7 @@ Partial Public Class OM_frmProcessingReturn
         Catch ex As Exception
             Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            _mCnn.Dispose()
 
         End Try
     End Function
