@@ -140,7 +140,7 @@ Partial Public Class OM_frmProcessingReturn
                                     New Object() {lblMRowID.Text, _SessionID}, True)
         If dtTmp.Rows.Count > 0 Then
             IsOver = True
-            sptDetail.SelectedTabIndex = 0
+            sptDetail.SelectedTabIndex = 1
             JS_sErrorList(dtTmp, "Số lượng NVL tiêu hao không được vượt quá số lượng NVL đã trừ cho LGC." & vbCrLf & _
                           "Anh/Chị vui lòng xem danh sách bên dưới để biết NVL bị vượt quá số lượng đã xuất trừ")
         End If
@@ -175,6 +175,8 @@ Partial Public Class OM_frmProcessingReturn
         Else
             lblIRSMRowID.Text = ""
         End If
+        dgvF.DataSource = Nothing
+        dgvF.DataSource = _dtF
         With dgvF
             Dim i As Integer
             For i = 0 To .RowCount - 1
