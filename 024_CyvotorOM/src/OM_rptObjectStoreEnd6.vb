@@ -40,10 +40,11 @@ Public Class OM_rptObjectStoreEnd6
 
     Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         Dim iReturn As Boolean = False
-        ' The connection opens outside Try, so an open failure skips the error message.
-        Dim Cnn As New SqlClient.SqlConnection(AP_Code.CNN) : Cnn.Open()
+        ' The connection opens inside Try, so an open failure shows the error message.
+        Dim Cnn As New SqlClient.SqlConnection(AP_Code.CNN)
         Dim Cmd As New SqlClient.SqlCommand
         Try
+            Cnn.Open()
             With Cmd
                 .Connection = Cnn
                 ' Zero means no time limit.
