@@ -26,7 +26,7 @@ Public Class AP_clsMenuList
         ' changing ModuleID or IsHide.
         If DataList Is Nothing Then MenuList()
         ' The ParentID match is exact and case-sensitive.
-        Dim q = From row As DataRow In DataList.AsEnumerable Let ParentID = row.Field(Of String)("ParentID") Where ParentID.Equals(_ParentID) Select row
+        Dim q = From row As DataRow In DataList.AsEnumerable Let ParentID = row.Field(Of String)("ParentID") Where String.Equals(ParentID, _ParentID) Select row
         Return q.ToList
     End Function
 
