@@ -54,6 +54,10 @@ Public Class AP_frmCache
 
   Private Sub backgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles backgroundWorker1.RunWorkerCompleted
     Locked(False)
+    If e.Error IsNot Nothing Then
+      ProgressBarX1.Text = e.Error.Message
+      MsgBox(e.Error.Message, MsgBoxStyle.Critical)
+    End If
   End Sub
 
   Private Sub Locked(ByVal _IsLock As Boolean)
