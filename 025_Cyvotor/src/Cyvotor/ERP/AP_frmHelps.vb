@@ -208,6 +208,7 @@ Public Class AP_frmHelps
         WebBrowser1.GoForward()
     End Sub
     Private Sub btnDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDown.Click
+        If WebBrowser1.Url Is Nothing Then Exit Sub
         Dim strUrl As String = WebBrowser1.Url.OriginalString
         strUrl = Replace(strUrl, "/htm/", "/pdf/") : strUrl = Replace(strUrl, ".htm", ".pdf")
         System.Diagnostics.Process.Start(strUrl)
