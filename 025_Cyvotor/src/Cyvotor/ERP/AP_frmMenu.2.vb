@@ -44,11 +44,10 @@ Partial Public Class AP_frmMenu
             LinkSEO("")
         Else
             '重新激活
-            If _IsMetro Then Exit Sub
-            ' Reached only while _IsMetro is False, and returning when it is True skips the
-            ' message check too. DateDiff counts minute boundaries crossed: _MetroTime 10:00:40
+            ' Tiles refresh only while _IsMetro is False; the message check below runs either
+            ' way. DateDiff counts minute boundaries crossed: _MetroTime 10:00:40
             ' and Now 10:10:05 give 10, so tiles refresh after about nine and a half real minutes.
-            If DateDiff(DateInterval.Minute, _MetroTime, Now) >= 10 Then
+            If Not _IsMetro AndAlso DateDiff(DateInterval.Minute, _MetroTime, Now) >= 10 Then
                 bgwMetro.RunWorkerAsync()
             End If
 
@@ -97,7 +96,7 @@ Partial Public Class AP_frmMenu
         Me.btnMsg.Visible = IIf(Me.SuperTabControl4.SelectedTabIndex = 1, True, False)
 
         '读取消息
-        If SuperTabControl4.SelectedTabIndex = 1 Then Me.bgwMsg.RunWorkerAsync()
+        If SuperTabControl4.SelectedTabIndex = 1 AndAlso Not Me.bgwMsg.IsBusy Then Me.bgwMsg.RunWorkerAsync()
     End Sub
 End Class
 End Namespace
