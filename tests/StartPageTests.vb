@@ -40,8 +40,8 @@ Public Class StartPageTests
             _Schedule.DataGet()
             GetType(AP_frmMenu).GetMethod("AppointmentsERP", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(_Menu, New Object() {Today, Today.AddDays(6)})
             Dim _Calendar As DevComponents.DotNetBar.Schedule.CalendarView = CType(_Menu.Controls.Find("CalendarView1", True)(0), DevComponents.DotNetBar.Schedule.CalendarView)
-            ' One entry a day and kind, from 8:00 (tomorrow's first from 9:00, as the calendar lays out the week).
-            Assert.Equal({"2 Đơn hàng đến ngày Giao hàng@" & Today.AddDays(1).ToString("dd") & " 09", "1 Đơn hàng đến ngày Giao hàng@" & Today.AddDays(2).ToString("dd") & " 08"},
+            ' One entry a day and kind, each day's first from 8:00.
+            Assert.Equal({"2 Đơn hàng đến ngày Giao hàng@" & Today.AddDays(1).ToString("dd") & " 08", "1 Đơn hàng đến ngày Giao hàng@" & Today.AddDays(2).ToString("dd") & " 08"},
                          _Calendar.CalendarModel.Appointments.Select(Function(a) a.Subject & "@" & a.StartTime.ToString("dd HH")))
         End Using
     End Sub

@@ -33,8 +33,8 @@ Namespace Cyvotor.ERP
             '3. Vẽ calendar
             Dim _DueDate, _DateView As Date
             _DueDate = Today
-            ' Starting at tomorrow means a first row due tomorrow is drawn at 9:00, not 8:00.
-            _DateView = Today.AddDays(1)
+            ' Starting at a date no row carries means the first row always starts at 8:00.
+            _DateView = Date.MinValue
             Dim _Hour As Byte = 8
 
             For i As Integer = 0 To Table.Rows.Count - 1
