@@ -139,6 +139,9 @@ Public Class AP_frmMenuAdd
             Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
             Libs.Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
+        Finally
+            cmd.Dispose()
+            sql.Dispose()
         End Try
     End Sub
 
