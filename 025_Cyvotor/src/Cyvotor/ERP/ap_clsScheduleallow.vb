@@ -99,6 +99,8 @@ Public Class AP_clsScheduleAllow
             DataSave = True
         Catch ex As Exception
             Libs.Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
+        Finally
+            cnn.Dispose()
         End Try
     End Function
 #End Region
