@@ -40,10 +40,10 @@ Public Class QC_rptCheckingStatus
         Dim bReturn As Boolean = False
 
         Dim ocmd As SqlCommand = New SqlCommand
-        Dim ocnn As SqlConnection = _
-            New SqlConnection(Common.AP_Code.CNN())
-        ocnn.Open()
+        Dim ocnn As SqlConnection = Nothing
         Try
+            ocnn = New SqlConnection(Common.AP_Code.CNN())
+            ocnn.Open()
             With ocmd
                 .Connection = ocnn
                 ' Zero removes the command time limit, so a long report run is not cut off.
@@ -64,8 +64,10 @@ Public Class QC_rptCheckingStatus
         Catch ex As Exception
             Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-            ocnn.Close()
-            ocnn.Dispose()
+            If ocnn IsNot Nothing Then
+                ocnn.Close()
+                ocnn.Dispose()
+            End If
             ocmd.Dispose()
         End Try
 
