@@ -49,7 +49,9 @@ Public Class FM_clsMaintenancePlan
         MRowID = _ID
         ' Single quotes are doubled so an ID containing one stays inside the string literal.
         Dim Where As String = " WHERE (MRowID='" & Replace(MRowID, "'", "''") & "')"
+        DataList = Nothing
         DataLoad(Where)
+        If DataList Is Nothing Then Exit Sub
         ' When no row matches, every field except MRowID keeps its earlier value. Only the memo
         ' columns tolerate NULL; any other NULL column makes the assignment throw.
         If DataList.Rows.Count > 0 Then
@@ -71,9 +73,10 @@ Public Class FM_clsMaintenancePlan
         DataSave = False
         Dim Cnn As New SqlConnection(AP_Code.CNN)
         Dim Cmd As New SqlCommand
-        Cnn.Open()
-        Dim tnGo As SqlTransaction = Cnn.BeginTransaction("A")
+        Dim tnGo As SqlTransaction = Nothing
         Try
+            Cnn.Open()
+            tnGo = Cnn.BeginTransaction("A")
             With Cmd
                 ' A timeout of 0 lets the command wait indefinitely.
                 .Connection = Cnn : .CommandTimeout = 0 : .Transaction = tnGo
