@@ -82,6 +82,11 @@ Public Class FM_clsMaintenancePlanDetail
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            Conn.Close()
+            Conn.Dispose()
+            Cmd.Dispose()
+            sSQLg_Insert.Dispose()
+            da.Dispose()
         End Try
         Return bRes
     End Function
