@@ -65,7 +65,7 @@ Public Class FM_clsMaintenanceResult
         DataLoad(sWhere)
         ' When no row matches, only MRowID changes; the other properties keep their previous
         ' values.
-        If DataList.Rows.Count > 0 Then
+        If DataList IsNot Nothing AndAlso DataList.Rows.Count > 0 Then
             MRowID = DataList.Rows(0)("MRowID")
             AssetID = DataList.Rows(0)("AssetID")
             InputDate = DataList.Rows(0)("InputDate")
