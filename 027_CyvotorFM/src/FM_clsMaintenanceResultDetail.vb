@@ -76,6 +76,9 @@ Public Class FM_clsMaintenanceResultDetail
             _Ret = True
         Catch ex As Exception
             Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
+        Finally
+            cnnTmp.Close()
+            cnnTmp.Dispose()
         End Try
         Return _Ret
     End Function
