@@ -134,7 +134,7 @@ Public Class FM_frmMaintenanceResultJob
 
                 ' A row with no part (null or empty PartID) needs no quantity; a part with zero or
                 ' negative quantity is flagged.
-                If Not JS_fIsNull(.Item("PartID", i).Value, "").Equals("") AndAlso .Item("InvQty", i).Value <= 0 Then
+                If Not JS_fIsNull(.Item("PartID", i).Value, "").Equals("") AndAlso JS_fIsNull(.Item("InvQty", i).Value, 0) <= 0 Then
                     .Item("InvQty", i).ErrorText = "Ô này bắt buộc nhập."
                     ' The quantity column is shown so the error marker can be seen.
                     dgvList.Columns("InvQty").Visible = True
