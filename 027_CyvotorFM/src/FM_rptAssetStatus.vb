@@ -48,9 +48,10 @@ Public Class FM_rptAssetStatus
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         RunSP = False
         Dim oSqlCommand As New SqlCommand
-        Dim oConnect As New SqlConnection(AP_Code.CNN())
-        oConnect.Open()
+        Dim oConnect As SqlConnection = Nothing
         Try
+            oConnect = New SqlConnection(AP_Code.CNN())
+            oConnect.Open()
             With oSqlCommand
                 .Connection = oConnect
                 ' Zero means no timeout: the call waits for the procedure to finish.
@@ -69,8 +70,8 @@ Public Class FM_rptAssetStatus
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-            oConnect.Close()
-            oConnect.Dispose()
+            If oConnect IsNot Nothing Then oConnect.Close()
+            If oConnect IsNot Nothing Then oConnect.Dispose()
             oSqlCommand.Dispose()
         End Try
     End Function
