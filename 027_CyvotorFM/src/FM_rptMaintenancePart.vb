@@ -62,9 +62,9 @@ lbExit:
 
         Dim CMD1 As New SqlClient.SqlCommand
         Dim CNN1 As New SqlClient.SqlConnection(Common.AP_Code.CNN)
-        CNN1.Open()
 
         Try
+            CNN1.Open()
             With CMD1
                 .Connection = CNN1
                 ' Zero means no timeout, so a long preparation is never cut off.
