@@ -68,8 +68,8 @@ Public Class FM_rptPartBalance
         Dim _result As Boolean = False
         Dim _Comm1 As New SqlCommand
         Dim _Conn As New SqlConnection(AP_Code.CNN)
-        _Conn.Open()
         Try
+            _Conn.Open()
             With _Comm1
                 .Connection = _Conn
                 ' Zero removes the time limit.
