@@ -186,7 +186,7 @@ Public Class PM_frmProductionMachinePM
                     .ColorID = "ZZZ"
                     .ItemSize = 0
                     .InvQty = CDec(Me.dgvF.Item("InvQty", jx).Value)
-                    .VolQty = CDec(Me.dgvF.Item("InvQty", jx).Value)
+                    .VolQty = CDec(Me.dgvF.Item("InvQtyMP", jx).Value)
                     .RowAdd()
                 End If
             Next
