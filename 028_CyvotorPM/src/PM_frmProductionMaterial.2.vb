@@ -39,7 +39,11 @@ Partial Public Class PM_frmProductionMaterial
                             ' Otherwise the factor is re-derived, e.g. VolQty 30 over InvQty 12
                             ' gives Factor 2.5.
                             If .Item("InvQtyDM", _iRow).Value = 0 Then
-                                .Item("InvQtyDM", _iRow).Value = JS_fQtyRound(.Item("InvUMID", _iRow).Value, .Item("VolQtyDM", _iRow).Value / .Item("Factor", _iRow).Value)
+                                If .Item("Factor", _iRow).Value = 0 Then
+                                    .Item("InvQtyDM", _iRow).Value = 0
+                                Else
+                                    .Item("InvQtyDM", _iRow).Value = JS_fQtyRound(.Item("InvUMID", _iRow).Value, .Item("VolQtyDM", _iRow).Value / .Item("Factor", _iRow).Value)
+                                End If
                             Else
                                 .Item("Factor", _iRow).Value = .Item("VolQtyDM", _iRow).Value / .Item("InvQtyDM", _iRow).Value
                             End If
@@ -58,7 +62,11 @@ Partial Public Class PM_frmProductionMaterial
                             End If
                         Else
                             If .Item("InvQtyBA", _iRow).Value = 0 Then
-                                .Item("InvQtyBA", _iRow).Value = JS_fQtyRound(.Item("InvUMID", _iRow).Value, .Item("VolQtyBA", _iRow).Value / .Item("Factor", _iRow).Value)
+                                If .Item("Factor", _iRow).Value = 0 Then
+                                    .Item("InvQtyBA", _iRow).Value = 0
+                                Else
+                                    .Item("InvQtyBA", _iRow).Value = JS_fQtyRound(.Item("InvUMID", _iRow).Value, .Item("VolQtyBA", _iRow).Value / .Item("Factor", _iRow).Value)
+                                End If
                             Else
                                 .Item("Factor", _iRow).Value = .Item("VolQtyBA", _iRow).Value / .Item("InvQtyBA", _iRow).Value
                             End If
@@ -79,7 +87,11 @@ Partial Public Class PM_frmProductionMaterial
                             End If
                         Else
                             If .Item("InvQtyBA", _iRow).Value = 0 Then
-                                .Item("InvQtyBA", _iRow).Value = JS_fQtyRound(.Item("InvUMID", _iRow).Value, .Item("VolQtyBA", _iRow).Value / .Item("Factor", _iRow).Value)
+                                If .Item("Factor", _iRow).Value = 0 Then
+                                    .Item("InvQtyBA", _iRow).Value = 0
+                                Else
+                                    .Item("InvQtyBA", _iRow).Value = JS_fQtyRound(.Item("InvUMID", _iRow).Value, .Item("VolQtyBA", _iRow).Value / .Item("Factor", _iRow).Value)
+                                End If
                             Else
                                 .Item("Factor", _iRow).Value = .Item("VolQtyBA", _iRow).Value / .Item("InvQtyBA", _iRow).Value
                             End If
