@@ -67,7 +67,7 @@ Partial Public Class PM_frmProductionMaterial
             Dim FItemSize As Int32 = drRq.Item("ItemSize")
             Dim InvQtyRQ As Decimal = drRq.Item("InvQtyAV")
             Dim totle As Decimal = InvQtyRQ
-            Dim MDetail = From row In _dtM Let RowID = row.Field(Of String)("RowID") Let ItemID = row.Field(Of String)("MItemID") Let ColorID = row.Field(Of String)("MColorID") Let ItemSize = row.Field(Of Int32)("MItemSize") Let InvQtyDM = row.Field(Of Decimal)("InvQtyDM") Where ItemID.Equals(FItemID) AndAlso ColorID.Equals(FColorID) AndAlso ItemSize.Equals(FItemSize) Select RowID, InvQtyDM
+            Dim MDetail = From row In _dtM Let RowID = row.Field(Of String)("RowID") Let ItemID = row.Field(Of String)("MItemID") Let ColorID = row.Field(Of String)("MColorID") Let ItemSize = row.Field(Of Int32?)("MItemSize") Let InvQtyDM = row.Field(Of Decimal)("InvQtyDM") Where FItemID.Equals(ItemID) AndAlso FColorID.Equals(ColorID) AndAlso FItemSize.Equals(ItemSize) Select RowID, InvQtyDM
             If MDetail.Count > 0 Then
                 For j As Int32 = 0 To MDetail.Count - 1
                     ' Once the stock is used up, later matching lines get nothing, so earlier rows
