@@ -129,8 +129,11 @@ Partial Public Class PM_frmProductionNorm
                     ' time.
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    CostCalc(myCol, e.RowIndex)
-                    _IsCalculating = False
+                    Try
+                        CostCalc(myCol, e.RowIndex)
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
 
