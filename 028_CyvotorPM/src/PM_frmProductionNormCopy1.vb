@@ -68,13 +68,14 @@ Public Partial Class PM_frmProductionNormCopy1
     End Sub
 
     Private Sub dgvList_AdvMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvList.AdvMenuClick
-        Dim frm As New JS_frmAdvFind 'tạo menu nâng cao
+        Using frm As New JS_frmAdvFind 'tạo menu nâng cao
         With frm
             .SearchID = MenuID
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 Find(dgvList.SQLWhere, .SQLWhere)
             End If
         End With
+        End Using
     End Sub
 
     Private Sub dgvList_FindClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
