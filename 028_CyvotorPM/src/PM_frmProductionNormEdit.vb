@@ -134,7 +134,7 @@ Public Class PM_frmProductionNormEdit
                 .Item("Factor", _iRow).Value = JS_fUMFactor(.Item("FItemID", _iRow).Value, .Item("InvUMID", _iRow).Value, .Item("VolUMID", _iRow).Value, _LossDefault)
             End If
             Select Case _ColName
-                Case "InvQty"
+                Case "InvQty", "Factor"
                     ' For example, InvQty 4 with Factor 2.5 gives VolQty 10.
                     .Item("VolQty", _iRow).Value = .Item("InvQty", _iRow).Value * .Item("Factor", _iRow).Value
                 Case "VolQty"
