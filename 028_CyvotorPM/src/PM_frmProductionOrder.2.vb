@@ -140,7 +140,7 @@ Partial Public Class PM_frmProductionOrder
                 With _Menu
                     ' RowID comes from the open entry, while EntryID comes from the clicked row.
                     .RowID = lblMRowID.Text
-                    .EntryID = dgvList.Item("DocumentID", e.RowIndex).Value
+                    .EntryID = dgvList.Item(strColumnID, e.RowIndex).Value
                     .Date1 = cldDocumentDate.Value
                     .Date2 = cldDocumentDate.Value
                     .CanPrt = CanPrt
