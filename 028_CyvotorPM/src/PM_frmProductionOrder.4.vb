@@ -305,7 +305,7 @@ EndMe:
     Private Function IsOverPP() As Boolean
         ' The over-plan check only runs when the setup denies exceeding the plan. Otherwise it
         ' always returns False.
-        If Not Convert.ToInt64(_PM.IsDenyPMOverPP) = True Then Return False
+        If Not CBool(_PM.IsDenyPMOverPP) Then Return False
         IsOverPP = False
         Dim dt As New DataTable
         ' Every row the procedure returns is an item over its planned quantity. Any row at all
