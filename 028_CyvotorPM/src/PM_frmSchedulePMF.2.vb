@@ -22,14 +22,16 @@ Partial Public Class PM_frmSchedulePMF
     End Sub
 
     Private Sub txtSOID_ButtonCustomClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSOID.ButtonCustomClick
-        Dim _Dig As SO_Find = New SO_Find
-        ' The text changes only on OK. Cancelling keeps the previous order number.
-        If _Dig.ShowDialog(Me) = DialogResult.OK Then txtSOID.Text = _Dig.SOID
+        Using _Dig As SO_Find = New SO_Find
+            ' The text changes only on OK. Cancelling keeps the previous order number.
+            If _Dig.ShowDialog(Me) = DialogResult.OK Then txtSOID.Text = _Dig.SOID
+        End Using
     End Sub
 
     Private Sub txtPMID_ButtonCustomClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPMID.ButtonCustomClick
-        Dim _Dig As PM_Find = New PM_Find
-        If _Dig.ShowDialog(Me) = DialogResult.OK Then txtPMID.Text = _Dig.PMID
+        Using _Dig As PM_Find = New PM_Find
+            If _Dig.ShowDialog(Me) = DialogResult.OK Then txtPMID.Text = _Dig.PMID
+        End Using
     End Sub
 
 #End Region
