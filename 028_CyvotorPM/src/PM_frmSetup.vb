@@ -2,8 +2,8 @@ Imports Cyvotor.Libs
 Public Class PM_frmSetup
 
     ''' <summary>
-    ''' One settings object backs load, save and undo, so all three read and write the same
-    ''' instance.
+    ''' One settings object backs load and save; undo reads a fresh instance so the stored values
+    ''' are shown again.
     ''' </summary>
     Private _PM As New JS_PMSetup
 
@@ -81,6 +81,7 @@ Public Class PM_frmSetup
         If _PM.Save Then DataLoad()
     End Sub
     Private Sub JS_ActionBar1_UndoClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.UndoClick
+        _PM = New JS_PMSetup
         DataLoad()
     End Sub
 #Region "Overrides"
