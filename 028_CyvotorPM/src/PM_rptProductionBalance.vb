@@ -54,8 +54,8 @@ Public Class PM_rptProductionBalance
         Dim Results As Boolean = False
         Dim cmd As New SqlClient.SqlCommand
         Dim cnn As New SqlClient.SqlConnection(AP_Code.CNN)
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means no time limit, so a long run is never cut off.
