@@ -27,9 +27,10 @@ Public Class PM_rptProductionFSum
     Function RunSP(ByVal _FR As Libs.JS_MenuRun) As Boolean
         RunSP = False
         Dim CMD As New SqlClient.SqlCommand
-        Dim CNN As New SqlClient.SqlConnection(Common.AP_Code.CNN)
-        CNN.Open()
+        Dim CNN As SqlClient.SqlConnection = Nothing
         Try
+            CNN = New SqlClient.SqlConnection(Common.AP_Code.CNN)
+            CNN.Open()
             With CMD
                 .Connection = CNN
                 ' Zero lifts the time limit, so the call waits until the procedure ends.
@@ -58,8 +59,8 @@ Public Class PM_rptProductionFSum
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-            CNN.Close()
-            CNN.Dispose()
+            If CNN IsNot Nothing Then CNN.Close()
+            If CNN IsNot Nothing Then CNN.Dispose()
             CMD.Dispose()
         End Try
     End Function
