@@ -54,8 +54,8 @@ Public Class PM_rptProductionMSum
         RunSP = False
         Dim _cmd As New SqlClient.SqlCommand
         Dim _SQLConnect As New SqlClient.SqlConnection(AP_Code.CNN)
-        _SQLConnect.Open()
         Try
+            _SQLConnect.Open()
             With _cmd
                 .Connection = _SQLConnect
                 ' Zero means no timeout, so a long summary waits until the procedure finishes.
