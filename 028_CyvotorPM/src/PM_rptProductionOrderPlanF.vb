@@ -80,8 +80,8 @@ Public Class PM_rptProductionOrderPlanF
   Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
     Dim _cmdSQL As New SqlCommand
     Dim _cnnSQL As New SqlConnection(Common.AP_Code.CNN)
-    _cnnSQL.Open()
     Try
+      _cnnSQL.Open()
       With _cmdSQL
         .Connection = _cnnSQL
         ' Zero means the command never times out.
