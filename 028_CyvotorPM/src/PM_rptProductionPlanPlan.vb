@@ -58,9 +58,10 @@ Public Class PM_rptProductionPlanPlan
     Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         Dim _Result As Boolean = False
         Dim _SQLCommand As New SqlCommand
-        Dim _SQLConnect As New SqlConnection(Common.AP_Code.CNN)
-        _SQLConnect.Open()
+        Dim _SQLConnect As SqlConnection = Nothing
         Try
+            _SQLConnect = New SqlConnection(Common.AP_Code.CNN)
+            _SQLConnect.Open()
             With _SQLCommand
                 .Connection = _SQLConnect
                 ' Zero means no time limit.
@@ -81,8 +82,10 @@ Public Class PM_rptProductionPlanPlan
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-            _SQLConnect.Close()
-            _SQLConnect.Dispose()
+            If _SQLConnect IsNot Nothing Then
+                _SQLConnect.Close()
+                _SQLConnect.Dispose()
+            End If
             _SQLCommand.Dispose()
         End Try
         Return _Result
