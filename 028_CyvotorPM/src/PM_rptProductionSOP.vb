@@ -55,9 +55,9 @@ Public Class PM_rptProductionSOP
         Dim _Ok As Boolean
         Dim CMD As New SqlCommand
         Dim CNN As New SqlConnection(Common.AP_Code.CNN())
-        CNN.Open()
 
         Try
+            CNN.Open()
             With CMD
                 .Connection = CNN
                 ' Zero means no timeout, so a long run waits until the procedure finishes.
