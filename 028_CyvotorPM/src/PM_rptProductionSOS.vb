@@ -54,9 +54,10 @@ Public Class PM_rptProductionSOS
     Public Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         Dim value As Boolean = False
         Dim cmd As New SqlCommand
-        Dim sqlConn As New SqlConnection(AP_Code.CNN())
-        sqlConn.Open()
+        Dim sqlConn As SqlConnection = Nothing
         Try
+            sqlConn = New SqlConnection(AP_Code.CNN())
+            sqlConn.Open()
             With cmd
                 .Connection = sqlConn
                 ' Zero lets the procedure run with no time limit.
@@ -81,8 +82,10 @@ Public Class PM_rptProductionSOS
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-            sqlConn.Close()
-            sqlConn.Dispose()
+            If sqlConn IsNot Nothing Then
+                sqlConn.Close()
+                sqlConn.Dispose()
+            End If
             cmd.Dispose()
         End Try
         Return value
