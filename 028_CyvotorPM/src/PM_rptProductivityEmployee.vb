@@ -61,11 +61,12 @@ Public Class PM_rptProductivityEmployee
     Public Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         Dim _Result As Boolean = False
         Dim _SQLComm As New SqlCommand
-        Dim _SQLCnn As New SqlConnection(AP_Code.CNN)
-        ' Open is outside the Try, so a connection failure throws to the caller instead of
-        ' returning False.
-        _SQLCnn.Open()
+        Dim _SQLCnn As SqlConnection = Nothing
+        ' Open is inside the Try, so a connection failure is shown to the user and the
+        ' function returns False.
         Try
+            _SQLCnn = New SqlConnection(AP_Code.CNN)
+            _SQLCnn.Open()
             With _SQLComm
                 .Connection = _SQLCnn
                 ' Zero means no timeout; a long report waits indefinitely.
@@ -85,8 +86,10 @@ Public Class PM_rptProductivityEmployee
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-            _SQLCnn.Close()
-            _SQLCnn.Dispose()
+            If _SQLCnn IsNot Nothing Then
+                _SQLCnn.Close()
+                _SQLCnn.Dispose()
+            End If
             _SQLComm.Dispose()
         End Try
         Return _Result
