@@ -77,8 +77,8 @@ Public Class PM_rptProductivityMachine
         Dim nRet As Boolean = False
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN)
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means no command timeout, so a long evaluation is not cut off.
