@@ -111,7 +111,7 @@ Public Class HT_frmEmployeeSelect
             If _Data.Columns.Contains("SalaryID") = True Then _drNew("SalaryID") = _dtDetail.Rows(_i)("SalaryID")
             If _Data.Columns.Contains("SkilledRate") = True Then _drNew("SkilledRate") = 1
             If _Data.Columns.Contains("BonusRate") = True Then _drNew("BonusRate") = 1
-            If _Data.Columns.Contains("SkilledRate") = True Then _drNew("AbcRate") = 1
+            If _Data.Columns.Contains("AbcRate") = True Then _drNew("AbcRate") = 1
             If IsItem = True Then
                 _drNew("ItemID") = cmbItemID.Text
                 _drNew("ItemName") = cmbItemID.ColValue("ItemName")
