@@ -58,9 +58,8 @@ Public Class HT_frmItemPriceAdd
     Private Sub AddRow(_Row As Integer)
         Dim _Rows As DataRow = _dtDetail.NewRow
         For i As Integer = 0 To _dtDetail.Columns.Count - 1
-            ' Grid row index is used as the _dtList row index, which holds only while bds is
-            ' unsorted and unfiltered.
-            _Rows(i) = _dtList.Rows(_Row)(i)
+            ' Grid row index is resolved through bds, so the sorted and filtered view is followed.
+            _Rows(i) = CType(bds(_Row), DataRowView)(i)
         Next
         _dtDetail.Rows.Add(_Rows)
         _dtDetail.AcceptChanges()
@@ -95,12 +94,16 @@ Public Class HT_frmItemPriceAdd
     Private Sub btnRemove_Click(sender As Object, e As EventArgs) Handles btnRemove.Click
         If dgvSelected.SelectedCells.Count <= 0 Then Exit Sub
         Dim _RowOld As Integer = -1
+        Dim _Remove As New List(Of DataRow)
         For i As Integer = 0 To dgvSelected.SelectedCells.Count - 1
             If dgvSelected.SelectedCells(i).ColumnIndex <> 0 Then Continue For
             If _RowOld <> dgvSelected.SelectedCells(i).RowIndex Then
                 _RowOld = dgvSelected.SelectedCells(i).RowIndex
-                _dtDetail.Rows.RemoveAt(_RowOld)
+                _Remove.Add(CType(dgvSelected.Rows(_RowOld).DataBoundItem, DataRowView).Row)
             End If
+        Next
+        For Each _Row As DataRow In _Remove
+            _dtDetail.Rows.Remove(_Row)
         Next
         _dtDetail.AcceptChanges()
     End Sub
