@@ -71,6 +71,9 @@ Public Class HT_frmItemSelect
         ' The grid row index differs from the table index once the binding source is filtered or
         ' sorted, so the bound DataRowView is mapped back to its row in the table.
         Dim sRow As Integer = dt.Rows.IndexOf(CType(dgvList.Rows(_Row).DataBoundItem, DataRowView).Row)
+        If Libs.Data.JS_fFindInTable(_dtDetail, "ItemID", _dtList.Rows(sRow)("ItemID").ToString) >= 0 Then
+            Exit Sub
+        End If
         Dim mR As DataRow = _dtDetail.NewRow
         For i As Integer = 0 To _dtDetail.Columns.Count - 1
             ' Copies by column position, which holds because _dtDetail is a clone of _dtList's
