@@ -49,9 +49,10 @@ Public Class HT_rptOverTime
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         RunSP = False
         Dim sqlCmd As New SqlCommand
-        Dim sqlConn As New SqlConnection(AP_Code.CNN)
-        sqlConn.Open()
+        Dim sqlConn As SqlConnection = Nothing
         Try
+            sqlConn = New SqlConnection(AP_Code.CNN)
+            sqlConn.Open()
             With sqlCmd
                 .Connection = sqlConn
                 ' Zero means the command waits with no time limit.
@@ -73,8 +74,10 @@ Public Class HT_rptOverTime
             ' Errors are shown and False is returned, so the report is not opened.
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-            sqlConn.Close()
-            sqlConn.Dispose()
+            If sqlConn IsNot Nothing Then
+                sqlConn.Close()
+                sqlConn.Dispose()
+            End If
             sqlCmd.Dispose()
         End Try
     End Function
