@@ -47,8 +47,8 @@ Public Class HT_rptSumTime
         RunSP = False
         Dim cnn As New System.Data.SqlClient.SqlConnection(AP_Code.CNN())
         Dim Comm As New System.Data.SqlClient.SqlCommand
-        cnn.Open()
         Try
+            cnn.Open()
             With Comm
                 .Connection = cnn
                 ' Zero means no time limit, so a long summary is never cut off.
