@@ -73,11 +73,12 @@ Public Class HT_clsItemManager
         ' Quotes are doubled so the ID stays one literal inside the WHERE text. For example,
         ' A'1 becomes 'A''1'.
         Dim _Where As String = " WHERE (MRowID='" & Replace(MRowID, "'", "''") & "')"
+        Dim _OldList As DataTable = DataList
         DataLoad(_Where)
 
         ' When no row matches, WorkDate, PeriodID and the other fields keep their previous
         ' values.
-        If DataList.Rows.Count > 0 Then
+        If DataList IsNot Nothing AndAlso DataList IsNot _OldList AndAlso DataList.Rows.Count > 0 Then
             MRowID = DataList.Rows(0)("MRowID")
             WorkDate = DataList.Rows(0)("WorkDate")
             PeriodID = DataList.Rows(0)("PeriodID")
