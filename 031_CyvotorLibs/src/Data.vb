@@ -63,9 +63,11 @@ Public Module Data
 
             ' The server address is the last option; failing it returns 2 and leaves JS_CNS,
             ' JS_SQLInst and History untouched.
-            If JS_fConnectTest(ConnectString) = False Then Return 2
+            If JS_fConnectTest(ConnectString) = False Then CNN.JS_SQLPass = Connection.SQLPass : Return 2
+            CNN.JS_IsLAN = False
             CNN.JS_SQLInst = CNN.JS_SQLServer
         Else
+            CNN.JS_SQLPass = Connection.SQLPass
             Return 2
         End If
         GoTo InfoSQLServer_end
@@ -349,17 +351,17 @@ InfoSQLServer_end:
             ' Xử lý tính tổng theo điều kiện
             Select Case sFunction
                 Case "<>"
-                    If dgv(iColIf, iRow).Value <> IfValue Then sRet += IIf(IsDBNull(dgv(iColSum, iRow).Value), 0, dgv(iColSum, iRow).Value)
+                    If Funs.JS_fIsNull(dgv(iColIf, iRow).Value, "") <> IfValue Then sRet += IIf(IsDBNull(dgv(iColSum, iRow).Value), 0, dgv(iColSum, iRow).Value)
                 Case ">"
-                    If dgv(iColIf, iRow).Value > IfValue Then sRet += IIf(IsDBNull(dgv(iColSum, iRow).Value), 0, dgv(iColSum, iRow).Value)
+                    If Funs.JS_fIsNull(dgv(iColIf, iRow).Value, "") > IfValue Then sRet += IIf(IsDBNull(dgv(iColSum, iRow).Value), 0, dgv(iColSum, iRow).Value)
                 Case ">="
-                    If dgv(iColIf, iRow).Value >= IfValue Then sRet += IIf(IsDBNull(dgv(iColSum, iRow).Value), 0, dgv(iColSum, iRow).Value)
+                    If Funs.JS_fIsNull(dgv(iColIf, iRow).Value, "") >= IfValue Then sRet += IIf(IsDBNull(dgv(iColSum, iRow).Value), 0, dgv(iColSum, iRow).Value)
                 Case "<"
-                    If dgv(iColIf, iRow).Value < IfValue Then sRet += IIf(IsDBNull(dgv(iColSum, iRow).Value), 0, dgv(iColSum, iRow).Value)
+                    If Funs.JS_fIsNull(dgv(iColIf, iRow).Value, "") < IfValue Then sRet += IIf(IsDBNull(dgv(iColSum, iRow).Value), 0, dgv(iColSum, iRow).Value)
                 Case "<="
-                    If dgv(iColIf, iRow).Value <= IfValue Then sRet += IIf(IsDBNull(dgv(iColSum, iRow).Value), 0, dgv(iColSum, iRow).Value)
+                    If Funs.JS_fIsNull(dgv(iColIf, iRow).Value, "") <= IfValue Then sRet += IIf(IsDBNull(dgv(iColSum, iRow).Value), 0, dgv(iColSum, iRow).Value)
                 Case Else  ' =
-                    If dgv(iColIf, iRow).Value = IfValue Then sRet += IIf(IsDBNull(dgv(iColSum, iRow).Value), 0, dgv(iColSum, iRow).Value)
+                    If Funs.JS_fIsNull(dgv(iColIf, iRow).Value, "") = IfValue Then sRet += IIf(IsDBNull(dgv(iColSum, iRow).Value), 0, dgv(iColSum, iRow).Value)
             End Select
         Next
         Return sRet
@@ -461,6 +463,7 @@ InfoSQLServer_end:
             If IsDate(_FindValue) = False Then Return iRet
             Dim dteData As Date
             For i As Integer = 0 To _dt.Rows.Count - 1
+                If IsDBNull(_dt.Rows(i)(_ColName)) Then Continue For
                 dteData = _dt.Rows(i)(_ColName)
                 If DateDiff(DateInterval.Day, dteData, CType(_FindValue, DateTime)) = 0 Then iRet = i
                 If iRet >= 0 Then Exit For
@@ -477,6 +480,7 @@ InfoSQLServer_end:
             If IsNumeric(_FindValue) = True Then
                 Dim dCol As Decimal
                 For i As Integer = 0 To _dt.Rows.Count - 1
+                    If IsDBNull(_dt.Rows(i)(_ColName)) Then Continue For
                     dCol = CDec(_dt.Rows(i)(_ColName))
                     If dCol = CType(_FindValue, Decimal) Then iRet = i
                     If iRet >= 0 Then Exit For
@@ -719,8 +723,8 @@ InfoSQLServer_end:
     ''' <param name="_ReportName">Tiêu đề báo cáo</param>
     ''' <param name="_TimeRange">Thời gian báo cáo</param>
     Public Sub JS_sExcelPivot(ByVal _SQL As String, Optional ByVal _ReportName As String = "", Optional ByVal _TimeRange As String = "", Optional ByVal _FileName As String = "", Optional ByVal _IsAutoSave As Boolean = False)
-        ' Excel is late bound through CreateObject. Any error jumps to Err_Excel, which only shows
-        ' the message, and the Excel instance is neither shown nor closed there.
+        ' Excel is late bound through CreateObject. Any error jumps to Err_Excel, which shows
+        ' the message and then closes the Excel instance.
         On Error GoTo Err_Excel
 
         Dim _exc, _pas As String
@@ -737,7 +741,7 @@ InfoSQLServer_end:
                 ' With no login, the ODBC string carries no UID or PWD, matching the
                 ' integrated-security branch used for the SqlClient string.
                 If CNN.JS_SQLLogin.Equals("") Then
-                    .Connection = "ODBC;DRIVER=SQL Server;SERVER=" & _exc & ";Persist Security Info=True;DATABASE=" & CNN.JS_SQLData
+                    .Connection = "ODBC;DRIVER=SQL Server;SERVER=" & _exc & ";Trusted_Connection=Yes;Persist Security Info=True;DATABASE=" & CNN.JS_SQLData
                 Else
                     .Connection = "ODBC;DRIVER=SQL Server;SERVER=" & _exc & ";UID=" & CNN.JS_SQLLogin & ";PWD=" & _pas & ";DATABASE=" & CNN.JS_SQLData
                 End If
@@ -795,6 +799,7 @@ ShowFrm_Exc:
 
 Err_Excel:
         Funs.JS_fMsgBox(Err.Description, MsgBoxStyle.OkCancel, JS_Enum.JS_MsgImage.StopOrQuit, JS_Enum.JS_MsgButton.OKOnly)
+        If Mrc IsNot Nothing Then Mrc.DisplayAlerts = False : Mrc.Quit() : Mrc = Nothing
     End Sub
 #End Region
 
