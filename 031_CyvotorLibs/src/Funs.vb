@@ -46,8 +46,8 @@ Public Module Funs
             _Temp = _Char & _Temp
          Next
       End If
-      ' The digit run must fit in an Int32, because CInt converts it.
-      If IsNumeric(_Temp) Then Return CInt(_Temp)
+      ' The digit run must fit in a Decimal, because CDec converts it.
+      If IsNumeric(_Temp) Then Return CDec(_Temp)
       Return 0
    End Function
    ''' <summary>
