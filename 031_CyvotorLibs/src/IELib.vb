@@ -286,6 +286,7 @@ Public Module IELib
             ' The restriction array is catalog, schema, table name and table type; only "TABLE"
             ' entries are listed.
             Dim JS_dTable As DataTable = CN.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, New Object() {Nothing, Nothing, Nothing, "TABLE"})
+            CN.Close()
             ' This extra column lets callers mark rows for import. Existing and new rows start at
             ' 0, and it cannot be null.
             Dim dColumn As DataColumn = New DataColumn
@@ -309,6 +310,7 @@ Public Module IELib
             CN = AccessConnection(sAccesFile)
 
             Dim JS_dTable As DataTable = CN.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, New Object() {Nothing, Nothing, Nothing, "TABLE"})
+            CN.Close()
             Dim dColumn As DataColumn = New DataColumn
             With dColumn
                 .AllowDBNull = False
