@@ -6,12 +6,14 @@ Public Class JS_Regedit
     Private Sub CreateKey()
         Dim JS_myKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software", True)
         '-- Tạo mới 1 Key --'
-        JS_myKey.CreateSubKey("Welvotro\\ERP")
+        JS_myKey.CreateSubKey("Welvotro\\ERP").Close()
+        JS_myKey.Close()
         '-- Thiết lập các tham số --'
         JS_myKey = Registry.CurrentUser.OpenSubKey("Software\\Welvotro\\ERP", True)
         ' Only reached when no ClientID exists, so an ID already stored for this Windows user
         ' is never replaced.
         JS_myKey.SetValue("ClientID", Funs.JS_NewID())
+        JS_myKey.Close()
     End Sub
     Private Sub GetKey()
         Dim JS_myKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\\Welvotro\\ERP", True)
@@ -31,6 +33,7 @@ Public Class JS_Regedit
         Else
             ClientID = JS_myKey.GetValue("ClientID").ToString
         End If
+        If JS_myKey IsNot Nothing Then JS_myKey.Close()
     End Sub
     Public Sub New()
         '-- Init --'
@@ -170,7 +173,8 @@ Public Class JS_Session
         Catch JS_EX1 As Exception
             Subs.JS_sErrShow(JS_EX1.Message, "Thông báo lỗi ...")
         Finally
-
+            JS_Cnn.Close()
+            JS_Cnn.Dispose()
         End Try
         Return JS_bResult
     End Function
@@ -206,7 +210,8 @@ Public Class JS_Session
         Catch JS_Ex2 As Exception
             Subs.JS_sErrShow(JS_Ex2.Message, "Thông báo lỗi ...")
         Finally
-
+            JS_Cnn.Close()
+            JS_Cnn.Dispose()
         End Try
         Return JS_bResult
     End Function
@@ -236,6 +241,8 @@ Public Class JS_Session
         Catch JS_Ex As Exception
             Subs.JS_sErrShow(JS_Ex.Message, "Thông báo lỗi ...")
         Finally
+            JS_Cnn.Close()
+            JS_Cnn.Dispose()
         End Try
     End Sub
     Public Function ListSelected() As String
