@@ -704,9 +704,8 @@ Public Class JS_ActionBar
 
     Private Sub btnEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         Me.WaitShow()
-        ' The sender passed to handlers is btnSave, not btnEdit. Handlers that test the sender
-        ' must expect the Save button.
-        RaiseEvent EditClick(Me.btnSave, e)
+        ' The sender passed to handlers is btnEdit.
+        RaiseEvent EditClick(Me.btnEdit, e)
         Me.WaitHide()
     End Sub
 
@@ -772,8 +771,8 @@ Public Class JS_ActionBar
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        ' Any exception from a SaveClick handler jumps to L0 and is swallowed. The wait message is
-        ' cleared and the main form re-enabled either way.
+        ' Any exception from a SaveClick handler jumps to L0. The wait message is cleared and the
+        ' main form re-enabled either way, then the error is shown to the user.
         On Error GoTo L0
         Me.WaitShow()
         ' WaitShow pumps messages with DoEvents. Disabling the main form keeps the user from
@@ -792,6 +791,7 @@ Public Class JS_ActionBar
 L0:
         Me.WaitHide()
         If Not Common.AP_MainForm Is Nothing Then Common.AP_MainForm.Enabled = True
+        If Err.Number <> 0 Then Subs.JS_sErrShow(Err.Description, "Thông báo lỗi ...")
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
@@ -823,12 +823,10 @@ L0:
 
     Private Sub Form_StatusChanged(ByVal Sender As Object, ByVal e As System.EventArgs)
         ' Setting Status writes _frm.Status, which can raise the form's StatusChanged and come
-        ' back here. This equality check is what stops that from looping. Because the setter also
-        ' raises StatusChanged, listeners can get the event twice for a change that starts on the
-        ' form.
+        ' back here. This equality check is what stops that from looping. The setter raises
+        ' StatusChanged, so listeners get the event once for a change that starts on the form.
         If Not Status = _frm.Status Then
             Status = _frm.Status
-            RaiseEvent StatusChanged(Me, New System.EventArgs())
         End If
     End Sub
 
