@@ -108,7 +108,7 @@ Public Class JS_Combo
         End Set
     End Property
 
-    <Category("Welvotro"), Description("Cho phép mở Forn để tạo mới danh mục"), DefaultValue(True)> _
+    <Category("Welvotro"), Description("Cho phép mở Forn để tạo mới danh mục"), DefaultValue(False)> _
     Public Property AllowAddnew() As Boolean
         Get
             Return _AllowAddNew
@@ -340,6 +340,7 @@ Public Class JS_Combo
         Dim TheWithCol As Integer
         Dim CollProperty As PropertyDescriptorCollection = Me.DataManager.GetItemProperties
         _ColumnNames.Clear()
+        If _AutoColWidths Then _ColumnWidth.Clear()
         For i As Integer = 0 To _Columns - 1
             _ColumnNames.Add(CollProperty(i).Name)
             ' Widths are appended and then read back by index i, so the width list must start
@@ -398,6 +399,7 @@ Public Class JS_Combo
             backgroundColor = IIf(Convert.ToBoolean(e.Index Mod 2), _BackColorOdd, _BackColorEven)
             Dim backgroundBrush = New SolidBrush(backgroundColor)
             e.Graphics.FillRectangle(backgroundBrush, e.Bounds)
+            backgroundBrush.Dispose()
             TheTextColor = Color.Black
         Else
             TheTextColor = Color.White
@@ -431,6 +433,7 @@ Public Class JS_Combo
                         End If
                     End If
                 Next
+                TheFormat.Dispose()
             Else
                 Dim TheText As String
                 For i As Integer = 0 To _Columns - 1
@@ -451,10 +454,13 @@ Public Class JS_Combo
                         If i < _Columns - 1 Then
                             e.Graphics.DrawLine(ThePen, rec.Right, rec.Top, rec.Right, rec.Bottom)
                         End If
+                        TheFormat.Dispose()
                     End If
                 Next
             End If
         End If
+        ThePen.Dispose()
+        TheBrush.Dispose()
         e.DrawFocusRectangle()
     End Sub
 
@@ -632,6 +638,7 @@ Public Class JS_Combo
         ItemHeight = 14
         MyBase.BackColor = Color.White
         MyBase.ForeColor = Color.Black
+        AutoAddColWith()
     End Sub
     Public Sub New(ByVal _Name As String)
         Me.New()
@@ -663,6 +670,7 @@ Public Class JS_Combo
             End If
         Else
             _ColumnWidth.Clear()
+            _TheFirstDropdown = False
         End If
         idx = ColNumber.Count
         If idx < Columns Then
