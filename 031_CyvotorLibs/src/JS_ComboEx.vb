@@ -226,7 +226,7 @@ Public Class JS_ComboEx
             Dim _SelectIndex As Integer = SelectedIndex
             If _SelectIndex < 0 Then Return Nothing
             Dim _Val As Object = JS_fIsNull(DataSource.Rows(_SelectIndex)(_ColIndex), "")
-            If DataSource.Columns(_ColIndex).DataType Is GetType(Date) Then
+            If DataSource.Columns(_ColIndex).DataType Is GetType(Date) AndAlso Not _Val.Equals("") Then
                 Return CDate(_Val)
             ElseIf DataSource.Columns(_ColIndex).DataType Is GetType(String) Then
                 Return CStr(_Val)
@@ -243,7 +243,7 @@ Public Class JS_ComboEx
             Dim _SelectIndex As Integer = SelectedIndex
             If _SelectIndex >= 0 Then
                 Dim _Val As Object = JS_fIsNull(DataSource.Rows(_SelectIndex)(_ColName), "")
-                If DataSource.Columns(_ColName).DataType Is GetType(Date) Then
+                If DataSource.Columns(_ColName).DataType Is GetType(Date) AndAlso Not _Val.Equals("") Then
                     Return CDate(_Val)
                 ElseIf DataSource.Columns(_ColName).DataType Is GetType(String) Then
                     Return CStr(_Val)
@@ -276,11 +276,11 @@ Public Class JS_ComboEx
         End Get
         Set(ByVal value As Object)
             Dim _OldIndex As Integer = SelectedIndex
-            Dim _SelectIndex As Integer = FindStringExact(JS_fIsNull(value.ToString, ""))
+            Dim _SelectIndex As Integer = FindStringExact(JS_fIsNull(value, "").ToString)
             If DataSource Is Nothing OrElse _SelectIndex < 0 Then
                 Text = ""
             Else
-                Text = value.ToString
+                Text = JS_fIsNull(value, "").ToString
             End If
             If _OldIndex <> _SelectIndex Then RaiseEvent SelectedIndexChanged(Me, New EventArgs)
         End Set
@@ -456,8 +456,6 @@ Public Class JS_ComboEx
                 Else
                     If IsShowDrop Then dropGrid.Focus()
                 End If
-            Case Else
-                MyBase.OnKeyDown(e)
         End Select
     End Sub
 
@@ -653,7 +651,7 @@ Public Class JS_ComboEx
         If DataSource Is Nothing Then Exit Sub
         If IsShowDrop Then Exit Sub
         IsShowDrop = True
-        If DataSource.Rows.Count <= 0 Then dropDownlist.Close() : Exit Sub
+        If DataSource.Rows.Count <= 0 Then IsShowDrop = False : dropDownlist.Close() : Exit Sub
         '//position (position dropdown list for searchtextbox)
         hostCtrl.Control.Location = New Point(0, 0)
         hostCtrl.Control.Dock = DockStyle.Fill
@@ -669,7 +667,7 @@ Public Class JS_ComboEx
         ' is done by the key, focus and validation handlers.
         dropDownlist.AutoClose = False
         hostCtrl.Focus()
-        BindSource.Position = SelectedIndex
+        BindSource.Position = If(SelectedIndex >= 0, BindSource.Find(SQLValueMember, Text), -1)
         dropGrid.ItemCount = ItemCount
         dropGrid.AutoReSize()
         ' Focus goes back to the box so typing keeps filtering while the list is open.
