@@ -93,6 +93,7 @@ Public Class JS_ControlRequire
         Catch Ex As Exception
             JS_sErrShow(Ex.Message, "Thông báo lỗi ...")
         Finally
+            CNN.Dispose()
         End Try
         Return _Result
     End Function
@@ -122,6 +123,7 @@ Public Class JS_ControlRequire
         Catch Ex As Exception
             JS_sErrShow(Ex.Message, "Thông báo lỗi ...")
         Finally
+            CNN.Dispose()
         End Try
         Return _Result
     End Function
@@ -144,6 +146,7 @@ Public Class JS_ControlRequire
         Catch Ex As Exception
             JS_sErrShow(Ex.Message, "Thông báo lỗi ...")
         Finally
+            CNN.Dispose()
         End Try
         Return _Result
     End Function
