@@ -75,13 +75,14 @@ Public Class JS_DataMaint
 
     Public Function ShrinkLog() As Boolean
         Dim _SQL As String
+        Dim _Ok As Boolean = False
         Dim _Name As String
 
         Try
             ' The log is switched to SIMPLE recovery first so the shrink can release log space. A
             ' failure here is ignored and the shrink is still attempted.
             _SQL = "ALTER DATABASE [" & Replace(CNN.JS_SQLData, "]", "]]") & "] SET RECOVERY SIMPLE"
-            Data.JS_fExecuteNonQueryNoTrans(_SQL)
+            If Data.JS_fExecuteNonQueryNoTrans(_SQL) Then _Ok = True
         Catch ex As Exception
         End Try
 
@@ -96,7 +97,7 @@ Public Class JS_DataMaint
                     ' Target size 2 is in MB. Doubling "]" keeps a file name that contains "]"
                     ' inside the bracketed identifier.
                     _SQL = "DBCC SHRINKFILE([" & Replace(_Name, "]", "]]") & "], 2)"
-                    Data.JS_fExecuteNonQueryNoTrans(_SQL)
+                    If Data.JS_fExecuteNonQueryNoTrans(_SQL) Then _Ok = True
                 Catch ex As Exception
                 End Try
 
@@ -107,16 +108,17 @@ Public Class JS_DataMaint
             ' Recovery is always set back to FULL, even if the database was SIMPLE before this
             ' call.
             _SQL = "ALTER DATABASE [" & Replace(CNN.JS_SQLData, "]", "]]") & "] SET RECOVERY FULL"
-            Data.JS_fExecuteNonQueryNoTrans(_SQL)
+            If Data.JS_fExecuteNonQueryNoTrans(_SQL) Then _Ok = True
         Catch ex As Exception
         End Try
 
-        ' Returns True even when every step above failed.
-        Return True
+        ' Returns True when at least one step above succeeded.
+        Return _Ok
     End Function
     Public Function ShrinkData() As Boolean
         Dim _SQL As String
         Dim _Name As String
+        Dim _Ok As Boolean = True
 
         ' type=0 selects data files. No target size is given, so SQL Server uses its default
         ' shrink size.
@@ -129,12 +131,12 @@ Public Class JS_DataMaint
                 _Name = dt.Rows(Count)(0).ToString
                 _SQL = "DBCC SHRINKFILE([" & Replace(_Name, "]", "]]") & "])"
                 Try
-                    Data.JS_fExecuteNonQueryNoTrans(_SQL)
+                    If Not Data.JS_fExecuteNonQueryNoTrans(_SQL) Then _Ok = False
                 Catch ex As Exception
                 End Try
             Next
         End If
-        Return True
+        Return _Ok
     End Function
     Public Function DataBackup() As Boolean
         Dim _Path As String
