@@ -54,7 +54,7 @@ Public Class JS_Date
         hostCtrl.Control.Location = New Point(0, 0)
         hostCtrl.Control.Dock = DockStyle.Fill
         hostCtrl.Width = cld.Width
-        hostCtrl.Height = cld.Width
+        hostCtrl.Height = cld.Height
         hostCtrl.BackColor = Color.White
         dropDownlist.Items.Add(hostCtrl)
         dropDownlist.AutoSize = False
@@ -94,7 +94,9 @@ Public Class JS_Date
         If e.Action = CollectionChangeAction.Add Then AddHandler CType(e.Element, Binding).Format, Sub(s, a) If a.Value Is DBNull.Value Then a.Value = Value
     End Sub
 
-    Private Sub Drop_Closed(sender As Object, e As EventArgs)
+    Private Sub Drop_Closed(sender As Object, e As ToolStripDropDownClosedEventArgs)
+        ' A click on the button closes the list before the button's Click, which must then find it shown.
+        _IsShowDrop = e.CloseReason = ToolStripDropDownCloseReason.AppClicked AndAlso btn.ClientRectangle.Contains(btn.PointToClient(Control.MousePosition))
     End Sub
 
     Private Sub Drop_Opened(sender As Object, e As EventArgs)
