@@ -63,6 +63,7 @@ Public Class JS_DateList
             ' Return
             Create = True
         Catch ex As Exception
+            Call Subs.JS_sErrShow(ex.Message(), "Thông báo lỗi ...")
         End Try
     End Function
     ' SaveTmp
