@@ -30,7 +30,14 @@ Public Class JS_DocSoVN
             Else
                 GroupEven = Decimal.Truncate(Number)
                 GroupOdd = Decimal.Round((Number - GroupEven), 2)
+                If GroupOdd >= 1 Then
+                    GroupEven += 1
+                    GroupOdd = 0
+                End If
             End If
+        Else
+            GroupEven = 0
+            GroupOdd = 0
         End If
 
         _Group = GroupEven.ToString("0") '''Nhóm chẵn
@@ -200,7 +207,7 @@ Public Class JS_DocSoVN
                             _GroupWord &= ReadChar(CInt(_Group.Substring(2, 1)))
                         Else : If _Group.EndsWith("15") Then
                                 _GroupWord = ReadChar(CInt(_Group.Substring(0, 1))) & ReadPosition(2)
-                                _GroupWord &= "mười lăm"
+                                _GroupWord &= "mười lăm "
                             Else : If _Group.EndsWith("10") Then
                                     _GroupWord = ReadChar(CInt(_Group.Substring(0, 1))) & ReadPosition(2)
                                     _GroupWord &= "mười "
