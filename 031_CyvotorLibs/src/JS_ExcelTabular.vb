@@ -15,8 +15,8 @@ Public Class JS_ExcelTabular
             Me.DataLoad()
         End If
         If Me.Data Is Nothing Then Exit Sub
+        Dim mExcel As Object = Nothing
         Try
-            Dim mExcel As Object
             mExcel = Me.CreateExcel
             With mExcel
                 .Visible = False
@@ -31,6 +31,10 @@ Public Class JS_ExcelTabular
                 .Visible = True
             End With
         Catch ex As Exception
+            If mExcel IsNot Nothing Then
+                mExcel.DisplayAlerts = False
+                mExcel.Quit()
+            End If
             Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
             Application.UseWaitCursor = False
@@ -63,7 +67,7 @@ Public Class JS_ExcelTabular
                 .Columns(iCurCol).Select()
                 ' The format is set on the whole column, so the cells that Row writes later take
                 ' it.
-                Select Case Me.Data.Columns(i).DataType.Name
+                Select Case Me.Data.Columns(Me.Field.Rows(i)("ColName")).DataType.Name
                     Case "Boolean"
                         .Selection.NumberFormat = "0"
                     Case "Double", "Decimal"
