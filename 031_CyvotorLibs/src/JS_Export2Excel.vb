@@ -28,8 +28,8 @@ Public Class JS_Export2Excel
         _ExportPath = _DefaultFolder & "\" & _Grid.Name & ".xls"
     End Sub
     Public Sub Export()
+        Dim oExcel As Object = Nothing
         Try
-            Dim oExcel As Object
             oExcel = CreateExcel()
             With oExcel
                 ' Kept hidden while cells are filled one by one, and shown only after the filter
@@ -51,6 +51,14 @@ Public Class JS_Export2Excel
             oExcel = Nothing
             Exit Sub
         Catch ex As Exception
+            If oExcel IsNot Nothing Then
+                Try
+                    oExcel.DisplayAlerts = False
+                    oExcel.Quit()
+                Catch
+                End Try
+                oExcel = Nothing
+            End If
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
             ' Runs on success or failure, so the wait cursor is cleared either way.
