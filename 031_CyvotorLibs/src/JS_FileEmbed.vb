@@ -24,7 +24,7 @@ Public Class JS_FileEmbed
 
         ' Item(1) is FileExt. With no extension the method returns "", the same result as a
         ' cancelled dialog.
-        If _Dt.Rows(0).Item(1) Is DBNull.Value Then
+        If _Dt.Rows.Count = 0 OrElse _Dt.Rows(0).Item(1) Is DBNull.Value Then
             MsgBox("Không có gì để Xem cả.")
             Return ""
         End If
