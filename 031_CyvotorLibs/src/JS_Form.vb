@@ -240,7 +240,7 @@ Public Class JS_Form
         Me.KeyPreview = True
     End Sub
     Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter And e.Shift = False Then
+        If e.KeyCode = Keys.Enter And e.Shift = False And e.Control = False Then
             ' Grids, rich text and multiline text boxes keep Enter for themselves instead of
             ' moving focus.
             If TypeOf Me.ActiveControl Is JS_Grid OrElse TypeOf Me.ActiveControl Is RichTextBox Then Exit Sub
@@ -251,7 +251,7 @@ Public Class JS_Form
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
         ElseIf (e.KeyCode = Keys.Enter And (e.Shift = True Or e.Control = True)) Or (e.KeyCode = Keys.Tab And e.Shift = True) Then
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
-        ElseIf e.KeyCode = Keys.F12 Then
+        ElseIf e.KeyCode = Keys.F12 And e.Control = False Then
             ' F12 opens the required-fields setup only for JS_IsAdmin or JS_IsWelvoTro users.
             If Common.JS_IsAdmin = False AndAlso Common.JS_IsWelvoTro = False Then Exit Sub
             Dim objfrm As New JS_frmControlRequire
