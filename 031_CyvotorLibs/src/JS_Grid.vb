@@ -702,7 +702,7 @@ SumNull:
         Dim _ColumnName As String = Microsoft.VisualBasic.Right(Me.Columns(e.ColumnIndex).Name, 2)
         If _ColumnName = "ID" Then
             If IsUsedID = True Then
-                If Me(e.ColumnIndex, e.RowIndex).Value Is DBNull.Value OrElse Me(e.ColumnIndex, e.RowIndex).Value = "" Then Exit Sub
+                If Me(e.ColumnIndex, e.RowIndex).Value Is DBNull.Value OrElse Convert.ToString(Me(e.ColumnIndex, e.RowIndex).Value) = "" Then Exit Sub
                 MyBase.OnCellMouseClick(e)
             Else
                 If Not IsMenu Then Exit Sub
@@ -788,6 +788,7 @@ SumNull:
             .Tag = _ColumnName
             .Visible = Me.Columns(_ColumnName).Visible
         End With
+        RemoveHandler chk.CheckedChanged, AddressOf chk_CheckedChanged
         AddHandler chk.CheckedChanged, AddressOf chk_CheckedChanged
         Me.Controls.Add(chk)
     End Sub
@@ -858,8 +859,9 @@ SumNull:
                     Exit Sub
                 End If
 
+                If Me.CurrentRow.IsNewRow Then Exit Sub
                 Dim e_Delete As New System.Windows.Forms.DataGridViewRowCancelEventArgs(Me.CurrentRow)
-                Dim e_Deleted As New System.Windows.Forms.DataGridViewRowEventArgs(Me.Rows(0))
+                Dim e_Deleted As New System.Windows.Forms.DataGridViewRowEventArgs(Me.CurrentRow)
                 ' Calling the user-delete hooks runs the UserDeletingRow and UserDeletedRow
                 ' handlers, as a keyboard delete would. A handler can cancel before the row is
                 ' removed.
@@ -884,7 +886,7 @@ SumNull:
 
                 ' Rows are removed one at a time from the top, so each raises the delete events. A
                 ' cancel stops partway, and the remaining rows stay.
-                While Me.RowCount > 0
+                While Me.RowCount > 0 AndAlso Not Me.Rows(0).IsNewRow
                     Dim e_DeletingRow As New System.Windows.Forms.DataGridViewRowCancelEventArgs(Me.Rows(0))
                     Dim e_Deleted As New System.Windows.Forms.DataGridViewRowEventArgs(Me.Rows(0))
                     Me.OnUserDeletingRow(e_DeletingRow)
@@ -980,8 +982,8 @@ SumNull:
         If Me.ReadOnly Then Exit Sub
         If Me.CurrentCell Is Nothing Then Exit Sub
         If Not TypeOf DataSource Is DataTable AndAlso Not TypeOf DataSource Is BindingSource Then Exit Sub
-        ' MoveDown goes on only for a DataTable bound directly. A BindingSource exits here.
-        If Not TypeOf DataSource Is DataTable Then Exit Sub
+        ' MoveDown goes on for a DataTable, or a BindingSource whose DataSource is a DataTable.
+        If TypeOf DataSource Is BindingSource AndAlso Not TypeOf CType(DataSource, BindingSource).DataSource Is DataTable Then Exit Sub
         Dim dt As New DataTable
         If TypeOf DataSource Is BindingSource Then
             dt = CType(DataSource, BindingSource).DataSource
