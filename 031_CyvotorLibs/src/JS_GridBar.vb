@@ -187,6 +187,7 @@ Public Class JS_GridBar
         ' lookups below see only live rows.
         Me.Data.AcceptChanges()
         If Me.DataGrid.Rows.Count <= 0 Then Exit Sub
+        If Me.DataGrid.CurrentCell Is Nothing Then Exit Sub
         Dim _Col As Integer = Me.DataGrid.CurrentCell.ColumnIndex
         Dim _Row As Integer = Me.DataGrid.CurrentCell.RowIndex
         ' The grid can hold more rows than the table, for example the new-row placeholder; no copy
