@@ -200,7 +200,7 @@ Public Class JS_GridCol
             End If
 
             If _Grid.Columns(i).Name.Contains("PkgUM") Then
-                If Not H.IsVolQty Then
+                If Not H.IsPkgQty Then
                     _Grid.Columns(i).Visible = False
                 End If
             End If
