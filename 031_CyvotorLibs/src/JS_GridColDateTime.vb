@@ -86,8 +86,9 @@ Friend Class JS_GridColDateTimeEdit
     End Property
     ' 获取控件的值
     Public Function GetEditingControlFormattedValue(ByVal context As DataGridViewDataErrorContexts) As Object Implements IDataGridViewEditingControl.GetEditingControlFormattedValue
-        ' Gives hours and minutes as well as the date, in the same custom format that is shown.
-        Return MyBase.Value.ToString(CustomFormat)
+        ' Gives hours and minutes as well as the date, in the current culture's general format,
+        ' which the grid parses back with that culture.
+        Return MyBase.Value.ToString("g", Globalization.CultureInfo.CurrentCulture)
     End Function
     ' 设置控件外观
     Public Sub ApplyCellStyleToEditingControl(ByVal dataGridViewCellStyle As DataGridViewCellStyle) Implements IDataGridViewEditingControl.ApplyCellStyleToEditingControl
