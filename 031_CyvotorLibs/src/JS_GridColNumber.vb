@@ -4,7 +4,7 @@ Public Class JS_GridColNumber
     Private _Maximum As Decimal
     Private _Minimum As Decimal
     Private _DecimalPlaces As Integer
-    Private _Increment As Integer
+    Private _Increment As Decimal
     ''' <summary>
     ''' Cells are TVNumberCell; with no limits set a cell takes any value, stepping by 1.
     ''' </summary>
