@@ -46,6 +46,7 @@ Public Class JS_GridXBotttom
             Return _MasterGrid
         End Get
         Set(value As JS_Grid)
+            If _MasterGrid IsNot Nothing Then DetachMaster(_MasterGrid)
             _MasterGrid = value
             ' Assigning a master rebuilds the columns at once. Assigning Nothing leaves the
             ' current columns as they are.
@@ -120,6 +121,7 @@ Public Class JS_GridXBotttom
         Me.RowHeadersWidth = _MasterGrid.RowHeadersWidth
         ' These handlers keep widths, visibility, scrolling and the totals in step with the
         ' master.
+        DetachMaster(_MasterGrid)
         AddHandler _MasterGrid.ColumnWidthChanged, AddressOf MGColumnResized
         AddHandler _MasterGrid.ColumnVisibleChanged, AddressOf MGColumnVisibleChanged
         AddHandler _MasterGrid.RowHeadersWidthChanged, AddressOf MGRowHeadersResized
@@ -151,6 +153,16 @@ Public Class JS_GridXBotttom
 
             Me.Columns(_iCol).Visible = _MasterGrid.Columns(_iCol).Visible
         Next
+    End Sub
+
+    Private Sub DetachMaster(_Grid As JS_Grid)
+        RemoveHandler _Grid.ColumnWidthChanged, AddressOf MGColumnResized
+        RemoveHandler _Grid.ColumnVisibleChanged, AddressOf MGColumnVisibleChanged
+        RemoveHandler _Grid.RowHeadersWidthChanged, AddressOf MGRowHeadersResized
+        RemoveHandler _Grid.Scroll, AddressOf MGScrollChanged
+        RemoveHandler _Grid.SelectionChanged, AddressOf MGSelectionChanged
+        RemoveHandler _Grid.RowsAdded, AddressOf MGRowAdded
+        RemoveHandler _Grid.DataSourceChanged, AddressOf MGDataSourceChanged
     End Sub
 
     Private Sub MGColumnResized(sender As Object, e As DataGridViewColumnEventArgs)
@@ -247,6 +259,7 @@ Public Class JS_GridXBotttom
     End Sub
 
     Protected Overrides Sub OnSelectionChanged(e As EventArgs)
+        MyBase.OnSelectionChanged(e)
         If Not IsUseSummaryBar Then Exit Sub
         If Me.Columns.Count <= 0 Then Exit Sub
         ' Same guard as in the master handlers. Here the offset flows from this grid to the
