@@ -107,9 +107,6 @@ Public Class JS_HRSetup
             PeriodID = Funs.JS_fIsNull(_tbl.Rows(0).Item("PeriodID"), _AP.PeriodID)
             PeriodID1 = Funs.JS_fIsNull(_tbl.Rows(0).Item("PeriodID1"), _AP.PeriodID1)
             PeriodID2 = Funs.JS_fIsNull(_tbl.Rows(0).Item("PeriodID2"), _AP.PeriodID2)
-            ' This assignment runs last, so DayStd ends up holding the WorkDay column. The value
-            ' read from the DayStd column above is replaced.
-            DayStd = _tbl.Rows(0).Item("WorkDay")
         End If
     End Sub
     ''' <summary>
