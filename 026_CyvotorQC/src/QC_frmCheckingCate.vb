@@ -79,7 +79,7 @@ Public Class QC_frmCheckingCate
     Private Sub JS_ActionBar1_SubItemClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.SubItemClick
         Select Case Sender.Tag
             Case "Copy"
-                If _List.DataList.Rows.Count <= 0 Then Exit Sub
+                If _List.BindSource.Count <= 0 Then Exit Sub
                 ' The values of a deleted row cannot be read, so it cannot be copied.
                 If CType(_List.BindSource.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
                 Dim _Row As DataRow = _List.DataList.NewRow
@@ -117,7 +117,7 @@ Public Class QC_frmCheckingCate
             ElseIf RowIndex > 0 Then
                 _List.BindSource.Position = RowIndex
             End If
-            JS_sAuditLog(MenuID, "Delete", txtCateID.Text, 0D)
+            JS_sAuditLog(MenuID, "Delete", _List.CateID, 0D)
         End If
     End Sub
 #End Region
@@ -201,6 +201,8 @@ Public Class QC_frmCheckingCate
         ' Rows whose IsLocked value gives 1 are painted grey.
         If JS_fC01(dgvList("IsLocked", e.RowIndex).Value) = 1 Then
             dgvList.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.LightGray
+        Else
+            dgvList.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Empty
         End If
     End Sub
 End Class
