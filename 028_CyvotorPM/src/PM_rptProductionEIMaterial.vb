@@ -42,9 +42,8 @@ Public Class PM_rptProductionEIMaterial
         Dim bRet As Boolean = False
         Dim _Comm As New SqlClient.SqlCommand()
         Dim _Conn As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN)
-        ' Opened outside the Try, so a connection failure propagates to the caller.
-        _Conn.Open()
         Try
+            _Conn.Open()
             With _Comm
                 .Connection = _Conn
                 ' Zero removes the time limit.
