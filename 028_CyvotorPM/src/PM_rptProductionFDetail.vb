@@ -62,10 +62,8 @@ Public Class PM_rptProductionFDetail
 
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN())
-        ' Open sits outside the Try, so a connection failure propagates to the caller without the
-        ' error message.
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero removes the time limit, so a long report run never times out on the client.
