@@ -51,10 +51,8 @@ Public Class PM_rptProductionMDetail
         RunSP = False
         Dim Cmd As New SqlClient.SqlCommand
         Dim Cnn As New SqlConnection(AP_Code.CNN)
-        ' The connection is opened outside Try, so an open failure is not shown by JS_sErrShow and
-        ' escapes to the caller.
-        Cnn.Open()
         Try
+            Cnn.Open()
             With Cmd
                 .Connection = Cnn
                 ' Zero removes the command time limit for long report builds.
