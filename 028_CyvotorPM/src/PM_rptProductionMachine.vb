@@ -49,8 +49,8 @@ Public Class PM_rptProductionMachine
         Dim _Return As Boolean = False
         Dim _Cmd As New SqlClient.SqlCommand
         Dim _Cnn As New SqlClient.SqlConnection(AP_Code.CNN())
-        _Cnn.Open()
         Try
+            _Cnn.Open()
             With _Cmd
                 .Connection = _Cnn
                 ' Zero means no timeout, so a long schedule build is never cut off.
