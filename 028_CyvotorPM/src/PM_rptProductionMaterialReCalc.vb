@@ -41,8 +41,8 @@ Public Class PM_rptProductionMaterialReCalc
         RunSP = False
         Dim _cmd As New SqlCommand
         Dim _cnn As New SqlConnection(AP_Code.CNN)
-        _cnn.Open()
         Try
+            _cnn.Open()
             With _cmd
                 .Connection = _cnn
                 ' Zero means no time limit for a long recalculation.
