@@ -60,9 +60,9 @@ Public Class PM_rptProductionOrderPlanM
 
         Dim _RunSP As Boolean = 0
         Dim _cn As New SqlConnection(AP_Code.CNN)
-        _cn.Open()
         Dim _cmd As New SqlCommand
         Try
+            _cn.Open()
             With _cmd
                 .Connection = _cn
                 ' Zero means no time limit, so a long schedule build is not cut off.
