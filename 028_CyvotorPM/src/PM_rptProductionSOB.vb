@@ -58,10 +58,8 @@ Public Class PM_rptProductionSOB
         Dim _result As Boolean = False
         Dim _SQLCommand As New SqlCommand
         Dim _SQLConnection As New SqlConnection(AP_Code.CNN)
-        ' A failed open is outside the Try, so it goes to the caller rather than to the error
-        ' message below.
-        _SQLConnection.Open()
         Try
+            _SQLConnection.Open()
             With _SQLCommand
                 .Connection = _SQLConnection
                 ' Zero means no timeout, so a long report blocks until the procedure ends.
