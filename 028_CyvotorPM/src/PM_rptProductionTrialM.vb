@@ -45,8 +45,8 @@ Public Class PM_rptProductionTrialM
         RunSP = False
         Dim Cmd As New SqlCommand
         Dim Cnn As New SqlConnection(AP_Code.CNN)
-        Cnn.Open()
         Try
+            Cnn.Open()
             With Cmd
                 .Connection = Cnn
                 ' A timeout of zero lets the procedure run without a time limit.
