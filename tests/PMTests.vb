@@ -339,4 +339,36 @@ Public Class PMTests
         Assert.Equal(New Decimal() {20D, 8D}, _Lines.AsEnumerable().Select(Function(r) CDec(r("InvQty"))).ToArray())
     End Sub
 
+    ''' <summary>A form's grid given plain columns and one row, as its screen's lines are, for its private calculations.</summary>
+    Private Shared Function Row(ByVal _Grid As DataGridView, ByVal _Cols As String, ByVal ParamArray _Values() As Object) As DataGridView
+        Dim _dt As New DataTable
+        For Each _Col As String In _Cols.Split(","c)
+            _dt.Columns.Add(_Col, _Values(_dt.Columns.Count).GetType())
+            _Grid.Columns.Add(New DataGridViewTextBoxColumn With {.Name = _Col, .DataPropertyName = _Col})
+        Next
+        _dt.Rows.Add(_Values)
+        _Grid.AutoGenerateColumns = False : _Grid.AllowUserToAddRows = False
+        _Grid.DataSource = _dt
+        Return _Grid
+    End Function
+
+    <Fact>
+    Public Sub MaterialPlan_VolumeOfAFreeLineWithNoFactorLeavesItsInventoryAtZero()
+        Using _Form As New PM_frmProductionMaterial
+            Dim _M As DataGridView = Row(OMTests.Grid(_Form, "dgvM"), "InvUMID,VolUMID,IsFixedFactor,Factor,InvQtyDM,VolQtyDM,InvQtyBA,VolQtyBA,InvQty,VolQty",
+                                         "BOX", "PCS", False, 0D, 0D, 12D, 0D, 0D, 0D, 0D)
+            GetType(PM_frmProductionMaterial).GetMethod("QtyCalcM", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(_Form, {"VolQtyDM", 0})
+            Assert.Equal(New Decimal() {0D, 0D, 12D}, New Decimal() {CDec(_M("InvQtyDM", 0).Value), CDec(_M("InvQtyBA", 0).Value), CDec(_M("VolQty", 0).Value)})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NormEdit_NewFactorOfAMaterialGivesItsVolume()
+        Using _Form As New PM_frmProductionNormEdit
+            Dim _D As DataGridView = Row(OMTests.Grid(_Form, "dgvDetail"), "FItemID,InvUMID,VolUMID,InvQty,Factor,VolQty", "TP-E", "BOX", "PCS", 4D, 2.5D, 0D)
+            GetType(PM_frmProductionNormEdit).GetMethod("QtyCalcM", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(_Form, {"Factor", 0})
+            Assert.Equal(10D, CDec(_D("VolQty", 0).Value))
+        End Using
+    End Sub
+
 End Class

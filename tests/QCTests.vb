@@ -155,4 +155,18 @@ Public Class QCCheckingTests
         Assert.Equal(1D, CDec(_Status("ErrorQty")))
         Assert.Equal(2D, CDec(_Status("UnCheckQty")))
     End Sub
+
+    <Fact>
+    Public Sub CheckingCate_DeleteLogsTheCodeOfTheDeletedCategory()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO QC_tblCheckingCate (CateID, CateName1) VALUES ('DC1', 'DC1'), ('DC2', 'DC2')"))
+        Const _Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Using _Form As New QC_frmCheckingCate With {.MenuID = "QCC"}
+            Dim _List As QC_clsCheckingCate = GetType(QC_frmCheckingCate).GetField("_List", _Flags).GetValue(_Form)
+            _List.DataLoad(" WHERE CateID LIKE 'DC%'")
+            _Form.CreateControl()
+            GetType(QC_frmCheckingCate).GetMethod("Bind", _Flags).Invoke(_Form, Nothing)
+            GetType(QC_frmCheckingCate).GetMethod("JS_ActionBar1_DeleteClick", _Flags).Invoke(_Form, {Nothing, EventArgs.Empty})
+        End Using
+        Assert.Equal("DC1", CStr(Data.JS_fReturn1Value("SELECT TOP 1 EntryID FROM UT_tblAuditLog WHERE MenuID = 'QCC' AND ActionID = 'Delete' ORDER BY RowID DESC", False)))
+    End Sub
 End Class
