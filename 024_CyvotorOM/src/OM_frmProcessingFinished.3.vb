@@ -358,7 +358,7 @@ Partial Public Class OM_frmProcessingFinished
                 Dim frm As New Libs.JS_MenuRun
                 With frm
                     .RowID = lblMRowID.Text
-                    .EntryID = dgvList("DocumentID", e.RowIndex).Value
+                    .EntryID = dgvList(_ColumnName, e.RowIndex).Value
                     .Date1 = cldDocumentDate.Value
                     .Date2 = cldDocumentDate.Value
                     .CanPrt = CanPrt
