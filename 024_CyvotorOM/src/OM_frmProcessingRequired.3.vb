@@ -132,7 +132,7 @@ Partial Public Class OM_frmProcessingRequired
                 Dim f As New JS_MenuRun
                 With f
                     .RowID = lblMRowID.Text
-                    .EntryID = dgvList.Item("DocumentID", e.RowIndex).Value
+                    .EntryID = dgvList.Item(_FName, e.RowIndex).Value
                     .Date1 = cldDocumentDate.Value
                     .Date2 = cldDocumentDate.Value
                     .CanPrt = CanPrt
