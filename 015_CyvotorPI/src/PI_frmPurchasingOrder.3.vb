@@ -240,7 +240,7 @@ Partial Public Class PI_frmPurchasingOrder : Inherits JS_Form
                 Dim aFR As New Cyvotor.Libs.JS_MenuRun
                 With aFR
                     .RowID = CType(dgvList.Rows(e.RowIndex).DataBoundItem, System.Data.DataRowView)("MRowID").ToString()
-                    .EntryID = dgvList.Item("DocumentID", e.RowIndex).Value
+                    .EntryID = dgvList.Item(aColumn, e.RowIndex).Value
                     ' Both date bounds are the document date.
                     .Date1 = cldDocumentDate.Value : .Date2 = cldDocumentDate.Value
                     .CanPrt = CanPrt
