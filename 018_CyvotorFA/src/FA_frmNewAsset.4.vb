@@ -397,7 +397,7 @@ Partial Class FA_frmNewAsset
                 With cls
                     ' RowID and EntryID both come from the clicked row.
                     .RowID = CType(dgvList.Rows(e.RowIndex).DataBoundItem, System.Data.DataRowView)("MRowID").ToString()
-                    .EntryID = dgvList.Item("DocumentID", e.RowIndex).Value
+                    .EntryID = dgvList.Item(ColName, e.RowIndex).Value
                     ' Both dates are the document date, giving a one-day range.
                     .Date1 = cldDocumentDate.Value
                     .Date2 = cldDocumentDate.Value
