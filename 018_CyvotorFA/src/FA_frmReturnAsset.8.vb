@@ -286,7 +286,7 @@ Partial Public Class FA_frmReturnAsset
                 Dim MI As New JS_MenuRun
                 With MI
                     .RowID = CType(dgvList.Rows(e.RowIndex).DataBoundItem, System.Data.DataRowView)("MRowID").ToString()
-                    .EntryID = dgvList.Item("DocumentID", e.RowIndex).Value
+                    .EntryID = dgvList.Item(ColName, e.RowIndex).Value
                     .Date1 = cldDocumentDate.Value
                     .Date2 = cldDocumentDate.Value
                     .CanPrt = CanPrt
