@@ -44,6 +44,7 @@ Public Class PI_frmPurchasingRequestSO
 #Region "Save ========================================================="
     Private Function Save() As Boolean
         Dim _ok As Boolean = False
+        Dim conn As SqlConnection = New SqlConnection(Common.AP_Code.CNN())
         Try
             '------------------------------------------------------------------------
             dgvDetail.CommitEdit(DataGridViewDataErrorContexts.Commit)
@@ -66,7 +67,6 @@ Public Class PI_frmPurchasingRequestSO
             '------------------------------------------------------------------------
             Dim cmd_Save As SqlCommand = New SqlCommand
             Dim cmd As SqlCommand = New SqlCommand
-            Dim conn As SqlConnection = New SqlConnection(Common.AP_Code.CNN())
             Dim da As SqlDataAdapter = New SqlDataAdapter
 
             If (conn.State <> ConnectionState.Open) Then
@@ -115,6 +115,8 @@ Public Class PI_frmPurchasingRequestSO
             _ok = True
         Catch ex As Exception
             Libs.Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
+        Finally
+            conn.Dispose()
         End Try
         Return _ok
     End Function
