@@ -49,8 +49,8 @@ Public Class OM_rptObjectStore
         RunSP = False
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(Common.AP_Code.CNN)
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 .CommandTimeout = 0
