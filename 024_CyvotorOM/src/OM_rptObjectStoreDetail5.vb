@@ -62,8 +62,8 @@ Public Class OM_rptObjectStoreDetail5
         Dim cnn As New SqlClient.SqlConnection(AP_Code.CNN)
         Dim cmd As New SqlClient.SqlCommand
 
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
 
                 .Connection = cnn
