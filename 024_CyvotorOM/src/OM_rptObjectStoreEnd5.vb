@@ -49,8 +49,8 @@ Partial Public Class OM_rptObjectStoreEnd5
 
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(Common.AP_Code.CNN)
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' A timeout of zero means no time limit.
