@@ -50,8 +50,8 @@ Public Class OM_rptProcessingCompared
         RunSP = False
         Dim comm As New SqlClient.SqlCommand
         Dim cnn As New SqlClient.SqlConnection(AP_Code.CNN)
-        cnn.Open()
         Try
+            cnn.Open()
             With comm
                 .Connection = cnn
                 ' Zero means no time limit.
