@@ -43,11 +43,9 @@ Public Class OM_rptProcessingConfront
         RunSP = False
         Dim Cmm As New SqlClient.SqlCommand
         Dim Cnn As New SqlClient.SqlConnection(AP_Code.CNN)
-        ' Open runs outside the Try, so a connection failure skips JS_sErrShow and propagates to
-        ' the caller.
-        Cnn.Open()
 
         Try
+            Cnn.Open()
             With Cmm
                 .Connection = Cnn
                 ' Zero means no timeout; the call waits until the procedure finishes.
