@@ -52,8 +52,8 @@ Public Class OM_rptProcessingDetail
         RunSP = False
         Dim CMD As New SqlClient.SqlCommand
         Dim CNN As New SqlClient.SqlConnection(AP_Code.CNN())
-        CNN.Open()
         Try
+            CNN.Open()
             With CMD
                 .Connection = CNN
                 ' Zero means the call waits for the procedure however long it runs.
