@@ -53,8 +53,8 @@ Public Class OM_rptProcessingEnd
         Dim kq As Boolean = False
         Dim SQLCmd As New SqlCommand
         Dim SQLConn As New SqlConnection(Common.AP_Code.CNN())
-        SQLConn.Open()
         Try
+            SQLConn.Open()
             With SQLCmd
                 .Connection = SQLConn
                 ' Zero means no timeout, so a long run waits until the procedure finishes.
