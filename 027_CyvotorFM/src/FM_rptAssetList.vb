@@ -50,8 +50,8 @@ Public Class FM_rptAssetList
         Dim m_Sqlcommand As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN)
         RunSP = False
-        cnn.Open()
         Try
+            cnn.Open()
             With m_Sqlcommand
                 .Connection = cnn
                 ' A value of 0 sets no time limit.
