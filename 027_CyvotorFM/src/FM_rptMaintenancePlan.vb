@@ -47,8 +47,8 @@ Partial Public Class FM_rptMaintenancePlan
     Private Function RunSP(ByVal _FR As Libs.JS_MenuRun) As Boolean
         Dim cmd As New SqlClient.SqlCommand
         Dim conn As New SqlClient.SqlConnection(AP_Code.CNN())
-        conn.Open()
         Try
+            conn.Open()
             With cmd
                 .Connection = conn
                 ' Zero means the call waits with no time limit.
