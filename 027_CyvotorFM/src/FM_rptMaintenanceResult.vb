@@ -47,8 +47,8 @@ Public Class FM_rptMaintenanceResult
         RunSP = False
         Dim _cmd As New SqlClient.SqlCommand
         Dim _CNN As New SqlClient.SqlConnection(Libs.AP_Code.CNN)
-        _CNN.Open()
         Try
+            _CNN.Open()
 
             With _cmd
                 .Connection = _CNN
