@@ -55,8 +55,8 @@ Public Class FM_rptPlanOverDue
         RunSP = False
         Dim _Comm As New SqlCommand
         Dim _Conn As New SqlConnection(AP_Code.CNN)
-        _Conn.Open()
         Try
+            _Conn.Open()
             With _Comm
                 .Connection = _Conn
                 ' Zero means no time limit, so a long run blocks the form until it ends.
