@@ -325,4 +325,36 @@ Public Class OMTests
         Assert.Equal("5 False False", _State())
     End Sub
 
+    <Fact>
+    Public Sub Order_WithTheBlankLineTheBOMLeavesAtTheEndOfItsMaterials_IsNotTakenForAProductThatUsesItself()
+        Try
+            Using _Form As OM_frmProcessingOrder = NewDoc(Of OM_frmProcessingOrder)("OM")
+                Dim _M As DataTable = CType(_Form.GetType().GetField("_dtM", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(_Form), DataTable)
+                _M.Rows.Add(_M.NewRow()) : _M.Rows(0)("FItemID") = "TP-B" : _M.Rows(0)("MItemID") = "NVL-B"
+                Subs.JS_sDataAddRow(_M)
+                Grid(_Form, "dgvM").DataSource = _M
+                Assert.False(CBool(_Form.GetType().GetMethod("IsKillItselft", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(_Form, Nothing)))
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Return_ByAReceiptRequestsBarcode_ShowsItsLinesWithTheProfilesStore()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, StoreID1) VALUES ('OT-I', 'OT-I', 'OT', 'K-I'); " &
+            "INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, IsFGood) VALUES ('TP-I', 'TP-I', 'C', 'C', 1); " &
+            "INSERT INTO IV_tblIERequired (MRowID, DocumentID, ObjectID) VALUES ('IS-I', 'YC-I', 'GC-I'); " &
+            "INSERT INTO IV_tblIERequiredDetail (RowID, MRowID, ItemID, InvQty, VolQty, iRow) VALUES ('ISD-I', 'IS-I', 'TP-I', 3, 3, 1)"))
+        Try
+            Using _Form As OM_frmProcessingReturn = NewDoc(Of OM_frmProcessingReturn)("OT", "cmbProfileID", "OT-I", "cmbObjectID", "GC-I")
+                _Form.GetType().GetMethod("IRSID", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(_Form, {"YC-I"})
+                Dim _F As DataGridView = Grid(_Form, "dgvF")
+                Assert.Equal("TP-I K-I", String.Join(",", Enumerable.Range(0, _F.RowCount).Select(Function(i) _F.Item("FItemID", i).Value & " " & _F.Item("StoreID", i).Value)))
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+    End Sub
+
 End Class
