@@ -94,6 +94,7 @@ Public Class AL_frmItemGrpSelected
         ' Grid row indexes shift under sorting and search, so the row is resolved through its
         ' bound DataRowView back to its position in _dtList.
         Dim I As Integer = _dtList.Rows.IndexOf(DirectCast(dgvList.Rows(_Row).DataBoundItem, DataRowView).Row)
+        If Libs.Data.JS_fFindInTable(_dtDetail, "ItemGrpID", _dtList.Rows(I).Item("ItemGrpID")) >= 0 Then Exit Sub
         Dim R As DataRow = _dtDetail.NewRow
         For C As Integer = 0 To _dtDetail.Columns.Count - 1
             ' Copies by column name, so every column of _dtDetail (ItemGrpID, ItemGrpName) must
@@ -138,10 +139,10 @@ Public Class AL_frmItemGrpSelected
         Dim Last As Integer = -1
 
         ' Values are gathered before any removal so deleting rows cannot shift the selection being
-        ' read. Values that match no ItemGrpID return a negative index and are skipped.
+        ' read. Every selected cell gives the ItemGrpID of its row.
         Dim List As New Collections.ObjectModel.Collection(Of String)
         For i As Integer = 0 To dgvSelected.SelectedCells.Count - 1
-            List.Add(dgvSelected.SelectedCells(i).Value.ToString)
+            List.Add(dgvSelected.Item("ItemGrpID", dgvSelected.SelectedCells(i).RowIndex).Value.ToString)
         Next
 
         For i As Integer = 0 To List.Count - 1
@@ -152,10 +153,12 @@ Public Class AL_frmItemGrpSelected
     End Sub
 
     Private Sub dgvList_CellContentDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvList.CellContentDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         AddRow(e.RowIndex)
     End Sub
 
     Private Sub dgvSelected_CellContentDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSelected.CellContentDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         Dim sMS As Integer
         sMS = Libs.Data.JS_fFindInTable(_dtDetail, "ItemGrpID", dgvSelected.Item("ItemGrpID", e.RowIndex).Value)
         If sMS >= 0 Then _dtDetail.Rows.RemoveAt(sMS)
