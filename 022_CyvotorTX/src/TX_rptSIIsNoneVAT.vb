@@ -51,8 +51,8 @@ Public Class TX_rptSIIsNoneVAT
         RunSP = False
         Dim oSqlCommand As New SqlCommand
         Dim ocnn As New SqlConnection(AP_Code.CNN())
-        ocnn.Open()
         Try
+            ocnn.Open()
             With oSqlCommand
                 .Connection = ocnn
                 ' Zero removes the time limit, so long periods wait for the procedure.
