@@ -61,10 +61,8 @@ Public Class TX_ContextMenu
         Dim cnn As New SqlConnection(AP_Code.CNN)
         Dim cmd As New SqlCommand
 
-        ' Open is outside the Try, so a connection failure goes to the caller instead of the error
-        ' box.
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero lets the procedure run with no time limit.
