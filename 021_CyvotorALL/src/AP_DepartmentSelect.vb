@@ -131,6 +131,7 @@ Public Class AP_DepartmentSelect
             Else
                 _DataList.RejectChanges()
             End If
+            .Dispose()
         End With
     End Sub
 
