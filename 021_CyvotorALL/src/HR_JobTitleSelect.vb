@@ -175,6 +175,7 @@ Public Class HR_JobTitleSelect
                 ' On cancel, edits made in the dialog are undone back to the last accepted list.
                 _DataList.RejectChanges()
             End If
+            .Dispose()
         End With
     End Sub
     Public Function BefSave() As Boolean
