@@ -157,6 +157,7 @@ Public Class HR_ShiftSelect
                 ' Cancel drops edits made in the dialog and keeps the last confirmed list.
                 _DataList.RejectChanges()
             End If
+            .Dispose()
         End With
     End Sub
 
