@@ -134,5 +134,6 @@ Partial Public Class AP_ListPM
         If fr.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             Me.txtID.Text = fr.PMID
         End If
+        fr.Dispose()
     End Sub
 End Class
