@@ -205,4 +205,35 @@ Public Class ALLTests
                      Rows("SELECT M.SenderID, M.[Subject], P.[Subject], D.RecipientID FROM UT_tblMessage M INNER JOIN UT_tblMessageDetail D " &
                           "ON D.MRowID = M.MRowID LEFT JOIN UT_tblMessage P ON P.MRowID = M.PRowID AND P.MRowID <> M.MRowID ORDER BY M.SenderID"))
     End Sub
+
+    <Fact>
+    Public Sub ItemPicker_SavesAnItemPickedTwiceOnce()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemList (ItemID, ItemName) VALUES ('H-PICK', N'Hàng chọn')"))
+        Using _Form As New AL_frmItemSelected With {.RowID = "S-PICK"}
+            _Form.Show()
+            Dim _Found As DataTable = Data.JS_fReturnDataTable("SELECT * FROM CF_tblItemList WHERE (ItemID='H-PICK')", False)
+            _Form.GetType().GetField("_dtList", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(_Form, _Found)
+            Dim _List As DataGridView = CType(_Form.Controls.Find("dgvList", True)(0), DataGridView)
+            _List.DataSource = _Found
+            ' The user double-clicks the same item twice.
+            For Each _Click As Integer In {1, 2}
+                _Form.GetType().GetMethod("dgvList_CellContentDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(_Form, New Object() {_List, New DataGridViewCellEventArgs(0, 0)})
+            Next
+            Run(_Form, "JS_ActionBar1_AddClick")
+            Assert.Equal(DialogResult.OK, _Form.DialogResult)
+        End Using
+        Assert.Equal("H-PICK", Rows("SELECT ItemID FROM AP_tblItemList WHERE (SessionID='S-PICK')"))
+    End Sub
+
+    <Fact>
+    Public Sub AutoMail_SavingWithoutAChangeKeepsTheChosenLayout()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblFastReportList (RowID, ReportID, ReportName, ReportFile) VALUES ('RPO1', 'PO.1', N'Mẫu 1', 'PO1.frx'), ('RPO2', 'PO.2', N'Mẫu 2', 'PO2.frx'); " &
+            "INSERT INTO UT_tblAutoMail (TransID, UserID, RptRowID, IsAuto) VALUES ('PO', 'ADMIN', 'RPO2', 1)"))
+        Using _Form As New UT_frmAutoMail With {.MenuRun = New JS_MenuRun With {.MenuID = "PO", .TransID = "PO", .ReportID = "PO.%"}}
+            _Form.Show()
+            Run(_Form, "JS_ActionBar1_EditClick")
+            Run(_Form, "JS_ActionBar1_SaveClick")
+        End Using
+        Assert.Equal("RPO2,True", Rows("SELECT RptRowID, IsAuto FROM UT_tblAutoMail WHERE (TransID='PO') AND (UserID='ADMIN')"))
+    End Sub
 End Class
