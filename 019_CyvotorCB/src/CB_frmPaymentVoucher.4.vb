@@ -567,8 +567,9 @@ Partial Public Class CB_frmPaymentVoucher
 
     Private Sub JS_ActionBar1_DeleteClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.DeleteClick
         Dim OldData As Object = txtDocumentID.Text
+        Dim OldAmt As Object = nudBaseAmt.Value
         If Del() Then
-            JS_sAuditLog(Me.MenuID, "Delete", OldData, nudBaseAmt.Value)
+            JS_sAuditLog(Me.MenuID, "Delete", OldData, OldAmt)
         End If
     End Sub
 
