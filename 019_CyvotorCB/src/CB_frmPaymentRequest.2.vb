@@ -317,7 +317,8 @@ Partial Public Class CB_frmPaymentRequest
 
     Private Sub JS_ActionBar1_DeleteClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.DeleteClick
         Dim _DocumentID As String = txtDocumentID.Text
-        If Del() Then JS_sAuditLog(MenuID, "Delete", _DocumentID, nudBaseAmt.Value)
+        Dim _BaseAmt As Decimal = nudBaseAmt.Value
+        If Del() Then JS_sAuditLog(MenuID, "Delete", _DocumentID, _BaseAmt)
     End Sub
 
     Private Function Del() As Boolean
