@@ -54,9 +54,8 @@ Public Class CB_rptCashLedger
 
         Dim _sqlComm As New SqlCommand
         Dim _sqlConn As New SqlConnection(AP_Code.CNN())
-        _sqlConn.Open()
-
         Try
+            _sqlConn.Open()
             With _sqlComm
                 .Connection = _sqlConn
                 ' Zero removes the time limit.
