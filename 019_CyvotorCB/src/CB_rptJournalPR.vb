@@ -39,8 +39,8 @@ Public Class CB_rptJournalPR
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         Dim oSQLCommand As New SqlCommand
         Dim oSQLConnect As New SqlConnection(AP_Code.CNN())
-        oSQLConnect.Open()
         Try
+            oSQLConnect.Open()
             With oSQLCommand
                 .Connection = oSQLConnect
                 .CommandTimeout = 0
