@@ -60,10 +60,8 @@ Public Class CB_rptJournalPayment
         Dim _Cnn As SqlConnection = New SqlConnection(AP_Code.CNN)
         Dim _Cmd As SqlCommand = New SqlCommand
         Dim _bRes As Boolean = False
-        ' Open sits outside the Try, so a connection failure reaches the caller without the error
-        ' box.
-        _Cnn.Open()
         Try
+            _Cnn.Open()
             With _Cmd
                 .Connection = _Cnn
                 ' Zero means no time limit, so a long report is never cut off by the client.
