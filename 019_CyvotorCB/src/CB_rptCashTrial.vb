@@ -44,9 +44,8 @@ Public Class CB_rptCashTrial
         Dim _Return As Boolean = False
         Dim _Command As New SqlCommand
         Dim _Connection = New SqlConnection(AP_Code.CNN())
-        _Connection.Open()
-
         Try
+            _Connection.Open()
             With _Command
                 .Connection = _Connection
                 ' Zero removes the command time limit, so a long summary is never cut off.
