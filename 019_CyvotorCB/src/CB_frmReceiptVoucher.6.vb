@@ -155,6 +155,7 @@ Partial Public Class CB_frmReceiptVoucher
                             .Item("OrglAmt1", e.RowIndex).Value = Math.Abs(iRow("OrglBal"))
                             .Item("BaseAmt1", e.RowIndex).Value = Math.Abs(iRow("BaseBal"))
                             .Item("BaseAmt", e.RowIndex).Value = Math.Abs(iRow("BaseBal"))
+                            If Not JS_fIsNull(.Item("VATID", e.RowIndex).Value, "").Equals("") Then VATCalc("VATID", e.RowIndex)
                         End If
                         AmtCalc("BaseAmt", e.RowIndex)
                         _IsCalculating = False
