@@ -79,6 +79,7 @@ Partial Public Class CB_frmReceiptVoucher
 
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then LoadDebt(.RowID)
         End With
+        m.Dispose()
         _FormLoading = False
 
     End Sub
@@ -164,6 +165,7 @@ Partial Public Class CB_frmReceiptVoucher
     Private Sub btnBal_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBal.Click
         Dim frm As New CB_frmCashBal
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub btnBC_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBC.Click
@@ -175,6 +177,7 @@ Partial Public Class CB_frmReceiptVoucher
                 LoadBC(.EntryID)
             End If
         End With
+        frm.Dispose()
     End Sub
 
     Private Sub LoadBC(ByVal _DPRID As String)
