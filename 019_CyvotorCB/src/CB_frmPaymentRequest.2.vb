@@ -841,6 +841,7 @@ Partial Public Class CB_frmPaymentRequest
             .Is1Row = False
             If .ShowDialog(Me) = DialogResult.OK Then LoadDebt(.RowID)
         End With
+        _frm.Dispose()
         _FormLoading = False
     End Sub
 
@@ -890,6 +891,7 @@ Partial Public Class CB_frmPaymentRequest
                 _IsCalculating = False
             End If
         End With
+        _frm.Dispose()
         _FormLoading = False
     End Sub
 
