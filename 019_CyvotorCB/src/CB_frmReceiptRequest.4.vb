@@ -132,6 +132,7 @@ Partial Public Class CB_frmReceiptRequest
             .Is1Row = False
             If .ShowDialog(Me) = DialogResult.OK Then LoadDebt(.RowID)
         End With
+        _frm.Dispose()
         _FormLoading = False
     End Sub
 
@@ -183,6 +184,7 @@ Partial Public Class CB_frmReceiptRequest
                 _IsCalculating = False
             End If
         End With
+        _frm.Dispose()
         _FormLoading = False
     End Sub
 
