@@ -280,4 +280,28 @@ Public Class APTests
             Assert.Equal(_First, CType(Member(_Form, "txtRowID"), JS_TextBox).Text)
         End Using
     End Sub
+
+    ''' <summary>A save refused on its second line (the first approver changed to the second one) leaves the stored approvers as they were.</summary>
+    <Fact>
+    Public Sub Approvals_ARefusedSaveKeepsTheStoredApprovers()
+        Dim _List As New AP_clsApproval With {.BranchID = "CN01", .TransID = "SO"}
+        _List.DataLoad()
+        For Each _Approver As Object() In {New Object() {"ADMIN", 1}, New Object() {"KT01", 2}}
+            Dim _Row As DataRow = _List.DataList.NewRow()
+            _Row("UserID") = _Approver(0) : _Row("iLevel") = _Approver(1) : _Row("MaxAmount") = 1000000D : _Row("IsOver") = False
+            _List.DataList.Rows.Add(_Row)
+        Next
+        Assert.True(_List.SaveDetail())
+        _List.DataLoad()
+        _List.DataList.Rows(0)("UserID") = "KT01"
+        Dim _Timer As New Timer With {.Interval = 300}
+        AddHandler _Timer.Tick, Sub()
+                                    Dim _Box As Form = Application.OpenForms.OfType(Of JS_frmErrShow)().FirstOrDefault()
+                                    If _Box IsNot Nothing Then _Timer.Stop() : _Box.Close()
+                                End Sub
+        _Timer.Start()
+        Assert.False(_List.SaveDetail())
+        _Timer.Stop()
+        Assert.Equal({"ADMIN", "KT01"}, Rows("SELECT UserID FROM AP_tblApproval WHERE BranchID='CN01' AND TransID='SO' ORDER BY UserID").Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+    End Sub
 End Class

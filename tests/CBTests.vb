@@ -267,4 +267,54 @@ Public Class CBTests
         Dim _Printed As DataTable = Data.JS_fReturnDataTable("SELECT MRowID FROM [z" & Common.JS_OutputName & "_CB_rptPRRequest]", False)
         Assert.Equal(_MRowID, _Printed.Rows.Cast(Of DataRow)().Single()("MRowID"))
     End Sub
+
+    ''' <summary>A payee chosen on a line in USD at 25,000, on a payment in USD, leaves the line's VND amount and VAT as they were.</summary>
+    <Fact>
+    Public Sub PaymentVoucher_APayeeChosenOnAForeignLineKeepsItsVNDAmounts()
+        Using _Form As New CB_frmPaymentVoucher With {.MenuAllow = New JS_MenuAllow("PV")}
+            Dim _Handle As IntPtr = _Form.Handle
+            _Form.GetType().GetMethod("Me_Load", _Flags).Invoke(_Form, {_Form, EventArgs.Empty})
+            _Form.Status = JS_eStatus.AddNew
+            _Form.GetType().GetMethod("LoadDetail", _Flags).Invoke(_Form, {""})
+            Assert.Equal({2500000D, 250000D}, PayeeChosen(_Form))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptVoucher_AnObjectChosenOnAForeignLineKeepsItsVNDAmounts()
+        Using _Form As CB_frmReceiptVoucher = NewReceipt(Funs.JS_NewID(), #12/21/2026#, "Thu USD")
+            Assert.Equal({2500000D, 250000D}, PayeeChosen(_Form))
+        End Using
+    End Sub
+
+    ''' <summary>The VND amount and VAT of a line of 100 USD at 25,000 with a VAT of 10 USD, once NCC1 is chosen on it, under a document in USD.</summary>
+    Private Shared Function PayeeChosen(ByVal _Form As JS_Form) As Decimal()
+        CType(Member(_Form, "cmbOrglID"), JS_ComboEx).Text = "USD"
+        CType(Member(_Form, "nudOrglRate"), JS_NumericUpDown).Value = 25000
+        Dim _dt As DataTable = CType(_Form.GetType().GetField("_detailTable", _Flags).GetValue(_Form), DataTable)
+        Subs.JS_sDataAddRow(_dt)
+        With _dt.Rows(0)
+            .Item("OffAcctID1") = "642" : .Item("OrglID") = "USD" : .Item("OrglRate") = 25000D : .Item("OrglAmt1") = 100D : .Item("BaseAmt1") = 2500000D
+            .Item("OrglAmt2") = 10D : .Item("BaseAmt2") = 250000D : .Item("OrglAmt") = 110D : .Item("BaseAmt") = 2750000D
+        End With
+        Dim _Grid As DataGridView = Member(_Form, "dgvDetail")
+        _Grid.CurrentCell = _Grid("ObjectID", 0)
+        _Grid("ObjectID", 0).Value = "NCC1"
+        Return {CDec(_dt.Rows(0)("BaseAmt1")), CDec(_dt.Rows(0)("BaseAmt2"))}
+    End Function
+
+    ''' <summary>A revaluation line's remark, accented and longer than 50 characters, is staged whole.</summary>
+    <Fact>
+    Public Sub CashBalAdj_StagesALinesRemarkWhole()
+        Dim _Remark As String = "Đánh giá lại số dư tiền mặt ngoại tệ cuối tháng theo tỷ giá mới"
+        Using _Form As CB_frmCashBalAdj = FATests.Open(Of CB_frmCashBalAdj)("CBA")
+            Dim _dt As DataTable = Data.JS_fReturnDataTable("SELECT 'ADJR' AS MRowID, 'ADJR' AS DocumentID, 'PV' AS TransID, '1112' AS AccountID, " &
+                                                            "-1000 AS BaseDiff, '' AS PRTypeID, @Remarks AS Remarks, '' AS AutomaticText", {"@Remarks"}, {_Remark}, False)
+            _dt.AcceptChanges()
+            GetType(CB_frmCashBalAdj).GetField("_dt", _Flags).SetValue(_Form, _dt)
+            Dim _Session As String = Funs.JS_NewID()
+            Assert.True(CBool(GetType(CB_frmCashBalAdj).GetMethod("SaveDetail", _Flags).Invoke(_Form, {_Session})))
+            Assert.Equal(_Remark, Data.JS_fReturn1Value("SELECT Remarks FROM CB_tblCashBalAdjTmp WHERE SessionID='" & _Session & "'", False))
+        End Using
+    End Sub
 End Class
