@@ -241,6 +241,8 @@ Public Class HT_frmItemPrice
             Case "Copy"
                 If _dt.Rows.Count <= 0 Then Exit Sub
                 If CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
+                ' The list tab does not reload detail, so the source list's detail is loaded here.
+                LoadDetail(lblMRowID.Text)
 
                 Dim CopyRow As DataRow = _dt.NewRow
                 For i As Integer = 0 To _dt.Columns.Count - 1
@@ -250,8 +252,8 @@ Public Class HT_frmItemPrice
                 bds.Position = Libs.JS_fViewIndex(bds, CopyRow)
                 JS_ActionBar1.Status = 2
 
-                ' LoadDetail is not called. The detail grid keeps the source list's rows, and they
-                ' are saved with the copy.
+                ' The detail grid keeps the source list's rows loaded above, and they are saved
+                ' with the copy.
                 lblMRowID.Text = JS_NewID()
 
                 chkIsLocked.Checked = False
@@ -272,6 +274,7 @@ Public Class HT_frmItemPrice
         aPara(0).Value = lblMRowID.Text
 
         Dim aPos As Integer = bds.Position
+        Dim aDate As String = cldPriceDate.Value.ToShortDateString
         If JS_fExecuteNonQuery(aSQL, aPara) = False Then Exit Sub
 
         bds.RemoveAt(aPos)
@@ -288,7 +291,7 @@ Public Class HT_frmItemPrice
             bds.Position = aPos
         End If
 
-        JS_sAuditLog(MenuID, "Delete", cldPriceDate.Value.ToShortDateString)
+        JS_sAuditLog(MenuID, "Delete", aDate)
     End Sub
 
 
