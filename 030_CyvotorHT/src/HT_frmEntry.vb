@@ -152,6 +152,7 @@ Public Class HT_frmEntry
 
     Private Sub JS_ActionBar1_DeleteClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.DeleteClick
         Dim aPos As Integer = bds.Position
+        Dim aDate As String = cldWorkDate.Value.ToShortDateString
         If DataDel() = False Then Exit Sub
 
         bds.RemoveAt(aPos)
@@ -162,7 +163,7 @@ Public Class HT_frmEntry
         ElseIf aPos > 0 Then
             bds.Position = aPos
         End If
-        JS_sAuditLog(MenuID, "Delete", cldWorkDate.Value.ToShortDateString)
+        JS_sAuditLog(MenuID, "Delete", aDate)
     End Sub
 
     Private Sub JS_ActionBar1_EditClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.EditClick
