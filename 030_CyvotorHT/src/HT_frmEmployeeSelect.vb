@@ -133,6 +133,7 @@ Public Class HT_frmEmployeeSelect
         Dim _dt As DataTable = bds.DataSource
         Dim _Index As Integer =
             _dt.Rows.IndexOf(CType(dgvList.Rows(_Row).DataBoundItem, DataRowView).Row)
+        If Libs.JS_fFindInTable(_dtDetail, "EmpRowID", _dtList.Rows(_Index)("EmpRowID").ToString) >= 0 Then Exit Sub
         Dim _NewRow As DataRow = _dtDetail.NewRow
         Dim _i As Integer
         For _i = 0 To _dtDetail.Columns.Count - 1
@@ -147,9 +148,8 @@ Public Class HT_frmEmployeeSelect
         If dgvList.SelectedCells.Count <= 0 Then Exit Sub
         Dim _Row As Integer = -1
         Dim _i As Integer
-        ' Only cells in column 0 count, so a row with several selected cells is added once. No
-        ' check is made against rows already in the selected list, so picking an employee twice
-        ' gives two rows.
+        ' Only cells in column 0 count, so a row with several selected cells is added once. An
+        ' employee already in the selected list is not added again.
         For _i = dgvList.SelectedCells.Count - 1 To 0 Step -1
             If dgvList.SelectedCells(_i).ColumnIndex <> 0 Then
                 GoTo next_
