@@ -56,6 +56,7 @@ Public Class HT_frmItemPriceAdd
     End Sub
 
     Private Sub AddRow(_Row As Integer)
+        If JS_fFindInTable(_dtDetail, "ItemID", CType(bds(_Row), DataRowView)("ItemID").ToString) >= 0 Then Exit Sub
         Dim _Rows As DataRow = _dtDetail.NewRow
         For i As Integer = 0 To _dtDetail.Columns.Count - 1
             ' Grid row index is resolved through bds, so the sorted and filtered view is followed.
@@ -69,7 +70,7 @@ Public Class HT_frmItemPriceAdd
         Dim _RowOld As Integer = -1
         For i As Integer = dgvList.SelectedCells.Count - 1 To 0 Step -1
             ' Only column-0 cells count, so a row with several selected cells is added once. An
-            ' item already selected is added again.
+            ' item already selected is not added again.
             If dgvList.SelectedCells(i).ColumnIndex <> 0 Then Continue For
             If _RowOld <> dgvList.SelectedCells(i).RowIndex Then
                 _RowOld = dgvList.SelectedCells(i).RowIndex
