@@ -58,8 +58,8 @@ Imports Cyvotor.Libs
         RunSP = False
         Dim CON As New SqlClient.SqlConnection(Common.AP_Code.CNN)
         Dim CMD As New SqlClient.SqlCommand
-        CON.Open()
         Try
+            CON.Open()
             With CMD
                 .Connection = CON
                 ' Zero means no time limit.
