@@ -39,8 +39,8 @@ Public Class HR_rptEmployeeUnion
         Dim Result As Boolean = False
         Dim CMD As New SqlClient.SqlCommand
         Dim CNN As New SqlClient.SqlConnection(AP_Code.CNN)
-        CNN.Open()
         Try
+            CNN.Open()
             With CMD
                 .Connection = CNN
                 ' Zero means no timeout; the call waits until the procedure finishes.
