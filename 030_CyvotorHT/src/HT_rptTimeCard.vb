@@ -42,8 +42,8 @@ Public Class HT_rptTimeCard
         RunSP = False
         Dim sqlCmd As New SqlCommand
         Dim sqlConn As New SqlConnection(AP_Code.CNN)
-        sqlConn.Open()
         Try
+            sqlConn.Open()
             With sqlCmd
                 .Connection = sqlConn
                 .CommandTimeout = 0
