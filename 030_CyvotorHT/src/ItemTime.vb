@@ -49,8 +49,8 @@ Public Class ItemTime
         Dim SQLConnect = New SqlConnection(AP_Code.CNN)
         Dim SQLComm = New SqlCommand
 
-        SQLConnect.Open()
         Try
+            SQLConnect.Open()
             With SQLComm
                 .Connection = SQLConnect
                 .CommandTimeout = 0
