@@ -87,8 +87,8 @@ Imports System.Windows.Forms
 
         Dim CNN As New SqlConnection(Libs.Common.AP_Code.CNN)
         Dim CMD As New SqlCommand
-        CNN.Open()
         Try
+            CNN.Open()
 
             With CMD
                 .Connection = CNN
