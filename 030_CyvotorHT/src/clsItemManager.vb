@@ -235,9 +235,9 @@ Public Class ItemPrivate
         Dim SQLConnect = New SqlConnection(Common.AP_Code.CNN)
         Dim SQLComm = New SqlCommand
 
-        SQLConnect.Open()
         ' No transaction is used here. A failure shows the message and returns False.
         Try
+            SQLConnect.Open()
             With SQLComm
                 .Connection = SQLConnect
                 .CommandTimeout = 0
