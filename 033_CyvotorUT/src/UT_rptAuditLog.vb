@@ -39,8 +39,8 @@ Public Class UT_rptAuditLog
         RunSP = False
         Dim _cnn As New SqlClient.SqlConnection(Common.AP_Code.CNN())
         Dim _cmd As New SqlClient.SqlCommand
-        _cnn.Open()
         Try
+            _cnn.Open()
             With _cmd
                 .Connection = _cnn
                 ' Zero removes the time limit, so a long build never times out.
