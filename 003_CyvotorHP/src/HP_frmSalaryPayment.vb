@@ -405,8 +405,9 @@ Public Class HP_frmSalaryPayment
     End Sub
 
     Private Sub btnExcel_Click(sender As Object, e As EventArgs) Handles btnExcel.Click
-        Dim objFrm As New Libs.JS_frmImport(MenuID)
+        Using objFrm As New Libs.JS_frmImport(MenuID)
         If objFrm.ShowDialog(Common.AP_MainForm) = Windows.Forms.DialogResult.OK Then Excel()
+        End Using
     End Sub
     Private Sub Excel()
         _dtEmp = Data.JS_fReturnDataTable("HP_spSalaryPaymentDetail_Imp", {"@OuputName"}, {Libs.Common.JS_OutputName}, True)
