@@ -17,7 +17,7 @@ Public Class HR_frmEmployeeBankImp
 #Region " Events JS_ActionBar "
     Private _dt As New DataTable
     Private Sub JS_ActionBar1_EditClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.EditClick
-        Dim frm As New Libs.JS_frmImport(MenuID)
+        Using frm As New Libs.JS_frmImport(MenuID)
         If frm.ShowDialog(Libs.AP_MainForm) = DialogResult.OK Then
             _dt = Libs.JS_fReturnDataTable("HR_spEmployeeBank_Imp", New String() {"@OutputName"}, New Object() {JS_OutputName}, True)
             dgvList.DataSource = _dt
@@ -26,6 +26,7 @@ Public Class HR_frmEmployeeBankImp
                 Me.JS_ActionBar1.SaveEnable = True
             End If
         End If
+        End Using
     End Sub
     Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.CanEdit = True
