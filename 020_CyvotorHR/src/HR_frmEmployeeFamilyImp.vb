@@ -17,7 +17,7 @@ Public Class HR_frmEmployeeFamilyImp : Inherits Libs.JS_Form
         Libs.ComboAP.JS_sAPPeriodList(M2, "", False)
     End Sub
     Private Sub JS_ActionBar1_EditClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.EditClick
-        Dim frm As New Libs.JS_frmImport(Me.MenuID)
+        Using frm As New Libs.JS_frmImport(Me.MenuID)
         If frm.ShowDialog(Libs.Common.AP_MainForm) = DialogResult.OK Then
             _dt = Libs.Data.JS_fReturnDataTable("HR_spEmployeeFamily_Imp", New String() {"@OutputName"}, New Object() {Libs.Common.JS_OutputName}, True)
             dgvList.DataSource = Nothing
@@ -27,6 +27,7 @@ Public Class HR_frmEmployeeFamilyImp : Inherits Libs.JS_Form
                 JS_ActionBar1.SaveEnable = True
             End If
         End If
+        End Using
     End Sub
     Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.CanEdit = True
