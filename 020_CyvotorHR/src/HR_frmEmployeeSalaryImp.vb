@@ -22,7 +22,7 @@ Public Class HR_frmEmployeeSalaryImp
 #End Region
 
     Private Sub JS_ActionBar1_EditClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.EditClick
-        Dim _frm As New JS_frmImport(MenuID)
+        Using _frm As New JS_frmImport(MenuID)
         If _frm.ShowDialog(AP_MainForm) = Windows.Forms.DialogResult.OK Then
             _dt = JS_fReturnDataTable("HR_spEmployeeSalary_Imp", New String() {"@OutputName"}, New Object() {JS_OutputName}, True)
             dgvList.DataSource = _dt
@@ -31,6 +31,7 @@ Public Class HR_frmEmployeeSalaryImp
                 JS_ActionBar1.SaveEnable = True
             End If
         End If
+        End Using
 
     End Sub
     Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
