@@ -16,10 +16,11 @@ Public Class HT_frmItemTimeImp
     End Sub
 
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
-        Dim frm As New JS_frmImport(MenuID)
+        Using frm As New JS_frmImport(MenuID)
         If frm.ShowDialog(AP_MainForm) = Windows.Forms.DialogResult.OK Then
             ExcelLoad()
         End If
+        End Using
     End Sub
 
     Private Sub ExcelLoad()
