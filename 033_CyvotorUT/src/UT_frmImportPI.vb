@@ -64,10 +64,11 @@ Public Class UT_frmImportPI
 
 #Region "Add - Excel"
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
-        Dim frm As JS_frmImport = New JS_frmImport(MenuID)
+        Using frm As New JS_frmImport(MenuID)
         If frm.ShowDialog(Common.AP_MainForm) = Windows.Forms.DialogResult.OK Then
             Excel()
         End If
+        End Using
     End Sub
     Private Sub Excel()
         Dim ParaList As String() = {"IsDetail", "@OutputName"}
