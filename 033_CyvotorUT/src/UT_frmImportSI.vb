@@ -65,10 +65,11 @@ Public Class UT_frmImportSI
     End Sub
 
     Private Sub JS_ActionBar1_AddClick(Sender As System.Object, e As System.EventArgs) Handles JS_ActionBar1.AddClick
-        Dim f As New JS_frmImport(MenuID)
+        Using f As New JS_frmImport(MenuID)
         If f.ShowDialog(AP_MainForm) = Windows.Forms.DialogResult.OK Then
             Call Excel()
         End If
+        End Using
     End Sub
 
     Private Sub Excel()
