@@ -35,7 +35,7 @@ Public Class CFListTests
         Application.DoEvents()
     End Sub
 
-    Private Shared Function Open(Of T As {JS_Form, New})(ByVal _MenuID As String) As T
+    Friend Shared Function Open(Of T As {JS_Form, New})(ByVal _MenuID As String) As T
         Dim _Allow As New JS_MenuAllow(_MenuID)
         Assert.True(_Allow.Allow())
         Dim _Form As New T With {.MenuAllow = _Allow}

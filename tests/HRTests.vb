@@ -252,4 +252,24 @@ Public Class HREmployeeTests
                           Select(Function(r) String.Join("|", CStr(r(0)), CDate(r(1)).ToString("yyyy-MM-dd"), CStr(r(2)), CDate(r(3)).ToString("yyyy-MM-dd"))).ToArray()
         Assert.Equal({"W01|2026-12-05|Sinh tháng 8|2027-01-04", "W02|2026-12-08||2027-01-07"}, _Saved)
     End Sub
+
+    <Fact>
+    Public Sub Pregnancy_DeleteLogsTheEmployeeDeletedWhileOthersRemain()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO HR_tblEmployeeList (EmpRowID, JobRowID, EmployeeID, EmployeeName, Gender, EnterDate) VALUES " &
+            "('X1', 'XJ1', 'X01', N'An', 1, '2020-01-01'), ('X2', 'XJ2', 'X02', N'Bình', 1, '2020-01-01'); " &
+            "INSERT INTO HR_tblEmployeeJob (RowID, EmpRowID, BranchID, DepartmentID, BeginDate) VALUES " &
+            "('XJ1', 'X1', 'CN01', 'D01', '2020-01-01'), ('XJ2', 'X2', 'CN01', 'D01', '2020-01-01'); " &
+            "INSERT INTO HR_tblPregnant (MRowID, EmpRowID, PeriodID, FetusDate) VALUES ('XP1', 'X1', @P, '2025-01-01'), ('XP2', 'X2', @P, '2025-01-02')",
+            {"@P"}, {New JS_APSetup().PeriodID}, False))
+        Dim _Allow As New JS_MenuAllow("HRP")
+        Assert.True(_Allow.Allow())
+        Using _Form As New HR_frmPregnant With {.MenuAllow = _Allow}
+            _Form.Show()
+            Press(_Form, "Me_Activated")
+            Dim _List As HR_clsPregnant = _Form.GetType().GetField("_List", Flags).GetValue(_Form)
+            _List.BindSource.Position = _List.BindSource.Find("MRowID", "XP1")
+            Press(_Form, "JS_ActionBar1_DeleteClick")
+        End Using
+        Assert.Equal("X01", Data.JS_fReturn1Value("SELECT EntryID FROM UT_tblAuditLog WHERE MenuID = 'HRP' AND ActionID = 'Delete'", False))
+    End Sub
 End Class

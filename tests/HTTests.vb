@@ -228,4 +228,55 @@ Public Class HTDataTests
         Next
         Assert.Equal(1.5D, CDec(Rows("SELECT SUM(D.WorkDay) FROM HT_tblItemTimeTDetail D INNER JOIN HT_tblItemTimeT T ON T.MRowID = D.MRowID WHERE T.PeriodID = '2026/06'")(0)(0)))
     End Sub
+
+    ''' <summary>A screen of the menu _MenuID, shown as the client shows it, out of design mode.</summary>
+    Private Shared Function Screen(Of T As {JS_Form, New})(ByVal _MenuID As String) As T
+        Common.JS_IsDesignMode = False
+        Return CFListTests.Open(Of T)(_MenuID)
+    End Function
+
+    <Fact>
+    Public Sub ItemPrice_CopyOnTheListTabTakesTheLinesOfTheListCopied()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO HT_tblItemPrice (MRowID, PriceDate, PriceName, PeriodID1, PeriodID2, BranchID, iApp) VALUES " &
+            "('KA', '2026-05-01', N'A', '2026/05', '2026/05', 'CN01', 1), ('KB', '2026-05-02', N'B', '2026/05', '2026/05', 'CN01', 1); " &
+            "INSERT INTO HT_tblItemPriceDetail (RowID, MRowID, ItemID, PriceOH) VALUES ('KA1', 'KA', 'SP1', 100), ('KB1', 'KB', 'SP2', 200)"))
+        Try
+            Using _Form As HT_frmItemPrice = Screen(Of HT_frmItemPrice)("TPP")
+                Dim _Type As Type = GetType(HT_frmItemPrice)
+                Dim _List As BindingSource = _Type.GetProperty("bds", Flags).GetValue(_Form)
+                Dim _Tabs = _Type.GetProperty("SuperTabControl1", Flags).GetValue(_Form)
+                ' A's lines are shown on the detail tab; back on the list tab, B is picked and copied.
+                _List.Position = _List.Find("MRowID", "KA")
+                _Tabs.SelectedTabIndex = 1
+                _Tabs.SelectedTabIndex = 0
+                _List.Position = _List.Find("MRowID", "KB")
+                _Type.GetMethod("JS_ActionBar1_SubItemClick", Flags).Invoke(_Form, {New Button With {.Tag = "Copy"}, EventArgs.Empty})
+                Dim _Lines As DataTable = _Type.GetField("_dtD", Flags).GetValue(_Form)
+                Assert.Equal({"SP2"}, _Lines.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("ItemID"))).ToArray())
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ItemPriceAdd_OnASortedListAddsTheItemChosen()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, IsHRM) VALUES ('KX1', N'Một', 'C', 1), ('KX2', N'Hai', 'C', 1); " &
+            "INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsVisible, IsReadOnly, DataType, GridColFormat, GridColOrder) VALUES " &
+            "('TPM2I', 'ItemID', N'Mã', 100, 1, 1, 0, NULL, 10), ('TPM2I', 'ItemName', N'Tên', 200, 1, 1, 0, NULL, 20)"))
+        Try
+            Using _Form As HT_frmItemPriceAdd = Screen(Of HT_frmItemPriceAdd)("TPP")
+                Dim _Type As Type = GetType(HT_frmItemPriceAdd)
+                Dim _List As BindingSource = _Type.GetProperty("bds", Flags).GetValue(_Form)
+                Dim _Grid As DataGridView = _Type.GetProperty("dgvList", Flags).GetValue(_Form)
+                _List.Sort = "ItemID DESC"
+                _Grid.CurrentCell = _Grid(0, 0)
+                _Type.GetMethod("btnAdd_Click", Flags).Invoke(_Form, {Nothing, EventArgs.Empty})
+                Dim _Chosen As DataTable = _Type.GetField("_dtDetail", Flags).GetValue(_Form)
+                Assert.Equal({CStr(CType(_List(0), DataRowView)("ItemID"))}, _Chosen.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("ItemID"))).ToArray())
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+    End Sub
 End Class
