@@ -235,4 +235,37 @@ Public Class LibsTests
             End Using
         End Using
     End Sub
+
+    ''' <summary>A search over a date or a number column where some row holds no value finds the row that holds it.</summary>
+    <Fact>
+    Public Sub TableSearch_PassesRowsWithoutAValue()
+        Dim _dt As New DataTable
+        _dt.Columns.Add("DocumentDate", GetType(Date)) : _dt.Columns.Add("InvQty", GetType(Decimal))
+        _dt.Rows.Add(DBNull.Value, DBNull.Value)
+        _dt.Rows.Add(New Date(2026, 12, 5), 5D)
+        Assert.Equal(1, Data.JS_fFindInTable(_dt, "DocumentDate", New Date(2026, 12, 5)))
+        Assert.Equal(1, Data.JS_fFindInTable(_dt, "InvQty", 5))
+    End Sub
+
+    <Fact>
+    Public Sub AmountInWords_ReadsFifteenInAGroupAndCarriesRoundedCents()
+        Assert.Equal("Một trăm mười lăm ngàn đồng chẵn", New JS_DocSoVN With {.Number = 115000D}.ToWord().Trim())
+        Assert.Equal("Hai đồng chẵn", New JS_DocSoVN With {.Number = 1.995D}.ToWord().Trim())
+    End Sub
+
+    ''' <summary>Deleting the current row through the list's menu hands the deleted-row handlers that row.</summary>
+    <Fact>
+    Public Sub GridMenuDelete_HandsTheDeletedRowToItsHandlers()
+        Using _Form As New Form, _Grid As New JS_Grid With {.AllowUserToAddRows = False}
+            _Form.Controls.Add(_Grid)
+            _Grid.DataSource = Documents("A", "B", "C")
+            _Form.Show()
+            _Grid.CurrentCell = _Grid(1, 1)
+            Dim _Current As DataGridViewRow = _Grid.CurrentRow, _Deleted As DataGridViewRow = Nothing
+            AddHandler _Grid.UserDeletedRow, Sub(sender As Object, e As DataGridViewRowEventArgs) _Deleted = e.Row
+            GetType(JS_Grid).GetMethod("mnu_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(_Grid, {New ToolStripMenuItem With {.Tag = "mnuDel1"}, EventArgs.Empty})
+            Assert.Same(_Current, _Deleted)
+            Assert.Equal("A C", String.Join(" ", CType(_Grid.DataSource, DataTable).AsEnumerable().Select(Function(r) r("DocumentID"))))
+        End Using
+    End Sub
 End Class
