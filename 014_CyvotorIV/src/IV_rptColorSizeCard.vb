@@ -62,10 +62,8 @@ Public Class IV_rptColorSizeCard
         RunSP = False
         Dim Cmd As New SqlClient.SqlCommand
         Dim Cnn As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN)
-        ' An error while opening the connection is raised outside the Try, so it is not shown
-        ' here.
-        Cnn.Open()
         Try
+            Cnn.Open()
             With Cmd
                 .Connection = Cnn
                 ' A timeout of 0 waits without limit for the procedure.
