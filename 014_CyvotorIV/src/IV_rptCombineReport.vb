@@ -53,10 +53,8 @@ Public Class IV_rptCombineReport
         RunSP = False
         Dim Cmd As New SqlCommand
         Dim CNN As New SqlConnection(AP_Code.CNN())
-        ' Open is outside the Try, so a failed connection goes to the caller and is not shown by
-        ' JS_sErrShow.
-        CNN.Open()
         Try
+            CNN.Open()
             With Cmd
                 .Connection = CNN
                 ' Zero means no time limit.
