@@ -45,9 +45,8 @@ Public Class IV_rptItemStoreEnd
         RunSP = False
         Dim SSCommand As New SqlClient.SqlCommand
         Dim SSConnection As New SqlClient.SqlConnection(AP_Code.CNN)
-        ' Open sits outside Try, so a connection failure skips JS_sErrShow and reaches the caller.
-        SSConnection.Open()
         Try
+            SSConnection.Open()
             With SSCommand
                 ' A timeout of 0 means no time limit.
                 .Connection = SSConnection : .CommandTimeout = 0 : .Parameters.Clear() : .CommandType = CommandType.StoredProcedure
