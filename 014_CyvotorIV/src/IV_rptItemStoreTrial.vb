@@ -73,9 +73,9 @@ Public Class IV_rptItemStoreTrial
         Dim Result As Boolean = False
         Dim MyCommand As New SqlCommand
         Dim MyConnect As New SqlConnection(AP_Code.CNN)
-        MyConnect.Open()
 
         Try
+            MyConnect.Open()
             With MyCommand
                 .Connection = MyConnect
                 ' Zero means no timeout, so a long report waits indefinitely.
