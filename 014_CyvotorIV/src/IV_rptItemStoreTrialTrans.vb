@@ -45,8 +45,8 @@ Public Class IV_rptItemStoreTrialTrans
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         Dim cmd As New SqlClient.SqlCommand
         Dim cnn As New SqlClient.SqlConnection(AP_Code.CNN)
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn : .CommandTimeout = 0 : .CommandType = CommandType.StoredProcedure
                 .CommandText = "IV_rptItemStoreTrialTrans"
