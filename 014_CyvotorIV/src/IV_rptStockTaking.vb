@@ -73,9 +73,9 @@ Public Class IV_rptStockTaking
         RunSP = False
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN)
-        cnn.Open()
 
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means no timeout, so a long stock evaluation is never cut off.
