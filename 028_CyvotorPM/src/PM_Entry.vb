@@ -184,7 +184,7 @@ Friend Module PM_Entry
         Dim _Menu As New JS_MenuRun
         With _Menu
             .RowID = _MRowID
-            .EntryID = _Grid.Item("DocumentID", e.RowIndex).Value
+            .EntryID = _Grid.Item(_Name, e.RowIndex).Value
             .Date1 = _Date
             .Date2 = _Date
             .CanPrt = _Form.CanPrt
