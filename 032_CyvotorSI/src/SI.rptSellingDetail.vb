@@ -53,8 +53,8 @@ Public Class SI_rptSellingDetail
 
         Dim cmd As New SqlCommand
         Dim cn As New SqlConnection(AP_Code.CNN)
-        cn.Open()
         Try
+            cn.Open()
             With cmd
                 .Connection = cn
                 ' A timeout of 0 lets the procedure run with no time limit.
