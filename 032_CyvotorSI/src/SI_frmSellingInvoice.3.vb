@@ -101,7 +101,7 @@ Partial Public Class SI_frmSellingInvoice
         Dim _MenuFR As New JS_MenuRun
         With _MenuFR
             .RowID = lblMRowID.Text
-            .EntryID = CStr(dgvList("DocumentID", e.RowIndex).Value)
+            .EntryID = CStr(dgvList(_ColName, e.RowIndex).Value)
             .Date1 = cldDocumentDate.Value : .Date2 = cldDocumentDate.Value
             .CanPrt = CanPrt
             .Position = MousePosition
