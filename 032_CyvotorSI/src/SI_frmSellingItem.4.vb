@@ -27,7 +27,7 @@ Partial Public Class SI_frmSellingItem
                 Dim _MenuFR As New JS_MenuRun()
                 With _MenuFR
                     .RowID = lblMRowID.Text
-                    .EntryID = dgvList("DocumentID", e.RowIndex).Value
+                    .EntryID = dgvList(_ColName, e.RowIndex).Value
                     .Date1 = cldDocumentDate.Value
                     .Date2 = cldDocumentDate.Value
                     .CanPrt = CanPrt
