@@ -385,7 +385,7 @@ Partial Public Class SI_frmSellingItemCZ
                 Dim MenuRun As New Libs.JS_MenuRun
                 With MenuRun
                     .RowID = Me.lblMRowID.Text
-                    .EntryID = Me.dgvList.Item("DocumentID", e.RowIndex).Value
+                    .EntryID = Me.dgvList.Item(fdName, e.RowIndex).Value
                     ' Both dates are the document date, so the drill-down range covers that one
                     ' day.
                     .Date1 = Me.cldDocumentDate.Value
