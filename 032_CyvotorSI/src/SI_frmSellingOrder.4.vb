@@ -24,7 +24,7 @@ Partial Public Class SI_frmSellingOrder
                 With _MenuRun
                     .SessionID = RowID
                     .RowID = lblMRowID.Text
-                    .EntryID = CStr(dgvList.Item("DocumentID", e.RowIndex).Value)
+                    .EntryID = CStr(dgvList.Item(_FieldName, e.RowIndex).Value)
                     .Date1 = cldDocumentDate.Value
                     .Date2 = cldDocumentDate.Value
                     .CanPrt = CanPrt
