@@ -215,7 +215,7 @@ Partial Public Class SI_frmSellingOrderCZ
                 Dim clsFR As New JS_MenuRun
                 With clsFR
                     .RowID = lblMRowID.Text
-                    .EntryID = CStr(dgvList.Item("DocumentID", e.RowIndex).Value)
+                    .EntryID = CStr(dgvList.Item(ColName, e.RowIndex).Value)
                     .Date1 = cldDocumentDate.Value
                     .Date2 = cldDocumentDate.Value
                     .CanPrt = CanPrt
