@@ -375,7 +375,7 @@ Partial Public Class SI_frmSellingQuotation
                 Dim _Ref As New JS_MenuRun
                 With _Ref
                     .RowID = lblMRowID.Text
-                    .EntryID = CObj(dgvList.Item("DocumentID", e.RowIndex).Value)
+                    .EntryID = CObj(dgvList.Item(_sColName, e.RowIndex).Value)
                     .Date1 = cldDocumentDate.Value
                     .Date2 = cldDocumentDate.Value
                     .CanPrt = CanPrt
