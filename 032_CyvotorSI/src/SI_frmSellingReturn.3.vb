@@ -427,7 +427,7 @@ Partial Public Class SI_frmSellingReturn
                     ' RowID is taken from the bound current record, but EntryID is taken from the
                     ' clicked row.
                     .RowID = lblMRowID.Text
-                    .EntryID = CStr(dgvList.Item("DocumentID", e.RowIndex).Value)
+                    .EntryID = CStr(dgvList.Item(_ColumnID, e.RowIndex).Value)
                     ' The jump is limited to the current document's date, used as both start and
                     ' end.
                     .Date1 = cldDocumentDate.Value
