@@ -48,10 +48,8 @@ Public Class SI_rptBorrowSO
         Dim _Result As Boolean = False
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(Common.AP_Code.CNN)
-        ' Opened outside the Try, so a connection failure propagates to the caller instead of
-        ' showing the error message.
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means no timeout; long reports wait indefinitely.
