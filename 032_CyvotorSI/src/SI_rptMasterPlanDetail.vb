@@ -50,8 +50,8 @@ Public Class SI_rptMasterPlanDetail
         Dim _Return As Boolean = False
         Dim _SQLCommand As SqlCommand = New SqlCommand
         Dim _SQLConnect As SqlConnection = New SqlConnection(AP_Code.CNN)
-        _SQLConnect.Open()
         Try
+            _SQLConnect.Open()
             With _SQLCommand
                 ' A CommandTimeout of 0 sets no time limit on the procedure.
                 .Connection = _SQLConnect : .CommandTimeout = 0 : .Parameters.Clear() : .CommandType = CommandType.StoredProcedure : .CommandText = "SI_rptMasterPlanDetail"
