@@ -52,8 +52,8 @@ Public Class SI_rptMasterPlanSchedule
         Dim bRunSP As Boolean = False
         Dim Cmd As SqlCommand = New SqlCommand
         Dim cnn As SqlConnection = New SqlConnection(AP_Code.CNN)
-        cnn.Open()
         Try
+            cnn.Open()
             With Cmd
                 .Connection = cnn
                 ' A timeout of 0 lets the procedure run without a time limit.
