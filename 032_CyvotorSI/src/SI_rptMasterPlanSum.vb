@@ -34,8 +34,8 @@ Public Class SI_rptMasterPlanSum
         Dim _Ok As Boolean = False
         Dim cmd As New SqlClient.SqlCommand
         Dim cnn As New SqlClient.SqlConnection(Cyvotor.Libs.Common.AP_Code.CNN())
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means no timeout, so a long report run is never cut off.
