@@ -42,8 +42,8 @@ Public Class SI_rptSellingAVG
     ''' </summary>
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         Dim mReturn As Boolean = False, cmd As New SqlClient.SqlCommand, CNN As New SqlClient.SqlConnection(AP_Code.CNN())
-        CNN.Open()
         Try
+            CNN.Open()
             With cmd
                 .Connection = CNN
                 ' Zero removes the command time limit.
