@@ -50,8 +50,8 @@ Public Class SI_rptSellingAnalysis
         RunSP = False
         Dim _Cmd As New SqlClient.SqlCommand
         Dim _Cnn As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN())
-        _Cnn.Open()
         Try
+            _Cnn.Open()
             With _Cmd
                 .Connection = _Cnn
                 ' Zero means no time limit, so a long run keeps the form waiting until the
