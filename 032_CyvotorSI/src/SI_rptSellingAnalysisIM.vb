@@ -60,9 +60,8 @@ Public Class SI_rptSellingAnalysisIM
         RunSP = False
         Dim _sp As New SqlCommand
         Dim _cnn As New SqlConnection(Cyvotor.Libs.Common.AP_Code.CNN())
-        ' Open sits outside Try, so a failed connection throws to the caller unshown.
-        _cnn.Open()
         Try
+            _cnn.Open()
             With _sp
                 .Connection = _cnn
                 ' Zero means no timeout; long reports wait indefinitely.
