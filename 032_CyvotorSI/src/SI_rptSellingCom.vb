@@ -63,8 +63,8 @@ Public Class SI_rptSellingCom
         RunSP = False
         Dim _Cmd As New SqlCommand
         Dim _Cnn As New SqlConnection(AP_Code.CNN)
-        _Cnn.Open()
         Try
+            _Cnn.Open()
             With _Cmd
                 ' A timeout of 0 lets the procedure run without a time limit.
                 .Connection = _Cnn : .CommandTimeout = 0
