@@ -59,8 +59,8 @@ Public Class SI_rptSellingJournal
         Dim Result As Boolean = False
         Dim Cmd As New SqlClient.SqlCommand
         Dim Cnn As New SqlClient.SqlConnection(AP_Code.CNN)
-        Cnn.Open()
         Try
+            Cnn.Open()
             With Cmd
                 .Connection = Cnn
                 ' A timeout of 0 lets SqlCommand wait without limit, so long periods are not cut
