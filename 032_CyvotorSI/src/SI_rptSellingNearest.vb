@@ -41,8 +41,8 @@ Public Class SI_rptSellingNearest
         Dim Comm As New SqlClient.SqlCommand
         Dim Conn As New SqlClient.SqlConnection(AP_Code.CNN)
 
-        Conn.Open()
         Try
+            Conn.Open()
             With Comm
                 .Connection = Conn
                 ' Zero removes the time limit.
