@@ -50,8 +50,8 @@ Public Class SI_rptSellingOrderCancel
         RunSP = False
         Dim CmdTmp As New SqlClient.SqlCommand
         Dim Cnn As New SqlClient.SqlConnection(Common.AP_Code.CNN())
-        Cnn.Open()
         Try
+            Cnn.Open()
             With CmdTmp
                 .Connection = Cnn
                 ' Zero means no time limit for a long report run.
