@@ -55,8 +55,8 @@ Public Class SI_rptSellingOrderInDue
 
         Dim SQLCom As New SqlClient.SqlCommand
         Dim SQLer As New SqlClient.SqlConnection(Common.AP_Code.CNN)
-        SQLer.Open()
         Try
+            SQLer.Open()
             With SQLCom
                 .Connection = SQLer
                 ' Zero means no time limit.
