@@ -57,8 +57,8 @@ Public Class SI_rptSellingOrderPlan
         Dim _Run As Boolean = False
         Dim Comm As New SqlCommand
         Dim Conn As New SqlConnection(AP_Code.CNN())
-        Conn.Open()
         Try
+            Conn.Open()
             With Comm
                 .Connection = Conn
                 ' Zero removes the command time limit, so a long preparation is not cut off.
