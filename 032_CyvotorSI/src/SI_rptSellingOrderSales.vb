@@ -54,8 +54,8 @@ Public Class SI_rptSellingOrderSales
         Dim _RT As Boolean = False
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(Common.AP_Code.CNN())
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means no time limit, so a long run blocks the form until the procedure
