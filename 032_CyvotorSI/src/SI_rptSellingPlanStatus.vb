@@ -47,8 +47,8 @@ Public Class SI_rptSellingPlanStatus
 		Dim OK As Boolean = False
 		Dim cmd As New SqlCommand
 		Dim cnn As New SqlConnection(AP_Code.CNN())
-		cnn.Open()
 		Try
+			cnn.Open()
 			With cmd
 				.Connection = cnn
 				' Zero means no time limit, so a long report run is never cut off.
