@@ -45,9 +45,8 @@ Public Class SI_rptSellingReceipt
 
         Dim sSQL As New System.Data.SqlClient.SqlCommand
         Dim Cnn As New System.Data.SqlClient.SqlConnection(Libs.Common.AP_Code.CNN)
-        ' Opened outside Try, so a connection failure goes to the caller without the error dialog.
-        Cnn.Open()
         Try
+            Cnn.Open()
             With sSQL
                 .Connection = Cnn
                 ' Zero means no timeout; the screen waits as long as the procedure runs.
