@@ -57,8 +57,8 @@ Public Class SI_rptSellingReturn
         RunSP = False
         Dim SQLquery As New SqlCommand
         Dim SQLconnect As New SqlConnection(AP_Code.CNN())
-        SQLconnect.Open()
         Try
+            SQLconnect.Open()
             With SQLquery
                 .Connection = SQLconnect
                 ' Zero means no time limit, so a long report run is not cut off.
