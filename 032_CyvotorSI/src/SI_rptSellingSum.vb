@@ -53,9 +53,8 @@ Public Class SI_rptSellingSum
     Private Function RunSP(ByVal _FR As JS_MenuRun) As Boolean
         Dim _Return As Boolean = False
         Dim _Comm As New SqlCommand, _Conn As New SqlConnection(AP_Code.CNN())
-        ' A failure to open the connection is not caught here; it goes up to the print handler.
-        _Conn.Open()
         Try
+            _Conn.Open()
             With _Comm
                 .Connection = _Conn
                 ' Zero turns off the command timeout, so a long summary can block the form
