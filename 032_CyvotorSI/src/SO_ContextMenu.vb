@@ -96,8 +96,8 @@ Imports Cyvotor.ALL
         ' and leaves it False.
         RunSOS = False
         Dim MyCnn As New SqlConnection(AP_Code.CNN), MyCmd As New SqlCommand
-        MyCnn.Open()
         Try
+            MyCnn.Open()
             With MyCmd
                 .Connection = MyCnn
                 ' A timeout of 0 makes the command wait without limit, so a long report procedure
@@ -140,8 +140,8 @@ Imports Cyvotor.ALL
         End With
         RunSOP = False
         Dim MyCnn As New SqlConnection(AP_Code.CNN), MyCmd As New SqlCommand
-        MyCnn.Open()
         Try
+            MyCnn.Open()
             With MyCmd
                 .Connection = MyCnn
                 .CommandTimeout = 0
@@ -178,8 +178,8 @@ Imports Cyvotor.ALL
         End With
         RunSOF = False
         Dim MyCnn As New SqlConnection(AP_Code.CNN), MyCmd As New SqlCommand
-        MyCnn.Open()
         Try
+            MyCnn.Open()
             With MyCmd
                 .Connection = MyCnn
                 .CommandTimeout = 0
@@ -213,8 +213,8 @@ Imports Cyvotor.ALL
         End With
         RunSOM = False
         Dim MyCnn As New SqlConnection(AP_Code.CNN), MyCmd As New SqlCommand
-        MyCnn.Open()
         Try
+            MyCnn.Open()
             With MyCmd
                 .Connection = MyCnn
                 .CommandTimeout = 0
@@ -248,8 +248,8 @@ Imports Cyvotor.ALL
         End With
         RunSME = False
         Dim MyCmd As New SqlCommand, MyCnn As New SqlConnection(AP_Code.CNN)
-        MyCnn.Open()
         Try
+            MyCnn.Open()
             With MyCmd
                 .Connection = MyCnn
                 .CommandTimeout = 0
@@ -276,8 +276,8 @@ Imports Cyvotor.ALL
         End With
         RunSMF = False
         Dim MyCnn As New SqlConnection(AP_Code.CNN), MyCmd As New SqlCommand
-        MyCnn.Open()
         Try
+            MyCnn.Open()
             With MyCmd
                 .Connection = MyCnn
                 .CommandTimeout = 0
@@ -304,8 +304,8 @@ Imports Cyvotor.ALL
         End With
         RunSMO = False
         Dim MyCmd As New SqlCommand, MyCnn As New SqlConnection(AP_Code.CNN)
-        MyCnn.Open()
         Try
+            MyCnn.Open()
             With MyCmd
                 .Connection = MyCnn
                 .CommandTimeout = 0
@@ -332,8 +332,8 @@ Imports Cyvotor.ALL
         End With
         RunSPO = False
         Dim MyCmd As New SqlCommand, MyCnn As New SqlConnection(AP_Code.CNN)
-        MyCnn.Open()
         Try
+            MyCnn.Open()
             With MyCmd
                 .Connection = MyCnn
                 .CommandTimeout = 0
@@ -364,8 +364,8 @@ Imports Cyvotor.ALL
         End With
         RunSWS = False
         Dim MyCmd As New SqlCommand, MyCnn As New SqlConnection(AP_Code.CNN)
-        MyCnn.Open()
         Try
+            MyCnn.Open()
             With MyCmd
                 .Connection = MyCnn
                 .CommandTimeout = 0
@@ -399,8 +399,8 @@ Imports Cyvotor.ALL
         End With
         RunSOC = False
         Dim MyCmd As New SqlCommand, MyCnn As New SqlConnection(AP_Code.CNN)
-        MyCnn.Open()
         Try
+            MyCnn.Open()
             With MyCmd
                 .Connection = MyCnn
                 .CommandTimeout = 0
@@ -427,8 +427,8 @@ Imports Cyvotor.ALL
         End With
         RunSOR = False
         Dim MyCmd As New SqlCommand, MyCnn As New SqlConnection(AP_Code.CNN)
-        MyCnn.Open()
         Try
+            MyCnn.Open()
             With MyCmd
                 .Connection = MyCnn
                 .CommandTimeout = 0
@@ -455,8 +455,8 @@ Imports Cyvotor.ALL
         End With
         RunSIL = False
         Dim MyCmd As New SqlCommand, MyCnn As New SqlConnection(AP_Code.CNN)
-        MyCnn.Open()
         Try
+            MyCnn.Open()
             With MyCmd
                 .Connection = MyCnn
                 .CommandTimeout = 0
@@ -486,8 +486,8 @@ Imports Cyvotor.ALL
         End With
         RunBOM = False
         Dim MyCmd As New SqlCommand, MyCnn As New SqlConnection(AP_Code.CNN)
-        MyCnn.Open()
         Try
+            MyCnn.Open()
             With MyCmd
                 .Connection = MyCnn
                 .CommandTimeout = 0
