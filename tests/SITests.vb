@@ -402,4 +402,28 @@ Public Class SITests
         _Viewers.ForEach(Sub(v) v.Close())
         Assert.Equal({"SD", "SPM", "SPS"}, _Viewers.Select(Function(v) v.FR_Info.ReportID).OrderBy(Function(r) r).ToArray())
     End Sub
+
+    ''' <summary>
+    ''' A right click on a quotation's customer in the list opens the object menu (DM, OBJ) with that customer, whose debt
+    ''' reports read it as their object, not with the quotation's number.
+    ''' </summary>
+    <Fact>
+    Public Sub SellingQuotation_RightClickOnTheCustomerOpensTheMenuOfThatCustomer()
+        Dim _Got As JS_MenuRun = Nothing
+        ALL.MenuAll.MenuFRRun = Sub(f) _Got = f
+        Try
+            Using _Form As New SI_frmSellingQuotation
+                Dim _Handle As IntPtr = _Form.Handle
+                Dim _dgv As JS_GridX = Member(_Form, "dgvList")
+                _dgv.DataSource = Table({"DocumentID", "ObjectID"}, New Object() {"SQ-01", "KH01"})
+                _dgv.CurrentCell = _dgv("ObjectID", 0)
+                Run(_Form, "dgvList_CellMouseClick", Nothing, New Windows.Forms.DataGridViewCellMouseEventArgs(_dgv.Columns("ObjectID").Index, 0, 0, 0,
+                    New Windows.Forms.MouseEventArgs(Windows.Forms.MouseButtons.Right, 1, 0, 0, 0)))
+            End Using
+        Finally
+            ALL.MenuAll.MenuFRRun = Nothing
+        End Try
+        Assert.Equal("OBJ", _Got.MenuID)
+        Assert.Equal("KH01", _Got.EntryID)
+    End Sub
 End Class
