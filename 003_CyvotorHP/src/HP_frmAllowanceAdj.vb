@@ -242,9 +242,10 @@ Public Class HP_frmAllowanceAdj
         Dim Kq As Boolean = False
         Dim cnn As New SqlConnection(AP_Code.CNN)
         Dim cmd As New SqlCommand
-        cnn.Open()
-        Dim tran As SqlTransaction = cnn.BeginTransaction("A")
+        Dim tran As SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tran = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 ' A timeout of 0 lets the procedure run with no time limit.
@@ -315,9 +316,10 @@ Public Class HP_frmAllowanceAdj
         Dim Kq As Boolean = False
         Dim cnn As New SqlConnection(AP_Code.CNN)
         Dim cmd As New SqlCommand
-        cnn.Open()
-        Dim tran As SqlTransaction = cnn.BeginTransaction("A")
+        Dim tran As SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tran = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 .CommandTimeout = 0
