@@ -27,12 +27,10 @@ Public Class HP_frmSalaryMaster_Post
         Dim bRuns As Boolean = False
         Dim cmd As New SqlCommand
         Dim CNN As New SqlConnection(AP_Code.CNN())
-        ' Opening the connection and starting the transaction sit outside the Try, so failures
-        ' there reach the caller uncaught.
-        CNN.Open()
         Dim tr As SqlTransaction
-        tr = CNN.BeginTransaction("A")
         Try
+            CNN.Open()
+            tr = CNN.BeginTransaction("A")
             With cmd
                 .Connection = CNN
                 ' Zero removes the command timeout, so a long salary run is never cut off by the
