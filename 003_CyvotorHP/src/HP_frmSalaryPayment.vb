@@ -246,9 +246,10 @@ Public Class HP_frmSalaryPayment
     Private Function Save() As Boolean
         Dim _ok As Boolean = False
         Dim cmd As New SqlCommand, cnn As New SqlConnection(Common.AP_Code.CNN)
-        cnn.Open()
-        Dim tnx As SqlTransaction = cnn.BeginTransaction("A")
+        Dim tnx As SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tnx = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 ' A timeout of 0 means the command waits with no limit.
