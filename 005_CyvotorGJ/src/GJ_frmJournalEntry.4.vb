@@ -507,9 +507,10 @@ Partial Public Class GJ_frmJournalEntry
         Save = False
         Dim CNN As New SqlConnection(AP_Code.CNN)
         Dim CMD As New SqlCommand
-        CNN.Open()
-        Dim TRANS As SqlTransaction = CNN.BeginTransaction("A")
+        Dim TRANS As SqlTransaction = Nothing
         Try
+            CNN.Open()
+            TRANS = CNN.BeginTransaction("A")
             With CMD
                 .Connection = CNN
                 .CommandTimeout = 0
