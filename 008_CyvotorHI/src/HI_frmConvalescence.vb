@@ -248,10 +248,11 @@ Public Class HI_frmConvalescence : Inherits JS_Form
         Dim bRes As Boolean = False
         Dim cn As New SqlClient.SqlConnection(Common.AP_Code.CNN())
         Dim cmd As New SqlClient.SqlCommand
-        ' The header save runs in its own transaction. A failed rollback is swallowed so the user
-        ' sees the original error.
-        cn.Open() : Dim tx As SqlClient.SqlTransaction : tx = cn.BeginTransaction("A")
+        Dim tx As SqlClient.SqlTransaction = Nothing
         Try
+            ' The header save runs in its own transaction. A failed rollback is swallowed so the user
+            ' sees the original error.
+            cn.Open() : tx = cn.BeginTransaction("A")
             With cmd
                 .Connection = cn : .CommandTimeout = 0 : .Transaction = tx : .Parameters.Clear()
                 .CommandType = CommandType.StoredProcedure : .CommandText = "HI_spConvalescence_Save"
