@@ -255,10 +255,11 @@ Public Class HI_frmInsurCardSuggested
 
         ' Save data
         Dim cnn As New SqlConnection(Libs.Common.AP_Code.CNN), cmd As New SqlCommand
-        ' The transaction covers only the header save. The detail rows were already written by
-        ' SaveEmp on its own connection.
-        cnn.Open() : Dim st As SqlTransaction = cnn.BeginTransaction("A")
+        Dim st As SqlTransaction = Nothing
         Try
+            ' The transaction covers only the header save. The detail rows were already written by
+            ' SaveEmp on its own connection.
+            cnn.Open() : st = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn : .CommandTimeout = 0 : .Transaction = st
                 .Parameters.Clear()
