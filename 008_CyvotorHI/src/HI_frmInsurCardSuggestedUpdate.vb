@@ -112,10 +112,10 @@ Public Class HI_frmInsurCardSuggestedUpdate
         Dim cmd As New SqlCommand
         Dim con As New SqlConnection(AP_Code.CNN())
         Dim tran As SqlTransaction
-        con.Open()
-        tran = con.BeginTransaction("A")
         With cmd
             Try
+                con.Open()
+                tran = con.BeginTransaction("A")
                 .Connection = con
                 .CommandTimeout = 0
                 .Transaction = tran
