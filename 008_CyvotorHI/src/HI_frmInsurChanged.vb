@@ -241,9 +241,10 @@ Public Class HI_frmInsurChanged
 
         Dim cnn As New SqlConnection(Common.AP_Code.CNN)
         Dim cmd As New SqlCommand
-        cnn.Open()
-        Dim tnx As SqlTransaction = cnn.BeginTransaction("A")
+        Dim tnx As SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tnx = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 ' Zero means the command never times out.
