@@ -253,10 +253,11 @@ Public Class HI_frmInsuranceAdj
         Dim bReturn As Boolean = False
         Dim cmdSql As New SqlClient.SqlCommand
         Dim sqlCnn As New SqlClient.SqlConnection(AP_Code.CNN)
-        ' The header save runs in its own transaction. The detail rows are written on a separate
-        ' connection outside it.
-        sqlCnn.Open() : Dim sqlTran As SqlTransaction = sqlCnn.BeginTransaction("A")
+        Dim sqlTran As SqlTransaction = Nothing
         Try
+            ' The header save runs in its own transaction. The detail rows are written on a separate
+            ' connection outside it.
+            sqlCnn.Open() : sqlTran = sqlCnn.BeginTransaction("A")
             With cmdSql
                 .Connection = sqlCnn : .CommandTimeout = 0 : .Transaction = sqlTran
                 .Parameters.Clear() : .CommandType = CommandType.StoredProcedure
