@@ -229,9 +229,10 @@ Public Class HI_frmInsurancePayment
 
         Dim _Com As SqlCommand = New SqlCommand
         Dim _CNN As SqlConnection = New SqlConnection(AP_Code.CNN)
-        _CNN.Open()
-        Dim _tan As SqlTransaction = _CNN.BeginTransaction("A")
+        Dim _tan As SqlTransaction = Nothing
         Try
+            _CNN.Open()
+            _tan = _CNN.BeginTransaction("A")
             With _Com
                 .Connection = _CNN
                 .CommandTimeout = 0
