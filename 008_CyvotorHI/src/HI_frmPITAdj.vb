@@ -245,12 +245,13 @@ Public Class HI_frmPITAdj
 
         Dim xCmd As New SqlClient.SqlCommand
         Dim xCnn As New SqlClient.SqlConnection(AP_Code.CNN)
-        xCnn.Open()
-        ' The detail rows were already written by SaveEmp on its own connection. A rollback here
-        ' undoes only the master record.
-        Dim xTrans As SqlClient.SqlTransaction = xCnn.BeginTransaction("A")
+        Dim xTrans As SqlClient.SqlTransaction = Nothing
 
         Try
+            xCnn.Open()
+            ' The detail rows were already written by SaveEmp on its own connection. A rollback here
+            ' undoes only the master record.
+            xTrans = xCnn.BeginTransaction("A")
             With xCmd
                 .Connection = xCnn
                 .CommandTimeout = 0
