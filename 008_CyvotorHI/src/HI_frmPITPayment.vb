@@ -205,9 +205,10 @@ Public Class HI_frmPITPayment
         ' a rollback below covers only the header procedure.
         If Not SaveEmp() Then Exit Sub
         Dim _SqlCmd As New SqlCommand
-        Dim _SqlConn As New SqlConnection(AP_Code.CNN()) : _SqlConn.Open()
-        Dim _SqlTrans As SqlTransaction = _SqlConn.BeginTransaction("A")
+        Dim _SqlConn As New SqlConnection(AP_Code.CNN())
+        Dim _SqlTrans As SqlTransaction = Nothing
         Try
+            _SqlConn.Open() : _SqlTrans = _SqlConn.BeginTransaction("A")
             With _SqlCmd
                 ' A timeout of 0 lets the procedure run without a time limit.
                 .Connection = _SqlConn : .CommandTimeout = 0 : .Transaction = _SqlTrans : .Parameters.Clear()
