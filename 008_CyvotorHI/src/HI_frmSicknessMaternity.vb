@@ -147,8 +147,9 @@ Public Class HI_frmSicknessMaternity : Inherits JS_Form
         Dim bRes As Boolean = False
         Dim cn As New SqlClient.SqlConnection(Common.AP_Code.CNN())
         Dim cmd As New SqlClient.SqlCommand
-        cn.Open() : Dim tx As SqlClient.SqlTransaction = cn.BeginTransaction("A")
+        Dim tx As SqlClient.SqlTransaction = Nothing
         Try
+            cn.Open() : tx = cn.BeginTransaction("A")
             With cmd
                 .Connection = cn : .CommandTimeout = 0 : .Transaction = tx : .Parameters.Clear()
                 .CommandType = CommandType.StoredProcedure : .CommandText = "HI_spSicknessMaternity_Save"
