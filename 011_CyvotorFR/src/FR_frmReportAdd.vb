@@ -55,11 +55,12 @@ Public Class FR_frmReportAdd
         End If
         Dim conn As New SqlConnection(Libs.Common.AP_Code.CNN())
         Dim cmd As New SqlCommand
-        conn.Open()
-        Dim tr As SqlTransaction = conn.BeginTransaction("A")
+        Dim tr As SqlTransaction = Nothing
         Dim FileSource As Byte() = Nothing
         Dim isUpdate As Boolean
         Try
+            conn.Open()
+            tr = conn.BeginTransaction("A")
             ' In edit mode the box holds the stored file name until Browse is used. If no file exists
             ' at that text, no bytes are sent and @IsUpdate is False.
             If Libs.Funs.JS_fFileExists(txtReportFile.Text) Then
