@@ -204,9 +204,10 @@ Public Class CB_frmCashBalAdj
         Save = False
         Dim CNN As New SqlConnection(AP_Code.CNN)
         Dim CMD As New SqlCommand
-        CNN.Open()
-        Dim Tran As SqlTransaction = CNN.BeginTransaction("A")
+        Dim Tran As SqlTransaction = Nothing
         Try
+            CNN.Open()
+            Tran = CNN.BeginTransaction("A")
             With CMD
                 .Connection = CNN
                 .CommandTimeout = 0
