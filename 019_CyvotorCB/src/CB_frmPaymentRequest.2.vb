@@ -442,10 +442,10 @@ Partial Public Class CB_frmPaymentRequest
         Dim CNN As New SqlClient.SqlConnection(AP_Code.CNN)
         Dim CMD As New SqlCommand
 
-        CNN.Open()
         Dim TRANS As SqlClient.SqlTransaction
-        TRANS = CNN.BeginTransaction("A")
         Try
+            CNN.Open()
+            TRANS = CNN.BeginTransaction("A")
             With CMD
                 .Connection = CNN
                 .CommandTimeout = 0
