@@ -903,10 +903,10 @@ Partial Public Class CB_frmPaymentVoucher
         Dim sqlComm As New SqlCommand()
         Dim sqlConn As New SqlConnection(Common.AP_Code.CNN)
 
-        sqlConn.Open()
-        sqlTrans = sqlConn.BeginTransaction("A")
 
         Try
+            sqlConn.Open()
+            sqlTrans = sqlConn.BeginTransaction("A")
             With sqlComm
                 .Connection = sqlConn
                 .CommandTimeout = 0
