@@ -98,12 +98,12 @@ Partial Public Class CB_frmReceiptRequest
         Dim CNN As New SqlClient.SqlConnection(AP_Code.CNN)
         Dim CMD As New SqlCommand
 
-        CNN.Open()
         Dim TRANS As SqlClient.SqlTransaction
-        ' Only the header procedure runs inside this transaction. The detail rows were already
-        ' sent by SaveDetail on a separate connection.
-        TRANS = CNN.BeginTransaction("A")
         Try
+            CNN.Open()
+            ' Only the header procedure runs inside this transaction. The detail rows were already
+            ' sent by SaveDetail on a separate connection.
+            TRANS = CNN.BeginTransaction("A")
             With CMD
                 .Connection = CNN
                 ' A timeout of 0 means the command waits without limit.
