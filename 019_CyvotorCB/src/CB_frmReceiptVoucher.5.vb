@@ -112,10 +112,10 @@ Partial Public Class CB_frmReceiptVoucher
     Dim sqlComm As New SqlCommand()
     Dim sqlConn As New SqlConnection(Common.AP_Code.CNN)
 
-    sqlConn.Open()
-    sqlTrans = sqlConn.BeginTransaction("A")
 
     Try
+      sqlConn.Open()
+      sqlTrans = sqlConn.BeginTransaction("A")
       With sqlComm
         .Connection = sqlConn
         ' Zero means no timeout, so a slow proc blocks the form until it returns.
