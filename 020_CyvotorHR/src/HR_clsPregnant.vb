@@ -77,11 +77,9 @@ Public Class HR_clsPregnant
     Public Function DataSave() As Boolean
         Dim rt As Boolean = False
         Dim ConnUn As New SqlConnection(Common.AP_Code.CNN()), Tran As SqlTransaction, CmdUn As New SqlCommand
-        ' Open and BeginTransaction are outside the Try, so their exceptions reach the caller
-        ' instead of the error box.
-        ConnUn.Open()
-        Tran = ConnUn.BeginTransaction("A")
         Try
+            ConnUn.Open()
+            Tran = ConnUn.BeginTransaction("A")
             With CmdUn
                 .Connection = ConnUn : .CommandTimeout = 0 : .Transaction = Tran : .Parameters.Clear()
                 .CommandType = CommandType.StoredProcedure : .CommandText = "HR_spPregnant_Save"
@@ -111,9 +109,9 @@ Public Class HR_clsPregnant
     Public Function DataDel() As Boolean
         Dim rt As Boolean = False
         Dim ConnUn As New SqlConnection(Common.AP_Code.CNN()), Tran As SqlTransaction, CmdUn As New SqlCommand
-        ConnUn.Open()
-        Tran = ConnUn.BeginTransaction("A")
         Try
+            ConnUn.Open()
+            Tran = ConnUn.BeginTransaction("A")
             With CmdUn
                 .Connection = ConnUn : .CommandTimeout = 0 : .Transaction = Tran : .Parameters.Clear()
                 .CommandType = CommandType.StoredProcedure : .CommandText = "HR_spPregnant_Del"
