@@ -181,9 +181,10 @@ Public Class HR_frmAllowanceJob
         Dim _Cmd As New SqlClient.SqlCommand
         Dim _CNN As New SqlClient.SqlConnection(AP_Code.CNN())
         With _CNN
-            .Open()
-            Dim _Tran As SqlClient.SqlTransaction = .BeginTransaction("A")
+            Dim _Tran As SqlClient.SqlTransaction = Nothing
             Try
+                .Open()
+                _Tran = .BeginTransaction("A")
                 With _Cmd
                     .Connection = _CNN
                     .CommandTimeout = 0
