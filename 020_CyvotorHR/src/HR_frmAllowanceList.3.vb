@@ -151,11 +151,11 @@ Partial Public Class HR_frmAllowanceList
 
         Save = False
 
-        cnn.Open()
-        ' The save is a single stored procedure call, but a failure still rolls back whatever it
-        ' wrote.
-        tran = cnn.BeginTransaction("A")
         Try
+            cnn.Open()
+            ' The save is a single stored procedure call, but a failure still rolls back whatever it
+            ' wrote.
+            tran = cnn.BeginTransaction("A")
 
 
             With mn
