@@ -97,9 +97,10 @@ Public Class HR_frmAllowanceShift
         Dim cnn As New SqlClient.SqlConnection(AP_Code.CNN)
         Dim cmd As New SqlClient.SqlCommand
         Dim da As New SqlClient.SqlDataAdapter
-        cnn.Open()
-        Dim Tran As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
+        Dim Tran As SqlClient.SqlTransaction = Nothing
         Try
+            cnn.Open()
+            Tran = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 .CommandTimeout = 0
