@@ -62,10 +62,11 @@ Public Class HR_frmEmployeeInsurAccid
         If BefSave() = False Then Exit Sub
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(Libs.Common.AP_Code.CNN)
-        cnn.Open()
 
-        Dim tnx As SqlTransaction = cnn.BeginTransaction("A")
+        Dim tnx As SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tnx = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 ' A timeout of 0 makes the command wait as long as the procedure runs.
