@@ -59,9 +59,10 @@ Public Class HR_frmEmployeeJob
         If Not BefSave() Then Exit Sub
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(Libs.Common.AP_Code.CNN)
-        cnn.Open()
-        Dim tnx As SqlTransaction = cnn.BeginTransaction("A")
+        Dim tnx As SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tnx = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 .CommandTimeout = 0
