@@ -256,9 +256,9 @@ Partial Public Class HR_frmEmployeeList
         Dim tran As SqlClient.SqlTransaction
         Save = False
         If _JobRowID = "" Then _JobRowID = JS_NewID()
-        cnn.Open()
-        tran = cnn.BeginTransaction("A")
         Try
+            cnn.Open()
+            tran = cnn.BeginTransaction("A")
             With mn
                 .Connection = cnn
                 .CommandTimeout = 0
