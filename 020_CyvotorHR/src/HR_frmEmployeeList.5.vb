@@ -324,12 +324,13 @@ Partial Public Class HR_frmEmployeeList
         Dim _bOK As Boolean = False
         Dim _Cmd As New SqlCommand
         Dim _Cnn As New SqlConnection(AP_Code.CNN())
-        _Cnn.Open()
-        Dim _Tran As SqlTransaction = _Cnn.BeginTransaction("A")
+        Dim _Tran As SqlTransaction = Nothing
         ' _JobRowID gets a new id only the first time, so later saves on this form keep the same
         ' value.
         If _JobRowID = "" Then _JobRowID = JS_NewID()
         Try
+            _Cnn.Open()
+            _Tran = _Cnn.BeginTransaction("A")
             With _Cmd
                 .Connection = _Cnn
                 ' A CommandTimeout of 0 means ADO.NET never times out this command.
