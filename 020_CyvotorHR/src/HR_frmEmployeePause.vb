@@ -56,10 +56,10 @@ Public Class HR_frmEmployeePause
         If Not BefSave() Then Exit Sub
         Dim Sqlcmd As New SqlCommand
         Dim Sqlcnn As New SqlConnection(Common.AP_Code.CNN)
-        Sqlcnn.Open()
         Dim oTransaction As SqlTransaction
-        oTransaction = Sqlcnn.BeginTransaction("A")
         Try
+            Sqlcnn.Open()
+            oTransaction = Sqlcnn.BeginTransaction("A")
 
             With Sqlcmd
                 .Connection = Sqlcnn
