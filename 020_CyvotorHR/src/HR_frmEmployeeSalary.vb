@@ -177,9 +177,10 @@ Partial Public Class HR_frmEmployeeSalary
         Save = False
         Dim cmd As New SqlClient.SqlCommand
         Dim cnn As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN)
-        cnn.Open()
-        Dim tran As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
+        Dim tran As SqlClient.SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tran = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 .CommandTimeout = 0
