@@ -100,11 +100,12 @@ Public Class AP_frmMenuAllowCopy
 
         Dim Cmd As New SqlCommand
         Dim Cnn As New SqlConnection(Cyvotor.Libs.Common.AP_Code.CNN())
-        Cnn.Open()
-        ' Each user and module pair commits in its own transaction, so a failure undoes only that
-        ' pair. For example, 3 users and 2 modules make 6 separate commits.
-        Dim Sta As SqlTransaction = Cnn.BeginTransaction("A")
+        Dim Sta As SqlTransaction = Nothing
         Try
+            Cnn.Open()
+            ' Each user and module pair commits in its own transaction, so a failure undoes only that
+            ' pair. For example, 3 users and 2 modules make 6 separate commits.
+            Sta = Cnn.BeginTransaction("A")
             With Cmd
                 .Connection = Cnn
                 ' A timeout of 0 makes the command wait with no limit.
