@@ -148,9 +148,7 @@ Public Class AP_frmReportManager
         End If
         Dim cmd As New SqlClient.SqlCommand
         Dim Conn As New SqlClient.SqlConnection(AP_Code.CNN())
-        Conn.Open()
         Dim Tran As SqlClient.SqlTransaction
-        Tran = Conn.BeginTransaction("A")
         Dim _Byte() As Byte = Nothing
         Dim _IsUpdate As Boolean
         ' If the path points to an existing file, its bytes are sent with @IsUpdate True.
@@ -163,6 +161,8 @@ Public Class AP_frmReportManager
             _IsUpdate = False
         End If
         Try
+            Conn.Open()
+            Tran = Conn.BeginTransaction("A")
             With cmd
                 .Connection = Conn
                 ' A timeout of 0 means the command waits with no time limit.
