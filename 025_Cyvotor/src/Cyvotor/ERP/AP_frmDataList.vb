@@ -95,12 +95,12 @@ Public Class AP_frmDataList
 
         Dim cnn As New System.Data.SqlServerCe.SqlCeConnection(Common.AP_Code.CE)
         Dim sqlCmd As New System.Data.SqlServerCe.SqlCeCommand
-        If (cnn.State <> ConnectionState.Open) Then cnn.Open()
         Dim sqlTran As System.Data.SqlServerCe.SqlCeTransaction
-        ' Both updates share one transaction, so a failure rolls back to the previous default
-        ' instead of leaving every row cleared.
-        sqlTran = cnn.BeginTransaction()
         Try
+            If (cnn.State <> ConnectionState.Open) Then cnn.Open()
+            ' Both updates share one transaction, so a failure rolls back to the previous default
+            ' instead of leaving every row cleared.
+            sqlTran = cnn.BeginTransaction()
             With sqlCmd
                 .Connection = cnn
                 .Transaction = sqlTran
@@ -125,7 +125,7 @@ Public Class AP_frmDataList
             cnn.Close()
             cnn.Dispose()
             sqlCmd.Dispose()
-            sqlTran.Dispose()
+            If sqlTran IsNot Nothing Then sqlTran.Dispose()
         End Try
 
     End Function
