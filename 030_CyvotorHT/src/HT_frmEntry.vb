@@ -195,9 +195,10 @@ Public Class HT_frmEntry
         Dim bSaveOK As Boolean = False
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN)
-        cnn.Open()
-        Dim Tran As SqlTransaction = cnn.BeginTransaction("A")
+        Dim Tran As SqlTransaction = Nothing
         Try
+            cnn.Open()
+            Tran = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 .CommandTimeout = 0
