@@ -375,10 +375,11 @@ Public Class HT_frmItemPrice
         Dim bSaveOK As Boolean = False
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN)
-        cnn.Open()
-        Dim Tran As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
+        Dim Tran As SqlClient.SqlTransaction = Nothing
 
         Try
+            cnn.Open()
+            Tran = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 .CommandTimeout = 0 'dis lam timeout
