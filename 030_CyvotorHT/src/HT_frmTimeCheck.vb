@@ -18,9 +18,10 @@ Public Class HT_frmTimeCheck
         Run = False
         Dim SQLCnn As New System.Data.SqlClient.SqlConnection(Common.AP_Code.CNN())
         Dim SQLCmd As New System.Data.SqlClient.SqlCommand
-        SQLCnn.Open()
-        Dim tnx As System.Data.SqlClient.SqlTransaction = SQLCnn.BeginTransaction("A")
+        Dim tnx As System.Data.SqlClient.SqlTransaction = Nothing
         Try
+            SQLCnn.Open()
+            tnx = SQLCnn.BeginTransaction("A")
             With SQLCmd
                 .Connection = SQLCnn
                 .CommandTimeout = 0
