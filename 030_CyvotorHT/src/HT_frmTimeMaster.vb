@@ -12,10 +12,10 @@ Public Class HT_frmTimeMaster
         Run = False
         Dim SQLCnn As New System.Data.SqlClient.SqlConnection(Common.AP_Code.CNN())
         Dim SQLCmd As New System.Data.SqlClient.SqlCommand
-        SQLCnn.Open()
         Dim tnx As System.Data.SqlClient.SqlTransaction
-        tnx = SQLCnn.BeginTransaction("A")
         Try
+            SQLCnn.Open()
+            tnx = SQLCnn.BeginTransaction("A")
             With SQLCmd
                 .Connection = SQLCnn
                 ' Zero means no time limit, so a long recalculation is never cut off by the
