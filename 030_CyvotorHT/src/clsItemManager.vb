@@ -93,12 +93,11 @@ Public Class HT_clsItemManager
         DataSave = False
         Dim SQLConnect = New SqlConnection(Common.AP_Code.CNN)
         Dim SQLComm = New SqlCommand
-        ' Open is called outside Try, so a connection failure is thrown to the caller instead
-        ' of returning False.
-        SQLConnect.Open()
 
-        Dim objTrans As SqlTransaction = SQLConnect.BeginTransaction("A")
+        Dim objTrans As SqlTransaction = Nothing
         Try
+            SQLConnect.Open()
+            objTrans = SQLConnect.BeginTransaction("A")
             With SQLComm
                 .Connection = SQLConnect
                 ' A timeout of 0 means the command never times out.
@@ -143,10 +142,11 @@ Public Class HT_clsItemManager
         DataDel = False
         Dim SQLConnect = New SqlConnection(Common.AP_Code.CNN)
         Dim SQLComm = New SqlCommand
-        SQLConnect.Open()
 
-        Dim objTrans As SqlTransaction = SQLConnect.BeginTransaction("A")
+        Dim objTrans As SqlTransaction = Nothing
         Try
+            SQLConnect.Open()
+            objTrans = SQLConnect.BeginTransaction("A")
             With SQLComm
                 .Connection = SQLConnect
                 .CommandTimeout = 0
