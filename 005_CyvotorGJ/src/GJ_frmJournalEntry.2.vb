@@ -208,13 +208,14 @@ Partial Public Class GJ_frmJournalEntry
 
 #Region "Detail-Import"
     Private Sub btnExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExcel.Click
-        Dim _frmImport As New Libs.JS_frmImport(MenuID)
+        Using _frmImport As New Libs.JS_frmImport(MenuID)
         If _frmImport.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
         ' The imported lines replace the whole detail table rather than being added to it.
         _dtDetail = JS_fReturnDataTable("GJ_spJournalEntryDetail_Imp", _
                    New String() {"@OutputName"}, _
                    New Object() {JS_OutputName}, True)
         dgvDetail.DataSource = _dtDetail
+        End Using
     End Sub
 #End Region
 End Class
