@@ -623,6 +623,7 @@ Public Class HT_frmItemPrice
                 dgvDetail.DataSource = _dtD
                 JS_GridBar1.Data = _dtD
             End If
+            .Dispose()
         End With
     End Sub
 
@@ -639,6 +640,7 @@ Public Class HT_frmItemPrice
                 dgvDetail.DataSource = _dtD
                 JS_GridBar1.Data = _dtD
             End If
+            .Dispose()
         End With
     End Sub
 
