@@ -374,7 +374,7 @@ Partial Public Class CB_frmPaymentVoucher
                 Dim f As New JS_MenuRun
                 With f
                     .RowID = lblMRowID.Text
-                    .EntryID = dgvList.Item("DocumentID", e.RowIndex).Value
+                    .EntryID = dgvList.Item(s, e.RowIndex).Value
                     .Date1 = cldDocumentDate.Value
                     .Date2 = cldDocumentDate.Value
                     .CanPrt = CanPrt
