@@ -206,7 +206,7 @@ Partial Public Class CB_frmReceiptRequest
                 Dim mnu As New JS_MenuRun
                 With mnu
                     .RowID = lblMRowID.Text
-                    .EntryID = dgvList("DocumentID", e.RowIndex).Value
+                    .EntryID = dgvList(e.ColumnIndex, e.RowIndex).Value
                     .Date1 = cldDocumentDate.Value
                     .Date2 = cldDocumentDate.Value
                     .CanPrt = CanPrt
