@@ -402,7 +402,7 @@ Partial Public Class CB_frmReceiptVoucher
                 Dim f As New JS_MenuRun
                 With f
                     .RowID = lblMRowID.Text
-                    .EntryID = dgvList.Item("DocumentID", e.RowIndex).Value
+                    .EntryID = dgvList.Item(s, e.RowIndex).Value
                     ' Both dates are set to the current voucher date, giving a one-day range.
                     .Date1 = cldDocumentDate.Value
                     .Date2 = cldDocumentDate.Value
