@@ -70,9 +70,8 @@ Public Class CB_ContextMenu : Inherits JS_ContextMenu
         '
         Dim sqlCom As New SqlClient.SqlCommand
         Dim sqlConn As New SqlClient.SqlConnection(Common.AP_Code.CNN)
-        sqlConn.Open()
-
         Try
+            sqlConn.Open()
             With sqlCom
                 .Connection = sqlConn
                 ' Zero means no time limit, so a long report run is never cut off by the command.
@@ -113,9 +112,8 @@ Public Class CB_ContextMenu : Inherits JS_ContextMenu
         '
         Dim sqlCom As New SqlClient.SqlCommand
         Dim sqlConn As New SqlClient.SqlConnection(Common.AP_Code.CNN)
-        sqlConn.Open()
-
         Try
+            sqlConn.Open()
             With sqlCom
                 .Connection = sqlConn
                 .CommandTimeout = 0
@@ -161,9 +159,8 @@ Public Class CB_ContextMenu : Inherits JS_ContextMenu
         '
         Dim sqlCom As New SqlClient.SqlCommand
         Dim sqlConn As New SqlClient.SqlConnection(Common.AP_Code.CNN)
-        sqlConn.Open()
-
         Try
+            sqlConn.Open()
             With sqlCom
                 .Connection = sqlConn
                 .CommandTimeout = 0
