@@ -21,9 +21,8 @@ Public Class AP_frmIVB
         Dim bReturn As Boolean = False
         Dim cnn As New SqlConnection(AP_Code.CNN())
         Dim cmd As New SqlCommand
-        ' An Open failure happens outside the Try, so it is not caught here.
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 ' Zero means no timeout, so the dialog waits however long the procedure runs.
