@@ -314,8 +314,8 @@ Public Class HI_frmConvalescence : Inherits JS_Form
         Dim bRes As Boolean = False
         Dim cn As New SqlClient.SqlConnection(Common.AP_Code.CNN())
         Dim cmd As New SqlClient.SqlCommand
-        cn.Open()
         Try
+            cn.Open()
             With cmd
                 .Connection = cn : .CommandTimeout = 0
                 .Parameters.Clear() : .CommandType = CommandType.StoredProcedure
