@@ -329,8 +329,8 @@ Public Class HI_frmInsurCardSuggested
     Private Function RunSP(ByVal _FR As Libs.JS_MenuRun) As Boolean
         Dim cnn As New SqlConnection(Libs.Common.AP_Code.CNN), cmd As New SqlCommand
         RunSP = False
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn : .CommandTimeout = 0 : .Parameters.Clear()
                 .CommandType = CommandType.StoredProcedure : .CommandText = "HI_rptInsurCardSuggested"
