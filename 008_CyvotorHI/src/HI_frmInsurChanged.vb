@@ -321,8 +321,8 @@ Public Class HI_frmInsurChanged
         RunSP = False
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(Common.AP_Code.CNN)
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 .CommandTimeout = 0
