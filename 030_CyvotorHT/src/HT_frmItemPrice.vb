@@ -474,8 +474,8 @@ Public Class HT_frmItemPrice
         Dim bReturn As Boolean = False
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN)
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn
                 .CommandTimeout = 0 'dis lam timeout
