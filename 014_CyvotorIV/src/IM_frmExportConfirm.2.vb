@@ -288,12 +288,12 @@ Partial Public Class IM_frmExportConfirm
         Save = False
         Dim cnn As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN)
         Dim cmd As New SqlClient.SqlCommand()
-        cnn.Open()
-
-        ' All changes for this save share one transaction. Any exception rolls it back, shows the
-        ' message and leaves Save returning False.
-        Dim trans As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
+        Dim trans As SqlClient.SqlTransaction = Nothing
         Try
+            cnn.Open()
+            ' All changes for this save share one transaction. Any exception rolls it back, shows the
+            ' message and leaves Save returning False.
+            trans = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 ' A timeout of 0 lets the command wait without a time limit.
