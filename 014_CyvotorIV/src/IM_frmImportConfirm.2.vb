@@ -255,10 +255,10 @@ Partial Public Class IM_frmImportConfirm
         Save = False
         Dim cnn As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN)
         Dim cmd As New SqlClient.SqlCommand()
-        cnn.Open()
-
-        Dim trans As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
+        Dim trans As SqlClient.SqlTransaction = Nothing
         Try
+            cnn.Open()
+            trans = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 .CommandTimeout = 0
