@@ -167,13 +167,12 @@ Public Class IV_clsIERequiredTruck
         Dim isTrue As Boolean = False
         Dim olCnn As New SqlConnection(AP_Code.CNN())
         Dim olCmd As New SqlCommand
-        ' The connection is opened before the Try, so a failure to open is not caught here and
-        ' reaches the caller.
-        olCnn.Open()
-        ' The procedure runs inside one transaction, so it is either committed as a whole or
-        ' rolled back.
-        Dim oTran As SqlTransaction = olCnn.BeginTransaction("A")
+        Dim oTran As SqlTransaction = Nothing
         Try
+            olCnn.Open()
+            ' The procedure runs inside one transaction, so it is either committed as a whole or
+            ' rolled back.
+            oTran = olCnn.BeginTransaction("A")
             With olCmd
                 .Connection = olCnn
                 .CommandTimeout = 0
