@@ -99,12 +99,10 @@ Public Class IV_clsIERequired
     End Sub
     Public Function DataSave() As Boolean
         Dim _Return As Boolean = False
-        ' Open and BeginTransaction run before the Try, so a failure there reaches the caller as
-        ' an exception instead of returning False.
         Dim cnn As New SqlConnection(AP_Code.CNN)
-        Dim cmd As New SqlCommand : Dim trans As SqlTransaction
-        cnn.Open() : trans = cnn.BeginTransaction("A")
+        Dim cmd As New SqlCommand : Dim trans As SqlTransaction = Nothing
         Try
+            cnn.Open() : trans = cnn.BeginTransaction("A")
             With cmd
                 ' A CommandTimeout of 0 means the call waits without limit.
                 .Connection = cnn : .CommandTimeout = 0 : .Transaction = trans : .Parameters.Clear()
@@ -153,9 +151,9 @@ Public Class IV_clsIERequired
     Public Function DataDel() As Boolean
         Dim _Return As Boolean = False
         Dim cnn As New SqlConnection(AP_Code.CNN)
-        Dim cmd As New SqlCommand : Dim trans As SqlTransaction
-        cnn.Open() : trans = cnn.BeginTransaction("A")
+        Dim cmd As New SqlCommand : Dim trans As SqlTransaction = Nothing
         Try
+            cnn.Open() : trans = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn : .CommandTimeout = 0 : .Transaction = trans : .Parameters.Clear()
                 .CommandType = CommandType.StoredProcedure : .CommandText = "IV_spIERequired_Del"
