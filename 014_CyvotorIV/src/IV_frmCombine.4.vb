@@ -95,10 +95,11 @@ Partial Public Class IV_frmCombine
     Private Function Save() As Boolean
         Save = False
         Dim cn As New SqlConnection(AP_Code.CNN), cmd As New SqlCommand
-        cn.Open()
-        ' The header procedure runs in a transaction and is rolled back on any exception.
-        Dim tran As SqlTransaction = cn.BeginTransaction("A")
+        Dim tran As SqlTransaction = Nothing
         Try
+            cn.Open()
+            ' The header procedure runs in a transaction and is rolled back on any exception.
+            tran = cn.BeginTransaction("A")
             With cmd
                 .Connection = cn
                 ' A timeout of 0 makes the command wait without limit.
