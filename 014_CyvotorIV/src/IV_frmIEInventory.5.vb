@@ -16,13 +16,13 @@ Partial Public Class IV_frmIEInventory
         Dim bIsOK As Boolean = False
         Dim cls As SqlClient.SqlCommand
         Dim cnn As New SqlClient.SqlConnection(AP_Code.CNN)
-        Dim sqlTran As SqlTransaction
+        Dim sqlTran As SqlTransaction = Nothing
         cls = New SqlClient.SqlCommand
-        cnn.Open()
-        ' The header write runs in its own transaction; the detail lines are written separately by
-        ' SaveDetail without one.
-        sqlTran = cnn.BeginTransaction("A")
         Try
+            cnn.Open()
+            ' The header write runs in its own transaction; the detail lines are written separately by
+            ' SaveDetail without one.
+            sqlTran = cnn.BeginTransaction("A")
             With cls
                 .Connection = cnn : .CommandTimeout = 0 : .Transaction = sqlTran
                 .Parameters.Clear()
