@@ -180,9 +180,10 @@ Public Class IV_frmStockTaking
         If Not BefSave() Then Exit Sub
         Dim _Status As Byte = Status
         Dim cnn As New SqlConnection(AP_Code.CNN)
-        cnn.Open()
-        Dim tran As SqlTransaction = cnn.BeginTransaction("A")
+        Dim tran As SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tran = cnn.BeginTransaction("A")
             dgvDetail.CommitEdit(DataGridViewDataErrorContexts.Commit)
             Dim _iRow As Integer = 0
             For Each dr As DataRow In _dtD.Rows
