@@ -142,12 +142,13 @@ Partial Public Class IV_frmTransferExport
         Dim CommandSQL As New SqlCommand
         Dim SQLConnect As New SqlConnection(AP_Code.CNN)
 
-        SQLConnect.Open()
-        ' Only the header procedure runs in this transaction. The detail lines were staged earlier
-        ' on their own connection.
-        Dim Tran As SqlTransaction = SQLConnect.BeginTransaction("A")
+        Dim Tran As SqlTransaction = Nothing
 
         Try
+            SQLConnect.Open()
+            ' Only the header procedure runs in this transaction. The detail lines were staged earlier
+            ' on their own connection.
+            Tran = SQLConnect.BeginTransaction("A")
             With CommandSQL
                 .Connection = SQLConnect
                 ' A value of 0 means no time limit.
