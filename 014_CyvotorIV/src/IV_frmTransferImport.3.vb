@@ -318,9 +318,10 @@ Partial Public Class IV_frmTransferImport
 
         Dim Cmd As New SqlCommand
         Dim Cnn As New SqlConnection(AP_Code.CNN)
-        Cnn.Open()
-        Dim Tran As SqlTransaction = Cnn.BeginTransaction("A")
+        Dim Tran As SqlTransaction = Nothing
         Try
+            Cnn.Open()
+            Tran = Cnn.BeginTransaction("A")
 
             With Cmd
                 .Connection = Cnn
