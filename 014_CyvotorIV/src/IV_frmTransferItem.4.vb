@@ -48,14 +48,12 @@ Partial Public Class IV_frmTransferItem
 
         Dim _flag As Boolean = False
         Dim _sqlCnn As New SqlConnection(AP_Code.CNN)
-        ' Open and BeginTransaction sit outside the Try. A failure there reaches the caller as an
-        ' exception instead of the error box and a False result.
-        _sqlCnn.Open()
-        Dim _Tran As SqlTransaction
-        _Tran = _sqlCnn.BeginTransaction("A")
+        Dim _Tran As SqlTransaction = Nothing
         Dim _sqlCmd As New SqlClient.SqlCommand
 
         Try
+            _sqlCnn.Open()
+            _Tran = _sqlCnn.BeginTransaction("A")
             With _sqlCmd
                 .Connection = _sqlCnn
                 ' A timeout of 0 lets the procedure run without a time limit.
