@@ -123,10 +123,11 @@ Partial Public Class PI_frmPurchasingItem
         Dim _Cnn As New SqlConnection(AP_Code.CNN)
         Dim _Cmd As New SqlCommand
 
-        _Cnn.Open()
-        Dim _Tran As SqlTransaction = _Cnn.BeginTransaction("A")
+        Dim _Tran As SqlTransaction = Nothing
 
         Try
+            _Cnn.Open()
+            _Tran = _Cnn.BeginTransaction("A")
             With _Cmd
                 ' A CommandTimeout of zero lets the procedure run with no time limit.
                 .Connection = _Cnn : .CommandTimeout = 0 : .Transaction = _Tran : .Parameters.Clear() : .CommandType = CommandType.StoredProcedure
