@@ -195,9 +195,10 @@ Partial Public Class PI_frmPurchasingOrder
         Dim Success As Boolean = False
         Dim SQLCommand As New SqlClient.SqlCommand
         Dim Sqlconn As New SqlClient.SqlConnection(AP_Code.CNN)
-        Sqlconn.Open()
-        Dim SQLTransaction As SqlClient.SqlTransaction = Sqlconn.BeginTransaction("A")
+        Dim SQLTransaction As SqlClient.SqlTransaction = Nothing
         Try
+            Sqlconn.Open()
+            SQLTransaction = Sqlconn.BeginTransaction("A")
             With SQLCommand
                 .Connection = Sqlconn
                 ' A timeout of 0 means the stored procedure may run without a time limit.
