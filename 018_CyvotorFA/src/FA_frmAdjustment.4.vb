@@ -373,9 +373,10 @@ Partial Public Class FA_frmAdjustment
         Dim ReturnValue As Boolean = False
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN)
-        cnn.Open()
-        Dim tr As SqlTransaction = cnn.BeginTransaction("A")
+        Dim tr As SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tr = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn : .CommandTimeout = 0 : .Transaction = tr
                 .CommandType = CommandType.StoredProcedure
