@@ -385,9 +385,10 @@ Public Class FA_frmAssetTransfer
         Dim ReturnValue As Boolean = False
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN)
-        cnn.Open()
-        Dim tr As SqlTransaction = cnn.BeginTransaction("A")
+        Dim tr As SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tr = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn : .CommandTimeout = 0 : .Transaction = tr
                 .CommandType = CommandType.StoredProcedure
