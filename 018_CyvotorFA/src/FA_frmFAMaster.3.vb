@@ -327,9 +327,10 @@ Partial Public Class FA_frmFAMaster
         Dim _Result As Boolean = False
         Dim _CMD As New SqlClient.SqlCommand
         Dim _CNN As New SqlClient.SqlConnection(AP_Code.CNN)
-        _CNN.Open()
-        Dim _Tran As SqlClient.SqlTransaction = _CNN.BeginTransaction("A")
+        Dim _Tran As SqlClient.SqlTransaction = Nothing
         Try
+            _CNN.Open()
+            _Tran = _CNN.BeginTransaction("A")
             With _CMD
                 .Connection = _CNN : .CommandTimeout = 0 : .Transaction = _Tran
                 .CommandType = CommandType.StoredProcedure
