@@ -88,9 +88,10 @@ Partial Public Class FA_frmLiquidation
         Dim ReturnValue = False
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN)
-        cnn.Open()
-        Dim tr As SqlTransaction = cnn.BeginTransaction("A")
+        Dim tr As SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tr = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 ' A timeout of 0 lets the procedure run with no time limit.
