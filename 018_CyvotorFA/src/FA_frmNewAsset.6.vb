@@ -32,11 +32,12 @@ Partial Public Class FA_frmNewAsset
         Dim _CMD As New SqlCommand ' Master Table
         ' Kiet noi du lieu
         Dim _CNN As New SqlConnection(AP_Code.CNN)
-        _CNN.Open()
-        ' Kiet noi
-        Dim _Tran As SqlTransaction = _CNN.BeginTransaction("A")
+        Dim _Tran As SqlTransaction = Nothing
 #Region " Try "
         Try
+            _CNN.Open()
+            ' Kiet noi
+            _Tran = _CNN.BeginTransaction("A")
 #Region " Command + Parameter "
             With _CMD
                 ' CommandTimeout 0 means no time limit, so a slow procedure is never cut off by
