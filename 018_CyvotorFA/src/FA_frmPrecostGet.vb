@@ -41,9 +41,10 @@ Public Class FA_frmPrecostGet
 
     Private Function SaveList() As Boolean
         Dim _cnn As New SqlConnection(AP_Code.CNN)
-        _cnn.Open()
-        Dim _tr As SqlTransaction = _cnn.BeginTransaction("A")
+        Dim _tr As SqlTransaction = Nothing
         Try
+            _cnn.Open()
+            _tr = _cnn.BeginTransaction("A")
             dgvList.CommitEdit(DataGridViewDataErrorContexts.Commit)
             For Each _Row As DataRow In _dt.Rows
                 If Not CBool(JS_fIsNull(_Row("Selected"), False)) Then Continue For
