@@ -72,9 +72,10 @@ Public Class FA_frmPrecostList
     Dim Bol As Boolean = False
     Dim Cmd As New SqlCommand
     Dim cnn As New SqlConnection(AP_Code.CNN)
-    cnn.Open()
-    Dim Tran As SqlTransaction = cnn.BeginTransaction("A")
+    Dim Tran As SqlTransaction = Nothing
     Try
+      cnn.Open()
+      Tran = cnn.BeginTransaction("A")
       With Cmd
         .Connection = cnn
         .CommandTimeout = 0
