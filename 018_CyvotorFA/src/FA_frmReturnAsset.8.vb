@@ -452,9 +452,10 @@ Partial Public Class FA_frmReturnAsset
         Dim _Result As Boolean = False
         Dim _CMD As New SqlCommand
         Dim _CNN As New SqlConnection(AP_Code.CNN)
-        _CNN.Open()
-        Dim _Tran As SqlTransaction = _CNN.BeginTransaction("A")
+        Dim _Tran As SqlTransaction = Nothing
         Try
+            _CNN.Open()
+            _Tran = _CNN.BeginTransaction("A")
             With _CMD
                 .Connection = _CNN : .CommandTimeout = 0 : .Transaction = _Tran
                 .Parameters.Clear()
