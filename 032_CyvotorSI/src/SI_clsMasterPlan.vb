@@ -84,11 +84,10 @@ Public Class SI_clsMasterPlan
         Dim rtn As Boolean = False
         Dim oCnn As New SqlConnection(AP_Code.CNN)
         Dim oCmd As New SqlCommand
-        oCnn.Open()
-        ' Open and BeginTransaction run before the Try, so a connection failure goes up to the
-        ' caller instead of returning False.
-        Dim oTrans As SqlTransaction = oCnn.BeginTransaction("A")
+        Dim oTrans As SqlTransaction = Nothing
         Try
+            oCnn.Open()
+            oTrans = oCnn.BeginTransaction("A")
             With oCmd
                 .Connection = oCnn
                 ' 0 means no timeout, so the call waits until the procedure ends.
@@ -133,9 +132,10 @@ Public Class SI_clsMasterPlan
         Dim rtn As Boolean = False
         Dim oCnn As New SqlConnection(AP_Code.CNN)
         Dim oCmd As New SqlCommand
-        oCnn.Open()
-        Dim oTrans As SqlTransaction = oCnn.BeginTransaction("A")
+        Dim oTrans As SqlTransaction = Nothing
         Try
+            oCnn.Open()
+            oTrans = oCnn.BeginTransaction("A")
             With oCmd
                 .Connection = oCnn
                 .CommandTimeout = 0
@@ -193,9 +193,10 @@ Public Class SI_clsMasterPlan
         Dim rtn As Boolean = False
         Dim oCnn As New SqlConnection(AP_Code.CNN)
         Dim oCmd As New SqlCommand
-        oCnn.Open()
-        Dim oTrans As SqlTransaction = oCnn.BeginTransaction("A")
+        Dim oTrans As SqlTransaction = Nothing
         Try
+            oCnn.Open()
+            oTrans = oCnn.BeginTransaction("A")
             With oCmd
                 .Connection = oCnn
                 .CommandTimeout = 0
