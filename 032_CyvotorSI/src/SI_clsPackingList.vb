@@ -110,12 +110,10 @@ Public Class SI_clsPackingList
         Dim sql As New SqlClient.SqlConnection(Common.AP_Code.CNN)
         Dim SqlCmd As New SqlClient.SqlCommand
 
-        ' Open and BeginTransaction run outside the Try, so a connection failure reaches the
-        ' caller as an exception instead of False.
-        sql.Open()
-        Dim myTrans As SqlClient.SqlTransaction
-        myTrans = sql.BeginTransaction("A")
+        Dim myTrans As SqlClient.SqlTransaction = Nothing
         Try
+            sql.Open()
+            myTrans = sql.BeginTransaction("A")
             With SqlCmd
                 .Connection = sql
                 ' A timeout of 0 means the command never times out.
@@ -174,11 +172,11 @@ Public Class SI_clsPackingList
         Dim sql As New SqlClient.SqlConnection(Common.AP_Code.CNN)
         Dim SqlCmd As New SqlClient.SqlCommand
 
-        sql.Open()
-        Dim myTrans As SqlClient.SqlTransaction
-        ' Delete goes only by MRowID, so DataGet or a set MRowID must come first.
-        myTrans = sql.BeginTransaction("A")
+        Dim myTrans As SqlClient.SqlTransaction = Nothing
         Try
+            sql.Open()
+            ' Delete goes only by MRowID, so DataGet or a set MRowID must come first.
+            myTrans = sql.BeginTransaction("A")
             With SqlCmd
                 .Connection = sql
                 .CommandTimeout = 0
@@ -224,10 +222,10 @@ Public Class SI_clsPackingList
         Dim sql As New SqlClient.SqlConnection(Common.AP_Code.CNN)
         Dim SqlCmd As New SqlClient.SqlCommand
 
-        sql.Open()
-        Dim myTrans As SqlClient.SqlTransaction
-        myTrans = sql.BeginTransaction("A")
+        Dim myTrans As SqlClient.SqlTransaction = Nothing
         Try
+            sql.Open()
+            myTrans = sql.BeginTransaction("A")
             With SqlCmd
                 .Connection = sql
                 .CommandTimeout = 0
