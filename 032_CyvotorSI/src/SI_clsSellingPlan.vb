@@ -73,9 +73,10 @@ Public Class SI_clsSellingPlan
         '----------------------
         Dim Connection As New SqlConnection(AP_Code.CNN)
         Dim Command As New SqlCommand
-        Connection.Open()
-        Dim Transaction As SqlTransaction = Connection.BeginTransaction("A")
+        Dim Transaction As SqlTransaction = Nothing
         Try
+            Connection.Open()
+            Transaction = Connection.BeginTransaction("A")
             With Command
                 .Connection = Connection
                 .CommandTimeout = 0 : .Transaction = Transaction
@@ -109,9 +110,10 @@ Public Class SI_clsSellingPlan
         '----------------------
         Dim Connection As New SqlConnection(AP_Code.CNN)
         Dim Command As New SqlCommand
-        Connection.Open()
-        Dim Transaction As SqlTransaction = Connection.BeginTransaction("A")
+        Dim Transaction As SqlTransaction = Nothing
         Try
+            Connection.Open()
+            Transaction = Connection.BeginTransaction("A")
             With Command
                 .Connection = Connection
                 .CommandTimeout = 0 : .Transaction = Transaction
@@ -168,9 +170,10 @@ Public Class SI_clsSellingPlan
         Print = False
         Dim Connection As New SqlConnection(AP_Code.CNN)
         Dim Command As New SqlCommand
-        Connection.Open()
-        Dim Transaction As SqlTransaction = Connection.BeginTransaction("A")
+        Dim Transaction As SqlTransaction = Nothing
         Try
+            Connection.Open()
+            Transaction = Connection.BeginTransaction("A")
             With Command
                 .Connection = Connection
                 .CommandTimeout = 0 : .Transaction = Transaction
