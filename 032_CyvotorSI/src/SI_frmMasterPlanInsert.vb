@@ -63,10 +63,10 @@ Public Class SI_frmMasterPlanInsert
         Dim bExec As Boolean = False
         Dim Cnn As New SqlConnection(AP_Code.CNN())
         Dim Cmd As New SqlCommand
-        Cnn.Open()
-        Dim Tran As SqlTransaction
-        Tran = Cnn.BeginTransaction("A")
+        Dim Tran As SqlTransaction = Nothing
         Try
+            Cnn.Open()
+            Tran = Cnn.BeginTransaction("A")
             With Cmd
                 .Connection = Cnn
                 ' Zero means no timeout, so the command waits until the procedure finishes.
