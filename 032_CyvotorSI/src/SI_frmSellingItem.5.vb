@@ -59,9 +59,10 @@ Partial Public Class SI_frmSellingItem
         Save = False
         Dim mCmd As New SqlCommand
         Dim mCNN As New SqlConnection(AP_Code.CNN)
-        mCNN.Open()
-        Dim mTrans As SqlTransaction = mCNN.BeginTransaction("A")
+        Dim mTrans As SqlTransaction = Nothing
         Try
+            mCNN.Open()
+            mTrans = mCNN.BeginTransaction("A")
             With mCmd
                 .Connection = mCNN
                 ' A timeout of 0 makes ADO.NET wait without limit for the procedure.
