@@ -16,9 +16,10 @@ Partial Public Class SI_frmSellingItemCZ
         Dim _bRet As Boolean = False
         Dim _cmd As SqlCommand = New SqlCommand
         Dim _cnn As SqlConnection = New SqlConnection(AP_Code.CNN)
-        _cnn.Open()
-        Dim _tnsAction As SqlTransaction = _cnn.BeginTransaction("A")
+        Dim _tnsAction As SqlTransaction = Nothing
         Try
+            _cnn.Open()
+            _tnsAction = _cnn.BeginTransaction("A")
             With _cmd
                 .Connection = _cnn
                 ' 0 removes the time limit on the command.
