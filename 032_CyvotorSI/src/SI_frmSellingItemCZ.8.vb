@@ -242,9 +242,10 @@ Partial Public Class SI_frmSellingItemCZ
     Private Function SaveColorID(ByVal _Length As Decimal, ByVal _Width As Decimal) As Boolean
         SaveColorID = False
         Dim cm As New SqlClient.SqlCommand, cn As New SqlClient.SqlConnection(AP_Code.CNN)
-        cn.Open()
-        Dim tran As SqlClient.SqlTransaction = cn.BeginTransaction("A")
+        Dim tran As SqlClient.SqlTransaction = Nothing
         Try
+            cn.Open()
+            tran = cn.BeginTransaction("A")
             ' CInt rounds half to even, so 1200.5 and 1200.4 both give the id and name for 1200,
             ' while area and perimeter use the exact values.
             Dim _ColorID As String = JS_fDimensionID(CInt(_Length), CInt(_Width))
