@@ -148,9 +148,10 @@ Partial Public Class SI_frmSellingOrder
         Save = False
         Dim Cmd As New SqlClient.SqlCommand
         Dim CNN As New SqlClient.SqlConnection(AP_Code.CNN())
-        CNN.Open()
-        Dim TRAN As SqlClient.SqlTransaction = CNN.BeginTransaction("A")
+        Dim TRAN As SqlClient.SqlTransaction = Nothing
         Try
+            CNN.Open()
+            TRAN = CNN.BeginTransaction("A")
             With Cmd
                 .Connection = CNN
                 ' 0 means the command never times out.
