@@ -178,10 +178,11 @@ SellDisc:
     Private Function Borrow() As Boolean
         Dim _OK As Boolean = False
         Dim _Sql As New SqlClient.SqlCommand, _CnSql As New SqlClient.SqlConnection(AP_Code.CNN)
-        _CnSql.Open()
-        Dim _TransSql As SqlClient.SqlTransaction = _CnSql.BeginTransaction("A")
+        Dim _TransSql As SqlClient.SqlTransaction = Nothing
 
         Try
+            _CnSql.Open()
+            _TransSql = _CnSql.BeginTransaction("A")
             With _Sql
                 ' A CommandTimeout of 0 lets the procedure run with no time limit.
                 .Connection = _CnSql : .CommandTimeout = 0 : .Transaction = _TransSql : .Parameters.Clear()
