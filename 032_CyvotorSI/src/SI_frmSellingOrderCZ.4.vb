@@ -187,9 +187,10 @@ Partial Public Class SI_frmSellingOrderCZ
         Dim bOK As Boolean = False
         Dim oCom As New SqlCommand()
         Dim oCnn As New SqlConnection(AP_Code.CNN())
-        oCnn.Open()
-        Dim oTrans As SqlTransaction = oCnn.BeginTransaction("A")
+        Dim oTrans As SqlTransaction = Nothing
         Try
+            oCnn.Open()
+            oTrans = oCnn.BeginTransaction("A")
             With oCom
                 .Connection = oCnn
                 ' A timeout of 0 means the save waits without limit.
