@@ -71,11 +71,11 @@ Partial Public Class SI_frmSellingOrderCZ
         Borrow = False
         Dim Cmd As New SqlClient.SqlCommand
         Dim CnS As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN)
-        CnS.Open()
-        Dim st As SqlClient.SqlTransaction
-        st = CnS.BeginTransaction("A")
+        Dim st As SqlClient.SqlTransaction = Nothing
 
         Try
+            CnS.Open()
+            st = CnS.BeginTransaction("A")
             With Cmd
                 .Connection = CnS
                 .CommandTimeout = 0
@@ -153,11 +153,11 @@ Partial Public Class SI_frmSellingOrderCZ
         SaveColorID = False
         Dim Cmd As New SqlClient.SqlCommand
         Dim Cnn As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN)
-        Cnn.Open()
-        Dim st As SqlClient.SqlTransaction
-        st = Cnn.BeginTransaction("A")
+        Dim st As SqlClient.SqlTransaction = Nothing
 
         Try
+            Cnn.Open()
+            st = Cnn.BeginTransaction("A")
             ' CInt rounds half to even, so a length of 1200.5 gives an ID built from 1200, while
             ' @Length still receives 1200.5.
             Dim ColorID As String = Libs.Funs.JS_fDimensionID(CInt(_Length), CInt(_Width))
