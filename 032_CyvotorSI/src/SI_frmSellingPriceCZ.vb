@@ -575,10 +575,11 @@ Public Class SI_frmSellingPriceCZ
     Private Function Save() As Boolean
         Save = False
         Dim cmd As New SqlCommand, Cnn As New SqlConnection(AP_Code.CNN)
-        Cnn.Open()
-        Dim Trans As SqlTransaction = Cnn.BeginTransaction("A")
+        Dim Trans As SqlTransaction = Nothing
 
         Try
+            Cnn.Open()
+            Trans = Cnn.BeginTransaction("A")
             With cmd
                 .Connection = Cnn
                 ' A timeout of 0 means the command waits with no limit.
