@@ -320,9 +320,10 @@ Partial Public Class SI_frmSellingQuotation
         Dim SQLCom As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN())
 
-        cnn.Open()
-        Dim tnsSQL As SqlTransaction = cnn.BeginTransaction("A")
+        Dim tnsSQL As SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tnsSQL = cnn.BeginTransaction("A")
             With SQLCom
                 .Connection = cnn
                 ' A timeout of zero lets the procedure run without a time limit.
