@@ -243,9 +243,10 @@ Exitsub:
         Save = False
         Dim mCmd As New SqlCommand
         Dim mCNN As New SqlConnection(AP_Code.CNN)
-        mCNN.Open()
-        Dim mTrans As SqlTransaction = mCNN.BeginTransaction("A")
+        Dim mTrans As SqlTransaction = Nothing
         Try
+            mCNN.Open()
+            mTrans = mCNN.BeginTransaction("A")
             With mCmd
                 .Connection = mCNN
                 .CommandTimeout = 0
