@@ -74,7 +74,7 @@ Partial Public Class IV_frmIEInventory
     End Sub
 
     Private Sub btnExcel_Click(sender As System.Object, e As System.EventArgs) Handles btnExcel.Click
-        Dim _frm As New JS_frmImport(MenuID)
+        Using _frm As New JS_frmImport(MenuID)
         If _frm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             _dtD = JS_fReturnDataTable("IV_spIEInventoryDetail_Imp", {"@OutputName"}, {JS_OutputName}, True)
             dgvDetail.DataSource = _dtD
@@ -84,6 +84,7 @@ Partial Public Class IV_frmIEInventory
                 _IsCalculating = False
             Next
         End If
+        End Using
     End Sub
 
     Private Sub btnConfirm_Click(sender As System.Object, e As System.EventArgs) Handles btnConfirm.Click
