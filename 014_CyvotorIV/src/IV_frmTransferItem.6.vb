@@ -19,7 +19,7 @@ Partial Public Class IV_frmTransferItem
     End Sub
 
     Private Sub btnExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExcel.Click
-        Dim _Form As New JS_frmImport(MenuID)
+        Using _Form As New JS_frmImport(MenuID)
         If _Form.ShowDialog(Me) <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         _dtD = Data.JS_fReturnDataTable("IV_spTransferItemDetail_Imp", {"@OutputName"}, {Common.JS_OutputName}, True)
         dgvDetail.DataSource = _dtD
@@ -28,6 +28,7 @@ Partial Public Class IV_frmTransferItem
             QtyCalc("InvQty", i)
             _IsCalculating = False
         Next
+        End Using
     End Sub
 
     Private Sub btnConfirm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConfirm.Click
