@@ -402,7 +402,7 @@ Partial Public Class PI_frmPurchasingItem
 
 #Region "Excel"
     Private Sub btnExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExcel.Click
-        Dim f As JS_frmImport = New JS_frmImport(MenuID)
+        Using f As JS_frmImport = New JS_frmImport(MenuID)
         If f.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
         ' The import replaces every existing line. Its rows are fetched by the current output
         ' name.
@@ -417,6 +417,7 @@ Partial Public Class PI_frmPurchasingItem
             LockCell(i)
             _IsCalculating = False
         Next
+        End Using
     End Sub
 #End Region
 
