@@ -402,7 +402,7 @@ Partial Public Class PI_frmPurchasingOrder
 
 
     Private Sub btnExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExcel.Click
-        Dim fFrm As New JS_frmImport(MenuID)
+        Using fFrm As New JS_frmImport(MenuID)
         If fFrm.ShowDialog(Me) = DialogResult.OK Then
             Dim _i As Integer
             ' The Excel import also replaces _dtD as a whole, so earlier lines are lost.
@@ -417,6 +417,7 @@ Partial Public Class PI_frmPurchasingOrder
                 _IsCalculating = True : VATCalc("VATID", _i) : LockCell(_i) : _IsCalculating = False
             Next
         End If
+        End Using
     End Sub
 
 #End Region
