@@ -927,11 +927,12 @@ KetThuc: _IsCalculating = False
     End Sub
 
     Private Sub btnExcel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExcel.Click
-        Dim f As New JS_frmImport(MenuID)
+        Using f As New JS_frmImport(MenuID)
         If f.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
         _dtDetail = JS_fReturnDataTable("PI_spPurchasingRequestDetail_Imp", New String() {"@OutputName"}, New Object() {JS_OutputName}, True)
         dgvDetail.DataSource = _dtDetail
         JS_GridBar1.Data = _dtDetail
+        End Using
     End Sub
 
 #End Region
