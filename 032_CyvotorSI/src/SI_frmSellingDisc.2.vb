@@ -45,7 +45,7 @@ Partial Public Class SI_frmSellingDisc
     End Sub
 
     Private Sub btnExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExcel.Click
-        Dim _f As New Cyvotor.Libs.JS_frmImport(MenuID)
+        Using _f As New Cyvotor.Libs.JS_frmImport(MenuID)
         With _f
             If .ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
         End With
@@ -56,6 +56,7 @@ Partial Public Class SI_frmSellingDisc
                                  New String() {"@OutputName"}, _
                                  New Object() {Common.JS_OutputName}, True)
         dgvDetail.DataSource = _dtDetail
+        End Using
     End Sub
 
     Private Sub btnCFO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCFO.Click
