@@ -5,7 +5,8 @@ Partial Public Class SI_frmSellingItem
 #Region " Excel "
     Private Sub btnExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExcel.Click
         Dim x As Integer
-        With New JS_frmImport(MenuID)
+        Using dlg As New JS_frmImport(MenuID)
+        With dlg
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 ' Each import replaces the detail table instead of appending.
                 _dtD = JS_fReturnDataTable("SI_spSellingItemDetail_Imp", New String() {"@OutputName"}, New Object() {Common.JS_OutputName}, True)
@@ -33,6 +34,7 @@ Partial Public Class SI_frmSellingItem
                 LockCell()
             End If
         End With
+        End Using
     End Sub
 #End Region
 End Class
