@@ -253,7 +253,7 @@ SellDisc:
         LockCell()
     End Sub
     Private Sub btnExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExcel.Click
-        Dim _frm As New Libs.JS_frmImport(MenuID)
+        Using _frm As New Libs.JS_frmImport(MenuID)
         If _frm.ShowDialog(Me) = DialogResult.OK Then
             ' The import replaces the whole detail table rather than merging into it, so lines
             ' already entered are lost.
@@ -268,6 +268,7 @@ SellDisc:
                 _IsCalculating = False
             Next
         End If
+        End Using
     End Sub
 
     Private Sub btnReCalc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReCalc.Click
