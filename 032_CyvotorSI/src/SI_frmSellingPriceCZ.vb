@@ -973,7 +973,8 @@ Public Class SI_frmSellingPriceCZ
     ''' entry of items adds to them instead.
     ''' </summary>
     Private Sub btnExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExcel.Click
-        With New JS_frmImport(MenuID)
+        Using dlg As New JS_frmImport(MenuID)
+        With dlg
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 _dtDetail = JS_fReturnDataTable("SI_spSellingPriceDetail_Imp", {"@OutputName"}, {JS_OutputName}, True)
                 dgvDetail.DataSource = _dtDetail
@@ -981,6 +982,7 @@ Public Class SI_frmSellingPriceCZ
 
             End If
         End With
+        End Using
     End Sub
 #End Region
 
