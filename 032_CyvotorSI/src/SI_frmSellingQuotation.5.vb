@@ -325,7 +325,7 @@ Partial Public Class SI_frmSellingQuotation
     End Sub
 
     Private Sub btnExcel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExcel.Click
-        Dim _frm As New JS_frmImport(MenuID)
+        Using _frm As New JS_frmImport(MenuID)
         If _frm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             ' The Excel import replaces the whole detail table, and any lines already entered are
             ' dropped.
@@ -345,6 +345,7 @@ Partial Public Class SI_frmSellingQuotation
             Next
 
         End If
+        End Using
     End Sub
 
 End Class
