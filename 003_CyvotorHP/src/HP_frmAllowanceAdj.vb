@@ -437,9 +437,10 @@ Public Class HP_frmAllowanceAdj
 
     End Sub
     Private Sub btnExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExcel.Click
-        Dim frm As New Cyvotor.Libs.JS_frmImport(MenuID)
+        Using frm As New Cyvotor.Libs.JS_frmImport(MenuID)
         ' The import continues only when the dialog returns OK.
         If frm.ShowDialog(AP_MainForm) <> System.Windows.Forms.DialogResult.OK Then Exit Sub
+        End Using
         Excel()
     End Sub
     Private Sub Excel()
