@@ -279,10 +279,8 @@ L0:
             'Tạo các đối tượng Connection và Command
             Dim nCmd As New SqlCommand
             Dim nCnn As New SqlConnection(AP_Code.CNN)
-            ' Open runs outside the Try, so a connection failure propagates to the caller instead
-            ' of being shown here.
-            nCnn.Open()
             Try
+                nCnn.Open()
                 With nCmd
                     .Connection = nCnn
                     ' A timeout of 0 lets the procedure run with no time limit.
