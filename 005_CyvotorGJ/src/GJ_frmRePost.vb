@@ -192,10 +192,8 @@ Loi:
         Run = False
         Dim Cnn As New SqlConnection(AP_Code.CNN())
         Dim cmd As New SqlCommand
-        ' Open sits outside the Try, so a connection failure skips the error message here and
-        ' raises to the caller.
-        Cnn.Open()
         Try
+            Cnn.Open()
             With cmd
                 .Connection = Cnn
                 ' Zero means no command timeout, so a long period can post without being cut off.
