@@ -27,8 +27,8 @@ Public Class TX_rptInvoicePayment
         Dim blnReturn As Boolean = False
         Dim SQLCommand As New SqlCommand
         Dim SQLConnect As New SqlConnection(AP_Code.CNN)
-        SQLConnect.Open()
         Try
+            SQLConnect.Open()
             With SQLCommand
                 .Connection = SQLConnect
                 ' Zero removes the time limit, so a long calculation is never cut off by the
