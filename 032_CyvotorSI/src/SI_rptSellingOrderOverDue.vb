@@ -58,9 +58,9 @@ Public Class SI_rptSellingOrderOverDue
         RunSP = False
         Dim _Command As New SqlCommand
         Dim _Connect As New SqlConnection(Common.AP_Code.CNN)
-        _Connect.Open()
 
         Try
+            _Connect.Open()
             With _Command
                 .Connection = _Connect
                 ' Zero disables the command timeout.
