@@ -46,8 +46,8 @@ Public Class PI_frmPurchasingCB
     Private Function Save() As Boolean
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN)
-        cnn.Open()
         Try
+            cnn.Open()
             With cmd
                 .Connection = cnn : .CommandTimeout = 0 : .CommandType = CommandType.StoredProcedure
                 .CommandText = SaveSP
