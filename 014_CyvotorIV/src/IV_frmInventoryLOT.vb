@@ -164,10 +164,8 @@ Public Class IV_frmInventoryLOT
         Run = False
         Dim _CommandSQL As New SqlClient.SqlCommand
         Dim _Connection As New SqlClient.SqlConnection(AP_Code.CNN)
-        ' Open is outside the Try. A connection failure is therefore not shown by JS_sShowAlert
-        ' and leaves the worker as an unhandled error.
-        _Connection.Open()
         Try
+            _Connection.Open()
             With _CommandSQL
                 .Connection = _Connection
                 ' Zero removes the timeout, so long cost runs are not cut off.
@@ -242,8 +240,8 @@ Public Class IV_frmInventoryLOT
         RunClean = False
         Dim _CommandSQL As New SqlClient.SqlCommand
         Dim _Connection As New SqlClient.SqlConnection(AP_Code.CNN)
-        _Connection.Open()
         Try
+            _Connection.Open()
 
             With _CommandSQL
                 .Connection = _Connection
@@ -312,8 +310,8 @@ Public Class IV_frmInventoryLOT
         RunPost = False
         Dim _CommandSQL As New SqlClient.SqlCommand
         Dim _Connection As New SqlClient.SqlConnection(AP_Code.CNN)
-        _Connection.Open()
         Try
+            _Connection.Open()
             With _CommandSQL
                 .Connection = _Connection
                 .CommandTimeout = 0
