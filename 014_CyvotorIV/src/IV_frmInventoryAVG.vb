@@ -195,8 +195,8 @@ Public Class IV_frmInventoryAVG
         Dim _Flag As Boolean = False
         Dim _Cmd As New SqlCommand
         Dim _CNN As New SqlConnection(AP_Code.CNN)
-        _CNN.Open()
         Try
+            _CNN.Open()
             With _Cmd
                 .Connection = _CNN
                 ' A timeout of 0 makes ADO.NET wait without limit, since one pass can run long.
@@ -255,8 +255,8 @@ Public Class IV_frmInventoryAVG
         Dim _Flag As Boolean = False
         Dim _Cmd As New SqlCommand
         Dim _CNN As New SqlConnection(AP_Code.CNN)
-        _CNN.Open()
         Try
+            _CNN.Open()
             With _Cmd
                 .Connection = _CNN
                 .CommandTimeout = 0
@@ -326,8 +326,8 @@ Public Class IV_frmInventoryAVG
         Dim _Flag As Boolean = False
         Dim _Cmd As New SqlCommand
         Dim _CNN As New SqlConnection(AP_Code.CNN)
-        _CNN.Open()
         Try
+            _CNN.Open()
             With _Cmd
                 .Connection = _CNN
                 .CommandTimeout = 0
@@ -397,8 +397,8 @@ Public Class IV_frmInventoryAVG
         Dim _Flag As Boolean = False
         Dim _Cmd As New SqlCommand
         Dim _CNN As New SqlConnection(AP_Code.CNN)
-        _CNN.Open()
         Try
+            _CNN.Open()
             With _Cmd
                 .Connection = _CNN
                 .CommandTimeout = 0
