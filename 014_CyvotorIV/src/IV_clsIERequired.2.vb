@@ -316,8 +316,8 @@ End Class
         Dim isTrue As Boolean = False
         Dim clsCmd As New SqlCommand
         Dim clsCnn As New SqlConnection(AP_Code.CNN())
-        clsCnn.Open()
         Try
+            clsCnn.Open()
             With clsCmd
                 .Connection = clsCnn
                 .CommandTimeout = 0
@@ -355,8 +355,8 @@ End Class
         Dim isTrue As Boolean = False
         Dim clsCmd As New SqlCommand
         Dim clsCnn As New SqlConnection(AP_Code.CNN())
-        clsCnn.Open()
         Try
+            clsCnn.Open()
             With clsCmd
                 .Connection = clsCnn
                 .CommandTimeout = 0
