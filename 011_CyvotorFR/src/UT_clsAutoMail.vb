@@ -143,10 +143,8 @@ Public Class UT_clsAutoMail
         Dim oCmd As New SqlClient.SqlCommand
         With oCmd
             Dim oCnn As New SqlClient.SqlConnection(AP_Code.CNN)
-            ' Open is outside the Try, so a connection failure goes to the caller instead of the
-            ' message box.
-            oCnn.Open()
             Try
+                oCnn.Open()
                 With oCmd
                     .Connection = oCnn
                     ' Zero means no time limit for a long report run.
@@ -191,8 +189,8 @@ Public Class UT_clsAutoMail
         Dim oCmd As New SqlClient.SqlCommand
         With oCmd
             Dim oCnn As New SqlClient.SqlConnection(AP_Code.CNN)
-            oCnn.Open()
             Try
+                oCnn.Open()
                 With oCmd
                     .Connection = oCnn
                     .CommandTimeout = 0
@@ -236,8 +234,8 @@ Public Class UT_clsAutoMail
         Dim oCmd As New SqlClient.SqlCommand
         With oCmd
             Dim oCnn As New SqlClient.SqlConnection(AP_Code.CNN)
-            oCnn.Open()
             Try
+                oCnn.Open()
                 With oCmd
                     .Connection = oCnn
                     .CommandTimeout = 0
