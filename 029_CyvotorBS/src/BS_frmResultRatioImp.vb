@@ -24,8 +24,9 @@ Public Class BS_frmResultRatioImp
         Status = 0
     End Sub
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
-        Dim frm As New JS_frmImport(MenuID)
+        Using frm As New JS_frmImport(MenuID)
         If frm.ShowDialog(Common.AP_MainForm) <> DialogResult.OK Then Exit Sub
+        End Using
         _dt = Data.JS_fReturnDataTable("BS_spResultRatioImp_Load", New String() {"@OutputName"}, New Object() {Common.JS_OutputName}, True)
         dgvList.DataSource = _dt
         ' Save is offered only when the sheet gave rows.
