@@ -13,9 +13,10 @@ Partial Public Class OM_frmProcessingFinished
         Save = False
         Dim SqlCnn As New SqlConnection(Common.AP_Code.CNN)
         Dim SqlCmd As New SqlCommand
-        SqlCnn.Open()
-        Dim Transaction As SqlTransaction = SqlCnn.BeginTransaction("A")
+        Dim Transaction As SqlTransaction = Nothing
         Try
+            SqlCnn.Open()
+            Transaction = SqlCnn.BeginTransaction("A")
             With SqlCmd
                 .Connection = SqlCnn
                 ' A timeout of 0 makes ADO.NET wait indefinitely for the stored procedure.
