@@ -58,8 +58,10 @@ Partial Public Class OM_frmProcessingOrder
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(Common.AP_Code.CNN())
         ' CommandTimeout 0 means no timeout, so a long header procedure is never cut off.
-        cnn.Open() : Dim scn As SqlTransaction = cnn.BeginTransaction("A")
+        Dim scn As SqlTransaction = Nothing
         Try
+            cnn.Open()
+            scn = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn : .CommandTimeout = 0 : .Transaction = scn
                 .Parameters.Clear() : .CommandType = CommandType.StoredProcedure
