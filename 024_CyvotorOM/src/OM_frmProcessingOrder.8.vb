@@ -416,9 +416,10 @@ Partial Public Class OM_frmProcessingOrder
     Private Sub btnPriceOF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPriceOF.Click
         Dim cmd As New SqlClient.SqlCommand
         Dim cnn As New SqlClient.SqlConnection(Common.AP_Code.CNN())
-        cnn.Open()
-        Dim tran As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
+        Dim tran As SqlClient.SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tran = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 ' Zero removes the timeout, so this call waits as long as the procedure runs.
