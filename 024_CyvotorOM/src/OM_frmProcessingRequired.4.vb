@@ -126,11 +126,12 @@ Partial Public Class OM_frmProcessingRequired
         Dim bOK As Boolean = False
         Dim cmd As New SqlClient.SqlCommand
         Dim cnn As New SqlClient.SqlConnection(AP_Code.CNN)
-        cnn.Open()
-        ' Only the header is saved in this transaction. The lines were already written by SaveF
-        ' under the same session ID.
-        Dim tnX As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
+        Dim tnX As SqlClient.SqlTransaction = Nothing
         Try
+            cnn.Open()
+            ' Only the header is saved in this transaction. The lines were already written by SaveF
+            ' under the same session ID.
+            tnX = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 .CommandTimeout = 0
