@@ -270,9 +270,10 @@ Partial Public Class OM_frmProcessingReturn : Inherits Libs.JS_Form
         Dim b = False
         Dim cmd As New SqlClient.SqlCommand
         Dim cnn As New SqlClient.SqlConnection(Common.AP_Code.CNN)
-        cnn.Open()
-        Dim tnx As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
+        Dim tnx As SqlClient.SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tnx = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 ' A timeout of 0 means no limit, so a long-running save procedure is not cut off.
