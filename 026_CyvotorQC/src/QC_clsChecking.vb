@@ -91,10 +91,11 @@ Public Class QC_clsChecking
     Function DataSave() As Boolean
         DataSave = False
         Dim cnn As New System.Data.SqlClient.SqlConnection(AP_Code.CNN), cmd As New SqlClient.SqlCommand
-        cnn.Open()
-        ' The procedure's writes commit together or roll back together on any error.
-        Dim sqlTran As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
+        Dim sqlTran As SqlClient.SqlTransaction = Nothing
         Try
+            cnn.Open()
+            ' The procedure's writes commit together or roll back together on any error.
+            sqlTran = cnn.BeginTransaction("A")
             With cmd
                 ' A timeout of zero lets the command run with no time limit.
                 .Connection = cnn : .CommandTimeout = 0 : .Transaction = sqlTran
@@ -133,9 +134,10 @@ Public Class QC_clsChecking
     Function DataDel() As Boolean
         DataDel = False
         Dim cnn As New System.Data.SqlClient.SqlConnection(AP_Code.CNN), cmd As New SqlClient.SqlCommand
-        cnn.Open()
-        Dim sqlTran As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
+        Dim sqlTran As SqlClient.SqlTransaction = Nothing
         Try
+            cnn.Open()
+            sqlTran = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn : .CommandTimeout = 0 : .Transaction = sqlTran
                 .Parameters.Clear()
@@ -187,9 +189,10 @@ Public Class QC_clsChecking
     Private Function Print() As Boolean
         Print = False
         Dim cnn As New System.Data.SqlClient.SqlConnection(AP_Code.CNN), cmd As New SqlClient.SqlCommand
-        cnn.Open()
-        Dim sqlTran As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
+        Dim sqlTran As SqlClient.SqlTransaction = Nothing
         Try
+            cnn.Open()
+            sqlTran = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn : .CommandTimeout = 0 : .Transaction = sqlTran
                 .Parameters.Clear()
