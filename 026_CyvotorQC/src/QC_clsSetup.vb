@@ -29,9 +29,10 @@ Public Class QC_clsSetup
         DataSave = False
         Dim CNN As SqlConnection = New SqlConnection(AP_Code.CNN())
         Dim Cmm As SqlCommand = New SqlCommand
-        CNN.Open()
-        Dim Tran As SqlTransaction = CNN.BeginTransaction("A")
+        Dim Tran As SqlTransaction = Nothing
         Try
+            CNN.Open()
+            Tran = CNN.BeginTransaction("A")
             With Cmm
                 .Connection = CNN
                 ' Zero removes the command time limit.
