@@ -63,11 +63,10 @@ Public Class QC_clsStandard
         'Chay DataBase
         Dim CNN As New SqlConnection(AP_Code.CNN)
         Dim CMD As New SqlCommand
-        ' Opening the connection and beginning the transaction run outside the Try, so failures
-        ' there reach the caller rather than JS_sErrShow.
-        CNN.Open()
-        Dim TRAN As SqlTransaction = CNN.BeginTransaction("A")
+        Dim TRAN As SqlTransaction = Nothing
         Try
+            CNN.Open()
+            TRAN = CNN.BeginTransaction("A")
             With CMD
                 .Connection = CNN
                 ' Zero removes the command timeout, so a slow procedure waits indefinitely.
@@ -115,9 +114,10 @@ Public Class QC_clsStandard
         'Chay DataBase
         Dim CNN As New SqlConnection(AP_Code.CNN)
         Dim CMD As New SqlCommand
-        CNN.Open()
-        Dim TRAN As SqlTransaction = CNN.BeginTransaction("A")
+        Dim TRAN As SqlTransaction = Nothing
         Try
+            CNN.Open()
+            TRAN = CNN.BeginTransaction("A")
             With CMD
                 .Connection = CNN
                 .CommandTimeout = 0
@@ -185,9 +185,10 @@ Public Class QC_clsStandard
         'Chay DataBase
         Dim CNN As New SqlConnection(AP_Code.CNN)
         Dim CMD As New SqlCommand
-        CNN.Open()
-        Dim TRAN As SqlTransaction = CNN.BeginTransaction("A")
+        Dim TRAN As SqlTransaction = Nothing
         Try
+            CNN.Open()
+            TRAN = CNN.BeginTransaction("A")
             With CMD
                 .Connection = CNN
                 .CommandTimeout = 0
