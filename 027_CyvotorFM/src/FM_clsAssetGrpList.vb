@@ -49,11 +49,10 @@ Public Class FM_clsAssetGrpList
         Dim _Connect As New SqlConnection(Common.AP_Code.CNN)
         Dim _Command As New SqlCommand
 
-        ' Open and BeginTransaction are outside the Try, so a failure there reaches the caller
-        ' instead of the error box.
-        _Connect.Open()
-        Dim _Tran As SqlTransaction = _Connect.BeginTransaction("A")
+        Dim _Tran As SqlTransaction = Nothing
         Try
+            _Connect.Open()
+            _Tran = _Connect.BeginTransaction("A")
             With _Command
                 .Connection = _Connect
                 ' A timeout of 0 lets the procedure run without a time limit.
@@ -99,9 +98,10 @@ Public Class FM_clsAssetGrpList
         Dim _Connect As New SqlConnection(Common.AP_Code.CNN)
         Dim _Command As New SqlCommand
 
-        _Connect.Open()
-        Dim _Tran As SqlTransaction = _Connect.BeginTransaction("A")
+        Dim _Tran As SqlTransaction = Nothing
         Try
+            _Connect.Open()
+            _Tran = _Connect.BeginTransaction("A")
             With _Command
                 .Connection = _Connect
                 .CommandTimeout = 0
