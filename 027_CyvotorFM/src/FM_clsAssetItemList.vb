@@ -91,11 +91,9 @@ Public Class FM_clsRunningHourDetail
         Dim _CNN As New SqlConnection(Common.AP_Code.CNN())
         Dim _tnsD As SqlTransaction
         _cmd = New SqlCommand
-        ' The connection is opened before the Try, so a failure to connect goes to the caller
-        ' instead of returning False.
-        _CNN.Open()
-        _tnsD = _CNN.BeginTransaction("A")
         Try
+            _CNN.Open()
+            _tnsD = _CNN.BeginTransaction("A")
             With _cmd
                 .Connection = _CNN
                 .CommandTimeout = 0
@@ -188,9 +186,9 @@ Public Class FM_clsServiceList
         _cmd = New SqlCommand
 
         '-- Update.
-        _CNN.Open()
-        _tnsT = _CNN.BeginTransaction("A")
         Try
+            _CNN.Open()
+            _tnsT = _CNN.BeginTransaction("A")
             With _cmd
                 .Connection = _CNN
                 .CommandTimeout = 0
@@ -223,9 +221,9 @@ Public Class FM_clsServiceList
         Dim _tnsT As SqlTransaction
         _cmd = New SqlCommand
 
-        _CNN.Open()
-        _tnsT = _CNN.BeginTransaction("A")
         Try
+            _CNN.Open()
+            _tnsT = _CNN.BeginTransaction("A")
             With _cmd
                 .Connection = _CNN
                 .CommandTimeout = 0
