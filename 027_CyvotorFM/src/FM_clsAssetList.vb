@@ -95,9 +95,10 @@ Public Class FM_clsMaintenanceResultJob
 
     Public Function DataSave() As Boolean
         Dim _cnn As New SqlClient.SqlConnection(AP_Code.CNN)
-        _cnn.Open()
-        Dim _tr As SqlClient.SqlTransaction = _cnn.BeginTransaction("A")
+        Dim _tr As SqlClient.SqlTransaction = Nothing
         Try
+            _cnn.Open()
+            _tr = _cnn.BeginTransaction("A")
             Using _cmd As New SqlClient.SqlCommand("FM_spMaintenanceResultJob_Del", _cnn, _tr)
                 _cmd.CommandType = CommandType.StoredProcedure
                 _cmd.Parameters.AddWithValue("@MRowID", MRowID)
