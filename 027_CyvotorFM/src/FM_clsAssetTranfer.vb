@@ -55,14 +55,11 @@ Public Class FM_clsAssetTranfer
     Dim SQLDatabase As New SqlClient.SqlConnection(AP_Code.CNN())
     Dim SQLCmd As New SqlClient.SqlCommand
 
-    ' Open and BeginTransaction sit outside the Try, so their failures reach the caller rather
-    ' than JS_sErrShow.
-    SQLDatabase.Open()
-
     Dim SQLTran As SqlClient.SqlTransaction
-    SQLTran = SQLDatabase.BeginTransaction("A")
 
     Try
+      SQLDatabase.Open()
+      SQLTran = SQLDatabase.BeginTransaction("A")
       With SQLCmd
         .Connection = SQLDatabase
         ' Zero means no time limit.
@@ -107,12 +104,11 @@ Public Class FM_clsAssetTranfer
     Dim SQLDatabase As New SqlClient.SqlConnection(AP_Code.CNN())
     Dim SQLCmd As New SqlClient.SqlCommand
 
-    SQLDatabase.Open()
-
     Dim SQLTran As SqlClient.SqlTransaction
-    SQLTran = SQLDatabase.BeginTransaction("A")
 
     Try
+      SQLDatabase.Open()
+      SQLTran = SQLDatabase.BeginTransaction("A")
       With SQLCmd
         .Connection = SQLDatabase
         .CommandTimeout = 0
