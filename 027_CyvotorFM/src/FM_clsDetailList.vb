@@ -56,11 +56,10 @@ Public Class FM_clsDetailList
         Dim _return = False
         Dim sqlCNN As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN())
         Dim sqlcmd As New SqlClient.SqlCommand
-        ' Opening the connection and starting the transaction happen outside Try, so failures
-        ' there reach the caller instead of returning False.
-        sqlCNN.Open()
-        Dim sqlTran As SqlTransaction = sqlCNN.BeginTransaction("A")
+        Dim sqlTran As SqlTransaction = Nothing
         Try
+            sqlCNN.Open()
+            sqlTran = sqlCNN.BeginTransaction("A")
             With sqlcmd
                 .Connection = sqlCNN
                 ' A timeout of 0 waits with no limit.
@@ -103,9 +102,10 @@ Public Class FM_clsDetailList
         Dim _return = False
         Dim sqlCNN As New SqlClient.SqlConnection(Libs.Common.AP_Code.CNN())
         Dim sqlcmd As New SqlClient.SqlCommand
-        sqlCNN.Open()
-        Dim sqlTran As SqlTransaction = sqlCNN.BeginTransaction("A")
+        Dim sqlTran As SqlTransaction = Nothing
         Try
+            sqlCNN.Open()
+            sqlTran = sqlCNN.BeginTransaction("A")
             With sqlcmd
                 .Connection = sqlCNN
                 .CommandTimeout = 0
