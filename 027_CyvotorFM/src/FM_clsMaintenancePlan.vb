@@ -117,9 +117,10 @@ Public Class FM_clsMaintenancePlan
         DataDel = False
         Dim Cnn As New SqlConnection(AP_Code.CNN)
         Dim Cmd As New SqlCommand
-        Cnn.Open()
-        Dim tnGo As SqlTransaction = Cnn.BeginTransaction("A")
+        Dim tnGo As SqlTransaction = Nothing
         Try
+            Cnn.Open()
+            tnGo = Cnn.BeginTransaction("A")
             With Cmd
                 .Connection = Cnn : .CommandTimeout = 0 : .Transaction = tnGo
                 .Parameters.Clear()
@@ -190,9 +191,10 @@ Public Class FM_clsMaintenancePlan
         Print = False
         Dim Cnn As New SqlConnection(AP_Code.CNN)
         Dim Cmd As New SqlCommand
-        Cnn.Open()
-        Dim tnGo As SqlTransaction = Cnn.BeginTransaction("A")
+        Dim tnGo As SqlTransaction = Nothing
         Try
+            Cnn.Open()
+            tnGo = Cnn.BeginTransaction("A")
             With Cmd
                 .Connection = Cnn : .CommandTimeout = 0 : .Transaction = tnGo
                 .Parameters.Clear()
