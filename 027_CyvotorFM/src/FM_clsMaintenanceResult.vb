@@ -88,13 +88,11 @@ Public Class FM_clsMaintenanceResult
         Dim bRes As Boolean = False
         Dim Conn As New SqlConnection(AP_Code.CNN())
         Dim Cmd As New SqlCommand
-        ' Open and BeginTransaction run outside the Try, so a connection failure reaches the
-        ' caller without a message.
-        Conn.Open()
         Dim SQLTrans As SqlTransaction
-        SQLTrans = Conn.BeginTransaction("A")
         With Cmd
             Try
+                Conn.Open()
+                SQLTrans = Conn.BeginTransaction("A")
                 With Cmd
                     .Connection = Conn
                     .CommandTimeout = 0
@@ -142,11 +140,11 @@ Public Class FM_clsMaintenanceResult
         Dim bRes As Boolean = False
         Dim Conn As New SqlConnection(AP_Code.CNN())
         Dim Cmd As New SqlCommand
-        Conn.Open()
         Dim SQLTrans As SqlTransaction
-        SQLTrans = Conn.BeginTransaction("A")
         With Cmd
             Try
+                Conn.Open()
+                SQLTrans = Conn.BeginTransaction("A")
                 With Cmd
                     .Connection = Conn
                     .CommandTimeout = 0
@@ -208,11 +206,11 @@ Public Class FM_clsMaintenanceResult
         Dim Conn As New SqlConnection(AP_Code.CNN())
 
         Dim Cmd As New SqlCommand
-        Conn.Open()
         Dim SQLTrans As SqlTransaction
-        SQLTrans = Conn.BeginTransaction("A")
         With Cmd
             Try
+                Conn.Open()
+                SQLTrans = Conn.BeginTransaction("A")
                 With Cmd
                     .Connection = Conn
                     .CommandTimeout = 0
