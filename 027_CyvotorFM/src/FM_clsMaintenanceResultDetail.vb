@@ -87,9 +87,10 @@ Public Class FM_clsMaintenanceResultDetail
         Dim _Ret As Boolean = False
         Dim objCMD As New SqlCommand
         Dim cnnTmp As New SqlConnection(AP_Code.CNN())
-        cnnTmp.Open()
-        Dim Tran As SqlTransaction = cnnTmp.BeginTransaction("A")
+        Dim Tran As SqlTransaction = Nothing
         Try
+            cnnTmp.Open()
+            Tran = cnnTmp.BeginTransaction("A")
             With objCMD
                 .Connection = cnnTmp
                 .CommandTimeout = 0
