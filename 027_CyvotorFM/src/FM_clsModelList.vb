@@ -42,12 +42,10 @@ Public Class FM_clsModelList
         DataSave = False
         Dim _Cnn As New SqlConnection(AP_Code.CNN())
         Dim _Cmd As New SqlCommand
-        ' Open and BeginTransaction sit outside Try, so their errors go to the caller instead of
-        ' the message box.
-        _Cnn.Open()
         Dim _Tnx As SqlTransaction
-        _Tnx = _Cnn.BeginTransaction("A")
         Try
+            _Cnn.Open()
+            _Tnx = _Cnn.BeginTransaction("A")
             With _Cmd
                 .Connection = _Cnn
                 ' A timeout of 0 means no limit, so the call waits until the procedure ends.
@@ -89,10 +87,10 @@ Public Class FM_clsModelList
         DataDel = False
         Dim _Cnn As New SqlConnection(AP_Code.CNN())
         Dim _Cmd As New SqlCommand
-        _Cnn.Open()
         Dim _Tnx As SqlTransaction
-        _Tnx = _Cnn.BeginTransaction("A")
         Try
+            _Cnn.Open()
+            _Tnx = _Cnn.BeginTransaction("A")
             With _Cmd
                 .Connection = _Cnn
                 .CommandTimeout = 0
