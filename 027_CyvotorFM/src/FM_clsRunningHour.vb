@@ -67,11 +67,12 @@ Public Class FM_clsRunningHour
         DataSave = False
         Dim myCNN As New SqlConnection(AP_Code.CNN())
         Dim myCMD As New SqlCommand
-        myCNN.Open()
-        ' The rollback has its own Try so a failed rollback cannot replace the original error
-        ' message.
-        Dim myTRANS As SqlTransaction = myCNN.BeginTransaction("A")
+        Dim myTRANS As SqlTransaction = Nothing
         Try
+            myCNN.Open()
+            ' The rollback has its own Try so a failed rollback cannot replace the original error
+            ' message.
+            myTRANS = myCNN.BeginTransaction("A")
             With myCMD
                 .Connection = myCNN
                 ' Zero means no command time limit.
@@ -104,9 +105,10 @@ Public Class FM_clsRunningHour
         DataDel = False
         Dim myCNN As New SqlConnection(AP_Code.CNN())
         Dim myCMD As New SqlCommand
-        myCNN.Open()
-        Dim myTRANS As SqlTransaction = myCNN.BeginTransaction("A")
+        Dim myTRANS As SqlTransaction = Nothing
         Try
+            myCNN.Open()
+            myTRANS = myCNN.BeginTransaction("A")
             With myCMD
                 .Connection = myCNN
                 .CommandTimeout = 0
@@ -165,9 +167,10 @@ Public Class FM_clsRunningHour
         Print = False
         Dim myCNN As New SqlConnection(AP_Code.CNN())
         Dim myCMD As New SqlCommand
-        myCNN.Open()
-        Dim myTRANS As SqlTransaction = myCNN.BeginTransaction("A")
+        Dim myTRANS As SqlTransaction = Nothing
         Try
+            myCNN.Open()
+            myTRANS = myCNN.BeginTransaction("A")
             With myCMD
                 .Connection = myCNN
                 .CommandTimeout = 0
