@@ -59,14 +59,11 @@ Public Class FM_clsStatusList
         Dim Serverconnection As New SqlConnection(AP_Code.CNN())
         Dim Servercommand As New SqlCommand()
 
-        ' Open and BeginTransaction run before the Try, so their errors reach the caller instead
-        ' of returning False.
-        Serverconnection.Open()
-
         Dim sqlTran As SqlTransaction
-        sqlTran = Serverconnection.BeginTransaction("A")
 
         Try
+            Serverconnection.Open()
+            sqlTran = Serverconnection.BeginTransaction("A")
             With Servercommand
                 .Connection = Serverconnection
                 .CommandTimeout = 0
@@ -115,12 +112,11 @@ Public Class FM_clsStatusList
         Dim Serverconnection As New SqlConnection(AP_Code.CNN())
         Dim Servercommand As New SqlCommand()
 
-        Serverconnection.Open()
-
         Dim sqlTran As SqlTransaction
-        sqlTran = Serverconnection.BeginTransaction("A")
 
         Try
+            Serverconnection.Open()
+            sqlTran = Serverconnection.BeginTransaction("A")
             With Servercommand
                 .Connection = Serverconnection
                 .CommandTimeout = 0
