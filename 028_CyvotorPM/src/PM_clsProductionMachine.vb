@@ -113,11 +113,10 @@ Public Class PM_clsProductionMachine
         DataSave = False
         Dim cnn As New SqlClient.SqlConnection(Cyvotor.Libs.Common.AP_Code.CNN)
         Dim cmd As New SqlClient.SqlCommand
-        ' The connection is opened outside the Try. A failure here reaches the caller as an
-        ' exception, not as a False result.
-        cnn.Open()
-        Dim tran As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
+        Dim tran As SqlClient.SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tran = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 ' A timeout of 0 makes ADO.NET wait without limit for the procedure.
@@ -171,9 +170,10 @@ Public Class PM_clsProductionMachine
         DataDel = False
         Dim cnn As New SqlClient.SqlConnection(Cyvotor.Libs.Common.AP_Code.CNN)
         Dim cmd As New SqlClient.SqlCommand
-        cnn.Open()
-        Dim tran As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
+        Dim tran As SqlClient.SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tran = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 .CommandTimeout = 0
@@ -264,9 +264,10 @@ Public Class PM_clsProductionMachine
         Print = False
         Dim cnn As New SqlClient.SqlConnection(Cyvotor.Libs.Common.AP_Code.CNN)
         Dim cmd As New SqlClient.SqlCommand
-        cnn.Open()
-        Dim tran As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
+        Dim tran As SqlClient.SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tran = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 .CommandTimeout = 0
