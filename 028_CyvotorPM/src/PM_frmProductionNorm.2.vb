@@ -473,10 +473,10 @@ Partial Public Class PM_frmProductionNorm
         AR2 = False
         Dim objCMD As New SqlClient.SqlCommand
         Dim objCNN As New SqlClient.SqlConnection(AP_Code.CNN())
-        objCNN.Open()
         Dim objTRAN As SqlClient.SqlTransaction
-        objTRAN = objCNN.BeginTransaction("A")
         Try
+            objCNN.Open()
+            objTRAN = objCNN.BeginTransaction("A")
             With objCMD
                 .Connection = objCNN
                 ' A timeout of 0 lets the whole-tree approval run as long as it needs.
