@@ -50,11 +50,12 @@ Public Class PM_frmProductionNormCopy2
     Private Sub Run(ByVal _Size As Integer)
         Dim SQLCmd As New SqlCommand
         Dim CNN As New SqlConnection(AP_Code.CNN())
-        CNN.Open()
-        ' Each target size gets its own connection and transaction, so a failure rolls back only
-        ' that size and the loop goes on with the next.
-        Dim SQLTran As SqlTransaction = CNN.BeginTransaction("A")
+        Dim SQLTran As SqlTransaction = Nothing
         Try
+            CNN.Open()
+            ' Each target size gets its own connection and transaction, so a failure rolls back only
+            ' that size and the loop goes on with the next.
+            SQLTran = CNN.BeginTransaction("A")
             With SQLCmd
                 .Connection = CNN
                 ' Zero means the command never times out.
