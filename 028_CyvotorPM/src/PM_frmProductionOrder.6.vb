@@ -298,8 +298,10 @@ Partial Public Class PM_frmProductionOrder
         Dim bOK As Boolean = False
         Dim cmd As New SqlCommand
         Dim cnn As New SqlConnection(AP_Code.CNN())
-        cnn.Open() : Dim tran As SqlTransaction = cnn.BeginTransaction("A")
+        Dim tran As SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tran = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn : .CommandTimeout = 0 : .Transaction = tran
                 .CommandType = CommandType.StoredProcedure
