@@ -437,11 +437,12 @@ Partial Public Class PM_frmProductionPlan
         Dim oReturn As Boolean = False
         Dim cmd As New SqlClient.SqlCommand
         Dim cnn As New SqlClient.SqlConnection(AP_Code.CNN())
-        cnn.Open()
-        ' The header is written by a single procedure inside one transaction. The binding source
-        ' is ended only after the commit succeeds.
-        Dim oTrans As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
+        Dim oTrans As SqlClient.SqlTransaction = Nothing
         Try
+            cnn.Open()
+            ' The header is written by a single procedure inside one transaction. The binding source
+            ' is ended only after the commit succeeds.
+            oTrans = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 ' A timeout of 0 lets the command wait with no time limit.
