@@ -49,9 +49,8 @@ Public Class SQ_ContextMenu
         End With
         Dim sResult As Boolean = False
         Dim cnn As New SqlConnection(AP_Code.CNN()) : Dim cmd As New SqlCommand
-        ' Open is outside the Try, so a connection failure is not shown here and propagates to the
-        ' caller instead of returning False.
-        cnn.Open() : Try
+        Try
+            cnn.Open()
             With cmd
                 ' A timeout of 0 means no time limit, so a long report run is never cut off.
                 .Connection = cnn : .CommandTimeout = 0
@@ -86,7 +85,8 @@ Public Class SQ_ContextMenu
         End With
         Dim sResult As Boolean = False
         Dim cnn As New SqlConnection(AP_Code.CNN()) : Dim cmd As New SqlCommand
-        cnn.Open() : Try
+        Try
+            cnn.Open()
             With cmd
                 .Connection = cnn : .CommandTimeout = 0
                 .Parameters.Clear() : .CommandType = CommandType.StoredProcedure
