@@ -316,9 +316,7 @@ Partial Public Class HR_frmEmployeeList
     End Sub
 
     ''' <summary>
-    ''' Saves the resignation fields in one transaction and returns True only after the commit. The
-    ''' connection is opened and the transaction started before the Try, so a failure there reaches
-    ''' the caller without the error box.
+    ''' Saves the resignation fields in one transaction and returns True only after the commit.
     ''' </summary>
     Private Function QuitSave(ByVal _EmpRowID As String) As Boolean
         Dim _bOK As Boolean = False
