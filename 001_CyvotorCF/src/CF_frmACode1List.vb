@@ -143,9 +143,10 @@ Public Class CF_frmACode1List
         End If
         Dim cmd As New SqlClient.SqlCommand
         Dim cnn As New SqlClient.SqlConnection(AP_Code.CNN)
-        cnn.Open()
-        Dim tnTrans As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
+        Dim tnTrans As SqlClient.SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tnTrans = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 ' A timeout of 0 lets the command wait without limit.
