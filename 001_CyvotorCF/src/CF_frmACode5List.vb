@@ -132,10 +132,10 @@ Public Class CF_frmACode5List
         If BefSave() = False Then Exit Sub
         Dim _cmd As New SqlClient.SqlCommand
         Dim _cnn As New SqlClient.SqlConnection(AP_Code.CNN())
-        _cnn.Open()
-        Dim _tran As SqlClient.SqlTransaction
-        _tran = _cnn.BeginTransaction("A")
+        Dim _tran As SqlClient.SqlTransaction = Nothing
         Try
+            _cnn.Open()
+            _tran = _cnn.BeginTransaction("A")
             With _cmd
                 .Connection = _cnn
                 .CommandTimeout = 0
