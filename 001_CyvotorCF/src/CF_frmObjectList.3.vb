@@ -19,9 +19,10 @@ Partial Public Class CF_frmObjectList
         Save = False
         Dim cmd As New SqlCommand
         Dim con As New SqlConnection(AP_Code.CNN())
-        con.Open()
-        Dim tnx As SqlTransaction = con.BeginTransaction("A")
+        Dim tnx As SqlTransaction = Nothing
         Try
+            con.Open()
+            tnx = con.BeginTransaction("A")
             With cmd
                 .Connection = con
                 ' A timeout of 0 lets the procedure run with no time limit.
