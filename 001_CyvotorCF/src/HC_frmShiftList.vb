@@ -209,9 +209,10 @@ Partial Public Class HC_frmShiftList
         Dim tmpReturn As Boolean = False
         Dim mComm As New SqlClient.SqlCommand
         Dim mConnect As New SqlClient.SqlConnection(AP_Code.CNN())
-        mConnect.Open()
-        Dim mTranx As SqlClient.SqlTransaction = mConnect.BeginTransaction("A")
+        Dim mTranx As SqlClient.SqlTransaction = Nothing
         Try
+            mConnect.Open()
+            mTranx = mConnect.BeginTransaction("A")
             With mComm
                 .Connection = mConnect
                 .CommandTimeout = 0
