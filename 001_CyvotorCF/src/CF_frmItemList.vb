@@ -563,12 +563,16 @@ Partial Public Class CF_frmItemList
         End With
     End Sub
     Private Sub btnProImp1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnProImp1.Click
-        If New JS_frmImport(MenuID).ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Return
+        Using dlg As New JS_frmImport(MenuID)
+            If dlg.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Return
+        End Using
         Dim _Pro As New CF_clsItemPro With {.MenuAllow = MenuAllow}
         If _Pro.DataImp1() Then JS_sAuditLog(MenuID, "Import", "", 0)
     End Sub
     Private Sub btnProImp2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnProImp2.Click
-        If New JS_frmImport(MenuID).ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Return
+        Using dlg As New JS_frmImport(MenuID)
+            If dlg.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Return
+        End Using
         ' The list itself is imported too, so it is read again.
         Dim _Pro As New CF_clsItemPro With {.MenuAllow = MenuAllow}
         If _Pro.DataImp2() Then dgvList.Find() : JS_sAuditLog(MenuID, "Import", "", 0)
@@ -582,7 +586,9 @@ Partial Public Class CF_frmItemList
         End With
     End Sub
     Private Sub btnCusImp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCusImp.Click
-        If New JS_frmImport(MenuID).ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Return
+        Using dlg As New JS_frmImport(MenuID)
+            If dlg.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Return
+        End Using
         Dim _Cus As New CF_clsItemCus With {.MenuAllow = MenuAllow}
         If _Cus.DataImp() Then JS_sAuditLog(MenuID, "Import", "", 0)
     End Sub
