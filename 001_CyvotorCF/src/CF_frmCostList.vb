@@ -98,7 +98,7 @@ Public Class CF_frmCostList
                 chkIsLocked.Checked = False
                 txtCostID.Focus()
             Case "XLS"
-                Dim JS_frmImport As New Libs.JS_frmImport(Me.MenuID)
+                Using JS_frmImport As New Libs.JS_frmImport(Me.MenuID)
                 If JS_frmImport.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                     ' The import result replaces the whole table, not just the imported rows.
                     _dt = JS_fReturnDataTable("CF_spCostList_Imp", _
@@ -110,6 +110,7 @@ Public Class CF_frmCostList
                     dgvList.DataSource = bds
                     Call LockEdit()
                 End If
+                End Using
         End Select
     End Sub
     'Delete
