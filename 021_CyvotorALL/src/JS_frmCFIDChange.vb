@@ -101,13 +101,14 @@ ByVal e As System.EventArgs) Handles JS_ActionBar1.SaveClick
         'Tạo tạm Connection và Command tạm SqlConnection, SqlCommand
         Dim sqlConn As New SqlConnection(Libs.Common.AP_Code.CNN())
         Dim sqlCommand As New SqlCommand
-
-        sqlConn.Open()
-
-        'Bắt đầu chuyển tác vụ
-        Dim sqlTrans As SqlTransaction = sqlConn.BeginTransaction("A")
+        Dim sqlTrans As SqlTransaction = Nothing
 
         Try
+            sqlConn.Open()
+
+            'Bắt đầu chuyển tác vụ
+            sqlTrans = sqlConn.BeginTransaction("A")
+
             '========== Chuẩn bị thực thi lệnh cho phần 'Change' ==========
             With sqlCommand
                 .Connection = sqlConn
