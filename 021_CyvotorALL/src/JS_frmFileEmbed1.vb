@@ -45,8 +45,7 @@ Public Class JS_frmFileEmbed1
         ' Size in megabytes as a Decimal. For example, 3,145,728 bytes / 1,048,576 = 3, which is
         ' rejected below.
         FileCadres = fi.Length / 1048576
-        cnn.Open()
-        Dim tran As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
+        Dim tran As SqlClient.SqlTransaction = Nothing
         ' Only sizes above 2 pass this check as too large, so a file of exactly 2,097,152 bytes is
         ' still saved.
         If FileCadres > 2 Then
@@ -57,6 +56,8 @@ Public Class JS_frmFileEmbed1
             Return False
         Else
             Try
+                cnn.Open()
+                tran = cnn.BeginTransaction("A")
                 With cmd
                     .Connection = cnn
                     ' Zero means the command waits without a time limit.
