@@ -82,9 +82,10 @@ Public Class JS_frmFileEmbed2
         Dim bRes As Boolean = False
         Dim cmd As New SqlCommand
         Dim oConn As New SqlConnection(AP_Code.CNN())
-        oConn.Open()
-        Dim tran As SqlTransaction = oConn.BeginTransaction("A")
+        Dim tran As SqlTransaction = Nothing
         Try
+            oConn.Open()
+            tran = oConn.BeginTransaction("A")
             With cmd
                 .Connection = oConn
                 ' Zero means no timeout, so a large upload is not cut off by the client.
