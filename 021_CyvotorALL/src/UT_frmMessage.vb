@@ -215,9 +215,10 @@ Public Class UT_frmMessage
 
         Dim tmpCmd As New SqlClient.SqlCommand
         Dim tmpConn As New SqlClient.SqlConnection(AP_Code.CNN)
-        tmpConn.Open()
-        Dim tmpTrans As SqlClient.SqlTransaction = tmpConn.BeginTransaction("A")
+        Dim tmpTrans As SqlClient.SqlTransaction = Nothing
         Try
+            tmpConn.Open()
+            tmpTrans = tmpConn.BeginTransaction("A")
             With tmpCmd
                 .Connection = tmpConn
                 ' 0 means the command waits with no time limit.
@@ -500,9 +501,10 @@ Public Class UT_frmMessage
     Sub DefaultSave(ByVal _RecipientID As String)
         Dim cmd As New SqlCommand
         Dim conn As New SqlConnection(AP_Code.CNN)
-        conn.Open()
-        Dim trans As SqlTransaction = conn.BeginTransaction("A")
+        Dim trans As SqlTransaction = Nothing
         Try
+            conn.Open()
+            trans = conn.BeginTransaction("A")
             With cmd
                 .Connection = conn
                 .CommandTimeout = 0
@@ -533,9 +535,10 @@ Public Class UT_frmMessage
     Sub DefaultDel()
         Dim cmd As New SqlCommand
         Dim conn As New SqlConnection(AP_Code.CNN)
-        conn.Open()
-        Dim trans As SqlTransaction = conn.BeginTransaction("A")
+        Dim trans As SqlTransaction = Nothing
         Try
+            conn.Open()
+            trans = conn.BeginTransaction("A")
             With cmd
                 .Connection = conn
                 .CommandTimeout = 0
