@@ -614,12 +614,10 @@ InfoSQLServer_end:
         Dim _flag As Boolean = False
         Dim _cn As New SqlConnection(Common.AP_Code.CNN)
         Dim _cm As New SqlCommand
-        Dim _tran As SqlTransaction
+        Dim _tran As SqlTransaction = Nothing
 
-        ' Open and BeginTransaction are outside the Try here, so a failed open reaches the caller
-        ' as an exception instead of the error message and a False result.
-        _cn.Open() : _tran = _cn.BeginTransaction("A")
         Try
+            _cn.Open() : _tran = _cn.BeginTransaction("A")
             With _cm
                 ' CommandTimeout 0 means no time limit, so a long temp-table build is never cut
                 ' off by ADO.NET.
