@@ -80,8 +80,8 @@ Public Class JS_Session
         ''''''''''
         Dim JS_Cnn As New SqlConnection(Common.AP_Code.CNN)
         Dim JS_Cmd As New SqlCommand
-        JS_Cnn.Open()
         Try
+            JS_Cnn.Open()
             With JS_Cmd
                 .Connection = JS_Cnn
                 ' A timeout of 0 lets the procedure run without a time limit.
