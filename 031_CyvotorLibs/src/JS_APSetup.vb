@@ -111,10 +111,10 @@ Public Class JS_APSetup
 
         Dim nCN As New SqlClient.SqlConnection(Common.AP_Code.CNN)
         Dim nCMD As New SqlClient.SqlCommand
-        nCN.Open()
-        Dim myTrans As SqlClient.SqlTransaction
-        myTrans = nCN.BeginTransaction("A")
+        Dim myTrans As SqlClient.SqlTransaction = Nothing
         Try
+            nCN.Open()
+            myTrans = nCN.BeginTransaction("A")
             With nCMD
                 .Connection = nCN
                 ' A timeout of 0 lets the procedure run without a time limit.
