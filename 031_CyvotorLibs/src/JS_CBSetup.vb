@@ -37,13 +37,13 @@ Public Class JS_CBSetup
         Dim cmd As SqlClient.SqlCommand
         Dim cnn As New SqlClient.SqlConnection(AP_Code.CNN)
         cmd = New SqlClient.SqlCommand
-        'Open Connect
-        '-------------------------------------------------------------------
-        cnn.Open()
-
-        Dim tnx As SqlClient.SqlTransaction
-        tnx = cnn.BeginTransaction("A")
+        Dim tnx As SqlClient.SqlTransaction = Nothing
         Try
+            'Open Connect
+            '-------------------------------------------------------------------
+            cnn.Open()
+
+            tnx = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 ' Zero lets the procedure run with no time limit.
