@@ -40,11 +40,12 @@ Public Class JS_PISetup
     Public Function Save()
         Dim bOK As Boolean = False
         Dim cnn As New SqlConnection(Common.AP_Code.CNN), cmd As New SqlCommand
-        cnn.Open()
-        ' The stored procedure runs in its own transaction, so a failed save leaves no partial
-        ' write.
-        Dim Sqltran As SqlTransaction = cnn.BeginTransaction("A")
+        Dim Sqltran As SqlTransaction = Nothing
         Try
+            cnn.Open()
+            ' The stored procedure runs in its own transaction, so a failed save leaves no partial
+            ' write.
+            Sqltran = cnn.BeginTransaction("A")
             With cmd
                 ' A CommandTimeout of 0 lets the save wait without limit.
                 .Connection = cnn : .CommandTimeout = 0 : .Transaction = sqltran : .Parameters.Clear()
@@ -109,9 +110,10 @@ Public Class JS_OMSetup
     Public Function Save()
         Dim bOK As Boolean = False
         Dim cnn As New SqlConnection(Common.AP_Code.CNN), cmd As New SqlCommand
-        cnn.Open()
-        Dim Sqltran As SqlTransaction = cnn.BeginTransaction("A")
+        Dim Sqltran As SqlTransaction = Nothing
         Try
+            cnn.Open()
+            Sqltran = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn : .CommandTimeout = 0 : .Transaction = sqltran : .Parameters.Clear()
                 .CommandType = CommandType.StoredProcedure : .CommandText = "OM_spSetup_Save"
