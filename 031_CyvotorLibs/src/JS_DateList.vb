@@ -124,10 +124,9 @@ OUTPUT_RETURN:
         Dim bRet As Boolean = False
         Dim mCommand As New SqlCommand()
         Dim mConnection As New SqlConnection(Common.AP_Code.CNN)
-        ' Opening the connection sits outside Try, so a connection failure reaches the caller
-        ' instead of returning False.
-        mConnection.Open() : Dim mTransaction As SqlTransaction = mConnection.BeginTransaction("A")
+        Dim mTransaction As SqlTransaction = Nothing
         Try
+            mConnection.Open() : mTransaction = mConnection.BeginTransaction("A")
             With mCommand
                 .Connection = mConnection : .CommandTimeout = 0 : .Transaction = mTransaction
                 .Parameters.Clear()
