@@ -53,12 +53,12 @@ Public Class JS_Email
         '------------------------------------------------------------------------
         _Cnn = New SqlConnection(AP_Code.CNN())
         _Cmd = New SqlCommand
-        'Open DB
-        _Cnn.Open()
-        'Begin Tran
-        Dim myTrans As SqlTransaction
-        myTrans = _Cnn.BeginTransaction("A")
+        Dim myTrans As SqlTransaction = Nothing
         Try
+            'Open DB
+            _Cnn.Open()
+            'Begin Tran
+            myTrans = _Cnn.BeginTransaction("A")
             With _Cmd
                 .Connection = _Cnn : .CommandTimeout = 0 : .Transaction = myTrans : .Parameters.Clear()
                 'Save
