@@ -16,15 +16,16 @@ Public Class JS_FASetup
     End Sub
     ''' <summary>
     ''' Returns True only after the commit. On failure it rolls back, shows the message and returns
-    ''' False. A failed Open is not caught and reaches the caller.
+    ''' False.
     ''' </summary>
     Public Function Save()
         Dim iResult As Boolean = False
         Dim Com As SqlCommand = New SqlCommand
         Dim cnn As SqlConnection = New SqlConnection(Common.AP_Code.CNN())
-        cnn.Open()
-        Dim tran As SqlTransaction = cnn.BeginTransaction("A")
+        Dim tran As SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tran = cnn.BeginTransaction("A")
             With Com
                 .Connection = cnn
                 ' Zero means no time limit.
