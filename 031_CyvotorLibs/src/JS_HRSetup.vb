@@ -118,11 +118,10 @@ Public Class JS_HRSetup
         Dim _result As Boolean = False
         Dim _cnn As New SqlClient.SqlConnection(AP_Code.CNN())
         Dim _cmd As New SqlClient.SqlCommand
-        ' Open and BeginTransaction sit outside the Try. A failure here propagates to the caller
-        ' instead of reaching the message box.
-        _cnn.Open()
-        Dim _tran As SqlClient.SqlTransaction = _cnn.BeginTransaction("A")
+        Dim _tran As SqlClient.SqlTransaction = Nothing
         Try
+            _cnn.Open()
+            _tran = _cnn.BeginTransaction("A")
             With _cmd
                 .Connection = _cnn
                 ' A timeout of 0 lets the procedure run with no time limit.
@@ -200,7 +199,7 @@ Public Class JS_HRSetup
         Dim _result As Boolean = False
         Dim _cnn As New SqlClient.SqlConnection(AP_Code.CNN())
         Dim _cmd As New SqlClient.SqlCommand
-        ' As in Save1, failures in Open or BeginTransaction escape to the caller.
+        ' Failures in Open or BeginTransaction escape to the caller.
         _cnn.Open()
         Dim _tran As SqlClient.SqlTransaction = _cnn.BeginTransaction("A")
         Try
