@@ -70,9 +70,10 @@ Public Class JS_IVSetup
         Dim bRes = False
         Dim cnn As New System.Data.SqlClient.SqlConnection(Common.AP_Code.CNN)
         Dim cmd As New System.Data.SqlClient.SqlCommand
-        cnn.Open()
-        Dim sqlTran As SqlClient.SqlTransaction = cnn.BeginTransaction("A")
+        Dim sqlTran As SqlClient.SqlTransaction = Nothing
         Try
+            cnn.Open()
+            sqlTran = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 ' Zero means the command waits without a time limit.
