@@ -85,13 +85,11 @@ Public Class JS_PMSetup
         Dim cmSave As SqlClient.SqlCommand
         Dim cnSave As New SqlClient.SqlConnection(Common.AP_Code.CNN())
         cmSave = New SqlClient.SqlCommand
-        ' Open and BeginTransaction run before the Try, so their exceptions reach the caller
-        ' instead of the error box.
-        cnSave.Open()
-        Dim myTransSave As SqlClient.SqlTransaction
-        myTransSave = cnSave.BeginTransaction("A")
+        Dim myTransSave As SqlClient.SqlTransaction = Nothing
 
         Try
+            cnSave.Open()
+            myTransSave = cnSave.BeginTransaction("A")
             With cmSave
                 .Connection = cnSave
                 ' A timeout of 0 makes the call wait with no limit.
