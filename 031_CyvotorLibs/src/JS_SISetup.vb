@@ -83,11 +83,10 @@ Public Class JS_SISetup
         Dim conn As New SqlClient.SqlConnection(AP_Code.CNN())
         Dim cmd As New SqlClient.SqlCommand
 
-        ' Opening and starting the transaction are outside the Try, so a connection failure
-        ' reaches the caller instead of the message box.
-        conn.Open()
-        Dim tran As SqlClient.SqlTransaction = conn.BeginTransaction("A")
+        Dim tran As SqlClient.SqlTransaction = Nothing
         Try
+            conn.Open()
+            tran = conn.BeginTransaction("A")
             With cmd
                 .Connection = conn
                 ' Zero lets the call wait with no time limit.
