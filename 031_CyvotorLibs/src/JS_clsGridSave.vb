@@ -30,9 +30,10 @@ Public Class JS_clsGridSave
         Dim OK As Boolean = False
         Dim cnn As New SqlClient.SqlConnection(Common.AP_Code.CNN())
         Dim cmd As New SqlClient.SqlCommand
-        cnn.Open()
-        Dim tran As SqlTransaction = cnn.BeginTransaction("A")
+        Dim tran As SqlTransaction = Nothing
         Try
+            cnn.Open()
+            tran = cnn.BeginTransaction("A")
             With cmd
                 .Connection = cnn
                 .CommandTimeout = 0
