@@ -85,13 +85,13 @@ Public Class JS_frmGridSaveCopy
         Dim isReturn As Boolean = False
         Dim mySQL As New SqlClient.SqlCommand
         Dim myCNN As New SqlClient.SqlConnection(AP_Code.CNN)
-        myCNN.Open()
-        Dim myTrans As SqlClient.SqlTransaction
-        ' Each target user gets its own connection and transaction, so a failure undoes only that
-        ' user's copy.
-        myTrans = myCNN.BeginTransaction("A")
+        Dim myTrans As SqlClient.SqlTransaction = Nothing
 
         Try
+            myCNN.Open()
+            ' Each target user gets its own connection and transaction, so a failure undoes only that
+            ' user's copy.
+            myTrans = myCNN.BeginTransaction("A")
 
             With mySQL
                 .Connection = myCNN
