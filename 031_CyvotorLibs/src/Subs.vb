@@ -216,11 +216,10 @@ Err_:
         Dim JS_CodeCNN As New JS_Code("YOUR_CONNECTION_KEY")
         Dim JS_Cnn = New SqlClient.SqlConnection(JS_CodeCNN.CNN)
         Dim cmd As New SqlClient.SqlCommand
-        ' Opening the connection and starting the transaction happen before the Try, so failures
-        ' there reach the caller instead of the error window.
-        JS_Cnn.Open()
-        Dim GrfTran As SqlClient.SqlTransaction = JS_Cnn.BeginTransaction("A")
+        Dim GrfTran As SqlClient.SqlTransaction = Nothing
         Try
+            JS_Cnn.Open()
+            GrfTran = JS_Cnn.BeginTransaction("A")
             With cmd
                 .Connection = JS_Cnn
                 ' 0 removes the command time limit.
