@@ -186,6 +186,7 @@ Exit_:
         Subs.JS_sAuditLog(_MenuRun.MenuID, "Run", "", 0)
 
 Err_:
+        If Err.Number <> 0 Then Subs.JS_sErrShow(Err.Description, "Thông báo lỗi ...")
         If _frm IsNot Nothing Then CType(_frm, Form).Dispose()
         _frm = Nothing
         System.Windows.Forms.Application.DoEvents()
