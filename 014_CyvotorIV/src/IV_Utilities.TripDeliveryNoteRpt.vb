@@ -237,6 +237,7 @@ ExitSub:
 
 
 ErrExit:
+        If Err.Number <> 0 Then JS_sErrShow(Err.Description, "Thông báo lỗi ...")
         If _Dlg IsNot Nothing Then _Dlg.Dispose()
         _Dlg = Nothing
         Application.DoEvents()
