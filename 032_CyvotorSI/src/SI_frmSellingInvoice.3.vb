@@ -459,6 +459,7 @@ Partial Public Class SI_frmSellingInvoice
             .Is1Row = False : .IsView = True
             .ShowDialog(Me)
         End With
+        _frm.Dispose()
         _FormLoading = False
     End Sub
     Private Sub cldDocumentDate_DateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cldDocumentDate.DateChanged
