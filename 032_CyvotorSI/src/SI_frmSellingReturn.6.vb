@@ -535,6 +535,7 @@ Exitsub:
             .Is1Row = False : .IsView = True
             .ShowDialog(Me)
         End With
+        _frm.Dispose()
         _FormLoading = False
     End Sub
     Private Sub cldDocumentDate_DateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cldDocumentDate.DateChanged
