@@ -205,6 +205,7 @@ Partial Public Class SI_frmSellingQuotation
             .IsView = True
             .ShowDialog(Me)
         End With
+        _frm.Dispose()
 
         _FormLoading = False
     End Sub
