@@ -114,6 +114,7 @@ Exitsub:
             .Is1Row = False : .IsView = True
             .ShowDialog(Me)
         End With
+        _frm.Dispose()
         _FormLoading = False
     End Sub
     Private Sub btnCB_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCB.Click
