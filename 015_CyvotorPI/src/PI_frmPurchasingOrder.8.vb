@@ -158,6 +158,7 @@ Partial Public Class PI_frmPurchasingOrder
             .IsView = True
             .ShowDialog(Me)
         End With
+        fFrm.Dispose()
         _FormLoading = False
     End Sub
 
