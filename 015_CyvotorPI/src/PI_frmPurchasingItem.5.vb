@@ -258,6 +258,7 @@ Partial Public Class PI_frmPurchasingItem
 
             .ShowDialog(Me)
         End With
+        f.Dispose()
         _FormLoading = False
     End Sub
 #End Region
