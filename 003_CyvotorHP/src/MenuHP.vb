@@ -85,7 +85,6 @@ Public Module MenuHP
 			.ShowDialog(AP_MainForm)
 		End With
 		JS_sAuditLog(_MenuRun.MenuID, "Run", "")
-		If _frm IsNot Nothing Then _frm.Dispose()
 		_frm = Nothing
 		Application.DoEvents() : Application.UseWaitCursor = False
 		Exit Sub

@@ -123,8 +123,6 @@ L1:
         Subs.JS_sAuditLog(_MenuRun.MenuID, "Run", "", 0D)
 
 L0:
-        If Err.Number <> 0 Then Subs.JS_sErrShow(Err.Description, "Thông báo lỗi ...")
-        If oForm IsNot Nothing Then oForm.Dispose()
         oForm = Nothing
         Application.DoEvents()
         Application.UseWaitCursor = False

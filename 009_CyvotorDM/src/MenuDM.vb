@@ -92,8 +92,7 @@ L0:     ls = Nothing
             .ShowDialog(Common.AP_MainForm)
         End With
         Subs.JS_sAuditLog(_MenuRun.MenuID, "Run", "", 0)
-L0:     If ls IsNot Nothing Then ls.Dispose()
-        ls = Nothing
+L0:     ls = Nothing
         System.Windows.Forms.Application.DoEvents()
         System.Windows.Forms.Application.UseWaitCursor = False
     End Sub

@@ -81,8 +81,6 @@ LRelease:
         End With
         JS_sAuditLog(_MenuRun.MenuID, "Run", "", 0D)
 LRelease:
-        If Err.Number <> 0 Then JS_sErrShow(Err.Description, "Thông báo lỗi ...")
-        If _Dlg IsNot Nothing Then _Dlg.Dispose()
         _Dlg = Nothing
         Application.DoEvents()
         Application.UseWaitCursor = False

@@ -65,8 +65,6 @@ L0:
         With _Form : .MenuRun = _MenuRun : .MenuAllow = _MenuAllow : .ShowDialog(Common.AP_MainForm) : End With
         Call Subs.JS_sAuditLog(_MenuRun.MenuID, "Run", "", Nothing)
 L0:
-        If Err.Number <> 0 Then Subs.JS_sErrShow(Err.Description, "Thông báo lỗi ...")
-        If _Form IsNot Nothing Then _Form.Dispose()
         _Form = Nothing : Application.DoEvents() : Application.UseWaitCursor = False
     End Sub
 

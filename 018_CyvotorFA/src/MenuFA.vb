@@ -107,8 +107,6 @@ Line1:
         JS_sAuditLog(_MenuRun.MenuID, "Run", "", 0)
 
 Line1:
-        If Err.Number <> 0 Then JS_sErrShow(Err.Description, "Thông báo lỗi ...")
-        If _Form IsNot Nothing Then _Form.Dispose()
         _Form = Nothing
         System.Windows.Forms.Application.DoEvents()
         System.Windows.Forms.Application.UseWaitCursor = False

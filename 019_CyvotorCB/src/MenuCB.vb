@@ -113,8 +113,6 @@ LineExit:
         Call JS_sAuditLog(_MenuRun.MenuID, "Run", "", 0D)
 
 LineExit:
-        If Err.Number <> 0 Then JS_sErrShow(Err.Description, "Thông báo lỗi ...")
-        If frmChildForm IsNot Nothing Then frmChildForm.Dispose()
         frmChildForm = Nothing
         Application.DoEvents()
         Application.UseWaitCursor = False

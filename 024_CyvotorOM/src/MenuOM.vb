@@ -94,8 +94,6 @@ EndSub:
         End With
         Call JS_sAuditLog(_MenuRun.MenuID, "Run", "", 0D)
 EndSub:
-        If Err.Number <> 0 Then JS_sErrShow(Err.Description, "Thông báo lỗi ...")
-        If frmDlg IsNot Nothing Then frmDlg.Dispose()
         frmDlg = Nothing : Application.DoEvents()
         Application.UseWaitCursor = False
     End Sub

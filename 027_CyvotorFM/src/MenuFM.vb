@@ -104,8 +104,6 @@ L0:
 
         Libs.Subs.JS_sAuditLog(_MenuRun.MenuID, "Run", "", 0D)
 L0:
-        If Err.Number <> 0 Then Libs.Subs.JS_sErrShow(Err.Description, "Thông báo lỗi ...")
-        If xForm IsNot Nothing Then xForm.Dispose()
         xForm = Nothing
 
         Application.DoEvents()

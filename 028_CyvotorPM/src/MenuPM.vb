@@ -181,8 +181,6 @@ L0:
         End With
         Libs.Subs.JS_sAuditLog(_MenuRun.MenuID, "Run", "", 0D)
 L0:
-        If Err.Number <> 0 Then Libs.Subs.JS_sErrShow(Err.Description, "Thông báo lỗi ...")
-        If x IsNot Nothing Then x.Dispose()
         x = Nothing
         System.Windows.Forms.Application.DoEvents()
         System.Windows.Forms.Application.UseWaitCursor = False

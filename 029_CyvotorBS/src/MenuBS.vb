@@ -83,8 +83,6 @@ Exit_Sub:
         Subs.JS_sAuditLog(_MenuRun.MenuID, "Run", "", 0D)
         '
 Exit_Sub:
-        If Err.Number <> 0 Then Subs.JS_sErrShow(Err.Description, "Thông báo lỗi ...")
-        If oForm IsNot Nothing Then oForm.Dispose()
         oForm = Nothing
         Application.DoEvents()
         Application.UseWaitCursor = False

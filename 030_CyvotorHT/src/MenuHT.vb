@@ -208,8 +208,6 @@ L_Exit:
         ' This runs only after the modal dialog has closed.
         Call Subs.JS_sAuditLog(_MenuRun.MenuID, "Run", "", 0D)
 L_Exit:
-		If Err.Number <> 0 Then Subs.JS_sErrShow(Err.Description, "Thông báo lỗi ...")
-		If xDlg IsNot Nothing Then xDlg.Dispose()
 		xDlg = Nothing
 
 		' 處理

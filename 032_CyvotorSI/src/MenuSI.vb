@@ -130,8 +130,6 @@ L0:
         JS_sAuditLog(_MenuRun.MenuID, "Run", "")
 
 L0:
-        If Err.Number <> 0 Then JS_sErrShow(Err.Description, "Thông báo lỗi ...")
-        If _Form IsNot Nothing Then _Form.Dispose()
         _Form = Nothing
         Application.DoEvents()
         Application.UseWaitCursor = False

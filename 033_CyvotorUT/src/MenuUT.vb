@@ -85,8 +85,6 @@ L0:
 
 
 L0:
-        If Err.Number <> 0 Then Subs.JS_sErrShow(Err.Description, "Thông báo lỗi ...")
-        If Form IsNot Nothing Then Form.Dispose()
         Form = Nothing
         Application.DoEvents()
         Application.UseWaitCursor = False
