@@ -72,7 +72,7 @@ Public Class CF_frmACode1List
         If Sender.Tag = "Copy" Then
             If _dt.Rows.Count <= 0 Then Exit Sub
             ' Reading the values of a deleted row throws, so copying from one is skipped.
-            If bds.Current Is Nothing OrElse CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
+            If bds.Current Is Nothing Then Exit Sub
             Dim drNew As DataRow
             drNew = _dt.NewRow()
             Dim Idx As Integer

@@ -72,7 +72,7 @@ Public Class CF_frmACode5List
     Private Sub JS_ActionBar1_SubItemClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.SubItemClick
         If Sender.Tag = "Copy" Then
             If _dt.Rows.Count <= 0 Then Exit Sub
-            If bds.Current Is Nothing OrElse CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
+            If bds.Current Is Nothing Then Exit Sub
 
             Dim _Row = _dt.NewRow
             For i = 0 To _dt.Columns.Count - 1

@@ -57,7 +57,7 @@ Public Class CF_frmStageList
         Select Case Sender.Tag
             Case "Copy"
                 If _List.DataList.Rows.Count <= 0 Then Exit Sub
-                If _List.BindSource.Current Is Nothing OrElse CType(_List.BindSource.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
+                If _List.BindSource.Current Is Nothing Then Exit Sub
                 Dim _Row As DataRow = _List.DataList.NewRow
                 For i As Integer = 0 To _List.DataList.Columns.Count - 1
                     _Row(i) = CType(_List.BindSource.Current, DataRowView).Row(i)

@@ -60,7 +60,7 @@ Public Class HC_frmMaritalList
         Select Case Sender.Tag
             Case "Copy"
                 If _dt.Rows.Count <= 0 Then Return
-                If bds.Current Is Nothing OrElse CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Return
+                If bds.Current Is Nothing Then Return
                 Dim myRow As DataRow = _dt.NewRow
                 For i As Integer = 0 To _dt.Columns.Count - 1
                     myRow(i) = CType(bds.Current, DataRowView).Row(i)

@@ -306,7 +306,7 @@ Public Class PI_frmEntry
     Private Sub JS_ActionBar1_SubItemClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.SubItemClick
         If CStr(Sender.Tag) <> "Copy" Then Exit Sub
         SuperTabControl1.SelectedTabIndex = 1
-        If _dt.Rows.Count <= 0 OrElse CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
+        If _dt.Rows.Count <= 0 Then Exit Sub
         Dim aCopy As DataRow = _dt.NewRow
         aCopy.ItemArray = CType(bds.Current, DataRowView).Row.ItemArray
         _dt.Rows.Add(aCopy)

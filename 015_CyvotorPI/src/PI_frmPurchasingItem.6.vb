@@ -464,7 +464,7 @@ Partial Public Class PI_frmPurchasingItem
         Select Case Sender.Tag
             Case "Copy"
                 sptList.SelectedTabIndex = 1
-                If _dt.Rows.Count <= 0 OrElse CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
+                If _dt.Rows.Count <= 0 Then Exit Sub
                 Dim aCopy As DataRow = _dt.NewRow
                 For i As Integer = 0 To _dt.Columns.Count - 1
                     aCopy(i) = CType(bds.Current, DataRowView).Row(i)

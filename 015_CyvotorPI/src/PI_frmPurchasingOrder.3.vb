@@ -419,7 +419,7 @@ Partial Public Class PI_frmPurchasingOrder : Inherits JS_Form
             Case "Copy"
                 tabList.SelectedTabIndex = 1
                 ' Copying needs a current row that is not deleted.
-                If _dt.Rows.Count <= 0 OrElse CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
+                If _dt.Rows.Count <= 0 Then Exit Sub
                 Dim aCopy As DataRow = _dt.NewRow
                 For i As Integer = 0 To _dt.Columns.Count - 1
                     ' Every column is copied, including the key. The new ID below replaces it

@@ -405,7 +405,7 @@ Partial Public Class PI_frmPurchasingRequest
         Select Case Sender.Tag
             Case "Copy"
                 SuperTabControl1.SelectedTabIndex = 1
-                If _dtList.Rows.Count <= 0 OrElse CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
+                If _dtList.Rows.Count <= 0 Then Exit Sub
                 Dim aCopy As DataRow = _dtList.NewRow
                 For i As Integer = 0 To _dtList.Columns.Count - 1
                     aCopy(i) = CType(bds.Current, DataRowView).Row(i)

@@ -213,7 +213,7 @@ Partial Public Class SI_frmSellingDisc
     Private Sub JS_ActionBar1_SubItemClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.SubItemClick
         If Not Sender.Tag.Equals("Copy") Then Exit Sub
         sptList.SelectedTabIndex = 1
-        If _dtList.Rows.Count <= 0 OrElse CType(bds.Current, DataRowView).Row.RowState = DataRowState.Deleted Then Exit Sub
+        If _dtList.Rows.Count <= 0 Then Exit Sub
         _dtList.Rows.Add(CType(bds.Current, DataRowView).Row.ItemArray)
         bds.Position = Libs.JS_fViewIndex(bds, _dtList.Rows(_dtList.Rows.Count - 1))
         JS_ActionBar1.Status = 2
