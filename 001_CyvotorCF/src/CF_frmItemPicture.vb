@@ -50,6 +50,7 @@ Public Class CF_frmItemPicture
                 PicLoad()
             End If
         End With
+        frm.Dispose()
 
     End Sub
 

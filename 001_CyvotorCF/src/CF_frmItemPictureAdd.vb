@@ -28,7 +28,7 @@ Public Class CF_frmItemPictureAdd
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' The file is read into memory, so it is not held open while this image is held.
                 Dim OldImage As Image = picImage.Image
-                picImage.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(.FileName)))
+                picImage.Image = Image.FromStream(JS_sFile2Stream(.FileName))
                 If OldImage IsNot Nothing Then OldImage.Dispose()
             End If
         End With
