@@ -68,12 +68,8 @@ Public Class GJ_frmRePost
         End If
     End Sub
     Private Sub Calc()
-       On Error GoTo Loi
-        ' Errors are passed on to RunWorkerCompleted, which unlocks the form on the UI thread.
+        ' Errors reach RunWorkerCompleted, which unlocks the form on the UI thread.
         Run()
-        Exit Sub
-Loi:
-        Throw Err.GetException()
     End Sub
 #End Region
 
