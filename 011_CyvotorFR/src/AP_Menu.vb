@@ -86,7 +86,6 @@ Public Class PrintFR
 
 
     Dim _AP As New Cyvotor.Libs.JS_APSetup
-    Dim _Prepared As Boolean
     Public Property FR As JS_MenuRun
     Public Property ReportFR As FastReport.Report
     Public Property Preview As FastReport.Preview.PreviewControl
@@ -196,19 +195,18 @@ Public Class PrintFR
 
     End Sub
 
-    Private Sub Prepare()
+    Private Function Prepare() As Boolean
 
 
-        _Prepared = False
-        If _ReportFR.IsRunning Then Exit Sub
+        If _ReportFR.IsRunning Then Exit Function
 
         Try
 
             LoadInfo()
 
-            If ReportFile.Equals("") Then Exit Sub
+            If ReportFile.Equals("") Then Exit Function
 
-            If Not JS_fFileExists(ReportFile) Then Exit Sub
+            If Not JS_fFileExists(ReportFile) Then Exit Function
 
             Dim oLang As New LangFR
 
@@ -263,7 +261,7 @@ Public Class PrintFR
                     .RegisterData(dt3, "DT3")
                 End If
 
-                _Prepared = .Prepare()
+                Prepare = .Prepare()
             End With
 
         Catch ex As Exception
@@ -272,7 +270,7 @@ Public Class PrintFR
         Finally
 
         End Try
-    End Sub
+    End Function
 
     Public Sub Print()
         Prepare()
@@ -287,9 +285,7 @@ Public Class PrintFR
     End Sub
 
     Public Sub ExportPdf()
-        Prepare()
-
-        If Not _Prepared Then
+        If Not Prepare() Then
             ExportFile = ""
             Exit Sub
         End If
