@@ -95,15 +95,7 @@ Public Class MZ_clsJobMap
             Dim dtChanges As DataTable = DataList.GetChanges(DataRowState.Added Or DataRowState.Modified)
             ' The delete and the row writes share one connection and transaction, so they are
             ' committed together or not at all.
-            With SqlComIns
-                .Connection = SqlCon
-                .Transaction = SqlTran
-                .CommandTimeout = 0
-                .CommandType = CommandType.StoredProcedure
-                .CommandText = "MZ_spJobMap_Del"
-                .Parameters.AddWithValue("@JobIDP", JobIDP)
-                .ExecuteNonQuery()
-            End With
+            DelRun(SqlComIns, SqlCon, SqlTran)
             If dtChanges IsNot Nothing Then MyDta.Update(dtChanges)
             SqlTran.Commit()
             blResult = True
@@ -128,16 +120,7 @@ Public Class MZ_clsJobMap
         Try
             SqlCon.Open()
             SqlTran = SqlCon.BeginTransaction("A")
-            With SqlCom
-                .Connection = SqlCon
-                .CommandTimeout = 0
-                .Transaction = SqlTran
-                .Parameters.Clear()
-                .CommandType = CommandType.StoredProcedure
-                .CommandText = "MZ_spJobMap_Del"
-                .Parameters.AddWithValue("@JobIDP", JobIDP)
-                .ExecuteNonQuery()
-            End With
+            DelRun(SqlCom, SqlCon, SqlTran)
             SqlTran.Commit()
             blResult = True
         Catch ex As Exception
@@ -154,6 +137,20 @@ Public Class MZ_clsJobMap
         End Try
         Return blResult
     End Function
+
+    ''' <summary>Clears the stored mapping of JobIDP through _Cmd, inside the caller's transaction.</summary>
+    Private Sub DelRun(ByVal _Cmd As SqlCommand, ByVal _Cnn As SqlConnection, ByVal _Tran As SqlTransaction)
+        With _Cmd
+            .Connection = _Cnn
+            .Transaction = _Tran
+            .CommandTimeout = 0
+            .Parameters.Clear()
+            .CommandType = CommandType.StoredProcedure
+            .CommandText = "MZ_spJobMap_Del"
+            .Parameters.AddWithValue("@JobIDP", JobIDP)
+            .ExecuteNonQuery()
+        End With
+    End Sub
 #End Region
 
 End Class
