@@ -198,7 +198,6 @@ Public Class RM_frmOffer
         ' The position is taken before removal. With 5 rows, deleting index 4 leaves 4 rows and
         ' moves to index 3; deleting index 2 keeps index 2, the row that followed.
         Dim iPos As Integer = _List.BindSource.Position
-        Dim sRowID As String = lblMRowID.Text
 
         _List.MRowID = lblMRowID.Text
 
@@ -211,7 +210,7 @@ Public Class RM_frmOffer
             ElseIf iPos > 0 Then
                 _List.BindSource.Position = iPos
             End If
-            Subs.JS_sAuditLog(MenuID, "Delete", sRowID, 0)
+            Subs.JS_sAuditLog(MenuID, "Delete", _List.MRowID, 0)
         End If
     End Sub
 
