@@ -124,7 +124,7 @@ Partial Public Class CB_frmReceiptVoucher
                     If .Item("IsDebt", e.RowIndex).Value = 0 Then Exit Sub
                     If JS_fIsNull(.Item("RefID", e.RowIndex).Tag, "").Equals("T") Then Exit Sub
                     _FormLoading = True
-                    Dim iForm As New ALL.AL_frmDebtBalList
+                    Using iForm As New ALL.AL_frmDebtBalList
                     iForm.TransID = TransID
                     iForm.MenuAllow = MenuAllow
                     iForm.BranchID = cmbBranchID.Text
@@ -160,7 +160,7 @@ Partial Public Class CB_frmReceiptVoucher
                         AmtCalc("BaseAmt", e.RowIndex)
                         _IsCalculating = False
                     End If
-                    iForm.Dispose()
+                    End Using
                     _FormLoading = False
             End Select
         End With
