@@ -111,17 +111,6 @@ Public Class AP_clsApproval
         Return b_save
     End Function
 
-    ''' <summary>
-    ''' Xoa du lieu
-    ''' </summary>
-    Public Function DataDel() As Boolean
-        Dim DelPara() As String = {"@BranchID", "@TransID"}
-        Dim DelPara1() As Object = {Me.BranchID, Me.TransID}
-
-        If (Me.DataList Is Nothing) Then Me.DataList = New DataTable
-        Return JS_fExecuteNonQuery("AP_spApproval_Del", DelPara, DelPara1, True)
-    End Function
-
 #End Region
 
     
