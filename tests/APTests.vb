@@ -294,14 +294,9 @@ Public Class APTests
         Assert.True(_List.SaveDetail())
         _List.DataLoad()
         _List.DataList.Rows(0)("UserID") = "KT01"
-        Dim _Timer As New Timer With {.Interval = 300}
-        AddHandler _Timer.Tick, Sub()
-                                    Dim _Box As Form = Application.OpenForms.OfType(Of JS_frmErrShow)().FirstOrDefault()
-                                    If _Box IsNot Nothing Then _Timer.Stop() : _Box.Close()
-                                End Sub
-        _Timer.Start()
-        Assert.False(_List.SaveDetail())
-        _Timer.Stop()
+        Dim _Saved As Boolean = True
+        OMTests.Boxes(Sub() _Saved = _List.SaveDetail())
+        Assert.False(_Saved)
         Assert.Equal({"ADMIN", "KT01"}, Rows("SELECT UserID FROM AP_tblApproval WHERE BranchID='CN01' AND TransID='SO' ORDER BY UserID").Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
     End Sub
 End Class

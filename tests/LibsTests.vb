@@ -18,6 +18,8 @@ Public Class LibsTests
         Dim _Minus As New JS_DocSoVN With {.Number = -15D, .OrglID = "USD"}
         Assert.StartsWith("Âm mười lăm", _Minus.ToWord())
         Assert.EndsWith("chẵn", _Minus.ToWord().Trim())
+        Assert.Equal("Một trăm mười lăm ngàn đồng chẵn", New JS_DocSoVN With {.Number = 115000D}.ToWord().Trim())
+        Assert.Equal("Hai đồng chẵn", New JS_DocSoVN With {.Number = 1.995D}.ToWord().Trim())
     End Sub
 
     <Fact>
@@ -245,12 +247,6 @@ Public Class LibsTests
         _dt.Rows.Add(New Date(2026, 12, 5), 5D)
         Assert.Equal(1, Data.JS_fFindInTable(_dt, "DocumentDate", New Date(2026, 12, 5)))
         Assert.Equal(1, Data.JS_fFindInTable(_dt, "InvQty", 5))
-    End Sub
-
-    <Fact>
-    Public Sub AmountInWords_ReadsFifteenInAGroupAndCarriesRoundedCents()
-        Assert.Equal("Một trăm mười lăm ngàn đồng chẵn", New JS_DocSoVN With {.Number = 115000D}.ToWord().Trim())
-        Assert.Equal("Hai đồng chẵn", New JS_DocSoVN With {.Number = 1.995D}.ToWord().Trim())
     End Sub
 
     ''' <summary>Deleting the current row through the list's menu hands the deleted-row handlers that row.</summary>

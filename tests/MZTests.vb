@@ -37,23 +37,10 @@ Public Class MZTests
             Assert.False(CBool(_BefSave.Invoke(_Form, Nothing)))
             Assert.NotEqual("", _Grid.Item("Ratio", 1).ErrorText)
             Assert.NotEqual("", _Grid.Item("JobIDC", 0).ErrorText)
-        End Using
-    End Sub
 
-    ' Issue 71, MZ_frmJobMap.vb: a child centre whose ratio cell was cleared is flagged by Lưu's check, not a cast error.
-    <Fact>
-    Public Sub JobMap_AClearedRatioIsFlaggedAsMissing()
-        Using _Form As New MZ_frmJobMap
-            Dim _Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
-            Dim _Map As New DataTable
-            _Map.Columns.Add("JobIDC", GetType(String)) : _Map.Columns.Add("JobName", GetType(String))
-            _Map.Columns.Add("Ratio", GetType(Decimal))
-            _Map.Rows.Add("J2", "Xưởng 2", 1D) : _Map.Rows.Add("J3", "Xưởng 3", DBNull.Value)
-            Dim _Grid As JS_Grid = GetType(MZ_frmJobMap).GetProperty("dgvDetail", _Flags).GetValue(_Form, Nothing)
-            _Grid.DataSource = _Map
-            _Form.CreateControl()
-            CType(GetType(MZ_frmJobMap).GetProperty("txtJobIDP", _Flags).GetValue(_Form, Nothing), Control).Text = "J1"
-            Assert.False(CBool(GetType(MZ_frmJobMap).GetMethod("BefSave", _Flags).Invoke(_Form, Nothing)))
+            ' A child centre whose ratio cell was cleared is flagged by Lưu's check, not a cast error.
+            _Map.Rows(0)("JobIDC") = "J2" : _Map.Rows(1)("Ratio") = DBNull.Value
+            Assert.False(CBool(_BefSave.Invoke(_Form, Nothing)))
             Assert.Equal("", _Grid.Item("Ratio", 0).ErrorText)
             Assert.NotEqual("", _Grid.Item("Ratio", 1).ErrorText)
         End Using
