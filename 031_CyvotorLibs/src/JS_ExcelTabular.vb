@@ -32,8 +32,11 @@ Public Class JS_ExcelTabular
             End With
         Catch ex As Exception
             If mExcel IsNot Nothing Then
-                mExcel.DisplayAlerts = False
-                mExcel.Quit()
+                Try
+                    mExcel.DisplayAlerts = False
+                    mExcel.Quit()
+                Catch
+                End Try
             End If
             Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
