@@ -15,8 +15,9 @@ Public Class JS_Import
         If _Data Is Nothing Then Exit Sub
         If _Data.Rows.Count <= 0 Then Exit Sub
 
+        Dim oExcel As Object = Nothing
         Try
-            Dim oExcel = CreateExcel()
+            oExcel = CreateExcel()
 
             With oExcel
                 .Visible = False
@@ -32,6 +33,14 @@ Public Class JS_Import
             End With
 
         Catch ex As Exception
+            If oExcel IsNot Nothing Then
+                Try
+                    oExcel.DisplayAlerts = False
+                    oExcel.Quit()
+                Catch
+                End Try
+                oExcel = Nothing
+            End If
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
             ' Runs even on error, so the wait cursor is always cleared.
