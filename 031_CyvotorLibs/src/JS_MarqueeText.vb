@@ -9,7 +9,7 @@ Public Class JS_MarqueeText
     Private _RowID As String
     Private _CreatorID As String
     Private _Text As String
-    Private _MarqueeText As String
+    Private _MarqueeText As String = ""
     Private _MaxChar As Integer
     Private _ItemCount As Integer
     Private _StartIndex As Integer = 0
@@ -97,7 +97,7 @@ Public Class JS_MarqueeText
         End If
 
         If _dt.Rows.Count <= 0 Then
-            Return False
+            Return ""
         End If
 
         oRandom = New Random
