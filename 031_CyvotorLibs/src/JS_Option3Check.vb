@@ -130,10 +130,12 @@ Public Class JS_Option3Check
         RaiseEvent CheckedChanged(sender, e)
     End Sub
     ''' <summary>
-    ''' A user click on chk raises CheckedChanged here as well as from chk_CheckedChanged, so
-    ''' subscribers can receive it twice.
+    ''' A user click on chk raises CheckedChanged here only when chk does not toggle itself;
+    ''' otherwise chk_CheckedChanged raises it.
     ''' </summary>
     Private Sub chk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk.Click
-        RaiseEvent CheckedChanged(sender, e)
+        If Not Me.chk.AutoCheck Then
+            RaiseEvent CheckedChanged(sender, e)
+        End If
     End Sub
 End Class
