@@ -84,7 +84,7 @@ Public Class JS_SMTP
                 End If
             End With
 
-            Dim SmtpServer As New SmtpClient()
+            Using SmtpServer As New SmtpClient()
             With SmtpServer
                 .Host = _Email.EmailHost
                 .Port = _Email.EmailPort
@@ -95,6 +95,7 @@ Public Class JS_SMTP
             End With
 
             SmtpServer.Send(myMsg)
+            End Using
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         End Try
