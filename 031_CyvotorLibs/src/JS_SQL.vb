@@ -471,6 +471,9 @@ Public Class JS_SQL
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            _Conn.Close()
+            _Conn.Dispose()
+            _Adapter.Dispose()
         End Try
         Return _restErr
     End Function
