@@ -31,8 +31,9 @@ Public Class JS_UserControl
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
         ' The built-in border is switched off so only the border drawn below shows.
         Me.BorderStyle = Windows.Forms.BorderStyle.None
-        ' With BorderLine None, MyBase.OnPaint is not called, so Paint handlers do not run.
+        ' With BorderLine None, no border is drawn.
         If BorderLine = Windows.Forms.ButtonBorderStyle.None Then
+            MyBase.OnPaint(e)
             Return
         End If
         ControlPaint.DrawBorder(e.Graphics, Me.ClientRectangle, _
