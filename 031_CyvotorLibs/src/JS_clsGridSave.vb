@@ -107,7 +107,10 @@ Public Class JS_clsGridSave
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-
+            cnn.Close()
+            da.Dispose()
+            cmd.Dispose()
+            cnn.Dispose()
         End Try
         Return OK
     End Function
@@ -149,7 +152,7 @@ Public Class JS_clsGridSave
             If ColumnWidthInt > 0 Then
                 Grid.Columns(i).Width = ColumnWidthInt
             Else
-                Grid.Columns(i).Width = 0
+                Grid.Columns(i).Width = Grid.Columns(i).MinimumWidth
             End If
         Next
     End Sub
