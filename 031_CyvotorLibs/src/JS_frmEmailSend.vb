@@ -60,6 +60,7 @@ Public Class JS_frmEmailSend
         With _dtEmail
             For i As Integer = 0 To EmailList.Count - 1
                 ' Each EmailList entry holds the name at index 0 and the address at index 1.
+                If i >= .Rows.Count Then .Rows.Add(.NewRow())
                 .Rows(i)("EmailName") = EmailList(i).GetValue(0)
                 .Rows(i)("EmailAddress") = EmailList(i).GetValue(1)
             Next
@@ -71,8 +72,8 @@ Public Class JS_frmEmailSend
 #Region " Send Email "
 
     Private Function BefSend() As Boolean
-        ' Blank rows count toward RowCount here; Send skips them later.
-        If dgvEmail.RowCount <= 0 Then
+        ' Only rows with both a name and an address count here, matching what Send uses.
+        If Not dgvEmail.Rows.Cast(Of DataGridViewRow)().Any(Function(r) Not Funs.JS_fIsNull(r.Cells("EmailName").Value, "").Equals("") AndAlso Not Funs.JS_fIsNull(r.Cells("EmailAddress").Value, "").Equals("")) Then
             Subs.JS_sShowAlert("Anh/Chị chưa nhập danh sách địa chỉ email người nhận", "Thông báo")
             SuperTabControl1.SelectedTabIndex = 1
             Return False
