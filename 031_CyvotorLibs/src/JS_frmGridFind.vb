@@ -56,7 +56,7 @@ Public Class JS_frmGridFind
                 Else
                     ' Without a number on both sides, the cell text is matched with Like, ignoring
                     ' case, so a value with no wildcard must equal the whole cell.
-                    If _Grid(CType(col, Integer), i).Value.ToString.ToUpper Like txtText.Text.ToUpper Then
+                    If _Grid(CType(col, Integer), i).Value IsNot Nothing AndAlso _Grid(CType(col, Integer), i).Value.ToString.ToUpper Like txtText.Text.ToUpper Then
                         _Grid.CurrentCell = _Grid(CType(col, Integer), i)
                         _Row = i + 1
                         Return
