@@ -107,13 +107,14 @@ Public Class JS_frmGridSave
         ' Copying is admin-only, checked here as well as through btnCopy.Enabled.
         If Common.JS_IsAdmin = False Then Return
         ' ---------------------
-        Dim f As New JS_frmGridSaveCopy
-        With f
-            .GridID = CStr(Grid.Tag)
-            .UserID1 = cmbUserID.Text
-            .UserName = CStr(txtUserName.Text)
-            .ShowDialog()
-        End With
+        Using f As New JS_frmGridSaveCopy
+            With f
+                .GridID = CStr(Grid.Tag)
+                .UserID1 = cmbUserID.Text
+                .UserName = CStr(txtUserName.Text)
+                .ShowDialog()
+            End With
+        End Using
     End Sub
 End Class
 #End Region
