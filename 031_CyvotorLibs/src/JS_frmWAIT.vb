@@ -43,6 +43,7 @@ Public NotInheritable Class JS_frmWait
         If Not Me.IsWaiting Then
             Me.Timer1.Stop()
             Me.Close()
+            Exit Sub
         End If
         ' A Byte overflows past 255, so the turn counter is wrapped long before that.
         If Me._Index > 100 Then Me._Index = 0
@@ -51,14 +52,14 @@ Public NotInheritable Class JS_frmWait
         Else
             Me.CircularProgress1.Value = 0
             Me._Index += 1
-            Me.CircularProgress1.ProgressColor = Me.Color(New System.Random().Next(0, 9))
+            Me.CircularProgress1.ProgressColor = Me.Color(New System.Random().Next(0, 10))
             ' Cycles 0, 1, 2, 3, 0. Starting at 3 makes the first full turn show no dots.
             If Me._Dot < 3 Then
                 Me._Dot += 1
             Else
                 Me._Dot = 0
             End If
-            Me.lblMsg.Text = _Msg & StrDup(Me._Dot, " .")
+            Me.lblMsg.Text = _Msg & Replace(Space(Me._Dot), " ", " .")
         End If
     End Sub
     ''' <summary>
