@@ -45,12 +45,13 @@ Public Class JS_iData
         End Set
     End Property
     ''' <summary>
-    ''' While the panel is hidden it reports 1 whatever was stored, so callers keeping a single book
+    ''' Until the panel has loaded for a dual book it reports 1 whatever was stored, so callers keeping a single book
     ''' always get 1.
     ''' </summary>
+    Private mDualBook As Boolean
     Public Shadows Property Value() As Integer
         Get
-            If Me.Visible Then
+            If mDualBook Then
                 Return MyBase.Value
             Else
                 Return 1
@@ -71,7 +72,9 @@ Public Class JS_iData
         ' Skipped in the designer so the panel stays visible there and JS_APSetup is not created.
         If JS_IsDesignMode Then Return
         Dim apSetup As New JS_APSetup
-        If apSetup.IsDualBook = False Then
+        If apSetup.IsDualBook Then
+            mDualBook = True
+        Else
             Me.Visible = False
             Me.Value = 1
         End If
