@@ -113,8 +113,8 @@ Public Module MoneyInWords
                     While chiso >= 0
                         _Temp = Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Left(_Dji, (Dem * 3) + _Chuc), IIf(Dem = 0,
                         _Chuc, 3))
-                        ' Short leading groups are padded with zeros, so "1" becomes "001".
-                        _So3 = _Temp.ToString("000")
+                        ' Short leading groups are padded with spaces, so "1" becomes "  1".
+                        _So3 = IIf(Dem = 0, _Temp.ToString().PadLeft(3), _Temp.ToString("000"))
 
                         ' English only. The first group is read with _Lang 4 and the last with
                         ' 3, and middle groups keep whatever value came before. _Lang never
@@ -142,7 +142,7 @@ Public Module MoneyInWords
                     _StrSo = UCase(Microsoft.VisualBasic.Left(_StrSo, 1)) & Microsoft.VisualBasic.Right(_StrSo, _Sdji - 1)
                     If _Lang = 1 Then
                         ' When the cents are zero they are left out entirely.
-                        _StrSo = _StrSo & IIf(_Currency.Equals("VND") = False, _Currency, "đồng chẵn") & IIf(Val(_Decimal) = 0, "", " " & CS_DoiPhanLe(_Decimal, _Lang) & IIf(_Currency.Equals("VND") = False, "cents", " xu"))
+                        _StrSo = _StrSo & IIf(_Currency.Equals("đồng") = False, _Currency, "đồng chẵn") & IIf(Val(_Decimal) = 0, "", " " & CS_DoiPhanLe(_Decimal, _Lang) & IIf(_Currency.Equals("đồng") = False, "cents", " xu"))
                     Else
                         _StrSo = _StrSo & _Currency & IIf(Val(_Decimal) = 0, "", " and " & CS_DoiPhanLe(_Decimal, _Lang) & IIf(_Currency.Equals("VND") = False, "cents", " xu"))
                     End If
@@ -314,7 +314,7 @@ KhongDocDuoc:
                 _Decimal = "-" + _Decimal + " "
             ElseIf _Lang = 3 Then
                 If chiso <> 0 AndAlso hang = 2 Then
-                    _Decimal = _Decimal + " "
+                    ' The units digit that follows supplies the space or the hyphen.
                 ElseIf chiso = 0 AndAlso hang = 2 Then
                     ' After a zero tens digit, switching to 2 keeps the units digit in this
                     ' group from taking a hyphen.
