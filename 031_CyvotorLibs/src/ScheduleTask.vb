@@ -36,7 +36,7 @@ Public Class ScheduleTask
     Public Sub CreateProject(_Data As DataTable)
         Project = New ProjectManager
         If _Data.Rows.Count > 0 Then
-            Dim dateMinProject = (From row In _Data Let Date1 = row.Field(Of Date)(ColDate) Group By Date1 Into MinDate1 = Min(Date1)).ElementAtOrDefault(0).Date1
+            Dim dateMinProject = (From row In _Data Select row.Field(Of Date)(ColDate)).Min()
             With Project
                 .Start = New Date(dateMinProject.Year, dateMinProject.Month, 1)
                 .TimeScale = TimeScale.Day
