@@ -149,6 +149,7 @@ Err_:
             .Msg = _Msg
             .ShowDialog()
         End With
+        JS_frmErrShow.Dispose()
     End Sub
     ''' <summary>
     ''' Names and values pair by index, so both arrays must keep the same order.
@@ -378,7 +379,8 @@ Err_:
         JS_fExecuteNonQuery(SqlStr, {"@YearID"}, {iYear})
 
         SqlStr = "SELECT * FROM AP_tblDateList WHERE (YearID=" & iYear & ")"
-        Adp.InsertCommand = cmd
+        Adp.SelectCommand = New SqlClient.SqlCommand(SqlStr, cnn)
+        Adp.InsertCommand = New SqlClient.SqlCommandBuilder(Adp).GetInsertCommand()
         Dts = JS_fReturnDataTable(SqlStr)
         Dts.Rows.Clear()
 
@@ -435,6 +437,9 @@ Err_:
         Catch ex As Exception
             ' A failed save is shown as a warning and not rethrown.
             JS_fMsgBox(ex.Message, MsgBoxStyle.OkOnly, JS_Enum.JS_MsgImage.Warning, JS_Enum.JS_MsgButton.OKOnly)
+        Finally
+            cnn.Close()
+            cnn.Dispose()
         End Try
     End Sub
 End Module
