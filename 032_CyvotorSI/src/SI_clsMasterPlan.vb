@@ -60,7 +60,7 @@ Public Class SI_clsMasterPlan
         DataLoad(_Where)
         ' With no matching row, only SOMRowID changes (to _ID). The other properties keep their
         ' earlier values.
-        If DataList.Rows.Count > 0 Then
+        If DataList IsNot Nothing AndAlso DataList.Rows.Count > 0 Then
             SOMRowID = CType(DataList.Rows(0)("SOMRowID"), String)
             DocumentDate = CType(DataList.Rows(0)("DocumentDate"), Date)
             BranchID = CType(DataList.Rows(0)("BranchID"), String)
