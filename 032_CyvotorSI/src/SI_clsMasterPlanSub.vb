@@ -86,7 +86,11 @@ Public Class SI_clsMasterPlanSub
         Catch ex As Exception
             Call JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-
+            da.Dispose()
+            cmd.Dispose()
+            cmdInsert.Dispose()
+            sqlCnn.Close()
+            sqlCnn.Dispose()
         End Try
         Return nRetSave
     End Function
