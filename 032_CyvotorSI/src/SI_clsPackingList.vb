@@ -70,7 +70,7 @@ Public Class SI_clsPackingList
 
         ' With no row found, every property keeps its earlier value except MRowID, which now holds
         ' _ID.
-        If DataList.Rows.Count > 0 Then
+        If DataList IsNot Nothing AndAlso DataList.Rows.Count > 0 Then
             Me.MRowID = DataList.Rows(0)("MRowID")
             Me.PackingNo = Funs.JS_fIsNull(DataList.Rows(0)("PackingNo"), "")
             Me.InvoiceNo = Funs.JS_fIsNull(DataList.Rows(0)("InvoiceNo"), "")
