@@ -55,7 +55,7 @@ Public Class SI_clsSellingPlan
         Dim _Where As String = " WHERE (MRowID='" & Replace(MRowID, "'", "''") & "')"
         DataLoad(_Where)
         ' When no row matches, only MRowID changes and the other fields keep their earlier values.
-        If DataList.Rows.Count > 0 Then
+        If DataList IsNot Nothing AndAlso DataList.Rows.Count > 0 Then
             MRowID = DataList.Rows(0)!MRowID
             BranchID = DataList.Rows(0)!BranchID
             PeriodID = DataList.Rows(0)!PeriodID
