@@ -82,6 +82,11 @@ Public Class SI_clsSellingPlanDetail
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            _CNN.Close()
+            _CNN.Dispose()
+            _Cmd.Dispose()
+            _DA.Dispose()
+            _Tran.Dispose()
         End Try
     End Function
 
