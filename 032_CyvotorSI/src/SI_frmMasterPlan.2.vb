@@ -330,7 +330,7 @@ Partial Public Class SI_frmMasterPlan
         JS_GridBarOR.Enabled = IIf(Status > JS_Enum.JS_System.DataView, True, False)
 
 
-        If Status = JS_Enum.JS_System.DataEdit Then txtMemoVN.Enabled = False
+        If Status = JS_Enum.JS_System.DataEdit Then txtMemoVN.Enabled = True
     End Sub
 
     Private Sub JS_ActionBarList_UndoClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.UndoClick
