@@ -67,8 +67,11 @@ Partial Public Class SI_frmMasterPlan
                     ' Any quantity edit clears the adjusted flag, so btnPlan runs CalcRSV again
                     ' before splitting.
                     _IsPlanAdjusted = False
-                    PlanQtyCalc(_ColName, e.RowIndex)
-                    _IsCalculating = False
+                    Try
+                        PlanQtyCalc(_ColName, e.RowIndex)
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
 
