@@ -28,6 +28,7 @@ Partial Public Class SI_frmPackingList
                     If _IsCalculating Then Return
 
                     _IsCalculating = True
+                    Try
 
                     Select Case columnName
 
@@ -52,7 +53,9 @@ Partial Public Class SI_frmPackingList
 
                     End Select
 
-                    _IsCalculating = False
+                    Finally
+                        _IsCalculating = False
+                    End Try
 
             End Select
 
