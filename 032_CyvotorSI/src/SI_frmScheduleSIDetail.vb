@@ -67,8 +67,8 @@ Public Class SI_frmScheduleSIDetail
 
         End If
 
-        ' The end date may fall on the order date but not before it.
-        If DateDiff(DateInterval.Day, cldSODate.Value, cldDate2.Value) < 0 Then
+        ' The start date may fall on the order date but not before it.
+        If DateDiff(DateInterval.Day, cldSODate.Value, cldDate1.Value) < 0 Then
             AP_Err.SetError(cldDate1, "Lịch giao hàng phải >= Ngày Đơn hàng")
             BefSave = False
 
