@@ -391,6 +391,11 @@ Partial Public Class SI_frmSellingItem
             ' save.
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            mCNN.Close()
+            mCNN.Dispose()
+            sCommand.Dispose()
+            aCommand.Dispose()
+            da.Dispose()
         End Try
     End Function
 #End Region
