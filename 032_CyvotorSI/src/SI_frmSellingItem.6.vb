@@ -79,7 +79,7 @@ Partial Public Class SI_frmSellingItem
         ' Recalculating from InvUnit keeps the inventory unit price and rebuilds the amount and
         ' everything after it from the new quantity.
         AmtCalc("InvUnit", _iRow)
-        CostCalc("UnitCost", _iRow)
+        CostCalc("InvCost", _iRow)
     End Sub
 #End Region
 #Region "單價計算"
