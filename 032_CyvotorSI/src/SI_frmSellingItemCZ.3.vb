@@ -312,6 +312,7 @@ Partial Public Class SI_frmSellingItemCZ
                 .ShowDialog()
                 Me.nudiApp.Value = .iAppStatus
             End With
+            frm.Dispose()
         Else
             If Me._Entry.Update(1, _iApp) = True Then Me.nudiApp.Value = _iApp
         End If
@@ -365,6 +366,7 @@ Partial Public Class SI_frmSellingItemCZ
                 Me.Find(dgvList.SQLWhere, .SQLWhere)
             End If
         End With
+        frm.Dispose()
     End Sub
 
     Private Sub dgvList_FindClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
