@@ -99,9 +99,9 @@ Partial Public Class SI_frmSellingItemCZ
             End If
         End If
 
-        ' Factor is editable only when the row's IsFixedFactor is false and IsSameUM reports
-        ' different units. Either condition alone makes it read-only.
-        dgvItem("Factor", _Row).ReadOnly = Not (Not dgvItem("IsFixedFactor", _Row).Value AndAlso Not IsSameUM(_Row))
+        ' Factor is editable only when the status is 0, the row's IsFixedFactor is false and
+        ' IsSameUM reports different units. Failing any one makes it read-only.
+        dgvItem("Factor", _Row).ReadOnly = nudiStatus.Value > 0 OrElse Not (Not dgvItem("IsFixedFactor", _Row).Value AndAlso Not IsSameUM(_Row))
     End Sub
 
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
