@@ -258,7 +258,7 @@ Partial Public Class SI_frmSellingItemCZ
 
         ' Rows whose Date1 is Nothing are ignored, and repeated dates are checked once.
         Dim qr = From c In _dtD _
-                 Let dDate1 = c.Field(Of Date)("Date1") _
+                 Let dDate1 = c.Field(Of Date?)("Date1").GetValueOrDefault() _
                  Where dDate1 <> Nothing _
                  Group c By dDate1 Into Group _
                  Select dDate1
@@ -284,7 +284,7 @@ Partial Public Class SI_frmSellingItemCZ
         If Not _dtD.Columns.Contains("Date2") Then Return True
 
         Dim qr = From c In _dtD _
-                Let dDate2 = c.Field(Of Date)("Date2") _
+                Let dDate2 = c.Field(Of Date?)("Date2").GetValueOrDefault() _
                 Where dDate2 <> Nothing _
                 Group c By dDate2 Into Group _
                 Select dDate2
