@@ -38,7 +38,7 @@ Partial Public Class SI_frmSellingItemCZ
         ' The chain keeps InvUnit fixed, so a quantity change flows into the amount, discount, VAT
         ' and commission.
         AmtCalc("InvUnit", _iRow)
-        CostCalc("UnitCost", _iRow)
+        CostCalc("InvCost", _iRow)
     End Sub
     'Tự động tính toán lại đơn giá cho hàng hiện tại
     Private Sub UnitCalc(ByVal _ColName As String, ByVal _iRow As Integer)
