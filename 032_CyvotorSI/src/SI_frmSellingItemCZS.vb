@@ -279,7 +279,7 @@ Public Class SI_frmSellingItemCZS
                         Case "InvUnit", "VolUnit", "OrglAmtBefDisc", "BaseAmtBefDisc"
                             'Amount
                             AmtCalc(_ColName, e.RowIndex)
-                        Case "DiscPercent", "OrglAmtDisc"
+                        Case "DiscPercent", "OrglAmtDisc", "BaseAmtDisc"
                             'Discount
                             DiscCalc(_ColName, e.RowIndex)
                         Case "VATID", "OrglAmtVAT", "BaseAmtVAT"
@@ -416,7 +416,10 @@ L1:
                 Case "BaseAmtVAT"
                     .Item("BaseAmtAftVAT", _iRow).Value = .Item("BaseAmtBefVAT", _iRow).Value + .Item("BaseAmtVAT", _iRow).Value
                 Case "OrglAmtVAT"
+                    .Item("BaseAmtVAT", _iRow).Value = Funs.JS_fOrgl2Base(OrglID, .Item("OrglAmtVAT", _iRow).Value, OrglRate)
+                    .Item("BaseAmtAftVAT", _iRow).Value = .Item("BaseAmtBefVAT", _iRow).Value + .Item("BaseAmtVAT", _iRow).Value
                     .Item("OrglAmtAftVAT", _iRow).Value = .Item("OrglAmtBefVAT", _iRow).Value + .Item("OrglAmtVAT", _iRow).Value
+                    GoTo L1
             End Select
 
             'Calc Orgl
@@ -424,7 +427,7 @@ L1:
             .Item("OrglAmtVAT", _iRow).Value = Funs.JS_fBase2Orgl(OrglID, .Item("BaseAmtVAT", _iRow).Value, OrglRate)
             .Item("OrglAmtAftVAT", _iRow).Value = .Item("OrglAmtBefVAT", _iRow).Value + .Item("OrglAmtVAT", _iRow).Value
         End With
-
+L1:
         'Calc Commission
         ComCalc("ComUnit", _iRow)
 
@@ -475,6 +478,7 @@ L1:
                 _SP.InvQty = .Item("InvQty", _iRow).Value
                 _SP.Load()
 
+                Dim _WasLoading As Boolean = _IsLoading
                 _IsLoading = True
                 ' The matrix fills either the volume or the stock unit price, and the amount
                 ' follows from whichever one was set.
@@ -485,7 +489,7 @@ L1:
                     .Item("InvUnit", _iRow).Value = _SP.InvUnit
                     AmtCalc("InvUnit", _iRow)
                 End If
-                _IsLoading = False
+                _IsLoading = _WasLoading
             End With
         End If
 
@@ -516,10 +520,11 @@ L1:
             _SD.InvQty = .Item("InvQty", _iRow).Value
             _SD.Load()
 
+            Dim _WasLoading As Boolean = _IsLoading
             _IsLoading = True
             .Item("DiscPercent", _iRow).Value = _SD.DiscPer
             DiscCalc("DiscPercent", _iRow)
-            _IsLoading = False
+            _IsLoading = _WasLoading
         End With
 
     End Sub
