@@ -98,6 +98,7 @@ Partial Public Class SI_frmSellingOrder
             'Loi
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            cnTmp.Dispose()
         End Try
     End Function
     Private Sub btnID_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnID.Click
