@@ -258,7 +258,7 @@ SellDisc:
             ' The import replaces the whole detail table rather than merging into it, so lines
             ' already entered are lost.
             _dtD = Data.JS_fReturnDataTable("SI_spSellingOrderDetail_Imp", New String() {"@OutputName"}, New Object() {Libs.Common.JS_OutputName}, True)
-            dgvDetail.DataSource = _dtD
+            dgvDetail.DataSource = _dtD : JS_GridBar1.Data = _dtD
             For _iRow As Integer = 0 To dgvDetail.RowCount - 1
                 _IsCalculating = True
                 ' Imported lines get their VAT worked out and their cells locked one row at a
