@@ -220,8 +220,8 @@ Partial Public Class SI_frmSellingOrderCZ
                     .Date2 = cldDocumentDate.Value
                     .CanPrt = CanPrt
                     .Position = MousePosition
-                    ' The click passes the current order's RowID, but the document ID comes from
-                    ' the clicked row.
+                    ' The grid makes the clicked cell current before it raises this event, so
+                    ' RowID and the document ID both come from the clicked row.
                     .IsChecked = chkIsParentSO.Checked
                 End With
                 Select Case ColName
