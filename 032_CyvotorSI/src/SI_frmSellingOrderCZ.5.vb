@@ -139,6 +139,8 @@ IVBContinue:
         Catch ex As Exception
             Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            CNN.Close()
+            CNN.Dispose()
         End Try
     End Function
 #End Region
