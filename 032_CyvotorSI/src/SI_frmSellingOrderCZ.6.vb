@@ -47,7 +47,7 @@ Partial Public Class SI_frmSellingOrderCZ
         End With
     End Sub
     Private Sub dgvDetail_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDetail.CellValueChanged
-        ' Errors in this handler are swallowed: the edit stays, and only the flag is reset.
+        ' Errors in this handler are reported to the user: the edit stays, and the flag is reset.
         On Error GoTo Err
         If e.ColumnIndex < 0 Then Exit Sub
         If Status <= 1 Then Exit Sub
@@ -129,6 +129,7 @@ Err:
         ' Any error in the handler lands here. Clearing the flag keeps a failed calculation from
         ' blocking every later edit.
         _IsCalculating = False
+        Subs.JS_sShowAlert(Err.Description, "Thông báo")
     End Sub
     Private Function IsSameUM(ByVal _Row As Integer) As Boolean
         With dgvDetail
@@ -250,7 +251,7 @@ Err:
             .MenuAllow = MenuAllow
             .BranchID = cmbBranchID.Text
             .ObjectID = cmbCusObjectID.Text
-            .ObjectName = CType(txtInvObjectName.Text, String)
+            .ObjectName = CType(txtCusObjectName.Text, String)
             .DebtAcctID = "%"
             .iData = 1
             .Memo = CType(txtMemoVN.Text, String)
