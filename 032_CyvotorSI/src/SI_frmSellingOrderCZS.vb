@@ -211,7 +211,7 @@ Public Class SI_frmSellingOrderCZS
                             QtyCalc(_ColumnName, e.RowIndex)
                         Case "InvUnit", "VolUnit", "OrglAmtBefDisc", "BaseAmtBefDisc"
                             AmtCalc(_ColumnName, e.RowIndex)
-                        Case "DiscPercent", "OrglAmtDisc"
+                        Case "DiscPercent", "OrglAmtDisc", "BaseAmtDisc"
                             DiscCalc(_ColumnName, e.RowIndex)
                         Case "VATID", "OrglAmtVAT", "BaseAmtVAT"
                             VATCalc(_ColumnName, e.RowIndex)
@@ -337,11 +337,15 @@ OrglAmtDisc:        If .Item("OrglAmtBefDisc", _iRow).Value <> 0 Then
                     .Item("BaseAmtAftVAT", _iRow).Value = .Item("BaseAmtBefVAT", _iRow).Value + .Item("BaseAmtVAT", _iRow).Value
                 Case "OrglAmtVAT"
                     .Item("OrglAmtAftVAT", _iRow).Value = .Item("OrglAmtBefVAT", _iRow).Value + .Item("OrglAmtVAT", _iRow).Value
+                    .Item("BaseAmtVAT", _iRow).Value = Funs.JS_fOrgl2Base(OrglID, .Item("OrglAmtVAT", _iRow).Value, OrglRate)
+                    .Item("BaseAmtAftVAT", _iRow).Value = .Item("BaseAmtBefVAT", _iRow).Value + .Item("BaseAmtVAT", _iRow).Value
+                    GoTo NextCom
             End Select
             .Item("OrglAmtBefVAT", _iRow).Value = Funs.JS_fBase2Orgl(OrglID, .Item("BaseAmtBefVAT", _iRow).Value, OrglRate)
             .Item("OrglAmtVAT", _iRow).Value = Funs.JS_fBase2Orgl(OrglID, .Item("BaseAmtVAT", _iRow).Value, OrglRate)
             .Item("OrglAmtAftVAT", _iRow).Value = .Item("OrglAmtBefVAT", _iRow).Value + .Item("OrglAmtVAT", _iRow).Value
         End With
+NextCom:
         ComCalc("ComUnit", _iRow)
     End Sub
 
@@ -387,6 +391,7 @@ ComOrglAmt:         If .Item("InvQty", _iRow).Value <> 0 Then
             SP.Load()
             ' Keeps the price writes from being recalculated again through the cell event. AmtCalc
             ' is called directly instead.
+            Dim _WasLoading As Boolean = _IsLoading
             _IsLoading = True
             If SP.IsVolPrice Then
                 .Item("VolUnit", _iRow).Value = SP.VolUnit
@@ -395,7 +400,7 @@ ComOrglAmt:         If .Item("InvQty", _iRow).Value <> 0 Then
                 .Item("InvUnit", _iRow).Value = SP.InvUnit
                 AmtCalc("InvUnit", _iRow)
             End If
-            _IsLoading = False
+            _IsLoading = _WasLoading
         End With
 NextSD:
         ' The discount lookup runs even when the price lookup was skipped.
@@ -417,10 +422,11 @@ NextSD:
             SD.ItemSize = 0
             SD.InvQty = .Item("InvQty", _iRow).Value
             SD.Load()
+            Dim _WasLoading As Boolean = _IsLoading
             _IsLoading = True
             .Item("DiscPercent", _iRow).Value = SD.DiscPer
             DiscCalc("DiscPercent", _iRow)
-            _IsLoading = False
+            _IsLoading = _WasLoading
         End With
     End Sub
 
