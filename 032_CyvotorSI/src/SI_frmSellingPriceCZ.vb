@@ -893,7 +893,7 @@ Public Class SI_frmSellingPriceCZ
             If e.RowIndex < .RowCount - 1 Then Exit Sub
 
             If .Item("ItemID", e.RowIndex).Value Is DBNull.Value OrElse .Item("ItemID", e.RowIndex).Value = "" Then
-            Else : Exit Sub
+                Exit Sub
             End If
 
             DataAddRow()
