@@ -188,7 +188,7 @@ GoiTiep:
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-
+            _SqlConnect.Dispose()
         End Try
         Return _SaveDetail
     End Function
