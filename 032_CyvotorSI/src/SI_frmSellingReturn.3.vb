@@ -424,8 +424,8 @@ Partial Public Class SI_frmSellingReturn
             Case "DocumentID", "ObjectID"
                 Dim frm As New JS_MenuRun
                 With frm
-                    ' RowID is taken from the bound current record, but EntryID is taken from the
-                    ' clicked row.
+                    ' The grid makes the clicked cell current before it raises this event, so
+                    ' RowID from the bound record and EntryID both come from the clicked row.
                     .RowID = lblMRowID.Text
                     .EntryID = CStr(dgvList.Item(_ColumnID, e.RowIndex).Value)
                     ' The jump is limited to the current document's date, used as both start and
