@@ -30,6 +30,7 @@ Public Class SI_rptSellingOrderSales
             .ObjectID = CF_ObjectList1.Text
             .EmployeeID = CF_SalesList2.Text
             .CreatorID = AP_UserList1.Text
+            .ItemID = CF_ItemList1.Text
             .iOption = JS_Option21.Value
             '---------------------------------
             .CanPrt = CanPrt
