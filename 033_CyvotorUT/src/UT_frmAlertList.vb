@@ -183,6 +183,7 @@ Public Class UT_frmAlertList
                 cNod.Image = My.Resources.Note
                 cNod.Text = cNod.TagString
             Next
+            pnod.Text = pnod.TagString
         Next
         'Get Alert
         AlertSO(_rs)
