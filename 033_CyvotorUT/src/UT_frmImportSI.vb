@@ -155,7 +155,7 @@ Public Class UT_frmImportSI
             _dtList.Rows.Clear()
             _dtDetail.Rows.Clear()
             JS_sShowAlert("Đã nhận Phiếu bán hàng thành công.", "Thông báo")
-            Status = 1
+            Status = 0
 
         End If
     End Sub
