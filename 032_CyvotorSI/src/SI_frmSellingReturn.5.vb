@@ -112,6 +112,7 @@ Partial Public Class SI_frmSellingReturn
             ' The error is only shown here, so the function returns False.
             Libs.Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
+            ConnSave.Dispose()
         End Try
         Return Ok
     End Function
