@@ -48,7 +48,7 @@ Public Class FM_clsRunningHour
         Dim _Where As String = " WHERE (MRowID='" & Replace(MRowID, "'", "''") & "')"
         DataLoad(_Where)
         ' With no matching row, only MRowID changes; the other fields keep their previous values.
-        If DataList.Rows.Count > 0 Then
+        If DataList IsNot Nothing AndAlso DataList.Rows.Count > 0 Then
             ' MRowID is taken back from the row, so it matches the stored value rather than the
             ' argument.
             MRowID = DataList.Rows(0)("MRowID")
