@@ -256,8 +256,11 @@ Partial Public Class IV_frmTransferImport
                 Case "Factor", "InvQty", "VolQty", "InvCost", "VolCost", "CostAmt"
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    If _ColName.EndsWith("Cost") OrElse _ColName = "CostAmt" Then AmtCalc(_ColName, e.RowIndex) Else QtyCalc(_ColName, e.RowIndex)
-                    _IsCalculating = False
+                    Try
+                        If _ColName.EndsWith("Cost") OrElse _ColName = "CostAmt" Then AmtCalc(_ColName, e.RowIndex) Else QtyCalc(_ColName, e.RowIndex)
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
