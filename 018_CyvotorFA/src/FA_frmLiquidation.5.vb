@@ -71,16 +71,19 @@ Partial Public Class FA_frmLiquidation
                     ' one already running.
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    Select Case _ColName
-                        ' Only names that also pass the outer filter reach here.
-                        Case "InvQty", "InvUnit", "VolUnit", "OrglAmtBefDisc"
-                            AmtCalc(_ColName, e.RowIndex)
-                        Case "DiscPercent", "OrglAmtDisc"
-                            DiscCalc(_ColName, e.RowIndex)
-                        Case "VATID", "BaseAmtVAT"
-                            VATCalc(_ColName, e.RowIndex)
-                    End Select
-                    _IsCalculating = False
+                    Try
+                        Select Case _ColName
+                            ' Only names that also pass the outer filter reach here.
+                            Case "InvQty", "InvUnit", "VolUnit", "OrglAmtBefDisc"
+                                AmtCalc(_ColName, e.RowIndex)
+                            Case "DiscPercent", "OrglAmtDisc"
+                                DiscCalc(_ColName, e.RowIndex)
+                            Case "VATID", "BaseAmtVAT"
+                                VATCalc(_ColName, e.RowIndex)
+                        End Select
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
