@@ -91,10 +91,14 @@ Partial Public Class FA_frmNewAsset
                 Case "BaseAmtVAT"
                     .Item("BaseAmtAftVAT", _iRow).Value = .Item("BaseAmtBefVAT", _iRow).Value + .Item("BaseAmtVAT", _iRow).Value
 
+                Case "OrglAmtVAT"
+                    .Item("BaseAmtVAT", _iRow).Value = Funs.JS_fOrgl2Base(cmbOrglID.Text, .Item("OrglAmtVAT", _iRow).Value, nudOrglRate.Value)
+                    .Item("BaseAmtAftVAT", _iRow).Value = .Item("BaseAmtBefVAT", _iRow).Value + .Item("BaseAmtVAT", _iRow).Value
+
             End Select
 
             ' The foreign VAT amounts are always rebuilt from the local ones, whichever column
-            ' changed. Any foreign value typed by the user is replaced.
+            ' changed. A foreign VAT typed by the user has set the local one above.
             .Item("OrglAmtBefVAT", _iRow).Value = Funs.JS_fBase2Orgl(cmbOrglID.Text, .Item("BaseAmtBefVAT", _iRow).Value, nudOrglRate.Value)
             .Item("OrglAmtVAT", _iRow).Value = Funs.JS_fBase2Orgl(cmbOrglID.Text, .Item("BaseAmtVAT", _iRow).Value, nudOrglRate.Value)
             .Item("OrglAmtAftVAT", _iRow).Value = .Item("OrglAmtBefVAT", _iRow).Value + .Item("OrglAmtVAT", _iRow).Value
@@ -153,19 +157,22 @@ Partial Public Class FA_frmNewAsset
                     ' the calculation.
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    Select Case _ColName
-                        Case "InvQty", "InvUnit", "OrglAmtBefDisc"
-                            AmtCalc(_ColName, e.RowIndex)
-                        Case "DiscPercent", "OrglAmtDisc"
-                            DiscCalc(_ColName, e.RowIndex)
-                        Case "ExcisePercent", "ExciseOrglAmt", "ExciseBaseAmt"
-                            ExciseCalc(_ColName, e.RowIndex)
-                        Case "ImpTaxPercent", "ImpTaxOrglAmt", "ImpTaxBaseAmt"
-                            ImpTaxCalc(_ColName, e.RowIndex)
-                        Case "VATID", "BaseAmtVAT", "OrglAmtVAT"
-                            VATCalc(_ColName, e.RowIndex)
-                    End Select
-                    _IsCalculating = False
+                    Try
+                        Select Case _ColName
+                            Case "InvQty", "InvUnit", "OrglAmtBefDisc"
+                                AmtCalc(_ColName, e.RowIndex)
+                            Case "DiscPercent", "OrglAmtDisc"
+                                DiscCalc(_ColName, e.RowIndex)
+                            Case "ExcisePercent", "ExciseOrglAmt", "ExciseBaseAmt"
+                                ExciseCalc(_ColName, e.RowIndex)
+                            Case "ImpTaxPercent", "ImpTaxOrglAmt", "ImpTaxBaseAmt"
+                                ImpTaxCalc(_ColName, e.RowIndex)
+                            Case "VATID", "BaseAmtVAT", "OrglAmtVAT"
+                                VATCalc(_ColName, e.RowIndex)
+                        End Select
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
