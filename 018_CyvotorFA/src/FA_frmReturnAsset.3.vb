@@ -179,21 +179,24 @@ ByVal e As System.EventArgs) Handles nudOrglRate.ValueChanged
                     ' calculation.
                     If _IsCalculating Then Return
                     _IsCalculating = True
+                    Try
 
-                    Select Case ColumnName
-                        Case "InvQty", "InvUnit", "OrglAmtBefDisc"
-                            AmtCalc(ColumnName, e.RowIndex)
-                        Case "DiscPercent", "OrglAmtDisc"
-                            DiscCalc(ColumnName, e.RowIndex)
-                        Case "ExcisePercent", "ExciseOrglAmt", "ExciseBaseAmt"
-                            ExciseCalc(ColumnName, e.RowIndex)
-                        Case "ImpTaxPercent", "ImpTaxOrglAmt", "ImpTaxBaseAmt"
-                            ImpTaxCalc(ColumnName, e.RowIndex)
-                        Case "VATID", "BaseAmtVAT", "OrglAmtVAT"
-                            VATCalc(ColumnName, e.RowIndex)
-                    End Select
+                        Select Case ColumnName
+                            Case "InvQty", "InvUnit", "OrglAmtBefDisc"
+                                AmtCalc(ColumnName, e.RowIndex)
+                            Case "DiscPercent", "OrglAmtDisc"
+                                DiscCalc(ColumnName, e.RowIndex)
+                            Case "ExcisePercent", "ExciseOrglAmt", "ExciseBaseAmt"
+                                ExciseCalc(ColumnName, e.RowIndex)
+                            Case "ImpTaxPercent", "ImpTaxOrglAmt", "ImpTaxBaseAmt"
+                                ImpTaxCalc(ColumnName, e.RowIndex)
+                            Case "VATID", "BaseAmtVAT", "OrglAmtVAT"
+                                VATCalc(ColumnName, e.RowIndex)
+                        End Select
 
-                    _IsCalculating = False
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
