@@ -132,12 +132,15 @@ Partial Public Class OM_frmProcessingCompared
                 Case "InvQty", "InvUnit", "BaseAmtBefVAT", "VATID", "BaseAmtVAT"
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    Select Case _ColName
-                        Case "InvQty" : AmtCalcD("InvUnit", e.RowIndex)
-                        Case "VATID", "BaseAmtVAT" : VATCalcD(_ColName, e.RowIndex)
-                        Case Else : AmtCalcD(_ColName, e.RowIndex)
-                    End Select
-                    _IsCalculating = False
+                    Try
+                        Select Case _ColName
+                            Case "InvQty" : AmtCalcD("InvUnit", e.RowIndex)
+                            Case "VATID", "BaseAmtVAT" : VATCalcD(_ColName, e.RowIndex)
+                            Case Else : AmtCalcD(_ColName, e.RowIndex)
+                        End Select
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
