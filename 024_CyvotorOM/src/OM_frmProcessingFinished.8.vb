@@ -225,20 +225,23 @@ Partial Public Class OM_frmProcessingFinished
                     ' Other columns pass through without it.
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    Select Case .Columns(e.ColumnIndex).Name
-                        Case "Factor", "InvQty", "VolQty"
-                            QtyCalcF(.Columns(e.ColumnIndex).Name, e.RowIndex)
-                            ' Only quantity edits mark the finished items as changed. Cost and
-                            ' amount edits do not.
-                            _IsFChange = True
-                        Case "InvCost", "VolCost", "CostAmt"
-                            CostCalcC(.Columns(e.ColumnIndex).Name, e.RowIndex)
-                        Case "InvUnit", "VolUnit", "BaseAmtBefVAT"
-                            AmtCalcGC(.Columns(e.ColumnIndex).Name, e.RowIndex)
-                        Case "VATID", "BaseAmtVAT"
-                            VATCalc(.Columns(e.ColumnIndex).Name, e.RowIndex)
-                    End Select
-                    _IsCalculating = False
+                    Try
+                        Select Case .Columns(e.ColumnIndex).Name
+                            Case "Factor", "InvQty", "VolQty"
+                                QtyCalcF(.Columns(e.ColumnIndex).Name, e.RowIndex)
+                                ' Only quantity edits mark the finished items as changed. Cost and
+                                ' amount edits do not.
+                                _IsFChange = True
+                            Case "InvCost", "VolCost", "CostAmt"
+                                CostCalcC(.Columns(e.ColumnIndex).Name, e.RowIndex)
+                            Case "InvUnit", "VolUnit", "BaseAmtBefVAT"
+                                AmtCalcGC(.Columns(e.ColumnIndex).Name, e.RowIndex)
+                            Case "VATID", "BaseAmtVAT"
+                                VATCalc(.Columns(e.ColumnIndex).Name, e.RowIndex)
+                        End Select
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
@@ -277,17 +280,20 @@ Partial Public Class OM_frmProcessingFinished
                     "VATID", "BaseAmtBefVAT", "BaseAmtVAT"
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    Select Case .Columns(e.ColumnIndex).Name
-                        Case "Factor", "InvQty", "VolQty"
-                            QtyCalcS(.Columns(e.ColumnIndex).Name, e.RowIndex)
-                        Case "InvCost", "VolCost", "CostAmt"
-                            CostCalcS(.Columns(e.ColumnIndex).Name, e.RowIndex)
-                        Case "InvUnit", "VolUnit", "BaseAmtBefVAT"
-                            AmtCalcS(.Columns(e.ColumnIndex).Name, e.RowIndex)
-                        Case "VATID", "BaseAmtVAT"
-                            VATCalcS(.Columns(e.ColumnIndex).Name, e.RowIndex)
-                    End Select
-                    _IsCalculating = False
+                    Try
+                        Select Case .Columns(e.ColumnIndex).Name
+                            Case "Factor", "InvQty", "VolQty"
+                                QtyCalcS(.Columns(e.ColumnIndex).Name, e.RowIndex)
+                            Case "InvCost", "VolCost", "CostAmt"
+                                CostCalcS(.Columns(e.ColumnIndex).Name, e.RowIndex)
+                            Case "InvUnit", "VolUnit", "BaseAmtBefVAT"
+                                AmtCalcS(.Columns(e.ColumnIndex).Name, e.RowIndex)
+                            Case "VATID", "BaseAmtVAT"
+                                VATCalcS(.Columns(e.ColumnIndex).Name, e.RowIndex)
+                        End Select
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
