@@ -25,13 +25,19 @@ Partial Public Class OM_frmProcessingFinished
                     ' from starting another calculation.
                     If (_IsCalculating = True) Then Exit Sub
                     _IsCalculating = True
-                    QtyCalcM(_ColumnName, e.RowIndex)
-                    _IsCalculating = False
+                    Try
+                        QtyCalcM(_ColumnName, e.RowIndex)
+                    Finally
+                        _IsCalculating = False
+                    End Try
                 Case "InvCost", "VolCost", "CostAmt" 'Cost
                     If (_IsCalculating = True) Then Exit Sub
                     _IsCalculating = True
-                    CostCalcM(_ColumnName, e.RowIndex)
-                    _IsCalculating = False
+                    Try
+                        CostCalcM(_ColumnName, e.RowIndex)
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
