@@ -48,16 +48,19 @@ Partial Public Class OM_frmProcessingOrder
                     ' the other grids' handlers.
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    Select Case sColName
-                        Case "Factor", "InvQty", "VolQty", "ScrapPer"
-                            QtyCalcF(sColName, e.RowIndex)
-                            _IsFChange = True
-                        Case "InvUnit", "VolUnit", "BaseAmtBefVAT"
-                            AmtCalcF(sColName, e.RowIndex)
-                        Case "VATID", "BaseAmtVAT"
-                            VATCalcF(sColName, e.RowIndex)
-                    End Select
-                    _IsCalculating = False
+                    Try
+                        Select Case sColName
+                            Case "Factor", "InvQty", "VolQty", "ScrapPer"
+                                QtyCalcF(sColName, e.RowIndex)
+                                _IsFChange = True
+                            Case "InvUnit", "VolUnit", "BaseAmtBefVAT"
+                                AmtCalcF(sColName, e.RowIndex)
+                            Case "VATID", "BaseAmtVAT"
+                                VATCalcF(sColName, e.RowIndex)
+                        End Select
+                    Finally
+                        _IsCalculating = False
+                    End Try
 
                 Case "Date1"
                     ' DateDiff counts whole days. If Date2 falls before Date1, Date2 is raised to
@@ -172,15 +175,18 @@ Partial Public Class OM_frmProcessingOrder
                     "InvUnit", "VolUnit", "VATID", "BaseAmtBefVAT", "BaseAmtVAT"
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    Select Case sColName
-                        Case "Factor", "InvQty", "VolQty"
-                            QtyCalcS(sColName, e.RowIndex)
-                        Case "InvUnit", "VolUnit", "BaseAmtBefVAT"
-                            AmtCalcS(sColName, e.RowIndex)
-                        Case "VATID", "BaseAmtVAT"
-                            VATCalcS(sColName, e.RowIndex)
-                    End Select
-                    _IsCalculating = False
+                    Try
+                        Select Case sColName
+                            Case "Factor", "InvQty", "VolQty"
+                                QtyCalcS(sColName, e.RowIndex)
+                            Case "InvUnit", "VolUnit", "BaseAmtBefVAT"
+                                AmtCalcS(sColName, e.RowIndex)
+                            Case "VATID", "BaseAmtVAT"
+                                VATCalcS(sColName, e.RowIndex)
+                        End Select
+                    Finally
+                        _IsCalculating = False
+                    End Try
 
                 Case "Date1"
                     If DateDiff(DateInterval.Day, .Item("Date1", e.RowIndex).Value, .Item("Date2", e.RowIndex).Value) < 0 Then
@@ -242,8 +248,11 @@ Partial Public Class OM_frmProcessingOrder
                 Case "Factor", "InvQty", "VolQty"
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    QtyCalcM(sColName, e.RowIndex)
-                    _IsCalculating = False
+                    Try
+                        QtyCalcM(sColName, e.RowIndex)
+                    Finally
+                        _IsCalculating = False
+                    End Try
                     ' A quantity edit on a raw-material line clears _IsFChange.
                     _IsFChange = False
             End Select
