@@ -85,8 +85,11 @@ Public Class OM_frmProcessingOrderScrap
                 Case "Factor", "InvQty", "VolQty"
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    QtyCalcS(_ColName, e.RowIndex)
-                    _IsCalculating = False
+                    Try
+                        QtyCalcS(_ColName, e.RowIndex)
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
