@@ -46,8 +46,11 @@ Partial Public Class OM_frmProcessingRequired
                     ' loop.
                     If _IsCalculating Then Return
                     _IsCalculating = True
-                    QtyCalcF(_Column, e.RowIndex)
-                    _IsCalculating = False
+                    Try
+                        QtyCalcF(_Column, e.RowIndex)
+                    Finally
+                        _IsCalculating = False
+                    End Try
 
                 ' Date2 may never fall before Date1. Moving Date1 past Date2 drags Date2 along, so
                 ' Date1 = the 10th with Date2 = the 5th sets Date2 to the 10th.
