@@ -207,20 +207,23 @@ Partial Public Class OM_frmProcessingReturn
                     ' grid is ignored while the other grid is recalculating.
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    Select Case _ColName
-                        Case "Factor", "InvQty", "VolQty"
-                            QtyCalcF(_ColName, e.RowIndex)
-                            ' Only quantity edits and deleted rows set _IsFChange; cost, unit
-                            ' price and VAT edits do not.
-                            _IsFChange = True
-                        Case "InvCost", "VolCost", "CostAmt"
-                            AmtCalcC(_ColName, e.RowIndex)
-                        Case "InvUnit", "VolUnit", "BaseAmtBefVAT"
-                            AmtCalcGC(_ColName, e.RowIndex)
-                        Case "VATID", "BaseAmtVAT"
-                            VATCalc(_ColName, e.RowIndex)
-                    End Select
-                    _IsCalculating = False
+                    Try
+                        Select Case _ColName
+                            Case "Factor", "InvQty", "VolQty"
+                                QtyCalcF(_ColName, e.RowIndex)
+                                ' Only quantity edits and deleted rows set _IsFChange; cost, unit
+                                ' price and VAT edits do not.
+                                _IsFChange = True
+                            Case "InvCost", "VolCost", "CostAmt"
+                                AmtCalcC(_ColName, e.RowIndex)
+                            Case "InvUnit", "VolUnit", "BaseAmtBefVAT"
+                                AmtCalcGC(_ColName, e.RowIndex)
+                            Case "VATID", "BaseAmtVAT"
+                                VATCalc(_ColName, e.RowIndex)
+                        End Select
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
@@ -252,13 +255,16 @@ Partial Public Class OM_frmProcessingReturn
                     "InvCost", "VolCost", "CostAmt"
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    Select Case _ColName
-                        Case "Factor", "InvQty", "VolQty"
-                            QtyCalcM(_ColName, e.RowIndex)
-                        Case "InvCost", "VolCost", "CostAmt"
-                            AmtCalcM(_ColName, e.RowIndex)
-                    End Select
-                    _IsCalculating = False
+                    Try
+                        Select Case _ColName
+                            Case "Factor", "InvQty", "VolQty"
+                                QtyCalcM(_ColName, e.RowIndex)
+                            Case "InvCost", "VolCost", "CostAmt"
+                                AmtCalcM(_ColName, e.RowIndex)
+                        End Select
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
