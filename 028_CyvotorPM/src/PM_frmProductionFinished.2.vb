@@ -207,6 +207,7 @@ Partial Public Class PM_frmProductionFinished
         With New JS_frmAdvFind
             .SearchID = MenuID
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Find(dgvList.SQLWhere, .SQLWhere)
+            .Dispose()
         End With
     End Sub
 
@@ -277,14 +278,17 @@ Partial Public Class PM_frmProductionFinished
                 Case "Factor", "InvQty", "VolQty", "InvCost", "VolCost", "CostAmt"
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    If _ColName.EndsWith("Cost") OrElse _ColName.Equals("CostAmt") Then
-                        CostCalc(_Grid, _ColName, e.RowIndex)
-                    Else
-                        QtyCalc(_Grid, If(_Grid Is dgvM, "MItemID", "FItemID"), _ColName, e.RowIndex)
-                        CostCalc(_Grid, "InvCost", e.RowIndex)
-                        If _Grid Is dgvF Then _IsFChange = True
-                    End If
-                    _IsCalculating = False
+                    Try
+                        If _ColName.EndsWith("Cost") OrElse _ColName.Equals("CostAmt") Then
+                            CostCalc(_Grid, _ColName, e.RowIndex)
+                        Else
+                            QtyCalc(_Grid, If(_Grid Is dgvM, "MItemID", "FItemID"), _ColName, e.RowIndex)
+                            CostCalc(_Grid, "InvCost", e.RowIndex)
+                            If _Grid Is dgvF Then _IsFChange = True
+                        End If
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
@@ -304,13 +308,19 @@ Partial Public Class PM_frmProductionFinished
                 Case "InvQty", "InvUnit"
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    .Item("Amount", e.RowIndex).Value = Decimal.Round(CDec(.Item("InvQty", e.RowIndex).Value * .Item("InvUnit", e.RowIndex).Value), 0)
-                    _IsCalculating = False
+                    Try
+                        .Item("Amount", e.RowIndex).Value = Decimal.Round(CDec(.Item("InvQty", e.RowIndex).Value * .Item("InvUnit", e.RowIndex).Value), 0)
+                    Finally
+                        _IsCalculating = False
+                    End Try
                 Case "Amount"
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    .Item("InvUnit", e.RowIndex).Value = If(.Item("InvQty", e.RowIndex).Value <> 0, .Item("Amount", e.RowIndex).Value / .Item("InvQty", e.RowIndex).Value, 0)
-                    _IsCalculating = False
+                    Try
+                        .Item("InvUnit", e.RowIndex).Value = If(.Item("InvQty", e.RowIndex).Value <> 0, .Item("Amount", e.RowIndex).Value / .Item("InvQty", e.RowIndex).Value, 0)
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
