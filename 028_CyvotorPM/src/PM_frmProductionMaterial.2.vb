@@ -144,9 +144,12 @@ Partial Public Class PM_frmProductionMaterial
                 Case "Factor", "InvQty", "VolQty"
                     If _IsCalculating = True Then Exit Sub
                     _IsCalculating = True
-                    QtyCalcF(_ColName, e.RowIndex)
-                    _IsFChange = True
-                    _IsCalculating = False
+                    Try
+                        QtyCalcF(_ColName, e.RowIndex)
+                        _IsFChange = True
+                    Finally
+                        _IsCalculating = False
+                    End Try
 
                 ' Keeps Date1 no later than Date2 by whole days. The edited date wins, and the
                 ' other one is moved to match it.
@@ -226,9 +229,12 @@ Partial Public Class PM_frmProductionMaterial
                 Case "Factor", "InvQtyRQ", "VolQtyRQ", "InvQtyBA", "VolQtyBA", "InvQtyRS", "VolQtyRS"
                     If _IsCalculating = True Then Exit Sub
                     _IsCalculating = True
-                    QtyCalcP(_ColName, e.RowIndex)
-                    _IsPChange = True
-                    _IsCalculating = False
+                    Try
+                        QtyCalcP(_ColName, e.RowIndex)
+                        _IsPChange = True
+                    Finally
+                        _IsCalculating = False
+                    End Try
                 Case "Date1"
                     If DateDiff(DateInterval.Day, .Item("Date1", e.RowIndex).Value, .Item("Date2", e.RowIndex).Value) < 0 Then
                         .Item("Date2", e.RowIndex).Value = .Item("Date1", e.RowIndex).Value
@@ -262,8 +268,11 @@ Partial Public Class PM_frmProductionMaterial
                 Case "Factor", "InvQtyDM", "VolQtyDM", "InvQtyBA", "VolQtyBA"
                     If _IsCalculating = True Then Exit Sub
                     _IsCalculating = True
-                    QtyCalcM(_ColName, e.RowIndex)
-                    _IsCalculating = False
+                    Try
+                        QtyCalcM(_ColName, e.RowIndex)
+                    Finally
+                        _IsCalculating = False
+                    End Try
                 Case "Date1"
                     If DateDiff(DateInterval.Day, .Item("Date1", e.RowIndex).Value, .Item("Date2", e.RowIndex).Value) < 0 Then
                         .Item("Date2", e.RowIndex).Value = .Item("Date1", e.RowIndex).Value
