@@ -161,6 +161,7 @@ Partial Public Class PM_frmProductionNorm
         With New ALL.JS_frmAdvFind
             .SearchID = MenuID
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Find(dgvList.SQLWhere, .SQLWhere)
+            .Dispose()
         End With
     End Sub
 
@@ -271,14 +272,17 @@ Partial Public Class PM_frmProductionNorm
                 Case "Factor", "InvQty", "VolQty", "InvCost", "VolCost", "AmtCost"
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    Select Case _ColName
-                        Case "Factor", "InvQty", "VolQty"
-                            QtyCalc(dgvMaterial, "MItemID", _ColName, e.RowIndex)
-                            AmtCalcM("InvCost", e.RowIndex)
-                        Case Else
-                            AmtCalcM(_ColName, e.RowIndex)
-                    End Select
-                    _IsCalculating = False
+                    Try
+                        Select Case _ColName
+                            Case "Factor", "InvQty", "VolQty"
+                                QtyCalc(dgvMaterial, "MItemID", _ColName, e.RowIndex)
+                                AmtCalcM("InvCost", e.RowIndex)
+                            Case Else
+                                AmtCalcM(_ColName, e.RowIndex)
+                        End Select
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
