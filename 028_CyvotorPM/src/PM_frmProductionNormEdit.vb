@@ -117,11 +117,14 @@ Public Class PM_frmProductionNormEdit
                     ' again. This flag stops that nested call from recalculating.
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    Select Case l_ColName
-                        Case "Factor", "InvQty", "VolQty"
-                            QtyCalcM(l_ColName, e.RowIndex)
-                    End Select
-                    _IsCalculating = False
+                    Try
+                        Select Case l_ColName
+                            Case "Factor", "InvQty", "VolQty"
+                                QtyCalcM(l_ColName, e.RowIndex)
+                        End Select
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
