@@ -50,9 +50,13 @@ Partial Public Class PM_frmProductionOrder
                     ' those nested calls return, so one edit gives one calculation.
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    QtyCalcF(mControlName, e.RowIndex)
-                    ' A finished recalculation marks the finished-goods data as changed.
-                    _IsCalculating = False : _IsFChange = True
+                    Try
+                        QtyCalcF(mControlName, e.RowIndex)
+                        ' A finished recalculation marks the finished-goods data as changed.
+                        _IsFChange = True
+                    Finally
+                        _IsCalculating = False
+                    End Try
                 Case "Date1"
                     ' If Date1 is moved past Date2, Date2 follows it. For example, Date1 on the
                     ' 10th and Date2 on the 5th gives -5, so Date2 becomes the 10th. That write
@@ -169,8 +173,11 @@ Partial Public Class PM_frmProductionOrder
                 Case "Factor", "InvQty", "VolQty"
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    QtyCalcS(mControlName, e.RowIndex)
-                    _IsCalculating = False
+                    Try
+                        QtyCalcS(mControlName, e.RowIndex)
+                    Finally
+                        _IsCalculating = False
+                    End Try
                 Case "Date1"
                     If DateDiff(DateInterval.Day, CType(.Item("Date1", e.RowIndex).Value, Date), CType(.Item("Date2", e.RowIndex).Value, Date)) < 0 Then
                         .Item("Date2", e.RowIndex).Value = .Item("Date1", e.RowIndex).Value
@@ -253,8 +260,12 @@ Partial Public Class PM_frmProductionOrder
                 Case "Factor", "InvQty", "VolQty"
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    QtyCalcM(mControlName, e.RowIndex)
-                    _IsCalculating = False : _IsFChange = False
+                    Try
+                        QtyCalcM(mControlName, e.RowIndex)
+                        _IsFChange = False
+                    Finally
+                        _IsCalculating = False
+                    End Try
                 Case "Date1"
                     If DateDiff(DateInterval.Day, CType(.Item("Date1", e.RowIndex).Value, Date), CType(.Item("Date2", e.RowIndex).Value, Date)) < 0 Then
                         .Item("Date2", e.RowIndex).Value = .Item("Date1", e.RowIndex).Value
@@ -283,8 +294,11 @@ Partial Public Class PM_frmProductionOrder
                 Case "InvQty", "InvUnit", "Amount"
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    QtyCalcJ(mControlName, e.RowIndex)
-                    _IsCalculating = False
+                    Try
+                        QtyCalcJ(mControlName, e.RowIndex)
+                    Finally
+                        _IsCalculating = False
+                    End Try
                 Case "Date1"
                     If DateDiff(DateInterval.Day, CType(.Item("Date1", e.RowIndex).Value, Date), CType(.Item("Date2", e.RowIndex).Value, Date)) < 0 Then
                         .Item("Date2", e.RowIndex).Value = .Item("Date1", e.RowIndex).Value
