@@ -153,6 +153,7 @@ Partial Public Class PM_frmProductionPlan
         With New ALL.JS_frmAdvFind
             .SearchID = MenuID
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Find(dgvList.SQLWhere, .SQLWhere)
+            .Dispose()
         End With
     End Sub
 
@@ -360,9 +361,12 @@ Partial Public Class PM_frmProductionPlan
                 Case "Factor", "InvQty", "VolQty"
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    QtyCalcF(_ColName, e.RowIndex)
-                    _IsFChange = True
-                    _IsCalculating = False
+                    Try
+                        QtyCalcF(_ColName, e.RowIndex)
+                        _IsFChange = True
+                    Finally
+                        _IsCalculating = False
+                    End Try
                 Case "Date1", "Date2"
                     If DateDiff(DateInterval.Day, .Item("Date1", e.RowIndex).Value, .Item("Date2", e.RowIndex).Value) < 0 Then
                         If _ColName = "Date1" Then .Item("Date2", e.RowIndex).Value = .Item("Date1", e.RowIndex).Value Else .Item("Date1", e.RowIndex).Value = .Item("Date2", e.RowIndex).Value
