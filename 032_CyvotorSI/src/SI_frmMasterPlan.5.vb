@@ -288,23 +288,26 @@ Partial Public Class SI_frmMasterPlan
         Dim _Factor As Decimal = CDec(JS_fIsNull(_Plan("Factor"), 1))
         If _Factor <= 0 Then _Factor = 1
         _IsCalculating = True
-        With _Grid
-            Select Case .Columns(e.ColumnIndex).Name
-                Case "InvQty"
-                    .Item("VolQty", e.RowIndex).Value = JS_fQtyRound(_Plan("VolUMID"), CDec(.Item("InvQty", e.RowIndex).Value * _Factor))
-                Case "VolQty"
-                    .Item("InvQty", e.RowIndex).Value = JS_fQtyRound(_Plan("InvUMID"), CDec(.Item("VolQty", e.RowIndex).Value / _Factor))
-                Case "InvCost"
-                    .Item("VolCost", e.RowIndex).Value = .Item("InvCost", e.RowIndex).Value / _Factor
-                Case "VolCost"
-                    .Item("InvCost", e.RowIndex).Value = .Item("VolCost", e.RowIndex).Value * _Factor
-                Case "Date1"
-                    If DateDiff(DateInterval.Day, CDate(.Item("Date1", e.RowIndex).Value), CDate(.Item("Date2", e.RowIndex).Value)) < 0 Then .Item("Date2", e.RowIndex).Value = .Item("Date1", e.RowIndex).Value
-                Case "Date2"
-                    If DateDiff(DateInterval.Day, CDate(.Item("Date1", e.RowIndex).Value), CDate(.Item("Date2", e.RowIndex).Value)) < 0 Then .Item("Date1", e.RowIndex).Value = .Item("Date2", e.RowIndex).Value
-            End Select
-        End With
-        _IsCalculating = False
+        Try
+            With _Grid
+                Select Case .Columns(e.ColumnIndex).Name
+                    Case "InvQty"
+                        .Item("VolQty", e.RowIndex).Value = JS_fQtyRound(_Plan("VolUMID"), CDec(.Item("InvQty", e.RowIndex).Value * _Factor))
+                    Case "VolQty"
+                        .Item("InvQty", e.RowIndex).Value = JS_fQtyRound(_Plan("InvUMID"), CDec(.Item("VolQty", e.RowIndex).Value / _Factor))
+                    Case "InvCost"
+                        .Item("VolCost", e.RowIndex).Value = .Item("InvCost", e.RowIndex).Value / _Factor
+                    Case "VolCost"
+                        .Item("InvCost", e.RowIndex).Value = .Item("VolCost", e.RowIndex).Value * _Factor
+                    Case "Date1"
+                        If DateDiff(DateInterval.Day, CDate(.Item("Date1", e.RowIndex).Value), CDate(.Item("Date2", e.RowIndex).Value)) < 0 Then .Item("Date2", e.RowIndex).Value = .Item("Date1", e.RowIndex).Value
+                    Case "Date2"
+                        If DateDiff(DateInterval.Day, CDate(.Item("Date1", e.RowIndex).Value), CDate(.Item("Date2", e.RowIndex).Value)) < 0 Then .Item("Date1", e.RowIndex).Value = .Item("Date2", e.RowIndex).Value
+                End Select
+            End With
+        Finally
+            _IsCalculating = False
+        End Try
     End Sub
     Private Sub dgvMR_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvMR.CellMouseClick
         ' A production line gets its machine and dates from the machine schedule.
