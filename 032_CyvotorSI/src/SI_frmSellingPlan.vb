@@ -177,8 +177,11 @@ Public Class SI_frmSellingPlan
         End If
         If _IsCalculating Then Exit Sub
         _IsCalculating = True
-        PlanCalc(_ColName, e.RowIndex)
-        _IsCalculating = False
+        Try
+            PlanCalc(_ColName, e.RowIndex)
+        Finally
+            _IsCalculating = False
+        End Try
     End Sub
     ''' <summary>
     ''' Keeps a line's quantities (VolQty = InvQty × Factor), prices and amount (BaseAmt = InvQty × InvUnit =
