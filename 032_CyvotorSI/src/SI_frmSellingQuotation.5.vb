@@ -46,21 +46,24 @@ Partial Public Class SI_frmSellingQuotation
                     ' calculation.
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
-                    Dim _Row As Integer = e.RowIndex
-                    Select Case _colName
-                        Case "Factor", "InvQty", "VolQty"
-                            QtyCalc(_colName, _Row)
-                        Case "InvUnit", "VolUnit", "OrglAmtBefDisc"
-                            AmtCalc(_colName, _Row)
-                        Case "DiscPercent", "OrglAmtDisc"
-                            DiscCalc(_colName, _Row)
-                        Case "VATID", "BaseAmtVAT"
-                            VATCalc(_colName, _Row)
-                        Case "ComUnit", "ComOrglAmt"
-                            ComCalc(_colName, _Row)
-                    End Select
+                    Try
+                        Dim _Row As Integer = e.RowIndex
+                        Select Case _colName
+                            Case "Factor", "InvQty", "VolQty"
+                                QtyCalc(_colName, _Row)
+                            Case "InvUnit", "VolUnit", "OrglAmtBefDisc"
+                                AmtCalc(_colName, _Row)
+                            Case "DiscPercent", "OrglAmtDisc"
+                                DiscCalc(_colName, _Row)
+                            Case "VATID", "BaseAmtVAT"
+                                VATCalc(_colName, _Row)
+                            Case "ComUnit", "ComOrglAmt"
+                                ComCalc(_colName, _Row)
+                        End Select
 
-                    _IsCalculating = False
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
