@@ -303,6 +303,7 @@ Partial Public Class OM_frmProcessingFinished
 
         ' The flag is raised only while the loaded price is written into the row and its amounts
         ' are recalculated.
+        Dim _WasCalculating As Boolean = _IsCalculating
         _IsCalculating = True
         ' A volume price fills VolUnit and recalculates from it. Otherwise the inventory unit
         ' price is used.
@@ -313,7 +314,7 @@ Partial Public Class OM_frmProcessingFinished
             dgvF.Item("InvUnit", _iRow).Value = _Price.InvCost
             AmtCalcGC("InvUnit", _iRow)
         End If
-        _IsCalculating = False
+        _IsCalculating = _WasCalculating
     End Sub
 
 #End Region
