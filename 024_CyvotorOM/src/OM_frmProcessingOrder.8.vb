@@ -463,6 +463,7 @@ Partial Public Class OM_frmProcessingOrder
             c.FItemSize = .Item("FItemSize", _iRow).Value
             c.InvQty = .Item("InvQty", _iRow).Value
             c.Load()
+            Dim _WasCalculating As Boolean = _IsCalculating
             _IsCalculating = True
             ' A volume price sets VolUnit and derives amounts from it. Otherwise InvUnit is set.
             If c.IsVolPrice Then
@@ -472,7 +473,7 @@ Partial Public Class OM_frmProcessingOrder
                 .Item("InvUnit", _iRow).Value = c.InvCost
                 AmtCalcF("InvUnit", _iRow)
             End If
-            _IsCalculating = False
+            _IsCalculating = _WasCalculating
         End With
     End Sub
 #End Region
