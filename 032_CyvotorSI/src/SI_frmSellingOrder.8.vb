@@ -135,6 +135,7 @@ Partial Public Class SI_frmSellingOrder
             _SP.ItemID = .Item("ItemID", _iRow).Value : _SP.ColorID = .Item("ColorID", _iRow).Value
             _SP.ItemSize = .Item("ItemSize", _iRow).Value : _SP.InvQty = .Item("InvQty", _iRow).Value
             _SP.Load()
+            Dim _WasCalculating As Boolean = _IsCalculating
             _IsCalculating = True
             ' A volume price is written to VolUnit and the amount is worked from it; otherwise
             ' InvUnit is written. The matrix decides which column is set, never both.
@@ -145,7 +146,7 @@ Partial Public Class SI_frmSellingOrder
                 .Item("InvUnit", _iRow).Value = _SP.InvUnit
                 AmtCalc("InvUnit", _iRow)
             End If
-            _IsCalculating = False
+            _IsCalculating = _WasCalculating
         End With
 ' Both price paths end here, so the discount step runs even when the price matrix is turned off.
 SellDisc:
@@ -166,10 +167,11 @@ SellDisc:
             _SD.ItemID = .Item("ItemID", _iRow).Value : _SD.ColorID = .Item("ColorID", _iRow).Value
             _SD.ItemSize = .Item("ItemSize", _iRow).Value : _SD.InvQty = .Item("InvQty", _iRow).Value
             _SD.Load()
+            Dim _WasCalculating As Boolean = _IsCalculating
             _IsCalculating = True
             .Item("DiscPercent", _iRow).Value = _SD.DiscPer
             DiscCalc("DiscPercent", _iRow)
-            _IsCalculating = False
+            _IsCalculating = _WasCalculating
         End With
     End Sub
     Private Sub JS_GridBar1_AftClick(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles JS_GridBar1.AftRemoveClick, JS_GridBar1.AftAddClick
