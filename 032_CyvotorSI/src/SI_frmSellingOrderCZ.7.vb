@@ -23,6 +23,7 @@ Partial Public Class SI_frmSellingOrderCZ
                     Price.ItemSize = 0
                     Price.InvQty = .Rows(_iRow).Cells("InvQty").Value
                     Price.Load()
+                    Dim _WasCalculating As Boolean = _IsCalculating
                     _IsCalculating = True
                     ' A volume price fills VolUnit and recalculates from it. Otherwise InvUnit
                     ' drives the amount.
@@ -33,7 +34,7 @@ Partial Public Class SI_frmSellingOrderCZ
                         .Rows(_iRow).Cells("InvUnit").Value = Price.InvUnit
                         AmtCalc("InvUnit", _iRow)
                     End If
-                    _IsCalculating = False
+                    _IsCalculating = _WasCalculating
                 End With
             End If
         End If
@@ -55,10 +56,11 @@ Partial Public Class SI_frmSellingOrderCZ
             Disc.ItemSize = 0
             Disc.InvQty = .Rows(_iRow).Cells("InvQty").Value
             Disc.Load()
+            Dim _WasCalculating As Boolean = _IsCalculating
             _IsCalculating = True
             .Rows(_iRow).Cells("DiscPercent").Value = Disc.DiscPer
             DiscCalc("DiscPercent", _iRow)
-            _IsCalculating = False
+            _IsCalculating = _WasCalculating
         End With
     End Sub
 #End Region
