@@ -263,7 +263,7 @@ Partial Public Class OM_frmProcessingCompared
                 Dim m As New JS_MenuRun
                 With m
                     .RowID = lblMRowID.Text
-                    .EntryID = dgvList.Item("PMID", e.RowIndex).Value
+                    .EntryID = dgvList.Item(colName, e.RowIndex).Value
 
                     .Date1 = cldDate1.Value
                     .Date2 = cldDate2.Value
