@@ -328,6 +328,7 @@ Partial Public Class IV_frmCombine
                 .ShowDialog()
                 nudiApp.Value = .iAppStatus
             End With
+            frmAppLog.Dispose()
         Else
             If _Entry.Update(1, _iApp) Then
                 nudiApp.Value = _iApp
@@ -365,6 +366,7 @@ Partial Public Class IV_frmCombine
                 Find(dgvList.SQLWhere, .SQLWhere)
             End If
         End With
+        frm.Dispose()
     End Sub
     Private Sub dgvList_FindClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
         Find(dgvList.SQLWhere, "")
