@@ -21,6 +21,7 @@ Partial Public Class IV_frmTransferExport
                 .ShowDialog()
                 nudiApp.Value = .iAppStatus
             End With
+            FS.Dispose()
         Else
             ' With a single level, the level changes on screen only when the update succeeds.
             If _Entry.Update(1, _iApp) Then nudiApp.Value = _iApp
@@ -63,6 +64,7 @@ Partial Public Class IV_frmTransferExport
                 Me.Find(dgvList.SQLWhere, .SQLWhere)
             End If
         End With
+        FS.Dispose()
     End Sub
 
     Private Sub dgvList_FindClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
