@@ -251,6 +251,7 @@ Partial Public Class IV_frmTransferImport
                 .ShowDialog()
                 Me.nudiApp.Value = .iAppStatus
             End With
+            frm.Dispose()
         Else
             If _Entry.Update(1, _iApp) Then nudiApp.Value = _iApp
         End If
@@ -279,6 +280,7 @@ Partial Public Class IV_frmTransferImport
                 Find(dgvList.SQLWhere, .SQLWhere)
             End If
         End With
+        frm.Dispose()
     End Sub
 
     Private Sub dgvList_FindClick(sender As Object, e As System.EventArgs) Handles dgvList.FindClick
