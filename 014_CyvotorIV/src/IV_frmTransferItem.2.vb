@@ -324,6 +324,7 @@ Partial Public Class IV_frmTransferItem
         .ShowDialog()
         nudiApp.Value = .iAppStatus
       End With
+      _Frm.Dispose()
     Else
       If _Entry.Update(1, _iApp) = True Then nudiApp.Value = _iApp
     End If
@@ -364,6 +365,7 @@ Partial Public Class IV_frmTransferItem
         Find(dgvList.SQLWhere, .SQLWhere)
       End If
     End With
+    _Frm.Dispose()
   End Sub
   Private Sub dgvList_FindClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
     Find(dgvList.SQLWhere, "")
