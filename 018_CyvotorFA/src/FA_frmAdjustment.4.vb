@@ -220,6 +220,7 @@ Partial Public Class FA_frmAdjustment
         With New JS_frmAdvFind
             .SearchID = MenuID
             If .ShowDialog(Me) = DialogResult.OK Then Find(dgvList.SQLWhere, .SQLWhere)
+            .Dispose()
         End With
     End Sub
 
