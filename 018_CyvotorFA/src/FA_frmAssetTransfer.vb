@@ -232,6 +232,7 @@ Public Class FA_frmAssetTransfer
         With New JS_frmAdvFind
             .SearchID = MenuID
             If .ShowDialog(Me) = DialogResult.OK Then Find(dgvList.SQLWhere, .SQLWhere)
+            .Dispose()
         End With
     End Sub
 
