@@ -129,6 +129,7 @@ Partial Public Class FA_frmFAMaster
         With New ALL.JS_frmAdvFind
             .SearchID = MenuID
             If .ShowDialog(Me) = DialogResult.OK Then Find(dgvList.SQLWhere, .SQLWhere)
+            .Dispose()
         End With
     End Sub
 
