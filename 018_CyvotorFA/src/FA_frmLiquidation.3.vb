@@ -87,6 +87,7 @@ Partial Public Class FA_frmLiquidation
             ' The grid's own filter is combined with the advanced filter.
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Find(dgvList.SQLWhere, .SQLWhere)
         End With
+        frm.Dispose()
     End Sub
     Private Sub dgvList_FindClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
         Find(dgvList.SQLWhere)
