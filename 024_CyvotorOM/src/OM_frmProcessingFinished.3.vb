@@ -296,6 +296,7 @@ Partial Public Class OM_frmProcessingFinished
                 .ShowDialog()
                 nudiApp.Value = .iAppStatus
             End With
+            frm.Dispose()
         Else
             Dim _iResult As Boolean = _Entry.Update(1, _iApp)
             If _iResult Then nudiApp.Value = _iApp
@@ -337,6 +338,7 @@ Partial Public Class OM_frmProcessingFinished
             ' Nothing runs unless the dialog returns OK.
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Find(dgvList.SQLWhere, .SQLWhere)
         End With
+        frm.Dispose()
     End Sub
 
     Private Sub dgvList_FindClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
