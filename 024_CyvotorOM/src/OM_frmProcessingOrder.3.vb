@@ -86,6 +86,7 @@ Partial Public Class OM_frmProcessingOrder
                 .iAppStatus = nudiApp.Value : .Amount = 0
                 .ShowDialog()
                 nudiApp.Value = .iAppStatus
+                .Dispose()
             End With
         Else
             If _Entry.Update(1, _iApp) Then nudiApp.Value = _iApp
@@ -134,6 +135,7 @@ Partial Public Class OM_frmProcessingOrder
         With New JS_frmAdvFind
             .SearchID = MenuID
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Find(dgvList.SQLWhere, .SQLWhere)
+            .Dispose()
         End With
     End Sub
 
