@@ -70,6 +70,7 @@ Partial Public Class OM_frmProcessingRequired
                 .ShowDialog()
                 cmbiApp.SelectedValue = .iAppStatus
             End With
+            f.Dispose()
         Else
             ' Field 1 is approval, 2 is closed and 3 is locked. The screen is only updated when
             ' Update succeeds.
@@ -107,6 +108,7 @@ Partial Public Class OM_frmProcessingRequired
                 Find(dgvList.SQLWhere, .SQLWhere)
             End If
         End With
+        f.Dispose()
     End Sub
 
     Private Sub dgvList_FindClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
