@@ -75,6 +75,7 @@ Partial Public Class OM_frmProcessingReturn
                 .TransID = TransID : .MRowID = lblMRowID.Text : .BranchID = cmbBranchID.Text : .DocumentID = txtDocumentID.Text
                 ' nudiApp takes whatever iAppStatus the dialog holds when it closes.
                 .iAppStatus = nudiApp.Value : .Amount = 0 : .ShowDialog() : nudiApp.Value = .iAppStatus
+                .Dispose()
             End With
         Else
             If _Entry.Update(1, _iApp) Then nudiApp.Value = _iApp
@@ -92,6 +93,7 @@ Partial Public Class OM_frmProcessingReturn
     Private Sub dgvList_AdvMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvList.AdvMenuClick
         With New ALL.JS_frmAdvFind
             .SearchID = MenuID : If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Call Find(dgvList.SQLWhere, .SQLWhere)
+            .Dispose()
         End With
     End Sub
 
