@@ -154,6 +154,7 @@ Partial Public Class PM_frmProductionMaterial
         With New ALL.JS_frmAdvFind
             .SearchID = MenuID
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Find(dgvList.SQLWhere, .SQLWhere)
+            .Dispose()
         End With
     End Sub
 
