@@ -66,6 +66,7 @@ Partial Public Class PM_frmProductionOrder
                 .ShowDialog()
                 nudiApp.Value = .iAppStatus
             End With
+            frm.Dispose()
         Else
             If _Entry.Update(1, _iApp) Then
                 nudiApp.Value = _iApp
@@ -114,6 +115,7 @@ Partial Public Class PM_frmProductionOrder
                 Call Find(dgvList.SQLWhere, .SQLWhere)
             End If
         End With
+        frm.Dispose()
     End Sub
 
     Private Sub dgvList_FindClick(sender As Object, e As EventArgs) Handles dgvList.FindClick
