@@ -417,6 +417,7 @@ Partial Public Class SI_frmSellingOrder
                 .ShowDialog()
                 nudiApp.Value = .iAppStatus
             End With
+            Approval.Dispose()
         Else
             If _Entry.Update(1, _iApp) Then nudiApp.Value = _iApp
         End If
@@ -449,6 +450,7 @@ Partial Public Class SI_frmSellingOrder
                 Me.Find(dgvList.SQLWhere, .SQLWhere)
             End If
         End With
+        Find.Dispose()
     End Sub
 
     Private Sub dgvList_FindClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
