@@ -166,6 +166,7 @@ Partial Public Class SI_frmSellingOrderCZ
                 .Amount = dgvDetail.SummaryGet("BaseAmtAftVAT")
                 .ShowDialog()
                 nudiApp.Value = .iAppStatus
+                .Dispose()
             End With
         Else
             If _Entry.Update(1, _iApp) Then nudiApp.Value = _iApp
@@ -192,6 +193,7 @@ Partial Public Class SI_frmSellingOrderCZ
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 Find(dgvList.SQLWhere, .SQLWhere)
             End If
+            .Dispose()
         End With
     End Sub
 
