@@ -327,6 +327,7 @@ Partial Public Class SI_frmSellingQuotation
                 .ShowDialog()
                 nudiApp.Value = .iAppStatus
             End With
+            _Form.Dispose()
         Else
             If _Entry.Update(1, _iApp) Then nudiApp.Value = _iApp
         End If
@@ -354,6 +355,7 @@ Partial Public Class SI_frmSellingQuotation
                 Find(dgvList.SQLWhere, _Form.SQLWhere)
             End If
         End With
+        _Form.Dispose()
     End Sub
 
     Private Sub dgvList_FindClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
