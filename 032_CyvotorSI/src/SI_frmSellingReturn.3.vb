@@ -360,6 +360,7 @@ Partial Public Class SI_frmSellingReturn
                 ' Reload
                 nudiApp.Value = .iAppStatus
             End With
+            frm.Dispose()
         Else
             ' Without approval levels the status is written straight away. The control shows it
             ' only if the update succeeds.
@@ -406,6 +407,7 @@ Partial Public Class SI_frmSellingReturn
             ' The advanced filter is applied only on OK, together with the grid's own filter.
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Me.Find(dgvList.SQLWhere, .SQLWhere)
         End With
+        frm.Dispose()
     End Sub
     Private Sub dgvList_FindClick(sender As Object, e As System.EventArgs) Handles dgvList.FindClick
         Me.Find(dgvList.SQLWhere, "")
