@@ -426,4 +426,61 @@ Public Class SITests
         Assert.Equal("OBJ", _Got.MenuID)
         Assert.Equal("KH01", _Got.EntryID)
     End Sub
+
+    ''' <summary>
+    ''' A quantity edit on a plan line whose factor is empty fails, and the next line's quantity edit is still worked out.
+    ''' </summary>
+    <Fact>
+    Public Sub MasterPlan_AFailedQuantityEditLeavesTheNextOneWorkedOut()
+        Using _Form As New SI_frmMasterPlan
+            Dim _Handle As IntPtr = _Form.Handle
+            Dim _dt As DataTable = Table({"SODRowID", "Factor", "InvUMID", "VolUMID", "IsDiff", "iFLevel", "iFGood", "InvQtyRQ", "InvQtyBA", "VolQtyBA",
+                                          "InvQtyPR", "VolQtyPR", "InvQtyMR", "VolQtyMR", "InvQtyOR", "VolQtyOR", "InvQtyRSum", "VolQtyRSum"},
+                New Object() {"D1", 2D, "CAI", "CAI", False, 1, 0, 10D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D},
+                New Object() {"D2", 2D, "CAI", "CAI", False, 1, 0, 10D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D})
+            _dt.Rows(1)("Factor") = DBNull.Value
+            Dim _dgv As JS_GridX = Member(_Form, "dgvPlan")
+            _dgv.DataSource = _dt
+            _dgv.ReadOnly = False
+            _dgv.CurrentCell = _dgv("InvQtyBA", 0)
+            Dim _Col As Integer = _dgv.Columns("InvQtyBA").Index
+            Assert.ThrowsAny(Of Exception)(Sub() Run(_Form, "dgvPlan_CellValueChanged", _dgv, New Windows.Forms.DataGridViewCellEventArgs(_Col, 1)))
+            _dt.Rows(0)("InvQtyBA") = 3D
+            Run(_Form, "dgvPlan_CellValueChanged", _dgv, New Windows.Forms.DataGridViewCellEventArgs(_Col, 0))
+            Assert.Equal(7D, CDec(_dt.Rows(0)("InvQtyMR")))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A delivery schedule (SI_frmScheduleSIDetail) may not start before its order's date, even when it ends after it.
+    ''' </summary>
+    <Fact>
+    Public Sub ScheduleDetail_AScheduleStartingBeforeItsOrderIsRefused()
+        Using _Form As New SI_frmScheduleSIDetail
+            Dim _Handle As IntPtr = _Form.Handle
+            CType(Member(_Form, "cldSODate"), JS_Date).Value = #12/10/2026#
+            CType(Member(_Form, "cldDate1"), JS_Date).Value = #12/5/2026#
+            CType(Member(_Form, "cldDate2"), JS_Date).Value = #12/20/2026#
+            Assert.False(CBool(Run(_Form, "BefSave")))
+            CType(Member(_Form, "cldDate1"), JS_Date).Value = #12/10/2026#
+            Assert.True(CBool(Run(_Form, "BefSave")))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' On a glass order's service line (SI_frmSellingOrderCZS) a VAT typed in the order's currency stays and sets the base VAT.
+    ''' </summary>
+    <Fact>
+    Public Sub SellingOrderService_AVATTypedInTheOrdersCurrencyStays()
+        Using _Form As New SI_frmSellingOrderCZS With {.OrglID = "VND", .OrglRate = 1D}
+            Dim _Handle As IntPtr = _Form.Handle
+            Dim _dt As DataTable = Table({"InvQty", "OrglAmtBefVAT", "BaseAmtBefVAT", "OrglAmtVAT", "BaseAmtVAT", "OrglAmtAftVAT", "BaseAmtAftVAT",
+                                          "ComUnit", "ComOrglAmt", "ComBaseAmt"}, New Object() {2D, 100D, 100D, 12D, 10D, 110D, 110D, 0D, 0D, 0D})
+            CType(Member(_Form, "dgvDetail"), JS_GridX).DataSource = _dt
+            Run(_Form, "VATCalc", "OrglAmtVAT", 0)
+            Assert.Equal(12D, CDec(_dt.Rows(0)("OrglAmtVAT")))
+            Assert.Equal(12D, CDec(_dt.Rows(0)("BaseAmtVAT")))
+            Assert.Equal(112D, CDec(_dt.Rows(0)("BaseAmtAftVAT")))
+        End Using
+    End Sub
 End Class
