@@ -17,7 +17,7 @@ Public Class SI_rptSellingJournal
     Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         AP_PeriodDate1.Data("")
         CF_ObjectList1.Data(1, 1)
-        CF_ObjectList1.Data(1, 1)
+        CF_ObjectList3.Data(1, 1)
         CF_SaleManID2.Data(1, 3)
         AP_UserList1.Data("(IsGroup=0)")
         Me.Status = 1
