@@ -114,6 +114,7 @@ Partial Public Class SI_frmSellingDisc
             .SearchID = MenuID
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Find(dgvList.SQLWhere, .SQLWhere)
         End With
+        _frm.Dispose()
     End Sub
     Private Sub dgvList_FindClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
         Find(dgvList.SQLWhere, "")
