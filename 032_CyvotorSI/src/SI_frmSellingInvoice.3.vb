@@ -160,6 +160,7 @@ Partial Public Class SI_frmSellingInvoice
                 .ShowDialog()
                 nudiApp.Value = .iAppStatus
             End With
+            _frm.Dispose()
         Else
             If _Entry.Update(1, _iApp) Then nudiApp.Value = _iApp
         End If
@@ -429,17 +430,23 @@ Partial Public Class SI_frmSellingInvoice
         If Not (_ColName.Equals("VATID") OrElse _ColName.Equals("BaseAmtVAT")) Then Exit Sub
         If _IsCalculating Then Exit Sub
         _IsCalculating = True
-        VATCalc(_ColName, e.RowIndex)
-        dgvItem.Summary()
-        _IsCalculating = False
+        Try
+            VATCalc(_ColName, e.RowIndex)
+            dgvItem.Summary()
+        Finally
+            _IsCalculating = False
+        End Try
     End Sub
     Private Sub nudOrglRate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudOrglRate.ValueChanged
         If Status <= 1 Then Exit Sub
         _IsCalculating = True
-        For _iRow As Integer = 0 To dgvItem.RowCount - 1
-            VATCalc("", _iRow)
-        Next
-        _IsCalculating = False
+        Try
+            For _iRow As Integer = 0 To dgvItem.RowCount - 1
+                VATCalc("", _iRow)
+            Next
+        Finally
+            _IsCalculating = False
+        End Try
         dgvItem.Summary()
     End Sub
 #End Region
