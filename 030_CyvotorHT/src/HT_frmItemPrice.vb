@@ -153,6 +153,7 @@ Public Class HT_frmItemPrice
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 Find(dgvList.SQLWhere, .SQLWhere)
             End If
+            .Dispose()
         End With
     End Sub
 
