@@ -483,4 +483,48 @@ Public Class SITests
             Assert.Equal(112D, CDec(_dt.Rows(0)("BaseAmtAftVAT")))
         End Using
     End Sub
+
+    ''' <summary>
+    ''' The orders report (SIY58) with one item picked lists only the orders of that item; the pick never reached the procedure.
+    ''' </summary>
+    <Fact>
+    Public Sub SellingOrderSales_ListsOnlyTheOrdersOfTheItemPicked()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO SI_tblSellingOrder (MRowID, DocumentID, DocumentDate, TransID, BranchID) VALUES " &
+            "('SOSA', 'SOSA', '2026-12-10', 'SO', 'CN01'), ('SOSB', 'SOSB', '2026-12-11', 'SO', 'CN01'); INSERT INTO SI_tblSellingOrderDetail " &
+            "(RowID, MRowID, ItemID, InvQty, iRow) VALUES ('SOSA.1', 'SOSA', 'SOSIA', 2, 1), ('SOSB.1', 'SOSB', 'SOSIB', 3, 1)"))
+        Common.JS_IsDesignMode = False
+        Try
+            Using _Form As SI_rptSellingOrderSales = FATests.Open(Of SI_rptSellingOrderSales)("SIY58")
+                Dim _Period As ALL.AP_PeriodDate = Member(_Form, "AP_PeriodDate1")
+                _Period.Date1 = #12/1/2026# : _Period.Date2 = #12/31/2026#
+                Dim _Item As ALL.CF_ItemList = Member(_Form, "CF_ItemList1")
+                _Item.Value = 2 : CType(Member(_Item, "txtID"), JS_TextBox).Text = "SOSIA"
+                FATests.Print(_Form)
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+        Dim _Orders As DataTable = Data.JS_fReturnDataTable("SELECT SOID FROM [z" & Common.JS_OutputName & "_SI_tmpSellingOrderSales] WHERE SOID LIKE 'SOS%'", False)
+        Assert.Equal({"SOSA"}, _Orders.AsEnumerable().Select(Function(r) CStr(r(0))).ToArray())
+    End Sub
+
+    ''' <summary>
+    ''' The sales journal (SIY11) offers the customers in its invoice-customer pick list too, whose code goes to @InvObjectID.
+    ''' </summary>
+    <Fact>
+    Public Sub SellingJournal_InvoiceCustomerListOffersTheCustomers()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblObjectList (ObjectID, ObjectName, IsCustomer) VALUES ('SJK', N'Khách', 1)"))
+        DataLoad.WelvotroCache("CFO")
+        Common.JS_IsDesignMode = False
+        Try
+            Using _Form As SI_rptSellingJournal = FATests.Open(Of SI_rptSellingJournal)("SIY11")
+                For Each _List As String In {"CF_ObjectList1", "CF_ObjectList3"}
+                    Assert.True(CType(Member(Member(_Form, _List), "cmbID"), JS_ComboEx).FindStringExact("SJK") >= 0, _List)
+                Next
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+    End Sub
+
 End Class
