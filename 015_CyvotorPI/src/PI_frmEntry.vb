@@ -161,6 +161,7 @@ Public Class PI_frmEntry
         Dim aAdv As New JS_frmAdvFind
         aAdv.SearchID = MenuID
         If aAdv.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then Find(dgvList.SQLWhere, aAdv.SQLWhere)
+        aAdv.Dispose()
     End Sub
 
     Private Sub dgvList_FindClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
