@@ -189,6 +189,7 @@ Partial Public Class PI_frmPurchasingOrder : Inherits JS_Form
                 .ShowDialog()
                 nudiApp.Value = .iAppStatus
             End With
+            e.Dispose()
         Else
             If _Entry.Update(1, _iApp) Then nudiApp.Value = _iApp
         End If
@@ -219,6 +220,7 @@ Partial Public Class PI_frmPurchasingOrder : Inherits JS_Form
             .SearchID = MenuID
             If .ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then Find(dgvList.SQLWhere, .SQLWhere)
         End With
+        aAdv.Dispose()
     End Sub
 
     Private Sub dgvList_FindClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
