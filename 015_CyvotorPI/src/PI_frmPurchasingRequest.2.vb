@@ -281,6 +281,7 @@ Partial Public Class PI_frmPurchasingRequest
                 .ShowDialog()
                 nudiApp.Value = .iAppStatus
             End With
+            e.Dispose()
         Else
             If _Entry.Update(1, _iApp) Then nudiApp.Value = _iApp
         End If
@@ -307,6 +308,7 @@ Partial Public Class PI_frmPurchasingRequest
             .SearchID = MenuID
             If .ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then Find(dgvList.SQLWhere, .SQLWhere)
         End With
+        aAdv.Dispose()
     End Sub
 
     Private Sub dgvList_FindClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
