@@ -38,6 +38,7 @@ Public Class PI_frmSchedulePI
         Dim aAdv As New JS_frmAdvFind
         aAdv.SearchID = MenuID
         If aAdv.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then Find(dgvList.SQLWhere, aAdv.SQLWhere)
+        aAdv.Dispose()
     End Sub
 
     Private Sub Find(ByVal _Where1 As String, ByVal _Where2 As String)
