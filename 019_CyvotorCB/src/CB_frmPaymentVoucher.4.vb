@@ -319,6 +319,7 @@ Partial Public Class CB_frmPaymentVoucher
                 .ShowDialog()
                 nudiApp.Value = .iAppStatus
             End With
+            f.Dispose()
         Else
             If _Entry.Update(1, _iApp) Then nudiApp.Value = _iApp
         End If
@@ -354,6 +355,7 @@ Partial Public Class CB_frmPaymentVoucher
             .SearchID = MenuID
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Find(dgvList.SQLWhere, .SQLWhere)
         End With
+        f.Dispose()
     End Sub
 
     Private Sub dgvList_FindClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
