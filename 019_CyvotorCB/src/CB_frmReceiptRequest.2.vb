@@ -156,6 +156,7 @@ Partial Public Class CB_frmReceiptRequest
                 .ShowDialog()
                 cmbiApp.SelectedValue = .iAppStatus
             End With
+            f.Dispose()
         Else
             If _Entry.Update(1, _iApp) = True Then cmbiApp.SelectedValue = _iApp
         End If
@@ -181,6 +182,7 @@ Partial Public Class CB_frmReceiptRequest
             .SearchID = MenuID
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Call Find(dgvList.SQLWhere, f.SQLWhere)
         End With
+        f.Dispose()
     End Sub
 
     Private Sub dgvList_FindClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
