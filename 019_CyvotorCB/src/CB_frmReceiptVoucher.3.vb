@@ -343,6 +343,7 @@ Partial Public Class CB_frmReceiptVoucher
                 .ShowDialog()
                 nudiApp.Value = .iAppStatus
             End With
+            f.Dispose()
         Else
             If _Entry.Update(1, _iApp) Then nudiApp.Value = _iApp
         End If
@@ -380,6 +381,7 @@ Partial Public Class CB_frmReceiptVoucher
             .SearchID = MenuID
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Find(dgvList.SQLWhere, .SQLWhere)
         End With
+        f.Dispose()
     End Sub
 
     Private Sub dgvList_FindClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
