@@ -408,7 +408,7 @@ Partial Public Class SI_frmSellingItem
 
                 Me.nudiApp.Value = .iAppStatus
             End With
-            _JS = Nothing
+            _JS.Dispose()
         Else
             If Me._Entry.Update(1, _iApp) Then Me.nudiApp.Value = _iApp
         End If
@@ -469,7 +469,7 @@ Partial Public Class SI_frmSellingItem
                 Find(dgvList.SQLWhere, .SQLWhere)
             End If
         End With
-        _JS = Nothing
+        _JS.Dispose()
     End Sub
 
     Private Sub dgvList_FindClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
