@@ -219,6 +219,7 @@ Public Class SI_frmSellingPriceCZ
                 Find(dgvList.SQLWhere, .SQLWhere)
             End If
         End With
+        fm.Dispose()
     End Sub
 
     Private Sub dgvList_FindClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvList.FindClick
