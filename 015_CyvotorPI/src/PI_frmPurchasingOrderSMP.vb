@@ -265,12 +265,15 @@ Public Class PI_frmPurchasingOrderSMP
 
                     ' Đánh dấu bắt đầu code
                     Me._IsCalculating = True
+                    Try
 
                     ' Tính toán
                     Me.Calc(_name, e.RowIndex)
 
                     ' Đánh dấu kết thúc code
-                    Me._IsCalculating = False
+                    Finally
+                        Me._IsCalculating = False
+                    End Try
 
             End Select
 
