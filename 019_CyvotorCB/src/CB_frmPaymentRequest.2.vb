@@ -906,6 +906,7 @@ Partial Public Class CB_frmPaymentRequest
             Case "OrglRate", "OrglAmt1", "BaseAmt1", "OrglAmt2", "BaseAmt2", "VATID"
                 If _IsCalculating Then Exit Sub
                 _IsCalculating = True
+                Try
                 Select Case _colName
                     Case "OrglRate", "OrglAmt1" : OrglAmt1(_colName, e.RowIndex)
                     Case "BaseAmt1" : BaseAmt1(_colName, e.RowIndex)
@@ -914,7 +915,9 @@ Partial Public Class CB_frmPaymentRequest
                     Case "VATID" : VATCalc(_colName, e.RowIndex)
                 End Select
                 AmtCalc(e.RowIndex)
-                _IsCalculating = False
+                Finally
+                    _IsCalculating = False
+                End Try
         End Select
     End Sub
 
