@@ -205,6 +205,7 @@ Partial Public Class CB_frmPaymentVoucher
                     ' only the outermost change driving the chain.
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
+                    Try
 
                     Select Case .Columns(e.ColumnIndex).Name
                         Case "OrglRate", "OrglAmt1", "BaseAmt1"
@@ -216,7 +217,9 @@ Partial Public Class CB_frmPaymentVoucher
                         Case "OrglAmt"
                             AmtCalc(.Columns(e.ColumnIndex).Name, e.RowIndex)
                     End Select
-                    _IsCalculating = False
+                    Finally
+                        _IsCalculating = False
+                    End Try
             End Select
         End With
     End Sub
