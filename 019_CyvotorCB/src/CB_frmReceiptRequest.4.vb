@@ -198,6 +198,7 @@ Partial Public Class CB_frmReceiptRequest
                 ' The calculations write other cells, which raise this event again.
                 If _IsCalculating Then Exit Sub
                 _IsCalculating = True
+                Try
                 Select Case _colName
                     Case "OrglRate", "OrglAmt1" : OrglAmt1(_colName, e.RowIndex)
                     Case "BaseAmt1" : BaseAmt1(_colName, e.RowIndex)
@@ -206,7 +207,9 @@ Partial Public Class CB_frmReceiptRequest
                     Case "VATID" : VATCalc(_colName, e.RowIndex)
                 End Select
                 AmtCalc(e.RowIndex)
-                _IsCalculating = False
+                Finally
+                    _IsCalculating = False
+                End Try
         End Select
     End Sub
 
