@@ -238,6 +238,7 @@ Partial Public Class CB_frmReceiptVoucher
                     ' lets only the outermost change run a calculation.
                     If _IsCalculating Then Exit Sub
                     _IsCalculating = True
+                    Try
                     Select Case _colname
                         Case "OrglRate", "OrglAmt1", "BaseAmt1"
                             Amt1Calc(_colname, e.RowIndex)
@@ -255,7 +256,9 @@ Partial Public Class CB_frmReceiptVoucher
 
                     End Select
 
-                    _IsCalculating = False
+                    Finally
+                        _IsCalculating = False
+                    End Try
 
 
             End Select
