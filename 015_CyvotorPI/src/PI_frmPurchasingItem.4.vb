@@ -37,16 +37,17 @@ Partial Public Class PI_frmPurchasingItem
                     .Item("BaseAmtAftVAT", _iRow).Value = _VATCalc.AmtAftVAT
                 Case "BaseAmtVAT", _
                     "OrglAmtVAT"
+                    If _ColName = "OrglAmtVAT" Then .Item("BaseAmtVAT", _iRow).Value = JS_fOrgl2Base(cmbOrglID.Text, CDec(.Item("OrglAmtVAT", _iRow).Value), nudOrglRate.Value)
                     ' A typed VAT amount keeps BaseAmtBefVAT as it is and only rebuilds the total.
                     .Item("BaseAmtAftVAT", _iRow).Value = .Item("BaseAmtBefVAT", _iRow).Value _
                                                    + .Item("BaseAmtVAT", _iRow).Value
             End Select
             ' This always runs, whichever column changed. The foreign-currency VAT figures are
-            ' rebuilt from the base-currency ones at the current rate, so a typed OrglAmtVAT is
-            ' replaced by the converted BaseAmtVAT.
+            ' rebuilt from the base-currency ones at the current rate, except a typed OrglAmtVAT,
+            ' which is kept (BaseAmtVAT was converted from it above).
             .Item("OrglAmtBefVAT", _iRow).Value = JS_fBase2Orgl(cmbOrglID.Text, CDec(.Item("BaseAmtBefVAT", _iRow).Value), _
                                                  nudOrglRate.Value)
-            .Item("OrglAmtVAT", _iRow).Value = JS_fBase2Orgl(cmbOrglID.Text, CDec(.Item("BaseAmtVAT", _iRow).Value), _
+            If _ColName <> "OrglAmtVAT" Then .Item("OrglAmtVAT", _iRow).Value = JS_fBase2Orgl(cmbOrglID.Text, CDec(.Item("BaseAmtVAT", _iRow).Value), _
                                                  nudOrglRate.Value)
             .Item("OrglAmtAftVAT", _iRow).Value = .Item("OrglAmtBefVAT", _iRow).Value _
                                            + .Item("OrglAmtVAT", _iRow).Value
