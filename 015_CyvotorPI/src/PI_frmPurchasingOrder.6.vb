@@ -87,14 +87,15 @@ Partial Public Class PI_frmPurchasingOrder
                     .Item("BaseAmtVAT", _iRow).Value = VAT.AmtVAT
                     .Item("BaseAmtAftVAT", _iRow).Value = VAT.AmtAftVAT
                 ' A hand-edited VAT amount keeps the before-VAT amount and only redoes the total.
-                Case "BaseAmtVAT"
+                Case "BaseAmtVAT", "OrglAmtVAT"
+                    If _ColName = "OrglAmtVAT" Then .Item("BaseAmtVAT", _iRow).Value = Funs.JS_fOrgl2Base(cmbOrglID.Text, .Item("OrglAmtVAT", _iRow).Value, nudOrglRate.Value)
                     .Item("BaseAmtAftVAT", _iRow).Value = .Item("BaseAmtBefVAT", _iRow).Value + .Item("BaseAmtVAT", _iRow).Value
             End Select
 
-            ' Every branch ends here, so foreign amounts always follow the base amounts at the
-            ' current rate.
+            ' Every branch ends here, so foreign amounts follow the base amounts at the current
+            ' rate, except a typed OrglAmtVAT, which is kept (BaseAmtVAT was converted from it).
             .Item("OrglAmtBefVAT", _iRow).Value = Funs.JS_fBase2Orgl(cmbOrglID.Text, .Item("BaseAmtBefVAT", _iRow).Value, nudOrglRate.Value)
-            .Item("OrglAmtVAT", _iRow).Value = Funs.JS_fBase2Orgl(cmbOrglID.Text, .Item("BaseAmtVAT", _iRow).Value, nudOrglRate.Value)
+            If _ColName <> "OrglAmtVAT" Then .Item("OrglAmtVAT", _iRow).Value = Funs.JS_fBase2Orgl(cmbOrglID.Text, .Item("BaseAmtVAT", _iRow).Value, nudOrglRate.Value)
             ' The foreign total is summed from the converted parts, so it equals them after
             ' rounding.
             .Item("OrglAmtAftVAT", _iRow).Value = .Item("OrglAmtBefVAT", _iRow).Value + .Item("OrglAmtVAT", _iRow).Value
