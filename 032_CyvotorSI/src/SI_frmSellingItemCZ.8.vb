@@ -37,6 +37,7 @@ Partial Public Class SI_frmSellingItemCZ
                     SI.ItemSize = 0
                     SI.InvQty = .Item("InvQty", _iRow).Value
                     SI.Load()
+                    Dim _Calc As Boolean = Me._IsCalculating
                     Me._IsCalculating = True
                     ' A volume-priced item gets VolUnit and is recalculated from it; otherwise
                     ' InvUnit is the base.
@@ -47,7 +48,7 @@ Partial Public Class SI_frmSellingItemCZ
                         .Item("InvUnit", _iRow).Value = SI.InvUnit
                         Call AmtCalc("InvUnit", _iRow)
                     End If
-                    Me._IsCalculating = False
+                    Me._IsCalculating = _Calc
                 End With
             End If
         End If
@@ -75,10 +76,11 @@ Partial Public Class SI_frmSellingItemCZ
             SI.ItemSize = 0
             SI.InvQty = .Item("InvQty", _iRow).Value
             SI.Load()
+            Dim _Calc As Boolean = Me._IsCalculating
             Me._IsCalculating = True
             .Item("DiscPercent", _iRow).Value = SI.DiscPer
             Call DiscCalc("DiscPercent", _iRow)
-            Me._IsCalculating = False
+            Me._IsCalculating = _Calc
         End With
 
     End Sub
