@@ -335,6 +335,7 @@ Partial Public Class PI_frmPurchasingItem
             f.ItemSize = CInt(.Item("ItemSize", _iRow).Value)
             f.InvQty = .Item("InvQty", _iRow).Value
             f.Load()
+            Dim _Calc As Boolean = _IsCalculating
             _IsCalculating = True
             ' A volume price fills VolCost, and the amount is derived from it. Otherwise the unit
             ' cost drives the amount.
@@ -345,7 +346,7 @@ Partial Public Class PI_frmPurchasingItem
                 .Item("InvCost", _iRow).Value = f.InvCost
                 AmtCalc("InvCost", _iRow)
             End If
-            _IsCalculating = False
+            _IsCalculating = _Calc
 
         End With
     End Sub
