@@ -249,6 +249,7 @@ Partial Public Class PI_frmPurchasingOrder
             fFrm.InvQty = .Item("InvQty", _iRow).Value
             fFrm.Load()
 
+            Dim _Calc As Boolean = _IsCalculating
             _IsCalculating = True
             ' A volume price goes into VolCost and amounts are derived from it. Otherwise the unit
             ' price goes into InvCost. _IsCalculating stays True across the write and the
@@ -260,7 +261,7 @@ Partial Public Class PI_frmPurchasingOrder
                 .Item("InvCost", _iRow).Value = fFrm.InvCost
                 AmtCalc("InvCost", _iRow)
             End If
-            _IsCalculating = False
+            _IsCalculating = _Calc
         End With
     End Sub
 
