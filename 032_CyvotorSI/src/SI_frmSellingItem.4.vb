@@ -115,9 +115,9 @@ Partial Public Class SI_frmSellingItem
                 End If
             End If
         End If
-        ' Factor can't be edited when it is fixed for the item, or when IsSameUM says the units
-        ' already match.
-        dgvDetail("Factor", _Row).ReadOnly = If(CBool(dgvDetail("IsFixedFactor", _Row).Value) = True OrElse IsSameUM(_Row) = True, True, False)
+        ' Factor can't be edited when the status above zero locked it, when it is fixed for the
+        ' item, or when IsSameUM says the units already match.
+        dgvDetail("Factor", _Row).ReadOnly = If(nudiStatus.Value > 0 OrElse CBool(dgvDetail("IsFixedFactor", _Row).Value) = True OrElse IsSameUM(_Row) = True, True, False)
     End Sub
     Private Sub JS_ActionBar1_AddClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles JS_ActionBar1.AddClick
         SuperTabControl1.SelectedTabIndex = 1
