@@ -152,6 +152,25 @@ Public Class PITests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A purchase line's VAT typed in the document's currency (OrglAmtVAT) stays as typed and the base VAT and totals follow it;
+    ''' it was put back at once from the unchanged base VAT.
+    ''' </summary>
+    <Fact>
+    Public Sub PurchasingItem_VATTypedInTheDocumentCurrencyStaysAndTheBaseVATFollowsIt()
+        Using _Form As New PI_frmPurchasingItem
+            Dim _Handle As IntPtr = _Form.Handle
+            CType(Member(_Form, "nudOrglRate"), JS_NumericUpDown).Value = 1
+            Dim _dt As DataTable = Line({"VATID"}, {"VATID", "OrglAmtBefVAT", "BaseAmtBefVAT", "OrglAmtVAT", "BaseAmtVAT", "OrglAmtAftVAT", "BaseAmtAftVAT"},
+                New Object() {"PIT10", 1000D, 1000D, 120D, 100D, 1100D, 1100D})
+            CType(Member(_Form, "dgvDetail"), JS_GridX).DataSource = _dt
+            Run(GetType(PI_frmPurchasingItem), _Form, "VATCalc", "OrglAmtVAT", 0)
+            With _dt.Rows(0)
+                Assert.Equal({120D, 120D, 1120D, 1120D}, {CDec(.Item("OrglAmtVAT")), CDec(.Item("BaseAmtVAT")), CDec(.Item("OrglAmtAftVAT")), CDec(.Item("BaseAmtAftVAT"))})
+            End With
+        End Using
+    End Sub
+
     <Fact>
     Public Sub EntryLines_AmountIsQuantityTimesCostWithVATOnTheBaseAmount()
         Using _Form As New PI_frmPurchasingQuotation

@@ -239,6 +239,29 @@ Public Class SITests
         Assert.Equal(500D, CDec(_Debt("BaseBal")))
     End Sub
     ''' <summary>
+    ''' A delivery line's quantity changed on the screen (QtyCalc) recosts the line from its unit cost: two units at 24,000 (48,000) cut to
+    ''' one cost 24,000, as the return's line does; the amount had stayed at 48,000.
+    ''' </summary>
+    <Fact>
+    Public Sub SellingItem_AQuantityChangedRecostsTheLineFromItsUnitCost()
+        Using _Form As New SI_frmSellingItem With {.MenuAllow = New JS_MenuAllow("SI")}
+            Dim _Handle As IntPtr = _Form.Handle
+            Run(_Form, "Me_Load", _Form, EventArgs.Empty)
+            _Form.Status = JS_eStatus.AddNew
+            CType(Member(_Form, "nudOrglRate"), JS_NumericUpDown).Value = 1
+            Run(_Form, "LoadDetail", "")
+            Dim _dt As DataTable = Field(_Form, "_dtD")
+            Subs.JS_sDataAddRow(_dt)
+            With _dt.Rows(0)
+                .Item("ItemID") = "SIQC1" : .Item("InvUMID") = "CAI" : .Item("VolUMID") = "CAI" : .Item("Factor") = 1D
+                .Item("InvQty") = 2D : .Item("VolQty") = 2D : .Item("InvCost") = 24000D : .Item("AmtCost") = 48000D
+            End With
+            _dt.Rows(0)("InvQty") = 1D
+            Run(_Form, "QtyCalc", "InvQty", 0)
+            Assert.Equal(24000D, CDec(_dt.Rows(0)("AmtCost")))
+        End Using
+    End Sub
+    ''' <summary>
     ''' The price list and discount policy an order or delivery line reads (SellPrice, SellDisc) when the setup says so: the list
     ''' naming the customer before the one for all customers, the largest quantity break reached, nothing past the lists' dates.
     ''' </summary>
