@@ -79,12 +79,13 @@ Public Module IELib
         ' line uses the prefixed name.
         _TableName = "z" & Common.JS_OutputName & "_" & _TableName
 
+        Dim oCmd As OleDbCommand = Nothing, sCN As SqlConnection = Nothing
         Try
-            Dim oCmd As OleDbCommand, oDT As DataTable, oDC As DataColumn
+            Dim oDT As DataTable, oDC As DataColumn
             Dim oDA As OleDbDataAdapter
 
             Dim sDA As SqlDataAdapter, sDT As DataTable
-            Dim sCB As SqlCommandBuilder, sCN As SqlConnection
+            Dim sCB As SqlCommandBuilder
 
             Dim sCrSQL As String = ""
             Dim sDR As DataRow
@@ -184,6 +185,8 @@ Public Module IELib
             Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
             Return False
         Finally
+            If oCmd IsNot Nothing AndAlso oCmd.Connection IsNot Nothing Then oCmd.Connection.Close()
+            If sCN IsNot Nothing Then sCN.Close() : sCN.Dispose()
         End Try
     End Function
     ''' <summary>
@@ -193,12 +196,13 @@ Public Module IELib
         Data.JS_fTempTableClear(_TableName)
         _TableName = "z" & Common.JS_OutputName & "_" & _TableName
 
+        Dim oCmd As OleDbCommand = Nothing, sCN As SqlConnection = Nothing
         Try
-            Dim oCmd As OleDbCommand, oDT As DataTable, oDC As DataColumn
+            Dim oDT As DataTable, oDC As DataColumn
             Dim oDA As OleDbDataAdapter
 
             Dim sDA As SqlDataAdapter, sDT As DataTable
-            Dim sCB As SqlCommandBuilder, sCN As SqlConnection
+            Dim sCB As SqlCommandBuilder
 
             Dim sCrSQL As String = ""
             Dim sDR As DataRow
@@ -272,6 +276,8 @@ Public Module IELib
             Subs.JS_sErrShow(ex.Message, "Thông báo lỗi ...")
             Return False
         Finally
+            If oCmd IsNot Nothing AndAlso oCmd.Connection IsNot Nothing Then oCmd.Connection.Close()
+            If sCN IsNot Nothing Then sCN.Close() : sCN.Dispose()
         End Try
     End Function
 #End Region 'Data Import From Excel
