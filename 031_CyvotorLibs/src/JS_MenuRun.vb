@@ -111,11 +111,9 @@ Public Class JS_MenuRun
 
         Dim objConnect As New SqlConnection(Common.AP_Code.CNN())
         Dim objCommand As New SqlCommand
-        ' The connection opens outside the Try, so a failure here reaches the caller instead of
-        ' the error dialog, and the Finally block does not run.
-        objConnect.Open()
 
         Try
+            objConnect.Open()
             With objCommand
 
                 .Connection = objConnect
