@@ -199,10 +199,10 @@ Public Class JS_HRSetup
         Dim _result As Boolean = False
         Dim _cnn As New SqlClient.SqlConnection(AP_Code.CNN())
         Dim _cmd As New SqlClient.SqlCommand
-        ' Failures in Open or BeginTransaction escape to the caller.
-        _cnn.Open()
-        Dim _tran As SqlClient.SqlTransaction = _cnn.BeginTransaction("A")
+        Dim _tran As SqlClient.SqlTransaction = Nothing
         Try
+            _cnn.Open()
+            _tran = _cnn.BeginTransaction("A")
             With _cmd
                 .Connection = _cnn
                 .CommandTimeout = 0
