@@ -113,12 +113,10 @@ Public Class JS_CECN
         Dim cmd As SqlServerCe.SqlCeCommand
         Dim cnn As New SqlServerCe.SqlCeConnection(AP_Code.CE)
         cmd = New SqlServerCe.SqlCeCommand
-        ' The connection is always new here, so it is always opened. Opening before the Try
-        ' lets a failure reach the caller.
-        If cnn.State <> ConnectionState.Open Then cnn.Open()
-        Dim tnx As SqlServerCe.SqlCeTransaction
-        tnx = cnn.BeginTransaction
+        Dim tnx As SqlServerCe.SqlCeTransaction = Nothing
         Try
+            If cnn.State <> ConnectionState.Open Then cnn.Open()
+            tnx = cnn.BeginTransaction
             With cmd
                 ' 2 inserts a new profile, and any other value updates the row with this
                 ' RowID. An update that matches no row still commits and returns True.
@@ -157,7 +155,7 @@ Public Class JS_CECN
             cnn.Close()
             cnn.Dispose()
             cmd.Dispose()
-            tnx.Dispose()
+            If tnx IsNot Nothing Then tnx.Dispose()
         End Try
         Return UpdateOK
     End Function
@@ -170,10 +168,10 @@ Public Class JS_CECN
         Dim cmd As SqlServerCe.SqlCeCommand
         Dim cnn As New SqlServerCe.SqlCeConnection(AP_Code.CE)
         cmd = New SqlServerCe.SqlCeCommand
-        If cnn.State <> ConnectionState.Open Then cnn.Open()
-        Dim tnx As SqlServerCe.SqlCeTransaction
-        tnx = cnn.BeginTransaction
+        Dim tnx As SqlServerCe.SqlCeTransaction = Nothing
         Try
+            If cnn.State <> ConnectionState.Open Then cnn.Open()
+            tnx = cnn.BeginTransaction
             With cmd
                 .CommandText = "UPDATE CNN SET IsActive=@IsActive"
                 .Connection = cnn
@@ -195,7 +193,7 @@ Public Class JS_CECN
             cnn.Close()
             cnn.Dispose()
             cmd.Dispose()
-            tnx.Dispose()
+            If tnx IsNot Nothing Then tnx.Dispose()
         End Try
         Return UpdateOK
     End Function
@@ -207,10 +205,10 @@ Public Class JS_CECN
         Dim cmd As SqlServerCe.SqlCeCommand
         Dim cnn As New SqlServerCe.SqlCeConnection(AP_Code.CE)
         cmd = New SqlServerCe.SqlCeCommand
-        If cnn.State <> ConnectionState.Open Then cnn.Open()
-        Dim tnx As SqlServerCe.SqlCeTransaction
-        tnx = cnn.BeginTransaction
+        Dim tnx As SqlServerCe.SqlCeTransaction = Nothing
         Try
+            If cnn.State <> ConnectionState.Open Then cnn.Open()
+            tnx = cnn.BeginTransaction
             With cmd
                 .CommandText = "DELETE FROM CNN WHERE (RowID=@RowID)"
                 .Connection = cnn
@@ -232,7 +230,7 @@ Public Class JS_CECN
             cnn.Close()
             cnn.Dispose()
             cmd.Dispose()
-            tnx.Dispose()
+            If tnx IsNot Nothing Then tnx.Dispose()
         End Try
         Return UpdateOK
     End Function
