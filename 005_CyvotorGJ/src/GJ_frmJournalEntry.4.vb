@@ -224,6 +224,7 @@ Partial Public Class GJ_frmJournalEntry
                 .Amount = dgvDetail.SummaryGet("Debit")
                 .ShowDialog()
                 cmbiApp.SelectedValue = .iAppStatus
+                .Dispose()
             End With
         Else
             If _Entry.Update(1, _iApp) Then cmbiApp.SelectedValue = _iApp
@@ -248,6 +249,7 @@ Partial Public Class GJ_frmJournalEntry
         With New JS_frmAdvFind
             .SearchID = MenuID
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Find(dgvList.SQLWhere, .SQLWhere)
+            .Dispose()
         End With
     End Sub
 
