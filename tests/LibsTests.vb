@@ -22,6 +22,23 @@ Public Class LibsTests
         Assert.Equal("Hai đồng chẵn", New JS_DocSoVN With {.Number = 1.995D}.ToWord().Trim())
     End Sub
 
+    ''' <summary>An English amount past a thousand whose last group ends in a tens word and a units digit joins them with a hyphen.</summary>
+    <Fact>
+    Public Sub AmountInWords_InEnglish_HyphenatesTheTensAndUnitsOfTheLastGroup()
+        Assert.Contains("twenty-one USD", Funs.JS_fMoneyByWord(1021D, "EG", "USD"))
+    End Sub
+
+    ''' <summary>A schedule whose first row is not its earliest task starts in the month of the earliest task.</summary>
+    <Fact>
+    Public Sub Schedule_StartsInTheMonthOfItsEarliestTask()
+        Dim _dt As New DataTable
+        _dt.Columns.Add("Date1", GetType(Date))
+        _dt.Rows.Add(New Date(2026, 12, 5)) : _dt.Rows.Add(New Date(2026, 10, 20))
+        Dim _Schedule As New ScheduleTask
+        _Schedule.CreateProject(_dt)
+        Assert.Equal(New Date(2026, 10, 1), _Schedule.Project.Start)
+    End Sub
+
     <Fact>
     Public Sub PasswordHash_VerifiesOnlyTheSameTextAndSalt()
         Dim _Code As New JS_Encryp("SALT1")

@@ -285,6 +285,21 @@ Public Class UTTests
         Assert.Equal(1.5D, CDec(_Norm(1)("InvQty")))
     End Sub
 
+    ''' <summary>The alert centre moved on to a user with nothing pending in a kind no longer shows the previous user's count on it.</summary>
+    <Fact>
+    Public Sub AlertCentre_ForAUserWithNothingPending_DropsThePreviousUsersCount()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO UT_tblAlertLog (RowID, AlertID, iLevel, UserID, TransID, DocumentID) VALUES ('A9', 'PM', 1, 'KT09', 'PM', 'PM9')"))
+        Using _Form As New UT_frmAlertList
+            _Form.Show()
+            Application.DoEvents()
+            Dim _Tree As DevComponents.AdvTree.AdvTree = CType(_Form.Controls.Find("tvAlert", True)(0), DevComponents.AdvTree.AdvTree)
+            Invoke(_Form, "AlertGet", "KT09")
+            Assert.Equal("Lệnh sản xuất(1)", _Tree.Nodes.Find("PM", True)(0).Text)
+            Invoke(_Form, "AlertGet", "ADMIN")
+            Assert.Equal("Lệnh sản xuất", _Tree.Nodes.Find("PM", True)(0).Text)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub AuditAndAlertLogs_ReportThePeriodForTheUsersPicked()
         Subs.JS_sAuditLog("AB", "Add", "CN02", 0)
