@@ -6,6 +6,7 @@ Public Class IV_rptIMItemImpExp
     Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AP_PeriodDate1.Data("")
         CF_ItemList1.Data(0)
+        CF_ColorList1.Data("")
         Status = 1
         JS_ActionBar1.PrintEnable = True
         optGroup.Value = 2
