@@ -11,6 +11,7 @@ Public Class IV_rptColorSizeEnd
     Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         AP_PeriodDate1.Data("")
         CF_ItemList1.Data(0)
+        CF_ColorList1.Data("")
         CF_ColorList1.Visible = (_AP.IsColor OrElse _AP.IsItemSize)
         Status = 1
         JS_ActionBar1.PrintEnable = True
