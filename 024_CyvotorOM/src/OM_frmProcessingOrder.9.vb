@@ -105,11 +105,11 @@ Partial Public Class OM_frmProcessingOrder
         f.iStatus = Status
         f.Data = _dtF
         If f.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
-            ' Allocation changes quantities, so InvCost is recomputed for every row and the totals
+            ' Allocation changes quantities, so each row's amount is recomputed from its price and the totals
             ' refreshed.
             With dgvF
                 For iRowF As Integer = 0 To .RowCount - 1
-                    Call AmtCalcF("InvCost", iRowF)
+                    Call AmtCalcF("InvUnit", iRowF)
                 Next
             End With
             dgvF.Summary()
