@@ -96,7 +96,7 @@ Partial Public Class OM_frmProcessingFinished
             For i = 0 To .RowCount - 1
                 ' Cost amounts are recomputed for every row after the allocation dialog changes
                 ' _dtF.
-                AmtCalcGC("InvCost", i)
+                AmtCalcGC("InvUnit", i)
             Next
         End With
         ' An F allocation sets this flag to True, and an M allocation sets it back to False.
