@@ -261,12 +261,12 @@ Partial Public Class OM_frmProcessingReturn
             .Data = _dtF
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 ' The cost allocation changed the finished goods, so the mark is set, and each
-                ' row's amounts are recomputed from its new InvCost.
+                ' row's amounts are recomputed from its new quantity.
                 _IsFChange = True
                 With dgvF
                     Dim i As Integer
                     For i = 0 To .RowCount - 1
-                        AmtCalcGC("InvCost", i)
+                        AmtCalcGC("InvUnit", i)
                     Next
                 End With
             End If
