@@ -111,17 +111,14 @@ Public Class SI_clsPackingListDetail
             Connection.Close() : Connection.Dispose() : Command.Dispose()
         End Try
     End Function
-    ''' <summary>
-    ''' Open and BeginTransaction are outside the Try, so a connection failure is thrown to the
-    ''' caller rather than shown.
-    ''' </summary>
     Function DataDel(ByVal _RowID As String) As Boolean
         DataDel = False
         Dim Connection As New SqlConnection(AP_Code.CNN)
         Dim Command As New SqlCommand
-        Connection.Open()
-        Dim Transaction As SqlTransaction = Connection.BeginTransaction("A")
+        Dim Transaction As SqlTransaction = Nothing
         Try
+            Connection.Open()
+            Transaction = Connection.BeginTransaction("A")
             With Command
                 .Connection = Connection
                 .CommandTimeout = 0 : .Transaction = Transaction
