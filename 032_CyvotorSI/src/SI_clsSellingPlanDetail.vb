@@ -94,9 +94,10 @@ Public Class SI_clsSellingPlanDetail
         DataDel = False
         Dim _CNN As New SqlClient.SqlConnection(AP_Code.CNN)
         Dim _Cmd As New SqlClient.SqlCommand
-        _CNN.Open()
-        Dim _Tran As SqlClient.SqlTransaction = _CNN.BeginTransaction("A")
+        Dim _Tran As SqlClient.SqlTransaction = Nothing
         Try
+            _CNN.Open()
+            _Tran = _CNN.BeginTransaction("A")
             With _Cmd
                 .Connection = _CNN
                 .CommandTimeout = 0
