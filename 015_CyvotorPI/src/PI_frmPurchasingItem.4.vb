@@ -209,6 +209,7 @@ ErrorHandle:
         ' Any error during a calculation lands here. Clearing the flag keeps later edits
         ' recalculating, and the half-finished row stays as it is.
         _IsCalculating = False
+        Subs.JS_sShowAlert(Err.Description, "Thông báo")
         Exit Sub
     End Sub
     ''' <summary>
