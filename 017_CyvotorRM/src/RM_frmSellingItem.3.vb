@@ -366,6 +366,7 @@ ErrDate:
         ' An error inside a calculation jumps here. Clearing the flag stops one failure from
         ' blocking every later recalculation.
         _IsCalculating = False
+        Subs.JS_sShowAlert(Err.Description, "Thông báo")
     End Sub
 
     Private Sub dgvDetail_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDetail.CellValidated
