@@ -225,6 +225,7 @@ Public Class SI_frmSellingOrderCZS
 ErrHand:
         ' Clears the flag after an error, so later edits still recalculate.
         _IsLoading = False
+        Subs.JS_sShowAlert(Err.Description, "Thông báo")
     End Sub
 
     ''' <summary>
