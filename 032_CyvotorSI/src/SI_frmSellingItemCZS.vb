@@ -295,6 +295,7 @@ Public Class SI_frmSellingItemCZS
         Exit Sub
 ErrorHandler:
         _IsLoading = False
+        Subs.JS_sShowAlert(Err.Description, "Thông báo")
     End Sub
     Private Sub QtyCalc(ByVal _ColName As String, ByVal _iRow As Integer)
         With dgvDetail
