@@ -1,4 +1,0 @@
-Partial Class FA_frmAdjustment
-    Inherits Libs.JS_Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class CB_frmPaymentRequest
-    Inherits Cyvotor.Libs.JS_Form
-
-End Class

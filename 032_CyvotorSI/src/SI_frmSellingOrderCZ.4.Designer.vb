@@ -1,4 +1,0 @@
-Partial Class SI_frmSellingOrderCZ
-    Inherits Cyvotor.Libs.JS_Form
-
-End Class
