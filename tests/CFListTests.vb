@@ -257,7 +257,7 @@ Public Class CFListTests
         End Using
     End Sub
 
-    ' Issue 71, mend of CF_frmCostList.vb: after a delete the table still holds the deleted row, so table indexes are no binding positions.
+    ' CF_frmCostList: after a delete the table still holds the deleted row, so table indexes are no binding positions.
     <Fact>
     Public Sub CostList_AfterADeleteTheTreeAndCopyTakeTheChosenCode()
         Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO CF_tblCostList (CostID, CostName) VALUES ('A1', N'Phí 1'), ('A2', N'Phí 2'), ('A3', N'Phí 3')"))
@@ -279,7 +279,7 @@ Public Class CFListTests
         ' The import's test reads the whole list.
         Assert.True(Data.JS_fExecuteNonQuery("DELETE FROM CF_tblCostList WHERE CostID IN ('A2', 'A3')"))
     End Sub
-    ' Issue 71, CF_frmCostList.vb's Add and the list screens' Add and Copy (Libs.JS_fViewIndex): on a list sorted by its
+    ' CF_frmCostList's Add and the list screens' Add and Copy (Libs.JS_fViewIndex): on a list sorted by its
     ' code the new blank row sorts first, not last.
     <Fact>
     Public Sub CostList_AddOnAListSortedByCodeShowsTheNewBlankCode()

@@ -236,7 +236,7 @@ Public Class FATests
         End Using
     End Sub
 
-    ' Issue 71, mend FA_frmNewAsset.7.vb: the excise percent of a fully discounted line, and import tax in base decimals.
+    ' FA_frmNewAsset's line calculation: the excise percent of a fully discounted line, and import tax in base decimals.
     Private Shared Function NewAssetLine(ByVal _Form As FA_frmNewAsset, ByVal _Qty As Decimal, ByVal _Unit As Decimal, ByVal _Disc As Decimal) As JS_GridX
         Dim _Lines As New DataTable
         For Each _Col As String In {"InvQty", "InvUnit", "OrglAmtBefDisc", "BaseAmtBefDisc", "DiscPercent", "OrglAmtDisc", "BaseAmtDisc",

@@ -44,7 +44,7 @@ Public Class FRTests
         Assert.Equal("DH1,H01,10.0000;DH1,H02,4.0000", String.Join(";", _Rows.AsEnumerable().Select(Function(r) String.Join(",", r.ItemArray))))
     End Sub
 
-    ' Issue 71, mend of AP_Menu.vb: the query a layout row stores for DT1 fills DT1 when the menu names none.
+    ' AP_Menu: the query a layout row stores for DT1 fills DT1 when the menu names none.
     <Fact>
     Public Sub Print_FillsDT1FromTheQueryItsLayoutRowStores()
         Dim _Layout As Byte() = Text.Encoding.UTF8.GetBytes("<?xml version=""1.0""?><Report><Dictionary><MsSqlDataConnection Name=""C"" ConnectionString="""">" &

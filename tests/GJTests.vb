@@ -293,7 +293,7 @@ Public Class GJTests
         Assert.Equal(75D, Ledger.Amount(Ledger.Report("GJ_rptAccountTrial", "_GJ_tmpAccountTrial", _Keys, {_Session, #4/1/2026#, #4/30/2026#, 1}), "", "Debit"))
     End Sub
 
-    ' Issue 71, mend of GJ_frmRePost.vb: None leaves None ticked, and a run from the screen is logged once.
+    ' GJ_frmRePost: None leaves None ticked, and a run from the screen is logged once.
     <Fact>
     Public Sub RePost_NoneTicksNoneAndARunFromTheScreenIsLoggedOnce()
         Dim _Logged = Function() CInt(Data.JS_fReturnDataTable("SELECT COUNT(*) FROM UT_tblAuditLog WHERE MenuID='GZP' AND ActionID='Exec'", False).Rows(0)(0))

@@ -120,7 +120,6 @@ Public Class HITests
         Assert.True(Data.JS_fExecuteNonQuery("UPDATE HR_tblSetup SET iPITFree = 0"))
     End Sub
 
-    ' Issue 71, mend of HI_frmInsurancePayment.vb.
     ''' <summary>A new insurance payment (IIP) with a retained amount above its opening balance and lines: the amount payable
     ''' stays at the box's minimum of 0 when the retained amount is typed and when the period's lines, none, are read.</summary>
     <Fact>

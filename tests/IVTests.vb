@@ -300,7 +300,6 @@ Public Class IVTests
         End Try
     End Sub
 
-    ' Issue 71, mends of IM_frmExportConfirm.3.vb and IV_frmIERequiredPOS.vb.
     ''' <summary>
     ''' On the issue's confirmation, a quantity cleared while the factor is edited makes the calculation fail; the quantity
     ''' typed next still gives its converted quantity.
@@ -344,7 +343,6 @@ Public Class IVTests
         End Using
     End Sub
 
-    ' Issue 71, mends of IV_frmTransferItem.3.vb and IV_frmTransferItem.5.vb.
     ''' <summary>
     ''' Two transfers listed, the list sorted on its number's header newest first, the later one chosen and Sao chép
     ''' pressed: the screen shows the copy of that one, and the listed transfers keep their own rows.

@@ -228,7 +228,6 @@ Public Class RMTests
             "WHERE MRowID='" & _MRowID & "' UNION ALL SELECT MRowID FROM SI_tblSellingItem WHERE MRowID='" & _MRowID & "'").Count)
     End Sub
 
-    ' Issue 71, mends of RM_frmRetailList.vb and RM_frmSeriFind.vb.
     ''' <summary>
     ''' The retail list (RMB): RLB deleted from RLA, RLB, RLC is the one the audit log names, and a copy then takes RLC, the
     ''' entry shown.
