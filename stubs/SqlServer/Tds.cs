@@ -332,8 +332,8 @@ namespace SqlServerStandIn
                 case 0x7F: t = SqlType.BigInt; p += 8; return BitConverter.ToInt64(m, p - 8);
                 case 0x3B: t = new SqlType(TK.Real); p += 4; return (double)BitConverter.ToSingle(m, p - 4);
                 case 0x3E: t = SqlType.Float; p += 8; return BitConverter.ToDouble(m, p - 8);
-                case 0x3C: t = new SqlType(TK.Money, 0, 19, 4); len = 8; return Fixed(m, ref p, 0x6E, len);
-                case 0x7A: t = new SqlType(TK.Money, 0, 19, 4); len = 4; return Fixed(m, ref p, 0x6E, len);
+                case 0x3C: t = new SqlType(TK.Money, 0, 19, 4); return Fixed(m, ref p, 0x6E, 8);
+                case 0x7A: t = new SqlType(TK.Money, 0, 19, 4); return Fixed(m, ref p, 0x6E, 4);
                 case 0x3D: t = SqlType.DateTime; return Fixed(m, ref p, 0x6F, 8);
                 case 0x3A: t = SqlType.DateTime; return Fixed(m, ref p, 0x6F, 4);
                 case 0x26: case 0x68: case 0x6D: case 0x6E: case 0x6F: case 0x24:
@@ -378,7 +378,7 @@ namespace SqlServerStandIn
                         long units = 0;
                         for (int k = tl - 1; k >= 0; k--) units = (units << 8) | m[p + k];
                         long ticks = units * (long)Math.Pow(10, 7 - scale);
-                        DateTime d = new DateTime(1900, 1, 1).AddTicks(ticks);
+                        DateTime d = Base1900.AddTicks(ticks);
                         if (type != 0x29)
                         {
                             int q = p + tl;
