@@ -99,8 +99,7 @@ namespace DataDynamics.ActiveReports.Viewer
             {
                 Toolbar.Tools.Add(t);
                 Toolbar.Strip.Items.Add(t.Button);
-                Tool tool = t;
-                t.Button.Click += (s, e) => Click(tool);
+                t.Button.Click += (s, e) => Click(t);
             }
             TableOfContents.List.SelectedIndexChanged += (s, e) =>
             {
