@@ -183,7 +183,7 @@ KetThuc: _IsCalculating = False
         txtSalemanName.Text = cmbBuymanID.ColValue(1)
     End Sub
 
-    Private Sub nudiDatnudiPOType_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudiPOType.ValueChanged
+    Private Sub nudiPOType_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudiPOType.ValueChanged
         txtiPOTypeName.Text = JS_fSystemListGet("iPOType", nudiPOType.Value.ToString)
     End Sub
 
