@@ -70,8 +70,10 @@ Public Class FM_rptAssetStatus
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-            If oConnect IsNot Nothing Then oConnect.Close()
-            If oConnect IsNot Nothing Then oConnect.Dispose()
+            If oConnect IsNot Nothing Then
+                oConnect.Close()
+                oConnect.Dispose()
+            End If
             oSqlCommand.Dispose()
         End Try
     End Function

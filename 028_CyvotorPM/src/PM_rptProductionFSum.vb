@@ -59,8 +59,10 @@ Public Class PM_rptProductionFSum
         Catch ex As Exception
             JS_sErrShow(ex.Message, "Thông báo lỗi ...")
         Finally
-            If CNN IsNot Nothing Then CNN.Close()
-            If CNN IsNot Nothing Then CNN.Dispose()
+            If CNN IsNot Nothing Then
+                CNN.Close()
+                CNN.Dispose()
+            End If
             CMD.Dispose()
         End Try
     End Function
