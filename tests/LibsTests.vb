@@ -281,4 +281,21 @@ Public Class LibsTests
             Assert.Equal("A C", String.Join(" ", CType(_Grid.DataSource, DataTable).AsEnumerable().Select(Function(r) r("DocumentID"))))
         End Using
     End Sub
+
+    ''' <summary>The grid bar's remove asks the grid's deleting-row handlers first, as the orders' locked lines need: a row they refuse stays.</summary>
+    <Fact>
+    Public Sub GridBarRemove_KeepsARowTheGridRefuses()
+        Using _Form As New Form, _Grid As New JS_Grid With {.AllowUserToAddRows = False}, _Bar As New JS_GridBar
+            _Form.Controls.AddRange({_Grid, _Bar})
+            Dim _dt As DataTable = Documents("A", "B", "C")
+            _Grid.DataSource = _dt : _Bar.Data = _dt : _Bar.DataGrid = _Grid
+            _Form.Show()
+            AddHandler _Grid.UserDeletingRow, Sub(sender As Object, e As DataGridViewRowCancelEventArgs) e.Cancel = e.Row.Cells("DocumentID").Value.Equals("B")
+            For Each _Row As Integer In {2, 1}
+                _Grid.CurrentCell = _Grid(0, _Row)
+                GetType(JS_GridBar).GetMethod("btnRemove_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(_Bar, {_Bar, EventArgs.Empty})
+            Next
+            Assert.Equal("A B", String.Join(" ", _dt.AsEnumerable().Select(Function(r) r("DocumentID"))))
+        End Using
+    End Sub
 End Class

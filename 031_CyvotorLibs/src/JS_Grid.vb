@@ -845,6 +845,10 @@ SumNull:
         Me.CurrentCell = Nothing
         Me.BindingContext(Me.DataSource, Me.DataMember).RemoveAt(_Index)
     End Sub
+    ' A removal made outside the grid (JS_GridBar) asks the UserDeletingRow handlers first, as the grid's own delete does.
+    Friend Sub RowDeleting(ByVal e As System.Windows.Forms.DataGridViewRowCancelEventArgs)
+        Me.OnUserDeletingRow(e)
+    End Sub
     Private Sub mnu_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Items without a Tag do nothing.
         If JS_fIsNull(sender.Tag, "").Equals("") Then Exit Sub

@@ -229,6 +229,7 @@ Public Class JS_GridBar
             Exit Sub
         End If
         Dim cea As New DataGridViewRowCancelEventArgs(Me.DataGrid.CurrentRow)
+        Me.DataGrid.RowDeleting(cea)
         If cea.Cancel Then Exit Sub
         Me.DataGrid.RowRemove(DataGrid.CurrentRow.Index)
         Me.DataGrid.EndEdit()
