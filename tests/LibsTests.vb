@@ -198,6 +198,11 @@ Public Class LibsTests
             _Grid.EditingControl.Controls.OfType(Of TextBox)().First().Text = "3"
             _Grid.EndEdit()
             Assert.Equal(3D, _dt.Rows(0)("InvQty"))
+            ' A number the grid hands its editor is the one it shows.
+            _Grid.BeginEdit(True)
+            CType(_Grid.EditingControl, IDataGridViewEditingControl).EditingControlFormattedValue = "5"
+            _Grid.EndEdit()
+            Assert.Equal(5D, _dt.Rows(0)("InvQty"))
             _Box.DecimalPlaces = 0
             _Box.Controls.OfType(Of TextBox)().First().Text = "7"
             Assert.Equal(7D, _Box.Value)

@@ -18,7 +18,7 @@ Friend Class TVNumberEditing
         End Get
         Set(ByVal value As Object)
             If IsNumeric(value) Then
-                Me.Value = Me.Value
+                Me.Value = CDec(value)
             Else
                 ' A value that is not numeric resets the control to 0.
                 Me.Value = 0
