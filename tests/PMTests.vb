@@ -363,6 +363,17 @@ Public Class PMTests
     End Sub
 
     <Fact>
+    Public Sub MaterialPlan_VolumeOfAFreeLineGivesItsFactorToTheBalanceToo()
+        Using _Form As New PM_frmProductionMaterial
+            ' 10 boxes now 30 pieces: the factor becomes 3, and the 4 boxes on hand (8 pieces at the old 2) 12 pieces.
+            Dim _M As DataGridView = Row(OMTests.Grid(_Form, "dgvM"), "InvUMID,VolUMID,IsFixedFactor,Factor,InvQtyDM,VolQtyDM,InvQtyBA,VolQtyBA,InvQty,VolQty",
+                                         "BOX", "PCS", False, 2D, 10D, 30D, 4D, 8D, 0D, 0D)
+            GetType(PM_frmProductionMaterial).GetMethod("QtyCalcM", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(_Form, {"VolQtyDM", 0})
+            Assert.Equal(New Decimal() {3D, 12D, 18D}, New Decimal() {CDec(_M("Factor", 0).Value), CDec(_M("VolQtyBA", 0).Value), CDec(_M("VolQty", 0).Value)})
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NormEdit_NewFactorOfAMaterialGivesItsVolume()
         Using _Form As New PM_frmProductionNormEdit
             Dim _D As DataGridView = Row(OMTests.Grid(_Form, "dgvDetail"), "FItemID,InvUMID,VolUMID,InvQty,Factor,VolQty", "TP-E", "BOX", "PCS", 4D, 2.5D, 0D)

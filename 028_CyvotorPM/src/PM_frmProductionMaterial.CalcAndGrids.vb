@@ -49,7 +49,8 @@ Partial Public Class PM_frmProductionMaterial
                             End If
                         End If
                     End If
-                    ' Editing VolQtyDM also re-runs the same conversion for the BA pair.
+                    ' Editing VolQtyDM also re-runs the same conversion for the BA pair; a free factor
+                    ' just derived from the DM pair carries to the BA volume, as a Factor edit does.
                     If IsSameUMM(_iRow) = True Then
                         .Item("InvQtyBA", _iRow).Value = .Item("VolQtyBA", _iRow).Value
                         .Item("Factor", _iRow).Value = 1
@@ -68,7 +69,7 @@ Partial Public Class PM_frmProductionMaterial
                                     .Item("InvQtyBA", _iRow).Value = JS_fQtyRound(.Item("InvUMID", _iRow).Value, .Item("VolQtyBA", _iRow).Value / .Item("Factor", _iRow).Value)
                                 End If
                             Else
-                                .Item("Factor", _iRow).Value = .Item("VolQtyBA", _iRow).Value / .Item("InvQtyBA", _iRow).Value
+                                .Item("VolQtyBA", _iRow).Value = JS_fQtyRound(.Item("VolUMID", _iRow).Value, .Item("InvQtyBA", _iRow).Value * .Item("Factor", _iRow).Value)
                             End If
                         End If
                     End If
