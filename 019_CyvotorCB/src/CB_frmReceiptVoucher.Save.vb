@@ -402,7 +402,7 @@ Partial Public Class CB_frmReceiptVoucher
       ' entered number.
       If Funs.JS_fErrorPro(txtDocumentID, Status, "") Then Return False
     Else
-      ' In delete status no number is generated, and the function returns True.
+      ' In edit status the saved number is kept: no number is generated, and the function returns True.
       If Status = JS_eStatus.Edit Then Exit Function
       Dim cls As New Libs.JS_Automatic
       With cls
