@@ -1,8 +1,8 @@
 -- SI: sales (032): the setup Libs JS_SISetup reads, quotations, orders, deliveries, returns, invoices, packing lists,
 -- prices, discounts, plans and schedules.
 
--- iDebtLimit: the debt limit (millions); iDebtOverDue: the days a debt may be overdue. InvForm/InvCode/InvSeri: the
--- invoice form, its code and series (EX: for export).
+-- iDebtLimit, iDebtOverDue: what an order does when the customer's debt is over its limit or past its due date (0 not
+-- used, 1 warn, 2 wait for approval, 3 refuse). InvForm/InvCode/InvSeri: the invoice form, its code and series (EX: for export).
 CREATE TABLE SI_tblSetup (
     IsActive bit NOT NULL DEFAULT 1,
     IsSQAutoClose bit NOT NULL DEFAULT 1,
