@@ -180,6 +180,26 @@ Public Class FMDataTests
             "_FM_tmpPlanOverDue] WHERE AssetID LIKE 'M%'", False).AsEnumerable().Select(Function(r) String.Join(" ", r.ItemArray)))
     End Sub
 
+    ''' <summary>A plan, a result and a running-hour sheet deleted while another stays in the list are logged under their own
+    ''' machine (the sheet under its row ID), not under the document the list moves to.</summary>
+    <Fact>
+    Public Sub Delete_LogsTheDeletedDocumentNotTheNextOne()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO FM_tblMaintenancePlan (MRowID, AssetID, PlanDate1, BranchID, PeriodID) VALUES " &
+            "('DP1', 'DA1', '2026-12-01', 'CN01', '2026/12'), ('DP2', 'DA2', '2026-12-02', 'CN01', '2026/12'); " &
+            "INSERT INTO FM_tblMaintenanceResult (MRowID, AssetID, InputDate, BranchID, PeriodID) VALUES " &
+            "('DR1', 'DA1', '2026-12-01', 'CN01', '2026/12'), ('DR2', 'DA2', '2026-12-02', 'CN01', '2026/12'); " &
+            "INSERT INTO FM_tblRunningHour (MRowID, RunDate, BranchID, PeriodID) VALUES ('DH1', '2026-12-01', 'CN01', '2026/12'), ('DH2', '2026-12-02', 'CN01', '2026/12')"))
+        For Each _Case As Object() In {New Object() {FATests.Open(Of FM_frmMaintenancePlan)("FMP"), "DP", "DA1"},
+                                       New Object() {FATests.Open(Of FM_frmMaintenanceResult)("FMR"), "DR", "DA1"},
+                                       New Object() {FATests.Open(Of FM_frmRunningHour)("FMH"), "DH", "DH1"}}
+            Using _Form As JS_Form = _Case(0)
+                _Form.GetType().GetField("_List", Flags).GetValue(_Form).DataLoad(" WHERE P.MRowID IN ('" & _Case(1) & "1', '" & _Case(1) & "2')")
+                FATests.Press(_Form, "JS_ActionBar1_DeleteClick")
+                Assert.Equal(_Case(2), Data.JS_fReturn1Value("SELECT TOP 1 EntryID FROM UT_tblAuditLog WHERE MenuID = '" & _Form.MenuID & "' AND ActionID = 'Delete' ORDER BY RowID DESC", False))
+            End Using
+        Next
+    End Sub
+
     <Fact>
     Public Sub AssetList_TheFirstMachineSavedLeavesEntry()
         ' The list holds no machine when the screen opens, as on a new database.

@@ -550,4 +550,23 @@ Public Class SITests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A packing list deleted while another stays in the list is logged under its own number, not the one the list moves to.
+    ''' </summary>
+    <Fact>
+    Public Sub PackingList_DeleteLogsTheNumberOfTheDeletedList()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO SI_tblPackingList (MRowID, PackingNo, PackingDate, BranchID, PeriodID) VALUES " &
+            "('PKD1', 'PK-D1', '2026-12-01', 'CN01', '2026/12'), ('PKD2', 'PK-D2', '2026-12-02', 'CN01', '2026/12')"))
+        Common.JS_IsDesignMode = False
+        Try
+            Using _Form As SI_frmPackingList = FATests.Open(Of SI_frmPackingList)("SPI")
+                Run(Field(_Form, "_List"), "DataLoad", " WHERE S.MRowID IN ('PKD1', 'PKD2')")
+                Run(_Form, "JS_ActionBar1_DeleteClick", Nothing, EventArgs.Empty)
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+        Assert.Equal("PK-D1", Data.JS_fReturn1Value("SELECT TOP 1 EntryID FROM UT_tblAuditLog WHERE MenuID = 'SPI' AND ActionID = 'Delete' ORDER BY RowID DESC", False))
+    End Sub
+
 End Class

@@ -106,6 +106,7 @@ Public Class FM_frmMaintenanceResult
         Dim RowIndex As Integer = _List.BindSource.Position
         _List.MRowID = lblMRowID.Text
         If Not _List.DataDel Then Exit Sub
+        JS_sAuditLog(MenuID, "Delete", cmbAssetID.Text, 0D)
         _List.BindSource.RemoveAt(RowIndex)
         LockEdit()
         If RowIndex = _List.BindSource.Count Then
@@ -113,7 +114,6 @@ Public Class FM_frmMaintenanceResult
         ElseIf RowIndex > 0 Then
             _List.BindSource.Position = RowIndex
         End If
-        JS_sAuditLog(MenuID, "Delete", cmbAssetID.Text, 0D)
     End Sub
 
     Private Function BefSave() As Boolean

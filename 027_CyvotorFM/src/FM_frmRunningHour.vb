@@ -110,6 +110,7 @@ Public Class FM_frmRunningHour
         Dim RowIndex As Integer = _List.BindSource.Position
         _List.MRowID = lblMRowID.Text
         If Not _List.DataDel Then Exit Sub
+        JS_sAuditLog(MenuID, "Delete", lblMRowID.Text, 0D)
         _List.BindSource.RemoveAt(RowIndex)
         LockEdit()
         If RowIndex = _List.BindSource.Count Then
@@ -117,7 +118,6 @@ Public Class FM_frmRunningHour
         ElseIf RowIndex > 0 Then
             _List.BindSource.Position = RowIndex
         End If
-        JS_sAuditLog(MenuID, "Delete", lblMRowID.Text, 0D)
     End Sub
 
     Private Function BefSave() As Boolean

@@ -206,6 +206,7 @@ Partial Public Class SI_frmPackingList
         Dim iPosition As Integer = _List.BindSource.Position
         _List.MRowID = lblMRowID.Text
         If _List.DataDel() Then
+            JS_sAuditLog(MenuID, "Delete", txtPackingNo.Text, 0D)
             _List.BindSource.RemoveAt(iPosition)
             LockEdit()
             ' If the last row was deleted, the previous row becomes current. Otherwise the same
@@ -215,7 +216,6 @@ Partial Public Class SI_frmPackingList
             ElseIf iPosition > 0 Then
                 _List.BindSource.Position = iPosition
             End If
-            JS_sAuditLog(MenuID, "Delete", txtPackingNo.Text, 0D)
         End If
     End Sub
     Private Sub JS_ActionBar1_EditClick(Sender As Object, e As EventArgs) Handles JS_ActionBar1.EditClick
