@@ -6,6 +6,7 @@ Public Class AP_frmMain
     Delegate Sub SplashLoad()
     Private WithEvents bgw As New System.ComponentModel.BackgroundWorker
     Private frm As New AP_frmWait
+    Private _SplashMade As New System.Threading.ManualResetEvent(False)
     Private _MenuList As New AP_clsMenuList
     Private Timer1 As System.Threading.Timer
     Private _Index As Byte = 0
@@ -14,7 +15,8 @@ Public Class AP_frmMain
 
     Private Sub Me_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Application.Exit and Application.Restart raise this close reason, so those paths skip
-        ' the open-form check, the history save and the temp-table clear below.
+        ' the open-form check, the history save and the temp-table clear below (the Quit and
+        ' Restart buttons save and clear before they call them).
         If e.CloseReason = CloseReason.ApplicationExitCall Then Exit Sub
 
         Dim _frm As Object
@@ -28,8 +30,9 @@ Public Class AP_frmMain
             _frm.Focus() : e.Cancel = True
         Next
 
-        ' This runs on every close attempt that is not an exit call, even when the loop above set
-        ' e.Cancel.
+        ' A close that the loop above cancelled leaves the session and its temp tables to the forms
+        ' still open.
+        If e.Cancel Then Exit Sub
         App.SaveHistory(Common.JS_ModuleID)
         Data.JS_fTempTableClear("%")
     End Sub
@@ -138,7 +141,9 @@ LoopData:
 
                     btnRPT.Visible = Common.JS_IsWelvoTro
                     '---------------------------------------------------------------------------
-                    frm.DialogResult = Windows.Forms.DialogResult.OK
+                    ' Waits until the splash thread has made its form, which then closes itself on its
+                    ' own thread at its next tick, even when this runs before it is shown.
+                    _SplashMade.WaitOne() : frm.IsWaiting = False
                     App._IsWaiting = False : Wait(False)
 
                     Me.TopLevel = True
@@ -175,6 +180,7 @@ Cancel:
     Private Sub Splash()
         App._IsWaiting = True
         frm = New AP_frmWait
+        _SplashMade.Set()
         frm.TopMost = True
         frm.ShowDialog()
     End Sub
@@ -348,13 +354,15 @@ Cancel:
     End Sub
 
     Private Sub btnRestart_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRestart.Click
-        ' Restart closes the forms the same way Application.Exit does, so history is not saved and
-        ' temp tables are not cleared.
+        ' Restart closes the forms the same way Application.Exit does, which skips the closing
+        ' handler's history save and temp-table clear, so they run here first.
+        App.SaveHistory(Common.JS_ModuleID) : Data.JS_fTempTableClear("%")
         Application.Restart()
     End Sub
 
     Private Sub btnQuit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuit.Click
         If JS_fMsgBox("Có phải Anh/Chị muốn thoát chương trình ?", MsgBoxStyle.OkCancel, CType(1, JS_Enum.JS_MsgImage), CType(0, JS_Enum.JS_MsgButton)) = DialogResult.OK Then
+            App.SaveHistory(Common.JS_ModuleID) : Data.JS_fTempTableClear("%")
             Application.Exit()
         End If
     End Sub
