@@ -108,7 +108,7 @@ Namespace Cyvotor.ERP
                             .Tooltip = "Có " & Table.Rows(i)("iCount") & " LGC Đến ngày cấp NPL."
                             .CategoryColor = Appointment.CategoryGreen
 
-                        Case "FMO"
+                        Case "FMO", "FMP"
                             .Subject = Table.Rows(i)("iCount") & " Hạn mục đến/quá hạn bảo trì"
                             .Tooltip = "Có " & Table.Rows(i)("iCount") & " Hạn mục đến/quá hạn bảo trì."
                             .CategoryColor = "#FFFF0000"
