@@ -599,12 +599,10 @@ AS
     WHERE (U.UserID LIKE @UserID) AND (U.IsGroup = 0)
     ORDER BY U.UserID
 GO
--- IsERP, which the calendar needs before it shows anything, is on when any of the ERP kinds is.
-CREATE PROCEDURE AP_spScheduleAllow_Save @UserID nvarchar(50), @IsSO bit, @IsPO bit, @IsPP bit, @IsPM bit, @IsOM bit, @IsFM bit, @IsHRM bit
+-- IsERP switches the ERP calendar on or off as a whole, as IsHRM does the HRM one.
+CREATE PROCEDURE AP_spScheduleAllow_Save @UserID nvarchar(50), @IsSO bit, @IsPO bit, @IsPP bit, @IsPM bit, @IsOM bit, @IsFM bit, @IsHRM bit, @IsERP bit
 AS
 BEGIN
-    DECLARE @IsERP bit
-    SET @IsERP = CASE WHEN @IsSO = 1 OR @IsPO = 1 OR @IsPP = 1 OR @IsPM = 1 OR @IsOM = 1 OR @IsFM = 1 THEN 1 ELSE 0 END
     IF EXISTS (SELECT 1 FROM AP_tblScheduleAllow WHERE UserID = @UserID)
         UPDATE AP_tblScheduleAllow SET IsSO = @IsSO, IsPO = @IsPO, IsPP = @IsPP, IsPM = @IsPM, IsOM = @IsOM, IsFM = @IsFM, IsHRM = @IsHRM,
             IsERP = @IsERP WHERE UserID = @UserID

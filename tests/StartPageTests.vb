@@ -33,6 +33,11 @@ Public Class StartPageTests
         _Allow.DataLoad("ADMIN")
         _Allow.DataList.Rows(0)("IsSO") = True : _Allow.DataList.Rows(0)("IsFM") = True
         Assert.True(_Allow.DataSave())
+        ' The ERP calendar's own switch keeps what was saved: off until it is ticked.
+        _Allow.DataLoad("ADMIN")
+        Assert.False(CBool(_Allow.DataList.Rows(0)("IsERP")))
+        _Allow.DataList.Rows(0)("IsERP") = True
+        Assert.True(_Allow.DataSave())
 
         Using _Menu As New AP_frmMenu
             Dim _Schedule As AP_clsScheduleAllow = CType(GetType(AP_frmMenu).GetField("_Schedule", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(_Menu), AP_clsScheduleAllow)

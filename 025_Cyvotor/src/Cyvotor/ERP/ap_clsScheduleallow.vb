@@ -85,6 +85,7 @@ Public Class AP_clsScheduleAllow
                 .Parameters.Add("@IsOM", SqlDbType.Bit, 2, "IsOM")
                 .Parameters.Add("@IsFM", SqlDbType.Bit, 2, "IsFM")
                 .Parameters.Add("@IsHRM", SqlDbType.Bit, 2, "IsHRM")
+                .Parameters.Add("@IsERP", SqlDbType.Bit, 2, "IsERP")
 
             End With
             ' Updates share the insert command, so added and modified rows both call the same save
