@@ -18,6 +18,9 @@ Public Class LibsTests
         Dim _Minus As New JS_DocSoVN With {.Number = -15D, .OrglID = "USD"}
         Assert.StartsWith("Âm mười lăm", _Minus.ToWord())
         Assert.EndsWith("chẵn", _Minus.ToWord().Trim())
+        _Minus.Number = 15D
+        Assert.StartsWith("Mười lăm", _Minus.ToWord())
+        Assert.Equal("Minus one hundred USD", Funs.JS_fMoneyByWord(-100D, "EG", "USD").Trim())
         Assert.Equal("Một trăm mười lăm ngàn đồng chẵn", New JS_DocSoVN With {.Number = 115000D}.ToWord().Trim())
         Assert.Equal("Hai đồng chẵn", New JS_DocSoVN With {.Number = 1.995D}.ToWord().Trim())
     End Sub

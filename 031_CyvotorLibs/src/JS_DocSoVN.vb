@@ -14,22 +14,21 @@ Public Class JS_DocSoVN
 
     Private Sub Analysis()
         Dim _Group As String, _Len As Integer, iGr As Integer
-        ' Number is negated in place, so from here on the sign is kept only in IsMinus.
-        If Number < 0 Then
-            IsMinus = True
-            Number = -Number
-        End If
+        ' Number is left as it was set: each read takes its sign into IsMinus and its size into
+        ' _Number.
+        IsMinus = Number < 0
+        Dim _Number As Decimal = Math.Abs(Number)
 
-        If Number > 0 Then
+        If _Number > 0 Then
             ' A whole amount leaves GroupOdd at 0. Otherwise the fraction is rounded to 2 places,
-            ' e.g. 1234.567 gives GroupEven 1234 and GroupOdd 0.57. On a new instance a Number of
-            ' 0 skips this and reads "Không đồng chẵn".
-            If Number = Decimal.Round(Number, 0) Then
-                GroupEven = Number
+            ' e.g. 1234.567 gives GroupEven 1234 and GroupOdd 0.57. A Number of 0 skips this and
+            ' reads "Không đồng chẵn".
+            If _Number = Decimal.Round(_Number, 0) Then
+                GroupEven = _Number
                 GroupOdd = 0
             Else
-                GroupEven = Decimal.Truncate(Number)
-                GroupOdd = Decimal.Round((Number - GroupEven), 2)
+                GroupEven = Decimal.Truncate(_Number)
+                GroupOdd = Decimal.Round((_Number - GroupEven), 2)
                 If GroupOdd >= 1 Then
                     GroupEven += 1
                     GroupOdd = 0

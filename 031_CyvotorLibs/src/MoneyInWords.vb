@@ -29,7 +29,10 @@ Public Module MoneyInWords
         End If
         ' In Vietnamese, "VND" arrives as "đồng", so the VND checks below match only in
         ' English.
-        _Lang = CS_proNtoC(pMoney, typeLang, _Currency)
+        _Lang = CS_proNtoC(Math.Abs(pMoney), typeLang, _Currency)
+        ' A negative amount reads as its size after the minus word, e.g. -100 USD gives "Minus one
+        ' hundred USD".
+        If pMoney < 0 AndAlso _Lang IsNot Nothing Then _Lang = IIf(typeLang = 1, "Âm ", "Minus ") & LCase(Microsoft.VisualBasic.Left(_Lang, 1)) & Mid(_Lang, 2)
         Return _Lang
     End Function
 
