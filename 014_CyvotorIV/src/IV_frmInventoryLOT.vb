@@ -86,7 +86,8 @@ Public Class IV_frmInventoryLOT
     Private Sub backgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) _
        Handles backgroundWorker1.DoWork
         ' Calc reads the form's controls from the worker thread. LockControl(True) has already
-        ' disabled them, so their values cannot change during the run.
+        ' disabled them, so their values cannot change during the run. Its alerts are shown by
+        ' the main form's thread (JS_sShowAlert).
         Calc()
     End Sub
 

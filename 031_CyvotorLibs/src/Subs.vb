@@ -295,6 +295,9 @@ Err_:
         End If
     End Sub
     Public Sub JS_sShowAlert(ByVal _Msg As String, Optional ByVal _Title As String = "Thông báo")
+        ' A worker thread's alert (a stock cost run's error) is made and shown by the main form's
+        ' thread, whose message loop runs it.
+        If Common.AP_MainForm IsNot Nothing AndAlso Common.AP_MainForm.InvokeRequired Then Common.AP_MainForm.Invoke(New Action(Of String, String)(AddressOf JS_sShowAlert), _Msg, _Title) : Return
 
         Dim JS_frmAlert As New JS_frmAlert
         ' Places the alert at the bottom-right of the working area on the main form's screen, 30
