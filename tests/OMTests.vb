@@ -341,6 +341,33 @@ Public Class OMTests
     End Sub
 
     <Fact>
+    Public Sub Order_ShortcutsOfTheButtonsTheConfigHides_OpenNothing()
+        ' Kế hoạch sản xuất (PP), Yêu cầu gia công (OQ) and Đơn hàng (SO) switched off: their buttons are hidden.
+        Assert.True(Data.JS_fExecuteNonQuery("UPDATE AP_tblTransList SET IsDisable = 1 WHERE TransID IN ('PP', 'OQ', 'SO')"))
+        Dim _Opened As New List(Of String)
+        Dim _Timer As New Timer With {.Interval = 300}
+        AddHandler _Timer.Tick, Sub()
+                                    For Each _Dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                        _Opened.Add(_Dialog.GetType().Name) : _Dialog.Close()
+                                    Next
+                                End Sub
+        Try
+            Using _Form As OM_frmProcessingOrder = NewDoc(Of OM_frmProcessingOrder)("OM")
+                _Timer.Start()
+                ' Ctrl+B (plan's barcode), Ctrl+Q (request), Ctrl+S (sales order) open no picker.
+                For Each _Key As Keys In {Keys.B, Keys.Q, Keys.S}
+                    _Form.GetType().GetMethod("Me_KeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(_Form, {_Form, New KeyEventArgs(Keys.Control Or _Key)})
+                Next
+                Assert.Equal("", String.Join(" ", _Opened))
+            End Using
+        Finally
+            _Timer.Stop()
+            Data.JS_fExecuteNonQuery("UPDATE AP_tblTransList SET IsDisable = 0 WHERE TransID IN ('PP', 'OQ', 'SO')")
+            Common.JS_IsDesignMode = True
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Return_ByAReceiptRequestsBarcode_ShowsItsLinesWithTheProfilesStore()
         Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO AP_tblProfileList (ProfileID, ProfileName, TransID, StoreID1) VALUES ('OT-I', 'OT-I', 'OT', 'K-I'); " &
             "INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, IsFGood) VALUES ('TP-I', 'TP-I', 'C', 'C', 1); " &

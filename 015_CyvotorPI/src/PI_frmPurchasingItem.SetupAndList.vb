@@ -231,13 +231,13 @@ Partial Public Class PI_frmPurchasingItem
                 Case Keys.D5, Keys.NumPad5
                     sptCommon.SelectedTabIndex = 2
                 Case Keys.D6, Keys.NumPad6
-                    If Not btnPO.Enabled Then Return
+                    If Not btnPO.Enabled OrElse Not btnPO.Visible Then Return
                     btnPO_Click(btnPO, New System.EventArgs)
                 Case Keys.D7, Keys.NumPad7
-                    If Not btnIR.Enabled Then Return
+                    If Not btnIR.Enabled OrElse Not btnIR.Visible Then Return
                     btnIR_Click(btnIR, New System.EventArgs)
                 Case Keys.P
-                    If Not btnPOID.Enabled Then Return
+                    If Not btnPOID.Enabled OrElse Not btnPOID.Visible Then Return
                     btnPOID_Click(btnPOID, New System.EventArgs)
             End Select
         End If

@@ -67,17 +67,17 @@ Partial Public Class PI_frmPurchasingOrder : Inherits JS_Form
                 Case Keys.D6, Keys.NumPad6 ''#Báo giá:
                     ' Shortcuts check the button's Enabled state, so buttons disabled by
                     ' LockEditing are also blocked from the keyboard.
-                    If Not btnPQ.Enabled Then Return
+                    If Not btnPQ.Enabled OrElse Not btnPQ.Visible Then Return
                     btnPQ_Click(btnPQ, New System.EventArgs)
                 Case Keys.D7, Keys.NumPad7 ''#Đề nghị mua hang:
-                    If Not btnPR.Enabled Then Return
+                    If Not btnPR.Enabled OrElse Not btnPR.Visible Then Return
                     btnPR_Click(btnPR, New System.EventArgs)
                 Case Keys.B ''#Đề nghị mua hang:
-                    If Not btnPRID.Enabled Then Return
+                    If Not btnPRID.Enabled OrElse Not btnPRID.Visible Then Return
                     btnPRID_Click(btnPRID, New System.EventArgs)
                 Case Keys.D8, Keys.NumPad8 ''#Đơn đặt hang:
                 Case Keys.S ''#Cam kết hợp đồng:
-                    If Not btnSOID.Enabled Then Return
+                    If Not btnSOID.Enabled OrElse Not btnSOID.Visible Then Return
                     btnSOID_Click(btnSOID, New System.EventArgs)
                 Case Keys.P ''#Đơn đặt hàng:
                     If Not btnPOID.Enabled Then Return

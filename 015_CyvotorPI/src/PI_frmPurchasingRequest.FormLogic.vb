@@ -173,13 +173,13 @@ Partial Public Class PI_frmPurchasingRequest
                 Case Keys.D6, Keys.NumPad6
                     sptItem.SelectedTabIndex = 1
                 Case Keys.D7, Keys.NumPad7
-                    If Not btnPB.Enabled Then Return
+                    If Not btnPB.Enabled OrElse Not btnPB.Visible Then Return
                     btnPB_Click(btnPB, New System.EventArgs)
                 Case Keys.B
-                    If Not btnPBID.Enabled Then Return
+                    If Not btnPBID.Enabled OrElse Not btnPBID.Visible Then Return
                     btnPBID_Click(btnPBID, New System.EventArgs)
                 Case Keys.S
-                    If Not btnSOID.Enabled Then Return
+                    If Not btnSOID.Enabled OrElse Not btnSOID.Visible Then Return
                     btnSOID_Click(btnSOID, New System.EventArgs)
             End Select
         End If

@@ -239,11 +239,11 @@ Partial Public Class CB_frmReceiptVoucher
                 If Not btnDebt.Enabled Then Exit Sub
                 btnDebt_Click(btnDebt, New System.EventArgs)
             Case Keys.D8, Keys.NumPad8
-                If Not btnDPR.Enabled Then Exit Sub
+                If Not btnDPR.Enabled OrElse Not btnDPR.Visible Then Exit Sub
                 btnDPR_Click(btnDPR, New System.EventArgs)
 
             Case Keys.B 'ctrl + b
-                If Not btnBC.Enabled Then Exit Sub
+                If Not btnBC.Enabled OrElse Not btnBC.Visible Then Exit Sub
                 btnBC_Click(btnBC, New System.EventArgs)
         End Select
     End Sub

@@ -237,7 +237,7 @@ Partial Public Class OM_frmProcessingOrder
         JS_ActionBar1.SubMenuAdd("Print", "Thiết lập gửi mail", "Email", DevComponents.DotNetBar.eShortcut.CtrlM)
         Dim ap As New AP_clsConfig
         ' The PP, SO, OQ and SMP buttons are hidden according to the AP_clsConfig settings. The
-        ' Ctrl+B, Ctrl+Q and Ctrl+S shortcuts test only Enabled, not Visible.
+        ' Ctrl+7, Ctrl+B, Ctrl+Q and Ctrl+S shortcuts test both Enabled and Visible.
         btnPPID.Visible = ap.IsVisible("PP")
         btnPP.Visible = ap.IsVisible("PP")
 
@@ -263,27 +263,27 @@ Partial Public Class OM_frmProcessingOrder
                 Case Keys.D5, Keys.NumPad5
                     sptDetail.SelectedTabIndex = 2
                 Case Keys.D6, Keys.NumPad6
-                    ' The shortcuts do nothing while their button is disabled, so a shortcut
-                    ' cannot do more than a click.
+                    ' The shortcuts do nothing while their button is disabled or hidden, so a
+                    ' shortcut cannot do more than a click.
                     If btnCalcM.Enabled = False Then Exit Sub
                     btnCalcM_Click(btnCalcM, New System.EventArgs)
                 Case Keys.D7, Keys.NumPad7
-                    If btnPP.Enabled = False Then Exit Sub
+                    If btnPP.Enabled = False OrElse btnPP.Visible = False Then Exit Sub
                     btnPP_Click(btnPP, New System.EventArgs)
 
                     'PPID
                 Case Keys.B
 
-                    If btnPPID.Enabled = False Then Exit Sub
+                    If btnPPID.Enabled = False OrElse btnPPID.Visible = False Then Exit Sub
                     btnPPID_Click(btnPPID, New System.EventArgs)
 
                     'OQID
                 Case Keys.Q
-                    If btnOQID.Enabled = False Then Exit Sub
+                    If btnOQID.Enabled = False OrElse btnOQID.Visible = False Then Exit Sub
                     btnOQID_Click(btnOQID, New System.EventArgs)
                     'SOID
                 Case Keys.S
-                    If btnSOID.Enabled = False Then Exit Sub
+                    If btnSOID.Enabled = False OrElse btnSOID.Visible = False Then Exit Sub
                     btnSOID_Click(btnSOID, New System.EventArgs)
             End Select
         End If

@@ -200,16 +200,16 @@ Partial Public Class OM_frmProcessingRequired
                 Exit Sub
             End If
 
-            ' The shortcuts go through the Enabled check, so they cannot run an action the button
-            ' itself would refuse.
+            ' The shortcuts go through the Enabled and Visible checks, so they cannot run an action
+            ' the button itself would refuse.
             If e.KeyCode = Keys.B Then
-                If Not btnPPID.Enabled Then Exit Sub
+                If Not btnPPID.Enabled OrElse Not btnPPID.Visible Then Exit Sub
                 btnPPID_Click(btnPPID, New System.EventArgs())
                 Exit Sub
             End If
 
             If e.KeyCode = Keys.S Then
-                If Not btnSOID.Enabled Then Exit Sub
+                If Not btnSOID.Enabled OrElse Not btnSOID.Visible Then Exit Sub
                 btnSOID_Click(btnSOID, New System.EventArgs())
                 Exit Sub
             End If

@@ -272,11 +272,11 @@ Partial Public Class SI_frmSellingItem
                 Case Windows.Forms.Keys.D9, Windows.Forms.Keys.NumPad9
                     ' The handler is called directly, so the Enabled check is what keeps a
                     ' disabled button's action from running.
-                    If Not Me.btnSO.Enabled Then Exit Select
+                    If Not Me.btnSO.Enabled OrElse Not Me.btnSO.Visible Then Exit Select
                     Me.btnSO_Click(Me.btnSO, New EventArgs())
 
                 Case Windows.Forms.Keys.B
-                    If Not Me.btnSOID.Enabled Then Exit Select
+                    If Not Me.btnSOID.Enabled OrElse Not Me.btnSOID.Visible Then Exit Select
                     Me.btnSOID_Click(Me.btnSOID, New EventArgs)
             End Select
 

@@ -272,7 +272,7 @@ Partial Public Class SI_frmSellingOrder
 
     Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
-        ' Ctrl+1 to Ctrl+9 switch tabs or trigger buttons. Disabled buttons are ignored, and
+        ' Ctrl+1 to Ctrl+9 switch tabs or trigger buttons. Disabled or hidden buttons are ignored, and
         ' Ctrl+1 does nothing while editing.
         If e.Control Then
             Select Case e.KeyCode
@@ -289,10 +289,10 @@ Partial Public Class SI_frmSellingOrder
                     SuperTabControl2.SelectedTabIndex = 2
                 Case Keys.D6, Keys.NumPad6
                     '''Source Document
-                    If Not btnSQ.Enabled Then Exit Sub
+                    If Not btnSQ.Enabled OrElse Not btnSQ.Visible Then Exit Sub
                     btnSQ_Click(btnSQ, New System.EventArgs())
                 Case Keys.D7, Keys.NumPad7
-                    If Not btnSQID.Enabled Then Exit Sub
+                    If Not btnSQID.Enabled OrElse Not btnSQID.Visible Then Exit Sub
                     btnSQID_Click(btnSQID, New System.EventArgs())
                 Case Keys.D8, Keys.NumPad8
                     If Not btnSOID.Enabled Then Exit Sub
