@@ -3912,6 +3912,7 @@ INSERT INTO AP_tblGridBar (SearchID, GridColData, GridColName, GridColWidth, IsV
     ('OMF', 'InvUnit', N'Đơn giá', 100, 1, 0, 1, 'U', 200),
     ('OMF', 'RowID', N'RowID', 100, 0, 1, 0, NULL, 210),
     ('OMF', 'VolQty', N'SL quy đổi', 100, 1, 0, 1, 'Q', 220),
+    ('OMF', 'ScrapPer', N'% phế phẩm', 100, 1, 0, 1, 'P', 225),
     ('OMF', 'BaseAmtBefVAT', N'Trước thuế', 100, 1, 0, 1, 'B', 230),
     ('OMF', 'BaseAmtVAT', N'Tiền thuế', 100, 1, 0, 1, 'B', 240),
     ('OMF', 'BaseAmtAftVAT', N'Tổng cộng', 100, 1, 0, 1, 'B', 250),

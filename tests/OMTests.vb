@@ -341,6 +341,23 @@ Public Class OMTests
     End Sub
 
     <Fact>
+    Public Sub Order_ScrapPercentTypedOnAProductLine_AsksForTheMaterialsAgain()
+        Assert.True(Data.JS_fExecuteNonQuery("INSERT INTO PM_tblProductionOrder (MRowID, DocumentID, TransID, ObjectID) VALUES ('PM-X1', 'OM-X1', 'OM', 'GC-X1'); " &
+            "INSERT INTO PM_tblProductionOrderF (RowID, MRowID, FItemID, InvQty) VALUES ('PMF-X1', 'PM-X1', 'TP-X1', 10); " &
+            "INSERT INTO CF_tblItemList (ItemID, ItemName, InvUMID, VolUMID, IsFGood) VALUES ('TP-X1', 'TP-X1', 'C', 'C', 1)"))
+        Try
+            Using _Form As OM_frmProcessingOrder = NewDoc(Of OM_frmProcessingOrder)("OM")
+                _Form.GetType().GetMethod("LoadDetail", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(_Form, {"PM-X1"})
+                ' The line's % phế phẩm typed: Lưu then asks for the materials to be worked out again (_IsFChange).
+                Type(Grid(_Form, "dgvF"), 0, "ScrapPer", 5D)
+                Assert.True(CBool(_Form.GetType().GetField("_IsFChange", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(_Form)))
+            End Using
+        Finally
+            Common.JS_IsDesignMode = True
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Order_ShortcutsOfTheButtonsTheConfigHides_OpenNothing()
         ' Kế hoạch sản xuất (PP), Yêu cầu gia công (OQ) and Đơn hàng (SO) switched off: their buttons are hidden.
         Assert.True(Data.JS_fExecuteNonQuery("UPDATE AP_tblTransList SET IsDisable = 1 WHERE TransID IN ('PP', 'OQ', 'SO')"))

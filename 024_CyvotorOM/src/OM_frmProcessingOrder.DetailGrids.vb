@@ -41,7 +41,7 @@ Partial Public Class OM_frmProcessingOrder
                     ' row.
                     .Item("Factor", e.RowIndex).ReadOnly = Not (Not CBool(.Item("IsFixedFactor", e.RowIndex).Value) AndAlso Not IsSameUMF(e.RowIndex))
                     .Item("VATID", e.RowIndex).Value = mCol.ColValue("InVATID")
-                Case "Factor", "InvQty", "VolQty",
+                Case "Factor", "InvQty", "VolQty", "ScrapPer",
                     "InvUnit", "VolUnit", "VATID", "BaseAmtBefVAT", "BaseAmtVAT"
                     ' Setting a cell in code raises CellValueChanged again. The flag makes those
                     ' nested calls exit, so one edit runs one calculation. The flag is shared with
