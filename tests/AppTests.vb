@@ -72,6 +72,16 @@ Public Class AppTests
             Dim _Tree As TreeView = _Start.Controls.Find("tvMenu", True)(0)
             Assert.Single(_Tree.Nodes.Find("CFO", True))
 
+            ' A close that a form still in an edit cancels leaves the temp tables to it.
+            Dim _Temp As String = "z" & Common.JS_OutputName & "_AppTests"
+            Assert.True(Data.JS_fExecuteNonQuery("CREATE TABLE [" & _Temp & "] (A int)"))
+            Using _Busy As New JS_Form With {.Name = "Busy", .CloseButton = False}
+                _Busy.Show()
+                _Main.Close()
+                Assert.Equal(1, CInt(Data.JS_fReturn1Value("SELECT COUNT(*) FROM sys.tables WHERE name = '" & _Temp & "'", False)))
+                _Busy.CloseButton = True
+            End Using
+
             _Main.Close()
         End Using
 

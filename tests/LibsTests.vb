@@ -25,6 +25,23 @@ Public Class LibsTests
         Assert.Equal("Hai đồng chẵn", New JS_DocSoVN With {.Number = 1.995D}.ToWord().Trim())
     End Sub
 
+    ''' <summary>A stock cost run's alert, raised on its worker thread, is made by the main form's thread, whose loop runs it.</summary>
+    <Fact>
+    Public Sub Alert_RaisedOnAWorkerThread_IsMadeByTheMainFormsThread()
+        Using _Main As New Form
+            _Main.Show() : Common.AP_MainForm = _Main
+            Try
+                Dim _Worker As Threading.Tasks.Task = Threading.Tasks.Task.Run(Sub() Subs.JS_sShowAlert("Lỗi", "Thông báo"))
+                Do Until _Worker.IsCompleted : Application.DoEvents() : Loop
+                Dim _Alert As JS_frmAlert = Application.OpenForms.OfType(Of JS_frmAlert)().Single()
+                Assert.False(_Alert.InvokeRequired)
+                _Alert.Close()
+            Finally
+                Common.AP_MainForm = Nothing
+            End Try
+        End Using
+    End Sub
+
     ''' <summary>An English amount past a thousand whose last group ends in a tens word and a units digit joins them with a hyphen.</summary>
     <Fact>
     Public Sub AmountInWords_InEnglish_HyphenatesTheTensAndUnitsOfTheLastGroup()
